@@ -1,0 +1,369 @@
+Imports System.IO
+Imports System.Globalization
+
+Namespace Impozycjoner
+Partial Public Class Dodatkowe_KreatorK
+    Inherits DevComponents.DotNetBar.Office2007Form
+
+#Region "Zmienne"
+    Dim _fontFolder As String
+    Dim _holidayNames As String()
+#End Region
+
+    Private Sub ButtonX_Wybierz_plik_Click(ByVal e As Object, ByVal i As System.EventArgs) Handles ButtonX_Otworz.Click 'Wyszukiwanie na dysku pliku tekstowego z kontentem PDF
+        If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
+            _filePaths(_fileIndex) = OpenFileDialog1.FileName
+
+            ' The button text is the caption of sub-item "it" plus the index, followed by the file
+            ' name or the no-selection text.
+            If _filePaths(_fileIndex) = "" Then
+                ButtonX_Otworz.Text = ButtonX_Otworz.SubItems("it" & _fileIndex).Text & " " & Messages.txtBrak_wyboru
+            End If
+            If _filePaths(_fileIndex) <> "" Then
+                ButtonX_Otworz.Text = ButtonX_Otworz.SubItems("it" & _fileIndex).Text & " " & System.IO.Path.GetFileName(_filePaths(_fileIndex))
+            End If
+            Me.Cursor = Cursors.WaitCursor
+            ' _fileIndex picks the file: 1 is months, 2 weekdays, 3 holidays. Any other value only
+            ' stores the path.
+            If _fileIndex = 1 Then
+                'Odczyt pliku miesiecy
+                Dim Plik_m As New StreamReader(_filePaths(1))
+                Dim iii As Integer = 1
+                Dim wiersze(12) As String, tablica() As String
+                iii = 1
+                Do
+                    Try
+                        ' ReadLine returns Nothing past the end of the file, so Split throws and a
+                        ' short file ends in the error message. Months already read keep their new
+                        ' names; later ones keep their old ones.
+                        wiersze(iii) = Plik_m.ReadLine
+                        tablica = wiersze(iii).Split("#")
+                        _monthNames(iii) = tablica(0)
+                        Try
+                            ' A line without "#" has no short name. It gets an empty string
+                            ' instead of failing the whole line.
+                            _monthShortNames(iii) = tablica(1)
+                        Catch ex As Exception
+                            _monthShortNames(iii) = ""
+                        End Try
+                    Catch ex As Exception
+                        SettingsExport.SettingsFileWriter.ShowMessageDialog(Messages.txtKK_blad_miesiace, Messages.txtKomunikat, "OK", "", "", "!")
+                        Exit Do
+                    End Try
+                    iii += 1
+                Loop While iii <= 12
+                Plik_m.Close()
+
+            End If
+
+            If _fileIndex = 2 Then
+                'Odczyt pliku tygodni
+                Dim Plik_t As New StreamReader(_filePaths(2))
+                Dim iii As Integer = 1
+                Dim wiersze(7) As String, tablica() As String
+                ' Weekdays start at index 0 and the loop runs through 7, so up to eight lines are
+                ' read into indexes 0 to 7.
+                iii = 0
+                Do
+                    Try
+                        wiersze(iii) = Plik_t.ReadLine
+                        tablica = wiersze(iii).Split("#")
+                        _weekdayNames(iii) = tablica(0)
+                        Try
+                            _weekdayShortNames(iii) = tablica(1)
+                        Catch ex As Exception
+                            _weekdayShortNames(iii) = ""
+                        End Try
+                    Catch ex As Exception
+                        SettingsExport.SettingsFileWriter.ShowMessageDialog(Messages.txtKK_blad_tydzien, Messages.txtKomunikat, "OK", "", "", "!")
+                        Exit Do
+                    End Try
+                    iii += 1
+                Loop While iii <= 7
+                Plik_t.Close()
+            End If
+
+            If _fileIndex = 3 Then
+                'Odczyt pliku swiaeta
+                Dim Plik_swieta As New StreamReader(_filePaths(3))
+                Dim iii As Integer = 1
+                Dim wiersz(_daysInYear) As String, tablica() As String
+                ' ReDim drops the previous holiday data. After a read error, the days not yet read
+                ' are Nothing rather than empty strings. Index 0 stays unused.
+                ReDim _holidayNames(_daysInYear), _dayNotes(_daysInYear), _dayTitles(_daysInYear)
+                iii = 1
+                For iii = 1 To _daysInYear
+                    Try
+                        wiersz(iii) = Plik_swieta.ReadLine
+                        tablica = wiersz(iii).Split("#")
+                        ' Field 0 of each holiday line is skipped. A line without "#" fails here,
+                        ' shows the error and ends the read.
+                        _holidayNames(iii) = tablica(1)
+                        Try
+                            _dayNotes(iii) = tablica(2)
+                        Catch ex As Exception
+                            _dayNotes(iii) = ""
+                        End Try
+                        Try
+                            _dayTitles(iii) = tablica(3)
+                        Catch ex As Exception
+                            _dayTitles(iii) = ""
+                        End Try
+                    Catch ex As Exception
+                        SettingsExport.SettingsFileWriter.ShowMessageDialog(Messages.txtKK_blad_swieta, Messages.txtKomunikat, "OK", "", "", "!")
+
+                        Exit For
+                    End Try
+                Next iii
+                Plik_swieta.Close()
+            End If
+            ' Runs after every OK in the dialog, whichever file was chosen, so the preview shows
+            ' the new names.
+            Narysuj_podglad(False, _previewIndex)
+
+        End If
+        Me.Cursor = Cursors.Default
+    End Sub
+
+    Private Sub OnFillColorItemClick(ByVal e As Object, ByVal i As System.EventArgs) Handles bi1.Click, bi3.Click, bi4.Click, bi9.Click, bi10.Click, bi11.Click, bi13.Click, bi12.Click, bi14.Click, bi15.Click, bi7.Click, bi8.Click, bi2.Click, bi5.Click, bi6.Click, bi16.Click
+        'Zmiana koloru tła
+        CurrentFillIndex = CInt(Val(e.Name.ToString.Replace("bi", "")))
+
+        If IsShaded(CurrentFillIndex) = False Then 'Odkreskowane
+            ' Plain fills list the border values in the order First, Third, Fourth, Second. Shaded
+            ' fills show the colour name and shade level instead.
+            btn_KolorWypelnienia.Text = btn_KolorWypelnienia.SubItems("bi" & CurrentFillIndex).Text & " " & BorderColorFirst(CurrentFillIndex) & " " & BorderColorThird(CurrentFillIndex) & " " & BorderColorFourth(CurrentFillIndex) & " " & BorderColorSecond(CurrentFillIndex)
+        End If
+        If IsShaded(CurrentFillIndex) = True Then 'Wyszarzone
+            btn_KolorWypelnienia.Text = btn_KolorWypelnienia.SubItems("bi" & CurrentFillIndex).Text & " " & ColorName(CurrentFillIndex) & " " & Messages.txtOdcien & " " & ShadeLevel(CurrentFillIndex) & "?"
+        End If
+    End Sub
+
+
+#Region "Numericupdown"
+    Private Sub OnSheetSizeChanged(ByVal e As Object, ByVal i As System.EventArgs) Handles nud_WysArkusz.ValueChanged, nud_SzerArkusz.ValueChanged
+        ' Both sheet fields stay disabled until the redraw returns, so neither takes input during
+        ' it.
+        nud_SzerArkusz.Enabled = False
+        nud_WysArkusz.Enabled = False
+        Narysuj_podglad(False, _previewIndex)
+        nud_SzerArkusz.Enabled = True
+        nud_WysArkusz.Enabled = True
+
+    End Sub
+
+    Private Sub OnBottomMarginChanged(ByVal e As Object, ByVal i As System.EventArgs) Handles nud_Bottom.ValueChanged
+        nud_Bottom.Enabled = False
+        Narysuj_podglad(False, _previewIndex)
+        nud_Bottom.Enabled = True
+    End Sub
+
+    Private Sub OnLeftMarginChanged(ByVal e As Object, ByVal i As System.EventArgs) Handles nud_Left.ValueChanged
+        nud_Left.Enabled = False
+        Narysuj_podglad(False, _previewIndex)
+        nud_Left.Enabled = True
+    End Sub
+
+    Private Sub OnRightMarginChanged(ByVal e As Object, ByVal i As System.EventArgs) Handles nud_Right.ValueChanged
+        nud_Right.Enabled = False
+        Narysuj_podglad(False, _previewIndex)
+        nud_Right.Enabled = True
+    End Sub
+
+    Private Sub OnExpandablePanel1Changed(ByVal e As Object, ByVal i As DevComponents.DotNetBar.ExpandedChangeEventArgs) Handles ExpandablePanel1.ExpandedChanged
+        ' Only one panel is open at a time. Collapsing the others raises their own handlers, which
+        ' set their titles back to regular.
+        If ExpandablePanel1.Expanded = True Then
+            ExpandablePanel2.Expanded = False
+            ExpandablePanel3.Expanded = False
+            ExpandablePanel4.Expanded = False
+            ExpandablePanel5.Expanded = False
+        End If
+        If ExpandablePanel1.Expanded = True Then
+            ExpandablePanel1.TitleStyle.Font = New Font("MS Sans Serif", 9.0!, FontStyle.Bold)
+        Else
+            ExpandablePanel1.TitleStyle.Font = New Font("MS Sans Serif", 9.0!, FontStyle.Regular)
+        End If
+    End Sub
+
+    Private Sub OnExpandablePanel2Changed(ByVal e As Object, ByVal i As DevComponents.DotNetBar.ExpandedChangeEventArgs) Handles ExpandablePanel2.ExpandedChanged
+        If ExpandablePanel2.Expanded = True Then
+            ExpandablePanel1.Expanded = False
+            ExpandablePanel3.Expanded = False
+            ExpandablePanel4.Expanded = False
+            ExpandablePanel5.Expanded = False
+        End If
+        If ExpandablePanel2.Expanded = True Then
+            ExpandablePanel2.TitleStyle.Font = New Font("MS Sans Serif", 9.0!, FontStyle.Bold)
+        Else
+            ExpandablePanel2.TitleStyle.Font = New Font("MS Sans Serif", 9.0!, FontStyle.Regular)
+        End If
+    End Sub
+
+    Private Sub OnExpandablePanel3Changed(ByVal e As Object, ByVal i As DevComponents.DotNetBar.ExpandedChangeEventArgs) Handles ExpandablePanel3.ExpandedChanged
+        If ExpandablePanel3.Expanded = True Then
+            ExpandablePanel1.Expanded = False
+            ExpandablePanel2.Expanded = False
+            ExpandablePanel4.Expanded = False
+            ExpandablePanel5.Expanded = False
+        End If
+        If ExpandablePanel3.Expanded = True Then
+            ExpandablePanel3.TitleStyle.Font = New Font("MS Sans Serif", 9.0!, FontStyle.Bold)
+        Else
+            ExpandablePanel3.TitleStyle.Font = New Font("MS Sans Serif", 9.0!, FontStyle.Regular)
+        End If
+    End Sub
+    Private Sub OnExpandablePanel4Changed(ByVal e As Object, ByVal i As DevComponents.DotNetBar.ExpandedChangeEventArgs) Handles ExpandablePanel4.ExpandedChanged
+        If ExpandablePanel4.Expanded = True Then
+            ExpandablePanel1.Expanded = False
+            ExpandablePanel2.Expanded = False
+            ExpandablePanel3.Expanded = False
+            ExpandablePanel5.Expanded = False
+        End If
+        If ExpandablePanel4.Expanded = True Then
+            ExpandablePanel4.TitleStyle.Font = New Font("MS Sans Serif", 9.0!, FontStyle.Bold)
+        Else
+            ExpandablePanel4.TitleStyle.Font = New Font("MS Sans Serif", 9.0!, FontStyle.Regular)
+        End If
+    End Sub
+
+    Private Sub OnExpandablePanel5Changed(ByVal e As Object, ByVal i As DevComponents.DotNetBar.ExpandedChangeEventArgs) Handles ExpandablePanel5.ExpandedChanged
+        If ExpandablePanel5.Expanded = True Then
+            ExpandablePanel1.Expanded = False
+            ExpandablePanel2.Expanded = False
+            ExpandablePanel3.Expanded = False
+            ExpandablePanel4.Expanded = False
+        End If
+        If ExpandablePanel5.Expanded = True Then
+            ExpandablePanel5.TitleStyle.Font = New Font("MS Sans Serif", 9.0!, FontStyle.Bold)
+        Else
+            ExpandablePanel5.TitleStyle.Font = New Font("MS Sans Serif", 9.0!, FontStyle.Regular)
+        End If
+    End Sub
+
+    Private Sub OnPreviewRefreshRequested(ByVal e As Object, ByVal i As System.EventArgs) Handles sb_RysujTabele.ValueChanged
+        Narysuj_podglad(False, _previewIndex)
+
+    End Sub
+
+    Private Sub OnLineWidthChanged(ByVal e As Object, ByVal i As System.EventArgs) Handles nud_GruboscKreski.ValueChanged
+        nud_GruboscKreski.Enabled = False
+        Narysuj_podglad(False, _previewIndex)
+        nud_GruboscKreski.Enabled = True
+    End Sub
+
+#End Region
+
+    Sub OdczytajBiezaceUstawienia_KreatorK(ByVal plik As String)
+        IsLoaded = False
+        Dim wsk_strumien As New StreamReader(plik)
+        Dim iii As Integer = 1, lll As Integer
+        ' The first token of the first line is the count of lines that follow. They are stored
+        ' from index 1, and the reads below need at least 50 of them.
+        Dim ile As Integer = CInt(wsk_strumien.ReadLine.Split()(0))
+        Dim tab_string(), uuu As String
+        ReDim tab_string(ile)
+        For iii = 1 To ile
+            tab_string(iii) = wsk_strumien.ReadLine
+        Next
+        'Odczyt danych
+        'Linie: 1-17 dane dla podloza i kratki
+        For lll = 1 To 17
+            Dim temp As String() = tab_string(lll).Split()
+            IsShaded(lll) = CBool(temp(0))
+            BorderColorFirst(lll) = CInt(temp(1))
+            BorderColorSecond(lll) = CInt(temp(2))
+            BorderColorThird(lll) = CInt(temp(3))
+            BorderColorFourth(lll) = CInt(temp(4))
+            ColorName(lll) = temp(5).Replace("#", " ")
+
+            ' "Bez wypełnienia" is stored as "Brak", so both names give the same fill name.
+            If ColorName(lll) = "Bez wypełnienia" Then
+                ColorName(lll) = "Brak"
+            End If
+            ShadeLevel(lll) = CByte(temp(6))
+
+        Next
+        'Linie 18-32 dane dla czcionek
+        Dim fjgk As Boolean = True
+        For lll = 18 To 32
+            uuu = tab_string(lll)
+
+            If IO.File.Exists(IO.Path.Combine(_fontFolder, uuu)) = True Then
+                _fontNames(lll - 17) = IO.Path.Combine(_fontFolder, uuu)
+                _fonts(lll - 17) = New ceTe.DynamicPDF.Text.OpenTypeFont(IO.Path.Combine(_fontFolder, uuu))
+                _fonts(lll - 17).Embed = True
+            Else
+                _fontNames(lll - 17) = IO.Path.Combine(_fontFolder, "pagb___.ttf")
+                _fonts(lll - 17) = New ceTe.DynamicPDF.Text.OpenTypeFont(IO.Path.Combine(_fontFolder, "pagb___.ttf"))
+                _fonts(lll - 17).Embed = True
+                ' The fallback is only reported when a different font was asked for, compared
+                ' without case. One message covers all missing fonts.
+                If uuu.ToLower <> "pagb___.ttf" Then fjgk = False
+            End If
+        Next
+        If fjgk = False Then SettingsExport.SettingsFileWriter.ShowMessageDialog(Messages.txtKK_blad_fonty, Messages.txtKomunikat, "OK", "", "", "!")
+        'LInie 33-47 dane dla czacji
+        For lll = 33 To 47
+            Dim temp As String() = tab_string(lll).Split()
+            FontSizes(lll - 32) = Convert.ToInt32(Decimal.Parse(temp(0).Replace(".", ","), CultureInfo.InvariantCulture))
+            HorizontalMargins(lll - 32) = Convert.ToSingle(Decimal.Parse(temp(1).Replace(".", ","), CultureInfo.InvariantCulture))
+            RowMarginBottom(lll - 32) = Convert.ToSingle(Decimal.Parse(temp(2).Replace(".", ","), CultureInfo.InvariantCulture))
+            ' W, S and P map to Left, Center and Right. Any other code leaves the previous
+            ' alignment in place.
+            If temp(3) = "W" Then _horizontalAligns(lll - 32) = ceTe.DynamicPDF.TextAlign.Left
+            If temp(3) = "S" Then _horizontalAligns(lll - 32) = ceTe.DynamicPDF.TextAlign.Center
+            If temp(3) = "P" Then _horizontalAligns(lll - 32) = ceTe.DynamicPDF.TextAlign.Right
+            If temp(4) = "W" Then _verticalAligns(lll - 32) = ceTe.DynamicPDF.TextAlign.Left
+            If temp(4) = "S" Then _verticalAligns(lll - 32) = ceTe.DynamicPDF.TextAlign.Center
+            If temp(4) = "P" Then _verticalAligns(lll - 32) = ceTe.DynamicPDF.TextAlign.Right
+        Next
+        'Linia 48 - Arkusz, marginesy itp.
+        Dim elem() As String = tab_string(48).Split()
+        ' Setting these values raises ValueChanged when they differ. A new sheet size, left,
+        ' bottom or right margin each redraws the preview during loading.
+        nud_SzerArkusz.Value = Decimal.Parse(elem(0).Replace(".", ","), CultureInfo.InvariantCulture)
+        nud_WysArkusz.Value = Decimal.Parse(elem(1).Replace(".", ","), CultureInfo.InvariantCulture)
+        nud_Boczek.Value = Decimal.Parse(elem(2).Replace(".", ","), CultureInfo.InvariantCulture)
+        nud_Glowka.Value = Decimal.Parse(elem(3).Replace(".", ","), CultureInfo.InvariantCulture)
+        ' A missing, unparsable or rejected top margin falls back to 13. Left, bottom and right
+        ' fall back to 10, 7 and 10.
+        Try
+            nud_Top.Value = Decimal.Parse(elem(4).Replace(".", ","), CultureInfo.InvariantCulture)
+        Catch ex As Exception
+            nud_Top.Value = 13
+        End Try
+        Try
+            nud_Left.Value = Decimal.Parse(elem(5).Replace(".", ","), CultureInfo.InvariantCulture)
+        Catch ex As Exception
+            nud_Left.Value = 10
+        End Try
+        Try
+            nud_Bottom.Value = Decimal.Parse(elem(6).Replace(".", ","), CultureInfo.InvariantCulture)
+        Catch ex As Exception
+            nud_Bottom.Value = 7
+        End Try
+        Try
+            nud_Right.Value = Decimal.Parse(elem(7).Replace(".", ","), CultureInfo.InvariantCulture)
+        Catch ex As Exception
+            nud_Right.Value = 10
+        End Try
+
+        'Linia 49 - Rysuj tabele wartosc i gruboscc kreski
+        elem = tab_string(49).Split()
+        ' Changing this switch raises ValueChanged, which redraws the preview.
+        sb_RysujTabele.Value = CBool(elem(0))
+        nud_GruboscKreski.Value = Decimal.Parse(elem(1).Replace(".", ","), CultureInfo.InvariantCulture)
+        'Linia 50 - glowka pod kol, imieniny, spad imieniny
+        elem = tab_string(50).Split()
+        sb_GlowkaPodKolumnami.Value = CBool(elem(0))
+        sb_DniTygodniaKolorKolumn.Value = CBool(elem(1))
+        sb_ImieninyKolorDnia.Value = CBool(elem(2))
+        nud_Spad.Value = CDec(elem(3))
+
+        wsk_strumien.Close()
+
+    End Sub
+
+End Class
+End Namespace

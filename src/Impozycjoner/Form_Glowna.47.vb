@@ -1,0 +1,161 @@
+Imports PrintLayout
+Imports Imposition
+
+Namespace Impozycjoner
+Partial Public Class Form_Glowna
+    Inherits DevComponents.DotNetBar.Office2007RibbonForm
+
+    Private Sub OnGridKeyDown(sender As Object, e As EventArgs) Handles btn_PrzerzucDoPoprzedniej_Wew.Click, btn_PrzerzucDoPoprzedniej_Zew.Click, btn_PrzerzucDoNastepnej_Wew.Click, btn_PrzerzucDoNastepnej_Zew.Click
+
+
+        ' ReverseOrder stays off while the sections are rebuilt and exported, and is set back to
+        ' True once the export loop ends.
+        ImpositionHelper.ReverseOrder = False
+        ' Inner (Wew) buttons label the result "Przod" and outer (Zew) buttons "Tyl", whichever
+        ' direction is chosen.
+        If sender Is btn_PrzerzucDoPoprzedniej_Wew Then SheetLayout.DefaultLabel = "Przod"
+        If sender Is btn_PrzerzucDoPoprzedniej_Zew Then SheetLayout.DefaultLabel = "Tyl"
+        If sender Is btn_PrzerzucDoNastepnej_Wew Then SheetLayout.DefaultLabel = "Przod"
+        If sender Is btn_PrzerzucDoNastepnej_Zew Then SheetLayout.DefaultLabel = "Tyl"
+
+
+        ImpositionHelper.PageIndexA = DataGridView_Skladka_M.CurrentCellAddress.Y
+
+        Dim ix As New Integer
+        ix = 1
+        Dim ix_a As Integer
+        ' The Id column is read with Val, so an empty or non-numeric cell gives 0.
+        ix_a = Val(DataGridView_Skladka_M.Item(col_Id_Pozycji, ImpositionHelper.PageIndexA).Value)
+        Dim liczba_przerzucanych_stron As Integer
+        liczba_przerzucanych_stron = SheetLayout.Indexes1(ix_a)
+        Dim dodatek As Integer
+
+        ' The section that takes over gains only these extra pages: 4 for "Arc" types at signature
+        ' size 8 or 16, 8 for "Ark" types at 16, otherwise 0.
+        dodatek = 0
+        'zmiana 27.05.2015 (bo na zewnetrznej nie moglo byc)
+        If SheetLayout.SignatureSize = 8 Then
+            If Strings.Left(DataGridView_Skladka_M.Item(col_Rodzaj_wydruku, ImpositionHelper.PageIndexA).Value, 3) = "Arc" Then dodatek = 4
+        End If
+        If SheetLayout.SignatureSize = 16 Then
+            If Strings.Left(DataGridView_Skladka_M.Item(col_Rodzaj_wydruku, ImpositionHelper.PageIndexA).Value, 3) = "Arc" Then dodatek = 4
+            If Strings.Left(DataGridView_Skladka_M.Item(col_Rodzaj_wydruku, ImpositionHelper.PageIndexA).Value, 3) = "Ark" Then dodatek = 8
+        End If
+
+
+        ' These arrays take the old count, so they hold slots 0 to the new SegmentCount after
+        ' entry ix_a is dropped.
+        Dim Tablica_przej_IX(SheetLayout.SegmentCount - 1) As Integer
+        Dim Tablica_przej_Liczba_Cyfrowych(SheetLayout.SegmentCount - 1) As String
+
+        If sender Is btn_PrzerzucDoPoprzedniej_Wew Or sender Is btn_PrzerzucDoPoprzedniej_Zew Then
+            ' ix_a + 1 must not exceed the old SegmentCount.
+            SheetLayout.Indexes1(ix_a + 1) = SheetLayout.Indexes1(ix_a + 1) + dodatek
+            SheetLayout.Indexes1(ix_a) = 0
+            SheetLayout.Codes1(ix_a + 1) = Transpozycja
+
+            ' ReDim without Preserve clears these arrays; they are fully refilled below.
+            ReDim SheetLayout.Ranks1(SheetLayout.SegmentCount - 1)
+            ReDim SheetLayout.SegmentEnds(SheetLayout.SegmentCount - 1)
+            ReDim SheetLayout.Counts1(SheetLayout.SegmentCount - 1)
+
+
+            For ix = 0 To SheetLayout.SegmentCount - 1
+
+                'zmiana 15.07.2015
+                If ix < ix_a Then Tablica_przej_IX(ix) = SheetLayout.Indexes1(ix)
+                ' From ix_a on, each entry moves down one slot, so the emptied section is removed.
+                If ix >= ix_a Then Tablica_przej_IX(ix) = SheetLayout.Indexes1(ix + 1)
+                If ix < ix_a Then Tablica_przej_Liczba_Cyfrowych(ix) = SheetLayout.Codes1(ix)
+                If ix >= ix_a Then Tablica_przej_Liczba_Cyfrowych(ix) = SheetLayout.Codes1(ix + 1)
+            Next
+        End If
+
+        If sender Is btn_PrzerzucDoNastepnej_Wew Or sender Is btn_PrzerzucDoNastepnej_Zew Then
+            ' ix_a - 1 must be at least 0.
+            SheetLayout.Indexes1(ix_a - 1) = SheetLayout.Indexes1(ix_a - 1) + dodatek
+            SheetLayout.Indexes1(ix_a) = 0
+            SheetLayout.Codes1(ix_a - 1) = Transpozycja
+
+            ReDim SheetLayout.Ranks1(SheetLayout.SegmentCount - 1)
+            ReDim SheetLayout.SegmentEnds(SheetLayout.SegmentCount - 1)
+            ReDim SheetLayout.Counts1(SheetLayout.SegmentCount - 1)
+
+
+            For ix = 0 To SheetLayout.SegmentCount - 1
+                'zmiana 15.07.2015
+                If ix < ix_a Then Tablica_przej_IX(ix) = SheetLayout.Indexes1(ix)
+                If ix >= ix_a Then Tablica_przej_IX(ix) = SheetLayout.Indexes1(ix + 1)
+                If ix < ix_a Then Tablica_przej_Liczba_Cyfrowych(ix) = SheetLayout.Codes1(ix)
+                If ix >= ix_a Then Tablica_przej_Liczba_Cyfrowych(ix) = SheetLayout.Codes1(ix + 1)
+            Next
+        End If
+
+        SheetLayout.SegmentCount -= 1
+        SheetLayout.ActiveStep -= 1
+        SheetLayout.GroupCount = SheetLayout.GroupCount
+
+        ' These arrays are wiped here and refilled from the compacted copies.
+        ReDim SheetLayout.Indexes1(SheetLayout.SegmentCount)
+        ReDim SheetLayout.Codes1(SheetLayout.SegmentCount)
+
+        For ix = 0 To SheetLayout.SegmentCount
+            SheetLayout.Indexes1(ix) = Tablica_przej_IX(ix)
+            SheetLayout.Codes1(ix) = Tablica_przej_Liczba_Cyfrowych(ix)
+        Next
+
+
+        ' Slot 0 holds the totals; sections use slots 1 to SegmentCount.
+        SheetLayout.Counts1(0) = SheetLayout.SegmentCount
+        SheetLayout.Ranks1(0) = SheetLayout.ActiveStep
+        SheetLayout.SegmentEnds(0) = SheetLayout.GroupCount
+
+        SheetLayout.Counts1(1) = 1
+        SheetLayout.Ranks1(1) = 1
+        ' Page ranges run on without gaps: with page counts 16, 8, 4 they are 1-16, 17-24, 25-28.
+        ' A section with 0 pages ends one page before it starts.
+        SheetLayout.SegmentEnds(1) = SheetLayout.Ranks1(1) + SheetLayout.Indexes1(1) - 1
+
+        For ix = 2 To SheetLayout.SegmentCount
+            SheetLayout.Counts1(ix) = ix
+            SheetLayout.Ranks1(ix) = SheetLayout.SegmentEnds(ix - 1) + 1
+            SheetLayout.SegmentEnds(ix) = SheetLayout.Ranks1(ix) + SheetLayout.Indexes1(ix) - 1
+        Next
+
+        ' The tables are rebuilt from the new ranges before any section is exported.
+        SheetLayout.BuildLayoutTables()
+        SheetLayout.BuildGridColumns()
+
+        Dim sekw As Integer
+        sekw = 0
+        For sekw = 1 To SheetLayout.SegmentCount
+
+            If SheetLayout.Codes1(sekw) = Messages.ResourceStringSN Then
+                SheetLayout.ExportLayout(SheetLayout.Ranks1(sekw), SheetLayout.SegmentEnds(sekw), SheetLayout.Counts1(sekw) & "-" & SheetLayout.Codes1(sekw) & Wklejka2, Strona_wiersza)
+            ElseIf SheetLayout.Codes1(sekw) = Transpozycja Then
+                SheetLayout.ExportLayout(SheetLayout.Ranks1(sekw), SheetLayout.SegmentEnds(sekw), SheetLayout.Counts1(sekw) & "-" & SheetLayout.Codes1(sekw) & Wklejka2, Strona_wiersza)
+            Else
+                SheetLayout.ExportLayout(SheetLayout.Ranks1(sekw), SheetLayout.SegmentEnds(sekw), CStr(SheetLayout.Counts1(sekw)), Strona_wiersza)
+            End If
+        Next
+
+        ImpositionHelper.ReverseOrder = True
+
+        ' PageIndexA is reused as the loop counter, so the row index read above is overwritten.
+        For ImpositionHelper.PageIndexA = 0 To ((DGW_ListaPlikowM.Rows.Count) - 1)
+            DGW_ListaPlikowM.Item(9, ImpositionHelper.PageIndexA).Value = "Nie"
+        Next
+        SettingsExport.SettingsFileWriter.ClearMarkedRows()
+        Przenumeruj()
+        Cursor.Current = Cursors.Default
+        DataGridView_Skladka_M.Refresh()
+
+        SheetLayout.RefreshImpositionControls(True)
+        DataGridView_Skladka_M.Focus()
+
+
+    End Sub
+
+
+End Class
+End Namespace

@@ -1,0 +1,200 @@
+Imports LabelGridLayout
+Imports Imposition
+Imports SettingsExport
+
+Namespace Impozycjoner
+Partial Public Class Form_Glowna
+    Inherits DevComponents.DotNetBar.Office2007RibbonForm
+
+
+  ''' <summary>
+  ''' Checks the current list row's page size against the nominal sheet for the group. If the check
+  ''' is enabled and the user declines the warning, nothing is recorded. Otherwise the row's
+  ''' column-0 value goes into slot (si, sk, so) of that group's grid.
+  ''' </summary>
+  Private Sub ValidateSheetSizeDifference(ByVal grupa As Integer, ByVal si As Integer, ByVal sk As Integer, ByVal so As Integer)
+    If DGW_ListaPlikowI.RowCount > 0 Then
+      Dim Ty1 As Single
+      Dim Ty2 As Single
+      Dim dlg As Integer
+      dlg = DGW_ListaPlikowI.CurrentRow.Index
+      ' With this option off, the size check is skipped entirely and the page is recorded
+      ' unconditionally.
+      If Form_Opcje.SB_KreatorRoznicaRozmiarow.Value = True Then
+        Dim x1 As Boolean = False
+        Dim x2 As Boolean = False
+        ' Ty1 is the nominal short side and Ty2 the long side, in mm. For groups 1 to 6, each
+        ' group's long side equals the previous group's short side; group 7 breaks that pattern.
+        ' With any other prefix, or a group outside 1 to 7, both stay 0, so each page side is
+        ' compared against zero.
+        If GridLabelModule.LabelPrefix = "ISO" Then
+          If grupa = 1 Then Ty1 = 594
+          If grupa = 1 Then Ty2 = 841
+          If grupa = 2 Then Ty1 = 420
+          If grupa = 2 Then Ty2 = 594
+          If grupa = 3 Then Ty1 = 297
+          If grupa = 3 Then Ty2 = 420
+          If grupa = 4 Then Ty1 = 210
+          If grupa = 4 Then Ty2 = 297
+          If grupa = 5 Then Ty1 = 148
+          If grupa = 5 Then Ty2 = 210
+          If grupa = 6 Then Ty1 = 105
+          If grupa = 6 Then Ty2 = 148
+          If grupa = 7 Then Ty1 = 99
+          If grupa = 7 Then Ty2 = 210
+        End If
+        If GridLabelModule.LabelPrefix = "JIS" Then
+          If grupa = 1 Then Ty1 = 707
+          If grupa = 1 Then Ty2 = 1000
+          If grupa = 2 Then Ty1 = 500
+          If grupa = 2 Then Ty2 = 707
+          If grupa = 3 Then Ty1 = 353
+          If grupa = 3 Then Ty2 = 500
+          If grupa = 4 Then Ty1 = 250
+          If grupa = 4 Then Ty2 = 353
+          If grupa = 5 Then Ty1 = 176
+          If grupa = 5 Then Ty2 = 250
+          If grupa = 6 Then Ty1 = 125
+          If grupa = 6 Then Ty2 = 176
+          If grupa = 7 Then Ty1 = 117
+          If grupa = 7 Then Ty2 = 250
+        End If
+        ' Column 3 is compared with column 4 to find the page's orientation. The nominal sides are
+        ' then paired to match, so a rotated page is not flagged. For example, ISO group 4 against
+        ' a 297 x 212 page checks 297 against 297 and 212 against 210.
+        If DGW_ListaPlikowI.Item(3, dlg).Value <= DGW_ListaPlikowI.Item(4, dlg).Value Then
+          ' A difference equal to the limit also counts. With a limit of 5, a 215 x 297 page in
+          ' ISO group 4 is flagged because |215 - 210| = 5.
+          If Math.Abs(DGW_ListaPlikowI.Item(3, dlg).Value - Ty1) >= Form_Opcje.NUD_RoznicaRozmiarow.Value Then
+            x1 = True
+          Else
+            x1 = False
+          End If
+          If Math.Abs(DGW_ListaPlikowI.Item(4, dlg).Value - Ty2) >= Form_Opcje.NUD_RoznicaRozmiarow.Value Then
+            x2 = True
+          Else
+            x2 = False
+          End If
+        Else
+          If Math.Abs(DGW_ListaPlikowI.Item(3, dlg).Value - Ty2) >= Form_Opcje.NUD_RoznicaRozmiarow.Value Then
+            x2 = True
+          Else
+            x2 = False
+          End If
+          If Math.Abs(DGW_ListaPlikowI.Item(4, dlg).Value - Ty1) >= Form_Opcje.NUD_RoznicaRozmiarow.Value Then
+            x1 = True
+          Else
+            x1 = False
+          End If
+        End If
+        If x1 = True Or x2 = True Then
+          Dim strPytanie As String = Messages.txt_Przynajmniej_jeden_rozmiar_rozny
+          Dim strWym As String = ""
+          ' The nominal size is printed in the same orientation as the page, so the two pairs read
+          ' side by side.
+          If DGW_ListaPlikowI.Item(3, dlg).Value <= DGW_ListaPlikowI.Item(4, dlg).Value Then
+            strWym = GridLabelModule.LabelPrefix + CStr(ImpositionHelper.CountC) + " " + CStr(Ty1) + " x " + CStr(Ty2) + " mm / " & DGW_ListaPlikowI.Item(3, dlg).Value & " x " & DGW_ListaPlikowI.Item(4, dlg).Value & " mm" & " "
+          End If
+          If DGW_ListaPlikowI.Item(3, dlg).Value > DGW_ListaPlikowI.Item(4, dlg).Value Then
+            strWym = GridLabelModule.LabelPrefix + CStr(ImpositionHelper.CountC) + " " + CStr(Ty2) + " x " + CStr(Ty1) + " mm / " & DGW_ListaPlikowI.Item(3, dlg).Value & " x " & DGW_ListaPlikowI.Item(4, dlg).Value & " mm" & " "
+          End If
+          strPytanie = strPytanie + " " + strWym + " " + Messages.txtMimo_to_umiescic
+          ' A result of 2 is the second button (txtNie), which leaves the slot untouched.
+          If SettingsFileWriter.ShowMessageDialog(strPytanie, Messages.txtOstrzezenie, Messages.txtTak, Messages.txtNie, "", "!"c) = 2 Then
+            Exit Sub
+          End If
+        End If
+      End If
+      ' Recording is keyed on grp1 to grp7, not on the literal group numbers used for the size
+      ' table.
+      If grupa = grp1 Then
+        ' The slot is written before the Step1 fields are set from this group's fields. This way,
+        ' Step1Order is taken from the grid after it already holds the new value.
+        GridLabelModule.Group7Counts(si, sk, so) = DGW_ListaPlikowI.Item(0, dlg).Value
+        GridLabelModule.Step1Labels = GridLabelModule.RootLabels
+        GridLabelModule.Step1Visible = GridLabelModule.GridOneActive
+        GridLabelModule.Step1Order = GridLabelModule.Group7Counts
+        GridLabelModule.Step1Offset = GridLabelModule.GridOneAngleA
+        GridLabelModule.Step1Weight = GridLabelModule.GridOneShiftA
+        GridLabelModule.Step1Flags = GridLabelModule.Step2Gap
+        GridLabelModule.Step1Span = GridLabelModule.GridOneAngleB
+        GridLabelModule.Step1Index = GridLabelModule.GridOneShiftB
+        GridLabelModule.Step1Captions = GridLabelModule.GridOneLabel
+      End If
+      If grupa = grp2 Then
+        GridLabelModule.Group6Counts(si, sk, so) = DGW_ListaPlikowI.Item(0, dlg).Value
+        GridLabelModule.Step1Labels = GridLabelModule.Level1Labels
+        GridLabelModule.Step1Visible = GridLabelModule.CellPendingFlags
+        GridLabelModule.Step1Order = GridLabelModule.Group6Counts
+        GridLabelModule.Step1Offset = GridLabelModule.GridTwoAngleA
+        GridLabelModule.Step1Weight = GridLabelModule.GridTwoShiftA
+        GridLabelModule.Step1Flags = GridLabelModule.Level1Value6
+        GridLabelModule.Step1Span = GridLabelModule.GridTwoAngleB
+        GridLabelModule.Step1Index = GridLabelModule.GridTwoShiftB
+        GridLabelModule.Step1Captions = GridLabelModule.GridTwoLabel
+      End If
+      If grupa = grp3 Then
+        GridLabelModule.FifthLevel(si, sk, so) = DGW_ListaPlikowI.Item(0, dlg).Value
+        GridLabelModule.Step1Labels = GridLabelModule.FifthOwner
+        GridLabelModule.Step1Visible = GridLabelModule.FifthAlive
+        GridLabelModule.Step1Order = GridLabelModule.FifthLevel
+        GridLabelModule.Step1Offset = GridLabelModule.FifthSavedB
+        GridLabelModule.Step1Weight = GridLabelModule.FifthSavedA
+        GridLabelModule.Step1Flags = GridLabelModule.Level2Value6
+        GridLabelModule.Step1Span = GridLabelModule.FifthDefaultB
+        GridLabelModule.Step1Index = GridLabelModule.FifthDefaultA
+        GridLabelModule.Step1Captions = GridLabelModule.GridThreeLabel
+      End If
+      If grupa = grp4 Then
+        GridLabelModule.FourthLevel(si, sk, so) = DGW_ListaPlikowI.Item(0, dlg).Value
+        GridLabelModule.Step1Labels = GridLabelModule.FourthOwner
+        GridLabelModule.Step1Visible = GridLabelModule.CellOccupied2
+        GridLabelModule.Step1Order = GridLabelModule.FourthLevel
+        GridLabelModule.Step1Offset = GridLabelModule.FourthSavedB
+        GridLabelModule.Step1Weight = GridLabelModule.FourthSavedA
+        GridLabelModule.Step1Flags = GridLabelModule.Level3Value6
+        GridLabelModule.Step1Span = GridLabelModule.FourthDefaultB
+        GridLabelModule.Step1Index = GridLabelModule.FourthDefaultA
+        GridLabelModule.Step1Captions = GridLabelModule.GridFourLabel
+      End If
+      If grupa = grp5 Then
+        GridLabelModule.Group3Counts(si, sk, so) = DGW_ListaPlikowI.Item(0, dlg).Value
+        GridLabelModule.Step1Labels = GridLabelModule.Level4Labels
+        GridLabelModule.Step1Visible = GridLabelModule.GridFiveActive
+        GridLabelModule.Step1Order = GridLabelModule.Group3Counts
+        GridLabelModule.Step1Offset = GridLabelModule.GridFiveAngleA
+        GridLabelModule.Step1Weight = GridLabelModule.GridFiveShiftA
+        GridLabelModule.Step1Flags = GridLabelModule.Level4Value6
+        GridLabelModule.Step1Span = GridLabelModule.GridFiveAngleB
+        GridLabelModule.Step1Index = GridLabelModule.GridFiveShiftB
+        GridLabelModule.Step1Captions = GridLabelModule.GridFiveLabel
+      End If
+      If grupa = grp6 Then
+        GridLabelModule.FirstLevel(si, sk, so) = DGW_ListaPlikowI.Item(0, dlg).Value
+        GridLabelModule.Step1Labels = GridLabelModule.CellLabels
+        GridLabelModule.Step1Visible = GridLabelModule.CellOccupied
+        GridLabelModule.Step1Order = GridLabelModule.FirstLevel
+        GridLabelModule.Step1Offset = GridLabelModule.FirstSavedB
+        GridLabelModule.Step1Weight = GridLabelModule.FirstSavedA
+        GridLabelModule.Step1Flags = GridLabelModule.Level6Value6
+        GridLabelModule.Step1Span = GridLabelModule.FirstDefaultB
+        GridLabelModule.Step1Index = GridLabelModule.FirstDefaultA
+        GridLabelModule.Step1Captions = GridLabelModule.GridSevenLabel
+      End If
+      If grupa = grp7 Then
+        GridLabelModule.Group2Counts(si, sk, so) = DGW_ListaPlikowI.Item(0, dlg).Value
+        GridLabelModule.Step1Labels = GridLabelModule.Labels
+        GridLabelModule.Step1Visible = GridLabelModule.GridSixActive
+        GridLabelModule.Step1Order = GridLabelModule.Group2Counts
+        GridLabelModule.Step1Offset = GridLabelModule.GridSixAngleA
+        GridLabelModule.Step1Weight = GridLabelModule.GridSixShiftA
+        GridLabelModule.Step1Flags = GridLabelModule.Level5Value6
+        GridLabelModule.Step1Span = GridLabelModule.GridSixAngleB
+        GridLabelModule.Step1Index = GridLabelModule.GridSixShiftB
+        GridLabelModule.Step1Captions = GridLabelModule.GridSixLabel
+      End If
+    End If
+  End Sub
+
+End Class
+End Namespace

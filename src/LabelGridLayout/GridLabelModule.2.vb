@@ -1,0 +1,363 @@
+Namespace LabelGridLayout
+Partial Module GridLabelModule
+
+
+    ''' <summary>
+    ''' Rebuilds the preview for page e from scratch. Any previous root panel is disposed first,
+    ''' which also disposes the label inside it, so nothing from the last build stays on screen. It
+    ''' then resets the state tables for all deeper levels.
+    ''' </summary>
+    Sub BuildRootPanel(ByVal e As Integer)
+        'ktory kafelek?
+        If RootPanels(0, 0, e) IsNot Nothing Then RootPanels(0, 0, e).Dispose()
+        ' Page 0 goes into the first page panel and page 1 into the second. Any other value of e
+        ' leaves the new panel outside both.
+        RootPanels(0, 0, e) = New TableLayoutPanel
+        If e = 0 Then _
+            My.Forms.Form_WyborKreatora.Panel_Strona1_Kreator.Controls.Add(RootPanels(0, 0, e))
+        If e = 1 Then _
+           My.Forms.Form_WyborKreatora.Panel_Strona2_Kreator.Controls.Add(RootPanels(0, 0, e))
+
+        RootPanels(0, 0, e).Dock = DockStyle.Fill
+        RootPanels(0, 0, e).Visible = True
+        RootPanels(0, 0, e).AutoScroll = False
+        RootPanels(0, 0, e).Name = "TableLayoutPanel" & e
+
+        RootPanels(0, 0, e).BackColor = Color.Transparent
+        RootPanels(0, 0, e).CellBorderStyle = TableLayoutPanelCellBorderStyle.None
+
+        RootPanels(0, 0, e).ColumnCount = 1
+        RootPanels(0, 0, e).ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 50))
+
+        RootPanels(0, 0, e).RowCount = 1
+        RootPanels(0, 0, e).RowStyles.Add(New RowStyle(SizeType.Percent, 50))
+
+        RootPanels(0, 0, e).Padding = New Windows.Forms.Padding(0, 0, 0, 0)
+        RootPanels(0, 0, e).Margin = New Windows.Forms.Padding(0, 0, 0, 0)
+
+        RootLabels(0, 0, e) = New DevComponents.DotNetBar.LabelX
+        RootPanels(0, 0, e).Controls.Add(RootLabels(0, 0, e), 0, 0)
+        RootLabels(0, 0, e).Name = "Etykieta" & e
+
+        RootLabels(0, 0, e).BackgroundStyle.BackColor = Color.White
+        RootLabels(0, 0, e).BackColor = Color.Transparent
+        RootLabels(0, 0, e).ForeColor = Color.Black
+        RootLabels(0, 0, e).BackgroundStyle.Border = DevComponents.DotNetBar.eStyleBorderType.Solid
+        RootLabels(0, 0, e).BackgroundStyle.BorderWidth = 1
+        RootLabels(0, 0, e).BackgroundStyle.BorderColor = Color.DimGray
+        RootLabels(0, 0, e).Visible = True
+        RootLabels(0, 0, e).AntiAlias = True
+        RootLabels(0, 0, e).TextAlignment = StringAlignment.Center
+        RootLabels(0, 0, e).Text = LabelPrefix & " "
+        RootLabels(0, 0, e).Dock = DockStyle.Fill
+
+        RootLabels(0, 0, e).Padding = New Windows.Forms.Padding(0, 0, 0, 0)
+        RootLabels(0, 0, e).Margin = New Windows.Forms.Padding(0, 0, 0, 0)
+        ' The font size follows the shorter side of the label. For a 300 x 200 label the size is
+        ' 200 / DefaultDpi points. The last argument is the GDI character set byte of the Font
+        ' constructor.
+        If RootLabels(0, 0, e).Width > RootLabels(0, 0, e).Height Then RootLabels(0, 0, e).Font = New Font("Tahoma", RootLabels(0, 0, e).Height / Imposition.ImpositionHelper.DefaultDpi, FontStyle.Bold, GraphicsUnit.Point, CType(238, Byte)) Else RootLabels(0, 0, e).Font = New Font("Tahoma", RootLabels(0, 0, e).Width / Imposition.ImpositionHelper.DefaultDpi, FontStyle.Bold, GraphicsUnit.Point, CType(238, Byte))
+
+        ' The dashed 2-pixel edge is drawn only on the sides where the two pages meet: the right
+        ' edge of page 0 and the left edge of page 1.
+        If ShowSideBorders = True Then
+            If e = 0 Then
+                RootLabels(0, 0, e).BackgroundStyle.BorderRightWidth = 2
+                RootLabels(0, 0, e).BackgroundStyle.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Dash
+            End If
+            If e = 1 Then
+                RootLabels(0, 0, e).BackgroundStyle.BorderLeftWidth = 2
+                RootLabels(0, 0, e).BackgroundStyle.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Dash
+            End If
+        End If
+        ' This works like the side borders, but on the horizontal seam: the bottom edge of page 0
+        ' and the top edge of page 1.
+        If ExtraLayerEnabledB = True Then
+            If e = 0 Then
+                RootLabels(0, 0, e).BackgroundStyle.BorderBottomWidth = 2
+                RootLabels(0, 0, e).BackgroundStyle.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Dash
+            End If
+            If e = 1 Then
+                RootLabels(0, 0, e).BackgroundStyle.BorderTopWidth = 2
+                RootLabels(0, 0, e).BackgroundStyle.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Dash
+            End If
+        End If
+
+        ' The handler is attached to the newly created label. The disposed one is not reused, so a
+        ' rebuild does not add a second handler to the same label.
+        AddHandler RootLabels(0, 0, e).DoubleClick, AddressOf Label_MouseDoubleclick
+        RootLabels(0, 0, e).Cursor = Cursors.Hand
+
+        GridOneActive(0, 0, e) = True ' czy dzielony
+        Group7Counts(0, 0, e) = 0
+
+        ' ReDim without Preserve throws away all earlier contents. Counts become 0, flags False,
+        ' and panel and label references Nothing. Because the last dimension covers both pages,
+        ' rebuilding one page also clears the other page's entries. An upper bound written as n -
+        ' 1 gives n entries; for example, 0 To 4 - 1 gives indices 0 to 3.
+        ReDim Level1Panels(0 To 0, 0 To 0, 0 To 2 - 1)
+        ReDim Level1Labels(0 To 2 - 1, 0 To 0, 0 To 2 - 1)
+        ReDim CellPendingFlags(0 To 2 - 1, 0 To 0, 0 To 2 - 1)
+        ReDim Group6Counts(0 To 2 - 1, 0 To 0, 0 To 2 - 1)
+        ReDim Level1Value6(0 To 2 - 1, 0 To 0, 0 To 2 - 1)
+        ReDim GridTwoShiftA(0 To 2 - 1, 0 To 0, 0 To 2 - 1)
+        ReDim GridTwoAngleA(0 To 2 - 1, 0 To 0, 0 To 2 - 1)
+        ReDim GridTwoShiftB(0 To 2 - 1, 0 To 0, 0 To 2 - 1)
+        ReDim GridTwoAngleB(0 To 2 - 1, 0 To 0, 0 To 2 - 1)
+        ReDim GridTwoLabel(0 To 2 - 1, 0 To 0, 0 To 2 - 1)
+        ReDim ColumnPanels(0 To 2 - 1, 0 To 0, 0 To 2 - 1)
+
+        ReDim FifthOwner(0 To 2 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim FifthAlive(0 To 2 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim FifthLevel(0 To 2 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim Level2Value6(0 To 2 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim FifthSavedA(0 To 2 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim FifthSavedB(0 To 2 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim FifthDefaultA(0 To 2 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim FifthDefaultB(0 To 2 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim GridThreeLabel(0 To 2 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim CellPanels2(0 To 2 - 1, 0 To 2 - 1, 0 To 2 - 1)
+
+        ' From this level down the first dimension doubles to 4 while the second stays 2.
+        ReDim FourthOwner(0 To 4 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim CellOccupied2(0 To 4 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim FourthLevel(0 To 4 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim Level3Value6(0 To 4 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim FourthSavedA(0 To 4 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim FourthSavedB(0 To 4 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim FourthDefaultA(0 To 4 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim FourthDefaultB(0 To 4 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim GridFourLabel(0 To 4 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim Level4Panels(0 To 4 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ' The label and state tables here allow 4 x 4 per page, more than the 4 x 2 of
+        ' Level4Panels.
+        ReDim Level4Labels(0 To 4 - 1, 0 To 4 - 1, 0 To 2 - 1)
+        ReDim GridFiveActive(0 To 4 - 1, 0 To 4 - 1, 0 To 2 - 1)
+        ReDim Group3Counts(0 To 4 - 1, 0 To 4 - 1, 0 To 2 - 1)
+        ReDim Level4Value6(0 To 4 - 1, 0 To 4 - 1, 0 To 2 - 1)
+        ReDim GridFiveShiftA(0 To 4 - 1, 0 To 4 - 1, 0 To 2 - 1)
+        ReDim GridFiveAngleA(0 To 4 - 1, 0 To 4 - 1, 0 To 2 - 1)
+        ReDim GridFiveShiftB(0 To 4 - 1, 0 To 4 - 1, 0 To 2 - 1)
+        ReDim GridFiveAngleB(0 To 4 - 1, 0 To 4 - 1, 0 To 2 - 1)
+        ReDim GridFiveLabel(0 To 4 - 1, 0 To 4 - 1, 0 To 2 - 1)
+
+        ReDim Level5Panels(0 To 4 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ' Labels and the tables next to it allow 4 x 6 per page. The deepest cell tables below
+        ' allow 8 x 4.
+        ReDim Labels(0 To 4 - 1, 0 To 6 - 1, 0 To 2 - 1)
+        ReDim GridSixActive(0 To 4 - 1, 0 To 6 - 1, 0 To 2 - 1)
+        ReDim Group2Counts(0 To 4 - 1, 0 To 6 - 1, 0 To 2 - 1)
+        ReDim Level5Value6(0 To 4 - 1, 0 To 6 - 1, 0 To 2 - 1)
+        ReDim GridSixShiftA(0 To 4 - 1, 0 To 6 - 1, 0 To 2 - 1)
+        ReDim GridSixAngleA(0 To 4 - 1, 0 To 6 - 1, 0 To 2 - 1)
+        ReDim GridSixShiftB(0 To 4 - 1, 0 To 6 - 1, 0 To 2 - 1)
+        ReDim GridSixAngleB(0 To 4 - 1, 0 To 6 - 1, 0 To 2 - 1)
+        ReDim GridSixLabel(0 To 4 - 1, 0 To 6 - 1, 0 To 2 - 1)
+        ReDim CellPanels(0 To 4 - 1, 0 To 4 - 1, 0 To 2 - 1)
+        ReDim CellLabels(0 To 8 - 1, 0 To 4 - 1, 0 To 2 - 1)
+        ReDim CellOccupied(0 To 8 - 1, 0 To 4 - 1, 0 To 2 - 1)
+        ReDim FirstLevel(0 To 8 - 1, 0 To 4 - 1, 0 To 2 - 1)
+        ReDim Level6Value6(0 To 8 - 1, 0 To 4 - 1, 0 To 2 - 1)
+        ReDim FirstSavedA(0 To 8 - 1, 0 To 4 - 1, 0 To 2 - 1)
+        ReDim FirstSavedB(0 To 8 - 1, 0 To 4 - 1, 0 To 2 - 1)
+        ReDim FirstDefaultA(0 To 8 - 1, 0 To 4 - 1, 0 To 2 - 1)
+        ReDim FirstDefaultB(0 To 8 - 1, 0 To 4 - 1, 0 To 2 - 1)
+        ReDim GridSevenLabel(0 To 8 - 1, 0 To 4 - 1, 0 To 2 - 1)
+        ' Runs only after every table has been resized, so it sees the fresh, zeroed state.
+        Call RefreshGroupStates()
+    End Sub
+    ''' <summary>
+    ''' Rebuilds page e starting at level 1. Level1Panels must already exist with index e, which
+    ''' BuildRootPanel provides; otherwise indexing it fails on a Nothing array. The level-1 tables
+    ''' are not resized here, so their other entries survive. Every table from ColumnPanels down is
+    ''' reset to a smaller grid than BuildRootPanel uses.
+    ''' </summary>
+    Sub BuildLevel1Panel(ByVal e As Integer)
+
+
+        If Level1Panels(0, 0, e) IsNot Nothing Then Level1Panels(0, 0, e).Dispose()
+        Level1Panels(0, 0, e) = New TableLayoutPanel
+        If e = 0 Then _
+            My.Forms.Form_WyborKreatora.Panel_Strona1_Kreator.Controls.Add(Level1Panels(0, 0, e))
+        If e = 1 Then _
+           My.Forms.Form_WyborKreatora.Panel_Strona2_Kreator.Controls.Add(Level1Panels(0, 0, e))
+
+        Level1Panels(0, 0, e).Dock = DockStyle.Fill
+        Level1Panels(0, 0, e).Visible = True
+        Level1Panels(0, 0, e).AutoScroll = False
+        ' This name and the label name below differ by one letter from those used by
+        ' BuildRootPanel, so the two can be told apart by name.
+        Level1Panels(0, 0, e).Name = "TableLayoutPaneI" & e
+
+        Level1Panels(0, 0, e).BackColor = Color.Transparent
+        Level1Panels(0, 0, e).CellBorderStyle = TableLayoutPanelCellBorderStyle.None
+
+        Level1Panels(0, 0, e).ColumnCount = 1
+        Level1Panels(0, 0, e).ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 100))
+
+        Level1Panels(0, 0, e).RowCount = 1
+        Level1Panels(0, 0, e).RowStyles.Add(New RowStyle(SizeType.Percent, 100))
+
+        Level1Panels(0, 0, e).Padding = New Windows.Forms.Padding(0, 0, 0, 0)
+        Level1Panels(0, 0, e).Margin = New Windows.Forms.Padding(0, 0, 0, 0)
+
+        Level1Labels(0, 0, e) = New DevComponents.DotNetBar.LabelX
+        Level1Panels(0, 0, e).Controls.Add(Level1Labels(0, 0, e), 0, 0)
+        Level1Labels(0, 0, e).Name = "EtykIeta" & e
+
+        Level1Labels(0, 0, e).BackgroundStyle.BackColor = Color.White
+        Level1Labels(0, 0, e).BackColor = Color.Transparent
+        Level1Labels(0, 0, e).ForeColor = Color.Black
+        Level1Labels(0, 0, e).BackgroundStyle.Border = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Level1Labels(0, 0, e).BackgroundStyle.BorderWidth = 1
+        Level1Labels(0, 0, e).BackgroundStyle.BorderColor = Color.DimGray
+        Level1Labels(0, 0, e).Visible = True
+        Level1Labels(0, 0, e).AntiAlias = True
+        Level1Labels(0, 0, e).TextAlignment = StringAlignment.Center
+        Level1Labels(0, 0, e).Text = LabelPrefix & "  "
+        Level1Labels(0, 0, e).Dock = DockStyle.Fill
+
+        Level1Labels(0, 0, e).Padding = New Windows.Forms.Padding(0, 0, 0, 0)
+        Level1Labels(0, 0, e).Margin = New Windows.Forms.Padding(0, 0, 0, 0)
+        ' Same rule as for the root label: the font size comes from the shorter side of the label.
+        If Level1Labels(0, 0, e).Width > Level1Labels(0, 0, e).Height Then
+            Level1Labels(0, 0, e).Font = New Font("Tahoma", Level1Labels(0, 0, e).Height / Imposition.ImpositionHelper.DefaultDpi, FontStyle.Bold, GraphicsUnit.Point, CType(238, Byte))
+        Else
+            Level1Labels(0, 0, e).Font = New Font("Tahoma", Level1Labels(0, 0, e).Width / Imposition.ImpositionHelper.DefaultDpi, FontStyle.Bold, GraphicsUnit.Point, CType(238, Byte))
+        End If
+        If ShowSideBorders = True Then
+            If e = 0 Then
+                Level1Labels(0, 0, e).BackgroundStyle.BorderRightWidth = 2
+                Level1Labels(0, 0, e).BackgroundStyle.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Dash
+            End If
+            If e = 1 Then
+                Level1Labels(0, 0, e).BackgroundStyle.BorderLeftWidth = 2
+                Level1Labels(0, 0, e).BackgroundStyle.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Dash
+            End If
+        End If
+        If ExtraLayerEnabledB = True Then
+            If e = 0 Then
+                Level1Labels(0, 0, e).BackgroundStyle.BorderBottomWidth = 2
+                Level1Labels(0, 0, e).BackgroundStyle.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Dash
+            End If
+            If e = 1 Then
+                Level1Labels(0, 0, e).BackgroundStyle.BorderTopWidth = 2
+                Level1Labels(0, 0, e).BackgroundStyle.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Dash
+            End If
+        End If
+        AddHandler Level1Labels(0, 0, e).DoubleClick, AddressOf Label_MouseDoubleclick
+        Level1Labels(0, 0, e).Cursor = Cursors.Hand
+        ' These entries were cleared by BuildRootPanel, so they are set again here for this page.
+        CellPendingFlags(0, 0, e) = True ' czy dzielony
+        Group6Counts(0, 0, e) = 0
+
+        ' Again no Preserve, so both pages lose their contents at these levels. ColumnPanels
+        ' shrinks to a single slot per page. FourthOwner and the tables after it go to 2 x 2,
+        ' Level4Labels to 4 x 2, Labels to 6 x 2, and the deepest cell tables to 4 x 4 per page.
+        ReDim ColumnPanels(0 To 0, 0 To 0, 0 To 2 - 1)
+        ReDim FifthOwner(0 To 2 - 1, 0 To 0, 0 To 2 - 1)
+        ReDim FifthAlive(0 To 2 - 1, 0 To 0, 0 To 2 - 1)
+        ReDim FifthLevel(0 To 2 - 1, 0 To 0, 0 To 2 - 1)
+        ReDim Level2Value6(0 To 2 - 1, 0 To 0, 0 To 2 - 1)
+        ReDim FifthSavedA(0 To 2 - 1, 0 To 0, 0 To 2 - 1)
+        ReDim FifthSavedB(0 To 2 - 1, 0 To 0, 0 To 2 - 1)
+        ReDim FifthDefaultA(0 To 2 - 1, 0 To 0, 0 To 2 - 1)
+        ReDim FifthDefaultB(0 To 2 - 1, 0 To 0, 0 To 2 - 1)
+        ReDim GridThreeLabel(0 To 2 - 1, 0 To 0, 0 To 2 - 1)
+        ReDim CellPanels2(0 To 2 - 1, 0 To 0, 0 To 2 - 1)
+        ReDim FourthOwner(0 To 2 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim CellOccupied2(0 To 2 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim FourthLevel(0 To 2 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim Level3Value6(0 To 2 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim FourthSavedA(0 To 2 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim FourthSavedB(0 To 2 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim FourthDefaultA(0 To 2 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim FourthDefaultB(0 To 2 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim GridFourLabel(0 To 2 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim Level4Panels(0 To 2 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim Level4Labels(0 To 4 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim GridFiveActive(0 To 4 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim Group3Counts(0 To 4 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim Level4Value6(0 To 4 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim GridFiveShiftA(0 To 4 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim GridFiveAngleA(0 To 4 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim GridFiveShiftB(0 To 4 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim GridFiveAngleB(0 To 4 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim GridFiveLabel(0 To 4 - 1, 0 To 2 - 1, 0 To 2 - 1)
+
+        ReDim Level5Panels(0 To 2 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim Labels(0 To 6 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim GridSixActive(0 To 6 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim Group2Counts(0 To 6 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim Level5Value6(0 To 6 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim GridSixShiftA(0 To 6 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim GridSixAngleA(0 To 6 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim GridSixShiftB(0 To 6 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim GridSixAngleB(0 To 6 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim GridSixLabel(0 To 6 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim CellPanels(0 To 4 - 1, 0 To 2 - 1, 0 To 2 - 1)
+        ReDim CellLabels(0 To 4 - 1, 0 To 4 - 1, 0 To 2 - 1)
+        ReDim CellOccupied(0 To 4 - 1, 0 To 4 - 1, 0 To 2 - 1)
+        ReDim FirstLevel(0 To 4 - 1, 0 To 4 - 1, 0 To 2 - 1)
+        ReDim Level6Value6(0 To 4 - 1, 0 To 4 - 1, 0 To 2 - 1)
+        ReDim FirstSavedA(0 To 4 - 1, 0 To 4 - 1, 0 To 2 - 1)
+        ReDim FirstSavedB(0 To 4 - 1, 0 To 4 - 1, 0 To 2 - 1)
+        ReDim FirstDefaultA(0 To 4 - 1, 0 To 4 - 1, 0 To 2 - 1)
+        ReDim FirstDefaultB(0 To 4 - 1, 0 To 4 - 1, 0 To 2 - 1)
+        ReDim GridSevenLabel(0 To 4 - 1, 0 To 4 - 1, 0 To 2 - 1)
+
+
+        ' Called last, as in BuildRootPanel, so it reads the tables after they were resized.
+        Call RefreshGroupStates()
+    End Sub
+    ''' <summary>
+    ''' Splits an existing cell into two side-by-side halves. The first character of e is ignored.
+    ''' Characters 2, 3 and 4 are the three indices, one digit each; for example, "x100" gives o1 =
+    ''' 1, o2 = 0, o3 = 0. A string that is too short or holds a non-digit in these places fails
+    ''' when it is converted to Integer.
+    ''' </summary>
+    Sub BuildLeafPanel(ByVal e As String)
+        ' dzielenie istniejacego elementu na dwa
+        Dim o1 As Integer
+        Dim o2 As Integer
+        Dim o3 As Integer
+        ' Each index is one character, so only values 0 to 9 can be given, and o3 must be 0 or 1
+        ' to fit the page dimension.
+        o1 = Mid(e, 2, 1)
+        o2 = Mid(e, 3, 1)
+        o3 = Mid(e, 4, 1)
+        ' The old reference in this slot is replaced here; the shown code does not dispose it.
+        Level1Panels(o1, o2, o3) = New TableLayoutPanel
+        ' The new panel is placed in the root panel's grid at column o1 and row o2.
+        RootPanels(o1, o2, o3).Controls.Add(Level1Panels(o1, o2, o3), o1, o2)
+        Level1Panels(o1, o2, o3).Visible = True
+        Level1Panels(o1, o2, o3).Name = "  " & o1 & o2 & o3
+        Level1Panels(o1, o2, o3).AutoScroll = False
+        Level1Panels(o1, o2, o3).BackColor = Color.Transparent
+        Level1Panels(o1, o2, o3).CellBorderStyle = TableLayoutPanelCellBorderStyle.None
+
+        ' Two 50% columns in one full-height row give the left and right halves.
+        Level1Panels(o1, o2, o3).ColumnCount = 2
+        Level1Panels(o1, o2, o3).ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 50))
+        Level1Panels(o1, o2, o3).ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 50))
+        Level1Panels(o1, o2, o3).RowCount = 1
+        Level1Panels(o1, o2, o3).RowStyles.Add(New RowStyle(SizeType.Percent, 100))
+        Level1Panels(o1, o2, o3).Dock = DockStyle.Fill
+        Level1Panels(o1, o2, o3).Padding = New Windows.Forms.Padding(0, 0, 0, 0)
+        Level1Panels(o1, o2, o3).Margin = New Windows.Forms.Padding(0, 0, 0, 0)
+
+        ' The two halves are always created at indices 0 and 1 of the first dimension, with row 0,
+        ' on page o3. This holds whatever o1 and o2 are.
+        CreatePrimaryLabel(0, 0, o3)
+        CreatePrimaryLabel(1, 0, o3)
+        ' Cleared only for entry (0, 0) of the page. It was set to True when the root panel was
+        ' built.
+        GridOneActive(0, 0, o3) = False
+        CellPendingFlags(0, 0, o3) = True
+        CellPendingFlags(1, 0, o3) = True
+        ' Runs after the flags are updated, so the refresh reflects the split.
+        Call RefreshGroupStates()
+    End Sub
+
+End Module
+End Namespace

@@ -1,0 +1,225 @@
+Imports Imposition
+
+Namespace PrintLayout
+Partial Module SheetLayout
+
+    ''' <summary>
+    ''' Only indices 1 to 12 are written here, in pairs of two slots per colour; index 0 is never
+    ''' touched.
+    ''' </summary>
+    Public LabelColors() As Color
+
+    ''' <summary>
+    ''' Only element 0, the job kind, is read here. It must equal one of the Case labels exactly,
+    ''' diacritics included.
+    ''' </summary>
+    Public JobSettings() As String
+
+    ''' <summary>
+    ''' Sets label colours 1 to 12 and the two naming strings. Steps run in order and later ones
+    ''' win, so the duplicated-copies checks at the end override the job-kind choice. LabelColors
+    ''' must already hold index 12, and JobSettings index 0, or this throws.
+    ''' </summary>
+    Sub ApplyLayoutSettings()
+        'kolory etykiet
+
+        LabelColors(1) = Color.Gold
+        LabelColors(2) = Color.Gold
+        LabelColors(3) = Color.SkyBlue
+        LabelColors(4) = Color.SkyBlue
+        LabelColors(5) = Color.YellowGreen
+        LabelColors(6) = Color.YellowGreen
+        LabelColors(7) = Color.OliveDrab
+        LabelColors(8) = Color.OliveDrab
+        LabelColors(9) = Color.SteelBlue
+        LabelColors(10) = Color.SteelBlue
+        LabelColors(11) = Color.Goldenrod
+        LabelColors(12) = Color.Goldenrod
+
+        ' A job kind with no matching Case keeps the default palette and leaves DocSubject and
+        ' DocKeywords at whatever they held before.
+        Select Case JobSettings(0)
+
+            Case "Szyto" '-----------------------------------------------------------------------------
+
+                ImpositionHelper.DocSubject = "arkusz"
+                ImpositionHelper.DocKeywords = "arkusza"
+
+            Case "Karty" '-----------------------------------------------------------------------------
+
+                ImpositionHelper.DocSubject = "karta"
+                ImpositionHelper.DocKeywords = "karty"
+
+            Case "Składki"
+
+                ImpositionHelper.DocSubject = "składka"
+                ImpositionHelper.DocKeywords = "arkusza"
+
+            Case "Lamówki" '--------------------------------------------------------------------------------
+
+                ImpositionHelper.DocSubject = "paczka"
+                ImpositionHelper.DocKeywords = "karty"
+
+            Case "Okładka" '------------------------------------------------------------------------------
+
+                ' If both binding buttons are checked, the stitched block below runs second and
+                ' its palette wins. If neither is checked, the default palette stays and
+                ' DocSubject is not set, but DocKeywords still is.
+                If Form_Glowna.ButtonItem_KlejonaAOA.Checked Then
+                    'jeśli klejony arkusz
+
+                    LabelColors(1) = Color.Gold
+                    LabelColors(2) = Color.Gold
+                    LabelColors(3) = Color.Goldenrod
+                    LabelColors(4) = Color.Goldenrod
+                    LabelColors(5) = Color.SkyBlue
+                    LabelColors(6) = Color.SkyBlue
+                    LabelColors(7) = Color.SteelBlue
+                    LabelColors(8) = Color.SteelBlue
+                    LabelColors(9) = Color.YellowGreen
+                    LabelColors(10) = Color.YellowGreen
+                    LabelColors(11) = Color.OliveDrab
+                    LabelColors(12) = Color.OliveDrab
+
+
+                    ImpositionHelper.DocSubject = "okładka"
+
+                End If
+
+                If Form_Glowna.ButtonItem_ZeszytowaAWA.Checked Then
+                    'jeśli szyta
+
+                    LabelColors(1) = Color.Gold
+                    LabelColors(2) = Color.Gold
+                    LabelColors(3) = Color.SkyBlue
+                    LabelColors(4) = Color.SkyBlue
+                    LabelColors(5) = Color.YellowGreen
+                    LabelColors(6) = Color.YellowGreen
+                    LabelColors(7) = Color.OliveDrab
+                    LabelColors(8) = Color.OliveDrab
+                    LabelColors(9) = Color.SteelBlue
+                    LabelColors(10) = Color.SteelBlue
+                    LabelColors(11) = Color.Goldenrod
+                    LabelColors(12) = Color.Goldenrod
+
+
+                    ImpositionHelper.DocSubject = "okładka"
+
+                End If
+
+                'wspólne czynności
+
+                ImpositionHelper.DocKeywords = "okładki"
+
+            Case "Prospekt" '-----------------------------------------------------------------------------
+
+                ' Same rules as the cover case: stitched wins over glued, and with neither checked
+                ' only DocKeywords changes.
+                If Form_Glowna.ButtonItem_KlejonaAOA.Checked Then
+                    'jeśli klejony arkusz
+
+                    LabelColors(1) = Color.Gold
+                    LabelColors(2) = Color.Gold
+                    LabelColors(3) = Color.Goldenrod
+                    LabelColors(4) = Color.Goldenrod
+                    LabelColors(5) = Color.SkyBlue
+                    LabelColors(6) = Color.SkyBlue
+                    LabelColors(7) = Color.SteelBlue
+                    LabelColors(8) = Color.SteelBlue
+                    LabelColors(9) = Color.YellowGreen
+                    LabelColors(10) = Color.YellowGreen
+                    LabelColors(11) = Color.OliveDrab
+                    LabelColors(12) = Color.OliveDrab
+
+
+                    ImpositionHelper.DocSubject = "składka"
+
+                End If
+
+                If Form_Glowna.ButtonItem_ZeszytowaAWA.Checked Then
+                    'jeśli szyta
+
+                    LabelColors(1) = Color.Gold
+                    LabelColors(2) = Color.Gold
+                    LabelColors(3) = Color.SkyBlue
+                    LabelColors(4) = Color.SkyBlue
+                    LabelColors(5) = Color.YellowGreen
+                    LabelColors(6) = Color.YellowGreen
+                    LabelColors(7) = Color.OliveDrab
+                    LabelColors(8) = Color.OliveDrab
+                    LabelColors(9) = Color.SteelBlue
+                    LabelColors(10) = Color.SteelBlue
+                    LabelColors(11) = Color.Goldenrod
+                    LabelColors(12) = Color.Goldenrod
+
+
+                    ImpositionHelper.DocSubject = "składka"
+
+                End If
+
+                'wspólne czynności
+
+                ImpositionHelper.DocKeywords = "składki"
+
+            Case Else '-----------------------------------------------------------------------------------
+
+
+        End Select
+
+        ' Runs after the job-kind choice and overrides only the names, and only for "Szyto" and
+        ' "Okładka".
+        If Form_Glowna.ButtonItem_StronyPowielone.Checked Then
+            Select Case JobSettings(0)
+
+                Case "Szyto" '---------------------------------------------------------------------------
+
+                    ImpositionHelper.DocSubject = "numerowanie ciągle"
+                    ImpositionHelper.DocKeywords = "numerowania ciągłe"
+
+                Case "Okładka"
+
+                    ImpositionHelper.DocSubject = "numerowanie ciągle"
+                    ImpositionHelper.DocKeywords = "okładki"
+
+            End Select
+        End If
+
+        ' Runs last, so it overrides the colours and names of every job kind. The palette becomes
+        ' Gold, Gold, Goldenrod, Goldenrod, repeated three times.
+        If Form_Glowna.ButtonItem_KartyPowielone.Checked Or
+           Form_Glowna.ButtonItem_KartyPowieloneK.Checked Or
+           Form_Glowna.ButtonItem_SzytoKlejonaCyfra.Checked Then
+
+
+            LabelColors(1) = Color.Gold
+            LabelColors(2) = Color.Gold
+            LabelColors(3) = Color.Goldenrod
+            LabelColors(4) = Color.Goldenrod
+
+            LabelColors(5) = Color.Gold
+            LabelColors(6) = Color.Gold
+            LabelColors(7) = Color.Goldenrod
+            LabelColors(8) = Color.Goldenrod
+
+            LabelColors(9) = Color.Gold
+            LabelColors(10) = Color.Gold
+            LabelColors(11) = Color.Goldenrod
+            LabelColors(12) = Color.Goldenrod
+
+            ImpositionHelper.DocSubject = "pozycja ciągle"
+            ImpositionHelper.DocKeywords = "okładki"
+
+        End If
+
+        '------------------------------------------------------------------------------------------
+
+        RowCount = 3
+        ' Set for every job kind and option: 3 rows by 2 columns gives 6 cells.
+        ColumnCount = 2
+
+        ImpositionHelper.TotalSheetCount = 90
+    End Sub
+
+
+End Module
+End Namespace

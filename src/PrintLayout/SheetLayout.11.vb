@@ -1,0 +1,218 @@
+Imports Imposition
+
+Namespace PrintLayout
+Partial Module SheetLayout
+    Public LayoutKeys() As String
+    Public ZoneColors() As Color
+
+    ''' <summary>
+    ''' Sets the zone colours, the document subject and keywords, the grid size and TotalSheetCount
+    ''' for the cover sheet. Later blocks overwrite values set by earlier ones, so the order of the
+    ''' blocks decides the result. ZoneColors must hold index 16 and LayoutKeys must hold index 0 on
+    ''' every call.
+    ''' </summary>
+    Sub ConfigureLayout()
+        ' Default scheme: zones 1 to 16 are coloured in consecutive pairs, and index 0 is never
+        ' set here.
+        ZoneColors(1) = Color.Gold
+        ZoneColors(2) = Color.Gold
+        ZoneColors(3) = Color.SkyBlue
+        ZoneColors(4) = Color.SkyBlue
+        ZoneColors(5) = Color.YellowGreen
+        ZoneColors(6) = Color.YellowGreen
+        ZoneColors(7) = Color.Violet
+        ZoneColors(8) = Color.Violet
+        ZoneColors(9) = Color.MediumVioletRed
+        ZoneColors(10) = Color.MediumVioletRed
+        ZoneColors(11) = Color.OliveDrab
+        ZoneColors(12) = Color.OliveDrab
+        ZoneColors(13) = Color.SteelBlue
+        ZoneColors(14) = Color.SteelBlue
+        ZoneColors(15) = Color.Goldenrod
+        ZoneColors(16) = Color.Goldenrod
+        ' When no Case matches, DocSubject and DocKeywords keep whatever value they had before
+        ' this call, because nothing here resets them.
+        If ImpositionHelper.ModeName = "K" Then
+            Select Case LayoutKeys(0)
+                Case Resources2.StringTable.LookupText(111916)
+                    ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(112186)
+                    ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(112284)
+                Case Resources2.StringTable.LookupText(111942)
+                    ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(112382)
+                    ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(112284)
+                Case Resources2.StringTable.LookupText(111968)
+                    ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(112480)
+                    ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(112284)
+                Case Resources2.StringTable.LookupText(111994)
+                    ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(112578)
+                    ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(112284)
+                Case Resources2.StringTable.LookupText(112020)
+                    ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(112676)
+                    ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(112774)
+                Case Resources2.StringTable.LookupText(112046)
+                    ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(112872)
+                    ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(112774)
+                Case Resources2.StringTable.LookupText(112072)
+                    ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(112970)
+                    ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(112774)
+                Case Resources2.StringTable.LookupText(112098)
+                    ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(113068)
+                    ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(112774)
+                Case Resources2.StringTable.LookupText(112124)
+                    If Form_Glowna.ButtonItem_ZeszytowaAWA.Checked = True Or Form_Glowna.ButtonItem_ZeszytowaANA.Checked = True Then
+                        ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(113166)
+                        ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(112284)
+                    End If
+                    ' This is checked after the stapled test, so if a stapled and a glued button
+                    ' are both checked, the glued subject wins. It also replaces the default
+                    ' colour order, for example putting SteelBlue on zones 5 and 6 instead of 13
+                    ' and 14.
+                    If Form_Glowna.ButtonItem_KlejonaAOA.Checked = True Or Form_Glowna.ButtonItem_KlejonaANA.Checked = True Then
+
+                        ZoneColors(1) = Color.Gold
+                        ZoneColors(2) = Color.Gold
+                        ZoneColors(3) = Color.SkyBlue
+                        ZoneColors(4) = Color.SkyBlue
+                        ZoneColors(5) = Color.SteelBlue
+                        ZoneColors(6) = Color.SteelBlue
+                        ZoneColors(7) = Color.Goldenrod
+                        ZoneColors(8) = Color.Goldenrod
+                        ZoneColors(9) = Color.YellowGreen
+                        ZoneColors(10) = Color.YellowGreen
+                        ZoneColors(11) = Color.Violet
+                        ZoneColors(12) = Color.Violet
+                        ZoneColors(13) = Color.MediumVioletRed
+                        ZoneColors(14) = Color.MediumVioletRed
+                        ZoneColors(15) = Color.OliveDrab
+                        ZoneColors(16) = Color.OliveDrab
+                        ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(113264)
+                        ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(112284)
+                    End If
+            End Select
+        End If
+        If ImpositionHelper.ModeName = ChrW(106) Then
+
+            Select Case LayoutKeys(0)
+                Case Resources2.StringTable.LookupText(113362)
+                    ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(113500)
+                    ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(113598)
+                Case Resources2.StringTable.LookupText(113388)
+                    ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(113696)
+                    ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(113598)
+                Case Resources2.StringTable.LookupText(113414)
+                    ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(113794)
+                    ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(113598)
+                Case Resources2.StringTable.LookupText(113440)
+                    ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(113892)
+                    ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(113598)
+                Case "M"
+                    ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(113990)
+                    ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(113598)
+            End Select
+
+        End If
+
+        ' Runs after the mode selects above, so a matching key here overrides the subject and
+        ' keywords chosen there.
+        If Form_Glowna.ButtonItem_StronyPowielone.Checked = True Then
+            If ImpositionHelper.ModeName = "K" Then
+                Select Case LayoutKeys(0)
+                    Case Resources2.StringTable.LookupText(106598)
+                        ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(114088)
+                        ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(114186)
+                        ' This value is overwritten by the mode-wide assignment at the end of the
+                        ' method.
+                        ImpositionHelper.TotalSheetCount = 0
+                    Case Resources2.StringTable.LookupText(106642)
+                        ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(114088)
+                        ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(114284)
+                        ImpositionHelper.TotalSheetCount = 0
+                End Select
+            End If
+            If ImpositionHelper.ModeName = ChrW(106) Then
+                Select Case LayoutKeys(0)
+                    Case Resources2.StringTable.LookupText(106598)
+                        ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(114088)
+                        ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(114382)
+                        ImpositionHelper.TotalSheetCount = 90
+                    Case Resources2.StringTable.LookupText(106642)
+                        ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(114088)
+                        ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(114480)
+                        ImpositionHelper.TotalSheetCount = 90
+                End Select
+            End If
+        End If
+
+        ' Checked last of the colour blocks, so any of these three buttons replaces both schemes
+        ' above. Zone pairs alternate Gold and Goldenrod: 1-2 Gold, 3-4 Goldenrod, 5-6 Gold, and
+        ' so on.
+        If Form_Glowna.ButtonItem_KartyPowielone.Checked = True Or Form_Glowna.ButtonItem_KartyPowieloneK.Checked = True Or Form_Glowna.ButtonItem_SzytoKlejonaCyfra.Checked = True Then
+            ZoneColors(1) = Color.Gold
+            ZoneColors(2) = Color.Gold
+            ZoneColors(3) = Color.Goldenrod
+            ZoneColors(4) = Color.Goldenrod
+            ZoneColors(5) = Color.Gold
+            ZoneColors(6) = Color.Gold
+            ZoneColors(7) = Color.Goldenrod
+            ZoneColors(8) = Color.Goldenrod
+            ZoneColors(9) = Color.Gold
+            ZoneColors(10) = Color.Gold
+            ZoneColors(11) = Color.Goldenrod
+            ZoneColors(12) = Color.Goldenrod
+            ZoneColors(13) = Color.Gold
+            ZoneColors(14) = Color.Gold
+            ZoneColors(15) = Color.Goldenrod
+            ZoneColors(16) = Color.Goldenrod
+            If ImpositionHelper.ModeName = "K" Then
+                Select Case LayoutKeys(0)
+                    Case Resources2.StringTable.LookupText(106598)
+                        ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(114578)
+                        ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(112774)
+                        ImpositionHelper.TotalSheetCount = 0
+                    Case Resources2.StringTable.LookupText(106642)
+                        ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(114676)
+                        ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(112284)
+                        ImpositionHelper.TotalSheetCount = 0
+                    Case Resources2.StringTable.LookupText(106686)
+                        ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(114774)
+                        ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(114284)
+                        ImpositionHelper.TotalSheetCount = 0
+                End Select
+            End If
+            If ImpositionHelper.ModeName = ChrW(106) Then
+                Select Case LayoutKeys(0)
+                    Case Resources2.StringTable.LookupText(106598)
+                        ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(114578)
+                        ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(113598)
+                        ImpositionHelper.TotalSheetCount = 90
+                    Case Resources2.StringTable.LookupText(106642)
+                        ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(114676)
+                        ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(114872)
+                        ImpositionHelper.TotalSheetCount = 90
+                    Case Resources2.StringTable.LookupText(106686)
+                        ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(114970)
+                        ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(114480)
+                        ' The line that sets 90 for this mode runs later and overwrites this 0.
+                        ImpositionHelper.TotalSheetCount = 0
+                End Select
+            End If
+
+        End If
+        ' The grid is always 4 rows by 2 columns (8 cells), whatever the mode or binding.
+        RowCount = 4
+        ColumnCount = 2
+
+
+        ' These lines overwrite every TotalSheetCount set above. For modes "K" and ChrW(106) the
+        ' result depends only on the mode and on whether LayoutKeys(0) is "M". In any other mode
+        ' this method leaves TotalSheetCount unchanged.
+        If ImpositionHelper.ModeName = "K" Then ImpositionHelper.TotalSheetCount = 0
+        If ImpositionHelper.ModeName = ChrW(106) Then ImpositionHelper.TotalSheetCount = 90
+
+        ' This must follow the "K" line so that mode "K" with key "M" ends at 90 instead of 0.
+        ' Because And does not short-circuit, LayoutKeys(0) is read even when the mode is not "K".
+        If ImpositionHelper.ModeName = "K" And LayoutKeys(0) = "M" Then ImpositionHelper.TotalSheetCount = 90
+    End Sub
+
+End Module
+End Namespace

@@ -1,0 +1,84 @@
+Imports WykonawcaWydruku = Imposition.ImpositionHelper
+
+Namespace PrintLayout
+Partial Module SheetLayout
+    Public ThemeColors() As Color
+    Public SheetFormats() As String
+    ''' <summary>
+    ''' Writes ThemeColors entries 1 to 4 and leaves entry 0 as it is, so the array needs at least
+    ''' five elements and SheetFormats at least one. Only SheetFormats(0) is checked.
+    ''' </summary>
+    Public Sub ApplyThemeColors()
+        ThemeColors(1) = Color.Gold
+        ThemeColors(2) = Color.Gold
+        ThemeColors(3) = Color.Goldenrod
+        ThemeColors(4) = Color.Goldenrod
+        ' If the format matches no case, TotalSheetCount, DocSubject and DocKeywords keep their
+        ' previous values instead of being reset.
+        If WykonawcaWydruku.ModeName = "SKALA" Then
+            Select Case SheetFormats(0)
+                Case "aP6kyaRlXYK"
+                    WykonawcaWydruku.TotalSheetCount = 0
+                    WykonawcaWydruku.DocSubject = "aP6kyaRlXYK"
+                    WykonawcaWydruku.DocKeywords = "aP6kyaRlXYK"
+                Case "aP6kya9U9VP"
+                    WykonawcaWydruku.TotalSheetCount = 0
+                    WykonawcaWydruku.DocSubject = "aP6kya9U9VP"
+                    WykonawcaWydruku.DocKeywords = "aP6kya9U9VP"
+            End Select
+        End If
+        If WykonawcaWydruku.ModeName = "IMPOZYCJA" Then
+            Select Case SheetFormats(0)
+                Case "aP6kyaRlXYK"
+                    WykonawcaWydruku.TotalSheetCount = 0
+                    WykonawcaWydruku.DocSubject = "aP6kyaRlXYK"
+                    WykonawcaWydruku.DocKeywords = "aP6kyaRlXYK"
+                Case "aP6kya9U9VP"
+                    WykonawcaWydruku.TotalSheetCount = 0
+                    WykonawcaWydruku.DocSubject = "aP6kya9U9VP"
+                    WykonawcaWydruku.DocKeywords = "aP6kya9U9VP"
+                Case "aP6kya9Aku7"
+                    WykonawcaWydruku.TotalSheetCount = 90
+                    WykonawcaWydruku.DocSubject = "aP6kyaRlXYK"
+                    WykonawcaWydruku.DocKeywords = "aP6kyaUrpAB"
+                Case "aP6kyaOrVsq"
+                    WykonawcaWydruku.TotalSheetCount = 90
+                    WykonawcaWydruku.DocSubject = "aP6kya9U9VP"
+                    WykonawcaWydruku.DocKeywords = "aP6kyaZ9YPW"
+            End Select
+        End If
+        ' These formats are not among the cases above, so this block adds formats rather than
+        ' overriding earlier settings. The main form must already exist when the checkbox is read.
+        If AppHosting.MyServices.Forms.Form_Glowna.ButtonItem_StronyPowielone.Checked Then
+            If WykonawcaWydruku.ModeName = "SKALA" Then
+                Select Case SheetFormats(0)
+                    Case "aP6kya9z80I"
+                        WykonawcaWydruku.TotalSheetCount = 0
+                        WykonawcaWydruku.DocSubject = "aP6kya7RPU1"
+                        WykonawcaWydruku.DocKeywords = "aP6kya9U9VP"
+                    Case "aP6kya2cwOR"
+                        WykonawcaWydruku.TotalSheetCount = 0
+                        WykonawcaWydruku.DocSubject = "aP6kya7RPU1"
+                        WykonawcaWydruku.DocKeywords = "aP6kyaRlXYK"
+                End Select
+            End If
+            If WykonawcaWydruku.ModeName = "IMPOZYCJA" Then
+                Select Case SheetFormats(0)
+                    Case "aP6kya9z80I"
+                        WykonawcaWydruku.TotalSheetCount = 90
+                        WykonawcaWydruku.DocSubject = "aP6kya7RPU1"
+                        WykonawcaWydruku.DocKeywords = "aP6kyaZ9YPW"
+                    Case "aP6kya2cwOR"
+                        WykonawcaWydruku.TotalSheetCount = 90
+                        WykonawcaWydruku.DocSubject = "aP6kya7RPU1"
+                        WykonawcaWydruku.DocKeywords = "aP6kya2d4qK"
+                End Select
+            End If
+        End If
+
+        ' The grid is always set to two rows and one column, even when no format matched.
+        RowCount = 2
+        ColumnCount = 1
+    End Sub
+End Module
+End Namespace

@@ -1,0 +1,281 @@
+Imports Imposition
+
+Namespace PrintLayout
+Partial Friend Module SheetLayout
+    ''' <summary>
+    ''' This works only through shared fields. Types or modes that no case matches leave DocSubject,
+    ''' DocKeywords and TotalSheetCount unchanged, so their earlier values carry over into the next
+    ''' layout. Every path ends with the same 2 × 2 grid.
+    ''' </summary>
+    Public Sub ApplyBindingSettings()
+        ' These are the default colours for indices 1 to 8, set in pairs; index 0 is never
+        ' written. They stay in force except for KP and KwMapa with a binding option ticked, and
+        ' for the duplicated-cards options below.
+        PageColors(1) = Color.Gold
+        PageColors(2) = Color.Gold
+        PageColors(3) = Color.SkyBlue
+        PageColors(4) = Color.SkyBlue
+        PageColors(5) = Color.SteelBlue
+        PageColors(6) = Color.SteelBlue
+        PageColors(7) = Color.Goldenrod
+        PageColors(8) = Color.Goldenrod
+        ' The two modes differ in the templates and the sheet count: 90 here, 0 in "wprw". Any
+        ' other ModeName sets no template at all.
+        If ImpositionHelper.ModeName = "ocena" Then
+            ' Only the first entry of DocumentTypes decides the template.
+            Select Case DocumentTypes(0)
+                Case "WYZNANIA"
+                    ImpositionHelper.DocSubject = "WYZn_wzor"
+                    ImpositionHelper.DocKeywords = "szyte"
+                    ImpositionHelper.TotalSheetCount = 90
+                Case "ZWĘGLOWE"
+                    ImpositionHelper.DocSubject = "Z_waloryzacja_lewa"
+                    ImpositionHelper.DocKeywords = "szyte"
+                    ImpositionHelper.TotalSheetCount = 90
+                Case "ZNIESIENIA"
+                    ImpositionHelper.DocSubject = "Z_waloryzacja_prawa"
+                    ImpositionHelper.DocKeywords = "szyte"
+                    ImpositionHelper.TotalSheetCount = 90
+                Case "BLaD"
+                    ImpositionHelper.DocSubject = "BLaD_wzor"
+                    ImpositionHelper.DocKeywords = "szyte"
+                    ImpositionHelper.TotalSheetCount = 90
+                Case "KP"
+                    ' When none of the four binding options is ticked, nothing in this case runs.
+                    ' The default colours stay, and DocSubject, DocKeywords and TotalSheetCount
+                    ' keep whatever they held before this call.
+                    If Form_Glowna.ButtonItem_KlejonaAOA.Checked = True Or Form_Glowna.ButtonItem_KlejonaANA.Checked = True Then
+                        ' With glued binding the colour pairs run Gold, Goldenrod, SkyBlue,
+                        ' SteelBlue. In the default order Goldenrod comes last instead.
+                        PageColors(1) = Color.Gold
+                        PageColors(2) = Color.Gold
+                        PageColors(3) = Color.Goldenrod
+                        PageColors(4) = Color.Goldenrod
+                        PageColors(5) = Color.SkyBlue
+                        PageColors(6) = Color.SkyBlue
+                        PageColors(7) = Color.SteelBlue
+                        PageColors(8) = Color.SteelBlue
+                        ImpositionHelper.TotalSheetCount = 90
+                        ImpositionHelper.DocSubject = "KP_wzor_strona_A_a"
+                        ImpositionHelper.DocKeywords = "szyte"
+                    End If
+                    ' This is tested separately from the glued check above, not as an ElseIf. When
+                    ' a glued and a stapled option are both ticked, this branch runs second, so
+                    ' its colours and template win.
+                    If Form_Glowna.ButtonItem_ZeszytowaAWA.Checked = True Or Form_Glowna.ButtonItem_ZeszytowaANA.Checked = True Then
+                        PageColors(1) = Color.Gold
+                        PageColors(2) = Color.Gold
+                        PageColors(3) = Color.SkyBlue
+                        PageColors(4) = Color.SkyBlue
+                        PageColors(5) = Color.SteelBlue
+                        PageColors(6) = Color.SteelBlue
+                        PageColors(7) = Color.Goldenrod
+                        PageColors(8) = Color.Goldenrod
+                        ImpositionHelper.TotalSheetCount = 90
+                        ImpositionHelper.DocSubject = "KP_wzor_strona_A_a_zesz"
+                        ImpositionHelper.DocKeywords = "szyte"
+                    End If
+                Case "KwMapa"
+                    If Form_Glowna.ButtonItem_KlejonaAOA.Checked = True Or Form_Glowna.ButtonItem_KlejonaANA.Checked = True Then
+                        PageColors(1) = Color.Gold
+                        PageColors(2) = Color.Gold
+                        PageColors(3) = Color.Goldenrod
+                        PageColors(4) = Color.Goldenrod
+                        PageColors(5) = Color.SkyBlue
+                        PageColors(6) = Color.SkyBlue
+                        PageColors(7) = Color.SteelBlue
+                        PageColors(8) = Color.SteelBlue
+                        ImpositionHelper.TotalSheetCount = 90
+                        ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(115844)
+                        ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(115894)
+                    End If
+                    If Form_Glowna.ButtonItem_ZeszytowaAWA.Checked = True Or Form_Glowna.ButtonItem_ZeszytowaANA.Checked = True Then
+                        PageColors(1) = Color.Gold
+                        PageColors(2) = Color.Gold
+                        PageColors(3) = Color.SkyBlue
+                        PageColors(4) = Color.SkyBlue
+                        PageColors(5) = Color.SteelBlue
+                        PageColors(6) = Color.SteelBlue
+                        PageColors(7) = Color.Goldenrod
+                        PageColors(8) = Color.Goldenrod
+                        ImpositionHelper.TotalSheetCount = 90
+                        ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(115944)
+                        ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(115894)
+                    End If
+            End Select
+        End If
+        ' This is a separate If, not an Else, so a ModeName matching neither mode leaves every
+        ' template field alone.
+        If ImpositionHelper.ModeName = "wprw" Then
+            Select Case DocumentTypes(0)
+                Case "WYZNANIA"
+                    ImpositionHelper.DocSubject = "WYZn_wp"
+                    ImpositionHelper.DocKeywords = "szyte"
+                    ImpositionHelper.TotalSheetCount = 0
+                Case "ZWĘGLOWE"
+                    ImpositionHelper.DocSubject = "Z_walory_lewa"
+                    ImpositionHelper.DocKeywords = "szyte"
+                    ImpositionHelper.TotalSheetCount = 0
+                Case "ZNIESIENIA"
+                    ImpositionHelper.DocSubject = "Z_walory_prawa"
+                    ImpositionHelper.DocKeywords = "szyte"
+                    ImpositionHelper.TotalSheetCount = 0
+                Case "BLaD"
+                    ImpositionHelper.DocSubject = "BLaD_wp"
+                    ImpositionHelper.DocKeywords = "szyte"
+                    ImpositionHelper.TotalSheetCount = 0
+                Case "KP"
+                    If Form_Glowna.ButtonItem_KlejonaAOA.Checked = True Or Form_Glowna.ButtonItem_KlejonaANA.Checked = True Then
+                        PageColors(1) = Color.Gold
+                        PageColors(2) = Color.Gold
+                        PageColors(3) = Color.Goldenrod
+                        PageColors(4) = Color.Goldenrod
+                        PageColors(5) = Color.SkyBlue
+                        PageColors(6) = Color.SkyBlue
+                        PageColors(7) = Color.SteelBlue
+                        PageColors(8) = Color.SteelBlue
+                        ImpositionHelper.TotalSheetCount = 0
+                        ImpositionHelper.DocSubject = "KP_wp_A_a"
+                        ImpositionHelper.DocKeywords = "szyte"
+                    End If
+                    If Form_Glowna.ButtonItem_ZeszytowaAWA.Checked = True Or Form_Glowna.ButtonItem_ZeszytowaANA.Checked = True Then
+                        PageColors(1) = Color.Gold
+                        PageColors(2) = Color.Gold
+                        PageColors(3) = Color.SkyBlue
+                        PageColors(4) = Color.SkyBlue
+                        PageColors(5) = Color.SteelBlue
+                        PageColors(6) = Color.SteelBlue
+                        PageColors(7) = Color.Goldenrod
+                        PageColors(8) = Color.Goldenrod
+                        ImpositionHelper.TotalSheetCount = 0
+                        ImpositionHelper.DocSubject = "KP_wp_A_a_zesz"
+                        ImpositionHelper.DocKeywords = "szyte"
+                    End If
+                Case "KwMapa"
+                    If Form_Glowna.ButtonItem_KlejonaAOA.Checked = True Or Form_Glowna.ButtonItem_KlejonaANA.Checked = True Then
+                        PageColors(1) = Color.Gold
+                        PageColors(2) = Color.Gold
+                        PageColors(3) = Color.Goldenrod
+                        PageColors(4) = Color.Goldenrod
+                        PageColors(5) = Color.SkyBlue
+                        PageColors(6) = Color.SkyBlue
+                        PageColors(7) = Color.SteelBlue
+                        PageColors(8) = Color.SteelBlue
+                        ImpositionHelper.TotalSheetCount = 0
+                        ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(116604)
+                        ' In this mode KwMapa uses the same fixed keyword for both bindings; only
+                        ' the subject comes from the string table.
+                        ImpositionHelper.DocKeywords = "szyte_prawa"
+                    End If
+                    If Form_Glowna.ButtonItem_ZeszytowaAWA.Checked = True Or Form_Glowna.ButtonItem_ZeszytowaANA.Checked = True Then
+                        PageColors(1) = Color.Gold
+                        PageColors(2) = Color.Gold
+                        PageColors(3) = Color.SkyBlue
+                        PageColors(4) = Color.SkyBlue
+                        PageColors(5) = Color.SteelBlue
+                        PageColors(6) = Color.SteelBlue
+                        PageColors(7) = Color.Goldenrod
+                        PageColors(8) = Color.Goldenrod
+                        ImpositionHelper.TotalSheetCount = 0
+                        ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(116704)
+                        ImpositionHelper.DocKeywords = "szyte_prawa"
+                    End If
+            End Select
+        End If
+        ' This block runs after the mode blocks, so its values replace theirs for the types it
+        ' lists. Types it does not list keep the template chosen above.
+        If Form_Glowna.ButtonItem_StronyPowielone.Checked = True Then
+            If ImpositionHelper.ModeName = "ocena" Then
+                Select Case DocumentTypes(0)
+                    Case "ZWĘGLOWE"
+                        ImpositionHelper.DocSubject = "stron_l"
+                        ImpositionHelper.DocKeywords = "szyte"
+                        ImpositionHelper.TotalSheetCount = 90
+                    Case "ZNIESIENIA"
+                        ImpositionHelper.DocSubject = "stron_l"
+                        ImpositionHelper.DocKeywords = "Podziurkowana_strona"
+                        ImpositionHelper.TotalSheetCount = 90
+                    Case "BLaD"
+                        ImpositionHelper.DocSubject = "stron_l"
+                        ImpositionHelper.DocKeywords = "szyte_lewa"
+                        ImpositionHelper.TotalSheetCount = 90
+                    ' This case label is looked up at run time rather than being a constant. If
+                    ' the text it returns equals one of the labels above, the earlier case wins
+                    ' and this one never runs.
+                    Case Resources2.StringTable.LookupText(106730)
+                        ImpositionHelper.DocSubject = "stron_l"
+                        ImpositionHelper.DocKeywords = "szyte"
+                        ImpositionHelper.TotalSheetCount = 90
+                End Select
+            End If
+            ' Only ZWĘGLOWE and ZNIESIENIA are handled in this mode. BLaD keeps "BLaD_wp" from the
+            ' mode block above.
+            If ImpositionHelper.ModeName = "wprw" Then
+                Select Case DocumentTypes(0)
+                    Case "ZWĘGLOWE"
+                        ImpositionHelper.DocSubject = "stron_l"
+                        ImpositionHelper.DocKeywords = "Podziurkowana_strona"
+                        ImpositionHelper.TotalSheetCount = 0
+                    Case "ZNIESIENIA"
+                        ImpositionHelper.DocSubject = "stron_l"
+                        ImpositionHelper.DocKeywords = "szyte_prawa"
+                        ImpositionHelper.TotalSheetCount = 0
+                End Select
+            End If
+        End If
+        ' This block runs last. For ZWĘGLOWE, ZNIESIENIA and BLaD it replaces whatever the mode
+        ' and duplicated-pages blocks chose. Its colours are set before the Select, so they apply
+        ' to every document type and mode, even when no case below matches.
+        If Form_Glowna.ButtonItem_KartyPowielone.Checked = True Or Form_Glowna.ButtonItem_KartyPowieloneK.Checked = True Or _
+            Form_Glowna.ButtonItem_SzytoKlejonaCyfra.Checked = True Then
+            ' Pages 5 to 8 repeat the colours of pages 1 to 4, for example PageColors(5) =
+            ' PageColors(1) = Gold.
+            PageColors(1) = Color.Gold
+            PageColors(2) = Color.Gold
+            PageColors(3) = Color.Goldenrod
+            PageColors(4) = Color.Goldenrod
+            PageColors(5) = Color.Gold
+            PageColors(6) = Color.Gold
+            PageColors(7) = Color.Goldenrod
+            PageColors(8) = Color.Goldenrod
+            Select Case DocumentTypes(0)
+                Case "ZWĘGLOWE"
+                    If ImpositionHelper.ModeName = "ocena" Then
+                        ImpositionHelper.DocSubject = "K_Powielone"
+                        ImpositionHelper.DocKeywords = "szyte"
+                        ImpositionHelper.TotalSheetCount = 90
+                    End If
+                    If ImpositionHelper.ModeName = "wprw" Then
+                        ImpositionHelper.DocSubject = "K_Powielone"
+                        ImpositionHelper.DocKeywords = "szyte_lewa"
+                        ImpositionHelper.TotalSheetCount = 0
+                    End If
+                Case "ZNIESIENIA"
+                    If ImpositionHelper.ModeName = "ocena" Then
+                        ImpositionHelper.DocSubject = "K_Powielone"
+                        ImpositionHelper.DocKeywords = "szyte"
+                        ImpositionHelper.TotalSheetCount = 90
+                    End If
+                    If ImpositionHelper.ModeName = "wprw" Then
+                        ImpositionHelper.DocSubject = "K_Powielone"
+                        ImpositionHelper.DocKeywords = "szyte_prawa"
+                        ImpositionHelper.TotalSheetCount = 0
+                    End If
+                Case "BLaD"
+                    If ImpositionHelper.ModeName = "ocena" Then
+                        ImpositionHelper.DocSubject = "K_Powielone"
+                        ImpositionHelper.DocKeywords = "szyte"
+                        ImpositionHelper.TotalSheetCount = 90
+                    End If
+                    If ImpositionHelper.ModeName = "wprw" Then
+                        ImpositionHelper.DocSubject = "K_Powielone"
+                        ImpositionHelper.DocKeywords = "szyte"
+                        ImpositionHelper.TotalSheetCount = 0
+                    End If
+            End Select
+        End If
+        ' This is set on every path, after all branches. 2 rows × 2 columns gives 4 page slots.
+        RowCount = 2 : ColumnCount = 2
+    End Sub
+End Module
+End Namespace

@@ -1,0 +1,151 @@
+Imports System.IO
+Imports System.Globalization
+Imports Impozycjoner
+
+
+Namespace SettingsExport
+    Partial Friend Module SettingsFileWriter
+
+        Public Paser As Integer
+
+        '*******************************************************************************************************
+        'Zapis ustawień
+        '*******************************************************************************************************
+
+        Public Sub SaveMarginSettings(ByVal e As Integer, ByVal i As Boolean)
+            Dim Sciezka As String = BasePath & FileExtPLIK_USTAWIEN
+            ' When i is True, e picks a numbered preset file instead of the main settings file.
+            ' For example, e = 3 writes ImpozycjonerUstawienia_3 plus the settings extension under
+            ' BasePath.
+            If i = True Then Sciezka = BasePath & "\" & "ImpozycjonerUstawienia_" & e & FileExtPLIK_USTAWIEN
+            ' A new StreamWriter replaces any existing file, so afterwards the file holds only
+            ' this block. It is created before the Try, so a failure to open the file goes to the
+            ' caller and no dialog is shown.
+            Dim OdczytZapis As New StreamWriter(Sciezka)
+            Try
+                Cursor.Current = Cursors.WaitCursor
+                WriteMarginSettings(OdczytZapis)
+                ' Close flushes the buffered lines to disk; before this, part of the output may
+                ' not have been written.
+                OdczytZapis.Close()
+                Cursor.Current = Cursors.Default
+            Catch ex As Exception
+                ' Closing here releases the file so a later save can open it again; the file may
+                ' be left only partly written.
+                OdczytZapis.Close()
+                ShowMessageDialog(Messages.txtNie_mozna_zapisac_ustawien_do_pliku & Resources2.StringTable.LookupText(197302), Messages.txtKomunikat, Resources2.StringTable.LookupText(10596), "", "", "!"c)
+            End Try
+        End Sub
+
+        Public Sub WriteMarginSettings(ByVal e As StreamWriter)
+            e.WriteLine("<Znaczniki_Marginesy>")
+            ' Version line: a lookup text followed by major and minor version, e.g. version 3.7
+            ' gives the text then "3;7".
+            e.WriteLine(Resources2.StringTable.LookupText(47118) & My.Application.Info.Version.Major & ";" & My.Application.Info.Version.Minor) 'Informacja o wersji programu..
+            ' Fields have no names; each is known only by its position between ';' separators.
+            ' Decimals use the invariant culture so the file reads the same under any regional
+            ' setting, e.g. 0.25 rather than 0,25. Booleans are written as True or False.
+            e.WriteLine(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value.ToString(CultureInfo.InvariantCulture) & ";" & Znaczniki_Marginesy.sb_DodajAple.Value & ";" & Znaczniki_Marginesy.kaSpot & ";" & Znaczniki_Marginesy.kaC & ";" & Znaczniki_Marginesy.kaK & ";" & Znaczniki_Marginesy.kaM & ";" & Znaczniki_Marginesy.kaY & ";" & Znaczniki_Marginesy.sb_Spad_Zewnetrzne.Value & ";" & Znaczniki_Marginesy.kaSpotName.Replace(";", ".") & ";" & Znaczniki_Marginesy.kaSpotTinta & ";" & Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked)
+        End Sub
+
+        '*******************************************************************************************************
+        'Pola netto
+        '*******************************************************************************************************
+        Public Sub SaveNettoSettings(ByVal e As Integer, ByVal i As Boolean)
+            Dim Sciezka As String = BasePath & FileExtPLIK_USTAWIEN
+            If i = True Then Sciezka = BasePath & "\" & "ImpozycjonerUstawienia_" & e & FileExtPLIK_USTAWIEN
+            Dim OdczytZapis As New StreamWriter(Sciezka)
+            Try
+                Cursor.Current = Cursors.WaitCursor
+                WriteNettoSettings(OdczytZapis)
+                OdczytZapis.Close()
+                Cursor.Current = Cursors.Default
+            Catch ex As Exception
+                OdczytZapis.Close()
+                ShowMessageDialog(Messages.txtNie_mozna_zapisac_ustawien_do_pliku & Resources2.StringTable.LookupText(197332), Messages.txtKomunikat, Resources2.StringTable.LookupText(10596), "", "", "!"c)
+            End Try
+        End Sub
+
+        Public Sub WriteNettoSettings(ByVal e As StreamWriter)
+            e.WriteLine("<Znaczniki_Netto>")
+            e.WriteLine(Resources2.StringTable.LookupText(47118) & My.Application.Info.Version.Major & ";" & My.Application.Info.Version.Minor) 'Informacja o wersji programu.
+            ' The spot name gets the same ';' to '.' replacement, keeping the twelve fields of
+            ' this line in place.
+            e.WriteLine(Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value.ToString(CultureInfo.InvariantCulture) & ";" & Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value.ToString(CultureInfo.InvariantCulture) & ";" & Znaczniki_Netto.znSpot & ";" & Znaczniki_Netto.znC & ";" & Znaczniki_Netto.znK & ";" & Znaczniki_Netto.znM & ";" & Znaczniki_Netto.znY & ";" & Znaczniki_Netto.znSpotName.Replace(";", ".") & ";" & Znaczniki_Netto.znSpotTinta & ";" & Znaczniki_Netto.sb_ZaznaczSrodekNetto.Value & ";" & Form_Glowna.ButtonX_ZnacznikiNetto.Checked & ";" & Znaczniki_Netto.sb_ZaznaczNaroznikiN.Value)
+        End Sub
+
+        '*******************************************************************************************************
+        'Pola brutto
+        '*******************************************************************************************************
+        Public Sub SaveBruttoSettings(ByVal e As Integer, ByVal i As Boolean)
+            Dim Sciezka As String = BasePath & FilePLIK_USTAWIEN
+            If i = True Then Sciezka = BasePath & "\" & "ImpozycjonerUstawienia_" & e & FileExtPLIK_USTAWIEN
+            Dim OdczytZapis As New StreamWriter(Sciezka)
+            Try
+                Cursor.Current = Cursors.WaitCursor
+                WriteBruttoSettings(OdczytZapis)
+                OdczytZapis.Close()
+                Cursor.Current = Cursors.Default
+            Catch ex As Exception
+                OdczytZapis.Close()
+                ShowMessageDialog(Messages.txtNie_mozna_zapisac_ustawien_do_pliku & Resources2.StringTable.LookupText(197358), Messages.txtKomunikat, Resources2.StringTable.LookupText(10596), "", "", "!"c)
+            End Try
+        End Sub
+
+        Public Sub WriteBruttoSettings(ByVal e As StreamWriter)
+            e.WriteLine("<Znaczniki_Brutto>")
+            e.WriteLine(Resources2.StringTable.LookupText(47118) & My.Application.Info.Version.Major & ";" & My.Application.Info.Version.Minor) 'Informacja o wersji programu.
+            ' The spot name gets the same ';' to '.' replacement, keeping the eleven fields of
+            ' this line in place.
+            e.WriteLine(Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value.ToString(CultureInfo.InvariantCulture) & ";" & Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value.ToString(CultureInfo.InvariantCulture) & ";" & Znaczniki_Brutto.zbSpot & ";" & Znaczniki_Brutto.zbC & ";" & Znaczniki_Brutto.zbK & ";" & Znaczniki_Brutto.zbM & ";" & Znaczniki_Brutto.zbY & ";" & Znaczniki_Brutto.zbSpotName.Replace(";", ".") & ";" & Znaczniki_Brutto.zbSpotTinta & ";" & Form_Glowna.ButtonX_ZnacznikiBrutto.Checked & ";" & Znaczniki_Brutto.sb_ZaznaczNaroznikiB.Value)
+        End Sub
+
+        '*******************************************************************************************************
+        'Pola Paserowe
+        '******************************************************************************************************
+        Public Sub SavePaserySettings(ByVal e As Integer, ByVal i As Boolean)
+            Dim Sciezka As String = BasePath & FilePLIK_USTAWIEN
+            If i = True Then Sciezka = BasePath & "\" & "ImpozycjonerUstawienia_" & e & FileExtPLIK_USTAWIEN
+            Dim OdczytZapis As New StreamWriter(Sciezka)
+            Try
+                Cursor.Current = Cursors.WaitCursor
+                WritePaserySettings(OdczytZapis)
+                OdczytZapis.Close()
+                Cursor.Current = Cursors.Default
+            Catch ex As Exception
+                OdczytZapis.Close()
+                ShowMessageDialog(Messages.txtNie_mozna_zapisac_ustawien_do_pliku & Resources2.StringTable.LookupText(197386), Messages.txtKomunikat, Resources2.StringTable.LookupText(10596), "", "", "!"c)
+            End Try
+        End Sub
+
+        Public Sub WritePaserySettings(ByVal e As StreamWriter)
+
+            e.WriteLine("<Znaczniki_Pasery>")
+            e.WriteLine(Resources2.StringTable.LookupText(185640) & My.Application.Info.Version.Major & ";" & My.Application.Info.Version.Minor) 'Informacja o wersji programu.
+            ' Registration marks take two data lines: this one with the mark shape and placement,
+            ' led by the module-level Paser value, and the next one with the colours.
+            e.WriteLine(Paser & ";" & Znaczniki_Pasery.nud_PaserySrednica.Value & ";" & Znaczniki_Pasery.nud_PaseryGrubosc.Value.ToString(CultureInfo.InvariantCulture) & ";" & Znaczniki_Pasery.nud_PaseryLongBok.Value & ";" & Znaczniki_Pasery.nud_PaseryShortBok.Value & ";" & Znaczniki_Pasery.sb_PaseryPRZYRogach.Value & ";" & Znaczniki_Pasery.sb_OdlegloscPaserowWlasna.Value & ";" & Znaczniki_Pasery.nud_OdlegloscPaserowWlasna.Value & ";" & Form_Glowna.ButtonX_ZnacznikiPasery.Checked & ";" & Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value)
+            ' The colour line uses the same order as the other blocks: spot, C, K, M, Y, spot
+            ' name, spot tint.
+            e.WriteLine(Znaczniki_Pasery.zpSpot & ";" & Znaczniki_Pasery.zpC & ";" & Znaczniki_Pasery.zpK & ";" & Znaczniki_Pasery.zpM & ";" & Znaczniki_Pasery.zpY & ";" & Znaczniki_Pasery.zpSpotName.Replace(";", ".") & ";" & Znaczniki_Pasery.zpSpotTinta)
+        End Sub
+
+        '*******************************************************************************************************
+        Public Sub SaveOtherMarkSettings(ByVal e As Integer, ByVal i As Boolean)
+            Dim Sciezka As String = BasePath & FileExtPLIK_USTAWIEN ' Plik.
+            If i = True Then Sciezka = BasePath & "\" & "ImpozycjonerUstawienia_" & e & FileExtPLIK_USTAWIEN
+            Dim OdczytZapis As New StreamWriter(Sciezka)
+            Try
+                Cursor.Current = Cursors.WaitCursor
+                WriteMarkSignatureSettings(OdczytZapis)
+                OdczytZapis.Close()
+                Cursor.Current = Cursors.Default
+            Catch ex As Exception
+                OdczytZapis.Close()
+                ShowMessageDialog(Messages.txtNie_mozna_zapisac_ustawien_do_pliku & Resources2.StringTable.LookupText(197426), Messages.txtKomunikat, Resources2.StringTable.LookupText(10596), "", "", "!"c)
+            End Try
+        End Sub
+
+
+    End Module
+End Namespace

@@ -1,0 +1,262 @@
+Imports System.IO
+Imports AppHosting
+
+Namespace SettingsExport
+Partial Module SettingsFileWriter
+
+    Sub LoadExtraOptions(ByVal e As String)
+        Dim i As New StreamReader(e)
+        Dim o1 As String = ""
+        Dim o2 As Integer = 1
+
+        ' Lines are read until the marker appears. If the stream ends first, the forms are left
+        ' unchanged.
+        Do While o1 <> My.Resources.Dodatkowe_opcje_quiet_mode
+            o1 = i.ReadLine()
+            If i.EndOfStream = True Then
+                i.Close()
+                Exit Sub
+            End If
+        Loop
+
+        ' The first token after the marker is the number of lines that follow. The array has
+        ' tabsize + 1 slots and index 0 is never used, so "18" fills tab(1) to tab(18). A count
+        ' below 16 raises on the first missing index.
+        Dim tabsize As Integer = i.ReadLine.Split()(0)
+        Dim tab(tabsize) As String
+        For o2 = 1 To tabsize
+            tab(o2) = i.ReadLine()
+        Next
+
+        MyServices.Forms.Dodatkowe_Opcje.tb_Obracacz.Text = tab(1)
+        MyServices.Forms.Dodatkowe_Opcje.tb_Skalowacz.Text = tab(2)
+        MyServices.Forms.Dodatkowe_Opcje.tb_Spadododawacz.Text = tab(3)
+
+        MyServices.Forms.Dodatkowe_Opcje.tb_Wydzielacz_Wydzielone.Text = tab(4)
+        MyServices.Forms.Dodatkowe_Opcje.tb_Wydzielacz_PoWydzieleniu.Text = tab(5)
+        MyServices.Forms.Dodatkowe_Opcje.tb_Wydzielacz_Okladka.Text = tab(6)
+        MyServices.Forms.Dodatkowe_Opcje.tb_Wydzielacz_Wklad.Text = tab(7)
+        MyServices.Forms.Dodatkowe_Opcje.tb_Wydzielacz_Parzyste.Text = tab(8)
+        MyServices.Forms.Dodatkowe_Opcje.tb_Wydzielacz_Nieparzyste.Text = tab(9)
+
+        MyServices.Forms.Dodatkowe_Opcje.tb_Tasowacz.Text = tab(10)
+        MyServices.Forms.Dodatkowe_Opcje.tb_Nakladacz.Text = tab(11)
+        MyServices.Forms.Dodatkowe_Opcje.tb_Falcownica.Text = tab(12)
+        MyServices.Forms.Dodatkowe_Opcje.tb_Przekladacz.Text = tab(13)
+        MyServices.Forms.Dodatkowe_Opcje.tb_Scalony.Text = tab(14)
+        MyServices.Forms.Dodatkowe_Opcje.tb_Wypelniacz.Text = tab(15)
+        MyServices.Forms.Dodatkowe_Opcje.tb_Ploterownica.Text = tab(16)
+
+        ' Entries 17 and 18 may be absent from shorter files. The index error is caught and a
+        ' default resource text is used instead.
+        Try
+            MyServices.Forms.Dodatkowe_Opcje.tb_Oczkowator.Text = tab(17)
+        Catch ex As Exception
+            MyServices.Forms.Dodatkowe_Opcje.tb_Oczkowator.Text = My.Resources.Dodatkowe_opcje_termo
+        End Try
+
+        Try
+            MyServices.Forms.Dodatkowe_Opcje.tb_Powielacz.Text = tab(18)
+        Catch ex As Exception
+            MyServices.Forms.Dodatkowe_Opcje.tb_Powielacz.Text = My.Resources.Dodatkowe_opcje_ts
+        End Try
+
+        i.Close()
+    End Sub
+    Sub LoadFormOptions(ByVal e As String)
+        Dim i As New StreamReader(e)
+        Dim o1 As String = ""
+        Dim o2 As Integer = 1
+        Dim P_w As Integer = 1
+
+        Do While o1 <> My.Resources.ustawienia_pozostale
+            o1 = i.ReadLine()
+            If i.EndOfStream = True Then
+                i.Close()
+                Exit Sub
+            End If
+        Loop
+
+        Dim tmp As String() = i.ReadLine.Split()
+
+        o2 = tmp(0)
+        Dim iki As Integer = 0
+        Try
+            ' The two tokens after the count are joined as text and then converted to a number, so
+            ' "1" and "2" give 12. If either token is missing, the value is 33, which is still
+            ' below 34 and so reads the trim-box setting below.
+            iki = tmp(1) & tmp(2)
+        Catch ex As Exception
+            iki = 33
+        End Try
+        Dim tabsize As Integer = o2
+        Dim tab(tabsize) As String
+        For P_w = 1 To tabsize
+            tab(P_w) = i.ReadLine
+        Next
+
+
+        Dim tmf As String() = tab(1).Split()
+
+        ' Each token is compared as a Boolean, so it must read "True" or "False" or be numeric.
+        ' Any other text raises.
+        MyServices.Forms.Form_Opcje.SB_Aktualizacje.Value = tmf(0) = True
+        MyServices.Forms.Form_Opcje.SB_zmiana_rozmiaru.Value = tmf(1) = True
+        MyServices.Forms.Form_Opcje.SB_fraza.Value = tmf(2) = True
+        MyServices.Forms.Form_Opcje.SB_DodakowyObrot.Value = tmf(3) = True
+        MyServices.Forms.Form_Opcje.SB_ZapisujUstawienia.Value = tmf(4) = True
+        MyServices.Forms.Form_Opcje.SB_Nadpisuj.Value = tmf(5) = True
+        MyServices.Forms.Form_Opcje.SB_ChwytNew.Value = tmf(6) = True
+        MyServices.Forms.Form_Opcje.SB_KreatorRoznicaRozmiarow.Value = tmf(7) = True
+        ' CDec follows the current culture, unlike the cut-mark values below.
+        MyServices.Forms.Form_Opcje.NUD_RoznicaRozmiarow.Value = CDec(tmf(8))
+        MyServices.Forms.Form_Opcje.NUD_Odstep12.Value = CDec(tmf(9))
+        MyServices.Forms.Form_Opcje.SB_ObliczAutomatycznie.Value = tmf(10) = True
+        MyServices.Forms.Form_Opcje.SB_RozdzielczoscWPliku.Value = tmf(11) = True
+        MyServices.Forms.Form_Opcje.II_Rozdzielczosc.Value = tmf(12)
+        Try
+            MyServices.Forms.Form_Opcje.SB_Ukryj.Value = tmf(13) = True
+        Catch ex As Exception
+            MyServices.Forms.Form_Opcje.SB_Ukryj.Value = False
+        End Try
+        Dim tmcc As String() = tab(2).Split()
+        ' The comma is turned into a dot and the text is parsed invariantly, so "2,5" and "2.5"
+        ' both load as 2.5.
+        MyServices.Forms.Form_Opcje.ZnacznikiCieciaOdleglosc.Value = Decimal.Parse(tmcc(0).Replace(",", "."),
+                                                                   System.Globalization.CultureInfo.InvariantCulture)
+        MyServices.Forms.Form_Opcje.ZnacznikiCieciaGrubosc.Value = Decimal.Parse(tmcc(1).Replace(",", "."),
+                                                                System.Globalization.CultureInfo.InvariantCulture)
+        MyServices.Forms.Form_Opcje.zcSpot = tmcc(2)
+        MyServices.Forms.Form_Opcje.zcC = tmcc(3)
+        MyServices.Forms.Form_Opcje.zcK = tmcc(4)
+        MyServices.Forms.Form_Opcje.zcM = tmcc(5)
+        MyServices.Forms.Form_Opcje.zcY = tmcc(6)
+        ' "(None)" means no spot colour. The stored label "Wszystkie kolory" is normalised to
+        ' "All".
+        MyServices.Forms.Form_Opcje.zcName = tmcc(7).Replace("(None)", "")
+        If MyServices.Forms.Form_Opcje.zcName = "Wszystkie kolory" Then MyServices.Forms.Form_Opcje.zcName = "All"
+        MyServices.Forms.Form_Opcje.zcTinta = tmcc(8)
+        MyServices.Forms.Form_Opcje.SB_KreatorDodajZnacznikiCiecia.Value = tmcc(9)
+        ' This realigns the sheets using the cut-mark values just set, so it must stay after them.
+        MyServices.Forms.Form_Glowna.Wyrownaj_ustawienia_na_arkuszach(Imposition.ImpositionHelper.ActiveSheetColumn)
+
+        MyServices.Forms.Form_Opcje.TextBoxX_Tytul.Text = tab(3)
+        MyServices.Forms.Form_Opcje.TextBoxX_Autor.Text = tab(4)
+        MyServices.Forms.Form_Opcje.TextBoxX_Temat.Text = tab(5)
+        MyServices.Forms.Form_Opcje.TextBoxX_Keywords.Text = tab(6)
+        Try
+            MyServices.Forms.Form_Opcje.SwitchButton_UsuwajPdfy.Value = tab(7)
+        Catch ex As Exception
+            MyServices.Forms.Form_Opcje.SwitchButton_UsuwajPdfy.Value = True
+        End Try
+        Try
+            ' "True" selects code page 65001 (UTF-8). A missing or non-Boolean entry leaves the
+            ' setting unchanged and skips the save.
+            If tab(8) = False Then My.Settings.Kod_default = "1253"
+            If tab(8) = True Then My.Settings.Kod_default = "65001"
+            My.Settings.Save()
+        Catch ex As Exception
+        End Try
+        ' The trim-box switch is read from tab(12) only when the version value is below 34. A
+        ' missing or unreadable entry turns the switch off.
+        If iki < 34 Then
+            Try
+                MyServices.Forms.Form_Glowna.SB_DodajTrimBox.Value = CBool(tab(12))
+            Catch
+                MyServices.Forms.Form_Glowna.SB_DodajTrimBox.Value = False
+            End Try
+        End If
+
+        ' The PDF version comes from My.Settings, not from the file, so the reader can be closed
+        ' first. An unlisted value leaves every box unchecked.
+        i.Close()
+        Try
+            If My.Settings.Pdf_version = "1,3" Then
+                MyServices.Forms.Form_Opcje.ChB_PdfVersion_13.Checked = True
+            End If
+            If My.Settings.Pdf_version = "1,4" Then
+                MyServices.Forms.Form_Opcje.ChB_PdfVersion_14.Checked = True
+            End If
+            If My.Settings.Pdf_version = "1,5" Then
+                MyServices.Forms.Form_Opcje.ChB_PdfVersion_15.Checked = True
+            End If
+            If My.Settings.Pdf_version = "1,6" Then
+                MyServices.Forms.Form_Opcje.ChB_PdfVersion_16.Checked = True
+            End If
+        Catch
+            MyServices.Forms.Form_Opcje.ChB_PdfVersion_15.Checked = True
+        End Try
+    End Sub
+
+    Sub LoadSignatureOptions(ByVal e As String)
+        Dim i As New StreamReader(e)
+        Dim o1 As String = ""
+        Dim o2 As Integer = 1
+        Dim delete As Boolean = False
+        ' If the signature marker is never found, the file is deleted and rebuilt by
+        ' EnsureSecondarySettingsFiles(False). The rebuilt file is then reopened and its first
+        ' line is skipped as the marker without being checked.
+        Do While o1 <> My.Resources.dane_dla_sygnatur
+            o1 = i.ReadLine()
+            If i.EndOfStream = True Then
+                delete = True
+                i.Close()
+                If File.Exists(e) Then File.Delete(e)
+                EnsureSecondarySettingsFiles(False)
+                Exit Do
+            End If
+        Loop
+
+        If delete = True Then
+            i = New StreamReader(e)
+            o1 = i.ReadLine()
+            If i.EndOfStream = True Then
+                i.Close()
+                Exit Sub
+            End If
+        End If
+        Dim tabsize As Integer = i.ReadLine.Split()(0)
+        Dim tab(tabsize) As String
+        For o2 = 1 To tabsize
+            tab(o2) = i.ReadLine
+        Next
+        Dim td As String() = tab(1).Split()
+        MyServices.Forms.Znaczniki_Sygnatura.SignatureValue.Value = Decimal.Parse(td(0).Replace(",", "."),
+                                         System.Globalization.CultureInfo.InvariantCulture)
+        MyServices.Forms.Znaczniki_Sygnatura.zSG_Spot = td(1)
+        MyServices.Forms.Znaczniki_Sygnatura.zSG_C = td(2)
+        MyServices.Forms.Znaczniki_Sygnatura.zSG_K = td(3)
+        MyServices.Forms.Znaczniki_Sygnatura.zSG_M = td(4)
+        MyServices.Forms.Znaczniki_Sygnatura.zSG_Y = td(5)
+        MyServices.Forms.Znaczniki_Sygnatura.zSG_SpotName = td(6).Replace("(None)", "")
+        If MyServices.Forms.Znaczniki_Sygnatura.zSG_SpotName = "Wszystkie kolory" Then MyServices.Forms.Znaczniki_Sygnatura.zSG_SpotName = "All"
+        MyServices.Forms.Znaczniki_Sygnatura.zSG_SpotTinta = td(7)
+        MyServices.Forms.Znaczniki_Sygnatura.nud_PasekKlejowy.Value = Decimal.Parse(td(8).Replace(",", "."),
+                                                   System.Globalization.CultureInfo.InvariantCulture)
+        MyServices.Forms.Znaczniki_Sygnatura.sb_SYGNATURA.Value = CBool(td(9))
+        ' Fields 10 to 12 are optional. If they are missing or unreadable, they fall back to
+        ' False, 14 and 25.
+        Try
+            MyServices.Forms.Znaczniki_Sygnatura.SB_SygnaturaPolozenieStale.Value = CBool(td(10))
+        Catch ex As Exception
+            MyServices.Forms.Znaczniki_Sygnatura.SB_SygnaturaPolozenieStale.Value = False
+        End Try
+        Try
+            MyServices.Forms.Znaczniki_Sygnatura.nud_DlugoscSygnatury.Value = Decimal.Parse(td(11).Replace(",", "."),
+                                                           System.Globalization.CultureInfo.InvariantCulture)
+        Catch ex As Exception
+            MyServices.Forms.Znaczniki_Sygnatura.nud_DlugoscSygnatury.Value = 14
+        End Try
+        Try
+            MyServices.Forms.Znaczniki_Sygnatura.nud_PoczatekSygnatury.Value = Decimal.Parse(td(12).Replace(",", "."),
+                                                            System.Globalization.CultureInfo.InvariantCulture)
+        Catch ex As Exception
+            MyServices.Forms.Znaczniki_Sygnatura.nud_PoczatekSygnatury.Value = 25
+        End Try
+        ' The toolbar button mirrors the switch loaded above, so it must run after that switch is
+        ' set.
+        MyServices.Forms.Form_Glowna.ButtonX_ZnacznikiSygnaturaG.Checked = MyServices.Forms.Znaczniki_Sygnatura.sb_SYGNATURA.Value
+        i.Close()
+    End Sub
+End Module
+End Namespace
