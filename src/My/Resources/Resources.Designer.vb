@@ -439,5 +439,78 @@ Namespace My.Resources
                 Return CType(obj,System.Drawing.Bitmap)
             End Get
         End Property
+        
+        '''<summary>
+        '''  Looks up a localized string.
+        '''</summary>
+        Public ReadOnly Property Dodatkowe_Obracacz_OK_CP_ProgressTextFormat() As String
+            Get
+                Return ResourceManager.GetString("Dodatkowe_Obracacz_OK_CP_ProgressTextFormat", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized string.
+        '''</summary>
+        Public ReadOnly Property Dodatkowe_opcje_quiet_mode() As String
+            Get
+                Return ResourceManager.GetString("Dodatkowe_opcje_quiet_mode", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized string.
+        '''</summary>
+        Public ReadOnly Property Dodatkowe_opcje_termo() As String
+            Get
+                Return ResourceManager.GetString("Dodatkowe_opcje_termo", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized string.
+        '''</summary>
+        Public ReadOnly Property Dodatkowe_opcje_ts() As String
+            Get
+                Return ResourceManager.GetString("Dodatkowe_opcje_ts", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized string.
+        '''</summary>
+        Public ReadOnly Property dane_dla_sygnatur() As String
+            Get
+                Return ResourceManager.GetString("dane_dla_sygnatur", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized string.
+        '''</summary>
+        Public ReadOnly Property rodzaj_optymalizacji_aaa() As String
+            Get
+                Return ResourceManager.GetString("rodzaj_optymalizacji_aaa", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized string.
+        '''</summary>
+        Public ReadOnly Property ustawienia_pozostale() As String
+            Get
+                Return ResourceManager.GetString("ustawienia_pozostale", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.Byte[].
+        '''</summary>
+        Public ReadOnly Property F42318() As Byte()
+            Get
+                Dim obj As Object = ResourceManager.GetObject("F42318", resourceCulture)
+                Return CType(obj,Byte())
+            End Get
+        End Property
     End Module
 End Namespace
