@@ -289,6 +289,16 @@ Module ImpositionHelper
     Public ScanPageIndex As Integer
     Public ScanSheetIndex As Integer
     Public ZoomFactor As Single = 2
+    Public TrimTop, RealPosY, gTrimBoxMargin, str_margin_top, BrakMarginesu, PDFS_MarginesGorny, gorny_margines_impozycji, TrimBoxTop As Single
+    Public CropY, Y_L_Przycinania, OdstepMiedzy_spadowA_CropBox, rozmiar_Y_Page_cal_mm, PrintMarginTop, MarginVt, cMarginesGora, AktFormatMargines_Top, PDF_IN_PAGE_T As Single
+    Public PaddingSpareWidth, PaddingSpareHeight, TrimWidthMm, TrimHeightMm, DlWidthMm, DlHeightMm, RightMarginTotal, MarginBottom As Single
+    Public SingleMirrorPages, GluedMirrorPages, MirrorPagesInkjet, zmiana_arkusza_bylo, IsUpdating As Boolean
+    Public SingleDocTitle, GluedDocTitle, ImpositionTitle, Rozmiar_strony_od_M, PLIK_DO_WCZYTANIA_TYMCZASOWEGO As String
+    Public MirrorFlags(1, 1, 1), CreaseFlags(1, 1, 1), moznaDzielicRownosc(1, 1, 1) As Boolean
+    Public Pozycja_Zablokowana(1, 1, 1), SharedAcrossSheets(1, 1, 1), r(1, 1, 1), CekinyI(1, 1, 1), ARK_ZAPAMIETANY(1, 1, 1), Podkreslenie(1, 1, 1), kolor_n_xy(1, 1, 1) As Boolean
+    Public natemat(0), InfoArkusz(0) As String
+    Public NumerZleceniaMaleArrayList As New ArrayList
+    Public ListaWszystkichAdresowdopliku As New List(Of String), Nazwa_wyjs_tmpl As New List(Of String), kol_pliki As New List(Of String)
 
     ''' <summary>
     ''' Split always returns at least one element, so text without ":" returns the whole string.

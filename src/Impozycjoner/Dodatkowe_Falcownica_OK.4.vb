@@ -22,7 +22,7 @@ Partial Public Class Dodatkowe_Falcownica_OK
                 ButtonX_Test.Enabled = True
                 ' Sizes are rounded to two decimals, and CStr drops trailing zeros and uses the
                 ' current culture. For example, 148.5163 shows as "148,52" under a Polish culture.
-                GP_PDF.Text = mmsg.txtPDF_przetwarzany & " (" & mmsg.txtStron.ToLower & " " & Imposition.ImpositionHelper.PageCountText & "): " & CStr(Math.Round(Imposition.ImpositionHelper.PdfWidthMm, 2)) & "x" & CStr(Math.Round(Imposition.ImpositionHelper.PdfHeightMm, 2)) & " mm"
+                GP_PDF.Text = mmsg.txtPDF_przetwarzany & " (" & mmsg.txtStron.ToLower & " " & Imposition.ImpositionHelper.PageCountText & "): " & CStr(Math.Round(Imposition.ImpositionHelper.TrimWidthMm, 2)) & "x" & CStr(Math.Round(Imposition.ImpositionHelper.TrimHeightMm, 2)) & " mm"
                 _fileLoaded = True
                 Me.Refresh()
             Else
@@ -31,13 +31,13 @@ Partial Public Class Dodatkowe_Falcownica_OK
         End If
     End Sub
 
-    Private Sub HandleKeyDown(ByVal e As Object, ByVal i As System.Windows.Forms.KeyEventArgs)
+    Private Sub HandleKeyDown(ByVal e As Object, ByVal i As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If i.KeyCode = Keys.Escape Then
             _cancelRequested = True
         End If
     End Sub
 
-    Private Sub OnFormLoad(ByVal e As Object, ByVal i As EventArgs)
+    Private Sub OnFormLoad(ByVal e As Object, ByVal i As EventArgs) Handles Me.Load
         SettingsExport.SettingsFileWriter.ApplyTheme(Me)
         If My.Settings.KolorInterfejsu = 1 Or My.Settings.KolorInterfejsu = 4 Then
             ProgressBar_Postep.BackgroundStyle.TextColor = Color.White

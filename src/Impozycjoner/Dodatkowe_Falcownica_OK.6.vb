@@ -55,7 +55,7 @@ Partial Public Class Dodatkowe_Falcownica_OK
         TableLayoutPanel5.Enabled = RB_Symetrycznie.Checked
     End Sub
 
-    Private Sub OnCancelClicked(sender As Object, e As EventArgs)
+    Private Sub OnCancelClicked(sender As Object, e As EventArgs) Handles ButtonX_Anuluj.Click
         Close()
     End Sub
 End Class

@@ -18,7 +18,7 @@ Partial Public Class Dodatkowe_KreatorK
     Private _dayNames() As String
 #End Region
 
-    Private Sub DeleteTempFile(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DeleteTempFile(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.FormClosed
         If IO.File.Exists(SettingsFileWriter.BasePath & "k.cherry") Then
             IO.File.Delete(SettingsFileWriter.BasePath & "k.cherry")
         End If
@@ -28,7 +28,7 @@ Partial Public Class Dodatkowe_KreatorK
     ''' Runs once when the form loads. Every lookup table here is read from index 1, so each array
     ''' must already have room for its highest index (12 months, 3 alignments, 15 menu items).
     ''' </summary>
-    Private Sub OnFormLoad(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnFormLoad(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' jako tablice liczymy od 1 zamiast zera
 
         Me.IsLoaded = False
@@ -222,10 +222,10 @@ Partial Public Class Dodatkowe_KreatorK
     Private Sub ApplyZoomFromInput(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nud_Zoom.ValueChanged
         Viewer.Zoom = CDbl(nud_Zoom.Value)
     End Sub
-    Private Sub ResetZoomTo100(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_100.Click
+    Private Sub ResetZoomTo100(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Zoom100Button.Click
         Me.nud_Zoom.Value = 100
     End Sub
-    Private Sub SetZoomTo200(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_500.Click
+    Private Sub SetZoomTo200(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Zoom500Button.Click
         Me.nud_Zoom.Value = 200
     End Sub
     Private Sub ZoomFitPage(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Fit.Click

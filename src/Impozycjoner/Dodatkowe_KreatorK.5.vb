@@ -125,7 +125,7 @@ Partial Public Class Dodatkowe_KreatorK
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub OnFillColorItemClick(ByVal e As Object, ByVal i As System.EventArgs) Handles bi1.Click, bi3.Click, bi4.Click, bi9.Click, bi10.Click, bi11.Click, bi13.Click, bi12.Click, bi14.Click, bi15.Click, bi7.Click, bi8.Click, bi2.Click, bi5.Click, bi6.Click, bi16.Click
+    Private Sub OnFillColorItemClick(ByVal e As Object, ByVal i As System.EventArgs) Handles MenuItem1.Click, MenuItem3.Click, MenuItem4.Click, MenuItem9.Click, MenuItem10.Click, MenuItem112.Click, MenuItem13.Click, MenuItem122.Click, MenuItem142.Click, MenuItem152.Click, MenuItem7.Click, MenuItem8.Click, PrimaryMenuItem.Click, ToolItem5.Click, ToolItem62.Click, bi16.Click
         'Zmiana koloru tła
         CurrentFillIndex = CInt(Val(e.Name.ToString.Replace("bi", "")))
 

@@ -15,7 +15,7 @@ Partial Public Class Dodatkowe_KreatorK
     ''' Rebuilds the week and day grid for the clicked year. Nothing is rebuilt when the same year
     ''' is clicked again; only the button caption is reset.
     ''' </summary>
-    Private Sub OnYearSelected(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles r2015.Click, r2016.Click, r2017.Click, r2018.Click, r2019.Click, r2020.Click, r2021.Click, r2022.Click, r2023.Click, r2024.Click, r2025.Click, r2026.Click, r2027.Click, r2028.Click, r2029.Click, r2030.Click
+    Private Sub OnYearSelected(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Year2015Item.Click, Year2016Item.Click, Year2017Item.Click, Year2018Item.Click, Year2019Item.Click, Year2020Item.Click, Year2021Item.Click, Year2022Item.Click, Year2023Item.Click, Year2024Item.Click, Year2025Item.Click, Year2026Item.Click, Year2027Item.Click, Year2028Item.Click, Year2029Item.Click, Year2030Item.Click
         Dim rok_wybrany_old As Integer
         rok_wybrany_old = _marginTop
         ' Every "r" is stripped and Val reads the leading digits, so "r2016" gives 2016. A name
@@ -78,11 +78,11 @@ Partial Public Class Dodatkowe_KreatorK
             x = 0
             ' The loop counters are fields of LabelLayout.ImpositionState, so this overwrites
             ' whatever those fields held.
-            For LabelLayout.ImpositionState.PageIndexA = 1 To 12
+            For Imposition.ImpositionHelper.PageIndexA = 1 To 12
 
-                For LabelLayout.ImpositionState.PageIndexB = 1 To nazwa_miesiecy_D(LabelLayout.ImpositionState.PageIndexA)
+                For Imposition.ImpositionHelper.PageIndexB = 1 To nazwa_miesiecy_D(Imposition.ImpositionHelper.PageIndexA)
                     x = x + 1
-                    _dayLabels(x) = CStr(LabelLayout.ImpositionState.PageIndexB)
+                    _dayLabels(x) = CStr(Imposition.ImpositionHelper.PageIndexB)
                 Next
             Next
             'rok
@@ -154,13 +154,13 @@ Partial Public Class Dodatkowe_KreatorK
             tydz = 1
             ' Starting one column early puts day 1 into column _selectedIndex.
             dzien = _selectedIndex - 1
-            For LabelLayout.ImpositionState.PageIndexA = 1 To _daysInYear
+            For Imposition.ImpositionHelper.PageIndexA = 1 To _daysInYear
                 dzien = dzien + 1
                 tmp_tydzien(tydz, 0) = tydz
                 If dzien > 7 Then
                     tydz = tydz + 1 : dzien = 1
                 End If
-                tmp_tydzien(tydz, dzien) = LabelLayout.ImpositionState.PageIndexA
+                tmp_tydzien(tydz, dzien) = Imposition.ImpositionHelper.PageIndexA
             Next
 
             'usun pierwsze tydnie zer
@@ -306,7 +306,7 @@ Partial Public Class Dodatkowe_KreatorK
                             _dayNotes(k) = ""
                         End Try
                     Catch ex As Exception
-                        FormStyler.PageLayoutValues.ShowMessageDialog(Messages.txtKK_blad_swieta, Messages.txtKomunikat, "OK", "", "", "!"c)
+                        SettingsExport.SettingsFileWriter.ShowMessageDialog(Messages.txtKK_blad_swieta, Messages.txtKomunikat, "OK", "", "", "!"c)
                         Exit For
                     End Try
                 Next
@@ -323,7 +323,7 @@ Partial Public Class Dodatkowe_KreatorK
 
 
 
-    Private Sub OnMonthSelected(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m12.Click, m11.Click, m10.Click, m9.Click, m8.Click, m7.Click, m6.Click, m5.Click, m4.Click, m3.Click, m2.Click, m1.Click
+    Private Sub OnMonthSelected(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MonthButton12.Click, MonthButton11.Click, MonthButton10.Click, MonthButton9.Click, MonthButton8.Click, MonthButton7.Click, MonthButton6.Click, MonthButton5.Click, MonthButton4.Click, MonthButton3.Click, MonthButton2.Click, MonthButton1.Click
         ' "m7" gives 7. The loop then leaves only the clicked month checked.
         _previewIndex = Val(sender.Name.ToString.Replace("m", ""))
         For k = 1 To 12

@@ -8,7 +8,7 @@ Partial Public Class Dodatkowe_KreatorK
 
     Private Sub OnFormLoad2(sender As Object, e As EventArgs) Handles ButtonX_Nowy.Click
         Me.Text = Messages.txtKreator_kalendarzy
-        OdczytajBiezaceUstawienia_KreatorK(AppState.SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(17090))
+        OdczytajBiezaceUstawienia_KreatorK(SettingsExport.SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(17090))
         ReDim _weekdayNames(0)
         ReDim _weekdayShortNames(0)
         ReDim _dayNames(0)

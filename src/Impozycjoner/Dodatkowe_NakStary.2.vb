@@ -5,6 +5,38 @@ Namespace Impozycjoner
 Partial Public Class Dodatkowe_NakStary
     Inherits DevComponents.DotNetBar.Office2007Form
 
+#Region "formularz"
+
+    Public Sub New()
+        InitializeComponent()
+        EditButtons = New DevComponents.DotNetBar.ButtonX() {Button_O0, Button_O1, Button_O2, Button_O3, Button_O4, Button_O5, Button_O6, Button_O7, Button_O8, Button_O9}
+        ApplyButtons = New DevComponents.DotNetBar.ButtonX() {Button_E0, Button_E1, Button_E2, Button_E3, Button_E4, Button_E5, Button_E6, Button_E7, Button_E8, Button_E9}
+        ClearButtons = New DevComponents.DotNetBar.ButtonX() {Button_K0, Button_K1, Button_K2, Button_K3, Button_K4, Button_K5, Button_K6, Button_K7, Button_K8, Button_K9}
+        FirstCountInputs = New DevComponents.Editors.IntegerInput() {II_Do_strony_0, II_Do_strony_1, II_Do_strony_2, II_Do_strony_3, II_Do_strony_4, II_Do_strony_5, II_Do_strony_6, II_Do_strony_7, II_Do_strony_8, II_Do_strony_9}
+        EndIndexInputs = New DevComponents.Editors.IntegerInput() {II_Od_strony_0, II_Od_strony_1, II_Od_strony_2, II_Od_strony_3, II_Od_strony_4, II_Od_strony_5, II_Od_strony_6, II_Od_strony_7, II_Od_strony_8, II_Od_strony_9}
+        SheetInputs = New DevComponents.Editors.IntegerInput() {II_Zacznij_0, II_Zacznij_1, II_Zacznij_2, II_Zacznij_3, II_Zacznij_4, II_Zacznij_5, II_Zacznij_6, II_Zacznij_7, II_Zacznij_8, II_Zacznij_9}
+        FirstRatioInputs = New DevComponents.Editors.DoubleInput() {DI_poziom_0, DI_poziom_1, DI_poziom_2, DI_poziom_3, DI_poziom_4, DI_poziom_5, DI_poziom_6, DI_poziom_7, DI_poziom_8, DI_poziom_9}
+        HorizontalInputs = New DevComponents.Editors.DoubleInput() {DI_pion_0, DI_pion_1, DI_pion_2, DI_pion_3, DI_pion_4, DI_pion_5, DI_pion_6, DI_pion_7, DI_pion_8, DI_pion_9}
+        FileLabels = New DevComponents.DotNetBar.LabelX() {Label_S0, Label_S1, Label_S2, Label_S3, Label_S4, Label_S5, Label_S6, Label_S7, Label_S8, Label_S9}
+        FirstChoiceBoxes = New ComboBox() {WH0, WH1, WH2, SettingComboBoxH3, SettingComboBoxH4, SettingComboBoxH5, SettingComboBoxH6, SettingComboBoxH7, SettingComboBoxH8, WH9}
+        SecondChoiceBoxes = New ComboBox() {WV0, SettingComboBoxV1, SettingComboBoxV2, SettingComboBoxV3, SettingComboBoxV4, SettingComboBoxV5, SettingComboBoxV6, SettingComboBoxV7, WV8, WV9}
+        AllSwitches = New DevComponents.DotNetBar.Controls.SwitchButton() {CHB_all0, CHB_all1, CHB_all2, CHB_all3, CHB_all4, CHB_all5, CHB_all6, CHB_all7, CHB_all8, CHB_all9}
+        ReDim FilePaths(9)
+    End Sub
+
+    Private Sub OnFormKeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.Escape Then IsProcessing = True
+    End Sub
+
+    Private Sub OnFormLoad(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        SettingsExport.SettingsFileWriter.ApplyTheme(Me)
+        Me.CancelButton = Me.ButtonX_Anuluj
+        IsLoaded = True
+        UpdateControlStates()
+    End Sub
+
+#End Region
+
 #Region "Wybór pliku póżniej uzupełnianie komponentów z nim związanych"
 
     ''' <summary>
@@ -115,7 +147,7 @@ Partial Public Class Dodatkowe_NakStary
     ''' <summary>
     ''' Podgląd
     ''' </summary>
-    Private Sub OpenFileLink(ByVal e As Object, ByVal i As EventArgs)
+    Private Sub OpenFileLink(ByVal e As Object, ByVal i As EventArgs) Handles Button_E0.Click, Button_E1.Click, Button_E2.Click, Button_E3.Click, Button_E4.Click, Button_E5.Click, Button_E6.Click, Button_E7.Click, Button_E8.Click, Button_E9.Click
         ' Opens the path stored for the slot with the program the system associates with it.
         Process.Start(FilePaths(CInt(Microsoft.VisualBasic.Right(e.Name, 1))))
     End Sub

@@ -121,7 +121,7 @@ Partial Public Class Dodatkowe_NakStary
         Generator_PDF_z_Bitmap.ShowDialog()
     End Sub
 
-    Private Sub OnCloseClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnCloseClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX_Anuluj.Click
         Me.Close()
     End Sub
 
@@ -132,7 +132,7 @@ Partial Public Class Dodatkowe_NakStary
         UpdateControlStates()
     End Sub
 
-    Private Sub GeneratePages(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub GeneratePages(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX_WykonajTest.Click
 
         ' Clearing CancelButton keeps Esc from closing the form mid-run. The success path and the
         ' user-abort path both put it back.

@@ -320,7 +320,7 @@ Partial Public Class Dodatkowe_Nakladacz
     End Sub
 
 
-    Private Sub OpenFileInViewer(ByVal e As System.Object, ByVal i As System.EventArgs)
+    Private Sub OpenFileInViewer(ByVal e As System.Object, ByVal i As System.EventArgs) Handles Button_E0.Click
         ' The slot index is the last character of the sender's text, so that text must end in a
         ' digit from 0 to 8.
         Process.Start(_overlayFileNames(Microsoft.VisualBasic.Right(e.text, 1)))

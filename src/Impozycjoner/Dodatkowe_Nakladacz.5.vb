@@ -147,11 +147,11 @@ Partial Public Class Dodatkowe_Nakladacz
         Generator_PDF_z_Bitmap.ShowDialog()
     End Sub
 
-    Private Sub CloseForm(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CloseForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX_Anuluj.Click
         Me.Close()
     End Sub
 
-    Private Sub OnApplyToAllChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnApplyToAllChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CHB_NaWszystkich.ValueChanged
         If _isInitialized Then
             AllPagesSelected(SelectedFileIndex) = CHB_NaWszystkich.Value
             Otworz_pliki_PDFNaklada()
@@ -221,7 +221,7 @@ Partial Public Class Dodatkowe_Nakladacz
 
     End Sub
 
-    Private Sub LoadSelectedPageSettings(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LoadSelectedPageSettings(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles item1.Click, item2.Click, item3.Click, item4.Click, item5.Click, item6.Click, item7.Click, item8.Click
         rmPlik.Symbol = CStr(CallByName(sender, Resources2.StringTable.LookupText(26968), CallType.Get))
         rmPlik.Colors.RadialMenuButtonBackground = CType(CallByName(sender, Resources2.StringTable.LookupText(26984), CallType.Get), System.Drawing.Color)
         rmPlik.Colors.RadialMenuButtonBorder = CType(CallByName(sender, Resources2.StringTable.LookupText(27022), CallType.Get), System.Drawing.Color)

@@ -13,14 +13,14 @@ Partial Public Class Dodatkowe_Oczkowator2
     ''' <summary>
     ''' Does nothing when the file is absent.
     ''' </summary>
-    Private Sub DeleteTempFile(sender As Object, e As EventArgs)
+    Private Sub DeleteTempFile(sender As Object, e As EventArgs) Handles Me.FormClosed
 
         If System.IO.File.Exists(SettingsExport.SettingsFileWriter.BasePath & FileReady) Then
             System.IO.File.Delete(SettingsExport.SettingsFileWriter.BasePath & FileReady)
         End If
     End Sub
 
-    Private Sub ResetFormToDefaults(sender As Object, e As EventArgs)
+    Private Sub ResetFormToDefaults(sender As Object, e As EventArgs) Handles Me.Load
 
         ' No file is loaded after a reset, so Execute stays disabled and the preview stays hidden
         ' until one is opened.

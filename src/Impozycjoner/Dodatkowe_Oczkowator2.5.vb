@@ -10,7 +10,7 @@ Partial Public Class Dodatkowe_Oczkowator2
     Inherits DevComponents.DotNetBar.Office2007Form
 
 
-    Private Sub UpdatePageInfo(sender As Object, e As EventArgs)
+    Private Sub UpdatePageInfo(sender As Object, e As EventArgs) Handles nud_Filepage.ValueChanged
         If Not _currentFilePath = "" Then
             ' An empty result from ProcessInputFile leaves the shown size and rotation flag as
             ' they were.

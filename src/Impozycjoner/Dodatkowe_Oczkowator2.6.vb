@@ -22,7 +22,7 @@ Partial Public Class Dodatkowe_Oczkowator2
             ' The extension is lowercased, so ".PDF" also counts as a PDF. Any other file goes
             ' through ProcessInputFile first.
             If IO.Path.GetExtension(_currentFilePath).ToLower <> ".pdf" Then
-                _currentFilePath = LabelLayout.ImpositionState.ProcessInputFile(OpenFileDialog1.FileName, 1, False)
+                _currentFilePath = Imposition.ImpositionHelper.ProcessInputFile(OpenFileDialog1.FileName, 1, False)
             End If
 
             ' An empty path means the conversion failed. The cursor is reset here because this
@@ -41,7 +41,7 @@ Partial Public Class Dodatkowe_Oczkowator2
 
             ' A non-empty result marks the file as usable. The image size and page total are read
             ' from ImpositionState only after this call.
-            If LabelLayout.ImpositionState.ProcessInputFile(_lastSavedPath, 1, False) <> "" Then
+            If Imposition.ImpositionHelper.ProcessInputFile(_lastSavedPath, 1, False) <> "" Then
 
                 nud_CiecPZ.Value = 0
                 nud_CiecPI.Value = 0
@@ -66,18 +66,18 @@ Partial Public Class Dodatkowe_Oczkowator2
                 nud_KLewa.Minimum = 0
                 nud_KGora.Minimum = 0
 
-                nud_KLewa.Maximum = CDec(LabelLayout.ImpositionState.ImageWidthMm)
-                nud_KGora.Maximum = CDec(LabelLayout.ImpositionState.ImageHeightMm)
+                nud_KLewa.Maximum = CDec(Imposition.ImpositionHelper.ImageWidthMm)
+                nud_KGora.Maximum = CDec(Imposition.ImpositionHelper.ImageHeightMm)
 
                 nud_KLewa.Value = 0
                 nud_KGora.Value = 0
 
-                ButtonX_Otworz.Text = FormStyler.PageLayoutValues.ShortenMiddle(_currentFilePath, 28)
+                ButtonX_Otworz.Text = SettingsExport.SettingsFileWriter.ShortenMiddle(_currentFilePath, 28)
                 ' The page selector cannot go past the page count of the loaded file.
-                nud_Filepage.Maximum = CDec(LabelLayout.ImpositionState.PageTotal)
+                nud_Filepage.Maximum = CDec(Imposition.ImpositionHelper.PageTotal)
 
-                _eyeWidth = LabelLayout.ImpositionState.ImageWidthMm
-                _eyeHeight = LabelLayout.ImpositionState.ImageHeightMm
+                _eyeWidth = Imposition.ImpositionHelper.ImageWidthMm
+                _eyeHeight = Imposition.ImpositionHelper.ImageHeightMm
 
                 ' The flags must be True before the bleed values are restored and the preview is
                 ' drawn, so the handlers they trigger act on the loaded file.
@@ -130,26 +130,26 @@ Partial Public Class Dodatkowe_Oczkowator2
     ''' maps to the same field on the way back, so the two blocks must stay symmetric.
     ''' </summary>
     Private Sub EditFrameColor(sender As System.Object, e As System.EventArgs) Handles btn_KolorRamki.Click
-        LabelLayout.ImpositionState.ScanCountA = _currentPage
-        LabelLayout.ImpositionState.ScanCountC = _columnOffset
-        LabelLayout.ImpositionState.ScanCountD = _bottomMargin
-        LabelLayout.ImpositionState.ScanCountB = _frameBlack
-        LabelLayout.ImpositionState.ScanEnabled = _isFramed
-        LabelLayout.ImpositionState.ScanLabel = _frameColorName
-        LabelLayout.ImpositionState.ScanByteCode = _frameShade
+        Imposition.ImpositionHelper.ScanCountA = _currentPage
+        Imposition.ImpositionHelper.ScanCountC = _columnOffset
+        Imposition.ImpositionHelper.ScanCountD = _bottomMargin
+        Imposition.ImpositionHelper.ScanCountB = _frameBlack
+        Imposition.ImpositionHelper.ScanEnabled = _isFramed
+        Imposition.ImpositionHelper.ScanLabel = _frameColorName
+        Imposition.ImpositionHelper.ScanByteCode = _frameShade
 
         Form_Kolor.ShowDialog()
 
         ' Values are read back only on OK, so Cancel keeps the previous colour. The preview is
         ' redrawn either way.
         If Form_Kolor.DialogResult = Windows.Forms.DialogResult.OK Then
-            _currentPage = LabelLayout.ImpositionState.ScanCountA
-            _columnOffset = LabelLayout.ImpositionState.ScanCountC
-            _bottomMargin = LabelLayout.ImpositionState.ScanCountD
-            _frameBlack = LabelLayout.ImpositionState.ScanCountB
-            _isFramed = LabelLayout.ImpositionState.ScanEnabled
-            _frameColorName = LabelLayout.ImpositionState.ScanLabel
-            _frameShade = LabelLayout.ImpositionState.ScanByteCode
+            _currentPage = Imposition.ImpositionHelper.ScanCountA
+            _columnOffset = Imposition.ImpositionHelper.ScanCountC
+            _bottomMargin = Imposition.ImpositionHelper.ScanCountD
+            _frameBlack = Imposition.ImpositionHelper.ScanCountB
+            _isFramed = Imposition.ImpositionHelper.ScanEnabled
+            _frameColorName = Imposition.ImpositionHelper.ScanLabel
+            _frameShade = Imposition.ImpositionHelper.ScanByteCode
 
             ' When ScanEnabled is False the caption lists the four numeric values in A, C, D, B
             ' order. Otherwise it shows the colour name and shade.
@@ -235,24 +235,24 @@ Partial Public Class Dodatkowe_Oczkowator2
     ''' Same round-trip as the frame colour, using the eyelet fields in the same slot order.
     ''' </summary>
     Private Sub EditEyeletColor(sender As System.Object, e As System.EventArgs) Handles btn_KolorOczko.Click
-        LabelLayout.ImpositionState.ScanCountA = _eyeletCyan
-        LabelLayout.ImpositionState.ScanCountC = _columnCount
-        LabelLayout.ImpositionState.ScanCountD = _eyeletYellow
-        LabelLayout.ImpositionState.ScanCountB = _endPage
-        LabelLayout.ImpositionState.ScanEnabled = _isDoubleEye
-        LabelLayout.ImpositionState.ScanLabel = _eyeletColorName
-        LabelLayout.ImpositionState.ScanByteCode = _cornerRadius
+        Imposition.ImpositionHelper.ScanCountA = _eyeletCyan
+        Imposition.ImpositionHelper.ScanCountC = _columnCount
+        Imposition.ImpositionHelper.ScanCountD = _eyeletYellow
+        Imposition.ImpositionHelper.ScanCountB = _endPage
+        Imposition.ImpositionHelper.ScanEnabled = _isDoubleEye
+        Imposition.ImpositionHelper.ScanLabel = _eyeletColorName
+        Imposition.ImpositionHelper.ScanByteCode = _cornerRadius
 
         Form_Kolor.ShowDialog()
 
         If Form_Kolor.DialogResult = Windows.Forms.DialogResult.OK Then
-            _eyeletCyan = LabelLayout.ImpositionState.ScanCountA
-            _columnCount = LabelLayout.ImpositionState.ScanCountC
-            _eyeletYellow = LabelLayout.ImpositionState.ScanCountD
-            _endPage = LabelLayout.ImpositionState.ScanCountB
-            _isDoubleEye = LabelLayout.ImpositionState.ScanEnabled
-            _eyeletColorName = LabelLayout.ImpositionState.ScanLabel
-            _cornerRadius = LabelLayout.ImpositionState.ScanByteCode
+            _eyeletCyan = Imposition.ImpositionHelper.ScanCountA
+            _columnCount = Imposition.ImpositionHelper.ScanCountC
+            _eyeletYellow = Imposition.ImpositionHelper.ScanCountD
+            _endPage = Imposition.ImpositionHelper.ScanCountB
+            _isDoubleEye = Imposition.ImpositionHelper.ScanEnabled
+            _eyeletColorName = Imposition.ImpositionHelper.ScanLabel
+            _cornerRadius = Imposition.ImpositionHelper.ScanByteCode
 
             If _isDoubleEye = False Then
                 btn_KolorOczko.Text = Messages.txtOczko & StringResources.StringTable.LookupText(10440) & _eyeletCyan & StringResources.StringTable.LookupText(10450) & _columnCount & StringResources.StringTable.LookupText(10462) & _eyeletYellow & StringResources.StringTable.LookupText(10474) & _endPage
@@ -270,24 +270,24 @@ Partial Public Class Dodatkowe_Oczkowator2
     ''' Same round-trip as the frame colour, using the contour fields in the same slot order.
     ''' </summary>
     Private Sub EditContourColor(sender As System.Object, e As System.EventArgs) Handles btn_KolorKontur.Click
-        LabelLayout.ImpositionState.ScanCountA = _backRows
-        LabelLayout.ImpositionState.ScanCountC = _backOffsetX
-        LabelLayout.ImpositionState.ScanCountD = _backOffsetY
-        LabelLayout.ImpositionState.ScanCountB = _backColumns
-        LabelLayout.ImpositionState.ScanEnabled = _isBackOnly
-        LabelLayout.ImpositionState.ScanLabel = _contourColorName
-        LabelLayout.ImpositionState.ScanByteCode = _contourShade
+        Imposition.ImpositionHelper.ScanCountA = _backRows
+        Imposition.ImpositionHelper.ScanCountC = _backOffsetX
+        Imposition.ImpositionHelper.ScanCountD = _backOffsetY
+        Imposition.ImpositionHelper.ScanCountB = _backColumns
+        Imposition.ImpositionHelper.ScanEnabled = _isBackOnly
+        Imposition.ImpositionHelper.ScanLabel = _contourColorName
+        Imposition.ImpositionHelper.ScanByteCode = _contourShade
 
         Form_Kolor.ShowDialog()
 
         If Form_Kolor.DialogResult = Windows.Forms.DialogResult.OK Then
-            _backRows = LabelLayout.ImpositionState.ScanCountA
-            _backOffsetX = LabelLayout.ImpositionState.ScanCountC
-            _backOffsetY = LabelLayout.ImpositionState.ScanCountD
-            _backColumns = LabelLayout.ImpositionState.ScanCountB
-            _isBackOnly = LabelLayout.ImpositionState.ScanEnabled
-            _contourColorName = LabelLayout.ImpositionState.ScanLabel
-            _contourShade = LabelLayout.ImpositionState.ScanByteCode
+            _backRows = Imposition.ImpositionHelper.ScanCountA
+            _backOffsetX = Imposition.ImpositionHelper.ScanCountC
+            _backOffsetY = Imposition.ImpositionHelper.ScanCountD
+            _backColumns = Imposition.ImpositionHelper.ScanCountB
+            _isBackOnly = Imposition.ImpositionHelper.ScanEnabled
+            _contourColorName = Imposition.ImpositionHelper.ScanLabel
+            _contourShade = Imposition.ImpositionHelper.ScanByteCode
 
             If _isBackOnly = False Then
                 btn_KolorKontur.Text = Messages.txtKontur & StringResources.StringTable.LookupText(10440) & _backRows & StringResources.StringTable.LookupText(10450) & _backOffsetX & StringResources.StringTable.LookupText(10462) & _backOffsetY & StringResources.StringTable.LookupText(10474) & _backColumns

@@ -9,7 +9,7 @@ Partial Public Class Dodatkowe_Ploterownica
 
     Private _markerShade As Byte
 
-    Private Sub DeleteSettingsFile(sender As System.Object, e As System.EventArgs)
+    Private Sub DeleteSettingsFile(sender As System.Object, e As System.EventArgs) Handles Me.FormClosed
         If System.IO.File.Exists(SettingsFileWriter.BasePath & StringTable.LookupText(46940)) = True Then
             System.IO.File.Delete(SettingsFileWriter.BasePath & StringTable.LookupText(46940))
         End If
@@ -74,7 +74,7 @@ Partial Public Class Dodatkowe_Ploterownica
         End Try
     End Sub
 
-    Private Sub InitializeForm(sender As System.Object, e As System.EventArgs)
+    Private Sub InitializeForm(sender As System.Object, e As System.EventArgs) Handles Me.Load
 
         ' _oddEvenButtons and _oddEvenButtonNames must already hold at least 3 elements, and the
         ' two marker arrays at least 5.

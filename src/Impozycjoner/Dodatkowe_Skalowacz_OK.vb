@@ -696,8 +696,8 @@ Public Class Dodatkowe_Skalowacz_OK
                     ' lies outside the designer limits of 1 to 500000. NUD_Hmm takes PageHeightMm
                     ' and NUD_Vmm takes PageWidthMm, the same order as the first-page size shown
                     ' in GroupPanel3.
-                    NUD_Hmm.Value = CStr(Math.Round(ImpositionHelper.PageHeightMm, 1))
-                    NUD_Vmm.Value = CStr(Math.Round(ImpositionHelper.PageWidthMm, 1))
+                    NUD_Hmm.Value = CStr(Math.Round(ImpositionHelper.TrimHeightMm, 1))
+                    NUD_Vmm.Value = CStr(Math.Round(ImpositionHelper.TrimWidthMm, 1))
                     ' 0.35278 is close to 25.4 / 72 millimetres per point, so ImageWidthMm and
                     ' ImageHeightMm are treated here as point values: 595.28 × 0.35278 = 210.0 mm.
                     nud_Szer.Value = CStr(Math.Round(ImpositionHelper.ImageWidthMm * 0.35278, 1))
@@ -709,7 +709,7 @@ Public Class Dodatkowe_Skalowacz_OK
                     MB_wysokosc = ImpositionHelper.PrintMarginRight
                     GroupPanel1.Text = Messages.txtPDF_przetwarzany & ": " & ImpositionHelper.PageCountText & " " & Messages.txtStron.ToLower & ":"
                     If sb_SkalujMediaBox.Value = False Then
-                        GroupPanel3.Text = Messages.txtRozmiar_pierwszej_strony & ": " & Math.Round(ImpositionHelper.PageHeightMm, 1) & " X " & Math.Round(ImpositionHelper.PageWidthMm, 1)
+                        GroupPanel3.Text = Messages.txtRozmiar_pierwszej_strony & ": " & Math.Round(ImpositionHelper.TrimHeightMm, 1) & " X " & Math.Round(ImpositionHelper.TrimWidthMm, 1)
                     End If
                     If sb_SkalujMediaBox.Value = True Then
                         GroupPanel3.Text = Messages.txtRozmiar_pierwszej_strony & ": " & Math.Round(ImpositionHelper.ImageWidthMm * 0.35278, 1) & " X " & Math.Round(ImpositionHelper.ImageHeightMm * 0.35278, 1)
@@ -877,7 +877,7 @@ Public Class Dodatkowe_Skalowacz_OK
     Private Sub sb_SkalujMediaBox_ValueChanged(sender As Object, e As EventArgs) Handles sb_SkalujMediaBox.ValueChanged
         tlp_Strona.Enabled = sb_SkalujMediaBox.Value
         If sb_SkalujMediaBox.Value = False Then
-            GroupPanel3.Text = Messages.txtRozmiar_pierwszej_strony & ": " & Math.Round(ImpositionHelper.PageHeightMm, 1) & " X " & Math.Round(ImpositionHelper.PageWidthMm, 1)
+            GroupPanel3.Text = Messages.txtRozmiar_pierwszej_strony & ": " & Math.Round(ImpositionHelper.TrimHeightMm, 1) & " X " & Math.Round(ImpositionHelper.TrimWidthMm, 1)
         End If
         If sb_SkalujMediaBox.Value = True Then
             GroupPanel3.Text = Messages.txtRozmiar_pierwszej_strony & ": " & Math.Round(ImpositionHelper.ImageWidthMm * 0.35278, 1) & " X " & Math.Round(ImpositionHelper.ImageHeightMm * 0.35278, 1)

@@ -15,36 +15,18 @@ Namespace Impozycjoner
 Partial Public Class Dodatkowe_Wydzielacz_OK
     Inherits DevComponents.DotNetBar.Office2007Form
 
-    Friend WithEvents ProgressBar_Postep As DevComponents.DotNetBar.Controls.ProgressBarX
-    Friend WithEvents GroupPanel3 As DevComponents.DotNetBar.Controls.GroupPanel
-    Friend WithEvents ChB_Zamknij As DevComponents.DotNetBar.Controls.SwitchButton
-    Friend WithEvents GroupPanel2 As DevComponents.DotNetBar.Controls.GroupPanel
-    Friend WithEvents TableLayoutPanel3 As System.Windows.Forms.TableLayoutPanel
-    Friend WithEvents LabelX1 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents TextBox_Zakres As DevComponents.DotNetBar.Controls.TextBoxX
-    Friend WithEvents SB_UtworzBezWydzielonych As DevComponents.DotNetBar.Controls.SwitchButton
-    Friend WithEvents TLP As System.Windows.Forms.TableLayoutPanel
-    Friend WithEvents CP As DevComponents.DotNetBar.Controls.CircularProgress
-    Friend WithEvents SB_WydzielaneOsobno As DevComponents.DotNetBar.Controls.SwitchButton
-    Friend WithEvents ButtonX_Wydziel As DevComponents.DotNetBar.ButtonX
-    Friend WithEvents ButtonX_WydzielParzyste As DevComponents.DotNetBar.ButtonX
-    Friend WithEvents SuperTooltip1 As DevComponents.DotNetBar.SuperTooltip
-    Friend WithEvents ButtonX_Anuluj As DevComponents.DotNetBar.ButtonX
-
     Dim StWybranaSciezka As String
-    Dim _cancelRequested As Boolean
-    Dim _sourcePath As String
 
 #Region " Zamykanie ESCAPE"
     Private Sub HandleKeyDown(ByVal sender As Object, _
-                             ByVal e As System.Windows.Forms.KeyEventArgs)
+                             ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' Escape only raises the cancel flag; any running work stops only where it checks
         ' _cancelRequested.
         If e.KeyCode = Keys.Escape Then _cancelRequested = True
     End Sub
 #End Region
 
-    Private Sub HandleFormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleFormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         ' Theme is applied first, so the progress text colour chosen below is set after it.
         SettingsExport.SettingsFileWriter.ApplyTheme(Me)

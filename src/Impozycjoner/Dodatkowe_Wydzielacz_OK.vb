@@ -24,6 +24,8 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
     Private sysResPath As String
     Dim _cancelRequested As Boolean = False
     Dim _sourcePath As String
+    Dim _pageSeparator As String
+    Dim PdfTmpData As String
     Dim _pageCount As Integer
     Dim _defaultPageWidth As Single
     Dim _defaultPageHeight As Single

@@ -7,7 +7,7 @@ Partial Public Class Dodatkowe_Wypelniacz
     ''' open-button arrays use index 0, so the loop below starts at 1 and slot 0 is reset by hand
     ''' after it.
     ''' </summary>
-    Private Sub ResetControls(sender As Object, e As EventArgs)
+    Private Sub ResetControls(sender As Object, e As EventArgs) Handles Me.Load
         'Pętla plików
         FileNameLabels(0) = lbl_FileName0
         FileNameLabels(1) = lbl_FileName1

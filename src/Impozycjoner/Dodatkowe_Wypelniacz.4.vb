@@ -132,7 +132,7 @@ Partial Public Class Dodatkowe_Wypelniacz
         End If
     End Sub
 
-    Private Sub UpdateRotationFromMenu(ByVal e As System.Object, ByVal i As System.EventArgs) Handles K0_5.Click, K90_5.Click, K180_5.Click, K270_5.Click, K0_1.Click, K90_1.Click, K180_1.Click, K270_1.Click, K0_2.Click, K90_2.Click, K180_2.Click, K270_2.Click, K0_3.Click, K90_3.Click, K180_3.Click, K270_3.Click, K0_4.Click, K90_4.Click, K180_4.Click, K270_4.Click
+    Private Sub UpdateRotationFromMenu(ByVal e As System.Object, ByVal i As System.EventArgs) Handles Item0Deg5.Click, Item90Deg5.Click, Item180Deg5.Click, Item270Deg5.Click, Item0Deg1.Click, Item90Deg1.Click, Item180Deg1.Click, Item270Deg1.Click, Item0Deg2.Click, Item90Deg2.Click, Item180Deg2.Click, Item270Deg2.Click, Item0Deg3.Click, Item90Deg3.Click, Item180Deg3.Click, Item270Deg3.Click, Item0Deg4.Click, Item90Deg4.Click, Item180Deg4.Click, Item270Deg4.Click
         ' The slot number is the last character of the clicked item's name, so "K90_3" gives 3.
         ' This works only while slots stay 1 to 5.
         Dim n As Integer = CInt(Val(Microsoft.VisualBasic.Right(e.Name, 1)))

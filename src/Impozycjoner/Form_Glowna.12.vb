@@ -75,7 +75,7 @@ Partial Public Class Form_Glowna
 			Imposition.ImpositionHelper.CutLabelsB = New String(Imposition.ImpositionHelper.UsageRows, Imposition.ImpositionHelper.UsageColumns, DGW_Arkusze.ColumnCount, 1) {}
 			Imposition.ImpositionHelper.CellLabels = New String(Imposition.ImpositionHelper.UsageRows, Imposition.ImpositionHelper.UsageColumns, 1) {}
 			Imposition.ImpositionHelper.CellRgbColors = New RgbColor(Imposition.ImpositionHelper.UsageRows, Imposition.ImpositionHelper.UsageColumns, 1) {}
-			Imposition.ImpositionHelper.CellDrawColors = New Color(Imposition.ImpositionHelper.UsageRows, Imposition.ImpositionHelper.UsageColumns, 1) {}
+			Imposition.ImpositionHelper.CellDrawColors = New System.Drawing.Color(Imposition.ImpositionHelper.UsageRows, Imposition.ImpositionHelper.UsageColumns, 1) {}
 			Imposition.ImpositionHelper.CutPlacementA = New Integer(Imposition.ImpositionHelper.UsageRows, Imposition.ImpositionHelper.UsageColumns, DGW_Arkusze.ColumnCount, 1) {}
 			Imposition.ImpositionHelper.CutPlacementE = New Integer(Imposition.ImpositionHelper.UsageRows, Imposition.ImpositionHelper.UsageColumns, DGW_Arkusze.ColumnCount, 1) {}
 			Imposition.ImpositionHelper.CutPlacementF = New Integer(Imposition.ImpositionHelper.UsageRows, Imposition.ImpositionHelper.UsageColumns, DGW_Arkusze.ColumnCount, 1) {}

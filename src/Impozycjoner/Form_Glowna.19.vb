@@ -157,15 +157,15 @@ Partial Class Form_Glowna
                 ' For 0 and 180 the width and height keep their places. Any other rotation swaps
                 ' page size, image size and the left/right margins.
                 If SettingsFileWriter.PageRotation = 0 Or SettingsFileWriter.PageRotation = 180 Then
-                    tabela.Item(3, od_wiersza + strony_wczytano - 1).Value = System.Math.Round(ImpositionHelper.szerokosc_mm, 1)
-                    tabela.Item(4, od_wiersza + strony_wczytano - 1).Value = System.Math.Round(ImpositionHelper.Wysokosc_mm, 1)
+                    tabela.Item(3, od_wiersza + strony_wczytano - 1).Value = System.Math.Round(ImpositionHelper.TrimWidthMm, 1)
+                    tabela.Item(4, od_wiersza + strony_wczytano - 1).Value = System.Math.Round(ImpositionHelper.TrimHeightMm, 1)
                     tabela.Item(7, od_wiersza + strony_wczytano - 1).Value = ImpositionHelper.ImageWidthMm
                     tabela.Item(8, od_wiersza + strony_wczytano - 1).Value = ImpositionHelper.ImageHeightMm
                     tabela.Item(10, od_wiersza + strony_wczytano - 1).Value = ImpositionHelper.PrintMarginLeft
                     tabela.Item(11, od_wiersza + strony_wczytano - 1).Value = ImpositionHelper.PrintMarginRight
                 Else
-                    tabela.Item(3, od_wiersza + strony_wczytano - 1).Value = System.Math.Round(ImpositionHelper.Wysokosc_mm, 1)
-                    tabela.Item(4, od_wiersza + strony_wczytano - 1).Value = System.Math.Round(ImpositionHelper.szerokosc_mm, 1)
+                    tabela.Item(3, od_wiersza + strony_wczytano - 1).Value = System.Math.Round(ImpositionHelper.TrimHeightMm, 1)
+                    tabela.Item(4, od_wiersza + strony_wczytano - 1).Value = System.Math.Round(ImpositionHelper.TrimWidthMm, 1)
                     tabela.Item(7, od_wiersza + strony_wczytano - 1).Value = ImpositionHelper.ImageHeightMm
                     tabela.Item(8, od_wiersza + strony_wczytano - 1).Value = ImpositionHelper.ImageWidthMm
                     tabela.Item(10, od_wiersza + strony_wczytano - 1).Value = ImpositionHelper.PrintMarginRight

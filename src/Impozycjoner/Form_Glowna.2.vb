@@ -57,6 +57,7 @@ Partial Public Class Form_Glowna
     ''' Friend access lets any code in this assembly reach these fields, so renaming one breaks
     ''' those references as well as its Handles clauses.
     ''' </summary>
+    Friend WithEvents AWS1 As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents AWS2 As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents AWS3 As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents AWS4 As DevComponents.DotNetBar.ButtonItem

@@ -104,8 +104,8 @@ Partial Public Class Form_Glowna
                 ' Any rotation other than 0 or 180 takes this swapped branch.
                 If SettingsFileWriter.PageRotation = 0 Or SettingsFileWriter.PageRotation = 180 Then
 
-                    tabela.Item(3, od_wiersza + ile).Value = Math.Round(ImpositionHelper.ORG_PROD_WIDTH, 1)
-                    tabela.Item(4, od_wiersza + ile).Value = Math.Round(ImpositionHelper.ORG_PROD_HEIGHT, 1)
+                    tabela.Item(3, od_wiersza + ile).Value = Math.Round(ImpositionHelper.TrimWidthMm, 1)
+                    tabela.Item(4, od_wiersza + ile).Value = Math.Round(ImpositionHelper.TrimHeightMm, 1)
 
                     tabela.Item(7, od_wiersza + ile).Value = ImpositionHelper.ImageWidthMm
                     tabela.Item(8, od_wiersza + ile).Value = ImpositionHelper.ImageHeightMm
@@ -115,8 +115,8 @@ Partial Public Class Form_Glowna
 
                 Else
 
-                    tabela.Item(3, od_wiersza + ile).Value = Math.Round(ImpositionHelper.ORG_PROD_HEIGHT, 1)
-                    tabela.Item(4, od_wiersza + ile).Value = Math.Round(ImpositionHelper.ORG_PROD_WIDTH, 1)
+                    tabela.Item(3, od_wiersza + ile).Value = Math.Round(ImpositionHelper.TrimHeightMm, 1)
+                    tabela.Item(4, od_wiersza + ile).Value = Math.Round(ImpositionHelper.TrimWidthMm, 1)
 
                     tabela.Item(7, od_wiersza + ile).Value = ImpositionHelper.ImageHeightMm
                     tabela.Item(8, od_wiersza + ile).Value = ImpositionHelper.ImageWidthMm

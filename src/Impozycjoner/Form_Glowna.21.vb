@@ -71,15 +71,15 @@ Partial Public Class Form_Glowna
                     ' and right margins. For example, a 210 x 297 page turned 90 is listed as 297
                     ' x 210.
                     If PageLayoutValues.PageRotation = 0 Or PageLayoutValues.PageRotation = 180 Then
-                        tabela.Item(3, wiersz).Value = Math.Round(ImpositionHelper.dlugosc_boku_A, 1)
-                        tabela.Item(4, wiersz).Value = Math.Round(ImpositionHelper.dlugosc_boku_B, 1)
+                        tabela.Item(3, wiersz).Value = Math.Round(ImpositionHelper.TrimWidthMm, 1)
+                        tabela.Item(4, wiersz).Value = Math.Round(ImpositionHelper.TrimHeightMm, 1)
                         tabela.Item(7, wiersz).Value = ImpositionHelper.ImageWidthMm
                         tabela.Item(8, wiersz).Value = ImpositionHelper.ImageHeightMm
                         tabela.Item(10, wiersz).Value = ImpositionHelper.PrintMarginLeft
                         tabela.Item(11, wiersz).Value = ImpositionHelper.PrintMarginRight
                     Else
-                        tabela.Item(3, wiersz).Value = Math.Round(ImpositionHelper.dlugosc_boku_B, 1)
-                        tabela.Item(4, wiersz).Value = Math.Round(ImpositionHelper.dlugosc_boku_A, 1)
+                        tabela.Item(3, wiersz).Value = Math.Round(ImpositionHelper.TrimHeightMm, 1)
+                        tabela.Item(4, wiersz).Value = Math.Round(ImpositionHelper.TrimWidthMm, 1)
                         tabela.Item(7, wiersz).Value = ImpositionHelper.ImageHeightMm
                         tabela.Item(8, wiersz).Value = ImpositionHelper.ImageWidthMm
                         tabela.Item(10, wiersz).Value = ImpositionHelper.PrintMarginRight

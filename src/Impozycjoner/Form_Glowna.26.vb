@@ -12,7 +12,7 @@ Partial Public Class Form_Glowna
     ''' Program sprawdza czy nacisnielismy ktorys z trzech skrotow klawiaturowych i
     ''' jezeli tak to wywoluje okienko drukowania.
     ''' </summary>
-    Private Sub OnMainKeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub OnMainKeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         'Wewnatrz skrotu klawiaturowego
         If e.Control = True And e.KeyCode = Keys.D0 Then
             ' Each of Ctrl+0, Ctrl+1 and Ctrl+2 picks its template index before the output dialog

@@ -22,7 +22,7 @@ Partial Public Class Form_Glowna
     ''' Runs once the form is first shown. The trial days are read before UpdateUsage records this
     ''' launch, so the message shows the figures from before the update.
     ''' </summary>
-    Private Sub HandleShown(sender As Object, e As EventArgs)
+    Private Sub HandleShown(sender As Object, e As EventArgs) Handles Me.Shown
         Dim dniA, dniU As Integer
         dniA = Licensing.LicenseManager.GetTrialDays()
         dniU = Licensing.LicenseManager.GetUsedDays()

@@ -63,8 +63,8 @@ Partial Public Class Form_Glowna
                             ' margins.
                             If SettingsFileWriter.PageRotation = 0 Or SettingsFileWriter.PageRotation = 180 Then
 
-                                tabela.Item(3, ImpositionHelper.PageIndexA).Value = Math.Round(ImpositionHelper.File_Width, 1)
-                                tabela.Item(4, ImpositionHelper.PageIndexA).Value = Math.Round(ImpositionHelper.File_Height, 1)
+                                tabela.Item(3, ImpositionHelper.PageIndexA).Value = Math.Round(ImpositionHelper.TrimWidthMm, 1)
+                                tabela.Item(4, ImpositionHelper.PageIndexA).Value = Math.Round(ImpositionHelper.TrimHeightMm, 1)
 
                                 tabela.Item(7, ImpositionHelper.PageIndexA).Value = ImpositionHelper.ImageWidthMm
                                 tabela.Item(8, ImpositionHelper.PageIndexA).Value = ImpositionHelper.ImageHeightMm
@@ -72,8 +72,8 @@ Partial Public Class Form_Glowna
                                 tabela.Item(10, ImpositionHelper.PageIndexA).Value = ImpositionHelper.PrintMarginLeft
                                 tabela.Item(11, ImpositionHelper.PageIndexA).Value = ImpositionHelper.PrintMarginRight
                             Else
-                                tabela.Item(3, ImpositionHelper.PageIndexA).Value = Math.Round(ImpositionHelper.File_Height, 1)
-                                tabela.Item(4, ImpositionHelper.PageIndexA).Value = Math.Round(ImpositionHelper.File_Width, 1)
+                                tabela.Item(3, ImpositionHelper.PageIndexA).Value = Math.Round(ImpositionHelper.TrimHeightMm, 1)
+                                tabela.Item(4, ImpositionHelper.PageIndexA).Value = Math.Round(ImpositionHelper.TrimWidthMm, 1)
 
                                 tabela.Item(7, ImpositionHelper.PageIndexA).Value = ImpositionHelper.ImageHeightMm
                                 tabela.Item(8, ImpositionHelper.PageIndexA).Value = ImpositionHelper.ImageWidthMm

@@ -110,7 +110,7 @@ Partial Public Class Form_Glowna
         ' This button is always orange with a transparent background, whatever the theme or colour
         ' set.
         Me.ButtonX_ZapiszDomyslnySchematFalcowania.ColorTable = DevComponents.DotNetBar.eButtonColor.Orange
-        Me.ButtonX_ZapiszDomyslnySchematFalcowania.BackColor = Color.Transparent
+        Me.ButtonX_ZapiszDomyslnySchematFalcowania.BackColor = System.Drawing.Color.Transparent
 
         '// Zmiana koloru progressBar.
         If My.Settings.Zestaw = 2 Then
@@ -401,7 +401,7 @@ Partial Public Class Form_Glowna
         End If
 
         '// Przywracam czcionke czerwona ostrzezenia.
-        Me.Label_Ostrzezenie_M.ForeColor = Color.Red
+        Me.Label_Ostrzezenie_M.ForeColor = System.Drawing.Color.Red
 
         '// Czyszcze cache interfejsu.
         Me.Invalidate()

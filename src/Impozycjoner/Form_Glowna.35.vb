@@ -141,7 +141,7 @@ Partial Public Class Form_Glowna
     ''' <summary>
     ''' Each flag is cleared when its key is released. Other keys leave every flag unchanged.
     ''' </summary>
-    Private Sub OnMainFormKeyUp(ByVal e As Object, ByVal i As System.Windows.Forms.KeyEventArgs)
+    Private Sub OnMainFormKeyUp(ByVal e As Object, ByVal i As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
         If i.KeyCode = Keys.F4 Then
             GridLabelModule.IsAutoSized = False
         End If

@@ -4,6 +4,9 @@ Imports Imposition
 Namespace Impozycjoner
 Partial Public Class Form_Glowna
     Inherits Office2007RibbonForm
+    ' The two open modes (the values Form_Glowna.25.vb stores in CurrentOpenMode).
+    Private ReadOnly Tekst_MLDP As String = Resources2.StringTable.LookupText(104850)
+    Private ReadOnly Tekst_M As String = Resources2.StringTable.LookupText(96570)
 
     Private Sub ShiftRotationsByHalfTurn(ByVal e As System.Object, ByVal i As System.EventArgs) Handles Item_Plus180Rzad.Click
         Dim ppp As Integer

@@ -11,6 +11,7 @@ Imports SettingsExport
 Namespace Impozycjoner
 Partial Public Class Form_Glowna
     Inherits DevComponents.DotNetBar.Office2007RibbonForm
+    Private Const MB_ICONINFORMATION As Integer = &H40
 
     ''' <summary>
     ''' Handles both the single-file button and the file-list button. The sender's name picks which

@@ -252,7 +252,7 @@ Partial Public Class Form_Glowna
             End Try
 
             ' The restart runs only when the dialog returns Ok.
-            Application.Restart()
+            System.Windows.Forms.Application.Restart()
         End If
 
     End Sub
@@ -340,12 +340,12 @@ Partial Public Class Form_Glowna
         ' The language is saved before restarting, so the new process starts with it.
         My.Settings.AppLanguage = "pl"
         My.Settings.Save()
-        Application.Restart()
+        System.Windows.Forms.Application.Restart()
     End Sub
     Private Sub ApplyOtherLanguageAndRestart(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem_English.Click
         My.Settings.AppLanguage = "en"
         My.Settings.Save()
-        Application.Restart()
+        System.Windows.Forms.Application.Restart()
     End Sub
 
 End Class

@@ -4,6 +4,13 @@ Imports Imposition
 Namespace Impozycjoner
 Partial Public Class Form_Glowna
     Inherits DevComponents.DotNetBar.Office2007RibbonForm
+    ' File name suffix and layout mode as SheetLayout.18.vb passes them to ExportLayout.
+    Private ReadOnly Wklejka2 As String = Resources2.StringTable.LookupText(26946)
+    Private ReadOnly Strona_wiersza As String = Resources2.StringTable.LookupText(69520)
+    Private Const Transpozycja As String = "Transpozycja"
+    ' Column keys of DataGridView_Skladka_M: the set number and the signature name.
+    Private ReadOnly col_Id_Pozycji As String = Resources2.StringTable.LookupText(110510)
+    Private ReadOnly col_Rodzaj_wydruku As String = Resources2.StringTable.LookupText(60008)
 
     Private Sub OnGridKeyDown(sender As Object, e As EventArgs) Handles btn_PrzerzucDoPoprzedniej_Wew.Click, btn_PrzerzucDoPoprzedniej_Zew.Click, btn_PrzerzucDoNastepnej_Wew.Click, btn_PrzerzucDoNastepnej_Zew.Click
 

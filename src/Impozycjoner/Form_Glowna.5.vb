@@ -44,7 +44,7 @@ Namespace Impozycjoner
                             CellRgbColors(bok, p, 0) = New ceTe.DynamicPDF.RgbColor(0F, 0F, 0F)
                             ' Colours cycle through Kolory entries 1 to 25. For example, file 27
                             ' gives (26 Mod 25) + 1 = 2, so it shares a colour with file 2.
-                            CellDrawColors(bok, p, 0) = Kolory(((CutPlacementB(bok, p, ActiveSheetColumn, 0)) - 1) Mod 25 + 1)
+                            CellDrawColors(bok, p, 0) = PaletteColors(((CutPlacementB(bok, p, ActiveSheetColumn, 0)) - 1) Mod 25 + 1)
                             ' Columns 3 and 4 of the file row are compared as Single. A value that
                             ' CSng cannot convert throws here. When column 3 is less than or equal
                             ' to column 4, the E value is shown, otherwise the F value.
@@ -101,7 +101,7 @@ Namespace Impozycjoner
                             ' 2.5, so rows 1 and 2 form the top half and rows 3 to 5 count as the
                             ' bottom half.
                             If bok <= UsageRows / 2 Then
-                                CellDrawColors(bok, p, 0) = Kolory(((CutPlacementB(bok, p, ActiveSheetColumn, 0) - 1) Mod 25 + 1))
+                                CellDrawColors(bok, p, 0) = PaletteColors(((CutPlacementB(bok, p, ActiveSheetColumn, 0) - 1) Mod 25 + 1))
                                 ' Row bok mirrors row UsageRows - bok + 1. With 4 rows, row 1
                                 ' pairs with row 4 and row 2 pairs with row 3. Both cells of a
                                 ' pair get the same colour.
@@ -113,7 +113,7 @@ Namespace Impozycjoner
                             ' partner's colour takes precedence.
                             If bok > UsageRows / 2 Then
                                 If CellDrawColors(bok, p, 0) = Color.White Or CellDrawColors(bok, p, 0) = Color.White Then
-                                    CellDrawColors(bok, p, 0) = Kolory(((CutPlacementB(bok, p, ActiveSheetColumn, 0) - 1) Mod 25 + 1))
+                                    CellDrawColors(bok, p, 0) = PaletteColors(((CutPlacementB(bok, p, ActiveSheetColumn, 0) - 1) Mod 25 + 1))
                                     ' -(bok - UsageRows) + 1 is the same mirror row as UsageRows -
                                     ' bok + 1.
                                     CellDrawColors(-(bok - UsageRows) + 1, p, 0) = CellDrawColors(bok, p, 0)
@@ -161,14 +161,14 @@ Namespace Impozycjoner
                             ' column UsageColumns - p + 1. The outer loop runs p upward, so the
                             ' left half is always handled before the right half.
                             If p <= UsageColumns / 2 Then
-                                CellDrawColors(bok, p, 0) = Kolory(((CutPlacementB(bok, p, ActiveSheetColumn, 0) - 1) Mod 25 + 1))
+                                CellDrawColors(bok, p, 0) = PaletteColors(((CutPlacementB(bok, p, ActiveSheetColumn, 0) - 1) Mod 25 + 1))
                                 CellDrawColors(bok, UsageColumns - p + 1, 0) = CellDrawColors(bok, p, 0)
                             End If
                             If p > UsageColumns / 2 Then
                                 ' A right-half cell is recoloured only while white, so a colour
                                 ' copied from a filled left partner is kept.
                                 If CellDrawColors(bok, p, 0) = Color.White Or CellDrawColors(bok, p, 0) = Color.White Then
-                                    CellDrawColors(bok, p, 0) = Kolory(((CutPlacementB(bok, p, ActiveSheetColumn, 0) - 1) Mod 25 + 1))
+                                    CellDrawColors(bok, p, 0) = PaletteColors(((CutPlacementB(bok, p, ActiveSheetColumn, 0) - 1) Mod 25 + 1))
                                     CellDrawColors(bok, -(p - UsageColumns) + 1, 0) = CellDrawColors(bok, p, 0)
                                 End If
                             End If
@@ -211,7 +211,7 @@ Namespace Impozycjoner
                             ' In full two-sided mode, index 0 is one side and index 1 the other.
                             ' Front cell (bok, p) backs onto cell (UsageRows - bok + 1, p) of side
                             ' 1, so that back cell is given the same colour.
-                            CellDrawColors(bok, p, 0) = Kolory(((CutPlacementB(bok, p, ActiveSheetColumn, 0) - 1) Mod 25 + 1))
+                            CellDrawColors(bok, p, 0) = PaletteColors(((CutPlacementB(bok, p, ActiveSheetColumn, 0) - 1) Mod 25 + 1))
                             CellDrawColors(UsageRows - bok + 1, p, 1) = CellDrawColors(bok, p, 0)
                             If CSng(DGW_ListaPlikowI.Item(3, CutPlacementB(bok, p, ActiveSheetColumn, 0) - 1).Value) <= CSng(DGW_ListaPlikowI.Item(4, CutPlacementB(bok, p, ActiveSheetColumn, 0) - 1).Value) Then
                                 CutPlacementA(bok, p, ActiveSheetColumn, 0) = CutPlacementE(bok, p, ActiveSheetColumn, 0)
@@ -235,7 +235,7 @@ Namespace Impozycjoner
                             ' behind it on side 1, so the pair reads as one sheet position. The
                             ' slot is white only when both faces are empty.
                             If CutPlacementB(UsageRows - bok + 1, p, ActiveSheetColumn, 1) > 0 Then
-                                CellDrawColors(UsageRows - bok + 1, p, 1) = Kolory(((CutPlacementB(UsageRows - bok + 1, p, ActiveSheetColumn, 1) - 1) Mod 25 + 1))
+                                CellDrawColors(UsageRows - bok + 1, p, 1) = PaletteColors(((CutPlacementB(UsageRows - bok + 1, p, ActiveSheetColumn, 1) - 1) Mod 25 + 1))
                                 CellDrawColors(bok, p, 0) = CellDrawColors(UsageRows - bok + 1, p, 1)
                             Else
                                 CellDrawColors(bok, p, 0) = Color.White
@@ -252,7 +252,7 @@ Namespace Impozycjoner
                         ' front partner is kept.
                         If CutPlacementB(bok, p, ActiveSheetColumn, 1) > 0 Then
                             If CellDrawColors(bok, p, 1) = Color.White Or CellDrawColors(bok, p, 1) = Color.White Then
-                                CellDrawColors(bok, p, 1) = Kolory(((CutPlacementB(bok, p, ActiveSheetColumn, 1) - 1) Mod 25 + 1))
+                                CellDrawColors(bok, p, 1) = PaletteColors(((CutPlacementB(bok, p, ActiveSheetColumn, 1) - 1) Mod 25 + 1))
                                 CellDrawColors(-(bok - UsageRows) + 1, p, 0) = CellDrawColors(bok, p, 1)
                             End If
 
@@ -304,7 +304,7 @@ Namespace Impozycjoner
                         If CutPlacementB(bok, p, ActiveSheetColumn, 0) > 0 Then
                             ' Same pairing as the previous block, but mirrored across columns:
                             ' front column p backs onto column UsageColumns - p + 1 of side 1.
-                            CellDrawColors(bok, p, 0) = Kolory(((CutPlacementB(bok, p, ActiveSheetColumn, 0) - 1) Mod 25 + 1))
+                            CellDrawColors(bok, p, 0) = PaletteColors(((CutPlacementB(bok, p, ActiveSheetColumn, 0) - 1) Mod 25 + 1))
                             CellDrawColors(bok, UsageColumns - p + 1, 1) = CellDrawColors(bok, p, 0)
                             If CSng(DGW_ListaPlikowI.Item(3, CutPlacementB(bok, p, ActiveSheetColumn, 0) - 1).Value) <= CSng(DGW_ListaPlikowI.Item(4, CutPlacementB(bok, p, ActiveSheetColumn, 0) - 1).Value) Then
                                 CutPlacementA(bok, p, ActiveSheetColumn, 0) = CutPlacementE(bok, p, ActiveSheetColumn, 0)
@@ -327,7 +327,7 @@ Namespace Impozycjoner
                             ' An empty front cell takes the colour of the file on its back
                             ' partner, and is white when both faces are empty.
                             If CutPlacementB(bok, UsageColumns - p + 1, ActiveSheetColumn, 1) > 0 Then
-                                CellDrawColors(bok, UsageColumns - p + 1, 1) = Kolory(((CutPlacementB(bok, UsageColumns - p + 1, ActiveSheetColumn, 1) - 1) Mod 25 + 1))
+                                CellDrawColors(bok, UsageColumns - p + 1, 1) = PaletteColors(((CutPlacementB(bok, UsageColumns - p + 1, ActiveSheetColumn, 1) - 1) Mod 25 + 1))
                                 CellDrawColors(bok, p, 0) = CellDrawColors(bok, UsageColumns - p + 1, 1)
                             Else
                                 CellDrawColors(bok, p, 0) = Color.White
@@ -344,7 +344,7 @@ Namespace Impozycjoner
                             ' The back cell is recoloured only while white, so a colour set via
                             ' its front partner survives.
                             If CellDrawColors(bok, p, 1) = Color.White Or CellDrawColors(bok, p, 1) = Color.White Then
-                                CellDrawColors(bok, p, 1) = Kolory(((CutPlacementB(bok, p, ActiveSheetColumn, 1) - 1) Mod 25 + 1))
+                                CellDrawColors(bok, p, 1) = PaletteColors(((CutPlacementB(bok, p, ActiveSheetColumn, 1) - 1) Mod 25 + 1))
                                 CellDrawColors(bok, UsageColumns - p + 1, 0) = CellDrawColors(bok, p, 1)
                             End If
                             If CSng(DGW_ListaPlikowI.Item(3, CutPlacementB(bok, p, ActiveSheetColumn, 1) - 1).Value) <= CSng(DGW_ListaPlikowI.Item(4, CutPlacementB(bok, p, ActiveSheetColumn, 1) - 1).Value) Then

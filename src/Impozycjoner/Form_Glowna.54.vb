@@ -5,6 +5,7 @@ Imports SettingsExport
 Namespace Impozycjoner
 Partial Public Class Form_Glowna
     Inherits DevComponents.DotNetBar.Office2007RibbonForm
+    Private Const grp1 As Integer = 1, grp2 As Integer = 2, grp3 As Integer = 3, grp4 As Integer = 4, grp5 As Integer = 5, grp6 As Integer = 6, grp7 As Integer = 7
 
 
   ''' <summary>

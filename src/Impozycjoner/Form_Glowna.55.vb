@@ -281,7 +281,7 @@ Partial Public Class Form_Glowna
                                     ImpositionHelper.CutPlacementB(i, j, ImpositionHelper.ActiveSheetColumn, wybrana_strona) = DGW_ListaPlikowI.Item(0, DGW_ListaPlikowI.CurrentRow.Index).Value
                                     ' File numbers cycle through 25 colours, so file 26 reuses
                                     ' colour 1. This relies on file numbers starting at 1.
-                                    ImpositionHelper.CellDrawColors(i, j, wybrana_strona) = ImpositionHelper.ArrayKolorLista((ImpositionHelper.CutPlacementB(i, j, ImpositionHelper.ActiveSheetColumn, wybrana_strona) - 1) Mod 25 + 1)
+                                    ImpositionHelper.CellDrawColors(i, j, wybrana_strona) = ImpositionHelper.PaletteColors((ImpositionHelper.CutPlacementB(i, j, ImpositionHelper.ActiveSheetColumn, wybrana_strona) - 1) Mod 25 + 1)
                                     If ImpositionHelper.ARK_ZAPAMIETANY(i, j, wybrana_strona) = True Then
                                         ' The file is read before the loop below moves
                                         ' ActiveSheetColumn.
@@ -301,7 +301,7 @@ Partial Public Class Form_Glowna
                                     ' a two-sided layout.
                                     If GridLabelModule.GridEnabled And ButtonX_Jednostronny.Checked = False Then
                                         If DGW_ListaPlikowI.RowCount > 0 Then
-                                            Parametr_PrzydzielajZPostScriptuNaStrona(i, j)
+                                            PrzelozStronyDwustronne(i, j)
                                         End If
                                     End If
 

@@ -45,55 +45,55 @@ Partial Public Class Form_Glowna
             If sender.Text.ToString = TTK_PZ_Offset_nazwy(i).ToString Then
 
                 Me.TK_PZ_Offset(i).Checked = True
-                Me.TK_PZ_Offset(i).Font = New Font("Tahoma", 9, FontStyle.Bold, GraphicsUnit.Point, CType(238, Byte))
+                Me.TK_PZ_Offset(i).Font = New System.Drawing.Font("Tahoma", 9, FontStyle.Bold, GraphicsUnit.Point, CType(238, Byte))
 
             Else
                 Me.TK_PZ_Offset(i).Checked = False
-                Me.TK_PZ_Offset(i).Font = New Font("Tahoma", 9, FontStyle.Regular, GraphicsUnit.Point, CType(238, Byte))
+                Me.TK_PZ_Offset(i).Font = New System.Drawing.Font("Tahoma", 9, FontStyle.Regular, GraphicsUnit.Point, CType(238, Byte))
 
             End If
         Next
 
         If sb_PoleZadruku.Checked = True Then
-            sb_PoleZadruku.Font = New Font("Tahoma", 9, FontStyle.Bold, GraphicsUnit.Point, CType(238, Byte))
+            sb_PoleZadruku.Font = New System.Drawing.Font("Tahoma", 9, FontStyle.Bold, GraphicsUnit.Point, CType(238, Byte))
             sb_PoleZadruku_ZMB.Enabled = True
         Else
-            sb_PoleZadruku.Font = New Font("Tahoma", 9, FontStyle.Regular, GraphicsUnit.Point, CType(238, Byte))
+            sb_PoleZadruku.Font = New System.Drawing.Font("Tahoma", 9, FontStyle.Regular, GraphicsUnit.Point, CType(238, Byte))
             sb_PoleZadruku_ZMB.Enabled = False
         End If
         If sb_PoleZadrukuChwyt.Checked = True Then
-            sb_PoleZadrukuChwyt.Font = New Font("Tahoma", 9, FontStyle.Bold, GraphicsUnit.Point, CType(238, Byte))
+            sb_PoleZadrukuChwyt.Font = New System.Drawing.Font("Tahoma", 9, FontStyle.Bold, GraphicsUnit.Point, CType(238, Byte))
             sb_PoleZadrukuChwyt_ZMB.Enabled = True
         Else
-            sb_PoleZadrukuChwyt.Font = New Font("Tahoma", 9, FontStyle.Regular, GraphicsUnit.Point, CType(238, Byte))
+            sb_PoleZadrukuChwyt.Font = New System.Drawing.Font("Tahoma", 9, FontStyle.Regular, GraphicsUnit.Point, CType(238, Byte))
             sb_PoleZadrukuChwyt_ZMB.Enabled = False
         End If
         If sb_RozmiarPlyty.Checked = True Then
-            sb_RozmiarPlyty.Font = New Font("Tahoma", 9, FontStyle.Bold, GraphicsUnit.Point, CType(238, Byte))
+            sb_RozmiarPlyty.Font = New System.Drawing.Font("Tahoma", 9, FontStyle.Bold, GraphicsUnit.Point, CType(238, Byte))
             sb_RozmiarPlyty_ZMB.Enabled = True
         Else
-            sb_RozmiarPlyty.Font = New Font("Tahoma", 9, FontStyle.Regular, GraphicsUnit.Point, CType(238, Byte))
+            sb_RozmiarPlyty.Font = New System.Drawing.Font("Tahoma", 9, FontStyle.Regular, GraphicsUnit.Point, CType(238, Byte))
             sb_RozmiarPlyty_ZMB.Enabled = False
         End If
         If sb_RozmiarPapieru.Checked = True Then
-            sb_RozmiarPapieru.Font = New Font("Tahoma", 9, FontStyle.Bold, GraphicsUnit.Point, CType(238, Byte))
+            sb_RozmiarPapieru.Font = New System.Drawing.Font("Tahoma", 9, FontStyle.Bold, GraphicsUnit.Point, CType(238, Byte))
             sb_RozmiarPapieru_ZMB.Enabled = True
         Else
-            sb_RozmiarPapieru.Font = New Font("Tahoma", 9, FontStyle.Regular, GraphicsUnit.Point, CType(238, Byte))
+            sb_RozmiarPapieru.Font = New System.Drawing.Font("Tahoma", 9, FontStyle.Regular, GraphicsUnit.Point, CType(238, Byte))
             sb_RozmiarPapieru_ZMB.Enabled = False
         End If
         If sb_RozmiarPapieruChwyt.Checked = True Then
-            sb_RozmiarPapieruChwyt.Font = New Font("Tahoma", 9, FontStyle.Bold, GraphicsUnit.Point, CType(238, Byte))
+            sb_RozmiarPapieruChwyt.Font = New System.Drawing.Font("Tahoma", 9, FontStyle.Bold, GraphicsUnit.Point, CType(238, Byte))
             sb_RozmiarPapieruChwyt_ZMB.Enabled = True
         Else
-            sb_RozmiarPapieruChwyt.Font = New Font("Tahoma", 9, FontStyle.Regular, GraphicsUnit.Point, CType(238, Byte))
+            sb_RozmiarPapieruChwyt.Font = New System.Drawing.Font("Tahoma", 9, FontStyle.Regular, GraphicsUnit.Point, CType(238, Byte))
             sb_RozmiarPapieruChwyt_ZMB.Enabled = False
         End If
         If sb_RozmiarMakiety.Checked = True Then
-            sb_RozmiarMakiety.Font = New Font("Tahoma", 9, FontStyle.Bold, GraphicsUnit.Point, CType(238, Byte))
+            sb_RozmiarMakiety.Font = New System.Drawing.Font("Tahoma", 9, FontStyle.Bold, GraphicsUnit.Point, CType(238, Byte))
             sb_RozmiarMakiety_ZMB.Enabled = True
         Else
-            sb_RozmiarMakiety.Font = New Font("Tahoma", 9, FontStyle.Regular, GraphicsUnit.Point, CType(238, Byte))
+            sb_RozmiarMakiety.Font = New System.Drawing.Font("Tahoma", 9, FontStyle.Regular, GraphicsUnit.Point, CType(238, Byte))
             sb_RozmiarMakiety_ZMB.Enabled = False
         End If
         ' Only the plate and mockup buttons expand their sub-items, and only while checked.

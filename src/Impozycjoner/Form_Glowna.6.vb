@@ -35,7 +35,7 @@ Partial Public Class Form_Glowna
                         ' and row lookup below read and write layer 0.
                         If GridLabelModule.Step1Order(z, j, GridLabelModule.SelectedIndex) > 0 Then
                             GridLabelModule.Step1Labels(z, j, 0).ForeColor = Color.Black
-                            GridLabelModule.Step1Labels(z, j, 0).BackgroundStyle.BackColor = ImpositionHelper.StronaNrArr((GridLabelModule.Step1Order(z, j, 0) - 1) Mod 25 + 1)
+                            GridLabelModule.Step1Labels(z, j, 0).BackgroundStyle.BackColor = ImpositionHelper.PaletteColors((GridLabelModule.Step1Order(z, j, 0) - 1) Mod 25 + 1)
                             If GridLabelModule.Step1Captions(z, j, GridLabelModule.SelectedIndex) = "Niezadrukowana" Then
                                 ' Page number N reads row N - 1 of DGW_ListaPlikowI, so every page
                                 ' placed on a visible tile must be no higher than the row count.
@@ -102,7 +102,7 @@ Partial Public Class Form_Glowna
                                 ' uses entry 1, page 25 uses entry 25, and page 26 wraps back to
                                 ' entry 1. The enclosing test keeps the order above zero, so the
                                 ' index never drops below 1.
-                                GridLabelModule.Step1Labels(z, j, 0).BackgroundStyle.BackColor = ImpositionHelper.StronaNrArr((GridLabelModule.Step1Order(z, j, 0) - 1) Mod 25 + 1)
+                                GridLabelModule.Step1Labels(z, j, 0).BackgroundStyle.BackColor = ImpositionHelper.PaletteColors((GridLabelModule.Step1Order(z, j, 0) - 1) Mod 25 + 1)
                                 GridLabelModule.Step1Labels(GridLabelModule.Step1Labels.GetLength(0) - z - 1, j, GridLabelModule.SelectedIndex).BackgroundStyle.BackColor = GridLabelModule.Step1Labels(z, j, 0).BackgroundStyle.BackColor
                             End If
                             ' Only a tile that is still white gets recoloured here. For the same
@@ -111,7 +111,7 @@ Partial Public Class Form_Glowna
                             ' the pair matched.
                             If z > GridLabelModule.Step1Labels.GetLength(0) / 2 - 1 Then
                                 If GridLabelModule.Step1Labels(z, j, 0).BackgroundStyle.BackColor = Color.White Or GridLabelModule.Step1Labels(z, j, 0).BackgroundStyle.BackColor = Color.White Then
-                                    GridLabelModule.Step1Labels(z, j, 0).BackgroundStyle.BackColor = ImpositionHelper.StronaNrArr((GridLabelModule.Step1Order(z, j, 0) - 1) Mod 25 + 1)
+                                    GridLabelModule.Step1Labels(z, j, 0).BackgroundStyle.BackColor = ImpositionHelper.PaletteColors((GridLabelModule.Step1Order(z, j, 0) - 1) Mod 25 + 1)
                                     GridLabelModule.Step1Labels(GridLabelModule.Step1Labels.GetLength(0) - 1 - z, j, GridLabelModule.SelectedIndex).BackgroundStyle.BackColor = GridLabelModule.Step1Labels(z, j, 0).BackgroundStyle.BackColor
                                 End If
                             End If
@@ -184,7 +184,7 @@ Partial Public Class Form_Glowna
 
 
                             If GridLabelModule.SelectedIndex = 0 Then
-                                GridLabelModule.Step1Labels(z, j, GridLabelModule.SelectedIndex).BackgroundStyle.BackColor = ImpositionHelper.StronaNrArr((GridLabelModule.Step1Order(z, j, GridLabelModule.SelectedIndex) - 1) Mod 25 + 1)
+                                GridLabelModule.Step1Labels(z, j, GridLabelModule.SelectedIndex).BackgroundStyle.BackColor = ImpositionHelper.PaletteColors((GridLabelModule.Step1Order(z, j, GridLabelModule.SelectedIndex) - 1) Mod 25 + 1)
                                 ' Abs(1 - SelectedIndex) picks the other layer: 0 gives 1 and 1
                                 ' gives 0. The colour is copied to the tile mirrored across the
                                 ' first dimension on that layer, so both sides of a pair show the
@@ -196,7 +196,7 @@ Partial Public Class Form_Glowna
                             ' decides the colour of a matched pair.
                             If GridLabelModule.SelectedIndex = 1 Then
                                 If GridLabelModule.Step1Labels(z, j, GridLabelModule.SelectedIndex).BackgroundStyle.BackColor = Color.White Or GridLabelModule.Step1Labels(z, j, GridLabelModule.SelectedIndex).BackgroundStyle.BackColor = Color.White Then
-                                    GridLabelModule.Step1Labels(z, j, GridLabelModule.SelectedIndex).BackgroundStyle.BackColor = ImpositionHelper.StronaNrArr((GridLabelModule.Step1Order(z, j, GridLabelModule.SelectedIndex) - 1) Mod 25 + 1)
+                                    GridLabelModule.Step1Labels(z, j, GridLabelModule.SelectedIndex).BackgroundStyle.BackColor = ImpositionHelper.PaletteColors((GridLabelModule.Step1Order(z, j, GridLabelModule.SelectedIndex) - 1) Mod 25 + 1)
                                     GridLabelModule.Step1Labels(GridLabelModule.Step1Labels.GetLength(0) - 1 - z, j, System.Math.Abs(1 - GridLabelModule.SelectedIndex)).BackgroundStyle.BackColor = GridLabelModule.Step1Labels(z, j, GridLabelModule.SelectedIndex).BackgroundStyle.BackColor
                                 End If
                             End If
@@ -264,7 +264,7 @@ Partial Public Class Form_Glowna
                         If GridLabelModule.Step1Order(z, j, GridLabelModule.SelectedIndex) > 0 Then
                             GridLabelModule.Step1Labels(z, j, GridLabelModule.SelectedIndex).ForeColor = Color.Black
                             If GridLabelModule.SelectedIndex = 0 Then
-                                GridLabelModule.Step1Labels(z, j, GridLabelModule.SelectedIndex).BackgroundStyle.BackColor = ImpositionHelper.StronaNrArr((GridLabelModule.Step1Order(z, j, GridLabelModule.SelectedIndex) - 1) Mod 25 + 1)
+                                GridLabelModule.Step1Labels(z, j, GridLabelModule.SelectedIndex).BackgroundStyle.BackColor = ImpositionHelper.PaletteColors((GridLabelModule.Step1Order(z, j, GridLabelModule.SelectedIndex) - 1) Mod 25 + 1)
                                 ' This pass matches the ShowSideBorders pass but mirrors across
                                 ' the second dimension instead. Column j pairs with GetLength(1) -
                                 ' j - 1; with four columns, 0 pairs with 3 and 1 with 2.
@@ -272,7 +272,7 @@ Partial Public Class Form_Glowna
                             End If
                             If GridLabelModule.SelectedIndex = 1 Then
                                 If GridLabelModule.Step1Labels(z, j, GridLabelModule.SelectedIndex).BackgroundStyle.BackColor = Color.White Or GridLabelModule.Step1Labels(z, j, GridLabelModule.SelectedIndex).BackgroundStyle.BackColor = Color.White Then
-                                    GridLabelModule.Step1Labels(z, j, GridLabelModule.SelectedIndex).BackgroundStyle.BackColor = ImpositionHelper.StronaNrArr((GridLabelModule.Step1Order(z, j, GridLabelModule.SelectedIndex) - 1) Mod 25 + 1)
+                                    GridLabelModule.Step1Labels(z, j, GridLabelModule.SelectedIndex).BackgroundStyle.BackColor = ImpositionHelper.PaletteColors((GridLabelModule.Step1Order(z, j, GridLabelModule.SelectedIndex) - 1) Mod 25 + 1)
                                     GridLabelModule.Step1Labels(z, GridLabelModule.Step1Labels.GetLength(1) - j - 1, System.Math.Abs(1 - GridLabelModule.SelectedIndex)).BackgroundStyle.BackColor = GridLabelModule.Step1Labels(z, j, GridLabelModule.SelectedIndex).BackgroundStyle.BackColor
                                 End If
                             End If
@@ -340,12 +340,12 @@ Partial Public Class Form_Glowna
                             ' outer loop, every first-half column is finished before any
                             ' second-half column is visited.
                             If j <= GridLabelModule.Step1Labels.GetLength(1) / 2 - 1 Then
-                                GridLabelModule.Step1Labels(z, j, 0).BackgroundStyle.BackColor = ImpositionHelper.StronaNrArr((GridLabelModule.Step1Order(z, j, 0) - 1) Mod 25 + 1)
+                                GridLabelModule.Step1Labels(z, j, 0).BackgroundStyle.BackColor = ImpositionHelper.PaletteColors((GridLabelModule.Step1Order(z, j, 0) - 1) Mod 25 + 1)
                                 GridLabelModule.Step1Labels(z, GridLabelModule.Step1Labels.GetLength(1) - j - 1, GridLabelModule.SelectedIndex).BackgroundStyle.BackColor = GridLabelModule.Step1Labels(z, j, 0).BackgroundStyle.BackColor
                             End If
                             If j > GridLabelModule.Step1Labels.GetLength(1) / 2 - 1 Then
                                 If GridLabelModule.Step1Labels(z, j, 0).BackgroundStyle.BackColor = Color.White Or GridLabelModule.Step1Labels(z, j, 0).BackgroundStyle.BackColor = Color.White Then
-                                    GridLabelModule.Step1Labels(z, j, 0).BackgroundStyle.BackColor = ImpositionHelper.StronaNrArr((GridLabelModule.Step1Order(z, j, 0) - 1) Mod 25 + 1)
+                                    GridLabelModule.Step1Labels(z, j, 0).BackgroundStyle.BackColor = ImpositionHelper.PaletteColors((GridLabelModule.Step1Order(z, j, 0) - 1) Mod 25 + 1)
                                     GridLabelModule.Step1Labels(z, GridLabelModule.Step1Labels.GetLength(1) - 1 - j, GridLabelModule.SelectedIndex).BackgroundStyle.BackColor = GridLabelModule.Step1Labels(z, j, 0).BackgroundStyle.BackColor
                                 End If
                             End If

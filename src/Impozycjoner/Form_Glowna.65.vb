@@ -226,7 +226,7 @@ Partial Public Class Form_Glowna
 
 #End Region
 
-    Private Sub EqualizeSkladkaColumnWidths(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EqualizeSkladkaColumnWidths(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DataGridView_Skladka_M.SizeChanged
         ' Only the SignatureSize / 2 columns starting at index 5 are evened out. With
         ' SignatureSize 8, those are columns 5 to 8.
         If DataGridView_Skladka_M.Columns.Count > PrintLayout.SheetLayout.SignatureSize / 2 Then
@@ -257,7 +257,7 @@ Partial Public Class Form_Glowna
     End Sub
 
 
-    Private Sub ResizeSplitters(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ResizeSplitters(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
 
 
         ' The width guard keeps the halving from producing a tiny or negative splitter distance. A

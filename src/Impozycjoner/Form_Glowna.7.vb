@@ -5,6 +5,9 @@ Imports DevComponents.DotNetBar
 Namespace Impozycjoner
 Partial Public Class Form_Glowna
     Inherits Office2007RibbonForm
+    ' Column keys of DataGridView_Skladka_M, as SheetLayout.BuildGridColumns names them.
+    Private ReadOnly COLUMN_CHB_SET As String = Resources2.StringTable.LookupText(106292)
+    Private ReadOnly COLUMN_PATH As String = Resources2.StringTable.LookupText(56644)
 
 #Region "InternalFields"
 #End Region
@@ -35,10 +38,10 @@ Partial Public Class Form_Glowna
         If DataGridView_Skladka_M.EndEdit = True Then
             ' Only a change between the checkbox and SheetLayout.IsEnabled triggers recolouring
             ' and file updates.
-            If PrintLayout.SheetLayout.IsEnabled <> DataGridView_Skladka_M.Item(DataGridView_Skladka_M.COLUMN_CHB_SET, tn_wiersz).Value Then
-                If DataGridView_Skladka_M.Item(DataGridView_Skladka_M.COLUMN_CHB_SET, tn_wiersz).Value = False Then
-                    DataGridView_Skladka_M.Item(DataGridView_Skladka_M.COLUMN_CHB_SET, tn_wiersz).Style.BackColor = Color.Red
-                    DataGridView_Skladka_M.Item(DataGridView_Skladka_M.COLUMN_CHB_SET, tn_wiersz).Style.SelectionBackColor = Color.Red
+            If PrintLayout.SheetLayout.IsEnabled <> DataGridView_Skladka_M.Item(COLUMN_CHB_SET, tn_wiersz).Value Then
+                If DataGridView_Skladka_M.Item(COLUMN_CHB_SET, tn_wiersz).Value = False Then
+                    DataGridView_Skladka_M.Item(COLUMN_CHB_SET, tn_wiersz).Style.BackColor = Color.Red
+                    DataGridView_Skladka_M.Item(COLUMN_CHB_SET, tn_wiersz).Style.SelectionBackColor = Color.Red
                     ' Slot columns start at index 5 (l + 4), and there are SignatureSize / 2 of
                     ' them. For example, 16 gives columns 5 to 12. CInt rounds halves to even, so
                     ' 5 gives 2 columns.
@@ -49,21 +52,21 @@ Partial Public Class Form_Glowna
                             Me.DGW_ListaPlikowM.Item(9, CInt(DataGridView_Skladka_M.Item(l + 4, tn_wiersz).Value - 1)).Value = Resources2.StringTable.LookupText(56794)
                         End If
                     Next
-                    PrintLayout.SheetLayout.IsEnabled = DataGridView_Skladka_M.Item(DataGridView_Skladka_M.COLUMN_CHB_SET, tn_wiersz).Value
+                    PrintLayout.SheetLayout.IsEnabled = DataGridView_Skladka_M.Item(COLUMN_CHB_SET, tn_wiersz).Value
                 End If
-                If DataGridView_Skladka_M.Item(DataGridView_Skladka_M.COLUMN_CHB_SET, tn_wiersz).Value = True Then
+                If DataGridView_Skladka_M.Item(COLUMN_CHB_SET, tn_wiersz).Value = True Then
 
 
                     ' InStr returns 0 when ResourceStringAN does not appear in the path,
                     ' case-insensitively. Such rows are white, and rows containing it are light
                     ' gray.
-                    If InStr(DataGridView_Skladka_M.Item(DataGridView_Skladka_M.COLUMN_PATH, tn_wiersz).Value, Messages.ResourceStringAN, CompareMethod.Text) = 0 Then
+                    If InStr(DataGridView_Skladka_M.Item(COLUMN_PATH, tn_wiersz).Value, Messages.ResourceStringAN, CompareMethod.Text) = 0 Then
 
-                        DataGridView_Skladka_M.Item(DataGridView_Skladka_M.COLUMN_CHB_SET, tn_wiersz).Style.BackColor = Color.White
-                        DataGridView_Skladka_M.Item(DataGridView_Skladka_M.COLUMN_CHB_SET, tn_wiersz).Style.SelectionBackColor = Color.Black
+                        DataGridView_Skladka_M.Item(COLUMN_CHB_SET, tn_wiersz).Style.BackColor = Color.White
+                        DataGridView_Skladka_M.Item(COLUMN_CHB_SET, tn_wiersz).Style.SelectionBackColor = Color.Black
                     Else
-                        DataGridView_Skladka_M.Item(DataGridView_Skladka_M.COLUMN_CHB_SET, tn_wiersz).Style.BackColor = Color.LightGray
-                        DataGridView_Skladka_M.Item(DataGridView_Skladka_M.COLUMN_CHB_SET, tn_wiersz).Style.SelectionBackColor = Color.Black
+                        DataGridView_Skladka_M.Item(COLUMN_CHB_SET, tn_wiersz).Style.BackColor = Color.LightGray
+                        DataGridView_Skladka_M.Item(COLUMN_CHB_SET, tn_wiersz).Style.SelectionBackColor = Color.Black
 
                     End If
 
@@ -74,7 +77,7 @@ Partial Public Class Form_Glowna
                             Me.DGW_ListaPlikowM.Item(9, CInt(DataGridView_Skladka_M.Item(l + 4, tn_wiersz).Value - 1)).Value = Resources2.StringTable.LookupText(17214)
                         End If
                     Next
-                    PrintLayout.SheetLayout.IsEnabled = DataGridView_Skladka_M.Item(DataGridView_Skladka_M.COLUMN_CHB_SET, tn_wiersz).Value
+                    PrintLayout.SheetLayout.IsEnabled = DataGridView_Skladka_M.Item(COLUMN_CHB_SET, tn_wiersz).Value
                 End If
                 PrzenumerujM()
                 'Jeśli włączona jest automatyczna aktualizacja 
@@ -84,7 +87,7 @@ Partial Public Class Form_Glowna
                 ' is checked. With zero rows the loop does not run and the button keeps its
                 ' previous state.
                 For wiersz = 0 To DataGridView_Skladka_M.RowCount - 1
-                    If DataGridView_Skladka_M.Item(DataGridView_Skladka_M.COLUMN_CHB_SET, wiersz).Value = True Then
+                    If DataGridView_Skladka_M.Item(COLUMN_CHB_SET, wiersz).Value = True Then
                         ButtonX3_WykonajImpozycje_M.Enabled = True
                         Exit For
                     Else
@@ -105,7 +108,7 @@ Partial Public Class Form_Glowna
         End If
     End Sub
 
-    Private Sub HandleFormClosing(ByVal e As System.Object, ByVal i As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub HandleFormClosing(ByVal e As System.Object, ByVal i As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         'task 405
         If powodzenie = False Then
             ' Shown after a failed run, followed by opening the application folder and BasePath in
@@ -118,7 +121,7 @@ Partial Public Class Form_Glowna
         My.Settings.Save()
     End Sub
 
-    Private Sub HandleKeyPress(ByVal e As System.Object, ByVal i As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub HandleKeyPress(ByVal e As System.Object, ByVal i As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim strVkod As Integer
         'Linijki
         'znaczniki
@@ -128,14 +131,14 @@ Partial Public Class Form_Glowna
             ' The dialog's sb_ flag is copied to the button after it closes, the layout is
             ' recalculated, and focus returns to tabela.
             SettingsExport.SettingsFileWriter.ShowFormDialog(Znaczniki_Netto, Me)
-            Me.ButtonX_ZnacznikiNetto.Checked = Znaczniki_Netto.sb_NETTO
+            Me.ButtonX_ZnacznikiNetto.Checked = Znaczniki_Netto.sb_NETTO.Value
             SettingsExport.SettingsFileWriter.RecalculateLayout()
             tabela.Focus()
         End If
         'Znaczniki brutto
         If strVkod = 66 Or strVkod = 98 Then 'Litera B brutto
             SettingsExport.SettingsFileWriter.ShowFormDialog(Znaczniki_Brutto, Me)
-            Me.ButtonX_ZnacznikiBrutto.Checked = Znaczniki_Brutto.sb_BRUTTO
+            Me.ButtonX_ZnacznikiBrutto.Checked = Znaczniki_Brutto.sb_BRUTTO.Value
             SettingsExport.SettingsFileWriter.RecalculateLayout()
             tabela.Focus()
         End If
@@ -170,7 +173,7 @@ Partial Public Class Form_Glowna
         'Wycinka 
         If strVkod = 87 Or strVkod = 119 Then 'Litera W przelicz
             SettingsExport.SettingsFileWriter.ShowFormDialog(Znaczniki_Wycinka, Me)
-            Me.ButtonX_ZnacznikiWycinka.Checked = Znaczniki_Wycinka.sb_WYCINKA
+            Me.ButtonX_ZnacznikiWycinka.Checked = Znaczniki_Wycinka.sb_WYCINKA.Value
             SettingsExport.SettingsFileWriter.RecalculateLayout()
             tabela.Focus()
         End If
@@ -180,7 +183,7 @@ Partial Public Class Form_Glowna
             ' do not recalculate the layout.
             If ButtonX_ZnacznikiWycinarek.Enabled = True And ButtonX_ZnacznikiWycinarek.Visible = True Then
                 SettingsExport.SettingsFileWriter.ShowFormDialog(Znaczniki_UCHIDA, Me)
-                Me.ButtonX_ZnacznikiWycinarek.Checked = Znaczniki_UCHIDA.sb_UCHIDA
+                Me.ButtonX_ZnacznikiWycinarek.Checked = Znaczniki_UCHIDA.sb_UCHIDA.Value
                 tabela.Focus()
             End If
         End If

@@ -62,6 +62,16 @@ Partial Public Class Form_Glowna
 
     End Sub
 
+    ' The licence step of the constructor: no licence is held until OnMainFormLoad asks the
+    ' licence manager.
+    Private Sub Lic()
+        _licenseType = ""
+    End Sub
+
+    ' Double-click on a free cell label of the layout grid (wired in GridLabelModule.4.vb).
+    Friend Sub Wolny_etykieta_Click(ByVal sender As Object, ByVal e As EventArgs)
+    End Sub
+
     Private Sub HandleDragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Me.DragDrop
         Dim files As String() = CType(e.Data.GetData("FileDrop", True), String())
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor

@@ -264,17 +264,17 @@ Namespace Impozycjoner
         Friend WithEvents dataGridViewColumn14 As System.Windows.Forms.DataGridViewTextBoxColumn
         Friend WithEvents dataGridViewColumn15 As System.Windows.Forms.DataGridViewTextBoxColumn
         Friend WithEvents buttonItemMenuArkusze As DevComponents.DotNetBar.ButtonItem
-        Friend WithEvents buttonItemUsunNieaktywne As DevComponents.DotNetBar.ButtonItem
-        Friend WithEvents buttonItemWlasnyRozmiarUzytka As DevComponents.DotNetBar.ButtonItem
+        Friend WithEvents Button_UsunNieaktywne As DevComponents.DotNetBar.ButtonItem
+        Friend WithEvents btn_WlasnyRozmiarUzytka As DevComponents.DotNetBar.ButtonItem
         ''' <summary>
         ''' Declared as a plain DataGridView, not a DataGridViewX. It therefore cannot be held in
         ''' tabela, whose type is DataGridViewX. DataGridViewX derives from DataGridView, so only
         ''' the opposite assignment is a widening one.
         ''' </summary>
-        Friend WithEvents dataGridViewArkusze As System.Windows.Forms.DataGridView
-        Friend WithEvents columnUsagesUpDown As System.Windows.Forms.NumericUpDown
-        Friend WithEvents buttonItemZapiszUstawieniaJako As DevComponents.DotNetBar.ButtonItem
-        Friend WithEvents buttonItemDodatkowe As DevComponents.DotNetBar.ButtonItem
+        Friend WithEvents DGW_Arkusze As System.Windows.Forms.DataGridView
+        Friend WithEvents NUD_UzytkiKolumny As System.Windows.Forms.NumericUpDown
+        Friend WithEvents ButtonItem_ZapiszUstawieniaJako As DevComponents.DotNetBar.ButtonItem
+        Friend WithEvents btn_Dodatkowe As DevComponents.DotNetBar.ButtonItem
         Friend WithEvents buttonItem7 As DevComponents.DotNetBar.ButtonItem
         Friend WithEvents buttonItem8 As DevComponents.DotNetBar.ButtonItem
         Friend WithEvents buttonItem16 As DevComponents.DotNetBar.ButtonItem
@@ -283,7 +283,7 @@ Namespace Impozycjoner
         Friend WithEvents buttonItem19 As DevComponents.DotNetBar.ButtonItem
         Friend WithEvents buttonItem20 As DevComponents.DotNetBar.ButtonItem
         Friend WithEvents buttonItem21 As DevComponents.DotNetBar.ButtonItem
-        Friend WithEvents buttonItemStartNakladacz As DevComponents.DotNetBar.ButtonItem
+        Friend WithEvents btn_StartNakladacz As DevComponents.DotNetBar.ButtonItem
         Friend WithEvents buttonItem25 As DevComponents.DotNetBar.ButtonItem
         Friend WithEvents buttonItem26 As DevComponents.DotNetBar.ButtonItem
         Friend WithEvents buttonItem27 As DevComponents.DotNetBar.ButtonItem

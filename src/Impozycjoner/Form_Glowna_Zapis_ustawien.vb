@@ -192,7 +192,7 @@ Partial Public Class Form_Glowna
             For u = 0 To 1
                 For i = 1 To Me.NUD_UzytkiKolumny.Value
                     For j = 1 To Me.NUD_UzytkiWiersze.Value
-                        objSW.WriteLine(ImpositionHelper.Puste_uzytki(i, j, u).ToString(CultureInfo.InvariantCulture))
+                        objSW.WriteLine(ImpositionHelper.moznaDzielicRownosc(i, j, u).ToString(CultureInfo.InvariantCulture))
                     Next j
                 Next i
             Next u

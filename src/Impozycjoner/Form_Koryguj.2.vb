@@ -11,16 +11,16 @@ Partial Public Class Form_Koryguj
     Friend WithEvents sb_ZakresPlik As DevComponents.DotNetBar.Controls.SwitchButton
     Friend WithEvents GroupPanel1 As DevComponents.DotNetBar.Controls.GroupPanel
 
-    Private Sub OnCloseButtonClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCloseButtonClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonX_Anuluj.Click
 
         PdfDocumentPrev.Close()
     End Sub
-    Private Sub OnFormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub HandleFormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
         PdfDocumentPrev.Close()
     End Sub
 
-    Private Sub OnFormLoad(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnFormLoad(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
         ' The viewer stays hidden until the page is opened and marked.
         Viewer.Visible = False

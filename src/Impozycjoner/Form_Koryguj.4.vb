@@ -28,7 +28,7 @@ Partial Public Class Form_Koryguj
 
         ' Unless lic_rodzaj contains one of these substrings, nothing is written and CanClose
         ' keeps its previous value.
-        If InStr(Form_Glowna.lic_rodzaj, "Representation") > 0 Or InStr(Form_Glowna.lic_rodzaj, "MASTER") > 0 Then
+        If InStr(Form_Glowna._licenseType, "Representation") > 0 Or InStr(Form_Glowna._licenseType, "MASTER") > 0 Then
             Ostrzezenie_Symetrycznie.ShowDialog()
             If Ostrzezenie_Symetrycznie.DialogResult = Windows.Forms.DialogResult.OK Then
 

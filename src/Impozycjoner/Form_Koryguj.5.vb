@@ -42,7 +42,7 @@ Partial Public Class Form_Koryguj
         i = 0
         ' The dialog and every change run only when lic_rodzaj contains one of these two texts.
         ' Otherwise CanClose is left as it was.
-        If InStr(Form_Glowna.lic_rodzaj, "Pełna") > 0 Or InStr(Form_Glowna.lic_rodzaj, "Demonstracyjna") > 0 Then
+        If InStr(Form_Glowna._licenseType, "Pełna") > 0 Or InStr(Form_Glowna._licenseType, "Demonstracyjna") > 0 Then
             Ostrzezenie_Symetrycznie.ShowDialog()
             If Ostrzezenie_Symetrycznie.DialogResult = Windows.Forms.DialogResult.OK Then
                 ' Without symmetry, every size-matching row of the file gets the same crops,

@@ -27,8 +27,8 @@ Partial Public Class Form_Koryguj
                     ImpositionHelper.ShiftB = Math.Round(ImpositionHelper.ImageHeightMm * 0.35278, 5)
                     ' Net sizes are rounded to 1 decimal in the grid. Image sizes and margins are
                     ' written unrounded.
-                    Form_Glowna.tabela.Item(3, Form_Glowna.tabela.CurrentRow.Index).Value = Math.Round(ImpositionHelper.NetWidthMm, 1) 'netto h
-                    Form_Glowna.tabela.Item(4, Form_Glowna.tabela.CurrentRow.Index).Value = Math.Round(ImpositionHelper.NetHeightMm, 1) 'netto v
+                    Form_Glowna.tabela.Item(3, Form_Glowna.tabela.CurrentRow.Index).Value = Math.Round(ImpositionHelper.TrimWidthMm, 1) 'netto h
+                    Form_Glowna.tabela.Item(4, Form_Glowna.tabela.CurrentRow.Index).Value = Math.Round(ImpositionHelper.TrimHeightMm, 1) 'netto v
                     Form_Glowna.tabela.Item(7, Form_Glowna.tabela.CurrentRow.Index).Value = ImpositionHelper.ImageWidthMm  'Nowe dla obsluga list
                     Form_Glowna.tabela.Item(8, Form_Glowna.tabela.CurrentRow.Index).Value = ImpositionHelper.ImageHeightMm  'Nowe dla obsluga list
                     Form_Glowna.tabela.Item(10, Form_Glowna.tabela.CurrentRow.Index).Value = ImpositionHelper.PrintMarginLeft  'Nowe dla obsluga list
@@ -38,8 +38,8 @@ Partial Public Class Form_Koryguj
                     ' size, image size and the two print margins are all written crossed over.
                     ImpositionHelper.ShiftB = Math.Round(ImpositionHelper.ImageWidthMm * 0.35278, 5)
                     ImpositionHelper.ShiftA = Math.Round(ImpositionHelper.ImageHeightMm * 0.35278, 5)
-                    Form_Glowna.tabela.Item(3, Form_Glowna.tabela.CurrentRow.Index).Value = Math.Round(ImpositionHelper.NetHeightMm, 1) 'netto h
-                    Form_Glowna.tabela.Item(4, Form_Glowna.tabela.CurrentRow.Index).Value = Math.Round(ImpositionHelper.NetWidthMm, 1) 'netto v
+                    Form_Glowna.tabela.Item(3, Form_Glowna.tabela.CurrentRow.Index).Value = Math.Round(ImpositionHelper.TrimHeightMm, 1) 'netto h
+                    Form_Glowna.tabela.Item(4, Form_Glowna.tabela.CurrentRow.Index).Value = Math.Round(ImpositionHelper.TrimWidthMm, 1) 'netto v
                     Form_Glowna.tabela.Item(7, Form_Glowna.tabela.CurrentRow.Index).Value = ImpositionHelper.ImageHeightMm 'Nowe dla obsluga list
                     Form_Glowna.tabela.Item(8, Form_Glowna.tabela.CurrentRow.Index).Value = ImpositionHelper.ImageWidthMm 'Nowe dla obsluga list
                     Form_Glowna.tabela.Item(10, Form_Glowna.tabela.CurrentRow.Index).Value = ImpositionHelper.PrintMarginRight 'Nowe dla obsluga list

@@ -169,7 +169,7 @@ Partial Public Class Form_Opcje
         End If
     End Sub
 
-    Private Sub InitializeColors(ByVal e As Object, ByVal i As EventArgs)
+    Private Sub InitializeColors(ByVal e As Object, ByVal i As EventArgs) Handles Me.Load
         SettingsFileWriter.ApplyTheme(Me)
         SettingsFileWriter.LoadFormOptions(SettingsFileWriter.BasePath & "opcje.txt")
 

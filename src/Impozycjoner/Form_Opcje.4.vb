@@ -2,7 +2,7 @@ Namespace Impozycjoner
 Partial Public Class Form_Opcje
     Inherits DevComponents.DotNetBar.Office2007Form
 
-    Private Sub InitResolutionControls(sender As Object, e As EventArgs)
+    Private Sub InitResolutionControls(sender As Object, e As EventArgs) Handles Me.Shown
         ' Needs at least one plate row, because row 0 is selected unconditionally.
         DGWX_RozmiaryPlyt.Rows(0).Selected = True
 
@@ -12,7 +12,7 @@ Partial Public Class Form_Opcje
         If II_Rozdzielczosc.Visible = True Then II_Rozdzielczosc.Focus()
     End Sub
 
-    Private Sub ConfirmReplacePlates(sender As Object, e As EventArgs)
+    Private Sub ConfirmReplacePlates(sender As Object, e As EventArgs) Handles ButtonX_PrzywrocPlyty.Click
         ' Plates are replaced only when the dialog returns 1, the first ("yes") button. The config
         ' is written before the plate sizes are reloaded.
         If SettingsExport.SettingsFileWriter.ShowMessageDialog(Messages.txtDefnicje_plyt_zastapione + Resources2.StringTable.LookupText(17058) + Messages.txtKontynuowac, Messages.txtOstrzezenie, Messages.txtTak, Messages.txtNie, "", "?"c) = 1 Then
@@ -113,7 +113,7 @@ Partial Public Class Form_Opcje
         End If
     End Sub
 
-    Private Sub AddPaperDefinition(sender As Object, e As EventArgs)
+    Private Sub AddPaperDefinition(sender As Object, e As EventArgs) Handles ButtonX_DodajPapier.Click
         'Formularz dodawania nowych mozliwosci (rozmiar arkusza)
         Form_DodajPapier.TB_Nazwa.Text = ""
         Form_DodajPapier.II_WymiarDluzszy.Value = 100
@@ -127,7 +127,7 @@ Partial Public Class Form_Opcje
         Form_DodajPapier.ShowDialog()
     End Sub
 
-    Private Sub EditPaperDefinition(sender As Object, e As EventArgs)
+    Private Sub EditPaperDefinition(sender As Object, e As EventArgs) Handles ButtonX_EdytujPapiery.Click
         ' Needs a current cell in the grid. Columns 0 to 4 are name, longer side, shorter side,
         ' offset and digital.
         Form_DodajPapier.TB_Nazwa.Text = CStr(DGWX_RozmiaryPapierow.Item(0, DGWX_RozmiaryPapierow.CurrentCell.RowIndex).Value)
@@ -140,12 +140,12 @@ Partial Public Class Form_Opcje
         Form_DodajPapier.ShowDialog()
     End Sub
 
-    Private Sub DeletePaperDefinition(sender As Object, e As EventArgs)
+    Private Sub DeletePaperDefinition(sender As Object, e As EventArgs) Handles ButtonX_UsunPapiery.Click
         ' Removes the row under the current cell straight away, without asking.
         DGWX_RozmiaryPapierow.Rows.RemoveAt(DGWX_RozmiaryPapierow.CurrentCell.RowIndex)
     End Sub
 
-    Private Sub EditPlateDefinition(sender As Object, e As EventArgs)
+    Private Sub EditPlateDefinition(sender As Object, e As EventArgs) Handles ButtonX_EdytujPlyty.Click
         ' Plate columns 0 to 4 are name, longer side, shorter side, punch and gripper.
         Form_DodajPlyte.TB_Nazwa.Text = CStr(DGWX_RozmiaryPlyt.Item(0, DGWX_RozmiaryPlyt.CurrentCell.RowIndex).Value)
         Form_DodajPlyte.II_WymiarDluzszy.Value = CInt(DGWX_RozmiaryPlyt.Item(1, DGWX_RozmiaryPlyt.CurrentCell.RowIndex).Value)
@@ -157,11 +157,11 @@ Partial Public Class Form_Opcje
         Form_DodajPlyte.ShowDialog()
     End Sub
 
-    Private Sub DeletePlateDefinition(sender As Object, e As EventArgs)
+    Private Sub DeletePlateDefinition(sender As Object, e As EventArgs) Handles ButtonX_UsunPlyty.Click
         DGWX_RozmiaryPlyt.Rows.RemoveAt(DGWX_RozmiaryPlyt.CurrentCell.RowIndex)
     End Sub
 
-    Private Sub AddPlateDefinition(sender As Object, e As EventArgs)
+    Private Sub AddPlateDefinition(sender As Object, e As EventArgs) Handles ButtonX_DodajPlyte.Click
         Form_DodajPlyte.TB_Nazwa.Text = ""
         Form_DodajPlyte.II_WymiarDluzszy.Value = 100
         Form_DodajPlyte.II_WymiarKrotszy.Value = 100
@@ -173,12 +173,12 @@ Partial Public Class Form_Opcje
         Form_DodajPlyte.ShowDialog()
     End Sub
 
-    Private Sub UpdateResolutionInputVisibility(sender As Object, e As EventArgs)
+    Private Sub UpdateResolutionInputVisibility(sender As Object, e As EventArgs) Handles SB_RozdzielczoscWPliku.ValueChanged
         II_Rozdzielczosc.Visible = SB_RozdzielczoscWPliku.Value
         If II_Rozdzielczosc.Visible = True Then II_Rozdzielczosc.Focus()
     End Sub
 
-    Private Sub UpdateAutoResolutionVisibility(sender As Object, e As EventArgs)
+    Private Sub UpdateAutoResolutionVisibility(sender As Object, e As EventArgs) Handles SB_ObliczAutomatycznie.ValueChanged
         GP_Rozdzielczosc.Visible = SB_ObliczAutomatycznie.Value
     End Sub
 
@@ -204,24 +204,24 @@ Partial Public Class Form_Opcje
         Form_DomyslnaKolejnoscNiepelnych.ShowDialog()
     End Sub
 
-    Private Sub CloseForm(sender As Object, e As EventArgs)
+    Private Sub CloseForm(sender As Object, e As EventArgs) Handles btn_Anuluj.Click
         Me.Close()
     End Sub
 
-    Private Sub OnCutMarkWizardChanged(sender As Object, e As EventArgs)
+    Private Sub OnCutMarkWizardChanged(sender As Object, e As EventArgs) Handles ZnacznikiCieciaGrubosc.ValueChanged
         ' Redraws only while the cut-mark switch is on, as well as in CTP single cut mode.
         If SettingsExport.SettingsFileWriter.CurrentOpenMode = "IMPOZYCJA_CTP" And Imposition.ImpositionHelper.SingleCutMode = True And SB_KreatorDodajZnacznikiCiecia.Value = True Then
             Form_Glowna.rysuj_ctp()
         End If
     End Sub
 
-    Private Sub OnCutMarkWizardShown(sender As Object, e As EventArgs)
+    Private Sub OnCutMarkWizardShown(sender As Object, e As EventArgs) Handles ZnacznikiCieciaOdleglosc.ValueChanged
         If SettingsExport.SettingsFileWriter.CurrentOpenMode = "IMPOZYCJA_CTP" And Imposition.ImpositionHelper.SingleCutMode = True And SB_KreatorDodajZnacznikiCiecia.Value = True Then
             Form_Glowna.rysuj_ctp()
         End If
     End Sub
 
-    Private Sub ToggleExecuteImpositionButtons(sender As Object, e As EventArgs)
+    Private Sub ToggleExecuteImpositionButtons(sender As Object, e As EventArgs) Handles SB_Ukryj.ValueChanged
         ' Both run buttons are always hidden or shown together.
         If SB_Ukryj.Value = True Then
             Form_Glowna.ButtonX3_WykonajImpozycje_I.Visible = False

@@ -150,7 +150,7 @@ Partial Public Class Form_PasekWykonaj
                         ' przepisuję orginalne wartości marginesów (dzięki temu nie ma niespodzianek...)
                         My.Settings.MarginesLewy = SettingsExport.SettingsFileWriter.GlowRadius
                         My.Settings.MarginesPrawy = SettingsExport.SettingsFileWriter.ShadowOffset
-                        My.Settings.MarginesGorny = SettingsExport.SettingsFileWriter.TopMarginOdd
+                        My.Settings.MarginesGorny = SettingsExport.SettingsFileWriter.OddPageTopMargin
                         My.Settings.MarginesDolny = SettingsExport.SettingsFileWriter.CornerRadius
 
                     End If
@@ -166,7 +166,7 @@ Partial Public Class Form_PasekWykonaj
                         ' My.Settings until they are restored after the loop.
                         My.Settings.MarginesPrawy = SettingsExport.SettingsFileWriter.TimeoutSeconds
                         My.Settings.MarginesLewy = SettingsExport.SettingsFileWriter.DelaySeconds
-                        My.Settings.MarginesGorny = SettingsExport.SettingsFileWriter.TopMarginEven
+                        My.Settings.MarginesGorny = SettingsExport.SettingsFileWriter.EvenPageTopMargin
                         My.Settings.MarginesDolny = SettingsExport.SettingsFileWriter.EasingFactor
                     End If
                 End If
@@ -645,7 +645,7 @@ Partial Public Class Form_PasekWykonaj
                                             File.Delete(IO.Path.GetDirectoryName(Imposition.ImpositionHelper.ProgressMessage) & "\IDS.PDF")
                                         End If
 
-                                        Imposition.ImpositionHelper.SummaryFileNames(Imposition.ImpositionHelper.CutColumnCount + 1) = Imposition.ImpositionHelper.CurrentTemplateName
+                                        Imposition.ImpositionHelper.natemat(Imposition.ImpositionHelper.CutColumnCount + 1) = Imposition.ImpositionHelper.CurrentTemplateName
 
                                     End If
                                 End If

@@ -208,7 +208,7 @@ Partial Public Class Form_PasekWykonaj
 
         ' The index is SelectedIndex + 1, so the template tables are 1-based. And evaluates both
         ' sides, so the back-page lookup also runs on odd pages.
-        If ((strona Mod 2) = 0) And ImpositionHelper.TemplateHasBackPage(Form_Glowna.CB_template_I.SelectedIndex + 1) Then
+        If ((strona Mod 2) = 0) And ImpositionHelper.TemplateEnabledFlags(Form_Glowna.CB_template_I.SelectedIndex + 1) Then
             Dim ImportedPage_1 As ceTe.DynamicPDF.Merger.ImportedPageContents
             Dim ImportedPageArea_1 As ceTe.DynamicPDF.Merger.ImportedPageArea
 
@@ -280,7 +280,7 @@ Partial Public Class Form_PasekWykonaj
             ' sheet gives a negative offset.
             Dim x As Single = (CSng(SettingsFileWriter.ThresholdY * 2.83464) - CDbl(ImpositionHelper.TemplateNotesB(Form_Glowna.CB_template_cyfra.SelectedIndex + 1))) / 2
             ' The vertical offset follows the same rule, using ThresholdX and TemplateHeights.
-            Dim y As Single = (CSng(SettingsFileWriter.ThresholdX * 2.83464) - CDbl(ImpositionHelper.TemplateHeights(Form_Glowna.CB_template_cyfra.SelectedIndex + 1))) / 2
+            Dim y As Single = (CSng(SettingsFileWriter.ThresholdX * 2.83464) - CDbl(ImpositionHelper.TemplateNotesC(Form_Glowna.CB_template_cyfra.SelectedIndex + 1))) / 2
 
             ImportedPageArea_1 = New ceTe.DynamicPDF.Merger.ImportedPageArea(
                     ImportedPage_1,
@@ -301,7 +301,7 @@ Partial Public Class Form_PasekWykonaj
                    ImpositionHelper.TemplateNotesA(Form_Glowna.CB_template_cyfra.SelectedIndex + 1), 1)
 
             Dim x As Single = (CSng(SettingsFileWriter.ThresholdY * 2.83464) - CDbl(ImpositionHelper.TemplateNotesB(Form_Glowna.CB_template_cyfra.SelectedIndex + 1))) / 2
-            Dim y As Single = (CSng(SettingsFileWriter.ThresholdX * 2.83464) - CDbl(ImpositionHelper.TemplateHeights(Form_Glowna.CB_template_cyfra.SelectedIndex + 1))) / 2
+            Dim y As Single = (CSng(SettingsFileWriter.ThresholdX * 2.83464) - CDbl(ImpositionHelper.TemplateNotesC(Form_Glowna.CB_template_cyfra.SelectedIndex + 1))) / 2
 
 
             ImportedPageArea_1 = New ceTe.DynamicPDF.Merger.ImportedPageArea(
@@ -322,7 +322,7 @@ Partial Public Class Form_PasekWykonaj
                    ImpositionHelper.TemplateNotesA(Form_Glowna.CB_template_cyfra.SelectedIndex + 1), 1)
 
             Dim x As Single = (CSng(SettingsFileWriter.ThresholdY * 2.83464) - CDbl(ImpositionHelper.TemplateNotesB(Form_Glowna.CB_template_cyfra.SelectedIndex + 1))) / 2
-            Dim y As Single = (CSng(SettingsFileWriter.ThresholdX * 2.83464) - CDbl(ImpositionHelper.TemplateHeights(Form_Glowna.CB_template_cyfra.SelectedIndex + 1))) / 2
+            Dim y As Single = (CSng(SettingsFileWriter.ThresholdX * 2.83464) - CDbl(ImpositionHelper.TemplateNotesC(Form_Glowna.CB_template_cyfra.SelectedIndex + 1))) / 2
 
             ImportedPageArea_1 = New ceTe.DynamicPDF.Merger.ImportedPageArea(
                     ImportedPage_1,

@@ -318,7 +318,7 @@ Partial Public Class Form_PasekWykonaj
                         ' edge, column). An odd edge index is the left or top side of a page; an
                         ' even index is the right or bottom side.
                         NettoX += ImpositionHelper.GridOffsetsX(gd * 2 - 1, pd)
-                        NettoY += ImpositionHelper.wys_netto(pd * 2 - 1, gd)
+                        NettoY += ImpositionHelper.GridOffsetsY(pd * 2 - 1, gd)
 
                         ' Each corner arm is stroked twice on the same path: first in FrameColor
                         ' at double thickness, then in the mark colour at normal thickness. Keep
@@ -336,7 +336,7 @@ Partial Public Class Form_PasekWykonaj
                         NettoY = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + (pd - 1) * ImpositionHelper.ScaleFactorB + SettingsFileWriter.FadeSpeed
 
                         NettoX -= ImpositionHelper.GridOffsetsX(gd * 2, pd)
-                        NettoY += ImpositionHelper.wys_netto(pd * 2 - 1, gd)
+                        NettoY += ImpositionHelper.GridOffsetsY(pd * 2 - 1, gd)
 
 
                         ImpositionHelper.CurrentPage.Elements.Add(New Line(CSng((NettoX - 2) * 2.83464), CSng(NettoY * 2.83464), CSng(NettoX * 2.83464), CSng(NettoY * 2.83464), CSng(Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value * 2), FrameColor))
@@ -349,7 +349,7 @@ Partial Public Class Form_PasekWykonaj
                         NettoY = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + pd * ImpositionHelper.ScaleFactorB + SettingsFileWriter.FadeSpeed
 
                         NettoX += ImpositionHelper.GridOffsetsX(gd * 2 - 1, pd)
-                        NettoY -= ImpositionHelper.wys_netto(pd * 2, gd)
+                        NettoY -= ImpositionHelper.GridOffsetsY(pd * 2, gd)
 
 
                         ImpositionHelper.CurrentPage.Elements.Add(New Line(CSng(NettoX * 2.83464), CSng(NettoY * 2.83464), CSng((NettoX + 2) * 2.83464), CSng(NettoY * 2.83464), CSng(Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value * 2), FrameColor))
@@ -362,7 +362,7 @@ Partial Public Class Form_PasekWykonaj
                         NettoY = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + pd * ImpositionHelper.ScaleFactorB + SettingsFileWriter.FadeSpeed
 
                         NettoX -= ImpositionHelper.GridOffsetsX(gd * 2, pd)
-                        NettoY -= ImpositionHelper.wys_netto(pd * 2, gd)
+                        NettoY -= ImpositionHelper.GridOffsetsY(pd * 2, gd)
 
                         ImpositionHelper.CurrentPage.Elements.Add(New Line(CSng((NettoX - 2) * 2.83464), CSng(NettoY * 2.83464), CSng(NettoX * 2.83464), CSng(NettoY * 2.83464), CSng(Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value * 2), FrameColor))
                         ImpositionHelper.CurrentPage.Elements.Add(New Line(CSng(NettoX * 2.83464), CSng((NettoY - 2) * 2.83464), CSng(NettoX * 2.83464), CSng(NettoY * 2.83464), CSng(Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value * 2), FrameColor))

@@ -118,7 +118,7 @@ Partial Public Class Form_PasekWykonaj
     ''' <summary>
     ''' Only Escape changes the flag. Other keys are ignored.
     ''' </summary>
-    Private Sub HandleEscapeKeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub HandleEscapeKeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             ImpositionHelper.ShowPreview = True
         End If

@@ -16,7 +16,7 @@ Partial Public Class Form_PasekWykonaj
     ''' result and its folder, deletes .tmp files and closes. Preview returns early at several
     ''' points.
     ''' </summary>
-    Private Sub RunImposition(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RunImposition(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
         Dim p_txt As String
         Dim p_txt2 As String
 
@@ -668,8 +668,8 @@ Partial Public Class Form_PasekWykonaj
                     If PageLayoutValues.CurrentOpenMode = "Break to cut" Then
 
                         If PageLayoutValues.IsLoaded = False And Form_Glowna.RB_TrybOffsetowy.Value = False And Form_Glowna.sb_DodajSummary.Enabled = True And Form_Glowna.sb_DodajSummary.Value = True Then
-                            If ImpositionHelper.ListaPDFdoPolaczenia_Podsumowanie(ImpositionHelper.RowSpacing) <> Nothing Then
-                                Dim pdf_doc2 As New Merger.PdfDocument(ImpositionHelper.ListaPDFdoPolaczenia_Podsumowanie(ImpositionHelper.RowSpacing))
+                            If ImpositionHelper.natemat(ImpositionHelper.RowSpacing) <> Nothing Then
+                                Dim pdf_doc2 As New Merger.PdfDocument(ImpositionHelper.natemat(ImpositionHelper.RowSpacing))
                                 l.Append(pdf_doc2)
                             End If
                         End If
@@ -784,8 +784,8 @@ Partial Public Class Form_PasekWykonaj
                             IO.File.Delete(Path.Combine(IO.Path.GetDirectoryName(ImpositionHelper.PdfVersionText), IO.Path.GetFileName(ImpositionHelper.ButtonNameCache(ImpositionHelper.RowSpacing))))
                         End If
                         If PageLayoutValues.IsLoaded = False And Form_Glowna.RB_TrybOffsetowy.Value = False And Form_Glowna.sb_DodajSummary.Enabled = True And Form_Glowna.sb_DodajSummary.Value = True And PageLayoutValues.CurrentOpenMode = "Break to cut" Then
-                            If IO.File.Exists(ImpositionHelper.ListaPDFdoPolaczenia_Podsumowanie(ImpositionHelper.RowSpacing)) Then
-                                IO.File.Delete(ImpositionHelper.ListaPDFdoPolaczenia_Podsumowanie(ImpositionHelper.RowSpacing))
+                            If IO.File.Exists(ImpositionHelper.natemat(ImpositionHelper.RowSpacing)) Then
+                                IO.File.Delete(ImpositionHelper.natemat(ImpositionHelper.RowSpacing))
                             End If
                         End If
 
@@ -829,17 +829,17 @@ Partial Public Class Form_PasekWykonaj
             If PageLayoutValues.IsLoaded = False And Form_Glowna.RB_TrybOffsetowy.Value = False And Form_Glowna.sb_DodajSummary.Enabled = True And Form_Glowna.sb_DodajSummary.Value = True And PageLayoutValues.CurrentOpenMode = "Break to cut" And ImpositionHelper.ButtonNameCache.Length - 1 = 1 Then
                 ' A single summary file is moved into the source folder in the same way. This runs
                 ' whether or not ChB_UsunAll is set.
-                If ImpositionHelper.ListaPDFdoPolaczenia_Podsumowanie(1) <> Path.Combine(Path.GetDirectoryName(ImpositionHelper.PdfVersionText), Path.GetFileName(ImpositionHelper.ListaPDFdoPolaczenia_Podsumowanie(1))) Then
+                If ImpositionHelper.natemat(1) <> Path.Combine(Path.GetDirectoryName(ImpositionHelper.PdfVersionText), Path.GetFileName(ImpositionHelper.natemat(1))) Then
                     Try
 
                         Do
-                        Loop While Not ImpositionHelper.CanCreateOutputFile(Path.Combine(Path.GetDirectoryName(ImpositionHelper.PdfVersionText), Path.GetFileName(ImpositionHelper.ListaPDFdoPolaczenia_Podsumowanie(1))))
+                        Loop While Not ImpositionHelper.CanCreateOutputFile(Path.Combine(Path.GetDirectoryName(ImpositionHelper.PdfVersionText), Path.GetFileName(ImpositionHelper.natemat(1))))
 
 
-                        If IO.File.Exists(Path.Combine(Path.GetDirectoryName(ImpositionHelper.PdfVersionText), Path.GetFileName(ImpositionHelper.ListaPDFdoPolaczenia_Podsumowanie(1)))) Then
-                            IO.File.Delete(Path.Combine(Path.GetDirectoryName(ImpositionHelper.PdfVersionText), Path.GetFileName(ImpositionHelper.ListaPDFdoPolaczenia_Podsumowanie(1))))
+                        If IO.File.Exists(Path.Combine(Path.GetDirectoryName(ImpositionHelper.PdfVersionText), Path.GetFileName(ImpositionHelper.natemat(1)))) Then
+                            IO.File.Delete(Path.Combine(Path.GetDirectoryName(ImpositionHelper.PdfVersionText), Path.GetFileName(ImpositionHelper.natemat(1))))
                         End If
-                        IO.File.Move(ImpositionHelper.ListaPDFdoPolaczenia_Podsumowanie(1), Path.Combine(Path.GetDirectoryName(ImpositionHelper.PdfVersionText), Path.GetFileName(ImpositionHelper.ListaPDFdoPolaczenia_Podsumowanie(1))))
+                        IO.File.Move(ImpositionHelper.natemat(1), Path.Combine(Path.GetDirectoryName(ImpositionHelper.PdfVersionText), Path.GetFileName(ImpositionHelper.natemat(1))))
 
                     Catch ex As Exception
                     End Try

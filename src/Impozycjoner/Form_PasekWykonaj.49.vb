@@ -64,8 +64,8 @@ Partial Public Class Form_PasekWykonaj
                             ' Gross width is the page width rounded to 0.1 mm plus the left and
                             ' right gaps. A 210.04 mm page with 3 mm gaps gives 210.0 + 3 + 3 =
                             ' 216. SpacingInput serves as the left gap.
-                            SettingsFileWriter.LineSpacing = Math.Round(ImpositionHelper.PageWidthMm, 1) + Form_Glowna.SpacingInput.Value + Form_Glowna.NUD_Sp_i.Value
-                            SettingsFileWriter.CharSpacing = Math.Round(ImpositionHelper.PageHeightMm, 1) + Form_Glowna.NUD_Sg_i.Value + Form_Glowna.NUD_Sd_i.Value
+                            SettingsFileWriter.LineSpacing = Math.Round(ImpositionHelper.TrimWidthMm, 1) + Form_Glowna.SpacingInput.Value + Form_Glowna.NUD_Sp_i.Value
+                            SettingsFileWriter.CharSpacing = Math.Round(ImpositionHelper.TrimHeightMm, 1) + Form_Glowna.NUD_Sg_i.Value + Form_Glowna.NUD_Sd_i.Value
 
                             SettingsFileWriter.MarginLeft = ImpositionHelper.MarkLengthMm
                             SettingsFileWriter.MarginTop = ImpositionHelper.MarkOffsetMm
@@ -95,8 +95,8 @@ Partial Public Class Form_PasekWykonaj
                         End If
 
                     Else
-                        SettingsFileWriter.LineSpacing = Math.Round(ImpositionHelper.PageWidthMm, 1) + Form_Glowna.SpacingInput.Value + Form_Glowna.NUD_Sp_i.Value
-                        SettingsFileWriter.CharSpacing = Math.Round(ImpositionHelper.PageHeightMm, 1) + Form_Glowna.NUD_Sg_i.Value + Form_Glowna.NUD_Sd_i.Value
+                        SettingsFileWriter.LineSpacing = Math.Round(ImpositionHelper.TrimWidthMm, 1) + Form_Glowna.SpacingInput.Value + Form_Glowna.NUD_Sp_i.Value
+                        SettingsFileWriter.CharSpacing = Math.Round(ImpositionHelper.TrimHeightMm, 1) + Form_Glowna.NUD_Sg_i.Value + Form_Glowna.NUD_Sd_i.Value
 
                         SettingsFileWriter.MarginLeft = ImpositionHelper.MarkLengthMm
                         SettingsFileWriter.MarginTop = ImpositionHelper.MarkOffsetMm

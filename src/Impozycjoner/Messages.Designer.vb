@@ -2651,5 +2651,275 @@ Public Class Messages
             Return ResourceManager.GetString("txtZwolnij_plik_iponow", resourceCulture)
         End Get
     End Property
+
+    Public Shared ReadOnly Property txtOK() As String
+        Get
+            Return ResourceManager.GetString("txtOK", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property txtPrzycisk_OK_() As String
+        Get
+            Return ResourceManager.GetString("txtPrzycisk_OK_", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property txtNacisnij_ESC() As String
+        Get
+            Return ResourceManager.GetString("txtNacisnij_ESC", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property txtDodany() As String
+        Get
+            Return ResourceManager.GetString("txtDodany", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property txtZarejestrowany() As String
+        Get
+            Return ResourceManager.GetString("txtZarejestrowany", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property txtSpacja() As String
+        Get
+            Return ResourceManager.GetString("txtSpacja", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property txtSpace() As String
+        Get
+            Return ResourceManager.GetString("txtSpace", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property txtKoniecZdania() As String
+        Get
+            Return ResourceManager.GetString("txtKoniecZdania", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property txtArkuszy() As String
+        Get
+            Return ResourceManager.GetString("txtArkuszy", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property txtTytul() As String
+        Get
+            Return ResourceManager.GetString("txtTytul", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property txtSkladka_M_Lewa_Lewa_Prawa() As String
+        Get
+            Return ResourceManager.GetString("txtSkladka_M_Lewa_Lewa_Prawa", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property txtSkladka_M_Lewa_Prawa_Prawa() As String
+        Get
+            Return ResourceManager.GetString("txtSkladka_M_Lewa_Prawa_Prawa", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property txtSkladka_M_Prawa_Prawa_Lewa() As String
+        Get
+            Return ResourceManager.GetString("txtSkladka_M_Prawa_Prawa_Lewa", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property txtPrzez_pionowy() As String
+        Get
+            Return ResourceManager.GetString("txtPrzez_pionowy", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property txtPrzez_pionowy_w_mm() As String
+        Get
+            Return ResourceManager.GetString("txtPrzez_pionowy_w_mm", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property txtAktualnyRozmiar() As String
+        Get
+            Return ResourceManager.GetString("txtAktualnyRozmiar", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property txtUzytkiem_netto() As String
+        Get
+            Return ResourceManager.GetString("txtUzytkiem_netto", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property txtUzytkiem_brutto() As String
+        Get
+            Return ResourceManager.GetString("txtUzytkiem_brutto", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property txtTintaCyan() As String
+        Get
+            Return ResourceManager.GetString("txtTintaCyan", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property txtTintaMagenta() As String
+        Get
+            Return ResourceManager.GetString("txtTintaMagenta", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property txtTintaZolty() As String
+        Get
+            Return ResourceManager.GetString("txtTintaZolty", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property txtSkoroszyt() As String
+        Get
+            Return ResourceManager.GetString("txtSkoroszyt", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property txtNieGetUntouch() As String
+        Get
+            Return ResourceManager.GetString("txtNieGetUntouch", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property txtNieDoTable() As String
+        Get
+            Return ResourceManager.GetString("txtNieDoTable", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property txtFormatPDMZeszywanyPoZmianie() As String
+        Get
+            Return ResourceManager.GetString("txtFormatPDMZeszywanyPoZmianie", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property txtFormatPDMGrzebietowyPoZmianie() As String
+        Get
+            Return ResourceManager.GetString("txtFormatPDMGrzebietowyPoZmianie", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property txtDrugi_Nacisnij() As String
+        Get
+            Return ResourceManager.GetString("txtDrugi_Nacisnij", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property txtx() As String
+        Get
+            Return ResourceManager.GetString("txtx", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property txtmm() As String
+        Get
+            Return ResourceManager.GetString("txtmm", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property txtWiersz_() As String
+        Get
+            Return ResourceManager.GetString("txtWiersz_", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property txtSkladanka() As String
+        Get
+            Return ResourceManager.GetString("txtSkladanka", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property txtArkuszowa() As String
+        Get
+            Return ResourceManager.GetString("txtArkuszowa", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property txtRozszerzeniePDF() As String
+        Get
+            Return ResourceManager.GetString("txtRozszerzeniePDF", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property txtRozmiar_TrimBoks() As String
+        Get
+            Return ResourceManager.GetString("txtRozmiar_TrimBoks", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property txtKolory_suw001() As String
+        Get
+            Return ResourceManager.GetString("txtKolory_suw001", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property txtIlosc_wierszy() As String
+        Get
+            Return ResourceManager.GetString("txtIlosc_wierszy", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property txtELEMENT() As String
+        Get
+            Return ResourceManager.GetString("txtELEMENT", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property txtArkusz_brutto() As String
+        Get
+            Return ResourceManager.GetString("txtArkusz_brutto", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property send_to_jobMenager_Prinergy_auto() As String
+        Get
+            Return ResourceManager.GetString("send_to_jobMenager_Prinergy_auto", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property send_to_jobMenager_Herkules3_auto() As String
+        Get
+            Return ResourceManager.GetString("send_to_jobMenager_Herkules3_auto", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property Error_() As String
+        Get
+            Return ResourceManager.GetString("Error_", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property Caption_okno() As String
+        Get
+            Return ResourceManager.GetString("Caption_okno", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property txtImpozycja() As String
+        Get
+            Return ResourceManager.GetString("txtImpozycja", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property txtModularny() As String
+        Get
+            Return ResourceManager.GetString("txtModularny", resourceCulture)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property txtNadruk() As String
+        Get
+            Return ResourceManager.GetString("txtNadruk", resourceCulture)
+        End Get
+    End Property
 End Class
 End Namespace

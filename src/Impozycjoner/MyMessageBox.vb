@@ -172,10 +172,10 @@ Partial Public Class MyMessageBox
         ' unpacked build changes them regardless of that flag. InStr returns 0 when the text is
         ' not found and ignores case. If no branch matches, the designer texts stay.
         If Aplikacja_spakowana() = True Then
-            If Form_Glowna.Niezgodnosc_wersji_jezykowych = True Then
+            If Form_Glowna._languageVersionMismatch = True Then
                 If My.Settings.AppLanguage = Resources2.StringTable.LookupText(17644) Then
 
-                    If InStr(Form_Glowna.lic_rodzaj, Resources2.StringTable.LookupText(88878), CompareMethod.Text) = 0 Then
+                    If InStr(Form_Glowna._licenseType, Resources2.StringTable.LookupText(88878), CompareMethod.Text) = 0 Then
                         cationlabel.Text = Resources2.StringTable.LookupText(88886)
                         Label1.Text = Resources2.StringTable.LookupText(89030)
                         Button2.Text = Resources2.StringTable.LookupText(89282)
@@ -186,7 +186,7 @@ Partial Public Class MyMessageBox
                 End If
                 If My.Settings.AppLanguage = Resources2.StringTable.LookupText(17788) Then
 
-                    If InStr(Form_Glowna.lic_rodzaj, Resources2.StringTable.LookupText(88878), CompareMethod.Text) > 0 Or InStr(Form_Glowna.lic_rodzaj, Resources2.StringTable.LookupText(89420), CompareMethod.Text) > 0 Then
+                    If InStr(Form_Glowna._licenseType, Resources2.StringTable.LookupText(88878), CompareMethod.Text) > 0 Or InStr(Form_Glowna._licenseType, Resources2.StringTable.LookupText(89420), CompareMethod.Text) > 0 Then
                         cationlabel.Text = Resources2.StringTable.LookupText(89428)
                         Label1.Text = Resources2.StringTable.LookupText(89560)
                         Button2.Text = Resources2.StringTable.LookupText(89764)
@@ -201,7 +201,7 @@ Partial Public Class MyMessageBox
         If Not (Aplikacja_spakowana()) Then
             If My.Settings.AppLanguage = Resources2.StringTable.LookupText(17644) Then
 
-                If InStr(Form_Glowna.lic_rodzaj, Resources2.StringTable.LookupText(88878), CompareMethod.Text) = 0 Then
+                If InStr(Form_Glowna._licenseType, Resources2.StringTable.LookupText(88878), CompareMethod.Text) = 0 Then
                     cationlabel.Text = Resources2.StringTable.LookupText(89878)
                     Label1.Text = Resources2.StringTable.LookupText(89956)
                     Button2.Text = Resources2.StringTable.LookupText(89282)
@@ -212,7 +212,7 @@ Partial Public Class MyMessageBox
             End If
             If My.Settings.AppLanguage = Resources2.StringTable.LookupText(17788) Then
 
-                If InStr(Form_Glowna.lic_rodzaj, Resources2.StringTable.LookupText(88878), CompareMethod.Text) > 0 Or InStr(Form_Glowna.lic_rodzaj, Resources2.StringTable.LookupText(89420), CompareMethod.Text) > 0 Then
+                If InStr(Form_Glowna._licenseType, Resources2.StringTable.LookupText(88878), CompareMethod.Text) > 0 Or InStr(Form_Glowna._licenseType, Resources2.StringTable.LookupText(89420), CompareMethod.Text) > 0 Then
                     cationlabel.Text = Resources2.StringTable.LookupText(90122)
                     Label1.Text = Resources2.StringTable.LookupText(90180)
                     Button2.Text = Resources2.StringTable.LookupText(89764)

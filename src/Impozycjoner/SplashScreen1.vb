@@ -23,7 +23,7 @@ Public Class SplashScreen1
 
     End Sub
 
-    Private Sub SplashScreen1_Load1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SplashScreen1_Load1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Application.DoEvents()
     End Sub
 

@@ -167,6 +167,17 @@ Partial Module GridLabelModule
         Call RefreshGroupStates()
     End Sub
     ''' <summary>
+    ''' The page tile of page n (its name ends in n) splits as the wizard splits it: mode 1 into
+    ''' the leaf panel, mode 2 into the primary panel.
+    ''' </summary>
+    Sub Label_MouseDoubleclick(ByVal sender As Object, ByVal e As EventArgs)
+        Dim key As String = "x00" & Right(sender.Name, 1)
+        sender.Dispose()
+        If LayoutMode = 1 Then BuildLeafPanel(key)
+        If LayoutMode = 2 Then BuildPrimaryPanel(key)
+    End Sub
+
+    ''' <summary>
     ''' Rebuilds page e starting at level 1. Level1Panels must already exist with index e, which
     ''' BuildRootPanel provides; otherwise indexing it fails on a Nothing array. The level-1 tables
     ''' are not resized here, so their other entries survive. Every table from ColumnPanels down is

@@ -158,6 +158,11 @@ Namespace LabelGridLayout
             AppHosting.MyServices.Forms.Form_Glowna.ContextMenuBar1.SetContextMenuEx(Level4Labels(kolumna, wiersz, strona), AppHosting.MyServices.Forms.Form_Glowna.MenuPK_Impozycjoner)
         End Sub
 
+        ' Labels of CreateGridLabel: the cell is split by BuildCellPanel.
+        Public Sub HandleMouseDoubleClick(ByVal sender As Object, ByVal e As EventArgs)
+            BuildCellPanel(DoubleClickCache.TakeLabelKey(sender))
+        End Sub
+
         '--------------------------------------------------------------------------------------------------------
         Public Sub RecalculateSummaries(ByVal korygujZakres As Boolean)
 

@@ -23,18 +23,18 @@ Partial Module SheetLayout
     Sub ApplyLayoutSettings()
         'kolory etykiet
 
-        LabelColors(1) = Color.Gold
-        LabelColors(2) = Color.Gold
-        LabelColors(3) = Color.SkyBlue
-        LabelColors(4) = Color.SkyBlue
-        LabelColors(5) = Color.YellowGreen
-        LabelColors(6) = Color.YellowGreen
-        LabelColors(7) = Color.OliveDrab
-        LabelColors(8) = Color.OliveDrab
-        LabelColors(9) = Color.SteelBlue
-        LabelColors(10) = Color.SteelBlue
-        LabelColors(11) = Color.Goldenrod
-        LabelColors(12) = Color.Goldenrod
+        PaletteColors(1) = Color.Gold
+        PaletteColors(2) = Color.Gold
+        PaletteColors(3) = Color.SkyBlue
+        PaletteColors(4) = Color.SkyBlue
+        PaletteColors(5) = Color.YellowGreen
+        PaletteColors(6) = Color.YellowGreen
+        PaletteColors(7) = Color.OliveDrab
+        PaletteColors(8) = Color.OliveDrab
+        PaletteColors(9) = Color.SteelBlue
+        PaletteColors(10) = Color.SteelBlue
+        PaletteColors(11) = Color.Goldenrod
+        PaletteColors(12) = Color.Goldenrod
 
         ' A job kind with no matching Case keeps the default palette and leaves DocSubject and
         ' DocKeywords at whatever they held before.
@@ -68,18 +68,18 @@ Partial Module SheetLayout
                 If Form_Glowna.ButtonItem_KlejonaAOA.Checked Then
                     'jeśli klejony arkusz
 
-                    LabelColors(1) = Color.Gold
-                    LabelColors(2) = Color.Gold
-                    LabelColors(3) = Color.Goldenrod
-                    LabelColors(4) = Color.Goldenrod
-                    LabelColors(5) = Color.SkyBlue
-                    LabelColors(6) = Color.SkyBlue
-                    LabelColors(7) = Color.SteelBlue
-                    LabelColors(8) = Color.SteelBlue
-                    LabelColors(9) = Color.YellowGreen
-                    LabelColors(10) = Color.YellowGreen
-                    LabelColors(11) = Color.OliveDrab
-                    LabelColors(12) = Color.OliveDrab
+                    PaletteColors(1) = Color.Gold
+                    PaletteColors(2) = Color.Gold
+                    PaletteColors(3) = Color.Goldenrod
+                    PaletteColors(4) = Color.Goldenrod
+                    PaletteColors(5) = Color.SkyBlue
+                    PaletteColors(6) = Color.SkyBlue
+                    PaletteColors(7) = Color.SteelBlue
+                    PaletteColors(8) = Color.SteelBlue
+                    PaletteColors(9) = Color.YellowGreen
+                    PaletteColors(10) = Color.YellowGreen
+                    PaletteColors(11) = Color.OliveDrab
+                    PaletteColors(12) = Color.OliveDrab
 
 
                     ImpositionHelper.DocSubject = "okładka"
@@ -89,18 +89,18 @@ Partial Module SheetLayout
                 If Form_Glowna.ButtonItem_ZeszytowaAWA.Checked Then
                     'jeśli szyta
 
-                    LabelColors(1) = Color.Gold
-                    LabelColors(2) = Color.Gold
-                    LabelColors(3) = Color.SkyBlue
-                    LabelColors(4) = Color.SkyBlue
-                    LabelColors(5) = Color.YellowGreen
-                    LabelColors(6) = Color.YellowGreen
-                    LabelColors(7) = Color.OliveDrab
-                    LabelColors(8) = Color.OliveDrab
-                    LabelColors(9) = Color.SteelBlue
-                    LabelColors(10) = Color.SteelBlue
-                    LabelColors(11) = Color.Goldenrod
-                    LabelColors(12) = Color.Goldenrod
+                    PaletteColors(1) = Color.Gold
+                    PaletteColors(2) = Color.Gold
+                    PaletteColors(3) = Color.SkyBlue
+                    PaletteColors(4) = Color.SkyBlue
+                    PaletteColors(5) = Color.YellowGreen
+                    PaletteColors(6) = Color.YellowGreen
+                    PaletteColors(7) = Color.OliveDrab
+                    PaletteColors(8) = Color.OliveDrab
+                    PaletteColors(9) = Color.SteelBlue
+                    PaletteColors(10) = Color.SteelBlue
+                    PaletteColors(11) = Color.Goldenrod
+                    PaletteColors(12) = Color.Goldenrod
 
 
                     ImpositionHelper.DocSubject = "okładka"
@@ -118,18 +118,18 @@ Partial Module SheetLayout
                 If Form_Glowna.ButtonItem_KlejonaAOA.Checked Then
                     'jeśli klejony arkusz
 
-                    LabelColors(1) = Color.Gold
-                    LabelColors(2) = Color.Gold
-                    LabelColors(3) = Color.Goldenrod
-                    LabelColors(4) = Color.Goldenrod
-                    LabelColors(5) = Color.SkyBlue
-                    LabelColors(6) = Color.SkyBlue
-                    LabelColors(7) = Color.SteelBlue
-                    LabelColors(8) = Color.SteelBlue
-                    LabelColors(9) = Color.YellowGreen
-                    LabelColors(10) = Color.YellowGreen
-                    LabelColors(11) = Color.OliveDrab
-                    LabelColors(12) = Color.OliveDrab
+                    PaletteColors(1) = Color.Gold
+                    PaletteColors(2) = Color.Gold
+                    PaletteColors(3) = Color.Goldenrod
+                    PaletteColors(4) = Color.Goldenrod
+                    PaletteColors(5) = Color.SkyBlue
+                    PaletteColors(6) = Color.SkyBlue
+                    PaletteColors(7) = Color.SteelBlue
+                    PaletteColors(8) = Color.SteelBlue
+                    PaletteColors(9) = Color.YellowGreen
+                    PaletteColors(10) = Color.YellowGreen
+                    PaletteColors(11) = Color.OliveDrab
+                    PaletteColors(12) = Color.OliveDrab
 
 
                     ImpositionHelper.DocSubject = "składka"
@@ -139,18 +139,18 @@ Partial Module SheetLayout
                 If Form_Glowna.ButtonItem_ZeszytowaAWA.Checked Then
                     'jeśli szyta
 
-                    LabelColors(1) = Color.Gold
-                    LabelColors(2) = Color.Gold
-                    LabelColors(3) = Color.SkyBlue
-                    LabelColors(4) = Color.SkyBlue
-                    LabelColors(5) = Color.YellowGreen
-                    LabelColors(6) = Color.YellowGreen
-                    LabelColors(7) = Color.OliveDrab
-                    LabelColors(8) = Color.OliveDrab
-                    LabelColors(9) = Color.SteelBlue
-                    LabelColors(10) = Color.SteelBlue
-                    LabelColors(11) = Color.Goldenrod
-                    LabelColors(12) = Color.Goldenrod
+                    PaletteColors(1) = Color.Gold
+                    PaletteColors(2) = Color.Gold
+                    PaletteColors(3) = Color.SkyBlue
+                    PaletteColors(4) = Color.SkyBlue
+                    PaletteColors(5) = Color.YellowGreen
+                    PaletteColors(6) = Color.YellowGreen
+                    PaletteColors(7) = Color.OliveDrab
+                    PaletteColors(8) = Color.OliveDrab
+                    PaletteColors(9) = Color.SteelBlue
+                    PaletteColors(10) = Color.SteelBlue
+                    PaletteColors(11) = Color.Goldenrod
+                    PaletteColors(12) = Color.Goldenrod
 
 
                     ImpositionHelper.DocSubject = "składka"
@@ -191,20 +191,20 @@ Partial Module SheetLayout
            Form_Glowna.ButtonItem_SzytoKlejonaCyfra.Checked Then
 
 
-            LabelColors(1) = Color.Gold
-            LabelColors(2) = Color.Gold
-            LabelColors(3) = Color.Goldenrod
-            LabelColors(4) = Color.Goldenrod
+            PaletteColors(1) = Color.Gold
+            PaletteColors(2) = Color.Gold
+            PaletteColors(3) = Color.Goldenrod
+            PaletteColors(4) = Color.Goldenrod
 
-            LabelColors(5) = Color.Gold
-            LabelColors(6) = Color.Gold
-            LabelColors(7) = Color.Goldenrod
-            LabelColors(8) = Color.Goldenrod
+            PaletteColors(5) = Color.Gold
+            PaletteColors(6) = Color.Gold
+            PaletteColors(7) = Color.Goldenrod
+            PaletteColors(8) = Color.Goldenrod
 
-            LabelColors(9) = Color.Gold
-            LabelColors(10) = Color.Gold
-            LabelColors(11) = Color.Goldenrod
-            LabelColors(12) = Color.Goldenrod
+            PaletteColors(9) = Color.Gold
+            PaletteColors(10) = Color.Gold
+            PaletteColors(11) = Color.Goldenrod
+            PaletteColors(12) = Color.Goldenrod
 
             ImpositionHelper.DocSubject = "pozycja ciągle"
             ImpositionHelper.DocKeywords = "okładki"

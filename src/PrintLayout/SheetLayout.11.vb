@@ -14,22 +14,22 @@ Partial Module SheetLayout
     Sub ConfigureLayout()
         ' Default scheme: zones 1 to 16 are coloured in consecutive pairs, and index 0 is never
         ' set here.
-        ZoneColors(1) = Color.Gold
-        ZoneColors(2) = Color.Gold
-        ZoneColors(3) = Color.SkyBlue
-        ZoneColors(4) = Color.SkyBlue
-        ZoneColors(5) = Color.YellowGreen
-        ZoneColors(6) = Color.YellowGreen
-        ZoneColors(7) = Color.Violet
-        ZoneColors(8) = Color.Violet
-        ZoneColors(9) = Color.MediumVioletRed
-        ZoneColors(10) = Color.MediumVioletRed
-        ZoneColors(11) = Color.OliveDrab
-        ZoneColors(12) = Color.OliveDrab
-        ZoneColors(13) = Color.SteelBlue
-        ZoneColors(14) = Color.SteelBlue
-        ZoneColors(15) = Color.Goldenrod
-        ZoneColors(16) = Color.Goldenrod
+        PaletteColors(1) = Color.Gold
+        PaletteColors(2) = Color.Gold
+        PaletteColors(3) = Color.SkyBlue
+        PaletteColors(4) = Color.SkyBlue
+        PaletteColors(5) = Color.YellowGreen
+        PaletteColors(6) = Color.YellowGreen
+        PaletteColors(7) = Color.Violet
+        PaletteColors(8) = Color.Violet
+        PaletteColors(9) = Color.MediumVioletRed
+        PaletteColors(10) = Color.MediumVioletRed
+        PaletteColors(11) = Color.OliveDrab
+        PaletteColors(12) = Color.OliveDrab
+        PaletteColors(13) = Color.SteelBlue
+        PaletteColors(14) = Color.SteelBlue
+        PaletteColors(15) = Color.Goldenrod
+        PaletteColors(16) = Color.Goldenrod
         ' When no Case matches, DocSubject and DocKeywords keep whatever value they had before
         ' this call, because nothing here resets them.
         If ImpositionHelper.ModeName = "K" Then
@@ -69,22 +69,22 @@ Partial Module SheetLayout
                     ' and 14.
                     If Form_Glowna.ButtonItem_KlejonaAOA.Checked = True Or Form_Glowna.ButtonItem_KlejonaANA.Checked = True Then
 
-                        ZoneColors(1) = Color.Gold
-                        ZoneColors(2) = Color.Gold
-                        ZoneColors(3) = Color.SkyBlue
-                        ZoneColors(4) = Color.SkyBlue
-                        ZoneColors(5) = Color.SteelBlue
-                        ZoneColors(6) = Color.SteelBlue
-                        ZoneColors(7) = Color.Goldenrod
-                        ZoneColors(8) = Color.Goldenrod
-                        ZoneColors(9) = Color.YellowGreen
-                        ZoneColors(10) = Color.YellowGreen
-                        ZoneColors(11) = Color.Violet
-                        ZoneColors(12) = Color.Violet
-                        ZoneColors(13) = Color.MediumVioletRed
-                        ZoneColors(14) = Color.MediumVioletRed
-                        ZoneColors(15) = Color.OliveDrab
-                        ZoneColors(16) = Color.OliveDrab
+                        PaletteColors(1) = Color.Gold
+                        PaletteColors(2) = Color.Gold
+                        PaletteColors(3) = Color.SkyBlue
+                        PaletteColors(4) = Color.SkyBlue
+                        PaletteColors(5) = Color.SteelBlue
+                        PaletteColors(6) = Color.SteelBlue
+                        PaletteColors(7) = Color.Goldenrod
+                        PaletteColors(8) = Color.Goldenrod
+                        PaletteColors(9) = Color.YellowGreen
+                        PaletteColors(10) = Color.YellowGreen
+                        PaletteColors(11) = Color.Violet
+                        PaletteColors(12) = Color.Violet
+                        PaletteColors(13) = Color.MediumVioletRed
+                        PaletteColors(14) = Color.MediumVioletRed
+                        PaletteColors(15) = Color.OliveDrab
+                        PaletteColors(16) = Color.OliveDrab
                         ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(113264)
                         ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(112284)
                     End If
@@ -147,22 +147,22 @@ Partial Module SheetLayout
         ' above. Zone pairs alternate Gold and Goldenrod: 1-2 Gold, 3-4 Goldenrod, 5-6 Gold, and
         ' so on.
         If Form_Glowna.ButtonItem_KartyPowielone.Checked = True Or Form_Glowna.ButtonItem_KartyPowieloneK.Checked = True Or Form_Glowna.ButtonItem_SzytoKlejonaCyfra.Checked = True Then
-            ZoneColors(1) = Color.Gold
-            ZoneColors(2) = Color.Gold
-            ZoneColors(3) = Color.Goldenrod
-            ZoneColors(4) = Color.Goldenrod
-            ZoneColors(5) = Color.Gold
-            ZoneColors(6) = Color.Gold
-            ZoneColors(7) = Color.Goldenrod
-            ZoneColors(8) = Color.Goldenrod
-            ZoneColors(9) = Color.Gold
-            ZoneColors(10) = Color.Gold
-            ZoneColors(11) = Color.Goldenrod
-            ZoneColors(12) = Color.Goldenrod
-            ZoneColors(13) = Color.Gold
-            ZoneColors(14) = Color.Gold
-            ZoneColors(15) = Color.Goldenrod
-            ZoneColors(16) = Color.Goldenrod
+            PaletteColors(1) = Color.Gold
+            PaletteColors(2) = Color.Gold
+            PaletteColors(3) = Color.Goldenrod
+            PaletteColors(4) = Color.Goldenrod
+            PaletteColors(5) = Color.Gold
+            PaletteColors(6) = Color.Gold
+            PaletteColors(7) = Color.Goldenrod
+            PaletteColors(8) = Color.Goldenrod
+            PaletteColors(9) = Color.Gold
+            PaletteColors(10) = Color.Gold
+            PaletteColors(11) = Color.Goldenrod
+            PaletteColors(12) = Color.Goldenrod
+            PaletteColors(13) = Color.Gold
+            PaletteColors(14) = Color.Gold
+            PaletteColors(15) = Color.Goldenrod
+            PaletteColors(16) = Color.Goldenrod
             If ImpositionHelper.ModeName = "K" Then
                 Select Case LayoutKeys(0)
                     Case Resources2.StringTable.LookupText(106598)

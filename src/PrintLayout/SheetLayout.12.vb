@@ -9,10 +9,10 @@ Partial Module SheetLayout
     ''' five elements and SheetFormats at least one. Only SheetFormats(0) is checked.
     ''' </summary>
     Public Sub ApplyThemeColors()
-        ThemeColors(1) = Color.Gold
-        ThemeColors(2) = Color.Gold
-        ThemeColors(3) = Color.Goldenrod
-        ThemeColors(4) = Color.Goldenrod
+        PaletteColors(1) = Color.Gold
+        PaletteColors(2) = Color.Gold
+        PaletteColors(3) = Color.Goldenrod
+        PaletteColors(4) = Color.Goldenrod
         ' If the format matches no case, TotalSheetCount, DocSubject and DocKeywords keep their
         ' previous values instead of being reset.
         If WykonawcaWydruku.ModeName = "SKALA" Then

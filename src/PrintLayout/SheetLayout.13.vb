@@ -11,14 +11,14 @@ Partial Friend Module SheetLayout
         ' These are the default colours for indices 1 to 8, set in pairs; index 0 is never
         ' written. They stay in force except for KP and KwMapa with a binding option ticked, and
         ' for the duplicated-cards options below.
-        PageColors(1) = Color.Gold
-        PageColors(2) = Color.Gold
-        PageColors(3) = Color.SkyBlue
-        PageColors(4) = Color.SkyBlue
-        PageColors(5) = Color.SteelBlue
-        PageColors(6) = Color.SteelBlue
-        PageColors(7) = Color.Goldenrod
-        PageColors(8) = Color.Goldenrod
+        PaletteColors(1) = Color.Gold
+        PaletteColors(2) = Color.Gold
+        PaletteColors(3) = Color.SkyBlue
+        PaletteColors(4) = Color.SkyBlue
+        PaletteColors(5) = Color.SteelBlue
+        PaletteColors(6) = Color.SteelBlue
+        PaletteColors(7) = Color.Goldenrod
+        PaletteColors(8) = Color.Goldenrod
         ' The two modes differ in the templates and the sheet count: 90 here, 0 in "wprw". Any
         ' other ModeName sets no template at all.
         If ImpositionHelper.ModeName = "ocena" Then
@@ -47,14 +47,14 @@ Partial Friend Module SheetLayout
                     If Form_Glowna.ButtonItem_KlejonaAOA.Checked = True Or Form_Glowna.ButtonItem_KlejonaANA.Checked = True Then
                         ' With glued binding the colour pairs run Gold, Goldenrod, SkyBlue,
                         ' SteelBlue. In the default order Goldenrod comes last instead.
-                        PageColors(1) = Color.Gold
-                        PageColors(2) = Color.Gold
-                        PageColors(3) = Color.Goldenrod
-                        PageColors(4) = Color.Goldenrod
-                        PageColors(5) = Color.SkyBlue
-                        PageColors(6) = Color.SkyBlue
-                        PageColors(7) = Color.SteelBlue
-                        PageColors(8) = Color.SteelBlue
+                        PaletteColors(1) = Color.Gold
+                        PaletteColors(2) = Color.Gold
+                        PaletteColors(3) = Color.Goldenrod
+                        PaletteColors(4) = Color.Goldenrod
+                        PaletteColors(5) = Color.SkyBlue
+                        PaletteColors(6) = Color.SkyBlue
+                        PaletteColors(7) = Color.SteelBlue
+                        PaletteColors(8) = Color.SteelBlue
                         ImpositionHelper.TotalSheetCount = 90
                         ImpositionHelper.DocSubject = "KP_wzor_strona_A_a"
                         ImpositionHelper.DocKeywords = "szyte"
@@ -63,41 +63,41 @@ Partial Friend Module SheetLayout
                     ' a glued and a stapled option are both ticked, this branch runs second, so
                     ' its colours and template win.
                     If Form_Glowna.ButtonItem_ZeszytowaAWA.Checked = True Or Form_Glowna.ButtonItem_ZeszytowaANA.Checked = True Then
-                        PageColors(1) = Color.Gold
-                        PageColors(2) = Color.Gold
-                        PageColors(3) = Color.SkyBlue
-                        PageColors(4) = Color.SkyBlue
-                        PageColors(5) = Color.SteelBlue
-                        PageColors(6) = Color.SteelBlue
-                        PageColors(7) = Color.Goldenrod
-                        PageColors(8) = Color.Goldenrod
+                        PaletteColors(1) = Color.Gold
+                        PaletteColors(2) = Color.Gold
+                        PaletteColors(3) = Color.SkyBlue
+                        PaletteColors(4) = Color.SkyBlue
+                        PaletteColors(5) = Color.SteelBlue
+                        PaletteColors(6) = Color.SteelBlue
+                        PaletteColors(7) = Color.Goldenrod
+                        PaletteColors(8) = Color.Goldenrod
                         ImpositionHelper.TotalSheetCount = 90
                         ImpositionHelper.DocSubject = "KP_wzor_strona_A_a_zesz"
                         ImpositionHelper.DocKeywords = "szyte"
                     End If
                 Case "KwMapa"
                     If Form_Glowna.ButtonItem_KlejonaAOA.Checked = True Or Form_Glowna.ButtonItem_KlejonaANA.Checked = True Then
-                        PageColors(1) = Color.Gold
-                        PageColors(2) = Color.Gold
-                        PageColors(3) = Color.Goldenrod
-                        PageColors(4) = Color.Goldenrod
-                        PageColors(5) = Color.SkyBlue
-                        PageColors(6) = Color.SkyBlue
-                        PageColors(7) = Color.SteelBlue
-                        PageColors(8) = Color.SteelBlue
+                        PaletteColors(1) = Color.Gold
+                        PaletteColors(2) = Color.Gold
+                        PaletteColors(3) = Color.Goldenrod
+                        PaletteColors(4) = Color.Goldenrod
+                        PaletteColors(5) = Color.SkyBlue
+                        PaletteColors(6) = Color.SkyBlue
+                        PaletteColors(7) = Color.SteelBlue
+                        PaletteColors(8) = Color.SteelBlue
                         ImpositionHelper.TotalSheetCount = 90
                         ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(115844)
                         ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(115894)
                     End If
                     If Form_Glowna.ButtonItem_ZeszytowaAWA.Checked = True Or Form_Glowna.ButtonItem_ZeszytowaANA.Checked = True Then
-                        PageColors(1) = Color.Gold
-                        PageColors(2) = Color.Gold
-                        PageColors(3) = Color.SkyBlue
-                        PageColors(4) = Color.SkyBlue
-                        PageColors(5) = Color.SteelBlue
-                        PageColors(6) = Color.SteelBlue
-                        PageColors(7) = Color.Goldenrod
-                        PageColors(8) = Color.Goldenrod
+                        PaletteColors(1) = Color.Gold
+                        PaletteColors(2) = Color.Gold
+                        PaletteColors(3) = Color.SkyBlue
+                        PaletteColors(4) = Color.SkyBlue
+                        PaletteColors(5) = Color.SteelBlue
+                        PaletteColors(6) = Color.SteelBlue
+                        PaletteColors(7) = Color.Goldenrod
+                        PaletteColors(8) = Color.Goldenrod
                         ImpositionHelper.TotalSheetCount = 90
                         ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(115944)
                         ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(115894)
@@ -126,41 +126,41 @@ Partial Friend Module SheetLayout
                     ImpositionHelper.TotalSheetCount = 0
                 Case "KP"
                     If Form_Glowna.ButtonItem_KlejonaAOA.Checked = True Or Form_Glowna.ButtonItem_KlejonaANA.Checked = True Then
-                        PageColors(1) = Color.Gold
-                        PageColors(2) = Color.Gold
-                        PageColors(3) = Color.Goldenrod
-                        PageColors(4) = Color.Goldenrod
-                        PageColors(5) = Color.SkyBlue
-                        PageColors(6) = Color.SkyBlue
-                        PageColors(7) = Color.SteelBlue
-                        PageColors(8) = Color.SteelBlue
+                        PaletteColors(1) = Color.Gold
+                        PaletteColors(2) = Color.Gold
+                        PaletteColors(3) = Color.Goldenrod
+                        PaletteColors(4) = Color.Goldenrod
+                        PaletteColors(5) = Color.SkyBlue
+                        PaletteColors(6) = Color.SkyBlue
+                        PaletteColors(7) = Color.SteelBlue
+                        PaletteColors(8) = Color.SteelBlue
                         ImpositionHelper.TotalSheetCount = 0
                         ImpositionHelper.DocSubject = "KP_wp_A_a"
                         ImpositionHelper.DocKeywords = "szyte"
                     End If
                     If Form_Glowna.ButtonItem_ZeszytowaAWA.Checked = True Or Form_Glowna.ButtonItem_ZeszytowaANA.Checked = True Then
-                        PageColors(1) = Color.Gold
-                        PageColors(2) = Color.Gold
-                        PageColors(3) = Color.SkyBlue
-                        PageColors(4) = Color.SkyBlue
-                        PageColors(5) = Color.SteelBlue
-                        PageColors(6) = Color.SteelBlue
-                        PageColors(7) = Color.Goldenrod
-                        PageColors(8) = Color.Goldenrod
+                        PaletteColors(1) = Color.Gold
+                        PaletteColors(2) = Color.Gold
+                        PaletteColors(3) = Color.SkyBlue
+                        PaletteColors(4) = Color.SkyBlue
+                        PaletteColors(5) = Color.SteelBlue
+                        PaletteColors(6) = Color.SteelBlue
+                        PaletteColors(7) = Color.Goldenrod
+                        PaletteColors(8) = Color.Goldenrod
                         ImpositionHelper.TotalSheetCount = 0
                         ImpositionHelper.DocSubject = "KP_wp_A_a_zesz"
                         ImpositionHelper.DocKeywords = "szyte"
                     End If
                 Case "KwMapa"
                     If Form_Glowna.ButtonItem_KlejonaAOA.Checked = True Or Form_Glowna.ButtonItem_KlejonaANA.Checked = True Then
-                        PageColors(1) = Color.Gold
-                        PageColors(2) = Color.Gold
-                        PageColors(3) = Color.Goldenrod
-                        PageColors(4) = Color.Goldenrod
-                        PageColors(5) = Color.SkyBlue
-                        PageColors(6) = Color.SkyBlue
-                        PageColors(7) = Color.SteelBlue
-                        PageColors(8) = Color.SteelBlue
+                        PaletteColors(1) = Color.Gold
+                        PaletteColors(2) = Color.Gold
+                        PaletteColors(3) = Color.Goldenrod
+                        PaletteColors(4) = Color.Goldenrod
+                        PaletteColors(5) = Color.SkyBlue
+                        PaletteColors(6) = Color.SkyBlue
+                        PaletteColors(7) = Color.SteelBlue
+                        PaletteColors(8) = Color.SteelBlue
                         ImpositionHelper.TotalSheetCount = 0
                         ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(116604)
                         ' In this mode KwMapa uses the same fixed keyword for both bindings; only
@@ -168,14 +168,14 @@ Partial Friend Module SheetLayout
                         ImpositionHelper.DocKeywords = "szyte_prawa"
                     End If
                     If Form_Glowna.ButtonItem_ZeszytowaAWA.Checked = True Or Form_Glowna.ButtonItem_ZeszytowaANA.Checked = True Then
-                        PageColors(1) = Color.Gold
-                        PageColors(2) = Color.Gold
-                        PageColors(3) = Color.SkyBlue
-                        PageColors(4) = Color.SkyBlue
-                        PageColors(5) = Color.SteelBlue
-                        PageColors(6) = Color.SteelBlue
-                        PageColors(7) = Color.Goldenrod
-                        PageColors(8) = Color.Goldenrod
+                        PaletteColors(1) = Color.Gold
+                        PaletteColors(2) = Color.Gold
+                        PaletteColors(3) = Color.SkyBlue
+                        PaletteColors(4) = Color.SkyBlue
+                        PaletteColors(5) = Color.SteelBlue
+                        PaletteColors(6) = Color.SteelBlue
+                        PaletteColors(7) = Color.Goldenrod
+                        PaletteColors(8) = Color.Goldenrod
                         ImpositionHelper.TotalSheetCount = 0
                         ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(116704)
                         ImpositionHelper.DocKeywords = "szyte_prawa"
@@ -230,14 +230,14 @@ Partial Friend Module SheetLayout
             Form_Glowna.ButtonItem_SzytoKlejonaCyfra.Checked = True Then
             ' Pages 5 to 8 repeat the colours of pages 1 to 4, for example PageColors(5) =
             ' PageColors(1) = Gold.
-            PageColors(1) = Color.Gold
-            PageColors(2) = Color.Gold
-            PageColors(3) = Color.Goldenrod
-            PageColors(4) = Color.Goldenrod
-            PageColors(5) = Color.Gold
-            PageColors(6) = Color.Gold
-            PageColors(7) = Color.Goldenrod
-            PageColors(8) = Color.Goldenrod
+            PaletteColors(1) = Color.Gold
+            PaletteColors(2) = Color.Gold
+            PaletteColors(3) = Color.Goldenrod
+            PaletteColors(4) = Color.Goldenrod
+            PaletteColors(5) = Color.Gold
+            PaletteColors(6) = Color.Gold
+            PaletteColors(7) = Color.Goldenrod
+            PaletteColors(8) = Color.Goldenrod
             Select Case DocumentTypes(0)
                 Case "ZWĘGLOWE"
                     If ImpositionHelper.ModeName = "ocena" Then

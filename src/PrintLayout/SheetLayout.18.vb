@@ -96,15 +96,15 @@ Partial Module SheetLayout
                         ' Odd counts, or counts not listed here, add no row.
                         Select Case BackPageCount
                             Case 10
-                                DocumentLayoutHost.TwelvePageGridBuilder.AppendTenPageRow(1, My.Forms.Form_Glowna.DGW_ListaPlikowM.Rows.Count, 1, 1, Resources2.StringTable.LookupText(117164))
+                                SignatureLayout.SignatureGridBuilder.AppendTenPageRow(1, My.Forms.Form_Glowna.DGW_ListaPlikowM.Rows.Count, 1, 1, Resources2.StringTable.LookupText(117164))
                             Case 8
-                                DocumentLayoutHost.TwelvePageGridBuilder.AppendEightPageRow(1, My.Forms.Form_Glowna.DGW_ListaPlikowM.Rows.Count, 1, 1, Resources2.StringTable.LookupText(117164))
+                                SignatureLayout.SignatureGridBuilder.AppendEightPageRow(1, My.Forms.Form_Glowna.DGW_ListaPlikowM.Rows.Count, 1, 1, Resources2.StringTable.LookupText(117164))
                             Case 6
-                                DocumentLayoutHost.TwelvePageGridBuilder.AppendSixPageRow(1, My.Forms.Form_Glowna.DGW_ListaPlikowM.Rows.Count, 1, 1, Resources2.StringTable.LookupText(117164))
+                                SignatureLayout.SignatureGridBuilder.AppendSixPageRow(1, My.Forms.Form_Glowna.DGW_ListaPlikowM.Rows.Count, 1, 1, Resources2.StringTable.LookupText(117164))
                             Case 4
-                                DocumentLayoutHost.TwelvePageGridBuilder.AppendFourPageRow(1, My.Forms.Form_Glowna.DGW_ListaPlikowM.Rows.Count, 1, 1, Resources2.StringTable.LookupText(117164))
+                                SignatureLayout.SignatureGridBuilder.AppendFourPageRow(1, My.Forms.Form_Glowna.DGW_ListaPlikowM.Rows.Count, 1, 1, Resources2.StringTable.LookupText(117164))
                             Case 2
-                                DocumentLayoutHost.TwelvePageGridBuilder.AppendTwoPageRow(1, My.Forms.Form_Glowna.DGW_ListaPlikowM.Rows.Count, 1, 1, Resources2.StringTable.LookupText(117164))
+                                SignatureLayout.SignatureGridBuilder.AppendTwoPageRow(1, My.Forms.Form_Glowna.DGW_ListaPlikowM.Rows.Count, 1, 1, Resources2.StringTable.LookupText(117164))
                             Case 0
 
                                 ExtraPageCount = 0
@@ -150,7 +150,7 @@ Partial Module SheetLayout
 
                     SignatureLayout.SignatureGridBuilder.BuildDefaultLayout()
                 Case 12
-                    DocumentLayoutHost.TwelvePageGridBuilder.BuildDefaultLayout()
+                    SignatureLayout.SignatureGridBuilder.BuildDefaultLayout()
                 Case 8
 
                     PrintLayout2.SheetPainter.FillPageRows()
@@ -170,7 +170,7 @@ Partial Module SheetLayout
 
                     SignatureLayout.SignatureGridBuilder.BuildSignatureLayout(1, LastMarkerIndex, 1, True)
                 Case 12
-                    DocumentLayoutHost.TwelvePageGridBuilder.BuildSignatureLayout(1, LastMarkerIndex, 1, True)
+                    SignatureLayout.SignatureGridBuilder.BuildSignatureLayout(1, LastMarkerIndex, 1, True)
                 Case 8
 
                     PrintLayout2.SheetPainter.BuildPageSequence(1, LastMarkerIndex, 1, True)
@@ -228,15 +228,15 @@ Partial Module SheetLayout
                     Case 12
                         If Flags1(m) = 12 Then FillPremiumGrid(LeftPositions(m), EndPages(m), PageNumbers(m), PageNumbers(m), Resources2.StringTable.LookupText(56770))
 
-                        If Flags1(m) = 10 Then DocumentLayoutHost.TwelvePageGridBuilder.AppendTenPageRow(LeftPositions(m), EndPages(m), CStr(PageNumbers(m)) + Resources2.StringTable.LookupText(55920) + Names1(m) + Resources2.StringTable.LookupText(26946), PageNumbers(m), Resources2.StringTable.LookupText(56770))
+                        If Flags1(m) = 10 Then SignatureLayout.SignatureGridBuilder.AppendTenPageRow(LeftPositions(m), EndPages(m), CStr(PageNumbers(m)) + Resources2.StringTable.LookupText(55920) + Names1(m) + Resources2.StringTable.LookupText(26946), PageNumbers(m), Resources2.StringTable.LookupText(56770))
 
-                        If Flags1(m) = 8 Then DocumentLayoutHost.TwelvePageGridBuilder.AppendEightPageRow(LeftPositions(m), EndPages(m), CStr(PageNumbers(m)) + Resources2.StringTable.LookupText(55920) + Names1(m) + Resources2.StringTable.LookupText(26946), PageNumbers(m), Resources2.StringTable.LookupText(56770))
+                        If Flags1(m) = 8 Then SignatureLayout.SignatureGridBuilder.AppendEightPageRow(LeftPositions(m), EndPages(m), CStr(PageNumbers(m)) + Resources2.StringTable.LookupText(55920) + Names1(m) + Resources2.StringTable.LookupText(26946), PageNumbers(m), Resources2.StringTable.LookupText(56770))
 
-                        If Flags1(m) = 6 Then DocumentLayoutHost.TwelvePageGridBuilder.AppendSixPageRow(LeftPositions(m), EndPages(m), CStr(PageNumbers(m)) + Resources2.StringTable.LookupText(55920) + Names1(m) + Resources2.StringTable.LookupText(26946), PageNumbers(m), Resources2.StringTable.LookupText(56770))
+                        If Flags1(m) = 6 Then SignatureLayout.SignatureGridBuilder.AppendSixPageRow(LeftPositions(m), EndPages(m), CStr(PageNumbers(m)) + Resources2.StringTable.LookupText(55920) + Names1(m) + Resources2.StringTable.LookupText(26946), PageNumbers(m), Resources2.StringTable.LookupText(56770))
 
-                        If Flags1(m) = 4 Then DocumentLayoutHost.TwelvePageGridBuilder.AppendFourPageRow(LeftPositions(m), EndPages(m), CStr(PageNumbers(m)) + Resources2.StringTable.LookupText(55920) + Names1(m) + Resources2.StringTable.LookupText(26946), PageNumbers(m), Resources2.StringTable.LookupText(56770))
+                        If Flags1(m) = 4 Then SignatureLayout.SignatureGridBuilder.AppendFourPageRow(LeftPositions(m), EndPages(m), CStr(PageNumbers(m)) + Resources2.StringTable.LookupText(55920) + Names1(m) + Resources2.StringTable.LookupText(26946), PageNumbers(m), Resources2.StringTable.LookupText(56770))
 
-                        If Flags1(m) = 2 Then DocumentLayoutHost.TwelvePageGridBuilder.AppendTwoPageRow(LeftPositions(m), EndPages(m), CStr(PageNumbers(m)) + Resources2.StringTable.LookupText(55920) + Names1(m) + Resources2.StringTable.LookupText(26946), PageNumbers(m), Resources2.StringTable.LookupText(56770))
+                        If Flags1(m) = 2 Then SignatureLayout.SignatureGridBuilder.AppendTwoPageRow(LeftPositions(m), EndPages(m), CStr(PageNumbers(m)) + Resources2.StringTable.LookupText(55920) + Names1(m) + Resources2.StringTable.LookupText(26946), PageNumbers(m), Resources2.StringTable.LookupText(56770))
 
                     Case 8
                         If Flags1(m) = 8 Then FillPremiumGrid(LeftPositions(m), EndPages(m), PageNumbers(m), PageNumbers(m), Resources2.StringTable.LookupText(56770))
@@ -283,7 +283,7 @@ Partial Module SheetLayout
                         Case 16
                             SignatureLayout.SignatureGridBuilder.BuildSignatureLayout(v + 1, h, o, True)
                         Case 12
-                            DocumentLayoutHost.TwelvePageGridBuilder.BuildSignatureLayout(v + 1, h, o, True)
+                            SignatureLayout.SignatureGridBuilder.BuildSignatureLayout(v + 1, h, o, True)
                         Case 8
                             PrintLayout2.SheetPainter.BuildPageSequence(v + 1, h, o, True)
                         Case 4
@@ -308,7 +308,7 @@ Partial Module SheetLayout
                     Case 16
                         SignatureLayout.SignatureGridBuilder.BuildSignatureLayout(v + 1, h, FoldCount, False)
                     Case 12
-                        DocumentLayoutHost.TwelvePageGridBuilder.BuildSignatureLayout(v + 1, h, FoldCount, False)
+                        SignatureLayout.SignatureGridBuilder.BuildSignatureLayout(v + 1, h, FoldCount, False)
                     Case 8
                         PrintLayout2.SheetPainter.BuildPageSequence(v + 1, h, FoldCount, False)
                     Case 4
@@ -329,7 +329,7 @@ Partial Module SheetLayout
                 Case 16
                     SignatureLayout.SignatureGridBuilder.BuildSignatureLayout(v + 1, h, FoldCount + ExtraPageCount, True)
                 Case 12
-                    DocumentLayoutHost.TwelvePageGridBuilder.BuildSignatureLayout(v + 1, h, FoldCount + ExtraPageCount, True)
+                    SignatureLayout.SignatureGridBuilder.BuildSignatureLayout(v + 1, h, FoldCount + ExtraPageCount, True)
                 Case 8
                     PrintLayout2.SheetPainter.BuildPageSequence(v + 1, h, FoldCount + ExtraPageCount, True)
                 Case 4

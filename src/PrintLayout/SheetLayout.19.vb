@@ -5,7 +5,7 @@ Partial Module SheetLayout
 
     Public SheetModes() As String
 
-    Public PaletteColors() As System.Drawing.Color
+    Public PaletteColors(16) As System.Drawing.Color
 
 
     Public Sub BuildLayoutTables()

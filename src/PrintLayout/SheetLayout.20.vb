@@ -35,8 +35,8 @@ Partial Module SheetLayout
 
                 Case 12
                     If Flags1(i) = 12 Then FillPremiumGrid(LeftPositions(i), EndPages(i), PageNumbers(i), sNazwaPliku, "s")
-                    If Flags1(i) = 8 Then DocumentLayoutHost.SignatureRowBuilder.AppendEightPageRow(LeftPositions(i), EndPages(i), PageNumbers(i) & txtNadruk & Names1(i) & ")", sNazwaPliku, "s")
-                    If Flags1(i) = 4 Then DocumentLayoutHost.SignatureRowBuilder.AppendFourPageRow(LeftPositions(i), EndPages(i), PageNumbers(i) & txtNadruk & Names1(i) & ")", sNazwaPliku, "s")
+                    If Flags1(i) = 8 Then SignatureLayout.SignatureGridBuilder.AppendEightPageRow(LeftPositions(i), EndPages(i), PageNumbers(i) & txtNadruk & Names1(i) & ")", sNazwaPliku, "s")
+                    If Flags1(i) = 4 Then SignatureLayout.SignatureGridBuilder.AppendFourPageRow(LeftPositions(i), EndPages(i), PageNumbers(i) & txtNadruk & Names1(i) & ")", sNazwaPliku, "s")
 
                 Case 8
                     If Flags1(i) = 8 Then FillPremiumGrid(LeftPositions(i), EndPages(i), PageNumbers(i), sNazwaPliku, "s")

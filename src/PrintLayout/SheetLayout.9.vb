@@ -220,8 +220,8 @@ Partial Module SheetLayout
     ''' </summary>
     Public Sub ApplyHighlightState()
 
-        HighlightColors(1) = Color.Gold
-        HighlightColors(2) = Color.Gold
+        PaletteColors(1) = Color.Gold
+        PaletteColors(2) = Color.Gold
 
 
         ' If ModeName or SheetSettings(0) matches none of these lookups, TotalSheetCount,

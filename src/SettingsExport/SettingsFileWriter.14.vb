@@ -293,6 +293,45 @@ Partial Module SettingsFileWriter
         End If
     End Sub
 
+    ''' <summary>
+    ''' Same as WriteMinimalSettings, for the second Phoenix settings file and its presets list.
+    ''' </summary>
+    Public Sub WriteMinimalSettings2(ByVal UPDATE As Boolean)
+        WriteSettingsHeaderFile(UPDATE, "\phoenix2.cfg", "Phoenix")
+    End Sub
+
+    ''' <summary>
+    ''' Same as WriteMinimalSettings, for the Default settings file and its presets list.
+    ''' </summary>
+    Public Sub WriteDefaultSettings(ByVal UPDATE As Boolean)
+        WriteSettingsHeaderFile(UPDATE, "\default.cfg", "Default")
+    End Sub
+
+    ' Writes the header, program version and file version when the file is missing, empty or
+    ' UPDATE is set, then seeds its presets list (name_cfg.txt) from the set's template.
+    Private Sub WriteSettingsHeaderFile(ByVal UPDATE As Boolean, ByVal name As String, ByVal setName As String)
+        Dim list As String = BasePath & name.Replace(".cfg", "_cfg.txt")
+        If Not File.Exists(BasePath & name) OrElse My.Computer.FileSystem.GetFileInfo(BasePath & name).Length = 0 OrElse UPDATE Then
+            Try
+                Cursor.Current = Cursors.WaitCursor
+                Dim filewrite As New StreamWriter(BasePath & name)
+                filewrite.WriteLine(";Plik ustawień dla zestawu: " & setName)
+                filewrite.WriteLine("[_subp] ;Program: Impozycjoner wersja " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor)
+                filewrite.WriteLine("_ver=0 ;Wersja pliku ustawień")
+                filewrite.Close()
+                Cursor.Current = Cursors.Default
+            Catch ex As Exception
+                ShowMessageDialog(Impozycjoner.Messages.txtNie_mozna_zapisac_ustawien_do_pliku & ".cfg",
+                               Impozycjoner.Messages.txtKomunikat, "LACENT", "", "", "!"c)
+            End Try
+        End If
+        If Not File.Exists(list) OrElse My.Computer.FileSystem.GetFileInfo(list).Length = 0 Then
+            If File.Exists(BasePath & "\Paski\PredefinedSettings_" & My.Settings.Zestaw & ".cfg") Then
+                File.Copy(BasePath & "\Paski\PredefinedSettings_" & My.Settings.Zestaw & ".cfg", list, True)
+            End If
+        End If
+    End Sub
+
 #End Region
 End Module
 End Namespace

@@ -1,5 +1,5 @@
 Namespace SettingsExport
-Module SettingsFileWriter
+Partial Module SettingsFileWriter
     Public BasePath As String
     Public Sub SaveSettingsFile()
         ' BasePath is joined without a separator, so it must already end with a path separator.

@@ -4,6 +4,7 @@ Imports Impozycjoner.Messages
 
 Namespace SettingsExport
 Partial Module SettingsFileWriter
+    Private Const space_ As String = " "
 
     '................... Wczytanie makiet ( projektow) do COMBO .......................
 
@@ -32,7 +33,7 @@ Partial Module SettingsFileWriter
             ReDim ImpositionHelper.TemplateHeightsMm(0)
             ReDim ImpositionHelper.TemplateHeightsPt(0)
             ReDim ImpositionHelper.TemplateWidthsPt(0)
-            ReDim ImpositionHelper.Check_max_size_image(0)
+            ReDim ImpositionHelper.TemplateEnabledFlags(0)
 
             ' Each array gets one slot per file plus slot 0, which is never filled. File n in
             ' folder order uses index n, so 3 files give length 4 and indices 1 to 3.
@@ -40,7 +41,7 @@ Partial Module SettingsFileWriter
             ReDim ImpositionHelper.TemplateHeightsMm(oFileIs.Length)
             ReDim ImpositionHelper.TemplateHeightsPt(oFileIs.Length)
             ReDim ImpositionHelper.TemplateWidthsPt(oFileIs.Length)
-            ReDim ImpositionHelper.Check_max_size_image(oFileIs.Length)
+            ReDim ImpositionHelper.TemplateEnabledFlags(oFileIs.Length)
 
             Dim Plik As FileInfo
             Dim Index_plik = 1
@@ -59,7 +60,7 @@ Partial Module SettingsFileWriter
                     ImpositionHelper.TemplateHeightsMm(Index_plik) = CStr(ImpositionHelper.ImageWidthMm)
                     ImpositionHelper.TemplateHeightsPt(Index_plik) = CStr(ImpositionHelper.ImageHeightMm)
                     ImpositionHelper.TemplateWidthsPt(Index_plik) = ImpositionHelper.ActiveTemplateKey
-                    ImpositionHelper.Check_max_size_image(Index_plik) = False
+                    ImpositionHelper.TemplateEnabledFlags(Index_plik) = False
 
                     ' For multi-page templates, page 2 is read and compared with page 1. The flag
                     ' stays True only when both sides agree.
@@ -67,7 +68,7 @@ Partial Module SettingsFileWriter
 
                         Dim test As Boolean = True
 
-                        ImpositionHelper.Check_max_size_image(Index_plik) = True
+                        ImpositionHelper.TemplateEnabledFlags(Index_plik) = True
 
                         TryReadPageGeometry(BasePath & "\bibliot_make\" & Plik.Name, 2, True)
 
@@ -96,7 +97,7 @@ Partial Module SettingsFileWriter
                                       txtOstrzezenie, "", "", "", "!"c)
                             ' A mismatched template is still added to the list, only with its flag
                             ' set to False.
-                            ImpositionHelper.Check_max_size_image(Index_plik) = False
+                            ImpositionHelper.TemplateEnabledFlags(Index_plik) = False
 
                         End If
 
@@ -135,13 +136,13 @@ Partial Module SettingsFileWriter
 
             ReDim ImpositionHelper.TemplateNotesA(0)
             ReDim ImpositionHelper.TemplateNotesB(0)
-            ReDim ImpositionHelper.Szerokosc_projektu_cyfra(0)
+            ReDim ImpositionHelper.TemplateNotesC(0)
             ReDim ImpositionHelper.TemplateNotesD(0)
             ReDim ImpositionHelper.TemplateVisibleFlags(0)
 
             ReDim ImpositionHelper.TemplateNotesA(oFileIs_cyfra.Length)
             ReDim ImpositionHelper.TemplateNotesB(oFileIs_cyfra.Length)
-            ReDim ImpositionHelper.Szerokosc_projektu_cyfra(oFileIs_cyfra.Length)
+            ReDim ImpositionHelper.TemplateNotesC(oFileIs_cyfra.Length)
             ReDim ImpositionHelper.TemplateNotesD(oFileIs_cyfra.Length)
             ReDim ImpositionHelper.TemplateVisibleFlags(oFileIs_cyfra.Length)
 
@@ -154,7 +155,7 @@ Partial Module SettingsFileWriter
 
                     ImpositionHelper.TemplateNotesA(Index_plik) = BasePath & "\bibliot_cyfra\" & Plik.Name
                     ImpositionHelper.TemplateNotesB(Index_plik) = CStr(ImpositionHelper.ImageWidthMm)
-                    ImpositionHelper.Szerokosc_projektu_cyfra(Index_plik) = CStr(ImpositionHelper.ImageHeightMm)
+                    ImpositionHelper.TemplateNotesC(Index_plik) = CStr(ImpositionHelper.ImageHeightMm)
                     ImpositionHelper.TemplateNotesD(Index_plik) = ImpositionHelper.ActiveTemplateKey
                     ImpositionHelper.TemplateVisibleFlags(Index_plik) = False
 
@@ -173,7 +174,7 @@ Partial Module SettingsFileWriter
 
                         End If
 
-                        If Math.Abs(Math.Round(CDbl(ImpositionHelper.Szerokosc_projektu_cyfra(Index_plik)) * 0.35278, 2) -
+                        If Math.Abs(Math.Round(CDbl(ImpositionHelper.TemplateNotesC(Index_plik)) * 0.35278, 2) -
                                     Math.Round(ImpositionHelper.ImageHeightMm * 0.35278, 2)) > 0.5 Then
 
                             test = False
@@ -195,7 +196,7 @@ Partial Module SettingsFileWriter
                     ' 0.35278
                     Dim Nazwa_i3 As String = ""
                     Nazwa_i3 = Plik.Name & space_ & Math.Round(CSng(CDbl(ImpositionHelper.TemplateNotesB(Index_plik)) * 0.35278), 1) &
-                               space_ & Math.Round(CSng(CDbl(ImpositionHelper.Szerokosc_projektu_cyfra(Index_plik)) * 0.35278), 1)
+                               space_ & Math.Round(CSng(CDbl(ImpositionHelper.TemplateNotesC(Index_plik)) * 0.35278), 1)
 
                     Form_Glowna.CB_template_cyfra.Items.Add(Nazwa_i3)
 

@@ -6,18 +6,15 @@ Imports Impozycjoner
 Namespace SettingsExport
     Partial Friend Module SettingsFileWriter
 
-        Public Paser As Integer
-
         '*******************************************************************************************************
         'Zapis ustawień
         '*******************************************************************************************************
 
         Public Sub SaveMarginSettings(ByVal e As Integer, ByVal i As Boolean)
-            Dim Sciezka As String = BasePath & FileExtPLIK_USTAWIEN
-            ' When i is True, e picks a numbered preset file instead of the main settings file.
-            ' For example, e = 3 writes ImpozycjonerUstawienia_3 plus the settings extension under
-            ' BasePath.
-            If i = True Then Sciezka = BasePath & "\" & "ImpozycjonerUstawienia_" & e & FileExtPLIK_USTAWIEN
+            Dim Sciezka As String = BasePath & Resources2.StringTable.LookupText(183144)
+            ' When i is True, e picks the numbered preset file of set e instead of the file
+            ' LoadMarginSettings reads.
+            If i = True Then Sciezka = BasePath & Resources2.StringTable.LookupText(183102) & e & Resources2.StringTable.LookupText(182590)
             ' A new StreamWriter replaces any existing file, so afterwards the file holds only
             ' this block. It is created before the Try, so a failure to open the file goes to the
             ' caller and no dialog is shown.
@@ -52,8 +49,8 @@ Namespace SettingsExport
         'Pola netto
         '*******************************************************************************************************
         Public Sub SaveNettoSettings(ByVal e As Integer, ByVal i As Boolean)
-            Dim Sciezka As String = BasePath & FileExtPLIK_USTAWIEN
-            If i = True Then Sciezka = BasePath & "\" & "ImpozycjonerUstawienia_" & e & FileExtPLIK_USTAWIEN
+            Dim Sciezka As String = BasePath & Resources2.StringTable.LookupText(182610)
+            If i = True Then Sciezka = BasePath & Resources2.StringTable.LookupText(182552) & e & Resources2.StringTable.LookupText(182590)
             Dim OdczytZapis As New StreamWriter(Sciezka)
             Try
                 Cursor.Current = Cursors.WaitCursor
@@ -78,8 +75,8 @@ Namespace SettingsExport
         'Pola brutto
         '*******************************************************************************************************
         Public Sub SaveBruttoSettings(ByVal e As Integer, ByVal i As Boolean)
-            Dim Sciezka As String = BasePath & FilePLIK_USTAWIEN
-            If i = True Then Sciezka = BasePath & "\" & "ImpozycjonerUstawienia_" & e & FileExtPLIK_USTAWIEN
+            Dim Sciezka As String = BasePath & Resources2.StringTable.LookupText(96526)
+            If i = True Then Sciezka = BasePath & Resources2.StringTable.LookupText(182652) & e & Resources2.StringTable.LookupText(182590)
             Dim OdczytZapis As New StreamWriter(Sciezka)
             Try
                 Cursor.Current = Cursors.WaitCursor
@@ -104,8 +101,8 @@ Namespace SettingsExport
         'Pola Paserowe
         '******************************************************************************************************
         Public Sub SavePaserySettings(ByVal e As Integer, ByVal i As Boolean)
-            Dim Sciezka As String = BasePath & FilePLIK_USTAWIEN
-            If i = True Then Sciezka = BasePath & "\" & "ImpozycjonerUstawienia_" & e & FileExtPLIK_USTAWIEN
+            Dim Sciezka As String = BasePath & Resources2.StringTable.LookupText(96158)
+            If i = True Then Sciezka = BasePath & Resources2.StringTable.LookupText(182692) & e & Resources2.StringTable.LookupText(182590)
             Dim OdczytZapis As New StreamWriter(Sciezka)
             Try
                 Cursor.Current = Cursors.WaitCursor
@@ -120,20 +117,33 @@ Namespace SettingsExport
 
         Public Sub WritePaserySettings(ByVal e As StreamWriter)
 
-            e.WriteLine("<Znaczniki_Pasery>")
-            e.WriteLine(Resources2.StringTable.LookupText(185640) & My.Application.Info.Version.Major & ";" & My.Application.Info.Version.Minor) 'Informacja o wersji programu.
+            ' Header, count line and fields as LoadParserLabels reads them.
+            e.WriteLine("# Jeżeli chcesz modyfikować swoje ustawienia domyślne Impozycjoner odczytuje je zawsze jako pierwsze! Powodzenia !")
+            e.WriteLine(Resources2.StringTable.LookupText(185640) & My.Application.Info.Version.Major & Resources2.StringTable.LookupText(10574) & My.Application.Info.Version.Minor) 'Informacja o wersji programu.
             ' Registration marks take two data lines: this one with the mark shape and placement,
-            ' led by the module-level Paser value, and the next one with the colours.
-            e.WriteLine(Paser & ";" & Znaczniki_Pasery.nud_PaserySrednica.Value & ";" & Znaczniki_Pasery.nud_PaseryGrubosc.Value.ToString(CultureInfo.InvariantCulture) & ";" & Znaczniki_Pasery.nud_PaseryLongBok.Value & ";" & Znaczniki_Pasery.nud_PaseryShortBok.Value & ";" & Znaczniki_Pasery.sb_PaseryPRZYRogach.Value & ";" & Znaczniki_Pasery.sb_OdlegloscPaserowWlasna.Value & ";" & Znaczniki_Pasery.nud_OdlegloscPaserowWlasna.Value & ";" & Form_Glowna.ButtonX_ZnacznikiPasery.Checked & ";" & Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value)
+            ' led by the module-level RegistrationMarkStyle value, and the next one with the colours.
+            e.WriteLine(RegistrationMarkStyle & Resources2.StringTable.LookupText(10574) & Znaczniki_Pasery.nud_PaserySrednica.Value & Resources2.StringTable.LookupText(10574) & Znaczniki_Pasery.nud_PaseryGrubosc.Value.ToString(CultureInfo.InvariantCulture) & Resources2.StringTable.LookupText(10574) & Znaczniki_Pasery.nud_PaseryLongBok.Value & Resources2.StringTable.LookupText(10574) & Znaczniki_Pasery.nud_PaseryShortBok.Value & Resources2.StringTable.LookupText(10574) & Znaczniki_Pasery.sb_PaseryPRZYRogach.Value & Resources2.StringTable.LookupText(10574) & Znaczniki_Pasery.sb_OdlegloscPaserowWlasna.Value & Resources2.StringTable.LookupText(10574) & Znaczniki_Pasery.nud_OdlegloscPaserowWlasna.Value & Resources2.StringTable.LookupText(10574) & Form_Glowna.ButtonX_ZnacznikiPasery.Checked & Resources2.StringTable.LookupText(10574) & Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value)
             ' The colour line uses the same order as the other blocks: spot, C, K, M, Y, spot
             ' name, spot tint.
-            e.WriteLine(Znaczniki_Pasery.zpSpot & ";" & Znaczniki_Pasery.zpC & ";" & Znaczniki_Pasery.zpK & ";" & Znaczniki_Pasery.zpM & ";" & Znaczniki_Pasery.zpY & ";" & Znaczniki_Pasery.zpSpotName.Replace(";", ".") & ";" & Znaczniki_Pasery.zpSpotTinta)
+            e.WriteLine(Znaczniki_Pasery.zpSpot & Resources2.StringTable.LookupText(10574) & Znaczniki_Pasery.zpC & Resources2.StringTable.LookupText(10574) & Znaczniki_Pasery.zpK & Resources2.StringTable.LookupText(10574) & Znaczniki_Pasery.zpM & Resources2.StringTable.LookupText(10574) & Znaczniki_Pasery.zpY & Resources2.StringTable.LookupText(10574) & Znaczniki_Pasery.zpSpotName.Replace(" ", "_") & Resources2.StringTable.LookupText(10574) & Znaczniki_Pasery.zpSpotTinta)
+        End Sub
+
+        ' The job-file load, the save-all button and the mark reset save the registration marks
+        ' under these names.
+        Public Sub SaveParserSettings(ByVal e As Integer, ByVal i As Boolean)
+            SavePaserySettings(e, i)
+        End Sub
+        Public Sub SaveMarkSettings(ByVal e As Integer, ByVal i As Boolean)
+            SavePaserySettings(e, i)
+        End Sub
+        Public Sub zmianaUstNacinanie(ByVal e As Integer, ByVal i As Boolean)
+            SavePaserySettings(e, i)
         End Sub
 
         '*******************************************************************************************************
         Public Sub SaveOtherMarkSettings(ByVal e As Integer, ByVal i As Boolean)
-            Dim Sciezka As String = BasePath & FileExtPLIK_USTAWIEN ' Plik.
-            If i = True Then Sciezka = BasePath & "\" & "ImpozycjonerUstawienia_" & e & FileExtPLIK_USTAWIEN
+            Dim Sciezka As String = BasePath & Resources2.StringTable.LookupText(182974) ' Plik.
+            If i = True Then Sciezka = BasePath & Resources2.StringTable.LookupText(182928) & e & Resources2.StringTable.LookupText(182590)
             Dim OdczytZapis As New StreamWriter(Sciezka)
             Try
                 Cursor.Current = Cursors.WaitCursor

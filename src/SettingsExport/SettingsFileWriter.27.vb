@@ -149,5 +149,16 @@ Partial Module SettingsFileWriter
         My.Forms.Form_Glowna.ButtonX_ZnacznikiFalcowanie.Checked = My.Forms.Znaczniki_Falcowanie.sb_FALCOWANIE.Value
         sr.Close()
     End Sub
+    ' The start-up load, the set switch and the job-file load read the folding-mark section
+    ' written by SaveFoldingSettingsFile under these names.
+    Public Sub LoadFoldSettings(ByVal Pfile As String)
+        LoadFoldMarkers(Pfile)
+    End Sub
+    Public Sub LoadLabelOptions(ByVal Pfile As String)
+        LoadFoldMarkers(Pfile)
+    End Sub
+    Public Sub LoadFoldingSettings(ByVal Pfile As String)
+        LoadFoldMarkers(Pfile)
+    End Sub
 End Module
 End Namespace

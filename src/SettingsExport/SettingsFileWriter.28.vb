@@ -558,6 +558,28 @@ Partial Module SettingsFileWriter
         reader.Close()
     End Sub
 
+    ''' <summary>
+    ''' Start-up writer of the file LoadSettings reads. The preset of the current set gets the
+    ''' marker line when it is missing or empty, or always when e is True; it is then copied over a
+    ''' missing or empty working file. A file holding only the marker loads nothing.
+    ''' </summary>
+    Public Sub WriteSettingsWithPresetCopy(ByVal e As Boolean)
+        Dim preset As String = BasePath & StringTable.LookupText(183318) & My.Settings.Zestaw & StringTable.LookupText(182590)
+        Dim working As String = BasePath & StringTable.LookupText(183356)
+        If Not System.IO.File.Exists(preset) OrElse My.Computer.FileSystem.GetFileInfo(preset).Length = 0 OrElse e Then
+            Try
+                Dim sw As New System.IO.StreamWriter(preset)
+                sw.WriteLine(StringTable.LookupText(193586))
+                sw.Close()
+            Catch ex As Exception
+                ShowMessageDialog(Messages.txtNie_mozna_zapisac_ustawien_do_pliku, Messages.txtKomunikat, StringTable.LookupText(10596), "", "", "!"c)
+            End Try
+        End If
+        If Not System.IO.File.Exists(working) OrElse My.Computer.FileSystem.GetFileInfo(working).Length = 0 Then
+            If System.IO.File.Exists(preset) Then System.IO.File.Copy(preset, working, True)
+        End If
+    End Sub
+
 
 End Module
 End Namespace

@@ -256,7 +256,7 @@ Partial Module SettingsFileWriter
     ''' Returns the DialogResult as an Integer. DialogForm is one shared instance, so settings from
     ''' one call stay until they are overwritten.
     ''' </summary>
-    Public Function ShowMessageDialog(ByVal messageTxt As String, ByVal TitleBardialog As String, ByVal ButtonX1_Text As String, ByVal ButtonX2_Text As String, ByVal ButtonX3_Text As String, ByVal symbol As Char) As Integer
+    Public Function ShowMessageDialog(ByVal messageTxt As String, ByVal TitleBardialog As String, Optional ByVal ButtonX1_Text As String = "OK", Optional ByVal ButtonX2_Text As String = "", Optional ByVal ButtonX3_Text As String = "", Optional ByVal symbol As Char = "!"c) As Integer
 
 
         DialogForm.Text = TitleBardialog

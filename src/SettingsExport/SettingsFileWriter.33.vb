@@ -1,9 +1,8 @@
 Imports Imposition
 
 Namespace SettingsExport
-Module SettingsFileWriter
+Partial Module SettingsFileWriter
 
-    Public LastMessage As String
 
     Public MinLeftMargin As Single
     Public MinBottomLimit As Single
@@ -34,48 +33,48 @@ Module SettingsFileWriter
             '-------------------------Margines z góry ------------------
 
             ' Z indeksu y=0
-            If ImpositionHelper.CellNetValues(ux, 1, ImpositionHelper.CurrentSheet, PassagePion - 1) = 0 Then
+            If ImpositionHelper.CutPlacementA(ux, 1, ImpositionHelper.ActiveSheetColumn, PassagePion - 1) = 0 Then
                 ' Top row feeds MinFirstColumnLimit: 0 takes Sg, 180 takes Sd, 90 takes Sl, 270
                 ' takes Sp.
                 If MinFirstColumnLimit > Form_PasekWykonaj.NUD_Sg_i_Value Then MinFirstColumnLimit = Form_PasekWykonaj.NUD_Sg_i_Value
             End If
 
             ' Z indeksu y=180
-            If ImpositionHelper.CellNetValues(ux, 1, ImpositionHelper.CurrentSheet, PassagePion - 1) = 180 Then
+            If ImpositionHelper.CutPlacementA(ux, 1, ImpositionHelper.ActiveSheetColumn, PassagePion - 1) = 180 Then
                 If MinFirstColumnLimit > Form_PasekWykonaj.NUD_Sd_i_Value Then MinFirstColumnLimit = Form_PasekWykonaj.NUD_Sd_i_Value
             End If
 
             ' Z indeksu y=90
-            If ImpositionHelper.CellNetValues(ux, 1, ImpositionHelper.CurrentSheet, PassagePion - 1) = 90 Then
+            If ImpositionHelper.CutPlacementA(ux, 1, ImpositionHelper.ActiveSheetColumn, PassagePion - 1) = 90 Then
                 If MinFirstColumnLimit > Form_PasekWykonaj.NUD_Sl_i_Value Then MinFirstColumnLimit = Form_PasekWykonaj.NUD_Sl_i_Value
             End If
 
             ' Z indeksu y=270
-            If ImpositionHelper.CellNetValues(ux, 1, ImpositionHelper.CurrentSheet, PassagePion - 1) = 270 Then
+            If ImpositionHelper.CutPlacementA(ux, 1, ImpositionHelper.ActiveSheetColumn, PassagePion - 1) = 270 Then
                 If MinFirstColumnLimit > Form_PasekWykonaj.NUD_Sp_i_Value Then MinFirstColumnLimit = Form_PasekWykonaj.NUD_Sp_i_Value
             End If
 
             ' --------------- Margines z dołu -------------
 
             ' Z indeksu y=0
-            If ImpositionHelper.CellNetValues(ux, Form_Glowna.NUD_UzytkiWiersze.Value, ImpositionHelper.CurrentSheet, PassagePion - 1) = 0 Then
+            If ImpositionHelper.CutPlacementA(ux, Form_Glowna.NUD_UzytkiWiersze.Value, ImpositionHelper.ActiveSheetColumn, PassagePion - 1) = 0 Then
                 ' Bottom row feeds MinRightMargin, with the mirrored mapping: 0 takes Sd and 180
                 ' takes Sg.
                 If MinRightMargin > Form_PasekWykonaj.NUD_Sd_i_Value Then MinRightMargin = Form_PasekWykonaj.NUD_Sd_i_Value
             End If
 
             ' Z indeksu y=180
-            If ImpositionHelper.CellNetValues(ux, Form_Glowna.NUD_UzytkiWiersze.Value, ImpositionHelper.CurrentSheet, PassagePion - 1) = 180 Then
+            If ImpositionHelper.CutPlacementA(ux, Form_Glowna.NUD_UzytkiWiersze.Value, ImpositionHelper.ActiveSheetColumn, PassagePion - 1) = 180 Then
                 If MinRightMargin > Form_PasekWykonaj.NUD_Sg_i_Value Then MinRightMargin = Form_PasekWykonaj.NUD_Sg_i_Value
             End If
 
             ' Z indeksu y=90
-            If ImpositionHelper.CellNetValues(ux, Form_Glowna.NUD_UzytkiWiersze.Value, ImpositionHelper.CurrentSheet, PassagePion - 1) = 90 Then
+            If ImpositionHelper.CutPlacementA(ux, Form_Glowna.NUD_UzytkiWiersze.Value, ImpositionHelper.ActiveSheetColumn, PassagePion - 1) = 90 Then
                 If MinRightMargin > Form_PasekWykonaj.NUD_Sl_i_Value Then MinRightMargin = Form_PasekWykonaj.NUD_Sl_i_Value
             End If
 
             ' Z indeksu y=270
-            If ImpositionHelper.CellNetValues(ux, Form_Glowna.NUD_UzytkiWiersze.Value, ImpositionHelper.CurrentSheet, PassagePion - 1) = 270 Then
+            If ImpositionHelper.CutPlacementA(ux, Form_Glowna.NUD_UzytkiWiersze.Value, ImpositionHelper.ActiveSheetColumn, PassagePion - 1) = 270 Then
                 If MinRightMargin > Form_PasekWykonaj.NUD_Sp_i_Value Then MinRightMargin = Form_PasekWykonaj.NUD_Sp_i_Value
             End If
 
@@ -87,48 +86,48 @@ Module SettingsFileWriter
             ' --------------------Margines lewy ---------------------
 
             ' Z indeksu x=0
-            If ImpositionHelper.CellNetValues(1, uy, ImpositionHelper.CurrentSheet, PassagePion - 1) = 0 Then
+            If ImpositionHelper.CutPlacementA(1, uy, ImpositionHelper.ActiveSheetColumn, PassagePion - 1) = 0 Then
                 ' Left column feeds MinLeftMargin: 0 takes Sl, 180 takes Sp, 90 takes Sd, 270
                 ' takes Sg.
                 If MinLeftMargin > Form_PasekWykonaj.NUD_Sl_i_Value Then MinLeftMargin = Form_PasekWykonaj.NUD_Sl_i_Value
             End If
 
             ' Z indeksu x=180
-            If ImpositionHelper.CellNetValues(1, uy, ImpositionHelper.CurrentSheet, PassagePion - 1) = 180 Then
+            If ImpositionHelper.CutPlacementA(1, uy, ImpositionHelper.ActiveSheetColumn, PassagePion - 1) = 180 Then
                 If MinLeftMargin > Form_PasekWykonaj.NUD_Sp_i_Value Then MinLeftMargin = Form_PasekWykonaj.NUD_Sp_i_Value
             End If
 
             ' Z indeksu x=90
-            If ImpositionHelper.CellNetValues(1, uy, ImpositionHelper.CurrentSheet, PassagePion - 1) = 90 Then
+            If ImpositionHelper.CutPlacementA(1, uy, ImpositionHelper.ActiveSheetColumn, PassagePion - 1) = 90 Then
                 If MinLeftMargin > Form_PasekWykonaj.NUD_Sd_i_Value Then MinLeftMargin = Form_PasekWykonaj.NUD_Sd_i_Value
             End If
 
             ' Z indeksu x=270
-            If ImpositionHelper.CellNetValues(1, uy, ImpositionHelper.CurrentSheet, PassagePion - 1) = 270 Then
+            If ImpositionHelper.CutPlacementA(1, uy, ImpositionHelper.ActiveSheetColumn, PassagePion - 1) = 270 Then
                 If MinLeftMargin > Form_PasekWykonaj.NUD_Sg_i_Value Then MinLeftMargin = Form_PasekWykonaj.NUD_Sg_i_Value
             End If
 
             '-------------------- Margines prawy -----------------------
 
             ' Z indeksu x=0
-            If ImpositionHelper.CellNetValues(Form_Glowna.NUD_UzytkiKolumny.Value, uy, ImpositionHelper.CurrentSheet, PassagePion - 1) = 0 Then
+            If ImpositionHelper.CutPlacementA(Form_Glowna.NUD_UzytkiKolumny.Value, uy, ImpositionHelper.ActiveSheetColumn, PassagePion - 1) = 0 Then
                 ' Right column feeds MinBottomLimit: 0 takes Sp, 180 takes Sl, 90 takes Sg, 270
                 ' takes Sd.
                 If MinBottomLimit > Form_PasekWykonaj.NUD_Sp_i_Value Then MinBottomLimit = Form_PasekWykonaj.NUD_Sp_i_Value
             End If
 
             ' Z indeksu x=180
-            If ImpositionHelper.CellNetValues(Form_Glowna.NUD_UzytkiKolumny.Value, uy, ImpositionHelper.CurrentSheet, PassagePion - 1) = 180 Then
+            If ImpositionHelper.CutPlacementA(Form_Glowna.NUD_UzytkiKolumny.Value, uy, ImpositionHelper.ActiveSheetColumn, PassagePion - 1) = 180 Then
                 If MinBottomLimit > Form_PasekWykonaj.NUD_Sl_i_Value Then MinBottomLimit = Form_PasekWykonaj.NUD_Sl_i_Value
             End If
 
             ' Z indeksu x=90
-            If ImpositionHelper.CellNetValues(Form_Glowna.NUD_UzytkiKolumny.Value, uy, ImpositionHelper.CurrentSheet, PassagePion - 1) = 90 Then
+            If ImpositionHelper.CutPlacementA(Form_Glowna.NUD_UzytkiKolumny.Value, uy, ImpositionHelper.ActiveSheetColumn, PassagePion - 1) = 90 Then
                 If MinBottomLimit > Form_PasekWykonaj.NUD_Sg_i_Value Then MinBottomLimit = Form_PasekWykonaj.NUD_Sg_i_Value
             End If
 
             ' Z indeksu x=270
-            If ImpositionHelper.CellNetValues(Form_Glowna.NUD_UzytkiKolumny.Value, uy, ImpositionHelper.CurrentSheet, PassagePion - 1) = 270 Then
+            If ImpositionHelper.CutPlacementA(Form_Glowna.NUD_UzytkiKolumny.Value, uy, ImpositionHelper.ActiveSheetColumn, PassagePion - 1) = 270 Then
                 If MinBottomLimit > Form_PasekWykonaj.NUD_Sd_i_Value Then MinBottomLimit = Form_PasekWykonaj.NUD_Sd_i_Value
             End If
 

@@ -82,8 +82,8 @@ Partial Module SettingsFileWriter
                     ' to five places.
                     ImpositionHelper.ShiftA = CSng(Math.Round(ImpositionHelper.ImageWidthMm * 0.35278, 5))
                     ImpositionHelper.ShiftB = CSng(Math.Round(ImpositionHelper.ImageHeightMm * 0.35278, 5))
-                    Form_Glowna.tabela.Item(3, streamreader11).Value = System.Math.Round(ImpositionHelper.wysokoscXLS, 1)
-                    Form_Glowna.tabela.Item(4, streamreader11).Value = System.Math.Round(ImpositionHelper.szerokoscXLS, 1)
+                    Form_Glowna.tabela.Item(3, streamreader11).Value = System.Math.Round(ImpositionHelper.TrimHeightMm, 1)
+                    Form_Glowna.tabela.Item(4, streamreader11).Value = System.Math.Round(ImpositionHelper.TrimWidthMm, 1)
                     Form_Glowna.tabela.Item(7, streamreader11).Value = ImpositionHelper.ImageWidthMm
                     Form_Glowna.tabela.Item(8, streamreader11).Value = ImpositionHelper.ImageHeightMm
                     Form_Glowna.tabela.Item(10, streamreader11).Value = ImpositionHelper.PrintMarginLeft
@@ -91,8 +91,8 @@ Partial Module SettingsFileWriter
                 Else
                     ImpositionHelper.ShiftB = CSng(Math.Round(ImpositionHelper.ImageWidthMm * 0.35278, 5))
                     ImpositionHelper.ShiftA = CSng(Math.Round(ImpositionHelper.ImageHeightMm * 0.35278, 5))
-                    Form_Glowna.tabela.Item(3, streamreader11).Value = System.Math.Round(ImpositionHelper.szerokoscXLS, 1)
-                    Form_Glowna.tabela.Item(4, streamreader11).Value = System.Math.Round(ImpositionHelper.wysokoscXLS, 1)
+                    Form_Glowna.tabela.Item(3, streamreader11).Value = System.Math.Round(ImpositionHelper.TrimWidthMm, 1)
+                    Form_Glowna.tabela.Item(4, streamreader11).Value = System.Math.Round(ImpositionHelper.TrimHeightMm, 1)
                     Form_Glowna.tabela.Item(7, streamreader11).Value = ImpositionHelper.ImageHeightMm
                     Form_Glowna.tabela.Item(8, streamreader11).Value = ImpositionHelper.ImageWidthMm
                     Form_Glowna.tabela.Item(10, streamreader11).Value = ImpositionHelper.PrintMarginRight

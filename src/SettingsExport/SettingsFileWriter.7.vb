@@ -103,7 +103,7 @@ Namespace SettingsExport
                     End If
                     ' res is False, so the function leaves early and skips the size check below.
                     res = False
-                    Exit Function
+                    Return res
                 End Try
 
             End Try

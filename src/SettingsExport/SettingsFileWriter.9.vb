@@ -10,8 +10,7 @@ Imports Microsoft.VisualBasic.FileIO
 Imports O2S.Components.PDFRender4NET
 
 Namespace SettingsExport
-Module SettingsFileWriter
-    Public BasePath As String
+Partial Module SettingsFileWriter
 
     Public Sub LoadStripFiles()
         Cursor.Current = Cursors.WaitCursor

@@ -44,6 +44,29 @@ Partial Module SettingsFileWriter
     Public CaptionText As String = ""
     Public LabelText As String = ""
     Public HintText As String = ""
+    Public HeaderText As String = ""
+    Public Plik_LangId As String
+    ' The layout lists read under these names are the ones stored from Kod_default:
+    ' the 12-page list as HeaderText, the saddle-stitch spine list as CaptionText.
+    Public ReadOnly Property MiddleText() As String
+        Get
+            Return HeaderText
+        End Get
+    End Property
+    Public ReadOnly Property NotebookSpines() As String
+        Get
+            Return CaptionText
+        End Get
+    End Property
+    ' The spot ink names of the strip colours, as LoadStripSettings stores them.
+    Public ReadOnly Property SpotNames() As String()
+        Get
+            Return TextValues
+        End Get
+    End Property
+    ' Top margins of the odd and even side, set by ImpositionHelper.
+    Public OddPageTopMargin As Single
+    Public EvenPageTopMargin As Single
     Public ItemCount As Integer
     Public UiCulture As System.Globalization.CultureInfo
     Public IsLoaded As Boolean

@@ -1,0 +1,13 @@
+#!/bin/sh
+# Stand-ins for the five files the main form's load handler downloads from the maker's server when they are
+# absent (src/Impozycjoner/Form_Glowna.8.vb). It checks SettingsFileWriter.BasePath + LookupText(n), where
+# BasePath = LocalApplicationData/88480 and LookupText(n) is the decimal text of n, joined with no separator.
+# Under Mono LocalApplicationData is $XDG_DATA_HOME or ~/.local/share. 119218 and 119246 are read as one-page
+# PDFs (the sheet-number images, src/Impozycjoner/Form_PasekWykonaj.69.vb): blank one-page PDFs here; the other
+# three are only checked for presence: empty files. Files already in place are left alone.
+here=$(cd "$(dirname "$0")" && pwd)
+base="${XDG_DATA_HOME:-$HOME/.local/share}/88480"
+mkdir -p "$base"
+for f in 119218.pdf 119246.pdf 181782 181910 182038; do
+    [ -e "$base${f%.pdf}" ] || cp "$here/$f" "$base${f%.pdf}"
+done
