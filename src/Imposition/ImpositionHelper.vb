@@ -292,7 +292,7 @@ Module ImpositionHelper
     Public TrimTop, RealPosY, gTrimBoxMargin, str_margin_top, BrakMarginesu, PDFS_MarginesGorny, gorny_margines_impozycji, TrimBoxTop As Single
     Public CropY, Y_L_Przycinania, OdstepMiedzy_spadowA_CropBox, rozmiar_Y_Page_cal_mm, PrintMarginTop, MarginVt, cMarginesGora, AktFormatMargines_Top, PDF_IN_PAGE_T As Single
     Public PaddingSpareWidth, PaddingSpareHeight, TrimWidthMm, TrimHeightMm, DlWidthMm, DlHeightMm, RightMarginTotal, MarginBottom As Single
-    Public SingleMirrorPages, GluedMirrorPages, MirrorPagesInkjet, zmiana_arkusza_bylo, IsUpdating As Boolean
+    Public MirrorPagesInkjet, zmiana_arkusza_bylo, IsUpdating As Boolean
     Public SingleDocTitle, GluedDocTitle, ImpositionTitle, Rozmiar_strony_od_M, PLIK_DO_WCZYTANIA_TYMCZASOWEGO As String
     Public MirrorFlags(1, 1, 1), CreaseFlags(1, 1, 1), moznaDzielicRownosc(1, 1, 1) As Boolean
     Public Pozycja_Zablokowana(1, 1, 1), SharedAcrossSheets(1, 1, 1), r(1, 1, 1), CekinyI(1, 1, 1), ARK_ZAPAMIETANY(1, 1, 1), Podkreslenie(1, 1, 1), kolor_n_xy(1, 1, 1) As Boolean
@@ -495,18 +495,18 @@ Module ImpositionHelper
                     If Not Form_Opcje.SB_ObliczAutomatycznie.Value Then
                         bitmapImage.ScaleX = 1
                         bitmapImage.ScaleY = 1
-                        Form_KonwersjaBitmap.tW = bitmapImage.Width : Form_KonwersjaBitmap.tH = bitmapImage.Height
+                        Form_KonwersjaBitmap.SourceWidth = bitmapImage.Width : Form_KonwersjaBitmap.SourceHeight = bitmapImage.Height
                         ' The dialog starts at 300 ppi. Millimetres are pixels / 300 × 25.4, so
                         ' 2480 px gives 210.0 mm.
-                        Form_KonwersjaBitmap.HW.Value = CDec(Math.Round(bitmapImage.Width / 300 * 25.4, 1))
-                        Form_KonwersjaBitmap.VW.Value = CDec(Math.Round(bitmapImage.Height / 300 * 25.4, 1))
-                        Form_KonwersjaBitmap.ppiH.Value = 300
-                        Form_KonwersjaBitmap.ppiV.Text = 300
+                        Form_KonwersjaBitmap.HorizontalSize.Value = CDec(Math.Round(bitmapImage.Width / 300 * 25.4, 1))
+                        Form_KonwersjaBitmap.VerticalSize.Value = CDec(Math.Round(bitmapImage.Height / 300 * 25.4, 1))
+                        Form_KonwersjaBitmap.HorizontalDpi.Value = 300
+                        Form_KonwersjaBitmap.VerticalDpi.Text = 300
                         Form_KonwersjaBitmap.LabelX_Nazwa.Text = SettingsFileWriter.ShortenMiddle(filePath, 45)
                         Form_KonwersjaBitmap.di_Spad.Value = 3
                         ' The trim label subtracts the bleed on both sides. For example, 210 mm
                         ' with a 3 mm bleed shows 204 mm.
-                        Form_KonwersjaBitmap.LabelX_TrimBox.Text = Messages.txtRozmiar_TrimBoks & (Form_KonwersjaBitmap.HW.Value - (2 * Form_KonwersjaBitmap.di_Spad.Value)) & Messages.txtx & (Form_KonwersjaBitmap.VW.Value - (2 * Form_KonwersjaBitmap.di_Spad.Value)) & Messages.txtmm
+                        Form_KonwersjaBitmap.LabelX_TrimBox.Text = Messages.txtRozmiar_TrimBoks & (Form_KonwersjaBitmap.HorizontalSize.Value - (2 * Form_KonwersjaBitmap.di_Spad.Value)) & Messages.txtx & (Form_KonwersjaBitmap.VerticalSize.Value - (2 * Form_KonwersjaBitmap.di_Spad.Value)) & Messages.txtmm
                         If Form_KonwersjaBitmap.ShowDialog() = DialogResult.OK Then
                             If Val(Form_KonwersjaBitmap.BitObrot) = 0 Or Val(Form_KonwersjaBitmap.BitObrot) = 180 Then
                                 ' 2.83464 converts millimetres to points. At 90° and 270° the

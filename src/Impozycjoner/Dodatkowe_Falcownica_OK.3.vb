@@ -37,7 +37,7 @@ Partial Public Class Dodatkowe_Falcownica_OK
             ' ShadeIntensity is a percentage tint of that ink, so 40 gives 0.4.
             spot_color_falc = New SpotColor(CSng(ShadeIntensity / 100), pdfInk)
 
-            If ShadeName = blackc Then
+            If ShadeName = Resources2.StringTable.LookupText(16958) Then
                 ' When ShadeName equals blackc, the tint goes onto RegistrationSpotInk instead of
                 ' the newly named ink, at the same intensity.
                 spot_color_falc = New SpotColor(CSng(ShadeIntensity / 100), Imposition.ImpositionHelper.RegistrationSpotInk)

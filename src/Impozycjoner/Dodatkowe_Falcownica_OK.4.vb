@@ -217,7 +217,7 @@ Partial Public Class Dodatkowe_Falcownica_OK
         _hasSchemeData = False
 
         ' The items are KeyValuePair entries, and DisplayMember shows only the tab-joined Value.
-        ListaSchematow.DataSource = New BindingSource(falce, Nothing)
+        ListaSchematow.DataSource = New BindingSource(falce.ToList(), Nothing)
         ListaSchematow.DisplayMember = "Value"
 
         _hasSchemeData = True

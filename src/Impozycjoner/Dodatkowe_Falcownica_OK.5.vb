@@ -115,7 +115,7 @@ Partial Public Class Dodatkowe_Falcownica_OK
 
         ' A new BindingSource is created because SortedDictionary raises no change notifications,
         ' so the list only refreshes by rebinding.
-        ListaSchematow.DataSource = New BindingSource(falce, Nothing)
+        ListaSchematow.DataSource = New BindingSource(falce.ToList(), Nothing)
         ListaSchematow.DisplayMember = "Key"
         ListaSchematow.Refresh()
 
@@ -125,7 +125,7 @@ Partial Public Class Dodatkowe_Falcownica_OK
 
     Private Sub InitializeSchemeList(ByVal e As Object, ByVal i As System.EventArgs) Handles Me.Shown
 
-        ListaSchematow.DataSource = New BindingSource(falce, Nothing)
+        ListaSchematow.DataSource = New BindingSource(falce.ToList(), Nothing)
         ListaSchematow.DisplayMember = "Key"
         ' This throws if falce is empty.
         ListaSchematow.SelectedIndex = 0
@@ -149,7 +149,7 @@ Partial Public Class Dodatkowe_Falcownica_OK
 
         ZapiszListeSchematowFalcowania()
 
-        ListaSchematow.DataSource = New BindingSource(falce, Nothing)
+        ListaSchematow.DataSource = New BindingSource(falce.ToList(), Nothing)
         ListaSchematow.DisplayMember = "Key"
         ListaSchematow.Refresh()
     End Sub

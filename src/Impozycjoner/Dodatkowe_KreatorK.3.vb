@@ -297,11 +297,11 @@ Namespace Impozycjoner
                                 Nagl_w_dnia(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB).Align = _horizontalAligns(7)
                                 Nagl_w_dnia(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB).VAlign = _verticalAligns(7)
                                 miesiaczek.Elements.Add(Nagl_w_dnia(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB))
-                                If _nameDays(CInt(_calendarCells(miesiac, ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB))) <> "" Then
+                                If _dayNames(CInt(_calendarCells(miesiac, ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB))) <> "" Then
                                     ' "<br/>" tags are removed, not turned into line breaks. The
                                     ' same array entry is then reused for the note; the name-day
                                     ' label is already on the page, so both appear.
-                                    Numer_tyg_w_dnia(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB) = New DynamicPDF.PageElements.Label(_nameDays(CInt(_calendarCells(miesiac, ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB))).Replace("<br/>", ""), koloff_x(ImpositionHelper.PageIndexA) + HorizontalMargins(10) * 2.8346456692913384, koloff_y(ImpositionHelper.PageIndexB) + RowMarginBottom(10) * 2.8346456692913384, szerokosc_kolumny, wysokosc_kolumny, _fonts(10), FontSizes(10), kolor_iks_imieniny_etykiety_daty)
+                                    Numer_tyg_w_dnia(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB) = New DynamicPDF.PageElements.Label(_dayNames(CInt(_calendarCells(miesiac, ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB))).Replace("<br/>", ""), koloff_x(ImpositionHelper.PageIndexA) + HorizontalMargins(10) * 2.8346456692913384, koloff_y(ImpositionHelper.PageIndexB) + RowMarginBottom(10) * 2.8346456692913384, szerokosc_kolumny, wysokosc_kolumny, _fonts(10), FontSizes(10), kolor_iks_imieniny_etykiety_daty)
                                     Numer_tyg_w_dnia(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB).Angle = 0
                                     Numer_tyg_w_dnia(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB).Align = _horizontalAligns(10)
                                     Numer_tyg_w_dnia(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB).VAlign = _verticalAligns(10)
@@ -340,8 +340,8 @@ Namespace Impozycjoner
                                 Nagl_w_dnia_ary(0).Align = _horizontalAligns(8)
                                 Nagl_w_dnia_ary(0).VAlign = _verticalAligns(8)
                                 miesiaczek.Elements.Add(Nagl_w_dnia_ary(0))
-                                If _nameDays(CInt(ary_id_temp(0))) <> "" Then
-                                    Numer_tyg_w_dnia(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB) = New DynamicPDF.PageElements.Label(_nameDays(CInt(ary_id_temp(0))).Replace("<br/>", ""), koloff_x(ImpositionHelper.PageIndexA) + HorizontalMargins(11) * 2.8346456692913384, koloff_y(ImpositionHelper.PageIndexB) + RowMarginBottom(11) * 2.8346456692913384, szerokosc_kolumny, wysokosc_kolumny, _fonts(11), FontSizes(11), kolor_iks_imieniny_etykiety_daty)
+                                If _dayNames(CInt(ary_id_temp(0))) <> "" Then
+                                    Numer_tyg_w_dnia(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB) = New DynamicPDF.PageElements.Label(_dayNames(CInt(ary_id_temp(0))).Replace("<br/>", ""), koloff_x(ImpositionHelper.PageIndexA) + HorizontalMargins(11) * 2.8346456692913384, koloff_y(ImpositionHelper.PageIndexB) + RowMarginBottom(11) * 2.8346456692913384, szerokosc_kolumny, wysokosc_kolumny, _fonts(11), FontSizes(11), kolor_iks_imieniny_etykiety_daty)
                                     Numer_tyg_w_dnia(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB).Angle = 0
                                     Numer_tyg_w_dnia(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB).Align = _horizontalAligns(11)
                                     Numer_tyg_w_dnia(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB).VAlign = _verticalAligns(11)
@@ -371,8 +371,8 @@ Namespace Impozycjoner
                                 Nagl_w_dnia_ary(1).Align = _horizontalAligns(9)
                                 Nagl_w_dnia_ary(1).VAlign = _verticalAligns(9)
                                 miesiaczek.Elements.Add(Nagl_w_dnia_ary(1))
-                                If _nameDays(CInt(ary_id_temp(1))) <> "" Then
-                                    Numer_tyg_w_dnia(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB) = New DynamicPDF.PageElements.Label(_nameDays(CInt(ary_id_temp(1))).Replace("<br/>", ""), koloff_x(ImpositionHelper.PageIndexA) + HorizontalMargins(12) * 2.8346456692913384, koloff_y(ImpositionHelper.PageIndexB) + RowMarginBottom(12) * 2.8346456692913384, szerokosc_kolumny, wysokosc_kolumny, _fonts(12), FontSizes(12), kolor_iks_imieniny_etykiety_daty)
+                                If _dayNames(CInt(ary_id_temp(1))) <> "" Then
+                                    Numer_tyg_w_dnia(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB) = New DynamicPDF.PageElements.Label(_dayNames(CInt(ary_id_temp(1))).Replace("<br/>", ""), koloff_x(ImpositionHelper.PageIndexA) + HorizontalMargins(12) * 2.8346456692913384, koloff_y(ImpositionHelper.PageIndexB) + RowMarginBottom(12) * 2.8346456692913384, szerokosc_kolumny, wysokosc_kolumny, _fonts(12), FontSizes(12), kolor_iks_imieniny_etykiety_daty)
                                     Numer_tyg_w_dnia(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB).Angle = 0
                                     Numer_tyg_w_dnia(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB).Align = _horizontalAligns(12)
                                     Numer_tyg_w_dnia(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB).VAlign = _verticalAligns(12)

@@ -13,9 +13,11 @@ Partial Public Class Dodatkowe_KreatorK
 
 
 #Region "Definicje zmiennych"
-    Private SciezkaFontyX As String
+    Private SciezkaFontyX As String = Environment.GetFolderPath(Environment.SpecialFolder.Fonts)
     Private SciezkaDoPliku As String
     Private _dayNames() As String
+    Private ReadOnly plikStalychTekstowychK As String = Resources2.StringTable.LookupText(17090)
+    Private ReadOnly Separator As String = " "
 #End Region
 
     Private Sub DeleteTempFile(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.FormClosed
@@ -246,7 +248,7 @@ Partial Public Class Dodatkowe_KreatorK
     Private Sub ExportSettingsToFile(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX_Zapisz.Click
         ' The dialog reopens at the last saved file's folder and name.
         If SciezkaDoPliku <> "" Then
-            SaveFileDialog_GK.InitialDirectory = Path.GetDirectoryName(SciezkaDoPliku)
+            SaveFileDialog_GK.InitialDirectory = System.IO.Path.GetDirectoryName(SciezkaDoPliku)
             SaveFileDialog_GK.FileName = System.IO.Path.GetFileName(SciezkaDoPliku)
         Else
             SaveFileDialog_GK.FileName = ""

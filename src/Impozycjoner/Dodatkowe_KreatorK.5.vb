@@ -6,7 +6,7 @@ Partial Public Class Dodatkowe_KreatorK
     Inherits DevComponents.DotNetBar.Office2007Form
 
 #Region "Zmienne"
-    Dim _fontFolder As String
+    Dim _fontFolder As String = Environment.GetFolderPath(Environment.SpecialFolder.Fonts)
     Dim _holidayNames As String()
 #End Region
 

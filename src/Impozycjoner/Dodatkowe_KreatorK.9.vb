@@ -145,7 +145,7 @@ Partial Public Class Dodatkowe_KreatorK
         End If
     End Sub
 
-    Private Sub OnFontChanged(sender As Object, e As EventArgs) Handles cb_NameFont.SelectedIndexChanged
+    Private Sub OnNameFontChanged(sender As Object, e As EventArgs) Handles cb_NameFont.SelectedIndexChanged
         ' The font is applied only while _fontSelectionReady is set. Selection changes made while
         ' it is False leave the fonts untouched.
         If _fontSelectionReady Then

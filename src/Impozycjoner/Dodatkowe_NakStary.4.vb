@@ -22,8 +22,8 @@ Partial Public Class Dodatkowe_NakStary
             ' skipped. The first filled slot seeds the dialog's name and folder. If all slots are
             ' empty, the name stays blank.
             If FilePaths(licznik) <> Nothing Then
-                Form_Glowna.SaveFileDialog1.FileName = Path.GetFileName(FilePaths(licznik))
-                Form_Glowna.SaveFileDialog1.InitialDirectory = Path.GetDirectoryName(FilePaths(licznik))
+                Form_Glowna.SaveFileDialog1.FileName = System.IO.Path.GetFileName(FilePaths(licznik))
+                Form_Glowna.SaveFileDialog1.InitialDirectory = System.IO.Path.GetDirectoryName(FilePaths(licznik))
                 Form_Glowna.SaveFileDialog1.OverwritePrompt = False
                 Exit For
             End If
@@ -184,21 +184,21 @@ Partial Public Class Dodatkowe_NakStary
                 dv2.Producer = My.Settings.docProducer : dv2.Creator = My.Settings.docCreator
                 ' Empty option fields fall back to the output name built from the same parts as
                 ' the sheet file name.
-                If Form_Opcje.TextBoxX_Autor.Text <> "" Then dv2.Author = Form_Opcje.TextBoxX_Autor.Text Else : dv2.Author = Path.GetFileNameWithoutExtension(Path.GetFileNameWithoutExtension(SciezkaPliku) & SettingsFileWriter.PendingText & Resources2.StringTable.LookupText(26952) & s1 & Resources2.StringTable.LookupText(10686))
-                If Form_Opcje.TextBoxX_Tytul.Text <> "" Then dv2.Title = Form_Opcje.TextBoxX_Tytul.Text Else : dv2.Title = Path.GetFileNameWithoutExtension(Path.GetFileNameWithoutExtension(SciezkaPliku) & SettingsFileWriter.PendingText & Resources2.StringTable.LookupText(26952) & s1 & Resources2.StringTable.LookupText(10686))
-                If Form_Opcje.TextBoxX_Temat.Text <> "" Then dv2.Subject = Form_Opcje.TextBoxX_Temat.Text Else : dv2.Subject = Path.GetFileNameWithoutExtension(Path.GetFileNameWithoutExtension(SciezkaPliku) & SettingsFileWriter.PendingText & Resources2.StringTable.LookupText(26952) & s1 & Resources2.StringTable.LookupText(10686))
-                If Form_Opcje.TextBoxX_Keywords.Text <> "" Then dv2.Keywords = Form_Opcje.TextBoxX_Keywords.Text Else : dv2.Keywords = Path.GetFileNameWithoutExtension(Path.GetFileNameWithoutExtension(SciezkaPliku) & SettingsFileWriter.PendingText & Resources2.StringTable.LookupText(26952) & s1 & Resources2.StringTable.LookupText(10686))
+                If Form_Opcje.TextBoxX_Autor.Text <> "" Then dv2.Author = Form_Opcje.TextBoxX_Autor.Text Else : dv2.Author = System.IO.Path.GetFileNameWithoutExtension(System.IO.Path.GetFileNameWithoutExtension(SciezkaPliku) & SettingsFileWriter.PendingText & Resources2.StringTable.LookupText(26952) & s1 & Resources2.StringTable.LookupText(10686))
+                If Form_Opcje.TextBoxX_Tytul.Text <> "" Then dv2.Title = Form_Opcje.TextBoxX_Tytul.Text Else : dv2.Title = System.IO.Path.GetFileNameWithoutExtension(System.IO.Path.GetFileNameWithoutExtension(SciezkaPliku) & SettingsFileWriter.PendingText & Resources2.StringTable.LookupText(26952) & s1 & Resources2.StringTable.LookupText(10686))
+                If Form_Opcje.TextBoxX_Temat.Text <> "" Then dv2.Subject = Form_Opcje.TextBoxX_Temat.Text Else : dv2.Subject = System.IO.Path.GetFileNameWithoutExtension(System.IO.Path.GetFileNameWithoutExtension(SciezkaPliku) & SettingsFileWriter.PendingText & Resources2.StringTable.LookupText(26952) & s1 & Resources2.StringTable.LookupText(10686))
+                If Form_Opcje.TextBoxX_Keywords.Text <> "" Then dv2.Keywords = Form_Opcje.TextBoxX_Keywords.Text Else : dv2.Keywords = System.IO.Path.GetFileNameWithoutExtension(System.IO.Path.GetFileNameWithoutExtension(SciezkaPliku) & SettingsFileWriter.PendingText & Resources2.StringTable.LookupText(26952) & s1 & Resources2.StringTable.LookupText(10686))
                 ' This retries until the output file can be created. If ImpositionHelper reports
                 ' the file as locked, the method stops, and sheets already written stay on disk.
-                Do Until ImpositionHelper.CanCreateOutputFile(Path.GetDirectoryName(SciezkaPliku) & Resources2.StringTable.LookupText(10526) & Path.GetFileNameWithoutExtension(SciezkaPliku) & SettingsFileWriter.PendingText & Resources2.StringTable.LookupText(26952) & s1 & Resources2.StringTable.LookupText(10686)) = True
+                Do Until ImpositionHelper.CanCreateOutputFile(System.IO.Path.GetDirectoryName(SciezkaPliku) & Resources2.StringTable.LookupText(10526) & System.IO.Path.GetFileNameWithoutExtension(SciezkaPliku) & SettingsFileWriter.PendingText & Resources2.StringTable.LookupText(26952) & s1 & Resources2.StringTable.LookupText(10686)) = True
                     If ImpositionHelper.FileLocked = True Then ProgressBar_Postep.Visible = False : ProgressBar_Postep.Text = "" : ProgressBar_Postep.Value = 0 : Me.Cursor = Cursors.Default : Exit Sub
                 Loop
                 If ImpositionHelper.FileLocked = True Then ProgressBar_Postep.Visible = False : ProgressBar_Postep.Text = "" : ProgressBar_Postep.Value = 0 : Me.Cursor = Cursors.Default : Exit Sub
 
-                dv2.Draw(Path.GetDirectoryName(SciezkaPliku) & Resources2.StringTable.LookupText(10526) & Path.GetFileNameWithoutExtension(SciezkaPliku) & SettingsFileWriter.PendingText & Resources2.StringTable.LookupText(26952) & s1 & Resources2.StringTable.LookupText(10686))
+                dv2.Draw(System.IO.Path.GetDirectoryName(SciezkaPliku) & Resources2.StringTable.LookupText(10526) & System.IO.Path.GetFileNameWithoutExtension(SciezkaPliku) & SettingsFileWriter.PendingText & Resources2.StringTable.LookupText(26952) & s1 & Resources2.StringTable.LookupText(10686))
                 ' This must be the same path passed to Draw, because the merge and delete steps
                 ' open and remove files by these names.
-                filenames_temp(licznik) = Path.GetDirectoryName(SciezkaPliku) & Resources2.StringTable.LookupText(10526) & Path.GetFileNameWithoutExtension(SciezkaPliku) & SettingsFileWriter.PendingText & Resources2.StringTable.LookupText(26952) & s1 & Resources2.StringTable.LookupText(10686)
+                filenames_temp(licznik) = System.IO.Path.GetDirectoryName(SciezkaPliku) & Resources2.StringTable.LookupText(10526) & System.IO.Path.GetFileNameWithoutExtension(SciezkaPliku) & SettingsFileWriter.PendingText & Resources2.StringTable.LookupText(26952) & s1 & Resources2.StringTable.LookupText(10686)
             Next licznik
 
             'łączenie plików
@@ -207,7 +207,7 @@ Partial Public Class Dodatkowe_NakStary
                 ProgressBar_Postep.Text = Messages.txtCzekaj_trwa_laczenie_plikow & Resources2.StringTable.LookupText(10580) & Messages.txtESC & Resources2.StringTable.LookupText(26946)
                 Dim pdfMerger As New ceTe.DynamicPDF.Merger.MergeDocument
                 ' The merged file uses the single-sheet name without the sheet suffix and number.
-                SourceFilePath = Path.GetDirectoryName(SciezkaPliku) & Resources2.StringTable.LookupText(10526) & Path.GetFileNameWithoutExtension(SciezkaPliku) & SettingsFileWriter.PendingText & Resources2.StringTable.LookupText(10686)
+                SourceFilePath = System.IO.Path.GetDirectoryName(SciezkaPliku) & Resources2.StringTable.LookupText(10526) & System.IO.Path.GetFileNameWithoutExtension(SciezkaPliku) & SettingsFileWriter.PendingText & Resources2.StringTable.LookupText(10686)
                 For licznik_1 = 0 To CInt(lblIloscStron.Text) - 1
                     Application.DoEvents()
                     If IsProcessing = True Then
@@ -232,10 +232,10 @@ Partial Public Class Dodatkowe_NakStary
                 If ImpositionHelper.FileLocked = True Then Exit Sub
 
                 pdfMerger.Producer = My.Settings.docProducer : pdfMerger.Creator = My.Settings.docCreator
-                If Form_Opcje.TextBoxX_Autor.Text <> "" Then pdfMerger.Author = Form_Opcje.TextBoxX_Autor.Text Else pdfMerger.Author = Path.GetFileName(SourceFilePath)
-                If Form_Opcje.TextBoxX_Tytul.Text <> "" Then pdfMerger.Title = Form_Opcje.TextBoxX_Tytul.Text Else pdfMerger.Title = Path.GetFileName(SourceFilePath)
-                If Form_Opcje.TextBoxX_Temat.Text <> "" Then pdfMerger.Subject = Form_Opcje.TextBoxX_Temat.Text Else pdfMerger.Subject = Path.GetFileName(SourceFilePath)
-                If Form_Opcje.TextBoxX_Keywords.Text <> "" Then pdfMerger.Keywords = Form_Opcje.TextBoxX_Keywords.Text Else pdfMerger.Keywords = Path.GetFileName(SourceFilePath)
+                If Form_Opcje.TextBoxX_Autor.Text <> "" Then pdfMerger.Author = Form_Opcje.TextBoxX_Autor.Text Else pdfMerger.Author = System.IO.Path.GetFileName(SourceFilePath)
+                If Form_Opcje.TextBoxX_Tytul.Text <> "" Then pdfMerger.Title = Form_Opcje.TextBoxX_Tytul.Text Else pdfMerger.Title = System.IO.Path.GetFileName(SourceFilePath)
+                If Form_Opcje.TextBoxX_Temat.Text <> "" Then pdfMerger.Subject = Form_Opcje.TextBoxX_Temat.Text Else pdfMerger.Subject = System.IO.Path.GetFileName(SourceFilePath)
+                If Form_Opcje.TextBoxX_Keywords.Text <> "" Then pdfMerger.Keywords = Form_Opcje.TextBoxX_Keywords.Text Else pdfMerger.Keywords = System.IO.Path.GetFileName(SourceFilePath)
                 ' Nothing is written when no pages were appended.
                 If pdfMerger.Pages.Count > Nothing Then
                     ProgressBar_Postep.Text = Messages.txtCzekaj_zapisywanie_pliku & Resources2.StringTable.LookupText(26958)
@@ -271,21 +271,21 @@ Partial Public Class Dodatkowe_NakStary
                     If File.Exists(filenames_temp(licznik_1)) Then File.Delete(filenames_temp(licznik_1))
                 Next licznik_1
                 ' The output folder and the merged file are opened only after a merge.
-                Process.Start(Path.GetDirectoryName(SciezkaPliku).ToString, Me.TopMost)
+                Process.Start(System.IO.Path.GetDirectoryName(SciezkaPliku).ToString, Me.TopMost)
                 Process.Start(SourceFilePath, Me.TopMost)
             End If
             ' The folder of each filled source slot is opened whether or not a merge ran. A folder
             ' shared by two slots is opened twice.
-            If FilePaths(0) <> "" Then Process.Start(Path.GetDirectoryName(FilePaths(0)))
-            If FilePaths(1) <> "" Then Process.Start(Path.GetDirectoryName(FilePaths(1)))
-            If FilePaths(2) <> "" Then Process.Start(Path.GetDirectoryName(FilePaths(2)))
-            If FilePaths(3) <> "" Then Process.Start(Path.GetDirectoryName(FilePaths(3)))
-            If FilePaths(4) <> "" Then Process.Start(Path.GetDirectoryName(FilePaths(4)))
-            If FilePaths(5) <> "" Then Process.Start(Path.GetDirectoryName(FilePaths(5)))
-            If FilePaths(6) <> "" Then Process.Start(Path.GetDirectoryName(FilePaths(6)))
-            If FilePaths(7) <> "" Then Process.Start(Path.GetDirectoryName(FilePaths(7)))
-            If FilePaths(8) <> "" Then Process.Start(Path.GetDirectoryName(FilePaths(8)))
-            If FilePaths(9) <> "" Then Process.Start(Path.GetDirectoryName(FilePaths(9)))
+            If FilePaths(0) <> "" Then Process.Start(System.IO.Path.GetDirectoryName(FilePaths(0)))
+            If FilePaths(1) <> "" Then Process.Start(System.IO.Path.GetDirectoryName(FilePaths(1)))
+            If FilePaths(2) <> "" Then Process.Start(System.IO.Path.GetDirectoryName(FilePaths(2)))
+            If FilePaths(3) <> "" Then Process.Start(System.IO.Path.GetDirectoryName(FilePaths(3)))
+            If FilePaths(4) <> "" Then Process.Start(System.IO.Path.GetDirectoryName(FilePaths(4)))
+            If FilePaths(5) <> "" Then Process.Start(System.IO.Path.GetDirectoryName(FilePaths(5)))
+            If FilePaths(6) <> "" Then Process.Start(System.IO.Path.GetDirectoryName(FilePaths(6)))
+            If FilePaths(7) <> "" Then Process.Start(System.IO.Path.GetDirectoryName(FilePaths(7)))
+            If FilePaths(8) <> "" Then Process.Start(System.IO.Path.GetDirectoryName(FilePaths(8)))
+            If FilePaths(9) <> "" Then Process.Start(System.IO.Path.GetDirectoryName(FilePaths(9)))
 
             ProgressBar_Postep.Visible = False : ProgressBar_Postep.Text = "" : ProgressBar_Postep.Value = 0
             Me.Cursor = Cursors.Default

@@ -318,7 +318,7 @@ Partial Class Dodatkowe_NakStary
         Me.ramka1.Controls.Add(Me.TableLayoutPanel13)
         Me.ramka1.Location = New System.Drawing.Point(6, 6)
         Me.ramka1.Name = "ramka1"
-        Me.ramka1.Size = New System.Drawing.Size(1000, 340)
+        Me.ramka1.Size = New System.Drawing.Size(1228, 340)
         Me.ramka1.Text = "ramka1"
         '
         'TableLayoutPanel13
@@ -2032,9 +2032,9 @@ Partial Class Dodatkowe_NakStary
         Me.PanelExPRZY.Controls.Add(Me.lbl11)
         Me.PanelExPRZY.Controls.Add(Me.lbl12)
         Me.PanelExPRZY.Controls.Add(Me.ShapeContainer1)
-        Me.PanelExPRZY.Location = New System.Drawing.Point(780, 352)
+        Me.PanelExPRZY.Location = New System.Drawing.Point(1008, 352)
         Me.PanelExPRZY.Name = "PanelExPRZY"
-        Me.PanelExPRZY.Size = New System.Drawing.Size(226, 150)
+        Me.PanelExPRZY.Size = New System.Drawing.Size(226, 192)
         '
         'lbl1
         '
@@ -2125,128 +2125,128 @@ Partial Class Dodatkowe_NakStary
         Me.ShapeContainer1.Location = New System.Drawing.Point(0, 0)
         Me.ShapeContainer1.Name = "ShapeContainer1"
         Me.ShapeContainer1.Shapes.AddRange(New Microsoft.VisualBasic.PowerPacks.Shape() {Me.OvalShape2, Me.OvalShape3, Me.OvalShape6, Me.OvalShape7, Me.OvalShape8, Me.OvalShape9, Me.OvalShape10, Me.OvalShape11, Me.OvalShape12, Me.OvalShape13, Me.LineShape1, Me.LineShape2, Me.LineShape3, Me.LineShape4, Me.LineShape5, Me.LineShape6, Me.RectangleShape3, Me.RectangleShape4})
-        Me.ShapeContainer1.Size = New System.Drawing.Size(226, 150)
+        Me.ShapeContainer1.Size = New System.Drawing.Size(226, 192)
         Me.ShapeContainer1.TabStop = False
         '
         'OvalShape2
         '
-        Me.OvalShape2.Location = New System.Drawing.Point(8, 112)
+        Me.OvalShape2.Location = New System.Drawing.Point(56, 160)
         Me.OvalShape2.Name = "OvalShape2"
         Me.OvalShape2.Size = New System.Drawing.Size(10, 10)
         '
         'OvalShape3
         '
-        Me.OvalShape3.Location = New System.Drawing.Point(52, 112)
+        Me.OvalShape3.Location = New System.Drawing.Point(70, 160)
         Me.OvalShape3.Name = "OvalShape3"
         Me.OvalShape3.Size = New System.Drawing.Size(10, 10)
         '
         'OvalShape6
         '
-        Me.OvalShape6.Location = New System.Drawing.Point(96, 112)
+        Me.OvalShape6.Location = New System.Drawing.Point(84, 160)
         Me.OvalShape6.Name = "OvalShape6"
         Me.OvalShape6.Size = New System.Drawing.Size(10, 10)
         '
         'OvalShape7
         '
-        Me.OvalShape7.Location = New System.Drawing.Point(140, 112)
+        Me.OvalShape7.Location = New System.Drawing.Point(98, 160)
         Me.OvalShape7.Name = "OvalShape7"
         Me.OvalShape7.Size = New System.Drawing.Size(10, 10)
         '
         'OvalShape8
         '
-        Me.OvalShape8.Location = New System.Drawing.Point(184, 112)
+        Me.OvalShape8.Location = New System.Drawing.Point(112, 160)
         Me.OvalShape8.Name = "OvalShape8"
         Me.OvalShape8.Size = New System.Drawing.Size(10, 10)
         '
         'OvalShape9
         '
-        Me.OvalShape9.Location = New System.Drawing.Point(8, 128)
+        Me.OvalShape9.Location = New System.Drawing.Point(126, 160)
         Me.OvalShape9.Name = "OvalShape9"
         Me.OvalShape9.Size = New System.Drawing.Size(10, 10)
         '
         'OvalShape10
         '
-        Me.OvalShape10.Location = New System.Drawing.Point(52, 128)
+        Me.OvalShape10.Location = New System.Drawing.Point(140, 160)
         Me.OvalShape10.Name = "OvalShape10"
         Me.OvalShape10.Size = New System.Drawing.Size(10, 10)
         '
         'OvalShape11
         '
-        Me.OvalShape11.Location = New System.Drawing.Point(96, 128)
+        Me.OvalShape11.Location = New System.Drawing.Point(154, 160)
         Me.OvalShape11.Name = "OvalShape11"
         Me.OvalShape11.Size = New System.Drawing.Size(10, 10)
         '
         'OvalShape12
         '
-        Me.OvalShape12.Location = New System.Drawing.Point(140, 128)
+        Me.OvalShape12.Location = New System.Drawing.Point(168, 160)
         Me.OvalShape12.Name = "OvalShape12"
         Me.OvalShape12.Size = New System.Drawing.Size(10, 10)
         '
         'OvalShape13
         '
-        Me.OvalShape13.Location = New System.Drawing.Point(184, 128)
+        Me.OvalShape13.Location = New System.Drawing.Point(182, 160)
         Me.OvalShape13.Name = "OvalShape13"
         Me.OvalShape13.Size = New System.Drawing.Size(10, 10)
         '
         'LineShape1
         '
         Me.LineShape1.Name = "LineShape1"
-        Me.LineShape1.X1 = 4
-        Me.LineShape1.X2 = 220
-        Me.LineShape1.Y1 = 104
-        Me.LineShape1.Y2 = 104
+        Me.LineShape1.X1 = 196
+        Me.LineShape1.X2 = 196
+        Me.LineShape1.Y1 = 152
+        Me.LineShape1.Y2 = 186
         '
         'LineShape2
         '
         Me.LineShape2.Name = "LineShape2"
-        Me.LineShape2.X1 = 4
-        Me.LineShape2.X2 = 220
-        Me.LineShape2.Y1 = 106
-        Me.LineShape2.Y2 = 106
+        Me.LineShape2.X1 = 200
+        Me.LineShape2.X2 = 200
+        Me.LineShape2.Y1 = 152
+        Me.LineShape2.Y2 = 186
         '
         'LineShape3
         '
         Me.LineShape3.Name = "LineShape3"
-        Me.LineShape3.X1 = 4
-        Me.LineShape3.X2 = 220
-        Me.LineShape3.Y1 = 108
-        Me.LineShape3.Y2 = 108
+        Me.LineShape3.X1 = 204
+        Me.LineShape3.X2 = 204
+        Me.LineShape3.Y1 = 152
+        Me.LineShape3.Y2 = 186
         '
         'LineShape4
         '
         Me.LineShape4.Name = "LineShape4"
-        Me.LineShape4.X1 = 4
-        Me.LineShape4.X2 = 220
-        Me.LineShape4.Y1 = 110
-        Me.LineShape4.Y2 = 110
+        Me.LineShape4.X1 = 208
+        Me.LineShape4.X2 = 208
+        Me.LineShape4.Y1 = 152
+        Me.LineShape4.Y2 = 186
         '
         'LineShape5
         '
         Me.LineShape5.Name = "LineShape5"
-        Me.LineShape5.X1 = 4
-        Me.LineShape5.X2 = 220
-        Me.LineShape5.Y1 = 112
-        Me.LineShape5.Y2 = 112
+        Me.LineShape5.X1 = 212
+        Me.LineShape5.X2 = 212
+        Me.LineShape5.Y1 = 152
+        Me.LineShape5.Y2 = 186
         '
         'LineShape6
         '
         Me.LineShape6.Name = "LineShape6"
-        Me.LineShape6.X1 = 4
-        Me.LineShape6.X2 = 220
-        Me.LineShape6.Y1 = 114
-        Me.LineShape6.Y2 = 114
+        Me.LineShape6.X1 = 216
+        Me.LineShape6.X2 = 216
+        Me.LineShape6.Y1 = 152
+        Me.LineShape6.Y2 = 186
         '
         'RectangleShape3
         '
-        Me.RectangleShape3.Location = New System.Drawing.Point(2, 2)
+        Me.RectangleShape3.Location = New System.Drawing.Point(4, 154)
         Me.RectangleShape3.Name = "RectangleShape3"
-        Me.RectangleShape3.Size = New System.Drawing.Size(108, 98)
+        Me.RectangleShape3.Size = New System.Drawing.Size(20, 20)
         '
         'RectangleShape4
         '
-        Me.RectangleShape4.Location = New System.Drawing.Point(112, 2)
+        Me.RectangleShape4.Location = New System.Drawing.Point(28, 154)
         Me.RectangleShape4.Name = "RectangleShape4"
-        Me.RectangleShape4.Size = New System.Drawing.Size(108, 98)
+        Me.RectangleShape4.Size = New System.Drawing.Size(20, 20)
         '
         'TableLayoutPanel14
         '
@@ -2315,7 +2315,7 @@ Partial Class Dodatkowe_NakStary
         Me.ProgressBar_Postep.TextVisible = True
         Me.ProgressBar_Postep.Visible = False
         Me.ProgressBar_Postep.Name = "ProgressBar_Postep"
-        Me.ProgressBar_Postep.Size = New System.Drawing.Size(1000, 22)
+        Me.ProgressBar_Postep.Size = New System.Drawing.Size(1228, 22)
         '
         'TextBox1
         '
@@ -2327,7 +2327,7 @@ Partial Class Dodatkowe_NakStary
         'Dodatkowe_NakStary
         '
         Me.CancelButton = Me.ButtonX_Anuluj
-        Me.ClientSize = New System.Drawing.Size(1012, 640)
+        Me.ClientSize = New System.Drawing.Size(1240, 640)
         Me.Controls.Add(Me.TLP)
         Me.Controls.Add(Me.ramka1)
         Me.Controls.Add(Me.GroupPanel1)

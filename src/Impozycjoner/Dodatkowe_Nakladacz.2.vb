@@ -72,27 +72,27 @@ Partial Public Class Dodatkowe_Nakladacz
 
         ' Themes 1 and 4 get white progress text; every other value gets black.
         If My.Settings.KolorInterfejsu = 1 Or My.Settings.KolorInterfejsu = 4 Then
-            ProgressBar_Postep.BackgroundStyle.TextColor = Color.White
+            ProgressBar_Postep.BackgroundStyle.TextColor = System.Drawing.Color.White
         Else
-            ProgressBar_Postep.BackgroundStyle.TextColor = Color.Black
+            ProgressBar_Postep.BackgroundStyle.TextColor = System.Drawing.Color.Black
         End If
 
         TLP.Visible = False
         ' Through CancelButton, Escape also clicks ButtonX_Anuluj, besides setting the flag in
         ' OnFormKeyDown.
         Me.CancelButton = Me.ButtonX_Anuluj
-        lbl1.BackColor = Color.WhiteSmoke
-        lbl2.BackColor = Color.WhiteSmoke
-        lbl3.BackColor = Color.WhiteSmoke
-        lbl4.BackColor = Color.LightGray
-        lbl5.BackColor = Color.LightGray
-        lbl6.BackColor = Color.LightGray
-        lbl7.BackColor = Color.LightGray
-        lbl8.BackColor = Color.LightGray
-        lbl9.BackColor = Color.LightGray
-        lbl10.BackColor = Color.LightGray
-        lbl11.BackColor = Color.LightGray
-        lbl12.BackColor = Color.LightGray
+        lbl1.BackColor = System.Drawing.Color.WhiteSmoke
+        lbl2.BackColor = System.Drawing.Color.WhiteSmoke
+        lbl3.BackColor = System.Drawing.Color.WhiteSmoke
+        lbl4.BackColor = System.Drawing.Color.LightGray
+        lbl5.BackColor = System.Drawing.Color.LightGray
+        lbl6.BackColor = System.Drawing.Color.LightGray
+        lbl7.BackColor = System.Drawing.Color.LightGray
+        lbl8.BackColor = System.Drawing.Color.LightGray
+        lbl9.BackColor = System.Drawing.Color.LightGray
+        lbl10.BackColor = System.Drawing.Color.LightGray
+        lbl11.BackColor = System.Drawing.Color.LightGray
+        lbl12.BackColor = System.Drawing.Color.LightGray
 
         ' Slot 0 of the palette is never assigned here, so only slots 1 to 8 hold a colour.
         _colorPalette(1) = RgbColor.Maroon
@@ -216,7 +216,7 @@ Partial Public Class Dodatkowe_Nakladacz
 
         _isInitialized = True
 
-        RefreshControls()
+        Otworz_pliki_PDFNaklada()
         RenderPreview()
 
     End Sub

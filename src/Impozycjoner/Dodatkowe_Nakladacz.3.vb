@@ -176,7 +176,7 @@ Partial Public Class Dodatkowe_Nakladacz
 
             _isInitialized = True
 
-            UpdatePageCount()
+            Otworz_pliki_PDFNaklada()
             RenderPreview()
 
         End If
@@ -314,7 +314,7 @@ Partial Public Class Dodatkowe_Nakladacz
         _isInitialized = True
 
 
-        UpdatePageCount()
+        Otworz_pliki_PDFNaklada()
         RenderPreview()
 
     End Sub

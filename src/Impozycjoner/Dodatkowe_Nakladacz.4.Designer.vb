@@ -37,6 +37,14 @@ Partial Class Dodatkowe_Nakladacz
     Friend WithEvents TableLayoutPanel11 As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents LabelX3 As DevComponents.DotNetBar.LabelX
     Friend WithEvents PdfDocument1 As O2S.Components.PDFView4NET.PDFDocument
+
+    Private Function GetPdfDocument() As O2S.Components.PDFView4NET.PDFDocument
+        Return PdfDocument1
+    End Function
+
+    Private Sub SetPdfDocument(ByVal value As O2S.Components.PDFView4NET.PDFDocument)
+        PdfDocument1 = value
+    End Sub
     Friend WithEvents II_MnoznikBazowy As System.Windows.Forms.NumericUpDown
     Friend WithEvents II_DoStronyBazowy As System.Windows.Forms.NumericUpDown
 End Class

@@ -180,7 +180,7 @@ Partial Public Class Dodatkowe_Nakladacz
                 II_DoStronyBazowy.Value = FromPages(0)
                 II_OdStronyBazowy.Value = 1
 
-                BaseFileNames(0) = Path.GetFileName(BasePdfPath)
+                BaseFileNames(0) = System.IO.Path.GetFileName(BasePdfPath)
 
                 ' Slot 0 of _overlayFileNames holds the base file. Otworz_pliki_PDFNaklada treats
                 ' an empty entry there as no base.
@@ -221,7 +221,7 @@ Partial Public Class Dodatkowe_Nakladacz
 
     End Sub
 
-    Private Sub LoadSelectedPageSettings(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles item1.Click, item2.Click, item3.Click, item4.Click, item5.Click, item6.Click, item7.Click, item8.Click
+    Private Sub LoadSelectedPageSettings(ByVal sender As System.Object, ByVal e As System.EventArgs)
         rmPlik.Symbol = CStr(CallByName(sender, Resources2.StringTable.LookupText(26968), CallType.Get))
         rmPlik.Colors.RadialMenuButtonBackground = CType(CallByName(sender, Resources2.StringTable.LookupText(26984), CallType.Get), System.Drawing.Color)
         rmPlik.Colors.RadialMenuButtonBorder = CType(CallByName(sender, Resources2.StringTable.LookupText(27022), CallType.Get), System.Drawing.Color)

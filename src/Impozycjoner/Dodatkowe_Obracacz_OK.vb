@@ -24,9 +24,9 @@ Public Class Dodatkowe_Obracacz_OK
     Private Sub Dodatkowe_Obracacz_OK_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         SettingsFileWriter.ApplyTheme(Me)
         If My.Settings.KolorInterfejsu = 1 Or My.Settings.KolorInterfejsu = 4 Then
-            Me.ProgressBar_Postep.BackgroundStyle.TextColor = Color.White
+            Me.ProgressBar_Postep.BackgroundStyle.TextColor = System.Drawing.Color.White
         Else
-            Me.ProgressBar_Postep.BackgroundStyle.TextColor = Color.Black
+            Me.ProgressBar_Postep.BackgroundStyle.TextColor = System.Drawing.Color.Black
         End If
         Me.CancelButton = Me.ButtonX_Anuluj
 

@@ -37,22 +37,22 @@ Namespace Impozycjoner
                 If _isFramed = False Then KOLOR_M = New ceTe.DynamicPDF.CmykColor(_currentPage / 100, _columnOffset / 100, _bottomMargin / 100, _frameBlack / 100)
                 If _isFramed = True Then
                     Dim CMYK_M As New ceTe.DynamicPDF.CmykColor(_currentPage / 100, _columnOffset / 100, _bottomMargin / 100, _frameBlack / 100)
-                    Dim Ink_M As New ceTe.DynamicPDF.SpotColorInk(_markerColorName, CMYK_M)
-                    ' The spot colour has its own ink named _markerColorName, with the CMYK mix as
+                    Dim Ink_M As New ceTe.DynamicPDF.SpotColorInk(_frameColorName, CMYK_M)
+                    ' The spot colour has its own ink named _frameColorName, with the CMYK mix as
                     ' its alternate colour, and _frameShade as its tint.
                     KOLOR_M = New ceTe.DynamicPDF.SpotColor(CSng(_frameShade), Ink_M)
                     ' When the name equals LookupText(16958), the shared
                     ' ImpositionHelper.RegistrationSpotInk is used instead of a new ink, and the
                     ' colour is not recorded in ResourceMap.
-                    If _markerColorName = Resources2.StringTable.LookupText(16958) Then
+                    If _frameColorName = Resources2.StringTable.LookupText(16958) Then
                         KOLOR_M = New ceTe.DynamicPDF.SpotColor(CSng(_frameShade), Imposition.ImpositionHelper.RegistrationSpotInk)
                     End If
-                    If _markerColorName <> Resources2.StringTable.LookupText(16958) Then
+                    If _frameColorName <> Resources2.StringTable.LookupText(16958) Then
                         ' Removing the entry before Add keeps a single ResourceMap entry per
                         ' colour name when the preview is redrawn. The stored value is the four
                         ' components joined by LookupText(16998).
-                        SettingsExport.SettingsFileWriter.ResourceMap.Remove(_markerColorName)
-                        SettingsExport.SettingsFileWriter.ResourceMap.Add(_markerColorName, _currentPage & Resources2.StringTable.LookupText(16998) & _columnOffset & Resources2.StringTable.LookupText(16998) & _bottomMargin & Resources2.StringTable.LookupText(16998) & _frameBlack)
+                        SettingsExport.SettingsFileWriter.ResourceMap.Remove(_frameColorName)
+                        SettingsExport.SettingsFileWriter.ResourceMap.Add(_frameColorName, _currentPage & Resources2.StringTable.LookupText(16998) & _columnOffset & Resources2.StringTable.LookupText(16998) & _bottomMargin & Resources2.StringTable.LookupText(16998) & _frameBlack)
                     End If
                 End If
                 '-------------------------------------------------------''
@@ -132,15 +132,15 @@ Namespace Impozycjoner
 
                 Dim P1 As New ceTe.DynamicPDF.Page(Imposition.ImpositionHelper.ImageWidthMm, Imposition.ImpositionHelper.ImageHeightMm, 0)
 
-                ' _pageMarginTop holds the full page width in points, and _pageHeightPt the full
+                ' _pageMarginTop holds the full page width in points, and _pageHeight the full
                 ' height. Each is the imported size plus the added bleed (nud_SpadDodany mm) on
                 ' both sides. 2.8346456692913384 is 72 / 25.4, points per millimetre. Example:
                 ' 2834.65 pt with 5 mm bleed gives 2834.65 + 28.35 = 2863.0 pt. Everything drawn
                 ' below is placed relative to these two values.
                 _pageMarginTop = Imposition.ImpositionHelper.ImageWidthMm + 2 * Me.nud_SpadDodany.Value * 2.8346456692913384
-                _pageHeightPt = Imposition.ImpositionHelper.ImageHeightMm + (2 * Me.nud_SpadDodany.Value * 2.8346456692913384)
+                _pageHeight = Imposition.ImpositionHelper.ImageHeightMm + (2 * Me.nud_SpadDodany.Value * 2.8346456692913384)
 
-                P1 = New ceTe.DynamicPDF.Page(_pageMarginTop, _pageHeightPt, 0)
+                P1 = New ceTe.DynamicPDF.Page(_pageMarginTop, _pageHeight, 0)
 
                 Dim areX As ceTe.DynamicPDF.Merger.ImportedPageArea = Nothing
                 ' The whole source page is placed at scale 1, offset by the bleed on both axes, so
@@ -149,7 +149,7 @@ Namespace Impozycjoner
 
                 'UMIESZCZANIE SPADU DO PDF
                 If (Me.nud_SpadDodany.Value > 0) And (Me.sb_WypelnienieWycinkiem.Value = False) Then
-                    P1.Elements.Add(New ceTe.DynamicPDF.PageElements.Rectangle(0, 0, _pageMarginTop, _pageHeightPt, 0, KOLOR_M))
+                    P1.Elements.Add(New ceTe.DynamicPDF.PageElements.Rectangle(0, 0, _pageMarginTop, _pageHeight, 0, KOLOR_M))
                 Else
                     Dim areXLeft As ceTe.DynamicPDF.Merger.ImportedPageArea = Nothing
                     areXLeft = New ceTe.DynamicPDF.Merger.ImportedPageArea(Path_X, numer_strony, 0, Me.nud_SpadDodany.Value * 2.8346456692913384, (1 / 1))
@@ -186,7 +186,7 @@ Namespace Impozycjoner
                     areXTop.Width = Imposition.ImpositionHelper.ImageWidthMm
                     areXTop.Height = (OwlNumeric.Value + SwlNumeric.Value + Me.nud_SpadDodany.Value) * 2.8346456692913384
                     Dim areXBottom As ceTe.DynamicPDF.Merger.ImportedPageArea = Nothing
-                    areXBottom = New ceTe.DynamicPDF.Merger.ImportedPageArea(Path_X, numer_strony, Me.nud_SpadDodany.Value * 2.8346456692913384, (_pageHeightPt - (OwlNumeric.Value + SwlNumeric.Value + Me.nud_SpadDodany.Value) * 2.8346456692913384), (1 / 1))
+                    areXBottom = New ceTe.DynamicPDF.Merger.ImportedPageArea(Path_X, numer_strony, Me.nud_SpadDodany.Value * 2.8346456692913384, (_pageHeight - (OwlNumeric.Value + SwlNumeric.Value + Me.nud_SpadDodany.Value) * 2.8346456692913384), (1 / 1))
                     areXBottom.Contents.ClipLeft = 0
                     areXBottom.Contents.ClipRight = 0
                     areXBottom.Contents.ClipTop = Imposition.ImpositionHelper.ImageHeightMm - ((OwlNumeric.Value + SwlNumeric.Value) * 2.8346456692913384)
@@ -217,7 +217,7 @@ Namespace Impozycjoner
                     areRightTopCorner.Height = (OwlNumeric.Value + SwlNumeric.Value + Me.nud_SpadDodany.Value) * 2.8346456692913384
 
                     Dim areLeftBottomCorner As ceTe.DynamicPDF.Merger.ImportedPageArea = Nothing
-                    areLeftBottomCorner = New ceTe.DynamicPDF.Merger.ImportedPageArea(Path_X, numer_strony, 0, (_pageHeightPt - (OwlNumeric.Value + SwlNumeric.Value + Me.nud_SpadDodany.Value) * 2.8346456692913384), (1 / 1))
+                    areLeftBottomCorner = New ceTe.DynamicPDF.Merger.ImportedPageArea(Path_X, numer_strony, 0, (_pageHeight - (OwlNumeric.Value + SwlNumeric.Value + Me.nud_SpadDodany.Value) * 2.8346456692913384), (1 / 1))
 
                     areLeftBottomCorner.Contents.ClipLeft = OwlNumeric.Value * 2.8346456692913384
                     areLeftBottomCorner.Contents.ClipRight = Imposition.ImpositionHelper.ImageWidthMm - ((OwlNumeric.Value + SwlNumeric.Value) * 2.8346456692913384)
@@ -227,7 +227,7 @@ Namespace Impozycjoner
                     areLeftBottomCorner.Height = (OwlNumeric.Value + SwlNumeric.Value + Me.nud_SpadDodany.Value) * 2.8346456692913384
 
                     Dim areRightBottomCorner As ceTe.DynamicPDF.Merger.ImportedPageArea = Nothing
-                    areRightBottomCorner = New ceTe.DynamicPDF.Merger.ImportedPageArea(Path_X, numer_strony, (_pageMarginTop - (OwlNumeric.Value + SwlNumeric.Value + Me.nud_SpadDodany.Value) * 2.8346456692913384), (_pageHeightPt - (OwlNumeric.Value + SwlNumeric.Value + Me.nud_SpadDodany.Value) * 2.8346456692913384), (1 / 1))
+                    areRightBottomCorner = New ceTe.DynamicPDF.Merger.ImportedPageArea(Path_X, numer_strony, (_pageMarginTop - (OwlNumeric.Value + SwlNumeric.Value + Me.nud_SpadDodany.Value) * 2.8346456692913384), (_pageHeight - (OwlNumeric.Value + SwlNumeric.Value + Me.nud_SpadDodany.Value) * 2.8346456692913384), (1 / 1))
                     areRightBottomCorner.Contents.ClipLeft = Imposition.ImpositionHelper.ImageWidthMm - ((OwlNumeric.Value + SwlNumeric.Value) * 2.8346456692913384)
                     areRightBottomCorner.Contents.ClipRight = OwlNumeric.Value * 2.8346456692913384
                     areRightBottomCorner.Contents.ClipTop = Imposition.ImpositionHelper.ImageHeightMm - ((OwlNumeric.Value + SwlNumeric.Value) * 2.8346456692913384)
@@ -252,10 +252,10 @@ Namespace Impozycjoner
                 P1.Elements.Add(areX)
 
                 '_________________RAMKA NETTO______________________________________________''
-                P1.Elements.Add(New ceTe.DynamicPDF.PageElements.Rectangle((_leftPadding * 2) * 2.8346456692913384, (_leftPadding * 2) * 2.8346456692913384, _pageMarginTop - (((_leftPadding * 2) * 2.8346456692913384) * 2), _pageHeightPt - (((_leftPadding * 2) * 2.8346456692913384) * 2), _cyanColor, 1.0, ceTe.DynamicPDF.LineStyle.Dash))
+                P1.Elements.Add(New ceTe.DynamicPDF.PageElements.Rectangle((_leftPadding * 2) * 2.8346456692913384, (_leftPadding * 2) * 2.8346456692913384, _pageMarginTop - (((_leftPadding * 2) * 2.8346456692913384) * 2), _pageHeight - (((_leftPadding * 2) * 2.8346456692913384) * 2), _cyanColor, 1.0, ceTe.DynamicPDF.LineStyle.Dash))
 
                 '__________________RAMKA BRUTTO_________________________________________________''
-                P1.Elements.Add(New ceTe.DynamicPDF.PageElements.Rectangle((_leftPadding / 1) * 2.8346456692913384, (_leftPadding / 1) * 2.8346456692913384, _pageMarginTop - ((_leftPadding * 2) * 2.8346456692913384), _pageHeightPt - ((_leftPadding * 2) * 2.8346456692913384), _cyanColor, 1.0, ceTe.DynamicPDF.LineStyle.Dash)) '_pageMarginTop - ramka szerokosc, _pageHeightPt - wysokosc 
+                P1.Elements.Add(New ceTe.DynamicPDF.PageElements.Rectangle((_leftPadding / 1) * 2.8346456692913384, (_leftPadding / 1) * 2.8346456692913384, _pageMarginTop - ((_leftPadding * 2) * 2.8346456692913384), _pageHeight - ((_leftPadding * 2) * 2.8346456692913384), _cyanColor, 1.0, ceTe.DynamicPDF.LineStyle.Dash)) '_pageMarginTop - ramka szerokosc, _pageHeight - wysokosc 
 
                 '------------------------zmienne dla pozycji oczkowania odcinka gornego------------------------------------'
                 Dim Pozycja_OGX_ As Single = 0
@@ -271,14 +271,14 @@ Namespace Impozycjoner
                     ' _leftPadding mm along one edge to the same distance along the other. They
                     ' appear only in Back mode.
                     P1.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(0, (_leftPadding * 2) * 2.8346456692913384, (_leftPadding * 2) * 2.8346456692913384, 0, 1.0, _cyanColor, ceTe.DynamicPDF.LineStyle.DashLarge))
-                    P1.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(0, _pageHeightPt - ((_leftPadding * 2) * 2.8346456692913384), (_leftPadding * 2) * 2.8346456692913384, _pageHeightPt, 1.0, _cyanColor, ceTe.DynamicPDF.LineStyle.DashLarge))
+                    P1.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(0, _pageHeight - ((_leftPadding * 2) * 2.8346456692913384), (_leftPadding * 2) * 2.8346456692913384, _pageHeight, 1.0, _cyanColor, ceTe.DynamicPDF.LineStyle.DashLarge))
                     P1.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(_pageMarginTop - ((_leftPadding * 2) * 2.8346456692913384), 0, _pageMarginTop, (_leftPadding * 2) * 2.8346456692913384, 1.0, _cyanColor, ceTe.DynamicPDF.LineStyle.DashLarge))
-                    P1.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(_pageMarginTop - ((_leftPadding * 2) * 2.8346456692913384), _pageHeightPt, _pageMarginTop, _pageHeightPt - ((_leftPadding * 2) * 2.8346456692913384), 1.0, _cyanColor, ceTe.DynamicPDF.LineStyle.DashLarge))
+                    P1.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(_pageMarginTop - ((_leftPadding * 2) * 2.8346456692913384), _pageHeight, _pageMarginTop, _pageHeight - ((_leftPadding * 2) * 2.8346456692913384), 1.0, _cyanColor, ceTe.DynamicPDF.LineStyle.DashLarge))
 
                     Pozycja_OGX_ = ((_leftPadding / 2) * 3) * 2.8346456692913384
                     Pozycja_OGY_ = ((_leftPadding / 2) * 3) * 2.8346456692913384
                     _X = _pageMarginTop - (((_leftPadding / 2) * 3) * 2.8346456692913384)
-                    _Y = _pageHeightPt - (((_leftPadding / 2) * 3) * 2.8346456692913384)
+                    _Y = _pageHeight - (((_leftPadding / 2) * 3) * 2.8346456692913384)
 
                     '###########################################################################
                     '            r o g i    g o r n e    l e w y  ' i     p r a w y  
@@ -431,7 +431,7 @@ Namespace Impozycjoner
                     Pozycja_OGX_ = ((_leftPadding / 2) * 3) * 2.8346456692913384
                     Pozycja_OGY_ = ((_leftPadding / 2) * 3) * 2.8346456692913384
                     _X = _pageMarginTop - (((_leftPadding / 2) * 3) * 2.8346456692913384)
-                    _Y = _pageHeightPt - (((_leftPadding / 2) * 3) * 2.8346456692913384)
+                    _Y = _pageHeight - (((_leftPadding / 2) * 3) * 2.8346456692913384)
 
                     '###########################################################################
                     '            r o g i    g o r n e    l e w y  ' i     p r a w y  
@@ -555,7 +555,7 @@ Namespace Impozycjoner
                     Pozycja_OGX_ = (Me.nud_Odsuniecie.Value + (_leftPadding * 1)) * 2.8346456692913384
                     Pozycja_OGY_ = (Me.nud_Odsuniecie.Value + (_leftPadding * 1)) * 2.8346456692913384
                     _X = _pageMarginTop - ((Me.nud_Odsuniecie.Value + (_leftPadding * 1)) * 2.8346456692913384)
-                    _Y = _pageHeightPt - ((Me.nud_Odsuniecie.Value + (_leftPadding * 1)) * 2.8346456692913384)
+                    _Y = _pageHeight - ((Me.nud_Odsuniecie.Value + (_leftPadding * 1)) * 2.8346456692913384)
 
                     '###########################################################################
                     '            r o g i    g o r n e    l e w y  ' i     p r a w y  
@@ -681,14 +681,14 @@ Namespace Impozycjoner
                 If sb_RamkaNetto.Value = True Then
                     ' Solid frame in KOLOR_RN, 2.8346457 pt (1 mm) wide, inset _leftPadding mm on
                     ' every side.
-                    P1.Elements.Add(New ceTe.DynamicPDF.PageElements.Rectangle(((_leftPadding / 1) * 2.8346456692913384), ((_leftPadding / 1) * 2.8346456692913384), _pageMarginTop - ((_leftPadding * 2) * 2.8346456692913384), _pageHeightPt - ((_leftPadding * 2) * 2.8346456692913384), KOLOR_RN, 2.8346457, ceTe.DynamicPDF.LineStyle.Solid))
+                    P1.Elements.Add(New ceTe.DynamicPDF.PageElements.Rectangle(((_leftPadding / 1) * 2.8346456692913384), ((_leftPadding / 1) * 2.8346456692913384), _pageMarginTop - ((_leftPadding * 2) * 2.8346456692913384), _pageHeight - ((_leftPadding * 2) * 2.8346456692913384), KOLOR_RN, 2.8346457, ceTe.DynamicPDF.LineStyle.Solid))
 
                 End If
 
                 '--------------------ramka brutto----------------------------------------'
                 If sb_RamkaBrutto.Value = True Then
                     ' Solid frame in KOLOR_RN whose offset comes from nud_GruboscMarkera, in mm.
-                    P1.Elements.Add(New ceTe.DynamicPDF.PageElements.Rectangle(((Me.nud_GruboscMarkera.Value / 1) * 2.8346456692913384), ((Me.nud_GruboscMarkera.Value / 1) * 2.8346456692913384), _pageMarginTop - ((Me.nud_GruboscMarkera.Value / 1) * 2.8346456692913384), _pageHeightPt - ((Me.nud_GruboscMarkera.Value / 1) * 2.8346456692913384), KOLOR_RN, 2.8346457, ceTe.DynamicPDF.LineStyle.Solid))
+                    P1.Elements.Add(New ceTe.DynamicPDF.PageElements.Rectangle(((Me.nud_GruboscMarkera.Value / 1) * 2.8346456692913384), ((Me.nud_GruboscMarkera.Value / 1) * 2.8346456692913384), _pageMarginTop - ((Me.nud_GruboscMarkera.Value / 1) * 2.8346456692913384), _pageHeight - ((Me.nud_GruboscMarkera.Value / 1) * 2.8346456692913384), KOLOR_RN, 2.8346457, ceTe.DynamicPDF.LineStyle.Solid))
 
                 End If
 
@@ -723,14 +723,14 @@ Namespace Impozycjoner
                 Czcionka.Embed = True
                 '######################################################################################''
                 '   k s z t a l t o w a n i e   l a b e l  ' i
-                Dim ETYKIETKA As New ceTe.DynamicPDF.PageElements.Label(opiss, _pageMarginTop, 0, _pageHeightPt, _pageMarginTop, Czcionka, Me.nud_StopienPisma.Value, KOLOR_RN)
+                Dim ETYKIETKA As New ceTe.DynamicPDF.PageElements.Label(opiss, _pageMarginTop, 0, _pageHeight, _pageMarginTop, Czcionka, Me.nud_StopienPisma.Value, KOLOR_RN)
                 ETYKIETKA.Angle = 90
                 ETYKIETKA.Align = ceTe.DynamicPDF.TextAlign.Right
                 ETYKIETKA.VAlign = ceTe.DynamicPDF.VAlign.Center
                 P1.Elements.Add(ETYKIETKA)
 
                 '___________________TEKSTY LUSTRZANE________________________________________________''
-                Dim ETYKIETKA2 As New ceTe.DynamicPDF.PageElements.Label(opiss, 0, _pageHeightPt, _pageHeightPt, _pageHeightPt, Czcionka, Me.nud_StopienPisma.Value, KOLOR_RN)
+                Dim ETYKIETKA2 As New ceTe.DynamicPDF.PageElements.Label(opiss, 0, _pageHeight, _pageHeight, _pageHeight, Czcionka, Me.nud_StopienPisma.Value, KOLOR_RN)
                 ETYKIETKA2.Angle = 270.0F
                 ETYKIETKA2.Align = ceTe.DynamicPDF.TextAlign.Right
                 ETYKIETKA2.VAlign = ceTe.DynamicPDF.VAlign.Center
@@ -744,7 +744,7 @@ Namespace Impozycjoner
                             ' to nud_CiecPZ. Each cut is a 2 pt line of constant x running the
                             ' full page height. The shared field _horizontalIndex is the loop
                             ' counter.
-                            P1.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(_eyeSizes(_horizontalIndex), 0, _eyeSizes(_horizontalIndex), _pageHeightPt, 2.0, _cutLineColor, ceTe.DynamicPDF.LineStyle.Solid))
+                            P1.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(_eyeSizes(_horizontalIndex), 0, _eyeSizes(_horizontalIndex), _pageHeight, 2.0, _magentaColor, ceTe.DynamicPDF.LineStyle.Solid))
 
                             '##################################################################################################################################''
                             '                          o d l a d k i
@@ -754,11 +754,11 @@ Namespace Impozycjoner
                                 ' A fold-tab guide is a dashed line TabNumeric mm to the right of
                                 ' the cut when sb_ZzPrawej is on, and to the left when it is off.
                                 ' It is not drawn when TabNumeric is 0.
-                                P1.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(_eyeSizes(_horizontalIndex) + (Me.TabNumeric.Value * 2.8346456692913384), 0, _eyeSizes(_horizontalIndex) + (Me.TabNumeric.Value * 2.8346456692913384), _pageHeightPt, 1.0, _cutLineColor, ceTe.DynamicPDF.LineStyle.DashLarge))
+                                P1.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(_eyeSizes(_horizontalIndex) + (Me.TabNumeric.Value * 2.8346456692913384), 0, _eyeSizes(_horizontalIndex) + (Me.TabNumeric.Value * 2.8346456692913384), _pageHeight, 1.0, _magentaColor, ceTe.DynamicPDF.LineStyle.DashLarge))
                             End If
                             'lewa strona
                             If (Me.sb_ZzPrawej.Value = False) And (Me.TabNumeric.Value > 0) Then
-                                P1.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(_eyeSizes(_horizontalIndex) - (Me.TabNumeric.Value * 2.8346456692913384), 0, _eyeSizes(_horizontalIndex) - (Me.TabNumeric.Value * 2.8346456692913384), _pageHeightPt, 1.0, _cutLineColor, ceTe.DynamicPDF.LineStyle.DashLarge))
+                                P1.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(_eyeSizes(_horizontalIndex) - (Me.TabNumeric.Value * 2.8346456692913384), 0, _eyeSizes(_horizontalIndex) - (Me.TabNumeric.Value * 2.8346456692913384), _pageHeight, 1.0, _magentaColor, ceTe.DynamicPDF.LineStyle.DashLarge))
                             End If
                         Next
 
@@ -770,7 +770,7 @@ Namespace Impozycjoner
                             ' _eyeOffsets holds the y positions of the cuts, for indices 1 to
                             ' nud_CiecPI. Each cut is a line of constant y across the full page
                             ' width.
-                            P1.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(0, _eyeOffsets(_startIndex), _pageMarginTop, _eyeOffsets(_startIndex), 2.0, _cutLineColor, ceTe.DynamicPDF.LineStyle.Solid))
+                            P1.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(0, _eyeOffsets(_startIndex), _pageMarginTop, _eyeOffsets(_startIndex), 2.0, _magentaColor, ceTe.DynamicPDF.LineStyle.Solid))
 
                             '##################################################################################################################################''
                             '                          o d l a d k a   D O L
@@ -778,14 +778,14 @@ Namespace Impozycjoner
                             If (Me.sb_ZDolu.Value = True) And (Me.nud_ZakladkaGD.Value > 0) Then
                                 ' The fold-tab guide is drawn nud_ZakladkaGD mm below the cut when
                                 ' sb_ZDolu is on, and above it when it is off.
-                                P1.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(0, _eyeOffsets(_startIndex) + (Me.nud_ZakladkaGD.Value * 2.8346456692913384), _pageMarginTop, _eyeOffsets(_startIndex) + (Me.nud_ZakladkaGD.Value * 2.8346456692913384), 1.0, _cutLineColor, ceTe.DynamicPDF.LineStyle.DashLarge))
+                                P1.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(0, _eyeOffsets(_startIndex) + (Me.nud_ZakladkaGD.Value * 2.8346456692913384), _pageMarginTop, _eyeOffsets(_startIndex) + (Me.nud_ZakladkaGD.Value * 2.8346456692913384), 1.0, _magentaColor, ceTe.DynamicPDF.LineStyle.DashLarge))
                             End If
 
                             '##################################################################################################################################''
                             '                          o d l a d k a   G O R A 
                             '##################################################################################################################################''
                             If (Me.sb_ZDolu.Value = False) And (Me.nud_ZakladkaGD.Value > 0) Then
-                                P1.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(0, _eyeOffsets(_startIndex) - (Me.nud_ZakladkaGD.Value * 2.8346456692913384), _pageMarginTop, _eyeOffsets(_startIndex) - (Me.nud_ZakladkaGD.Value * 2.8346456692913384), 1.0, _cutLineColor, ceTe.DynamicPDF.LineStyle.DashLarge))
+                                P1.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(0, _eyeOffsets(_startIndex) - (Me.nud_ZakladkaGD.Value * 2.8346456692913384), _pageMarginTop, _eyeOffsets(_startIndex) - (Me.nud_ZakladkaGD.Value * 2.8346456692913384), 1.0, _magentaColor, ceTe.DynamicPDF.LineStyle.DashLarge))
                             End If
 
                         Next
@@ -814,17 +814,17 @@ Namespace Impozycjoner
                                 Dim Height_Ob As Single = 0
                                 If Me.nud_CiecPI.Value > 0 Then
                                     If _startIndex < Me.nud_CiecPI.Value Then Height_Ob = (_eyeOffsets(_startIndex + 1) - _eyeOffsets(_startIndex))
-                                    If _startIndex = Me.nud_CiecPI.Value Then Height_Ob = _pageHeightPt - _eyeOffsets(_startIndex)
+                                    If _startIndex = Me.nud_CiecPI.Value Then Height_Ob = _pageHeight - _eyeOffsets(_startIndex)
 
                                 End If
-                                If (Me.nud_CiecPI.Value = 0) Then Height_Ob = Me._pageHeightPt
+                                If (Me.nud_CiecPI.Value = 0) Then Height_Ob = Me._pageHeight
 
 
                                 ' Cell names are 1-based, as in X1Y1, X2Y1 and so on.
                                 Dim SzablomOBJ As String = "X" & (_horizontalIndex + 1) & "Y" & (_startIndex + 1)
 
                                 'obiekt docelowy 
-                                _labelGrid(_horizontalIndex, _startIndex) = New ceTe.DynamicPDF.PageElements.Label(SzablomOBJ, X_Ob, Y_Ob, Width_Ob, Height_Ob, Czcionka, 144.0F, _cutLineColor)
+                                _labelGrid(_horizontalIndex, _startIndex) = New ceTe.DynamicPDF.PageElements.Label(SzablomOBJ, X_Ob, Y_Ob, Width_Ob, Height_Ob, Czcionka, 144.0F, _magentaColor)
                                 _labelGrid(_horizontalIndex, _startIndex).Angle = 0
                                 _labelGrid(_horizontalIndex, _startIndex).Align = ceTe.DynamicPDF.TextAlign.Right
                                 _labelGrid(_horizontalIndex, _startIndex).VAlign = ceTe.DynamicPDF.VAlign.Bottom

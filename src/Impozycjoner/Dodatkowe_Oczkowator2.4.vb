@@ -37,19 +37,19 @@ Partial Public Class Dodatkowe_Oczkowator2
             If _isFramed = True Then
                 'dodatkowa farba
                 Dim CMYKTemp As New CmykColor(Convert.ToSingle(_currentPage / 100), Convert.ToSingle(_columnOffset / 100), Convert.ToSingle(_bottomMargin / 100), Convert.ToSingle(_frameBlack / 100))
-                Dim SpotColorInk As New SpotColorInk(_bleedColorName, CMYKTemp)
+                Dim SpotColorInk As New SpotColorInk(_frameColorName, CMYKTemp)
                 KolorCutDodatkowy = New ceTe.DynamicPDF.SpotColor(Convert.ToSingle(_frameShade), SpotColorInk)
                 ' The spot ink is built first and is then replaced by the registration ink when
                 ' the name equals string-table entry 16958. That name is also kept out of
                 ' ResourceMap below.
-                If _bleedColorName = Resources2.StringTable.LookupText(16958) Then KolorCutDodatkowy = New ceTe.DynamicPDF.SpotColor(Convert.ToSingle(_frameShade), Imposition.ImpositionHelper.RegistrationSpotInk)
+                If _frameColorName = Resources2.StringTable.LookupText(16958) Then KolorCutDodatkowy = New ceTe.DynamicPDF.SpotColor(Convert.ToSingle(_frameShade), Imposition.ImpositionHelper.RegistrationSpotInk)
 
 
-                If _bleedColorName <> Resources2.StringTable.LookupText(16958) Then
+                If _frameColorName <> Resources2.StringTable.LookupText(16958) Then
                     ' Removing before adding leaves one entry per ink name holding the latest
                     ' values, stored as "C,M,Y,K", e.g. "0,100,100,0".
-                    SettingsExport.SettingsFileWriter.ResourceMap.Remove(_bleedColorName)
-                    SettingsExport.SettingsFileWriter.ResourceMap.Add(_bleedColorName, _currentPage & "," & _columnOffset & "," & _bottomMargin & "," & _frameBlack)
+                    SettingsExport.SettingsFileWriter.ResourceMap.Remove(_frameColorName)
+                    SettingsExport.SettingsFileWriter.ResourceMap.Add(_frameColorName, _currentPage & "," & _columnOffset & "," & _bottomMargin & "," & _frameBlack)
                 End If
 
             End If
@@ -900,7 +900,7 @@ Partial Public Class Dodatkowe_Oczkowator2
                             ' with 144 pt text, and are not added to any page in this method. An
                             ' index outside _labelGrid throws after the tile file is already
                             ' written, and the empty Catch swallows it.
-                            _labelGrid(_horizontalIndex, _startIndex) = New Label(nazwapliku, XPosLabel, YPosLabel, width, Height, font, 144, _labelColor)
+                            _labelGrid(_horizontalIndex, _startIndex) = New Label(nazwapliku, XPosLabel, YPosLabel, width, Height, font, 144, _greenColor)
                             _labelGrid(_horizontalIndex, _startIndex).Angle = 0
                             _labelGrid(_horizontalIndex, _startIndex).Align = TextAlign.Right
 

@@ -143,7 +143,7 @@ Partial Public Class Dodatkowe_Oczkowator2
     ''' </summary>
     Public Shared Function PDFImage(ByVal args As String) As String
         Dim wynik As String = args
-        Dim plikPdf As PDFFile = PDFFile.Open(args)
+        Dim plikPdf As PDFFile = O2S.Components.PDFRender4NET.PDFFile.Open(args)
         plikPdf.SerialNumber = "YOUR-SERIAL-NUMBER"
         Dim dokument As Document = New Document()
         Dim obrocona As Boolean = False

@@ -123,7 +123,7 @@ Partial Public Class Dodatkowe_Oczkowator2
         Narysuj_podglad(False)
     End Sub
 
-    Private Sub OnStyleChanged(sender As Object, e As EventArgs) Handles sb_ZDolu.ValueChanged
+    Private Sub OnBottomSideChanged(sender As Object, e As EventArgs) Handles sb_ZDolu.ValueChanged
         Narysuj_podglad(False)
     End Sub
 

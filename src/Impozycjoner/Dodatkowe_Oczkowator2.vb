@@ -50,6 +50,15 @@ Partial Public Class Dodatkowe_Oczkowator2
     Private _horizontalIndex As Integer = 0
     Private _startIndex As Integer = 0
     Private _isAutoFit As Boolean = True
+    Private _markerDiameter, _eyeletDiameter As Integer
+    ' Settings file (written by SaveSettingsFile), preview file and name pieces.
+    Private ReadOnly msgProgramName As String = Messages.txtOczkowator2
+    Private ReadOnly FileUstawieniaOczkujacy As String = msgProgramName & ".user"
+    Private Const FileReady As String = "\tmpPDF.pdf"
+    Private Const extPDF As String = ".pdf"
+    Private Const BackSlash As String = "\"
+    ' First token of the settings file: the count of rows after it, as OdczytajBiezaceUstawienia_Oczkowator reads it.
+    Private Const PROGRAM_NAME As String = "9"
 
     Public Sub New()
         InitializeComponent()

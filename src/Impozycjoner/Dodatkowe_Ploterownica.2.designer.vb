@@ -9,7 +9,7 @@ Partial Class Dodatkowe_Ploterownica
     Private Sub InitializeComponent()
         Me._components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Dodatkowe_Ploterownica))
-        Me.pdfDocument2 = New O2S.Components.PDFView4NET.PDFDocument(Me._components)
+        Me.PdfDocument1 = New O2S.Components.PDFView4NET.PDFDocument(Me._components)
         Me.OpenFileDialog1 = New System.Windows.Forms.OpenFileDialog
         Me.SaveFileDialog1 = New System.Windows.Forms.SaveFileDialog
         Me.SuperTooltip1 = New DevComponents.DotNetBar.SuperTooltip
@@ -156,12 +156,12 @@ Partial Class Dodatkowe_Ploterownica
         Me.SplitContainer1.SuspendLayout()
         Me.SuspendLayout()
         '
-        'pdfDocument2
+        'PdfDocument1
         '
-        Me.pdfDocument2.Metadata = Nothing
-        Me.pdfDocument2.PageLayout = O2S.Components.PDFView4NET.PDFPageLayout.SinglePage
-        Me.pdfDocument2.PageMode = O2S.Components.PDFView4NET.PDFPageMode.UseNone
-        Me.pdfDocument2.SerialNumber = "YOUR-PDFVIEW4NET-SERIAL-NUMBER"
+        Me.PdfDocument1.Metadata = Nothing
+        Me.PdfDocument1.PageLayout = O2S.Components.PDFView4NET.PDFPageLayout.SinglePage
+        Me.PdfDocument1.PageMode = O2S.Components.PDFView4NET.PDFPageMode.UseNone
+        Me.PdfDocument1.SerialNumber = "YOUR-PDFVIEW4NET-SERIAL-NUMBER"
         '
         'OpenFileDialog1
         '
@@ -1354,7 +1354,7 @@ Partial Class Dodatkowe_Ploterownica
         Me.Viewer.DefaultInkAnnotationWidth = 1.0R
         Me.Viewer.DefaultRectangleAnnotationBorderWidth = 1.0R
         resources.ApplyResources(Me.Viewer, "Viewer")
-        Me.Viewer.Document = Me.pdfDocument2
+        Me.Viewer.Document = Me.PdfDocument1
         Me.Viewer.DownscaleLargeImages = False
         Me.Viewer.EnableRepeatedKeys = False
         Me.Viewer.Name = "Viewer"

@@ -11,7 +11,7 @@ Partial Public Class Dodatkowe_Ploterownica
                 _cropWidth = CSng(Math.Round((Math.Abs(Imposition.ImpositionHelper.ImageWidthMm) * 0.35278), 1))
                 _cropHeight = CSng(Math.Round((Math.Abs(Imposition.ImpositionHelper.ImageHeightMm) * 0.35278), 1))
                 _isLandscape = False
-                GP_RozmiarNettoStrony.Text = Messages(18720) & _cropWidth & " X " & _cropHeight & " mm"
+                GP_RozmiarNettoStrony.Text = Resources2.StringTable.LookupText(18720) & _cropWidth & " X " & _cropHeight & " mm"
                 Narysuj_podglad()
             End If
         End If

@@ -32,19 +32,19 @@ Partial Public Class Dodatkowe_Ploterownica
 
 
                 ' In spot mode the CMYK mix is only the alternate colour for a named ink, and
-                ' KolorSpot_Tint sets the tint.
+                ' _markerShade sets the tint.
                 If _useShadeColor Then
                     Dim dddd As New CmykColor(_colorCyan / 100, _colorGreen / 100, _colorAlpha / 100, _colorBlack / 100)
                     Dim sp As New SpotColorInk(_markerColorName, dddd)
 
 
-                    _markerColor = New SpotColor(KolorSpot_Tint, sp)
+                    _markerColor = New SpotColor(_markerShade, sp)
 
                     ' For the name "Registration" the ink built above is replaced by the shared
                     ' ImpositionHelper.RegistrationSpotInk. The four channel fields then have no
                     ' effect on the colour, and nothing is stored in ResourceMap for it.
                     If _markerColorName = "Registration" Then
-                        _markerColor = New SpotColor(KolorSpot_Tint, Imposition.ImpositionHelper.RegistrationSpotInk)
+                        _markerColor = New SpotColor(_markerShade, Imposition.ImpositionHelper.RegistrationSpotInk)
                     End If
 
                     If _markerColorName <> "Registration" Then

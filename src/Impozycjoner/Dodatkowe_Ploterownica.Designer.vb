@@ -23,6 +23,14 @@ Partial Class Dodatkowe_Ploterownica
     Private _components As System.ComponentModel.IContainer
 
     Friend WithEvents PdfDocument1 As O2S.Components.PDFView4NET.PDFDocument
+
+    Private Function GetPdfDocument() As O2S.Components.PDFView4NET.PDFDocument
+        Return PdfDocument1
+    End Function
+
+    Private Sub SetPdfDocument(ByVal value As O2S.Components.PDFView4NET.PDFDocument)
+        PdfDocument1 = value
+    End Sub
     Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
     Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
     Friend WithEvents SuperTooltip1 As DevComponents.DotNetBar.SuperTooltip

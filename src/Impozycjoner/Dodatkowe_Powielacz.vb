@@ -11,6 +11,7 @@ Public Class Dodatkowe_Powielacz
     ''' </summary>
     Private Przerwanie As Boolean = False
     Private Plik_PDF As String
+    Private Const d2 As String = "\"
     Dim Strona_Zeskalowana As Integer
     Dim Window_Width As Single
     Dim Window_Height As Single

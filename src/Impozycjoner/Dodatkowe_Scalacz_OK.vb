@@ -54,9 +54,9 @@ Public Class Dodatkowe_Scalacz_OK
         SettingsFileWriter.ApplyTheme(Me)
 
         If My.Settings.KolorInterfejsu = 1 Or My.Settings.KolorInterfejsu = 4 Then
-            Me.ProgressBar_Postep.BackgroundStyle.TextColor = Color.White
+            Me.ProgressBar_Postep.BackgroundStyle.TextColor = System.Drawing.Color.White
         Else
-            Me.ProgressBar_Postep.BackgroundStyle.TextColor = Color.Black
+            Me.ProgressBar_Postep.BackgroundStyle.TextColor = System.Drawing.Color.Black
         End If
         Me.CancelButton = ButtonX_Anuluj
         ' A non-zero maximum until Polacz sets the real total.

@@ -343,7 +343,7 @@ Public Class Dodatkowe_Spadododawacz_OK
                     If Form_Opcje.TextBoxX_Autor.Text <> "" Then
                         imp_Doc.Author = Form_Opcje.TextBoxX_Autor.Text
                     Else
-                        imp_Doc.Author = Path.GetFileNameWithoutExtension(Plik) _
+                        imp_Doc.Author = System.IO.Path.GetFileNameWithoutExtension(Plik) _
                             & SettingsFileWriter.PendingText & ".PDF"
                     End If
 
@@ -351,14 +351,14 @@ Public Class Dodatkowe_Spadododawacz_OK
                     If Form_Opcje.TextBoxX_Tytul.Text <> "" Then
                         imp_Doc.Title = Form_Opcje.TextBoxX_Tytul.Text
                     Else
-                        imp_Doc.Title = Path.GetFileNameWithoutExtension(Plik) _
+                        imp_Doc.Title = System.IO.Path.GetFileNameWithoutExtension(Plik) _
                             & SettingsFileWriter.PendingText & ".PDF"
                     End If
 
                     If Form_Opcje.TextBoxX_Temat.Text <> "" Then
                         imp_Doc.Subject = Form_Opcje.TextBoxX_Temat.Text
                     Else
-                        imp_Doc.Subject = Path.GetFileNameWithoutExtension(Plik) _
+                        imp_Doc.Subject = System.IO.Path.GetFileNameWithoutExtension(Plik) _
                             & SettingsFileWriter.PendingText & ".PDF"
                     End If
 
@@ -366,18 +366,18 @@ Public Class Dodatkowe_Spadododawacz_OK
                     If Form_Opcje.TextBoxX_Keywords.Text <> "" Then
                         imp_Doc.Keywords = Form_Opcje.TextBoxX_Keywords.Text
                     Else
-                        imp_Doc.Keywords = Path.GetFileNameWithoutExtension(Plik) _
+                        imp_Doc.Keywords = System.IO.Path.GetFileNameWithoutExtension(Plik) _
                             & SettingsFileWriter.PendingText & ".PDF"
                     End If
 
                     ' Each page goes to its own file in the source's folder. For book.pdf with
                     ' suffix _x and page 3 the name is book_x3.PDF.
-                    imp_Doc.Draw(Path.GetDirectoryName(Plik) & "\" & _
-                                  Path.GetFileNameWithoutExtension(Plik) & SettingsFileWriter.PendingText & _
+                    imp_Doc.Draw(System.IO.Path.GetDirectoryName(Plik) & "\" & _
+                                  System.IO.Path.GetFileNameWithoutExtension(Plik) & SettingsFileWriter.PendingText & _
                                   z & ".PDF")
                     ' Index z records the file for the merge.
-                    Pliki_do_polaczania(z) = Path.GetDirectoryName(Plik) & "\" & _
-                                  Path.GetFileNameWithoutExtension(Plik) & SettingsFileWriter.PendingText & _
+                    Pliki_do_polaczania(z) = System.IO.Path.GetDirectoryName(Plik) & "\" & _
+                                  System.IO.Path.GetFileNameWithoutExtension(Plik) & SettingsFileWriter.PendingText & _
                                   z & ".PDF"
                     imp_Doc = Nothing
                 Catch ex As Exception
@@ -436,7 +436,7 @@ Public Class Dodatkowe_Spadododawacz_OK
                     If Form_Opcje.TextBoxX_Autor.Text <> "" Then
                         imp_Doc.Author = Form_Opcje.TextBoxX_Autor.Text
                     Else
-                        imp_Doc.Author = Path.GetFileNameWithoutExtension(Plik) _
+                        imp_Doc.Author = System.IO.Path.GetFileNameWithoutExtension(Plik) _
                             & SettingsFileWriter.PendingText & ".PDF"
                     End If
 
@@ -444,14 +444,14 @@ Public Class Dodatkowe_Spadododawacz_OK
                     If Form_Opcje.TextBoxX_Tytul.Text <> "" Then
                         imp_Doc.Title = Form_Opcje.TextBoxX_Tytul.Text
                     Else
-                        imp_Doc.Title = Path.GetFileNameWithoutExtension(Plik) _
+                        imp_Doc.Title = System.IO.Path.GetFileNameWithoutExtension(Plik) _
                             & SettingsFileWriter.PendingText & ".PDF"
                     End If
 
                     If Form_Opcje.TextBoxX_Temat.Text <> "" Then
                         imp_Doc.Subject = Form_Opcje.TextBoxX_Temat.Text
                     Else
-                        imp_Doc.Subject = Path.GetFileNameWithoutExtension(Plik) _
+                        imp_Doc.Subject = System.IO.Path.GetFileNameWithoutExtension(Plik) _
                             & SettingsFileWriter.PendingText & ".PDF"
                     End If
 
@@ -459,15 +459,15 @@ Public Class Dodatkowe_Spadododawacz_OK
                     If Form_Opcje.TextBoxX_Keywords.Text <> "" Then
                         imp_Doc.Keywords = Form_Opcje.TextBoxX_Keywords.Text
                     Else
-                        imp_Doc.Keywords = Path.GetFileNameWithoutExtension(Plik) _
+                        imp_Doc.Keywords = System.IO.Path.GetFileNameWithoutExtension(Plik) _
                             & SettingsFileWriter.PendingText & ".PDF"
                     End If
 
-                    imp_Doc.Draw(Path.GetDirectoryName(Plik) & "\" & _
-                                  Path.GetFileNameWithoutExtension(Plik) & SettingsFileWriter.PendingText & _
+                    imp_Doc.Draw(System.IO.Path.GetDirectoryName(Plik) & "\" & _
+                                  System.IO.Path.GetFileNameWithoutExtension(Plik) & SettingsFileWriter.PendingText & _
                                   z & ".PDF")
-                    Pliki_do_polaczania(z) = Path.GetDirectoryName(Plik) & "\" & _
-                                  Path.GetFileNameWithoutExtension(Plik) & SettingsFileWriter.PendingText & _
+                    Pliki_do_polaczania(z) = System.IO.Path.GetDirectoryName(Plik) & "\" & _
+                                  System.IO.Path.GetFileNameWithoutExtension(Plik) & SettingsFileWriter.PendingText & _
                                   z & ".PDF"
                     imp_Doc = Nothing
                 Catch ex As Exception
@@ -488,18 +488,18 @@ Public Class Dodatkowe_Spadododawacz_OK
 
         'w przypadku jednostronnego zespolenia - zmień nazwę
         If ilosc_stron = 1 Then
-            Rename(Path.GetDirectoryName(wskNazwaDokumentu_) & "\" & _
-                                  Path.GetFileNameWithoutExtension(wskNazwaDokumentu_) & SettingsFileWriter.PendingText & _
-                                  ".pdf", Path.GetDirectoryName(wskNazwaDokumentu_) & "\" & _
-                                  Path.GetFileNameWithoutExtension(wskNazwaDokumentu_) & _
+            Rename(System.IO.Path.GetDirectoryName(wskNazwaDokumentu_) & "\" & _
+                                  System.IO.Path.GetFileNameWithoutExtension(wskNazwaDokumentu_) & SettingsFileWriter.PendingText & _
+                                  ".pdf", System.IO.Path.GetDirectoryName(wskNazwaDokumentu_) & "\" & _
+                                  System.IO.Path.GetFileNameWithoutExtension(wskNazwaDokumentu_) & _
                                   SettingsFileWriter.PendingText & ".PDF")
             'otwórz plik po jego powstaniu
-            Process.Start(Path.GetDirectoryName((Path.GetDirectoryName(wskNazwaDokumentu_) & "\" & _
-                                  Path.GetFileNameWithoutExtension(wskNazwaDokumentu_) & _
+            Process.Start(System.IO.Path.GetDirectoryName((System.IO.Path.GetDirectoryName(wskNazwaDokumentu_) & "\" & _
+                                  System.IO.Path.GetFileNameWithoutExtension(wskNazwaDokumentu_) & _
                                   SettingsFileWriter.PendingText & ".PDF")), CStr(Me.TopMost))
 
-            Process.Start(Path.GetDirectoryName(wskNazwaDokumentu_) & "\" & _
-                                 Path.GetFileNameWithoutExtension(wskNazwaDokumentu_) & _
+            Process.Start(System.IO.Path.GetDirectoryName(wskNazwaDokumentu_) & "\" & _
+                                 System.IO.Path.GetFileNameWithoutExtension(wskNazwaDokumentu_) & _
                                  SettingsFileWriter.PendingText & ".PDF", CStr(Me.TopMost))
 
         Else
@@ -511,7 +511,7 @@ Public Class Dodatkowe_Spadododawacz_OK
             If Form_Opcje.TextBoxX_Autor.Text <> "" Then
                 imp_Doc_Plik_wyjsciowy.Author = Form_Opcje.TextBoxX_Autor.Text
             Else
-                imp_Doc_Plik_wyjsciowy.Author = Path.GetFileNameWithoutExtension(wskNazwaDokumentu_) _
+                imp_Doc_Plik_wyjsciowy.Author = System.IO.Path.GetFileNameWithoutExtension(wskNazwaDokumentu_) _
                     & SettingsFileWriter.PendingText & ".PDF"
             End If
 
@@ -519,14 +519,14 @@ Public Class Dodatkowe_Spadododawacz_OK
             If Form_Opcje.TextBoxX_Tytul.Text <> "" Then
                 imp_Doc_Plik_wyjsciowy.Title = Form_Opcje.TextBoxX_Tytul.Text
             Else
-                imp_Doc_Plik_wyjsciowy.Title = Path.GetFileNameWithoutExtension(wskNazwaDokumentu_) _
+                imp_Doc_Plik_wyjsciowy.Title = System.IO.Path.GetFileNameWithoutExtension(wskNazwaDokumentu_) _
                     & SettingsFileWriter.PendingText & ".PDF"
             End If
 
             If Form_Opcje.TextBoxX_Temat.Text <> "" Then
                 imp_Doc_Plik_wyjsciowy.Subject = Form_Opcje.TextBoxX_Temat.Text
             Else
-                imp_Doc_Plik_wyjsciowy.Subject = Path.GetFileNameWithoutExtension(wskNazwaDokumentu_) _
+                imp_Doc_Plik_wyjsciowy.Subject = System.IO.Path.GetFileNameWithoutExtension(wskNazwaDokumentu_) _
                     & SettingsFileWriter.PendingText & ".PDF"
             End If
 
@@ -534,7 +534,7 @@ Public Class Dodatkowe_Spadododawacz_OK
             If Form_Opcje.TextBoxX_Keywords.Text <> "" Then
                 imp_Doc_Plik_wyjsciowy.Keywords = Form_Opcje.TextBoxX_Keywords.Text
             Else
-                imp_Doc_Plik_wyjsciowy.Keywords = Path.GetFileNameWithoutExtension(wskNazwaDokumentu_) _
+                imp_Doc_Plik_wyjsciowy.Keywords = System.IO.Path.GetFileNameWithoutExtension(wskNazwaDokumentu_) _
                     & SettingsFileWriter.PendingText & ".PDF"
             End If
 
@@ -562,15 +562,15 @@ Public Class Dodatkowe_Spadododawacz_OK
             ' Esc until CanCreateOutputFile returns True.
             Do
                 'czekaj, aż plik zostanie zapisany
-            Loop Until ImpositionHelper.CanCreateOutputFile(Path.GetDirectoryName(wskNazwaDokumentu_) & "\" & _
-                                  Path.GetFileNameWithoutExtension(wskNazwaDokumentu_) & SettingsFileWriter.PendingText & _
+            Loop Until ImpositionHelper.CanCreateOutputFile(System.IO.Path.GetDirectoryName(wskNazwaDokumentu_) & "\" & _
+                                  System.IO.Path.GetFileNameWithoutExtension(wskNazwaDokumentu_) & SettingsFileWriter.PendingText & _
                                   ".PDF")
 
             ' When FileLocked is set the merged file is not written. The folder opens, the window
             ' closes, and the per-page files remain.
             If ImpositionHelper.FileLocked Then
-                Process.Start(Path.GetDirectoryName((Path.GetDirectoryName(wskNazwaDokumentu_) & "\" & _
-                Path.GetFileNameWithoutExtension(wskNazwaDokumentu_) & _
+                Process.Start(System.IO.Path.GetDirectoryName((System.IO.Path.GetDirectoryName(wskNazwaDokumentu_) & "\" & _
+                System.IO.Path.GetFileNameWithoutExtension(wskNazwaDokumentu_) & _
                 SettingsFileWriter.PendingText & ".PDF")), CStr(Me.TopMost))
 
                 Me.Close()
@@ -582,8 +582,8 @@ Public Class Dodatkowe_Spadododawacz_OK
                 ProgressBar_Postep.Text = Messages.txtCzekaj_zapisywanie_pliku & "..."
                 ProgressBar_Postep.Value = 0
                 Try
-                    imp_Doc_Plik_wyjsciowy.Draw(Path.GetDirectoryName(wskNazwaDokumentu_) & "\" & _
-                                  Path.GetFileNameWithoutExtension(wskNazwaDokumentu_) & SettingsFileWriter.PendingText & ".PDF")
+                    imp_Doc_Plik_wyjsciowy.Draw(System.IO.Path.GetDirectoryName(wskNazwaDokumentu_) & "\" & _
+                                  System.IO.Path.GetFileNameWithoutExtension(wskNazwaDokumentu_) & SettingsFileWriter.PendingText & ".PDF")
                 Catch ex As Exception
                     ProgressBar_Postep.Visible = False
                     ProgressBar_Postep.Text = ""
@@ -609,12 +609,12 @@ Public Class Dodatkowe_Spadododawacz_OK
                 End Try
             Next
             'otwórz plik po jego powstaniu
-            Process.Start(Path.GetDirectoryName((Path.GetDirectoryName(wskNazwaDokumentu_) & "\" & _
-                                  Path.GetFileNameWithoutExtension(wskNazwaDokumentu_) & _
+            Process.Start(System.IO.Path.GetDirectoryName((System.IO.Path.GetDirectoryName(wskNazwaDokumentu_) & "\" & _
+                                  System.IO.Path.GetFileNameWithoutExtension(wskNazwaDokumentu_) & _
                                   SettingsFileWriter.PendingText & ".PDF")), CStr(Me.TopMost))
 
-            Process.Start(Path.GetDirectoryName(wskNazwaDokumentu_) & "\" & _
-                                     Path.GetFileNameWithoutExtension(wskNazwaDokumentu_) & _
+            Process.Start(System.IO.Path.GetDirectoryName(wskNazwaDokumentu_) & "\" & _
+                                     System.IO.Path.GetFileNameWithoutExtension(wskNazwaDokumentu_) & _
                                      SettingsFileWriter.PendingText & ".PDF", CStr(Me.TopMost))
 
         End If
@@ -735,7 +735,7 @@ Public Class Dodatkowe_Spadododawacz_OK
 
         ' Spins until CanCreateOutputFile returns True; the only other way out is
         ' wsk_wskaz_na_plik.
-        While ImpositionHelper.CanCreateOutputFile(Path.GetDirectoryName(wskNazwaDokumentu_) & "\" & Path.GetFileNameWithoutExtension(wskNazwaDokumentu_) & SettingsFileWriter.PendingText & ".PDF") = False
+        While ImpositionHelper.CanCreateOutputFile(System.IO.Path.GetDirectoryName(wskNazwaDokumentu_) & "\" & System.IO.Path.GetFileNameWithoutExtension(wskNazwaDokumentu_) & SettingsFileWriter.PendingText & ".PDF") = False
             'czekaj na przygotowanie pliku
             If wsk_wskaz_na_plik Then Exit Sub
         End While

@@ -18,6 +18,8 @@ Public Class Dodatkowe_Tasowacz_OK
     Dim StronaPocz As Integer
     Dim X As Single, Y As Single
     Dim IstniejePlikOpisu As Boolean = False
+    ' Folder of temporary PDFs cleared after a run.
+    Dim Temp_ImpozycjonerCz As String = SettingsFileWriter.BasePath & "Temp"
     Dim ZestawStron(1) As Boolean   'tablica 2-elementowa false,false
     Dim CurrentPage As Page
     Dim ipaSpine As Merger.ImportedPageArea
@@ -37,9 +39,9 @@ Public Class Dodatkowe_Tasowacz_OK
     Private Sub Dodatkowe_Tasowacz_OK_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         SettingsFileWriter.ApplyTheme(Me)
         If My.Settings.KolorInterfejsu = 1 Or My.Settings.KolorInterfejsu = 4 Then
-            ProgressBar_Postep.BackgroundStyle.TextColor = Color.White
+            ProgressBar_Postep.BackgroundStyle.TextColor = System.Drawing.Color.White
         Else
-            ProgressBar_Postep.BackgroundStyle.TextColor = Color.Black
+            ProgressBar_Postep.BackgroundStyle.TextColor = System.Drawing.Color.Black
         End If
         Me.CancelButton = ButtonX_Anuluj
         IstniejePlikOpisu = False
@@ -87,7 +89,7 @@ Public Class Dodatkowe_Tasowacz_OK
         ' The output goes next to the source as name + suffix + ".pdf", for example book.pdf with
         ' suffix "_rev" becomes book_rev.pdf. The loop repeats until the file can be created and
         ' gives up when FileLocked is set.
-        Do Until ImpositionHelper.CanCreateOutputFile(Path.GetDirectoryName(PlikNazwa) & "\" & Path.GetFileNameWithoutExtension(PlikNazwa) & SettingsFileWriter.PendingText & ".pdf")
+        Do Until ImpositionHelper.CanCreateOutputFile(System.IO.Path.GetDirectoryName(PlikNazwa) & "\" & System.IO.Path.GetFileNameWithoutExtension(PlikNazwa) & SettingsFileWriter.PendingText & ".pdf")
             If ImpositionHelper.FileLocked = True Then
                 Exit Sub
             End If
@@ -272,32 +274,32 @@ Public Class Dodatkowe_Tasowacz_OK
         If Form_Opcje.TextBoxX_Autor.Text <> "" Then
             d.Author = Form_Opcje.TextBoxX_Autor.Text
         Else
-            d.Author = Path.GetFileNameWithoutExtension(PlikNazwa) & SettingsFileWriter.PendingText & ".pdf"
+            d.Author = System.IO.Path.GetFileNameWithoutExtension(PlikNazwa) & SettingsFileWriter.PendingText & ".pdf"
         End If
         If Form_Opcje.TextBoxX_Tytul.Text <> "" Then
             d.Title = Form_Opcje.TextBoxX_Tytul.Text
         Else
-            d.Title = Path.GetFileNameWithoutExtension(PlikNazwa) & SettingsFileWriter.PendingText & ".pdf"
+            d.Title = System.IO.Path.GetFileNameWithoutExtension(PlikNazwa) & SettingsFileWriter.PendingText & ".pdf"
         End If
         If Form_Opcje.TextBoxX_Temat.Text <> "" Then
             d.Subject = Form_Opcje.TextBoxX_Temat.Text
         Else
-            d.Subject = Path.GetFileNameWithoutExtension(PlikNazwa) & SettingsFileWriter.PendingText & ".pdf"
+            d.Subject = System.IO.Path.GetFileNameWithoutExtension(PlikNazwa) & SettingsFileWriter.PendingText & ".pdf"
         End If
         If Form_Opcje.TextBoxX_Keywords.Text <> "" Then
             d.Keywords = Form_Opcje.TextBoxX_Keywords.Text
         Else
-            d.Keywords = Path.GetFileNameWithoutExtension(PlikNazwa) & SettingsFileWriter.PendingText & ".pdf"
+            d.Keywords = System.IO.Path.GetFileNameWithoutExtension(PlikNazwa) & SettingsFileWriter.PendingText & ".pdf"
         End If
         ProgressBar_Postep.Text = Messages.txtCzekaj_zapisywanie_pliku & " . . ."
 
         ' The refresh lets the saving message appear before Draw blocks the UI.
         Refresh()
-        d.Draw(Path.GetDirectoryName(PlikNazwa) & "\" & Path.GetFileNameWithoutExtension(PlikNazwa) & SettingsFileWriter.PendingText & ".pdf")
+        d.Draw(System.IO.Path.GetDirectoryName(PlikNazwa) & "\" & System.IO.Path.GetFileNameWithoutExtension(PlikNazwa) & SettingsFileWriter.PendingText & ".pdf")
 
         ' Opens the containing folder first, then the new PDF.
-        Process.Start(Path.GetDirectoryName(PlikNazwa), CStr(Me.TopMost))
-        Process.Start(Path.GetDirectoryName(PlikNazwa) & "\" & Path.GetFileNameWithoutExtension(PlikNazwa) & SettingsFileWriter.PendingText & ".pdf")
+        Process.Start(System.IO.Path.GetDirectoryName(PlikNazwa), CStr(Me.TopMost))
+        Process.Start(System.IO.Path.GetDirectoryName(PlikNazwa) & "\" & System.IO.Path.GetFileNameWithoutExtension(PlikNazwa) & SettingsFileWriter.PendingText & ".pdf")
         Try
             ' Removes every PDF in the temporary folder. A missing folder is only logged.
             Dim txt As String() = System.IO.Directory.GetFiles(Temp_ImpozycjonerCz, "*.pdf")

@@ -26,6 +26,14 @@ Partial Class Dodatkowe_Wypelniacz
     Friend WithEvents TableLayoutPanel12 As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents Viewer As O2S.Components.PDFView4NET.PDFPageView
     Friend WithEvents PdfDocument1 As O2S.Components.PDFView4NET.PDFDocument
+
+    Private Function GetPdfDocument() As O2S.Components.PDFView4NET.PDFDocument
+        Return PdfDocument1
+    End Function
+
+    Private Sub SetPdfDocument(ByVal value As O2S.Components.PDFView4NET.PDFDocument)
+        PdfDocument1 = value
+    End Sub
     Friend WithEvents btn_50 As DevComponents.DotNetBar.ButtonX
     Friend WithEvents btn_Wys As DevComponents.DotNetBar.ButtonX
     Friend WithEvents btn_100 As DevComponents.DotNetBar.ButtonX

@@ -20,7 +20,6 @@ Partial Public Class Dodatkowe_Wypelniacz
 #Region "deklaracje"
 
 
-    Dim ReloadButtons() As ButtonX
 
 
 #End Region

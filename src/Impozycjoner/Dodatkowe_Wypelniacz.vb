@@ -73,7 +73,7 @@ Partial Public Class Dodatkowe_Wypelniacz
     ''' </summary>
     Private SelectButtons() As DevComponents.DotNetBar.ButtonX = New DevComponents.DotNetBar.ButtonX(5) {}
     Private ReplaceButtons() As DevComponents.DotNetBar.ButtonX = New DevComponents.DotNetBar.ButtonX(5) {}
-    Private DeleteButtons() As DevComponents.DotNetBar.ButtonX = New DevComponents.DotNetBar.ButtonX(5) {}
+    Private ReloadButtons() As DevComponents.DotNetBar.ButtonX = New DevComponents.DotNetBar.ButtonX(5) {}
     Private FileNameLabels() As DevComponents.DotNetBar.LabelX = New DevComponents.DotNetBar.LabelX(5) {}
     Private PageNumberSpinners() As NumericUpDown = New NumericUpDown(5) {}
     Private RotationMenus() As RadialMenu = New RadialMenu(5) {}

@@ -40,12 +40,12 @@ Partial Public Class Dodatkowe_Ploterownica
                 ' In spot mode the ink is named _markerColorName and uses the same CMYK values as
                 ' its alternate.
                 Dim spinCol As New SpotColorInk(_markerColorName, mmCol1)
-                _markerColor = New SpotColor(CMYK_Spot, spinCol)
+                _markerColor = New SpotColor(_markerShade, spinCol)
 
                 ' The name "Rejestracja" replaces the named ink with the registration ink from
                 ' ImpositionHelper.
                 If _markerColorName = "Rejestracja" Then
-                    _markerColor = New SpotColor(CMYK_Spot, Imposition.ImpositionHelper.RegistrationSpotInk)
+                    _markerColor = New SpotColor(_markerShade, Imposition.ImpositionHelper.RegistrationSpotInk)
                 End If
 
                 If _markerColorName <> "Rejestracja" Then

@@ -10,7 +10,25 @@ Partial Public Class Form_PasekWykonaj
     Public _currentIndex As Integer
     Private _originX As Single
     Private _originY As Single
+    Private _rowIndex As Integer
+    Private _columnIndex As Integer
     Private _frameColor As CmykColor
+    ' Path pieces, as DodajZnacznikiCiecia and the other output names build them.
+    Private ReadOnly gap_katalog As String = "\"
+    Private ReadOnly nazwa_folderu_RE As String = Resources2.StringTable.LookupText(42516)
+    Private ReadOnly kld As String = Resources2.StringTable.LookupText(119070)
+    Private ReadOnly k As String = Resources2.StringTable.LookupText(16998)
+    ' Column keys of DataGridView_Skladka_M, as GridRowFiller and SignatureGridBuilder name the cells.
+    Private Const ColSkladM_Komplet As String = "Kod"
+    Private Const ColSkladM_Poczatek As String = "Lp"
+    Private Const ColSkladM_NazwaKomletu As String = "Uwagi"
+    Private Const ColSkladM_Strona_wylaczona As String = "Widoczna"
+    Private Const Skladka_kolNazwa As String = "Kod"
+    Private Const Skladka_kolWysokaStrona As String = "Lp"
+    Private Const Skladka_kolReal As String = "Uwagi"
+    Private Const Skladka_kolnetto As String = "Kod_Zaginania"
+    Private Const ccsRealizacja As String = "Widoczna"
+    Private Const kolumna_Skladka_M As String = "Kod_Zaginania"
 
 
 

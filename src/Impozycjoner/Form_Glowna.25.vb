@@ -126,7 +126,7 @@ Partial Public Class Form_Glowna
 
                 FileLoader.LoadInternalFileList(nazwa_pliku)
                 Weryfikuj_po_wczytaniu()
-                ImpositionHelper.SingleMirrorPages = True
+                ImpositionHelper.MirrorPagesInkjet = True
 
                 ImpositionHelper.ReverseOrder = True
                 ImpositionHelper.OutputIsPdf = True
@@ -155,14 +155,14 @@ Partial Public Class Form_Glowna
                     ImpositionHelper.SingleDocTitle = tabela.Item(6, 0).Value
                     ImpositionHelper.ImageScaleX = tabela.Item(7, 0).Value
                     ImpositionHelper.ImageScaleY = tabela.Item(8, 0).Value
-                    ImpositionHelper.SingleMirrorPages = True
+                    ImpositionHelper.MirrorPagesInkjet = True
                     ContextMenuBar1.SetContextMenuEx(tabela, MenuPK_TabelaStron)
                     ZmienMenu_DGW_ListaPlikow()
                 Else
                     ImpositionHelper.SingleDocTitle = ""
                     ImpositionHelper.ImageScaleX = NUD_HNetto_i.Value
                     ImpositionHelper.ImageScaleY = NUD_VNetto_i.Value
-                    ImpositionHelper.SingleMirrorPages = False
+                    ImpositionHelper.MirrorPagesInkjet = False
 
                 End If
                 sc_VieweryI.Visible = True

@@ -239,7 +239,7 @@ Partial Public Class Form_Glowna
                 ImpositionHelper.ImageScaleX = tabela.Item(7, 0).Value
                 ImpositionHelper.ImageScaleY = tabela.Item(8, 0).Value
 
-                ImpositionHelper.GluedMirrorPages = True
+                ImpositionHelper.MirrorPagesInkjet = True
                 ContextMenuBar1.SetContextMenuEx(tabela, MenuPK_TabelaStron)
             End If
         End If

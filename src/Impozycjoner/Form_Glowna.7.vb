@@ -145,28 +145,28 @@ Partial Public Class Form_Glowna
         'paski z seria i numerem
         If strVkod = 80 Or strVkod = 112 Then 'Litera P pasery 
             SettingsExport.SettingsFileWriter.ShowFormDialog(Znaczniki_Pasery, Me)
-            Me.ButtonX_ZnacznikiPasery.Checked = Znaczniki_Pasery.sb_PASERY
+            Me.ButtonX_ZnacznikiPasery.Checked = Znaczniki_Pasery.sb_PASERY.Value
             SettingsExport.SettingsFileWriter.RecalculateLayout()
             tabela.Focus()
         End If
         'Opis 
         If strVkod = 79 Or strVkod = 111 Then 'Litera O opisy
             SettingsExport.SettingsFileWriter.ShowFormDialog(Znaczniki_Opis, Me)
-            Me.ButtonX_ZnacznikiOpis.Checked = Znaczniki_Opis.sb_OPIS
+            Me.ButtonX_ZnacznikiOpis.Checked = Znaczniki_Opis.sb_OPIS.Value
             SettingsExport.SettingsFileWriter.RecalculateLayout()
             tabela.Focus()
         End If
         'Paski
         If strVkod = 75 Or strVkod = 107 Then 'Litera K paski
             SettingsExport.SettingsFileWriter.ShowFormDialog(Znaczniki_Paski, Me)
-            Me.ButtonX_ZnacznikiPaski.Checked = Znaczniki_Paski.sb_PASKI
+            Me.ButtonX_ZnacznikiPaski.Checked = Znaczniki_Paski.sb_PASKI.Value
             SettingsExport.SettingsFileWriter.RecalculateLayout()
             tabela.Focus()
         End If
         'Marginesy
         If strVkod = 77 Or strVkod = 109 Then 'Litera m Marginesy
             SettingsExport.SettingsFileWriter.ShowFormDialog(Znaczniki_Marginesy, Me)
-            Me.ButtonX_ZnacznikiMarginesy.Checked = Znaczniki_Marginesy.sb_MARGINESY
+            Me.ButtonX_ZnacznikiMarginesy.Checked = Znaczniki_Marginesy.sb_MARGINESY.Value
             SettingsExport.SettingsFileWriter.RecalculateLayout()
             tabela.Focus()
         End If
@@ -191,7 +191,7 @@ Partial Public Class Form_Glowna
         If (strVkod = 70 Or strVkod = 102) Then 'Litera F Falcowanie
             If ButtonX_ZnacznikiFalcowanie.Enabled = True And ButtonX_ZnacznikiFalcowanie.Visible = True Then
                 SettingsExport.SettingsFileWriter.ShowFormDialog(Znaczniki_Falcowanie, Me)
-                Me.ButtonX_ZnacznikiFalcowanie.Checked = Znaczniki_Falcowanie.sb_FALCOWANIE
+                Me.ButtonX_ZnacznikiFalcowanie.Checked = Znaczniki_Falcowanie.sb_FALCOWANIE.Value
                 tabela.Focus()
             End If
         End If
@@ -199,7 +199,7 @@ Partial Public Class Form_Glowna
         If (strVkod = 82 Or strVkod = 114) Then 'Litera Redukcja
             If ButtonX_ZnacznikiRedukcja.Enabled = True And ButtonX_ZnacznikiRedukcja.Visible = True Then
                 SettingsExport.SettingsFileWriter.ShowFormDialog(Znaczniki_Redukcja, Me)
-                Me.ButtonX_ZnacznikiRedukcja.Checked = Znaczniki_Redukcja.sb_REDUKCJA
+                Me.ButtonX_ZnacznikiRedukcja.Checked = Znaczniki_Redukcja.sb_REDUKCJA.Value
                 tabela.Focus()
             End If
         End If
@@ -207,7 +207,7 @@ Partial Public Class Form_Glowna
         If (strVkod = 71 Or strVkod = 103) Then
             If ButtonX_ZnacznikiSygnaturaG.Enabled = True And ButtonX_ZnacznikiSygnaturaG.Visible = True Then
                 SettingsExport.SettingsFileWriter.ShowFormDialog(Znaczniki_Sygnatura, Me)
-                Me.ButtonX_ZnacznikiSygnaturaG.Checked = Znaczniki_Sygnatura.sb_SYGNATURA
+                Me.ButtonX_ZnacznikiSygnaturaG.Checked = Znaczniki_Sygnatura.sb_SYGNATURA.Value
                 tabela.Focus()
             End If
         End If
@@ -215,7 +215,7 @@ Partial Public Class Form_Glowna
         If (strVkod = 84 Or strVkod = 116) Then
             If ButtonX_ZnacznikiCrop.Enabled = True And ButtonX_ZnacznikiCrop.Visible = True Then
                 SettingsExport.SettingsFileWriter.ShowFormDialog(Znaczniki_Crop, Me)
-                Me.ButtonX_ZnacznikiCrop.Checked = Znaczniki_Crop.sb_CROP
+                Me.ButtonX_ZnacznikiCrop.Checked = Znaczniki_Crop.sb_CROP.Value
                 tabela.Focus()
             End If
         End If

@@ -59,7 +59,7 @@ Partial Public Class Form_Koryguj
 
             ' The output goes next to the source file, named after the source, the element label
             ' and the page number.
-            sFileToSave = Path.GetDirectoryName(plik) & "\" & Path.GetFileNameWithoutExtension(plik) & "-" & Messages.txtELEMENT & "-" & CStr(strona) & ".pdf"
+            sFileToSave = System.IO.Path.GetDirectoryName(plik) & "\" & System.IO.Path.GetFileNameWithoutExtension(plik) & "-" & Messages.txtELEMENT & "-" & CStr(strona) & ".pdf"
         End If
 
 
@@ -97,7 +97,7 @@ Partial Public Class Form_Koryguj
             dim_nowe.BleedBox.Bottom = dim_nowe.MediaBox.Bottom + 1
             str_nowa.Dimensions = dim_nowe
 
-            sFileToSave = Path.GetDirectoryName(plik) & "\" & Path.GetFileNameWithoutExtension(plik) & "-" & Messages.txtArkusz_brutto & "-" & CStr(strona) & ".pdf"
+            sFileToSave = System.IO.Path.GetDirectoryName(plik) & "\" & System.IO.Path.GetFileNameWithoutExtension(plik) & "-" & Messages.txtArkusz_brutto & "-" & CStr(strona) & ".pdf"
 
         End If
 
@@ -117,7 +117,7 @@ Partial Public Class Form_Koryguj
             SettingsExport.SettingsFileWriter.ShowMessageDialog(Messages.txtPlik & ": " & sFileToSave & " " & Messages.txtZostal_utworzony, Messages.txtKomunikat, "", "", "", "!"c)
 
 
-            System.Diagnostics.Process.Start(Path.GetDirectoryName(plik), Me.TopMost)
+            System.Diagnostics.Process.Start(System.IO.Path.GetDirectoryName(plik), Me.TopMost)
         Catch ex As Exception
             ' The exact type name is compared, so IOException subclasses get the generic message.
             If ex.GetType().Name = "IOException" Then
@@ -178,6 +178,36 @@ Partial Public Class Form_Koryguj
 
     End Sub
 
+
+    ''' <summary>
+    ''' The odd-page twin of ApplyCorrectionToEvenRows: rows of the same file at even zero-based
+    ''' indices (pages 1, 3, 5, ...).
+    ''' </summary>
+    Private Sub Korekta_Kiltow_ZakresPlk_StrNiep()
+        Dim x As Integer = 0
+        If rb_StronyNieparzyste.Checked = True Then
+            For x = 0 To Form_Glowna.tabela.RowCount - 1
+                If Form_Glowna.tabela.Item(6, x).Value = plik_korekta Then
+                    If x Mod 2 = 0 Then
+                        If Math.Round(szer_korekta, 1) = Math.Round(Form_Glowna.tabela.Item(7, x).Value, 1) And Math.Round(wys_korekta, 1) = Math.Round(Form_Glowna.tabela.Item(8, x).Value, 1) Then
+                            Form_Glowna.tabela.Item(3, x).Value = NUD_HNetto.Value
+                            Form_Glowna.tabela.Item(4, x).Value = NUD_VNetto.Value
+                            Form_Glowna.tabela.Item(10, x).Value = NUD_HNetto.Value * 2.8346456692913384
+                            Form_Glowna.tabela.Item(11, x).Value = NUD_VNetto.Value * 2.8346456692913384
+                            Form_Glowna.tabela.Item(12, x).Value = NUD_Crop_Hnl.Value
+                            Form_Glowna.tabela.Item(13, x).Value = NUD_Crop_Hnp.Value
+                            Form_Glowna.tabela.Item(14, x).Value = NUD_Crop_Vng.Value
+                            Form_Glowna.tabela.Item(15, x).Value = NUD_Crop_Vnd.Value
+                            Form_Glowna.tabela.Item(16, x).Value = "0.24"
+                        Else
+                            pominiete = pominiete & CStr(Form_Glowna.tabela.Item(0, x).Value) & ", "
+                        End If
+                    End If
+                End If
+            Next
+        End If
+
+    End Sub
 
     Private Sub RefreshSizeDisplay(sender As System.Object, e As System.EventArgs) Handles ButtonX_NoweRozmiaryUzytka.Click
 

@@ -88,14 +88,14 @@ Partial Public Class Form_Koryguj
                    Messages.txtBlad, "s. ", "", "", "!"c)
                 ' On failure the preview document is closed, blad is set and the form closes. Exit
                 ' Sub skips all of the filling below.
-                get_PdfDocumentPrev().Close()
+                PdfDocumentPrev.Close()
                 blad = True
                 Me.Close()
                 Exit Sub
             End If
             'Czyscimy adnotacje na PDF-ie do zmiany kredek
 
-            get_PdfDocumentPrev().Pages.Item(Viewer.PageNumber).Annotations.Clear()
+            PdfDocumentPrev.Pages.Item(Viewer.PageNumber).Annotations.Clear()
             Viewer.Visible = True
 
 
@@ -103,7 +103,7 @@ Partial Public Class Form_Koryguj
             SettingsFileWriter.ShowMessageDialog(
                Messages.txtProgram_nie_moze_wyswietlic_strony & " " & Val(Form_Glowna.tabela.Item(1, Form_Glowna.tabela.CurrentRow.Index).Value) & " " & Messages.txtStrony_z_pliku & Chr(34) & System.IO.Path.GetFileName(Form_Glowna.tabela.Item(6, Form_Glowna.tabela.CurrentRow.Index).Value) & Chr(34) & ". " & Messages.txtSprawdz_plik,
                Messages.txtBlad, "s. ", "", "", "!"c)
-            get_PdfDocumentPrev().Close()
+            PdfDocumentPrev.Close()
             blad = True
             Me.Close()
             Exit Sub
@@ -140,12 +140,12 @@ Partial Public Class Form_Koryguj
         zamiana = True
 
         ' The page size is read after the reload, so it matches the current preview page.
-        _pageHeight = get_PdfDocumentPrev().Pages.Item(Viewer.PageNumber).Height
-        _pageWidth = get_PdfDocumentPrev().Pages.Item(Viewer.PageNumber).Width
+        _pageHeight = PdfDocumentPrev.Pages.Item(Viewer.PageNumber).Height
+        _pageWidth = PdfDocumentPrev.Pages.Item(Viewer.PageNumber).Width
 
         ' The page's annotations were cleared above, so netto_prev is the only annotation on the
         ' page after this call.
-        get_PdfDocumentPrev().Pages(Viewer.PageNumber).Annotations.Add(netto_prev)
+        PdfDocumentPrev.Pages(Viewer.PageNumber).Annotations.Add(netto_prev)
         Dim _pdfAnnotationView As New PDFAnnotationsView()
         _pdfAnnotationView.SelectedAnnotation = netto_prev
         Viewer.WorkMode = 3

@@ -230,7 +230,7 @@ Partial Public Class Form_PasekWykonaj
                 ' The combo box also serves as the list of spot inks. Each item is selected in
                 ' turn and its first comma-separated field is read as the ink name. Selecting
                 ' items changes the visible selection on Form_Kolor.
-                AppHosting.MyServices.Forms.Form_Kolor.ComboBoxEx2.DataSource = (New BindingSource(SettingsExport.SettingsFileWriter.ResourceMap, Nothing))
+                AppHosting.MyServices.Forms.Form_Kolor.ComboBoxEx2.DataSource = (New BindingSource(SettingsExport.SettingsFileWriter.ResourceMap.ToList(), Nothing))
                 AppHosting.MyServices.Forms.Form_Kolor.ComboBoxEx2.DisplayMember = "Key"
 
 
@@ -279,7 +279,7 @@ Partial Public Class Form_PasekWykonaj
                 ' previous text's width in this font and size. Example: opisP at 56.69 pt with
                 ' text 20 pt wide puts opisM at 76.69 pt. Only opisP keeps its case; the other
                 ' three are upper-cased before they are measured.
-                Dim opisP As New Label(_labelTextOne, _tableX, _tableY, szerOPIS, szerOPIS, czcionkaArialOpis, CzcionkaOpisuSize, TextAlign.Left, SegmentColorA)
+                Dim opisP As New Label(_labelTextOne, _tableX, _tableY, szerOPIS, szerOPIS, czcionkaArialOpis, CzcionkaOpisuSize, TextAlign.Left, _cyanColor)
                 Dim opisM As New Label(_labelTextTwo.ToUpper(), opisP.X + czcionkaArialOpis.GetTextWidth(opisP.Text, CzcionkaOpisuSize), _tableY, szerOPIS, szerOPIS, czcionkaArialOpis, CzcionkaOpisuSize, TextAlign.Left, _lineColor)
                 Dim opisY As New Label(_labelTextThree.ToUpper(), opisM.X + czcionkaArialOpis.GetTextWidth(opisM.Text, CzcionkaOpisuSize), _tableY, szerOPIS, szerOPIS, czcionkaArialOpis, CzcionkaOpisuSize, TextAlign.Left, SegmentColorC)
                 Dim opisC As New Label(_labelTextFour.ToUpper(), opisY.X + czcionkaArialOpis.GetTextWidth(opisY.Text, CzcionkaOpisuSize), _tableY, szerOPIS, szerOPIS, czcionkaArialOpis, CzcionkaOpisuSize, TextAlign.Left, SegmentColorD)
@@ -562,7 +562,7 @@ Partial Public Class Form_PasekWykonaj
                 ' pt.
                 Dim xxOP1 As Single = ((Imposition.ImpositionHelper.TopGutterMm - _baseOffset - _longestMarkLength - 3) * 2.83464)
 
-                AppHosting.MyServices.Forms.Form_Kolor.ComboBoxEx2.DataSource = (New BindingSource(SettingsExport.SettingsFileWriter.ResourceMap, Nothing))
+                AppHosting.MyServices.Forms.Form_Kolor.ComboBoxEx2.DataSource = (New BindingSource(SettingsExport.SettingsFileWriter.ResourceMap.ToList(), Nothing))
                 AppHosting.MyServices.Forms.Form_Kolor.ComboBoxEx2.DisplayMember = "Key"
 
 
@@ -609,7 +609,7 @@ Partial Public Class Form_PasekWykonaj
                 ' The chaining is the same as in the top layout, but along Y. Each label starts at
                 ' the previous Y minus the previous text width, so the strip runs toward smaller
                 ' Y.
-                Dim opisP As New Label(_labelTextOne, _tableX, _tableY, xxOP1, xxOP1, czcionkaArialOpis, CzcionkaOpisuSize, TextAlign.Left, SegmentColorA)
+                Dim opisP As New Label(_labelTextOne, _tableX, _tableY, xxOP1, xxOP1, czcionkaArialOpis, CzcionkaOpisuSize, TextAlign.Left, _cyanColor)
                 Dim opisM As New Label(_labelTextTwo.ToUpper(), _tableX, opisP.Y - czcionkaArialOpis.GetTextWidth(opisP.Text, CzcionkaOpisuSize), xxOP1, xxOP1, czcionkaArialOpis, CzcionkaOpisuSize, TextAlign.Left, _lineColor)
                 Dim opisY As New Label(_labelTextThree.ToUpper(), _tableX, opisM.Y - czcionkaArialOpis.GetTextWidth(opisM.Text, CzcionkaOpisuSize), xxOP1, xxOP1, czcionkaArialOpis, CzcionkaOpisuSize, TextAlign.Left, SegmentColorC)
                 Dim opisC As New Label(_labelTextFour.ToUpper(), _tableX, opisY.Y - czcionkaArialOpis.GetTextWidth(opisY.Text, CzcionkaOpisuSize), xxOP1, xxOP1, czcionkaArialOpis, CzcionkaOpisuSize, TextAlign.Left, SegmentColorD)

@@ -55,9 +55,9 @@ Partial Public Class Form_PasekWykonaj
         If Form_InfoDodatkoweDefinicja.OpisD1_OK.Checked Then
             ' Math.Round rounds to even at the midpoint, so 12.46 prints as 12.5 but 12.25 prints
             ' as 12.2.
-            D1 = Messages.txtPZ & StringTable.LookupText(10486) & CStr(Math.Round(ImpositionHelper.MarginTopB, 1)) & StringTable.LookupText(10634) & CStr(Math.Round(ImpositionHelper.MarginBottomA, 1))
+            _labelTextNine = Messages.txtPZ & StringTable.LookupText(10486) & CStr(Math.Round(ImpositionHelper.MarginTopB, 1)) & StringTable.LookupText(10634) & CStr(Math.Round(ImpositionHelper.MarginBottomA, 1))
         Else
-            D1 = ""
+            _labelTextNine = ""
         End If
 
         If SettingsFileWriter.CurrentOpenMode = StringTable.LookupText(104850) Then

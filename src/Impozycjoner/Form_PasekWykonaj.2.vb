@@ -137,8 +137,8 @@ Partial Public Class Form_PasekWykonaj
             ' list asks for a folder, and cancelling stops the run.
             If Form_Glowna.DGW_ListaPlikowI.RowCount = 0 Then kat = "" Else kat = IO.Path.GetDirectoryName(Form_Glowna.DGW_ListaPlikowI.Item(6, 0).Value)
             If kat = "" Then
-                If FolderDialog().ShowDialog = Windows.Forms.DialogResult.OK Then
-                    kat = FolderDialog().SelectedPath
+                If FolderBrowserDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
+                    kat = FolderBrowserDialog1.SelectedPath
                 Else
                     Form_Glowna.sc_VieweryI.Visible = True
                     Exit Sub

@@ -129,7 +129,7 @@ Partial Public Class Form_PasekWykonaj
 
         'Wypelnienie Comba Box w formularzu
 
-        Form_Kolor.ComboBoxEx2.DataSource = New BindingSource(SettingsExport.SettingsFileWriter.ResourceMap, Nothing)
+        Form_Kolor.ComboBoxEx2.DataSource = New BindingSource(SettingsExport.SettingsFileWriter.ResourceMap.ToList(), Nothing)
         Form_Kolor.ComboBoxEx2.DisplayMember = Resources2.StringTable.LookupText(17080)
         Dim lenght_form_ls As Integer = 0
         Dim index As Integer = 0
@@ -162,7 +162,7 @@ Partial Public Class Form_PasekWykonaj
 
         ' Cells are matched to columns by position. Each condition here must be the same as the
         ' one that added the column, or texts land under the wrong widths.
-        If Znaczniki_Opis.sb_K1.Value = True Then tabela_wiersz.Cells.Add(_labelTextOne, opis_font, size1, SegmentColorA, Nothing, 0)
+        If Znaczniki_Opis.sb_K1.Value = True Then tabela_wiersz.Cells.Add(_labelTextOne, opis_font, size1, _cyanColor, Nothing, 0)
         If Znaczniki_Opis.sb_K2.Value = True Then tabela_wiersz.Cells.Add(_labelTextTwo, opis_font, size1, _lineColor, Nothing, 0)
         If Znaczniki_Opis.sb_K3.Value = True Then tabela_wiersz.Cells.Add(_labelTextThree, opis_font, size1, SegmentColorC, Nothing, 0)
         If Znaczniki_Opis.sb_K4.Value = True Then tabela_wiersz.Cells.Add(_labelTextFour, opis_font, size1, SegmentColorD, Nothing, 0)

@@ -7,6 +7,8 @@ Namespace Impozycjoner
 Partial Public Class Form_PasekWykonaj
     Inherits Form
 
+    Private SideNumber As Integer
+
 
     ''' <summary>
     ''' Draws the top-edge crop marks for cell k: a gross and a net mark at its left edge and at its

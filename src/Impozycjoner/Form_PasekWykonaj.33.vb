@@ -8,6 +8,8 @@ Namespace Impozycjoner
 Partial Public Class Form_PasekWykonaj
     Inherits System.Windows.Forms.Form
 
+    Private Margines_od_lewej_ramki_do_znacznikow As Integer
+
     ''' <summary>
     ''' Draws the bottom-edge gross and net marks for column k using series szereg_t (1 to 6, or 7
     ''' for the DL values). As a side effect it updates the shared ScaleFactorA, ScaleFactorB,

@@ -117,7 +117,7 @@ Namespace Impozycjoner
                         ' fixed set. Wydzielone_1_str sets use the other set below.
                         My.Settings.MarginesPrawy = SettingsFileWriter.ShadowOffset
                         My.Settings.MarginesLewy = SettingsFileWriter.GlowRadius
-                        My.Settings.MarginesGorny = SettingsFileWriter.OffsetMarginTop
+                        My.Settings.MarginesGorny = SettingsFileWriter.OddPageTopMargin
                         My.Settings.MarginesDolny = SettingsFileWriter.CornerRadius
                     End If
 
@@ -126,7 +126,7 @@ Namespace Impozycjoner
                             If Form_Glowna.SB_PZ_CyfraPapier.Value = True Then
                                 My.Settings.MarginesPrawy = SettingsFileWriter.TimeoutSeconds
                                 My.Settings.MarginesLewy = SettingsFileWriter.DelaySeconds
-                                My.Settings.MarginesGorny = SettingsFileWriter.A4OffsetMarginTop
+                                My.Settings.MarginesGorny = SettingsFileWriter.EvenPageTopMargin
                                 My.Settings.MarginesDolny = SettingsFileWriter.EasingFactor
                             End If
                         End If

@@ -109,13 +109,13 @@ Partial Public Class Form_PasekWykonaj
                         If (CStr(Form_Glowna.DataGridView_Skladka_M.Item(Skladka_kolNazwa, _columnCountFirst).Value) = "W" Or CStr(Form_Glowna.DataGridView_Skladka_M.Item(Skladka_kolNazwa, _columnCountFirst).Value) = "WAT") AndAlso Form_Glowna.RB_TrybOffsetowy.Value = False AndAlso Form_Glowna.SB_PZ_CyfraPapier.Value = True Then
                             My.MySettings.Default.MarginesPrawy = SettingsFileWriter.ShadowOffset
                             My.MySettings.Default.MarginesLewy = SettingsFileWriter.GlowRadius
-                            My.MySettings.Default.MarginesGorny = SettingsFileWriter.mmGorny_armo
+                            My.MySettings.Default.MarginesGorny = SettingsFileWriter.OddPageTopMargin
                             My.MySettings.Default.MarginesDolny = SettingsFileWriter.CornerRadius
                         End If
                         If CStr(Form_Glowna.DataGridView_Skladka_M.Item(Skladka_kolNazwa, _columnCountFirst).Value) = "W\P" AndAlso Form_Glowna.RB_TrybOffsetowy.Value = False AndAlso Form_Glowna.SB_PZ_CyfraPapier.Value = True Then
                             My.MySettings.Default.MarginesPrawy = SettingsFileWriter.TimeoutSeconds
                             My.MySettings.Default.MarginesLewy = SettingsFileWriter.DelaySeconds
-                            My.MySettings.Default.MarginesGorny = SettingsFileWriter.mmGorny_offset
+                            My.MySettings.Default.MarginesGorny = SettingsFileWriter.EvenPageTopMargin
                             My.MySettings.Default.MarginesDolny = SettingsFileWriter.EasingFactor
                         End If
                     End If
@@ -139,7 +139,7 @@ Partial Public Class Form_PasekWykonaj
                         If CStr(Form_Glowna.DataGridView_Skladka_M.Item(Skladka_kolNazwa, _columnCountFirst).Value) = "WAT" AndAlso Form_Glowna.RB_TrybOffsetowy.Value = False AndAlso Form_Glowna.SB_PZ_CyfraPapier.Value = True Then
                             My.MySettings.Default.MarginesPrawy = SettingsFileWriter.TimeoutSeconds
                             My.MySettings.Default.MarginesLewy = SettingsFileWriter.DelaySeconds
-                            My.MySettings.Default.MarginesGorny = SettingsFileWriter.mmGorny_offset
+                            My.MySettings.Default.MarginesGorny = SettingsFileWriter.EvenPageTopMargin
                             My.MySettings.Default.MarginesDolny = SettingsFileWriter.EasingFactor
                         End If
                     End If

@@ -98,19 +98,19 @@ Partial Public Class Form_PasekWykonaj
             Select Case PrintLayout.SheetLayout.SignatureSize
                 Case 2
 
-                    If Imposition.ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) And PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(106388) Then
+                    If Imposition.ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) And PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(106388) Then
                         Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 1, 0, False, z_s)
                     End If
 
-                    If Imposition.ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) And PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(106464) Then
+                    If Imposition.ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) And PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(106464) Then
                         Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 1, 1, True, z_s)
                     End If
 
-                    If Imposition.ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) And PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(106388) Then
+                    If Imposition.ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) And PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(106388) Then
                         Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 0, 1, True, z_s)
                     End If
 
-                    If Imposition.ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) And PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(106464) Then
+                    If Imposition.ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) And PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(106464) Then
                         Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, False, z_s)
                     End If
 
@@ -118,19 +118,19 @@ Partial Public Class Form_PasekWykonaj
                 ' For size 4, both modes make the same calls for each scheme.
                 Case 4
 
-                    If Imposition.ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) And PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(115068) Then
+                    If Imposition.ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) And PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(115068) Then
                         Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, True, z_s)
                     End If
 
-                    If Imposition.ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) And PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(115078) Then
+                    If Imposition.ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) And PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(115078) Then
                         Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, False, z_s)
                     End If
 
-                    If Imposition.ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) And PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(115068) Then
+                    If Imposition.ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) And PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(115068) Then
                         Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, True, z_s)
                     End If
 
-                    If Imposition.ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) And PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(115078) Then
+                    If Imposition.ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) And PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(115078) Then
                         Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, False, z_s)
                     End If
 
@@ -140,19 +140,19 @@ Partial Public Class Form_PasekWykonaj
                     If Imposition.ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) Then
 
 
-                        If PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(115322) Then
+                        If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(115322) Then
                             Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 2, 1, True, z_s)
                         End If
 
-                        If PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(115340) Then
+                        If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(115340) Then
                             Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 1, 1, False, z_s)
                         End If
 
-                        If PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(115358) Then
+                        If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(115358) Then
                             Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 2, 1, False, z_s)
                         End If
 
-                        If PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(115376) Then
+                        If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(115376) Then
                             Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 1, 1, True, z_s)
                         End If
 
@@ -161,19 +161,19 @@ Partial Public Class Form_PasekWykonaj
                     If Imposition.ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) Then
 
 
-                        If PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(115994) Then
+                        If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(115994) Then
                             Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, True, z_s)
                         End If
 
-                        If PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(116012) Then
+                        If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(116012) Then
                             Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 2, False, z_s)
                         End If
 
-                        If PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(116030) Then
+                        If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(116030) Then
                             Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 2, True, z_s)
                         End If
 
-                        If PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(116048) Then
+                        If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(116048) Then
                             Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, False, z_s)
                         End If
 
@@ -184,19 +184,19 @@ Partial Public Class Form_PasekWykonaj
                 ' in every mode.
                 Case 12
 
-                    If PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(110614) Then
+                    If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(110614) Then
                         Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 3, 1, True, z_s)
                     End If
 
-                    If PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(110640) Then
+                    If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(110640) Then
                         Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 1, 1, False, z_s)
                     End If
 
-                    If PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(110666) Then
+                    If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(110666) Then
                         Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 3, 1, True, z_s)
                     End If
 
-                    If PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(110692) Then
+                    If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(110692) Then
                         Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 1, 1, False, z_s)
                     End If
 
@@ -205,7 +205,7 @@ Partial Public Class Form_PasekWykonaj
                     ' replaces przesuniecie and depends on BackPageCount. For example, strona_nir
                     ' = 4, strona_ze = 1 and BackPageCount = 8 give x = 4 * 3 + 2 + 1 = 15. A
                     ' BackPageCount other than 2, 4, 6, 8 or 10 leaves x at 0.
-                    If PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(110718) Then
+                    If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(110718) Then
                         Dim x As Single = 0
                         If PrintLayout.SheetLayout.BackPageCount = 10 Then x = strona_nir * 3 + 3 + strona_ze
                         If PrintLayout.SheetLayout.BackPageCount = 8 Then x = strona_nir * 3 + 2 + strona_ze
@@ -250,7 +250,7 @@ Partial Public Class Form_PasekWykonaj
                     ' This mirrors the scheme above with ascending indices and the flag False.
                     ' Here the mark that the grid check can leave out is the lowest index, (arkusz
                     ' - 1) * 3 + 1.
-                    If PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(110762) Then
+                    If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(110762) Then
                         Dim x As Single = 0
                         If PrintLayout.SheetLayout.BackPageCount = 10 Then x = strona_nir * 3 + 3 + strona_ze
                         If PrintLayout.SheetLayout.BackPageCount = 8 Then x = strona_nir * 3 + 2 + strona_ze
@@ -287,35 +287,35 @@ Partial Public Class Form_PasekWykonaj
 
                     If Imposition.ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) Then
 
-                        If PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(111916) Then
+                        If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(111916) Then
                             Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 3, 1, True, z_s)
                         End If
 
-                        If PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(111942) Then
+                        If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(111942) Then
                             Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 2, False, z_s)
                         End If
 
-                        If PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(111968) Then
+                        If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(111968) Then
                             Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 3, 1, True, z_s)
                         End If
 
-                        If PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(111994) Then
+                        If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(111994) Then
                             Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 2, False, z_s)
                         End If
 
-                        If PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(112020) Then
+                        If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(112020) Then
                             Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 3, 2, True, z_s)
                         End If
 
-                        If PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(112046) Then
+                        If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(112046) Then
                             Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, False, z_s)
                         End If
 
-                        If PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(112072) Then
+                        If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(112072) Then
                             Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 3, 2, True, z_s)
                         End If
 
-                        If PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(112098) Then
+                        If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(112098) Then
                             Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, False, z_s)
                         End If
 
@@ -324,7 +324,7 @@ Partial Public Class Form_PasekWykonaj
                         ' ExtraPageCount read directly, not strona_ze, which under SzytoKlejona
                         ' holds ActiveStep. For example, arkusz = 4 and ExtraPageCount = 1 give 7
                         ' - 1 = 6.
-                        If PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(112124) Then
+                        If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(112124) Then
                             If arkusz < PrintLayout.SheetLayout.SheetTotal Then
                                 Rysuj_ZnacznikSG_pionowy((arkusz - 1) * 2 + 1, strona_nir * 2 + strona_ze, 3, 2, False, z_s)
                             End If
@@ -340,23 +340,23 @@ Partial Public Class Form_PasekWykonaj
                     If Imposition.ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) Then
 
 
-                        If PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(113362) Then
+                        If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(113362) Then
                             Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 2, 1, True, z_s)
                         End If
 
-                        If PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(113388) Then
+                        If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(113388) Then
                             Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 3, 1, False, z_s)
                         End If
 
-                        If PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(113414) Then
+                        If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(113414) Then
                             Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 4, 1, True, z_s)
                         End If
 
-                        If PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(113440) Then
+                        If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(113440) Then
                             Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 1, 1, False, z_s)
                         End If
 
-                        If PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(113466) Then
+                        If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(113466) Then
                             Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 4, 1, True, z_s)
                         End If
 
@@ -377,11 +377,11 @@ Partial Public Class Form_PasekWykonaj
                     ' Either of the two modes gives the same calls here.
                     If Imposition.ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) Or Imposition.ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) Then
 
-                        If PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(115068) Then
+                        If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(115068) Then
                             Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, True, z_s)
                         End If
 
-                        If PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(115078) Then
+                        If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(115078) Then
                             Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, False, z_s)
                         End If
 
@@ -393,17 +393,17 @@ Partial Public Class Form_PasekWykonaj
                     If Imposition.ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) Then
 
 
-                        If PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(106598) Then
+                        If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(106598) Then
                             Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 2, 1, True, z_s)
                             Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 1, 1, False, z_s)
                         End If
 
-                        If PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(106642) Then
+                        If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(106642) Then
                             Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 1, 1, True, z_s)
                             Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 2, 1, False, z_s)
                         End If
 
-                        If PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(106686) Then
+                        If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(106686) Then
                             Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 1, 1, True, z_s)
                             Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 2, 1, True, z_s)
                         End If
@@ -413,17 +413,17 @@ Partial Public Class Form_PasekWykonaj
                     If Imposition.ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) Then
 
 
-                        If PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(106598) Then
+                        If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(106598) Then
                             Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, False, z_s)
                             Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 2, True, z_s)
                         End If
 
-                        If PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(106642) Then
+                        If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(106642) Then
                             Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 2, False, z_s)
                             Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, True, z_s)
                         End If
 
-                        If PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(106686) Then
+                        If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(106686) Then
                             Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 2, True, z_s)
                             Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, True, z_s)
                         End If
@@ -433,7 +433,7 @@ Partial Public Class Form_PasekWykonaj
 
                 Case 12
 
-                    If PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(106598) Then
+                    If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(106598) Then
                         Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 3, 1, True, z_s)
                         Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 2, 1, True, z_s)
                         Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 1, 1, True, z_s)
@@ -444,14 +444,14 @@ Partial Public Class Form_PasekWykonaj
                     If Imposition.ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) Then
 
 
-                        If PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(106598) Then
+                        If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(106598) Then
                             Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 3, 1, False, z_s)
                             Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, False, z_s)
                             Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 3, 2, True, z_s)
                             Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 2, True, z_s)
                         End If
 
-                        If PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(106642) Then
+                        If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(106642) Then
                             Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 3, 1, True, z_s)
                             Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, True, z_s)
                             Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 3, 2, False, z_s)
@@ -459,7 +459,7 @@ Partial Public Class Form_PasekWykonaj
 
                         End If
 
-                        If PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(106686) Then
+                        If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(106686) Then
                             Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 3, 1, True, z_s)
                             Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, True, z_s)
                             Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 3, 2, True, z_s)
@@ -471,21 +471,21 @@ Partial Public Class Form_PasekWykonaj
                     If Imposition.ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) Then
 
 
-                        If PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(106598) Then
+                        If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(106598) Then
                             Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 1, 1, False, z_s)
                             Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 2, 1, True, z_s)
                             Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 3, 1, False, z_s)
                             Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 4, 1, True, z_s)
                         End If
 
-                        If PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(106642) Then
+                        If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(106642) Then
                             Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 1, 1, True, z_s)
                             Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 2, 1, False, z_s)
                             Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 3, 1, True, z_s)
                             Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 4, 1, False, z_s)
                         End If
 
-                        If PrintLayout.SheetLayout.LayoutScheme(0) = Resources2.StringTable.LookupText(106686) Then
+                        If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(106686) Then
                             Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 1, 1, True, z_s)
                             Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 2, 1, True, z_s)
                             Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 3, 1, True, z_s)

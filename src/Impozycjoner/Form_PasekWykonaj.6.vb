@@ -138,7 +138,7 @@ Partial Public Class Form_PasekWykonaj
                 ' file, not from the user's settings.
                 My.Settings.MarginesPrawy = SettingsFileWriter.ShadowOffset
                 My.Settings.MarginesLewy = SettingsFileWriter.GlowRadius
-                My.Settings.MarginesGorny = SettingsFileWriter.MarginesGornyCyfra
+                My.Settings.MarginesGorny = SettingsFileWriter.OddPageTopMargin
                 My.Settings.MarginesDolny = SettingsFileWriter.CornerRadius
             End If
         End If

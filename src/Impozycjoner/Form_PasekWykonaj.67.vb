@@ -125,7 +125,7 @@ Namespace Impozycjoner
             If ImpositionHelper.PageTotalA = 0 Then
                 ' 2.8346456692913384 is 72 / 25.4, which converts millimetres to PDF points. For
                 ' example, a 210 mm SpacingG gives 595.28 pt.
-                impared3 = New Rectangle(_originX, _originY, ImpositionHelper.SpacingG * 2.8346456692913384, ImpositionHelper.SpacingH * 2.8346456692913384, Color3_Z_, Color_CutContur, 2)
+                impared3 = New Rectangle(_originX, _originY, ImpositionHelper.SpacingG * 2.8346456692913384, ImpositionHelper.SpacingH * 2.8346456692913384, Color3_Z_, _whiteColor, 2)
             End If
 
             'Rysowanie aury szarej

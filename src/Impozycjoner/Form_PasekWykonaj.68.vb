@@ -90,7 +90,7 @@ Partial Public Class Form_PasekWykonaj
         Else
             ' With an imported page, the frame covers the full page including bleed and turns with
             ' it.
-            prostokat = New Rectangle(_originX, Y_Ark_Sym, ipa.Width, ipa.Height, 0, KolorMaski)
+            prostokat = New Rectangle(_originX, _originY, ipa.Width, ipa.Height, 0, KolorMaski)
             prostokat.Angle = Obrot_sym
             ImpositionHelper.CurrentPage.Elements.Add(prostokat)
 
@@ -103,36 +103,36 @@ Partial Public Class Form_PasekWykonaj
             ' top bleed (NUD_Sg_i). Because the rectangle is rotated about its origin, the sign
             ' and axis of each offset follow Obrot_sym. Example: a 3 mm bleed is 8.5 pt,
             ' subtracted at 180.
-            If Obrot_sym = 0 Then x_ark_img = CSng(_originX + Form_Glowna.SpacingInput.Value * mm_To_pt) : y_ark_img = CSng(Y_Ark_Sym + Form_Glowna.NUD_Sg_i.Value * mm_To_pt)
-            If Obrot_sym = 180 Then x_ark_img = CSng(_originX - Form_Glowna.SpacingInput.Value * mm_To_pt) : y_ark_img = CSng(Y_Ark_Sym - Form_Glowna.NUD_Sg_i.Value * mm_To_pt)
-            If Obrot_sym = 90 Then x_ark_img = CSng(_originX - Form_Glowna.NUD_Sg_i.Value * mm_To_pt) : y_ark_img = CSng(Y_Ark_Sym + Form_Glowna.SpacingInput.Value * mm_To_pt)
-            If Obrot_sym = 270 Then x_ark_img = CSng(_originX + Form_Glowna.NUD_Sg_i.Value * mm_To_pt) : y_ark_img = CSng(Y_Ark_Sym - Form_Glowna.SpacingInput.Value * mm_To_pt)
+            If Obrot_sym = 0 Then x_ark_img = CSng(_originX + Form_Glowna.SpacingInput.Value * mm_To_pt) : y_ark_img = CSng(_originY + Form_Glowna.NUD_Sg_i.Value * mm_To_pt)
+            If Obrot_sym = 180 Then x_ark_img = CSng(_originX - Form_Glowna.SpacingInput.Value * mm_To_pt) : y_ark_img = CSng(_originY - Form_Glowna.NUD_Sg_i.Value * mm_To_pt)
+            If Obrot_sym = 90 Then x_ark_img = CSng(_originX - Form_Glowna.NUD_Sg_i.Value * mm_To_pt) : y_ark_img = CSng(_originY + Form_Glowna.SpacingInput.Value * mm_To_pt)
+            If Obrot_sym = 270 Then x_ark_img = CSng(_originX + Form_Glowna.NUD_Sg_i.Value * mm_To_pt) : y_ark_img = CSng(_originY - Form_Glowna.SpacingInput.Value * mm_To_pt)
             ' On side 0 with symmetric bleeds, columns in the second half take the right bleed
             ' NUD_Sp_i in place of SpacingInput. SheetCountB / 2 is floating division: with 5
             ' columns the limit is 3.5, so columns 4 and 5 qualify.
             If Strona_arkusza = 0 And Form_Glowna.ButtonX_SpadySymetryczne.Checked = True And Form_Glowna.ButtonX_DwustronnyNiepelnyB.Checked = True And kolumna >= (ImpositionHelper.SheetCountB / 2) + 1 Then
 
-                If Obrot_sym = 0 Then x_ark_img = CSng(_originX + Form_Glowna.NUD_Sp_i.Value * mm_To_pt) : y_ark_img = CSng(Y_Ark_Sym + Form_Glowna.NUD_Sg_i.Value * mm_To_pt)
-                If Obrot_sym = 180 Then x_ark_img = CSng(_originX - Form_Glowna.NUD_Sp_i.Value * mm_To_pt) : y_ark_img = CSng(Y_Ark_Sym - Form_Glowna.NUD_Sg_i.Value * mm_To_pt)
-                If Obrot_sym = 90 Then x_ark_img = CSng(_originX - Form_Glowna.NUD_Sg_i.Value * mm_To_pt) : y_ark_img = CSng(Y_Ark_Sym + Form_Glowna.NUD_Sp_i.Value * mm_To_pt)
-                If Obrot_sym = 270 Then x_ark_img = CSng(_originX + Form_Glowna.NUD_Sg_i.Value * mm_To_pt) : y_ark_img = CSng(Y_Ark_Sym - Form_Glowna.NUD_Sp_i.Value * mm_To_pt)
+                If Obrot_sym = 0 Then x_ark_img = CSng(_originX + Form_Glowna.NUD_Sp_i.Value * mm_To_pt) : y_ark_img = CSng(_originY + Form_Glowna.NUD_Sg_i.Value * mm_To_pt)
+                If Obrot_sym = 180 Then x_ark_img = CSng(_originX - Form_Glowna.NUD_Sp_i.Value * mm_To_pt) : y_ark_img = CSng(_originY - Form_Glowna.NUD_Sg_i.Value * mm_To_pt)
+                If Obrot_sym = 90 Then x_ark_img = CSng(_originX - Form_Glowna.NUD_Sg_i.Value * mm_To_pt) : y_ark_img = CSng(_originY + Form_Glowna.NUD_Sp_i.Value * mm_To_pt)
+                If Obrot_sym = 270 Then x_ark_img = CSng(_originX + Form_Glowna.NUD_Sg_i.Value * mm_To_pt) : y_ark_img = CSng(_originY - Form_Glowna.NUD_Sp_i.Value * mm_To_pt)
             End If
             ' This is the same switch for rows, with the limit taken from SheetCountA. Both blocks
             ' assign identical values, so a cell matching both gives the same result whichever
             ' runs last.
             If Strona_arkusza = 0 And Form_Glowna.ButtonX_SpadySymetryczne.Checked = True And Form_Glowna.ButtonX_DwustronnyNiepelnyC.Checked = True And wiersz >= (ImpositionHelper.SheetCountA / 2) + 1 Then
-                If Obrot_sym = 0 Then x_ark_img = CSng(_originX + Form_Glowna.NUD_Sp_i.Value * mm_To_pt) : y_ark_img = CSng(Y_Ark_Sym + Form_Glowna.NUD_Sg_i.Value * mm_To_pt)
-                If Obrot_sym = 180 Then x_ark_img = CSng(_originX - Form_Glowna.NUD_Sp_i.Value * mm_To_pt) : y_ark_img = CSng(Y_Ark_Sym - Form_Glowna.NUD_Sg_i.Value * mm_To_pt)
-                If Obrot_sym = 90 Then x_ark_img = CSng(_originX - Form_Glowna.NUD_Sg_i.Value * mm_To_pt) : y_ark_img = CSng(Y_Ark_Sym + Form_Glowna.NUD_Sp_i.Value * mm_To_pt)
-                If Obrot_sym = 270 Then x_ark_img = CSng(_originX + Form_Glowna.NUD_Sg_i.Value * mm_To_pt) : y_ark_img = CSng(Y_Ark_Sym - Form_Glowna.NUD_Sp_i.Value * mm_To_pt)
+                If Obrot_sym = 0 Then x_ark_img = CSng(_originX + Form_Glowna.NUD_Sp_i.Value * mm_To_pt) : y_ark_img = CSng(_originY + Form_Glowna.NUD_Sg_i.Value * mm_To_pt)
+                If Obrot_sym = 180 Then x_ark_img = CSng(_originX - Form_Glowna.NUD_Sp_i.Value * mm_To_pt) : y_ark_img = CSng(_originY - Form_Glowna.NUD_Sg_i.Value * mm_To_pt)
+                If Obrot_sym = 90 Then x_ark_img = CSng(_originX - Form_Glowna.NUD_Sg_i.Value * mm_To_pt) : y_ark_img = CSng(_originY + Form_Glowna.NUD_Sp_i.Value * mm_To_pt)
+                If Obrot_sym = 270 Then x_ark_img = CSng(_originX + Form_Glowna.NUD_Sg_i.Value * mm_To_pt) : y_ark_img = CSng(_originY - Form_Glowna.NUD_Sp_i.Value * mm_To_pt)
             End If
             ' On side 1 with symmetric bleeds, every cell uses NUD_Sp_i, overriding the assignment
             ' above.
             If Strona_arkusza = 1 And Form_Glowna.ButtonX_SpadySymetryczne.Checked = True Then
-                If Obrot_sym = 0 Then x_ark_img = CSng(_originX + Form_Glowna.NUD_Sp_i.Value * mm_To_pt) : y_ark_img = CSng(Y_Ark_Sym + Form_Glowna.NUD_Sg_i.Value * mm_To_pt)
-                If Obrot_sym = 180 Then x_ark_img = CSng(_originX - Form_Glowna.NUD_Sp_i.Value * mm_To_pt) : y_ark_img = CSng(Y_Ark_Sym - Form_Glowna.NUD_Sg_i.Value * mm_To_pt)
-                If Obrot_sym = 90 Then x_ark_img = CSng(_originX - Form_Glowna.NUD_Sg_i.Value * mm_To_pt) : y_ark_img = CSng(Y_Ark_Sym + Form_Glowna.NUD_Sp_i.Value * mm_To_pt)
-                If Obrot_sym = 270 Then x_ark_img = CSng(_originX + Form_Glowna.NUD_Sg_i.Value * mm_To_pt) : y_ark_img = CSng(Y_Ark_Sym - Form_Glowna.NUD_Sp_i.Value * mm_To_pt)
+                If Obrot_sym = 0 Then x_ark_img = CSng(_originX + Form_Glowna.NUD_Sp_i.Value * mm_To_pt) : y_ark_img = CSng(_originY + Form_Glowna.NUD_Sg_i.Value * mm_To_pt)
+                If Obrot_sym = 180 Then x_ark_img = CSng(_originX - Form_Glowna.NUD_Sp_i.Value * mm_To_pt) : y_ark_img = CSng(_originY - Form_Glowna.NUD_Sg_i.Value * mm_To_pt)
+                If Obrot_sym = 90 Then x_ark_img = CSng(_originX - Form_Glowna.NUD_Sg_i.Value * mm_To_pt) : y_ark_img = CSng(_originY + Form_Glowna.NUD_Sp_i.Value * mm_To_pt)
+                If Obrot_sym = 270 Then x_ark_img = CSng(_originX + Form_Glowna.NUD_Sg_i.Value * mm_To_pt) : y_ark_img = CSng(_originY - Form_Glowna.NUD_Sp_i.Value * mm_To_pt)
             End If
             ' The trimmed size is the imported page minus both bleeds on each axis. Example: a 100
             ' mm page (283.46 pt) with 3 mm bleeds each side gives 266.46 pt, which is 94 mm.
@@ -343,7 +343,7 @@ Partial Public Class Form_PasekWykonaj
 
             ' The label shares the frame's origin, size and angle, so it rotates with the frame
             ' and needs no corner shift.
-            Dim InsDes As Label = New Label(ImpositionHelper.CellLabels(kolumna, wiersz, Strona_arkusza), _originX, Y_Ark_Sym, prostokat.Width, prostokat.Height, MyFontBold, Font_size, TextAlign.Center, SegmentColorD)
+            Dim InsDes As Label = New Label(ImpositionHelper.CellLabels(kolumna, wiersz, Strona_arkusza), _originX, _originY, prostokat.Width, prostokat.Height, MyFontBold, Font_size, TextAlign.Center, SegmentColorD)
 
 
             InsDes.VAlign = VAlign.Center
@@ -370,7 +370,7 @@ Partial Public Class Form_PasekWykonaj
         If Form_Glowna.btn_PreviewTrueI.Checked = False Then
 
             If wiersz = 1 And ImpositionHelper.CellSelectedFlags(kolumna, Strona_arkusza) = True Then
-                ImpositionHelper.CurrentPage.Elements.Add(New Rectangle(CSng((SettingsFileWriter.ColorMatrixA(kolumna, Strona_arkusza) + My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + _offsetX) * mm_To_pt), CSng((My.Settings.MarginesGorny + ImpositionHelper.MarginTopA) * mm_To_pt), CSng(SettingsFileWriter.ColorMatrixB(kolumna, Strona_arkusza) * mm_To_pt), CSng(8 * mm_To_pt), MarginLabelColor, MarginLabelColor, 0))
+                ImpositionHelper.CurrentPage.Elements.Add(New Rectangle(CSng((SettingsFileWriter.ColorMatrixA(kolumna, Strona_arkusza) + My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + _offsetX) * mm_To_pt), CSng((My.Settings.MarginesGorny + ImpositionHelper.MarginTopA) * mm_To_pt), CSng(SettingsFileWriter.ColorMatrixB(kolumna, Strona_arkusza) * mm_To_pt), CSng(8 * mm_To_pt), _greyColor, _greyColor, 0))
                 ' The printed value is the cell width in mm minus both horizontal bleeds. Example:
                 ' 100 - 3 - 3 prints "94". CStr formats it with the current culture's decimal
                 ' separator.
@@ -381,14 +381,14 @@ Partial Public Class Form_PasekWykonaj
             ' The bottom row is detected by comparing wiersz with UsageColumns, and the 8 mm band
             ' ends at MarginBottomA less GripOffsetB.
             If wiersz = ImpositionHelper.UsageColumns And ImpositionHelper.CellSelectedFlags(kolumna, Strona_arkusza) = True Then
-                ImpositionHelper.CurrentPage.Elements.Add(New Rectangle(CSng((SettingsFileWriter.ColorMatrixA(kolumna, Strona_arkusza) + My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + _offsetX) * mm_To_pt), CSng((My.Settings.MarginesGorny + ImpositionHelper.MarginBottomA - ImpositionHelper.GripOffsetB - 8) * mm_To_pt), CSng(SettingsFileWriter.ColorMatrixB(kolumna, Strona_arkusza) * mm_To_pt), CSng(8 * mm_To_pt), MarginLabelColor, MarginLabelColor, 0))
+                ImpositionHelper.CurrentPage.Elements.Add(New Rectangle(CSng((SettingsFileWriter.ColorMatrixA(kolumna, Strona_arkusza) + My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + _offsetX) * mm_To_pt), CSng((My.Settings.MarginesGorny + ImpositionHelper.MarginBottomA - ImpositionHelper.GripOffsetB - 8) * mm_To_pt), CSng(SettingsFileWriter.ColorMatrixB(kolumna, Strona_arkusza) * mm_To_pt), CSng(8 * mm_To_pt), _greyColor, _greyColor, 0))
                 ImpositionHelper.CurrentPage.Elements.Add(New Label(CStr((SettingsFileWriter.ColorMatrixB(kolumna, Strona_arkusza) - CSng(Form_Glowna.SpacingInput.Value) - CSng(Form_Glowna.NUD_Sp_i.Value))), CSng((SettingsFileWriter.ColorMatrixA(kolumna, Strona_arkusza) + My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + _offsetX) * mm_To_pt), CSng((My.Settings.MarginesGorny + ImpositionHelper.MarginBottomA - ImpositionHelper.GripOffsetB - 7) * mm_To_pt), CSng((SettingsFileWriter.ColorMatrixB(kolumna, Strona_arkusza) * mm_To_pt)), CSng(6 * mm_To_pt), MyFontBold, 16, TextAlign.Center, FrameColor))
 
             End If
 
 
             If kolumna = 1 And ImpositionHelper.CellEnabledFlags(wiersz, Strona_arkusza) = True Then
-                ImpositionHelper.CurrentPage.Elements.Add(New Rectangle(CSng((My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA) * mm_To_pt), CSng((SettingsFileWriter.ColorMatrixC(wiersz, Strona_arkusza) + My.Settings.MarginesGorny + ImpositionHelper.MarginTopA) * mm_To_pt), CSng(8 * mm_To_pt), CSng(SettingsFileWriter.ColorMatrixD(wiersz, Strona_arkusza) * mm_To_pt), MarginLabelColor, MarginLabelColor, 0))
+                ImpositionHelper.CurrentPage.Elements.Add(New Rectangle(CSng((My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA) * mm_To_pt), CSng((SettingsFileWriter.ColorMatrixC(wiersz, Strona_arkusza) + My.Settings.MarginesGorny + ImpositionHelper.MarginTopA) * mm_To_pt), CSng(8 * mm_To_pt), CSng(SettingsFileWriter.ColorMatrixD(wiersz, Strona_arkusza) * mm_To_pt), _greyColor, _greyColor, 0))
                 ' With a 270 angle the text runs upward from its origin, so the label starts at
                 ' the cell's bottom edge (C + D). Its width is the cell height, so it spans the
                 ' row.
@@ -399,7 +399,7 @@ Partial Public Class Form_PasekWykonaj
             If kolumna = ImpositionHelper.UsageRows And ImpositionHelper.CellEnabledFlags(wiersz, Strona_arkusza) = True Then
                 ' The right-hand band ends at MarginTopB less GripOffsetA, 8 mm wide, for the
                 ' column equal to UsageRows.
-                ImpositionHelper.CurrentPage.Elements.Add(New Rectangle(CSng((ImpositionHelper.MarginTopB - ImpositionHelper.GripOffsetA - 8 + My.Settings.MarginesLewy) * mm_To_pt), CSng((SettingsFileWriter.ColorMatrixC(wiersz, Strona_arkusza) + My.Settings.MarginesGorny + ImpositionHelper.MarginTopA) * mm_To_pt), CSng(8 * mm_To_pt), CSng(SettingsFileWriter.ColorMatrixD(wiersz, Strona_arkusza) * mm_To_pt), MarginLabelColor, MarginLabelColor, 0))
+                ImpositionHelper.CurrentPage.Elements.Add(New Rectangle(CSng((ImpositionHelper.MarginTopB - ImpositionHelper.GripOffsetA - 8 + My.Settings.MarginesLewy) * mm_To_pt), CSng((SettingsFileWriter.ColorMatrixC(wiersz, Strona_arkusza) + My.Settings.MarginesGorny + ImpositionHelper.MarginTopA) * mm_To_pt), CSng(8 * mm_To_pt), CSng(SettingsFileWriter.ColorMatrixD(wiersz, Strona_arkusza) * mm_To_pt), _greyColor, _greyColor, 0))
                 Dim InsDes2 As New Label(CStr((SettingsFileWriter.ColorMatrixD(wiersz, Strona_arkusza) - CSng(Form_Glowna.NUD_Sg_i.Value) - CSng(Form_Glowna.NUD_Sd_i.Value))), CSng((ImpositionHelper.MarginTopB - ImpositionHelper.GripOffsetA - 7 + My.Settings.MarginesLewy) * mm_To_pt), CSng((SettingsFileWriter.ColorMatrixC(wiersz, Strona_arkusza) + My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixD(wiersz, Strona_arkusza)) * mm_To_pt), CSng((SettingsFileWriter.ColorMatrixD(wiersz, Strona_arkusza) * mm_To_pt)), CSng(8 * mm_To_pt), MyFontBold, 16, TextAlign.Center, FrameColor)
                 InsDes2.Angle = 270
                 ImpositionHelper.CurrentPage.Elements.Add(InsDes2)

@@ -185,14 +185,14 @@ start_paczki_kreator:
                     ' back sheets can differ.
                     My.Settings.MarginesLewy = SettingsFileWriter.GlowRadius
                     My.Settings.MarginesPrawy = SettingsFileWriter.ShadowOffset
-                    My.Settings.MarginesGorny = SettingsFileWriter.WMPZ_LG_dzielone_two_G
+                    My.Settings.MarginesGorny = SettingsFileWriter.OddPageTopMargin
                     My.Settings.MarginesDolny = SettingsFileWriter.CornerRadius
                 End If
 
                 If iii = 2 And Form_Glowna.SB_PZ_CyfraPapier.Value = True Then
                     My.Settings.MarginesPrawy = SettingsFileWriter.TimeoutSeconds
                     My.Settings.MarginesLewy = SettingsFileWriter.DelaySeconds
-                    My.Settings.MarginesGorny = SettingsFileWriter.WMPZ_LG_dzielone_one_G
+                    My.Settings.MarginesGorny = SettingsFileWriter.EvenPageTopMargin
                     My.Settings.MarginesDolny = SettingsFileWriter.EasingFactor
                 End If
             End If
@@ -214,14 +214,14 @@ start_paczki_kreator:
 
                 My.Settings.MarginesPrawy = SettingsFileWriter.ShadowOffset
                 My.Settings.MarginesLewy = SettingsFileWriter.GlowRadius
-                My.Settings.MarginesGorny = SettingsFileWriter.WMPZ_LG_dzielone_two_G
+                My.Settings.MarginesGorny = SettingsFileWriter.OddPageTopMargin
                 My.Settings.MarginesDolny = SettingsFileWriter.CornerRadius
             End If
             If iii = 2 And Form_Glowna.RB_TrybOffsetowy.Value = False And Form_Glowna.SB_PZ_CyfraPapier.Value = True Then
 
                 My.Settings.MarginesPrawy = SettingsFileWriter.TimeoutSeconds
                 My.Settings.MarginesLewy = SettingsFileWriter.DelaySeconds
-                My.Settings.MarginesGorny = SettingsFileWriter.WMPZ_LG_dzielone_one_G
+                My.Settings.MarginesGorny = SettingsFileWriter.EvenPageTopMargin
                 My.Settings.MarginesDolny = SettingsFileWriter.EasingFactor
 
             End If

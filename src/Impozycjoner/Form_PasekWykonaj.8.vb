@@ -98,7 +98,7 @@ Partial Public Class Form_PasekWykonaj
 
                     My.Settings.MarginesPrawy = SettingsFileWriter.ShadowOffset
                     My.Settings.MarginesLewy = SettingsFileWriter.GlowRadius
-                    My.Settings.MarginesGorny = SettingsFileWriter.DigitalMarginTop1
+                    My.Settings.MarginesGorny = SettingsFileWriter.OddPageTopMargin
                     My.Settings.MarginesDolny = SettingsFileWriter.CornerRadius
 
                 End If
@@ -111,7 +111,7 @@ Partial Public Class Form_PasekWykonaj
 
                     My.Settings.MarginesPrawy = SettingsFileWriter.TimeoutSeconds
                     My.Settings.MarginesLewy = SettingsFileWriter.DelaySeconds
-                    My.Settings.MarginesGorny = SettingsFileWriter.DigitalMarginTop2
+                    My.Settings.MarginesGorny = SettingsFileWriter.EvenPageTopMargin
                     My.Settings.MarginesDolny = SettingsFileWriter.EasingFactor
 
                 End If
@@ -502,7 +502,7 @@ Partial Public Class Form_PasekWykonaj
                 ' Outside the Try, so an exception from the turn is not reported through the
                 ' save-failure dialog.
                 Obroc_strone_o_180_stopni(ImpositionHelper.ProgressMessage, h_und, v_und)
-                ImpositionHelper.ProgressMessage = Path.GetDirectoryName(ImpositionHelper.ProgressMessage) + "\" + Path.GetFileNameWithoutExtension(ImpositionHelper.ProgressMessage) + "-REVERVERS" + ".pdf"
+                ImpositionHelper.ProgressMessage = System.IO.Path.GetDirectoryName(ImpositionHelper.ProgressMessage) + "\" + System.IO.Path.GetFileNameWithoutExtension(ImpositionHelper.ProgressMessage) + "-REVERVERS" + ".pdf"
 
 
                 If SettingsFileWriter.IsLoaded = False Then

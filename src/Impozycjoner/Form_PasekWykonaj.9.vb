@@ -74,7 +74,7 @@ Partial Public Class Form_PasekWykonaj
                     If Form_Glowna.SB_PZ_CyfraPapier.Value = True Then
                         My.Settings.MarginesPrawy = SettingsFileWriter.ShadowOffset
                         My.Settings.MarginesLewy = SettingsFileWriter.GlowRadius
-                        My.Settings.MarginesGorny = SettingsFileWriter.starey_marginesD_GornyStron
+                        My.Settings.MarginesGorny = SettingsFileWriter.OddPageTopMargin
                         My.Settings.MarginesDolny = SettingsFileWriter.CornerRadius
                     End If
                 End If
@@ -85,7 +85,7 @@ Partial Public Class Form_PasekWykonaj
                     If Form_Glowna.SB_PZ_CyfraPapier.Value = True Then
                         My.Settings.MarginesPrawy = SettingsFileWriter.TimeoutSeconds
                         My.Settings.MarginesLewy = SettingsFileWriter.DelaySeconds
-                        My.Settings.MarginesGorny = SettingsFileWriter.okrojony_marginesD_GornyStron
+                        My.Settings.MarginesGorny = SettingsFileWriter.EvenPageTopMargin
                         My.Settings.MarginesDolny = SettingsFileWriter.EasingFactor
                     End If
                 End If

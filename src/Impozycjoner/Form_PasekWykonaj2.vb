@@ -72,7 +72,7 @@ Partial Public Class Form_PasekWykonaj
             ' The factor 72/25.4 converts millimetres to PDF points. Width is HNetto plus Sw and
             ' Sz, and height is VNetto plus Sg and Sd; for example, 210 + 3 + 3 mm gives 612.28
             ' pt.
-            rect1 = New Rectangle(Me._originX, Me.Grubosc3, (CType(Form_Glowna.NUD_HNetto_m.Value + Form_Glowna.NUD_Sw_m.Value + Form_Glowna.NUD_Sz_m.Value, Double) * 2.8346456692913384), (CType(Form_Glowna.NUD_Sg_m.Value + Form_Glowna.NUD_Sd_m.Value + Form_Glowna.NUD_VNetto_m.Value, Double) * 2.8346456692913384), myColor, myColor, 0)
+            rect1 = New Rectangle(Me._originX, Me._originY, (CType(Form_Glowna.NUD_HNetto_m.Value + Form_Glowna.NUD_Sw_m.Value + Form_Glowna.NUD_Sz_m.Value, Double) * 2.8346456692913384), (CType(Form_Glowna.NUD_Sg_m.Value + Form_Glowna.NUD_Sd_m.Value + Form_Glowna.NUD_VNetto_m.Value, Double) * 2.8346456692913384), myColor, myColor, 0)
             rect1.Angle = Obrot_sym
             ' Font size is one eighth of the shorter side, so a box 612.28 pt wide in portrait
             ' gets about 76.5 pt.
@@ -84,7 +84,7 @@ Partial Public Class Form_PasekWykonaj
 
             ImpositionHelper.CurrentPage.Elements.Add(rect1)
 
-            napis1 = New Label(SheetLayout.LabelTexts(_KlN), Me._originX, Me.Grubosc3, rect1.Width, rect1.Height, MyFontBold, rozmiar, TextAlign.Center, SegmentColorD)
+            napis1 = New Label(SheetLayout.LabelTexts(_KlN), Me._originX, Me._originY, rect1.Width, rect1.Height, MyFontBold, rozmiar, TextAlign.Center, SegmentColorD)
             napis1.VAlign = VAlign.Center
 
             napis1.Angle = Obrot_sym
@@ -92,7 +92,7 @@ Partial Public Class Form_PasekWykonaj
         Else
             ' With an imported page, the bleed box takes the imported page's size and is filled
             ' with the darker shade.
-            rect1 = New Rectangle(Me._originX, Me.Grubosc3, ipa.Width, ipa.Height, 0, myColor35)
+            rect1 = New Rectangle(Me._originX, Me._originY, ipa.Width, ipa.Height, 0, myColor35)
             rect1.Angle = Obrot_sym
             ImpositionHelper.CurrentPage.Elements.Add(rect1)
         End If
@@ -149,37 +149,37 @@ Partial Public Class Form_PasekWykonaj
         If ImpositionHelper.PageTotalA Mod 2 = 0 Then
             If ipa.Angle = 0 Then
                 N_X = Me._originX + Convert.ToDouble(Form_Glowna.NUD_Sz_m.Value) * 2.8346456692913384
-                N_Y = Me.Grubosc3 + Convert.ToDouble(Form_Glowna.NUD_Sg_m.Value) * 2.8346456692913384
+                N_Y = Me._originY + Convert.ToDouble(Form_Glowna.NUD_Sg_m.Value) * 2.8346456692913384
             End If
             If ipa.Angle = 180 Then
                 N_X = Me._originX - Convert.ToDouble(Form_Glowna.NUD_Sz_m.Value) * 2.8346456692913384
-                N_Y = Me.Grubosc3 - Convert.ToDouble(Form_Glowna.NUD_Sg_m.Value) * 2.8346456692913384
+                N_Y = Me._originY - Convert.ToDouble(Form_Glowna.NUD_Sg_m.Value) * 2.8346456692913384
             End If
             If ipa.Angle = 90 Then
                 N_X = Me._originX - Convert.ToDouble(Form_Glowna.NUD_Sg_m.Value) * 2.8346456692913384
-                N_Y = Me.Grubosc3 + Convert.ToDouble(Form_Glowna.NUD_Sz_m.Value) * 2.8346456692913384
+                N_Y = Me._originY + Convert.ToDouble(Form_Glowna.NUD_Sz_m.Value) * 2.8346456692913384
             End If
             If ipa.Angle = 270 Then
                 N_X = Me._originX + Convert.ToDouble(Form_Glowna.NUD_Sg_m.Value) * 2.8346456692913384
-                N_Y = Me.Grubosc3 - Convert.ToDouble(Form_Glowna.NUD_Sz_m.Value) * 2.8346456692913384
+                N_Y = Me._originY - Convert.ToDouble(Form_Glowna.NUD_Sz_m.Value) * 2.8346456692913384
             End If
         End If
         If ImpositionHelper.PageTotalA Mod 2 = 1 Then
             If ipa.Angle = 0 Then
                 N_X = Me._originX + Convert.ToDouble(Form_Glowna.NUD_Sw_m.Value) * 2.8346456692913384
-                N_Y = Me.Grubosc3 + Convert.ToDouble(Form_Glowna.NUD_Sg_m.Value) * 2.8346456692913384
+                N_Y = Me._originY + Convert.ToDouble(Form_Glowna.NUD_Sg_m.Value) * 2.8346456692913384
             End If
             If ipa.Angle = 180 Then
                 N_X = Me._originX - Convert.ToDouble(Form_Glowna.NUD_Sw_m.Value) * 2.8346456692913384
-                N_Y = Me.Grubosc3 - Convert.ToDouble(Form_Glowna.NUD_Sg_m.Value) * 2.8346456692913384
+                N_Y = Me._originY - Convert.ToDouble(Form_Glowna.NUD_Sg_m.Value) * 2.8346456692913384
             End If
             If ipa.Angle = 90 Then
                 N_X = Me._originX - Convert.ToDouble(Form_Glowna.NUD_Sg_m.Value) * 2.8346456692913384
-                N_Y = Me.Grubosc3 + Convert.ToDouble(Form_Glowna.NUD_Sw_m.Value) * 2.8346456692913384
+                N_Y = Me._originY + Convert.ToDouble(Form_Glowna.NUD_Sw_m.Value) * 2.8346456692913384
             End If
             If ipa.Angle = 270 Then
                 N_X = Me._originX + Convert.ToDouble(Form_Glowna.NUD_Sg_m.Value) * 2.8346456692913384
-                N_Y = Me.Grubosc3 - Convert.ToDouble(Form_Glowna.NUD_Sw_m.Value) * 2.8346456692913384
+                N_Y = Me._originY - Convert.ToDouble(Form_Glowna.NUD_Sw_m.Value) * 2.8346456692913384
             End If
         End If
 
@@ -401,7 +401,7 @@ Partial Public Class Form_PasekWykonaj
 
         ' Added last so the label sits above the frame and marks. It turns with Obrot_sym, not
         ' ipa.Angle.
-        napis1 = New Label(SheetLayout.LabelTexts(_KlN), Me._originX, Me.Grubosc3, rect1.Width, rect1.Height, MyFontBold, rozmiar, TextAlign.Center, SegmentColorD)
+        napis1 = New Label(SheetLayout.LabelTexts(_KlN), Me._originX, Me._originY, rect1.Width, rect1.Height, MyFontBold, rozmiar, TextAlign.Center, SegmentColorD)
         napis1.VAlign = VAlign.Center
 
         napis1.Angle = Obrot_sym

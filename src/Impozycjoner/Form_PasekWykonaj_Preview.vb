@@ -114,13 +114,13 @@ Partial Public Class Form_PasekWykonaj
                 If N = 1 AndAlso Form_Glowna.SB_PZ_CyfraPapier.Value = True Then
                     My.Settings.MarginesLewy = SettingsFileWriter.GlowRadius
                     My.Settings.MarginesPrawy = SettingsFileWriter.ShadowOffset
-                    My.Settings.MarginesGorny = SettingsFileWriter.FrontMarginTop
+                    My.Settings.MarginesGorny = SettingsFileWriter.OddPageTopMargin
                     My.Settings.MarginesDolny = SettingsFileWriter.CornerRadius
                 End If
                 If N = 2 AndAlso Form_Glowna.SB_PZ_CyfraPapier.Value = True Then
                     My.Settings.MarginesPrawy = SettingsFileWriter.TimeoutSeconds
                     My.Settings.MarginesLewy = SettingsFileWriter.DelaySeconds
-                    My.Settings.MarginesGorny = SettingsFileWriter.BackMarginTop
+                    My.Settings.MarginesGorny = SettingsFileWriter.EvenPageTopMargin
                     My.Settings.MarginesDolny = SettingsFileWriter.EasingFactor
                 End If
             End If

@@ -33,6 +33,11 @@ Public Class Form_WyborKreatora
         Me.Close()
     End Sub
 
+    ' Double-clicking a preview tile (GridLabelModule attaches this) confirms like OK.
+    Public Sub LabelX_DoubleClick(ByVal sender As Object, ByVal e As EventArgs)
+        btn_OK.PerformClick()
+    End Sub
+
     ''' <summary>
     ''' KeyPreview is on, so these keys reach the form even when a button has focus. Each flag is
     ''' True only while its key is held.

@@ -22,9 +22,9 @@ Public Class Generator_PDF_z_Bitmap
         SettingsFileWriter.ApplyTheme(Me)
         ' Values 1 and 4 take white progress text; every other value takes black.
         If My.Settings.KolorInterfejsu = 1 Or My.Settings.KolorInterfejsu = 4 Then
-            ProgressBar_Postep.BackgroundStyle.TextColor = Color.White
+            ProgressBar_Postep.BackgroundStyle.TextColor = System.Drawing.Color.White
         Else
-            ProgressBar_Postep.BackgroundStyle.TextColor = Color.Black
+            ProgressBar_Postep.BackgroundStyle.TextColor = System.Drawing.Color.Black
         End If
 
         CloseOnFinishSwitch.Value = False

@@ -29,7 +29,7 @@ Partial Public Class Generator_Zmiennej_Tekstowej
             FileClose(1)
             _lineCount = lineCounter
 
-            Dim outputPath As String = Path.Combine(Path.GetDirectoryName(_inputFilePath), Path.GetFileNameWithoutExtension(_inputFilePath) & Resources2.StringTable.LookupText(10686))
+            Dim outputPath As String = System.IO.Path.Combine(System.IO.Path.GetDirectoryName(_inputFilePath), System.IO.Path.GetFileNameWithoutExtension(_inputFilePath) & Resources2.StringTable.LookupText(10686))
             ' Retries until the file can be created or the helper reports it locked. A locked file
             ' skips generation altogether.
             While Imposition.ImpositionHelper.CanCreateOutputFile(outputPath) = False
@@ -144,7 +144,7 @@ Partial Public Class Generator_Zmiennej_Tekstowej
 
                 ' Opens the written PDF with its associated program, then opens its folder.
                 Process.Start(outputPath, CStr(Me.TopMost))
-                Process.Start(Path.GetDirectoryName(outputPath), CStr(Me.TopMost))
+                Process.Start(System.IO.Path.GetDirectoryName(outputPath), CStr(Me.TopMost))
 
                 Me.Cursor = Cursors.Default
                 If Me.SB_Zamknij.Value = True Then
@@ -200,7 +200,7 @@ Partial Public Class Generator_Zmiennej_Tekstowej
             If _fontsLoaded Then
                 ' The previous preview is closed before the temporary file is rewritten and loaded
                 ' again.
-                Me.pdfViewer_Podglad.Close()
+                Me.PdfDocument1.Close()
                 If _selectedFont Is Nothing Then
                     SettingsExport.SettingsFileWriter.ShowMessageDialog(Messages.txtWskaz_font, Messages.txtKomunikat, Resources2.StringTable.LookupText(10596), "", "", "i"c)
                     Exit Sub
@@ -290,7 +290,7 @@ Partial Public Class Generator_Zmiennej_Tekstowej
                 doc.Pages.Add(_currentPage)
                 doc.Draw(Plik_Tymczasowy)
 
-                Me.pdfViewer_Podglad.Load(Plik_Tymczasowy)
+                Me.PdfDocument1.Load(Plik_Tymczasowy)
                 Me.ProgressBar_Postep.Text = ""
                 Me.ProgressBar_Postep.Value = 0
                 Me.Cursor = Cursors.Default

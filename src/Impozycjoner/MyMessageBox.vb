@@ -164,6 +164,12 @@ Partial Public Class MyMessageBox
         End If
     End Sub
 
+    ' True when the program was started as an activated (packed) deployment, as Form_Glowna's
+    ' Shown handler tests it.
+    Private Function Aplikacja_spakowana() As Boolean
+        Return Not IsNothing(AppDomain.CurrentDomain.SetupInformation.ActivationArguments)
+    End Function
+
     Private Sub MyMessageBox_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         SplashScreen1.Hide()

@@ -59,7 +59,7 @@ Public Class Znaczniki_Brutto
         ' UseSpotColors is on only while the labels reload and must be switched back off
         ' afterwards.
         ImpositionHelper.UseSpotColors = True
-        SettingsFileWriter.LoadBruttoLabels(SettingsFileWriter.BasePath & "")
+        SettingsFileWriter.LoadBruttoLabels(SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(96526))
         ImpositionHelper.UseSpotColors = False
         If Not bEsc And SheetLayout.ValidatePageCount() Then Form_Glowna.rysuj_ctp()
     End Sub
@@ -67,7 +67,7 @@ Public Class Znaczniki_Brutto
     Private Sub Znaczniki_Brutto_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         SettingsFileWriter.ApplyTheme(Me)
 
-        SettingsFileWriter.LoadBruttoLabels(SettingsFileWriter.BasePath & "")
+        SettingsFileWriter.LoadBruttoLabels(SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(96526))
 
         If Me.zbSpot = False Then
             ' With process colour, the spot name gets a fixed value.
@@ -101,7 +101,7 @@ Public Class Znaczniki_Brutto
 
         SettingsFileWriter.RecalculateLayout()
 
-        Me.Redraw()
+        Me.Refresh()
 
         Form_Glowna.rysuj_ctp()
     End Sub

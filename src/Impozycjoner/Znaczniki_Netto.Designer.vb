@@ -33,8 +33,8 @@ Partial Class Znaczniki_Netto
         Me.btn_ZapiszDomyslne = New DevComponents.DotNetBar.ButtonItem()
         Me.OptionsPanel = New DevComponents.DotNetBar.Controls.GroupPanel()
         Me.OptionsLayout = New System.Windows.Forms.TableLayoutPanel()
-        Me.CornersSwitch = New DevComponents.DotNetBar.Controls.SwitchButton()
-        Me.CenterSwitch = New DevComponents.DotNetBar.Controls.SwitchButton()
+        Me.sb_ZaznaczNaroznikiN = New DevComponents.DotNetBar.Controls.SwitchButton()
+        Me.sb_ZaznaczSrodekNetto = New DevComponents.DotNetBar.Controls.SwitchButton()
         Me.SizeLayout = New System.Windows.Forms.TableLayoutPanel()
         Me.nud_ZnacznikiNettoDlugosc = New System.Windows.Forms.NumericUpDown()
         Me.nud_ZnacznikiNettoGrubosc = New System.Windows.Forms.NumericUpDown()
@@ -171,29 +171,29 @@ Partial Class Znaczniki_Netto
         'OptionsLayout
         '
         resources.ApplyResources(Me.OptionsLayout, "tlp3")
-        Me.OptionsLayout.Controls.Add(Me.CornersSwitch, 0, 3)
-        Me.OptionsLayout.Controls.Add(Me.CenterSwitch, 0, 2)
+        Me.OptionsLayout.Controls.Add(Me.sb_ZaznaczNaroznikiN, 0, 3)
+        Me.OptionsLayout.Controls.Add(Me.sb_ZaznaczSrodekNetto, 0, 2)
         Me.OptionsLayout.Controls.Add(Me.SizeLayout, 0, 0)
         Me.OptionsLayout.Controls.Add(Me.btn_KolorZnacznikaNetto, 0, 1)
         Me.OptionsLayout.Name = "tlp3"
         '
-        'CornersSwitch
+        'sb_ZaznaczNaroznikiN
         '
-        Me.CornersSwitch.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
-        Me.CornersSwitch.Cursor = System.Windows.Forms.Cursors.Hand
-        resources.ApplyResources(Me.CornersSwitch, "sb_ZaznaczNaroznikiN")
-        Me.CornersSwitch.Name = "sb_ZaznaczNaroznikiN"
-        Me.CornersSwitch.ReadOnlyMarkerColor = System.Drawing.Color.Empty
-        Me.CornersSwitch.Style = DevComponents.DotNetBar.eDotNetBarStyle.StyleManagerControlled
+        Me.sb_ZaznaczNaroznikiN.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.sb_ZaznaczNaroznikiN.Cursor = System.Windows.Forms.Cursors.Hand
+        resources.ApplyResources(Me.sb_ZaznaczNaroznikiN, "sb_ZaznaczNaroznikiN")
+        Me.sb_ZaznaczNaroznikiN.Name = "sb_ZaznaczNaroznikiN"
+        Me.sb_ZaznaczNaroznikiN.ReadOnlyMarkerColor = System.Drawing.Color.Empty
+        Me.sb_ZaznaczNaroznikiN.Style = DevComponents.DotNetBar.eDotNetBarStyle.StyleManagerControlled
         '
-        'CenterSwitch
+        'sb_ZaznaczSrodekNetto
         '
-        Me.CenterSwitch.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
-        Me.CenterSwitch.Cursor = System.Windows.Forms.Cursors.Hand
-        resources.ApplyResources(Me.CenterSwitch, "sb_ZaznaczSrodekNetto")
-        Me.CenterSwitch.Name = "sb_ZaznaczSrodekNetto"
-        Me.CenterSwitch.ReadOnlyMarkerColor = System.Drawing.Color.Empty
-        Me.CenterSwitch.Style = DevComponents.DotNetBar.eDotNetBarStyle.StyleManagerControlled
+        Me.sb_ZaznaczSrodekNetto.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.sb_ZaznaczSrodekNetto.Cursor = System.Windows.Forms.Cursors.Hand
+        resources.ApplyResources(Me.sb_ZaznaczSrodekNetto, "sb_ZaznaczSrodekNetto")
+        Me.sb_ZaznaczSrodekNetto.Name = "sb_ZaznaczSrodekNetto"
+        Me.sb_ZaznaczSrodekNetto.ReadOnlyMarkerColor = System.Drawing.Color.Empty
+        Me.sb_ZaznaczSrodekNetto.Style = DevComponents.DotNetBar.eDotNetBarStyle.StyleManagerControlled
         '
         'SizeLayout
         '
@@ -260,13 +260,13 @@ Partial Class Znaczniki_Netto
     Friend WithEvents OptionsPanel As DevComponents.DotNetBar.Controls.GroupPanel
     Friend WithEvents OptionsLayout As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents SizeLayout As System.Windows.Forms.TableLayoutPanel
-    Friend WithEvents CenterSwitch As DevComponents.DotNetBar.Controls.SwitchButton
+    Friend WithEvents sb_ZaznaczSrodekNetto As DevComponents.DotNetBar.Controls.SwitchButton
     Friend WithEvents ButtonLayout As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents btn_Anuluj As DevComponents.DotNetBar.ButtonX
     Friend WithEvents btn_OK As DevComponents.DotNetBar.ButtonX
     Friend WithEvents sb_NETTO As DevComponents.DotNetBar.Controls.SwitchButton
     Friend WithEvents btn_ZapiszDomyslne As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents CornersSwitch As DevComponents.DotNetBar.Controls.SwitchButton
+    Friend WithEvents sb_ZaznaczNaroznikiN As DevComponents.DotNetBar.Controls.SwitchButton
     Friend WithEvents nud_ZnacznikiNettoDlugosc As System.Windows.Forms.NumericUpDown
     Friend WithEvents nud_ZnacznikiNettoGrubosc As System.Windows.Forms.NumericUpDown
 End Class

@@ -3,10 +3,10 @@ Public Class Znaczniki_Netto
     Public znSpot As Boolean
     Public znSpotName As String
     Public znSpotTinta As Byte
-    Public CyanValue As Integer
-    Public MagentaValue As Integer
-    Public YellowValue As Integer
-    Public BlackValue As Integer
+    Public znC As Integer
+    Public znM As Integer
+    Public znY As Integer
+    Public znK As Integer
     ''' <summary>
     ''' Set to True only by the two save paths, so FormClosing skips its redraw after a save.
     ''' </summary>
@@ -19,10 +19,10 @@ Public Class Znaczniki_Netto
         ' The colour dialog reads and writes these shared fields, so they must be filled before
         ' ShowDialog. Cyan maps to A, magenta to C, yellow to D and black to B, and the read-back
         ' below must keep the same mapping.
-        Imposition.ImpositionHelper.ScanCountA = CyanValue
-        Imposition.ImpositionHelper.ScanCountC = MagentaValue
-        Imposition.ImpositionHelper.ScanCountD = YellowValue
-        Imposition.ImpositionHelper.ScanCountB = BlackValue
+        Imposition.ImpositionHelper.ScanCountA = znC
+        Imposition.ImpositionHelper.ScanCountC = znM
+        Imposition.ImpositionHelper.ScanCountD = znY
+        Imposition.ImpositionHelper.ScanCountB = znK
 
         Imposition.ImpositionHelper.ScanEnabled = Me.znSpot
         Imposition.ImpositionHelper.ScanLabel = Me.znSpotName
@@ -32,16 +32,16 @@ Public Class Znaczniki_Netto
 
         If Form_Kolor.DialogResult = DialogResult.OK Then
 
-            Me.CyanValue = Imposition.ImpositionHelper.ScanCountA
-            Me.MagentaValue = Imposition.ImpositionHelper.ScanCountC
-            Me.YellowValue = Imposition.ImpositionHelper.ScanCountD
-            Me.BlackValue = Imposition.ImpositionHelper.ScanCountB
+            Me.znC = Imposition.ImpositionHelper.ScanCountA
+            Me.znM = Imposition.ImpositionHelper.ScanCountC
+            Me.znY = Imposition.ImpositionHelper.ScanCountD
+            Me.znK = Imposition.ImpositionHelper.ScanCountB
 
             Me.znSpot = Imposition.ImpositionHelper.ScanEnabled
             Me.znSpotName = Imposition.ImpositionHelper.ScanLabel
             Me.znSpotTinta = Imposition.ImpositionHelper.ScanByteCode
 
-            If Not (znSpot) Then btn_KolorZnacznikaNetto.Text = Messages.txtKolor + ": " + CStr(CyanValue) + Messages.txtTintaCyan + CStr(MagentaValue) + Messages.txtTintaMagenta + CStr(YellowValue) + Messages.txtTintaZolty + CStr(BlackValue)
+            If Not (znSpot) Then btn_KolorZnacznikaNetto.Text = Messages.txtKolor + ": " + CStr(znC) + Messages.txtTintaCyan + CStr(znM) + Messages.txtTintaMagenta + CStr(znY) + Messages.txtTintaZolty + CStr(znK)
             If znSpot Then btn_KolorZnacznikaNetto.Text = Messages.txtKolor + ": " + Me.znSpotName + "; " + Messages.txtOdcien + ": " + CStr(Me.znSpotTinta) + "%"
 
         End If
@@ -59,7 +59,7 @@ Public Class Znaczniki_Netto
         ' The flag is True only for this reload of the labels and is set back to False straight
         ' after it.
         Imposition.ImpositionHelper.UseSpotColors = True
-        SettingsExport.SettingsFileWriter.LoadNettoLabels(SettingsExport.SettingsFileWriter.BasePath + query.ZapytanieKolor)
+        SettingsExport.SettingsFileWriter.LoadNettoLabels(SettingsExport.SettingsFileWriter.BasePath + Resources2.StringTable.LookupText(182610))
         Imposition.ImpositionHelper.UseSpotColors = False
 
         ' Runs only when closing without saving (cancel, Esc or the window's close box), so the
@@ -71,11 +71,11 @@ Public Class Znaczniki_Netto
 
         SettingsExport.SettingsFileWriter.ApplyTheme(Me)
 
-        SettingsExport.SettingsFileWriter.LoadNettoLabels(SettingsExport.SettingsFileWriter.BasePath + query.ZapytanieKolor)
+        SettingsExport.SettingsFileWriter.LoadNettoLabels(SettingsExport.SettingsFileWriter.BasePath + Resources2.StringTable.LookupText(182610))
 
         If Not znSpot Then
             znSpotName = "NONE"
-            btn_KolorZnacznikaNetto.Text = Messages.txtKolor + ": " + CStr(CyanValue) + Messages.txtTintaCyan + CStr(MagentaValue) + Messages.txtTintaMagenta + CStr(YellowValue) + Messages.txtTintaZolty + CStr(BlackValue)
+            btn_KolorZnacznikaNetto.Text = Messages.txtKolor + ": " + CStr(znC) + Messages.txtTintaCyan + CStr(znM) + Messages.txtTintaMagenta + CStr(znY) + Messages.txtTintaZolty + CStr(znK)
         End If
         If znSpot = True Then btn_KolorZnacznikaNetto.Text = Messages.txtKolor + ": " + Me.znSpotName + "; " + Messages.txtOdcien + ": " + CStr(znSpotTinta) + "%"
 
@@ -86,9 +86,9 @@ Public Class Znaczniki_Netto
         nud_ZnacznikiNettoDlugosc.Select()
 
         If SettingsExport.SettingsFileWriter.CurrentOpenMode = "off" Then
-            CornersSwitch.Enabled = False
+            sb_ZaznaczNaroznikiN.Enabled = False
         Else
-            CornersSwitch.Enabled = True
+            sb_ZaznaczNaroznikiN.Enabled = True
         End If
         ' Example: main window at X=100 and 1200 wide, dialog 400 wide, gives X=832.
         Me.Location = New Point(Form_Glowna.Location.X + Form_Glowna.Width - Me.Width - 68, Form_Glowna.Location.Y + 70)
@@ -106,7 +106,7 @@ Public Class Znaczniki_Netto
         OptionsPanel.Enabled = sb_NETTO.Value
         SettingsExport.SettingsFileWriter.RecalculateLayout()
         Form_Glowna.rysuj_ctp()
-        Me.Redraw()
+        Me.Refresh()
     End Sub
 
     Private Sub btn_ZapiszDomyslne_Click(ByVal e As Object, ByVal i As System.EventArgs) Handles btn_ZapiszDomyslne.Click
@@ -125,10 +125,10 @@ Public Class Znaczniki_Netto
         nud_ZnacznikiNettoDlugosc.Enabled = True
     End Sub
 
-    Private Sub CenterSwitch_ValueChanged(ByVal e As Object, ByVal i As EventArgs) Handles CenterSwitch.ValueChanged
+    Private Sub CenterSwitch_ValueChanged(ByVal e As Object, ByVal i As EventArgs) Handles sb_ZaznaczSrodekNetto.ValueChanged
         Form_Glowna.rysuj_ctp()
     End Sub
-    Private Sub CornersSwitch_ValueChanged(ByVal e As Object, ByVal i As EventArgs) Handles CornersSwitch.ValueChanged
+    Private Sub CornersSwitch_ValueChanged(ByVal e As Object, ByVal i As EventArgs) Handles sb_ZaznaczNaroznikiN.ValueChanged
         Form_Glowna.rysuj_ctp()
     End Sub
     Private Sub nud_ZnacznikiNettoGrubosc_ValueChanged(ByVal e As Object, ByVal i As EventArgs) Handles nud_ZnacznikiNettoGrubosc.ValueChanged

@@ -6,7 +6,7 @@ Partial Public Class Znaczniki_UCHIDA
     Inherits DevComponents.DotNetBar.Office2007Form
 
 
-    Private Sub PrepareView(ByVal e As Object, ByVal i As System.EventArgs)
+    Private Sub PrepareView(ByVal e As Object, ByVal i As System.EventArgs) Handles MyBase.Load
 
         ' Stays True while the controls are set up and through OdrysujInterface. It is cleared
         ' only afterwards.

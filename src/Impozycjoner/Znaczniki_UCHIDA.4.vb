@@ -133,7 +133,7 @@ Partial Public Class Znaczniki_UCHIDA
     ''' redrawn only after UseSpotColors is cleared, and the input is disabled until the layout
     ''' calls return.
     ''' </summary>
-    Private Sub OnColumnGapChanged(sender As Object, e As EventArgs)
+    Private Sub OnColumnGapChanged(sender As Object, e As EventArgs) Handles nud_OdstepKolumny.ValueChanged
         ImpositionHelper.UseSpotColors = True
         nud_OdstepKolumny.Enabled = False
         ' A fractional input value is rounded to a whole number when stored, with halves going to
@@ -149,7 +149,7 @@ Partial Public Class Znaczniki_UCHIDA
     ''' <summary>
     ''' Same order as OnColumnGapChanged, applied to the row gap.
     ''' </summary>
-    Private Sub OnRowGapChanged(sender As Object, e As EventArgs)
+    Private Sub OnRowGapChanged(sender As Object, e As EventArgs) Handles nud_OdstepWiersze.ValueChanged
         ImpositionHelper.UseSpotColors = True
         nud_OdstepWiersze.Enabled = False
         ' Same rounding as the column gap, since this array also holds Integer.
@@ -165,7 +165,7 @@ Partial Public Class Znaczniki_UCHIDA
     ''' Each offset handler stores into the shown element's array and only redraws the preview.
     ''' Unlike the gap handlers, they run no layout recalculation and leave UseSpotColors untouched.
     ''' </summary>
-    Private Sub OnH1Changed(sender As Object, e As EventArgs)
+    Private Sub OnH1Changed(sender As Object, e As EventArgs) Handles nud_H1.ValueChanged
         nud_H1.Enabled = False
         If SB_ElementNr2.Value = False Then
             UCHIDA_1el_DI_H1_value(SettingsFileWriter.ActiveSetNumber) = nud_H1.Value
@@ -177,7 +177,7 @@ Partial Public Class Znaczniki_UCHIDA
         nud_H1.Enabled = True
     End Sub
 
-    Private Sub OnHChanged(sender As Object, e As EventArgs)
+    Private Sub OnHChanged(sender As Object, e As EventArgs) Handles nud_H.ValueChanged
         nud_H.Enabled = False
         If SB_ElementNr2.Value = False Then
             UCHIDA_1el_DI_H_value(SettingsFileWriter.ActiveSetNumber) = nud_H.Value
@@ -189,7 +189,7 @@ Partial Public Class Znaczniki_UCHIDA
         nud_H.Enabled = True
     End Sub
 
-    Private Sub OnH2Changed(sender As Object, e As EventArgs)
+    Private Sub OnH2Changed(sender As Object, e As EventArgs) Handles nud_H2.ValueChanged
         nud_H2.Enabled = False
         If SB_ElementNr2.Value = False Then
             UCHIDA_1el_DI_H2_value(SettingsFileWriter.ActiveSetNumber) = nud_H2.Value
@@ -201,7 +201,7 @@ Partial Public Class Znaczniki_UCHIDA
         nud_H2.Enabled = True
     End Sub
 
-    Private Sub OnV1Changed(sender As Object, e As EventArgs)
+    Private Sub OnV1Changed(sender As Object, e As EventArgs) Handles nud_V1.ValueChanged
         nud_V1.Enabled = False
         If SB_ElementNr2.Value = False Then
             UCHIDA_1el_DI_V1_value(SettingsFileWriter.ActiveSetNumber) = nud_V1.Value
@@ -213,7 +213,7 @@ Partial Public Class Znaczniki_UCHIDA
         nud_V1.Enabled = True
     End Sub
 
-    Private Sub OnVChanged(sender As Object, e As EventArgs)
+    Private Sub OnVChanged(sender As Object, e As EventArgs) Handles nud_V.ValueChanged
         nud_V.Enabled = False
         If SB_ElementNr2.Value = False Then
             UCHIDA_1el_DI_V_value(SettingsFileWriter.ActiveSetNumber) = nud_V.Value
@@ -225,7 +225,7 @@ Partial Public Class Znaczniki_UCHIDA
         nud_V.Enabled = True
     End Sub
 
-    Private Sub OnV2Changed(sender As Object, e As EventArgs)
+    Private Sub OnV2Changed(sender As Object, e As EventArgs) Handles nud_V2.ValueChanged
         nud_V2.Enabled = False
         If SB_ElementNr2.Value = False Then
             UCHIDA_1el_DI_V2_value(SettingsFileWriter.ActiveSetNumber) = nud_V2.Value
@@ -240,7 +240,7 @@ Partial Public Class Znaczniki_UCHIDA
     ''' <summary>
     ''' The name is stored without a redraw.
     ''' </summary>
-    Private Sub OnNameChanged(sender As Object, e As EventArgs)
+    Private Sub OnNameChanged(sender As Object, e As EventArgs) Handles txt_NazwaZnacznika.TextChanged
         UCHIDA_Nazwa(SettingsFileWriter.ActiveSetNumber) = txt_NazwaZnacznika.Text
     End Sub
 
@@ -248,7 +248,7 @@ Partial Public Class Znaczniki_UCHIDA
     ''' IsOffline stays True until the layout is recalculated and is cleared just before the final
     ''' redraw.
     ''' </summary>
-    Private Sub sb_UCHIDA_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub sb_UCHIDA_ValueChanged(sender As System.Object, e As System.EventArgs) Handles sb_UCHIDA.ValueChanged
         SettingsFileWriter.IsOffline = True
         Form_Glowna.ButtonX_ZnacznikiWycinarek.Checked = sb_UCHIDA.Value
         ExpandablePanel1.Enabled = sb_UCHIDA.Value
@@ -307,21 +307,21 @@ Partial Public Class Znaczniki_UCHIDA
     ''' Discard still calls SaveSettings2 with False. The extra call with True is the only thing
     ''' Apply adds.
     ''' </summary>
-    Private Sub OnDiscardClicked(sender As System.Object, e As System.EventArgs)
+    Private Sub OnDiscardClicked(sender As System.Object, e As System.EventArgs) Handles btn_OK.Click
         SettingsFileWriter.SaveSettings2(My.Settings.Zestaw, False)
         ' Set before Close, because Close raises the closing events straight away.
         _closeRequested = True
         Close()
     End Sub
 
-    Private Sub OnApplyClicked(sender As System.Object, e As System.EventArgs)
+    Private Sub OnApplyClicked(sender As System.Object, e As System.EventArgs) Handles btn_ZapiszDomyslne.Click
         SettingsFileWriter.SaveSettings2(My.Settings.Zestaw, True)
         SettingsFileWriter.SaveSettings2(My.Settings.Zestaw, False)
         _closeRequested = True
         Close()
     End Sub
 
-    Private Sub OnMarkerSelected(sender As System.Object, e As System.EventArgs)
+    Private Sub OnMarkerSelected(sender As System.Object, e As System.EventArgs) Handles btn_dz1.Click, btn_dz2.Click, btn_dz3.Click, btn_dz4.Click, btn_dz5.Click
         Dim k As Integer
         ' Only the last character of the Tag is read, so each set button's Tag must end in its set
         ' digit, 1 to 5. A set numbered 10 or higher could not be selected this way.

@@ -8,7 +8,7 @@ Partial Public Class Znaczniki_UCHIDA
 
     ' 2 elementy drukowe
 
-    Private Sub ExpandablePanelExpandedChanged(ByVal sender As Object, ByVal e As DevComponents.DotNetBar.ExpandedChangeEventArgs)
+    Private Sub ExpandablePanelExpandedChanged(ByVal sender As Object, ByVal e As DevComponents.DotNetBar.ExpandedChangeEventArgs) Handles ExpandablePanel1.ExpandedChanged
         ' A field shows only when its switch is both on and visible. A hidden switch hides its
         ' field whatever its stored value.
         If HorizontalSwitch.Value = True And HorizontalSwitch.Visible = True Then
@@ -62,7 +62,7 @@ Partial Public Class Znaczniki_UCHIDA
         End If
     End Sub
 
-    Private Sub SaveSettingsToFile(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SaveSettingsToFile(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX_OK.Click
         Try
 
             Cursor.Current = Cursors.WaitCursor
@@ -156,7 +156,7 @@ Partial Public Class Znaczniki_UCHIDA
         End Try
     End Sub
 
-    Private Sub CloseForm(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CloseForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX1.Click
         Me.Close()
     End Sub
 

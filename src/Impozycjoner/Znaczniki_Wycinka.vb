@@ -35,7 +35,7 @@ Public Class Znaczniki_Wycinka
     Private Sub Znaczniki_Wycinka_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' UseSpotColors is left False after the reload, whatever it was before.
         ImpositionHelper.UseSpotColors = True
-        SettingsFileWriter.LoadCropSettings(SettingsFileWriter.BasePath & "SETTINGS_FILE")
+        SettingsFileWriter.LoadCropSettings(SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(183232))
         ImpositionHelper.UseSpotColors = False
 
         If Not czy_ESC And SheetLayout.ValidatePageCount() Then Form_Glowna.rysuj_ctp()
@@ -44,7 +44,7 @@ Public Class Znaczniki_Wycinka
 
         SettingsFileWriter.ApplyTheme(Me)
 
-        SettingsFileWriter.LoadCropSettings(SettingsFileWriter.BasePath & "SETTINGS_FILE")
+        SettingsFileWriter.LoadCropSettings(SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(183232))
 
         ' The factor 0.35278 converts points to millimetres. For example, SheetLeftMm = 100 gives
         ' a 35.278 mm strip, so a whole-number gap of 35 disables the switch and 36 enables it.
@@ -166,7 +166,7 @@ Public Class Znaczniki_Wycinka
         ContentLayout.Enabled = sb_WYCINKA.Value
         SettingsFileWriter.RecalculateLayout()
         Form_Glowna.rysuj_ctp()
-        Me.Redraw()
+        Me.Refresh()
     End Sub
 
     ''' <summary>

@@ -219,7 +219,7 @@ Module FileLoader
             SettingsFileWriter.ItemCount = 15
         End Try
 
-        Form_Glowna.zmiana_arkusza = False
+        Form_Glowna._sheetChanged = False
         Form_Glowna.DGW_Arkusze.ColumnCount = SettingsFileWriter.ItemCount
         ' These arrays take the new sheet count but the row and column counts still held from
         ' before this call. They are all sized again below, once the file's counts have been read.
@@ -242,7 +242,7 @@ Module FileLoader
         Catch ex As Exception
             ArkuszAktualnyDruk = 1
         End Try
-        Form_Glowna.zmiana_arkusza = True
+        Form_Glowna._sheetChanged = True
         ' The second line holds net width, net height, spacing, the row and column counts, then
         ' enabled and checked flags for the scheme buttons. Fields 13 to 15 are absent in some
         ' files. When 13 and 14 are missing that button stays as it was, and a missing 15 unchecks
@@ -344,8 +344,8 @@ Module FileLoader
         ' This line is read only to step past it; none of its fields is used afterwards.
         wart = strumien.ReadLine.Split
 
-        Form_Glowna.zmiana_arkusza = False
-        Form_Glowna.zmiana_arkusza = True
+        Form_Glowna._sheetChanged = False
+        Form_Glowna._sheetChanged = True
         ' The stored sheet number counts from 1 while grid columns count from 0, so sheet 3
         ' selects column 2.
         Form_Glowna.DGW_Arkusze.Item(ArkuszAktualnyDruk - 1, 0).Selected = True

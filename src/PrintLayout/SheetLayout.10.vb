@@ -13,7 +13,7 @@ Partial Module SheetLayout
     ''' Only element 0, the job kind, is read here. It must equal one of the Case labels exactly,
     ''' diacritics included.
     ''' </summary>
-    Public JobSettings() As String
+    Public JobSettings(0) As String
 
     ''' <summary>
     ''' Sets label colours 1 to 12 and the two naming strings. Steps run in order and later ones

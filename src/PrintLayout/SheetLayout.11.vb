@@ -2,7 +2,7 @@ Imports Imposition
 
 Namespace PrintLayout
 Partial Module SheetLayout
-    Public LayoutKeys() As String
+    Public LayoutKeys(0) As String
     Public ZoneColors() As Color
 
     ''' <summary>

@@ -3,7 +3,7 @@ Imports WykonawcaWydruku = Imposition.ImpositionHelper
 Namespace PrintLayout
 Partial Module SheetLayout
     Public ThemeColors() As Color
-    Public SheetFormats() As String
+    Public SheetFormats(0) As String
     ''' <summary>
     ''' Writes ThemeColors entries 1 to 4 and leaves entry 0 as it is, so the array needs at least
     ''' five elements and SheetFormats at least one. Only SheetFormats(0) is checked.

@@ -1,7 +1,7 @@
 Namespace PrintLayout
 Partial Module SheetLayout
 
-    Public LayoutSchemes() As String
+    Public LayoutSchemes(0) As String
 
     ''' <summary>
     ''' Fills only column 1, because i stays 1. The first half of the positions count up from page 1

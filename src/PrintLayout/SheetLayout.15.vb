@@ -261,7 +261,7 @@ Namespace PrintLayout
                         Form_Glowna.Label1.Text = Messages.txtArkusz & ": " & CStr(Form_Glowna.DataGridView_Skladka_M.Item("Arkusz", rij).Value) & " = " & CStr(Form_Glowna.DataGridView_Skladka_M.Item("D4", rij).Value) & "Strona A"
                     End If
                     ' Runs only after LabelTexts and RowColors hold this row's values.
-                    Form_Glowna.rysuj_ctp_M()
+                    Form_Glowna.RenderCtpMulti()
                 End If
 
                 ' This is reached even when the imposition button is disabled or the open mode is

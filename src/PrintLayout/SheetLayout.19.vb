@@ -3,7 +3,7 @@ Imports SettingsExport
 Namespace PrintLayout
 Partial Module SheetLayout
 
-    Public SheetModes() As String
+    Public SheetModes(0) As String
 
     Public PaletteColors(16) As System.Drawing.Color
 

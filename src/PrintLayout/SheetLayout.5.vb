@@ -251,7 +251,7 @@ Partial Module SheetLayout
 
                 ' The chosen scheme text is split on single spaces into page positions. Two spaces
                 ' in a row give an empty element.
-                ListaPlikowImpo = LocalizeString(CStr(Form_Glowna.CBox_SchematFalcowania.SelectedItem)).Split(" "c)
+                FoldingSchemeParts = LocalizeString(CStr(Form_Glowna.CBox_SchematFalcowania.SelectedItem)).Split(" "c)
 
                 ' ListaPlikowImpo has already been reassigned above, so this call sees the scheme
                 ' that was just selected.

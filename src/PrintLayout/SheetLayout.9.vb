@@ -7,7 +7,7 @@ Imports System.Resources
 Namespace PrintLayout
 Partial Module SheetLayout
 
-    Public SheetSettings() As String
+    Public SheetSettings(0) As String
     Public HighlightColors() As Color
 
     ''' <summary>

@@ -102,6 +102,12 @@ Partial Module SheetLayout
 
     Public ColorGrid4x9(3, 8) As System.Drawing.Color
     Public ValueGrid4x9(3, 8) As Integer
+    Public SchemeGrid4x9(3, 8) As Integer
+    Public FoldingSchemeParts(0), Szycie(0), tryb_drukowania(0), OrientationCodes(0), SchemeCodes(0), Naswietlarkaa(0), ColorModes(0), nazwaPaper1(0), BindingModes(0) As String
+    Public BindingSides(0), LayoutCodes(0), Domyslny_Arkusz(0), PDM(0), ImpositionVariants(0), InkMode(0), FoldNames(0), rodzaj_optymalizacji(0), oprawa_typ(0), DocumentTypes(0) As String
+    ' Signature sizes of the five setup routines of BuildLayoutTables.
+    Public Const M_POJ As String = "2", M_POD As String = "4", M_OSI As String = "8", M_OSR As String = "12", M_KOL As String = "16"
+    Public Const Ink0 As String = "Ink0", Ink1 As String = "Ink1", Ink2 As String = "Ink2", Ink3 As String = "Ink3"
     Public OffsetGrid4x9(3, 8) As Integer
     Public SpacingValues(1) As Single
 

@@ -644,5 +644,13 @@ Module GridRowFiller
 
     End Sub
 
+    ''' <summary>
+    ''' The two leftover pages of a 4-page signature: one summary row, called as the other sizes
+    ''' call their two-page row.
+    ''' </summary>
+    Sub FillAlternatePages()
+        FillSummaryRows(1, 1, 1, 1, Resources2.StringTable.LookupText(117164))
+    End Sub
+
 End Module
 End Namespace

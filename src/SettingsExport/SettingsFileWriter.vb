@@ -171,7 +171,7 @@ Partial Module SettingsFileWriter
                 ''wyszukanie licencji
                 Dim licencja As String = Right(parts(1), 1)  ''  bierze zawsze 1 znak z prawej algorytm
 
-                If InStr(ActivationKey, serial, CompareMethod.Text) > 0 AndAlso InStr(Form_Glowna.lic_rodzaj, licencja, CompareMethod.Binary) = 0 Then
+                If InStr(ActivationKey, serial, CompareMethod.Text) > 0 AndAlso InStr(Form_Glowna._licenseType, licencja, CompareMethod.Binary) = 0 Then
                     '' Wymuszone wyjście - jeżeli serial został znaleziony w stringu z internetu - pokazuje: MyMessageBox
                     Form_Glowna.Hide()
                     SplashScreen1.Hide()
@@ -223,7 +223,7 @@ Partial Module SettingsFileWriter
 
                     Dim licencja As String = Right(parts(1), 1)  ''  bierze zawsze 1 znak z prawej algorytm
 
-                    If InStr(ActivationKey, serial, CompareMethod.Text) > 0 AndAlso InStr(Form_Glowna.lic_rodzaj, licencja, CompareMethod.Binary) > 0 Then
+                    If InStr(ActivationKey, serial, CompareMethod.Text) > 0 AndAlso InStr(Form_Glowna._licenseType, licencja, CompareMethod.Binary) > 0 Then
                         My.Settings.BrakInternetu = False
                     ElseIf InStr(ActivationKey, serial, CompareMethod.Text) > 0 Then
                         My.Settings.BrakInternetu = True

@@ -6,6 +6,12 @@ Imports SettingsExport
 
 Namespace SignatureLayout
 Module SignatureGridBuilder
+    ' Column keys of DataGridView_Skladka_M, as GridRowFiller.FillSummaryRows names the same cells.
+    Private Const ColumN As String = "Lp"
+    Private Const ColumC As String = "Widoczna"
+    Private Const ColumQ As String = "Kod_Zaginania"
+    Private Const ColumB As String = "Uwagi"
+    Private Const ColumG As String = "Kod"
 
     'Spad w okładce
     Public Sub AppendGoldSignatureRow(ByVal startPage As Integer, ByVal endPage As Integer, ByVal labelText As String, ByVal nameText As String, ByVal extraText As String)
@@ -393,14 +399,14 @@ Module SignatureGridBuilder
                     ' Row 2 holds row 1's first four pages in reverse order and its last four
                     ' pages unchanged. Example with ZeszytowaAWA, startPage 1 and endPage 16: row
                     ' 1 = 3,14,13,4,2,15,16,1, so row 2 = 4,13,14,3,2,15,16,1.
-                    SheetLayout.MatSkladki(2, 1) = SheetLayout.MatSkladki(1, 4)
-                    SheetLayout.MatSkladki(2, 2) = SheetLayout.MatSkladki(1, 3)
-                    SheetLayout.MatSkladki(2, 3) = SheetLayout.MatSkladki(1, 2)
-                    SheetLayout.MatSkladki(2, 4) = SheetLayout.MatSkladki(1, 1)
-                    SheetLayout.MatSkladki(2, 5) = SheetLayout.MatSkladki(1, 5)
-                    SheetLayout.MatSkladki(2, 6) = SheetLayout.MatSkladki(1, 6)
-                    SheetLayout.MatSkladki(2, 7) = SheetLayout.MatSkladki(1, 7)
-                    SheetLayout.MatSkladki(2, 8) = SheetLayout.MatSkladki(1, 8)
+                    SheetLayout.SchemeGrid4x9(2, 1) = SheetLayout.SchemeGrid4x9(1, 4)
+                    SheetLayout.SchemeGrid4x9(2, 2) = SheetLayout.SchemeGrid4x9(1, 3)
+                    SheetLayout.SchemeGrid4x9(2, 3) = SheetLayout.SchemeGrid4x9(1, 2)
+                    SheetLayout.SchemeGrid4x9(2, 4) = SheetLayout.SchemeGrid4x9(1, 1)
+                    SheetLayout.SchemeGrid4x9(2, 5) = SheetLayout.SchemeGrid4x9(1, 5)
+                    SheetLayout.SchemeGrid4x9(2, 6) = SheetLayout.SchemeGrid4x9(1, 6)
+                    SheetLayout.SchemeGrid4x9(2, 7) = SheetLayout.SchemeGrid4x9(1, 7)
+                    SheetLayout.SchemeGrid4x9(2, 8) = SheetLayout.SchemeGrid4x9(1, 8)
 
                     ' Row 2 rotations are always set to zero, whatever row 1 holds.
                     SheetLayout.ValueGrid4x9(2, 1) = 0
@@ -424,14 +430,14 @@ Module SignatureGridBuilder
                     ' Row 3 keeps pages 1, 2, 7 and 8 and permutes the middle four, so the example
                     ' row 1 gives 3,14,15,2,4,13,16,1. Its rotations below are copied from row 1
                     ' unchanged.
-                    SheetLayout.MatSkladki(3, 1) = SheetLayout.MatSkladki(1, 1)
-                    SheetLayout.MatSkladki(3, 2) = SheetLayout.MatSkladki(1, 2)
-                    SheetLayout.MatSkladki(3, 3) = SheetLayout.MatSkladki(1, 6)
-                    SheetLayout.MatSkladki(3, 4) = SheetLayout.MatSkladki(1, 5)
-                    SheetLayout.MatSkladki(3, 5) = SheetLayout.MatSkladki(1, 4)
-                    SheetLayout.MatSkladki(3, 6) = SheetLayout.MatSkladki(1, 3)
-                    SheetLayout.MatSkladki(3, 7) = SheetLayout.MatSkladki(1, 7)
-                    SheetLayout.MatSkladki(3, 8) = SheetLayout.MatSkladki(1, 8)
+                    SheetLayout.SchemeGrid4x9(3, 1) = SheetLayout.SchemeGrid4x9(1, 1)
+                    SheetLayout.SchemeGrid4x9(3, 2) = SheetLayout.SchemeGrid4x9(1, 2)
+                    SheetLayout.SchemeGrid4x9(3, 3) = SheetLayout.SchemeGrid4x9(1, 6)
+                    SheetLayout.SchemeGrid4x9(3, 4) = SheetLayout.SchemeGrid4x9(1, 5)
+                    SheetLayout.SchemeGrid4x9(3, 5) = SheetLayout.SchemeGrid4x9(1, 4)
+                    SheetLayout.SchemeGrid4x9(3, 6) = SheetLayout.SchemeGrid4x9(1, 3)
+                    SheetLayout.SchemeGrid4x9(3, 7) = SheetLayout.SchemeGrid4x9(1, 7)
+                    SheetLayout.SchemeGrid4x9(3, 8) = SheetLayout.SchemeGrid4x9(1, 8)
 
                     SheetLayout.ValueGrid4x9(3, 1) = SheetLayout.ValueGrid4x9(1, 1)
                     SheetLayout.ValueGrid4x9(3, 2) = SheetLayout.ValueGrid4x9(1, 2)
@@ -459,7 +465,7 @@ Module SignatureGridBuilder
         End If
 
         ' Runs on every call, even when no mirroring branch was taken.
-        SheetLayout.MatSkladki(0, 0) = 1
+        SheetLayout.SchemeGrid4x9(0, 0) = 1
     End Sub
 
     ''' <summary>
@@ -529,14 +535,14 @@ Module SignatureGridBuilder
         Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15226), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = LnStr5
         Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15242), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = LnStr6
 
-        SheetLayout.MatSkladki(1, 1) = Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15130), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value
-        SheetLayout.MatSkladki(1, 2) = Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15146), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value
-        SheetLayout.MatSkladki(1, 3) = Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15162), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value
-        SheetLayout.MatSkladki(1, 4) = Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15178), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value
-        SheetLayout.MatSkladki(1, 5) = Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15194), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value
-        SheetLayout.MatSkladki(1, 6) = Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15210), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value
-        SheetLayout.MatSkladki(1, 7) = Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15226), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value
-        SheetLayout.MatSkladki(1, 8) = Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15242), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value
+        SheetLayout.SchemeGrid4x9(1, 1) = Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15130), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value
+        SheetLayout.SchemeGrid4x9(1, 2) = Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15146), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value
+        SheetLayout.SchemeGrid4x9(1, 3) = Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15162), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value
+        SheetLayout.SchemeGrid4x9(1, 4) = Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15178), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value
+        SheetLayout.SchemeGrid4x9(1, 5) = Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15194), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value
+        SheetLayout.SchemeGrid4x9(1, 6) = Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15210), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value
+        SheetLayout.SchemeGrid4x9(1, 7) = Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15226), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value
+        SheetLayout.SchemeGrid4x9(1, 8) = Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15242), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value
     End Sub
 
     'Dodanie spadów zwykłch
@@ -839,6 +845,85 @@ Module SignatureGridBuilder
 
 
         Next
+    End Sub
+
+    ' Rows of a 12-page signature holding fewer pages: ten, eight, six, four or two.
+    Public Sub AppendTenPageRow(ByVal startPage As Integer, ByVal endPage As Integer, ByVal labelText As String, ByVal nameText As String, ByVal extraText As String)
+        AppendPageRow(10, Color.DarkKhaki, startPage, endPage, labelText, nameText)
+    End Sub
+
+    Public Sub AppendEightPageRow(ByVal startPage As Integer, ByVal endPage As Integer, ByVal labelText As String, ByVal nameText As String, ByVal extraText As String)
+        AppendPageRow(8, Color.YellowGreen, startPage, endPage, labelText, nameText)
+    End Sub
+
+    Public Sub AppendSixPageRow(ByVal startPage As Integer, ByVal endPage As Integer, ByVal labelText As String, ByVal nameText As String, ByVal extraText As String)
+        AppendPageRow(6, Color.Tan, startPage, endPage, labelText, nameText)
+    End Sub
+
+    Public Sub AppendFourPageRow(ByVal startPage As Integer, ByVal endPage As Integer, ByVal labelText As String, ByVal nameText As String, ByVal extraText As String)
+        AppendPageRow(4, Color.SkyBlue, startPage, endPage, labelText, nameText)
+    End Sub
+
+    Public Sub AppendTwoPageRow(ByVal startPage As Integer, ByVal endPage As Integer, ByVal labelText As String, ByVal nameText As String, ByVal extraText As String)
+        AppendPageRow(2, Color.Gold, startPage, endPage, labelText, nameText)
+    End Sub
+
+    ''' <summary>
+    ''' One row of pageCount pages, placed as the Gold, SkyBlue and YellowGreen rows place theirs:
+    ''' around the middle of LastMarkerIndex (ANA), consecutive from startPage (AOA), or half from
+    ''' each end of the range (AWA and sewn-glued). The pages repeat across the SignatureSize / 2
+    ''' page cells, as the shorter rows do.
+    ''' </summary>
+    Private Sub AppendPageRow(ByVal pageCount As Integer, ByVal rowColor As Color, ByVal startPage As Integer, ByVal endPage As Integer, ByVal labelText As String, ByVal nameText As String)
+        Dim pages(pageCount) As Integer
+        Dim j As Integer
+        For j = 1 To pageCount
+            If Form_Glowna.ButtonItem_KlejonaANA.Checked = True Or Form_Glowna.ButtonItem_ZeszytowaANA.Checked = True Then pages(j) = (SheetLayout.LastMarkerIndex / 2) - (pageCount / 2) + j + SheetLayout.Counter
+            If Form_Glowna.ButtonItem_KlejonaAOA.Checked = True Then pages(j) = startPage + j - 1
+            If Form_Glowna.ButtonItem_ZeszytowaAWA.Checked = True Or Form_Glowna.ButtonItem_SzytoKlejona.Checked = True Then
+                If j <= pageCount / 2 Then pages(j) = startPage + j - 1 Else pages(j) = endPage - pageCount + j
+            End If
+        Next
+
+        Form_Glowna.DataGridView_Skladka_M.RowCount = Form_Glowna.DataGridView_Skladka_M.RowCount + 1
+        Form_Glowna.DataGridView_Obroty_M.RowCount = Form_Glowna.DataGridView_Obroty_M.RowCount + 1
+        Dim row As Integer = Form_Glowna.DataGridView_Skladka_M.RowCount - 1
+
+        Form_Glowna.DataGridView_Skladka_M.Item(ColumN, row).Value = Form_Glowna.DataGridView_Skladka_M.RowCount
+        Form_Glowna.DataGridView_Skladka_M.Item(ColumC, row).Value = True
+        Form_Glowna.DataGridView_Skladka_M.Item(ColumQ, row).Value = labelText
+        Form_Glowna.DataGridView_Skladka_M.Item(ColumB, row).Value = nameText
+        Form_Glowna.DataGridView_Skladka_M.Item(ColumG, row).Value = StringTable.LookupText(117104)
+        If Form_Glowna.ButtonItem_KlejonaANA.Checked = True Or Form_Glowna.ButtonItem_ZeszytowaANA.Checked = True Then
+            If row = 0 Then
+                Form_Glowna.DataGridView_Skladka_M.Item(ColumQ, row).Value = CStr(1) & Messages.txtNnawias
+            Else
+                Form_Glowna.DataGridView_Skladka_M.Item(ColumQ, row).Value = CStr(CInt(Val(Form_Glowna.DataGridView_Skladka_M.Item(ColumQ, row - 1).Value)) + 1) & Messages.txtNnawias
+            End If
+        End If
+
+        Form_Glowna.DataGridView_Skladka_M.Item(0, row).Style.BackColor = rowColor
+        For j = 1 To 4 Step 1
+            Form_Glowna.DataGridView_Skladka_M.Item(j, row).Style.BackColor = Color.LightGray
+        Next
+        Dim cells As Integer = SheetLayout.SignatureSize / 2
+        For j = 1 To cells
+            Dim page As Integer = pages((j - 1) Mod pageCount + 1)
+            Form_Glowna.DataGridView_Skladka_M.Item(j.ToString, row).Value = page
+            Form_Glowna.DataGridView_Skladka_M.Item(j.ToString, row).Style.BackColor = rowColor
+            Form_Glowna.DataGridView_Skladka_M.Item(j.ToString, row).Style.SelectionBackColor = rowColor
+            Form_Glowna.DataGridView_Skladka_M.Item(j.ToString, row).Style.SelectionForeColor = Color.Black
+            ' OFF SET turns the first half 18 and the second 0; CYFRA alternates 91 and 27.
+            Dim turn As Integer = 0
+            If ImpositionHelper.ModeName = "OFF SET" And j <= cells / 2 Then turn = 18
+            If ImpositionHelper.ModeName = "CYFRA" Then turn = IIf(j Mod 2 = 1, 91, 27)
+            Form_Glowna.DataGridView_Obroty_M.Item(j.ToString, row).Value = turn
+            SheetLayout.SchemeGrid4x9(1, j) = page
+            SheetLayout.ColorGrid4x9(1, j) = rowColor
+            SheetLayout.ValueGrid4x9(1, j) = turn
+        Next
+        Form_Glowna.DataGridView_Skladka_M.Item(0, row).Style.SelectionBackColor = rowColor
+        Form_Glowna.DataGridView_Skladka_M.Item(0, row).Style.SelectionForeColor = Color.Black
     End Sub
 
 End Module

@@ -72,7 +72,8 @@ Namespace ceTe.DynamicPDF.Merger
     End Class
 
     ''' <summary>A whole page of an input PDF: copied as it is at Draw, with any added elements drawn on top.
-    ''' Dimensions holds its boxes (ExtendedPageDimensions, top-left based, relative to the visible box).</summary>
+    ''' Dimensions holds its boxes (ExtendedPageDimensions, top-left based, relative to the visible box, which is
+    ''' also reported as MediaBox and CropBox; a missing TrimBox/BleedBox reads as the visible box).</summary>
     Public Class ImportedPage
         Inherits Page
         Friend ReadOnly Src As SourcePdf, PageNumber As Integer

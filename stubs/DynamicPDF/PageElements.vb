@@ -342,8 +342,14 @@ Namespace ceTe.DynamicPDF.PageElements
                     If w = 0 Then w = Width
                     col += c.ColSpan
                     If c.BackColor IsNot Nothing Then ctx.G.DrawRectangle(New XSolidBrush(c.BackColor.ToX()), x, y, w, h)
-                    If c.Inner IsNot Nothing Then
-                        c.Inner.DrawAt(ctx, x + c.Inner.X, y + c.Inner.Y)
+                    If c.Inner IsNot Nothing Then      ' a nested table is placed in the cell by this table's Align/VAlign
+                        Dim iw As Single = 0, ih = c.Inner.TotalHeight()
+                        For Each cw In c.Inner.Columns.Widths
+                            iw += cw
+                        Next
+                        Dim dx = If(Align = TextAlign.Center, (w - iw) / 2, If(Align = TextAlign.Right, w - iw - Padding, Padding))
+                        Dim dy = If(VAlign = VAlign.Center, (h - ih) / 2, If(VAlign = VAlign.Bottom, h - ih - Padding, Padding))
+                        c.Inner.DrawAt(ctx, x + dx, y + dy)
                     Else
                         ctx.DrawText(c.Text, x + Padding, y + Padding, w - 2 * Padding, h - 2 * Padding, 0, If(c.Font, Font.Helvetica),
                                      If(c.FontSize > 0, c.FontSize, 12), If(c.TextColor, Grayscale.Black), Align, VAlign, False, False)

@@ -431,6 +431,7 @@ Namespace ceTe.DynamicPDF
             "/usr/share/fonts/truetype/dejavu", "/usr/share/fonts/truetype"}
 
         Public Function ResolveTypeface(familyName As String, bold As Boolean, italic As Boolean) As FontResolverInfo Implements IFontResolver.ResolveTypeface
+            If familyName.StartsWith("mem:") Then Return New FontResolverInfo(familyName)
             Dim f = familyName.ToLowerInvariant()
             If f.EndsWith(".ttf") OrElse f.EndsWith(".otf") Then
                 If File.Exists(familyName) Then Return New FontResolverInfo("file:" & System.IO.Path.GetFullPath(familyName))
@@ -450,6 +451,11 @@ Namespace ceTe.DynamicPDF
 
         Public Function GetFont(faceName As String) As Byte() Implements IFontResolver.GetFont
             If faceName.StartsWith("file:") Then Return File.ReadAllBytes(faceName.Substring(5))
+            If faceName.StartsWith("mem:") Then
+                SyncLock Text.OpenTypeFont.Memory
+                    Return Text.OpenTypeFont.Memory(faceName)
+                End SyncLock
+            End If
             For Each d In Dirs
                 Dim p = System.IO.Path.Combine(d, faceName & ".ttf")
                 If File.Exists(p) Then Return File.ReadAllBytes(p)

@@ -1,0 +1,86 @@
+' The program's start, its dialog helpers and a marks dialog's settings, through the program's own code.
+Imports System.Linq
+
+Public Class ProgramTests
+
+    <Fact>
+    Public Sub Start_MainWindowReadyAndSettingsWritten()
+        Run(Sub()
+                ' An unlicensed copy is told at its start that the trial has ended.
+                Expect(Function(f) C(f, "LabelX_komunikat").Text.Contains("txtKoniec_trial1") AndAlso Press(f, "ButtonX1"))
+                Dim g = MainWindow()
+                Assert.True(g.Visible AndAlso Seen.Count = 0 AndAlso Raised.Count = 0, Dialogs())
+                Assert.False(Application.OpenForms.Cast(Of Form).Any(Function(f) f.Name = "SplashScreen1" AndAlso f.Visible))
+                Assert.Equal(Path.Combine(DataHome, Resources2.StringTable.LookupText(88480)), Writer("BasePath"))
+                Assert.StartsWith(";", File.ReadAllText(Writer("BasePath") & "/exactly.cfg"))
+                Assert.True(File.Exists(Writer("BasePath") & Resources2.StringTable.LookupText(53286)))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Imposition_PlacesTwoPagesPerSheet()
+        Run(Sub()
+                Dim g = MainWindow()
+                Dim d = Folder("impozycja"), src = MakePdf(d, "a.pdf", 105, 148, 105, 148, 105, 148, 105, 148)
+                Item(g, "RibbonTabItem_IMPOZYCJONER").RaiseClick()
+                C(g, "NUD_UzytkiKolumny").Value = 2
+                C(g, "NUD_UzytkiWiersze").Value = 1
+                Dim target = Path.Combine(d, "sheets.pdf")
+                Expect(AnswerFile(src))
+                Expect(Function(f) f.Name = "Form_KierunekWypelniania" AndAlso Press(f, "btn_OK"))
+                Expect(AnswerFile(target))
+                Dim out = Only(Job(d, Sub() Item(g, "Button_WykonajImpozycje_TrybTabelaKolejno").RaiseClick()))
+                Dim sheets = Sizes(out)
+                Assert.Equal(2, sheets.Length)
+                Assert.All(sheets, Sub(s) Assert.True(CInt(s.Split("x"c)(0)) >= 210 OrElse CInt(s.Split("x"c)(1)) >= 210, s))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ShowMessageDialog_ReturnsThePressedButton()
+        Run(Sub()
+                Dim third As Boolean = True
+                Expect(Function(f)
+                           third = C(f, "ButtonX3").Visible
+                           Return Press(f, "ButtonX2")
+                       End Function)
+                Assert.Equal(2, Writer("ShowMessageDialog", "?", "t", "Tak", "Nie", "", "?"c))
+                Assert.False(third)
+                Expect(Function(f) Press(f, "ButtonX1"))
+                Assert.Equal(1, Writer("ShowMessageDialog", "?", "t", "Tak", "Nie", "", "?"c))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ShowFormDialog_ReturnsThePromptsResult()
+        Run(Sub()
+                Dim prompt As New Form(), caller As New Form With {.Size = New Drawing.Size(500, 400)}
+                Expect(Function(f)
+                           If f IsNot prompt Then Return False
+                           prompt.DialogResult = DialogResult.Yes
+                           Return True
+                       End Function)
+                Assert.Equal(DialogResult.Yes, Writer("ShowFormDialog", prompt, caller))
+                Assert.False(Application.OpenForms.Cast(Of Form).Any(Function(f) f.Modal AndAlso f.Visible))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CropMarksDialog_CancelReadsBackTheSavedSettings()
+        Run(Sub()
+                MainWindow()
+                Dim crop = DefaultForm("Znaczniki_Crop")
+                crop.Show()
+                C(crop, "nud_CropTrimBox").Value = 7
+                C(crop, "sb_CROP").Value = True
+                Assert.True(Press(crop, "btn_OK"))
+                crop = DefaultForm("Znaczniki_Crop")
+                crop.Show()
+                C(crop, "nud_CropTrimBox").Value = 2
+                C(crop, "sb_CROP").Value = False
+                Assert.True(Press(crop, "btn_Anuluj"))
+                Assert.Equal(7D, C(crop, "nud_CropTrimBox").Value)
+                Assert.True(C(crop, "sb_CROP").Value, Dialogs())
+            End Sub)
+    End Sub
+End Class

@@ -1,0 +1,318 @@
+' The extra PDF tools, each driven through its own window as a user would: pick the input file, set the options, press
+' the run button; then the output PDF is read back with PDFsharp.
+Public Class ToolTests
+
+    <Fact>
+    Public Sub Obracacz_TurnsPagesBy90Degrees()
+        WithTool("Dodatkowe_Obracacz_OK",
+            Sub(t)
+                Dim d = Folder("obracacz"), src = MakePdf(d, "a.pdf", 210, 297, 148, 210)
+                Pick(t, "Button_Otworz", src)
+                Dim menu = C(t, "RM")
+                CType(menu.Items, IEnumerable(Of Object)).First(Function(i) i.Name = "dziewieczero").RaiseClick()
+                Dim out = Only(Job(d, Sub() Press(t, "Button_Obroc")))
+                Assert.Equal({"297x210", "210x148"}, Sizes(out))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Obracacz_RangeRefusesOtherCharacters()
+        WithTool("Dodatkowe_Obracacz_OK",
+            Sub(t)
+                Dim d = Folder("obracacz-range"), src = MakePdf(d, "a.pdf", 210, 297, 148, 210)
+                Pick(t, "Button_Otworz", src)
+                C(t, "SB_ZakresStron").Value = True
+                C(t, "TextBox_Zakres").Text = "1;2"
+                Assert.Empty(Job(d, Sub() Press(t, "Button_Obroc")))
+                Assert.Contains("txtNiedozwolony_znak_w_definicji_zakresu ;", Dialogs())
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Tasowacz_ReversesPageOrder()
+        WithTool("Dodatkowe_Tasowacz_OK",
+            Sub(t)
+                Dim d = Folder("tasowacz"), src = MakePdf(d, "a.pdf", 100, 200, 150, 200, 200, 200)
+                Pick(t, "Button_Otworz", src)
+                Dim out = Only(Job(d, Sub() Press(t, "Button_Tasuj")))
+                Assert.Equal({"200x200", "150x200", "100x200"}, Sizes(out))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Tasowacz_SheetModeKeepsLeavesAndRefusesOddCounts()
+        WithTool("Dodatkowe_Tasowacz_OK",
+            Sub(t)
+                Dim d = Folder("tasowacz-kartki"), src = MakePdf(d, "a.pdf", 100, 200, 110, 200, 120, 200, 130, 200)
+                Dim odd = MakePdf(d, "b.pdf", 100, 200, 110, 200, 120, 200)
+                C(t, "SB_TasowanieKartek").Value = True
+                Pick(t, "Button_Otworz", src)
+                Dim out = Only(Job(d, Sub() Press(t, "Button_Tasuj")))
+                Assert.Equal({"120x200", "130x200", "100x200", "110x200"}, Sizes(out))
+                Pick(t, "Button_Otworz", odd)
+                Assert.Empty(Job(d, Sub() Press(t, "Button_Tasuj")))
+                Assert.Contains("txtTasowacz_blad2", Dialogs())
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Rozcinacz_CutsEachPageIntoColumns()
+        WithTool("Dodatkowe_Rozcinacz_OK",
+            Sub(t)
+                Dim d = Folder("rozcinacz"), src = MakePdf(d, "a.pdf", 200, 300, 100, 150)
+                Pick(t, "Button_Otworz", src)
+                C(t, "czesci_w_kolumnach").Value = 2
+                C(t, "czesci_w_wierszach").Value = 1
+                Dim out = Job(d, Sub() Press(t, "Button_Rozetnij"))
+                Assert.Equal({"100x300", "100x300", "50x150", "50x150"}, out.Select(Function(f) Sizes(f).Single()).ToArray())
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Rozcinacz_RefusesOnePiece()
+        WithTool("Dodatkowe_Rozcinacz_OK",
+            Sub(t)
+                Dim d = Folder("rozcinacz-1x1"), src = MakePdf(d, "a.pdf", 200, 300)
+                Pick(t, "Button_Otworz", src)
+                C(t, "czesci_w_kolumnach").Value = 1
+                C(t, "czesci_w_wierszach").Value = 1
+                Assert.Empty(Job(d, Sub() Press(t, "Button_Rozetnij")))
+                Assert.Contains("txtRozcinanie_bez_sensu", Dialogs())
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Scalacz_JoinsFilesInOrderWithPageRanges()
+        WithTool("Dodatkowe_Scalacz_OK",
+            Sub(t)
+                Dim d = Folder("scalacz")
+                Dim a = MakePdf(d, "a.pdf", 210, 297, 148, 210), b = MakePdf(d, "b.pdf", 105, 148, 100, 100)
+                Pick(t, "Button_Otworz1", a)
+                Pick(t, "Button_Otworz2", b)
+                C(t, "SB_ZakresStron2").Value = True
+                C(t, "TextBox_Zakres2").Text = "2"
+                Dim out = Only(Job(d, Sub() Press(t, "Button_Polacz")))
+                Assert.Equal({"210x297", "148x210", "100x100"}, Sizes(out))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Scalacz_NeedsTwoFiles()
+        WithTool("Dodatkowe_Scalacz_OK",
+            Sub(t)
+                Dim d = Folder("scalacz-1"), a = MakePdf(d, "a.pdf", 210, 297)
+                Pick(t, "Button_Otworz1", a)
+                Assert.Empty(Job(d, Sub() Press(t, "Button_Polacz")))
+                Assert.Contains("txtWybierz_2_pliki", Dialogs())
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Skalowacz_ScalesPagesByPercent()
+        WithTool("Dodatkowe_Skalowacz_OK",
+            Sub(t)
+                Dim d = Folder("skalowacz"), src = MakePdf(d, "a.pdf", 200, 300, 100, 100)
+                Pick(t, "Button_Otworz", src)
+                C(t, "SB_SkalowanieProcentowe").Value = True
+                C(t, "NUD_Hproc").Value = 50
+                C(t, "NUD_Vproc").Value = 50
+                Dim out = Only(Job(d, Sub() Press(t, "Button_Skaluj")))
+                Assert.Equal({"100x150", "50x50"}, Sizes(out))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Spadododawacz_AddsBleedOnEverySide()
+        WithTool("Dodatkowe_Spadododawacz_OK",
+            Sub(t)
+                Dim d = Folder("spady"), src = MakePdf(d, "a.pdf", 210, 297, 100, 100)
+                Pick(t, "ButtonX_Otworz", src)
+                C(t, "NUD_Spad").Value = 3
+                Dim out = Only(Job(d, Sub() Press(t, "Button_DodajSpady")))
+                Assert.Equal({"216x303", "106x106"}, Sizes(out))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Powielacz_RepeatsEachPage()
+        WithTool("Dodatkowe_Powielacz",
+            Sub(t)
+                Dim d = Folder("powielacz"), src = MakePdf(d, "a.pdf", 100, 100, 200, 200)
+                Pick(t, "Button_Otworz", src)
+                C(t, "nud_LicznikPowielen").Value = 3
+                Dim out = Only(Job(d, Sub() Press(t, "Button_Obroc")))
+                Assert.Equal({"100x100", "100x100", "100x100", "200x200", "200x200", "200x200"}, Sizes(out))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Przekladacz_InterleavesInsertPages()
+        WithTool("Dodatkowe_Przekladacz",
+            Sub(t)
+                Dim d = Folder("przekladacz")
+                Dim main = MakePdf(d, "a.pdf", 100, 100, 100, 100, 100, 100), insert = MakePdf(d, "b.pdf", 50, 50, 60, 60)
+                Pick(t, "Button_Otworz1", main)
+                Pick(t, "Button_Otworz2", insert)
+                Dim out = Only(Job(d, Sub() Press(t, "Button_Przeloz")))
+                Assert.Equal({"100x100", "50x50", "100x100", "60x60", "100x100"}, Sizes(out))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Wydzielacz_ExtractsPageRange()
+        WithTool("Dodatkowe_Wydzielacz_OK",
+            Sub(t)
+                Dim d = Folder("wydzielacz"), src = MakePdf(d, "a.pdf", 100, 100, 110, 110, 120, 120, 130, 130)
+                Pick(t, "Button_Otworz", src)
+                C(t, "TextBox_Zakres").Text = "2-3"
+                Dim out = Job(d, Sub() Press(t, "ButtonX_Wydziel"))
+                Assert.Contains("110x110 120x120", out.Select(Function(f) String.Join(" ", Sizes(f))))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Wydzielacz_SplitsEvenAndOddPages()
+        WithTool("Dodatkowe_Wydzielacz_OK",
+            Sub(t)
+                Dim d = Folder("wydzielacz-parzyste"), src = MakePdf(d, "a.pdf", 100, 100, 110, 110, 120, 120, 130, 130)
+                Pick(t, "Button_Otworz", src)
+                Dim out = Job(d, Sub() Press(t, "ButtonX_WydzielParzyste")).Select(Function(f) String.Join(" ", Sizes(f))).ToList()
+                Assert.Contains("110x110 130x130", out)
+                Assert.Contains("100x100 120x120", out)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Wydzielacz2_SplitsIntoFilesOfGivenLength()
+        WithTool("Dodatkowe_Wydzielacz2_OK",
+            Sub(t)
+                Dim d = Folder("wydzielacz2"), src = MakePdf(d, "a.pdf", 100, 100, 110, 110, 120, 120, 130, 130, 140, 140)
+                C(t, "II_StronWPliku").Value = 2
+                Pick(t, "Button_Otworz", src)
+                Dim out = Job(d, Sub() Press(t, "ButtonX_Wydziel"))
+                Assert.Equal({"100x100 110x110", "120x120 130x130", "140x140"}, out.Select(Function(f) String.Join(" ", Sizes(f))).ToArray())
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub QR_MakesOneCodePagePerLine()
+        WithTool("Dodatkowe_QR",
+            Sub(t)
+                Dim d = Folder("qr"), codes = Path.Combine(d, "in", "kody.txt")
+                File.WriteAllLines(codes, {"A-1", "B-22", "C-333"})
+                Pick(t, "Button_Otworz1", codes)
+                Job(d, Sub() Press(t, "ButtonX_Wykonaj"))
+                Dim result = Path.Combine(d, "in", "kody-wynik.pdf")
+                Assert.True(File.Exists(result), Dialogs())
+                Using doc = PdfSharp.Pdf.IO.PdfReader.Open(result, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import)
+                    Assert.Equal(3, doc.PageCount)
+                    Assert.All(doc.Pages.Cast(Of PdfSharp.Pdf.PdfPage), Sub(p)
+                                                                          Assert.Equal(p.Width.Point, p.Height.Point, 1)
+                                                                          Assert.True(p.Annotations.Count > 0 OrElse p.Contents.Elements.Count > 0)
+                                                                      End Sub)
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub GeneratorPdfZBitmap_MakesAPagePerBitmapAtItsResolution()
+        WithTool("Generator_PDF_z_Bitmap",
+            Sub(t)
+                Dim d = Folder("bitmapy"), picture = Path.Combine(d, "in", "a.png")
+                Using b As New Drawing.Bitmap(300, 600)
+                    b.Save(picture, Drawing.Imaging.ImageFormat.Png)
+                End Using
+                C(t, "PNG").Value = False
+                C(t, "ResolutionSwitch").Value = True
+                C(t, "ResolutionInput").Value = 150
+                Expect(AnswerFolder(Path.Combine(d, "in")))
+                Assert.True(Press(t, "Button_Otworz"))
+                Press(t, "ButtonX_Wykonaj")
+                ' The output's name is the bitmap's full path with separators turned into "_", in the current folder.
+                Dim result = Path.Combine(Environment.CurrentDirectory, Path.GetFullPath(picture).Replace(Path.DirectorySeparatorChar, "_"c) & ".pdf")
+                Assert.True(File.Exists(result), Dialogs())
+                Assert.Equal({"51x102"}, Sizes(result))
+                File.Delete(result)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub GeneratorZmiennejTekstowej_MakesAPagePerLineSizedToItsText()
+        WithTool("Generator_Zmiennej_Tekstowej",
+            Sub(t)
+                Dim d = Folder("tekst"), lines = Path.Combine(d, "in", "numery.txt")
+                File.WriteAllLines(lines, {"1", "WWWWWWWWWWWW", "2"})
+                Expect(AnswerFile(lines))
+                Dim out = Only(Job(d, Sub() Press(t, "ButtonX_Wykonaj")))
+                Using doc = PdfSharp.Pdf.IO.PdfReader.Open(out, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import)
+                    Assert.Equal(3, doc.PageCount)
+                    Assert.True(doc.Pages(1).Width.Point > doc.Pages(0).Width.Point + 20)
+                    Assert.Equal(doc.Pages(0).Height.Point, doc.Pages(1).Height.Point, 1)
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Falcownica_KeepsPagesWhileAddingFoldMarks()
+        WithTool("Dodatkowe_Falcownica_OK",
+            Sub(t)
+                Dim d = Folder("falcownica"), src = MakePdf(d, "a.pdf", 210, 297, 148, 210)
+                Pick(t, "Button_Otworz", src)
+                Dim out = Only(Job(d, Sub() Press(t, "Button_Falcuj")))
+                Assert.Equal({"210x297", "148x210"}, Sizes(out))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Wypelniacz_WritesTheBasePageWithItsFill()
+        WithTool("Dodatkowe_Wypelniacz",
+            Sub(t)
+                Dim d = Folder("wypelniacz"), base = MakePdf(d, "a.pdf", 300, 200), fill = MakePdf(d, "b.pdf", 50, 50)
+                Pick(t, "btn_OpenFile0", base)
+                Pick(t, "btn_OpenFile1", fill)
+                Dim out = Only(Job(d, Sub() Press(t, "ButtonX_Wykonaj")))
+                Assert.Equal({"300x200"}, Sizes(out))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Ploterownica_FramesEachPageWithPlotterMarks()
+        WithTool("Dodatkowe_Ploterownica",
+            Sub(t)
+                Dim d = Folder("ploterownica"), src = MakePdf(d, "a.pdf", 100, 100, 100, 100), target = Path.Combine(d, "plot.pdf")
+                Pick(t, "ButtonX_Otworz", src)
+                Expect(AnswerFile(target))
+                Dim out = Job(d, Sub() Press(t, "ButtonX_Wykonaj"))
+                Assert.True(File.Exists(target), "outputs: " & String.Join(", ", out) & "; " & Dialogs())
+                Dim sheets = Sizes(target)
+                Assert.Equal(2, sheets.Length)
+                Assert.All(sheets, Sub(s) Assert.True(s.Split("x"c).All(Function(n) CInt(n) > 100), s))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Oczkowator2_WritesThePageWithEyelets()
+        WithTool("Dodatkowe_Oczkowator2",
+            Sub(t)
+                Dim d = Folder("oczkowator"), src = MakePdf(d, "a.pdf", 500, 300)
+                Pick(t, "ButtonX_Otworz", src)
+                Dim out = Job(d, Sub() Press(t, "ButtonX_Wykonaj"))
+                Assert.True(out.Count > 0, Dialogs())
+                Assert.All(out, Sub(f) Assert.Single(Sizes(f)))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Powielacz_RepeatsOnlyPagesInRange()
+        WithTool("Dodatkowe_Powielacz",
+            Sub(t)
+                Dim d = Folder("powielacz-zakres"), src = MakePdf(d, "a.pdf", 100, 100, 200, 200, 150, 150)
+                Pick(t, "Button_Otworz", src)
+                C(t, "nud_LicznikPowielen").Value = 2
+                C(t, "SB_ZakresStron").Value = True
+                C(t, "TextBox_Zakres").Text = "2-3"
+                Dim out = Only(Job(d, Sub() Press(t, "Button_Obroc")))
+                Assert.Equal({"100x100", "200x200", "200x200", "150x150", "150x150"}, Sizes(out))
+            End Sub)
+    End Sub
+End Class
