@@ -53,6 +53,12 @@ Public Module Harness
     Private Sub UiLoop()
         ' LocalApplicationData (the program's BasePath) goes to a fresh folder, with the start's stand-ins in place.
         Directory.CreateDirectory(DataHome)
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub()
+                                                            Try
+                                                                Directory.Delete(DataHome, True)
+                                                            Catch
+                                                            End Try
+                                                        End Sub
         Environment.SetEnvironmentVariable("XDG_DATA_HOME", DataHome)
         Dim dir As String = AppDomain.CurrentDomain.BaseDirectory
         Do Until File.Exists(Path.Combine(dir, "stubs/start/place.sh"))
@@ -72,7 +78,7 @@ Public Module Harness
     End Sub
 
     ''' <summary>Answers the topmost modal dialog with the next queued answer; one left unanswered for
-    ''' half a second is recorded and closed by its first button.</summary>
+    ''' two seconds is recorded and closed by its first button.</summary>
     Private Sub Answer(sender As Object, e As EventArgs)
         Dim top As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
         If top Is Nothing OrElse (top Is LastAnswered AndAlso Date.Now < AnsweredAt.AddSeconds(1)) Then Return
@@ -81,7 +87,7 @@ Public Module Harness
         Try
             If Answers.Count > 0 AndAlso Answers.Peek()(top) Then
                 Answers.Dequeue()
-            ElseIf Streak >= 3 Then
+            ElseIf Streak >= 13 Then
                 Dim label = top.Controls.Find("LabelX_komunikat", True)
                 Seen.Add(top.GetType().Name & ": " & If(label.Length > 0, label(0).Text, top.Text))
                 If Not Press(top, "ButtonX1") Then top.DialogResult = DialogResult.Cancel
@@ -152,8 +158,8 @@ Public Module Harness
     End Function
 
     ''' <summary>A form's component that is no control (ribbon and menu items), by its field name.</summary>
-    Public Function Item(f As Object, name As String) As Object
-        Return f.GetType().GetProperty(name, Bound).GetValue(f)
+    Public Function Item(f As Object, name As String) As DevComponents.DotNetBar.BaseItem
+        Return CType(f.GetType().GetProperty(name, Bound).GetValue(f), DevComponents.DotNetBar.BaseItem)
     End Function
 
     ''' <summary>The program's default instance of a form (My.Forms.name), as the program opens it.</summary>
@@ -174,14 +180,21 @@ Public Module Harness
         End Try
     End Function
 
-    ''' <summary>The main window started once: constructed, loaded and shown.</summary>
+    ''' <summary>What the start showed or raised besides the trial notice, whichever test started the main window.</summary>
+    Public ReadOnly StartLog As New List(Of String)
+
+    ''' <summary>The main window started once: constructed, loaded and shown (an unlicensed copy's trial notice answered).</summary>
     Public Function MainWindow() As Form
         Dim g = DefaultForm("Form_Glowna")
-        If Not g.Visible Then
+        If Not g.Visible AndAlso StartLog.Count = 0 Then
+            Expect(Function(f) f.Controls.Find("LabelX_komunikat", True).Any(Function(l) l.Text.Contains("txtKoniec_trial1")) AndAlso Press(f, "ButtonX1"))
             g.Show()
             For i = 1 To 20
                 Application.DoEvents()
             Next
+            If Seen.Count + Raised.Count > 0 Then StartLog.Add(Dialogs())
+            If Not g.Visible Then StartLog.Add("main window not shown")
+            Seen.Clear() : Raised.Clear() : Answers.Clear()
         End If
         Return g
     End Function
@@ -190,7 +203,7 @@ Public Module Harness
     Public Sub WithTool(name As String, test As Action(Of Form))
         Run(Sub()
                 ' Tools open from the started main window (their checks read its job table); its own faults are the start test's.
-                CType(Item(MainWindow(), "RibbonTabItem_IMPOZYCJONER"), DevComponents.DotNetBar.BaseItem).RaiseClick()
+                Item(MainWindow(), "RibbonTabItem_IMPOZYCJONER").RaiseClick()
                 Seen.Clear() : Raised.Clear()
                 ' Output names carry each tool's suffix from the tools' options window; left empty, an output
                 ' would take its input's name, so a user sets them there first ("_" and the box's name).

@@ -6,11 +6,9 @@ Public Class ProgramTests
     <Fact>
     Public Sub Start_MainWindowReadyAndSettingsWritten()
         Run(Sub()
-                ' An unlicensed copy is told at its start that the trial has ended.
-                Expect(Function(f) C(f, "LabelX_komunikat").Text.Contains("txtKoniec_trial1") AndAlso Press(f, "ButtonX1"))
                 Dim g = MainWindow()
-                Assert.True(g.Visible AndAlso Seen.Count = 0 AndAlso Raised.Count = 0, Dialogs())
-                Assert.False(Application.OpenForms.Cast(Of Form).Any(Function(f) f.Name = "SplashScreen1" AndAlso f.Visible))
+                Assert.True(g.Visible AndAlso StartLog.Count = 0, String.Join(vbLf, StartLog))
+                Assert.False(Application.OpenForms.Cast(Of Form).Any(Function(f) f.Name = "SplashScreen1" AndAlso f.Visible), "splash still open")
                 Assert.Equal(Path.Combine(DataHome, Resources2.StringTable.LookupText(88480)), Writer("BasePath"))
                 Assert.StartsWith(";", File.ReadAllText(Writer("BasePath") & "/exactly.cfg"))
                 Assert.True(File.Exists(Writer("BasePath") & Resources2.StringTable.LookupText(53286)))
@@ -52,15 +50,20 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
-    Public Sub ShowFormDialog_ReturnsThePromptsResult()
+    Public Sub ShowFormDialog_ReturnsThePromptsResultEachTime()
         Run(Sub()
-                Dim prompt As New Form(), caller As New Form With {.Size = New Drawing.Size(500, 400)}
-                Expect(Function(f)
-                           If f IsNot prompt Then Return False
-                           prompt.DialogResult = DialogResult.Yes
-                           Return True
-                       End Function)
-                Assert.Equal(DialogResult.Yes, Writer("ShowFormDialog", prompt, caller))
+                Dim caller As New Form With {.Size = New Drawing.Size(500, 400)}
+                ' The program opens its dialogs this way again and again; each opening shows the prompt and returns its result.
+                For Each answer In {DialogResult.Yes, DialogResult.No}
+                    Dim prompt As New Form()
+                    Expect(Function(f)
+                               If f IsNot prompt Then Return False
+                               prompt.DialogResult = answer
+                               Return True
+                           End Function)
+                    Dim result As DialogResult = Writer("ShowFormDialog", prompt, caller)
+                    Assert.True(result = answer, result.ToString() & " " & Dialogs())
+                Next
                 Assert.False(Application.OpenForms.Cast(Of Form).Any(Function(f) f.Modal AndAlso f.Visible))
             End Sub)
     End Sub
@@ -76,11 +79,14 @@ Public Class ProgramTests
                 Assert.True(Press(crop, "btn_OK"))
                 crop = DefaultForm("Znaczniki_Crop")
                 crop.Show()
-                C(crop, "nud_CropTrimBox").Value = 2
-                C(crop, "sb_CROP").Value = False
-                Assert.True(Press(crop, "btn_Anuluj"))
-                Assert.Equal(7D, C(crop, "nud_CropTrimBox").Value)
-                Assert.True(C(crop, "sb_CROP").Value, Dialogs())
+                Try
+                    C(crop, "nud_CropTrimBox").Value = 2
+                    C(crop, "sb_CROP").Value = False
+                    Assert.True(Press(crop, "btn_Anuluj"))
+                    Assert.True(C(crop, "nud_CropTrimBox").Value = 7D AndAlso C(crop, "sb_CROP").Value, C(crop, "nud_CropTrimBox").Value & " " & Dialogs())
+                Finally
+                    crop.Close()
+                End Try
             End Sub)
     End Sub
 End Class

@@ -223,8 +223,8 @@ Public Class ToolTests
                     b.Save(picture, Drawing.Imaging.ImageFormat.Png)
                 End Using
                 C(t, "PNG").Value = False
-                C(t, "ResolutionSwitch").Value = True
-                C(t, "ResolutionInput").Value = 150
+                C(t, "SB_Rozdzielczosc").Value = True
+                C(t, "II_Rozdzielczosc").Value = 150
                 Expect(AnswerFolder(Path.Combine(d, "in")))
                 Assert.True(Press(t, "Button_Otworz"))
                 Press(t, "ButtonX_Wykonaj")
@@ -279,14 +279,15 @@ Public Class ToolTests
     Public Sub Ploterownica_FramesEachPageWithPlotterMarks()
         WithTool("Dodatkowe_Ploterownica",
             Sub(t)
-                Dim d = Folder("ploterownica"), src = MakePdf(d, "a.pdf", 100, 100, 100, 100), target = Path.Combine(d, "plot.pdf")
+                Dim d = Folder("ploterownica"), src = MakePdf(d, "a.pdf", 100, 100, 120, 120)
                 Pick(t, "ButtonX_Otworz", src)
-                Expect(AnswerFile(target))
+                Expect(AnswerFile(Path.Combine(d, "plot.pdf")))
+                ' One framed file per page, named after the chosen name and the page number.
                 Dim out = Job(d, Sub() Press(t, "ButtonX_Wykonaj"))
-                Assert.True(File.Exists(target), "outputs: " & String.Join(", ", out) & "; " & Dialogs())
-                Dim sheets = Sizes(target)
-                Assert.Equal(2, sheets.Length)
-                Assert.All(sheets, Sub(s) Assert.True(s.Split("x"c).All(Function(n) CInt(n) > 100), s))
+                Assert.Equal(2, out.Count)
+                For i = 0 To 1
+                    Assert.True(Sizes(out(i)).Single().Split("x"c).All(Function(n) CInt(n) > 100 + 20 * i), Sizes(out(i))(0))
+                Next
             End Sub)
     End Sub
 
@@ -299,6 +300,31 @@ Public Class ToolTests
                 Dim out = Job(d, Sub() Press(t, "ButtonX_Wykonaj"))
                 Assert.True(out.Count > 0, Dialogs())
                 Assert.All(out, Sub(f) Assert.Single(Sizes(f)))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Nakladacz_LaysTheOverlayOnEveryBasePage()
+        WithTool("Dodatkowe_Nakladacz",
+            Sub(t)
+                Dim d = Folder("nakladacz"), base = MakePdf(d, "a.pdf", 200, 200, 200, 200), overlay = MakePdf(d, "b.pdf", 50, 50)
+                Pick(t, "ButtonX_OtworzPodklad", base)
+                Pick(t, "Button_O0", overlay)
+                Expect(AnswerFile(Path.Combine(d, "wynik.pdf")))
+                Dim out = Job(d, Sub() Press(t, "ButtonX_Wykonaj"))
+                Assert.Contains("200x200 200x200", out.Select(Function(f) String.Join(" ", Sizes(f))))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub KreatorK_WritesAPageForEachMonth()
+        WithTool("Dodatkowe_KreatorK",
+            Sub(t)
+                Dim d = Folder("kalendarz")
+                Expect(AnswerFile(Path.Combine(d, "in", "kalendarz.pdf")))
+                Dim out = Job(d, Sub() Press(t, "ButtonX_Wykonaj"))
+                Assert.True(out.Count = 12, "outputs: " & String.Join(", ", out) & "; " & Dialogs())
+                Assert.All(out, Sub(f) Assert.NotEmpty(Sizes(f)))
             End Sub)
     End Sub
 

@@ -51,14 +51,15 @@ Partial Public Class Dodatkowe_Oczkowator2
     Private _startIndex As Integer = 0
     Private _isAutoFit As Boolean = True
     Private _markerDiameter, _eyeletDiameter As Integer
-    ' Settings file (written by SaveSettingsFile), preview file and name pieces.
-    Private ReadOnly msgProgramName As String = Messages.txtOczkowator2
-    Private ReadOnly FileUstawieniaOczkujacy As String = msgProgramName & ".user"
+    ' File names and name pieces: the user's saved settings (SaveSettingsFile), the default settings
+    ' read on load (OdczytajBiezaceUstawienia_Oczkowator: a row count, then space-separated rows) and
+    ' the preview file.
+    Private Const msgProgramName As String = "Oczkowator2"
+    Private ReadOnly PROGRAM_NAME As String = My.Application.Info.AssemblyName
+    Private Const FileUstawieniaOczkujacy As String = "Ustawienia_Oczkowator.txt"
     Private Const FileReady As String = "\tmpPDF.pdf"
     Private Const extPDF As String = ".pdf"
     Private Const BackSlash As String = "\"
-    ' First token of the settings file: the count of rows after it, as OdczytajBiezaceUstawienia_Oczkowator reads it.
-    Private Const PROGRAM_NAME As String = "9"
 
     Public Sub New()
         InitializeComponent()

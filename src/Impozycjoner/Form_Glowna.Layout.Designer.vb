@@ -2598,7 +2598,11 @@ Partial Class Form_Glowna
         Me.Button_UsunNieaktywne.Text = "Button_UsunNieaktywne"
         Me.btn_WlasnyRozmiarUzytka.Name = "btn_WlasnyRozmiarUzytka"
         Me.btn_WlasnyRozmiarUzytka.Text = "btn_WlasnyRozmiarUzytka"
-        Me.DGW_Arkusze.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column1, Me.Column2, Me.Column3, Me.Column4, Me.Column5, Me.Column6, Me.Column7})
+        Me.DGW_Arkusze.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column1})
+        Me.DGW_Arkusze.AllowUserToAddRows = False
+        Me.DGW_Arkusze.RowCount = 1
+        Me.DGW_Arkusze.MinimumSize = New System.Drawing.Size(120, 48)
+        Me.DGW_Arkusze.BindingContext = New System.Windows.Forms.BindingContext()
         Me.DGW_Arkusze.Name = "DGW_Arkusze"
         Me.DGW_Arkusze.Dock = System.Windows.Forms.DockStyle.Fill
         Me.NUD_UzytkiKolumny.Name = "NUD_UzytkiKolumny"

@@ -11,3 +11,10 @@ mkdir -p "$base"
 for f in 119218.pdf 119246.pdf 181782 181910 182038; do
     [ -e "$base${f%.pdf}" ] || cp "$here/$f" "$base${f%.pdf}"
 done
+# The paper, plate and folding-default lists the load handler reads from the same folder (BasePath & "\Rozmiary_...")
+# and that no part of the program writes: the program's default data files from src/Dane.
+for f in "$here"/../../src/Dane/*; do
+    [ -e "$base/$(basename "$f")" ] || cp "$f" "$base/"
+done
+# Folders the load handler lists and no part of the program creates (template and strip libraries).
+mkdir -p "$base/bibliot_make" "$base/bibliot_cyfra" "${base}185500"
