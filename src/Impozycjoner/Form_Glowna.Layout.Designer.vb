@@ -2598,11 +2598,14 @@ Partial Class Form_Glowna
         Me.Button_UsunNieaktywne.Text = "Button_UsunNieaktywne"
         Me.btn_WlasnyRozmiarUzytka.Name = "btn_WlasnyRozmiarUzytka"
         Me.btn_WlasnyRozmiarUzytka.Text = "btn_WlasnyRozmiarUzytka"
+        'Under Mono a grid whose current cell is set before its handle exists clears it again when the handle is
+        'created; the handle comes first here so that the sheet grid keeps its first cell current.
+        Me.DGW_Arkusze.BindingContext = New System.Windows.Forms.BindingContext()
+        Me.DGW_Arkusze.CreateControl()
         Me.DGW_Arkusze.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column1})
         Me.DGW_Arkusze.AllowUserToAddRows = False
         Me.DGW_Arkusze.RowCount = 1
         Me.DGW_Arkusze.MinimumSize = New System.Drawing.Size(120, 48)
-        Me.DGW_Arkusze.BindingContext = New System.Windows.Forms.BindingContext()
         Me.DGW_Arkusze.Name = "DGW_Arkusze"
         Me.DGW_Arkusze.Dock = System.Windows.Forms.DockStyle.Fill
         Me.NUD_UzytkiKolumny.Name = "NUD_UzytkiKolumny"
