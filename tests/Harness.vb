@@ -4,7 +4,6 @@ Imports System.Collections.Concurrent
 Imports System.Diagnostics
 Imports System.Linq
 Imports System.Reflection
-Imports System.Security.Cryptography
 Imports System.Threading
 Imports PdfSharp.Pdf
 Imports PdfSharp.Pdf.IO
@@ -13,11 +12,11 @@ Imports PdfSharp.Pdf.IO
 
 Public Module Harness
     Private ReadOnly Work As New BlockingCollection(Of Action)
-    Private UiThread As Thread
+    Private UiThread As Thread, Hung As Boolean
     Private Answerer As Windows.Forms.Timer
     Private ReadOnly Answers As New Queue(Of Func(Of Form, Boolean))
     Private LastAnswered, Candidate As Form
-    Private AnsweredAt As Date, Streak As Integer
+    Private AnsweredAt As Date, Streak As Integer, Pending As Boolean
     ''' <summary>Texts of the dialogs closed without a queued answer, for failure messages.</summary>
     Public ReadOnly Seen As New List(Of String)
     ''' <summary>Exceptions the program's event handlers raised (WinForms reports them instead of throwing).</summary>
@@ -34,6 +33,7 @@ Public Module Harness
                 UiThread.Start()
             End If
         End SyncLock
+        If Hung Then Throw New TimeoutException("an earlier test left the UI thread hanging")
         Dim err As Exception = Nothing, done As New ManualResetEventSlim()
         Work.Add(Sub()
                      Try
@@ -46,7 +46,10 @@ Public Module Harness
                          done.Set()
                      End Try
                  End Sub)
-        If Not done.Wait(TimeSpan.FromMinutes(4)) Then Throw New TimeoutException("UI thread hangs; dialogs: " & Dialogs())
+        If Not done.Wait(TimeSpan.FromMinutes(2)) Then
+            Hung = True
+            Throw New TimeoutException("UI thread hangs; " & Dialogs() & "; open: " & String.Join(", ", Application.OpenForms.Cast(Of Form).Select(Function(f) f.Name)))
+        End If
         If err IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(err).Throw()
     End Sub
 
@@ -81,23 +84,26 @@ Public Module Harness
     ''' two seconds is recorded and closed by its first button.</summary>
     Private Sub Answer(sender As Object, e As EventArgs)
         Dim top As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
-        If top Is Nothing OrElse (top Is LastAnswered AndAlso Date.Now < AnsweredAt.AddSeconds(1)) Then Return
+        If Pending OrElse top Is Nothing OrElse (top Is LastAnswered AndAlso Date.Now < AnsweredAt.AddSeconds(1)) Then Return
         Streak = If(top Is Candidate, Streak + 1, 0) : Candidate = top
-        Answerer.Stop()
-        Try
-            If Answers.Count > 0 AndAlso Answers.Peek()(top) Then
-                Answers.Dequeue()
-            ElseIf Streak >= 13 Then
-                Dim label = top.Controls.Find("LabelX_komunikat", True)
-                Seen.Add(top.GetType().Name & ": " & If(label.Length > 0, label(0).Text, top.Text))
-                If Not Press(top, "ButtonX1") Then top.DialogResult = DialogResult.Cancel
-            Else
-                Return
-            End If
-            LastAnswered = top : AnsweredAt = Date.Now : Streak = 0
-        Finally
-            Answerer.Start()
-        End Try
+        If Answers.Count = 0 AndAlso Streak < 13 Then Return
+        ' The answer runs after this tick (Mono holds a timer's ticks while one runs), so a dialog it opens is answered too.
+        Pending = True
+        top.BeginInvoke(New Action(Sub()
+                                       Pending = False
+                                       LastAnswered = top : AnsweredAt = Date.Now
+                                       Dim handler = If(Answers.Count > 0, Answers.Peek(), Nothing)
+                                       If handler IsNot Nothing AndAlso handler(top) Then
+                                           If Answers.Count > 0 AndAlso Answers.Peek() Is handler Then Answers.Dequeue()
+                                       ElseIf Streak >= 13 Then
+                                           Streak = 0
+                                           Dim label = top.Controls.Find("LabelX_komunikat", True)
+                                           Seen.Add(top.GetType().Name & ": " & If(label.Length > 0, label(0).Text, If(top.GetType().GetField("msgbox_text", Bound)?.GetValue(top), top.Text)))
+                                           If Not Press(top, "ButtonX1") Then top.DialogResult = DialogResult.Cancel
+                                       Else
+                                           LastAnswered = Nothing
+                                       End If
+                                   End Sub))
     End Sub
 
     Public Function Dialogs() As String
@@ -118,10 +124,15 @@ Public Module Harness
     ''' <summary>An answer for a file dialog (open or save): types path and presses its OK button.</summary>
     Public Function AnswerFile(path As String) As Func(Of Form, Boolean)
         Return Function(d)
-                   Dim owner = d.GetType().GetField("owner", Bound)?.GetValue(d)
-                   If Not TypeOf owner Is FileDialog Then Return False
-                   GetType(FileDialog).GetField("fileNameComboBox", Bound).GetValue(owner).Text = path
-                   CType(GetType(FileDialog).GetField("openSaveButton", Bound).GetValue(owner), Button).PerformClick()
+                   Dim owner = TryCast(d.GetType().GetField("owner", Bound)?.GetValue(d), FileDialog)
+                   If owner Is Nothing Then Return False
+                   Dim name = GetType(FileDialog).GetField("fileNameComboBox", Bound).GetValue(owner)
+                   Dim ok = CType(GetType(FileDialog).GetField("openSaveButton", Bound).GetValue(owner), Button)
+                   ' Into the file's folder first (the dialog may start in a folder that is gone), then the file.
+                   name.Text = System.IO.Path.GetDirectoryName(path)
+                   ok.PerformClick()
+                   name.Text = path
+                   ok.PerformClick()
                    Return True
                End Function
     End Function

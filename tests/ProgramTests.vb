@@ -71,22 +71,19 @@ Public Class ProgramTests
     <Fact>
     Public Sub CropMarksDialog_CancelReadsBackTheSavedSettings()
         Run(Sub()
-                MainWindow()
+                Dim g = MainWindow()
                 Dim crop = DefaultForm("Znaczniki_Crop")
-                crop.Show()
-                C(crop, "nud_CropTrimBox").Value = 7
-                C(crop, "sb_CROP").Value = True
-                Assert.True(Press(crop, "btn_OK"))
-                crop = DefaultForm("Znaczniki_Crop")
-                crop.Show()
-                Try
-                    C(crop, "nud_CropTrimBox").Value = 2
-                    C(crop, "sb_CROP").Value = False
-                    Assert.True(Press(crop, "btn_Anuluj"))
-                    Assert.True(C(crop, "nud_CropTrimBox").Value = 7D AndAlso C(crop, "sb_CROP").Value, C(crop, "nud_CropTrimBox").Value & " " & Dialogs())
-                Finally
-                    crop.Close()
-                End Try
+                ' OK saves the dialog's settings; a later Cancel reads the saved ones back (the dialog is modal, as opened by the program).
+                For Each edit In {(7D, True, "btn_OK"), (2D, False, "btn_Anuluj")}
+                    Expect(Function(f)
+                               If f IsNot crop Then Return False
+                               C(f, "nud_CropTrimBox").Value = edit.Item1
+                               C(f, "sb_CROP").Value = edit.Item2
+                               Return Press(f, edit.Item3)
+                           End Function)
+                    crop.ShowDialog(g)
+                Next
+                Assert.True(C(crop, "nud_CropTrimBox").Value = 7D AndAlso C(crop, "sb_CROP").Value, C(crop, "nud_CropTrimBox").Value & " " & Dialogs())
             End Sub)
     End Sub
 End Class

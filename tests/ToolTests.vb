@@ -285,8 +285,9 @@ Public Class ToolTests
                 ' One framed file per page, named after the chosen name and the page number.
                 Dim out = Job(d, Sub() Press(t, "ButtonX_Wykonaj"))
                 Assert.Equal(2, out.Count)
-                For i = 0 To 1
-                    Assert.True(Sizes(out(i)).Single().Split("x"c).All(Function(n) CInt(n) > 100 + 20 * i), Sizes(out(i))(0))
+                For Each page In {(out(0), 100), (out(1), 120)}
+                    Dim sheet = Sizes(page.Item1).Single(), least = page.Item2
+                    Assert.True(sheet.Split("x"c).All(Function(n) CInt(n) > least), sheet)
                 Next
             End Sub)
     End Sub

@@ -109,7 +109,7 @@ Partial Module SettingsFileWriter
         End If
         ' In files from WriteSettings this is the version header line. n must be at least 6 for
         ' the tablica indices read below.
-        Dim n As Integer = sr.ReadLine().Split()(0)
+        Dim n As Integer = Split(sr.ReadLine(), Resources2.StringTable.LookupText(10574))(0)
         Dim tablica(n) As String
 
         For counter = 1 To n Step 1
@@ -120,23 +120,23 @@ Partial Module SettingsFileWriter
         Dim temp() As String
 
         'WYCINKA
-        temp = tablica(1).Split()
+        temp = Split(tablica(1), Resources2.StringTable.LookupText(10574))
         ' CDec follows the current culture, matching the culture-dependent Value text written by
         ' WriteSettings.
         My.Forms.Znaczniki_Wycinka.NUD_WycinkaPionowa.Value = CDec(temp(0))
         My.Forms.Znaczniki_Wycinka.sb_ZaznaczSrodekWycinkiPionowej.Value = CBool(temp(1))
         My.Forms.Znaczniki_Wycinka.sb_DodajPasekKalibracyjny.Value = CBool(temp(2))
 
-        temp = tablica(2).Split()
+        temp = Split(tablica(2), Resources2.StringTable.LookupText(10574))
         My.Forms.Znaczniki_Wycinka.nud_WycinkaPozioma.Value = CDec(temp(0))
         My.Forms.Znaczniki_Wycinka.sb_ZaznaczSrodekWycinkiPoziomej.Value = CBool(temp(1))
 
-        temp = tablica(3).Split()
+        temp = Split(tablica(3), Resources2.StringTable.LookupText(10574))
         My.Forms.Znaczniki_Wycinka.nud_WycinkaZnacznikiGrubosc.Value = Decimal.Parse(temp(0).Replace(Resources2.StringTable.LookupText(16998), Resources2.StringTable.LookupText(17332)), System.Globalization.CultureInfo.InvariantCulture)
         My.Forms.Znaczniki_Wycinka.sb_ZnacznikPoleZadruku.Value = CBool(temp(1))
         My.Forms.Znaczniki_Wycinka.nud_WycinkaZnacznikiDlugosc.Value = CDec(temp(2))
 
-        temp = tablica(4).Split()
+        temp = Split(tablica(4), Resources2.StringTable.LookupText(10574))
         My.Forms.Znaczniki_Wycinka.zwSpot = CBool(temp(0))
         My.Forms.Znaczniki_Wycinka.zwC = CInt(temp(1))
         My.Forms.Znaczniki_Wycinka.zwK = CInt(temp(2))
@@ -147,7 +147,7 @@ Partial Module SettingsFileWriter
         My.Forms.Znaczniki_Wycinka.zwSpotTinta = CByte(temp(6))
 
         'Kontrola - jak źle dobrany rozmiar pasków do wycinki i wypusku
-        Dim wymiaryKalibracji As Single = CSng(tablica(5).Split()(0))
+        Dim wymiaryKalibracji As Single = CSng(Split(tablica(5), Resources2.StringTable.LookupText(10574))(0))
         If My.Forms.Znaczniki_Wycinka.sb_DodajPasekKalibracyjny.Value = True Then
             ' The calibration strip is turned off only when the current rounded margin exceeds
             ' both the saved value and the vertical crop width.
@@ -160,7 +160,7 @@ Partial Module SettingsFileWriter
 
         'END WYCINKA
 
-        temp = tablica(6).Split()
+        temp = Split(tablica(6), Resources2.StringTable.LookupText(10574))
         My.Forms.Znaczniki_Wycinka.sb_WYCINKA.Value = CBool(temp(0))
         My.Forms.Form_Glowna.ButtonX_ZnacznikiWycinka.Checked = My.Forms.Znaczniki_Wycinka.sb_WYCINKA.Value
         sr.Close()

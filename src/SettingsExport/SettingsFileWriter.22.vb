@@ -6,6 +6,7 @@ Imports Impozycjoner
 Namespace SettingsExport
     Partial Friend Module SettingsFileWriter
 
+
         '*******************************************************************************************************
         'Zapis ustawień
         '*******************************************************************************************************
@@ -36,12 +37,13 @@ Namespace SettingsExport
 
         Public Sub WriteMarginSettings(ByVal e As StreamWriter)
             e.WriteLine(Resources2.StringTable.LookupText(196066))
-            ' Version line: a lookup text followed by major and minor version.
-            e.WriteLine(Resources2.StringTable.LookupText(47118) & My.Application.Info.Version.Major & Resources2.StringTable.LookupText(10574) & My.Application.Info.Version.Minor) 'Informacja o wersji programu..
-            ' Fields have no names; each is known only by its position between separators.
+            ' Version line: a lookup text followed by major and minor version, e.g. version 3.7
+            ' gives the text then "3 7".
+            e.WriteLine(Resources2.StringTable.LookupText(47118) & My.Application.Info.Version.Major & " " & My.Application.Info.Version.Minor) 'Informacja o wersji programu..
+            ' Fields have no names; each is known only by its position between ' ' separators.
             ' Decimals use the invariant culture so the file reads the same under any regional
             ' setting, e.g. 0.25 rather than 0,25. Booleans are written as True or False.
-            e.WriteLine(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value.ToString(CultureInfo.InvariantCulture) & Resources2.StringTable.LookupText(10574) & Znaczniki_Marginesy.sb_DodajAple.Value & Resources2.StringTable.LookupText(10574) & Znaczniki_Marginesy.kaSpot & Resources2.StringTable.LookupText(10574) & Znaczniki_Marginesy.kaC & Resources2.StringTable.LookupText(10574) & Znaczniki_Marginesy.kaK & Resources2.StringTable.LookupText(10574) & Znaczniki_Marginesy.kaM & Resources2.StringTable.LookupText(10574) & Znaczniki_Marginesy.kaY & Resources2.StringTable.LookupText(10574) & Znaczniki_Marginesy.sb_Spad_Zewnetrzne.Value & Resources2.StringTable.LookupText(10574) & Znaczniki_Marginesy.kaSpotName.Replace(Resources2.StringTable.LookupText(10574), Resources2.StringTable.LookupText(17196)) & Resources2.StringTable.LookupText(10574) & Znaczniki_Marginesy.kaSpotTinta & Resources2.StringTable.LookupText(10574) & Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked)
+            e.WriteLine(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value.ToString(CultureInfo.InvariantCulture) & " " & Znaczniki_Marginesy.sb_DodajAple.Value & " " & Znaczniki_Marginesy.kaSpot & " " & Znaczniki_Marginesy.kaC & " " & Znaczniki_Marginesy.kaK & " " & Znaczniki_Marginesy.kaM & " " & Znaczniki_Marginesy.kaY & " " & Znaczniki_Marginesy.sb_Spad_Zewnetrzne.Value & " " & Znaczniki_Marginesy.kaSpotName.Replace(";", ".") & " " & Znaczniki_Marginesy.kaSpotTinta & " " & Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked)
         End Sub
 
         '*******************************************************************************************************
@@ -64,10 +66,10 @@ Namespace SettingsExport
 
         Public Sub WriteNettoSettings(ByVal e As StreamWriter)
             e.WriteLine("# Jeżeli chcesz modyfikować swoje ustawienia domyślne Impozycjoner odczytuje je zawsze jako pierwsze! Powodzenia !")
-            e.WriteLine(Resources2.StringTable.LookupText(47118) & My.Application.Info.Version.Major & Resources2.StringTable.LookupText(10574) & My.Application.Info.Version.Minor) 'Informacja o wersji programu.
-            ' Spaces in the spot name become '_', as the reader expects, keeping the twelve fields of
-            ' this line in place.
-            e.WriteLine(Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value.ToString(CultureInfo.InvariantCulture) & Resources2.StringTable.LookupText(10574) & Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value.ToString(CultureInfo.InvariantCulture) & Resources2.StringTable.LookupText(10574) & Znaczniki_Netto.znSpot & Resources2.StringTable.LookupText(10574) & Znaczniki_Netto.znC & Resources2.StringTable.LookupText(10574) & Znaczniki_Netto.znK & Resources2.StringTable.LookupText(10574) & Znaczniki_Netto.znM & Resources2.StringTable.LookupText(10574) & Znaczniki_Netto.znY & Resources2.StringTable.LookupText(10574) & Znaczniki_Netto.znSpotName.Replace(" ", "_") & Resources2.StringTable.LookupText(10574) & Znaczniki_Netto.znSpotTinta & Resources2.StringTable.LookupText(10574) & Znaczniki_Netto.sb_ZaznaczSrodekNetto.Value & Resources2.StringTable.LookupText(10574) & Form_Glowna.ButtonX_ZnacznikiNetto.Checked & Resources2.StringTable.LookupText(10574) & Znaczniki_Netto.sb_ZaznaczNaroznikiN.Value)
+            e.WriteLine(Resources2.StringTable.LookupText(47118) & My.Application.Info.Version.Major & " " & My.Application.Info.Version.Minor) 'Informacja o wersji programu.
+            ' Spaces in the spot name become '_', which the reader turns back, keeping the twelve
+            ' fields of this line in place.
+            e.WriteLine(Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value.ToString(CultureInfo.InvariantCulture) & " " & Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value.ToString(CultureInfo.InvariantCulture) & " " & Znaczniki_Netto.znSpot & " " & Znaczniki_Netto.znC & " " & Znaczniki_Netto.znK & " " & Znaczniki_Netto.znM & " " & Znaczniki_Netto.znY & " " & Znaczniki_Netto.znSpotName.Replace(" ", "_") & " " & Znaczniki_Netto.znSpotTinta & " " & Znaczniki_Netto.sb_ZaznaczSrodekNetto.Value & " " & Form_Glowna.ButtonX_ZnacznikiNetto.Checked & " " & Znaczniki_Netto.sb_ZaznaczNaroznikiN.Value)
         End Sub
 
         '*******************************************************************************************************
@@ -90,10 +92,10 @@ Namespace SettingsExport
 
         Public Sub WriteBruttoSettings(ByVal e As StreamWriter)
             e.WriteLine("# Jeżeli chcesz modyfikować swoje ustawienia domyślne Impozycjoner odczytuje je zawsze jako pierwsze! Powodzenia !")
-            e.WriteLine(Resources2.StringTable.LookupText(47118) & My.Application.Info.Version.Major & Resources2.StringTable.LookupText(10574) & My.Application.Info.Version.Minor) 'Informacja o wersji programu.
-            ' Spaces in the spot name become '_', as the reader expects, keeping the eleven fields of
-            ' this line in place.
-            e.WriteLine(Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value.ToString(CultureInfo.InvariantCulture) & Resources2.StringTable.LookupText(10574) & Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value.ToString(CultureInfo.InvariantCulture) & Resources2.StringTable.LookupText(10574) & Znaczniki_Brutto.zbSpot & Resources2.StringTable.LookupText(10574) & Znaczniki_Brutto.zbC & Resources2.StringTable.LookupText(10574) & Znaczniki_Brutto.zbK & Resources2.StringTable.LookupText(10574) & Znaczniki_Brutto.zbM & Resources2.StringTable.LookupText(10574) & Znaczniki_Brutto.zbY & Resources2.StringTable.LookupText(10574) & Znaczniki_Brutto.zbSpotName.Replace(" ", "_") & Resources2.StringTable.LookupText(10574) & Znaczniki_Brutto.zbSpotTinta & Resources2.StringTable.LookupText(10574) & Form_Glowna.ButtonX_ZnacznikiBrutto.Checked & Resources2.StringTable.LookupText(10574) & Znaczniki_Brutto.sb_ZaznaczNaroznikiB.Value)
+            e.WriteLine(Resources2.StringTable.LookupText(47118) & My.Application.Info.Version.Major & " " & My.Application.Info.Version.Minor) 'Informacja o wersji programu.
+            ' Spaces in the spot name become '_', which the reader turns back, keeping the eleven
+            ' fields of this line in place.
+            e.WriteLine(Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value.ToString(CultureInfo.InvariantCulture) & " " & Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value.ToString(CultureInfo.InvariantCulture) & " " & Znaczniki_Brutto.zbSpot & " " & Znaczniki_Brutto.zbC & " " & Znaczniki_Brutto.zbK & " " & Znaczniki_Brutto.zbM & " " & Znaczniki_Brutto.zbY & " " & Znaczniki_Brutto.zbSpotName.Replace(" ", "_") & " " & Znaczniki_Brutto.zbSpotTinta & " " & Form_Glowna.ButtonX_ZnacznikiBrutto.Checked & " " & Znaczniki_Brutto.sb_ZaznaczNaroznikiB.Value)
         End Sub
 
         '*******************************************************************************************************
@@ -116,15 +118,14 @@ Namespace SettingsExport
 
         Public Sub WritePaserySettings(ByVal e As StreamWriter)
 
-            ' Header, count line and fields as LoadParserLabels reads them.
             e.WriteLine("# Jeżeli chcesz modyfikować swoje ustawienia domyślne Impozycjoner odczytuje je zawsze jako pierwsze! Powodzenia !")
-            e.WriteLine(Resources2.StringTable.LookupText(185640) & My.Application.Info.Version.Major & Resources2.StringTable.LookupText(10574) & My.Application.Info.Version.Minor) 'Informacja o wersji programu.
+            e.WriteLine(Resources2.StringTable.LookupText(185640) & My.Application.Info.Version.Major & " " & My.Application.Info.Version.Minor) 'Informacja o wersji programu.
             ' Registration marks take two data lines: this one with the mark shape and placement,
             ' led by the module-level RegistrationMarkStyle value, and the next one with the colours.
-            e.WriteLine(RegistrationMarkStyle & Resources2.StringTable.LookupText(10574) & Znaczniki_Pasery.nud_PaserySrednica.Value & Resources2.StringTable.LookupText(10574) & Znaczniki_Pasery.nud_PaseryGrubosc.Value.ToString(CultureInfo.InvariantCulture) & Resources2.StringTable.LookupText(10574) & Znaczniki_Pasery.nud_PaseryLongBok.Value & Resources2.StringTable.LookupText(10574) & Znaczniki_Pasery.nud_PaseryShortBok.Value & Resources2.StringTable.LookupText(10574) & Znaczniki_Pasery.sb_PaseryPRZYRogach.Value & Resources2.StringTable.LookupText(10574) & Znaczniki_Pasery.sb_OdlegloscPaserowWlasna.Value & Resources2.StringTable.LookupText(10574) & Znaczniki_Pasery.nud_OdlegloscPaserowWlasna.Value & Resources2.StringTable.LookupText(10574) & Form_Glowna.ButtonX_ZnacznikiPasery.Checked & Resources2.StringTable.LookupText(10574) & Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value)
+            e.WriteLine(RegistrationMarkStyle & " " & Znaczniki_Pasery.nud_PaserySrednica.Value & " " & Znaczniki_Pasery.nud_PaseryGrubosc.Value.ToString(CultureInfo.InvariantCulture) & " " & Znaczniki_Pasery.nud_PaseryLongBok.Value & " " & Znaczniki_Pasery.nud_PaseryShortBok.Value & " " & Znaczniki_Pasery.sb_PaseryPRZYRogach.Value & " " & Znaczniki_Pasery.sb_OdlegloscPaserowWlasna.Value & " " & Znaczniki_Pasery.nud_OdlegloscPaserowWlasna.Value & " " & Form_Glowna.ButtonX_ZnacznikiPasery.Checked & " " & Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value)
             ' The colour line uses the same order as the other blocks: spot, C, K, M, Y, spot
             ' name, spot tint.
-            e.WriteLine(Znaczniki_Pasery.zpSpot & Resources2.StringTable.LookupText(10574) & Znaczniki_Pasery.zpC & Resources2.StringTable.LookupText(10574) & Znaczniki_Pasery.zpK & Resources2.StringTable.LookupText(10574) & Znaczniki_Pasery.zpM & Resources2.StringTable.LookupText(10574) & Znaczniki_Pasery.zpY & Resources2.StringTable.LookupText(10574) & Znaczniki_Pasery.zpSpotName.Replace(" ", "_") & Resources2.StringTable.LookupText(10574) & Znaczniki_Pasery.zpSpotTinta)
+            e.WriteLine(Znaczniki_Pasery.zpSpot & " " & Znaczniki_Pasery.zpC & " " & Znaczniki_Pasery.zpK & " " & Znaczniki_Pasery.zpM & " " & Znaczniki_Pasery.zpY & " " & Znaczniki_Pasery.zpSpotName.Replace(" ", "_") & " " & Znaczniki_Pasery.zpSpotTinta)
         End Sub
 
         ' The job-file load, the save-all button and the mark reset save the registration marks

@@ -34,28 +34,28 @@ Partial Module SettingsFileWriter
             End If
         End If
 
-        ' Only the first whitespace-separated token counts. It is converted to Integer implicitly,
+        ' Only the first separator-delimited token counts. It is converted to Integer implicitly,
         ' so a non-numeric token throws here.
-        Dim lineCount As Integer = reader.ReadLine().Split()(0)
+        Dim lineCount As Integer = Split(reader.ReadLine(), Resources2.StringTable.LookupText(10574))(0)
 
         Dim lines(lineCount) As String
         For index = 1 To lineCount
             lines(index) = reader.ReadLine
         Next
 
-        Dim externalParts() As String = lines(1).Split()
+        Dim externalParts() As String = Split(lines(1), Resources2.StringTable.LookupText(10574))
         My.Forms.Znaczniki_Paski.sb_PaskiZewnetrzne.Value = externalParts(0)
-        Dim positionParts() As String = lines(2).Split()
+        Dim positionParts() As String = Split(lines(2), Resources2.StringTable.LookupText(10574))
         My.Forms.Znaczniki_Paski.SB_PasekNaGorze.Value = positionParts(0)
         My.Forms.Znaczniki_Paski.SB_PaseknaWycince.Value = positionParts(1)
         My.Forms.Znaczniki_Paski.SB_PasekNaDole.Value = positionParts(2)
-        Dim sizeParts() As String = lines(3).Split()
+        Dim sizeParts() As String = Split(lines(3), Resources2.StringTable.LookupText(10574))
         ' One looked-up text is swapped for another before parsing with the invariant culture. The
         ' stored number then reads the same whatever the machine's regional settings are.
         My.Forms.Znaczniki_Paski.nud_Paski_SzerokoscKostki.Value = Decimal.Parse(sizeParts(0).Replace(Resources2.StringTable.LookupText(16998), Resources2.StringTable.LookupText(17332)), System.Globalization.CultureInfo.InvariantCulture)
         My.Forms.Znaczniki_Paski.nud_Paski_WysokoscKostki.Value = Decimal.Parse(sizeParts(1).Replace(Resources2.StringTable.LookupText(16998), Resources2.StringTable.LookupText(17332)), System.Globalization.CultureInfo.InvariantCulture)
         My.Forms.Znaczniki_Paski.nud_IloscStref.Value = sizeParts(2)
-        Dim trimParts() As String = lines(4).Split()
+        Dim trimParts() As String = Split(lines(4), Resources2.StringTable.LookupText(10574))
         ' An index past the end of the list falls back to 0. For example, with 3 items a stored 3
         ' gives 3 < 4 and selects 0, while a stored 2 selects 2.
         If My.Forms.Znaczniki_Paski.ListBox1.Items.Count < CInt(trimParts(0)) + 1 Then
@@ -67,9 +67,9 @@ Partial Module SettingsFileWriter
         My.Forms.Znaczniki_Paski.nud_OdcieciePaska.Value = Decimal.Parse(trimParts(2).Replace(Resources2.StringTable.LookupText(16998), Resources2.StringTable.LookupText(17332)), System.Globalization.CultureInfo.InvariantCulture)
         My.Forms.Znaczniki_Paski.SB_Wycentrowany.Value = trimParts(3)
 
-        Dim offsetParts() As String = lines(5).Split()
+        Dim offsetParts() As String = Split(lines(5), Resources2.StringTable.LookupText(10574))
         My.Forms.Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value = Decimal.Parse(offsetParts(0).Replace(Resources2.StringTable.LookupText(16998), Resources2.StringTable.LookupText(17332)), System.Globalization.CultureInfo.InvariantCulture)
-        Dim checkParts() As String = lines(6).Split()
+        Dim checkParts() As String = Split(lines(6), Resources2.StringTable.LookupText(10574))
         ' The string tokens are converted to Boolean implicitly, so each must be a form that
         ' conversion accepts.
         My.Forms.Znaczniki_Paski.K1.Checked = checkParts(0)
@@ -85,7 +85,7 @@ Partial Module SettingsFileWriter
         My.Forms.Znaczniki_Paski.K11.Checked = checkParts(10)
         My.Forms.Znaczniki_Paski.K12.Checked = checkParts(11)
 
-        Dim firstRowParts() As String = lines(7).Split()
+        Dim firstRowParts() As String = Split(lines(7), Resources2.StringTable.LookupText(10574))
         ' These module arrays are filled at indexes 1 to 12 and index 0 is never touched. They
         ' must be allocated with an upper bound of at least 12 before this call. Each row needs at
         ' least 12 tokens.
@@ -101,7 +101,7 @@ Partial Module SettingsFileWriter
         FirstIntRow(10) = firstRowParts(9)
         FirstIntRow(11) = firstRowParts(10)
         FirstIntRow(12) = firstRowParts(11)
-        Dim secondRowParts() As String = lines(8).Split()
+        Dim secondRowParts() As String = Split(lines(8), Resources2.StringTable.LookupText(10574))
         SecondIntRow(1) = secondRowParts(0)
         SecondIntRow(2) = secondRowParts(1)
         SecondIntRow(3) = secondRowParts(2)
@@ -114,7 +114,7 @@ Partial Module SettingsFileWriter
         SecondIntRow(10) = secondRowParts(9)
         SecondIntRow(11) = secondRowParts(10)
         SecondIntRow(12) = secondRowParts(11)
-        Dim thirdRowParts() As String = lines(9).Split()
+        Dim thirdRowParts() As String = Split(lines(9), Resources2.StringTable.LookupText(10574))
         GroupCIndices(1) = thirdRowParts(0)
         GroupCIndices(2) = thirdRowParts(1)
         GroupCIndices(3) = thirdRowParts(2)
@@ -127,7 +127,7 @@ Partial Module SettingsFileWriter
         GroupCIndices(10) = thirdRowParts(9)
         GroupCIndices(11) = thirdRowParts(10)
         GroupCIndices(12) = thirdRowParts(11)
-        Dim fourthRowParts() As String = lines(10).Split()
+        Dim fourthRowParts() As String = Split(lines(10), Resources2.StringTable.LookupText(10574))
         FourthIntRow(1) = fourthRowParts(0)
         FourthIntRow(2) = fourthRowParts(1)
         FourthIntRow(3) = fourthRowParts(2)
@@ -140,7 +140,7 @@ Partial Module SettingsFileWriter
         FourthIntRow(10) = fourthRowParts(9)
         FourthIntRow(11) = fourthRowParts(10)
         FourthIntRow(12) = fourthRowParts(11)
-        Dim flagParts() As String = lines(11).Split()
+        Dim flagParts() As String = Split(lines(11), Resources2.StringTable.LookupText(10574))
         CheckFlags(1) = flagParts(0)
         CheckFlags(2) = flagParts(1)
         CheckFlags(3) = flagParts(2)
@@ -153,7 +153,7 @@ Partial Module SettingsFileWriter
         CheckFlags(10) = flagParts(9)
         CheckFlags(11) = flagParts(10)
         CheckFlags(12) = flagParts(11)
-        Dim textParts() As String = lines(12).Split()
+        Dim textParts() As String = Split(lines(12), Resources2.StringTable.LookupText(10574))
         ' Each text has one looked-up sequence replaced by another. Without this, the token would
         ' not map back to the stored text.
         TextValues(1) = textParts(0).Replace(Resources2.StringTable.LookupText(17196), Resources2.StringTable.LookupText(10574))
@@ -207,7 +207,7 @@ Partial Module SettingsFileWriter
         If TextValues(12) = Resources2.StringTable.LookupText(17250) Then
             TextValues(12) = Resources2.StringTable.LookupText(16958)
         End If
-        Dim byteParts() As String = lines(13).Split()
+        Dim byteParts() As String = Split(lines(13), Resources2.StringTable.LookupText(10574))
         ' Each token is converted to Byte, so any value outside 0 to 255 throws an
         ' OverflowException.
         ByteValues(1) = byteParts(0)
@@ -225,7 +225,7 @@ Partial Module SettingsFileWriter
 
         ' This line is split now but applied only after the refresh below, once the reader is
         ' closed.
-        Dim visibilityParts() As String = lines(14).Split()
+        Dim visibilityParts() As String = Split(lines(14), Resources2.StringTable.LookupText(10574))
 
         reader.Close()
 

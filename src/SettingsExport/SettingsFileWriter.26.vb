@@ -196,7 +196,7 @@ Partial Module SettingsFileWriter
         ' If the signature marker is never found, the file is deleted and rebuilt by
         ' EnsureSecondarySettingsFiles(False). The rebuilt file is then reopened and its first
         ' line is skipped as the marker without being checked.
-        Do While o1 <> My.Resources.dane_dla_sygnatur
+        Do While o1 <> Resources2.StringTable.LookupText(191462)
             o1 = i.ReadLine()
             If i.EndOfStream = True Then
                 delete = True
@@ -215,12 +215,12 @@ Partial Module SettingsFileWriter
                 Exit Sub
             End If
         End If
-        Dim tabsize As Integer = i.ReadLine.Split()(0)
+        Dim tabsize As Integer = Split(i.ReadLine, Resources2.StringTable.LookupText(10574))(0)
         Dim tab(tabsize) As String
         For o2 = 1 To tabsize
             tab(o2) = i.ReadLine
         Next
-        Dim td As String() = tab(1).Split()
+        Dim td As String() = Split(tab(1), Resources2.StringTable.LookupText(10574))
         MyServices.Forms.Znaczniki_Sygnatura.SignatureValue.Value = Decimal.Parse(td(0).Replace(",", "."),
                                          System.Globalization.CultureInfo.InvariantCulture)
         MyServices.Forms.Znaczniki_Sygnatura.zSG_Spot = td(1)

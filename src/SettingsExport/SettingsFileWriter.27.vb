@@ -35,7 +35,7 @@ Partial Module SettingsFileWriter
                 Exit Sub 'Jezeli w pliku jest sama flaga
             End If
         End If
-        Dim linia_dane() As String = sr.ReadLine.Split() 'Pobiera liczbe znacznikow
+        Dim linia_dane() As String = Split(sr.ReadLine, Resources2.StringTable.LookupText(10574)) 'Pobiera liczbe znacznikow
         Dim ilość_znaczników As Integer = CInt(linia_dane(0))
         ' Index 0 stays unused. A count of 0 leaves no dane(1), so the split below throws. Missing
         ' lines come back as Nothing.
@@ -44,7 +44,7 @@ Partial Module SettingsFileWriter
             dane(i) = sr.ReadLine()
         Next
         'Odczytywanie
-        Dim dane_crop() As String = dane(1).Split()
+        Dim dane_crop() As String = Split(dane(1), Resources2.StringTable.LookupText(10574))
         ' The invariant culture makes parsing ignore the user's regional settings. A value outside
         ' the control's Minimum..Maximum throws ArgumentOutOfRangeException.
         My.Forms.Znaczniki_Crop.nud_CropTrimBox.Value = Decimal.Parse(dane_crop(0).Replace(Resources2.StringTable.LookupText(16998), Resources2.StringTable.LookupText(17332)), Globalization.CultureInfo.InvariantCulture)
@@ -77,14 +77,14 @@ Partial Module SettingsFileWriter
                 Exit Sub 'Jezeli w pliku jest sama flaga
             End If
         End If
-        Dim linia_dane() As String = sr.ReadLine.Split() 'Pobiera liczbe znacznikow
+        Dim linia_dane() As String = Split(sr.ReadLine, Resources2.StringTable.LookupText(10574)) 'Pobiera liczbe znacznikow
         Dim ilość_znaczników As Integer = CInt(linia_dane(0))
         Dim dane(ilość_znaczników) As String
         For i = 1 To ilość_znaczników 'Odczytuje dane poszczegolnych znacznikow
             dane(i) = sr.ReadLine()
         Next
         'Odczytywanie
-        Dim dane_redukcja() As String = dane(1).Split()
+        Dim dane_redukcja() As String = Split(dane(1), Resources2.StringTable.LookupText(10574))
         My.Forms.Znaczniki_Redukcja.SB_RedukcjaMetodaReczna.Value = CBool(dane_redukcja(0))
         My.Forms.Znaczniki_Redukcja.nud_RedukcjaReczna.Value = Decimal.Parse(dane_redukcja(1).Replace(Resources2.StringTable.LookupText(16998), Resources2.StringTable.LookupText(17332)), Globalization.CultureInfo.InvariantCulture)
         My.Forms.Znaczniki_Redukcja.nud_RedukcjaGrubosc.Value = Decimal.Parse(dane_redukcja(2).Replace(Resources2.StringTable.LookupText(16998), Resources2.StringTable.LookupText(17332)), Globalization.CultureInfo.InvariantCulture)
@@ -125,14 +125,14 @@ Partial Module SettingsFileWriter
                 Exit Sub 'Jezeli w pliku jest sama flaga
             End If
         End If
-        Dim linia_dane() As String = sr.ReadLine.Split() 'Pobiera liczbe znacznikow
+        Dim linia_dane() As String = Split(sr.ReadLine, Resources2.StringTable.LookupText(10574)) 'Pobiera liczbe znacznikow
         Dim ilość_znaczników As Integer = CInt(linia_dane(0))
         Dim dane(ilość_znaczników) As String
         For i = 1 To ilość_znaczników 'Odczytuje dane poszczegolnych znacznikow
             dane(i) = sr.ReadLine()
         Next
         'Odczytywanie
-        Dim dane_zgięciePrzehylnia() As String = dane(1).Split()
+        Dim dane_zgięciePrzehylnia() As String = Split(dane(1), Resources2.StringTable.LookupText(10574))
         My.Forms.Znaczniki_Falcowanie.nud_ZnacznikFalcowanieDlugosc.Value = Decimal.Parse(dane_zgięciePrzehylnia(0).Replace(Resources2.StringTable.LookupText(16998), Resources2.StringTable.LookupText(17332)), Globalization.CultureInfo.InvariantCulture)
         My.Forms.Znaczniki_Falcowanie.nud_ZnacznikFalcowanieGrubosc.Value = Decimal.Parse(dane_zgięciePrzehylnia(1).Replace(Resources2.StringTable.LookupText(16998), Resources2.StringTable.LookupText(17332)), Globalization.CultureInfo.InvariantCulture)
         My.Forms.Znaczniki_Falcowanie.zFK_Spot = CBool(dane_zgięciePrzehylnia(2))

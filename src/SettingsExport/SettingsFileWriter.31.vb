@@ -18,7 +18,7 @@ Partial Module SettingsFileWriter
         Dim s() As String
         Dim j_um As Integer
 
-        s = sr_um.ReadLine().Split()
+        s = Split(sr_um.ReadLine(), Resources2.StringTable.LookupText(10574))
         i_um = s(0)
 
         Try
@@ -48,9 +48,9 @@ Partial Module SettingsFileWriter
 
 
             My.Forms.Znaczniki_UCHIDA.UCHIDA_Nazwa(j_um) = ar_um(1)
-            ' Split() with no arguments splits on whitespace. The string values are converted
+            ' Fields are split on the separator the writer joins them with. The string values are converted
             ' implicitly into the form's typed arrays, so a non-numeric token throws here.
-            Dim ar_ul() As String = ar_um(2).Split()
+            Dim ar_ul() As String = Split(ar_um(2), Resources2.StringTable.LookupText(10574))
             My.Forms.Znaczniki_UCHIDA.UCHIDA_II_OdstepWzdluzne(j_um) = ar_ul(0)
             My.Forms.Znaczniki_UCHIDA.UCHIDA_II_OdstepPoprzeczne(j_um) = ar_ul(1)
             My.Forms.Znaczniki_UCHIDA.UCHIDA_SB_OdstepWzdluzneMinimalny(j_um) = ar_ul(2)
@@ -61,7 +61,7 @@ Partial Module SettingsFileWriter
 
             ' This line and the next must each hold at least 16 tokens, for the one-element and
             ' two-element markers respectively.
-            Dim ar() As String = ar_um(3).Split()
+            Dim ar() As String = Split(ar_um(3), Resources2.StringTable.LookupText(10574))
 
 
             My.Forms.Znaczniki_UCHIDA.UCHIDA_1el_rysuj(j_um) = ar(0)
@@ -84,7 +84,7 @@ Partial Module SettingsFileWriter
             My.Forms.Znaczniki_UCHIDA.UCHIDA_1el_SB_V_value(j_um) = ar(14)
             My.Forms.Znaczniki_UCHIDA.UCHIDA_1el_SB_V2_value(j_um) = ar(15)
 
-            Dim ark() As String = ar_um(4).Split()
+            Dim ark() As String = Split(ar_um(4), Resources2.StringTable.LookupText(10574))
 
             My.Forms.Znaczniki_UCHIDA.UCHIDA_2el_rysuj(j_um) = ark(0)
             My.Forms.Znaczniki_UCHIDA.UCHIDA_2el_centrowany_value(j_um) = ark(1)
@@ -149,7 +149,7 @@ Partial Module SettingsFileWriter
             End If
         End If
 
-        Dim s() As String = sr_um.ReadLine.Split()
+        Dim s() As String = Split(sr_um.ReadLine, Resources2.StringTable.LookupText(10574))
         i_um = s(0)
 
         Dim arr1(i_um) As String
@@ -166,7 +166,7 @@ Partial Module SettingsFileWriter
 
         ' The first stored line holds "set switch", e.g. "2 True" gives active set 2 with the
         ' switch on.
-        Dim so() As String = arr1(1).Split()
+        Dim so() As String = Split(arr1(1), Resources2.StringTable.LookupText(10574))
         ActiveSetNumber = so(0)
 
         My.Forms.Znaczniki_UCHIDA.sb_UCHIDA.Value = so(1)

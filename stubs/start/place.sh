@@ -12,9 +12,14 @@ for f in 119218.pdf 119246.pdf 181782 181910 182038; do
     [ -e "$base${f%.pdf}" ] || cp "$here/$f" "$base${f%.pdf}"
 done
 # The paper, plate and folding-default lists the load handler reads from the same folder (BasePath & "\Rozmiary_...")
-# and that no part of the program writes: the program's default data files from src/Dane.
+# and that no part of the program writes: the program's default data files from src/Dane. A file named only by
+# a number n is a marks-settings file the load handler opens as BasePath + LookupText(n): it goes next to the folder.
 for f in "$here"/../../src/Dane/*; do
-    [ -e "$base/$(basename "$f")" ] || cp "$f" "$base/"
+    n=$(basename "$f")
+    case "$n" in
+        *[!0-9]*) [ -e "$base/$n" ] || cp "$f" "$base/" ;;
+        *) [ -e "$base$n" ] || cp "$f" "$base$n" ;;
+    esac
 done
 # Folders the load handler lists and no part of the program creates (template and strip libraries).
 mkdir -p "$base/bibliot_make" "$base/bibliot_cyfra" "${base}185500"
