@@ -107,7 +107,7 @@ Public Module Harness
     End Sub
 
     Public Function Dialogs() As String
-        Return "dialogs: " & String.Join(" | ", Seen) & "; raised: " & String.Join(" | ", Raised.Select(Function(x) x.GetType().Name & " " & x.Message & " " & x.StackTrace?.Split({vbLf}, StringSplitOptions.None).FirstOrDefault(Function(l) Not l.TrimStart().StartsWith("at System."))))
+        Return "dialogs: " & String.Join(" | ", Seen) & "; raised: " & String.Join(" | ", Raised.Select(Function(x) x.GetType().Name & " " & x.Message & " " & x.StackTrace?.Split({vbLf}, StringSplitOptions.None).FirstOrDefault(Function(l) Not l.TrimStart().StartsWith("at System.") AndAlso Not l.TrimStart().StartsWith("at Microsoft.") AndAlso Not l.TrimStart().StartsWith("at (wrapper"))))
     End Function
 
     ''' <summary>Queues an answer for a coming modal dialog; it returns False to leave a dialog it doesn't handle.</summary>

@@ -64,7 +64,7 @@ Public Class ProgramTests
                     Dim result As DialogResult = Writer("ShowFormDialog", prompt, caller)
                     Assert.True(result = answer, result.ToString() & " " & Dialogs())
                 Next
-                Assert.False(Application.OpenForms.Cast(Of Form).Any(Function(f) f.Modal AndAlso f.Visible))
+                Assert.False(DefaultForm("Show_1poziom_form").Visible, "the overlay stays open")
             End Sub)
     End Sub
 

@@ -177,8 +177,8 @@ Partial Public Class Dodatkowe_Oczkowator2
             dokument.Pages.Add(strona)
         Next
 
-        dokument.Draw(SettingsFileWriter.BasePath & "" & Path.GetFileNameWithoutExtension(args) & "")
-        wynik = SettingsFileWriter.BasePath & "" & Path.GetFileNameWithoutExtension(args) & ""
+        dokument.Draw(SettingsFileWriter.BasePath & BackSlash & Path.GetFileNameWithoutExtension(args) & extPDF)
+        wynik = SettingsFileWriter.BasePath & BackSlash & Path.GetFileNameWithoutExtension(args) & extPDF
         dokument = Nothing
         plikPdf.Dispose()
         Return wynik

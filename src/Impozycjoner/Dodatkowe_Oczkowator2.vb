@@ -56,7 +56,7 @@ Partial Public Class Dodatkowe_Oczkowator2
     ' the preview file.
     Private Const msgProgramName As String = "Oczkowator2"
     Private ReadOnly PROGRAM_NAME As String = My.Application.Info.AssemblyName
-    Private Const FileUstawieniaOczkujacy As String = "Ustawienia_Oczkowator.txt"
+    Private Const FileUstawieniaOczkujacy As String = "\Ustawienia_Oczkowator.txt"
     Private Const FileReady As String = "\tmpPDF.pdf"
     Private Const extPDF As String = ".pdf"
     Private Const BackSlash As String = "\"

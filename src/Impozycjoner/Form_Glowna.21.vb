@@ -125,9 +125,9 @@ Partial Public Class Form_Glowna
 
             ' The mode text must match exactly. Any other mode skips both recounts and only
             ' renumbers.
-            If PageLayoutValues.CurrentOpenMode = "Drarovik 2.0" Then Podsumuj_skladke_I()
+            If PageLayoutValues.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then Podsumuj_skladke_I()
 
-            If PageLayoutValues.CurrentOpenMode = "Drarovik 3.6" Then Zmien_skladke_M()
+            If PageLayoutValues.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then Zmien_skladke_M()
             Przenumeruj()
             ZmienMenu_DGW_ListaPlikow()
         End If
@@ -144,7 +144,7 @@ Partial Public Class Form_Glowna
             ImpositionHelper.ReverseOrder = False
             If PageLayoutValues.ShowFormDialog(Form_Koryguj, Me) <> Windows.Forms.DialogResult.Cancel Then
                 ImpositionHelper.ReverseOrder = True
-                If PageLayoutValues.CurrentOpenMode = "Drarovik 2.0" Then Podsumuj_skladke_I()
+                If PageLayoutValues.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then Podsumuj_skladke_I()
 
                 Przenumeruj()
             End If

@@ -138,10 +138,10 @@ Partial Public Class Form_Glowna
 
                 ' These mode strings are the same resource keys that the mode switch handlers
                 ' assign.
-                If SettingsFileWriter.CurrentOpenMode = nm.ResourceManager.GetString("undi1", nm.Culture) Then
+                If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
                     Podsumuj_skladke_I()
                 End If
-                If SettingsFileWriter.CurrentOpenMode = nm.ResourceManager.GetString("skfd", nm.Culture) Then
+                If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then
                     Zmien_skladke_M()
                 End If
 
@@ -167,7 +167,7 @@ Partial Public Class Form_Glowna
 
 #Region "__RIBBON_MULTIMEDIA"
     Private Sub SwitchToMonoMode(ByVal sender As Object, ByVal e As System.EventArgs) Handles RibbonTabItem_MULTI.Click
-        SettingsFileWriter.CurrentOpenMode = nm.ResourceManager.GetString("skfd", nm.Culture)
+        SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570)
         ' Every later handler works through tabela, so switching mode also switches which grid is
         ' edited.
         tabela = DGW_ListaPlikowM
@@ -222,7 +222,7 @@ Partial Public Class Form_Glowna
 
 #Region "__RIBBON_INKJET"
     Private Sub SwitchToMultiMode(ByVal sender As Object, ByVal e As EventArgs) Handles RibbonTabItem_IMPOZYCJONER.Click
-        SettingsFileWriter.CurrentOpenMode = nm.ResourceManager.GetString("undi1", nm.Culture)
+        SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850)
         tabela = DGW_ListaPlikowI
         ImpositionHelper.ReverseOrder = ImpositionHelper.MirrorPagesInkjet
         ImpositionHelper.CropLeftMm = ImpositionHelper.ImageScaleX

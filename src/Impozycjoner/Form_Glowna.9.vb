@@ -78,7 +78,7 @@ Partial Public Class Form_Glowna
 
         ' The mode names must match exactly. If neither matches, the drop loads nothing and only
         ' the cursor is reset.
-        If SettingsExport.SettingsFileWriter.CurrentOpenMode = "Monitory/Montownica" Then
+        If SettingsExport.SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then
             SplitContainer_ArkuszeM.Panel2.Hide()
             SplitContainer_ArkuszeM.SplitterDistance = 0
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
@@ -130,7 +130,7 @@ Partial Public Class Form_Glowna
         End If
 
 
-        If SettingsExport.SettingsFileWriter.CurrentOpenMode = "Drukarka Cyfrowa" Then
+        If SettingsExport.SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
 
             ListaPlikow.Items.Clear()

@@ -1042,7 +1042,7 @@ Partial Class Form_Glowna
         Me.DGW_ListaPlikowI.Name = "DGW_ListaPlikowI"
         Me.DGW_ListaPlikowI.Dock = System.Windows.Forms.DockStyle.Fill
         Me.ButtonX3_WykonajImpozycje_I.Name = "ButtonX3_WykonajImpozycje_I"
-        Me.ButtonX3_WykonajImpozycje_I.Text = "ButtonX3_WykonajImpozycje_I"
+        Me.ButtonX3_WykonajImpozycje_I.Text = Messages.txtWykonaj_impozycje.ToUpper
         Me.ButtonX3_WykonajImpozycje_I.Size = New System.Drawing.Size(110, 26)
         Me.TableLayoutPanel9.ColumnCount = 3
         Me.TableLayoutPanel9.Controls.Add(Me.Button_WczytajPDFa, 0, 0)

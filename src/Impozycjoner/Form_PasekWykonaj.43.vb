@@ -34,7 +34,7 @@ Partial Public Class Form_PasekWykonaj
 
             ' Each Checked test overwrites p_txt2. If none is checked, p_txt2 stays empty, and if
             ' several are checked, the last one wins.
-            If PageLayoutValues.CurrentOpenMode = "Break to cut" Then
+            If PageLayoutValues.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
                 If Form_Glowna.ButtonX_DwustronnyPelnyB.Checked Then
                     p_txt2 = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & "_" & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtDPB & p_txt & ".pdf"
                 End If
@@ -54,7 +54,7 @@ Partial Public Class Form_PasekWykonaj
 
             ' In this mode the name carries SignatureSize instead of the column, row and product
             ' counts.
-            If PageLayoutValues.CurrentOpenMode = "Crease to crease" Then
+            If PageLayoutValues.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then
 
                 If Form_Glowna.ButtonItem_KlejonaAOA.Checked Then
                     p_txt2 = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & "_" & SheetLayout.SignatureSize & Messages.txtK_AOA & p_txt & ".pdf"
@@ -143,7 +143,7 @@ Partial Public Class Form_PasekWykonaj
         ProgressBarX1.Visible = False
         ProgressBarX2.Value = 0
 
-        If PageLayoutValues.CurrentOpenMode = "Break to cut" Then
+        If PageLayoutValues.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
 
             ' With spot colours on, only the partial generator runs and all DetailLevel paths are
             ' skipped. The merge and cleanup block later runs only if UseSpotColors is False by
@@ -152,7 +152,7 @@ Partial Public Class Form_PasekWykonaj
                 GenerujSkladkeCzastkowa(ImpositionHelper.SelectedTemplateIndex)
             Else
 
-                If PageLayoutValues.DetailLevel = "ND" Then
+                If PageLayoutValues.DetailLevel = Resources2.StringTable.LookupText(118980) Then
 
                     _copyCountFirst = 1
 
@@ -179,7 +179,7 @@ Partial Public Class Form_PasekWykonaj
                 End If
 
 
-                If PageLayoutValues.DetailLevel = "PR" Then
+                If PageLayoutValues.DetailLevel = Resources2.StringTable.LookupText(118998) Then
 
                     _copyCountFirst = 1
 
@@ -250,7 +250,7 @@ Partial Public Class Form_PasekWykonaj
 
                 End If
 
-                If PageLayoutValues.DetailLevel = "AR" Then
+                If PageLayoutValues.DetailLevel = Resources2.StringTable.LookupText(118536) Then
 
                     _copyCountFirst = 1
 
@@ -408,7 +408,7 @@ Partial Public Class Form_PasekWykonaj
 
                 End If
 
-                If PageLayoutValues.DetailLevel = "AP" Then
+                If PageLayoutValues.DetailLevel = Resources2.StringTable.LookupText(118286) Then
 
                     Dim PP As Integer = 1
 
@@ -463,7 +463,7 @@ Partial Public Class Form_PasekWykonaj
 
                 End If
 
-                If PageLayoutValues.DetailLevel = "ZA" Then
+                If PageLayoutValues.DetailLevel = Resources2.StringTable.LookupText(118316) Then
 
                     Dim PP As Integer = 1
 
@@ -515,7 +515,7 @@ Partial Public Class Form_PasekWykonaj
         '----------------------------------- kafle powielone - karta lub PSO -------------------------------------
 
 
-        If PageLayoutValues.CurrentOpenMode = "Crease to crease" Then
+        If PageLayoutValues.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then
 
 
             ' IsDirty is True only when tabela has no rows.
@@ -556,7 +556,7 @@ Partial Public Class Form_PasekWykonaj
 
                 ' In "Crease to crease" mode neither output path is assigned here, so
                 ' _outputPathFirst keeps whatever value the field already holds.
-                If PageLayoutValues.CurrentOpenMode = "Break to cut" Then
+                If PageLayoutValues.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
 
 
                     Dim p_txt20 As String
@@ -665,7 +665,7 @@ Partial Public Class Form_PasekWykonaj
                         k.Append(pdf_doc)
                     End If
 
-                    If PageLayoutValues.CurrentOpenMode = "Break to cut" Then
+                    If PageLayoutValues.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
 
                         If PageLayoutValues.IsLoaded = False And Form_Glowna.RB_TrybOffsetowy.Value = False And Form_Glowna.sb_DodajSummary.Enabled = True And Form_Glowna.sb_DodajSummary.Value = True Then
                             If ImpositionHelper.natemat(ImpositionHelper.RowSpacing) <> Nothing Then
@@ -744,7 +744,7 @@ Partial Public Class Form_PasekWykonaj
 
                 ' Besides the summary gate, the summary document is written only outside
                 ' single-cut mode and only in "Break to cut" mode.
-                If PageLayoutValues.IsLoaded = False And Form_Glowna.RB_TrybOffsetowy.Value = False And Form_Glowna.sb_DodajSummary.Enabled = True And Form_Glowna.sb_DodajSummary.Value = True And Not ImpositionHelper.SingleCutMode And PageLayoutValues.CurrentOpenMode = "Break to cut" Then
+                If PageLayoutValues.IsLoaded = False And Form_Glowna.RB_TrybOffsetowy.Value = False And Form_Glowna.sb_DodajSummary.Enabled = True And Form_Glowna.sb_DodajSummary.Value = True And Not ImpositionHelper.SingleCutMode And PageLayoutValues.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
                     l.Draw(_outputPathSecond)
                 End If
 
@@ -783,7 +783,7 @@ Partial Public Class Form_PasekWykonaj
                         If IO.File.Exists(Path.Combine(IO.Path.GetDirectoryName(ImpositionHelper.PdfVersionText), IO.Path.GetFileName(ImpositionHelper.ButtonNameCache(ImpositionHelper.RowSpacing)))) Then
                             IO.File.Delete(Path.Combine(IO.Path.GetDirectoryName(ImpositionHelper.PdfVersionText), IO.Path.GetFileName(ImpositionHelper.ButtonNameCache(ImpositionHelper.RowSpacing))))
                         End If
-                        If PageLayoutValues.IsLoaded = False And Form_Glowna.RB_TrybOffsetowy.Value = False And Form_Glowna.sb_DodajSummary.Enabled = True And Form_Glowna.sb_DodajSummary.Value = True And PageLayoutValues.CurrentOpenMode = "Break to cut" Then
+                        If PageLayoutValues.IsLoaded = False And Form_Glowna.RB_TrybOffsetowy.Value = False And Form_Glowna.sb_DodajSummary.Enabled = True And Form_Glowna.sb_DodajSummary.Value = True And PageLayoutValues.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
                             If IO.File.Exists(ImpositionHelper.natemat(ImpositionHelper.RowSpacing)) Then
                                 IO.File.Delete(ImpositionHelper.natemat(ImpositionHelper.RowSpacing))
                             End If
@@ -826,7 +826,7 @@ Partial Public Class Form_PasekWykonaj
             '------------------------------------------------------------------------
             ' usuwanie 2 plik
             '--------------------------------------------------------------------------------------
-            If PageLayoutValues.IsLoaded = False And Form_Glowna.RB_TrybOffsetowy.Value = False And Form_Glowna.sb_DodajSummary.Enabled = True And Form_Glowna.sb_DodajSummary.Value = True And PageLayoutValues.CurrentOpenMode = "Break to cut" And ImpositionHelper.ButtonNameCache.Length - 1 = 1 Then
+            If PageLayoutValues.IsLoaded = False And Form_Glowna.RB_TrybOffsetowy.Value = False And Form_Glowna.sb_DodajSummary.Enabled = True And Form_Glowna.sb_DodajSummary.Value = True And PageLayoutValues.CurrentOpenMode = Resources2.StringTable.LookupText(104850) And ImpositionHelper.ButtonNameCache.Length - 1 = 1 Then
                 ' A single summary file is moved into the source folder in the same way. This runs
                 ' whether or not ChB_UsunAll is set.
                 If ImpositionHelper.natemat(1) <> Path.Combine(Path.GetDirectoryName(ImpositionHelper.PdfVersionText), Path.GetFileName(ImpositionHelper.natemat(1))) Then
