@@ -11,9 +11,9 @@ Imports PdfSharp.Pdf.IO
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 Public Module Harness
-    Private ReadOnly Work As New BlockingCollection(Of Action)
-    Private UiThread As Thread, Hung As Boolean
-    Private Answerer As Windows.Forms.Timer
+    Private Work As BlockingCollection(Of Action), UiThread As Thread, Prepared As Boolean
+    ''' <summary>Seconds a test may take on the UI thread (each takes a few) before it counts as hanging.</summary>
+    Private Const Limit As Integer = 60
     Private ReadOnly Answers As New Queue(Of Func(Of Form, Boolean))
     Private LastAnswered, Candidate As Form
     Private AnsweredAt As Date, Streak As Integer, Pending As Boolean
@@ -24,16 +24,18 @@ Public Module Harness
     Public ReadOnly DataHome As String = Path.Combine(Path.GetTempPath(), "imz-tests-" & Process.GetCurrentProcess().Id)
     Private Const Bound As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Static
 
-    ''' <summary>Runs body on the UI thread and rethrows what it throws.</summary>
+    ''' <summary>Runs body on the UI thread and rethrows what it throws. A body still running after Limit seconds
+    ''' fails its test and its thread is given up (aborted); the next test gets a fresh UI thread with fresh forms.</summary>
     Public Sub Run(body As Action)
-        SyncLock Work
+        SyncLock Answers
+            If Not Prepared Then Prepare()
             If UiThread Is Nothing Then
+                Work = New BlockingCollection(Of Action)
                 UiThread = New Thread(AddressOf UiLoop) With {.IsBackground = True}
                 UiThread.SetApartmentState(ApartmentState.STA)
-                UiThread.Start()
+                UiThread.Start(Work)
             End If
         End SyncLock
-        If Hung Then Throw New TimeoutException("an earlier test left the UI thread hanging")
         Dim err As Exception = Nothing, done As New ManualResetEventSlim()
         Work.Add(Sub()
                      Try
@@ -46,15 +48,17 @@ Public Module Harness
                          done.Set()
                      End Try
                  End Sub)
-        If Not done.Wait(TimeSpan.FromMinutes(2)) Then
-            Hung = True
-            Throw New TimeoutException("UI thread hangs; " & Dialogs() & "; open: " & String.Join(", ", Application.OpenForms.Cast(Of Form).Select(Function(f) f.Name)))
+        If Not done.Wait(TimeSpan.FromSeconds(Limit)) Then
+            Dim open = String.Join(", ", Application.OpenForms.Cast(Of Form).Select(Function(f) f.Name))
+            UiThread.Abort()
+            UiThread = Nothing
+            Throw New TimeoutException("UI thread hangs; " & Dialogs() & "; open: " & open)
         End If
         If err IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(err).Throw()
     End Sub
 
-    Private Sub UiLoop()
-        ' LocalApplicationData (the program's BasePath) goes to a fresh folder, with the start's stand-ins in place.
+    ''' <summary>LocalApplicationData (the program's BasePath) goes to a fresh folder, with the start's stand-ins in place.</summary>
+    Private Sub Prepare()
         Directory.CreateDirectory(DataHome)
         AddHandler AppDomain.CurrentDomain.ProcessExit, Sub()
                                                             Try
@@ -63,19 +67,23 @@ Public Module Harness
                                                             End Try
                                                         End Sub
         Environment.SetEnvironmentVariable("XDG_DATA_HOME", DataHome)
-        Dim dir As String = AppDomain.CurrentDomain.BaseDirectory
+        Dim dir As String = Path.GetDirectoryName(GetType(Harness).Assembly.Location)
         Do Until File.Exists(Path.Combine(dir, "stubs/start/place.sh"))
-            dir = Path.GetDirectoryName(dir.TrimEnd("/"c))
+            dir = Path.GetDirectoryName(dir)
         Loop
         Dim psi As New ProcessStartInfo("sh", Path.Combine(dir, "stubs/start/place.sh")) With {.UseShellExecute = False}
         psi.EnvironmentVariables("XDG_DATA_HOME") = DataHome
         Process.Start(psi).WaitForExit()
-        Application.SetUnhandledExceptionMode(UnhandledExceptionMode.CatchException)
         AddHandler Application.ThreadException, Sub(s, e) Raised.Add(e.Exception)
-        Answerer = New Windows.Forms.Timer With {.Interval = 150}
-        AddHandler Answerer.Tick, AddressOf Answer
-        Answerer.Start()
-        For Each a In Work.GetConsumingEnumerable()
+        Prepared = True
+    End Sub
+
+    Private Sub UiLoop(queue As Object)
+        Application.SetUnhandledExceptionMode(UnhandledExceptionMode.CatchException)
+        Dim answerer As New Windows.Forms.Timer With {.Interval = 150}
+        AddHandler answerer.Tick, AddressOf Answer
+        answerer.Start()
+        For Each a In CType(queue, BlockingCollection(Of Action)).GetConsumingEnumerable()
             a()
         Next
     End Sub
@@ -179,32 +187,22 @@ Public Module Harness
         Return CType(forms.GetType().GetProperty(name, Bound).GetValue(forms), Form)
     End Function
 
-    ''' <summary>A field's value or a call's result of the program's settings module (a Friend module).</summary>
-    Public Function Writer(member As String, ParamArray args() As Object) As Object
-        Dim m = GetType(Impozycjoner.Form_Glowna).Assembly.GetType("SettingsExport.SettingsFileWriter").GetMember(member, Bound)(0)
-        If TypeOf m Is FieldInfo Then Return CType(m, FieldInfo).GetValue(Nothing)
-        Try
-            Return CType(m, MethodInfo).Invoke(Nothing, args)
-        Catch ex As TargetInvocationException
-            Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex.InnerException).Throw()
-            Throw
-        End Try
-    End Function
+    ''' <summary>What the start raised and which dialogs it left unanswered, whichever test started the main window.</summary>
+    Public StartRaised As New List(Of Exception), StartSeen As New List(Of String)
+    Private Started As Form
 
-    ''' <summary>What the start showed or raised besides the trial notice, whichever test started the main window.</summary>
-    Public ReadOnly StartLog As New List(Of String)
-
-    ''' <summary>The main window started once: constructed, loaded and shown (an unlicensed copy's trial notice answered).</summary>
+    ''' <summary>The main window as the program starts it: its default instance constructed, loaded and shown (an unlicensed
+    ''' copy's trial notice answered), once per UI thread.</summary>
     Public Function MainWindow() As Form
         Dim g = DefaultForm("Form_Glowna")
-        If Not g.Visible AndAlso StartLog.Count = 0 Then
+        If g IsNot Started Then
+            Started = g
             Expect(Function(f) f.Controls.Find("LabelX_komunikat", True).Any(Function(l) l.Text.Contains("txtKoniec_trial1")) AndAlso Press(f, "ButtonX1"))
             g.Show()
             For i = 1 To 20
                 Application.DoEvents()
             Next
-            If Seen.Count + Raised.Count > 0 Then StartLog.Add(Dialogs())
-            If Not g.Visible Then StartLog.Add("main window not shown")
+            StartRaised = Raised.ToList() : StartSeen = Seen.ToList()
             Seen.Clear() : Raised.Clear() : Answers.Clear()
         End If
         Return g

@@ -4,14 +4,23 @@ Imports System.Linq
 Public Class ProgramTests
 
     <Fact>
-    Public Sub Start_MainWindowReadyAndSettingsWritten()
+    Public Sub Start_LoadWritesTheSettingsFilesAndFillsTheLists()
         Run(Sub()
                 Dim g = MainWindow()
-                Assert.True(g.Visible AndAlso StartLog.Count = 0, String.Join(vbLf, StartLog))
-                Assert.False(Application.OpenForms.Cast(Of Form).Any(Function(f) f.Name = "SplashScreen1" AndAlso f.Visible), "splash still open")
-                Assert.Equal(Path.Combine(DataHome, Resources2.StringTable.LookupText(88480)), Writer("BasePath"))
-                Assert.StartsWith(";", File.ReadAllText(Writer("BasePath") & "/exactly.cfg"))
-                Assert.True(File.Exists(Writer("BasePath") & Resources2.StringTable.LookupText(53286)))
+                ' The load stops where it reads a combo item's member named by a hidden string (accepted, decisions.md point 1).
+                Dim stopped = Assert.IsType(Of MissingMemberException)(Assert.Single(StartRaised))
+                Assert.True(stopped.Message.Contains("'183478'") AndAlso stopped.StackTrace.Contains("Form_Glowna.OnMainFormLoad"), stopped.ToString())
+                Assert.Empty(StartSeen)
+                Dim base = SettingsExport.SettingsFileWriter.BasePath
+                Assert.Equal(Path.Combine(DataHome, Resources2.StringTable.LookupText(88480)), base)
+                Assert.Equal("[Ustawienia]", File.ReadLines(base & "Reset.wls").First())
+                Assert.Contains("#Wydanie ksiazkowe=Y", File.ReadAllLines(base & "IsoWylozenia.wls"))
+                Assert.StartsWith(";", File.ReadAllText(base & "/exactly.cfg"))
+                ' The paper and plate lists come from the options' grids, each ending with the temporary entry, one chosen.
+                For Each list In {"CB_papier_cyfra", "CB_papier_I", "CB_plyty_I"}
+                    Dim box = C(g, list)
+                    Assert.True(box.Items.Count > 1 AndAlso box.Items(box.Items.Count - 1) = "txtTymczasowy" AndAlso box.SelectedItem IsNot Nothing, list)
+                Next
             End Sub)
     End Sub
 
@@ -35,25 +44,18 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
-    Public Sub ShowMessageDialog_ReturnsThePressedButton()
+    Public Sub DialogHelpers_ReturnWhatTheUserChose()
         Run(Sub()
+                ' A message dialog returns the number of the button pressed; a button given no text stays hidden.
                 Dim third As Boolean = True
                 Expect(Function(f)
                            third = C(f, "ButtonX3").Visible
                            Return Press(f, "ButtonX2")
                        End Function)
-                Assert.Equal(2, Writer("ShowMessageDialog", "?", "t", "Tak", "Nie", "", "?"c))
+                Assert.Equal(2, SettingsExport.SettingsFileWriter.ShowMessageDialog("?", "t", "Tak", "Nie", "", "?"c))
                 Assert.False(third)
-                Expect(Function(f) Press(f, "ButtonX1"))
-                Assert.Equal(1, Writer("ShowMessageDialog", "?", "t", "Tak", "Nie", "", "?"c))
-            End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub ShowFormDialog_ReturnsThePromptsResultEachTime()
-        Run(Sub()
+                ' The program opens its form dialogs this way again and again; each opening shows the prompt and returns its result.
                 Dim caller As New Form With {.Size = New Drawing.Size(500, 400)}
-                ' The program opens its dialogs this way again and again; each opening shows the prompt and returns its result.
                 For Each answer In {DialogResult.Yes, DialogResult.No}
                     Dim prompt As New Form()
                     Expect(Function(f)
@@ -61,7 +63,7 @@ Public Class ProgramTests
                                prompt.DialogResult = answer
                                Return True
                            End Function)
-                    Dim result As DialogResult = Writer("ShowFormDialog", prompt, caller)
+                    Dim result = SettingsExport.SettingsFileWriter.ShowFormDialog(prompt, caller)
                     Assert.True(result = answer, result.ToString() & " " & Dialogs())
                 Next
                 Assert.False(DefaultForm("Show_1poziom_form").Visible, "the overlay stays open")

@@ -674,6 +674,7 @@ Partial Public Class Dodatkowe_Falcownica_OK
         ' name plus PendingText and ini_doc_w_pdf, and no extension is added here. The folder is
         ' not created in this method. The same name is built again for the metadata fallbacks and
         ' for the open below, so all of them must change together.
+        IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(_selectedFilePath) & "\- IMP -")
         docOUT.Draw(IO.Path.GetDirectoryName(_selectedFilePath) & "\- IMP -\" & IO.Path.GetFileNameWithoutExtension(_selectedFilePath) & SettingsExport.SettingsFileWriter.PendingText & Impozycjoner.Dodatkowe_Użyj_Tagow.Form_PDF_Tagi.ini_doc_w_pdf)
         ' Opens the source folder, not the subfolder, through the shell. The form's TopMost state
         ' is passed as the argument text.

@@ -254,10 +254,10 @@ Namespace Impozycjoner
                         If ImpositionHelper.PageIndexA = 7 Then
                             kolor_iks_etykiety_daty = _fillColors(13)
                         End If
-                        ' Cells containing "Sobota_niedziela," hold two days sharing one grid
+                        ' Cells containing "-" hold two days sharing one grid
                         ' cell. They skip this colour logic and are coloured in the Else branch
                         ' below.
-                        If InStr(_calendarCells(miesiac, ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB), "Sobota_niedziela,") = 0 Then
+                        If InStr(_calendarCells(miesiac, ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB), "-") = 0 Then
                             ' The cell text goes through CInt, so a single-day cell must hold a
                             ' whole-number id that is valid for _dayTitles, _dayLabels, _nameDays
                             ' and _dayNotes.
@@ -288,7 +288,7 @@ Namespace Impozycjoner
                         ' fixed 24 pt, right and bottom aligned in colour 11, ignoring the slot
                         ' settings. No name days or notes are drawn.
                         If _isDrawingTables = False Then
-                            If InStr(_calendarCells(miesiac, ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB), "Sobota_niedziela,") = 0 Then
+                            If InStr(_calendarCells(miesiac, ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB), "-") = 0 Then
                                 ' Single days use slot 7 for the number, 10 for the name day and
                                 ' 13 for the note. Each slot has its own font, size, alignment and
                                 ' offset.
@@ -315,11 +315,11 @@ Namespace Impozycjoner
                                     miesiaczek.Elements.Add(Numer_tyg_w_dnia(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB))
                                 End If
                             Else
-                                ' The shared cell is split on ':', and parts 0 and 1 are used as
+                                ' The shared cell is split on '-', and parts 0 and 1 are used as
                                 ' the two day ids. The first uses slots 8, 11 and 14, the second
                                 ' slots 9, 12 and 15. Both labels get the whole cell as their box,
                                 ' so only the slot offsets keep them apart.
-                                Dim ary_id_temp() As String = _calendarCells(miesiac, ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB).Split(":"c)
+                                Dim ary_id_temp() As String = _calendarCells(miesiac, ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB).Split("-"c)
                                 Dim Nagl_w_dnia_ary(1) As DynamicPDF.PageElements.Label
                                 ' Shared cells start from colour 11 whatever their column and
                                 ' never get the out-of-month colour 14. Only SN and ŚWI change it.

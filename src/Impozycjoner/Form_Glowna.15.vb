@@ -144,7 +144,7 @@ Partial Public Class Form_Glowna
 
 
     Public Sub ObliczIloscGenerowanychPlikow()
-        If SettingsFileWriter.CurrentOpenMode = "A" Then
+        If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
             If Not ImpositionHelper.SingleCutMode Then
                 SettingsFileWriter.GridRows = 0
                 ' GridColumns and GridRows are shared fields used here as loop index and counter.
@@ -176,8 +176,8 @@ Partial Public Class Form_Glowna
                 ' holds 7 items and natemat(7) holds 8. This runs before the two overrides below,
                 ' which resize only ButtonNameCache.
                 ReDim ImpositionHelper.natemat(ImpositionHelper.ButtonNameCache.Length)
-                If SettingsFileWriter.DetailLevel = "30_szyta" Then ReDim ImpositionHelper.ButtonNameCache(ImpositionHelper.ColumnCount + ImpositionHelper.CopiesPerSheet)
-                If SettingsFileWriter.DetailLevel = "30/60_szyta" Then ReDim ImpositionHelper.ButtonNameCache(ImpositionHelper.ColumnCount + ImpositionHelper.CopiesPerSheet)
+                If SettingsFileWriter.DetailLevel = Resources2.StringTable.LookupText(118286) Then ReDim ImpositionHelper.ButtonNameCache(ImpositionHelper.ColumnCount + ImpositionHelper.CopiesPerSheet)
+                If SettingsFileWriter.DetailLevel = Resources2.StringTable.LookupText(118316) Then ReDim ImpositionHelper.ButtonNameCache(ImpositionHelper.ColumnCount + ImpositionHelper.CopiesPerSheet)
             Else
                 If GridLabelModule.ShowSideBorders Or GridLabelModule.ExtraLayerEnabledB Then
                     ReDim ImpositionHelper.ButtonNameCache(2)
@@ -200,7 +200,7 @@ Partial Public Class Form_Glowna
             End If
         End If
 
-        If SettingsFileWriter.CurrentOpenMode = "B" Then
+        If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then
             'Dla B
             If Not RB_TrybOffsetowy.Value Then
                 ReDim ImpositionHelper.ButtonNameCache(SheetLayout.FoldCount * 2 + SheetLayout.ExtraPageCount)

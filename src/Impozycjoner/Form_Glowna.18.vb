@@ -26,7 +26,7 @@ Namespace Impozycjoner
                 For s3 = 0 To DGW_ListaPlikowI.Rows.Count - 1
                     ' Every row is reset to unplaced first, so a page dropped from all layouts
                     ' loses its earlier placed mark. The same literal is tested further down.
-                    DGW_ListaPlikowI.Item(9, s3).Value = "Nie Ujeta"
+                    DGW_ListaPlikowI.Item(9, s3).Value = Resources2.StringTable.LookupText(56794)
                 Next
                 For s3 = 0 To GridLabelModule.FirstLevel.GetLength(0) - 1
                     For s1 = 0 To GridLabelModule.FirstLevel.GetLength(1) - 1
@@ -133,7 +133,7 @@ Namespace Impozycjoner
                 End If
                 ' CStr turns an empty cell into an empty string, so such rows match neither status
                 ' and keep their previous colouring.
-                If CStr(DGW_ListaPlikowI.Item(9, ImpositionHelper.PageIndexA).Value) = "Nie Ujeta" Then
+                If CStr(DGW_ListaPlikowI.Item(9, ImpositionHelper.PageIndexA).Value) = Resources2.StringTable.LookupText(56794) Then
                     DGW_ListaPlikowI.Item(0, ImpositionHelper.PageIndexA).Style.BackColor = MojKolor
                     DGW_ListaPlikowI.Item(0, ImpositionHelper.PageIndexA).Style.SelectionBackColor = MojKolor
                     ' Only rows still marked unplaced are counted. In other modes that depends on

@@ -170,7 +170,7 @@ Partial Public Class Form_Glowna
     Private Sub MenuPK_TabelaStron_PopupOpen(ByVal e As Object, ByVal i As DevComponents.DotNetBar.PopupOpenEventArgs) Handles MenuPK_TabelaStron.PopupOpen
         ' Menu texts change only while ReverseOrder is True; otherwise they keep whatever they
         ' last showed.
-        If SettingsFileWriter.CurrentOpenMode = "TabelaStron_M" Then
+        If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
             If ImpositionHelper.SingleCutMode = False Then
                 If ImpositionHelper.ReverseOrder = True Then
                     Me.Item_UsunStronyZPlikiem.Text = Messages.txtUsun_wszystkie_wiersze_z_plikiem & " " & Path.GetFileName(DGW_ListaPlikowI.Rows(DGW_ListaPlikowI.CurrentRow.Index).Cells(6).Value) & "?"
@@ -198,7 +198,7 @@ Partial Public Class Form_Glowna
         End If
         ' This mode reads the current row of DGW_ListaPlikowM, while TabelaStron_M reads
         ' DGW_ListaPlikowI.
-        If SettingsFileWriter.CurrentOpenMode = "TabelaStron_ART9xx" Then
+        If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then
             Item_AutoWypelnianiePelne.Visible = False
             If ImpositionHelper.ReverseOrder = True Then
                 Me.Item_UsunStronyZPlikiem.Text = Messages.txtUsun_wszystkie_wiersze_z_plikiem & " " & Path.GetFileName(DGW_ListaPlikowM.Rows(DGW_ListaPlikowM.CurrentRow.Index).Cells(6).Value) & "?"

@@ -82,7 +82,7 @@ Partial Public Class Form_Glowna
                 ButtonItem_KartyPowielone.Checked Then
                 ButtonX_ZnacznikiSygnaturaG.Enabled = False
                 ButtonX_ZnacznikiRedukcja.Enabled = True
-                If SettingsFileWriter.CurrentOpenMode = "Zeszytowa" And NUD_Sw_m.Value > 0 Then
+                If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570) And NUD_Sw_m.Value > 0 Then
                 End If
             End If
 
@@ -200,7 +200,7 @@ Partial Public Class Form_Glowna
     ''' </summary>
     Public Sub Aktualizuj_po_zmianie_TSDI(ByVal mozliwe_zmniejszenie_liczbny_wierszy As Boolean)
 
-        If SettingsFileWriter.CurrentOpenMode = "Klejona A/OA" Then
+        If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
             If mozliwe_zmniejszenie_liczbny_wierszy Then
                 ' ActiveSheetColumn doubles as the loop variable below, so its value is saved here
                 ' and restored after the loops.
@@ -244,7 +244,7 @@ Partial Public Class Form_Glowna
             End If
         End If
         'Zeszytowa
-        If SettingsFileWriter.CurrentOpenMode = "Zeszytowa" Then
+        If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then
             If SheetLayout.ValidatePageCount() Then
                 Zmien_skladke_M()
                 SettingsFileWriter.ClearMarkedRows()

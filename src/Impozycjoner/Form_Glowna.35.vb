@@ -223,7 +223,7 @@ Partial Public Class Form_Glowna
         Oblicz_Obroty()
         SettingsFileWriter.RecalculateLayout()
         ' Renumbering happens only for the Projekt1 mode and only outside single-cut mode.
-        If SettingsFileWriter.CurrentOpenMode = "Projekt1" And ImpositionHelper.SingleCutMode = False Then Przenumeruj()
+        If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) And ImpositionHelper.SingleCutMode = False Then Przenumeruj()
 
         Cursor.Current = Cursors.WaitCursor
 

@@ -386,7 +386,7 @@ Partial Public Class Form_Glowna
         End If
 
         ' The default save name is set only in the "Pliki_kol" open mode.
-        If SettingsFileWriter.CurrentOpenMode = "Pliki_kol" Then
+        If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
             'Ustawia domyślna nazwę pliku do zapisu
             If SettingsFileWriter.DetailLevel = "Tryb_pliki" Then
                 'Ustawia domyślną nazwę i sciezke dla zapisu plików

@@ -648,7 +648,7 @@ Partial Public Class Form_Glowna
         ' Save-dialog defaults are only prepared in EXOS104 mode; otherwise the dialog keeps its
         ' earlier values. Grid runs propose the first matching file's name and folder, and
         ' data-file runs propose the path returned by ProcessInputFile.
-        If SettingsFileWriter.CurrentOpenMode = "EXOS104" Then
+        If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
             If SettingsFileWriter.DetailLevel = "STOS" Then
                 SaveFileDialog1.FileName = ImpositionHelper.PdfVersionText
                 SaveFileDialog1.InitialDirectory = ImpositionHelper.PdfProducerText

@@ -253,14 +253,14 @@ Partial Public Class Form_Glowna
                             ' marks it "Z", and then leaves through Exit For. Rows are therefore
                             ' placed in grid order.
                             For i = 0 To (Me.DGW_ListaPlikowI.RowCount - 1)
-                                If DGW_ListaPlikowI(9, i).Value = "K" Then
+                                If DGW_ListaPlikowI(9, i).Value = Resources2.StringTable.LookupText(56794) Then
 
                                     ' In this direction the repeat count comes from NUD_Strona.
                                     ' The column direction below uses the ilosc_powtorzen
                                     ' parameter instead.
                                     For a As Integer = 1 To CInt(Form_Powielanie.NUD_Strona.Value)
                                         ImpositionHelper.CutPlacementB(kolumna_arkusza, wiersz_arkusza, Komplet, 0) = DGW_ListaPlikowI(0, i).Value
-                                        DGW_ListaPlikowI(9, i).Value = "Z"
+                                        DGW_ListaPlikowI(9, i).Value = Resources2.StringTable.LookupText(17214)
 
                                         'odczyt bloczka dwustronnego
                                         If i < (Me.DGW_ListaPlikowI.RowCount - 1) Then
@@ -300,7 +300,7 @@ Partial Public Class Form_Glowna
                                             ' The partner row is marked "Z" as well, so the next
                                             ' scan for "K" skips it. When i is the last row there
                                             ' is no partner, and only one page is placed.
-                                            DGW_ListaPlikowI(9, i + 1).Value = "Z"
+                                            DGW_ListaPlikowI(9, i + 1).Value = Resources2.StringTable.LookupText(17214)
                                         End If
 
                                         ostatni_F5_komplet = Komplet 'aktualizowanie informacji o ost komp
@@ -366,14 +366,14 @@ Partial Public Class Form_Glowna
                         If ImpositionHelper.CutPlacementB(kolumna_arkusza, wiersz_arkusza, Komplet, 0) = 0 Then
 
                             For i = 0 To (Me.DGW_ListaPlikowI.RowCount - 1)
-                                If DGW_ListaPlikowI(9, i).Value = "K" Then
+                                If DGW_ListaPlikowI(9, i).Value = Resources2.StringTable.LookupText(56794) Then
 
                                     ' The same walk, but it advances along wiersz_arkusza first
                                     ' and wraps into kolumna_arkusza, then onto a new sheet.
                                     For a = 1 To ilosc_powtorzen
                                         ImpositionHelper.CutPlacementB(kolumna_arkusza, wiersz_arkusza, Komplet, 0) = DGW_ListaPlikowI(0, i).Value
 
-                                        DGW_ListaPlikowI(9, i).Value = "Z"
+                                        DGW_ListaPlikowI(9, i).Value = Resources2.StringTable.LookupText(17214)
 
                                         If i < (Me.DGW_ListaPlikowI.RowCount - 1) Then
 
@@ -401,7 +401,7 @@ Partial Public Class Form_Glowna
 
 
                                             End If
-                                            DGW_ListaPlikowI(9, i + 1).Value = "Z"
+                                            DGW_ListaPlikowI(9, i + 1).Value = Resources2.StringTable.LookupText(17214)
                                         End If
 
                                         ostatni_F5_komplet = Komplet 'aktualizowanie informacji o ost komp
@@ -449,10 +449,10 @@ Partial Public Class Form_Glowna
                         If ImpositionHelper.CutPlacementB(kolumna_arkusza, wiersz_arkusza, Komplet, 0) = 0 Then
 
                             For i = 0 To (Me.DGW_ListaPlikowI.RowCount - 1)
-                                If DGW_ListaPlikowI(9, i).Value = "K" Then
+                                If DGW_ListaPlikowI(9, i).Value = Resources2.StringTable.LookupText(56794) Then
                                     For a As Integer = 1 To CInt(Form_Powielanie.NUD_Strona.Value)
                                         ImpositionHelper.CutPlacementB(kolumna_arkusza, wiersz_arkusza, Komplet, 0) = DGW_ListaPlikowI(0, i).Value
-                                        DGW_ListaPlikowI(9, i).Value = "Z"
+                                        DGW_ListaPlikowI(9, i).Value = Resources2.StringTable.LookupText(17214)
                                         ostatni_F5_komplet = Komplet
                                         pozostalo_do_ujecia -= 1
                                         If pozostalo_do_ujecia = 0 Then GoTo jest_lipa
@@ -493,11 +493,11 @@ Partial Public Class Form_Glowna
                         If ImpositionHelper.CutPlacementB(kolumna_arkusza, wiersz_arkusza, Komplet, 0) = 0 Then
 
                             For i = 0 To (Me.DGW_ListaPlikowI.RowCount - 1)
-                                If DGW_ListaPlikowI(9, i).Value = "K" Then
+                                If DGW_ListaPlikowI(9, i).Value = Resources2.StringTable.LookupText(56794) Then
                                     For a = 1 To ilosc_powtorzen
                                         ImpositionHelper.CutPlacementB(kolumna_arkusza, wiersz_arkusza, Komplet, 0) = DGW_ListaPlikowI(0, i).Value
 
-                                        DGW_ListaPlikowI(9, i).Value = "Z"
+                                        DGW_ListaPlikowI(9, i).Value = Resources2.StringTable.LookupText(17214)
                                         ostatni_F5_komplet = Komplet
                                         pozostalo_do_ujecia -= 1
                                         If pozostalo_do_ujecia = 0 Then GoTo jest_lipa

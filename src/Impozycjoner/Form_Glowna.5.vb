@@ -29,7 +29,7 @@ Namespace Impozycjoner
             ' built.
             Dim Arrow As String = ""
             For i = 0 To DGW_ListaPlikowI.Rows.Count - 1
-                DGW_ListaPlikowI.Item(9, i).Value = CStr(ChrW(8594))
+                DGW_ListaPlikowI.Item(9, i).Value = Resources2.StringTable.LookupText(56794)
             Next
             ' Each mode block runs whenever its button is checked, and the blocks do not exclude
             ' each other. If more than one is checked, a later block writes over the colours and
@@ -445,7 +445,7 @@ Namespace Impozycjoner
                     DGW_Arkusze.Columns(ActiveSheetColumn - 1).DefaultCellStyle.Font = New Font("Sylfaen", 9.75, FontStyle.Bold)
                     SettingsFileWriter.GridRows += 1
                     ' The used-sheet counter label is only refreshed when CurrentOpenMode is "PL".
-                    If SettingsFileWriter.CurrentOpenMode = "PL" Then
+                    If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
                         Label_IloscPelnychArkuszy_I.Text = SettingsFileWriter.GridRows
                     End If
                 Else

@@ -16,7 +16,7 @@ Partial Public Class Form_Glowna
     ''' </summary>
     Private Sub FindDragStartCell(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Viewer1I.MouseDown, Viewer2I.MouseDown
         If btn_WorkMode_I.Checked = False And btn_Lupka_I.Checked = False And SettingsFileWriter.IsRegistered = False Then
-            If SettingsFileWriter.CurrentOpenMode = "XY" And ImpositionHelper.SingleCutMode = False Then
+            If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) And ImpositionHelper.SingleCutMode = False Then
 
                 ' PDF points become millimetres at 25.4/72 = 0.35278 mm per point.
                 Dim X As Single = sender.ToPDFPointF(e.Location).X * 0.35278
@@ -142,7 +142,7 @@ Partial Public Class Form_Glowna
         If btn_WorkMode_I.Checked = False And btn_Lupka_I.Checked = False And SettingsFileWriter.IsRegistered = False Then
             wybrana_kolumna = 0
             wybrany_wiersz = 0
-            If SettingsFileWriter.CurrentOpenMode = "XY" And ImpositionHelper.SingleCutMode = True Then
+            If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) And ImpositionHelper.SingleCutMode = True Then
                 SprawdzKliknietyUzytekKreator(sender.ToPDFPointF(e.Location).X, (SettingsFileWriter.ThresholdX * 2.8346456692913384) - sender.ToPDFPointF(e.Location).Y)
                 If e.Button = Windows.Forms.MouseButtons.Left Then
                     'Kreator jest włączony, sprawdzamy czy znacznik (jest użytek) jakis jest pobrany
@@ -175,7 +175,7 @@ Partial Public Class Form_Glowna
                 End If
             End If
 
-            If SettingsFileWriter.CurrentOpenMode = "XY" And ImpositionHelper.SingleCutMode = False Then
+            If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) And ImpositionHelper.SingleCutMode = False Then
                 ' This hit test receives raw PDF points, with y not flipped, unlike the Kreator
                 ' and Multi calls.
                 SprawdzKliknietyUzytekNormal(sender.ToPDFPointF(e.Location).X, sender.ToPDFPointF(e.Location).Y)

@@ -10,14 +10,14 @@ Partial Public Class Form_Glowna
     ''' nothing is redrawn.
     ''' </summary>
     Private Sub ApplyViewerZoom(sender As Object, e As EventArgs) Handles sb_PokazujArkusz.ValueChanged
-        If (SettingsExport.SettingsFileWriter.CurrentOpenMode = "Impozycja") Then
+        If (SettingsExport.SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850)) Then
             ' The viewers stay hidden until redraw and zoom fit finish.
             sc_VieweryI.Visible = False
             rysuj_ctp()
             Viewer1I.ZoomMode = O2S.Components.PDFView4NET.PDFZoomMode.FitToPage
             sc_VieweryI.Visible = True
         End If
-        If (SettingsExport.SettingsFileWriter.CurrentOpenMode = "Makieta") Then
+        If (SettingsExport.SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570)) Then
             sc_VieweryM.Visible = False
             rysuj_ctp()
             Viewer1M.ZoomMode = O2S.Components.PDFView4NET.PDFZoomMode.FitToPage

@@ -24,7 +24,7 @@ Partial Public Class Form_PasekWykonaj
 
         ' Modes are matched by exact text. An unmatched mode leaves the helper values untouched
         ' and the strip height at 0.
-        If SettingsFileWriter.CurrentOpenMode = "TRYB: WSP" Then
+        If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
 
 
             If Not ImpositionHelper.SingleCutMode Then
@@ -65,7 +65,7 @@ Partial Public Class Form_PasekWykonaj
 
             End If
         End If
-        If SettingsFileWriter.CurrentOpenMode = "TRYB: OK" Then
+        If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then
 
 
             ImpositionHelper.SheetCountB = SheetLayout.RowCount
@@ -117,7 +117,7 @@ Partial Public Class Form_PasekWykonaj
         Dim WysokoscPaska As Integer = 0
 
 
-        If SettingsFileWriter.CurrentOpenMode = "TRYB: WSP" Then
+        If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
 
 
             If Not ImpositionHelper.SingleCutMode Then
@@ -158,7 +158,7 @@ Partial Public Class Form_PasekWykonaj
             End If
         End If
 
-        If SettingsFileWriter.CurrentOpenMode = "TRYB: OK" Then
+        If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then
 
 
             ImpositionHelper.SheetCountB = SheetLayout.RowCount
@@ -202,7 +202,7 @@ Partial Public Class Form_PasekWykonaj
 
         ' Only a multi-cell WSP layout sums each cell's own size. Single-cut, OK and any other
         ' mode use count × pitch.
-        If SettingsFileWriter.CurrentOpenMode = "TRYB: WSP" And Not ImpositionHelper.SingleCutMode Then
+        If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) And Not ImpositionHelper.SingleCutMode Then
 
             Dim i As Integer
             Dim i2 As Integer

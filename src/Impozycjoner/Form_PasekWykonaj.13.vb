@@ -43,7 +43,7 @@ Nieaktualizuj1:
             End If
 
 
-            If SettingsFileWriter.CurrentOpenMode = "Tango" Then
+            If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
                 If ImpositionHelper.SingleCutMode = False Then
                     ImpositionHelper.SheetCountB = ImpositionHelper.UsageRows
                     ImpositionHelper.SheetCountA = ImpositionHelper.UsageColumns
@@ -82,7 +82,7 @@ Nieaktualizuj1:
 
             End If
 
-            If SettingsFileWriter.CurrentOpenMode = "Quadro" Then
+            If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then
 
                 ImpositionHelper.SheetCountB = SheetLayout.RowCount
                 ImpositionHelper.SheetCountA = SheetLayout.ColumnCount
@@ -137,7 +137,7 @@ Nieaktualizuj1:
             Dim PowierzchniaV As Single = 0
 
 
-            If SettingsFileWriter.CurrentOpenMode = "Tango" And ImpositionHelper.SingleCutMode = False Then
+            If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) And ImpositionHelper.SingleCutMode = False Then
                 ' pobiera rozmiary 
                 Dim y As Integer = 0
                 Dim i As Integer = 0

@@ -23,11 +23,11 @@ Partial Public Class Form_PasekWykonaj
 
         ' For SRA1+ the scale factors always take SpacingG and SpacingH in that order. Modes other
         ' than SRA1+ and SRA2+ leave both factors untouched.
-        If SettingsExport.SettingsFileWriter.CurrentOpenMode = "SRA1+" Then
+        If SettingsExport.SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
             Imposition.ImpositionHelper.ScaleFactorA = Imposition.ImpositionHelper.SpacingG
             Imposition.ImpositionHelper.ScaleFactorB = Imposition.ImpositionHelper.SpacingH
         End If
-        If SettingsExport.SettingsFileWriter.CurrentOpenMode = "SRA2+" Then
+        If SettingsExport.SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then
             ' On SRA2+ the rotation of the first grid cell decides the order. 0 or 180 keeps G and
             ' H, and 90 or 270 swaps them so the factors follow the turned sheet. Any other angle
             ' keeps the values from before.
@@ -188,7 +188,7 @@ Partial Public Class Form_PasekWykonaj
                 ' With sb_PaseryNarozneIKrawedziowe on, or with no sb_PASERY marks, it adds
                 ' _longestMarkLength. In modes other than SRA1+ and SRA2+, _tableX keeps its
                 ' previous value.
-                If SettingsExport.SettingsFileWriter.CurrentOpenMode = "SRA1+" Then
+                If SettingsExport.SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
                     If AppHosting.MyServices.Forms.Znaczniki_Pasery.sb_PASERY.Value = True Then
                         If AppHosting.MyServices.Forms.Znaczniki_Pasery.sb_PaseryPRZYRogach.Value = True And AppHosting.MyServices.Forms.Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value = False Then
                             _tableX = ((My.Settings.MarginesLewy + _baseOffset + Imposition.ImpositionHelper.CutFourthIndex + _paseryOffset + Imposition.ImpositionHelper.FoldTolerance + 3) * 2.83464)
@@ -205,7 +205,7 @@ Partial Public Class Form_PasekWykonaj
                     End If
                 End If
                 ' This applies the same rules as the SRA1+ block above.
-                If SettingsExport.SettingsFileWriter.CurrentOpenMode = "SRA2+" Then
+                If SettingsExport.SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then
                     If AppHosting.MyServices.Forms.Znaczniki_Pasery.sb_PASERY.Value = True Then
                         If AppHosting.MyServices.Forms.Znaczniki_Pasery.sb_PaseryPRZYRogach.Value = True And AppHosting.MyServices.Forms.Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value = False Then
                             _tableX = ((My.Settings.MarginesLewy + _baseOffset + Imposition.ImpositionHelper.CutFourthIndex + _paseryOffset + Imposition.ImpositionHelper.FoldTolerance + 3) * 2.83464)
@@ -443,7 +443,7 @@ Partial Public Class Form_PasekWykonaj
 
                     ' SRA1+ never shows note 2, whatever its check box says. Its empty text adds
                     ' no width to the chain.
-                    If SettingsExport.SettingsFileWriter.CurrentOpenMode = "SRA1+" Then
+                    If SettingsExport.SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
                         _labelTextTen = ""
                     End If
 
@@ -471,7 +471,7 @@ Partial Public Class Form_PasekWykonaj
                         _labelTextTwelve = " [" & _labelTextTwelve & "] "
                     End If
                     ' SRA1+ never shows note 4 either.
-                    If SettingsExport.SettingsFileWriter.CurrentOpenMode = "SRA1+" Then
+                    If SettingsExport.SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
                         _labelTextTwelve = ""
                     End If
 
@@ -521,7 +521,7 @@ Partial Public Class Form_PasekWykonaj
                 ' the top layout. With sb_PaseryPRZYRogach and sb_PaseryNarozneIKrawedziowe both
                 ' off, MarginRightB is not subtracted. In modes other than SRA1+ and SRA2+,
                 ' _tableY keeps its previous value.
-                If SettingsExport.SettingsFileWriter.CurrentOpenMode = "SRA1+" Then
+                If SettingsExport.SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
                     If AppHosting.MyServices.Forms.Znaczniki_Pasery.sb_PASERY.Value = True Then
                         If AppHosting.MyServices.Forms.Znaczniki_Pasery.sb_PaseryPRZYRogach.Value = True And AppHosting.MyServices.Forms.Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value = False Then
                             _tableY = ((My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarginBottomA - Imposition.ImpositionHelper.MarginRightB - _baseOffset - Imposition.ImpositionHelper.CutFourthIndex - _paseryOffset - 3) * 2.83464)
@@ -539,7 +539,7 @@ Partial Public Class Form_PasekWykonaj
                     End If
                 End If
                 ' This applies the same rules as the SRA1+ block above.
-                If SettingsExport.SettingsFileWriter.CurrentOpenMode = "SRA2+" Then
+                If SettingsExport.SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then
                     If AppHosting.MyServices.Forms.Znaczniki_Pasery.sb_PASERY.Value = True Then
                         If AppHosting.MyServices.Forms.Znaczniki_Pasery.sb_PaseryPRZYRogach.Value = True And AppHosting.MyServices.Forms.Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value = False Then
                             _tableY = ((My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarginBottomA - Imposition.ImpositionHelper.MarginRightB - _baseOffset - Imposition.ImpositionHelper.CutFourthIndex - _paseryOffset - 3) * 2.83464)
@@ -761,7 +761,7 @@ Partial Public Class Form_PasekWykonaj
                     End If
 
                     ' SRA1+ hides note 2 here as well.
-                    If SettingsExport.SettingsFileWriter.CurrentOpenMode = "SRA1+" Then
+                    If SettingsExport.SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
                         _labelTextTen = ""
 
                     End If
@@ -793,7 +793,7 @@ Partial Public Class Form_PasekWykonaj
                         _labelTextTwelve = " [" & _labelTextTwelve & "] "
                     End If
                     ' SRA1+ hides note 4 here as well.
-                    If SettingsExport.SettingsFileWriter.CurrentOpenMode = "SRA1+" Then
+                    If SettingsExport.SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
                         _labelTextTwelve = ""
 
                     End If

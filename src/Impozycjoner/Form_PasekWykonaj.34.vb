@@ -10,7 +10,7 @@ Partial Public Class Form_PasekWykonaj
     ''' </summary>
     Sub RysujPasekPionowy(ByVal Strona_p_n As Integer)
         ' Any mode but "1", or single-cut on, draws the multi-creator variant.
-        If SettingsExport.SettingsFileWriter.CurrentOpenMode = "1" And Not Imposition.ImpositionHelper.SingleCutMode Then
+        If SettingsExport.SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) And Not Imposition.ImpositionHelper.SingleCutMode Then
             RysujPasekPionowy_Normal(Strona_p_n)
         Else
             RysujPasekPionowy_MultiKreator(Strona_p_n)
@@ -18,7 +18,7 @@ Partial Public Class Form_PasekWykonaj
     End Sub
 
     Sub RysujZnacznikiBrutto(ByVal Strona_p_n As Integer)
-        If SettingsExport.SettingsFileWriter.CurrentOpenMode = "1" And Not Imposition.ImpositionHelper.SingleCutMode Then
+        If SettingsExport.SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) And Not Imposition.ImpositionHelper.SingleCutMode Then
             RysujZnacznikiBrutto_Normal(Strona_p_n)
         Else
             RysujZnacznikiBrutto_MultiKreator(Strona_p_n)

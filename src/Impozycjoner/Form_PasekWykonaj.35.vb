@@ -27,7 +27,7 @@ Partial Public Class Form_PasekWykonaj
         ' Mode "Q" takes spacing and counts from the usage grid. Mode "S" takes them from
         ' SheetLayout. In any other mode the shared values keep whatever an earlier call left in
         ' them. These assignments run even when bleed marks are switched off.
-        If SettingsFileWriter.CurrentOpenMode = "Q" Then
+        If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
             ImpositionHelper.ScaleFactorA = ImpositionHelper.SpacingG
             ImpositionHelper.ScaleFactorB = ImpositionHelper.SpacingH
             ImpositionHelper.SheetCountB = ImpositionHelper.UsageRows
@@ -35,7 +35,7 @@ Partial Public Class Form_PasekWykonaj
 
         End If
 
-        If SettingsFileWriter.CurrentOpenMode = "S" Then
+        If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then
             ' In "S" mode only the angle of the first cell decides whether the G and H spacings
             ' are swapped. Angles other than 0, 90, 180 and 270 leave ScaleFactorA and
             ' ScaleFactorB unchanged.
@@ -85,7 +85,7 @@ Partial Public Class Form_PasekWykonaj
             ' plus the width in ColorMatrixB. Each edge gets a tick at the top and at the bottom
             ' of the sheet.
             For CFS = 1 To ImpositionHelper.SheetCountB
-                If SettingsFileWriter.CurrentOpenMode = "S" Then
+                If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then
                     ' For 12-page signatures the gap NUD_Odstep12 depends on the binding side and
                     ' the fold type. With binding "L", B/B shifts from the third column on and S/S
                     ' from the second. With binding "P" this is reversed. Any other binding never
@@ -169,7 +169,7 @@ Partial Public Class Form_PasekWykonaj
 
                     End If
                 End If
-                If SettingsFileWriter.CurrentOpenMode = "Q" Then
+                If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
                     If SettingsFileWriter.FadeLevel > 0 Then
                         If CFS <= ImpositionHelper.SheetCountB / 2 Then
                             PRZESUN_S = 0
@@ -213,7 +213,7 @@ Partial Public Class Form_PasekWykonaj
             ' Horizontal ticks: the shift uses FadeSpeed and applies only in "Q" mode. In "S" mode
             ' PRZESUN_R stays 0 for every row.
             For CKR = 1 To ImpositionHelper.SheetCountA
-                If SettingsFileWriter.CurrentOpenMode = "Q" Then
+                If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
                     If SettingsFileWriter.FadeSpeed > 0 Then
                         ' Same half split as the columns: rows above SheetCountA / 2 move by
                         ' FadeSpeed.
@@ -260,10 +260,10 @@ Partial Public Class Form_PasekWykonaj
             PRZESUN_R = 0
             ' Corner marks are drawn only in "Q" mode, so the mode checks inside the loop always
             ' pass. The loop covers every cell: SheetCountB columns by SheetCountA rows.
-            If MyServices.Forms.Znaczniki_Brutto.sb_ZaznaczNaroznikiB.Value = True And SettingsFileWriter.CurrentOpenMode = "Q" Then
+            If MyServices.Forms.Znaczniki_Brutto.sb_ZaznaczNaroznikiB.Value = True And SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
                 For CFS = 1 To ImpositionHelper.SheetCountB
                     For CKR = 1 To ImpositionHelper.SheetCountA
-                        If SettingsFileWriter.CurrentOpenMode = "Q" Then
+                        If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
 
                             If SettingsFileWriter.FadeLevel > 0 Then
                                 If CFS <= ImpositionHelper.SheetCountB / 2 Then
@@ -277,7 +277,7 @@ Partial Public Class Form_PasekWykonaj
                             End If
 
                         End If
-                        If SettingsFileWriter.CurrentOpenMode = "Q" Then
+                        If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
 
                             If SettingsFileWriter.FadeSpeed > 0 Then
                                 If CKR <= ImpositionHelper.SheetCountA / 2 Then

@@ -25,7 +25,7 @@ Partial Public Class Form_PasekWykonaj
 
         ' These writes stay on ImpositionHelper after this method returns, so later code sees the
         ' booklet spacing and counts.
-        If SettingsFileWriter.CurrentOpenMode = "broszurowana" Then
+        If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
             ImpositionHelper.ScaleFactorA = ImpositionHelper.SpacingG
             ImpositionHelper.ScaleFactorB = ImpositionHelper.SpacingH
             formatNettoH_i = Form_Glowna.NUD_HNetto_i.Value
@@ -95,7 +95,7 @@ Partial Public Class Form_PasekWykonaj
             ' its left edge and 2*sb for its right edge. OffsetStepsB and OffsetStepsC therefore
             ' need at least 2*SheetCountB entries. With SheetCountB at 0 no side marks are drawn.
             For sb = 1 To ImpositionHelper.SheetCountB
-                If SettingsFileWriter.CurrentOpenMode = "broszurowana" Then
+                If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
 
                     ' Columns past the middle are moved by FadeLevel in X. This happens only in
                     ' broszurowana mode with a positive FadeLevel; otherwise the shift stays 0.
@@ -290,14 +290,14 @@ Partial Public Class Form_PasekWykonaj
 
             ' In broszurowana jobs only, corner marks go on every page, SheetCountB columns by
             ' SheetCountA rows. Each corner gets two 2 mm arms pointing into the page.
-            If Znaczniki_Netto.sb_ZaznaczNaroznikiN.Value = True And SettingsFileWriter.CurrentOpenMode = "broszurowana" Then
+            If Znaczniki_Netto.sb_ZaznaczNaroznikiN.Value = True And SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
 
 
                 ' The shift rule matches the side marks: columns past the middle move by FadeLevel
                 ' only when it is positive.
                 For gd = 1 To ImpositionHelper.SheetCountB
                     For pd = 1 To ImpositionHelper.SheetCountA
-                        If SettingsFileWriter.CurrentOpenMode = "broszurowana" Then
+                        If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
                             If SettingsFileWriter.FadeLevel > 0 Then
                                 If gd <= ImpositionHelper.SheetCountB / 2 Then
                                     wlasna_rotacja = 0

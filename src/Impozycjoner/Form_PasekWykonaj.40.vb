@@ -17,7 +17,7 @@ Partial Public Class Form_PasekWykonaj
     ''' </summary>
     Public Sub RysujZnacznikiWycinki(ByVal Strona_p_n As Integer)
 
-        If SettingsFileWriter.CurrentOpenMode = "Duża rozeta kontrolna" And ImpositionHelper.SingleCutMode = False Then
+        If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) And ImpositionHelper.SingleCutMode = False Then
 
             RysujZnacznikiWycinki_Normal(Strona_p_n)
 
@@ -38,7 +38,7 @@ Partial Public Class Form_PasekWykonaj
         Dim BruttoH_Slupek, BruttoV_Wiersz As Single
 
 
-        If SettingsFileWriter.CurrentOpenMode = "Duża rozeta kontrolna" Then
+        If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
             If ImpositionHelper.SingleCutMode = False Then
                 BruttoH_Slupek = ImpositionHelper.SpacingG
                 BruttoV_Wiersz = ImpositionHelper.SpacingH
@@ -66,7 +66,7 @@ Partial Public Class Form_PasekWykonaj
             End If
         End If
 
-        If SettingsFileWriter.CurrentOpenMode = "Standardowa rozeta" Then
+        If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then
 
             If SheetLayout.AngleGrid(1, 1) = 0 Or SheetLayout.AngleGrid(1, 1) = 180 Then
                 BruttoH_Slupek = ImpositionHelper.SpacingG

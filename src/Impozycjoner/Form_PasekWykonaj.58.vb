@@ -99,7 +99,7 @@ Partial Public Class Form_PasekWykonaj
     ''' </summary>
     Public Sub Oblicz_NajdluzszySpad_NajdluzszyZnacznik()
         If SettingsExport.SettingsFileWriter.CurrentOpenMode =
-                "drarovikSL" Then
+                Resources2.StringTable.LookupText(104850) Then
             ' The search starts at 0, so with every mark disabled the result is 0. For the
             ' registration marks the diameter counts as their length. Example: netto 5, brutto 3,
             ' registration off gives 5.
@@ -145,7 +145,7 @@ Partial Public Class Form_PasekWykonaj
         End If
 
         ' This is the same search as the other mode, but the bleed comes from the _m inputs.
-        If SettingsExport.SettingsFileWriter.CurrentOpenMode = "drarovikJS" Then
+        If SettingsExport.SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then
             _longestMarkLength = 0
 
             If Znaczniki_Netto.sb_NETTO.Value Then

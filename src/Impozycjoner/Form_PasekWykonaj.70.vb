@@ -25,7 +25,7 @@ Partial Public Class Form_PasekWykonaj
         Dim RysB As Boolean = False
         Dim RysK As Boolean = False
 
-        If SettingsExport.SettingsFileWriter.CurrentOpenMode = "Br" Then
+        If SettingsExport.SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then
             ' 2.8346456692913384 is 72 / 25.4, points per millimetre. Example: NUD_RPlyty_Wys_I
             ' 740, NUD_RPapieru_Wys_I 700, NUD_MarginesDolny_I 10, NUD_Lapki_I 5 gives Ycentr =
             ' (740 - 700 - 10 + 5 + 350) mm = 385 mm, about 1091.34 pt.
@@ -118,7 +118,7 @@ Partial Public Class Form_PasekWykonaj
 
         End If
 
-        If SettingsExport.SettingsFileWriter.CurrentOpenMode = "K" Then
+        If SettingsExport.SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
             'KOLOR PASKA GORA DOL
 
             If Imposition.ImpositionHelper.SingleCutMode = False Then
@@ -326,10 +326,10 @@ Partial Public Class Form_PasekWykonaj
     Sub RysowanieSiatkiMM()
         Dim JestSiatka As Boolean = False
 
-        If Form_Glowna.btn_SIATKA_I.Checked = True And SettingsExport.SettingsFileWriter.CurrentOpenMode = "K" Then
+        If Form_Glowna.btn_SIATKA_I.Checked = True And SettingsExport.SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
             JestSiatka = True
         End If
-        If Form_Glowna.btn_SIATKA_M.Checked = True And SettingsExport.SettingsFileWriter.CurrentOpenMode = "Br" Then
+        If Form_Glowna.btn_SIATKA_M.Checked = True And SettingsExport.SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then
             JestSiatka = True
         End If
 

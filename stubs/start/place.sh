@@ -23,3 +23,9 @@ for f in "$here"/../../src/Dane/*; do
 done
 # Folders the load handler lists and no part of the program creates (template and strip libraries).
 mkdir -p "$base/bibliot_make" "$base/bibliot_cyfra" "${base}185500"
+# The system fonts folder the font lists read (Environment.SpecialFolder.Fonts, ~/.fonts under Mono), *.ttf files
+# directly in it: links to the installed TrueType fonts.
+mkdir -p "$HOME/.fonts"
+for f in /usr/share/fonts/truetype/*/*.ttf; do
+    [ -e "$HOME/.fonts/$(basename "$f")" ] || ln -s "$f" "$HOME/.fonts/"
+done
