@@ -169,7 +169,7 @@ Namespace SettingsExport
             If Form_Glowna.OpenFileDialog1.ShowDialog() = DialogResult.OK Then
 
 
-                If CurrentOpenMode = "Książka" Then
+                If CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then
                     ' The sheet panel stays collapsed while loading. It is shown again only when
                     ' ValidatePageCount passes.
                     Form_Glowna.SplitContainer_ArkuszeM.Panel2.Hide()
@@ -225,7 +225,7 @@ Namespace SettingsExport
 
                 End If
 
-                If CurrentOpenMode = "Ulotka" Then
+                If CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
 
                     Cursor.Current = Cursors.WaitCursor ' sumuje się ze setem WaitCursor na samym okienku
 
