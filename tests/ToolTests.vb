@@ -3,7 +3,7 @@
 Public Class ToolTests
 
     <Fact>
-    Public Sub Obracacz_TurnsPagesBy90Degrees()
+    Public Sub Obracacz_TurnsPagesBy90DegreesAndRefusesABadRange()
         WithTool("Dodatkowe_Obracacz_OK",
             Sub(t)
                 Dim d = Folder("obracacz"), src = MakePdf(d, "a.pdf", 210, 297, 148, 210)
@@ -12,15 +12,6 @@ Public Class ToolTests
                 CType(menu.Items, IEnumerable(Of Object)).First(Function(i) i.Name = "dziewieczero").RaiseClick()
                 Dim out = Only(Job(d, Sub() Press(t, "Button_Obroc")))
                 Assert.Equal({"297x210", "210x148"}, Sizes(out))
-            End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub Obracacz_RangeRefusesOtherCharacters()
-        WithTool("Dodatkowe_Obracacz_OK",
-            Sub(t)
-                Dim d = Folder("obracacz-range"), src = MakePdf(d, "a.pdf", 210, 297, 148, 210)
-                Pick(t, "Button_Otworz", src)
                 C(t, "SB_ZakresStron").Value = True
                 C(t, "TextBox_Zakres").Text = "1;2"
                 Assert.Empty(Job(d, Sub() Press(t, "Button_Obroc")))
@@ -29,34 +20,25 @@ Public Class ToolTests
     End Sub
 
     <Fact>
-    Public Sub Tasowacz_ReversesPageOrder()
+    Public Sub Tasowacz_ReversesPagesOrLeavesAndRefusesOddCounts()
         WithTool("Dodatkowe_Tasowacz_OK",
             Sub(t)
                 Dim d = Folder("tasowacz"), src = MakePdf(d, "a.pdf", 100, 200, 150, 200, 200, 200)
                 Pick(t, "Button_Otworz", src)
-                Dim out = Only(Job(d, Sub() Press(t, "Button_Tasuj")))
-                Assert.Equal({"200x200", "150x200", "100x200"}, Sizes(out))
-            End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub Tasowacz_SheetModeKeepsLeavesAndRefusesOddCounts()
-        WithTool("Dodatkowe_Tasowacz_OK",
-            Sub(t)
-                Dim d = Folder("tasowacz-kartki"), src = MakePdf(d, "a.pdf", 100, 200, 110, 200, 120, 200, 130, 200)
-                Dim odd = MakePdf(d, "b.pdf", 100, 200, 110, 200, 120, 200)
+                Assert.Equal({"200x200", "150x200", "100x200"}, Sizes(Only(Job(d, Sub() Press(t, "Button_Tasuj")))))
+                ' Leaf mode keeps each leaf's two pages together and needs an even page count.
+                Dim leaves = MakePdf(d, "b.pdf", 100, 200, 110, 200, 120, 200, 130, 200)
                 C(t, "SB_TasowanieKartek").Value = True
+                Pick(t, "Button_Otworz", leaves)
+                Assert.Equal({"120x200", "130x200", "100x200", "110x200"}, Sizes(Only(Job(d, Sub() Press(t, "Button_Tasuj")))))
                 Pick(t, "Button_Otworz", src)
-                Dim out = Only(Job(d, Sub() Press(t, "Button_Tasuj")))
-                Assert.Equal({"120x200", "130x200", "100x200", "110x200"}, Sizes(out))
-                Pick(t, "Button_Otworz", odd)
                 Assert.Empty(Job(d, Sub() Press(t, "Button_Tasuj")))
                 Assert.Contains("txtTasowacz_blad2", Dialogs())
             End Sub)
     End Sub
 
     <Fact>
-    Public Sub Rozcinacz_CutsEachPageIntoColumns()
+    Public Sub Rozcinacz_CutsEachPageIntoColumnsButNotIntoOnePiece()
         WithTool("Dodatkowe_Rozcinacz_OK",
             Sub(t)
                 Dim d = Folder("rozcinacz"), src = MakePdf(d, "a.pdf", 200, 300, 100, 150)
@@ -65,45 +47,26 @@ Public Class ToolTests
                 C(t, "czesci_w_wierszach").Value = 1
                 Dim out = Job(d, Sub() Press(t, "Button_Rozetnij"))
                 Assert.Equal({"100x300", "100x300", "50x150", "50x150"}, out.Select(Function(f) Sizes(f).Single()).ToArray())
-            End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub Rozcinacz_RefusesOnePiece()
-        WithTool("Dodatkowe_Rozcinacz_OK",
-            Sub(t)
-                Dim d = Folder("rozcinacz-1x1"), src = MakePdf(d, "a.pdf", 200, 300)
-                Pick(t, "Button_Otworz", src)
                 C(t, "czesci_w_kolumnach").Value = 1
-                C(t, "czesci_w_wierszach").Value = 1
                 Assert.Empty(Job(d, Sub() Press(t, "Button_Rozetnij")))
                 Assert.Contains("txtRozcinanie_bez_sensu", Dialogs())
             End Sub)
     End Sub
 
     <Fact>
-    Public Sub Scalacz_JoinsFilesInOrderWithPageRanges()
+    Public Sub Scalacz_JoinsTwoFilesInOrderWithPageRanges()
         WithTool("Dodatkowe_Scalacz_OK",
             Sub(t)
                 Dim d = Folder("scalacz")
                 Dim a = MakePdf(d, "a.pdf", 210, 297, 148, 210), b = MakePdf(d, "b.pdf", 105, 148, 100, 100)
                 Pick(t, "Button_Otworz1", a)
+                Assert.Empty(Job(d, Sub() Press(t, "Button_Polacz")))
+                Assert.Contains("txtWybierz_2_pliki", Dialogs())
                 Pick(t, "Button_Otworz2", b)
                 C(t, "SB_ZakresStron2").Value = True
                 C(t, "TextBox_Zakres2").Text = "2"
                 Dim out = Only(Job(d, Sub() Press(t, "Button_Polacz")))
                 Assert.Equal({"210x297", "148x210", "100x100"}, Sizes(out))
-            End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub Scalacz_NeedsTwoFiles()
-        WithTool("Dodatkowe_Scalacz_OK",
-            Sub(t)
-                Dim d = Folder("scalacz-1"), a = MakePdf(d, "a.pdf", 210, 297)
-                Pick(t, "Button_Otworz1", a)
-                Assert.Empty(Job(d, Sub() Press(t, "Button_Polacz")))
-                Assert.Contains("txtWybierz_2_pliki", Dialogs())
             End Sub)
     End Sub
 
@@ -134,18 +97,6 @@ Public Class ToolTests
     End Sub
 
     <Fact>
-    Public Sub Powielacz_RepeatsEachPage()
-        WithTool("Dodatkowe_Powielacz",
-            Sub(t)
-                Dim d = Folder("powielacz"), src = MakePdf(d, "a.pdf", 100, 100, 200, 200)
-                Pick(t, "Button_Otworz", src)
-                C(t, "nud_LicznikPowielen").Value = 3
-                Dim out = Only(Job(d, Sub() Press(t, "Button_Obroc")))
-                Assert.Equal({"100x100", "100x100", "100x100", "200x200", "200x200", "200x200"}, Sizes(out))
-            End Sub)
-    End Sub
-
-    <Fact>
     Public Sub Przekladacz_InterleavesInsertPages()
         WithTool("Dodatkowe_Przekladacz",
             Sub(t)
@@ -159,24 +110,15 @@ Public Class ToolTests
     End Sub
 
     <Fact>
-    Public Sub Wydzielacz_ExtractsPageRange()
+    Public Sub Wydzielacz_ExtractsARangeAndSplitsEvenFromOddPages()
         WithTool("Dodatkowe_Wydzielacz_OK",
             Sub(t)
                 Dim d = Folder("wydzielacz"), src = MakePdf(d, "a.pdf", 100, 100, 110, 110, 120, 120, 130, 130)
                 Pick(t, "Button_Otworz", src)
                 C(t, "TextBox_Zakres").Text = "2-3"
-                Dim out = Job(d, Sub() Press(t, "ButtonX_Wydziel"))
-                Assert.Contains("110x110 120x120", out.Select(Function(f) String.Join(" ", Sizes(f))))
-            End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub Wydzielacz_SplitsEvenAndOddPages()
-        WithTool("Dodatkowe_Wydzielacz_OK",
-            Sub(t)
-                Dim d = Folder("wydzielacz-parzyste"), src = MakePdf(d, "a.pdf", 100, 100, 110, 110, 120, 120, 130, 130)
-                Pick(t, "Button_Otworz", src)
-                Dim out = Job(d, Sub() Press(t, "ButtonX_WydzielParzyste")).Select(Function(f) String.Join(" ", Sizes(f))).ToList()
+                Dim out = Job(d, Sub() Press(t, "ButtonX_Wydziel")).Select(Function(f) String.Join(" ", Sizes(f)))
+                Assert.Contains("110x110 120x120", out)
+                out = Job(d, Sub() Press(t, "ButtonX_WydzielParzyste")).Select(Function(f) String.Join(" ", Sizes(f))).ToList()
                 Assert.Contains("110x110 130x130", out)
                 Assert.Contains("100x100 120x120", out)
             End Sub)

@@ -688,13 +688,13 @@ Module ImpositionHelper
     ''' </summary>
     Public Sub ComputeGripMargin()
         MinimumMarginValue = 0
-        If SettingsFileWriter.CurrentOpenMode = "milimetry" Then
+        If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
             MinimumMarginValue = CSng(Form_Glowna.NUD_Sd_i.Value)
             If CSng(Form_Glowna.NUD_Sg_i.Value) > MinimumMarginValue Then MinimumMarginValue = CSng(Form_Glowna.NUD_Sg_i.Value)
             If CSng(Form_Glowna.SpacingInput.Value) > MinimumMarginValue Then MinimumMarginValue = CSng(Form_Glowna.SpacingInput.Value)
             If CSng(Form_Glowna.NUD_Sp_i.Value) > MinimumMarginValue Then MinimumMarginValue = CSng(Form_Glowna.NUD_Sp_i.Value)
         End If
-        If SettingsFileWriter.CurrentOpenMode = "calowe" Then
+        If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then
             MinimumMarginValue = CSng(Form_Glowna.NUD_Sd_m.Value)
             If CSng(Form_Glowna.NUD_Sg_m.Value) > MinimumMarginValue Then MinimumMarginValue = CSng(Form_Glowna.NUD_Sg_m.Value)
             If CSng(Form_Glowna.NUD_Sw_m.Value) > MinimumMarginValue Then MinimumMarginValue = CSng(Form_Glowna.NUD_Sw_m.Value)
@@ -702,7 +702,7 @@ Module ImpositionHelper
         End If
         If Form_Opcje.SB_ChwytNew.Value Then
             Dim col As Integer
-            If SettingsFileWriter.CurrentOpenMode = "milimetry" Then
+            If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
                 If Not SingleCutMode Then
                     For col = 1 To CInt(Form_Glowna.NUD_UzytkiKolumny.Value)
                         ' MinimumMarginValue enters this loop as the largest of the four inputs,
@@ -729,7 +729,7 @@ Module ImpositionHelper
                     MinimumMarginValue = CSng(Form_Glowna.SpacingInput.Value)
                 End If
             End If
-            If SettingsFileWriter.CurrentOpenMode = "calowe" Then
+            If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then
                 ' Only the columns from SignatureSize/4+1 to SignatureSize/2 are scanned. For
                 ' SignatureSize 16 that is columns 5 to 8. CInt rounds half to even, so for
                 ' SignatureSize 10 the range is 4 to 5.
@@ -893,7 +893,7 @@ Module ImpositionHelper
                     ' Without cutter marks, the per-edge minimum margins are recalculated for the
                     ' current unit mode before one is picked for the edge in KP.
                     If Form_Glowna.ButtonX_ZnacznikiWycinarek.Checked = False Then
-                        If SettingsFileWriter.CurrentOpenMode = "milimetry" Then
+                        If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
                             ' In single-cut mode, all four edge minimums are set to SpacingInput
                             ' instead of being calculated.
                             If SingleCutMode = False Then Call SettingsFileWriter.ComputeMinimumMargins(0)
@@ -904,7 +904,7 @@ Module ImpositionHelper
                                 SettingsFileWriter.MinLeftMargin = CSng(Form_Glowna.SpacingInput.Value)
                             End If
                         End If
-                        If SettingsFileWriter.CurrentOpenMode = "calowe" Then Call SettingsFileWriter.CalculateBoundaryLimits()
+                        If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then Call SettingsFileWriter.CalculateBoundaryLimits()
                         If Form_Glowna.KP.Symbol = Form_Glowna.itemTop.Symbol Then
                             cutMargin = SettingsFileWriter.MinRightMargin
                         End If
