@@ -366,7 +366,7 @@ tutaj:
         Me.ProgressBar_Postep.Text = Messages.txtCzekaj_zapisywanie_pliku & ""
         Me.Refresh()
         If ile_stron = 1 Then
-            Rename(System.IO.Path.GetDirectoryName(sciezka_do_pliku) & "\" & Path.GetFileNameWithoutExtension(sciezka_do_pliku) & SettingsFileWriter.PendingText & "_" & "1" & ".pdf", System.IO.Path.GetDirectoryName(sciezka_do_pliku) & "\" & Path.GetFileNameWithoutExtension(sciezka_do_pliku) & SettingsFileWriter.PendingText & ".pdf")
+            Rename(System.IO.Path.GetDirectoryName(sciezka_do_pliku) & "\" & Path.GetFileNameWithoutExtension(sciezka_do_pliku) & SettingsFileWriter.PendingText & "1" & ".pdf", System.IO.Path.GetDirectoryName(sciezka_do_pliku) & "\" & Path.GetFileNameWithoutExtension(sciezka_do_pliku) & SettingsFileWriter.PendingText & ".pdf")
             ' The first call opens the output folder; the second opens the file itself.
             Process.Start(System.IO.Path.GetDirectoryName(System.IO.Path.GetDirectoryName(sciezka_do_pliku) & "\" & Path.GetFileNameWithoutExtension(sciezka_do_pliku) & SettingsFileWriter.PendingText & ".pdf"), CStr(TopMost))
             Process.Start(System.IO.Path.GetDirectoryName(sciezka_do_pliku) & "\" & Path.GetFileNameWithoutExtension(sciezka_do_pliku) & SettingsFileWriter.PendingText & ".pdf", CStr(TopMost))

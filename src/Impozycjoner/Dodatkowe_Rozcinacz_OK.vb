@@ -109,6 +109,8 @@ Public Class Dodatkowe_Rozcinacz_OK
             Me.Refresh()
 
             ProgressBar_Postep.Maximum = CInt(ImpositionHelper.PageCountText)
+            ' The pieces go into a folder named after the source, next to it (txtName1 below starts with a backslash).
+            Directory.CreateDirectory(System.IO.Path.GetDirectoryName(OpenedFilename) + "\" + System.IO.Path.GetFileNameWithoutExtension(OpenedFilename))
             For AA As Integer = 1 To CInt(ImpositionHelper.PageCountText)
 
                 ' DoEvents lets the Escape key be processed. Cancellation is checked only at the
@@ -343,12 +345,12 @@ Public Class Dodatkowe_Rozcinacz_OK
 
                             docY.Pages.Add(NowePageBokowki)
 
-                            ' The output goes in the source folder and is named source name +
+                            ' The output goes in the folder named after the source, and is named
                             ' first letter of txtStrona + source page + first letter of txtWiersz
                             ' + row + first letter of txtKolumna + column. The page number comes
                             ' from komenday, so rotated pages keep their source number. With
                             ' letters X, Y, Z, page 3, row 2, column 1 of plan.pdf gives
-                            ' planX3Y2Z1.pdf.
+                            ' plan\X3Y2Z1.pdf.
                             Dim txtName1 As String = "\" + Strings.Left(Messages.txtStrona, 1).ToUpper
                             Dim txtName2 As String = Strings.Left(Messages.txtWiersz, 1).ToUpper
                             Dim txtName3 As String = Strings.Left(Messages.txtKolumna, 1).ToUpper

@@ -540,7 +540,7 @@ Public Class Dodatkowe_Skalowacz_OK
 
         'Przekształcam na pdf tylko w przypadku jak będzie więcej niż 1 plik
         If il = 1 Then
-            FileSystem.Rename(Path.GetDirectoryName(_numerStrony) & "\" & Path.GetFileNameWithoutExtension(_numerStrony) & SettingsFileWriter.PendingText & ".pdf",
+            FileSystem.Rename(Path.GetDirectoryName(_numerStrony) & "\" & Path.GetFileNameWithoutExtension(_numerStrony) & SettingsFileWriter.PendingText & "1.pdf",
                               Path.GetDirectoryName(_numerStrony) & "\" & Path.GetFileNameWithoutExtension(_numerStrony) & SettingsFileWriter.PendingText & ".pdf")
 
             Process.Start(Path.GetDirectoryName(Path.GetDirectoryName(_numerStrony) & "\" & Path.GetFileNameWithoutExtension(_numerStrony) & SettingsFileWriter.PendingText & ".pdf"), Me.TopMost)
@@ -693,11 +693,11 @@ Public Class Dodatkowe_Skalowacz_OK
                     NUD_Hproc.Value = 100
                     NUD_Vproc.Value = 100
                     ' These assignments throw ArgumentOutOfRangeException if the rounded value
-                    ' lies outside the designer limits of 1 to 500000. NUD_Hmm takes PageHeightMm
-                    ' and NUD_Vmm takes PageWidthMm, the same order as the first-page size shown
-                    ' in GroupPanel3.
-                    NUD_Hmm.Value = CStr(Math.Round(ImpositionHelper.TrimHeightMm, 1))
-                    NUD_Vmm.Value = CStr(Math.Round(ImpositionHelper.TrimWidthMm, 1))
+                    ' lies outside the designer limits of 1 to 500000. NUD_Hmm is the width and
+                    ' NUD_Vmm the height, as Skaluj reads them, so the page keeps its size until
+                    ' they are changed.
+                    NUD_Hmm.Value = CStr(Math.Round(ImpositionHelper.TrimWidthMm, 1))
+                    NUD_Vmm.Value = CStr(Math.Round(ImpositionHelper.TrimHeightMm, 1))
                     ' 0.35278 is close to 25.4 / 72 millimetres per point, so ImageWidthMm and
                     ' ImageHeightMm are treated here as point values: 595.28 × 0.35278 = 210.0 mm.
                     nud_Szer.Value = CStr(Math.Round(ImpositionHelper.ImageWidthMm * 0.35278, 1))

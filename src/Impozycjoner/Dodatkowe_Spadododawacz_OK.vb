@@ -490,7 +490,7 @@ Public Class Dodatkowe_Spadododawacz_OK
         If ilosc_stron = 1 Then
             Rename(System.IO.Path.GetDirectoryName(wskNazwaDokumentu_) & "\" & _
                                   System.IO.Path.GetFileNameWithoutExtension(wskNazwaDokumentu_) & SettingsFileWriter.PendingText & _
-                                  ".pdf", System.IO.Path.GetDirectoryName(wskNazwaDokumentu_) & "\" & _
+                                  "1.PDF", System.IO.Path.GetDirectoryName(wskNazwaDokumentu_) & "\" & _
                                   System.IO.Path.GetFileNameWithoutExtension(wskNazwaDokumentu_) & _
                                   SettingsFileWriter.PendingText & ".PDF")
             'otwórz plik po jego powstaniu

@@ -88,7 +88,7 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
 
                 If ImpositionHelper.FileLocked Then Exit Sub
 
-            Case "Button_WydzielParzyste"
+            Case "ButtonX_WydzielParzyste"
 
                 'parzyste
                 SettingsFileWriter.PendingText = MyServices.Forms.Dodatkowe_Opcje.tb_Wydzielacz_Parzyste.Text
@@ -143,7 +143,7 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
             Call WydzielOkladke()
         End If
 
-        If sender.Name = "Button_WydzielParzyste" Then
+        If sender.Name = "ButtonX_WydzielParzyste" Then
             Call WydzielParzyste()
         End If
 
