@@ -1,4 +1,4 @@
-' Shared test helpers: one UI thread for every test (the program's default form instances live per thread),
+' Shared test helpers: one UI thread for the tests (the program's default form instances live per thread),
 ' a per-run data folder holding the start's download stand-ins, an answerer for modal dialogs, and PDF helpers.
 Imports System.Collections.Concurrent
 Imports System.Diagnostics
@@ -86,6 +86,7 @@ Public Module Harness
         For Each a In CType(queue, BlockingCollection(Of Action)).GetConsumingEnumerable()
             a()
         Next
+        GC.KeepAlive(answerer)
     End Sub
 
     ''' <summary>Answers the topmost modal dialog with the next queued answer; one left unanswered for
@@ -160,14 +161,19 @@ Public Module Harness
     Public Function Press(f As Control, name As String) As Boolean
         Dim b = f.Controls.Find(name, True)
         If b.Length = 0 OrElse Not b(0).Visible Then Return False
-        Try
-            CType(b(0), Button).PerformClick()
-        Catch ex As ComponentModel.Win32Exception When ex.StackTrace.Contains("System.Diagnostics.Process.Start")
-            ' A job's last step opens its result with the desktop's viewer, which Mono can't do here; the result is written by then.
-            Seen.Add("open result: " & ex.Message)
-        End Try
+        Click(AddressOf CType(b(0), Button).PerformClick)
         Return True
     End Function
+
+    ''' <summary>Runs a click. A job's last step opens its result with the desktop's viewer, which Mono can't do here;
+    ''' the result is written by then, so that failure is only recorded.</summary>
+    Public Sub Click(act As Action)
+        Try
+            act()
+        Catch ex As ComponentModel.Win32Exception When ex.StackTrace.Contains("System.Diagnostics.Process.Start")
+            Seen.Add("open result: " & ex.Message)
+        End Try
+    End Sub
 
     ''' <summary>The named control of a form (late bound: the program's controls are Friend).</summary>
     Public Function C(f As Control, name As String) As Object
@@ -269,7 +275,7 @@ Public Module Harness
     ''' <summary>Runs a job and returns the files it wrote or changed under dir, by name.</summary>
     Public Function Job(dir As String, act As Action) As List(Of String)
         Dim before = Directory.GetFiles(dir, "*", SearchOption.AllDirectories).ToDictionary(Function(f) f, Function(f) Hash(f))
-        act()
+        Click(act)
         Application.DoEvents()
         Return Directory.GetFiles(dir, "*", SearchOption.AllDirectories).
             Where(Function(f) Not before.ContainsKey(f) OrElse before(f) <> Hash(f)).OrderBy(Function(f) f, StringComparer.Ordinal).ToList()

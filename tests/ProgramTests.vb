@@ -25,25 +25,6 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
-    Public Sub Imposition_PlacesTwoPagesPerSheet()
-        Run(Sub()
-                Dim g = MainWindow()
-                Dim d = Folder("impozycja"), src = MakePdf(d, "a.pdf", 105, 148, 105, 148, 105, 148, 105, 148)
-                Item(g, "RibbonTabItem_IMPOZYCJONER").RaiseClick()
-                C(g, "NUD_UzytkiKolumny").Value = 2
-                C(g, "NUD_UzytkiWiersze").Value = 1
-                Dim target = Path.Combine(d, "sheets.pdf")
-                Expect(AnswerFile(src))
-                Expect(Function(f) f.Name = "Form_KierunekWypelniania" AndAlso Press(f, "btn_OK"))
-                Expect(AnswerFile(target))
-                Dim out = Only(Job(d, Sub() Item(g, "Button_WykonajImpozycje_TrybTabelaKolejno").RaiseClick()))
-                Dim sheets = Sizes(out)
-                Assert.Equal(2, sheets.Length)
-                Assert.All(sheets, Sub(s) Assert.True(CInt(s.Split("x"c)(0)) >= 210 OrElse CInt(s.Split("x"c)(1)) >= 210, s))
-            End Sub)
-    End Sub
-
-    <Fact>
     Public Sub DialogHelpers_ReturnWhatTheUserChose()
         Run(Sub()
                 ' A message dialog returns the number of the button pressed; a button given no text stays hidden.

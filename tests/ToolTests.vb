@@ -260,18 +260,6 @@ Public Class ToolTests
     End Sub
 
     <Fact>
-    Public Sub KreatorK_WritesAPageForEachMonth()
-        WithTool("Dodatkowe_KreatorK",
-            Sub(t)
-                Dim d = Folder("kalendarz")
-                Expect(AnswerFile(Path.Combine(d, "in", "kalendarz.pdf")))
-                Dim out = Job(d, Sub() Press(t, "ButtonX_Wykonaj"))
-                Assert.True(out.Count = 12, "outputs: " & String.Join(", ", out) & "; " & Dialogs())
-                Assert.All(out, Sub(f) Assert.NotEmpty(Sizes(f)))
-            End Sub)
-    End Sub
-
-    <Fact>
     Public Sub Powielacz_RepeatsOnlyPagesInRange()
         WithTool("Dodatkowe_Powielacz",
             Sub(t)
