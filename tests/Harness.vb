@@ -214,6 +214,14 @@ Public Module Harness
         Return g
     End Function
 
+    ''' <summary>Loads a PDF into the main window's job table with its open button, as the user does; returns the table.</summary>
+    Public Function LoadPdf(g As Form, file As String) As DataGridView
+        Item(g, "RibbonTabItem_IMPOZYCJONER").RaiseClick()
+        Expect(AnswerFile(file))
+        Item(g, "Button_WczytajPDF").RaiseClick()
+        Return CType(C(g, "DGW_ListaPlikowI"), DataGridView)
+    End Function
+
     ''' <summary>Runs a test with a tool window shown (its Load runs) as the main window opens it, and closes it after.</summary>
     Public Sub WithTool(name As String, test As Action(Of Form))
         Run(Sub()

@@ -5,10 +5,7 @@ Public Class ImpositionTests
         Run(Sub()
                 Dim g = MainWindow()
                 Dim d = Folder("impozycja"), src = MakePdf(d, "a.pdf", 148, 210, 148, 210, 148, 210, 148, 210)
-                Item(g, "RibbonTabItem_IMPOZYCJONER").RaiseClick()
-                Expect(AnswerFile(src))
-                Item(g, "Button_WczytajPDF").RaiseClick()
-                Assert.Equal(4, CType(C(g, "DGW_ListaPlikowI"), DataGridView).RowCount)
+                Assert.Equal(4, LoadPdf(g, src).RowCount)
                 ' Two cells across a 297 x 210 mm digital sheet, then every page placed by the full auto-fill.
                 C(g, "NUD_UzytkiKolumny").Value = 2
                 C(g, "SB_PZ_CyfraPapier").Value = True

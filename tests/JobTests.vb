@@ -7,7 +7,7 @@ Public Class JobTests
                 Dim d = Folder("kalendarz")
                 ' Its load stops at the element menu's click (a hidden member name), so the user picks a year and a
                 ' month and loads the settings before running.
-                Assert.All(Raised, Sub(x) Assert.IsType(Of MissingMemberException)(x))
+                Assert.All(Raised, Sub(x) Assert.Contains("'17238'", Assert.IsType(Of MissingMemberException)(x).Message))
                 Raised.Clear()
                 Item(t, "Year2026Item").RaiseClick()
                 Press(t, "m1")
@@ -37,10 +37,7 @@ Public Class JobTests
         Run(Sub()
                 Dim g = MainWindow()
                 Dim d = Folder("koryguj"), src = MakePdf(d, "a.pdf", 105, 148, 105, 148)
-                Item(g, "RibbonTabItem_IMPOZYCJONER").RaiseClick()
-                Expect(AnswerFile(src))
-                Item(g, "Button_WczytajPDF").RaiseClick()
-                Dim tab = CType(C(g, "DGW_ListaPlikowI"), DataGridView)
+                Dim tab = LoadPdf(g, src)
                 Seen.Clear() : Raised.Clear()
                 Dim t = DefaultForm("Form_Koryguj")
                 t.Show()
