@@ -25,7 +25,7 @@ Partial Public Class Form_Glowna
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
 
             ' The marker line and the major and minor version numbers always open the file.
-            objSW.WriteLine("## Impozycjoner")
+            objSW.WriteLine(Resources2.StringTable.LookupText(106020))
             objSW.WriteLine(My.Application.Info.Version.Major)
             objSW.WriteLine(My.Application.Info.Version.Minor)
 
@@ -36,13 +36,13 @@ Partial Public Class Form_Glowna
             ' The date is formatted with the current culture. Most numeric fields below use the
             ' invariant culture instead.
             objSW.WriteLine(CStr(System.DateTime.Today))
-            objSW.WriteLine("#Zestaw")
+            objSW.WriteLine(Resources2.StringTable.LookupText(104764))
             objSW.WriteLine(My.Settings.Zestaw)
             objSW.WriteLine(My.Forms.Form_Opcje.SB_ChwytNew.Value)
-            objSW.WriteLine("!Skladka")
+            objSW.WriteLine(Resources2.StringTable.LookupText(106328))
             objSW.WriteLine(Me.DGW_ListaPlikowI.RowCount)
 
-            ' One line per row, with every cell followed by ";", so each line ends in ";". Columns
+            ' One line per row, with every cell followed by "*", so each line ends in "*". Columns
             ' 3, 4, 7, 8 and 10 to 15 are cast to Decimal and written with a dot separator. For
             ' example, 12,5 becomes "12.5" under a comma culture. A non-numeric value in those
             ' columns throws, and the save then fails with the warning.
@@ -50,67 +50,67 @@ Partial Public Class Form_Glowna
                 wiersz = ""
                 For i = 0 To Me.DGW_ListaPlikowI.ColumnCount - 1
                     ' This comparison is late-bound. A cell holding Nothing, an empty string, zero
-                    ' or False matches and is written as "False".
+                    ' or False matches and is written as the reader's empty-cell text.
                     If Me.DGW_ListaPlikowI.Item(i, j).Value = Nothing Then
-                        wiersz = wiersz + "False;"
+                        wiersz = wiersz + Resources2.StringTable.LookupText(10574) + "*"
                         Continue For
                     End If
-                    If i <= 2 Then wiersz = wiersz + Me.DGW_ListaPlikowI.Item(i, j).Value.ToString + ";"
-                    If i = 3 Then wiersz = wiersz + CType(Me.DGW_ListaPlikowI.Item(i, j).Value, Decimal).ToString(CultureInfo.InvariantCulture) + ";"
-                    If i = 4 Then wiersz = wiersz + CType(Me.DGW_ListaPlikowI.Item(i, j).Value, Decimal).ToString(CultureInfo.InvariantCulture) + ";"
-                    If i = 5 Then wiersz = wiersz + Me.DGW_ListaPlikowI.Item(i, j).Value.ToString + ";"
-                    If i = 6 Then wiersz = wiersz + Me.DGW_ListaPlikowI.Item(i, j).Value.ToString + ";"
-                    If i = 7 Then wiersz = wiersz + CType(Me.DGW_ListaPlikowI.Item(i, j).Value, Decimal).ToString(CultureInfo.InvariantCulture) + ";"
-                    If i = 8 Then wiersz = wiersz + CType(Me.DGW_ListaPlikowI.Item(i, j).Value, Decimal).ToString(CultureInfo.InvariantCulture) + ";"
-                    If i = 9 Then wiersz = wiersz + Me.DGW_ListaPlikowI.Item(i, j).Value.ToString + ";"
-                    If i = 10 Then wiersz = wiersz + CType(Me.DGW_ListaPlikowI.Item(i, j).Value, Decimal).ToString(CultureInfo.InvariantCulture) + ";"
-                    If i = 11 Then wiersz = wiersz + CType(Me.DGW_ListaPlikowI.Item(i, j).Value, Decimal).ToString(CultureInfo.InvariantCulture) + ";"
-                    If i = 12 Then wiersz = wiersz + CType(Me.DGW_ListaPlikowI.Item(i, j).Value, Decimal).ToString(CultureInfo.InvariantCulture) + ";"
-                    If i = 13 Then wiersz = wiersz + CType(Me.DGW_ListaPlikowI.Item(i, j).Value, Decimal).ToString(CultureInfo.InvariantCulture) + ";"
-                    If i = 14 Then wiersz = wiersz + CType(Me.DGW_ListaPlikowI.Item(i, j).Value, Decimal).ToString(CultureInfo.InvariantCulture) + ";"
-                    If i = 15 Then wiersz = wiersz + CType(Me.DGW_ListaPlikowI.Item(i, j).Value, Decimal).ToString(CultureInfo.InvariantCulture) + ";"
-                    If i >= 16 Then wiersz = wiersz + Me.DGW_ListaPlikowI.Item(i, j).Value.ToString + ";"
+                    If i <= 2 Then wiersz = wiersz + Me.DGW_ListaPlikowI.Item(i, j).Value.ToString + "*"
+                    If i = 3 Then wiersz = wiersz + CType(Me.DGW_ListaPlikowI.Item(i, j).Value, Decimal).ToString(CultureInfo.InvariantCulture) + "*"
+                    If i = 4 Then wiersz = wiersz + CType(Me.DGW_ListaPlikowI.Item(i, j).Value, Decimal).ToString(CultureInfo.InvariantCulture) + "*"
+                    If i = 5 Then wiersz = wiersz + Me.DGW_ListaPlikowI.Item(i, j).Value.ToString + "*"
+                    If i = 6 Then wiersz = wiersz + Me.DGW_ListaPlikowI.Item(i, j).Value.ToString + "*"
+                    If i = 7 Then wiersz = wiersz + CType(Me.DGW_ListaPlikowI.Item(i, j).Value, Decimal).ToString(CultureInfo.InvariantCulture) + "*"
+                    If i = 8 Then wiersz = wiersz + CType(Me.DGW_ListaPlikowI.Item(i, j).Value, Decimal).ToString(CultureInfo.InvariantCulture) + "*"
+                    If i = 9 Then wiersz = wiersz + Me.DGW_ListaPlikowI.Item(i, j).Value.ToString + "*"
+                    If i = 10 Then wiersz = wiersz + CType(Me.DGW_ListaPlikowI.Item(i, j).Value, Decimal).ToString(CultureInfo.InvariantCulture) + "*"
+                    If i = 11 Then wiersz = wiersz + CType(Me.DGW_ListaPlikowI.Item(i, j).Value, Decimal).ToString(CultureInfo.InvariantCulture) + "*"
+                    If i = 12 Then wiersz = wiersz + CType(Me.DGW_ListaPlikowI.Item(i, j).Value, Decimal).ToString(CultureInfo.InvariantCulture) + "*"
+                    If i = 13 Then wiersz = wiersz + CType(Me.DGW_ListaPlikowI.Item(i, j).Value, Decimal).ToString(CultureInfo.InvariantCulture) + "*"
+                    If i = 14 Then wiersz = wiersz + CType(Me.DGW_ListaPlikowI.Item(i, j).Value, Decimal).ToString(CultureInfo.InvariantCulture) + "*"
+                    If i = 15 Then wiersz = wiersz + CType(Me.DGW_ListaPlikowI.Item(i, j).Value, Decimal).ToString(CultureInfo.InvariantCulture) + "*"
+                    If i >= 16 Then wiersz = wiersz + Me.DGW_ListaPlikowI.Item(i, j).Value.ToString + "*"
                 Next
                 objSW.WriteLine(wiersz)
             Next
 
-            objSW.WriteLine("!Obroty")
+            objSW.WriteLine(Resources2.StringTable.LookupText(106304))
             objSW.WriteLine(Me.DGW_ListaPlikowM.RowCount)
             ' Same layout and column formats as the page list above.
             For j = 0 To Me.DGW_ListaPlikowM.RowCount - 1
                 wiersz = ""
                 For i = 0 To Me.DGW_ListaPlikowM.ColumnCount - 1
                     If Me.DGW_ListaPlikowM.Item(i, j).Value = Nothing Then
-                        wiersz = wiersz + "False;"
+                        wiersz = wiersz + Resources2.StringTable.LookupText(10574) + "*"
                         Continue For
                     End If
-                    If i <= 2 Then wiersz = wiersz + Me.DGW_ListaPlikowM.Item(i, j).Value.ToString + ";"
-                    If i = 3 Then wiersz = wiersz + CType(Me.DGW_ListaPlikowM.Item(i, j).Value, Decimal).ToString(CultureInfo.InvariantCulture) + ";"
-                    If i = 4 Then wiersz = wiersz + CType(Me.DGW_ListaPlikowM.Item(i, j).Value, Decimal).ToString(CultureInfo.InvariantCulture) + ";"
-                    If i = 5 Then wiersz = wiersz + Me.DGW_ListaPlikowM.Item(i, j).Value.ToString + ";"
-                    If i = 6 Then wiersz = wiersz + Me.DGW_ListaPlikowM.Item(i, j).Value.ToString + ";"
-                    If i = 7 Then wiersz = wiersz + CType(Me.DGW_ListaPlikowM.Item(i, j).Value, Decimal).ToString(CultureInfo.InvariantCulture) + ";"
-                    If i = 8 Then wiersz = wiersz + CType(Me.DGW_ListaPlikowM.Item(i, j).Value, Decimal).ToString(CultureInfo.InvariantCulture) + ";"
-                    If i = 9 Then wiersz = wiersz + Me.DGW_ListaPlikowM.Item(i, j).Value.ToString + ";"
-                    If i = 10 Then wiersz = wiersz + CType(Me.DGW_ListaPlikowM.Item(i, j).Value, Decimal).ToString(CultureInfo.InvariantCulture) + ";"
-                    If i = 11 Then wiersz = wiersz + CType(Me.DGW_ListaPlikowM.Item(i, j).Value, Decimal).ToString(CultureInfo.InvariantCulture) + ";"
-                    If i = 12 Then wiersz = wiersz + CType(Me.DGW_ListaPlikowM.Item(i, j).Value, Decimal).ToString(CultureInfo.InvariantCulture) + ";"
-                    If i = 13 Then wiersz = wiersz + CType(Me.DGW_ListaPlikowM.Item(i, j).Value, Decimal).ToString(CultureInfo.InvariantCulture) + ";"
-                    If i = 14 Then wiersz = wiersz + CType(Me.DGW_ListaPlikowM.Item(i, j).Value, Decimal).ToString(CultureInfo.InvariantCulture) + ";"
-                    If i = 15 Then wiersz = wiersz + CType(Me.DGW_ListaPlikowM.Item(i, j).Value, Decimal).ToString(CultureInfo.InvariantCulture) + ";"
-                    If i >= 16 Then wiersz = wiersz + Me.DGW_ListaPlikowM.Item(i, j).Value.ToString + ";"
+                    If i <= 2 Then wiersz = wiersz + Me.DGW_ListaPlikowM.Item(i, j).Value.ToString + "*"
+                    If i = 3 Then wiersz = wiersz + CType(Me.DGW_ListaPlikowM.Item(i, j).Value, Decimal).ToString(CultureInfo.InvariantCulture) + "*"
+                    If i = 4 Then wiersz = wiersz + CType(Me.DGW_ListaPlikowM.Item(i, j).Value, Decimal).ToString(CultureInfo.InvariantCulture) + "*"
+                    If i = 5 Then wiersz = wiersz + Me.DGW_ListaPlikowM.Item(i, j).Value.ToString + "*"
+                    If i = 6 Then wiersz = wiersz + Me.DGW_ListaPlikowM.Item(i, j).Value.ToString + "*"
+                    If i = 7 Then wiersz = wiersz + CType(Me.DGW_ListaPlikowM.Item(i, j).Value, Decimal).ToString(CultureInfo.InvariantCulture) + "*"
+                    If i = 8 Then wiersz = wiersz + CType(Me.DGW_ListaPlikowM.Item(i, j).Value, Decimal).ToString(CultureInfo.InvariantCulture) + "*"
+                    If i = 9 Then wiersz = wiersz + Me.DGW_ListaPlikowM.Item(i, j).Value.ToString + "*"
+                    If i = 10 Then wiersz = wiersz + CType(Me.DGW_ListaPlikowM.Item(i, j).Value, Decimal).ToString(CultureInfo.InvariantCulture) + "*"
+                    If i = 11 Then wiersz = wiersz + CType(Me.DGW_ListaPlikowM.Item(i, j).Value, Decimal).ToString(CultureInfo.InvariantCulture) + "*"
+                    If i = 12 Then wiersz = wiersz + CType(Me.DGW_ListaPlikowM.Item(i, j).Value, Decimal).ToString(CultureInfo.InvariantCulture) + "*"
+                    If i = 13 Then wiersz = wiersz + CType(Me.DGW_ListaPlikowM.Item(i, j).Value, Decimal).ToString(CultureInfo.InvariantCulture) + "*"
+                    If i = 14 Then wiersz = wiersz + CType(Me.DGW_ListaPlikowM.Item(i, j).Value, Decimal).ToString(CultureInfo.InvariantCulture) + "*"
+                    If i = 15 Then wiersz = wiersz + CType(Me.DGW_ListaPlikowM.Item(i, j).Value, Decimal).ToString(CultureInfo.InvariantCulture) + "*"
+                    If i >= 16 Then wiersz = wiersz + Me.DGW_ListaPlikowM.Item(i, j).Value.ToString + "*"
                 Next
                 objSW.WriteLine(wiersz)
             Next
-            objSW.WriteLine("!Dodakowy_obrot")
+            objSW.WriteLine(Resources2.StringTable.LookupText(106184))
 
             ' Val returns 0 for text that does not start with a number. DGW_Arkusze must have a
             ' current cell, or the save fails.
-            objSW.WriteLine(My.Forms.Form_Opcje.SB_DodakowyObrot.Value & ";" & Me.DGW_Arkusze.ColumnCount & ";" & Val(Me.DGW_Arkusze.CurrentCell.Value))
+            objSW.WriteLine(My.Forms.Form_Opcje.SB_DodakowyObrot.Value & " " & Me.DGW_Arkusze.ColumnCount & " " & Val(Me.DGW_Arkusze.CurrentCell.Value))
 
-            ' Booleans are written as "True" or "False". The column and row counts use default
-            ' formatting, not the invariant culture.
-            objSW.WriteLine(Me.NUD_HNetto_i.Value.ToString(CultureInfo.InvariantCulture) & ";" & Me.NUD_VNetto_i.Value.ToString(CultureInfo.InvariantCulture) & ";" & Me.NUD_Sl_i.Value.ToString(CultureInfo.InvariantCulture) & ";" & Me.NUD_UzytkiKolumny.Value & ";" & Me.NUD_UzytkiWiersze.Value & ";" & Me.ButtonX_DwustronnyPelnyB.Enabled & ";" & Me.ButtonX_Jednostronny.Enabled & ";" & Me.ButtonX_DwustronnyNiepelnyB.Enabled & ";" & Me.ButtonX_DwustronnyNiepelnyC.Enabled & ";" & Me.ButtonX_DwustronnyPelnyB.Checked & ";" & Me.ButtonX_Jednostronny.Checked & ";" & Me.ButtonX_DwustronnyNiepelnyB.Checked & ";" & Me.ButtonX_DwustronnyNiepelnyC.Checked & ";" & Me.ButtonX_DwustronnyPelnyC.Enabled & ";" & Me.ButtonX_DwustronnyPelnyC.Checked & ";" & Me.ButtonX_SpadySymetryczne.Checked)
+            ' Fields are separated by spaces. Booleans are written as "True" or "False". The column
+            ' and row counts use default formatting, not the invariant culture.
+            objSW.WriteLine(Me.NUD_HNetto_i.Value.ToString(CultureInfo.InvariantCulture) & " " & Me.NUD_VNetto_i.Value.ToString(CultureInfo.InvariantCulture) & " " & Me.NUD_Sl_i.Value.ToString(CultureInfo.InvariantCulture) & " " & Me.NUD_UzytkiKolumny.Value & " " & Me.NUD_UzytkiWiersze.Value & " " & Me.ButtonX_DwustronnyPelnyB.Enabled & " " & Me.ButtonX_Jednostronny.Enabled & " " & Me.ButtonX_DwustronnyNiepelnyB.Enabled & " " & Me.ButtonX_DwustronnyNiepelnyC.Enabled & " " & Me.ButtonX_DwustronnyPelnyB.Checked & " " & Me.ButtonX_Jednostronny.Checked & " " & Me.ButtonX_DwustronnyNiepelnyB.Checked & " " & Me.ButtonX_DwustronnyNiepelnyC.Checked & " " & Me.ButtonX_DwustronnyPelnyC.Enabled & " " & Me.ButtonX_DwustronnyPelnyC.Checked & " " & Me.ButtonX_SpadySymetryczne.Checked)
 
             Dim wz As String = ""
             Dim wto As String = ""
@@ -135,7 +135,7 @@ Partial Public Class Form_Glowna
                         spg = ImpositionHelper.CutPlacementH(i, j, u, 0)
                         spd = ImpositionHelper.CutLabels(i, j, u, 0)
                         pdsp = ImpositionHelper.CutLabelsB(i, j, u, 0)
-                        objSW.WriteLine(wz & ";" & wto & ";" & spr & ";" & spp & ";" & spl & ";" & spg & ";" & spd & ";" & pdsp)
+                        objSW.WriteLine(wz & " " & wto & " " & spr & " " & spp & " " & spl & " " & spg & " " & spd & " " & pdsp)
                     Next
                 Next
             Next
@@ -150,20 +150,20 @@ Partial Public Class Form_Glowna
                         spg = ImpositionHelper.CutPlacementH(i, j, u, 1)
                         spd = ImpositionHelper.CutLabels(i, j, u, 1)
                         pdsp = ImpositionHelper.CutLabelsB(i, j, u, 1)
-                        objSW.WriteLine(wz & ";" & wto & ";" & spr & ";" & spp & ";" & spl & ";" & spg & ";" & spd & ";" & pdsp)
+                        objSW.WriteLine(wz & " " & wto & " " & spr & " " & spp & " " & spl & " " & spg & " " & spd & " " & pdsp)
                     Next
                 Next
             Next
 
             ' Sheet count and current sheet are written again after the cell blocks.
-            objSW.WriteLine(Me.DGW_Arkusze.ColumnCount & ";" & Val(Me.DGW_Arkusze.CurrentCell.Value))
+            objSW.WriteLine(Me.DGW_Arkusze.ColumnCount & " " & Val(Me.DGW_Arkusze.CurrentCell.Value))
 
-            objSW.WriteLine(Me.ChB_SpadyRowne_i.Checked & ";" & Me.NUD_Sl_i.Value.ToString(CultureInfo.InvariantCulture) & ";" & Me.NUD_Sp_i.Value.ToString(CultureInfo.InvariantCulture) & ";" & Me.NUD_Sg_i.Value.ToString(CultureInfo.InvariantCulture) & ";" & Me.NUD_Sd_i.Value.ToString(CultureInfo.InvariantCulture))
+            objSW.WriteLine(Me.ChB_SpadyRowne_i.Checked & " " & Me.NUD_Sl_i.Value.ToString(CultureInfo.InvariantCulture) & " " & Me.NUD_Sp_i.Value.ToString(CultureInfo.InvariantCulture) & " " & Me.NUD_Sg_i.Value.ToString(CultureInfo.InvariantCulture) & " " & Me.NUD_Sd_i.Value.ToString(CultureInfo.InvariantCulture))
 
-            objSW.WriteLine(Me.ButtonX_Obrot_0.Checked & ";" & Me.ButtonX_Obrot_90.Checked)
+            objSW.WriteLine(Me.ButtonX_Obrot_0.Checked & " " & Me.ButtonX_Obrot_90.Checked)
 
-            objSW.WriteLine("!Uzytki_manualne")
-            objSW.WriteLine(Me.NUD_UzytkiKolumny.Value & ";" & Me.NUD_UzytkiWiersze.Value)
+            objSW.WriteLine(Resources2.StringTable.LookupText(106064))
+            objSW.WriteLine(Me.NUD_UzytkiKolumny.Value & " " & Me.NUD_UzytkiWiersze.Value)
             ' For index 0 and then 1: one line per column with width, X offset and selection flag.
             ' After that come rows with height, Y offset and enabled flag. With 4 columns and 3
             ' rows this is 8 column lines followed by 6 row lines.
@@ -172,7 +172,7 @@ Partial Public Class Form_Glowna
                     wz = ImpositionHelper.CellWidths(i, u).ToString(CultureInfo.InvariantCulture)
                     wto = ImpositionHelper.CellOffsetsX(i, u).ToString(CultureInfo.InvariantCulture)
                     spr = ImpositionHelper.CellSelectedFlags(i, u)
-                    objSW.WriteLine(wz & ";" & wto & ";" & spr)
+                    objSW.WriteLine(wz & " " & wto & " " & spr)
                 Next
             Next
             For u = 0 To 1
@@ -180,12 +180,12 @@ Partial Public Class Form_Glowna
                     wz = ImpositionHelper.CellHeights(j, u).ToString(CultureInfo.InvariantCulture)
                     wto = ImpositionHelper.CellOffsetsY(j, u).ToString(CultureInfo.InvariantCulture)
                     spr = ImpositionHelper.CellEnabledFlags(j, u)
-                    objSW.WriteLine(wz & ";" & wto & ";" & spr)
+                    objSW.WriteLine(wz & " " & wto & " " & spr)
                 Next
             Next
-            objSW.WriteLine("!Puste_uzytki_w_arkuszach")
+            objSW.WriteLine(Resources2.StringTable.LookupText(106088))
 
-            objSW.WriteLine(Me.NUD_UzytkiKolumny.Value & ";" & Me.NUD_UzytkiWiersze.Value)
+            objSW.WriteLine(Me.NUD_UzytkiKolumny.Value & " " & Me.NUD_UzytkiWiersze.Value)
             ' Unlike the cut placement blocks, this walks column-major, with rows innermost. With
             ' 4 columns and 3 rows, the first 3 lines belong to column 1, and each pass writes 12
             ' lines.
@@ -197,19 +197,19 @@ Partial Public Class Form_Glowna
                 Next i
             Next u
 
-            objSW.WriteLine("!Margines_manual")
+            objSW.WriteLine(Resources2.StringTable.LookupText(106204))
 
-            objSW.WriteLine(Me.NUD_HNetto_m.Value.ToString(CultureInfo.InvariantCulture) & ";" & Me.NUD_VNetto_m.Value.ToString(CultureInfo.InvariantCulture) & ";" & Me.NUD_Sz_m.Value.ToString(CultureInfo.InvariantCulture) & ";" & Me.NUD_Sw_m.Value.ToString(CultureInfo.InvariantCulture) & ";" & Me.NUD_Sg_m.Value.ToString(CultureInfo.InvariantCulture) & ";" & Me.NUD_Sd_m.Value.ToString(CultureInfo.InvariantCulture) & ";" & Me.ChB_SpadyRowne_m.Checked)
+            objSW.WriteLine(Me.NUD_HNetto_m.Value.ToString(CultureInfo.InvariantCulture) & " " & Me.NUD_VNetto_m.Value.ToString(CultureInfo.InvariantCulture) & " " & Me.NUD_Sz_m.Value.ToString(CultureInfo.InvariantCulture) & " " & Me.NUD_Sw_m.Value.ToString(CultureInfo.InvariantCulture) & " " & Me.NUD_Sg_m.Value.ToString(CultureInfo.InvariantCulture) & " " & Me.NUD_Sd_m.Value.ToString(CultureInfo.InvariantCulture) & " " & Me.ChB_SpadyRowne_m.Checked)
 
-            objSW.WriteLine(Me.ButtonX_2.Checked & ";" & Me.ButtonX_4.Checked & ";" & Me.ButtonX_8.Checked & ";" & Me.ButtonX_12.Checked & ";" & Me.ButtonX_16.Checked)
+            objSW.WriteLine(Me.ButtonX_2.Checked & " " & Me.ButtonX_4.Checked & " " & Me.ButtonX_8.Checked & " " & Me.ButtonX_12.Checked & " " & Me.ButtonX_16.Checked)
 
             ' An empty line is written when no folding scheme is selected.
             objSW.WriteLine(CBox_SchematFalcowania.SelectedItem)
-            objSW.WriteLine(SettingsFileWriter.RetryCount & ";" & SettingsFileWriter.Counter)
+            objSW.WriteLine(SettingsFileWriter.RetryCount & " " & SettingsFileWriter.Counter)
 
-            objSW.WriteLine(Me.ButtonItem_KlejonaAOA.Checked & ";" & Me.ButtonItem_ZeszytowaAWA.Checked & ";" & Me.ButtonItem_SzytoKlejona.Checked & ";" & Me.ButtonItem_KlejonaANA.Checked & ";" & Me.ButtonItem_StronyPowielone.Checked & ";" & Me.ButtonItem_ZeszytowaANA.Checked & ";" & Me.ButtonItem_KartyPowielone.Checked & ";" & Me.ButtonItem_KartyPowieloneK.Checked & ";" & ButtonItem_SzytoKlejonaCyfra.Checked)
+            objSW.WriteLine(Me.ButtonItem_KlejonaAOA.Checked & " " & Me.ButtonItem_ZeszytowaAWA.Checked & " " & Me.ButtonItem_SzytoKlejona.Checked & " " & Me.ButtonItem_KlejonaANA.Checked & " " & Me.ButtonItem_StronyPowielone.Checked & " " & Me.ButtonItem_ZeszytowaANA.Checked & " " & Me.ButtonItem_KartyPowielone.Checked & " " & Me.ButtonItem_KartyPowieloneK.Checked & " " & ButtonItem_SzytoKlejonaCyfra.Checked)
 
-            objSW.WriteLine("=DataGridView_Skladka")
+            objSW.WriteLine(Resources2.StringTable.LookupText(106270))
             objSW.WriteLine(Me.DataGridView_Skladka_M.RowCount)
             ' These grids write every value with plain ToString. Decimals therefore use the
             ' current culture's separator.
@@ -217,10 +217,10 @@ Partial Public Class Form_Glowna
                 wiersz = ""
                 For i = 0 To Me.DataGridView_Skladka_M.ColumnCount - 1
                     If Me.DataGridView_Skladka_M.Item(i, j).Value = Nothing Then
-                        wiersz = wiersz + "False;"
+                        wiersz = wiersz + Resources2.StringTable.LookupText(10574) + "*"
                         Continue For
                     End If
-                    wiersz = wiersz + Me.DataGridView_Skladka_M.Item(i, j).Value.ToString + ";"
+                    wiersz = wiersz + Me.DataGridView_Skladka_M.Item(i, j).Value.ToString + "*"
                 Next
                 objSW.WriteLine(wiersz)
             Next
@@ -229,10 +229,10 @@ Partial Public Class Form_Glowna
                 wiersz = ""
                 For i = 0 To Me.DataGridView_Obroty_M.ColumnCount - 1
                     If Me.DataGridView_Obroty_M.Item(i, j).Value = Nothing Then
-                        wiersz = wiersz + "False;"
+                        wiersz = wiersz + Resources2.StringTable.LookupText(10574) + "*"
                         Continue For
                     End If
-                    wiersz = wiersz + Me.DataGridView_Obroty_M.Item(i, j).Value.ToString + ";"
+                    wiersz = wiersz + Me.DataGridView_Obroty_M.Item(i, j).Value.ToString + "*"
                 Next
                 objSW.WriteLine(wiersz)
             Next
@@ -247,14 +247,14 @@ Partial Public Class Form_Glowna
 
             objSW.WriteLine(form_opcje.NUD_Odstep12.Value)
 
-            objSW.WriteLine("=DataGridView_Kolory")
+            objSW.WriteLine(Resources2.StringTable.LookupText(106224))
             ' The row count is repeated so the colour block can be read on its own. Each cell
-            ' writes its background Color.Name, with no "False" substitution.
+            ' writes its background Color.Name, with no empty-cell substitution.
             objSW.WriteLine(Me.DataGridView_Skladka_M.RowCount)
             For j = 0 To Me.DataGridView_Skladka_M.RowCount - 1
                 wiersz = ""
                 For i = 0 To Me.DataGridView_Skladka_M.ColumnCount - 1
-                    wiersz = wiersz + Me.DataGridView_Skladka_M.Item(i, j).Style.BackColor.Name.ToString + ";"
+                    wiersz = wiersz + Me.DataGridView_Skladka_M.Item(i, j).Style.BackColor.Name.ToString + "*"
                 Next
                 objSW.WriteLine(wiersz)
             Next

@@ -62,22 +62,22 @@ Partial Friend Module SettingsFileWriter
             ' further data lines are read but not used.
             Dim values As String() = lines(1).Split()
 
-            Form_Glowna.NUD_HNetto_i.Value = Decimal.Parse(values(0).Replace(".", ","), System.Globalization.CultureInfo.InvariantCulture)
-            Form_Glowna.NUD_VNetto_i.Value = Decimal.Parse(values(1).Replace(".", ","), System.Globalization.CultureInfo.InvariantCulture)
+            Form_Glowna.NUD_HNetto_i.Value = Decimal.Parse(values(0).Replace(",", "."), System.Globalization.CultureInfo.InvariantCulture)
+            Form_Glowna.NUD_VNetto_i.Value = Decimal.Parse(values(1).Replace(",", "."), System.Globalization.CultureInfo.InvariantCulture)
             ' Only "PP" or "LEFT" changes the rotation. Any other value leaves the current
             ' rotation as it is.
             If values(2) = "PP" Then Form_Glowna.ButtonX_Obrot_0.PerformClick()
             If values(2) = "LEFT" Then Form_Glowna.ButtonX_Obrot_90.PerformClick()
-            Form_Glowna.NUD_UzytkiKolumny.Value = Decimal.Parse(values(3).Replace(".", ","), System.Globalization.CultureInfo.InvariantCulture)
-            Form_Glowna.NUD_UzytkiWiersze.Value = Decimal.Parse(values(4).Replace(".", ","), System.Globalization.CultureInfo.InvariantCulture)
+            Form_Glowna.NUD_UzytkiKolumny.Value = Decimal.Parse(values(3).Replace(",", "."), System.Globalization.CultureInfo.InvariantCulture)
+            Form_Glowna.NUD_UzytkiWiersze.Value = Decimal.Parse(values(4).Replace(",", "."), System.Globalization.CultureInfo.InvariantCulture)
             ' The string is converted to Boolean by VB for the comparison. Text other than True or
             ' False throws, and the outer Catch ends the import.
             If values(5) = True Then Form_Glowna.ChB_SpadyRowne_i.Checked = True
             If values(5) = False Then Form_Glowna.ChB_SpadyRowne_i.Checked = False
-            Form_Glowna.SpacingInput.Value = Decimal.Parse(values(6).Replace(".", ","), System.Globalization.CultureInfo.InvariantCulture)
-            Form_Glowna.NUD_Sp_i.Value = Decimal.Parse(values(7).Replace(".", ","), System.Globalization.CultureInfo.InvariantCulture)
-            Form_Glowna.NUD_Sg_i.Value = Decimal.Parse(values(8).Replace(".", ","), System.Globalization.CultureInfo.InvariantCulture)
-            Form_Glowna.NUD_Sd_i.Value = Decimal.Parse(values(9).Replace(".", ","), System.Globalization.CultureInfo.InvariantCulture)
+            Form_Glowna.SpacingInput.Value = Decimal.Parse(values(6).Replace(",", "."), System.Globalization.CultureInfo.InvariantCulture)
+            Form_Glowna.NUD_Sp_i.Value = Decimal.Parse(values(7).Replace(",", "."), System.Globalization.CultureInfo.InvariantCulture)
+            Form_Glowna.NUD_Sg_i.Value = Decimal.Parse(values(8).Replace(",", "."), System.Globalization.CultureInfo.InvariantCulture)
+            Form_Glowna.NUD_Sd_i.Value = Decimal.Parse(values(9).Replace(",", "."), System.Globalization.CultureInfo.InvariantCulture)
 
             ' The flag is cleared before the print-side clicks, so their handlers run with
             ' IsImporting False.
@@ -147,18 +147,18 @@ Partial Friend Module SettingsFileWriter
             Next
             Dim values As String() = lines(1).Split()
 
-            Form_Glowna.NUD_HNetto_m.Value = Decimal.Parse(values(0).Replace(".", ","), System.Globalization.CultureInfo.InvariantCulture)
-            Form_Glowna.NUD_VNetto_m.Value = Decimal.Parse(values(1).Replace(".", ","), System.Globalization.CultureInfo.InvariantCulture)
+            Form_Glowna.NUD_HNetto_m.Value = Decimal.Parse(values(0).Replace(",", "."), System.Globalization.CultureInfo.InvariantCulture)
+            Form_Glowna.NUD_VNetto_m.Value = Decimal.Parse(values(1).Replace(",", "."), System.Globalization.CultureInfo.InvariantCulture)
             ' These values are copied from the controls rather than from the parsed fields, so
             ' they match what the controls hold.
             Imposition.ImpositionHelper.SpacingE = System.Convert.ToSingle(Form_Glowna.NUD_HNetto_m.Value)
             Imposition.ImpositionHelper.SpacingF = System.Convert.ToSingle(Form_Glowna.NUD_VNetto_m.Value)
             If values(2) = True Then Form_Glowna.ChB_SpadyRowne_m.Checked = True
             If values(2) = False Then Form_Glowna.ChB_SpadyRowne_m.Checked = False
-            Form_Glowna.NUD_Sz_m.Value = Decimal.Parse(values(3).Replace(".", ","), System.Globalization.CultureInfo.InvariantCulture)
-            Form_Glowna.NUD_Sw_m.Value = Decimal.Parse(values(4).Replace(".", ","), System.Globalization.CultureInfo.InvariantCulture)
-            Form_Glowna.NUD_Sg_m.Value = Decimal.Parse(values(5).Replace(".", ","), System.Globalization.CultureInfo.InvariantCulture)
-            Form_Glowna.NUD_Sd_m.Value = Decimal.Parse(values(6).Replace(".", ","), System.Globalization.CultureInfo.InvariantCulture)
+            Form_Glowna.NUD_Sz_m.Value = Decimal.Parse(values(3).Replace(",", "."), System.Globalization.CultureInfo.InvariantCulture)
+            Form_Glowna.NUD_Sw_m.Value = Decimal.Parse(values(4).Replace(",", "."), System.Globalization.CultureInfo.InvariantCulture)
+            Form_Glowna.NUD_Sg_m.Value = Decimal.Parse(values(5).Replace(",", "."), System.Globalization.CultureInfo.InvariantCulture)
+            Form_Glowna.NUD_Sd_m.Value = Decimal.Parse(values(6).Replace(",", "."), System.Globalization.CultureInfo.InvariantCulture)
             ' values(7) must be 2, 4, 8, 12 or 16. values(9) runs from 1 to 8, values(10) from 1
             ' to 4, and values(11) from 1 to 9. Unmatched values click nothing.
             If values(7) = 2 Then Form_Glowna.ButtonX_2.PerformClick()

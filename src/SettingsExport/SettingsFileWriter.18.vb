@@ -2,15 +2,14 @@ Namespace SettingsExport
 Partial Module SettingsFileWriter
     Public BasePath As String
     Public Sub SaveSettingsFile()
-        ' BasePath is joined without a separator, so it must already end with a path separator.
-        Dim Fpath As String = BasePath + "Ustawienia Impozycjera.iniTFTh9fDnePX2zw8e0FJ"
+        Dim Fpath As String = BasePath + "\LayoutMulti.TaltelioMulti"
         ' This constructor creates the file or overwrites an existing one, so every save replaces
         ' the previous settings.
         Dim objStreamWriter As New IO.StreamWriter(Fpath)
         Try
-            objStreamWriter.WriteLine("[S]")
-            ' The version line reads "V#major;minor", so version 3.2 is written as "V#3;2".
-            objStreamWriter.WriteLine("V#" & My.Application.Info.Version.Major & ";" & My.Application.Info.Version.Minor)
+            objStreamWriter.WriteLine("[PARAMETRY FALCOWANIA]")
+            ' The count of data lines, then "V#major minor", so version 3.2 is written as "1 V#3 2".
+            objStreamWriter.WriteLine("1 V#" & My.Application.Info.Version.Major & " " & My.Application.Info.Version.Minor)
 
             ' Each later If overwrites the value, so the last checked button in this order wins.
             ' If ButtonX_4 and ButtonX_8 are both checked, the value is 8. If none is checked, it
@@ -47,16 +46,16 @@ Partial Module SettingsFileWriter
             If My.Forms.Form_Glowna.ButtonItem_ZeszytowaAWA.Checked = True Then Oprawa = 2
             If My.Forms.Form_Glowna.ButtonItem_SzytoKlejona.Checked = True Then Oprawa = 3
             If My.Forms.Form_Glowna.ButtonItem_KlejonaANA.Checked = True Then Oprawa = 4
-            If My.Forms.Form_Glowna.ButtonItem_StronyPowielone.Checked = True Then Oprawa = 4
+            If My.Forms.Form_Glowna.ButtonItem_StronyPowielone.Checked = True Then Oprawa = 5
             If My.Forms.Form_Glowna.ButtonItem_KartyPowieloneK.Checked = True Then Oprawa = 6
             If My.Forms.Form_Glowna.ButtonItem_ZeszytowaANA.Checked = True Then Oprawa = 7
             If My.Forms.Form_Glowna.ButtonItem_KartyPowielone.Checked = True Then Oprawa = 8
             If My.Forms.Form_Glowna.ButtonItem_SzytoKlejonaCyfra.Checked = True Then Oprawa = 9
-            ' The field order on this line is the file format. Readers split on semicolons, so
+            ' The field order on this line is the file format. Readers split on spaces, so
             ' reordering or inserting a field shifts every later value. Decimals use the invariant
             ' culture so 210.5 is written with a dot under any regional setting. Booleans are
             ' written as True or False, and SelectedIndex is -1 when no fold scheme is chosen.
-            objStreamWriter.WriteLine(My.Forms.Form_Glowna.NUD_HNetto_m.Value.ToString(Globalization.CultureInfo.InvariantCulture) & ";" & My.Forms.Form_Glowna.NUD_VNetto_m.Value.ToString(Globalization.CultureInfo.InvariantCulture) & ";" & My.Forms.Form_Glowna.ChB_SpadyRowne_m.Checked & ";" & My.Forms.Form_Glowna.NUD_Sz_m.Value.ToString(Globalization.CultureInfo.InvariantCulture) & ";" & My.Forms.Form_Glowna.NUD_Sw_m.Value.ToString(Globalization.CultureInfo.InvariantCulture) & ";" & My.Forms.Form_Glowna.NUD_Sg_m.Value.ToString(Globalization.CultureInfo.InvariantCulture) & ";" & My.Forms.Form_Glowna.NUD_Sd_m.Value.ToString(Globalization.CultureInfo.InvariantCulture) & ";" & SpadTekst & ";" & My.Forms.Form_Glowna.CBox_SchematFalcowania.SelectedIndex & ";" & AWS & ";" & AWSC & ";" & Oprawa)
+            objStreamWriter.WriteLine(My.Forms.Form_Glowna.NUD_HNetto_m.Value.ToString(Globalization.CultureInfo.InvariantCulture) & " " & My.Forms.Form_Glowna.NUD_VNetto_m.Value.ToString(Globalization.CultureInfo.InvariantCulture) & " " & My.Forms.Form_Glowna.ChB_SpadyRowne_m.Checked & " " & My.Forms.Form_Glowna.NUD_Sz_m.Value.ToString(Globalization.CultureInfo.InvariantCulture) & " " & My.Forms.Form_Glowna.NUD_Sw_m.Value.ToString(Globalization.CultureInfo.InvariantCulture) & " " & My.Forms.Form_Glowna.NUD_Sg_m.Value.ToString(Globalization.CultureInfo.InvariantCulture) & " " & My.Forms.Form_Glowna.NUD_Sd_m.Value.ToString(Globalization.CultureInfo.InvariantCulture) & " " & SpadTekst & " " & My.Forms.Form_Glowna.CBox_SchematFalcowania.SelectedIndex & " " & AWS & " " & AWSC & " " & Oprawa)
             ' Closing flushes the buffered lines to disk. Until then the file may be empty or
             ' partial.
             objStreamWriter.Close()
@@ -69,17 +68,18 @@ Partial Module SettingsFileWriter
         End Try
     End Sub
     Public Sub SaveRotationSettings()
-        Dim Fpath As String = BasePath + "Ustawienia Wykroju.ini2nqrrGeEL1lSj10p9nit"
+        Dim Fpath As String = BasePath + "\LayoutImpozycjoner.TaltelioImpozycjoner"
         Dim objStreamWriter As New IO.StreamWriter(Fpath)
         Try
             System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
-            objStreamWriter.WriteLine("[S]")
-            objStreamWriter.WriteLine("V#" & My.Application.Info.Version.Major & ";" & My.Application.Info.Version.Minor)
+            objStreamWriter.WriteLine("[PARAMETRY FALCOWANIA]")
+            objStreamWriter.WriteLine("1 V#" & My.Application.Info.Version.Major & " " & My.Application.Info.Version.Minor)
 
-            ' The rotation is 0 or 90 degrees, and it stays 0 when neither button is checked.
-            Dim ObrotStrony As Integer = 0
-            If My.Forms.Form_Glowna.ButtonX_Obrot_0.Checked = True Then ObrotStrony = 0
-            If My.Forms.Form_Glowna.ButtonX_Obrot_90.Checked = True Then ObrotStrony = 90
+            ' The rotation is written as the reader's PP (0 degrees) or LEFT (90 degrees), and it
+            ' stays PP when neither button is checked.
+            Dim ObrotStrony As String = "PP"
+            If My.Forms.Form_Glowna.ButtonX_Obrot_0.Checked = True Then ObrotStrony = "PP"
+            If My.Forms.Form_Glowna.ButtonX_Obrot_90.Checked = True Then ObrotStrony = "LEFT"
             ' The print mode is stored as 1 to 5 in button order, and 0 when none is checked.
             Dim DrukJType As Integer = 0
             If My.Forms.Form_Glowna.ButtonX_Jednostronny.Checked = True Then DrukJType = 1
@@ -88,7 +88,7 @@ Partial Module SettingsFileWriter
             If My.Forms.Form_Glowna.ButtonX_DwustronnyNiepelnyB.Checked = True Then DrukJType = 4
             If My.Forms.Form_Glowna.ButtonX_DwustronnyNiepelnyC.Checked = True Then DrukJType = 5
 
-            objStreamWriter.WriteLine(My.Forms.Form_Glowna.NUD_HNetto_i.Value.ToString(Globalization.CultureInfo.InvariantCulture) & ";" & My.Forms.Form_Glowna.NUD_VNetto_i.Value.ToString(Globalization.CultureInfo.InvariantCulture) & ";" & ObrotStrony & ";" & My.Forms.Form_Glowna.NUD_UzytkiKolumny.Value & ";" & My.Forms.Form_Glowna.NUD_UzytkiWiersze.Value & ";" & My.Forms.Form_Glowna.ChB_SpadyRowne_i.Checked & ";" & My.Forms.Form_Glowna.SpacingInput.Value.ToString(Globalization.CultureInfo.InvariantCulture) & ";" & My.Forms.Form_Glowna.NUD_Sp_i.Value.ToString(Globalization.CultureInfo.InvariantCulture) & ";" & My.Forms.Form_Glowna.NUD_Sg_i.Value.ToString(Globalization.CultureInfo.InvariantCulture) & ";" & My.Forms.Form_Glowna.NUD_Sd_i.Value.ToString(Globalization.CultureInfo.InvariantCulture) & ";" & DrukJType & ";" & My.Forms.Form_Glowna.ButtonX_SpadySymetryczne.Checked)
+            objStreamWriter.WriteLine(My.Forms.Form_Glowna.NUD_HNetto_i.Value.ToString(Globalization.CultureInfo.InvariantCulture) & " " & My.Forms.Form_Glowna.NUD_VNetto_i.Value.ToString(Globalization.CultureInfo.InvariantCulture) & " " & ObrotStrony & " " & My.Forms.Form_Glowna.NUD_UzytkiKolumny.Value & " " & My.Forms.Form_Glowna.NUD_UzytkiWiersze.Value & " " & My.Forms.Form_Glowna.ChB_SpadyRowne_i.Checked & " " & My.Forms.Form_Glowna.SpacingInput.Value.ToString(Globalization.CultureInfo.InvariantCulture) & " " & My.Forms.Form_Glowna.NUD_Sp_i.Value.ToString(Globalization.CultureInfo.InvariantCulture) & " " & My.Forms.Form_Glowna.NUD_Sg_i.Value.ToString(Globalization.CultureInfo.InvariantCulture) & " " & My.Forms.Form_Glowna.NUD_Sd_i.Value.ToString(Globalization.CultureInfo.InvariantCulture) & " " & DrukJType & " " & My.Forms.Form_Glowna.ButtonX_SpadySymetryczne.Checked)
             objStreamWriter.Close()
             System.Windows.Forms.Cursor.Current = Cursors.Default
         Catch Exp As Exception

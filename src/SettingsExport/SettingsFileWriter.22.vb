@@ -91,7 +91,7 @@ Namespace SettingsExport
         End Sub
 
         Public Sub WriteBruttoSettings(ByVal e As StreamWriter)
-            e.WriteLine("# Jeżeli chcesz modyfikować swoje ustawienia domyślne Impozycjoner odczytuje je zawsze jako pierwsze! Powodzenia !")
+            e.WriteLine("<Znaczniki_Brutto>")
             e.WriteLine(Resources2.StringTable.LookupText(47118) & My.Application.Info.Version.Major & " " & My.Application.Info.Version.Minor) 'Informacja o wersji programu.
             ' Spaces in the spot name become '_', which the reader turns back, keeping the eleven
             ' fields of this line in place.
@@ -118,7 +118,7 @@ Namespace SettingsExport
 
         Public Sub WritePaserySettings(ByVal e As StreamWriter)
 
-            e.WriteLine("# Jeżeli chcesz modyfikować swoje ustawienia domyślne Impozycjoner odczytuje je zawsze jako pierwsze! Powodzenia !")
+            e.WriteLine("<Znaczniki_Pasery>")
             e.WriteLine(Resources2.StringTable.LookupText(185640) & My.Application.Info.Version.Major & " " & My.Application.Info.Version.Minor) 'Informacja o wersji programu.
             ' Registration marks take two data lines: this one with the mark shape and placement,
             ' led by the module-level RegistrationMarkStyle value, and the next one with the colours.

@@ -90,7 +90,7 @@ Partial Module SettingsFileWriter
         Dim ln As String = ""
         Dim w As Integer = 1
         Dim koniec As Boolean = False
-        While ln <> "# Jeżeli chcesz modyfikować swoje ustawienia domyślne Impozycjoner odczytuje je zawsze jako pierwsze! Powodzenia !"
+        While ln <> "<Znaczniki_Brutto>"
             ln = sr.ReadLine
             If sr.EndOfStream = True Then
                 koniec = True
@@ -150,7 +150,7 @@ Partial Module SettingsFileWriter
         Dim ln As String = ""
         Dim w As Integer = 1
         Dim koniec As Boolean = False
-        While ln <> "# Jeżeli chcesz modyfikować swoje ustawienia domyślne Impozycjoner odczytuje je zawsze jako pierwsze! Powodzenia !"
+        While ln <> "<Znaczniki_Pasery>"
             ln = sr.ReadLine
             If sr.EndOfStream = True Then
                 koniec = True
