@@ -1,0 +1,89 @@
+' The job file (Save as, then Open) and the default layout (its save, then New imposition), from the main window.
+Imports System.Reflection
+Imports System.Threading
+Imports Microsoft.VisualBasic.ApplicationServices
+
+Public Class JobFileTests
+    <Fact>
+    Public Sub JobFile_SavedAsThenOpenedGivesBackThePagesUpsAndMarks()
+        AsProgram(Sub(g)
+                      Dim d = Folder("jobfile"), job = Path.Combine(d, "praca.imp")
+                      Dim tab = LoadPdf(g, MakePdf(d, "a.pdf", 148, 210, 148, 210, 148, 210, 148, 210))
+                      C(g, "NUD_UzytkiKolumny").Value = 2
+                      C(g, "NUD_UzytkiWiersze").Value = 2
+                      ' Netto and registration marks on (a right click toggles a mark), brutto left off.
+                      RightClick(g, "ButtonX_ZnacznikiNetto")
+                      RightClick(g, "ButtonX_ZnacznikiPasery")
+                      Expect(AnswerFile(job))
+                      Item(g, "ButtonItem_ZapiszUstawieniaJako").RaiseClick()
+                      Assert.True(Seen.Count = 0 AndAlso Raised.Count = 0, Dialogs())
+                      ' A new imposition empties the page list and sets 1 x 1 ups; the marks go off.
+                      ShowTab(g)
+                      Item(g, "ButtonItem_NowaImpozycja").RaiseClick()
+                      RightClick(g, "ButtonX_ZnacznikiNetto")
+                      RightClick(g, "ButtonX_ZnacznikiPasery")
+                      Assert.Equal(0, tab.RowCount)
+                      Expect(AnswerFile(job))
+                      HoldFailedOpen()
+                      Item(g, "ButtonItem_WczytajUstawienia").RaiseClick()
+                      Assert.True(Seen.Count = 0 AndAlso Raised.Count = 0, Dialogs())
+                      Assert.Equal({"1", "2", "3", "4"}, Enumerable.Range(0, tab.RowCount).Select(Function(r) CStr(tab.Item(0, r).Value)))
+                      Assert.Equal({2D, 2D}, {C(g, "NUD_UzytkiKolumny").Value, C(g, "NUD_UzytkiWiersze").Value})
+                      Assert.Equal({True, False, True}, {C(g, "ButtonX_ZnacznikiNetto").Checked, C(g, "ButtonX_ZnacznikiBrutto").Checked, C(g, "ButtonX_ZnacznikiPasery").Checked})
+                      Assert.True(File.Exists(job))
+                  End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DefaultLayout_SavedThenNewImpositionGivesItBack()
+        AsProgram(Sub(g)
+                      C(g, "NUD_HNetto_i").Value = 100.5D
+                      C(g, "NUD_VNetto_i").Value = 150D
+                      C(g, "NUD_UzytkiWiersze").Value = 2
+                      Item(g, "ZapiszWstegaImpo").RaiseClick()
+                      C(g, "NUD_HNetto_i").Value = 50D
+                      ShowTab(g)
+                      Item(g, "ButtonItem_NowaImpozycja").RaiseClick()
+                      Assert.True(Seen.Count = 0 AndAlso Raised.Count = 0, Dialogs())
+                      Assert.Equal({100.5D, 150D, 2D}, {C(g, "NUD_HNetto_i").Value, C(g, "NUD_VNetto_i").Value, C(g, "NUD_UzytkiWiersze").Value})
+                  End Sub)
+    End Sub
+
+    ''' <summary>Runs a test on the main window with the program's own version (3.6) in My.Application.Info, which
+    ''' under the test runner describes the runner (2.9, a version the job file's check refuses).</summary>
+    Private Sub AsProgram(test As Action(Of Form))
+        Run(Sub()
+                Dim app = GetType(Impozycjoner.Form_Glowna).Assembly.GetType("My.MyProject").GetProperty("Application", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+                Dim info = GetType(ApplicationBase).GetField("m_AssemblyInfo", BindingFlags.NonPublic Or BindingFlags.Instance)
+                Dim runner = info.GetValue(app)
+                info.SetValue(app, New AssemblyInfo(GetType(Impozycjoner.Form_Glowna).Assembly))
+                Try
+                    test(MainWindow())
+                Finally
+                    Item(MainWindow(), "RibbonTabItem_IMPOZYCJONER").Visible = False
+                    info.SetValue(app, runner)
+                End Try
+            End Sub)
+    End Sub
+
+    ''' <summary>Shows the IMPOZYCJONER tab, as a licensed copy has it (the unlicensed start hides it; loading a PDF
+    ''' with it shown stops at a hidden member name), for the new imposition and the open, which read it.</summary>
+    Private Sub ShowTab(g As Form)
+        Item(g, "RibbonTabItem_IMPOZYCJONER").Visible = True
+    End Sub
+
+    Private Sub RightClick(g As Form, name As String)
+        GetType(Control).GetMethod("OnMouseUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(C(g, name), {New MouseEventArgs(MouseButtons.Right, 1, 1, 1, 0)})
+    End Sub
+
+    ''' <summary>A failed open ends by restarting the program (Application.Restart), which here would start the test
+    ''' run again: its notice is held instead, so the harness gives the UI thread up and the test fails.</summary>
+    Private Sub HoldFailedOpen()
+        Expect(Function(f)
+                   If Not f.Controls.Find("LabelX_komunikat", True).Any(Function(l) l.Text.Contains("txtProblem_z_wczytaniem1")) Then Return False
+                   Seen.Add("open failed")
+                   Thread.Sleep(Timeout.Infinite)
+                   Return True
+               End Function)
+    End Sub
+End Class
