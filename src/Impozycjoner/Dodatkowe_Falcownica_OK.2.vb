@@ -114,11 +114,11 @@ Partial Public Class Dodatkowe_Falcownica_OK
                 Dim dimensions As ceTe.DynamicPDF.PageDimensions = _sourcePage.Dimensions
                 Dim ext As New ceTe.DynamicPDF.ExtendedPageDimensions(dimensions.Edge, dimensions.Body)
                 ' The trim box is sized from PrintMarginLeft (width) and PrintMarginRight
-                ' (height). Its origin is at (RegistrationSizeMm, RealPosY).
+                ' (height). Its origin is at (RegistrationSizeMm, FoldOffsetMm).
                 ext.TrimBox.Width = ImpositionHelper.PrintMarginLeft
                 ext.TrimBox.Height = ImpositionHelper.PrintMarginRight
 
-                ext.TrimBox.Top = ImpositionHelper.RealPosY
+                ext.TrimBox.Top = ImpositionHelper.FoldOffsetMm
                 ' Bottom and Right are derived from Top and Left plus the same sizes, so the edges
                 ' agree with Width and Height.
                 ext.TrimBox.Bottom = ext.TrimBox.Top + ImpositionHelper.PrintMarginRight
@@ -206,7 +206,7 @@ Partial Public Class Dodatkowe_Falcownica_OK
                         End If
                         '----poziome
                         If RB_Sym_Poziome.Checked = True Then
-                            Dim SerpinezH As Single = dimensions.Edge.Height - ImpositionHelper.FoldLengthMm - ImpositionHelper.RealPosY
+                            Dim SerpinezH As Single = dimensions.Edge.Height - ImpositionHelper.FoldLengthMm - ImpositionHelper.FoldOffsetMm
                             ' In this mode the vertical lines keep the odd-page x, and only the
                             ' horizontal lines are mirrored.
                             If PZ1.Value > 0 Then _sourcePage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(PZ1.Value * 2.83464 + ImpositionHelper.RegistrationSizeMm, 0, PZ1.Value * 2.83464 + ImpositionHelper.RegistrationSizeMm, dimensions.Edge.Height, ZnacznikiFalcGrubosc.Value, NewColor2))
@@ -226,7 +226,7 @@ Partial Public Class Dodatkowe_Falcownica_OK
                         '----Symetrycznie poziome
                         If RB_Sym_PoziomePionowe.Checked = True Then
                             '---Symetrycznie poziome
-                            Dim SerpinezH As Single = dimensions.Edge.Height - ImpositionHelper.FoldLengthMm - ImpositionHelper.RealPosY
+                            Dim SerpinezH As Single = dimensions.Edge.Height - ImpositionHelper.FoldLengthMm - ImpositionHelper.FoldOffsetMm
                             ' Both axes are mirrored here, using the same formulas as the two
                             ' single-axis modes.
                             Dim Serpinez As Single = dimensions.Edge.Width - ImpositionHelper.RegistrationOffsetMm - ImpositionHelper.RegistrationSizeMm

@@ -119,11 +119,11 @@ Partial Public Class Dodatkowe_Falcownica_OK
 
             ' Trim box width comes from PrintMarginLeft and height from PrintMarginRight. Right
             ' and Bottom are recomputed from the same values so the corners agree with the size.
-            ' TrimTop 20 and PrintMarginRight 500 give Bottom 520.
+            ' FoldOffsetMm 20 and PrintMarginRight 500 give Bottom 520.
             d.TrimBox.Width = Imposition.ImpositionHelper.PrintMarginLeft
             d.TrimBox.Height = Imposition.ImpositionHelper.PrintMarginRight
 
-            d.TrimBox.Top = Imposition.ImpositionHelper.TrimTop
+            d.TrimBox.Top = Imposition.ImpositionHelper.FoldOffsetMm
             d.TrimBox.Bottom = d.TrimBox.Top + Imposition.ImpositionHelper.PrintMarginRight
             ' The trim box left edge is RegistrationSizeMm, the same origin the vertical marks are
             ' measured from.
@@ -164,45 +164,45 @@ Partial Public Class Dodatkowe_Falcownica_OK
                     _sourcePage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(CSng(PZ1.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), 0, CSng(PZ1.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(Imposition.ImpositionHelper.FoldLengthMm - ZnacznikiFalcOdleglosc.Value * 2.83464), ZnacznikiFalcGrubosc.Value, spot_color_falc))
                 End If
                 If PZ1.Value > 0 Then 'Pionow 1
-                    ' Matching segment at the foot of the page. It starts TrimTop above the bottom
+                    ' Matching segment at the foot of the page. It starts FoldOffsetMm above the bottom
                     ' edge, pushed down by the gap, and runs to the bottom edge. Edge.Height 800,
-                    ' TrimTop 20 and a 3 mm gap give a start at 780 + 8.504 = 788.504.
-                    _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ1.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.TrimTop + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(PZ1.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
+                    ' FoldOffsetMm 20 and a 3 mm gap give a start at 780 + 8.504 = 788.504.
+                    _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ1.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.FoldOffsetMm + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(PZ1.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
                 End If
 
                 If PZ2.Value > 0 Then 'Pionow 2
                     _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ2.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), 0, CSng(PZ2.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(Imposition.ImpositionHelper.FoldLengthMm - ZnacznikiFalcOdleglosc.Value * 2.83464), ZnacznikiFalcGrubosc.Value, spot_color_falc))
                 End If
                 If PZ2.Value > 0 Then 'Pionow 2
-                    _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ2.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.TrimTop + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(PZ2.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
+                    _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ2.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.FoldOffsetMm + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(PZ2.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
                 End If
 
                 If PZ3.Value > 0 Then 'Pionow 3
                     _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ3.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), 0, CSng(PZ3.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(Imposition.ImpositionHelper.FoldLengthMm - ZnacznikiFalcOdleglosc.Value * 2.83464), ZnacznikiFalcGrubosc.Value, spot_color_falc))
                 End If
                 If PZ3.Value > 0 Then 'Pionow 3
-                    _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ3.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.TrimTop + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(PZ3.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
+                    _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ3.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.FoldOffsetMm + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(PZ3.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
                 End If
 
                 If PZ4.Value > 0 Then 'Pionow 4
                     _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ4.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), 0, CSng(PZ4.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(Imposition.ImpositionHelper.FoldLengthMm - ZnacznikiFalcOdleglosc.Value * 2.83464), ZnacznikiFalcGrubosc.Value, spot_color_falc))
                 End If
                 If PZ4.Value > 0 Then 'Pionow 4
-                    _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ4.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.TrimTop + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(PZ4.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
+                    _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ4.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.FoldOffsetMm + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(PZ4.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
                 End If
 
                 If PZ5.Value > 0 Then 'Pionow 5
                     _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ5.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), 0, CSng(PZ5.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(Imposition.ImpositionHelper.FoldLengthMm - ZnacznikiFalcOdleglosc.Value * 2.83464), ZnacznikiFalcGrubosc.Value, spot_color_falc))
                 End If
                 If PZ5.Value > 0 Then 'Pionow 5
-                    _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ5.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.TrimTop + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(PZ5.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
+                    _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ5.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.FoldOffsetMm + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(PZ5.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
                 End If
 
                 If PZ6.Value > 0 Then 'Pionow 6
                     _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ6.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), 0, CSng(PZ6.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(Imposition.ImpositionHelper.FoldLengthMm - ZnacznikiFalcOdleglosc.Value * 2.83464), ZnacznikiFalcGrubosc.Value, spot_color_falc))
                 End If
                 If PZ6.Value > 0 Then 'Pionow 6
-                    _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ6.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.TrimTop + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(PZ6.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
+                    _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ6.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.FoldOffsetMm + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(PZ6.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
                 End If
 
                 'Twuj poziom
@@ -265,42 +265,42 @@ Partial Public Class Dodatkowe_Falcownica_OK
                         _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ1.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), 0, CSng(PZ1.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(Imposition.ImpositionHelper.FoldLengthMm - ZnacznikiFalcOdleglosc.Value * 2.83464), ZnacznikiFalcGrubosc.Value, spot_color_falc))
                     End If
                     If PZ1.Value > 0 Then 'Pionow 1
-                        _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ1.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.TrimTop + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(PZ1.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
+                        _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ1.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.FoldOffsetMm + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(PZ1.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
                     End If
 
                     If PZ2.Value > 0 Then 'Pionow 2
                         _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ2.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), 0, CSng(PZ2.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(Imposition.ImpositionHelper.FoldLengthMm - ZnacznikiFalcOdleglosc.Value * 2.83464), ZnacznikiFalcGrubosc.Value, spot_color_falc))
                     End If
                     If PZ2.Value > 0 Then 'Pionow 2
-                        _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ2.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.TrimTop + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(PZ2.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
+                        _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ2.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.FoldOffsetMm + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(PZ2.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
                     End If
 
                     If PZ3.Value > 0 Then 'Pionow 3
                         _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ3.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), 0, CSng(PZ3.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(Imposition.ImpositionHelper.FoldLengthMm - ZnacznikiFalcOdleglosc.Value * 2.83464), ZnacznikiFalcGrubosc.Value, spot_color_falc))
                     End If
                     If PZ3.Value > 0 Then 'Pionow 3
-                        _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ3.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.TrimTop + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(PZ3.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
+                        _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ3.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.FoldOffsetMm + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(PZ3.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
                     End If
 
                     If PZ4.Value > 0 Then 'Pionow 4
                         _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ4.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), 0, CSng(PZ4.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(Imposition.ImpositionHelper.FoldLengthMm - ZnacznikiFalcOdleglosc.Value * 2.83464), ZnacznikiFalcGrubosc.Value, spot_color_falc))
                     End If
                     If PZ4.Value > 0 Then 'Pionow 4
-                        _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ4.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.TrimTop + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(PZ4.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
+                        _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ4.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.FoldOffsetMm + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(PZ4.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
                     End If
 
                     If PZ5.Value > 0 Then 'Pionow 5
                         _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ5.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), 0, CSng(PZ5.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(Imposition.ImpositionHelper.FoldLengthMm - ZnacznikiFalcOdleglosc.Value * 2.83464), ZnacznikiFalcGrubosc.Value, spot_color_falc))
                     End If
                     If PZ5.Value > 0 Then 'Pionow 5
-                        _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ5.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.TrimTop + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(PZ5.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
+                        _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ5.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.FoldOffsetMm + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(PZ5.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
                     End If
 
                     If PZ6.Value > 0 Then 'Pionow 6
                         _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ6.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), 0, CSng(PZ6.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(Imposition.ImpositionHelper.FoldLengthMm - ZnacznikiFalcOdleglosc.Value * 2.83464), ZnacznikiFalcGrubosc.Value, spot_color_falc))
                     End If
                     If PZ6.Value > 0 Then 'Pionow 6
-                        _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ6.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.TrimTop + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(PZ6.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
+                        _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ6.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.FoldOffsetMm + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(PZ6.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
                     End If
 
                     'Twuj poziom
@@ -363,42 +363,42 @@ Partial Public Class Dodatkowe_Falcownica_OK
                             _sourcePage.Elements.Add(New PageElements.Line(CSng(sym - PZ1.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), 0, CSng(sym - PZ1.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(Imposition.ImpositionHelper.FoldLengthMm - ZnacznikiFalcOdleglosc.Value * 2.83464), ZnacznikiFalcGrubosc.Value, spot_color_falc))
                         End If
                         If PZ1.Value > 0 Then 'Pionow 1
-                            _sourcePage.Elements.Add(New PageElements.Line(CSng(sym - PZ1.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.TrimTop + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(sym - PZ1.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
+                            _sourcePage.Elements.Add(New PageElements.Line(CSng(sym - PZ1.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.FoldOffsetMm + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(sym - PZ1.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
                         End If
 
                         If PZ2.Value > 0 Then 'Pionow 2
                             _sourcePage.Elements.Add(New PageElements.Line(CSng(sym - PZ2.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), 0, CSng(sym - PZ2.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(Imposition.ImpositionHelper.FoldLengthMm - ZnacznikiFalcOdleglosc.Value * 2.83464), ZnacznikiFalcGrubosc.Value, spot_color_falc))
                         End If
                         If PZ2.Value > 0 Then 'Pionow 2
-                            _sourcePage.Elements.Add(New PageElements.Line(CSng(sym - PZ2.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.TrimTop + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(sym - PZ2.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
+                            _sourcePage.Elements.Add(New PageElements.Line(CSng(sym - PZ2.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.FoldOffsetMm + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(sym - PZ2.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
                         End If
 
                         If PZ3.Value > 0 Then 'Pionow 3
                             _sourcePage.Elements.Add(New PageElements.Line(CSng(sym - PZ3.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), 0, CSng(sym - PZ3.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(Imposition.ImpositionHelper.FoldLengthMm - ZnacznikiFalcOdleglosc.Value * 2.83464), ZnacznikiFalcGrubosc.Value, spot_color_falc))
                         End If
                         If PZ3.Value > 0 Then 'Pionow 3
-                            _sourcePage.Elements.Add(New PageElements.Line(CSng(sym - PZ3.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.TrimTop + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(sym - PZ3.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
+                            _sourcePage.Elements.Add(New PageElements.Line(CSng(sym - PZ3.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.FoldOffsetMm + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(sym - PZ3.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
                         End If
 
                         If PZ4.Value > 0 Then 'Pionow 4
                             _sourcePage.Elements.Add(New PageElements.Line(CSng(sym - PZ4.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), 0, CSng(sym - PZ4.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(Imposition.ImpositionHelper.FoldLengthMm - ZnacznikiFalcOdleglosc.Value * 2.83464), ZnacznikiFalcGrubosc.Value, spot_color_falc))
                         End If
                         If PZ4.Value > 0 Then 'Pionow 4
-                            _sourcePage.Elements.Add(New PageElements.Line(CSng(sym - PZ4.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.TrimTop + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(sym - PZ4.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
+                            _sourcePage.Elements.Add(New PageElements.Line(CSng(sym - PZ4.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.FoldOffsetMm + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(sym - PZ4.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
                         End If
 
                         If PZ5.Value > 0 Then 'Pionow 5
                             _sourcePage.Elements.Add(New PageElements.Line(CSng(sym - PZ5.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), 0, CSng(sym - PZ5.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(Imposition.ImpositionHelper.FoldLengthMm - ZnacznikiFalcOdleglosc.Value * 2.83464), ZnacznikiFalcGrubosc.Value, spot_color_falc))
                         End If
                         If PZ5.Value > 0 Then 'Pionow 5
-                            _sourcePage.Elements.Add(New PageElements.Line(CSng(sym - PZ5.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.TrimTop + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(sym - PZ5.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
+                            _sourcePage.Elements.Add(New PageElements.Line(CSng(sym - PZ5.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.FoldOffsetMm + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(sym - PZ5.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
                         End If
 
                         If PZ6.Value > 0 Then 'Pionow 6
                             _sourcePage.Elements.Add(New PageElements.Line(CSng(sym - PZ6.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), 0, CSng(sym - PZ6.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(Imposition.ImpositionHelper.FoldLengthMm - ZnacznikiFalcOdleglosc.Value * 2.83464), ZnacznikiFalcGrubosc.Value, spot_color_falc))
                         End If
                         If PZ6.Value > 0 Then 'Pionow 6
-                            _sourcePage.Elements.Add(New PageElements.Line(CSng(sym - PZ6.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.TrimTop + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(sym - PZ6.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
+                            _sourcePage.Elements.Add(New PageElements.Line(CSng(sym - PZ6.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.FoldOffsetMm + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(sym - PZ6.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
                         End If
 
                         'Twuj poziom
@@ -447,55 +447,55 @@ Partial Public Class Dodatkowe_Falcownica_OK
                     ' Horizontal mirroring moves only the horizontal marks.
                     If RB_Sym_Poziome.Checked = True Then
                         ' Mirrored horizontal marks are measured up from the bottom. The y below
-                        ' simplifies to Edge.Height minus TrimTop minus the converted offset. With
-                        ' Edge.Height 800, TrimTop 20 and PI1 at 100 mm it is 800 - 20 - 283.464 =
+                        ' simplifies to Edge.Height minus FoldOffsetMm minus the converted offset. With
+                        ' Edge.Height 800, FoldOffsetMm 20 and PI1 at 100 mm it is 800 - 20 - 283.464 =
                         ' 496.536. Vertical marks in this mode keep their odd-page positions.
-                        Dim sym As Single = (m.Edge.Height - Imposition.ImpositionHelper.FoldLengthMm - Imposition.ImpositionHelper.TrimTop)
+                        Dim sym As Single = (m.Edge.Height - Imposition.ImpositionHelper.FoldLengthMm - Imposition.ImpositionHelper.FoldOffsetMm)
                         If PZ1.Value > 0 Then 'Pionow 1
                             _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ1.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), 0, CSng(PZ1.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(Imposition.ImpositionHelper.FoldLengthMm - ZnacznikiFalcOdleglosc.Value * 2.83464), ZnacznikiFalcGrubosc.Value, spot_color_falc))
                         End If
                         If PZ1.Value > 0 Then 'Pionow 1
-                            _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ1.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.TrimTop + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(PZ1.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
+                            _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ1.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.FoldOffsetMm + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(PZ1.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
                         End If
 
                         If PZ2.Value > 0 Then 'Pionow 2
                             _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ2.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), 0, CSng(PZ2.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(Imposition.ImpositionHelper.FoldLengthMm - ZnacznikiFalcOdleglosc.Value * 2.83464), ZnacznikiFalcGrubosc.Value, spot_color_falc))
                         End If
                         If PZ2.Value > 0 Then 'Pionow 2
-                            _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ2.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.TrimTop + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(PZ2.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
+                            _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ2.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.FoldOffsetMm + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(PZ2.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
                         End If
 
                         If PZ3.Value > 0 Then 'Pionow 3
                             _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ3.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), 0, CSng(PZ3.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(Imposition.ImpositionHelper.FoldLengthMm - ZnacznikiFalcOdleglosc.Value * 2.83464), ZnacznikiFalcGrubosc.Value, spot_color_falc))
                         End If
                         If PZ3.Value > 0 Then 'Pionow 3
-                            _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ3.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.TrimTop + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(PZ3.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
+                            _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ3.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.FoldOffsetMm + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(PZ3.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
                         End If
 
                         If PZ4.Value > 0 Then 'Pionow 4
                             _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ4.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), 0, CSng(PZ4.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(Imposition.ImpositionHelper.FoldLengthMm - ZnacznikiFalcOdleglosc.Value * 2.83464), ZnacznikiFalcGrubosc.Value, spot_color_falc))
                         End If
                         If PZ4.Value > 0 Then 'Pionow 4
-                            _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ4.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.TrimTop + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(PZ4.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
+                            _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ4.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.FoldOffsetMm + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(PZ4.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
                         End If
 
                         If PZ5.Value > 0 Then 'Pionow 5
                             _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ5.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), 0, CSng(PZ5.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(Imposition.ImpositionHelper.FoldLengthMm - ZnacznikiFalcOdleglosc.Value * 2.83464), ZnacznikiFalcGrubosc.Value, spot_color_falc))
                         End If
                         If PZ5.Value > 0 Then 'Pionow 5
-                            _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ5.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.TrimTop + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(PZ5.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
+                            _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ5.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.FoldOffsetMm + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(PZ5.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
                         End If
 
                         If PZ6.Value > 0 Then 'Pionow 6
                             _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ6.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), 0, CSng(PZ6.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(Imposition.ImpositionHelper.FoldLengthMm - ZnacznikiFalcOdleglosc.Value * 2.83464), ZnacznikiFalcGrubosc.Value, spot_color_falc))
                         End If
                         If PZ6.Value > 0 Then 'Pionow 6
-                            _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ6.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.TrimTop + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(PZ6.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
+                            _sourcePage.Elements.Add(New PageElements.Line(CSng(PZ6.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.FoldOffsetMm + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(PZ6.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
                         End If
 
                         'Twuj poziom
                         If PI1.Value > 0 Then 'Poziom 1
-                            ' Left segment at the mirrored height Edge.Height - TrimTop - offset.
+                            ' Left segment at the mirrored height Edge.Height - FoldOffsetMm - offset.
                             ' Its x range is the same as on odd pages.
                             _sourcePage.Elements.Add(New PageElements.Line(0, CSng(sym - PI1.Value * 2.83464 + Imposition.ImpositionHelper.FoldLengthMm), CSng(Imposition.ImpositionHelper.RegistrationSizeMm - ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(sym - PI1.Value * 2.83464 + Imposition.ImpositionHelper.FoldLengthMm), ZnacznikiFalcGrubosc.Value, spot_color_falc))
                         End If
@@ -543,48 +543,48 @@ Partial Public Class Dodatkowe_Falcownica_OK
                         ' Both mirrors at once. sym_w moves vertical marks in from the right as in
                         ' the vertical mode, and sym_h moves horizontal marks up from the bottom
                         ' as in the horizontal mode.
-                        Dim sym_h As Single = (m.Edge.Height - Imposition.ImpositionHelper.FoldLengthMm - Imposition.ImpositionHelper.TrimTop)
+                        Dim sym_h As Single = (m.Edge.Height - Imposition.ImpositionHelper.FoldLengthMm - Imposition.ImpositionHelper.FoldOffsetMm)
                         Dim sym_w As Single = (m.Edge.Width - Imposition.ImpositionHelper.RegistrationOffsetMm - Imposition.ImpositionHelper.RegistrationSizeMm)
                         If PZ1.Value > 0 Then 'Pionow 1
                             _sourcePage.Elements.Add(New PageElements.Line(CSng(sym_w - PZ1.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), 0, CSng(sym_w - PZ1.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(Imposition.ImpositionHelper.FoldLengthMm - ZnacznikiFalcOdleglosc.Value * 2.83464), ZnacznikiFalcGrubosc.Value, spot_color_falc))
                         End If
                         If PZ1.Value > 0 Then 'Pionow 1
-                            _sourcePage.Elements.Add(New PageElements.Line(CSng(sym_w - PZ1.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.TrimTop + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(sym_w - PZ1.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
+                            _sourcePage.Elements.Add(New PageElements.Line(CSng(sym_w - PZ1.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.FoldOffsetMm + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(sym_w - PZ1.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
                         End If
 
                         If PZ2.Value > 0 Then 'Pionow 2
                             _sourcePage.Elements.Add(New PageElements.Line(CSng(sym_w - PZ2.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), 0, CSng(sym_w - PZ2.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(Imposition.ImpositionHelper.FoldLengthMm - ZnacznikiFalcOdleglosc.Value * 2.83464), ZnacznikiFalcGrubosc.Value, spot_color_falc))
                         End If
                         If PZ2.Value > 0 Then 'Pionow 2
-                            _sourcePage.Elements.Add(New PageElements.Line(CSng(sym_w - PZ2.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.TrimTop + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(sym_w - PZ2.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
+                            _sourcePage.Elements.Add(New PageElements.Line(CSng(sym_w - PZ2.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.FoldOffsetMm + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(sym_w - PZ2.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
                         End If
 
                         If PZ3.Value > 0 Then 'Pionow 3
                             _sourcePage.Elements.Add(New PageElements.Line(CSng(sym_w - PZ3.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), 0, CSng(sym_w - PZ3.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(Imposition.ImpositionHelper.FoldLengthMm - ZnacznikiFalcOdleglosc.Value * 2.83464), ZnacznikiFalcGrubosc.Value, spot_color_falc))
                         End If
                         If PZ3.Value > 0 Then 'Pionow 3
-                            _sourcePage.Elements.Add(New PageElements.Line(CSng(sym_w - PZ3.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.TrimTop + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(sym_w - PZ3.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
+                            _sourcePage.Elements.Add(New PageElements.Line(CSng(sym_w - PZ3.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.FoldOffsetMm + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(sym_w - PZ3.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
                         End If
 
                         If PZ4.Value > 0 Then 'Pionow 4
                             _sourcePage.Elements.Add(New PageElements.Line(CSng(sym_w - PZ4.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), 0, CSng(sym_w - PZ4.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(Imposition.ImpositionHelper.FoldLengthMm - ZnacznikiFalcOdleglosc.Value * 2.83464), ZnacznikiFalcGrubosc.Value, spot_color_falc))
                         End If
                         If PZ4.Value > 0 Then 'Pionow 4
-                            _sourcePage.Elements.Add(New PageElements.Line(CSng(sym_w - PZ4.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.TrimTop + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(sym_w - PZ4.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
+                            _sourcePage.Elements.Add(New PageElements.Line(CSng(sym_w - PZ4.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.FoldOffsetMm + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(sym_w - PZ4.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
                         End If
 
                         If PZ5.Value > 0 Then 'Pionow 5
                             _sourcePage.Elements.Add(New PageElements.Line(CSng(sym_w - PZ5.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), 0, CSng(sym_w - PZ5.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(Imposition.ImpositionHelper.FoldLengthMm - ZnacznikiFalcOdleglosc.Value * 2.83464), ZnacznikiFalcGrubosc.Value, spot_color_falc))
                         End If
                         If PZ5.Value > 0 Then 'Pionow 5
-                            _sourcePage.Elements.Add(New PageElements.Line(CSng(sym_w - PZ5.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.TrimTop + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(sym_w - PZ5.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
+                            _sourcePage.Elements.Add(New PageElements.Line(CSng(sym_w - PZ5.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.FoldOffsetMm + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(sym_w - PZ5.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
                         End If
 
                         If PZ6.Value > 0 Then 'Pionow 6
                             _sourcePage.Elements.Add(New PageElements.Line(CSng(sym_w - PZ6.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), 0, CSng(sym_w - PZ6.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(Imposition.ImpositionHelper.FoldLengthMm - ZnacznikiFalcOdleglosc.Value * 2.83464), ZnacznikiFalcGrubosc.Value, spot_color_falc))
                         End If
                         If PZ6.Value > 0 Then 'Pionow 6
-                            _sourcePage.Elements.Add(New PageElements.Line(CSng(sym_w - PZ6.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.TrimTop + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(sym_w - PZ6.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
+                            _sourcePage.Elements.Add(New PageElements.Line(CSng(sym_w - PZ6.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), CSng(m.Edge.Height - Imposition.ImpositionHelper.FoldOffsetMm + ZnacznikiFalcOdleglosc.Value * 2.83464), CSng(sym_w - PZ6.Value * 2.83464 + Imposition.ImpositionHelper.RegistrationSizeMm), m.Edge.Height, ZnacznikiFalcGrubosc.Value, spot_color_falc))
                         End If
 
                         'Twuj poziom

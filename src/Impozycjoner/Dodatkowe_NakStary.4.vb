@@ -71,7 +71,7 @@ Partial Public Class Dodatkowe_NakStary
                     Dim extendedPageDimensions1 As ExtendedPageDimensions = New ExtendedPageDimensions(pageDimensions1.Edge, pageDimensions1.Body)
                     extendedPageDimensions1.TrimBox.Width = ImpositionHelper.PrintMarginLeft
                     extendedPageDimensions1.TrimBox.Height = ImpositionHelper.PrintMarginRight
-                    extendedPageDimensions1.TrimBox.Top = ImpositionHelper.TrimBoxTop
+                    extendedPageDimensions1.TrimBox.Top = ImpositionHelper.FoldOffsetMm
                     extendedPageDimensions1.TrimBox.Bottom = extendedPageDimensions1.TrimBox.Top + ImpositionHelper.PrintMarginRight
                     extendedPageDimensions1.TrimBox.Left = ImpositionHelper.RegistrationSizeMm
                     extendedPageDimensions1.TrimBox.Right = extendedPageDimensions1.TrimBox.Left + ImpositionHelper.PrintMarginLeft

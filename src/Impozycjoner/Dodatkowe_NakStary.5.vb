@@ -183,7 +183,7 @@ Partial Public Class Dodatkowe_NakStary
                 Dim NewDimensions As ceTe.DynamicPDF.ExtendedPageDimensions = New ceTe.DynamicPDF.ExtendedPageDimensions(TrimBoxDims.Edge, TrimBoxDims.Body)
                 NewDimensions.TrimBox.Width = ImpositionHelper.PrintMarginLeft
                 NewDimensions.TrimBox.Height = ImpositionHelper.PrintMarginRight
-                NewDimensions.TrimBox.Top = ImpositionHelper.MarginVt
+                NewDimensions.TrimBox.Top = ImpositionHelper.FoldOffsetMm
                 NewDimensions.TrimBox.Bottom = NewDimensions.TrimBox.Top + ImpositionHelper.PrintMarginRight
                 NewDimensions.TrimBox.Left = ImpositionHelper.RegistrationSizeMm
                 NewDimensions.TrimBox.Right = NewDimensions.TrimBox.Left + ImpositionHelper.PrintMarginLeft

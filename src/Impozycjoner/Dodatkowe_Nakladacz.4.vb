@@ -105,7 +105,7 @@ Partial Public Class Dodatkowe_Nakladacz
                             _marginTop = ImpositionHelper.ImageHeightMm
                             _marginRight = ImpositionHelper.PrintMarginLeft
                             _marginBottom = ImpositionHelper.PrintMarginRight
-                            _marginLeft2 = ImpositionHelper.CropY
+                            _marginLeft2 = ImpositionHelper.FoldOffsetMm
                             _marginTop2 = ImpositionHelper.RegistrationSizeMm
                         End If
                     Else
@@ -115,7 +115,7 @@ Partial Public Class Dodatkowe_Nakladacz
                         _marginTop = ImpositionHelper.ImageHeightMm
                         _marginRight = ImpositionHelper.PrintMarginLeft
                         _marginBottom = ImpositionHelper.PrintMarginRight
-                        _marginLeft2 = ImpositionHelper.CropY
+                        _marginLeft2 = ImpositionHelper.FoldOffsetMm
                         _marginTop2 = ImpositionHelper.RegistrationSizeMm
                     End If
 

@@ -71,7 +71,7 @@ Partial Public Class Dodatkowe_Nakladacz
                         Dim extDims As New ExtendedPageDimensions(pageDims.Edge, pageDims.Body)
                         extDims.TrimBox.Width = Imposition.ImpositionHelper.PrintMarginLeft
                         extDims.TrimBox.Height = Imposition.ImpositionHelper.PrintMarginRight
-                        extDims.TrimBox.Top = Imposition.ImpositionHelper.TrimBoxTop
+                        extDims.TrimBox.Top = Imposition.ImpositionHelper.FoldOffsetMm
                         extDims.TrimBox.Bottom = extDims.TrimBox.Top + Imposition.ImpositionHelper.PrintMarginRight
                         extDims.TrimBox.Left = Imposition.ImpositionHelper.RegistrationSizeMm
                         extDims.TrimBox.Right = extDims.TrimBox.Left + Imposition.ImpositionHelper.PrintMarginLeft

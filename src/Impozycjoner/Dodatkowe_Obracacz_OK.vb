@@ -252,7 +252,7 @@ tutaj:
                 ' and PrintMarginRight spans move between the vertical and horizontal edges.
                 pageSize.TrimBox.Width = ImpositionHelper.PrintMarginLeft
                 pageSize.TrimBox.Height = ImpositionHelper.PrintMarginRight
-                pageSize.TrimBox.Top = ImpositionHelper.Y_L_Przycinania
+                pageSize.TrimBox.Top = ImpositionHelper.FoldOffsetMm
                 pageSize.TrimBox.Bottom = pageSize.TrimBox.Top + ImpositionHelper.PrintMarginRight
                 pageSize.TrimBox.Left = ImpositionHelper.RegistrationSizeMm
                 pageSize.TrimBox.Right = pageSize.TrimBox.Left + ImpositionHelper.PrintMarginLeft
@@ -297,7 +297,7 @@ tutaj:
                 pageSize.TrimBox.Height = ImpositionHelper.PrintMarginRight
                 pageSize.TrimBox.Top = ImpositionHelper.RegistrationOffsetMm
                 pageSize.TrimBox.Bottom = pageSize.TrimBox.Top + ImpositionHelper.PrintMarginLeft
-                pageSize.TrimBox.Left = ImpositionHelper.Y_L_Przycinania
+                pageSize.TrimBox.Left = ImpositionHelper.FoldOffsetMm
                 pageSize.TrimBox.Right = pageSize.TrimBox.Left + ImpositionHelper.PrintMarginRight
 
                 pageSize.BleedBox.Width = pageSize.MediaBox.Width + 2

@@ -194,7 +194,7 @@ Public Class Dodatkowe_Powielacz
                     ' with the width and height set here.
                     WymiaryRozszerzone.TrimBox.Width = ImpositionHelper.PrintMarginLeft
                     WymiaryRozszerzone.TrimBox.Height = ImpositionHelper.PrintMarginRight
-                    WymiaryRozszerzone.TrimBox.Top = ImpositionHelper.OdstepMiedzy_spadowA_CropBox
+                    WymiaryRozszerzone.TrimBox.Top = ImpositionHelper.FoldOffsetMm
                     WymiaryRozszerzone.TrimBox.Bottom = WymiaryRozszerzone.TrimBox.Top + ImpositionHelper.PrintMarginRight
                     WymiaryRozszerzone.TrimBox.Left = ImpositionHelper.RegistrationSizeMm
                     WymiaryRozszerzone.TrimBox.Right = WymiaryRozszerzone.TrimBox.Left + ImpositionHelper.PrintMarginLeft
@@ -231,7 +231,7 @@ Public Class Dodatkowe_Powielacz
 
                 WymiaryRozszerzone.TrimBox.Width = ImpositionHelper.PrintMarginLeft
                 WymiaryRozszerzone.TrimBox.Height = ImpositionHelper.PrintMarginRight
-                WymiaryRozszerzone.TrimBox.Top = ImpositionHelper.OdstepMiedzy_spadowA_CropBox
+                WymiaryRozszerzone.TrimBox.Top = ImpositionHelper.FoldOffsetMm
                 WymiaryRozszerzone.TrimBox.Bottom = WymiaryRozszerzone.TrimBox.Top + ImpositionHelper.PrintMarginRight
                 WymiaryRozszerzone.TrimBox.Left = ImpositionHelper.RegistrationSizeMm
                 WymiaryRozszerzone.TrimBox.Right = WymiaryRozszerzone.TrimBox.Left + ImpositionHelper.PrintMarginLeft

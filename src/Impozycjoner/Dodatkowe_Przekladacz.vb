@@ -144,11 +144,11 @@ Public Class Dodatkowe_Przekladacz
             Dim pageDimensions As ceTe.DynamicPDF.PageDimensions = page.Dimensions
             Dim Rozmiar As New ceTe.DynamicPDF.ExtendedPageDimensions(pageDimensions.Edge, pageDimensions.Body)
             ' The trim box is PrintMarginLeft wide and PrintMarginRight high, starting at
-            ' (RegistrationSizeMm, gTrimBoxMargin). Right and Bottom are kept equal to the start
+            ' (RegistrationSizeMm, FoldOffsetMm). Right and Bottom are kept equal to the start
             ' plus that size.
             Rozmiar.TrimBox.Width = ImpositionHelper.PrintMarginLeft
             Rozmiar.TrimBox.Height = ImpositionHelper.PrintMarginRight
-            Rozmiar.TrimBox.Top = ImpositionHelper.gTrimBoxMargin
+            Rozmiar.TrimBox.Top = ImpositionHelper.FoldOffsetMm
             Rozmiar.TrimBox.Bottom = Rozmiar.TrimBox.Top + ImpositionHelper.PrintMarginRight
             Rozmiar.TrimBox.Left = ImpositionHelper.RegistrationSizeMm
             Rozmiar.TrimBox.Right = Rozmiar.TrimBox.Left + ImpositionHelper.PrintMarginLeft
@@ -203,12 +203,11 @@ Public Class Dodatkowe_Przekladacz
             If q <= NUD_StronPrzekladki.MaxValue Then
                 doc = New ceTe.DynamicPDF.Document
                 Sciezka_tmp = Sciezka_plik_przekladki
+                numerek_glowny = q
                 SettingsFileWriter.TryReadPageGeometry(Sciezka_plik_przekladki, q, True)
                 If SettingsFileWriter.PageRotation <> 0 Then
                     Sciezka_tmp = Form_PasekWykonaj.Wykonaj_plik_rotate(Sciezka_plik_przekladki, q)
-                    ' numerek_glowny also serves as the insert's page index. It is reset to 1 only
-                    ' when the insert page is rotated; otherwise it keeps the value set for the
-                    ' main page in this pass.
+                    ' numerek_glowny also serves as the insert's page index: 1 in the turned copy.
                     numerek_glowny = 1
                     SettingsFileWriter.TryReadPageGeometry(Sciezka_tmp, 1, False)
                 End If
@@ -220,7 +219,7 @@ Public Class Dodatkowe_Przekladacz
                 If Not CheckBox_180.Value Then
                     Rozmiar2.TrimBox.Width = ImpositionHelper.PrintMarginLeft
                     Rozmiar2.TrimBox.Height = ImpositionHelper.PrintMarginRight
-                    Rozmiar2.TrimBox.Top = ImpositionHelper.gTrimBoxMargin
+                    Rozmiar2.TrimBox.Top = ImpositionHelper.FoldOffsetMm
                     Rozmiar2.TrimBox.Bottom = Rozmiar2.TrimBox.Top + ImpositionHelper.PrintMarginRight
                     Rozmiar2.TrimBox.Left = ImpositionHelper.RegistrationSizeMm
                     Rozmiar2.TrimBox.Right = Rozmiar2.TrimBox.Left + ImpositionHelper.PrintMarginLeft
@@ -429,7 +428,7 @@ Public Class Dodatkowe_Przekladacz
         If Not CheckBox_180.Value Then
             Rozmiar2.TrimBox.Width = ImpositionHelper.PrintMarginLeft
             Rozmiar2.TrimBox.Height = ImpositionHelper.PrintMarginRight
-            Rozmiar2.TrimBox.Top = ImpositionHelper.gTrimBoxMargin
+            Rozmiar2.TrimBox.Top = ImpositionHelper.FoldOffsetMm
             Rozmiar2.TrimBox.Bottom = Rozmiar2.TrimBox.Top + ImpositionHelper.PrintMarginRight
             Rozmiar2.TrimBox.Left = ImpositionHelper.RegistrationSizeMm
             Rozmiar2.TrimBox.Right = Rozmiar2.TrimBox.Left + ImpositionHelper.PrintMarginLeft
@@ -524,7 +523,7 @@ Public Class Dodatkowe_Przekladacz
             Dim Rozmiar As New ceTe.DynamicPDF.ExtendedPageDimensions(pageDimensions.Edge, pageDimensions.Body)
             Rozmiar.TrimBox.Width = ImpositionHelper.PrintMarginLeft
             Rozmiar.TrimBox.Height = ImpositionHelper.PrintMarginRight
-            Rozmiar.TrimBox.Top = ImpositionHelper.gTrimBoxMargin
+            Rozmiar.TrimBox.Top = ImpositionHelper.FoldOffsetMm
             Rozmiar.TrimBox.Bottom = Rozmiar.TrimBox.Top + ImpositionHelper.PrintMarginRight
             Rozmiar.TrimBox.Left = ImpositionHelper.RegistrationSizeMm
             Rozmiar.TrimBox.Right = Rozmiar.TrimBox.Left + ImpositionHelper.PrintMarginLeft

@@ -246,6 +246,7 @@ Public Class Dodatkowe_Scalacz_OK
                     Next aa
                 Else
                     'Tworzenie tabel scalel: Tablica_DoScalania()
+                    ImpositionHelper.PageCountText = McTab(A)
                     If A = 1 Then
                         ' The array passed here has McTab(A)+1 elements, so page numbers above the
                         ' file's page count have no slot.
@@ -352,7 +353,7 @@ Public Class Dodatkowe_Scalacz_OK
                     ' the height.
                     ED.TrimBox.Width = ImpositionHelper.PrintMarginLeft
                     ED.TrimBox.Height = ImpositionHelper.PrintMarginRight
-                    ED.TrimBox.Top = ImpositionHelper.cMarginesGora
+                    ED.TrimBox.Top = ImpositionHelper.FoldOffsetMm
                     ' Bottom and Right are offsets from Top and Left, keeping the box consistent
                     ' with its size. For example, Top 10 with a height of 200 gives Bottom 210.
                     ED.TrimBox.Bottom = ED.TrimBox.Top + ImpositionHelper.PrintMarginRight

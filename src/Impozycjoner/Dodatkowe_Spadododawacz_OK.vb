@@ -315,7 +315,7 @@ Public Class Dodatkowe_Spadododawacz_OK
                     ' Top and Left are shifted by the bleed so the trim box follows the inset
                     ' original. Its vertical extent comes from PrintMarginRight and its horizontal
                     ' extent from PrintMarginLeft.
-                    extMpDim.TrimBox.Top = ImpositionHelper.rozmiar_Y_Page_cal_mm + x * 2.8346456692913385
+                    extMpDim.TrimBox.Top = ImpositionHelper.FoldOffsetMm + x * 2.8346456692913385
                     extMpDim.TrimBox.Bottom = extMpDim.TrimBox.Top + ImpositionHelper.PrintMarginRight
                     extMpDim.TrimBox.Left = ImpositionHelper.RegistrationSizeMm + x * 2.8346456692913385
                     extMpDim.TrimBox.Right = extMpDim.TrimBox.Left + ImpositionHelper.PrintMarginLeft
@@ -412,7 +412,7 @@ Public Class Dodatkowe_Spadododawacz_OK
                     ' PrintMarginRight give its width and height.
                     extmyPageDim.TrimBox.Width = ImpositionHelper.PrintMarginLeft
                     extmyPageDim.TrimBox.Height = ImpositionHelper.PrintMarginRight
-                    extmyPageDim.TrimBox.Top = ImpositionHelper.rozmiar_Y_Page_cal_mm
+                    extmyPageDim.TrimBox.Top = ImpositionHelper.FoldOffsetMm
                     extmyPageDim.TrimBox.Bottom = extmyPageDim.TrimBox.Top + ImpositionHelper.PrintMarginRight
                     extmyPageDim.TrimBox.Left = ImpositionHelper.RegistrationSizeMm
                     extmyPageDim.TrimBox.Right = extmyPageDim.TrimBox.Left + ImpositionHelper.PrintMarginLeft

@@ -146,7 +146,7 @@ Public Class Dodatkowe_Tasowacz_OK
                 ExtendedDimensions = New ExtendedPageDimensions(Page.Edge, Page.Body)
                 ExtendedDimensions.TrimBox.Width = ImpositionHelper.PrintMarginLeft
                 ExtendedDimensions.TrimBox.Height = ImpositionHelper.PrintMarginRight
-                ExtendedDimensions.TrimBox.Top = ImpositionHelper.BrakMarginesu
+                ExtendedDimensions.TrimBox.Top = ImpositionHelper.FoldOffsetMm
                 ExtendedDimensions.TrimBox.Bottom = ExtendedDimensions.TrimBox.Top + ImpositionHelper.PrintMarginRight
                 ExtendedDimensions.TrimBox.Left = ImpositionHelper.RegistrationSizeMm
                 ExtendedDimensions.TrimBox.Right = ExtendedDimensions.TrimBox.Left + ImpositionHelper.PrintMarginLeft
@@ -210,7 +210,7 @@ Public Class Dodatkowe_Tasowacz_OK
                 ExtendedDimensions = New ExtendedPageDimensions(Page.Edge, Page.Body)
                 ExtendedDimensions.TrimBox.Width = ImpositionHelper.PrintMarginLeft
                 ExtendedDimensions.TrimBox.Height = ImpositionHelper.PrintMarginRight
-                ExtendedDimensions.TrimBox.Top = ImpositionHelper.BrakMarginesu
+                ExtendedDimensions.TrimBox.Top = ImpositionHelper.FoldOffsetMm
                 ExtendedDimensions.TrimBox.Bottom = ExtendedDimensions.TrimBox.Top + ImpositionHelper.PrintMarginRight
                 ExtendedDimensions.TrimBox.Left = ImpositionHelper.RegistrationSizeMm
                 ExtendedDimensions.TrimBox.Right = ExtendedDimensions.TrimBox.Left + ImpositionHelper.PrintMarginLeft
@@ -247,7 +247,7 @@ Public Class Dodatkowe_Tasowacz_OK
                 ExtendedDimensions = New ExtendedPageDimensions(Page.Edge, Page.Body)
                 ExtendedDimensions.TrimBox.Width = ImpositionHelper.PrintMarginLeft
                 ExtendedDimensions.TrimBox.Height = ImpositionHelper.PrintMarginRight
-                ExtendedDimensions.TrimBox.Top = ImpositionHelper.BrakMarginesu
+                ExtendedDimensions.TrimBox.Top = ImpositionHelper.FoldOffsetMm
                 ExtendedDimensions.TrimBox.Bottom = ExtendedDimensions.TrimBox.Top + ImpositionHelper.PrintMarginRight
                 ExtendedDimensions.TrimBox.Left = ImpositionHelper.RegistrationSizeMm
                 ExtendedDimensions.TrimBox.Right = ExtendedDimensions.TrimBox.Left + ImpositionHelper.PrintMarginLeft

@@ -54,7 +54,7 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
         _cancelRequested = False
 
         'Nazwa pliku
-        StWybranaSciezka = "Strona" & Microsoft.VisualBasic.Left(Messages.txtStrona, 1).ToUpper
+        WydzielacznaOsobnoStrony = "Strona" & Microsoft.VisualBasic.Left(Messages.txtStrona, 1).ToUpper
 
         GroupPanel3.Text = Messages.txtPDF_przetwarzany & "..."
 

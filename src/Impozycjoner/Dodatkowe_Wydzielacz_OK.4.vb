@@ -104,7 +104,7 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
 
             WymiaryRozszerzone.TrimBox.Width = ImpositionHelper.PrintMarginLeft
             WymiaryRozszerzone.TrimBox.Height = ImpositionHelper.PrintMarginRight
-            WymiaryRozszerzone.TrimBox.Top = ImpositionHelper.PrintMarginTop
+            WymiaryRozszerzone.TrimBox.Top = ImpositionHelper.FoldOffsetMm
             WymiaryRozszerzone.TrimBox.Bottom = WymiaryRozszerzone.TrimBox.Top + ImpositionHelper.PrintMarginRight
             WymiaryRozszerzone.TrimBox.Left = ImpositionHelper.RegistrationSizeMm
             WymiaryRozszerzone.TrimBox.Right = WymiaryRozszerzone.TrimBox.Left + ImpositionHelper.PrintMarginLeft

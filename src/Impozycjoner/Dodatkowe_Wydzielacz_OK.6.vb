@@ -90,12 +90,12 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
             dPageDims = dStrona_Wyjsciowa.Dimensions
             dExtendedPageDims = New ceTe.DynamicPDF.ExtendedPageDimensions(dPageDims.Edge, dPageDims.Body)
             ' The trim box size comes from PrintMarginLeft (width) and PrintMarginRight (height).
-            ' It is placed at RegistrationSizeMm from the left and AktFormatMargines_Top from the
+            ' It is placed at RegistrationSizeMm from the left and FoldOffsetMm from the
             ' top. Right and Bottom are derived so the box keeps that size, e.g. left 10 and width
             ' 200 give right 210.
             dExtendedPageDims.TrimBox.Width = ImpositionHelper.PrintMarginLeft
             dExtendedPageDims.TrimBox.Height = ImpositionHelper.PrintMarginRight
-            dExtendedPageDims.TrimBox.Top = ImpositionHelper.AktFormatMargines_Top
+            dExtendedPageDims.TrimBox.Top = ImpositionHelper.FoldOffsetMm
             dExtendedPageDims.TrimBox.Bottom = dExtendedPageDims.TrimBox.Top + ImpositionHelper.PrintMarginRight
             dExtendedPageDims.TrimBox.Left = ImpositionHelper.RegistrationSizeMm
             dExtendedPageDims.TrimBox.Right = dExtendedPageDims.TrimBox.Left + ImpositionHelper.PrintMarginLeft

@@ -115,7 +115,7 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
                     extdimensions.TrimBox.Width = ImpositionHelper.PrintMarginLeft
                     extdimensions.TrimBox.Height = ImpositionHelper.PrintMarginRight
 
-                    extdimensions.TrimBox.Top = ImpositionHelper.PDFS_MarginesGorny
+                    extdimensions.TrimBox.Top = ImpositionHelper.FoldOffsetMm
                     ' The trim box is placed by its top and left edges. PrintMarginRight acts as
                     ' the trim height and PrintMarginLeft as the trim width. Example: Top 10 and
                     ' PrintMarginRight 210 give Bottom 220.
@@ -154,7 +154,7 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
                     extdimensions.TrimBox.Width = ImpositionHelper.PrintMarginLeft
                     extdimensions.TrimBox.Height = ImpositionHelper.PrintMarginRight
 
-                    extdimensions.TrimBox.Top = ImpositionHelper.PDFS_MarginesGorny
+                    extdimensions.TrimBox.Top = ImpositionHelper.FoldOffsetMm
                     extdimensions.TrimBox.Bottom = extdimensions.TrimBox.Top + ImpositionHelper.PrintMarginRight
                     extdimensions.TrimBox.Left = ImpositionHelper.RegistrationSizeMm
                     extdimensions.TrimBox.Right = extdimensions.TrimBox.Left + ImpositionHelper.PrintMarginLeft
@@ -237,7 +237,7 @@ Sprawdzanie:
                     extdimensions.TrimBox.Width = ImpositionHelper.PrintMarginLeft
                     extdimensions.TrimBox.Height = ImpositionHelper.PrintMarginRight
 
-                    extdimensions.TrimBox.Top = ImpositionHelper.PDFS_MarginesGorny
+                    extdimensions.TrimBox.Top = ImpositionHelper.FoldOffsetMm
                     extdimensions.TrimBox.Bottom = extdimensions.TrimBox.Top + ImpositionHelper.PrintMarginRight
                     extdimensions.TrimBox.Left = ImpositionHelper.RegistrationSizeMm
                     extdimensions.TrimBox.Right = extdimensions.TrimBox.Left + ImpositionHelper.PrintMarginLeft

@@ -31,7 +31,7 @@ Partial Public Class Dodatkowe_Wypelniacz
         Dim customPageDimensions As ceTe.DynamicPDF.ExtendedPageDimensions = New ceTe.DynamicPDF.ExtendedPageDimensions(pageDimensions.Edge, pageDimensions.Body)
         customPageDimensions.TrimBox.Width = ImpositionHelper.PrintMarginLeft
         customPageDimensions.TrimBox.Height = ImpositionHelper.PrintMarginRight
-        customPageDimensions.TrimBox.Top = ImpositionHelper.PrintMarginTop
+        customPageDimensions.TrimBox.Top = ImpositionHelper.FoldOffsetMm
         ' Bottom and Right are derived from Top and Left, so the box stays consistent. For
         ' example, Top 10 plus 200 gives Bottom 210.
         customPageDimensions.TrimBox.Bottom = customPageDimensions.TrimBox.Top + ImpositionHelper.PrintMarginRight

@@ -73,11 +73,11 @@ Partial Public Class Form_Glowna
                             Dim dim_bleed = ImpositionHelper.CurrentPage.Dimensions
                             Dim [dim] As New ExtendedPageDimensions(dim_bleed.Edge, dim_bleed.Body)
                             ' The trim box is PrintMarginLeft wide and PrintMarginRight high,
-                            ' offset by RegistrationSizeMm and PDF_IN_PAGE_T. Right and Bottom are
+                            ' offset by RegistrationSizeMm and FoldOffsetMm. Right and Bottom are
                             ' its far edges, e.g. Left 10 and width 500 give Right 510.
                             [dim].TrimBox.Width = ImpositionHelper.PrintMarginLeft
                             [dim].TrimBox.Height = ImpositionHelper.PrintMarginRight
-                            [dim].TrimBox.Top = ImpositionHelper.PDF_IN_PAGE_T
+                            [dim].TrimBox.Top = ImpositionHelper.FoldOffsetMm
                             [dim].TrimBox.Bottom = [dim].TrimBox.Top + ImpositionHelper.PrintMarginRight
                             [dim].TrimBox.Left = ImpositionHelper.RegistrationSizeMm
                             [dim].TrimBox.Right = [dim].TrimBox.Left + ImpositionHelper.PrintMarginLeft

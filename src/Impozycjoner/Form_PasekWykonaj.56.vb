@@ -163,7 +163,7 @@ Partial Public Class Form_PasekWykonaj
         extended_dimensions.TrimBox.Height = ImpositionHelper.PrintMarginRight
 
 
-        extended_dimensions.TrimBox.Top = ImpositionHelper.gorny_margines_impozycji
+        extended_dimensions.TrimBox.Top = ImpositionHelper.FoldOffsetMm
 
         ' Bottom and Right are derived from Top and Left plus the same sizes given to Height and
         ' Width, so the box stays consistent if either size changes.
@@ -202,10 +202,10 @@ Partial Public Class Form_PasekWykonaj
         ' 2.83464 converts millimetres to points (72 / 25.4). For example, a 3 mm gap becomes
         ' about 8.5 pt. Each vertical mark stops this far short of the trim line, leaving a gap.
         page.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(ImpositionHelper.RegistrationSizeMm, 0, ImpositionHelper.RegistrationSizeMm, ImpositionHelper.FoldLengthMm - (Form_Opcje.ZnacznikiCieciaOdleglosc.Value * 2.83464), CSng(Form_Opcje.ZnacznikiCieciaGrubosc.Value), KolorZnaczniki))
-        page.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(ImpositionHelper.RegistrationSizeMm, (dimensions__page.Edge.Height - ImpositionHelper.gorny_margines_impozycji) + (Form_Opcje.ZnacznikiCieciaOdleglosc.Value * 2.83464), ImpositionHelper.RegistrationSizeMm, dimensions__page.Edge.Height, CSng(Form_Opcje.ZnacznikiCieciaGrubosc.Value), KolorZnaczniki))
+        page.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(ImpositionHelper.RegistrationSizeMm, (dimensions__page.Edge.Height - ImpositionHelper.FoldOffsetMm) + (Form_Opcje.ZnacznikiCieciaOdleglosc.Value * 2.83464), ImpositionHelper.RegistrationSizeMm, dimensions__page.Edge.Height, CSng(Form_Opcje.ZnacznikiCieciaGrubosc.Value), KolorZnaczniki))
 
         page.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(ImpositionHelper.RegistrationSizeMm + ImpositionHelper.PrintMarginLeft, 0, ImpositionHelper.RegistrationSizeMm + ImpositionHelper.PrintMarginLeft, ImpositionHelper.FoldLengthMm - (Form_Opcje.ZnacznikiCieciaOdleglosc.Value * 2.83464), CSng(Form_Opcje.ZnacznikiCieciaGrubosc.Value), KolorZnaczniki))
-        page.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(ImpositionHelper.RegistrationSizeMm + ImpositionHelper.PrintMarginLeft, (dimensions__page.Edge.Height - ImpositionHelper.gorny_margines_impozycji) + (Form_Opcje.ZnacznikiCieciaOdleglosc.Value * 2.83464), ImpositionHelper.RegistrationSizeMm + ImpositionHelper.PrintMarginLeft, dimensions__page.Edge.Height, CSng(Form_Opcje.ZnacznikiCieciaGrubosc.Value), KolorZnaczniki))
+        page.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(ImpositionHelper.RegistrationSizeMm + ImpositionHelper.PrintMarginLeft, (dimensions__page.Edge.Height - ImpositionHelper.FoldOffsetMm) + (Form_Opcje.ZnacznikiCieciaOdleglosc.Value * 2.83464), ImpositionHelper.RegistrationSizeMm + ImpositionHelper.PrintMarginLeft, dimensions__page.Edge.Height, CSng(Form_Opcje.ZnacznikiCieciaGrubosc.Value), KolorZnaczniki))
 
         ' Horizontal marks sit at FoldLengthMm and at FoldLengthMm + PrintMarginRight, matching
         ' the vertical extent given to the trim box.

@@ -66,9 +66,9 @@ Partial Public Class Form_PasekWykonaj
             ' Ustaw wymiary TrimBox.
             DefinedSizeDimensions.TrimBox.Width = ImpositionHelper.PrintMarginLeft
             DefinedSizeDimensions.TrimBox.Height = ImpositionHelper.PrintMarginRight
-            DefinedSizeDimensions.TrimBox.Top = ImpositionHelper.str_margin_top
+            DefinedSizeDimensions.TrimBox.Top = ImpositionHelper.FoldOffsetMm
             ' The trim box spans from its top edge down by PrintMarginRight. For example,
-            ' str_margin_top 10 and PrintMarginRight 297 give Bottom 307.
+            ' FoldOffsetMm 10 and PrintMarginRight 297 give Bottom 307.
             DefinedSizeDimensions.TrimBox.Bottom = DefinedSizeDimensions.TrimBox.Top + ImpositionHelper.PrintMarginRight
             DefinedSizeDimensions.TrimBox.Left = ImpositionHelper.RegistrationSizeMm
             ' The trim box spans from its left edge across by PrintMarginLeft. For example,
@@ -155,9 +155,9 @@ Partial Public Class Form_PasekWykonaj
             ' horizontal span uses PrintMarginRight. For example, top 8 with PrintMarginLeft 210
             ' gives Bottom 218.
             DefinedSizeDimensions_2.TrimBox.Bottom = DefinedSizeDimensions_2.TrimBox.Top + ImpositionHelper.PrintMarginLeft
-            ' At 90 degrees the left offset is str_margin_top, which is the top offset at 0
+            ' At 90 degrees the left offset is FoldOffsetMm, which is the top offset at 0
             ' degrees.
-            DefinedSizeDimensions_2.TrimBox.Left = ImpositionHelper.str_margin_top
+            DefinedSizeDimensions_2.TrimBox.Left = ImpositionHelper.FoldOffsetMm
             DefinedSizeDimensions_2.TrimBox.Right = DefinedSizeDimensions_2.TrimBox.Left + ImpositionHelper.PrintMarginRight
             ' Ustaw wymiary BleedBox.
             DefinedSizeDimensions_2.BleedBox.Width = page_dimensions.Edge.Width
@@ -304,7 +304,7 @@ Partial Public Class Form_PasekWykonaj
             ' Ustaw wymiary TrimBox.
             DefinedSizeDimensions.TrimBox.Width = ImpositionHelper.PrintMarginLeft
             DefinedSizeDimensions.TrimBox.Height = ImpositionHelper.PrintMarginRight
-            DefinedSizeDimensions.TrimBox.Top = ImpositionHelper.str_margin_top
+            DefinedSizeDimensions.TrimBox.Top = ImpositionHelper.FoldOffsetMm
             DefinedSizeDimensions.TrimBox.Bottom = DefinedSizeDimensions.TrimBox.Top + ImpositionHelper.PrintMarginRight
             DefinedSizeDimensions.TrimBox.Left = ImpositionHelper.RegistrationSizeMm
             DefinedSizeDimensions.TrimBox.Right = DefinedSizeDimensions.TrimBox.Left + ImpositionHelper.PrintMarginLeft
@@ -379,7 +379,7 @@ Partial Public Class Form_PasekWykonaj
             DefinedSizeDimensions_2.TrimBox.Height = ImpositionHelper.PrintMarginRight
             DefinedSizeDimensions_2.TrimBox.Top = ImpositionHelper.RegistrationOffsetMm
             DefinedSizeDimensions_2.TrimBox.Bottom = DefinedSizeDimensions_2.TrimBox.Top + ImpositionHelper.PrintMarginLeft
-            DefinedSizeDimensions_2.TrimBox.Left = ImpositionHelper.str_margin_top
+            DefinedSizeDimensions_2.TrimBox.Left = ImpositionHelper.FoldOffsetMm
             DefinedSizeDimensions_2.TrimBox.Right = DefinedSizeDimensions_2.TrimBox.Left + ImpositionHelper.PrintMarginRight
             ' Ustaw wymiary BleedBox.
             DefinedSizeDimensions_2.BleedBox.Width = page_dimensions.Edge.Width

@@ -1,7 +1,8 @@
 ' Stands in for ceTe.DynamicPDF.Merger (MergeDocument, PdfDocument, ImportedPage, ImportedPageArea,
 ' ImportedPageContents, ImportedPageData, MergeOptions) of the commercial PDF library. Input PDFs are read with
 ' PDFsharp (page count, boxes, /Rotate, version, producer); imported pages are placed as form XObjects at Draw.
-' The visible box of an input page is its CropBox (else MediaBox), turned by its /Rotate. Clip values cut that
+' The visible box of an input page is its CropBox (else MediaBox), unturned: the program reads the page's /Rotate
+' (ImportedPage.Rotate) and turns it itself. Clip values cut that
 ' box from each edge; what is left is placed with its top-left corner at (X, Y), scaled, then turned clockwise
 ' by Angle about (X, Y).
 ' Nearest work: PdfXVersion is derived from /GTS_PDFXVersion (0 none, 1 X-1:2001, 3 X-1a:2001, 4 X-1a:2003,
@@ -105,13 +106,13 @@ Namespace ceTe.DynamicPDF.Merger
 
         Friend ReadOnly Property Width As Single
             Get
-                Return CSng(Source.VisibleWidth) - ClipLeft - ClipRight
+                Return CSng(Source.Width) - ClipLeft - ClipRight
             End Get
         End Property
 
         Public ReadOnly Property Height As Single
             Get
-                Return CSng(Source.VisibleHeight) - ClipTop - ClipBottom
+                Return CSng(Source.Height) - ClipTop - ClipBottom
             End Get
         End Property
     End Class
@@ -156,11 +157,17 @@ Namespace ceTe.DynamicPDF.Merger
         End Sub
     End Class
 
+    ''' <summary>A page's contents turned by Angle as a whole page is turned by /Rotate: the turned box is placed at (X, Y).</summary>
     Public Class ImportedPageData
         Inherits ImportedPageArea
 
         Public Sub New(filePath As String, pageNumber As Integer, x As Single, y As Single, Optional scale As Single = 1)
             MyBase.New(filePath, pageNumber, x, y, scale)
+        End Sub
+
+        Friend Overrides Sub DrawOn(ctx As DrawContext)
+            Dim a = ((CInt(Angle) Mod 360) + 360) Mod 360
+            ctx.DrawImported(Contents, X + If(a = 90, Height, If(a = 180, Width, 0)), Y + If(a = 180, Height, If(a = 270, Width, 0)), Angle, ScaleX, ScaleY)
         End Sub
     End Class
 

@@ -269,12 +269,7 @@ Namespace ceTe.DynamicPDF
             If angle <> 0 Then g.RotateTransform(angle)
             g.ScaleTransform(sx, sy)
             g.TranslateTransform(-c.ClipLeft, -c.ClipTop)
-            g.IntersectClip(New XRect(c.ClipLeft, c.ClipTop, sp.VisibleWidth - c.ClipLeft - c.ClipRight, sp.VisibleHeight - c.ClipTop - c.ClipBottom))
-            Select Case sp.Rotate
-                Case 90 : g.TranslateTransform(h0, 0) : g.RotateTransform(90)
-                Case 180 : g.TranslateTransform(w0, h0) : g.RotateTransform(180)
-                Case 270 : g.TranslateTransform(0, w0) : g.RotateTransform(270)
-            End Select
+            g.IntersectClip(New XRect(c.ClipLeft, c.ClipTop, w0 - c.ClipLeft - c.ClipRight, h0 - c.ClipTop - c.ClipBottom))
             g.DrawImage(form, 0, 0, w0, h0)
             g.Restore(st)
         End Sub
@@ -285,7 +280,7 @@ Namespace ceTe.DynamicPDF
         Friend Llx As Double, Lly As Double, Urx As Double, Ury As Double, Rotate As Integer
         Friend Trim As Double(), Bleed As Double()
 
-        ''' <summary>The page's boxes in top-left coordinates of its visible (turned) box; a missing TrimBox or
+        ''' <summary>The page's boxes in top-left coordinates of its visible box (unturned); a missing TrimBox or
         ''' BleedBox falls back to the visible box.</summary>
         Friend Function Dims() As ExtendedPageDimensions
             Dim e = ToDims(New Double() {Llx, Lly, Urx, Ury})
@@ -294,17 +289,7 @@ Namespace ceTe.DynamicPDF
         End Function
 
         Private Function ToDims(b As Double()) As Dimensions
-            Dim u1 = b(0) - Llx, v1 = Ury - b(3), u2 = b(2) - Llx, v2 = Ury - b(1)
-            Dim T = Function(u As Double, v As Double) As Double()
-                        Select Case Rotate
-                            Case 90 : Return {Height - v, u}
-                            Case 180 : Return {Width - u, Height - v}
-                            Case 270 : Return {v, Width - u}
-                        End Select
-                        Return {u, v}
-                    End Function
-            Dim p = T(u1, v1), q = T(u2, v2)
-            Return New Dimensions(CSng(Math.Min(p(0), q(0))), CSng(Math.Min(p(1), q(1))), CSng(Math.Max(p(0), q(0))), CSng(Math.Max(p(1), q(1))))
+            Return New Dimensions(CSng(b(0) - Llx), CSng(Ury - b(3)), CSng(b(2) - Llx), CSng(Ury - b(1)))
         End Function
 
         Friend ReadOnly Property Width As Double
@@ -316,18 +301,6 @@ Namespace ceTe.DynamicPDF
         Friend ReadOnly Property Height As Double
             Get
                 Return Ury - Lly
-            End Get
-        End Property
-
-        Friend ReadOnly Property VisibleWidth As Double
-            Get
-                Return If(Rotate = 90 OrElse Rotate = 270, Height, Width)
-            End Get
-        End Property
-
-        Friend ReadOnly Property VisibleHeight As Double
-            Get
-                Return If(Rotate = 90 OrElse Rotate = 270, Width, Height)
             End Get
         End Property
     End Class
