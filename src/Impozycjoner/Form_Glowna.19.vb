@@ -91,7 +91,8 @@ Partial Class Form_Glowna
             Exit Sub
         End If
         ' PageCountText sets both the loop length and the progress bar maximum below.
-        If Not ImpositionHelper.UseSpotColors AndAlso ImpositionHelper.ProcessInputFile(plik_dodawany, 0, False) <> "" Then ImpositionHelper.SheetCountA = ImpositionHelper.PageCountText
+        If Not ImpositionHelper.UseSpotColors Then plik_dodawany = ImpositionHelper.ProcessInputFile(plik_dodawany, 0, False)
+        If Not ImpositionHelper.UseSpotColors AndAlso plik_dodawany <> "" Then ImpositionHelper.SheetCountA = ImpositionHelper.PageCountText
 
         ProgressBar.Value = 0
         ProgressBar.Maximum = ImpositionHelper.PageCountText

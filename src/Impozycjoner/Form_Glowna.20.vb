@@ -33,7 +33,8 @@ Partial Public Class Form_Glowna
         If ImpositionHelper.UseSpotColors Then iterator = 1
         ' With spot colors only one page is handled. Otherwise an empty result from
         ' ProcessInputFile leaves iterator at 0, so no rows are added.
-        If Not ImpositionHelper.UseSpotColors AndAlso ImpositionHelper.ProcessInputFile(plik_dodawany, 0, False) <> "" Then
+        If Not ImpositionHelper.UseSpotColors Then plik_dodawany = ImpositionHelper.ProcessInputFile(plik_dodawany, 0, False)
+        If Not ImpositionHelper.UseSpotColors AndAlso plik_dodawany <> "" Then
 
 
 

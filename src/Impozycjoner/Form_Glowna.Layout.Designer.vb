@@ -9,6 +9,7 @@ Partial Class Form_Glowna
     Private Sub InitializeLayout()
         Me._components = New System.ComponentModel.Container()
         Me.OpenFileDialog1 = New System.Windows.Forms.OpenFileDialog()
+        Me.OpenFileDialog1.Multiselect = True
         Me.ToolStripStatusLabel1 = New System.Windows.Forms.ToolStripStatusLabel()
         Me.ToolStripStatusLabel2 = New System.Windows.Forms.ToolStripStatusLabel()
         Me.SaveFileDialog1 = New System.Windows.Forms.SaveFileDialog()
@@ -1041,6 +1042,7 @@ Partial Class Form_Glowna
         Me.DGW_ListaPlikowI.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.PageNumberColumn, Me.Strona_PDF2_I, Me.Nazwa_pliku_Bez_path2_I, Me.Szerokosc_PDF_w_mm2_I, Me.Wysokosc_PDF_w_mm2_I, Me.IloscStron_W_PDF2_I, Me.Nazwa_full2_I, Me.Szer_PDF_w_pt2_I, Me.Wys_PDF_w_pt2_I, Me.UsedColumn, Me.tempH_TB_pt_NAZWA_I, Me.tempV_TB_pt_NAZWA_I, Me.Crop_Hnl_TB_NAZWA_I, Me.Crop_Hnp_TB_NAZWA_I, Me.Crop_Vng_TB_NAZWA_I, Me.Crop_Vnd_TB_NAZWA_I, Me.TB_zmieniony_I, Me.Weryfikacja_I, Me.RotatePage_I, Me.PDFX_I, Me.PDFX_visible_I})
         Me.DGW_ListaPlikowI.Name = "DGW_ListaPlikowI"
         Me.DGW_ListaPlikowI.AllowUserToAddRows = False
+        Me.DGW_ListaPlikowI.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.DGW_ListaPlikowI.Dock = System.Windows.Forms.DockStyle.Fill
         Me.ButtonX3_WykonajImpozycje_I.Name = "ButtonX3_WykonajImpozycje_I"
         Me.ButtonX3_WykonajImpozycje_I.Text = Messages.txtWykonaj_impozycje.ToUpper
@@ -2572,6 +2574,7 @@ Partial Class Form_Glowna
         Me.DGW_ListaPlikowM.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.lp2_M, Me.Strona_PDF2_M, Me.Nazwa_pliku_Bez_path2_M, Me.Szerokosc_PDF_w_mm2_M, Me.Wysokosc_PDF_w_mm2_M, Me.IloscStron_W_PDF2_M, Me.Nazwa_full2_M, Me.Szer_PDF_w_pt2_M, Me.Wys_PDF_w_pt2_M, Me.Uzyty_M, Me.tempH_TB_pt_NAZWA_M, Me.tempV_TB_pt_NAZWA_M, Me.Crop_Hnl_TB_NAZWA_M, Me.Crop_Hnp_TB_NAZWA_M, Me.Crop_Vng_TB_NAZWA_M, Me.Crop_Vnd_TB_NAZWA_M, Me.TB_zmieniony_M, Me.Weryfikacja_M, Me.RotatePage_M, Me.PDFX_M, Me.PDFX_visible_M})
         Me.DGW_ListaPlikowM.Name = "DGW_ListaPlikowM"
         Me.DGW_ListaPlikowM.AllowUserToAddRows = False
+        Me.DGW_ListaPlikowM.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.DGW_ListaPlikowM.Dock = System.Windows.Forms.DockStyle.Fill
         Me.ButtonX3_WykonajImpozycje_M.Name = "ButtonX3_WykonajImpozycje_M"
         Me.ButtonX3_WykonajImpozycje_M.Text = "ButtonX3_WykonajImpozycje_M"

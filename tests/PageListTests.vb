@@ -1,0 +1,52 @@
+' The main window's page list: loading files into it and editing its rows, as the user does it.
+Imports System.Linq
+Imports System.Reflection
+
+Public Class PageListTests
+    <Fact>
+    Public Sub J2_TwoPdfsAndATurnedPictureLoadTogether()
+        Run(Sub()
+                Dim g = MainWindow()
+                Dim d = Folder("strony")
+                MakePdf(d, "a.pdf", 148, 210, 148, 210) : MakePdf(d, "b.pdf", 210, 297)
+                Using bmp As New Drawing.Bitmap(600, 300)
+                    bmp.Save(Path.Combine(d, "in", "c.png"), Drawing.Imaging.ImageFormat.Png)
+                End Using
+                Item(g, "RibbonTabItem_IMPOZYCJONER").RaiseClick()
+                Expect(AnswerFiles(Path.Combine(d, "in"), "a.pdf", "b.pdf", "c.png"))
+                ' The picture's conversion dialog offers 50.8 x 25.4 mm (600 x 300 px at 300 ppi); the user turns it 90 degrees.
+                Expect(Function(f) f.Name = "Form_KonwersjaBitmap" AndAlso Turn(f))
+                Item(g, "Button_WczytajPDF").RaiseClick()
+                Dim t = CType(C(g, "DGW_ListaPlikowI"), DataGridView)
+                Assert.True(t.RowCount = 4, "rows: " & t.RowCount & "; " & Dialogs())
+                Assert.Equal({"a.pdf", "a.pdf", "b.pdf", "c.pdf"}, t.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(2).Value)))
+                ' The picture's row is its converted, turned page: 25.4 wide, 50.8 high.
+                Assert.Equal({25.4, 50.8}, {CDbl(t(3, 3).Value), CDbl(t(4, 3).Value)})
+            End Sub)
+    End Sub
+
+    Private Shared Function Turn(f As Form) As Boolean
+        Item(f, "Rotate90Item").RaiseClick()
+        Return Press(f, "ButtonX_Wybierz")
+    End Function
+
+    ''' <summary>An answer for an open dialog picking several files of one folder at once (quoted names, as typed).</summary>
+    Private Shared Function AnswerFiles(dir As String, ParamArray names() As String) As Func(Of Form, Boolean)
+        Dim bound = BindingFlags.NonPublic Or BindingFlags.Instance
+        Return Function(dlg)
+                   Dim owner = TryCast(dlg.GetType().GetField("owner", bound)?.GetValue(dlg), FileDialog)
+                   If owner Is Nothing Then Return False
+                   Dim name = GetType(FileDialog).GetField("fileNameComboBox", bound).GetValue(owner)
+                   Dim ok = CType(GetType(FileDialog).GetField("openSaveButton", bound).GetValue(owner), Button)
+                   name.Text = dir
+                   ok.PerformClick()
+                   ' Mono's dialog draws thumbnails of the folder's pictures on another thread; they are let finish first.
+                   For i = 1 To 40
+                       Application.DoEvents() : Threading.Thread.Sleep(25)
+                   Next
+                   name.Text = String.Join(" ", names.Select(Function(n) """" & n & """"))
+                   ok.PerformClick()
+                   Return True
+               End Function
+    End Function
+End Class
