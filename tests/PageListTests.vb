@@ -22,6 +22,40 @@ Public Class PageListTests
                 Assert.Equal({"a.pdf", "a.pdf", "b.pdf", "c.pdf"}, t.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(2).Value)))
                 ' The picture's row is its converted, turned page: 25.4 wide, 50.8 high.
                 Assert.Equal({25.4, 50.8}, {CDbl(t(3, 3).Value), CDbl(t(4, 3).Value)})
+                ' A damaged file then leaves an empty list and its message.
+                Dim x = Path.Combine(Folder("uszkodzony"), "in", "x.pdf")
+                File.WriteAllText(x, "x")
+                Assert.Equal(0, LoadPdf(g, x).RowCount)
+                Assert.Contains(Seen, Function(m) m.Contains("txtJest_uszkodzony1"))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J3_WholeRowsAreSelectedCopiedAndPastedAfterAnEditedRow()
+        Run(Sub()
+                Dim g = MainWindow()
+                Dim d = Folder("edycja")
+                Dim t = LoadPdf(g, MakePdf(d, "a.pdf", 100, 200, 120, 220, 140, 240))
+                Dim b = MakePdf(d, "b.pdf", 90, 90)
+                ' Row 1 is edited to take page 1 of b.pdf.
+                t.CurrentCell = t(2, 1)
+                Expect(AnswerFile(b))
+                Expect(Function(f) f.Name = "Form_DodajPlik" AndAlso Press(f, "btn_OK"))
+                Item(g, "Item_EdytujWiersz").RaiseClick()
+                Assert.Equal({"a.pdf", "b.pdf", "a.pdf"}, t.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(2).Value)))
+                ' No page is on a sheet yet: "select unplaced" takes every row, "select placed" none, "select all" every row.
+                Item(g, "Item_ZaznaczNieujete").RaiseClick()
+                Assert.Equal(3, t.SelectedRows.Count)
+                Item(g, "Item_ZaznaczUjete").RaiseClick()
+                Assert.Equal(0, t.SelectedRows.Count)
+                Item(g, "Item_ZaznaczWszystko").RaiseClick()
+                Assert.Equal(3, t.SelectedRows.Count)
+                ' Row 0 copied and pasted over row 2: the whole row, in its own columns.
+                t.CurrentCell = t(2, 0)
+                Item(g, "Item_Kopiuj").RaiseClick()
+                t.CurrentCell = t(2, 2)
+                Item(g, "Item_Wklej").RaiseClick()
+                Assert.Equal({"a.pdf", "100", "200"}, {CStr(t(2, 2).Value), CStr(t(3, 2).Value), CStr(t(4, 2).Value)})
             End Sub)
     End Sub
 

@@ -309,9 +309,9 @@ Partial Public Class Form_Glowna
     Private Sub OnSelectMatchingStatusClick(sender As Object, e As EventArgs) Handles Item_ZaznaczNieujete.Click
 
         For Each c As DataGridViewRow In tabela.Rows
-            ' Column 9 holds txtDodany from the moment a row is inserted. This selects those rows
-            ' and clears every other.
-            If tabela.Item(9, c.Index).Value = Messages.txtDodany Then
+            ' Column 9 holds the redraw's not-placed mark on every page no sheet uses. This selects
+            ' those rows and clears every other.
+            If tabela.Item(9, c.Index).Value = Resources2.StringTable.LookupText(56794) Then
                 tabela.Rows(c.Index).Selected = True
             Else
                 tabela.Rows(c.Index).Selected = False
@@ -322,7 +322,7 @@ Partial Public Class Form_Glowna
 
     Private Sub OnSelectNonMatchingStatusClick(sender As Object, e As EventArgs) Handles Item_ZaznaczUjete.Click
         For Each c As DataGridViewRow In tabela.Rows
-            If tabela.Item(9, c.Index).Value <> Messages.txtDodany Then
+            If tabela.Item(9, c.Index).Value <> Resources2.StringTable.LookupText(56794) Then
                 tabela.Rows(c.Index).Selected = True
             Else
                 tabela.Rows(c.Index).Selected = False

@@ -115,9 +115,8 @@ Partial Public Class Form_Glowna
                         tabela.Item(15, wiersz).Value = ImpositionHelper.MarkLengthMm
                     End If
 
-                    ' Double-click correction needs column 17 to be 0, so rows marked here no
-                    ' longer open it.
-                    tabela.Item(17, wiersz).Value = "edytowano"
+                    ' Column 17 is 0, as for every row whose file was just read.
+                    tabela.Item(17, wiersz).Value = 0
                     tabela.Item(18, wiersz).Value = PageLayoutValues.PageRotation.ToString 'informacja o obrocie dla ctp
                     tabela.Item(19, wiersz).Value = CStr(ImpositionHelper.PdfXCompliant)
                 End If

@@ -1043,6 +1043,7 @@ Partial Class Form_Glowna
         Me.DGW_ListaPlikowI.Name = "DGW_ListaPlikowI"
         Me.DGW_ListaPlikowI.AllowUserToAddRows = False
         Me.DGW_ListaPlikowI.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.DGW_ListaPlikowI.ClipboardCopyMode = System.Windows.Forms.DataGridViewClipboardCopyMode.EnableWithoutHeaderText
         Me.DGW_ListaPlikowI.Dock = System.Windows.Forms.DockStyle.Fill
         Me.ButtonX3_WykonajImpozycje_I.Name = "ButtonX3_WykonajImpozycje_I"
         Me.ButtonX3_WykonajImpozycje_I.Text = Messages.txtWykonaj_impozycje.ToUpper
@@ -2575,6 +2576,7 @@ Partial Class Form_Glowna
         Me.DGW_ListaPlikowM.Name = "DGW_ListaPlikowM"
         Me.DGW_ListaPlikowM.AllowUserToAddRows = False
         Me.DGW_ListaPlikowM.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.DGW_ListaPlikowM.ClipboardCopyMode = System.Windows.Forms.DataGridViewClipboardCopyMode.EnableWithoutHeaderText
         Me.DGW_ListaPlikowM.Dock = System.Windows.Forms.DockStyle.Fill
         Me.ButtonX3_WykonajImpozycje_M.Name = "ButtonX3_WykonajImpozycje_M"
         Me.ButtonX3_WykonajImpozycje_M.Text = "ButtonX3_WykonajImpozycje_M"

@@ -36,9 +36,9 @@ Namespace SettingsExport
             ImpositionHelper.OutputIsPdf = True
             Form_Glowna.zmiana_kolorow = False
 
-            If ImpositionHelper.SingleCutMode = False And Form_Opcje.SB_zmiana_rozmiaru.Value = True Then
+            If ImpositionHelper.SingleCutMode = False And Form_Opcje.SB_zmiana_rozmiaru.Value = True And Form_Glowna.DGW_ListaPlikowI.RowCount > 0 Then
                 IsRegistered = True
-                ' This reads row 0, so it needs at least one file in the grid.
+                ' This reads row 0, so it runs only when a file gave the grid a row.
                 Form_Glowna.NUD_HNetto_i.Value = Form_Glowna.DGW_ListaPlikowI(3, 0).Value
                 Form_Glowna.NUD_VNetto_i.Value = Form_Glowna.DGW_ListaPlikowI(4, 0).Value
                 IsRegistered = False
@@ -74,7 +74,7 @@ Namespace SettingsExport
             ImpositionHelper.OutputIsPdf = True
             Form_Glowna.zmiana_kolorow = False
 
-            If Form_Glowna.ListaPlikow.Items.Count() > 0 Then
+            If Form_Glowna.DGW_ListaPlikowI.RowCount > 0 Then
 
                 If Form_Glowna.DGW_ListaPlikowI.RowCount > index Then
                     Form_Glowna.DGW_ListaPlikowI.CurrentCell = Form_Glowna.DGW_ListaPlikowI(2, index)

@@ -348,6 +348,10 @@ Namespace DevComponents.DotNetBar.Controls
     Public Class DataGridViewX
         Inherits DataGridView
         Public Property SelectAllSignVisible As Boolean
+        ''' <summary>Selected cells counted as on .NET, with those of selected rows (Mono's count leaves them out).</summary>
+        Public Shadows Function GetCellCount(includeFilter As DataGridViewElementStates) As Integer
+            Return If(includeFilter = DataGridViewElementStates.Selected, SelectedCells.Count, MyBase.GetCellCount(includeFilter))
+        End Function
     End Class
 
     ''' <summary>Slider with its Text as a caption.</summary>
