@@ -22,7 +22,9 @@ Public Class PageListTests
                 Assert.Equal({"a.pdf", "a.pdf", "b.pdf", "c.pdf"}, t.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(2).Value)))
                 ' The picture's row is its converted, turned page: 25.4 wide, 50.8 high.
                 Assert.Equal({25.4, 50.8}, {CDbl(t(3, 3).Value), CDbl(t(4, 3).Value)})
-                ' A damaged file then leaves an empty list and its message.
+                ' A damaged file then leaves an empty list and its message. (The picture is removed first: Mono's dialog,
+                ' opening in its last folder, would draw its thumbnail on another thread while being answered.)
+                File.Delete(Path.Combine(d, "in", "c.png"))
                 Dim x = Path.Combine(Folder("uszkodzony"), "in", "x.pdf")
                 File.WriteAllText(x, "x")
                 Assert.Equal(0, LoadPdf(g, x).RowCount)
