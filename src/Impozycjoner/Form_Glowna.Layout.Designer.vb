@@ -1312,6 +1312,7 @@ Partial Class Form_Glowna
         Me.ButtonX_ZnacznikiSygnaturaG.Size = New System.Drawing.Size(110, 26)
         Me.DataGridView_Obroty_M.Name = "DataGridView_Obroty_M"
         Me.DataGridView_Obroty_M.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.DataGridView_Obroty_M.AllowUserToAddRows = False
         Me.RibbonBar_Uzytek_m.Items.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.ItemContainer17, Me.ItemContainer28, Me.ItemContainer29})
         Me.RibbonBar_Uzytek_m.Name = "RibbonBar_Uzytek_m"
         Me.RibbonBar_Uzytek_m.Text = "RibbonBar_Uzytek_m"
@@ -1329,6 +1330,7 @@ Partial Class Form_Glowna
         Me.LabelItem12.Text = "LabelItem12"
         Me.DataGridView_Skladka_M.Name = "DataGridView_Skladka_M"
         Me.DataGridView_Skladka_M.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.DataGridView_Skladka_M.AllowUserToAddRows = False
         Me.ContextMenuBar1.Items.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.MenuPK_TabelaStron, Me.MenuPK_Impozycjoner, Me.MenuPK_Kreator, Me.MenuPK_Multi})
         Me.ContextMenuBar1.Name = "ContextMenuBar1"
         Me.ContextMenuBar1.Size = New System.Drawing.Size(200, 100)
