@@ -13,8 +13,8 @@ Friend NotInheritable Class query
 End Class
 
 Friend NotInheritable Class mms
-    Public Const Jedensz As String = "Jedensz"
-    Public Const Szytosz As String = "Szytosz"
+    Public Shared ReadOnly Jedensz As String = Resources2.StringTable.LookupText(56770)
+    Public Const Szytosz As String = "s"
 End Class
 
 Friend NotInheritable Class Slowa_kluczowe

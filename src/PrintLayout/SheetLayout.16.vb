@@ -15,8 +15,8 @@ Partial Module SheetLayout
             ReDim Layout9x2(8, pageCount / 8) : ReDim DodecaTable(12, pageCount / 12) : ReDim Layout17x2(16, pageCount / 16) : ReDim IcosaTable(24, pageCount / 24) : index = 1 : rowCount = 0
             ' Only these two exact mode strings fill the tables. Any other mode leaves every code
             ' at 0.
-            If mode = "POŚW." Then FillLinearPositions(pageCount)
-            If mode = "ROZŚW." Then FillStridedPositions(pageCount)
+            If mode = "s" Then FillLinearPositions(pageCount)
+            If mode = Resources2.StringTable.LookupText(56770) Then FillStridedPositions(pageCount)
             Dim colorSlots As Integer() = New Integer(SignatureSize) {}
             Dim slotLimit = SignatureSize : Imposition.ImpositionHelper.RowSpacing = 1
             ' RowSpacing is reused as a loop counter. colorSlots(r) ends up holding the last
@@ -39,8 +39,8 @@ Partial Module SheetLayout
                 Case 1 : Imposition.ImpositionHelper.ColumnLineCodes(1) = BaseValues(1)
             End Select : Array.Sort(Imposition.ImpositionHelper.ColumnLineCodes)
             ' Module arrays are filled for every layout, but grid rows are added only for
-            ' "Lokomotywa".
-            If Imposition.ImpositionHelper.LayoutName = "Lokomotywa" Then
+            ' the layout name RefreshSchematicList sets.
+            If Imposition.ImpositionHelper.LayoutName = Resources2.StringTable.LookupText(28476) Then
                 For pass = 1 To 2
                     If pass = 1 Then
                         Dim slot, position As Integer
@@ -60,10 +60,10 @@ Partial Module SheetLayout
                         ' columns named "1" up to SignatureSize / 2.
                         AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(0, rowCount - 1).Value = rowCount
                         AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(1, rowCount - 1).Value = True
-                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M("PN-R", rowCount - 1).Value = code
-                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M("T", rowCount - 1).Value = pass
-                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M("Wartość", rowCount - 1).Value = value
-                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M("notkatd", rowCount - 1).Value = Imposition.ImpositionHelper.PaperSizeName
+                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(110528), rowCount - 1).Value = code
+                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56664), rowCount - 1).Value = pass
+                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(60008), rowCount - 1).Value = value
+                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56644), rowCount - 1).Value = Imposition.ImpositionHelper.PaperSizeName
 
                         ' For SignatureSize 1, CInt(0.5) rounds to 0, so no numbered cells are
                         ' written on either row.
@@ -86,10 +86,10 @@ Partial Module SheetLayout
                         rowCount = AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M.Rows.Count
                         AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(0, rowCount - 1).Value = rowCount
                         AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(1, rowCount - 1).Value = True
-                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M("PN-R", rowCount - 1).Value = code
-                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M("T", rowCount - 1).Value = pass
-                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M("Wartość", rowCount - 1).Value = value
-                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M("notkatd", rowCount - 1).Value = Imposition.ImpositionHelper.PaperSizeName
+                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(110528), rowCount - 1).Value = code
+                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56664), rowCount - 1).Value = pass
+                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(60008), rowCount - 1).Value = value
+                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56644), rowCount - 1).Value = Imposition.ImpositionHelper.PaperSizeName
                         Dim halfCount = CInt(SignatureSize / 2)
                         Imposition.ImpositionHelper.RowSpacing = 1
                         Do While Imposition.ImpositionHelper.RowSpacing <= halfCount
