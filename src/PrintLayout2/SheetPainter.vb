@@ -46,22 +46,22 @@ Module SheetPainter
         Form_Glowna.DataGridView_Skladka_M.RowCount = Form_Glowna.DataGridView_Skladka_M.RowCount + 1
         Form_Glowna.DataGridView_Obroty_M.RowCount = Form_Glowna.DataGridView_Obroty_M.RowCount + 1
 
-        Form_Glowna.DataGridView_Skladka_M("6", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = True
-        Form_Glowna.DataGridView_Skladka_M("10", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = Form_Glowna.DataGridView_Skladka_M.RowCount
-        Form_Glowna.DataGridView_Skladka_M("7", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = "1 NOWA STRONA"
-        Form_Glowna.DataGridView_Skladka_M("8", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = sheetLabel
-        Form_Glowna.DataGridView_Skladka_M("4", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = signatureName
+        Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(106292), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = True
+        Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(110510), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = Form_Glowna.DataGridView_Skladka_M.RowCount
+        Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56664), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = "1 NOWA STRONA"
+        Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(110528), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = sheetLabel
+        Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(60008), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = signatureName
 
         If Form_Glowna.ButtonItem_KlejonaANA.Checked = True Or Form_Glowna.ButtonItem_ZeszytowaANA.Checked = True Then
             If Form_Glowna.DataGridView_Skladka_M.RowCount = 1 Then
                 ' On the very first row there is no previous row to read, so the sequence starts
                 ' at 1.
-                Form_Glowna.DataGridView_Skladka_M("8", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = 1 & Messages.txtNnawias
+                Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(110528), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = 1 & Messages.txtNnawias
             Else
                 ' Val reads only the leading digits of the previous label and gives 0 when there
-                ' are none. The counter therefore restarts at 1 after a row whose column "8" does
+                ' are none. The counter therefore restarts at 1 after a row whose sheet column does
                 ' not start with a number.
-                Form_Glowna.DataGridView_Skladka_M("8", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = (CInt(Val(Form_Glowna.DataGridView_Skladka_M("8", Form_Glowna.DataGridView_Skladka_M.RowCount - 2).Value)) + 1) & Messages.txtNnawias
+                Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(110528), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = (CInt(Val(Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(110528), Form_Glowna.DataGridView_Skladka_M.RowCount - 2).Value)) + 1) & Messages.txtNnawias
             End If
         End If
 
@@ -73,11 +73,11 @@ Module SheetPainter
             Form_Glowna.DataGridView_Skladka_M(column, Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor = System.Drawing.Color.LightGray
         Next
 
-        ' Each orientation code gives its own permutation of the four page numbers over columns 15
-        ' to 18. The colour pair and the values in the turnover grid follow the same permutation.
+        ' Each orientation code gives its own permutation of the four page numbers over page columns
+        ' 1 to 4. The colour pair and the values in the turnover grid follow the same permutation.
         ' A code not listed leaves those cells empty in the new row.
         If ImpositionHelper.ModeName = "N" Then
-            Form_Glowna.DataGridView_Skladka_M("3", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = "NIE DOTYKAĆ " & Messages.ResourceStringSB
+            Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56644), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = "NIE DOTYKAĆ " & Messages.ResourceStringSB
             If SheetLayout.OrientationCodes(0) = "NLG" Then
                 SetRowCellColors(Color.Gold, Color.Gold, Color.Goldenrod, Color.Goldenrod)
                 SetRowCellNumbers(SheetLayout.MarginTop, SheetLayout.ScaleFactor, SheetLayout.MarginBottom, SheetLayout.MarginLeft)
@@ -110,7 +110,7 @@ Module SheetPainter
         End If
 
         If ImpositionHelper.ModeName = "W" Then
-            Form_Glowna.DataGridView_Skladka_M("3", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = "NIE DOTYKAĆ " & Messages.ResourceStringSC
+            Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56644), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = "NIE DOTYKAĆ " & Messages.ResourceStringSC
 
             If SheetLayout.OrientationCodes(0) = "WLG" Then
                 SetRowCellColors(Color.Goldenrod, Color.Gold, Color.Goldenrod, Color.Gold)
@@ -141,9 +141,9 @@ Module SheetPainter
                 SetRowCellNumbers(SheetLayout.MarginLeft, SheetLayout.ScaleFactor, SheetLayout.MarginBottom, SheetLayout.MarginTop)
                 SetTurnoverRowValues(0, 0, 18, 18)
 
-                ' This overrides the column "3" text set at the start of the "W" block for this
+                ' This overrides the hidden-column text set at the start of the "W" block for this
                 ' code only.
-                Form_Glowna.DataGridView_Skladka_M("3", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = "NIE DOTYKAĆ " & Messages.ResourceStringSB
+                Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56644), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = "NIE DOTYKAĆ " & Messages.ResourceStringSB
 
             End If
 
@@ -152,7 +152,7 @@ Module SheetPainter
                 SetRowCellNumbers(SheetLayout.MarginTop, SheetLayout.MarginBottom, SheetLayout.ScaleFactor, SheetLayout.MarginLeft)
                 SetTurnoverRowValues(0, 0, 18, 18)
 
-                Form_Glowna.DataGridView_Skladka_M("3", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = "NIE DOTYKAĆ " & Messages.ResourceStringSB
+                Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56644), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = "NIE DOTYKAĆ " & Messages.ResourceStringSB
             End If
 
         End If
@@ -173,8 +173,8 @@ Module SheetPainter
     End Sub
 
     ''' <summary>
-    ''' Places two pages on one row, each written twice across columns 15 to 18. Unlike
-    ''' AddSignatureRow, it always writes the "NALEPA" text to column "3".
+    ''' Places two pages on one row, each written twice across page columns 1 to 4. Unlike
+    ''' AddSignatureRow, it always writes the "NALEPA" text to the hidden column.
     ''' </summary>
     Public Sub AddSimpleRow(firstPage As Integer, lastPage As Integer, sheetLabel As String, signatureName As String, note As String)
 
@@ -195,19 +195,19 @@ Module SheetPainter
         Form_Glowna.DataGridView_Skladka_M.RowCount = Form_Glowna.DataGridView_Skladka_M.RowCount + 1
         Form_Glowna.DataGridView_Obroty_M.RowCount = Form_Glowna.DataGridView_Obroty_M.RowCount + 1
 
-        Form_Glowna.DataGridView_Skladka_M("6", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = True
-        Form_Glowna.DataGridView_Skladka_M("10", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = Form_Glowna.DataGridView_Skladka_M.RowCount
-        Form_Glowna.DataGridView_Skladka_M("7", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = "1 NOWA STRONA"
-        Form_Glowna.DataGridView_Skladka_M("8", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = sheetLabel
-        Form_Glowna.DataGridView_Skladka_M("4", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = signatureName
+        Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(106292), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = True
+        Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(110510), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = Form_Glowna.DataGridView_Skladka_M.RowCount
+        Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56664), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = "1 NOWA STRONA"
+        Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(110528), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = sheetLabel
+        Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(60008), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = signatureName
 
-        Form_Glowna.DataGridView_Skladka_M("3", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = "NALEPA " & Messages.ResourceStringSB
+        Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56644), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = "NALEPA " & Messages.ResourceStringSB
 
         If Form_Glowna.ButtonItem_KlejonaANA.Checked = True Or Form_Glowna.ButtonItem_ZeszytowaANA.Checked = True Then
             If Form_Glowna.DataGridView_Skladka_M.RowCount = 1 Then
-                Form_Glowna.DataGridView_Skladka_M("8", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = 1 & Messages.txtNnawias
+                Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(110528), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = 1 & Messages.txtNnawias
             Else
-                Form_Glowna.DataGridView_Skladka_M("8", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = (CInt(Val(Form_Glowna.DataGridView_Skladka_M("8", Form_Glowna.DataGridView_Skladka_M.RowCount - 2).Value)) + 1) & Messages.txtNnawias
+                Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(110528), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = (CInt(Val(Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(110528), Form_Glowna.DataGridView_Skladka_M.RowCount - 2).Value)) + 1) & Messages.txtNnawias
             End If
         End If
 
@@ -274,14 +274,14 @@ Module SheetPainter
     End Sub
 
     ''' <summary>
-    ''' Columns "15" to "18" of the last row of DataGridView_Skladka_M. The argument order is the
+    ''' Page columns "1" to "4" of the last row of DataGridView_Skladka_M. The argument order is the
     ''' column order.
     ''' </summary>
     Public Sub SetRowCellColors(color1 As System.Drawing.Color, color2 As System.Drawing.Color, color3 As System.Drawing.Color, color4 As System.Drawing.Color)
-        Form_Glowna.DataGridView_Skladka_M("15", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor = color1
-        Form_Glowna.DataGridView_Skladka_M("16", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor = color2
-        Form_Glowna.DataGridView_Skladka_M("17", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor = color3
-        Form_Glowna.DataGridView_Skladka_M("18", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor = color4
+        Form_Glowna.DataGridView_Skladka_M("1", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor = color1
+        Form_Glowna.DataGridView_Skladka_M("2", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor = color2
+        Form_Glowna.DataGridView_Skladka_M("3", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor = color3
+        Form_Glowna.DataGridView_Skladka_M("4", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor = color4
     End Sub
 
     ''' <summary>
@@ -289,10 +289,10 @@ Module SheetPainter
     ''' same position land in the same cell.
     ''' </summary>
     Public Sub SetRowCellNumbers(value1 As Integer, value2 As Integer, value3 As Integer, value4 As Integer)
-        Form_Glowna.DataGridView_Skladka_M("15", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = value1
-        Form_Glowna.DataGridView_Skladka_M("16", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = value2
-        Form_Glowna.DataGridView_Skladka_M("17", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = value3
-        Form_Glowna.DataGridView_Skladka_M("18", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = value4
+        Form_Glowna.DataGridView_Skladka_M("1", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = value1
+        Form_Glowna.DataGridView_Skladka_M("2", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = value2
+        Form_Glowna.DataGridView_Skladka_M("3", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = value3
+        Form_Glowna.DataGridView_Skladka_M("4", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = value4
     End Sub
 
     ''' <summary>
@@ -300,10 +300,10 @@ Module SheetPainter
     ''' both grids are grown together.
     ''' </summary>
     Public Sub SetTurnoverRowValues(value1 As Integer, value2 As Integer, value3 As Integer, value4 As Integer)
-        Form_Glowna.DataGridView_Obroty_M("15", Form_Glowna.DataGridView_Obroty_M.RowCount - 1).Value = value1
-        Form_Glowna.DataGridView_Obroty_M("16", Form_Glowna.DataGridView_Obroty_M.RowCount - 1).Value = value2
-        Form_Glowna.DataGridView_Obroty_M("17", Form_Glowna.DataGridView_Obroty_M.RowCount - 1).Value = value3
-        Form_Glowna.DataGridView_Obroty_M("18", Form_Glowna.DataGridView_Obroty_M.RowCount - 1).Value = value4
+        Form_Glowna.DataGridView_Obroty_M("1", Form_Glowna.DataGridView_Obroty_M.RowCount - 1).Value = value1
+        Form_Glowna.DataGridView_Obroty_M("2", Form_Glowna.DataGridView_Obroty_M.RowCount - 1).Value = value2
+        Form_Glowna.DataGridView_Obroty_M("3", Form_Glowna.DataGridView_Obroty_M.RowCount - 1).Value = value3
+        Form_Glowna.DataGridView_Obroty_M("4", Form_Glowna.DataGridView_Obroty_M.RowCount - 1).Value = value4
     End Sub
 
     ''' <summary>
@@ -382,38 +382,38 @@ Module SheetPainter
                 If Form_Glowna.DataGridView_Skladka_M.RowCount = 1 Then
                     ' The first row starts both counters at "15". Later rows add 1 to the value
                     ' above through late-bound conversion of that value.
-                    Form_Glowna.DataGridView_Skladka_M("10", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = "15"
-                    Form_Glowna.DataGridView_Skladka_M("8", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = "15"
+                    Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(110510), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = "15"
+                    Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(110528), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = "15"
                 Else
-                    Form_Glowna.DataGridView_Skladka_M("10", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = Form_Glowna.DataGridView_Skladka_M("10", Form_Glowna.DataGridView_Skladka_M.RowCount - 2).Value + 1
+                    Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(110510), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(110510), Form_Glowna.DataGridView_Skladka_M.RowCount - 2).Value + 1
                     If side = 1 Then
                         ' Side 1 moves to the next number and side 2 repeats it, so both sides of
                         ' a sheet share one label.
-                        Form_Glowna.DataGridView_Skladka_M("8", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = Val(Form_Glowna.DataGridView_Skladka_M("8", Form_Glowna.DataGridView_Skladka_M.RowCount - 2).Value) + 1
+                        Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(110528), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = Val(Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(110528), Form_Glowna.DataGridView_Skladka_M.RowCount - 2).Value) + 1
                     End If
                     If side = 2 Then
-                        Form_Glowna.DataGridView_Skladka_M("8", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = Val(Form_Glowna.DataGridView_Skladka_M("8", Form_Glowna.DataGridView_Skladka_M.RowCount - 2).Value)
+                        Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(110528), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = Val(Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(110528), Form_Glowna.DataGridView_Skladka_M.RowCount - 2).Value)
                     End If
                     If Form_Glowna.ButtonItem_SzytoKlejonaCyfra.Checked = True Then
                         ' For this layout the sheet index replaces the counter, except on the very
                         ' first grid row.
-                        Form_Glowna.DataGridView_Skladka_M("8", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = sheet
+                        Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(110528), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = sheet
                     End If
 
                 End If
 
                 If numberOnly = True Then
                     ' numberOnly drops the text suffix, leaving the bare signature number.
-                    Form_Glowna.DataGridView_Skladka_M("4", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = signatureNumber
+                    Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(60008), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = signatureNumber
                 Else
-                    Form_Glowna.DataGridView_Skladka_M("4", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = signatureNumber & Messages.txtNskladka
+                    Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(60008), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = signatureNumber & Messages.txtNskladka
                 End If
 
 
-                Form_Glowna.DataGridView_Skladka_M("6", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = True
-                ' Column "7" records which side (1 or 2) the row describes.
-                Form_Glowna.DataGridView_Skladka_M("7", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = side
-                Form_Glowna.DataGridView_Skladka_M("3", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = "NIE DOTYKAĆ "
+                Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(106292), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = True
+                ' The side column records which side (1 or 2) the row describes.
+                Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56664), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = side
+                Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56644), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = "NIE DOTYKAĆ "
 
 
                 If ImpositionHelper.ModeName = "N" Then
@@ -551,23 +551,23 @@ Module SheetPainter
                 ' Same numbering rule as BuildPageSequence: start at "15", and the back side
                 ' repeats the front side's number.
                 If Form_Glowna.DataGridView_Skladka_M.RowCount = 1 Then
-                    Form_Glowna.DataGridView_Skladka_M("10", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = "15"
-                    Form_Glowna.DataGridView_Skladka_M("8", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = "15"
+                    Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(110510), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = "15"
+                    Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(110528), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = "15"
                 Else
-                    Form_Glowna.DataGridView_Skladka_M("10", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = Form_Glowna.DataGridView_Skladka_M("10", Form_Glowna.DataGridView_Skladka_M.RowCount - 2).Value + 1
+                    Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(110510), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(110510), Form_Glowna.DataGridView_Skladka_M.RowCount - 2).Value + 1
                     If side = 1 Then
-                        Form_Glowna.DataGridView_Skladka_M("8", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = Val(Form_Glowna.DataGridView_Skladka_M("8", Form_Glowna.DataGridView_Skladka_M.RowCount - 2).Value) + 1
+                        Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(110528), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = Val(Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(110528), Form_Glowna.DataGridView_Skladka_M.RowCount - 2).Value) + 1
                     End If
                     If side = 2 Then
-                        Form_Glowna.DataGridView_Skladka_M("8", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = Val(Form_Glowna.DataGridView_Skladka_M("8", Form_Glowna.DataGridView_Skladka_M.RowCount - 2).Value)
+                        Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(110528), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = Val(Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(110528), Form_Glowna.DataGridView_Skladka_M.RowCount - 2).Value)
                     End If
 
 
                 End If
 
-                Form_Glowna.DataGridView_Skladka_M("6", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = True
-                Form_Glowna.DataGridView_Skladka_M("7", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = side
-                Form_Glowna.DataGridView_Skladka_M("3", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = "NALEPA "
+                Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(106292), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = True
+                Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56664), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = side
+                Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56644), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = "NALEPA "
 
                 SetRowCellColors(Color.Gold, Color.Gold, Color.Gold, Color.Gold)
 

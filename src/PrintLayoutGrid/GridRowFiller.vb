@@ -38,19 +38,19 @@ Module GridRowFiller
                 Form_Glowna.DataGridView_Obroty_M.RowCount = Form_Glowna.DataGridView_Obroty_M.RowCount + 1
 
                 If SheetLayout.FoldCount = 0 Then
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Lp").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.RowCount
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod_Zaginania").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = 1 & Messages.txtNnawias
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110510)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.RowCount
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110528)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = 1 & Messages.txtNnawias
                 Else
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Lp").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.RowCount
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110510)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.RowCount
                     ' This reads the row above (RowCount - 2), so when FoldCount is not 0 at least
                     ' one earlier row must exist. The + is evaluated before the &, so the previous
                     ' value is incremented first and the suffix is appended after.
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod_Zaginania").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod_Zaginania").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 2)).Value + 1 & Messages.txtNnawias
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110528)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110528)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 2)).Value + 1 & Messages.txtNnawias
                 End If
 
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Widoczna").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = True
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Uwagi").Index), (ImpositionHelper.ActiveSheetColumn - 1)).Value = SK
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = ("15569")
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(106292)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = True
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(60008)).Index), (ImpositionHelper.ActiveSheetColumn - 1)).Value = SK
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(56664)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = ("15569")
                 Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Produkt").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = ("MONTOWANIE")
 
                 ' The / gives a Double, and the For bound converts it to Integer. SignatureSize 16
@@ -119,11 +119,11 @@ Module GridRowFiller
         Form_Glowna.DataGridView_Skladka_M.RowCount = Form_Glowna.DataGridView_Skladka_M.RowCount + 1
         Form_Glowna.DataGridView_Obroty_M.RowCount = Form_Glowna.DataGridView_Obroty_M.RowCount + 1
 
-        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Lp").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.RowCount
-        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Widoczna").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = True
-        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Uwagi").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = AOONA
-        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod_Zaginania").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SK
-        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = ("15569")
+        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110510)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.RowCount
+        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(106292)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = True
+        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(60008)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = AOONA
+        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110528)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SK
+        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(56664)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = ("15569")
         Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Produkt").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = "POZYTIV" & Messages.ResourceStringSB
 
         Form_Glowna.DataGridView_Skladka_M.Item(0, (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
@@ -258,23 +258,23 @@ Module GridRowFiller
 
             Form_Glowna.DataGridView_Skladka_M.RowCount = Form_Glowna.DataGridView_Skladka_M.RowCount + 1
             Form_Glowna.DataGridView_Obroty_M.RowCount = Form_Glowna.DataGridView_Obroty_M.RowCount + 1
-            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Widoczna").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = True
-            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Lp").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.RowCount
-            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = "15569"
+            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(106292)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = True
+            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110510)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.RowCount
+            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(56664)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = "15569"
 
             If Form_Glowna.ButtonItem_KlejonaAOA.Checked = True Then
                 ' With KlejonaAOA the fold code follows the number of mounting rows from
                 ' AppendRangeRow plus one.
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod_Zaginania").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Level6Count + 1 & Messages.txtNnawias
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110528)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Level6Count + 1 & Messages.txtNnawias
             End If
             ' When both options are checked, this branch runs last and overwrites the KlejonaAOA
             ' value. When neither is checked, Kod_Zaginania stays empty.
             If Form_Glowna.ButtonItem_KlejonaANA.Checked = True Then
 
                 If Form_Glowna.DataGridView_Skladka_M.RowCount = 1 Then
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod_Zaginania").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = 1 & Messages.txtNnawias
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110528)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = 1 & Messages.txtNnawias
                 Else
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod_Zaginania").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod_Zaginania").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 2)).Value + 1 & Messages.txtNnawias
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110528)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110528)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 2)).Value + 1 & Messages.txtNnawias
 
                 End If
             End If
@@ -414,26 +414,26 @@ Module GridRowFiller
                 Form_Glowna.DataGridView_Obroty_M.RowCount = Form_Glowna.DataGridView_Obroty_M.RowCount + 1
 
                 If Form_Glowna.DataGridView_Skladka_M.RowCount = 1 Then
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Lp").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.RowCount
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod_Zaginania").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = "nr_nacieciaA"
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110510)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.RowCount
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110528)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = "nr_nacieciaA"
                 Else
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Lp").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.RowCount
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110510)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.RowCount
                     ' Val reads only the leading number of the previous cell, so any text after
                     ' the digits is dropped. A d = 1 row adds one, and the d = 2 row repeats it,
                     ' so each pair shares one fold code.
-                    If d = 1 Then Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod_Zaginania").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Val(Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod_Zaginania").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 2)).Value) + 1
-                    If d = 2 Then Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod_Zaginania").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Val(Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod_Zaginania").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 2)).Value)
+                    If d = 1 Then Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110528)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Val(Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110528)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 2)).Value) + 1
+                    If d = 2 Then Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110528)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Val(Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110528)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 2)).Value)
                     ' With SzytoKlejonaCyfra, both rows of a pair take the entry index r as their
                     ' fold code instead.
-                    If Form_Glowna.ButtonItem_SzytoKlejonaCyfra.Checked = True Then Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod_Zaginania").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = r
+                    If Form_Glowna.ButtonItem_SzytoKlejonaCyfra.Checked = True Then Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110528)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = r
                 End If
 
 
                 ' Uwagi gets SK alone when KorektaWys is True. Otherwise the txtNskladka text is
                 ' appended.
-                If KorektaWys = True Then Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Uwagi").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SK Else Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Uwagi").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SK & Messages.txtNskladka
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Widoczna").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = True
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = d
+                If KorektaWys = True Then Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(60008)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SK Else Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(60008)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SK & Messages.txtNskladka
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(106292)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = True
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(56664)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = d
                 Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Produkt").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = "ARKUSZE"
 
                 If ImpositionHelper.ModeName = "K_9569" Or ImpositionHelper.ModeName = "SW_17202" Then
@@ -540,21 +540,21 @@ Module GridRowFiller
                 Form_Glowna.DataGridView_Skladka_M.RowCount = Form_Glowna.DataGridView_Skladka_M.RowCount + 1
                 Form_Glowna.DataGridView_Obroty_M.RowCount = Form_Glowna.DataGridView_Obroty_M.RowCount + 1
 
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Widoczna").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = True
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Lp").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.RowCount
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = d
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(106292)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = True
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110510)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.RowCount
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(56664)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = d
 
                 If Form_Glowna.DataGridView_Skladka_M.RowCount = 1 Then
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Lp").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.RowCount
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod_Zaginania").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = "nr_nacieciaA"
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110510)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.RowCount
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110528)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = "nr_nacieciaA"
                 Else
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Lp").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.RowCount
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod_Zaginania").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Val(Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod_Zaginania").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 2)).Value)
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110510)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.RowCount
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110528)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Val(Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110528)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 2)).Value)
 
                     ' This overwrites the value just set on the line above: d = 1 adds one, and d
                     ' = 2 keeps the fold code of the row before it.
-                    If d = 1 Then Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod_Zaginania").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Val(Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod_Zaginania").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 2)).Value) + 1
-                    If d = 2 Then Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod_Zaginania").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Val(Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod_Zaginania").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 2)).Value)
+                    If d = 1 Then Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110528)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Val(Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110528)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 2)).Value) + 1
+                    If d = 2 Then Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110528)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Val(Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110528)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 2)).Value)
 
                 End If
 

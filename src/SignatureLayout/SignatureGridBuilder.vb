@@ -6,12 +6,12 @@ Imports SettingsExport
 
 Namespace SignatureLayout
 Module SignatureGridBuilder
-    ' Column keys of DataGridView_Skladka_M, as GridRowFiller.FillSummaryRows names the same cells.
-    Private Const ColumN As String = "Lp"
-    Private Const ColumC As String = "Widoczna"
-    Private Const ColumQ As String = "Kod_Zaginania"
-    Private Const ColumB As String = "Uwagi"
-    Private Const ColumG As String = "Kod"
+    ' Column keys of DataGridView_Skladka_M, as SheetLayout.BuildGridColumns names them.
+    Private ReadOnly ColumN As String = StringTable.LookupText(110510)
+    Private ReadOnly ColumC As String = StringTable.LookupText(106292)
+    Private ReadOnly ColumQ As String = StringTable.LookupText(110528)
+    Private ReadOnly ColumB As String = StringTable.LookupText(60008)
+    Private ReadOnly ColumG As String = StringTable.LookupText(56664)
 
     'Spad w okładce
     Public Sub AppendGoldSignatureRow(ByVal startPage As Integer, ByVal endPage As Integer, ByVal labelText As String, ByVal nameText As String, ByVal extraText As String)
