@@ -10,15 +10,14 @@ Partial Module SheetLayout
     Public LabelColors() As Color
 
     ''' <summary>
-    ''' Only element 0, the job kind, is read here. It must equal one of the Case labels exactly,
-    ''' diacritics included.
+    ''' No longer read: ApplyLayoutSettings tests the chosen scheme, FoldingSchemeParts(0).
     ''' </summary>
     Public JobSettings(0) As String
 
     ''' <summary>
     ''' Sets label colours 1 to 12 and the two naming strings. Steps run in order and later ones
     ''' win, so the duplicated-copies checks at the end override the job-kind choice. LabelColors
-    ''' must already hold index 12, and JobSettings index 0, or this throws.
+    ''' must already hold index 12, and FoldingSchemeParts index 0, or this throws.
     ''' </summary>
     Sub ApplyLayoutSettings()
         'kolory etykiet
@@ -38,29 +37,29 @@ Partial Module SheetLayout
 
         ' A job kind with no matching Case keeps the default palette and leaves DocSubject and
         ' DocKeywords at whatever they held before.
-        Select Case JobSettings(0)
+        Select Case FoldingSchemeParts(0)
 
-            Case "Szyto" '-----------------------------------------------------------------------------
+            Case Resources2.StringTable.LookupText(107630) '-----------------------------------------------------------------------------
 
                 ImpositionHelper.DocSubject = "arkusz"
                 ImpositionHelper.DocKeywords = "arkusza"
 
-            Case "Karty" '-----------------------------------------------------------------------------
+            Case Resources2.StringTable.LookupText(107706) '-----------------------------------------------------------------------------
 
                 ImpositionHelper.DocSubject = "karta"
                 ImpositionHelper.DocKeywords = "karty"
 
-            Case "Składki"
+            Case Resources2.StringTable.LookupText(107782)
 
                 ImpositionHelper.DocSubject = "składka"
                 ImpositionHelper.DocKeywords = "arkusza"
 
-            Case "Lamówki" '--------------------------------------------------------------------------------
+            Case Resources2.StringTable.LookupText(107858) '--------------------------------------------------------------------------------
 
                 ImpositionHelper.DocSubject = "paczka"
                 ImpositionHelper.DocKeywords = "karty"
 
-            Case "Okładka" '------------------------------------------------------------------------------
+            Case Resources2.StringTable.LookupText(107014) '------------------------------------------------------------------------------
 
                 ' If both binding buttons are checked, the stitched block below runs second and
                 ' its palette wins. If neither is checked, the default palette stays and
@@ -111,7 +110,7 @@ Partial Module SheetLayout
 
                 ImpositionHelper.DocKeywords = "okładki"
 
-            Case "Prospekt" '-----------------------------------------------------------------------------
+            Case Resources2.StringTable.LookupText(107120) '-----------------------------------------------------------------------------
 
                 ' Same rules as the cover case: stitched wins over glued, and with neither checked
                 ' only DocKeywords changes.
@@ -166,17 +165,17 @@ Partial Module SheetLayout
 
         End Select
 
-        ' Runs after the job-kind choice and overrides only the names, and only for "Szyto" and
-        ' "Okładka".
+        ' Runs after the job-kind choice and overrides only the names, and only for the first two
+        ' schemes.
         If Form_Glowna.ButtonItem_StronyPowielone.Checked Then
-            Select Case JobSettings(0)
+            Select Case FoldingSchemeParts(0)
 
-                Case "Szyto" '---------------------------------------------------------------------------
+                Case Resources2.StringTable.LookupText(106598) '---------------------------------------------------------------------------
 
                     ImpositionHelper.DocSubject = "numerowanie ciągle"
                     ImpositionHelper.DocKeywords = "numerowania ciągłe"
 
-                Case "Okładka"
+                Case Resources2.StringTable.LookupText(106642)
 
                     ImpositionHelper.DocSubject = "numerowanie ciągle"
                     ImpositionHelper.DocKeywords = "okładki"

@@ -8,7 +8,7 @@ Partial Module SheetLayout
     ''' <summary>
     ''' Sets the zone colours, the document subject and keywords, the grid size and TotalSheetCount
     ''' for the cover sheet. Later blocks overwrite values set by earlier ones, so the order of the
-    ''' blocks decides the result. ZoneColors must hold index 16 and LayoutKeys must hold index 0 on
+    ''' blocks decides the result. ZoneColors must hold index 16 and FoldingSchemeParts must hold index 0 on
     ''' every call.
     ''' </summary>
     Sub ConfigureLayout()
@@ -32,8 +32,8 @@ Partial Module SheetLayout
         PaletteColors(16) = Color.Goldenrod
         ' When no Case matches, DocSubject and DocKeywords keep whatever value they had before
         ' this call, because nothing here resets them.
-        If ImpositionHelper.ModeName = "K" Then
-            Select Case LayoutKeys(0)
+        If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) Then
+            Select Case FoldingSchemeParts(0)
                 Case Resources2.StringTable.LookupText(111916)
                     ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(112186)
                     ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(112284)
@@ -90,9 +90,9 @@ Partial Module SheetLayout
                     End If
             End Select
         End If
-        If ImpositionHelper.ModeName = ChrW(106) Then
+        If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) Then
 
-            Select Case LayoutKeys(0)
+            Select Case FoldingSchemeParts(0)
                 Case Resources2.StringTable.LookupText(113362)
                     ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(113500)
                     ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(113598)
@@ -105,7 +105,7 @@ Partial Module SheetLayout
                 Case Resources2.StringTable.LookupText(113440)
                     ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(113892)
                     ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(113598)
-                Case "M"
+                Case Resources2.StringTable.LookupText(113466)
                     ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(113990)
                     ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(113598)
             End Select
@@ -115,8 +115,8 @@ Partial Module SheetLayout
         ' Runs after the mode selects above, so a matching key here overrides the subject and
         ' keywords chosen there.
         If Form_Glowna.ButtonItem_StronyPowielone.Checked = True Then
-            If ImpositionHelper.ModeName = "K" Then
-                Select Case LayoutKeys(0)
+            If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) Then
+                Select Case FoldingSchemeParts(0)
                     Case Resources2.StringTable.LookupText(106598)
                         ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(114088)
                         ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(114186)
@@ -129,8 +129,8 @@ Partial Module SheetLayout
                         ImpositionHelper.TotalSheetCount = 0
                 End Select
             End If
-            If ImpositionHelper.ModeName = ChrW(106) Then
-                Select Case LayoutKeys(0)
+            If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) Then
+                Select Case FoldingSchemeParts(0)
                     Case Resources2.StringTable.LookupText(106598)
                         ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(114088)
                         ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(114382)
@@ -163,8 +163,8 @@ Partial Module SheetLayout
             PaletteColors(14) = Color.Gold
             PaletteColors(15) = Color.Goldenrod
             PaletteColors(16) = Color.Goldenrod
-            If ImpositionHelper.ModeName = "K" Then
-                Select Case LayoutKeys(0)
+            If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) Then
+                Select Case FoldingSchemeParts(0)
                     Case Resources2.StringTable.LookupText(106598)
                         ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(114578)
                         ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(112774)
@@ -179,8 +179,8 @@ Partial Module SheetLayout
                         ImpositionHelper.TotalSheetCount = 0
                 End Select
             End If
-            If ImpositionHelper.ModeName = ChrW(106) Then
-                Select Case LayoutKeys(0)
+            If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) Then
+                Select Case FoldingSchemeParts(0)
                     Case Resources2.StringTable.LookupText(106598)
                         ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(114578)
                         ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(113598)
@@ -203,15 +203,15 @@ Partial Module SheetLayout
         ColumnCount = 2
 
 
-        ' These lines overwrite every TotalSheetCount set above. For modes "K" and ChrW(106) the
-        ' result depends only on the mode and on whether LayoutKeys(0) is "M". In any other mode
+        ' These lines overwrite every TotalSheetCount set above. For the two modes the
+        ' result depends only on the mode and on the scheme tested below. In any other mode
         ' this method leaves TotalSheetCount unchanged.
-        If ImpositionHelper.ModeName = "K" Then ImpositionHelper.TotalSheetCount = 0
-        If ImpositionHelper.ModeName = ChrW(106) Then ImpositionHelper.TotalSheetCount = 90
+        If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) Then ImpositionHelper.TotalSheetCount = 0
+        If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) Then ImpositionHelper.TotalSheetCount = 90
 
-        ' This must follow the "K" line so that mode "K" with key "M" ends at 90 instead of 0.
-        ' Because And does not short-circuit, LayoutKeys(0) is read even when the mode is not "K".
-        If ImpositionHelper.ModeName = "K" And LayoutKeys(0) = "M" Then ImpositionHelper.TotalSheetCount = 90
+        ' This must follow the first mode's line so that this mode and scheme end at 90 instead of 0.
+        ' Because And does not short-circuit, FoldingSchemeParts(0) is read even in the other mode.
+        If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) And FoldingSchemeParts(0) = Resources2.StringTable.LookupText(113466) Then ImpositionHelper.TotalSheetCount = 90
     End Sub
 
 End Module

@@ -6,7 +6,7 @@ Partial Module SheetLayout
     Public SheetFormats(0) As String
     ''' <summary>
     ''' Writes ThemeColors entries 1 to 4 and leaves entry 0 as it is, so the array needs at least
-    ''' five elements and SheetFormats at least one. Only SheetFormats(0) is checked.
+    ''' five elements and FoldingSchemeParts at least one. Only FoldingSchemeParts(0) is checked.
     ''' </summary>
     Public Sub ApplyThemeColors()
         PaletteColors(1) = Color.Gold
@@ -15,33 +15,33 @@ Partial Module SheetLayout
         PaletteColors(4) = Color.Goldenrod
         ' If the format matches no case, TotalSheetCount, DocSubject and DocKeywords keep their
         ' previous values instead of being reset.
-        If WykonawcaWydruku.ModeName = "SKALA" Then
-            Select Case SheetFormats(0)
-                Case "aP6kyaRlXYK"
+        If WykonawcaWydruku.ModeName = Resources2.StringTable.LookupText(28476) Then
+            Select Case FoldingSchemeParts(0)
+                Case Resources2.StringTable.LookupText(106522)
                     WykonawcaWydruku.TotalSheetCount = 0
                     WykonawcaWydruku.DocSubject = "aP6kyaRlXYK"
                     WykonawcaWydruku.DocKeywords = "aP6kyaRlXYK"
-                Case "aP6kya9U9VP"
+                Case Resources2.StringTable.LookupText(106558)
                     WykonawcaWydruku.TotalSheetCount = 0
                     WykonawcaWydruku.DocSubject = "aP6kya9U9VP"
                     WykonawcaWydruku.DocKeywords = "aP6kya9U9VP"
             End Select
         End If
-        If WykonawcaWydruku.ModeName = "IMPOZYCJA" Then
-            Select Case SheetFormats(0)
-                Case "aP6kyaRlXYK"
+        If WykonawcaWydruku.ModeName = Resources2.StringTable.LookupText(17202) Then
+            Select Case FoldingSchemeParts(0)
+                Case Resources2.StringTable.LookupText(106522)
                     WykonawcaWydruku.TotalSheetCount = 0
                     WykonawcaWydruku.DocSubject = "aP6kyaRlXYK"
                     WykonawcaWydruku.DocKeywords = "aP6kyaRlXYK"
-                Case "aP6kya9U9VP"
+                Case Resources2.StringTable.LookupText(106558)
                     WykonawcaWydruku.TotalSheetCount = 0
                     WykonawcaWydruku.DocSubject = "aP6kya9U9VP"
                     WykonawcaWydruku.DocKeywords = "aP6kya9U9VP"
-                Case "aP6kya9Aku7"
+                Case Resources2.StringTable.LookupText(106388)
                     WykonawcaWydruku.TotalSheetCount = 90
                     WykonawcaWydruku.DocSubject = "aP6kyaRlXYK"
                     WykonawcaWydruku.DocKeywords = "aP6kyaUrpAB"
-                Case "aP6kyaOrVsq"
+                Case Resources2.StringTable.LookupText(106464)
                     WykonawcaWydruku.TotalSheetCount = 90
                     WykonawcaWydruku.DocSubject = "aP6kya9U9VP"
                     WykonawcaWydruku.DocKeywords = "aP6kyaZ9YPW"
@@ -50,25 +50,25 @@ Partial Module SheetLayout
         ' These formats are not among the cases above, so this block adds formats rather than
         ' overriding earlier settings. The main form must already exist when the checkbox is read.
         If AppHosting.MyServices.Forms.Form_Glowna.ButtonItem_StronyPowielone.Checked Then
-            If WykonawcaWydruku.ModeName = "SKALA" Then
-                Select Case SheetFormats(0)
-                    Case "aP6kya9z80I"
+            If WykonawcaWydruku.ModeName = Resources2.StringTable.LookupText(28476) Then
+                Select Case FoldingSchemeParts(0)
+                    Case Resources2.StringTable.LookupText(106598)
                         WykonawcaWydruku.TotalSheetCount = 0
                         WykonawcaWydruku.DocSubject = "aP6kya7RPU1"
                         WykonawcaWydruku.DocKeywords = "aP6kya9U9VP"
-                    Case "aP6kya2cwOR"
+                    Case Resources2.StringTable.LookupText(106642)
                         WykonawcaWydruku.TotalSheetCount = 0
                         WykonawcaWydruku.DocSubject = "aP6kya7RPU1"
                         WykonawcaWydruku.DocKeywords = "aP6kyaRlXYK"
                 End Select
             End If
-            If WykonawcaWydruku.ModeName = "IMPOZYCJA" Then
-                Select Case SheetFormats(0)
-                    Case "aP6kya9z80I"
+            If WykonawcaWydruku.ModeName = Resources2.StringTable.LookupText(17202) Then
+                Select Case FoldingSchemeParts(0)
+                    Case Resources2.StringTable.LookupText(106598)
                         WykonawcaWydruku.TotalSheetCount = 90
                         WykonawcaWydruku.DocSubject = "aP6kya7RPU1"
                         WykonawcaWydruku.DocKeywords = "aP6kyaZ9YPW"
-                    Case "aP6kya2cwOR"
+                    Case Resources2.StringTable.LookupText(106642)
                         WykonawcaWydruku.TotalSheetCount = 90
                         WykonawcaWydruku.DocSubject = "aP6kya7RPU1"
                         WykonawcaWydruku.DocKeywords = "aP6kya2d4qK"

@@ -19,28 +19,28 @@ Partial Friend Module SheetLayout
         PaletteColors(6) = Color.SteelBlue
         PaletteColors(7) = Color.Goldenrod
         PaletteColors(8) = Color.Goldenrod
-        ' The two modes differ in the templates and the sheet count: 90 here, 0 in "wprw". Any
+        ' The two modes differ in the templates and the sheet count: 90 here, 0 in the other. Any
         ' other ModeName sets no template at all.
-        If ImpositionHelper.ModeName = "ocena" Then
-            ' Only the first entry of DocumentTypes decides the template.
-            Select Case DocumentTypes(0)
-                Case "WYZNANIA"
+        If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) Then
+            ' Only the first part of the chosen scheme decides the template.
+            Select Case FoldingSchemeParts(0)
+                Case Resources2.StringTable.LookupText(106778)
                     ImpositionHelper.DocSubject = "WYZn_wzor"
                     ImpositionHelper.DocKeywords = "szyte"
                     ImpositionHelper.TotalSheetCount = 90
-                Case "ZWĘGLOWE"
+                Case Resources2.StringTable.LookupText(106830)
                     ImpositionHelper.DocSubject = "Z_waloryzacja_lewa"
                     ImpositionHelper.DocKeywords = "szyte"
                     ImpositionHelper.TotalSheetCount = 90
-                Case "ZNIESIENIA"
+                Case Resources2.StringTable.LookupText(106882)
                     ImpositionHelper.DocSubject = "Z_waloryzacja_prawa"
                     ImpositionHelper.DocKeywords = "szyte"
                     ImpositionHelper.TotalSheetCount = 90
-                Case "BLaD"
+                Case Resources2.StringTable.LookupText(106934)
                     ImpositionHelper.DocSubject = "BLaD_wzor"
                     ImpositionHelper.DocKeywords = "szyte"
                     ImpositionHelper.TotalSheetCount = 90
-                Case "KP"
+                Case Resources2.StringTable.LookupText(107014)
                     ' When none of the four binding options is ticked, nothing in this case runs.
                     ' The default colours stay, and DocSubject, DocKeywords and TotalSheetCount
                     ' keep whatever they held before this call.
@@ -75,7 +75,7 @@ Partial Friend Module SheetLayout
                         ImpositionHelper.DocSubject = "KP_wzor_strona_A_a_zesz"
                         ImpositionHelper.DocKeywords = "szyte"
                     End If
-                Case "KwMapa"
+                Case Resources2.StringTable.LookupText(107120)
                     If Form_Glowna.ButtonItem_KlejonaAOA.Checked = True Or Form_Glowna.ButtonItem_KlejonaANA.Checked = True Then
                         PaletteColors(1) = Color.Gold
                         PaletteColors(2) = Color.Gold
@@ -106,25 +106,25 @@ Partial Friend Module SheetLayout
         End If
         ' This is a separate If, not an Else, so a ModeName matching neither mode leaves every
         ' template field alone.
-        If ImpositionHelper.ModeName = "wprw" Then
-            Select Case DocumentTypes(0)
-                Case "WYZNANIA"
+        If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) Then
+            Select Case FoldingSchemeParts(0)
+                Case Resources2.StringTable.LookupText(107198)
                     ImpositionHelper.DocSubject = "WYZn_wp"
                     ImpositionHelper.DocKeywords = "szyte"
                     ImpositionHelper.TotalSheetCount = 0
-                Case "ZWĘGLOWE"
+                Case Resources2.StringTable.LookupText(107250)
                     ImpositionHelper.DocSubject = "Z_walory_lewa"
                     ImpositionHelper.DocKeywords = "szyte"
                     ImpositionHelper.TotalSheetCount = 0
-                Case "ZNIESIENIA"
+                Case Resources2.StringTable.LookupText(107302)
                     ImpositionHelper.DocSubject = "Z_walory_prawa"
                     ImpositionHelper.DocKeywords = "szyte"
                     ImpositionHelper.TotalSheetCount = 0
-                Case "BLaD"
+                Case Resources2.StringTable.LookupText(107354)
                     ImpositionHelper.DocSubject = "BLaD_wp"
                     ImpositionHelper.DocKeywords = "szyte"
                     ImpositionHelper.TotalSheetCount = 0
-                Case "KP"
+                Case Resources2.StringTable.LookupText(107434)
                     If Form_Glowna.ButtonItem_KlejonaAOA.Checked = True Or Form_Glowna.ButtonItem_KlejonaANA.Checked = True Then
                         PaletteColors(1) = Color.Gold
                         PaletteColors(2) = Color.Gold
@@ -151,7 +151,7 @@ Partial Friend Module SheetLayout
                         ImpositionHelper.DocSubject = "KP_wp_A_a_zesz"
                         ImpositionHelper.DocKeywords = "szyte"
                     End If
-                Case "KwMapa"
+                Case Resources2.StringTable.LookupText(107540)
                     If Form_Glowna.ButtonItem_KlejonaAOA.Checked = True Or Form_Glowna.ButtonItem_KlejonaANA.Checked = True Then
                         PaletteColors(1) = Color.Gold
                         PaletteColors(2) = Color.Gold
@@ -185,17 +185,17 @@ Partial Friend Module SheetLayout
         ' This block runs after the mode blocks, so its values replace theirs for the types it
         ' lists. Types it does not list keep the template chosen above.
         If Form_Glowna.ButtonItem_StronyPowielone.Checked = True Then
-            If ImpositionHelper.ModeName = "ocena" Then
-                Select Case DocumentTypes(0)
-                    Case "ZWĘGLOWE"
+            If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) Then
+                Select Case FoldingSchemeParts(0)
+                    Case Resources2.StringTable.LookupText(106598)
                         ImpositionHelper.DocSubject = "stron_l"
                         ImpositionHelper.DocKeywords = "szyte"
                         ImpositionHelper.TotalSheetCount = 90
-                    Case "ZNIESIENIA"
+                    Case Resources2.StringTable.LookupText(106642)
                         ImpositionHelper.DocSubject = "stron_l"
                         ImpositionHelper.DocKeywords = "Podziurkowana_strona"
                         ImpositionHelper.TotalSheetCount = 90
-                    Case "BLaD"
+                    Case Resources2.StringTable.LookupText(106686)
                         ImpositionHelper.DocSubject = "stron_l"
                         ImpositionHelper.DocKeywords = "szyte_lewa"
                         ImpositionHelper.TotalSheetCount = 90
@@ -210,13 +210,13 @@ Partial Friend Module SheetLayout
             End If
             ' Only ZWĘGLOWE and ZNIESIENIA are handled in this mode. BLaD keeps "BLaD_wp" from the
             ' mode block above.
-            If ImpositionHelper.ModeName = "wprw" Then
-                Select Case DocumentTypes(0)
-                    Case "ZWĘGLOWE"
+            If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) Then
+                Select Case FoldingSchemeParts(0)
+                    Case Resources2.StringTable.LookupText(106598)
                         ImpositionHelper.DocSubject = "stron_l"
                         ImpositionHelper.DocKeywords = "Podziurkowana_strona"
                         ImpositionHelper.TotalSheetCount = 0
-                    Case "ZNIESIENIA"
+                    Case Resources2.StringTable.LookupText(106642)
                         ImpositionHelper.DocSubject = "stron_l"
                         ImpositionHelper.DocKeywords = "szyte_prawa"
                         ImpositionHelper.TotalSheetCount = 0
@@ -238,36 +238,36 @@ Partial Friend Module SheetLayout
             PaletteColors(6) = Color.Gold
             PaletteColors(7) = Color.Goldenrod
             PaletteColors(8) = Color.Goldenrod
-            Select Case DocumentTypes(0)
-                Case "ZWĘGLOWE"
-                    If ImpositionHelper.ModeName = "ocena" Then
+            Select Case FoldingSchemeParts(0)
+                Case Resources2.StringTable.LookupText(106598)
+                    If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) Then
                         ImpositionHelper.DocSubject = "K_Powielone"
                         ImpositionHelper.DocKeywords = "szyte"
                         ImpositionHelper.TotalSheetCount = 90
                     End If
-                    If ImpositionHelper.ModeName = "wprw" Then
+                    If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) Then
                         ImpositionHelper.DocSubject = "K_Powielone"
                         ImpositionHelper.DocKeywords = "szyte_lewa"
                         ImpositionHelper.TotalSheetCount = 0
                     End If
-                Case "ZNIESIENIA"
-                    If ImpositionHelper.ModeName = "ocena" Then
+                Case Resources2.StringTable.LookupText(106642)
+                    If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) Then
                         ImpositionHelper.DocSubject = "K_Powielone"
                         ImpositionHelper.DocKeywords = "szyte"
                         ImpositionHelper.TotalSheetCount = 90
                     End If
-                    If ImpositionHelper.ModeName = "wprw" Then
+                    If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) Then
                         ImpositionHelper.DocSubject = "K_Powielone"
                         ImpositionHelper.DocKeywords = "szyte_prawa"
                         ImpositionHelper.TotalSheetCount = 0
                     End If
-                Case "BLaD"
-                    If ImpositionHelper.ModeName = "ocena" Then
+                Case Resources2.StringTable.LookupText(106686)
+                    If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) Then
                         ImpositionHelper.DocSubject = "K_Powielone"
                         ImpositionHelper.DocKeywords = "szyte"
                         ImpositionHelper.TotalSheetCount = 90
                     End If
-                    If ImpositionHelper.ModeName = "wprw" Then
+                    If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) Then
                         ImpositionHelper.DocSubject = "K_Powielone"
                         ImpositionHelper.DocKeywords = "szyte"
                         ImpositionHelper.TotalSheetCount = 0

@@ -215,7 +215,7 @@ Partial Module SheetLayout
     End Sub
 
     ''' <summary>
-    ''' HighlightColors must have at least three elements, and SheetSettings at least one. Index 0
+    ''' HighlightColors must have at least three elements, and FoldingSchemeParts at least one. Index 0
     ''' of HighlightColors is left unchanged.
     ''' </summary>
     Public Sub ApplyHighlightState()
@@ -224,10 +224,10 @@ Partial Module SheetLayout
         PaletteColors(2) = Color.Gold
 
 
-        ' If ModeName or SheetSettings(0) matches none of these lookups, TotalSheetCount,
+        ' If ModeName or FoldingSchemeParts(0) matches none of these lookups, TotalSheetCount,
         ' DocSubject and DocKeywords keep their earlier values.
         If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) Then
-            Select Case SheetSettings(0)
+            Select Case FoldingSchemeParts(0)
                 ' Both settings give the same sheet count and subject. They differ only in the
                 ' keywords.
                 Case Resources2.StringTable.LookupText(106388)
@@ -242,7 +242,7 @@ Partial Module SheetLayout
         End If
 
         If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) Then
-            Select Case SheetSettings(0)
+            Select Case FoldingSchemeParts(0)
                 Case Resources2.StringTable.LookupText(106388)
                     ImpositionHelper.TotalSheetCount = 0
                     ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(110544)
