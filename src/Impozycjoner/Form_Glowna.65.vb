@@ -229,7 +229,7 @@ Partial Public Class Form_Glowna
     Private Sub EqualizeSkladkaColumnWidths(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DataGridView_Skladka_M.SizeChanged
         ' Only the SignatureSize / 2 columns starting at index 5 are evened out. With
         ' SignatureSize 8, those are columns 5 to 8.
-        If DataGridView_Skladka_M.Columns.Count > PrintLayout.SheetLayout.SignatureSize / 2 Then
+        If DataGridView_Skladka_M.Columns.Count > 4 + PrintLayout.SheetLayout.SignatureSize / 2 Then
 
 
             Dim i As Integer
