@@ -51,7 +51,7 @@ Module GridRowFiller
                 Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(106292)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = True
                 Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(60008)).Index), (ImpositionHelper.ActiveSheetColumn - 1)).Value = SK
                 Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(56664)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = ("15569")
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Produkt").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = ("MONTOWANIE")
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(56644)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = ("MONTOWANIE")
 
                 ' The / gives a Double, and the For bound converts it to Integer. SignatureSize 16
                 ' colours columns 0 to 7.
@@ -60,30 +60,30 @@ Module GridRowFiller
                 Next
 
                 If ImpositionHelper.ModeName = "K_9569" Then
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaB").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_o").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
-                    ' PageOffset is always 4 in this branch, so the cells get od+2 (A), od+1
-                    ' (kapital_f), od+3 (B) and od+4 (kapital_o). For od = 5 that is 7, 6, 8, 9.
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = (SheetLayout.PageOffset / 2) + (od)
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.PageOffset / 2 - 1 + (od)
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaB").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.PageOffset / 2 + 1 + (od)
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_o").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.PageOffset / 2 + 2 + (od)
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("3").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("4").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
+                    ' PageOffset is always 4 in this branch, so the cells get od+2 (1), od+1
+                    ' (2), od+3 (3) and od+4 (4). For od = 5 that is 7, 6, 8, 9.
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = (SheetLayout.PageOffset / 2) + (od)
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.PageOffset / 2 - 1 + (od)
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("3").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.PageOffset / 2 + 1 + (od)
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("4").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.PageOffset / 2 + 2 + (od)
                 End If
 
                 If ImpositionHelper.ModeName = "SW_17202" Then
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaB").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_o").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                    ' For SW_17202 the offsets differ from K_9569: A = od+3, kapital_f = od+2, B =
-                    ' od+4, kapital_o = od+1. For od = 5 that is 8, 7, 9, 6. The Gold and
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("3").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("4").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                    ' For SW_17202 the offsets differ from K_9569: cell 1 = od+3, 2 = od+2, 3 =
+                    ' od+4, 4 = od+1. For od = 5 that is 8, 7, 9, 6. The Gold and
                     ' Goldenrod colours are also swapped between the two pairs.
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = (SheetLayout.PageOffset / 2) + 1 + (od)
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = (SheetLayout.PageOffset / 2) + (od)
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaB").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = (SheetLayout.PageOffset / 2) + 2 + (od)
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_o").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = (SheetLayout.PageOffset / 2) - 1 + (od)
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = (SheetLayout.PageOffset / 2) + 1 + (od)
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = (SheetLayout.PageOffset / 2) + (od)
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("3").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = (SheetLayout.PageOffset / 2) + 2 + (od)
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("4").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = (SheetLayout.PageOffset / 2) - 1 + (od)
                 End If
 
                 ' These cells are found by column name "1" … "n", so columns with those numeric
@@ -124,7 +124,7 @@ Module GridRowFiller
         Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(60008)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = AOONA
         Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110528)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SK
         Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(56664)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = ("15569")
-        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Produkt").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = "POZYTIV" & Messages.ResourceStringSB
+        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(56644)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = "POZYTIV" & Messages.ResourceStringSB
 
         Form_Glowna.DataGridView_Skladka_M.Item(0, (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
 
@@ -137,31 +137,31 @@ Module GridRowFiller
         Next
 
         ' Naswietlarkaa(0) is compared as a string. When neither the mode nor the code matches,
-        ' the row keeps no page numbers. Its A and kapital_f cells are not coloured, and its
+        ' the row keeps no page numbers. Its page cells 1 and 2 are not coloured, and its
         ' Obroty cells stay empty.
         If ImpositionHelper.ModeName = "K_9569" Then
             If SheetLayout.Naswietlarkaa(0) = "2" Then
 
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 2
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 1
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 2
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 1
 
-                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
-                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
 
             End If
 
             ' "22" reverses the page order used for "2" and sets both Obroty values to 18.
             If SheetLayout.Naswietlarkaa(0) = "22" Then
 
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 1
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 2
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 1
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 2
 
-                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
-                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
+                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
+                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
 
             End If
         End If
@@ -170,25 +170,25 @@ Module GridRowFiller
 
             If SheetLayout.Naswietlarkaa(0) = "2" Then
 
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 2
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 1
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 2
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 1
 
-                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
-                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
 
             End If
 
             If SheetLayout.Naswietlarkaa(0) = "22" Then
 
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 1
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 2
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 1
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 2
 
-                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
-                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
+                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
+                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
 
             End If
 
@@ -196,25 +196,25 @@ Module GridRowFiller
             ' follows the same swap.
             If SheetLayout.Naswietlarkaa(0) = "91" Then
 
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 2
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 1
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 2
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 1
 
-                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
-                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
+                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
+                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
 
             End If
 
             If SheetLayout.Naswietlarkaa(0) = "81" Then
 
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 1
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 2
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 1
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 2
 
-                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
-                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
+                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
+                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
 
             End If
 
@@ -241,7 +241,7 @@ Module GridRowFiller
         If Form_Glowna.ButtonItem_KlejonaANA.Checked = True Then
 
             ' For example, LastMarkerIndex 32 gives ScaleFactor 16 and RowSpacing 17. With
-            ' Naswietlarkaa(0) "2", A = 17 and kapital_f = 16.
+            ' Naswietlarkaa(0) "2", cell 1 = 17 and cell 2 = 16.
             SheetLayout.ScaleFactor = (SheetLayout.LastMarkerIndex / 2)
             SheetLayout.RowSpacing = SheetLayout.ScaleFactor + 1
 
@@ -278,26 +278,26 @@ Module GridRowFiller
 
                 End If
             End If
-            ' A and kapital_f are always coloured Gold, even when no mode or code below sets their
+            ' Page cells 1 and 2 are always coloured Gold, even when no mode or code below sets their
             ' values.
-            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Produkt").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = "POZYTIV"
-            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(56644)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = "POZYTIV"
+            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
 
             If ImpositionHelper.ModeName = "K_9569" Then
 
                 If SheetLayout.Naswietlarkaa(0) = "2" Then
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.RowSpacing
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.ScaleFactor
-                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
-                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.RowSpacing
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.ScaleFactor
+                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
                 End If
 
                 If SheetLayout.Naswietlarkaa(0) = "22" Then
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.ScaleFactor
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.RowSpacing
-                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
-                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.ScaleFactor
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.RowSpacing
+                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
+                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
                 End If
 
             End If
@@ -305,17 +305,17 @@ Module GridRowFiller
             If ImpositionHelper.ModeName = "SW_17202" Then
 
                 If SheetLayout.Naswietlarkaa(0) = "2" Then
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.RowSpacing
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.ScaleFactor
-                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
-                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.RowSpacing
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.ScaleFactor
+                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
+                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
                 End If
 
                 If SheetLayout.Naswietlarkaa(0) = "22" Then
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.ScaleFactor
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.RowSpacing
-                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
-                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.ScaleFactor
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.RowSpacing
+                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
+                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
                 End If
 
             End If
@@ -434,29 +434,29 @@ Module GridRowFiller
                 If KorektaWys = True Then Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(60008)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SK Else Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(60008)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SK & Messages.txtNskladka
                 Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(106292)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = True
                 Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(56664)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = d
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Produkt").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = "ARKUSZE"
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(56644)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = "ARKUSZE"
 
                 If ImpositionHelper.ModeName = "K_9569" Or ImpositionHelper.ModeName = "SW_17202" Then
 
-                    ' With doo = 16 and r = 1, the d = 1 row gets A = 16 and kapital_f = 1, and
-                    ' the d = 2 row gets A = 2 and kapital_f = 15.
+                    ' With doo = 16 and r = 1, the d = 1 row gets cell 1 = 16 and cell 2 = 1, and
+                    ' the d = 2 row gets cell 1 = 2 and cell 2 = 15.
                     If SheetLayout.Naswietlarkaa(0) = "2" Then
                         If d = 1 Then
-                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
-                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(4, r)
-                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(1, r)
-                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
-                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
+                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(4, r)
+                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(1, r)
+                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
 
                         End If
                         If d = 2 Then
-                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
-                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(2, r)
-                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(3, r)
-                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
-                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
+                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(2, r)
+                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(3, r)
+                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
 
                         End If
 
@@ -466,23 +466,23 @@ Module GridRowFiller
                     ' and r = 1, d = 1 gets 1 and 16, and d = 2 gets 15 and 2.
                     If SheetLayout.Naswietlarkaa(0) = "22" Then
 
-                        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
+                        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
 
                         If d = 1 Then
-                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(1, r)
-                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(4, r)
-                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
-                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
+                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(1, r)
+                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(4, r)
+                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
+                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
 
                         End If
                         If d = 2 Then
-                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
-                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(3, r)
-                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(2, r)
-                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
-                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
+                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
+                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(3, r)
+                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(2, r)
+                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
+                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
 
                         End If
 
@@ -558,37 +558,37 @@ Module GridRowFiller
 
                 End If
 
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Produkt").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = "POZYTIV"
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(56644)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = "POZYTIV"
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
 
                 ' For K_9569, page numbers are written whatever Naswietlarkaa(0) holds. The Obroty
                 ' cells are set only for "2" and "101".
                 If ImpositionHelper.ModeName = "K_9569" Then
 
                     If d = 1 Then
-                        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c
-                        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c
+                        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c
+                        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c
                         Select Case SheetLayout.Naswietlarkaa(0)
                             Case "2"
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
                             Case "101"
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
                         End Select
                     End If
 
                     If d = 2 Then
-                        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c + 1
-                        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c + 1
+                        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c + 1
+                        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c + 1
                         Select Case SheetLayout.Naswietlarkaa(0)
                             Case "2"
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
                             Case "101"
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
                         End Select
                     End If
 
@@ -598,33 +598,33 @@ Module GridRowFiller
                 If ImpositionHelper.ModeName = "SW_17202" Then
 
                     ' For SW_17202, page numbers and Obroty values are written only for "2" and
-                    ' "101". Any other code leaves the row's A and kapital_f cells empty.
+                    ' "101". Any other code leaves the row's page cells 1 and 2 empty.
                     Select Case SheetLayout.Naswietlarkaa(0)
                         Case "2"
                             If d = 1 Then
-                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c
-                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
+                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c
+                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
                             End If
                             If d = 2 Then
-                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c + 1
-                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c + 1
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
+                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c + 1
+                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c + 1
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
                             End If
                         Case "101"
                             If d = 1 Then
-                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c
-                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
+                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c
+                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
                             End If
                             If d = 2 Then
-                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c + 1
-                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c + 1
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
+                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c + 1
+                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c + 1
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
                             End If
                     End Select
 
