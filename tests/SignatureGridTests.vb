@@ -24,7 +24,7 @@ Public Class SignatureGridTests
     End Function
 
     <Fact>
-    Public Sub J22_SixteenA5PagesGiveTwoEightPageSignaturesForEachBinding()
+    Public Sub J22_SixteenA5PagesGiveASignatureGridInEachBinding()
         Run(Sub()
                 Dim g = BookTab("ButtonItem_KlejonaANA")
                 Expect(AnswerFile(A5Pages("multi16", 16)))
@@ -37,7 +37,8 @@ Public Class SignatureGridTests
                 Assert.Equal(4, turns.RowCount)
                 ' A fold scheme of the 8-page list is chosen for it.
                 Assert.Equal(0, CType(C(g, "CBox_SchematFalcowania"), ComboBox).SelectedIndex)
-                ' Saddle-stitched (unfolded and folded), perfect-bound folded and sewn-glued lay out their rows too.
+                ' Saddle-stitched (unfolded and folded), perfect-bound folded and sewn-glued lay out their rows too (the
+                ' folded ones only part of the signatures: README, hidden strings).
                 For Each b In {"ButtonItem_ZeszytowaANA", "ButtonItem_ZeszytowaAWA", "ButtonItem_KlejonaAOA", "ButtonItem_SzytoKlejona"}
                     Item(g, b).RaiseClick()
                     Assert.True(grid.RowCount >= 2, b & ": " & grid.RowCount & " rows; " & Dialogs())
