@@ -38,20 +38,20 @@ Module GridRowFiller
                 Form_Glowna.DataGridView_Obroty_M.RowCount = Form_Glowna.DataGridView_Obroty_M.RowCount + 1
 
                 If SheetLayout.FoldCount = 0 Then
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Lp").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.RowCount
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod_Zaginania").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = 1 & Messages.txtNnawias
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110510)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.RowCount
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110528)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = 1 & Messages.txtNnawias
                 Else
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Lp").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.RowCount
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110510)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.RowCount
                     ' This reads the row above (RowCount - 2), so when FoldCount is not 0 at least
                     ' one earlier row must exist. The + is evaluated before the &, so the previous
                     ' value is incremented first and the suffix is appended after.
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod_Zaginania").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod_Zaginania").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 2)).Value + 1 & Messages.txtNnawias
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110528)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110528)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 2)).Value + 1 & Messages.txtNnawias
                 End If
 
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Widoczna").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = True
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Uwagi").Index), (ImpositionHelper.ActiveSheetColumn - 1)).Value = SK
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = ("15569")
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Produkt").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = ("MONTOWANIE")
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(106292)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = True
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(60008)).Index), (ImpositionHelper.ActiveSheetColumn - 1)).Value = SK
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(56664)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = ("15569")
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(56644)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = ("MONTOWANIE")
 
                 ' The / gives a Double, and the For bound converts it to Integer. SignatureSize 16
                 ' colours columns 0 to 7.
@@ -60,30 +60,30 @@ Module GridRowFiller
                 Next
 
                 If ImpositionHelper.ModeName = "K_9569" Then
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaB").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_o").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
-                    ' PageOffset is always 4 in this branch, so the cells get od+2 (A), od+1
-                    ' (kapital_f), od+3 (B) and od+4 (kapital_o). For od = 5 that is 7, 6, 8, 9.
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = (SheetLayout.PageOffset / 2) + (od)
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.PageOffset / 2 - 1 + (od)
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaB").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.PageOffset / 2 + 1 + (od)
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_o").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.PageOffset / 2 + 2 + (od)
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("3").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("4").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
+                    ' PageOffset is always 4 in this branch, so the cells get od+2 (1), od+1
+                    ' (2), od+3 (3) and od+4 (4). For od = 5 that is 7, 6, 8, 9.
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = (SheetLayout.PageOffset / 2) + (od)
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.PageOffset / 2 - 1 + (od)
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("3").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.PageOffset / 2 + 1 + (od)
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("4").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.PageOffset / 2 + 2 + (od)
                 End If
 
                 If ImpositionHelper.ModeName = "SW_17202" Then
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaB").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_o").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                    ' For SW_17202 the offsets differ from K_9569: A = od+3, kapital_f = od+2, B =
-                    ' od+4, kapital_o = od+1. For od = 5 that is 8, 7, 9, 6. The Gold and
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("3").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("4").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                    ' For SW_17202 the offsets differ from K_9569: cell 1 = od+3, 2 = od+2, 3 =
+                    ' od+4, 4 = od+1. For od = 5 that is 8, 7, 9, 6. The Gold and
                     ' Goldenrod colours are also swapped between the two pairs.
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = (SheetLayout.PageOffset / 2) + 1 + (od)
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = (SheetLayout.PageOffset / 2) + (od)
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaB").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = (SheetLayout.PageOffset / 2) + 2 + (od)
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_o").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = (SheetLayout.PageOffset / 2) - 1 + (od)
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = (SheetLayout.PageOffset / 2) + 1 + (od)
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = (SheetLayout.PageOffset / 2) + (od)
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("3").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = (SheetLayout.PageOffset / 2) + 2 + (od)
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("4").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = (SheetLayout.PageOffset / 2) - 1 + (od)
                 End If
 
                 ' These cells are found by column name "1" … "n", so columns with those numeric
@@ -119,12 +119,12 @@ Module GridRowFiller
         Form_Glowna.DataGridView_Skladka_M.RowCount = Form_Glowna.DataGridView_Skladka_M.RowCount + 1
         Form_Glowna.DataGridView_Obroty_M.RowCount = Form_Glowna.DataGridView_Obroty_M.RowCount + 1
 
-        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Lp").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.RowCount
-        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Widoczna").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = True
-        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Uwagi").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = AOONA
-        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod_Zaginania").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SK
-        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = ("15569")
-        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Produkt").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = "POZYTIV" & Messages.ResourceStringSB
+        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110510)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.RowCount
+        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(106292)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = True
+        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(60008)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = AOONA
+        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110528)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SK
+        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(56664)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = ("15569")
+        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(56644)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = "POZYTIV" & Messages.ResourceStringSB
 
         Form_Glowna.DataGridView_Skladka_M.Item(0, (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
 
@@ -137,31 +137,31 @@ Module GridRowFiller
         Next
 
         ' Naswietlarkaa(0) is compared as a string. When neither the mode nor the code matches,
-        ' the row keeps no page numbers. Its A and kapital_f cells are not coloured, and its
+        ' the row keeps no page numbers. Its page cells 1 and 2 are not coloured, and its
         ' Obroty cells stay empty.
         If ImpositionHelper.ModeName = "K_9569" Then
             If SheetLayout.Naswietlarkaa(0) = "2" Then
 
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 2
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 1
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 2
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 1
 
-                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
-                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
 
             End If
 
             ' "22" reverses the page order used for "2" and sets both Obroty values to 18.
             If SheetLayout.Naswietlarkaa(0) = "22" Then
 
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 1
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 2
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 1
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 2
 
-                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
-                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
+                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
+                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
 
             End If
         End If
@@ -170,25 +170,25 @@ Module GridRowFiller
 
             If SheetLayout.Naswietlarkaa(0) = "2" Then
 
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 2
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 1
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 2
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 1
 
-                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
-                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
 
             End If
 
             If SheetLayout.Naswietlarkaa(0) = "22" Then
 
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 1
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 2
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 1
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 2
 
-                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
-                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
+                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
+                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
 
             End If
 
@@ -196,25 +196,25 @@ Module GridRowFiller
             ' follows the same swap.
             If SheetLayout.Naswietlarkaa(0) = "91" Then
 
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 2
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 1
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 2
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 1
 
-                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
-                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
+                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
+                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
 
             End If
 
             If SheetLayout.Naswietlarkaa(0) = "81" Then
 
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 1
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 2
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 1
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 2
 
-                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
-                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
+                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
+                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
 
             End If
 
@@ -241,7 +241,7 @@ Module GridRowFiller
         If Form_Glowna.ButtonItem_KlejonaANA.Checked = True Then
 
             ' For example, LastMarkerIndex 32 gives ScaleFactor 16 and RowSpacing 17. With
-            ' Naswietlarkaa(0) "2", A = 17 and kapital_f = 16.
+            ' Naswietlarkaa(0) "2", cell 1 = 17 and cell 2 = 16.
             SheetLayout.ScaleFactor = (SheetLayout.LastMarkerIndex / 2)
             SheetLayout.RowSpacing = SheetLayout.ScaleFactor + 1
 
@@ -258,46 +258,46 @@ Module GridRowFiller
 
             Form_Glowna.DataGridView_Skladka_M.RowCount = Form_Glowna.DataGridView_Skladka_M.RowCount + 1
             Form_Glowna.DataGridView_Obroty_M.RowCount = Form_Glowna.DataGridView_Obroty_M.RowCount + 1
-            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Widoczna").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = True
-            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Lp").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.RowCount
-            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = "15569"
+            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(106292)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = True
+            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110510)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.RowCount
+            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(56664)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = "15569"
 
             If Form_Glowna.ButtonItem_KlejonaAOA.Checked = True Then
                 ' With KlejonaAOA the fold code follows the number of mounting rows from
                 ' AppendRangeRow plus one.
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod_Zaginania").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Level6Count + 1 & Messages.txtNnawias
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110528)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Level6Count + 1 & Messages.txtNnawias
             End If
             ' When both options are checked, this branch runs last and overwrites the KlejonaAOA
             ' value. When neither is checked, Kod_Zaginania stays empty.
             If Form_Glowna.ButtonItem_KlejonaANA.Checked = True Then
 
                 If Form_Glowna.DataGridView_Skladka_M.RowCount = 1 Then
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod_Zaginania").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = 1 & Messages.txtNnawias
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110528)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = 1 & Messages.txtNnawias
                 Else
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod_Zaginania").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod_Zaginania").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 2)).Value + 1 & Messages.txtNnawias
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110528)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110528)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 2)).Value + 1 & Messages.txtNnawias
 
                 End If
             End If
-            ' A and kapital_f are always coloured Gold, even when no mode or code below sets their
+            ' Page cells 1 and 2 are always coloured Gold, even when no mode or code below sets their
             ' values.
-            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Produkt").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = "POZYTIV"
-            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(56644)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = "POZYTIV"
+            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
 
             If ImpositionHelper.ModeName = "K_9569" Then
 
                 If SheetLayout.Naswietlarkaa(0) = "2" Then
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.RowSpacing
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.ScaleFactor
-                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
-                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.RowSpacing
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.ScaleFactor
+                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
                 End If
 
                 If SheetLayout.Naswietlarkaa(0) = "22" Then
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.ScaleFactor
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.RowSpacing
-                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
-                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.ScaleFactor
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.RowSpacing
+                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
+                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
                 End If
 
             End If
@@ -305,17 +305,17 @@ Module GridRowFiller
             If ImpositionHelper.ModeName = "SW_17202" Then
 
                 If SheetLayout.Naswietlarkaa(0) = "2" Then
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.RowSpacing
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.ScaleFactor
-                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
-                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.RowSpacing
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.ScaleFactor
+                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
+                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
                 End If
 
                 If SheetLayout.Naswietlarkaa(0) = "22" Then
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.ScaleFactor
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.RowSpacing
-                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
-                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.ScaleFactor
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.RowSpacing
+                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
+                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
                 End If
 
             End If
@@ -414,49 +414,49 @@ Module GridRowFiller
                 Form_Glowna.DataGridView_Obroty_M.RowCount = Form_Glowna.DataGridView_Obroty_M.RowCount + 1
 
                 If Form_Glowna.DataGridView_Skladka_M.RowCount = 1 Then
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Lp").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.RowCount
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod_Zaginania").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = "nr_nacieciaA"
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110510)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.RowCount
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110528)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = "nr_nacieciaA"
                 Else
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Lp").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.RowCount
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110510)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.RowCount
                     ' Val reads only the leading number of the previous cell, so any text after
                     ' the digits is dropped. A d = 1 row adds one, and the d = 2 row repeats it,
                     ' so each pair shares one fold code.
-                    If d = 1 Then Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod_Zaginania").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Val(Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod_Zaginania").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 2)).Value) + 1
-                    If d = 2 Then Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod_Zaginania").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Val(Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod_Zaginania").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 2)).Value)
+                    If d = 1 Then Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110528)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Val(Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110528)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 2)).Value) + 1
+                    If d = 2 Then Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110528)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Val(Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110528)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 2)).Value)
                     ' With SzytoKlejonaCyfra, both rows of a pair take the entry index r as their
                     ' fold code instead.
-                    If Form_Glowna.ButtonItem_SzytoKlejonaCyfra.Checked = True Then Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod_Zaginania").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = r
+                    If Form_Glowna.ButtonItem_SzytoKlejonaCyfra.Checked = True Then Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110528)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = r
                 End If
 
 
                 ' Uwagi gets SK alone when KorektaWys is True. Otherwise the txtNskladka text is
                 ' appended.
-                If KorektaWys = True Then Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Uwagi").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SK Else Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Uwagi").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SK & Messages.txtNskladka
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Widoczna").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = True
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = d
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Produkt").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = "ARKUSZE"
+                If KorektaWys = True Then Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(60008)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SK Else Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(60008)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SK & Messages.txtNskladka
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(106292)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = True
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(56664)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = d
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(56644)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = "ARKUSZE"
 
                 If ImpositionHelper.ModeName = "K_9569" Or ImpositionHelper.ModeName = "SW_17202" Then
 
-                    ' With doo = 16 and r = 1, the d = 1 row gets A = 16 and kapital_f = 1, and
-                    ' the d = 2 row gets A = 2 and kapital_f = 15.
+                    ' With doo = 16 and r = 1, the d = 1 row gets cell 1 = 16 and cell 2 = 1, and
+                    ' the d = 2 row gets cell 1 = 2 and cell 2 = 15.
                     If SheetLayout.Naswietlarkaa(0) = "2" Then
                         If d = 1 Then
-                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
-                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(4, r)
-                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(1, r)
-                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
-                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
+                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(4, r)
+                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(1, r)
+                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
 
                         End If
                         If d = 2 Then
-                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
-                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(2, r)
-                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(3, r)
-                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
-                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
+                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(2, r)
+                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(3, r)
+                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
 
                         End If
 
@@ -466,23 +466,23 @@ Module GridRowFiller
                     ' and r = 1, d = 1 gets 1 and 16, and d = 2 gets 15 and 2.
                     If SheetLayout.Naswietlarkaa(0) = "22" Then
 
-                        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
+                        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
 
                         If d = 1 Then
-                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(1, r)
-                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(4, r)
-                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
-                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
+                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(1, r)
+                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(4, r)
+                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
+                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
 
                         End If
                         If d = 2 Then
-                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
-                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(3, r)
-                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(2, r)
-                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
-                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
+                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
+                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(3, r)
+                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(2, r)
+                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
+                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
 
                         End If
 
@@ -540,55 +540,55 @@ Module GridRowFiller
                 Form_Glowna.DataGridView_Skladka_M.RowCount = Form_Glowna.DataGridView_Skladka_M.RowCount + 1
                 Form_Glowna.DataGridView_Obroty_M.RowCount = Form_Glowna.DataGridView_Obroty_M.RowCount + 1
 
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Widoczna").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = True
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Lp").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.RowCount
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = d
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(106292)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = True
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110510)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.RowCount
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(56664)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = d
 
                 If Form_Glowna.DataGridView_Skladka_M.RowCount = 1 Then
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Lp").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.RowCount
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod_Zaginania").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = "nr_nacieciaA"
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110510)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.RowCount
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110528)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = "nr_nacieciaA"
                 Else
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Lp").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.RowCount
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod_Zaginania").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Val(Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod_Zaginania").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 2)).Value)
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110510)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Form_Glowna.DataGridView_Skladka_M.RowCount
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110528)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Val(Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110528)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 2)).Value)
 
                     ' This overwrites the value just set on the line above: d = 1 adds one, and d
                     ' = 2 keeps the fold code of the row before it.
-                    If d = 1 Then Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod_Zaginania").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Val(Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod_Zaginania").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 2)).Value) + 1
-                    If d = 2 Then Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod_Zaginania").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Val(Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Kod_Zaginania").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 2)).Value)
+                    If d = 1 Then Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110528)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Val(Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110528)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 2)).Value) + 1
+                    If d = 2 Then Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110528)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = Val(Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(110528)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 2)).Value)
 
                 End If
 
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("Produkt").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = "POZYTIV"
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(56644)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = "POZYTIV"
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
 
                 ' For K_9569, page numbers are written whatever Naswietlarkaa(0) holds. The Obroty
                 ' cells are set only for "2" and "101".
                 If ImpositionHelper.ModeName = "K_9569" Then
 
                     If d = 1 Then
-                        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c
-                        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c
+                        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c
+                        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c
                         Select Case SheetLayout.Naswietlarkaa(0)
                             Case "2"
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
                             Case "101"
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
                         End Select
                     End If
 
                     If d = 2 Then
-                        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c + 1
-                        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c + 1
+                        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c + 1
+                        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c + 1
                         Select Case SheetLayout.Naswietlarkaa(0)
                             Case "2"
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
                             Case "101"
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
                         End Select
                     End If
 
@@ -598,33 +598,33 @@ Module GridRowFiller
                 If ImpositionHelper.ModeName = "SW_17202" Then
 
                     ' For SW_17202, page numbers and Obroty values are written only for "2" and
-                    ' "101". Any other code leaves the row's A and kapital_f cells empty.
+                    ' "101". Any other code leaves the row's page cells 1 and 2 empty.
                     Select Case SheetLayout.Naswietlarkaa(0)
                         Case "2"
                             If d = 1 Then
-                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c
-                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
+                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c
+                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
                             End If
                             If d = 2 Then
-                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c + 1
-                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c + 1
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
+                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c + 1
+                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c + 1
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
                             End If
                         Case "101"
                             If d = 1 Then
-                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c
-                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
+                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c
+                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
                             End If
                             If d = 2 Then
-                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c + 1
-                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c + 1
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("nr_nacieciaA").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("kapital_f").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
+                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c + 1
+                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c + 1
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
                             End If
                     End Select
 
