@@ -31,6 +31,11 @@ Public Class JobFileTests
                       Assert.Equal({2D, 2D}, {C(g, "NUD_UzytkiKolumny").Value, C(g, "NUD_UzytkiWiersze").Value})
                       Assert.Equal({True, False, True}, {C(g, "ButtonX_ZnacznikiNetto").Checked, C(g, "ButtonX_ZnacznikiBrutto").Checked, C(g, "ButtonX_ZnacznikiPasery").Checked})
                       Assert.True(File.Exists(job))
+                      ' Back to 1 x 1 ups and no marks for the tests after.
+                      RightClick(g, "ButtonX_ZnacznikiNetto")
+                      RightClick(g, "ButtonX_ZnacznikiPasery")
+                      C(g, "NUD_UzytkiKolumny").Value = 1
+                      C(g, "NUD_UzytkiWiersze").Value = 1
                   End Sub)
     End Sub
 
@@ -46,6 +51,9 @@ Public Class JobFileTests
                       Item(g, "ButtonItem_NowaImpozycja").RaiseClick()
                       Assert.True(Seen.Count = 0 AndAlso Raised.Count = 0, Dialogs())
                       Assert.Equal({100.5D, 150D, 2D}, {C(g, "NUD_HNetto_i").Value, C(g, "NUD_VNetto_i").Value, C(g, "NUD_UzytkiWiersze").Value})
+                      ' No default layout and 1 x 1 ups for the tests after.
+                      File.Delete(Path.Combine(DataHome, "88480", "LayoutImpozycjoner.TaltelioImpozycjoner"))
+                      C(g, "NUD_UzytkiWiersze").Value = 1
                   End Sub)
     End Sub
 
