@@ -14,7 +14,7 @@ Partial Public Class Dodatkowe_Opcje
 
     Private Sub HandleFormClosing(ByVal e As Object, ByVal i As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        SettingsExport.SettingsFileWriter.LoadExtraOptions(SettingsExport.SettingsFileWriter.BasePath & "\config.ini")
+        SettingsExport.SettingsFileWriter.LoadExtraOptions(SettingsExport.SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(53286))
 
     End Sub
 

@@ -21,8 +21,8 @@ for f in "$here"/../../src/Dane/*; do
         *) [ -e "$base$n" ] || cp "$f" "$base$n" ;;
     esac
 done
-# The options files the options windows read on opening or closing before their own save has written one
-# (BasePath & "\config.ini" for the extra tools' options, BasePath & "opcje.txt" for the program options): empty.
+# The options file the program options window reads on opening or closing before its own save has written one
+# (BasePath & "opcje.txt"): empty.
 [ -e "${base}opcje.txt" ] || : > "${base}opcje.txt"
 # Folders the load handler lists and no part of the program creates (template and strip libraries).
 mkdir -p "$base/bibliot_make" "$base/bibliot_cyfra" "${base}185500"
