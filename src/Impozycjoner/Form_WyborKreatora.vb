@@ -343,7 +343,7 @@ Public Class Form_WyborKreatora
         ReDim GridLabelModule.FifthDefaultB(0, 0, 1)
         ReDim GridLabelModule.FifthDefaultA(0, 0, 1)
         ReDim GridLabelModule.Level2Value6(0, 0, 1)
-        ReDim GridLabelModule.FifthLabel(0, 0, 1)
+        ReDim GridLabelModule.GridThreeLabel(0, 0, 1)
         ReDim GridLabelModule.CellPanels2(0, 0, 1)
         ReDim GridLabelModule.FourthOwner(0, 0, 1)
         ReDim GridLabelModule.CellOccupied2(0, 0, 1)

@@ -1,6 +1,5 @@
 Namespace LabelGridLayout
 Partial Module GridLabelModule
-    Public FifthLabel As String(,,)
 
     ''' <summary>
     ''' Writes a rotation pair and an orientation label for each cell of seven grids, on both sides.
@@ -129,7 +128,7 @@ Partial Module GridLabelModule
                         FifthDefaultB(i, r, j) = 0
                         FifthSavedA(i, r, j) = 90
                         FifthDefaultA(i, r, j) = 90
-                        FifthLabel(i, r, j) = Resources2.StringTable.LookupText(28476)
+                        GridThreeLabel(i, r, j) = Resources2.StringTable.LookupText(28476)
                         If IsEnabledByDefault = True AndAlso i > (FifthAlive.GetLength(0) - 1) / 2 Then
                             FifthSavedA(i, r, j) = 270
                             FifthDefaultA(i, r, j) = 270
@@ -152,7 +151,7 @@ Partial Module GridLabelModule
                         FifthDefaultB(i, r, j) = 90
                         FifthSavedA(i, r, j) = 0
                         FifthDefaultA(i, r, j) = 0
-                        FifthLabel(i, r, j) = Resources2.StringTable.LookupText(17202)
+                        GridThreeLabel(i, r, j) = Resources2.StringTable.LookupText(17202)
                         If IsEnabledByDefault = True AndAlso i > (FifthAlive.GetLength(0) - 1) / 2 Then
                             FifthSavedB(i, r, j) = 270
                             FifthDefaultB(i, r, j) = 270
