@@ -1,0 +1,62 @@
+' The sheet wizard, the settings sets and the tools' options, run from the main window as the user does.
+Public Class WizardSettingsTests
+    <Fact>
+    Public Sub J21_Wizard_WritesASheetForEachSideOfTheChosenLayout()
+        Run(Sub()
+                Dim g = MainWindow()
+                Dim d = Folder("kreator")
+                LoadPdf(g, MakePdf(d, "a.pdf", 148, 210, 148, 210))
+                C(g, "SB_PZ_CyfraPapier").Value = True
+                C(g, "NUD_RPapieru_Szer_Cyfra").Value = 297
+                C(g, "NUD_RPapieru_Wys_Cyfra").Value = 420
+                ' The wizard opens with its defaults chosen; the user picks the full two-sided layout and confirms.
+                Expect(Function(f) f.Name = "Form_WyborKreatora" AndAlso Press(f, "ButtonX_DwustronnyPelnyKB") AndAlso Press(f, "btn_OK"))
+                Item(g, "Kreator_Start").RaiseClick()
+                Expect(AnswerFile(Path.Combine(d, "wynik.pdf")))
+                Dim out = Job(d, Sub() CType(C(g, "ButtonX3_WykonajImpozycje"), Button).PerformClick())
+                ' One PDF per side of the sheet, each of the paper's size.
+                Assert.True(out.Count = 2, "outputs: " & String.Join(", ", out) & "; " & Dialogs())
+                Assert.All(out, Sub(f) Assert.Equal({"297x420"}, Sizes(f)))
+                Assert.All(Raised, Sub(x) Assert.IsType(Of ComponentModel.Win32Exception)(x))
+                Raised.Clear()
+                Item(g, "Kreator_End").RaiseClick()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J10_SettingsSets_SwitchToSetTwoAndBackTwice()
+        Run(Sub()
+                Dim g = MainWindow()
+                ' The set button (its ribbon tab is hidden by the start's stop): sets 2, 1, 2, 1, each loading its settings files.
+                Dim co As Button = C(g, "ButtonX_CO"), sets As New List(Of Integer)
+                For i = 1 To 4
+                    GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(co, {EventArgs.Empty})
+                    sets.Add(GetType(Impozycjoner.Form_Glowna).Assembly.GetType("My.MySettings").GetProperty("Default").GetValue(Nothing).Zestaw)
+                Next
+                Assert.Equal({2, 1, 2, 1}, sets)
+                ' A PDF loaded afterwards gets a row per page.
+                Dim d = Folder("zestawy")
+                Assert.Equal(3, LoadPdf(g, MakePdf(d, "a.pdf", 148, 210, 148, 210, 148, 210)).RowCount)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J12_ToolOptions_SuffixesStayAfterTheOptionsAreReadAgain()
+        Run(Sub()
+                Dim g = MainWindow()
+                ' OK saves the suffixes and closing reads the saved options back; a later opening shows them.
+                Dim shown As String = ""
+                For Each edit In {"_obr", Nothing}
+                    Expect(Function(f)
+                               If f.Name <> "Dodatkowe_Opcje" Then Return False
+                               shown = C(f, "tb_Obracacz").Text
+                               If edit Is Nothing Then Return Press(f, "btn_Anuluj")
+                               C(f, "tb_Obracacz").Text = edit
+                               Return Press(f, "btn_OK")
+                           End Function)
+                    Item(g, "buttonItem22").RaiseClick()
+                Next
+                Assert.True(shown = "_obr", shown & " " & Dialogs())
+            End Sub)
+    End Sub
+End Class
