@@ -4,6 +4,7 @@ Public Class WizardSettingsTests
     Public Sub J21_Wizard_WritesASheetForEachSideOfTheChosenLayout()
         Run(Sub()
                 Dim g = MainWindow()
+                AfterFolderOpening()
                 Dim d = Folder("kreator")
                 LoadPdf(g, MakePdf(d, "a.pdf", 148, 210, 148, 210))
                 C(g, "SB_PZ_CyfraPapier").Value = True
@@ -19,6 +20,7 @@ Public Class WizardSettingsTests
                 Assert.All(out, Sub(f) Assert.Equal({"297x420"}, Sizes(f)))
                 Assert.All(Raised, Sub(x) Assert.IsType(Of ComponentModel.Win32Exception)(x))
                 Raised.Clear()
+                AfterFolderOpening()
                 Item(g, "Kreator_End").RaiseClick()
             End Sub)
     End Sub
@@ -27,10 +29,10 @@ Public Class WizardSettingsTests
     Public Sub J10_SettingsSets_SwitchToSetTwoAndBackTwice()
         Run(Sub()
                 Dim g = MainWindow()
-                ' The set button (its ribbon tab is hidden by the start's stop): sets 2, 1, 2, 1, each loading its settings files.
-                Dim co As Button = C(g, "ButtonX_CO"), sets As New List(Of Integer)
+                ' The set button: sets 2, 1, 2, 1, each loading its settings files.
+                Dim sets As New List(Of Integer)
                 For i = 1 To 4
-                    GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(co, {EventArgs.Empty})
+                    Clicked(C(g, "ButtonX_CO"))
                     sets.Add(GetType(Impozycjoner.Form_Glowna).Assembly.GetType("My.MySettings").GetProperty("Default").GetValue(Nothing).Zestaw)
                 Next
                 Assert.Equal({2, 1, 2, 1}, sets)
@@ -58,5 +60,25 @@ Public Class WizardSettingsTests
                 Next
                 Assert.True(shown = "_obr", shown & " " & Dialogs())
             End Sub)
+    End Sub
+
+    ''' <summary>A run ends by opening its output folder, which Mono can't do (README): the failure leaves the progress
+    ''' window open as a modal dialog with the main window disabled (here, or in an earlier test's run). The user closes
+    ''' it; the next run gets a fresh one.</summary>
+    Private Shared Sub AfterFolderOpening()
+        Dim p = DefaultForm("Form_PasekWykonaj")
+        If Not p.Modal Then Return
+        ' Closing hides it and enables the other windows; Mono's modal flag, which the aborted ShowDialog left set, goes too.
+        p.Close()
+        GetType(Form).GetField("is_modal", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(p, False)
+    End Sub
+
+    ''' <summary>A click on a main-window button whose ribbon tab the start's stop leaves hidden.</summary>
+    Private Shared Sub Clicked(b As Button)
+        Try
+            GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(b, {EventArgs.Empty})
+        Catch ex As Reflection.TargetInvocationException
+            Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex.InnerException).Throw()
+        End Try
     End Sub
 End Class
