@@ -18,17 +18,17 @@ Partial Public Class Form_PasekWykonaj
     Private ReadOnly nazwa_folderu_RE As String = Resources2.StringTable.LookupText(42516)
     Private ReadOnly kld As String = Resources2.StringTable.LookupText(119070)
     Private ReadOnly k As String = Resources2.StringTable.LookupText(16998)
-    ' Column keys of DataGridView_Skladka_M, as GridRowFiller and SignatureGridBuilder name the cells.
-    Private Const ColSkladM_Komplet As String = "Kod"
-    Private Const ColSkladM_Poczatek As String = "Lp"
-    Private Const ColSkladM_NazwaKomletu As String = "Uwagi"
-    Private Const ColSkladM_Strona_wylaczona As String = "Widoczna"
-    Private Const Skladka_kolNazwa As String = "Kod"
-    Private Const Skladka_kolWysokaStrona As String = "Lp"
-    Private Const Skladka_kolReal As String = "Uwagi"
-    Private Const Skladka_kolnetto As String = "Kod_Zaginania"
-    Private Const ccsRealizacja As String = "Widoczna"
-    Private Const kolumna_Skladka_M As String = "Kod_Zaginania"
+    ' Column keys of DataGridView_Skladka_M, as SheetLayout.BuildGridColumns names the columns.
+    Private ReadOnly ColSkladM_Komplet As String = Resources2.StringTable.LookupText(56664)
+    Private ReadOnly ColSkladM_Poczatek As String = Resources2.StringTable.LookupText(110510)
+    Private ReadOnly ColSkladM_NazwaKomletu As String = Resources2.StringTable.LookupText(110528)
+    Private ReadOnly ColSkladM_Strona_wylaczona As String = Resources2.StringTable.LookupText(106292)
+    Private ReadOnly Skladka_kolNazwa As String = Resources2.StringTable.LookupText(56664)
+    Private ReadOnly Skladka_kolWysokaStrona As String = Resources2.StringTable.LookupText(110510)
+    Private ReadOnly Skladka_kolReal As String = Resources2.StringTable.LookupText(110528)
+    Private ReadOnly Skladka_kolnetto As String = Resources2.StringTable.LookupText(60008)
+    Private ReadOnly ccsRealizacja As String = Resources2.StringTable.LookupText(106292)
+    Private ReadOnly kolumna_Skladka_M As String = Resources2.StringTable.LookupText(60008)
 
 
 

@@ -38,21 +38,21 @@ Partial Class Form_Glowna
         If ButtonItem_KartyPowieloneK.Checked Then SettingsExport.SettingsFileWriter.RetryLimit = 8
         If ButtonItem_SzytoKlejonaCyfra.Checked Then SettingsExport.SettingsFileWriter.RetryLimit = 9
 
-        ' The key is mode name, signature size and binding code, for example "<mode> 16 4". The
+        ' The key joins mode name, signature size and binding code as SheetLayout looks it up. The
         ' old entry is removed first so the Add below does not meet an existing key.
-        SettingsExport.SettingsFileWriter.PaperSizes.Remove(Imposition.ImpositionHelper.ModeName & " " & CStr(PrintLayout.SheetLayout.SignatureSize) & " " & CStr(SettingsExport.SettingsFileWriter.RetryLimit))
+        SettingsExport.SettingsFileWriter.PaperSizes.Remove(Imposition.ImpositionHelper.ModeName & Resources2.StringTable.LookupText(17046) & CStr(PrintLayout.SheetLayout.SignatureSize) & Resources2.StringTable.LookupText(17046) & CStr(SettingsExport.SettingsFileWriter.RetryLimit))
         ' Stores the chosen scheme's index as text. This is "-1" when nothing is selected in the
         ' combo box.
-        SettingsExport.SettingsFileWriter.PaperSizes.Add(Imposition.ImpositionHelper.ModeName & " " & CStr(PrintLayout.SheetLayout.SignatureSize) & " " & CStr(SettingsExport.SettingsFileWriter.RetryLimit), CStr(CBox_SchematFalcowania.SelectedIndex))
+        SettingsExport.SettingsFileWriter.PaperSizes.Add(Imposition.ImpositionHelper.ModeName & Resources2.StringTable.LookupText(17046) & CStr(PrintLayout.SheetLayout.SignatureSize) & Resources2.StringTable.LookupText(17046) & CStr(SettingsExport.SettingsFileWriter.RetryLimit), CStr(CBox_SchematFalcowania.SelectedIndex))
         Try
             Cursor.Current = Cursors.WaitCursor
             ' Rewrites the whole profile from PaperSizes each time, so every binding's defaults
             ' must already be in memory.
-            Dim sw As New IO.StreamWriter(SettingsExport.SettingsFileWriter.BasePath & "Falcowanie.pf")
-            ' The header line is written before the key=value pairs.
-            sw.WriteLine(";Profil Impozycjonera 2")
+            Dim sw As New IO.StreamWriter(SettingsExport.SettingsFileWriter.BasePath & "\vvv.txt")
+            ' The entry count is written before the "key value" pairs, as LoadPaperSizes2 reads them.
+            sw.WriteLine(SettingsExport.SettingsFileWriter.PaperSizes.Count)
             For Each paraSST As KeyValuePair(Of String, String) In SettingsExport.SettingsFileWriter.PaperSizes
-                sw.WriteLine(paraSST.Key & "=" & paraSST.Value)
+                sw.WriteLine(paraSST.Key & " " & paraSST.Value)
             Next
             sw.Close()
             Cursor.Current = Cursors.Default

@@ -34,6 +34,7 @@ Partial Public Class Form_PasekWykonaj
             SheetLayout.RecalculateSpacing()
         End If
         ReDim SheetLayout.AngleGrid(SheetLayout.RowCount, SheetLayout.ColumnCount)
+        ReDim SheetLayout.AlternatePairTable(SheetLayout.RowCount, SheetLayout.ColumnCount)
         ReDim SheetLayout.ColumnValues(SheetLayout.RowCount, SheetLayout.ColumnCount)
         Me.Refresh()
         ImpositionHelper.CutColumnCount = 0
@@ -211,9 +212,9 @@ Partial Public Class Form_PasekWykonaj
                     Else
                         fraza_pliku = ""
                     End If
-                    ' Only when no open mode is set. If several binding options are checked, the
+                    ' Only in the MULTI open mode. If several binding options are checked, the
                     ' last matching If decides the path.
-                    If SettingsFileWriter.CurrentOpenMode = "" Then
+                    If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then
                         If Form_Glowna.ButtonItem_KlejonaAOA.Checked = True Then
                             _outputPathFirst = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & gap_katalog & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & " " & SheetLayout.SignatureSize & Messages.txtK_AOA & fraza_pliku & ".pdf"
                         End If
