@@ -21,14 +21,14 @@ Partial Public Class Form_PasekWykonaj
     ' Column keys of DataGridView_Skladka_M, as SheetLayout.BuildGridColumns names the columns.
     Private ReadOnly ColSkladM_Komplet As String = Resources2.StringTable.LookupText(56664)
     Private ReadOnly ColSkladM_Poczatek As String = Resources2.StringTable.LookupText(110510)
-    Private ReadOnly ColSkladM_NazwaKomletu As String = Resources2.StringTable.LookupText(110528)
+    Private ReadOnly ColSkladM_NazwaKomletu As String = Resources2.StringTable.LookupText(60008)
     Private ReadOnly ColSkladM_Strona_wylaczona As String = Resources2.StringTable.LookupText(106292)
     Private ReadOnly Skladka_kolNazwa As String = Resources2.StringTable.LookupText(56664)
     Private ReadOnly Skladka_kolWysokaStrona As String = Resources2.StringTable.LookupText(110510)
-    Private ReadOnly Skladka_kolReal As String = Resources2.StringTable.LookupText(110528)
-    Private ReadOnly Skladka_kolnetto As String = Resources2.StringTable.LookupText(60008)
+    Private ReadOnly Skladka_kolReal As String = Resources2.StringTable.LookupText(60008)
+    Private ReadOnly Skladka_kolnetto As String = Resources2.StringTable.LookupText(110528)
     Private ReadOnly ccsRealizacja As String = Resources2.StringTable.LookupText(106292)
-    Private ReadOnly kolumna_Skladka_M As String = Resources2.StringTable.LookupText(60008)
+    Private ReadOnly kolumna_Skladka_M As String = Resources2.StringTable.LookupText(110528)
 
 
 
