@@ -1,0 +1,94 @@
+' Book signatures on the MULTI tab (issue 19): the signature run (J23) and the default fold scheme.
+' The tab is hidden for an unlicensed copy, so it is shown and its items are raised from code; the size buttons stop
+' on a hidden member name (Form_Glowna.30.vb), so the size button is checked as its handler would.
+Public Class SignatureRunTests
+    ''' <summary>The main window on the MULTI tab with eight pages per signature, perfect-bound.</summary>
+    Private Shared Function BookTab() As Form
+        Dim g = MainWindow()
+        Item(g, "RibbonTabItem_MULTI").Visible = True
+        Item(g, "RibbonTabItem_MULTI").RaiseClick()
+        C(g, "ButtonX_8").Checked = True
+        Item(g, "ButtonItem_KlejonaANA").RaiseClick()
+        Return g
+    End Function
+
+    ''' <summary>Clicks a button of the MULTI tab's panel, which an unlicensed copy hides, from code.</summary>
+    Private Shared Sub RaiseHidden(button As Object)
+        Try
+            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(button, {EventArgs.Empty})
+        Catch ex As Reflection.TargetInvocationException
+            Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex.InnerException).Throw()
+        End Try
+    End Sub
+
+    ''' <summary>How many imported pages each sheet of a PDF carries.</summary>
+    Private Shared Function Placed(file As String) As Integer()
+        Using doc = PdfSharp.Pdf.IO.PdfReader.Open(file, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import)
+            Return doc.Pages.Cast(Of PdfSharp.Pdf.PdfPage).Select(Function(p) If(p.Resources.Elements.GetDictionary("/XObject")?.Elements.Count, 0)).ToArray()
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub J23_SignatureRunWritesEachSideOnADigitalSheetAndMergesThem()
+        Run(Sub()
+                Dim g = BookTab()
+                Dim d = Folder("skladki"), pages As New List(Of Double)
+                For i = 1 To 16 : pages.Add(148) : pages.Add(210) : Next
+                Expect(AnswerFile(MakePdf(d, "a.pdf", pages.ToArray())))
+                Item(g, "Button_WczytajPDF").RaiseClick()
+                ' Two signatures of two sides. Their fold orders are hidden strings (README), so the page cells are
+                ' filled as a fold order gives them.
+                Dim grid = CType(C(g, "DataGridView_Skladka_M"), DataGridView)
+                Assert.Equal(4, grid.RowCount)
+                Dim order = {1, 8, 5, 4, 2, 7, 6, 3}
+                For r = 0 To 3
+                    For p = 1 To 4
+                        grid.Item(CStr(p), r).Value = order((r Mod 2) * 4 + p - 1) + (r \ 2) * 8
+                    Next
+                Next
+                ' A digital SRA3 sheet, 450 x 320 mm, and the sides merged into one file.
+                C(g, "RB_TrybOffsetowy").Value = False
+                C(g, "SB_PZ_CyfraPapier").Value = True
+                C(g, "NUD_RPapieru_Szer_Cyfra").Value = 450
+                C(g, "NUD_RPapieru_Wys_Cyfra").Value = 320
+                C(g, "ChB_PolaczAll").Value = True
+                ' Mono marks the windows behind a modal dialog disabled, which Windows leaves as they are; the run
+                ' reads the merge switch's Enabled from its own dialog, so the main window is marked enabled again.
+                AddHandler DefaultForm("Form_PasekWykonaj").Load, Sub() g.Enabled = True
+                Expect(AnswerFile(Path.Combine(d, "wynik.pdf")))
+                Dim out = Job(d, Sub() RaiseHidden(C(g, "ButtonX3_WykonajImpozycje_M")))
+                Assert.True(out.Count = 5, "outputs: " & String.Join(", ", out) & "; " & Dialogs())
+                Dim merged = out.Single(Function(f) Sizes(f).Length > 1)
+                Assert.Equal(Enumerable.Repeat("450x320", 4), Sizes(merged))
+                Assert.Equal({4, 4, 4, 4}, Placed(merged))
+                Assert.All(out.Where(Function(f) f <> merged), Sub(f)
+                                                                   Assert.Equal({"450x320"}, Sizes(f))
+                                                                   Assert.Equal({4}, Placed(f))
+                                                               End Sub)
+                ' The run ends by opening the output folder, which Mono can't do (the files are written by then).
+                Assert.All(Raised, Sub(x) Assert.IsType(Of ComponentModel.Win32Exception)(x))
+                Raised.Clear()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SavedDefaultFoldSchemeIsChosenAgainAfterTheDataIsReloaded()
+        Run(Sub()
+                Dim g = BookTab()
+                Dim schemes = CType(C(g, "CBox_SchematFalcowania"), ComboBox), file = Path.Combine(DataHome, "88480", "vvv.txt")
+                Dim before = IO.File.ReadAllText(file)
+                Try
+                    schemes.SelectedIndex = 2
+                    Assert.True(Press(g, "ButtonX_ZapiszDomyslnySchematFalcowania"))
+                    ' The start reads the defaults back; choosing the binding again picks the saved scheme.
+                    schemes.SelectedIndex = 0
+                    SettingsExport.SettingsFileWriter.LoadPaperSizes2()
+                    Item(g, "ButtonItem_KlejonaANA").RaiseClick()
+                    Assert.Equal(2, schemes.SelectedIndex)
+                Finally
+                    IO.File.WriteAllText(file, before)
+                    SettingsExport.SettingsFileWriter.LoadPaperSizes2()
+                End Try
+            End Sub)
+    End Sub
+End Class
