@@ -21,6 +21,13 @@ Public Class SignatureRunTests
         End Try
     End Sub
 
+    ''' <summary>A run that ended by throwing (as each does here, opening its output folder) leaves its window marked
+    ''' modal under Mono; the program's default instance of it is let go, so the next run makes its own.</summary>
+    Private Shared Sub NewRunWindow()
+        Dim forms = GetType(Impozycjoner.Form_Glowna).Assembly.GetType("My.MyProject").GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+        forms.GetType().GetField("m_Form_PasekWykonaj", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).SetValue(forms, Nothing)
+    End Sub
+
     ''' <summary>How many imported pages each sheet of a PDF carries.</summary>
     Private Shared Function Placed(file As String) As Integer()
         Using doc = PdfSharp.Pdf.IO.PdfReader.Open(file, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import)
@@ -54,6 +61,7 @@ Public Class SignatureRunTests
                 C(g, "ChB_PolaczAll").Value = True
                 ' Mono marks the windows behind a modal dialog disabled, which Windows leaves as they are; the run
                 ' reads the merge switch's Enabled from its own dialog, so the main window is marked enabled again.
+                NewRunWindow()
                 AddHandler DefaultForm("Form_PasekWykonaj").Load, Sub() g.Enabled = True
                 Expect(AnswerFile(Path.Combine(d, "wynik.pdf")))
                 Dim out = Job(d, Sub() RaiseHidden(C(g, "ButtonX3_WykonajImpozycje_M")))
@@ -68,6 +76,8 @@ Public Class SignatureRunTests
                 ' The run ends by opening the output folder, which Mono can't do (the files are written by then).
                 Assert.All(Raised, Sub(x) Assert.IsType(Of ComponentModel.Win32Exception)(x))
                 Raised.Clear()
+                C(g, "ChB_PolaczAll").Value = False
+                NewRunWindow()
             End Sub)
     End Sub
 
