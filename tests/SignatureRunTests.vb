@@ -59,9 +59,9 @@ Public Class SignatureRunTests
                 C(g, "NUD_RPapieru_Szer_Cyfra").Value = 450
                 C(g, "NUD_RPapieru_Wys_Cyfra").Value = 320
                 C(g, "ChB_PolaczAll").Value = True
+                NewRunWindow()
                 ' Mono marks the windows behind a modal dialog disabled, which Windows leaves as they are; the run
                 ' reads the merge switch's Enabled from its own dialog, so the main window is marked enabled again.
-                NewRunWindow()
                 AddHandler DefaultForm("Form_PasekWykonaj").Load, Sub() g.Enabled = True
                 Expect(AnswerFile(Path.Combine(d, "wynik.pdf")))
                 Dim out = Job(d, Sub() RaiseHidden(C(g, "ButtonX3_WykonajImpozycje_M")))
