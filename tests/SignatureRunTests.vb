@@ -47,10 +47,10 @@ Public Class SignatureRunTests
                 ' filled as a fold order gives them.
                 Dim grid = CType(C(g, "DataGridView_Skladka_M"), DataGridView)
                 Assert.Equal(4, grid.RowCount)
-                Dim order = {1, 8, 5, 4, 2, 7, 6, 3}
+                Dim order = {1, 8, 5, 4, 2, 7, 6, 3}, keys = {15130, 15146, 15162, 15178}
                 For r = 0 To 3
                     For p = 1 To 4
-                        grid.Item(CStr(p), r).Value = order((r Mod 2) * 4 + p - 1) + (r \ 2) * 8
+                        grid.Item(Resources2.StringTable.LookupText(keys(p - 1)), r).Value = order((r Mod 2) * 4 + p - 1) + (r \ 2) * 8
                     Next
                 Next
                 ' A digital SRA3 sheet, 450 x 320 mm, and the sides merged into one file.

@@ -57,7 +57,7 @@ Partial Module SheetLayout
                         AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Obroty_M.Rows.Add(1)
                         rowCount = AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M.Rows.Count
                         ' Column 0 gets the row's 1-based number. The numbered cells need grid
-                        ' columns named "1" up to SignatureSize / 2.
+                        ' page columns 1 up to SignatureSize / 2 (PageColumnName).
                         AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(0, rowCount - 1).Value = rowCount
                         AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(1, rowCount - 1).Value = True
                         AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(110528), rowCount - 1).Value = code
@@ -72,11 +72,11 @@ Partial Module SheetLayout
                         Do While Imposition.ImpositionHelper.RowSpacing <= halfCount
                             ' Adds firstPage - 1 to turn a position within the range into a real
                             ' page number. With firstPage 17, minimum 1 shows page 17.
-                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(CStr(Imposition.ImpositionHelper.RowSpacing).ToString, rowCount - 1).Value = GroupMinimums(Imposition.ImpositionHelper.RowSpacing) + firstPage - 1
-                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(CStr(Imposition.ImpositionHelper.RowSpacing).ToString, rowCount - 1).Style.BackColor = RowColors(Imposition.ImpositionHelper.RowSpacing)
-                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(CStr(Imposition.ImpositionHelper.RowSpacing).ToString, rowCount - 1).Style.SelectionBackColor = RowColors(Imposition.ImpositionHelper.RowSpacing)
-                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(CStr(Imposition.ImpositionHelper.RowSpacing).ToString, rowCount - 1).Style.SelectionForeColor = Color.Black
-                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Obroty_M(CStr(Imposition.ImpositionHelper.RowSpacing).ToString, rowCount - 1).Value = GroupTotals(Imposition.ImpositionHelper.RowSpacing)
+                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Value = GroupMinimums(Imposition.ImpositionHelper.RowSpacing) + firstPage - 1
+                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Style.BackColor = RowColors(Imposition.ImpositionHelper.RowSpacing)
+                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Style.SelectionBackColor = RowColors(Imposition.ImpositionHelper.RowSpacing)
+                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Style.SelectionForeColor = Color.Black
+                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Obroty_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Value = GroupTotals(Imposition.ImpositionHelper.RowSpacing)
                             Imposition.ImpositionHelper.RowSpacing += 1
                         Loop
                     End If
@@ -94,12 +94,12 @@ Partial Module SheetLayout
                         Imposition.ImpositionHelper.RowSpacing = 1
                         Do While Imposition.ImpositionHelper.RowSpacing <= halfCount
                             ' The second row shows the upper half of the slots. For SignatureSize
-                            ' 8, columns "1" to "4" show slots 5 to 8.
-                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(CStr(Imposition.ImpositionHelper.RowSpacing).ToString, rowCount - 1).Value = GroupMinimums(Imposition.ImpositionHelper.RowSpacing + SignatureSize / 2) + firstPage - 1
-                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(CStr(Imposition.ImpositionHelper.RowSpacing).ToString, rowCount - 1).Style.BackColor = RowColors(Imposition.ImpositionHelper.RowSpacing + SignatureSize / 2)
-                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(CStr(Imposition.ImpositionHelper.RowSpacing).ToString, rowCount - 1).Style.SelectionBackColor = RowColors(Imposition.ImpositionHelper.RowSpacing + SignatureSize / 2)
-                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(CStr(Imposition.ImpositionHelper.RowSpacing).ToString, rowCount - 1).Style.SelectionForeColor = Color.Black
-                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Obroty_M(CStr(Imposition.ImpositionHelper.RowSpacing).ToString, rowCount - 1).Value = GroupTotals(Imposition.ImpositionHelper.RowSpacing + SignatureSize / 2)
+                            ' 8, page columns 1 to 4 show slots 5 to 8.
+                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Value = GroupMinimums(Imposition.ImpositionHelper.RowSpacing + SignatureSize / 2) + firstPage - 1
+                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Style.BackColor = RowColors(Imposition.ImpositionHelper.RowSpacing + SignatureSize / 2)
+                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Style.SelectionBackColor = RowColors(Imposition.ImpositionHelper.RowSpacing + SignatureSize / 2)
+                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Style.SelectionForeColor = Color.Black
+                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Obroty_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Value = GroupTotals(Imposition.ImpositionHelper.RowSpacing + SignatureSize / 2)
                             Imposition.ImpositionHelper.RowSpacing += 1
                         Loop
                     End If

@@ -168,13 +168,13 @@ Partial Module SheetLayout
                                     ' Table values count from 1 within the range, and adding
                                     ' firstPage - 1 turns them into real page numbers. For
                                     ' example, relative page 5 with firstPage 33 shows as 37.
-                                    Form_Glowna.DataGridView_Skladka_M(CStr(ImpositionHelper.RowSpacing).ToString, rowCount - 1).Value = GroupMinimums(ImpositionHelper.RowSpacing) + firstPage - 1
-                                    Form_Glowna.DataGridView_Skladka_M(CStr(ImpositionHelper.RowSpacing).ToString, rowCount - 1).Style.BackColor = RowColors(ImpositionHelper.RowSpacing)
-                                    Form_Glowna.DataGridView_Skladka_M(CStr(ImpositionHelper.RowSpacing).ToString, rowCount - 1).Style.SelectionBackColor = RowColors(ImpositionHelper.RowSpacing)
-                                    Form_Glowna.DataGridView_Skladka_M(CStr(ImpositionHelper.RowSpacing).ToString, rowCount - 1).Style.SelectionForeColor = Color.Black
+                                    Form_Glowna.DataGridView_Skladka_M(PageColumnName(ImpositionHelper.RowSpacing), rowCount - 1).Value = GroupMinimums(ImpositionHelper.RowSpacing) + firstPage - 1
+                                    Form_Glowna.DataGridView_Skladka_M(PageColumnName(ImpositionHelper.RowSpacing), rowCount - 1).Style.BackColor = RowColors(ImpositionHelper.RowSpacing)
+                                    Form_Glowna.DataGridView_Skladka_M(PageColumnName(ImpositionHelper.RowSpacing), rowCount - 1).Style.SelectionBackColor = RowColors(ImpositionHelper.RowSpacing)
+                                    Form_Glowna.DataGridView_Skladka_M(PageColumnName(ImpositionHelper.RowSpacing), rowCount - 1).Style.SelectionForeColor = Color.Black
                                     ' Totals are keyed by position, not by the sorted rank used
                                     ' for the page numbers.
-                                    Form_Glowna.DataGridView_Obroty_M(CStr(ImpositionHelper.RowSpacing).ToString, rowCount - 1).Value = GroupTotals(ImpositionHelper.RowSpacing)
+                                    Form_Glowna.DataGridView_Obroty_M(PageColumnName(ImpositionHelper.RowSpacing), rowCount - 1).Value = GroupTotals(ImpositionHelper.RowSpacing)
                                 Next
                             End If
 
@@ -193,12 +193,12 @@ Partial Module SheetLayout
                                 For ImpositionHelper.RowSpacing = 1 To ((SignatureSize / 2))
                                     ' The "/" yields a Double, so CInt turns the shifted position
                                     ' back into an index.
-                                    Form_Glowna.DataGridView_Skladka_M(CStr(ImpositionHelper.RowSpacing).ToString, rowCount - 1).Value = GroupMinimums(CInt(ImpositionHelper.RowSpacing + SignatureSize / 2)) + firstPage - 1
+                                    Form_Glowna.DataGridView_Skladka_M(PageColumnName(ImpositionHelper.RowSpacing), rowCount - 1).Value = GroupMinimums(CInt(ImpositionHelper.RowSpacing + SignatureSize / 2)) + firstPage - 1
 
-                                    Form_Glowna.DataGridView_Skladka_M(CStr(ImpositionHelper.RowSpacing).ToString, rowCount - 1).Style.BackColor = RowColors(CInt(ImpositionHelper.RowSpacing + SignatureSize / 2))
-                                    Form_Glowna.DataGridView_Skladka_M(CStr(ImpositionHelper.RowSpacing).ToString, rowCount - 1).Style.SelectionBackColor = RowColors(CInt(ImpositionHelper.RowSpacing + SignatureSize / 2))
-                                    Form_Glowna.DataGridView_Skladka_M(CStr(ImpositionHelper.RowSpacing).ToString, rowCount - 1).Style.SelectionForeColor = Color.Black
-                                    Form_Glowna.DataGridView_Obroty_M(CStr(ImpositionHelper.RowSpacing).ToString, rowCount - 1).Value = GroupTotals(CInt(ImpositionHelper.RowSpacing + SignatureSize / 2))
+                                    Form_Glowna.DataGridView_Skladka_M(PageColumnName(ImpositionHelper.RowSpacing), rowCount - 1).Style.BackColor = RowColors(CInt(ImpositionHelper.RowSpacing + SignatureSize / 2))
+                                    Form_Glowna.DataGridView_Skladka_M(PageColumnName(ImpositionHelper.RowSpacing), rowCount - 1).Style.SelectionBackColor = RowColors(CInt(ImpositionHelper.RowSpacing + SignatureSize / 2))
+                                    Form_Glowna.DataGridView_Skladka_M(PageColumnName(ImpositionHelper.RowSpacing), rowCount - 1).Style.SelectionForeColor = Color.Black
+                                    Form_Glowna.DataGridView_Obroty_M(PageColumnName(ImpositionHelper.RowSpacing), rowCount - 1).Value = GroupTotals(CInt(ImpositionHelper.RowSpacing + SignatureSize / 2))
                                 Next
                             End If
                         Next

@@ -18,14 +18,14 @@ Partial Module SheetLayout
         ' 16 pages fill a 4 x 2 grid with the row index running fastest; CellBuffer rows 5 to 12
         ' follow the same order. A cell value that CInt cannot convert raises an exception.
         If SignatureSize = 16 Then
-            AngleGrid(1, 1) = CInt(Form_Glowna.DataGridView_Obroty_M("1", e).Value)
-            AngleGrid(2, 1) = CInt(Form_Glowna.DataGridView_Obroty_M("2", e).Value)
-            AngleGrid(3, 1) = CInt(Form_Glowna.DataGridView_Obroty_M("3", e).Value)
-            AngleGrid(4, 1) = CInt(Form_Glowna.DataGridView_Obroty_M("4", e).Value)
-            AngleGrid(1, 2) = CInt(Form_Glowna.DataGridView_Obroty_M("5", e).Value)
-            AngleGrid(2, 2) = CInt(Form_Glowna.DataGridView_Obroty_M("6", e).Value)
-            AngleGrid(3, 2) = CInt(Form_Glowna.DataGridView_Obroty_M("7", e).Value)
-            AngleGrid(4, 2) = CInt(Form_Glowna.DataGridView_Obroty_M("8", e).Value)
+            AngleGrid(1, 1) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15130), e).Value)
+            AngleGrid(2, 1) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15146), e).Value)
+            AngleGrid(3, 1) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15162), e).Value)
+            AngleGrid(4, 1) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15178), e).Value)
+            AngleGrid(1, 2) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15194), e).Value)
+            AngleGrid(2, 2) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15210), e).Value)
+            AngleGrid(3, 2) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15226), e).Value)
+            AngleGrid(4, 2) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15242), e).Value)
             If SettingsFileWriter.IsLoaded Then
                 AlternatePairTable(1, 1) = CellBuffer(5, e)
                 AlternatePairTable(2, 1) = CellBuffer(6, e)
@@ -38,12 +38,12 @@ Partial Module SheetLayout
             End If
         End If
         If SignatureSize = 12 Then
-            AngleGrid(1, 1) = CInt(Form_Glowna.DataGridView_Obroty_M("1", e).Value)
-            AngleGrid(2, 1) = CInt(Form_Glowna.DataGridView_Obroty_M("2", e).Value)
-            AngleGrid(3, 1) = CInt(Form_Glowna.DataGridView_Obroty_M("3", e).Value)
-            AngleGrid(1, 2) = CInt(Form_Glowna.DataGridView_Obroty_M("4", e).Value)
-            AngleGrid(2, 2) = CInt(Form_Glowna.DataGridView_Obroty_M("5", e).Value)
-            AngleGrid(3, 2) = CInt(Form_Glowna.DataGridView_Obroty_M("6", e).Value)
+            AngleGrid(1, 1) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15130), e).Value)
+            AngleGrid(2, 1) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15146), e).Value)
+            AngleGrid(3, 1) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15162), e).Value)
+            AngleGrid(1, 2) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15178), e).Value)
+            AngleGrid(2, 2) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15194), e).Value)
+            AngleGrid(3, 2) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15210), e).Value)
             If SettingsFileWriter.IsLoaded Then
                 AlternatePairTable(1, 1) = CellBuffer(5, e)
                 AlternatePairTable(2, 1) = CellBuffer(6, e)
@@ -54,10 +54,10 @@ Partial Module SheetLayout
             End If
         End If
         If SignatureSize = 8 Then
-            AngleGrid(1, 1) = CInt(Form_Glowna.DataGridView_Obroty_M("1", e).Value)
-            AngleGrid(2, 1) = CInt(Form_Glowna.DataGridView_Obroty_M("2", e).Value)
-            AngleGrid(1, 2) = CInt(Form_Glowna.DataGridView_Obroty_M("3", e).Value)
-            AngleGrid(2, 2) = CInt(Form_Glowna.DataGridView_Obroty_M("4", e).Value)
+            AngleGrid(1, 1) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15130), e).Value)
+            AngleGrid(2, 1) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15146), e).Value)
+            AngleGrid(1, 2) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15162), e).Value)
+            AngleGrid(2, 2) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15178), e).Value)
             If SettingsFileWriter.IsLoaded Then
                 AlternatePairTable(1, 1) = CellBuffer(5, e)
                 AlternatePairTable(2, 1) = CellBuffer(6, e)
@@ -66,15 +66,15 @@ Partial Module SheetLayout
             End If
         End If
         If SignatureSize = 4 Then
-            AngleGrid(1, 1) = CInt(Form_Glowna.DataGridView_Obroty_M("1", e).Value)
-            AngleGrid(2, 1) = CInt(Form_Glowna.DataGridView_Obroty_M("2", e).Value)
+            AngleGrid(1, 1) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15130), e).Value)
+            AngleGrid(2, 1) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15146), e).Value)
             If SettingsFileWriter.IsLoaded Then
                 AlternatePairTable(1, 1) = CellBuffer(5, e)
                 AlternatePairTable(2, 1) = CellBuffer(6, e)
             End If
         End If
         If SignatureSize = 2 Then
-            AngleGrid(1, 1) = CInt(Form_Glowna.DataGridView_Obroty_M("1", e).Value)
+            AngleGrid(1, 1) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15130), e).Value)
             If SettingsFileWriter.IsLoaded Then
                 AlternatePairTable(1, 1) = CellBuffer(5, e)
             End If

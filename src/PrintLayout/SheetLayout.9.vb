@@ -11,6 +11,13 @@ Partial Module SheetLayout
     Public HighlightColors() As Color
 
     ''' <summary>
+    ''' The name of page column i (1 to 8) in both grids: the page position key the run reads it under.
+    ''' </summary>
+    Public Function PageColumnName(ByVal i As Integer) As String
+        Return Choose(i, Resources2.StringTable.LookupText(15130), Resources2.StringTable.LookupText(15146), Resources2.StringTable.LookupText(15162), Resources2.StringTable.LookupText(15178), Resources2.StringTable.LookupText(15194), Resources2.StringTable.LookupText(15210), Resources2.StringTable.LookupText(15226), Resources2.StringTable.LookupText(15242))
+    End Function
+
+    ''' <summary>
     ''' Both grids are cleared and rebuilt with the same layout: set, check, fold, sheet and page at
     ''' indexes 0 to 4, then one column per page position, then a hidden column at the end.
     ''' </summary>
@@ -157,8 +164,8 @@ Partial Module SheetLayout
             DataGridViewTBC12(i) = New DataGridViewTextBoxColumn
             With DataGridViewTBC12(i)
                 .HeaderText = Messages.txtUzytek_Skrot & i
-                ' The column name is the position number as text, for example "3".
-                .Name = i
+                ' The column name is the position's page key, for example LookupText(15162) for 3.
+                .Name = PageColumnName(i)
 
                 .SortMode = DataGridViewColumnSortMode.NotSortable
                 .ReadOnly = True
@@ -174,7 +181,7 @@ Partial Module SheetLayout
             DataGridViewTBC13(i) = New DataGridViewTextBoxColumn
             With DataGridViewTBC13(i)
                 .HeaderText = Messages.txtUzytek_Skrot & i
-                .Name = i
+                .Name = PageColumnName(i)
 
                 .SortMode = DataGridViewColumnSortMode.NotSortable
                 .ReadOnly = True

@@ -190,41 +190,41 @@ Partial Module SheetLayout
         With Form_Glowna
             If SignatureSize = 16 Then
                 ' The crosswise keys follow straight after the lengthwise ones, so a key such as
-                ' "4" is lengthwise here but crosswise for 12 and 8. ColumnValues must already
+                ' 15178 is lengthwise here but crosswise for 12 and 8. ColumnValues must already
                 ' reach (4, 2). A cell that CInt cannot convert throws.
-                ColumnValues(1, 1) = CInt(.DataGridView_Skladka_M.Item("1", E).Value) 'rozmiar podełużny składki
-                ColumnValues(2, 1) = CInt(.DataGridView_Skladka_M.Item("2", E).Value) 'rozmiar podełużny składki
-                ColumnValues(3, 1) = CInt(.DataGridView_Skladka_M.Item("3", E).Value) 'rozmiar podełużny składki
-                ColumnValues(4, 1) = CInt(.DataGridView_Skladka_M.Item("4", E).Value) 'rozmiar podełużny składki
+                ColumnValues(1, 1) = CInt(.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(15130), E).Value) 'rozmiar podełużny składki
+                ColumnValues(2, 1) = CInt(.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(15146), E).Value) 'rozmiar podełużny składki
+                ColumnValues(3, 1) = CInt(.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(15162), E).Value) 'rozmiar podełużny składki
+                ColumnValues(4, 1) = CInt(.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(15178), E).Value) 'rozmiar podełużny składki
 
-                ColumnValues(1, 2) = CInt(.DataGridView_Skladka_M.Item("5", E).Value) 'rozmiar poprzeczny składki
-                ColumnValues(2, 2) = CInt(.DataGridView_Skladka_M.Item("6", E).Value) 'rozmiar poprzeczny składki
-                ColumnValues(3, 2) = CInt(.DataGridView_Skladka_M.Item("7", E).Value) 'rozmiar poprzeczny składki
-                ColumnValues(4, 2) = CInt(.DataGridView_Skladka_M.Item("8", E).Value) 'rozmiar poprzeczny składki
+                ColumnValues(1, 2) = CInt(.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(15194), E).Value) 'rozmiar poprzeczny składki
+                ColumnValues(2, 2) = CInt(.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(15210), E).Value) 'rozmiar poprzeczny składki
+                ColumnValues(3, 2) = CInt(.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(15226), E).Value) 'rozmiar poprzeczny składki
+                ColumnValues(4, 2) = CInt(.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(15242), E).Value) 'rozmiar poprzeczny składki
             End If
             If SignatureSize = 12 Then
-                ColumnValues(1, 1) = CInt(.DataGridView_Skladka_M.Item("1", E).Value) 'rozmiar podełużny składki
-                ColumnValues(2, 1) = CInt(.DataGridView_Skladka_M.Item("2", E).Value) 'rozmiar podełużny składki
-                ColumnValues(3, 1) = CInt(.DataGridView_Skladka_M.Item("3", E).Value) 'rozmiar podełużny składki
+                ColumnValues(1, 1) = CInt(.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(15130), E).Value) 'rozmiar podełużny składki
+                ColumnValues(2, 1) = CInt(.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(15146), E).Value) 'rozmiar podełużny składki
+                ColumnValues(3, 1) = CInt(.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(15162), E).Value) 'rozmiar podełużny składki
 
-                ColumnValues(1, 2) = CInt(.DataGridView_Skladka_M.Item("4", E).Value) 'rozmiar poprzeczny składki
-                ColumnValues(2, 2) = CInt(.DataGridView_Skladka_M.Item("5", E).Value) 'rozmiar poprzeczny składki
-                ColumnValues(3, 2) = CInt(.DataGridView_Skladka_M.Item("6", E).Value) 'rozmiar poprzeczny składki
+                ColumnValues(1, 2) = CInt(.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(15178), E).Value) 'rozmiar poprzeczny składki
+                ColumnValues(2, 2) = CInt(.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(15194), E).Value) 'rozmiar poprzeczny składki
+                ColumnValues(3, 2) = CInt(.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(15210), E).Value) 'rozmiar poprzeczny składki
             End If
             If SignatureSize = 8 Then
-                ColumnValues(1, 1) = CInt(.DataGridView_Skladka_M.Item("1", E).Value) 'rozmiar podełużny składki
-                ColumnValues(2, 1) = CInt(.DataGridView_Skladka_M.Item("2", E).Value) 'rozmiar podełużny składki
+                ColumnValues(1, 1) = CInt(.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(15130), E).Value) 'rozmiar podełużny składki
+                ColumnValues(2, 1) = CInt(.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(15146), E).Value) 'rozmiar podełużny składki
 
-                ColumnValues(1, 2) = CInt(.DataGridView_Skladka_M.Item("3", E).Value) 'rozmiar poprzeczny składki
-                ColumnValues(2, 2) = CInt(.DataGridView_Skladka_M.Item("4", E).Value) 'rozmiar poprzeczny składki
+                ColumnValues(1, 2) = CInt(.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(15162), E).Value) 'rozmiar poprzeczny składki
+                ColumnValues(2, 2) = CInt(.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(15178), E).Value) 'rozmiar poprzeczny składki
             End If
             ' 4- and 2-page signatures carry only lengthwise sizes.
             If SignatureSize = 4 Then
-                ColumnValues(1, 1) = CInt(.DataGridView_Skladka_M.Item("1", E).Value) 'rozmiar podełużny składki
-                ColumnValues(2, 1) = CInt(.DataGridView_Skladka_M.Item("2", E).Value) 'rozmiar podełużny składki
+                ColumnValues(1, 1) = CInt(.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(15130), E).Value) 'rozmiar podełużny składki
+                ColumnValues(2, 1) = CInt(.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(15146), E).Value) 'rozmiar podełużny składki
             End If
             If SignatureSize = 2 Then
-                ColumnValues(1, 1) = CInt(.DataGridView_Skladka_M.Item("1", E).Value) 'rozmiar podełużny składki
+                ColumnValues(1, 1) = CInt(.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(15130), E).Value) 'rozmiar podełużny składki
             End If
         End With
     End Sub

@@ -159,11 +159,11 @@ Module SheetPainter
 
         ' ImpositionHelper.RowSpacing is a shared field used as the loop counter, so its value is
         ' overwritten for any code that reads it later. Selection colours copy the back colours so
-        ' selected cells keep their look. Columns are addressed by name ("1", "2", ...), not by
+        ' selected cells keep their look. Columns are addressed by name (PageColumnName), not by
         ' index.
         For ImpositionHelper.RowSpacing = 1 To SheetLayout.SignatureSize / 2
-            Form_Glowna.DataGridView_Skladka_M(CStr(ImpositionHelper.RowSpacing).ToString, Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionBackColor = Form_Glowna.DataGridView_Skladka_M(CStr(ImpositionHelper.RowSpacing).ToString, Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor
-            Form_Glowna.DataGridView_Skladka_M(CStr(ImpositionHelper.RowSpacing).ToString, Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionForeColor = System.Drawing.Color.Black
+            Form_Glowna.DataGridView_Skladka_M(SheetLayout.PageColumnName(ImpositionHelper.RowSpacing), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionBackColor = Form_Glowna.DataGridView_Skladka_M(SheetLayout.PageColumnName(ImpositionHelper.RowSpacing), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor
+            Form_Glowna.DataGridView_Skladka_M(SheetLayout.PageColumnName(ImpositionHelper.RowSpacing), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionForeColor = System.Drawing.Color.Black
         Next
 
 
@@ -263,8 +263,8 @@ Module SheetPainter
 
 
         For ImpositionHelper.RowSpacing = 1 To SheetLayout.SignatureSize / 2
-            Form_Glowna.DataGridView_Skladka_M(CStr(ImpositionHelper.RowSpacing).ToString, Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionBackColor = Form_Glowna.DataGridView_Skladka_M(CStr(ImpositionHelper.RowSpacing).ToString, Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor
-            Form_Glowna.DataGridView_Skladka_M(CStr(ImpositionHelper.RowSpacing).ToString, Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionForeColor = System.Drawing.Color.Black
+            Form_Glowna.DataGridView_Skladka_M(SheetLayout.PageColumnName(ImpositionHelper.RowSpacing), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionBackColor = Form_Glowna.DataGridView_Skladka_M(SheetLayout.PageColumnName(ImpositionHelper.RowSpacing), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor
+            Form_Glowna.DataGridView_Skladka_M(SheetLayout.PageColumnName(ImpositionHelper.RowSpacing), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionForeColor = System.Drawing.Color.Black
         Next
 
         ' This must match the Gold set on column 0 above.
@@ -274,14 +274,14 @@ Module SheetPainter
     End Sub
 
     ''' <summary>
-    ''' Page columns "1" to "4" of the last row of DataGridView_Skladka_M. The argument order is the
+    ''' Page columns 1 to 4 of the last row of DataGridView_Skladka_M. The argument order is the
     ''' column order.
     ''' </summary>
     Public Sub SetRowCellColors(color1 As System.Drawing.Color, color2 As System.Drawing.Color, color3 As System.Drawing.Color, color4 As System.Drawing.Color)
-        Form_Glowna.DataGridView_Skladka_M("1", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor = color1
-        Form_Glowna.DataGridView_Skladka_M("2", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor = color2
-        Form_Glowna.DataGridView_Skladka_M("3", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor = color3
-        Form_Glowna.DataGridView_Skladka_M("4", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor = color4
+        Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(15130), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor = color1
+        Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(15146), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor = color2
+        Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(15162), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor = color3
+        Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(15178), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor = color4
     End Sub
 
     ''' <summary>
@@ -289,10 +289,10 @@ Module SheetPainter
     ''' same position land in the same cell.
     ''' </summary>
     Public Sub SetRowCellNumbers(value1 As Integer, value2 As Integer, value3 As Integer, value4 As Integer)
-        Form_Glowna.DataGridView_Skladka_M("1", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = value1
-        Form_Glowna.DataGridView_Skladka_M("2", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = value2
-        Form_Glowna.DataGridView_Skladka_M("3", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = value3
-        Form_Glowna.DataGridView_Skladka_M("4", Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = value4
+        Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(15130), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = value1
+        Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(15146), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = value2
+        Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(15162), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = value3
+        Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(15178), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = value4
     End Sub
 
     ''' <summary>
@@ -300,10 +300,10 @@ Module SheetPainter
     ''' both grids are grown together.
     ''' </summary>
     Public Sub SetTurnoverRowValues(value1 As Integer, value2 As Integer, value3 As Integer, value4 As Integer)
-        Form_Glowna.DataGridView_Obroty_M("1", Form_Glowna.DataGridView_Obroty_M.RowCount - 1).Value = value1
-        Form_Glowna.DataGridView_Obroty_M("2", Form_Glowna.DataGridView_Obroty_M.RowCount - 1).Value = value2
-        Form_Glowna.DataGridView_Obroty_M("3", Form_Glowna.DataGridView_Obroty_M.RowCount - 1).Value = value3
-        Form_Glowna.DataGridView_Obroty_M("4", Form_Glowna.DataGridView_Obroty_M.RowCount - 1).Value = value4
+        Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15130), Form_Glowna.DataGridView_Obroty_M.RowCount - 1).Value = value1
+        Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15146), Form_Glowna.DataGridView_Obroty_M.RowCount - 1).Value = value2
+        Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15162), Form_Glowna.DataGridView_Obroty_M.RowCount - 1).Value = value3
+        Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15178), Form_Glowna.DataGridView_Obroty_M.RowCount - 1).Value = value4
     End Sub
 
     ''' <summary>
@@ -502,8 +502,8 @@ Module SheetPainter
 
                 ' Same selection-colour copy as in the other row builders.
                 For column = 1 To SheetLayout.SignatureSize / 2
-                    Form_Glowna.DataGridView_Skladka_M(CStr(column).ToString, Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionBackColor = Form_Glowna.DataGridView_Skladka_M(CStr(column).ToString, Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor
-                    Form_Glowna.DataGridView_Skladka_M(CStr(column).ToString, Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionForeColor = System.Drawing.Color.Black
+                    Form_Glowna.DataGridView_Skladka_M(SheetLayout.PageColumnName(column), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionBackColor = Form_Glowna.DataGridView_Skladka_M(SheetLayout.PageColumnName(column), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor
+                    Form_Glowna.DataGridView_Skladka_M(SheetLayout.PageColumnName(column), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionForeColor = System.Drawing.Color.Black
                 Next
 
             Next
@@ -609,8 +609,8 @@ Module SheetPainter
 
 
                 For column = 1 To SheetLayout.SignatureSize / 2
-                    Form_Glowna.DataGridView_Skladka_M(CStr(column).ToString, Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionBackColor = Form_Glowna.DataGridView_Skladka_M(CStr(column).ToString, Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor
-                    Form_Glowna.DataGridView_Skladka_M(CStr(column).ToString, Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionForeColor = System.Drawing.Color.Black
+                    Form_Glowna.DataGridView_Skladka_M(SheetLayout.PageColumnName(column), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionBackColor = Form_Glowna.DataGridView_Skladka_M(SheetLayout.PageColumnName(column), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor
+                    Form_Glowna.DataGridView_Skladka_M(SheetLayout.PageColumnName(column), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionForeColor = System.Drawing.Color.Black
                 Next
 
             Next

@@ -60,39 +60,39 @@ Module GridRowFiller
                 Next
 
                 If ImpositionHelper.ModeName = "K_9569" Then
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("3").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("4").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15162)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15178)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
                     ' PageOffset is always 4 in this branch, so the cells get od+2 (1), od+1
                     ' (2), od+3 (3) and od+4 (4). For od = 5 that is 7, 6, 8, 9.
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = (SheetLayout.PageOffset / 2) + (od)
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.PageOffset / 2 - 1 + (od)
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("3").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.PageOffset / 2 + 1 + (od)
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("4").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.PageOffset / 2 + 2 + (od)
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = (SheetLayout.PageOffset / 2) + (od)
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.PageOffset / 2 - 1 + (od)
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15162)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.PageOffset / 2 + 1 + (od)
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15178)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.PageOffset / 2 + 2 + (od)
                 End If
 
                 If ImpositionHelper.ModeName = "SW_17202" Then
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("3").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("4").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15162)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15178)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
                     ' For SW_17202 the offsets differ from K_9569: cell 1 = od+3, 2 = od+2, 3 =
                     ' od+4, 4 = od+1. For od = 5 that is 8, 7, 9, 6. The Gold and
                     ' Goldenrod colours are also swapped between the two pairs.
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = (SheetLayout.PageOffset / 2) + 1 + (od)
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = (SheetLayout.PageOffset / 2) + (od)
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("3").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = (SheetLayout.PageOffset / 2) + 2 + (od)
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("4").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = (SheetLayout.PageOffset / 2) - 1 + (od)
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = (SheetLayout.PageOffset / 2) + 1 + (od)
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = (SheetLayout.PageOffset / 2) + (od)
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15162)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = (SheetLayout.PageOffset / 2) + 2 + (od)
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15178)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = (SheetLayout.PageOffset / 2) - 1 + (od)
                 End If
 
-                ' These cells are found by column name "1" … "n", so columns with those numeric
-                ' names must exist. Copying BackColor into SelectionBackColor keeps each cell's
+                ' These cells are found by page column name (PageColumnName) 1 … n, so columns with
+                ' those names must exist. Copying BackColor into SelectionBackColor keeps each cell's
                 ' colour visible when the row is selected.
                 For c = 1 To (SheetLayout.SignatureSize / 2)
 
-                    Form_Glowna.DataGridView_Skladka_M.Item(CStr(c), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.SelectionBackColor = Form_Glowna.DataGridView_Skladka_M.Item(CStr(c), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor
-                    Form_Glowna.DataGridView_Skladka_M.Item(CStr(c), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.SelectionForeColor = Color.Black
+                    Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(c), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.SelectionBackColor = Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(c), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor
+                    Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(c), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.SelectionForeColor = Color.Black
 
                 Next
 
@@ -142,26 +142,26 @@ Module GridRowFiller
         If ImpositionHelper.ModeName = "K_9569" Then
             If SheetLayout.Naswietlarkaa(0) = "2" Then
 
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 2
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 1
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 2
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 1
 
-                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
-                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
 
             End If
 
             ' "22" reverses the page order used for "2" and sets both Obroty values to 18.
             If SheetLayout.Naswietlarkaa(0) = "22" Then
 
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 1
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 2
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 1
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 2
 
-                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
-                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
+                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
+                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
 
             End If
         End If
@@ -170,25 +170,25 @@ Module GridRowFiller
 
             If SheetLayout.Naswietlarkaa(0) = "2" Then
 
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 2
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 1
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 2
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 1
 
-                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
-                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
 
             End If
 
             If SheetLayout.Naswietlarkaa(0) = "22" Then
 
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 1
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 2
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 1
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 2
 
-                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
-                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
+                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
+                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
 
             End If
 
@@ -196,36 +196,36 @@ Module GridRowFiller
             ' follows the same swap.
             If SheetLayout.Naswietlarkaa(0) = "91" Then
 
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 2
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 1
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 2
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 1
 
-                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
-                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
+                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
+                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
 
             End If
 
             If SheetLayout.Naswietlarkaa(0) = "81" Then
 
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 1
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 2
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 1
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Counter + 2
 
-                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
-                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
+                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
+                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
 
             End If
 
         End If
 
         For ImpositionHelper.RowSpacing = 1 To (SheetLayout.SignatureSize / 2)
-            Form_Glowna.DataGridView_Skladka_M.Item(CStr(ImpositionHelper.RowSpacing), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.SelectionBackColor = Form_Glowna.DataGridView_Skladka_M.Item(CStr(ImpositionHelper.RowSpacing), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor
-            Form_Glowna.DataGridView_Skladka_M.Item(CStr(ImpositionHelper.RowSpacing), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.SelectionForeColor = Color.Black
+            Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(ImpositionHelper.RowSpacing), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.SelectionBackColor = Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(ImpositionHelper.RowSpacing), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor
+            Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(ImpositionHelper.RowSpacing), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.SelectionForeColor = Color.Black
 
         Next
-        ' The loop above covers only columns "1" onward. Column 0 is Gold from earlier, so it gets
+        ' The loop above covers only page columns 1 onward. Column 0 is Gold from earlier, so it gets
         ' its own selection colour here to keep it visible when selected.
         Form_Glowna.DataGridView_Skladka_M.Item((0), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.SelectionBackColor = Color.Gold 'KOLOR ZAZNACZENIA
         Form_Glowna.DataGridView_Skladka_M.Item((0), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.SelectionForeColor = Color.Black 'KOLOR ZAZNACZENIA
@@ -281,23 +281,23 @@ Module GridRowFiller
             ' Page cells 1 and 2 are always coloured Gold, even when no mode or code below sets their
             ' values.
             Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(56644)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = "POZYTIV"
-            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
 
             If ImpositionHelper.ModeName = "K_9569" Then
 
                 If SheetLayout.Naswietlarkaa(0) = "2" Then
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.RowSpacing
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.ScaleFactor
-                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
-                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.RowSpacing
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.ScaleFactor
+                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
                 End If
 
                 If SheetLayout.Naswietlarkaa(0) = "22" Then
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.ScaleFactor
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.RowSpacing
-                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
-                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.ScaleFactor
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.RowSpacing
+                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
+                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
                 End If
 
             End If
@@ -305,17 +305,17 @@ Module GridRowFiller
             If ImpositionHelper.ModeName = "SW_17202" Then
 
                 If SheetLayout.Naswietlarkaa(0) = "2" Then
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.RowSpacing
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.ScaleFactor
-                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
-                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.RowSpacing
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.ScaleFactor
+                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
+                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
                 End If
 
                 If SheetLayout.Naswietlarkaa(0) = "22" Then
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.ScaleFactor
-                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.RowSpacing
-                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
-                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.ScaleFactor
+                    Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.RowSpacing
+                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
+                    Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
                 End If
 
             End If
@@ -323,8 +323,8 @@ Module GridRowFiller
 
             For b = 1 To (SheetLayout.SignatureSize / 2)
 
-                Form_Glowna.DataGridView_Skladka_M.Item(CStr(b), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.SelectionBackColor = Form_Glowna.DataGridView_Skladka_M.Item(CStr(b), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor
-                Form_Glowna.DataGridView_Skladka_M.Item(CStr(b), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.SelectionForeColor = Color.Black
+                Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(b), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.SelectionBackColor = Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(b), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor
+                Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(b), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.SelectionForeColor = Color.Black
 
             Next
 
@@ -442,21 +442,21 @@ Module GridRowFiller
                     ' the d = 2 row gets cell 1 = 2 and cell 2 = 15.
                     If SheetLayout.Naswietlarkaa(0) = "2" Then
                         If d = 1 Then
-                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
-                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(4, r)
-                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(1, r)
-                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
-                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
+                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(4, r)
+                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(1, r)
+                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
 
                         End If
                         If d = 2 Then
-                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
-                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(2, r)
-                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(3, r)
-                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
-                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
+                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(2, r)
+                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(3, r)
+                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
 
                         End If
 
@@ -466,23 +466,23 @@ Module GridRowFiller
                     ' and r = 1, d = 1 gets 1 and 16, and d = 2 gets 15 and 2.
                     If SheetLayout.Naswietlarkaa(0) = "22" Then
 
-                        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
+                        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
 
                         If d = 1 Then
-                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(1, r)
-                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(4, r)
-                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
-                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
+                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(1, r)
+                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(4, r)
+                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
+                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
 
                         End If
                         If d = 2 Then
-                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
-                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(3, r)
-                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(2, r)
-                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
-                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
+                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
+                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(3, r)
+                            Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.Layout5x2(2, r)
+                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
+                            Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
 
                         End If
 
@@ -493,8 +493,8 @@ Module GridRowFiller
 
                 For b = 1 To (SheetLayout.SignatureSize / 2)
 
-                    Form_Glowna.DataGridView_Skladka_M.Item(CStr(b), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.SelectionBackColor = Form_Glowna.DataGridView_Skladka_M.Item(CStr(b), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor
-                    Form_Glowna.DataGridView_Skladka_M.Item(CStr(b), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.SelectionForeColor = Color.Black
+                    Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(b), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.SelectionBackColor = Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(b), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor
+                    Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(b), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.SelectionForeColor = Color.Black
 
                 Next
 
@@ -559,36 +559,36 @@ Module GridRowFiller
                 End If
 
                 Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(56644)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = "POZYTIV"
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
+                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
 
                 ' For K_9569, page numbers are written whatever Naswietlarkaa(0) holds. The Obroty
                 ' cells are set only for "2" and "101".
                 If ImpositionHelper.ModeName = "K_9569" Then
 
                     If d = 1 Then
-                        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c
-                        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c
+                        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c
+                        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c
                         Select Case SheetLayout.Naswietlarkaa(0)
                             Case "2"
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
                             Case "101"
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
                         End Select
                     End If
 
                     If d = 2 Then
-                        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c + 1
-                        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c + 1
+                        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c + 1
+                        Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c + 1
                         Select Case SheetLayout.Naswietlarkaa(0)
                             Case "2"
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 18
                             Case "101"
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 0
                         End Select
                     End If
 
@@ -602,29 +602,29 @@ Module GridRowFiller
                     Select Case SheetLayout.Naswietlarkaa(0)
                         Case "2"
                             If d = 1 Then
-                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c
-                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
+                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c
+                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
                             End If
                             If d = 2 Then
-                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c + 1
-                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c + 1
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
+                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c + 1
+                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c + 1
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
                             End If
                         Case "101"
                             If d = 1 Then
-                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c
-                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
+                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c
+                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 27
                             End If
                             If d = 2 Then
-                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("1").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c + 1
-                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns("2").Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c + 1
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("1").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
-                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns("2").Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
+                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c + 1
+                                Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c + 1
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
+                                Form_Glowna.DataGridView_Obroty_M.Item((Form_Glowna.DataGridView_Obroty_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Obroty_M.RowCount - 1)).Value = 91
                             End If
                     End Select
 
@@ -633,8 +633,8 @@ Module GridRowFiller
 
                 For b = 1 To (SheetLayout.SignatureSize / 2)
 
-                    Form_Glowna.DataGridView_Skladka_M.Item(CStr(b), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.SelectionBackColor = Form_Glowna.DataGridView_Skladka_M.Item(CStr(b), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor
-                    Form_Glowna.DataGridView_Skladka_M.Item(CStr(b), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.SelectionForeColor = Color.Black
+                    Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(b), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.SelectionBackColor = Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(b), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor
+                    Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(b), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.SelectionForeColor = Color.Black
 
                 Next
 

@@ -106,13 +106,13 @@ Module SignatureGridBuilder
                 SetTurnoverRowValues(91, 27, 91, 27, 91, 27, 91, 27)
             End If
         End If
-        ' Columns are addressed by the names "1", "2", … up to SignatureSize / 2, so SignatureSize
-        ' 16 covers "1" to "8". The selection colour is copied from the back colour so that
+        ' Columns are addressed by the page column names 1, 2, … up to SignatureSize / 2, so SignatureSize
+        ' 16 covers 1 to 8. The selection colour is copied from the back colour so that
         ' selecting a row does not hide the page colours. A column with a missing name makes the
         ' indexer throw.
         For j = 1 To SheetLayout.SignatureSize / 2 Step 1
-            Form_Glowna.DataGridView_Skladka_M.Item(j.ToString, Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionBackColor = Form_Glowna.DataGridView_Skladka_M.Item(j.ToString, Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor
-            Form_Glowna.DataGridView_Skladka_M.Item(j.ToString, Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionForeColor = Color.Black
+            Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(j), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionBackColor = Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(j), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor
+            Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(j), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionForeColor = Color.Black
         Next
         ' Cell 0 keeps its row-kind colour when selected.
         Form_Glowna.DataGridView_Skladka_M.Item(0, Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionBackColor = Color.Gold
@@ -233,8 +233,8 @@ Module SignatureGridBuilder
             End If
         End If
         For j = 1 To SheetLayout.SignatureSize / 2 Step 1
-            Form_Glowna.DataGridView_Skladka_M.Item(j.ToString, Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionBackColor = Form_Glowna.DataGridView_Skladka_M.Item(j.ToString, Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor
-            Form_Glowna.DataGridView_Skladka_M.Item(j.ToString, Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionForeColor = Color.Black
+            Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(j), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionBackColor = Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(j), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor
+            Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(j), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionForeColor = Color.Black
         Next
 
         Form_Glowna.DataGridView_Skladka_M.Item(0, Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionBackColor = Color.SkyBlue
@@ -381,8 +381,8 @@ Module SignatureGridBuilder
         MirrorStitchedSignatureGrid(SheetLayout.Szycie(0))
 
         For j = 1 To SheetLayout.SignatureSize / 2 Step 1
-            Form_Glowna.DataGridView_Skladka_M.Item(j.ToString, Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionBackColor = Form_Glowna.DataGridView_Skladka_M.Item(j.ToString, Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor
-            Form_Glowna.DataGridView_Skladka_M.Item(j.ToString, Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionForeColor = Color.Black
+            Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(j), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionBackColor = Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(j), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor
+            Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(j), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionForeColor = Color.Black
         Next
         Form_Glowna.DataGridView_Skladka_M.Item(0, Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionBackColor = Color.YellowGreen
         Form_Glowna.DataGridView_Skladka_M.Item(0, Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionForeColor = Color.Black
@@ -738,8 +738,8 @@ Module SignatureGridBuilder
                 ' Runs after the colours are set, so the selection colours copy the final page
                 ' colours.
                 For j = 1 To (SheetLayout.SignatureSize / 2) Step 1
-                    Form_Glowna.DataGridView_Skladka_M.Item(j.ToString, Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionBackColor = Form_Glowna.DataGridView_Skladka_M.Item(j.ToString, Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor
-                    Form_Glowna.DataGridView_Skladka_M.Item(j.ToString, Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionForeColor = Color.Black
+                    Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(j), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionBackColor = Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(j), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor
+                    Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(j), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionForeColor = Color.Black
 
                 Next
             Next
@@ -838,8 +838,8 @@ Module SignatureGridBuilder
                 End If
 
                 For j = 1 To (SheetLayout.SignatureSize / 2) Step 1
-                    Form_Glowna.DataGridView_Skladka_M.Item(j.ToString, Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionBackColor = Form_Glowna.DataGridView_Skladka_M.Item(j.ToString, Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor
-                    Form_Glowna.DataGridView_Skladka_M.Item(j.ToString, Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionForeColor = Color.Black
+                    Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(j), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionBackColor = Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(j), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor
+                    Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(j), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionForeColor = Color.Black
                 Next
             Next
 
@@ -909,15 +909,15 @@ Module SignatureGridBuilder
         Dim cells As Integer = SheetLayout.SignatureSize / 2
         For j = 1 To cells
             Dim page As Integer = pages((j - 1) Mod pageCount + 1)
-            Form_Glowna.DataGridView_Skladka_M.Item(j.ToString, row).Value = page
-            Form_Glowna.DataGridView_Skladka_M.Item(j.ToString, row).Style.BackColor = rowColor
-            Form_Glowna.DataGridView_Skladka_M.Item(j.ToString, row).Style.SelectionBackColor = rowColor
-            Form_Glowna.DataGridView_Skladka_M.Item(j.ToString, row).Style.SelectionForeColor = Color.Black
+            Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(j), row).Value = page
+            Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(j), row).Style.BackColor = rowColor
+            Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(j), row).Style.SelectionBackColor = rowColor
+            Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(j), row).Style.SelectionForeColor = Color.Black
             ' OFF SET turns the first half 18 and the second 0; CYFRA alternates 91 and 27.
             Dim turn As Integer = 0
             If ImpositionHelper.ModeName = "OFF SET" And j <= cells / 2 Then turn = 18
             If ImpositionHelper.ModeName = "CYFRA" Then turn = IIf(j Mod 2 = 1, 91, 27)
-            Form_Glowna.DataGridView_Obroty_M.Item(j.ToString, row).Value = turn
+            Form_Glowna.DataGridView_Obroty_M.Item(SheetLayout.PageColumnName(j), row).Value = turn
             SheetLayout.SchemeGrid4x9(1, j) = page
             SheetLayout.ColorGrid4x9(1, j) = rowColor
             SheetLayout.ValueGrid4x9(1, j) = turn
