@@ -1,8 +1,4 @@
 ' The job file (Save as, then Open) and the default layout (its save, then New imposition), from the main window.
-Imports System.Reflection
-Imports System.Threading
-Imports Microsoft.VisualBasic.ApplicationServices
-
 Public Class JobFileTests
     <Fact>
     Public Sub JobFile_SavedAsThenOpenedGivesBackThePagesUpsAndMarks()
@@ -61,10 +57,10 @@ Public Class JobFileTests
     ''' under the test runner describes the runner (2.9, a version the job file's check refuses).</summary>
     Private Sub AsProgram(test As Action(Of Form))
         Run(Sub()
-                Dim app = GetType(Impozycjoner.Form_Glowna).Assembly.GetType("My.MyProject").GetProperty("Application", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
-                Dim info = GetType(ApplicationBase).GetField("m_AssemblyInfo", BindingFlags.NonPublic Or BindingFlags.Instance)
+                Dim app = GetType(Impozycjoner.Form_Glowna).Assembly.GetType("My.MyProject").GetProperty("Application", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+                Dim info = GetType(ApplicationServices.ApplicationBase).GetField("m_AssemblyInfo", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                 Dim runner = info.GetValue(app)
-                info.SetValue(app, New AssemblyInfo(GetType(Impozycjoner.Form_Glowna).Assembly))
+                info.SetValue(app, New ApplicationServices.AssemblyInfo(GetType(Impozycjoner.Form_Glowna).Assembly))
                 Try
                     test(MainWindow())
                 Finally
@@ -81,7 +77,7 @@ Public Class JobFileTests
     End Sub
 
     Private Sub RightClick(g As Form, name As String)
-        GetType(Control).GetMethod("OnMouseUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(C(g, name), {New MouseEventArgs(MouseButtons.Right, 1, 1, 1, 0)})
+        GetType(Control).GetMethod("OnMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(C(g, name), {New MouseEventArgs(MouseButtons.Right, 1, 1, 1, 0)})
     End Sub
 
     ''' <summary>A failed open ends by restarting the program (Application.Restart), which here would start the test
@@ -90,7 +86,7 @@ Public Class JobFileTests
         Expect(Function(f)
                    If Not f.Controls.Find("LabelX_komunikat", True).Any(Function(l) l.Text.Contains("txtProblem_z_wczytaniem1")) Then Return False
                    Seen.Add("open failed")
-                   Thread.Sleep(Timeout.Infinite)
+                   Threading.Thread.Sleep(Threading.Timeout.Infinite)
                    Return True
                End Function)
     End Sub
