@@ -39,7 +39,7 @@ Partial Public Class Form_Glowna
             If OpenFileDialog1.ShowDialog() = Global.System.Windows.Forms.DialogResult.OK Then
 
                 ' The mode string set here later decides how the default save name is built.
-                SettingsFileWriter.DetailLevel = "Tryb_plik_jeden"
+                SettingsFileWriter.DetailLevel = Resources2.StringTable.LookupText(118286)
 
                 ImpositionHelper.OutputFolderText = ImpositionHelper.ProcessInputFile(OpenFileDialog1.FileName, 0, True)
 
@@ -72,7 +72,7 @@ Partial Public Class Form_Glowna
 
         If sender.name = "Button_WykonajImpozycje_TrybPlikKolejno" Then
 
-            SettingsFileWriter.DetailLevel = "Tryb_pliki"
+            SettingsFileWriter.DetailLevel = Resources2.StringTable.LookupText(118316)
 
             'Ustawia kierunek wypełniania 
             Call SettingsFileWriter.ShowFormDialog(Form_KierunekWypelniania, Me)
@@ -388,7 +388,7 @@ Partial Public Class Form_Glowna
         ' The default save name is set only in the "Pliki_kol" open mode.
         If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
             'Ustawia domyślna nazwę pliku do zapisu
-            If SettingsFileWriter.DetailLevel = "Tryb_pliki" Then
+            If SettingsFileWriter.DetailLevel = Resources2.StringTable.LookupText(118316) Then
                 'Ustawia domyślną nazwę i sciezke dla zapisu plików
 
                 SaveFileDialog1.FileName = ImpositionHelper.PdfVersionText
@@ -396,7 +396,7 @@ Partial Public Class Form_Glowna
                 SaveFileDialog1.OverwritePrompt = False
 
             End If
-            If SettingsFileWriter.DetailLevel = "Tryb_plik_jeden" Then
+            If SettingsFileWriter.DetailLevel = Resources2.StringTable.LookupText(118286) Then
                 ' In single-file mode the save dialog starts from the output path returned by
                 ' ProcessInputFile.
                 SaveFileDialog1.FileName = Path.GetFileName(ImpositionHelper.OutputFolderText)

@@ -34,9 +34,9 @@ Partial Public Class Form_Glowna
                 Exit Sub
             End If
 
-            ' DetailLevel "CSV" marks the run as data-file driven. It selects the default save
+            ' The single-file run mode marks the run as data-file driven. It selects the default save
             ' path below and is set back to "PLIK" after generation.
-            SettingsFileWriter.DetailLevel = "CSV"
+            SettingsFileWriter.DetailLevel = Resources2.StringTable.LookupText(118286)
 
             ImpositionHelper.OutputFolderText = ImpositionHelper.ProcessInputFile(OpenFileDialog1.FileName, 0, True)
             ' An empty result means no output path was produced, so nothing is imposed.
@@ -71,7 +71,7 @@ Partial Public Class Form_Glowna
 
         If sender.Tag = "STOS" Then
             ' For grid runs, SheetIndex counts grid rows.
-            SettingsFileWriter.DetailLevel = "STOS"
+            SettingsFileWriter.DetailLevel = Resources2.StringTable.LookupText(118316)
             Call SettingsFileWriter.ShowFormDialog(Form_KierunekWypelniania, Me)
             If Form_KierunekWypelniania.DialogResult <> DialogResult.OK Then
                 Exit Sub
@@ -649,13 +649,13 @@ Partial Public Class Form_Glowna
         ' earlier values. Grid runs propose the first matching file's name and folder, and
         ' data-file runs propose the path returned by ProcessInputFile.
         If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
-            If SettingsFileWriter.DetailLevel = "STOS" Then
+            If SettingsFileWriter.DetailLevel = Resources2.StringTable.LookupText(118316) Then
                 SaveFileDialog1.FileName = ImpositionHelper.PdfVersionText
                 SaveFileDialog1.InitialDirectory = ImpositionHelper.PdfProducerText
                 ' The dialog will not ask before an existing file is chosen.
                 SaveFileDialog1.OverwritePrompt = False
             End If
-            If SettingsFileWriter.DetailLevel = "CSV" Then
+            If SettingsFileWriter.DetailLevel = Resources2.StringTable.LookupText(118286) Then
                 SaveFileDialog1.FileName = System.IO.Path.GetFileName(ImpositionHelper.OutputFolderText)
                 SaveFileDialog1.InitialDirectory = System.IO.Path.GetDirectoryName(ImpositionHelper.OutputFolderText)
                 SaveFileDialog1.OverwritePrompt = False

@@ -106,7 +106,7 @@ Partial Public Class Form_PasekWykonaj
 
             ' The checks run in order and the last match wins. GridRows = 0 replaces the row
             ' count, and EPS mode replaces everything with MaxValue.
-            If SettingsExport.SettingsFileWriter.DetailLevel = "EPS" Then
+            If SettingsExport.SettingsFileWriter.DetailLevel = Resources2.StringTable.LookupText(118536) Then
                 ProgressBarX2.Text = Messages.txtPlik & "_" & _copyCountFirst & "_ " & SettingsExport.SettingsFileWriter.MaxValue & " - " & Messages.txtESC
             End If
 
@@ -183,7 +183,7 @@ Partial Public Class Form_PasekWykonaj
             Dim Komplet_do_nazwy As Integer
 
             ' EPS mode numbers the file from MinValue instead of the set number passed in.
-            If SettingsExport.SettingsFileWriter.DetailLevel = "EPS" Then
+            If SettingsExport.SettingsFileWriter.DetailLevel = Resources2.StringTable.LookupText(118536) Then
 
                 Komplet_do_nazwy = SettingsExport.SettingsFileWriter.MinValue
             Else
@@ -191,10 +191,10 @@ Partial Public Class Form_PasekWykonaj
             End If
 
             Dim nazwa_usun_all As String = ""
-            ' The output goes to EPS_ANALIZA under BasePath only when the delete option is both
+            ' The output goes to the start's temporary folder under BasePath only when the delete option is both
             ' checked and enabled. In every other case it goes to the source file's folder.
             If Form_Glowna.ChB_UsunAll.Value = True And Form_Glowna.ChB_UsunAll.Enabled = True Then
-                nazwa_usun_all = SettingsExport.SettingsFileWriter.BasePath & "\EPS_ANALIZA"
+                nazwa_usun_all = SettingsExport.SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(55724)
             End If
 
 
@@ -695,7 +695,7 @@ Partial Public Class Form_PasekWykonaj
         Try
             ' EPS files left from the analysis are removed after all sides are done. Only a
             ' missing folder is caught; other I/O errors reach the caller.
-            For Each fileP As String In System.IO.Directory.GetFiles(SettingsExport.SettingsFileWriter.BasePath & "\EPS_ANALIZA", "*.eps")
+            For Each fileP As String In System.IO.Directory.GetFiles(SettingsExport.SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(55724), "*.eps")
                 File.Delete(fileP)
             Next
         Catch ex As System.IO.DirectoryNotFoundException

@@ -337,7 +337,7 @@ Partial Public Class Form_PasekWykonaj
         Try
             ' Removes the preview files left in the temp folder. Only a missing folder is caught
             ' here.
-            For Each foundFile As String In System.IO.Directory.GetFiles(SettingsFileWriter.BasePath & "\temp", "GotoweDoDruku_Podgladic_*.pdf")
+            For Each foundFile As String In System.IO.Directory.GetFiles(SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(55724), "GotoweDoDruku_Podgladic_*.pdf")
                 System.IO.File.Delete(foundFile)
             Next
         Catch ex As IO.DirectoryNotFoundException
