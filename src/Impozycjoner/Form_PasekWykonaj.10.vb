@@ -625,13 +625,13 @@ Partial Public Class Form_PasekWykonaj
 
 
                                         Dim Arkusz_1 As Merger.ImportedPageArea = Nothing
-                                        ' IDS.PDF is read from the output folder and stretched to
+                                        ' The summary file is read from where GenerujSkladke_Podsumowanie wrote it and stretched to
                                         ' the full sheet size on top of the page that was already
                                         ' saved. The same document is then drawn again to
                                         ' CurrentTemplateName. If IDS.PDF cannot be read, the
                                         ' Catch below shows the save error and leaves the method,
                                         ' although the sheet file already exists.
-                                        Arkusz_1 = New Merger.ImportedPageArea(IO.Path.GetDirectoryName(Imposition.ImpositionHelper.ProgressMessage) & "\IDS.PDF", 1, 0.0F, 0.0F, 1.0F)
+                                        Arkusz_1 = New Merger.ImportedPageArea(IO.Path.GetDirectoryName(Imposition.ImpositionHelper.CurrentTemplateName) & Resources2.StringTable.LookupText(118504), 1, 0.0F, 0.0F, 1.0F)
                                         Arkusz_1.Width = width
                                         Arkusz_1.Height = height
                                         Imposition.ImpositionHelper.CurrentPage.Elements.Add(Arkusz_1)
@@ -639,10 +639,10 @@ Partial Public Class Form_PasekWykonaj
                                         PDF_Imp.Draw(Imposition.ImpositionHelper.CurrentTemplateName)
 
                                         ' Usuwam plik
-                                        If File.Exists(IO.Path.GetDirectoryName(Imposition.ImpositionHelper.ProgressMessage) & "\IDS.PDF") Then
+                                        If File.Exists(IO.Path.GetDirectoryName(Imposition.ImpositionHelper.CurrentTemplateName) & Resources2.StringTable.LookupText(118504)) Then
                                             ' IDS.PDF is removed once it has been merged, so the
                                             ' next set does not pick it up.
-                                            File.Delete(IO.Path.GetDirectoryName(Imposition.ImpositionHelper.ProgressMessage) & "\IDS.PDF")
+                                            File.Delete(IO.Path.GetDirectoryName(Imposition.ImpositionHelper.CurrentTemplateName) & Resources2.StringTable.LookupText(118504))
                                         End If
 
                                         Imposition.ImpositionHelper.natemat(Imposition.ImpositionHelper.CutColumnCount + 1) = Imposition.ImpositionHelper.CurrentTemplateName
