@@ -8,97 +8,96 @@ Imports PdfSharp.Pdf.IO
 Public Class FlatRunTests
     <Fact>
     Public Sub J17_SequentialRunFromTheListAndFromOneFileOddPages()
-        Run(Sub()
-                Dim d = "", src = ""
-                Dim g = Setup("kolejno", 5, d, src)
-                Expect(Direction("RB_All"))
-                Assert.Equal({"1,2", "3,4", "5"}, Placed(Sheets(d, Sub() Item(g, "Button_WykonajImpozycje_TrybPlikKolejno").RaiseClick())))
-                ' One file picked for the run, its odd pages only.
-                Expect(AnswerFile(src))
-                Expect(Direction("RB_Nieparzyste"))
-                Assert.Equal({"1,3", "5"}, Placed(Sheets(d, Sub() Item(g, "Button_WykonajImpozycje_TrybTabelaKolejno").RaiseClick())))
-            End Sub)
+        Flat("kolejno", 5, Sub(g, d, src)
+                               Expect(Direction("RB_All"))
+                               Assert.Equal({"1,2", "3,4", "5"}, Placed(Sheets(d, Sub() Item(g, "Button_WykonajImpozycje_TrybPlikKolejno").RaiseClick())))
+                               ' One file picked for the run, its odd pages only.
+                               Expect(AnswerFile(src))
+                               Expect(Direction("RB_Nieparzyste"))
+                               Assert.Equal({"1,3", "5"}, Placed(Sheets(d, Sub() Item(g, "Button_WykonajImpozycje_TrybTabelaKolejno").RaiseClick())))
+                           End Sub)
     End Sub
 
     <Fact>
     Public Sub J18_CutAndStackFromTheListAndFromADataFile()
-        Run(Sub()
-                Dim d = "", src = ""
-                Dim g = Setup("stos", 5, d, src)
-                Expect(Direction("RB_All"))
-                Assert.Equal({"1,3", "2,4", "5"}, Placed(Sheets(d, Sub() Item(g, "Button_WykonajImpozycje_TrybPlikStos").RaiseClick())))
-                ' The fifth row repeats on the last sheet, which the run warns of.
-                Assert.Contains(Seen, Function(s) s.Contains("txtKolejno_zamiast_Stos"))
-                Expect(AnswerFile(MakePdf(d, "b.pdf", 148, 210, 148, 210, 148, 210, 148, 210)))
-                Expect(Direction("RB_All"))
-                Assert.Equal({"1,3", "2,4"}, Placed(Sheets(d, Sub() Item(g, "Button_WykonajImpozycje_TrybTabelaStos").RaiseClick())))
-            End Sub)
+        Flat("stos", 5, Sub(g, d, src)
+                            Expect(Direction("RB_All"))
+                            Assert.Equal({"1,3", "2,4", "5"}, Placed(Sheets(d, Sub() Item(g, "Button_WykonajImpozycje_TrybPlikStos").RaiseClick())))
+                            ' The fifth row repeats on the last sheet, which the run warns of.
+                            Assert.Contains(Seen, Function(s) s.Contains("txtKolejno_zamiast_Stos"))
+                            Expect(AnswerFile(MakePdf(d, "b.pdf", 148, 210, 148, 210, 148, 210, 148, 210)))
+                            Expect(Direction("RB_All"))
+                            Assert.Equal({"1,3", "2,4"}, Placed(Sheets(d, Sub() Item(g, "Button_WykonajImpozycje_TrybTabelaStos").RaiseClick())))
+                        End Sub)
     End Sub
 
     <Fact>
     Public Sub J19_TemplateRunRepeatsTheFirstSheetForEachBlockOfPages()
-        Run(Sub()
-                Dim d = "", src = ""
-                Dim g = Setup("szablon", 7, d, src)
-                ' The template: pages 1 and 2 on a single sheet, the other five left to the run.
-                Expect(Function(f) f.Name = "Form_Powielanie" AndAlso Press(f, "OK_Button"))
-                Item(g, "Item_AutoWypelnianiePelne").RaiseClick()
-                Dim grid = CType(C(g, "DGW_Arkusze"), DataGridView)
-                While grid.ColumnCount > 1 : Press(g, "ButtonX_UsunArkusz") : End While
-                Item(g, "Item_Wyczysc_wszystkie_uzytki_all").RaiseClick()
-                Dim fill = DefaultForm("Form_Powielanie")
-                C(fill, "sb_ZakresBiezacyArkusz").Value = True
-                Expect(Function(f) f Is fill AndAlso Press(f, "OK_Button"))
-                Item(g, "Item_AutoWypelnianiePelne").RaiseClick()
-                C(fill, "sb_ZakresBiezacyArkusz").Value = False
-                ' Seven pages in blocks of two: the leftover page is announced and gets a sheet set of its own.
-                Expect(Function(f) f.Controls.Find("LabelX_komunikat", True).Any(Function(l) l.Text.Contains("txtAkcydensySzablon3")) AndAlso Press(f, "ButtonX1"))
-                Assert.Equal({"1,2", "3,4", "5,6", "7"}, Placed(Sheets(d, Sub() Item(g, "btnWykonajSzablon").RaiseClick())))
-            End Sub)
+        Flat("szablon", 7, Sub(g, d, src)
+                               ' The template: pages 1 and 2 on a single sheet, the other five left to the run.
+                               Expect(Function(f) f.Name = "Form_Powielanie" AndAlso Press(f, "OK_Button"))
+                               Item(g, "Item_AutoWypelnianiePelne").RaiseClick()
+                               Dim grid = CType(C(g, "DGW_Arkusze"), DataGridView)
+                               While grid.ColumnCount > 1 : Press(g, "ButtonX_UsunArkusz") : End While
+                               Item(g, "Item_Wyczysc_wszystkie_uzytki_all").RaiseClick()
+                               Dim fill = DefaultForm("Form_Powielanie")
+                               C(fill, "sb_ZakresBiezacyArkusz").Value = True
+                               Expect(Function(f) f Is fill AndAlso Press(f, "OK_Button"))
+                               Item(g, "Item_AutoWypelnianiePelne").RaiseClick()
+                               C(fill, "sb_ZakresBiezacyArkusz").Value = False
+                               ' Seven pages in blocks of two: the leftover page is announced and gets a sheet set of its own.
+                               Expect(Function(f) f.Controls.Find("LabelX_komunikat", True).Any(Function(l) l.Text.Contains("txtAkcydensySzablon3")) AndAlso Press(f, "ButtonX1"))
+                               Assert.Equal({"1,2", "3,4", "5,6", "7"}, Placed(Sheets(d, Sub() Item(g, "btnWykonajSzablon").RaiseClick())))
+                           End Sub)
     End Sub
 
     <Fact>
     Public Sub J16_J20_MergedRunWithSummaryAndPartialRunOfTheSheetShown()
-        Run(Sub()
-                Dim d = "", src = ""
-                Dim g = Setup("polacz", 6, d, src)
-                Expect(Function(f) f.Name = "Form_Powielanie" AndAlso Press(f, "OK_Button"))
-                Item(g, "Item_AutoWypelnianiePelne").RaiseClick()
-                ' Merge on, the single sheets kept in the temporary folder and removed, a summary sheet for the printer.
-                For Each s In {"ChB_PolaczAll", "ChB_UsunAll", "sb_DodajSummary"}
-                    C(g, s).Value = True
-                Next
-                Try
-                    Dim out = Sheets(d, Sub() CType(C(g, "ButtonX3_WykonajImpozycje"), Button).PerformClick())
-                    ' Every sheet saved and merged (the other file is the merged summary).
-                    Assert.True(out.Count = 2 AndAlso Not Seen.Any(Function(s) s.Contains("txtNie_mozna")), Dialogs())
-                    Assert.Equal({"1,2", "3,4", "5,6"}, Placed(out.Where(Function(f) f.Contains("txtFraza_impozycja"))))
-                Finally
-                    For Each s In {"ChB_PolaczAll", "ChB_UsunAll", "sb_DodajSummary"}
-                        C(g, s).Value = False
-                    Next
-                End Try
-                ' The partial run writes the sheet shown (the last one) and tidies its temporary files without a word.
-                Seen.Clear()
-                Dim part = Job(d, Sub() Item(g, "ImpozycjaCzastkowa0").RaiseClick())
-                Assert.True(Seen.Count = 0, Dialogs())
-                Assert.Equal({"DoDruku1.pdf"}, part.Select(Function(f) Path.GetFileName(f)))
-                Assert.Equal({"5,6"}, Placed(part))
-            End Sub)
+        Flat("polacz", 6, Sub(g, d, src)
+                              Expect(Function(f) f.Name = "Form_Powielanie" AndAlso Press(f, "OK_Button"))
+                              Item(g, "Item_AutoWypelnianiePelne").RaiseClick()
+                              ' Merge on, the single sheets kept in the temporary folder and removed, a summary sheet for the printer.
+                              For Each s In Switches
+                                  C(g, s).Value = True
+                              Next
+                              Dim out = Sheets(d, Sub() CType(C(g, "ButtonX3_WykonajImpozycje"), Button).PerformClick())
+                              ' Every sheet saved and merged (the other file is the merged summary).
+                              Assert.True(out.Count = 2 AndAlso Not Seen.Any(Function(s) s.Contains("txtNie_mozna")), Dialogs())
+                              Assert.Equal({"1,2", "3,4", "5,6"}, Placed(out.Where(Function(f) f.Contains("txtFraza_impozycja"))))
+                              ' The partial run writes the sheet shown (the last one) and tidies its temporary files without a word.
+                              Seen.Clear()
+                              Dim part = Job(d, Sub() Item(g, "ImpozycjaCzastkowa0").RaiseClick())
+                              Assert.True(Seen.Count = 0, Dialogs())
+                              Assert.Equal({"DoDruku1.pdf"}, part.Select(Function(f) Path.GetFileName(f)))
+                              Assert.Equal({"5,6"}, Placed(part))
+                          End Sub)
     End Sub
 
-    ''' <summary>The main window with a fresh PDF of n A5 pages loaded and two cells on a 297 x 210 mm digital sheet.</summary>
-    Private Shared Function Setup(name As String, pages As Integer, ByRef d As String, ByRef src As String) As Form
-        Dim g = MainWindow()
-        d = Folder(name)
-        src = MakePdf(d, "a.pdf", Enumerable.Repeat(New Double() {148, 210}, pages).SelectMany(Function(x) x).ToArray())
-        Assert.Equal(pages, LoadPdf(g, src).RowCount)
-        C(g, "NUD_UzytkiKolumny").Value = 2
-        C(g, "SB_PZ_CyfraPapier").Value = True
-        C(g, "NUD_RPapieru_Szer_Cyfra").Value = 297
-        C(g, "NUD_RPapieru_Wys_Cyfra").Value = 210
-        Return g
-    End Function
+    Private Shared ReadOnly Switches As String() = {"ChB_PolaczAll", "ChB_UsunAll", "sb_DodajSummary"}
+
+    ''' <summary>Runs a test on the main window with a fresh PDF of n A5 pages loaded and two cells on a 297 x 210 mm
+    ''' digital sheet, and leaves the window as the next test expects: merge and summary off, no page on a sheet, and
+    ''' multi-file picking on (a run's last steps, which restore it, are cut short where Mono fails to open the result).</summary>
+    Private Shared Sub Flat(name As String, pages As Integer, test As Action(Of Form, String, String))
+        Run(Sub()
+                Dim g = MainWindow(), d = Folder(name)
+                Dim src = MakePdf(d, "a.pdf", Enumerable.Repeat(New Double() {148, 210}, pages).SelectMany(Function(x) x).ToArray())
+                Assert.Equal(pages, LoadPdf(g, src).RowCount)
+                C(g, "NUD_UzytkiKolumny").Value = 2
+                C(g, "SB_PZ_CyfraPapier").Value = True
+                C(g, "NUD_RPapieru_Szer_Cyfra").Value = 297
+                C(g, "NUD_RPapieru_Wys_Cyfra").Value = 210
+                Try
+                    test(g, d, src)
+                Finally
+                    For Each s In Switches
+                        C(g, s).Value = False
+                    Next
+                    Item(g, "Item_Wyczysc_wszystkie_uzytki_all").RaiseClick()
+                    CType(g.GetType().GetProperty("OpenFileDialog1", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(g), OpenFileDialog).Multiselect = True
+                End Try
+            End Sub)
+    End Sub
 
     ''' <summary>An answer for the fill-direction dialog: the pages to take (RB_All, RB_Parzyste, RB_Nieparzyste), then OK.</summary>
     Private Shared Function Direction(pages As String) As Func(Of Form, Boolean)
@@ -110,16 +109,22 @@ Public Class FlatRunTests
     End Function
 
     ''' <summary>Runs a job with the given click, its save dialog answered, and returns the files it wrote. The run ends by
-    ''' opening its result, which Mono can't do; the progress window is closed and let go, as it would close itself.</summary>
+    ''' opening its result, which Mono can't do; the progress window is let go before and after, as it would close itself.</summary>
     Private Shared Function Sheets(d As String, click As Action) As List(Of String)
+        LetGo()
         Expect(AnswerFile(Path.Combine(d, "wynik.pdf")))
         Dim out = Job(d, click)
-        DefaultForm("Form_PasekWykonaj").Close()
-        Dim forms = GetType(Impozycjoner.Form_Glowna).Assembly.GetType("My.MyProject").GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing)
-        forms.GetType().GetField("m_Form_PasekWykonaj").SetValue(forms, Nothing)
+        LetGo()
         Raised.RemoveAll(Function(x) TypeOf x Is ComponentModel.Win32Exception)
         Return out.Where(Function(f) Not f.Contains(Path.DirectorySeparatorChar & "in" & Path.DirectorySeparatorChar)).ToList()
     End Function
+
+    ''' <summary>Closes the progress window a run (this one or an earlier test's) left open and drops the default instance.</summary>
+    Private Shared Sub LetGo()
+        DefaultForm("Form_PasekWykonaj").Close()
+        Dim forms = GetType(Impozycjoner.Form_Glowna).Assembly.GetType("My.MyProject").GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing)
+        forms.GetType().GetField("m_Form_PasekWykonaj").SetValue(forms, Nothing)
+    End Sub
 
     ''' <summary>For each page of the given PDFs, the input pages placed on it, as "1,2" (MakePdf's page n draws a box
     ''' 30 + 10n points wide, found in the page's imported forms).</summary>
