@@ -10,11 +10,11 @@ Public Class FlatRunTests
     Public Sub J17_SequentialRunFromTheListAndFromOneFileOddPages()
         Flat("kolejno", 5, Sub(g, d, src)
                                Expect(Direction("RB_All"))
-                               Assert.Equal({"1,2", "3,4", "5"}, Placed(Sheets(d, Sub() Item(g, "Button_WykonajImpozycje_TrybPlikKolejno").RaiseClick())))
+                               Holds({"1,2", "3,4", "5"}, Sheets(d, Sub() Item(g, "Button_WykonajImpozycje_TrybPlikKolejno").RaiseClick()))
                                ' One file picked for the run, its odd pages only.
                                Expect(AnswerFile(src))
                                Expect(Direction("RB_Nieparzyste"))
-                               Assert.Equal({"1,3", "5"}, Placed(Sheets(d, Sub() Item(g, "Button_WykonajImpozycje_TrybTabelaKolejno").RaiseClick())))
+                               Holds({"1,3", "5"}, Sheets(d, Sub() Item(g, "Button_WykonajImpozycje_TrybTabelaKolejno").RaiseClick()))
                            End Sub)
     End Sub
 
@@ -22,12 +22,12 @@ Public Class FlatRunTests
     Public Sub J18_CutAndStackFromTheListAndFromADataFile()
         Flat("stos", 5, Sub(g, d, src)
                             Expect(Direction("RB_All"))
-                            Assert.Equal({"1,3", "2,4", "5"}, Placed(Sheets(d, Sub() Item(g, "Button_WykonajImpozycje_TrybPlikStos").RaiseClick())))
+                            Holds({"1,3", "2,4", "5"}, Sheets(d, Sub() Item(g, "Button_WykonajImpozycje_TrybPlikStos").RaiseClick()))
                             ' The fifth row repeats on the last sheet, which the run warns of.
                             Assert.Contains(Seen, Function(s) s.Contains("txtKolejno_zamiast_Stos"))
                             Expect(AnswerFile(MakePdf(d, "b.pdf", 148, 210, 148, 210, 148, 210, 148, 210)))
                             Expect(Direction("RB_All"))
-                            Assert.Equal({"1,3", "2,4"}, Placed(Sheets(d, Sub() Item(g, "Button_WykonajImpozycje_TrybTabelaStos").RaiseClick())))
+                            Holds({"1,3", "2,4"}, Sheets(d, Sub() Item(g, "Button_WykonajImpozycje_TrybTabelaStos").RaiseClick()))
                         End Sub)
     End Sub
 
@@ -47,7 +47,7 @@ Public Class FlatRunTests
                                C(fill, "sb_ZakresBiezacyArkusz").Value = False
                                ' Seven pages in blocks of two: the leftover page is announced and gets a sheet set of its own.
                                Expect(Function(f) f.Controls.Find("LabelX_komunikat", True).Any(Function(l) l.Text.Contains("txtAkcydensySzablon3")) AndAlso Press(f, "ButtonX1"))
-                               Assert.Equal({"1,2", "3,4", "5,6", "7"}, Placed(Sheets(d, Sub() Item(g, "btnWykonajSzablon").RaiseClick())))
+                               Holds({"1,2", "3,4", "5,6", "7"}, Sheets(d, Sub() Item(g, "btnWykonajSzablon").RaiseClick()))
                            End Sub)
     End Sub
 
@@ -63,13 +63,13 @@ Public Class FlatRunTests
                               Dim out = Sheets(d, Sub() CType(C(g, "ButtonX3_WykonajImpozycje"), Button).PerformClick())
                               ' Every sheet saved and merged (the other file is the merged summary).
                               Assert.True(out.Count = 2 AndAlso Not Seen.Any(Function(s) s.Contains("txtNie_mozna")), Dialogs())
-                              Assert.Equal({"1,2", "3,4", "5,6"}, Placed(out.Where(Function(f) f.Contains("txtFraza_impozycja"))))
+                              Holds({"1,2", "3,4", "5,6"}, out.Where(Function(f) f.Contains("txtFraza_impozycja")))
                               ' The partial run writes the sheet shown (the last one) and tidies its temporary files without a word.
                               Seen.Clear()
                               Dim part = Job(d, Sub() Item(g, "ImpozycjaCzastkowa0").RaiseClick())
                               Assert.True(Seen.Count = 0, Dialogs())
                               Assert.Equal({"DoDruku1.pdf"}, part.Select(Function(f) Path.GetFileName(f)))
-                              Assert.Equal({"5,6"}, Placed(part))
+                              Holds({"5,6"}, part)
                           End Sub)
     End Sub
 
@@ -99,6 +99,12 @@ Public Class FlatRunTests
             End Sub)
     End Sub
 
+    ''' <summary>Asserts the pages placed on each page of the given PDFs (see Placed), telling the dialogs seen when not.</summary>
+    Private Shared Sub Holds(expected As String(), files As IEnumerable(Of String))
+        Dim found = Placed(files)
+        Assert.True(expected.SequenceEqual(found), "expected " & String.Join(" / ", expected) & ", found " & String.Join(" / ", found) & "; " & Dialogs())
+    End Sub
+
     ''' <summary>An answer for the fill-direction dialog: the pages to take (RB_All, RB_Parzyste, RB_Nieparzyste), then OK.</summary>
     Private Shared Function Direction(pages As String) As Func(Of Form, Boolean)
         Return Function(f)
@@ -122,6 +128,7 @@ Public Class FlatRunTests
     ''' <summary>Closes the progress window a run (this one or an earlier test's) left open and drops the default instance.</summary>
     Private Shared Sub LetGo()
         DefaultForm("Form_PasekWykonaj").Close()
+        For i = 1 To 5 : Application.DoEvents() : Next
         Dim forms = GetType(Impozycjoner.Form_Glowna).Assembly.GetType("My.MyProject").GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing)
         forms.GetType().GetField("m_Form_PasekWykonaj").SetValue(forms, Nothing)
     End Sub
