@@ -32,8 +32,8 @@ Partial Public Class Form_Glowna
             old_Y_pozycjaY = CellOffsetsX
             Dim old_X_pozycjaX(CellOffsetsY.GetLength(1), 1) As Single
             old_X_pozycjaX = CellOffsetsY
-            Dim temp_bigi(CreaseFlags.GetLength(0), CreaseFlags.GetLength(1), 1) As Boolean
-            temp_bigi = CreaseFlags
+            Dim temp_bigi(MirrorFlags.GetLength(0), MirrorFlags.GetLength(1), 1) As Boolean
+            temp_bigi = MirrorFlags
             ' old_X and old_Y hold the previous grid size. They are compared with the new size to
             ' choose whether back-side entries are shifted forward or read from further along.
             Dim old_X As Integer = UsageRows
@@ -69,8 +69,8 @@ Partial Public Class Form_Glowna
             ReDim CutPlacementF(UsageRows, UsageColumns, DGW_Arkusze.ColumnCount + 1, 1)
             ReDim CutPlacementG(UsageRows, UsageColumns, DGW_Arkusze.ColumnCount + 1, 1)
             ReDim CutPlacementH(UsageRows, UsageColumns, DGW_Arkusze.ColumnCount + 1, 1)
-            ReDim CreaseFlags(UsageRows, UsageColumns, 1)
-            ReDim Podkreslenie(UsageRows, UsageColumns, 1), kolor_n_xy(UsageRows, UsageColumns, 1), ARK_ZAPAMIETANY(UsageRows, UsageColumns, 1), SharedAcrossSheets(UsageRows, UsageColumns, 1), CekinyI(UsageRows, UsageColumns, 1), Pozycja_Zablokowana(UsageRows, UsageColumns, 1), r(UsageRows, UsageColumns, 1)
+            ReDim MirrorFlags(UsageRows, UsageColumns, 1)
+            ReDim Podkreslenie(UsageRows, UsageColumns, 1), kolor_n_xy(UsageRows, UsageColumns, 1), ARK_ZAPAMIETANY(UsageRows, UsageColumns, 1), SharedAcrossSheets(UsageRows, UsageColumns, 1), CekinyI(UsageRows, UsageColumns, 1), Pozycja_Zablokowana(UsageRows, UsageColumns, 1), r(UsageRows, UsageColumns, 1), moznaDzielicRownosc(UsageRows, UsageColumns, 1)
             ReDim CellHeights(UsageColumns, 1)
             ReDim CellOffsetsY(UsageColumns, 1)
             ReDim CellEnabledFlags(UsageColumns, 1)
@@ -130,10 +130,10 @@ Partial Public Class Form_Glowna
                             'przepisanie strony starej na prawidłowy indeks
                             CutPlacementB(PageIndexA, PageIndexB, ActiveSheetColumn, 0) = old_CutPlacementB(PageIndexA, PageIndexB, ActiveSheetColumn, 0)
 
-                            ' Crease flags have no sheet-column dimension, so they are copied on
+                            ' Mirror flags have no sheet-column dimension, so they are copied on
                             ' the first column only.
                             If ActiveSheetColumn = 1 Then
-                                CreaseFlags(PageIndexA, PageIndexB, 0) = temp_bigi(PageIndexA, PageIndexB, 0)
+                                MirrorFlags(PageIndexA, PageIndexB, 0) = temp_bigi(PageIndexA, PageIndexB, 0)
                             End If
                             'tutaj odpowiednio wstawiamy nr stron, bez wywalania starych stron. Zaczynamy od rogu i uzupełniamy w dół.
                             If UsageRows > old_X And UsageColumns > old_Y Then
@@ -180,38 +180,38 @@ Partial Public Class Form_Glowna
 
                                 If UsageRows > old_X And UsageColumns > old_Y Then
                                     If ButtonX_DwustronnyPelnyB.Checked = True Then
-                                        CreaseFlags(PageIndexA + (UsageRows - old_X), PageIndexB + (UsageColumns - old_Y), 1) = temp_bigi(PageIndexA, PageIndexB, 1)
+                                        MirrorFlags(PageIndexA + (UsageRows - old_X), PageIndexB + (UsageColumns - old_Y), 1) = temp_bigi(PageIndexA, PageIndexB, 1)
                                     End If
                                     If ButtonX_DwustronnyPelnyC.Checked = True Then
-                                        CreaseFlags(PageIndexA, PageIndexB + (UsageColumns - old_Y), 1) = temp_bigi(PageIndexA, PageIndexB, 1)
+                                        MirrorFlags(PageIndexA, PageIndexB + (UsageColumns - old_Y), 1) = temp_bigi(PageIndexA, PageIndexB, 1)
                                     End If
                                 End If
 
                                 If UsageRows > old_X And UsageColumns <= old_Y Then
                                     If ButtonX_DwustronnyPelnyB.Checked = True Then
-                                        CreaseFlags(PageIndexA + (UsageRows - old_X), PageIndexB, 1) = temp_bigi(PageIndexA, PageIndexB, 1)
+                                        MirrorFlags(PageIndexA + (UsageRows - old_X), PageIndexB, 1) = temp_bigi(PageIndexA, PageIndexB, 1)
                                     End If
                                     If ButtonX_DwustronnyPelnyC.Checked = True Then
-                                        CreaseFlags(PageIndexA, PageIndexB, 1) = temp_bigi(PageIndexA, PageIndexB, 1)
+                                        MirrorFlags(PageIndexA, PageIndexB, 1) = temp_bigi(PageIndexA, PageIndexB, 1)
                                     End If
                                 End If
 
                                 If UsageRows <= old_X And UsageColumns > old_Y Then
                                     If ButtonX_DwustronnyPelnyB.Checked = True Then
-                                        CreaseFlags(PageIndexA, PageIndexB + (UsageColumns - old_Y - 1), 1) = temp_bigi(PageIndexA, PageIndexB, 1)
+                                        MirrorFlags(PageIndexA, PageIndexB + (UsageColumns - old_Y - 1), 1) = temp_bigi(PageIndexA, PageIndexB, 1)
                                     End If
                                     If ButtonX_DwustronnyPelnyC.Checked = True Then
-                                        CreaseFlags(PageIndexA, PageIndexB + (UsageColumns - old_Y), 1) = temp_bigi(PageIndexA, PageIndexB, 1)
+                                        MirrorFlags(PageIndexA, PageIndexB + (UsageColumns - old_Y), 1) = temp_bigi(PageIndexA, PageIndexB, 1)
                                     End If
                                 End If
 
                                 If UsageRows <= old_X And UsageColumns <= old_Y Then
                                     If ButtonX_DwustronnyPelnyB.Checked = True Then
                                         'przepisujemy składki 180 st na nowe 90 st
-                                        CreaseFlags(PageIndexA, PageIndexB, 1) = temp_bigi(PageIndexA + (old_X - UsageRows), PageIndexB, 1)
+                                        MirrorFlags(PageIndexA, PageIndexB, 1) = temp_bigi(PageIndexA + (old_X - UsageRows), PageIndexB, 1)
                                     End If
                                     If ButtonX_DwustronnyPelnyC.Checked = True Then
-                                        CreaseFlags(PageIndexA, PageIndexB, 1) = temp_bigi(PageIndexA, PageIndexB + (old_Y - UsageColumns), 1)
+                                        MirrorFlags(PageIndexA, PageIndexB, 1) = temp_bigi(PageIndexA, PageIndexB + (old_Y - UsageColumns), 1)
                                     End If
                                 End If
                             End If 'If ActiveSheetColumn = 1 Then

@@ -148,7 +148,7 @@ Partial Public Class Form_Glowna
                 Przenumeruj()
                 ' The grid indexer takes column first, then row, both 0-based. Sheet n is
                 ' therefore column n-1 in row 0.
-                DGW_Arkusze(mLiczba_Arkuszy - 1, 0).Selected = True
+                DGW_Arkusze.CurrentCell = DGW_Arkusze(mLiczba_Arkuszy - 1, 0)
                 ' Scrolls only when the new sheet is the last column, which may lie beyond the
                 ' visible area.
                 If mLiczba_Arkuszy = DGW_Arkusze.ColumnCount Then DGW_Arkusze.FirstDisplayedScrollingColumnIndex = mLiczba_Arkuszy - 1

@@ -172,7 +172,7 @@ Partial Public Class Form_Glowna
     Private Sub SelectPreviousSheetAndRefresh(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_KompletLeft.Click
         ' Left selects column ActiveSheetColumn - 2, while right selects ActiveSheetColumn itself.
         ' The index must not fall below zero.
-        DGW_Arkusze.Item(ImpositionHelper.ActiveSheetColumn - 2, 0).Selected = True
+        DGW_Arkusze.CurrentCell = DGW_Arkusze.Item(ImpositionHelper.ActiveSheetColumn - 2, 0)
         ' The selection changes for any output. Summary, numbering and drawing are refreshed only
         ' for PDF output.
         If Not ImpositionHelper.OutputIsPdf Then Exit Sub
@@ -182,7 +182,7 @@ Partial Public Class Form_Glowna
 
     End Sub
     Private Sub SelectCurrentSheetAndRefresh(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_KompletRight.Click
-        DGW_Arkusze.Item(ImpositionHelper.ActiveSheetColumn, 0).Selected = True
+        DGW_Arkusze.CurrentCell = DGW_Arkusze.Item(ImpositionHelper.ActiveSheetColumn, 0)
         If Not ImpositionHelper.OutputIsPdf Then Exit Sub
 
         Podsumuj_skladke_I()

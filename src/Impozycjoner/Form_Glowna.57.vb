@@ -116,14 +116,14 @@ Partial Public Class Form_Glowna
     End Sub
 
     ''' <summary>
-    ''' The open mode is compared with the title-cased mode names. The multi-page preview is drawn
+    ''' The open mode is compared with the mode names it is set to. The multi-page preview is drawn
     ''' only when the page count also validates.
     ''' </summary>
     Public Sub rysuj_ctp()
-        If SettingsFileWriter.CurrentOpenMode = System.Globalization.CultureInfo.CurrentCulture.TextInfo.ToTitleCase(txtImpozycja) Then
+        If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
             RenderCtpNormal()
         End If
-        If SettingsFileWriter.CurrentOpenMode = System.Globalization.CultureInfo.CurrentCulture.TextInfo.ToTitleCase(txtModularny) And SheetLayout.ValidatePageCount() Then
+        If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570) And SheetLayout.ValidatePageCount() Then
             RenderCtpMulti()
         End If
     End Sub

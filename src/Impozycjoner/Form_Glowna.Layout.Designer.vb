@@ -1804,6 +1804,9 @@ Partial Class Form_Glowna
         Me.exp_OpcjeWykonczeniowe.Size = New System.Drawing.Size(272, 154)
         Me.exp_OpcjeWykonczeniowe.ExpandedBounds = New System.Drawing.Rectangle(0, 0, 272, 154)
         Me.TLP_Wspolny.ColumnCount = 2
+        Me.TLP_Wspolny.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.AutoSize))
+        Me.TLP_Wspolny.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TLP_Wspolny.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 0.0!))
         Me.TLP_Wspolny.Controls.Add(Me.TableLayoutPanel24, 0, 0)
         Me.TLP_Wspolny.Controls.Add(Me.TableLayoutPanel25, 1, 0)
         Me.TLP_Wspolny.Controls.Add(Me.TableLayoutPanel26, 0, 1)
@@ -2737,6 +2740,7 @@ Partial Class Form_Glowna
         Me.DGW_Arkusze.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column1})
         Me.DGW_Arkusze.AllowUserToAddRows = False
         Me.DGW_Arkusze.RowCount = 1
+        Me.DGW_Arkusze.Item(0, 0).Value = 1
         Me.DGW_Arkusze.MinimumSize = New System.Drawing.Size(120, 48)
         Me.DGW_Arkusze.Name = "DGW_Arkusze"
         Me.DGW_Arkusze.Dock = System.Windows.Forms.DockStyle.Fill
