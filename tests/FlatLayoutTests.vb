@@ -1,0 +1,79 @@
+' Flat work on the IMPOZYCJONER tab as the user lays it out: the cell grid, the sheet preview, the offset/digital
+' switch, and pages placed by hand on the sheets.
+Imports System.Linq
+Imports System.Reflection
+Public Class FlatLayoutTests
+    <Fact>
+    Public Sub J14_ThreeByTwoGridIsFilledDrawnAndSwitchesToOffset()
+        Run(Sub()
+                Dim g = MainWindow()
+                Dim d = Folder("flat-grid"), src = MakePdf(d, "a.pdf", 90, 50, 90, 50, 90, 50, 90, 50, 90, 50, 90, 50)
+                Dim tab = LoadPdf(g, src)
+                ' Columns first, then rows: each change rebuilds the cell tables and redraws the preview.
+                CType(C(g, "NUD_UzytkiKolumny"), NumericUpDown).Value = 3
+                CType(C(g, "NUD_UzytkiWiersze"), NumericUpDown).Value = 2
+                Expect(Function(f) f.Name = "Form_Powielanie" AndAlso Press(f, "OK_Button"))
+                Item(g, "Item_AutoWypelnianiePelne").RaiseClick()
+                Assert.All(Enumerable.Range(0, 6), Sub(r) Assert.Equal(ChrW(8594), CStr(tab(9, r).Value)))
+                ' The drawn preview shows the six cells, each where a click finds it.
+                For Each cell In {"1,1", "2,1", "3,1", "1,2", "2,2", "3,2"}
+                    Assert.True(Locate(g, cell) IsNot Nothing, "cell " & cell & " not on the preview; " & Dialogs())
+                Next
+                ' The offset switch swaps the offset and digital groups, and back.
+                Dim sw = CType(C(g, "RB_TrybOffsetowy"), DevComponents.DotNetBar.Controls.SwitchButton)
+                For Each offset In {Not sw.Value, sw.Value}
+                    sw.Value = offset
+                    Assert.Equal(offset, C(g, "GB_Offset_I").Visible)
+                    Assert.Equal(Not offset, C(g, "GB_CyfraI").Visible)
+                Next
+                ' Back to a single row, as the next job on this window expects.
+                CType(C(g, "NUD_UzytkiWiersze"), NumericUpDown).Value = 1
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J15_PagesPlacedByHandGoToTheSheetShown()
+        Run(Sub()
+                Dim g = MainWindow()
+                Dim d = Folder("flat-sheets"), src = MakePdf(d, "a.pdf", 90, 50, 90, 50)
+                Dim tab = LoadPdf(g, src), sheets = CType(C(g, "DGW_Arkusze"), DataGridView)
+                Assert.Equal(1, sheets.ColumnCount)
+                Place(g, 1, "1,1")
+                Assert.Equal("1 ✓", CStr(sheets(0, 0).Value))
+                ' A new sheet, a step back and forth, and page 2 goes onto the new sheet.
+                Press(g, "ButtonX_DodajArkusz")
+                Press(g, "btn_KompletLeft")
+                Press(g, "btn_KompletRight")
+                Place(g, 2, "1,1")
+                Assert.Equal({"1 ✓", "2 ✓"}, {CStr(sheets(0, 0).Value), CStr(sheets(1, 0).Value)})
+                ' Back on sheet 1, Delete removes it with page 1; page 2's sheet stays.
+                Press(g, "btn_KompletLeft")
+                Press(g, "ButtonX_UsunArkusz")
+                Assert.Equal(1, sheets.ColumnCount)
+                Assert.Equal({"56794", ChrW(8594)}, {CStr(tab(9, 0).Value), CStr(tab(9, 1).Value)})
+            End Sub)
+    End Sub
+
+    ''' <summary>Places a row of the job table (1-based) into a cell ("column,row") of the shown sheet by mouse.</summary>
+    Private Shared Sub Place(g As Form, row As Integer, cell As String)
+        Dim tab = CType(C(g, "DGW_ListaPlikowI"), DataGridView)
+        tab.CurrentCell = tab(0, row - 1)
+        Dim at = Locate(g, cell)
+        For Each m In {"OnMouseDown", "OnMouseUp"}
+            GetType(Control).GetMethod(m, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(C(g, "Viewer1I"), {at})
+        Next
+    End Sub
+
+    ''' <summary>A left click on the preview where the program's own hit test finds the cell, or Nothing.</summary>
+    Private Shared Function Locate(g As Object, cell As String) As MouseEventArgs
+        Dim v = CType(C(g, "Viewer1I"), O2S.Components.PDFView4NET.PDFPageView)
+        Return (From x In Enumerable.Range(0, v.Width \ 4) From y In Enumerable.Range(0, v.Height \ 4)
+                Let p = v.ToPDFPointF(New System.Drawing.Point(x * 4, y * 4))
+                Where Hit(g, p) = cell Select New MouseEventArgs(MouseButtons.Left, 1, x * 4, y * 4, 0)).FirstOrDefault()
+    End Function
+
+    Private Shared Function Hit(g As Object, p As System.Drawing.PointF) As String
+        g.SprawdzKliknietyUzytekNormal(CInt(p.X), CInt(p.Y))
+        Return g.wybrana_kolumna & "," & g.wybrany_wiersz
+    End Function
+End Class
