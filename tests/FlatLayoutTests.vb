@@ -14,10 +14,10 @@ Public Class FlatLayoutTests
                 CType(C(g, "NUD_UzytkiWiersze"), NumericUpDown).Value = 2
                 Expect(Function(f) f.Name = "Form_Powielanie" AndAlso Press(f, "OK_Button"))
                 Item(g, "Item_AutoWypelnianiePelne").RaiseClick()
-                Assert.All(Enumerable.Range(0, 6), Sub(r) Assert.Equal(ChrW(8594), CStr(tab(9, r).Value)))
+                Assert.Equal(Enumerable.Repeat(True, 6), Marks(tab))
                 ' The drawn preview shows the six cells, each where a click finds it.
                 For Each cell In {"1,1", "2,1", "3,1", "1,2", "2,2", "3,2"}
-                    Assert.True(Locate(g, cell) IsNot Nothing, "cell " & cell & " not on the preview; " & Dialogs())
+                    Assert.True(Locate(g, cell) IsNot Nothing, "cell " & cell & " is not on the preview; " & Dialogs())
                 Next
                 ' The offset switch swaps the offset and digital groups, and back.
                 Dim sw = CType(C(g, "RB_TrybOffsetowy"), DevComponents.DotNetBar.Controls.SwitchButton)
@@ -35,30 +35,39 @@ Public Class FlatLayoutTests
     Public Sub J15_PagesPlacedByHandGoToTheSheetShown()
         Run(Sub()
                 Dim g = MainWindow()
-                Dim d = Folder("flat-sheets"), src = MakePdf(d, "a.pdf", 90, 50, 90, 50)
+                Dim d = Folder("flat-sheets"), src = MakePdf(d, "a.pdf", 90, 50, 90, 50, 90, 50)
                 Dim tab = LoadPdf(g, src), sheets = CType(C(g, "DGW_Arkusze"), DataGridView)
-                Assert.Equal(1, sheets.ColumnCount)
+                ' One cell on one sheet, whatever the window held before.
+                CType(C(g, "NUD_UzytkiKolumny"), NumericUpDown).Value = 1
+                CType(C(g, "NUD_UzytkiWiersze"), NumericUpDown).Value = 1
+                While sheets.ColumnCount > 1 : Press(g, "ButtonX_UsunArkusz") : End While
                 Place(g, 1, "1,1")
                 Assert.Equal("1 ✓", CStr(sheets(0, 0).Value))
-                ' A new sheet, a step back and forth, and page 2 goes onto the new sheet.
+                ' Page 2 onto an added sheet, then back on sheet 1 page 3 takes page 1's cell.
                 Press(g, "ButtonX_DodajArkusz")
-                Press(g, "btn_KompletLeft")
-                Press(g, "btn_KompletRight")
                 Place(g, 2, "1,1")
-                Assert.Equal({"1 ✓", "2 ✓"}, {CStr(sheets(0, 0).Value), CStr(sheets(1, 0).Value)})
-                ' Back on sheet 1, Delete removes it with page 1; page 2's sheet stays.
                 Press(g, "btn_KompletLeft")
+                Place(g, 3, "1,1")
+                Assert.Equal({False, True, True}, Marks(tab))
+                ' On to sheet 2 again: Delete removes it with page 2.
+                Press(g, "btn_KompletRight")
                 Press(g, "ButtonX_UsunArkusz")
                 Assert.Equal(1, sheets.ColumnCount)
-                Assert.Equal({"56794", ChrW(8594)}, {CStr(tab(9, 0).Value), CStr(tab(9, 1).Value)})
+                Assert.Equal({False, False, True}, Marks(tab))
             End Sub)
     End Sub
+
+    ''' <summary>Which pages of the job table are marked as placed on a sheet.</summary>
+    Private Shared Function Marks(tab As DataGridView) As Boolean()
+        Return Enumerable.Range(0, tab.RowCount).Select(Function(r) CStr(tab(9, r).Value) = ChrW(8594)).ToArray()
+    End Function
 
     ''' <summary>Places a row of the job table (1-based) into a cell ("column,row") of the shown sheet by mouse.</summary>
     Private Shared Sub Place(g As Form, row As Integer, cell As String)
         Dim tab = CType(C(g, "DGW_ListaPlikowI"), DataGridView)
         tab.CurrentCell = tab(0, row - 1)
         Dim at = Locate(g, cell)
+        Assert.True(at IsNot Nothing, "cell " & cell & " is not on the preview; " & Dialogs())
         For Each m In {"OnMouseDown", "OnMouseUp"}
             GetType(Control).GetMethod(m, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(C(g, "Viewer1I"), {at})
         Next
