@@ -37,9 +37,10 @@ Public Class FlatLayoutTests
                 Dim g = MainWindow()
                 Dim d = Folder("flat-sheets"), src = MakePdf(d, "a.pdf", 90, 50, 90, 50, 90, 50)
                 Dim tab = LoadPdf(g, src), sheets = CType(C(g, "DGW_Arkusze"), DataGridView)
-                ' One cell on one sheet, whatever the window held before.
-                CType(C(g, "NUD_UzytkiKolumny"), NumericUpDown).Value = 1
+                ' One cell on one sheet, whatever the window held before; each change of the grid redraws the preview.
                 CType(C(g, "NUD_UzytkiWiersze"), NumericUpDown).Value = 1
+                CType(C(g, "NUD_UzytkiKolumny"), NumericUpDown).Value = 2
+                CType(C(g, "NUD_UzytkiKolumny"), NumericUpDown).Value = 1
                 While sheets.ColumnCount > 1 : Press(g, "ButtonX_UsunArkusz") : End While
                 Place(g, 1, "1,1")
                 Assert.Equal("1 ✓", CStr(sheets(0, 0).Value))
@@ -68,21 +69,26 @@ Public Class FlatLayoutTests
         tab.CurrentCell = tab(0, row - 1)
         Dim at = Locate(g, cell)
         Assert.True(at IsNot Nothing, "cell " & cell & " is not on the preview; " & Dialogs())
-        For Each m In {"OnMouseDown", "OnMouseUp"}
-            GetType(Control).GetMethod(m, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(C(g, "Viewer1I"), {at})
-        Next
+        Mouse(g, "OnMouseDown", at)
+        Mouse(g, "OnMouseUp", at)
     End Sub
 
-    ''' <summary>A left click on the preview where the program's own hit test finds the cell, or Nothing.</summary>
+    ''' <summary>A left click on the front sheet's preview where the program's own hit test finds the cell, or Nothing.</summary>
     Private Shared Function Locate(g As Object, cell As String) As MouseEventArgs
-        Dim v = CType(C(g, "Viewer1I"), O2S.Components.PDFView4NET.PDFPageView)
+        Dim v = CType(C(g, "Viewer1I"), Control)
+        ' The pointer comes over the preview first.
+        Mouse(g, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, 0, 0, 0))
         Return (From x In Enumerable.Range(0, v.Width \ 4) From y In Enumerable.Range(0, v.Height \ 4)
-                Let p = v.ToPDFPointF(New System.Drawing.Point(x * 4, y * 4))
+                Let p = CType(v, Object).ToPDFPointF(New System.Drawing.Point(x * 4, y * 4))
                 Where Hit(g, p) = cell Select New MouseEventArgs(MouseButtons.Left, 1, x * 4, y * 4, 0)).FirstOrDefault()
     End Function
 
-    Private Shared Function Hit(g As Object, p As System.Drawing.PointF) As String
+    Private Shared Function Hit(g As Object, p As Object) As String
         g.SprawdzKliknietyUzytekNormal(CInt(p.X), CInt(p.Y))
         Return g.wybrana_kolumna & "," & g.wybrany_wiersz
     End Function
+
+    Private Shared Sub Mouse(g As Form, what As String, e As MouseEventArgs)
+        GetType(Control).GetMethod(what, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(C(g, "Viewer1I"), {e})
+    End Sub
 End Class
