@@ -69,7 +69,7 @@ Partial Public Class Dodatkowe_Ploterownica
             reader.Close()
 
         Catch ex As Exception
-
+        Finally
             SettingsFileWriter.IsImporting = False
         End Try
     End Sub
