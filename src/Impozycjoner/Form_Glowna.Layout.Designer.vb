@@ -1521,8 +1521,10 @@ Partial Class Form_Glowna
         Me.ControlContainerItem27.Name = "ControlContainerItem27"
         Me.Button_WykonajImpozycje_TrybTabelaStos.Name = "Button_WykonajImpozycje_TrybTabelaStos"
         Me.Button_WykonajImpozycje_TrybTabelaStos.Text = "Button_WykonajImpozycje_TrybTabelaStos"
+        Me.Button_WykonajImpozycje_TrybTabelaStos.Tag = "PLIK"
         Me.Button_WykonajImpozycje_TrybPlikStos.Name = "Button_WykonajImpozycje_TrybPlikStos"
         Me.Button_WykonajImpozycje_TrybPlikStos.Text = "Button_WykonajImpozycje_TrybPlikStos"
+        Me.Button_WykonajImpozycje_TrybPlikStos.Tag = "STOS"
         Me.OznaczenieRodzajuPracy.Name = "OznaczenieRodzajuPracy"
         Me.OznaczenieRodzajuPracy.Text = "OznaczenieRodzajuPracy"
         Me.ButtonItem1.Name = "ButtonItem1"
@@ -1809,6 +1811,9 @@ Partial Class Form_Glowna
         Me.exp_OpcjeWykonczeniowe.Size = New System.Drawing.Size(272, 154)
         Me.exp_OpcjeWykonczeniowe.ExpandedBounds = New System.Drawing.Rectangle(0, 0, 272, 154)
         Me.TLP_Wspolny.ColumnCount = 2
+        Me.TLP_Wspolny.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.AutoSize))
+        Me.TLP_Wspolny.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TLP_Wspolny.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 0.0!))
         Me.TLP_Wspolny.Controls.Add(Me.TableLayoutPanel24, 0, 0)
         Me.TLP_Wspolny.Controls.Add(Me.TableLayoutPanel25, 1, 0)
         Me.TLP_Wspolny.Controls.Add(Me.TableLayoutPanel26, 0, 1)
@@ -2744,6 +2749,7 @@ Partial Class Form_Glowna
         Me.DGW_Arkusze.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column1})
         Me.DGW_Arkusze.AllowUserToAddRows = False
         Me.DGW_Arkusze.RowCount = 1
+        Me.DGW_Arkusze.Item(0, 0).Value = 1
         Me.DGW_Arkusze.MinimumSize = New System.Drawing.Size(120, 48)
         Me.DGW_Arkusze.Name = "DGW_Arkusze"
         Me.DGW_Arkusze.Dock = System.Windows.Forms.DockStyle.Fill
