@@ -251,7 +251,7 @@ Partial Public Class Form_Glowna
                 ' The item's first space-delimited word must hold width and height joined by "x",
                 ' e.g. "450x320 ..." gives 450 and 320. Val reads only the leading number of each
                 ' part and gives 0 when none is there. With no "x", T1(1) is out of range.
-                T1 = CB_papier_cyfra.SelectedItem.ToString.Split()(0).ToString.Split("x")
+                T1 = Split(Split(CB_papier_cyfra.SelectedItem.ToString, Resources2.StringTable.LookupText(60246))(0), Resources2.StringTable.LookupText(10634))
                 NUD_RPapieru_Szer_Cyfra.Value = CInt(Val(T1(0)))
                 NUD_RPapieru_Wys_Cyfra.Value = CInt(Val(T1(1)))
                 NUD_RPapieru_Szer_Cyfra.Enabled = False
@@ -297,7 +297,7 @@ Partial Public Class Form_Glowna
             ' Same format as the digital paper list: "<width>x<height>" before the first space. A
             ' NumericUpDown rejects a value outside its Minimum/Maximum with an exception, so the
             ' preset sizes must fit those ranges.
-            T1 = CB_papier_I.SelectedItem.ToString.Split()(0).ToString.Split("x")
+            T1 = Split(Split(CB_papier_I.SelectedItem.ToString, Resources2.StringTable.LookupText(60246))(0), Resources2.StringTable.LookupText(10634))
             NUD_RPapieru_Szer_I.Value = CInt(Val(T1(0)))
             NUD_RPapieru_Wys_I.Value = CInt(Val(T1(1)))
             NUD_RPapieru_Szer_I.Enabled = False
@@ -314,7 +314,7 @@ Partial Public Class Form_Glowna
             NUD_Lapki_I.Enabled = True
         Else
             Dim T1() As String
-            T1 = CB_plyty_I.SelectedItem.ToString.Split()(0).ToString.Split("x")
+            T1 = Split(Split(CB_plyty_I.SelectedItem.ToString, Resources2.StringTable.LookupText(60246))(0), Resources2.StringTable.LookupText(10634))
             NUD_RPlyty_Szer_I.Value = CInt(Val(T1(0)))
             NUD_RPlyty_Wys_I.Value = CInt(Val(T1(1)))
 
@@ -322,7 +322,7 @@ Partial Public Class Form_Glowna
             ' The plate item must have at least four colon-separated fields. Index 2 feeds the
             ' bottom margin and index 3 feeds NUD_Lapki_I, e.g. fields "...:...:12:8" give margin
             ' 12 and 8. Val skips leading spaces and stops at the first non-numeric character.
-            T2 = CB_plyty_I.SelectedItem.ToString.Split(":")
+            T2 = Split(CB_plyty_I.SelectedItem.ToString, Resources2.StringTable.LookupText(60246))
             NUD_Lapki_I.Value = CInt(Val(T2(3)))
             NUD_MarginesDolny_I.Value = CInt(Val(T2(2)))
             NUD_RPlyty_Szer_I.Enabled = False

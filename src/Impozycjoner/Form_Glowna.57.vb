@@ -165,8 +165,8 @@ Partial Public Class Form_Glowna
                 NUD_RPapieru_Wys_Cyfra.Enabled = True
 
             Else
-                Dim a = (CType(CB_papier_cyfra.SelectedItem, Object).ToString.Split())
-                Dim b = a(0).ToString.Split("x")
+                Dim a = Split(CType(CB_papier_cyfra.SelectedItem, Object).ToString, Resources2.StringTable.LookupText(60246))
+                Dim b = Split(a(0), Resources2.StringTable.LookupText(10634))
                 ' The flag is raised so both field changes redraw once, after the flag is cleared.
                 ImpositionHelper.UseSpotColors = True
                 NUD_RPapieru_Szer_Cyfra.Value = CInt(Val(b(0)))

@@ -25,7 +25,7 @@ Partial Public Class Form_Opcje
         Try
             Cursor.Current = Cursors.WaitCursor
             'strumien
-            str = New StreamWriter(SettingsFileWriter.BasePath & "papiery.txt", False)
+            str = New StreamWriter(SettingsFileWriter.BasePath & "\Rozmiary_papierow.ini", False)
             'zapisz liczbe rozmiarow
             str.WriteLine(DGWX_RozmiaryPapierow.RowCount)
             ' The count line holds RowCount, but rows skipped below write nothing, so that count
@@ -35,20 +35,20 @@ Partial Public Class Form_Opcje
                 ' are empty, ToString on an empty cell throws, and the Catch stops this table's
                 ' save with a message.
                 If DGWX_RozmiaryPapierow.Item(1, i_rozmiar).Value = Nothing And DGWX_RozmiaryPapierow.Item(2, i_rozmiar).Value = Nothing And DGWX_RozmiaryPapierow.Item(0, i_rozmiar).Value = Nothing Then Continue For
-                Dim tekst As String = DGWX_RozmiaryPapierow.Item(0, i_rozmiar).Value.ToString + ";"
-                tekst &= DGWX_RozmiaryPapierow.Item(1, i_rozmiar).Value.ToString + ";"
-                tekst &= DGWX_RozmiaryPapierow.Item(2, i_rozmiar).Value.ToString + ";"
-                ' The two check columns are saved as 1 or 0, so each row has five
-                ' semicolon-separated fields.
+                Dim tekst As String = DGWX_RozmiaryPapierow.Item(0, i_rozmiar).Value.ToString + " "
+                tekst &= DGWX_RozmiaryPapierow.Item(1, i_rozmiar).Value.ToString + " "
+                tekst &= DGWX_RozmiaryPapierow.Item(2, i_rozmiar).Value.ToString + " "
+                ' The two check columns are saved as * or -, so each row has five
+                ' space-separated fields.
                 If DGWX_RozmiaryPapierow.Item(3, i_rozmiar).Value = True Then
-                    tekst &= "1;"
+                    tekst &= "* "
                 Else
-                    tekst &= "0;"
+                    tekst &= "- "
                 End If
                 If DGWX_RozmiaryPapierow.Item(4, i_rozmiar).Value = True Then
-                    tekst &= "1"
+                    tekst &= "*"
                 Else
-                    tekst &= "0"
+                    tekst &= "-"
                 End If
                 str.WriteLine(tekst)
             Next
@@ -62,16 +62,16 @@ Partial Public Class Form_Opcje
         Try
             Cursor.Current = Cursors.WaitCursor
             'strumien
-            str = New StreamWriter(SettingsFileWriter.BasePath & "plyty.txt", False)
+            str = New StreamWriter(SettingsFileWriter.BasePath & "\Rozmiary_plyt.ini", False)
             'zapisz liczbe rozmiarow
             str.WriteLine(DGWX_RozmiaryPlyt.RowCount)
             For i_rozmiar = 0 To DGWX_RozmiaryPlyt.RowCount - 1 Step +1
                 ' A plate row is skipped only when all five of its cells are empty.
                 If DGWX_RozmiaryPlyt.Item(1, i_rozmiar).Value = Nothing And DGWX_RozmiaryPlyt.Item(2, i_rozmiar).Value = Nothing And DGWX_RozmiaryPlyt.Item(0, i_rozmiar).Value = Nothing And DGWX_RozmiaryPlyt.Item(3, i_rozmiar).Value = Nothing And DGWX_RozmiaryPlyt.Item(4, i_rozmiar).Value = Nothing Then Continue For
-                Dim tekst As String = DGWX_RozmiaryPlyt.Item(0, i_rozmiar).Value.ToString + ";"
-                tekst &= DGWX_RozmiaryPlyt.Item(1, i_rozmiar).Value.ToString + ";"
-                tekst &= DGWX_RozmiaryPlyt.Item(2, i_rozmiar).Value.ToString + ";"
-                tekst &= DGWX_RozmiaryPlyt.Item(3, i_rozmiar).Value.ToString + ";"
+                Dim tekst As String = DGWX_RozmiaryPlyt.Item(0, i_rozmiar).Value.ToString + " "
+                tekst &= DGWX_RozmiaryPlyt.Item(1, i_rozmiar).Value.ToString + " "
+                tekst &= DGWX_RozmiaryPlyt.Item(2, i_rozmiar).Value.ToString + " "
+                tekst &= DGWX_RozmiaryPlyt.Item(3, i_rozmiar).Value.ToString + " "
                 tekst &= DGWX_RozmiaryPlyt.Item(4, i_rozmiar).Value.ToString
                 str.WriteLine(tekst)
             Next
@@ -87,8 +87,8 @@ Partial Public Class Form_Opcje
             Cursor.Current = Cursors.WaitCursor
             'strumien
             str = New StreamWriter(SettingsFileWriter.BasePath & "opcje.txt", False)
-            str.WriteLine("#ustawienia")
-            str.WriteLine("#program;" & My.Application.Info.Version.Major & ";" & My.Application.Info.Version.Minor)
+            str.WriteLine(My.Resources.ustawienia_pozostale)
+            str.WriteLine("8;" & My.Application.Info.Version.Major & ";" & My.Application.Info.Version.Minor)
             str.WriteLine(SB_Aktualizacje.Value & ";" & SB_zmiana_rozmiaru.Value & ";" & SB_fraza.Value & ";" & SB_DodakowyObrot.Value & ";" & SB_ZapisujUstawienia.Value & ";" & SB_Nadpisuj.Value & ";" & SB_ChwytNew.Value & ";" & SB_KreatorRoznicaRozmiarow.Value & ";" & NUD_RoznicaRozmiarow.Value & ";" & NUD_Odstep12.Value & ";" & SB_ObliczAutomatycznie.Value & ";" & SB_RozdzielczoscWPliku.Value & ";" & II_Rozdzielczosc.Value & ";" & SB_Ukryj.Value)
             ' InvariantCulture keeps the decimal separator a period in every locale. Semicolons in
             ' the spot name become underscores because ";" separates the fields. The colour fields
@@ -136,18 +136,18 @@ Partial Public Class Form_Opcje
         End Try
 
         'wersja pdf
-        If ChB_PdfVersion_13.Checked = True Then My.Settings.Pdf_version = "1.3"
+        If ChB_PdfVersion_13.Checked = True Then My.Settings.Pdf_version = Resources2.StringTable.LookupText(104802)
         ' If several boxes are checked, the last one checked in this order wins. If none is
         ' checked, the stored version stays as it was.
-        If ChB_PdfVersion_14.Checked = True Then My.Settings.Pdf_version = "1.4"
-        If ChB_PdfVersion_15.Checked = True Then My.Settings.Pdf_version = "1.5"
-        If ChB_PdfVersion_16.Checked = True Then My.Settings.Pdf_version = "1.6"
+        If ChB_PdfVersion_14.Checked = True Then My.Settings.Pdf_version = Resources2.StringTable.LookupText(104814)
+        If ChB_PdfVersion_15.Checked = True Then My.Settings.Pdf_version = Resources2.StringTable.LookupText(104826)
+        If ChB_PdfVersion_16.Checked = True Then My.Settings.Pdf_version = Resources2.StringTable.LookupText(104838)
         My.Settings.Save()
         ' A stored value other than these four leaves DefaultPdfVersion unchanged.
-        If My.Settings.Pdf_version = "1.3" Then ceTe.DynamicPDF.Document.DefaultPdfVersion = ceTe.DynamicPDF.PdfVersion.v1_3
-        If My.Settings.Pdf_version = "1.4" Then ceTe.DynamicPDF.Document.DefaultPdfVersion = ceTe.DynamicPDF.PdfVersion.v1_4
-        If My.Settings.Pdf_version = "1.5" Then ceTe.DynamicPDF.Document.DefaultPdfVersion = ceTe.DynamicPDF.PdfVersion.v1_5
-        If My.Settings.Pdf_version = "1.6" Then ceTe.DynamicPDF.Document.DefaultPdfVersion = ceTe.DynamicPDF.PdfVersion.v1_6
+        If My.Settings.Pdf_version = Resources2.StringTable.LookupText(104802) Then ceTe.DynamicPDF.Document.DefaultPdfVersion = ceTe.DynamicPDF.PdfVersion.v1_3
+        If My.Settings.Pdf_version = Resources2.StringTable.LookupText(104814) Then ceTe.DynamicPDF.Document.DefaultPdfVersion = ceTe.DynamicPDF.PdfVersion.v1_4
+        If My.Settings.Pdf_version = Resources2.StringTable.LookupText(104826) Then ceTe.DynamicPDF.Document.DefaultPdfVersion = ceTe.DynamicPDF.PdfVersion.v1_5
+        If My.Settings.Pdf_version = Resources2.StringTable.LookupText(104838) Then ceTe.DynamicPDF.Document.DefaultPdfVersion = ceTe.DynamicPDF.PdfVersion.v1_6
 
         ' Marks that the dialog closed through OK, so HandleFormClosing skips its redraw.
         _isInitialized = True
@@ -155,7 +155,7 @@ Partial Public Class Form_Opcje
 
     End Sub
 
-    Private Sub HandleFormClosing(ByVal e As Object, ByVal i As FormClosingEventArgs)
+    Private Sub HandleFormClosing(ByVal e As Object, ByVal i As FormClosingEventArgs) Handles Me.FormClosing
         ' All three files are reloaded on every close, whether the dialog is confirmed or
         ' cancelled.
         Form_Glowna.zmiana_kolorow = True

@@ -77,7 +77,7 @@ Partial Module SettingsFileWriter
             End If
         Loop
 
-        Dim tmp As String() = i.ReadLine.Split()
+        Dim tmp As String() = i.ReadLine.Split(";"c)
 
         o2 = tmp(0)
         Dim iki As Integer = 0
@@ -96,7 +96,7 @@ Partial Module SettingsFileWriter
         Next
 
 
-        Dim tmf As String() = tab(1).Split()
+        Dim tmf As String() = tab(1).Split(";"c)
 
         ' Each token is compared as a Boolean, so it must read "True" or "False" or be numeric.
         ' Any other text raises.
@@ -119,7 +119,7 @@ Partial Module SettingsFileWriter
         Catch ex As Exception
             MyServices.Forms.Form_Opcje.SB_Ukryj.Value = False
         End Try
-        Dim tmcc As String() = tab(2).Split()
+        Dim tmcc As String() = tab(2).Split(";"c)
         ' The comma is turned into a dot and the text is parsed invariantly, so "2,5" and "2.5"
         ' both load as 2.5.
         MyServices.Forms.Form_Opcje.ZnacznikiCieciaOdleglosc.Value = Decimal.Parse(tmcc(0).Replace(",", "."),
@@ -171,16 +171,16 @@ Partial Module SettingsFileWriter
         ' first. An unlisted value leaves every box unchecked.
         i.Close()
         Try
-            If My.Settings.Pdf_version = "1,3" Then
+            If My.Settings.Pdf_version = Resources2.StringTable.LookupText(104802) Then
                 MyServices.Forms.Form_Opcje.ChB_PdfVersion_13.Checked = True
             End If
-            If My.Settings.Pdf_version = "1,4" Then
+            If My.Settings.Pdf_version = Resources2.StringTable.LookupText(104814) Then
                 MyServices.Forms.Form_Opcje.ChB_PdfVersion_14.Checked = True
             End If
-            If My.Settings.Pdf_version = "1,5" Then
+            If My.Settings.Pdf_version = Resources2.StringTable.LookupText(104826) Then
                 MyServices.Forms.Form_Opcje.ChB_PdfVersion_15.Checked = True
             End If
-            If My.Settings.Pdf_version = "1,6" Then
+            If My.Settings.Pdf_version = Resources2.StringTable.LookupText(104838) Then
                 MyServices.Forms.Form_Opcje.ChB_PdfVersion_16.Checked = True
             End If
         Catch
