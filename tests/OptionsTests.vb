@@ -39,4 +39,67 @@ Public Class OptionsTests
                 Assert.Contains("430" & Resources2.StringTable.LookupText(10634) & "610" & Resources2.StringTable.LookupText(60246) & "RA2", CType(C(g, "CB_papier_I").Items, IEnumerable).Cast(Of Object).Select(Function(i) i.ToString()))
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub Tools_SavedSettingsComeBackWhenLoadedAgain()
+        ' Eyelets and plotter marks: saved with the tool's save button, read again when the tool opens anew.
+        WithTool("Dodatkowe_Oczkowator2",
+            Sub(t) Keeping("/Ustawienia_Oczkowator.txt",
+                Sub()
+                    C(t, "nud_Top").Value = 25
+                    C(t, "tb_Opis").Text = "opis"
+                    Assert.True(Press(t, "ButtonX_Zapisz"))
+                    t = Reopened(t)
+                    Assert.Equal(25D, C(t, "nud_Top").Value)
+                    Assert.Equal("opis", C(t, "tb_Opis").Text)
+                    t.Close()
+                End Sub))
+        WithTool("Dodatkowe_Ploterownica",
+            Sub(t) Keeping(Resources2.StringTable.LookupText(47004),
+                Sub()
+                    Press(t, "btn_MarkerC")
+                    Press(t, "btn_Odd")
+                    C(t, "nud_DlugoscMarkera").Value = 14
+                    Assert.True(Press(t, "ButtonX2"))
+                    t = Reopened(t)
+                    Assert.True(C(t, "btn_MarkerC").Checked AndAlso C(t, "btn_Odd").Checked AndAlso Not C(t, "btn_MarkerA").Checked, Dialogs())
+                    Assert.Equal(14D, C(t, "nud_DlugoscMarkera").Value)
+                    t.Close()
+                End Sub))
+        ' The calendar: its default settings loaded, then exported to a file of the user's and loaded back from it.
+        WithTool("Dodatkowe_KreatorK",
+            Sub(t)
+                Raised.Clear()
+                Dim d = Folder("kalendarz-ustawienia"), file = Path.Combine(d, "in", "k.txt")
+                Item(t, "Year2026Item").RaiseClick()
+                Press(t, "m1")
+                Pick(t, "ButtonX_Wczytaj", SettingsExport.SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(17090))
+                C(t, "nud_SzerArkusz").Value = 320
+                Pick(t, "ButtonX_Zapisz", file)
+                C(t, "nud_SzerArkusz").Value = 200
+                Pick(t, "ButtonX_Wczytaj", file)
+                Assert.True(320D = C(t, "nud_SzerArkusz").Value, Dialogs())
+            End Sub)
+    End Sub
+
+    ''' <summary>Closes a tool and opens it anew, as the user does; its Load reads its saved settings.</summary>
+    Private Shared Function Reopened(t As Form) As Form
+        Dim name = t.GetType().Name
+        t.Close()
+        Dim again = DefaultForm(name)
+        Assert.NotSame(t, again)
+        again.Show()
+        Application.DoEvents()
+        Return again
+    End Function
+
+    ''' <summary>Runs body and puts the settings file BasePath + name back as it was, for the other tests that read it.</summary>
+    Private Shared Sub Keeping(name As String, body As Action)
+        Dim file = SettingsExport.SettingsFileWriter.BasePath & name, before = IO.File.ReadAllBytes(file)
+        Try
+            body()
+        Finally
+            IO.File.WriteAllBytes(file, before)
+        End Try
+    End Sub
 End Class

@@ -261,8 +261,9 @@ Partial Public Class Dodatkowe_KreatorK
             Dim sw As New StreamWriter(SciezkaDoPliku)
             Try
                 Cursor.Current = Cursors.WaitCursor
-                ' The header holds the major and minor version numbers, joined by Separator.
-                sw.WriteLine("impozycjoner_ver" & My.Application.Info.Version.Major & Separator & My.Application.Info.Version.Minor)
+                ' The header holds the count of the 50 lines that follow, then the major and minor
+                ' version numbers, joined by Separator.
+                sw.WriteLine("50" & Separator & "impozycjoner_ver" & My.Application.Info.Version.Major & Separator & My.Application.Info.Version.Minor)
 
                 Dim r1 As String = ""
                 Dim r2 As String = ""
@@ -270,9 +271,9 @@ Partial Public Class Dodatkowe_KreatorK
                 ' This writes 17 colour lines, slots 1 to 16 plus the frame colour in slot 17.
                 ' Field order: shaded flag, First, Second, Third, Fourth, name, shade level.
                 For ImpositionHelper.PageIndexA = 1 To 17
-                    ' Separator inside a colour name is replaced by "$", so the name cannot split
-                    ' the line into extra fields.
-                    sw.WriteLine(IsShaded(ImpositionHelper.PageIndexA) & Separator & BorderColorFirst(ImpositionHelper.PageIndexA) & Separator & BorderColorSecond(ImpositionHelper.PageIndexA) & Separator & BorderColorThird(ImpositionHelper.PageIndexA) & Separator & BorderColorFourth(ImpositionHelper.PageIndexA) & Separator & ColorName(ImpositionHelper.PageIndexA).Replace(Separator, "$") & Separator & ShadeLevel(ImpositionHelper.PageIndexA))
+                    ' A colour name is written with the replacement the load reverses, so the name
+                    ' cannot split the line into extra fields.
+                    sw.WriteLine(IsShaded(ImpositionHelper.PageIndexA) & Separator & BorderColorFirst(ImpositionHelper.PageIndexA) & Separator & BorderColorSecond(ImpositionHelper.PageIndexA) & Separator & BorderColorThird(ImpositionHelper.PageIndexA) & Separator & BorderColorFourth(ImpositionHelper.PageIndexA) & Separator & ColorName(ImpositionHelper.PageIndexA).Replace(Resources2.StringTable.LookupText(10574), Resources2.StringTable.LookupText(17196)) & Separator & ShadeLevel(ImpositionHelper.PageIndexA))
                 Next
                 For ImpositionHelper.PageIndexA = 1 To 15
                     ' Only the font's file name is stored, not its folder.
@@ -280,25 +281,25 @@ Partial Public Class Dodatkowe_KreatorK
                 Next
                 For ImpositionHelper.PageIndexA = 1 To 15
                     If _horizontalAligns(ImpositionHelper.PageIndexA) = TextAlign.Left Then
-                        r1 = "L"
+                        r1 = Resources2.StringTable.LookupText(17202)
                     End If
                     If _horizontalAligns(ImpositionHelper.PageIndexA) = TextAlign.Center Then
-                        r1 = "C"
+                        r1 = Resources2.StringTable.LookupText(17146)
                     End If
                     If _horizontalAligns(ImpositionHelper.PageIndexA) = TextAlign.Right Then
-                        r1 = "R"
+                        r1 = Resources2.StringTable.LookupText(17208)
                     End If
 
                     ' Vertical alignment is held in TextAlign values: Left means top, Center means
-                    ' middle, Right means bottom. They are written as T, C and B.
+                    ' middle, Right means bottom. They are written as the codes the load compares.
                     If _verticalAligns(ImpositionHelper.PageIndexA) = TextAlign.Left Then
-                        r2 = "T"
+                        r2 = Resources2.StringTable.LookupText(17214)
                     End If
                     If _verticalAligns(ImpositionHelper.PageIndexA) = TextAlign.Center Then
-                        r2 = "C"
+                        r2 = Resources2.StringTable.LookupText(17146)
                     End If
                     If _verticalAligns(ImpositionHelper.PageIndexA) = TextAlign.Right Then
-                        r2 = "B"
+                        r2 = Resources2.StringTable.LookupText(17220)
                     End If
 
                     ' InvariantCulture always writes "." as the decimal mark, so the file reads

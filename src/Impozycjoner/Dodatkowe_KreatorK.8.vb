@@ -10,7 +10,7 @@ Partial Public Class Dodatkowe_KreatorK
 
 
 
-    Dim sdbfontow_fonty As String
+    Dim sdbfontow_fonty As String = Environment.GetFolderPath(Environment.SpecialFolder.Fonts)
     Dim nazwapliku As String
 
 

@@ -108,25 +108,25 @@ Partial Public Class Dodatkowe_Oczkowator2
         Try
             Cursor.Current = Cursors.WaitCursor
             ' This file is overwritten on every save.
-            Dim sfile As String = SettingsFileWriter.BasePath & msgProgramName & ".user"
+            Dim sfile As String = SettingsFileWriter.BasePath & FileUstawieniaOczkujacy
             Dim swr As StreamWriter = New StreamWriter(sfile)
-            swr.WriteLine(PROGRAM_NAME & " " & My.Application.Info.Version.Major & ";" & My.Application.Info.Version.Minor)
-            swr.WriteLine(nud_SpadPlik.Value & ";" & nud_SpadDodany.Value & ";" & sb_WypelnienieWycinkiem.Value & ";" & SwlNumeric.Value & ";" & OwlNumeric.Value)
-            swr.WriteLine(nud_Top.Value & ";" & nud_Bottom.Value & ";" & nud_Left.Value & ";" & nud_Right.Value & ";" & rb_OczkaNaRamceFront.Checked & ";" & rb_OczkaNaRamceBack.Checked & ";" & rb_OczkaUser.Checked & ";" & nud_Odsuniecie.Value)
+            swr.WriteLine("9 " & PROGRAM_NAME & " " & My.Application.Info.Version.Major & ";" & My.Application.Info.Version.Minor)
+            swr.WriteLine(nud_SpadPlik.Value & " " & nud_SpadDodany.Value & " " & sb_WypelnienieWycinkiem.Value & " " & SwlNumeric.Value & " " & OwlNumeric.Value)
+            swr.WriteLine(nud_Top.Value & " " & nud_Bottom.Value & " " & nud_Left.Value & " " & nud_Right.Value & " " & rb_OczkaNaRamceFront.Checked & " " & rb_OczkaNaRamceBack.Checked & " " & rb_OczkaUser.Checked & " " & nud_Odsuniecie.Value)
             ' The marker thickness is written with the invariant culture, so it always uses a dot
             ' as its decimal separator.
-            swr.WriteLine(nud_SrednicaMarkera.Value & ";" & nud_GruboscMarkera.Value.ToString(CultureInfo.InvariantCulture) & ";" & sb_SrodekOczka.Value & ";" & sb_KolorOczka.Value & ";" & sb_RamkaNetto.Value & ";" & sb_RamkaBrutto.Value & ";" & sb_Podwojne.Value & ";" & nud_OdstepSrodkow.Value)
-            swr.WriteLine(sb_OpisWlasny.Value & ";" & nud_StopienPisma.Value & ";" & sb_Bold.Value)
+            swr.WriteLine(nud_SrednicaMarkera.Value & " " & nud_GruboscMarkera.Value.ToString(CultureInfo.InvariantCulture) & " " & sb_SrodekOczka.Value & " " & sb_KolorOczka.Value & " " & sb_RamkaNetto.Value & " " & sb_RamkaBrutto.Value & " " & sb_Podwojne.Value & " " & nud_OdstepSrodkow.Value)
+            swr.WriteLine(sb_OpisWlasny.Value & " " & nud_StopienPisma.Value & " " & sb_Bold.Value)
             ' The description text takes a whole line of its own and is not split by semicolons.
             swr.WriteLine(tb_Opis.Text)
-            swr.WriteLine(sb_ZzPrawej.Value & ";" & TabNumeric.Value & ";" & sb_ZDolu.Value & ";" & nud_ZakladkaGD.Value)
+            swr.WriteLine(sb_ZzPrawej.Value & " " & TabNumeric.Value & " " & sb_ZDolu.Value & " " & nud_ZakladkaGD.Value)
 
-            ' Semicolons in colour names become tabs so that a name cannot add fields to the
-            ' record.
-            swr.WriteLine(_isFramed & ";" & _currentPage & ";" & _frameBlack & ";" & _columnOffset & ";" & _bottomMargin & ";" & _frameColorName.Replace(";", vbTab) & ";" & _frameShade)
-            swr.WriteLine(_isDoubleEye & ";" & _eyeletCyan & ";" & _endPage & ";" & _columnCount & ";" & _eyeletYellow & ";" & _eyeletColorName.Replace(";", vbTab) & ";" & _cornerRadius)
+            ' Semicolons in colour names become tabs; a name holding a space or a tab splits
+            ' into more fields when read.
+            swr.WriteLine(_isFramed & " " & _currentPage & " " & _frameBlack & " " & _columnOffset & " " & _bottomMargin & " " & _frameColorName.Replace(";", vbTab) & " " & _frameShade)
+            swr.WriteLine(_isDoubleEye & " " & _eyeletCyan & " " & _endPage & " " & _columnCount & " " & _eyeletYellow & " " & _eyeletColorName.Replace(";", vbTab) & " " & _cornerRadius)
 
-            swr.WriteLine(_isBackOnly & ";" & _backRows & ";" & _backColumns & ";" & _backOffsetX & ";" & _backOffsetY & ";" & _contourColorName.Replace(";", vbTab) & ";" & _contourShade)
+            swr.WriteLine(_isBackOnly & " " & _backRows & " " & _backColumns & " " & _backOffsetX & " " & _backOffsetY & " " & _contourColorName.Replace(";", vbTab) & " " & _contourShade)
 
             swr.Close()
             Cursor.Current = Cursors.Default

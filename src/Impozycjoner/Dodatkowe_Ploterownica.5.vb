@@ -105,33 +105,33 @@ Partial Public Class Dodatkowe_Ploterownica
         Narysuj_podglad()
     End Sub
     Private Sub SaveSettings(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX2.Click
-        Dim pathStr As String = SettingsFileWriter.BasePath & "KONFIGURACJA_PL.ini"
+        Dim pathStr As String = SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(47004)
         Dim SW As New System.IO.StreamWriter(pathStr)
         Try
             Cursor.Current = Cursors.WaitCursor
-            SW.WriteLine("[Impozycjoner]")
-            SW.WriteLine("version=" & CStr(My.Application.Info.Version.Major) & ";" & CStr(My.Application.Info.Version.Minor))
+            SW.WriteLine(Resources2.StringTable.LookupText(46980))
+            SW.WriteLine("1 version=" & CStr(My.Application.Info.Version.Major) & ";" & CStr(My.Application.Info.Version.Minor))
             Dim linia As String = ""
-            ' The line has 22 fields split by ";". They are colour mode, cyan, black, green,
+            ' The line has 22 fields split by " ". They are colour mode, cyan, black, green,
             ' alpha, colour name, shade %, marker type, length, thickness, LM top, LM bottom,
             ' front, back and LP margin, MM X, MM Y, pages, KN, 270, long markers and KN width.
-            linia = CStr(_useShadeColor) & ";" & CStr(_colorCyan) & ";" & CStr(_colorBlack) & ";" & CStr(_colorGreen) & ";" & CStr(_colorAlpha) & ";" & _markerColorName.Replace(";", ",") & ";" & CStr(_shadePercent)
+            linia = CStr(_useShadeColor) & " " & CStr(_colorCyan) & " " & CStr(_colorBlack) & " " & CStr(_colorGreen) & " " & CStr(_colorAlpha) & " " & _markerColorName.Replace(Resources2.StringTable.LookupText(10574), Resources2.StringTable.LookupText(17196)) & " " & CStr(_shadePercent)
             Dim Marker_TYP As String = ""
-            ' If more than one button is checked, the last letter wins. With none checked the
+            ' If more than one button is checked, the last code wins. With none checked the
             ' field is empty.
-            If btn_MarkerA.Checked = True Then Marker_TYP = "A"
-            If btn_MarkerB.Checked = True Then Marker_TYP = "B"
-            If btn_MarkerC.Checked = True Then Marker_TYP = "C"
-            If btn_MarkerD.Checked = True Then Marker_TYP = "D"
-            If btn_MarkerE.Checked = True Then Marker_TYP = "E"
+            If btn_MarkerA.Checked = True Then Marker_TYP = Resources2.StringTable.LookupText(47044)
+            If btn_MarkerB.Checked = True Then Marker_TYP = Resources2.StringTable.LookupText(17220)
+            If btn_MarkerC.Checked = True Then Marker_TYP = Resources2.StringTable.LookupText(17146)
+            If btn_MarkerD.Checked = True Then Marker_TYP = Resources2.StringTable.LookupText(47050)
+            If btn_MarkerE.Checked = True Then Marker_TYP = Resources2.StringTable.LookupText(47056)
             ' Thickness and the LP margin are written with InvariantCulture, so they always use a
             ' dot as the decimal point.
-            linia = linia & ";" & Marker_TYP & ";" & CStr(nud_DlugoscMarkera.Value) & ";" & nud_GruboscMarkera.Value.ToString(Globalization.CultureInfo.InvariantCulture) & ";" & CStr(nud_LMTop.Value) & ";" & CStr(nud_LMBottom.Value) & ";" & CStr(nud_MarginesCzolowy.Value) & ";" & CStr(nud_MarginesTylny.Value) & ";" & nud_MarginesLP.Value.ToString(Globalization.CultureInfo.InvariantCulture) & ";" & CStr(nud_MM_X.Value) & ";" & CStr(nud_MM_Y.Value)
-            ' Page selection uses A for all, E for even and O for odd.
-            If btn_All.Checked = True Then Marker_TYP = "A"
-            If btn_Even.Checked = True Then Marker_TYP = "E"
-            If btn_Odd.Checked = True Then Marker_TYP = "O"
-            linia = linia & ";" & Marker_TYP & ";" & CStr(sb_KN.Value) & ";" & CStr(sb_270.Value) & ";" & CStr(sb_MarkeryPosrednieDlugie.Value) & ";" & CStr(nud_SzerKN.Value)
+            linia = linia & " " & Marker_TYP & " " & CStr(nud_DlugoscMarkera.Value) & " " & nud_GruboscMarkera.Value.ToString(Globalization.CultureInfo.InvariantCulture) & " " & CStr(nud_LMTop.Value) & " " & CStr(nud_LMBottom.Value) & " " & CStr(nud_MarginesCzolowy.Value) & " " & CStr(nud_MarginesTylny.Value) & " " & nud_MarginesLP.Value.ToString(Globalization.CultureInfo.InvariantCulture) & " " & CStr(nud_MM_X.Value) & " " & CStr(nud_MM_Y.Value)
+            ' Page selection is written as the codes the load compares for all, even and odd.
+            If btn_All.Checked = True Then Marker_TYP = Resources2.StringTable.LookupText(47044)
+            If btn_Even.Checked = True Then Marker_TYP = Resources2.StringTable.LookupText(47056)
+            If btn_Odd.Checked = True Then Marker_TYP = Resources2.StringTable.LookupText(47062)
+            linia = linia & " " & Marker_TYP & " " & CStr(sb_KN.Value) & " " & CStr(sb_270.Value) & " " & CStr(sb_MarkeryPosrednieDlugie.Value) & " " & CStr(nud_SzerKN.Value)
             SW.WriteLine(linia)
             SW.Close()
             Cursor.Current = Cursors.Default
