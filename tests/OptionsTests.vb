@@ -82,6 +82,41 @@ Public Class OptionsTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub FoldMarks_ListsSchemesAndKeepsSavedOnesAndLibraryColours()
+        WithTool("Dodatkowe_Falcownica_OK",
+            Sub(t) Keeping("Ustawienia_Schematy_falc.txt", Sub() Keeping("/KolorySymulacyjne.csv",
+                Sub()
+                    Dim keys = Function() CType(C(t, "ListaSchematow").Items, IEnumerable).Cast(Of Object).Select(Function(i) CStr(i.Key)).ToList()
+                    Assert.Equal({"QuarterFold", "SixFolds"}, keys())
+                    ' The colour button opens the picker, where the user adds a colour to the library.
+                    Expect(Function(f)
+                               If f.Name <> "Form_Kolor" Then Return False
+                               Press(f, "ButtonX_ColorSpot")
+                               Press(f, "ButtonX_Nowy")
+                               C(f, "ComboBoxEx1").Text = "Zloto"
+                               C(f, "nudM").Value = 25
+                               C(f, "nudY").Value = 85
+                               Assert.True(Press(f, "ButtonX_Zapisz"))
+                               Return Press(f, "ButtonAnuluj")
+                           End Function)
+                    Assert.True(Press(t, "Button_KolorZnacznikaFalcu"))
+                    SettingsExport.SettingsFileWriter.LoadColorDefinitions()
+                    Assert.Equal("50,25,85,50", SettingsExport.SettingsFileWriter.ColorDefinitions("Zloto"))
+                    Assert.Equal("100,0,0,0", SettingsExport.SettingsFileWriter.ColorDefinitions("Cyan"))
+                    ' A scheme saved under a typed name is listed when the tool opens again; deleted, it is gone.
+                    C(t, "ListaSchematow").Text = "Ulotka DL"
+                    Assert.True(Press(t, "ButtonX_Zapisz"))
+                    t = Reopened(t)
+                    Assert.Contains("Ulotka DL", keys())
+                    C(t, "ListaSchematow").Text = "Ulotka DL"
+                    Assert.True(Press(t, "ButtonX_Usun"))
+                    t = Reopened(t)
+                    Assert.DoesNotContain("Ulotka DL", keys())
+                    t.Close()
+                End Sub)))
+    End Sub
+
     ''' <summary>Closes a tool and opens it anew, as the user does; its Load reads its saved settings.</summary>
     Private Shared Function Reopened(t As Form) As Form
         Dim name = t.GetType().Name

@@ -82,7 +82,7 @@ Partial Public Class Dodatkowe_Falcownica_OK
                 Dim objWriter As New System.IO.StreamWriter(SettingsExport.SettingsFileWriter.BasePath & "Ustawienia_Schematy_falc.txt")
                 ' Defaults exist only for pl, en and ro. For any other language the file is
                 ' created empty, and the rewrite after the count leaves it empty too.
-                If My.Settings.AppLanguage = "pl" Then
+                If My.Settings.AppLanguage = "pl-PL" Then
                     objWriter.WriteLine("QuarterFold	1;2;	4	pl	Folia 4")
                     objWriter.WriteLine("QuarterFold		2	pl	Dwuczęść wewn.")
                     objWriter.WriteLine("SixFolds	3-2-3	6		Folia 6")
@@ -128,7 +128,7 @@ Partial Public Class Dodatkowe_Falcownica_OK
 
                 ' StreamWriter overwrites the existing file rather than appending.
                 Dim objWriter As New System.IO.StreamWriter(SettingsExport.SettingsFileWriter.BasePath & "Ustawienia_Schematy_falc.txt")
-                If My.Settings.AppLanguage = "pl" Then
+                If My.Settings.AppLanguage = "pl-PL" Then
                     objWriter.WriteLine("QuarterFold	1;2;	4	pl	Folia 4")
                     objWriter.WriteLine("QuarterFold		2	pl	Dwuczęść wewn.")
                     objWriter.WriteLine("SixFolds	3-2-3	6		Folia 6")
@@ -233,7 +233,7 @@ Partial Public Class Dodatkowe_Falcownica_OK
 
             Dim objWriter1 As New System.IO.StreamWriter(SettingsExport.SettingsFileWriter.BasePath & "Ustawienia_Schematy_falc.txt")
             For d = 0 To ListaSchematow.Items.Count - 1
-                Dim aaa As String = ListaSchematow.Items(d).ToString.Replace("ProcessedFR: ", "").ToString.Replace("InterpretedFR: ", "").ToString.Replace(vbTab, "")
+                Dim aaa As String = ListaSchematow.Items(d).Key & vbTab & ListaSchematow.Items(d).Value.ToString.Replace("ProcessedFR: ", "").ToString.Replace("InterpretedFR: ", "").ToString.Replace(vbTab, "")
                 objWriter1.WriteLine(aaa)
             Next
             objWriter1.Close()

@@ -147,11 +147,11 @@ Partial Public Class Dodatkowe_Falcownica_OK
         ' removed, but the list is still saved.
         falce.Remove(ListaSchematow.Text)
 
-        ZapiszListeSchematowFalcowania()
-
         ListaSchematow.DataSource = New BindingSource(falce.ToList(), Nothing)
         ListaSchematow.DisplayMember = "Key"
         ListaSchematow.Refresh()
+
+        ZapiszListeSchematowFalcowania()
     End Sub
 
     Private Sub OpenFolding(ByVal e As Object, ByVal i As System.EventArgs) Handles Button_Falcuj.Click

@@ -29,7 +29,7 @@ Partial Public Class Dodatkowe_Falcownica_OK
     Private ThirdValue As Integer
     Private FourthValue As Integer
     Private UseShade As Boolean
-    Private ShadeName As String
+    Private ShadeName As String = Resources2.StringTable.LookupText(32318)
     ''' <summary>
     ''' A Byte holds only 0 to 255. Assigning a larger or a negative value raises an
     ''' OverflowException unless overflow checks are turned off for the project.

@@ -338,7 +338,7 @@ Partial Public Class Form_Glowna
     End Sub
     Private Sub ApplyLanguageAndRestart(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem_Polski.Click
         ' The language is saved before restarting, so the new process starts with it.
-        My.Settings.AppLanguage = "pl"
+        My.Settings.AppLanguage = "pl-PL"
         My.Settings.Save()
         System.Windows.Forms.Application.Restart()
     End Sub

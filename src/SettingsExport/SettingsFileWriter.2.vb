@@ -232,11 +232,11 @@ Partial Module SettingsFileWriter
         Try
             Cursor.Current = Cursors.WaitCursor
 
-            ' Overwrites the file with one line per picker item, with parentheses removed from
-            ' each item's text.
+            ' Overwrites the file with one line per picker item: its name and its C,M,Y,K values,
+            ' as the load reads them.
             Dim FF As New StreamWriter(BasePath & "\KolorySymulacyjne.csv")
             For CX = 0 To Form_Kolor.ComboBoxEx1.Items.Count - 1
-                Dim LIN As String = Form_Kolor.ComboBoxEx1.Items(CX).ToString.Replace("(", "").ToString.Replace(")", "")
+                Dim LIN As String = Form_Kolor.ComboBoxEx1.Items(CX).Key & "," & Form_Kolor.ComboBoxEx1.Items(CX).Value
                 FF.WriteLine(LIN)
             Next
             FF.Close()
