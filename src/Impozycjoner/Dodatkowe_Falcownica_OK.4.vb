@@ -80,7 +80,7 @@ Partial Public Class Dodatkowe_Falcownica_OK
                 Cursor.Current = Cursors.WaitCursor
 
                 Dim objWriter As New System.IO.StreamWriter(SettingsExport.SettingsFileWriter.BasePath & "Ustawienia_Schematy_falc.txt")
-                ' Defaults exist only for pl, en and ro. For any other language the file is
+                ' Defaults exist only for pl-PL, en and ro. For any other language the file is
                 ' created empty, and the rewrite after the count leaves it empty too.
                 If My.Settings.AppLanguage = "pl-PL" Then
                     objWriter.WriteLine("QuarterFold	1;2;	4	pl	Folia 4")

@@ -51,9 +51,9 @@ Partial Public Class Dodatkowe_Oczkowator2
     Private _startIndex As Integer = 0
     Private _isAutoFit As Boolean = True
     Private _markerDiameter, _eyeletDiameter As Integer
-    ' File names and name pieces: the user's saved settings (SaveSettingsFile), the default settings
-    ' read on load (OdczytajBiezaceUstawienia_Oczkowator: a row count, then space-separated rows) and
-    ' the preview file.
+    ' File names and name pieces: the settings that SaveSettingsFile writes and the load reads
+    ' (OdczytajBiezaceUstawienia_Oczkowator: a row count, then space-separated rows) and the
+    ' preview file.
     Private Const msgProgramName As String = "Oczkowator2"
     Private ReadOnly PROGRAM_NAME As String = My.Application.Info.AssemblyName
     Private Const FileUstawieniaOczkujacy As String = "\Ustawienia_Oczkowator.txt"
