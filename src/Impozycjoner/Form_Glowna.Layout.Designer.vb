@@ -9,6 +9,7 @@ Partial Class Form_Glowna
     Private Sub InitializeLayout()
         Me._components = New System.ComponentModel.Container()
         Me.OpenFileDialog1 = New System.Windows.Forms.OpenFileDialog()
+        Me.OpenFileDialog1.Multiselect = True
         Me.ToolStripStatusLabel1 = New System.Windows.Forms.ToolStripStatusLabel()
         Me.ToolStripStatusLabel2 = New System.Windows.Forms.ToolStripStatusLabel()
         Me.SaveFileDialog1 = New System.Windows.Forms.SaveFileDialog()
@@ -1041,6 +1042,8 @@ Partial Class Form_Glowna
         Me.DGW_ListaPlikowI.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.PageNumberColumn, Me.Strona_PDF2_I, Me.Nazwa_pliku_Bez_path2_I, Me.Szerokosc_PDF_w_mm2_I, Me.Wysokosc_PDF_w_mm2_I, Me.IloscStron_W_PDF2_I, Me.Nazwa_full2_I, Me.Szer_PDF_w_pt2_I, Me.Wys_PDF_w_pt2_I, Me.UsedColumn, Me.tempH_TB_pt_NAZWA_I, Me.tempV_TB_pt_NAZWA_I, Me.Crop_Hnl_TB_NAZWA_I, Me.Crop_Hnp_TB_NAZWA_I, Me.Crop_Vng_TB_NAZWA_I, Me.Crop_Vnd_TB_NAZWA_I, Me.TB_zmieniony_I, Me.Weryfikacja_I, Me.RotatePage_I, Me.PDFX_I, Me.PDFX_visible_I})
         Me.DGW_ListaPlikowI.Name = "DGW_ListaPlikowI"
         Me.DGW_ListaPlikowI.AllowUserToAddRows = False
+        Me.DGW_ListaPlikowI.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.DGW_ListaPlikowI.ClipboardCopyMode = System.Windows.Forms.DataGridViewClipboardCopyMode.EnableWithoutHeaderText
         Me.DGW_ListaPlikowI.Dock = System.Windows.Forms.DockStyle.Fill
         Me.ButtonX3_WykonajImpozycje_I.Name = "ButtonX3_WykonajImpozycje_I"
         Me.ButtonX3_WykonajImpozycje_I.Text = Messages.txtWykonaj_impozycje.ToUpper
@@ -1312,6 +1315,7 @@ Partial Class Form_Glowna
         Me.ButtonX_ZnacznikiSygnaturaG.Size = New System.Drawing.Size(110, 26)
         Me.DataGridView_Obroty_M.Name = "DataGridView_Obroty_M"
         Me.DataGridView_Obroty_M.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.DataGridView_Obroty_M.AllowUserToAddRows = False
         Me.RibbonBar_Uzytek_m.Items.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.ItemContainer17, Me.ItemContainer28, Me.ItemContainer29})
         Me.RibbonBar_Uzytek_m.Name = "RibbonBar_Uzytek_m"
         Me.RibbonBar_Uzytek_m.Text = "RibbonBar_Uzytek_m"
@@ -1329,6 +1333,7 @@ Partial Class Form_Glowna
         Me.LabelItem12.Text = "LabelItem12"
         Me.DataGridView_Skladka_M.Name = "DataGridView_Skladka_M"
         Me.DataGridView_Skladka_M.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.DataGridView_Skladka_M.AllowUserToAddRows = False
         Me.ContextMenuBar1.Items.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.MenuPK_TabelaStron, Me.MenuPK_Impozycjoner, Me.MenuPK_Kreator, Me.MenuPK_Multi})
         Me.ContextMenuBar1.Name = "ContextMenuBar1"
         Me.ContextMenuBar1.Size = New System.Drawing.Size(200, 100)
@@ -1516,8 +1521,10 @@ Partial Class Form_Glowna
         Me.ControlContainerItem27.Name = "ControlContainerItem27"
         Me.Button_WykonajImpozycje_TrybTabelaStos.Name = "Button_WykonajImpozycje_TrybTabelaStos"
         Me.Button_WykonajImpozycje_TrybTabelaStos.Text = "Button_WykonajImpozycje_TrybTabelaStos"
+        Me.Button_WykonajImpozycje_TrybTabelaStos.Tag = "PLIK"
         Me.Button_WykonajImpozycje_TrybPlikStos.Name = "Button_WykonajImpozycje_TrybPlikStos"
         Me.Button_WykonajImpozycje_TrybPlikStos.Text = "Button_WykonajImpozycje_TrybPlikStos"
+        Me.Button_WykonajImpozycje_TrybPlikStos.Tag = "STOS"
         Me.OznaczenieRodzajuPracy.Name = "OznaczenieRodzajuPracy"
         Me.OznaczenieRodzajuPracy.Text = "OznaczenieRodzajuPracy"
         Me.ButtonItem1.Name = "ButtonItem1"
@@ -1804,6 +1811,9 @@ Partial Class Form_Glowna
         Me.exp_OpcjeWykonczeniowe.Size = New System.Drawing.Size(272, 154)
         Me.exp_OpcjeWykonczeniowe.ExpandedBounds = New System.Drawing.Rectangle(0, 0, 272, 154)
         Me.TLP_Wspolny.ColumnCount = 2
+        Me.TLP_Wspolny.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.AutoSize))
+        Me.TLP_Wspolny.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TLP_Wspolny.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 0.0!))
         Me.TLP_Wspolny.Controls.Add(Me.TableLayoutPanel24, 0, 0)
         Me.TLP_Wspolny.Controls.Add(Me.TableLayoutPanel25, 1, 0)
         Me.TLP_Wspolny.Controls.Add(Me.TableLayoutPanel26, 0, 1)
@@ -2572,6 +2582,8 @@ Partial Class Form_Glowna
         Me.DGW_ListaPlikowM.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.lp2_M, Me.Strona_PDF2_M, Me.Nazwa_pliku_Bez_path2_M, Me.Szerokosc_PDF_w_mm2_M, Me.Wysokosc_PDF_w_mm2_M, Me.IloscStron_W_PDF2_M, Me.Nazwa_full2_M, Me.Szer_PDF_w_pt2_M, Me.Wys_PDF_w_pt2_M, Me.Uzyty_M, Me.tempH_TB_pt_NAZWA_M, Me.tempV_TB_pt_NAZWA_M, Me.Crop_Hnl_TB_NAZWA_M, Me.Crop_Hnp_TB_NAZWA_M, Me.Crop_Vng_TB_NAZWA_M, Me.Crop_Vnd_TB_NAZWA_M, Me.TB_zmieniony_M, Me.Weryfikacja_M, Me.RotatePage_M, Me.PDFX_M, Me.PDFX_visible_M})
         Me.DGW_ListaPlikowM.Name = "DGW_ListaPlikowM"
         Me.DGW_ListaPlikowM.AllowUserToAddRows = False
+        Me.DGW_ListaPlikowM.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.DGW_ListaPlikowM.ClipboardCopyMode = System.Windows.Forms.DataGridViewClipboardCopyMode.EnableWithoutHeaderText
         Me.DGW_ListaPlikowM.Dock = System.Windows.Forms.DockStyle.Fill
         Me.ButtonX3_WykonajImpozycje_M.Name = "ButtonX3_WykonajImpozycje_M"
         Me.ButtonX3_WykonajImpozycje_M.Text = "ButtonX3_WykonajImpozycje_M"
@@ -2737,6 +2749,7 @@ Partial Class Form_Glowna
         Me.DGW_Arkusze.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column1})
         Me.DGW_Arkusze.AllowUserToAddRows = False
         Me.DGW_Arkusze.RowCount = 1
+        Me.DGW_Arkusze.Item(0, 0).Value = 1
         Me.DGW_Arkusze.MinimumSize = New System.Drawing.Size(120, 48)
         Me.DGW_Arkusze.Name = "DGW_Arkusze"
         Me.DGW_Arkusze.Dock = System.Windows.Forms.DockStyle.Fill

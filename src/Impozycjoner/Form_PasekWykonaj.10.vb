@@ -106,7 +106,7 @@ Partial Public Class Form_PasekWykonaj
 
             ' The checks run in order and the last match wins. GridRows = 0 replaces the row
             ' count, and EPS mode replaces everything with MaxValue.
-            If SettingsExport.SettingsFileWriter.DetailLevel = "EPS" Then
+            If SettingsExport.SettingsFileWriter.DetailLevel = Resources2.StringTable.LookupText(118536) Then
                 ProgressBarX2.Text = Messages.txtPlik & "_" & _copyCountFirst & "_ " & SettingsExport.SettingsFileWriter.MaxValue & " - " & Messages.txtESC
             End If
 
@@ -183,7 +183,7 @@ Partial Public Class Form_PasekWykonaj
             Dim Komplet_do_nazwy As Integer
 
             ' EPS mode numbers the file from MinValue instead of the set number passed in.
-            If SettingsExport.SettingsFileWriter.DetailLevel = "EPS" Then
+            If SettingsExport.SettingsFileWriter.DetailLevel = Resources2.StringTable.LookupText(118536) Then
 
                 Komplet_do_nazwy = SettingsExport.SettingsFileWriter.MinValue
             Else
@@ -191,10 +191,10 @@ Partial Public Class Form_PasekWykonaj
             End If
 
             Dim nazwa_usun_all As String = ""
-            ' The output goes to EPS_ANALIZA under BasePath only when the delete option is both
+            ' The output goes to the start's temporary folder under BasePath only when the delete option is both
             ' checked and enabled. In every other case it goes to the source file's folder.
             If Form_Glowna.ChB_UsunAll.Value = True And Form_Glowna.ChB_UsunAll.Enabled = True Then
-                nazwa_usun_all = SettingsExport.SettingsFileWriter.BasePath & "\EPS_ANALIZA"
+                nazwa_usun_all = SettingsExport.SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(55724)
             End If
 
 
@@ -625,13 +625,13 @@ Partial Public Class Form_PasekWykonaj
 
 
                                         Dim Arkusz_1 As Merger.ImportedPageArea = Nothing
-                                        ' IDS.PDF is read from the output folder and stretched to
+                                        ' The summary file is read from where GenerujSkladke_Podsumowanie wrote it and stretched to
                                         ' the full sheet size on top of the page that was already
                                         ' saved. The same document is then drawn again to
                                         ' CurrentTemplateName. If IDS.PDF cannot be read, the
                                         ' Catch below shows the save error and leaves the method,
                                         ' although the sheet file already exists.
-                                        Arkusz_1 = New Merger.ImportedPageArea(IO.Path.GetDirectoryName(Imposition.ImpositionHelper.ProgressMessage) & "\IDS.PDF", 1, 0.0F, 0.0F, 1.0F)
+                                        Arkusz_1 = New Merger.ImportedPageArea(IO.Path.GetDirectoryName(Imposition.ImpositionHelper.CurrentTemplateName) & Resources2.StringTable.LookupText(118504), 1, 0.0F, 0.0F, 1.0F)
                                         Arkusz_1.Width = width
                                         Arkusz_1.Height = height
                                         Imposition.ImpositionHelper.CurrentPage.Elements.Add(Arkusz_1)
@@ -639,10 +639,10 @@ Partial Public Class Form_PasekWykonaj
                                         PDF_Imp.Draw(Imposition.ImpositionHelper.CurrentTemplateName)
 
                                         ' Usuwam plik
-                                        If File.Exists(IO.Path.GetDirectoryName(Imposition.ImpositionHelper.ProgressMessage) & "\IDS.PDF") Then
+                                        If File.Exists(IO.Path.GetDirectoryName(Imposition.ImpositionHelper.CurrentTemplateName) & Resources2.StringTable.LookupText(118504)) Then
                                             ' IDS.PDF is removed once it has been merged, so the
                                             ' next set does not pick it up.
-                                            File.Delete(IO.Path.GetDirectoryName(Imposition.ImpositionHelper.ProgressMessage) & "\IDS.PDF")
+                                            File.Delete(IO.Path.GetDirectoryName(Imposition.ImpositionHelper.CurrentTemplateName) & Resources2.StringTable.LookupText(118504))
                                         End If
 
                                         Imposition.ImpositionHelper.natemat(Imposition.ImpositionHelper.CutColumnCount + 1) = Imposition.ImpositionHelper.CurrentTemplateName
@@ -695,7 +695,7 @@ Partial Public Class Form_PasekWykonaj
         Try
             ' EPS files left from the analysis are removed after all sides are done. Only a
             ' missing folder is caught; other I/O errors reach the caller.
-            For Each fileP As String In System.IO.Directory.GetFiles(SettingsExport.SettingsFileWriter.BasePath & "\EPS_ANALIZA", "*.eps")
+            For Each fileP As String In System.IO.Directory.GetFiles(SettingsExport.SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(55724), "*.eps")
                 File.Delete(fileP)
             Next
         Catch ex As System.IO.DirectoryNotFoundException

@@ -15,8 +15,8 @@ Partial Module SheetLayout
             ReDim Layout9x2(8, pageCount / 8) : ReDim DodecaTable(12, pageCount / 12) : ReDim Layout17x2(16, pageCount / 16) : ReDim IcosaTable(24, pageCount / 24) : index = 1 : rowCount = 0
             ' Only these two exact mode strings fill the tables. Any other mode leaves every code
             ' at 0.
-            If mode = "POŚW." Then FillLinearPositions(pageCount)
-            If mode = "ROZŚW." Then FillStridedPositions(pageCount)
+            If mode = "s" Then FillLinearPositions(pageCount)
+            If mode = Resources2.StringTable.LookupText(56770) Then FillStridedPositions(pageCount)
             Dim colorSlots As Integer() = New Integer(SignatureSize) {}
             Dim slotLimit = SignatureSize : Imposition.ImpositionHelper.RowSpacing = 1
             ' RowSpacing is reused as a loop counter. colorSlots(r) ends up holding the last
@@ -39,8 +39,8 @@ Partial Module SheetLayout
                 Case 1 : Imposition.ImpositionHelper.ColumnLineCodes(1) = BaseValues(1)
             End Select : Array.Sort(Imposition.ImpositionHelper.ColumnLineCodes)
             ' Module arrays are filled for every layout, but grid rows are added only for
-            ' "Lokomotywa".
-            If Imposition.ImpositionHelper.LayoutName = "Lokomotywa" Then
+            ' the layout name RefreshSchematicList sets.
+            If Imposition.ImpositionHelper.LayoutName = Resources2.StringTable.LookupText(28476) Then
                 For pass = 1 To 2
                     If pass = 1 Then
                         Dim slot, position As Integer
@@ -57,13 +57,13 @@ Partial Module SheetLayout
                         AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Obroty_M.Rows.Add(1)
                         rowCount = AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M.Rows.Count
                         ' Column 0 gets the row's 1-based number. The numbered cells need grid
-                        ' columns named "1" up to SignatureSize / 2.
+                        ' page columns 1 up to SignatureSize / 2 (PageColumnName).
                         AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(0, rowCount - 1).Value = rowCount
                         AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(1, rowCount - 1).Value = True
-                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M("PN-R", rowCount - 1).Value = code
-                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M("T", rowCount - 1).Value = pass
-                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M("Wartość", rowCount - 1).Value = value
-                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M("notkatd", rowCount - 1).Value = Imposition.ImpositionHelper.PaperSizeName
+                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(110528), rowCount - 1).Value = code
+                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56664), rowCount - 1).Value = pass
+                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(60008), rowCount - 1).Value = value
+                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56644), rowCount - 1).Value = Imposition.ImpositionHelper.PaperSizeName
 
                         ' For SignatureSize 1, CInt(0.5) rounds to 0, so no numbered cells are
                         ' written on either row.
@@ -72,11 +72,11 @@ Partial Module SheetLayout
                         Do While Imposition.ImpositionHelper.RowSpacing <= halfCount
                             ' Adds firstPage - 1 to turn a position within the range into a real
                             ' page number. With firstPage 17, minimum 1 shows page 17.
-                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(CStr(Imposition.ImpositionHelper.RowSpacing).ToString, rowCount - 1).Value = GroupMinimums(Imposition.ImpositionHelper.RowSpacing) + firstPage - 1
-                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(CStr(Imposition.ImpositionHelper.RowSpacing).ToString, rowCount - 1).Style.BackColor = RowColors(Imposition.ImpositionHelper.RowSpacing)
-                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(CStr(Imposition.ImpositionHelper.RowSpacing).ToString, rowCount - 1).Style.SelectionBackColor = RowColors(Imposition.ImpositionHelper.RowSpacing)
-                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(CStr(Imposition.ImpositionHelper.RowSpacing).ToString, rowCount - 1).Style.SelectionForeColor = Color.Black
-                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Obroty_M(CStr(Imposition.ImpositionHelper.RowSpacing).ToString, rowCount - 1).Value = GroupTotals(Imposition.ImpositionHelper.RowSpacing)
+                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Value = GroupMinimums(Imposition.ImpositionHelper.RowSpacing) + firstPage - 1
+                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Style.BackColor = RowColors(Imposition.ImpositionHelper.RowSpacing)
+                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Style.SelectionBackColor = RowColors(Imposition.ImpositionHelper.RowSpacing)
+                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Style.SelectionForeColor = Color.Black
+                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Obroty_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Value = GroupTotals(Imposition.ImpositionHelper.RowSpacing)
                             Imposition.ImpositionHelper.RowSpacing += 1
                         Loop
                     End If
@@ -86,20 +86,20 @@ Partial Module SheetLayout
                         rowCount = AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M.Rows.Count
                         AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(0, rowCount - 1).Value = rowCount
                         AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(1, rowCount - 1).Value = True
-                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M("PN-R", rowCount - 1).Value = code
-                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M("T", rowCount - 1).Value = pass
-                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M("Wartość", rowCount - 1).Value = value
-                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M("notkatd", rowCount - 1).Value = Imposition.ImpositionHelper.PaperSizeName
+                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(110528), rowCount - 1).Value = code
+                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56664), rowCount - 1).Value = pass
+                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(60008), rowCount - 1).Value = value
+                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56644), rowCount - 1).Value = Imposition.ImpositionHelper.PaperSizeName
                         Dim halfCount = CInt(SignatureSize / 2)
                         Imposition.ImpositionHelper.RowSpacing = 1
                         Do While Imposition.ImpositionHelper.RowSpacing <= halfCount
                             ' The second row shows the upper half of the slots. For SignatureSize
-                            ' 8, columns "1" to "4" show slots 5 to 8.
-                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(CStr(Imposition.ImpositionHelper.RowSpacing).ToString, rowCount - 1).Value = GroupMinimums(Imposition.ImpositionHelper.RowSpacing + SignatureSize / 2) + firstPage - 1
-                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(CStr(Imposition.ImpositionHelper.RowSpacing).ToString, rowCount - 1).Style.BackColor = RowColors(Imposition.ImpositionHelper.RowSpacing + SignatureSize / 2)
-                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(CStr(Imposition.ImpositionHelper.RowSpacing).ToString, rowCount - 1).Style.SelectionBackColor = RowColors(Imposition.ImpositionHelper.RowSpacing + SignatureSize / 2)
-                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(CStr(Imposition.ImpositionHelper.RowSpacing).ToString, rowCount - 1).Style.SelectionForeColor = Color.Black
-                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Obroty_M(CStr(Imposition.ImpositionHelper.RowSpacing).ToString, rowCount - 1).Value = GroupTotals(Imposition.ImpositionHelper.RowSpacing + SignatureSize / 2)
+                            ' 8, page columns 1 to 4 show slots 5 to 8.
+                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Value = GroupMinimums(Imposition.ImpositionHelper.RowSpacing + SignatureSize / 2) + firstPage - 1
+                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Style.BackColor = RowColors(Imposition.ImpositionHelper.RowSpacing + SignatureSize / 2)
+                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Style.SelectionBackColor = RowColors(Imposition.ImpositionHelper.RowSpacing + SignatureSize / 2)
+                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Style.SelectionForeColor = Color.Black
+                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Obroty_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Value = GroupTotals(Imposition.ImpositionHelper.RowSpacing + SignatureSize / 2)
                             Imposition.ImpositionHelper.RowSpacing += 1
                         Loop
                     End If
