@@ -5,7 +5,8 @@ Public Class OptionsTests
 
     <Fact>
     Public Sub Options_SavedPaperAndAuthorComeBackAndCancelDropsEdits()
-        Run(Sub()
+        Run(Sub() Keeping(
+            Sub()
                 Dim g = MainWindow(), opcje = DefaultForm("Form_Opcje")
                 ' The offset paper list's first paper chosen; OK chooses it again after refilling the list.
                 C(g, "CB_papier_I").SelectedIndex = 0
@@ -37,14 +38,14 @@ Public Class OptionsTests
                 Assert.Equal("Jan", C(opcje, "TextBoxX_Autor").Text)
                 Assert.Equal(ceTe.DynamicPDF.PdfVersion.v1_4, ceTe.DynamicPDF.Document.DefaultPdfVersion)
                 Assert.Contains("430" & Resources2.StringTable.LookupText(10634) & "610" & Resources2.StringTable.LookupText(60246) & "RA2", CType(C(g, "CB_papier_I").Items, IEnumerable).Cast(Of Object).Select(Function(i) i.ToString()))
-            End Sub)
+            End Sub, "/Rozmiary_papierow.ini", "/Rozmiary_plyt.ini", "opcje.txt"))
     End Sub
 
     <Fact>
     Public Sub Tools_SavedSettingsComeBackWhenLoadedAgain()
         ' Eyelets and plotter marks: saved with the tool's save button, read again when the tool opens anew.
         WithTool("Dodatkowe_Oczkowator2",
-            Sub(t) Keeping("/Ustawienia_Oczkowator.txt",
+            Sub(t) Keeping(
                 Sub()
                     C(t, "nud_Top").Value = 25
                     C(t, "tb_Opis").Text = "opis"
@@ -53,9 +54,9 @@ Public Class OptionsTests
                     Assert.Equal(25D, C(t, "nud_Top").Value)
                     Assert.Equal("opis", C(t, "tb_Opis").Text)
                     t.Close()
-                End Sub))
+                End Sub, "/Ustawienia_Oczkowator.txt"))
         WithTool("Dodatkowe_Ploterownica",
-            Sub(t) Keeping(Resources2.StringTable.LookupText(47004),
+            Sub(t) Keeping(
                 Sub()
                     Press(t, "btn_MarkerC")
                     Press(t, "btn_Odd")
@@ -65,7 +66,7 @@ Public Class OptionsTests
                     Assert.True(C(t, "btn_MarkerC").Checked AndAlso C(t, "btn_Odd").Checked AndAlso Not C(t, "btn_MarkerA").Checked, Dialogs())
                     Assert.Equal(14D, C(t, "nud_DlugoscMarkera").Value)
                     t.Close()
-                End Sub))
+                End Sub, Resources2.StringTable.LookupText(47004)))
         ' The calendar: its default settings loaded, then exported to a file of the user's and loaded back from it.
         WithTool("Dodatkowe_KreatorK",
             Sub(t)
@@ -85,7 +86,7 @@ Public Class OptionsTests
     <Fact>
     Public Sub FoldMarks_ListsSchemesAndKeepsSavedOnesAndLibraryColours()
         WithTool("Dodatkowe_Falcownica_OK",
-            Sub(t) Keeping("Ustawienia_Schematy_falc.txt", Sub() Keeping("/KolorySymulacyjne.csv",
+            Sub(t) Keeping(
                 Sub()
                     Dim keys = Function() CType(C(t, "ListaSchematow").Items, IEnumerable).Cast(Of Object).Select(Function(i) CStr(i.Key)).ToList()
                     Assert.Equal({"QuarterFold", "SixFolds"}, keys())
@@ -114,7 +115,7 @@ Public Class OptionsTests
                     t = Reopened(t)
                     Assert.DoesNotContain("Ulotka DL", keys())
                     t.Close()
-                End Sub)))
+                End Sub, "Ustawienia_Schematy_falc.txt", "/KolorySymulacyjne.csv"))
     End Sub
 
     ''' <summary>Closes a tool and opens it anew, as the user does; its Load reads its saved settings.</summary>
@@ -128,13 +129,15 @@ Public Class OptionsTests
         Return again
     End Function
 
-    ''' <summary>Runs body and puts the settings file BasePath + name back as it was, for the other tests that read it.</summary>
-    Private Shared Sub Keeping(name As String, body As Action)
-        Dim file = SettingsExport.SettingsFileWriter.BasePath & name, before = IO.File.ReadAllBytes(file)
+    ''' <summary>Runs body and puts the settings files BasePath + name back as they were, for the other tests that read them.</summary>
+    Private Shared Sub Keeping(body As Action, ParamArray names As String())
+        Dim files = names.Select(Function(n) SettingsExport.SettingsFileWriter.BasePath & n).ToList(), before = files.Select(Function(f) IO.File.ReadAllBytes(f)).ToList()
         Try
             body()
         Finally
-            IO.File.WriteAllBytes(file, before)
+            For i = 0 To files.Count - 1
+                IO.File.WriteAllBytes(files(i), before(i))
+            Next
         End Try
     End Sub
 End Class
