@@ -248,9 +248,9 @@ Partial Public Class Form_Glowna
             If SB_PZ_CyfraPapier.Value Then
 
                 Dim T1() As String
-                ' The item's first space-delimited word must hold width and height joined by "x",
-                ' e.g. "450x320 ..." gives 450 and 320. Val reads only the leading number of each
-                ' part and gives 0 when none is there. With no "x", T1(1) is out of range.
+                ' The item's part before its name separator must hold width and height joined by
+                ' their separator, as the paper list builds them. Val reads only the leading number of
+                ' each part and gives 0 when none is there. With no separator, T1(1) is out of range.
                 T1 = Split(Split(CB_papier_cyfra.SelectedItem.ToString, Resources2.StringTable.LookupText(60246))(0), Resources2.StringTable.LookupText(10634))
                 NUD_RPapieru_Szer_Cyfra.Value = CInt(Val(T1(0)))
                 NUD_RPapieru_Wys_Cyfra.Value = CInt(Val(T1(1)))
@@ -294,7 +294,7 @@ Partial Public Class Form_Glowna
             NUD_RPapieru_Wys_I.Enabled = True
         Else
             Dim T1() As String
-            ' Same format as the digital paper list: "<width>x<height>" before the first space. A
+            ' Same format as the digital paper list: width and height before the name separator. A
             ' NumericUpDown rejects a value outside its Minimum/Maximum with an exception, so the
             ' preset sizes must fit those ranges.
             T1 = Split(Split(CB_papier_I.SelectedItem.ToString, Resources2.StringTable.LookupText(60246))(0), Resources2.StringTable.LookupText(10634))
@@ -319,8 +319,8 @@ Partial Public Class Form_Glowna
             NUD_RPlyty_Wys_I.Value = CInt(Val(T1(1)))
 
             Dim T2() As String
-            ' The plate item must have at least four colon-separated fields. Index 2 feeds the
-            ' bottom margin and index 3 feeds NUD_Lapki_I, e.g. fields "...:...:12:8" give margin
+            ' The plate item must have at least four fields between its separators. Index 2 feeds
+            ' the bottom margin and index 3 feeds NUD_Lapki_I, e.g. fields 12 and 8 give margin
             ' 12 and 8. Val skips leading spaces and stops at the first non-numeric character.
             T2 = Split(CB_plyty_I.SelectedItem.ToString, Resources2.StringTable.LookupText(60246))
             NUD_Lapki_I.Value = CInt(Val(T2(3)))
