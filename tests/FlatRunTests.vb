@@ -115,23 +115,13 @@ Public Class FlatRunTests
     End Function
 
     ''' <summary>Runs a job with the given click, its save dialog answered, and returns the files it wrote. The run ends by
-    ''' opening its result, which Mono can't do; the progress window is let go before and after, as it would close itself.</summary>
+    ''' opening its result, which Mono can't do (Job lets go of the progress window after).</summary>
     Private Shared Function Sheets(d As String, click As Action) As List(Of String)
-        LetGo()
         Expect(AnswerFile(Path.Combine(d, "wynik.pdf")))
         Dim out = Job(d, click)
-        LetGo()
         Raised.RemoveAll(Function(x) TypeOf x Is ComponentModel.Win32Exception)
         Return out.Where(Function(f) Not f.Contains(Path.DirectorySeparatorChar & "in" & Path.DirectorySeparatorChar)).ToList()
     End Function
-
-    ''' <summary>Closes the progress window a run (this one or an earlier test's) left open and drops the default instance.</summary>
-    Private Shared Sub LetGo()
-        DefaultForm("Form_PasekWykonaj").Close()
-        For i = 1 To 5 : Application.DoEvents() : Next
-        Dim forms = GetType(Impozycjoner.Form_Glowna).Assembly.GetType("My.MyProject").GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing)
-        forms.GetType().GetField("m_Form_PasekWykonaj").SetValue(forms, Nothing)
-    End Sub
 
     ''' <summary>For each page of the given PDFs, the input pages placed on it, as "1,2" (MakePdf's page n draws a box
     ''' 30 + 10n points wide, found in the page's imported forms).</summary>

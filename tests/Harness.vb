@@ -40,6 +40,7 @@ Public Module Harness
         Work.Add(Sub()
                      Try
                          Seen.Clear() : Answers.Clear() : Raised.Clear()
+                         AfterRun()
                          body()
                          If Raised.Count > 0 Then Throw New Exception("the program raised: " & String.Join(vbLf, Raised))
                      Catch ex As Exception
@@ -175,6 +176,18 @@ Public Module Harness
         End Try
     End Sub
 
+    ''' <summary>Lets go of the run's progress window (Form_PasekWykonaj). A run ends by opening its output folder from
+    ''' inside that modal window, which Mono can't do (README): the window stays flagged modal, the windows behind it
+    ''' disabled, and Mono raises its Shown (where a run works) once only. It is closed and the program's default
+    ''' instance dropped, so the next run, in this test or another, gets a fresh window. Each test and each Job calls it.</summary>
+    Public Sub AfterRun()
+        Dim forms = GetType(Impozycjoner.Form_Glowna).Assembly.GetType("My.MyProject").GetProperty("Forms", Bound).GetValue(Nothing)
+        Dim field = forms.GetType().GetField("m_Form_PasekWykonaj", Bound)
+        CType(field.GetValue(forms), Form)?.Close()
+        field.SetValue(forms, Nothing)
+        Application.DoEvents()
+    End Sub
+
     ''' <summary>The named control of a form (late bound: the program's controls are Friend).</summary>
     Public Function C(f As Control, name As String) As Object
         Dim found = f.Controls.Find(name, True)
@@ -284,7 +297,7 @@ Public Module Harness
     Public Function Job(dir As String, act As Action) As List(Of String)
         Dim before = Directory.GetFiles(dir, "*", SearchOption.AllDirectories).ToDictionary(Function(f) f, Function(f) Hash(f))
         Click(act)
-        Application.DoEvents()
+        AfterRun()
         Return Directory.GetFiles(dir, "*", SearchOption.AllDirectories).
             Where(Function(f) Not before.ContainsKey(f) OrElse before(f) <> Hash(f)).OrderBy(Function(f) f, StringComparer.Ordinal).ToList()
     End Function

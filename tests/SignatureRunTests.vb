@@ -21,13 +21,6 @@ Public Class SignatureRunTests
         End Try
     End Sub
 
-    ''' <summary>A run that ended by throwing (as each does here, opening its output folder) leaves its window marked
-    ''' modal under Mono; the program's default instance of it is let go, so the next run makes its own.</summary>
-    Private Shared Sub NewRunWindow()
-        Dim forms = GetType(Impozycjoner.Form_Glowna).Assembly.GetType("My.MyProject").GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
-        forms.GetType().GetField("m_Form_PasekWykonaj", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).SetValue(forms, Nothing)
-    End Sub
-
     ''' <summary>How many imported pages each sheet of a PDF carries.</summary>
     Private Shared Function Placed(file As String) As Integer()
         Using doc = PdfSharp.Pdf.IO.PdfReader.Open(file, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import)
@@ -59,7 +52,6 @@ Public Class SignatureRunTests
                 C(g, "NUD_RPapieru_Szer_Cyfra").Value = 450
                 C(g, "NUD_RPapieru_Wys_Cyfra").Value = 320
                 C(g, "ChB_PolaczAll").Value = True
-                NewRunWindow()
                 ' Mono marks the windows behind a modal dialog disabled, which Windows leaves as they are; the run
                 ' reads the merge switch's Enabled from its own dialog, so the main window is marked enabled again.
                 AddHandler DefaultForm("Form_PasekWykonaj").Load, Sub() g.Enabled = True
@@ -77,7 +69,6 @@ Public Class SignatureRunTests
                 Assert.All(Raised, Sub(x) Assert.IsType(Of ComponentModel.Win32Exception)(x))
                 Raised.Clear()
                 C(g, "ChB_PolaczAll").Value = False
-                NewRunWindow()
             End Sub)
     End Sub
 

@@ -4,7 +4,6 @@ Public Class WizardSettingsTests
     Public Sub J21_Wizard_WritesASheetForEachSideOfTheChosenLayout()
         Run(Sub()
                 Dim g = MainWindow()
-                AfterFolderOpening()
                 Dim d = Folder("kreator")
                 LoadPdf(g, MakePdf(d, "a.pdf", 148, 210, 148, 210))
                 C(g, "SB_PZ_CyfraPapier").Value = True
@@ -20,7 +19,6 @@ Public Class WizardSettingsTests
                 Assert.All(out, Sub(f) Assert.Equal({"297x420"}, Sizes(f)))
                 Assert.All(Raised, Sub(x) Assert.IsType(Of ComponentModel.Win32Exception)(x))
                 Raised.Clear()
-                AfterFolderOpening()
                 Item(g, "Kreator_End").RaiseClick()
             End Sub)
     End Sub
@@ -60,17 +58,6 @@ Public Class WizardSettingsTests
                 Next
                 Assert.True(shown = "_obr", shown & " " & Dialogs())
             End Sub)
-    End Sub
-
-    ''' <summary>A run ends by opening its output folder, which Mono can't do (README): the failure leaves the progress
-    ''' window open as a modal dialog with the main window disabled (here, or in an earlier test's run). The user closes
-    ''' it; the next run gets a fresh one.</summary>
-    Private Shared Sub AfterFolderOpening()
-        Dim p = DefaultForm("Form_PasekWykonaj")
-        If Not p.Modal Then Return
-        ' Closing hides it and enables the other windows; Mono's modal flag, which the aborted ShowDialog left set, goes too.
-        p.Close()
-        GetType(Form).GetField("is_modal", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(p, False)
     End Sub
 
     ''' <summary>A click on a main-window button whose ribbon tab the start's stop leaves hidden.</summary>
