@@ -12,14 +12,18 @@ Public Class WizardSettingsTests
                 ' The wizard opens with its defaults chosen; the user picks the full two-sided layout and confirms.
                 Expect(Function(f) f.Name = "Form_WyborKreatora" AndAlso Press(f, "ButtonX_DwustronnyPelnyKB") AndAlso Press(f, "btn_OK"))
                 Item(g, "Kreator_Start").RaiseClick()
-                Expect(AnswerFile(Path.Combine(d, "wynik.pdf")))
-                Dim out = Job(d, Sub() CType(C(g, "ButtonX3_WykonajImpozycje"), Button).PerformClick())
-                ' One PDF per side of the sheet, each of the paper's size.
-                Assert.True(out.Count = 2, "outputs: " & String.Join(", ", out) & "; " & Dialogs())
-                Assert.All(out, Sub(f) Assert.Equal({"297x420"}, Sizes(f)))
-                Assert.All(Raised, Sub(x) Assert.IsType(Of ComponentModel.Win32Exception)(x))
-                Raised.Clear()
-                Item(g, "Kreator_End").RaiseClick()
+                Try
+                    Expect(AnswerFile(Path.Combine(d, "wynik.pdf")))
+                    Dim out = Job(d, Sub() CType(C(g, "ButtonX3_WykonajImpozycje"), Button).PerformClick())
+                    ' One PDF per side of the sheet, each of the paper's size.
+                    Assert.True(out.Count = 2, "outputs: " & String.Join(", ", out) & "; " & Dialogs())
+                    Assert.All(out, Sub(f) Assert.Equal({"297x420"}, Sizes(f)))
+                    Assert.All(Raised, Sub(x) Assert.IsType(Of ComponentModel.Win32Exception)(x))
+                    Raised.Clear()
+                Finally
+                    ' The wizard is ended even when a check fails; left on, it breaks the flat runs of later tests.
+                    Item(g, "Kreator_End").RaiseClick()
+                End Try
             End Sub)
     End Sub
 
