@@ -4,7 +4,6 @@ Public Class WizardSettingsTests
     Public Sub J21_Wizard_WritesASheetForEachSideOfTheChosenLayout()
         Run(Sub()
                 Dim g = MainWindow()
-                AfterFolderOpening()
                 Dim d = Folder("kreator")
                 LoadPdf(g, MakePdf(d, "a.pdf", 148, 210, 148, 210))
                 C(g, "SB_PZ_CyfraPapier").Value = True
@@ -13,15 +12,18 @@ Public Class WizardSettingsTests
                 ' The wizard opens with its defaults chosen; the user picks the full two-sided layout and confirms.
                 Expect(Function(f) f.Name = "Form_WyborKreatora" AndAlso Press(f, "ButtonX_DwustronnyPelnyKB") AndAlso Press(f, "btn_OK"))
                 Item(g, "Kreator_Start").RaiseClick()
-                Expect(AnswerFile(Path.Combine(d, "wynik.pdf")))
-                Dim out = Job(d, Sub() CType(C(g, "ButtonX3_WykonajImpozycje"), Button).PerformClick())
-                ' One PDF per side of the sheet, each of the paper's size.
-                Assert.True(out.Count = 2, "outputs: " & String.Join(", ", out) & "; " & Dialogs())
-                Assert.All(out, Sub(f) Assert.Equal({"297x420"}, Sizes(f)))
-                Assert.All(Raised, Sub(x) Assert.IsType(Of ComponentModel.Win32Exception)(x))
-                Raised.Clear()
-                AfterFolderOpening()
-                Item(g, "Kreator_End").RaiseClick()
+                Try
+                    Expect(AnswerFile(Path.Combine(d, "wynik.pdf")))
+                    Dim out = Job(d, Sub() CType(C(g, "ButtonX3_WykonajImpozycje"), Button).PerformClick())
+                    ' One PDF per side of the sheet, each of the paper's size.
+                    Assert.True(out.Count = 2, "outputs: " & String.Join(", ", out) & "; " & Dialogs())
+                    Assert.All(out, Sub(f) Assert.Equal({"297x420"}, Sizes(f)))
+                    Assert.All(Raised, Sub(x) Assert.IsType(Of ComponentModel.Win32Exception)(x))
+                    Raised.Clear()
+                Finally
+                    ' The wizard is ended even when a check fails; left on, it breaks the flat runs of later tests.
+                    Item(g, "Kreator_End").RaiseClick()
+                End Try
             End Sub)
     End Sub
 
@@ -60,17 +62,6 @@ Public Class WizardSettingsTests
                 Next
                 Assert.True(shown = "_obr", shown & " " & Dialogs())
             End Sub)
-    End Sub
-
-    ''' <summary>A run ends by opening its output folder, which Mono can't do (README): the failure leaves the progress
-    ''' window open as a modal dialog with the main window disabled (here, or in an earlier test's run). The user closes
-    ''' it; the next run gets a fresh one.</summary>
-    Private Shared Sub AfterFolderOpening()
-        Dim p = DefaultForm("Form_PasekWykonaj")
-        If Not p.Modal Then Return
-        ' Closing hides it and enables the other windows; Mono's modal flag, which the aborted ShowDialog left set, goes too.
-        p.Close()
-        GetType(Form).GetField("is_modal", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(p, False)
     End Sub
 
     ''' <summary>A click on a main-window button whose ribbon tab the start's stop leaves hidden.</summary>
