@@ -57,14 +57,16 @@ Public Class JobFileTests
     ''' under the test runner describes the runner (2.9, a version the job file's check refuses).</summary>
     Private Sub AsProgram(test As Action(Of Form))
         Run(Sub()
+                ' The program starts (once per UI thread) as it does under the runner; only the test runs as 3.6.
+                Dim g = MainWindow()
                 Dim app = GetType(Impozycjoner.Form_Glowna).Assembly.GetType("My.MyProject").GetProperty("Application", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
                 Dim info = GetType(ApplicationServices.ApplicationBase).GetField("m_AssemblyInfo", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                 Dim runner = info.GetValue(app)
                 info.SetValue(app, New ApplicationServices.AssemblyInfo(GetType(Impozycjoner.Form_Glowna).Assembly))
                 Try
-                    test(MainWindow())
+                    test(g)
                 Finally
-                    Item(MainWindow(), "RibbonTabItem_IMPOZYCJONER").Visible = False
+                    Item(g, "RibbonTabItem_IMPOZYCJONER").Visible = False
                     info.SetValue(app, runner)
                 End Try
             End Sub)

@@ -131,6 +131,7 @@ Public Class OptionsTests
 
     ''' <summary>Runs body and puts the settings files BasePath + name back as they were, for the other tests that read them.</summary>
     Private Shared Sub Keeping(body As Action, ParamArray names As String())
+        MainWindow()
         Dim files = names.Select(Function(n) SettingsExport.SettingsFileWriter.BasePath & n).ToList(), before = files.Select(Function(f) IO.File.ReadAllBytes(f)).ToList()
         Try
             body()

@@ -76,10 +76,10 @@ Partial Module SettingsFileWriter
 
 
         Try
-            ' Split() with no arguments splits on whitespace. A temporary entry is written by its
-            ' first word, any other entry by its third word. Text with fewer than three words, or
-            ' null text, throws and falls through to the Catch.
-            Dim tSTRING_SPOLIT As String() = Form_Glowna.CB_papier_offset_text.Split() 'rozbijamy na czesi
+            ' The entry is split on the separator the paper list puts before a paper's name. A
+            ' temporary entry is written by its first part, any other entry by its name. Text with
+            ' no name, or null text, throws and falls through to the Catch.
+            Dim tSTRING_SPOLIT As String() = Split(Form_Glowna.CB_papier_offset_text, Resources2.StringTable.LookupText(60246)) 'rozbijamy na czesi
 
             If tSTRING_SPOLIT(0) = Messages.txtTymczasowy Then
                 e.WriteLine(tSTRING_SPOLIT(0).ToString & " " & Form_Glowna.NUD_RPapieru_Szer_I.Value & " " & Form_Glowna.NUD_RPapieru_Wys_I.Value)
@@ -89,7 +89,7 @@ Partial Module SettingsFileWriter
             ' This test is the exact opposite of the one above, so exactly one paper line is
             ' written and the line count stays fixed.
             If tSTRING_SPOLIT(0) <> Messages.txtTymczasowy Then
-                e.WriteLine(tSTRING_SPOLIT(2).ToString & " " & Form_Glowna.NUD_RPapieru_Szer_I.Value & " " & Form_Glowna.NUD_RPapieru_Wys_I.Value)
+                e.WriteLine(tSTRING_SPOLIT(1).ToString & " " & Form_Glowna.NUD_RPapieru_Szer_I.Value & " " & Form_Glowna.NUD_RPapieru_Wys_I.Value)
             End If
 
         Catch ex As Exception
@@ -98,7 +98,7 @@ Partial Module SettingsFileWriter
             FillPaperComboBoxes()
             Form_Glowna.CB_papier_I.SelectedIndex = 0
 
-            Dim tSTRING_SPOLIT As String() = Form_Glowna.CB_papier_I.SelectedItem.ToString.Split() 'rozbijamy na czesi
+            Dim tSTRING_SPOLIT As String() = Split(Form_Glowna.CB_papier_I.SelectedItem.ToString, Resources2.StringTable.LookupText(60246)) 'rozbijamy na czesi
 
             If tSTRING_SPOLIT(0) = Messages.txtTymczasowy Then
                 e.WriteLine(tSTRING_SPOLIT(0).ToString & " " & Form_Glowna.NUD_RPapieru_Szer_I.Value & " " & Form_Glowna.NUD_RPapieru_Wys_I.Value)
@@ -106,7 +106,7 @@ Partial Module SettingsFileWriter
 
 
             If tSTRING_SPOLIT(0) <> Messages.txtTymczasowy Then
-                e.WriteLine(tSTRING_SPOLIT(2).ToString & " " & Form_Glowna.NUD_RPapieru_Szer_I.Value & " " & Form_Glowna.NUD_RPapieru_Wys_I.Value)
+                e.WriteLine(tSTRING_SPOLIT(1).ToString & " " & Form_Glowna.NUD_RPapieru_Szer_I.Value & " " & Form_Glowna.NUD_RPapieru_Wys_I.Value)
             End If
         End Try
 
