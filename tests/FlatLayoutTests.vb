@@ -19,7 +19,9 @@ Public Class FlatLayoutTests
                 For Each cell In {"1,1", "2,1", "3,1", "1,2", "2,2", "3,2"}
                     Assert.True(Locate(g, cell) IsNot Nothing, "cell " & cell & " is not on the preview; " & Dialogs())
                 Next
-                ' The offset switch swaps the offset and digital groups, and back.
+                ' The offset switch swaps the offset and digital groups, and back (the digital sheet's size typed, not
+                ' taken from the paper list, whatever an earlier job on this window chose).
+                C(g, "SB_PZ_CyfraPapier").Value = False
                 Dim sw = CType(C(g, "RB_TrybOffsetowy"), DevComponents.DotNetBar.Controls.SwitchButton)
                 For Each offset In {Not sw.Value, sw.Value}
                     sw.Value = offset
