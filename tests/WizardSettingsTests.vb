@@ -13,11 +13,22 @@ Public Class WizardSettingsTests
                 Expect(Function(f) f.Name = "Form_WyborKreatora" AndAlso Press(f, "ButtonX_DwustronnyPelnyKB") AndAlso Press(f, "btn_OK"))
                 Item(g, "Kreator_Start").RaiseClick()
                 Try
+                    ' Page 1 onto the front side's preview and page 2 onto the back's, each by a click in its one cell (drawn from
+                    ' the sheet's middle towards its lower right).
+                    For Each side In {1, 2}
+                        Dim v = C(g, "Viewer" & side & "I"), tab = CType(C(g, "DGW_ListaPlikowI"), DataGridView)
+                        tab.CurrentCell = tab(0, side - 1)
+                        For Each m In {"OnMouseMove", "OnMouseDown", "OnMouseUp"}
+                            GetType(Control).GetMethod(m, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(v, {New MouseEventArgs(MouseButtons.Left, 1, v.Width * 3 \ 4, v.Height * 3 \ 4, 0)})
+                        Next
+                    Next
                     Expect(AnswerFile(Path.Combine(d, "wynik.pdf")))
                     Dim out = Job(d, Sub() CType(C(g, "ButtonX3_WykonajImpozycje"), Button).PerformClick())
                     ' One PDF per side of the sheet, each of the paper's size.
                     Assert.True(out.Count = 2, "outputs: " & String.Join(", ", out) & "; " & Dialogs())
                     Assert.All(out, Sub(f) Assert.Equal({"297x420"}, Sizes(f)))
+                    ' Each side's sheet holds the page placed on it (FlatRunTests.Placed reads the pages drawn on a sheet).
+                    Assert.Equal({"1", "2"}, GetType(FlatRunTests).GetMethod("Placed", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, {out}))
                     Assert.All(Raised, Sub(x) Assert.IsType(Of ComponentModel.Win32Exception)(x))
                     Raised.Clear()
                 Finally

@@ -28,7 +28,7 @@ Partial Public Class Form_Glowna
         ' group's long side equals the previous group's short side; group 7 breaks that pattern.
         ' With any other prefix, or a group outside 1 to 7, both stay 0, so each page side is
         ' compared against zero.
-        If GridLabelModule.LabelPrefix = "ISO" Then
+        If GridLabelModule.LabelPrefix = Resources2.StringTable.LookupText(47044) Then
           If grupa = 1 Then Ty1 = 594
           If grupa = 1 Then Ty2 = 841
           If grupa = 2 Then Ty1 = 420
@@ -44,7 +44,7 @@ Partial Public Class Form_Glowna
           If grupa = 7 Then Ty1 = 99
           If grupa = 7 Then Ty2 = 210
         End If
-        If GridLabelModule.LabelPrefix = "JIS" Then
+        If GridLabelModule.LabelPrefix = Resources2.StringTable.LookupText(17220) Then
           If grupa = 1 Then Ty1 = 707
           If grupa = 1 Then Ty2 = 1000
           If grupa = 2 Then Ty1 = 500

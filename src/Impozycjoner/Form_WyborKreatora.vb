@@ -399,13 +399,13 @@ Public Class Form_WyborKreatora
         End If
 
         If RB_Wyjsciowy_1.Checked = True Then
-            GridLabelModule.LabelPrefix = ""
+            GridLabelModule.LabelPrefix = Resources2.StringTable.LookupText(47044)
         End If
         If RB_Wyjsciowy_2.Checked = True Then
-            GridLabelModule.LabelPrefix = ""
+            GridLabelModule.LabelPrefix = Resources2.StringTable.LookupText(47044)
         End If
         If RB_Wyjsciowy_3.Checked = True Then
-            GridLabelModule.LabelPrefix = ""
+            GridLabelModule.LabelPrefix = Resources2.StringTable.LookupText(47044)
         End If
 
         If RB_Wyjsciowy_4.Checked = True Then
@@ -419,13 +419,13 @@ Public Class Form_WyborKreatora
         End If
 
         If RB_Wyjsciowy_4.Checked = True Then
-            GridLabelModule.LabelPrefix = ""
+            GridLabelModule.LabelPrefix = Resources2.StringTable.LookupText(17220)
         End If
         If RB_Wyjsciowy_5.Checked = True Then
-            GridLabelModule.LabelPrefix = ""
+            GridLabelModule.LabelPrefix = Resources2.StringTable.LookupText(17220)
         End If
         If RB_Wyjsciowy_6.Checked = True Then
-            GridLabelModule.LabelPrefix = ""
+            GridLabelModule.LabelPrefix = Resources2.StringTable.LookupText(17220)
         End If
 
         ' Each layout sets exactly one of HasBottomBorder, IsEnabledByDefault, ShowRowBorders,
