@@ -188,6 +188,15 @@ Public Module Harness
         Application.DoEvents()
     End Sub
 
+    ''' <summary>Clicks a main-window button from code whose panel an unlicensed copy (or the start's stop) hides.</summary>
+    Public Sub ClickHidden(button As Control)
+        Try
+            GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(button, {EventArgs.Empty})
+        Catch ex As TargetInvocationException
+            Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex.InnerException).Throw()
+        End Try
+    End Sub
+
     ''' <summary>The named control of a form (late bound: the program's controls are Friend).</summary>
     Public Function C(f As Control, name As String) As Object
         Dim found = f.Controls.Find(name, True)

@@ -12,15 +12,6 @@ Public Class SignatureRunTests
         Return g
     End Function
 
-    ''' <summary>Clicks a button of the MULTI tab's panel, which an unlicensed copy hides, from code.</summary>
-    Private Shared Sub RaiseHidden(button As Object)
-        Try
-            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(button, {EventArgs.Empty})
-        Catch ex As Reflection.TargetInvocationException
-            Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex.InnerException).Throw()
-        End Try
-    End Sub
-
     ''' <summary>How many imported pages each sheet of a PDF carries.</summary>
     Private Shared Function Placed(file As String) As Integer()
         Using doc = PdfSharp.Pdf.IO.PdfReader.Open(file, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import)
@@ -56,7 +47,7 @@ Public Class SignatureRunTests
                 ' reads the merge switch's Enabled from its own dialog, so the main window is marked enabled again.
                 AddHandler DefaultForm("Form_PasekWykonaj").Load, Sub() g.Enabled = True
                 Expect(AnswerFile(Path.Combine(d, "wynik.pdf")))
-                Dim out = Job(d, Sub() RaiseHidden(C(g, "ButtonX3_WykonajImpozycje_M")))
+                Dim out = Job(d, Sub() ClickHidden(C(g, "ButtonX3_WykonajImpozycje_M")))
                 Assert.True(out.Count = 5, "outputs: " & String.Join(", ", out) & "; " & Dialogs())
                 Dim merged = out.Single(Function(f) Sizes(f).Length > 1)
                 Assert.Equal(Enumerable.Repeat("450x320", 4), Sizes(merged))

@@ -45,7 +45,7 @@ Public Class WizardSettingsTests
                 ' The set button: sets 2, 1, 2, 1, each loading its settings files.
                 Dim sets As New List(Of Integer)
                 For i = 1 To 4
-                    Clicked(C(g, "ButtonX_CO"))
+                    ClickHidden(C(g, "ButtonX_CO"))
                     sets.Add(GetType(Impozycjoner.Form_Glowna).Assembly.GetType("My.MySettings").GetProperty("Default").GetValue(Nothing).Zestaw)
                 Next
                 Assert.Equal({2, 1, 2, 1}, sets)
@@ -73,14 +73,5 @@ Public Class WizardSettingsTests
                 Next
                 Assert.True(shown = "_obr", shown & " " & Dialogs())
             End Sub)
-    End Sub
-
-    ''' <summary>A click on a main-window button whose ribbon tab the start's stop leaves hidden.</summary>
-    Private Shared Sub Clicked(b As Button)
-        Try
-            GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(b, {EventArgs.Empty})
-        Catch ex As Reflection.TargetInvocationException
-            Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex.InnerException).Throw()
-        End Try
     End Sub
 End Class
