@@ -105,12 +105,13 @@ Public Class OptionsTests
                     SettingsExport.SettingsFileWriter.LoadColorDefinitions()
                     Assert.Equal("50,25,85,50", SettingsExport.SettingsFileWriter.ColorDefinitions("Zloto"))
                     Assert.Equal("100,0,0,0", SettingsExport.SettingsFileWriter.ColorDefinitions("Cyan"))
-                    ' A scheme saved under a typed name is listed when the tool opens again; deleted, it is gone.
+                    ' A scheme saved under a typed name is listed when the tool opens again, chosen there sets what it saved; deleted, it is gone.
                     C(t, "ListaSchematow").Text = "Ulotka DL"
+                    C(t, "PZ1").Value = 99.0
                     Assert.True(Press(t, "ButtonX_Zapisz"))
                     t = Reopened(t)
-                    Assert.Contains("Ulotka DL", keys())
-                    C(t, "ListaSchematow").Text = "Ulotka DL"
+                    C(t, "ListaSchematow").SelectedIndex = keys().IndexOf("Ulotka DL")
+                    Assert.Equal(99.0, C(t, "PZ1").Value)
                     Assert.True(Press(t, "ButtonX_Usun"))
                     t = Reopened(t)
                     Assert.DoesNotContain("Ulotka DL", keys())

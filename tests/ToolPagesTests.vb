@@ -63,6 +63,12 @@ Public Class ToolPagesTests
                 Pick(t, "Button_Otworz", src)
                 Assert.Equal("10/10/220/307", Trim(Only(Job(d, Sub() Press(t, "Button_Tasuj"))), 1))
             End Sub)
+        WithTool("Dodatkowe_Skalowacz_OK",
+            Sub(t)
+                Pick(t, "Button_Otworz", src)
+                C(t, "SB_SkalowanieProcentowe").Value = True
+                Assert.Equal("10/10/220/307", Trim(Only(Job(d, Sub() Press(t, "Button_Skaluj"))), 1))
+            End Sub)
         WithTool("Dodatkowe_Falcownica_OK",
             Sub(t)
                 Pick(t, "Button_Otworz", src)
@@ -89,6 +95,12 @@ Public Class ToolPagesTests
                 C(t, "SB_DodajAA").Value = True
                 Pick(t, "Button_Otworz", src)
                 Assert.Equal(Looks(src, 1), Looks(Only(Job(d, Sub() Press(t, "Button_Obroc"))), 1))
+                ' A range counts each page by its own number, not by its straightened file's: "1" turns page 1 only.
+                Pick(t, "Button_Otworz", MakePage(d, "c.pdf", 100, 150, 0, 90, 90))
+                CType(C(t, "RM").Items, IEnumerable(Of Object)).First(Function(i) i.Name = "dziewieczero").RaiseClick()
+                C(t, "SB_ZakresStron").Value = True
+                C(t, "TextBox_Zakres").Text = "1"
+                Assert.Equal({"100x150", "150x100"}, Sizes(Only(Job(d, Sub() Press(t, "Button_Obroc")))))
             End Sub)
         WithTool("Dodatkowe_Tasowacz_OK",
             Sub(t)

@@ -123,7 +123,7 @@ Partial Public Class Dodatkowe_Falcownica_OK
         ListaSchematow.Text = tmp
     End Sub
 
-    Private Sub InitializeSchemeList(ByVal e As Object, ByVal i As System.EventArgs)
+    Private Sub InitializeSchemeList(ByVal e As Object, ByVal i As System.EventArgs) Handles Me.Shown
 
         ListaSchematow.DataSource = New BindingSource(falce.ToList(), Nothing)
         ListaSchematow.DisplayMember = "Key"

@@ -172,7 +172,7 @@ tutaj:
 
             ProgressBar_Postep.Value = ii
             ProgressBar_Postep.Text = Messages.txtStrona & " " & ssc & " / " & Messages.txtESC & ""
-            If flaga(ssc) Then
+            If flaga(ii) Then
                 ' RM.Symbol must be one of these four characters, or xxr and yyr stay 0. The
                 ' designer default, ChrW(57418), is &HE04A, so a run with no menu choice uses the
                 ' 0 branch. For 90 and 270, width and height swap: a 210 by 297 page gives a 297
@@ -194,7 +194,7 @@ tutaj:
                     ang = 90
                     rr = xxr
                     ss = 0
-                    If ssc Mod 2 = 0 And SB_Parzyste180.Value = True Then
+                    If ii Mod 2 = 0 And SB_Parzyste180.Value = True Then
                         ang = 270
                         rr = 0
                         ss = yyr
@@ -204,7 +204,7 @@ tutaj:
                     ang = 270
                     rr = 0
                     ss = yyr
-                    If ssc Mod 2 = 0 And SB_Parzyste180.Value = True Then
+                    If ii Mod 2 = 0 And SB_Parzyste180.Value = True Then
                         ang = 90
                         rr = xxr
                         ss = 0
@@ -214,7 +214,7 @@ tutaj:
                     ang = 0
                     rr = 0
                     ss = 0
-                    If ssc Mod 2 = 0 And SB_Parzyste180.Value = True Then
+                    If ii Mod 2 = 0 And SB_Parzyste180.Value = True Then
                         ang = 180
                         rr = xxr
                         ss = yyr
@@ -224,7 +224,7 @@ tutaj:
                     ang = 180
                     rr = xxr
                     ss = yyr
-                    If ssc Mod 2 = 0 And SB_Parzyste180.Value = True Then
+                    If ii Mod 2 = 0 And SB_Parzyste180.Value = True Then
                         ang = 0
                         rr = 0
                         ss = 0
@@ -232,7 +232,7 @@ tutaj:
                 End If
             End If
             ' Pages not in the range are copied at their own size with no rotation.
-            If ((flaga(ssc) = False)) Then
+            If ((flaga(ii) = False)) Then
                 ang = 0
                 rr = 0
                 ss = 0

@@ -429,7 +429,7 @@ Public Class Dodatkowe_Skalowacz_OK
                 'żadnych przesunięć
                 d.TrimBox.Width = ImpositionHelper.PrintMarginLeft * faktor_szerokosci
                 d.TrimBox.Height = ImpositionHelper.PrintMarginRight * faktor_wysokosci
-                d.TrimBox.Top = ImpositionHelper.MarginBottom * faktor_wysokosci
+                d.TrimBox.Top = ImpositionHelper.FoldOffsetMm * faktor_wysokosci
                 d.TrimBox.Bottom = d.TrimBox.Top + (ImpositionHelper.PrintMarginRight * faktor_wysokosci)
                 d.TrimBox.Left = ImpositionHelper.RegistrationSizeMm * faktor_szerokosci
                 d.TrimBox.Right = d.TrimBox.Left + (ImpositionHelper.PrintMarginLeft * faktor_szerokosci)
@@ -470,7 +470,7 @@ Public Class Dodatkowe_Skalowacz_OK
                 'Dodaje samo MediaBox w ten sam rozmiar
                 d.TrimBox.Width = ImpositionHelper.PrintMarginLeft
                 d.TrimBox.Height = ImpositionHelper.PrintMarginRight
-                d.TrimBox.Top = ImpositionHelper.MarginBottom
+                d.TrimBox.Top = ImpositionHelper.FoldOffsetMm
                 d.TrimBox.Bottom = d.TrimBox.Top + ImpositionHelper.PrintMarginRight
                 d.TrimBox.Left = ImpositionHelper.RegistrationSizeMm
                 d.TrimBox.Right = d.TrimBox.Left + ImpositionHelper.PrintMarginLeft
