@@ -10,6 +10,14 @@ Public Class JobFileTests
                       ' Netto and registration marks on (a right click toggles a mark), brutto left off.
                       RightClick(g, "ButtonX_ZnacznikiNetto")
                       RightClick(g, "ButtonX_ZnacznikiPasery")
+                      ' The second plate of the plate list and the first digital paper of the paper list.
+                      Dim lists = {C(g, "CB_plyty_I"), C(g, "CB_papier_cyfra")}, was = lists.Select(Function(l) l.SelectedIndex).ToArray()
+                      Dim pick = Sub(plate, paper)
+                                     lists(0).SelectedIndex = plate
+                                     lists(1).SelectedIndex = paper
+                                 End Sub
+                      pick(1, 0)
+                      Dim listed = lists.Select(Function(l) l.SelectedItem).ToArray()
                       Expect(AnswerFile(job))
                       Item(g, "ButtonItem_ZapiszUstawieniaJako").RaiseClick()
                       Assert.True(Seen.Count = 0 AndAlso Raised.Count = 0, Dialogs())
@@ -19,6 +27,8 @@ Public Class JobFileTests
                       RightClick(g, "ButtonX_ZnacznikiNetto")
                       RightClick(g, "ButtonX_ZnacznikiPasery")
                       Assert.Equal(0, tab.RowCount)
+                      ' The new imposition keeps the lists' entries here; the user picks the ones from before.
+                      pick(was(0), was(1))
                       Expect(AnswerFile(job))
                       HoldFailedOpen()
                       Item(g, "ButtonItem_WczytajUstawienia").RaiseClick()
@@ -27,7 +37,9 @@ Public Class JobFileTests
                       Assert.Equal({2D, 2D}, {C(g, "NUD_UzytkiKolumny").Value, C(g, "NUD_UzytkiWiersze").Value})
                       Assert.Equal({True, False, True}, {C(g, "ButtonX_ZnacznikiNetto").Checked, C(g, "ButtonX_ZnacznikiBrutto").Checked, C(g, "ButtonX_ZnacznikiPasery").Checked})
                       Assert.True(File.Exists(job))
-                      ' Back to 1 x 1 ups and no marks for the tests after.
+                      Assert.Equal(listed, lists.Select(Function(l) l.SelectedItem))
+                      ' Back to the lists' entries, 1 x 1 ups and no marks for the tests after.
+                      pick(was(0), was(1))
                       RightClick(g, "ButtonX_ZnacznikiNetto")
                       RightClick(g, "ButtonX_ZnacznikiPasery")
                       C(g, "NUD_UzytkiKolumny").Value = 1
@@ -55,7 +67,7 @@ Public Class JobFileTests
 
     ''' <summary>Runs a test on the main window with the program's own version (3.6) in My.Application.Info, which
     ''' under the test runner describes the runner (2.9, a version the job file's check refuses).</summary>
-    Private Sub AsProgram(test As Action(Of Form))
+    Friend Shared Sub AsProgram(test As Action(Of Form))
         Run(Sub()
                 ' The program starts (once per UI thread) as it does under the runner; only the test runs as 3.6.
                 Dim g = MainWindow()

@@ -40,15 +40,25 @@ Public Class WizardSettingsTests
 
     <Fact>
     Public Sub J10_SettingsSets_SwitchToSetTwoAndBackTwice()
-        Run(Sub()
-                Dim g = MainWindow()
-                ' The set button: sets 2, 1, 2, 1, each loading its settings files.
-                Dim sets As New List(Of Integer)
+        ' As the program (3.6): a set's sheet settings are read back by the version that wrote them.
+        JobFileTests.AsProgram(Sub(g)
+                ' The set button: sets 2, 1, 2, 1, each loading its settings files. Before the first two switches the set's
+                ' save button keeps its sheet settings: set 1 offset X 4 and merge on, set 2 (shown with set 1's) X 8, merge off.
+                Dim sets As New List(Of String)
                 For i = 1 To 4
+                    If i < 3 Then
+                        C(g, "DI_X_Nieparzysta").Value = 4 * i
+                        C(g, "ChB_PolaczAll").Value = (i = 1)
+                        ClickHidden(C(g, "Button_Zapisz"))
+                    End If
                     ClickHidden(C(g, "ButtonX_CO"))
-                    sets.Add(GetType(Impozycjoner.Form_Glowna).Assembly.GetType("My.MySettings").GetProperty("Default").GetValue(Nothing).Zestaw)
+                    sets.Add(GetType(Impozycjoner.Form_Glowna).Assembly.GetType("My.MySettings").GetProperty("Default").GetValue(Nothing).Zestaw & " " & C(g, "DI_X_Nieparzysta").Value & " " & C(g, "ChB_PolaczAll").Value)
                 Next
-                Assert.Equal({2, 1, 2, 1}, sets)
+                Assert.Equal({"2 4 True", "1 4 True", "2 8 False", "1 4 True"}, sets)
+                ' Set 1 back to offset X 0 and merge off for the tests after.
+                C(g, "DI_X_Nieparzysta").Value = 0
+                C(g, "ChB_PolaczAll").Value = False
+                ClickHidden(C(g, "Button_Zapisz"))
                 ' A PDF loaded afterwards gets a row per page.
                 Dim d = Folder("zestawy")
                 Assert.Equal(3, LoadPdf(g, MakePdf(d, "a.pdf", 148, 210, 148, 210, 148, 210)).RowCount)

@@ -97,13 +97,13 @@ Partial Module SettingsFileWriter
         End Try
     End Sub
     ''' <summary>
-    ''' Lo affects the file name only when LiczbaRodzajowArkuszy is True. For example, Lo = 3 writes
-    ''' "Ustawienia Job3.ini" under BasePath. Otherwise a single fixed file name is used.
+    ''' Lo affects the file name only when LiczbaRodzajowArkuszy is True: it writes set Lo's file, the
+    ''' one the start and the set switch copy over the fixed working file written otherwise.
     ''' </summary>
     Public Sub ExportSettings(ByVal Lo As Integer, ByVal LiczbaRodzajowArkuszy As Boolean)
-        Dim Fpath As String = BasePath + "Ustawienia Joba1.ini6EEoFbwaFQnkcKgWtSb3"
+        Dim Fpath As String = BasePath + Resources2.StringTable.LookupText(183356)
         If LiczbaRodzajowArkuszy Then
-            Fpath = BasePath + "Ustawienia Job" + CStr(Lo) + ".ini"
+            Fpath = BasePath + Resources2.StringTable.LookupText(183318) + CStr(Lo) + Resources2.StringTable.LookupText(182590)
         End If
         Dim objStreamWriter As New IO.StreamWriter(Fpath)
 

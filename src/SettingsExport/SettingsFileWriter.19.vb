@@ -113,7 +113,7 @@ Partial Module SettingsFileWriter
 
         Try
             ' Same rule as the paper line, but the plate line carries five fields.
-            Dim tSTRING_SPOLIT As String() = Form_Glowna.CB_plates_text.Split() 'rozbijamy na czesi
+            Dim tSTRING_SPOLIT As String() = Split(Form_Glowna.CB_plates_text, Resources2.StringTable.LookupText(60246)) 'rozbijamy na czesi
 
             If tSTRING_SPOLIT(0) = Messages.txtTymczasowy Then
                 e.WriteLine(tSTRING_SPOLIT(0).ToString & " " & Form_Glowna.NUD_RPlyty_Szer_I.Value & " " & Form_Glowna.NUD_RPlyty_Wys_I.Value & " " & Form_Glowna.NUD_MarginesDolny_I.Value & " " & Form_Glowna.NUD_Lapki_I.Value)
@@ -121,14 +121,14 @@ Partial Module SettingsFileWriter
 
 
             If tSTRING_SPOLIT(0) <> Messages.txtTymczasowy Then
-                e.WriteLine(tSTRING_SPOLIT(2).ToString & " " & Form_Glowna.NUD_RPlyty_Szer_I.Value & " " & Form_Glowna.NUD_RPlyty_Wys_I.Value & " " & Form_Glowna.NUD_MarginesDolny_I.Value & " " & Form_Glowna.NUD_Lapki_I.Value)
+                e.WriteLine(tSTRING_SPOLIT(1).ToString & " " & Form_Glowna.NUD_RPlyty_Szer_I.Value & " " & Form_Glowna.NUD_RPlyty_Wys_I.Value & " " & Form_Glowna.NUD_MarginesDolny_I.Value & " " & Form_Glowna.NUD_Lapki_I.Value)
             End If
 
         Catch ex As Exception
             FillDiscComboBox()
             Form_Glowna.CB_plyty_I.SelectedIndex = 0
 
-            Dim tSTRING_SPOLIT As String() = Form_Glowna.CB_plyty_I.SelectedItem.ToString.Split() 'rozbijamy na czesi
+            Dim tSTRING_SPOLIT As String() = Split(Form_Glowna.CB_plyty_I.SelectedItem.ToString, Resources2.StringTable.LookupText(60246)) 'rozbijamy na czesi
 
             If tSTRING_SPOLIT(0) = Messages.txtTymczasowy Then
                 e.WriteLine(tSTRING_SPOLIT(0).ToString & " " & Form_Glowna.NUD_RPlyty_Szer_I.Value & " " & Form_Glowna.NUD_RPlyty_Wys_I.Value & " " & Form_Glowna.NUD_MarginesDolny_I.Value & " " & Form_Glowna.NUD_Lapki_I.Value)
@@ -137,7 +137,7 @@ Partial Module SettingsFileWriter
 
 
             If tSTRING_SPOLIT(0) <> Messages.txtTymczasowy Then
-                e.WriteLine(tSTRING_SPOLIT(2).ToString & " " & Form_Glowna.NUD_RPlyty_Szer_I.Value & " " & Form_Glowna.NUD_RPlyty_Wys_I.Value & " " & Form_Glowna.NUD_MarginesDolny_I.Value & " " & Form_Glowna.NUD_Lapki_I.Value)
+                e.WriteLine(tSTRING_SPOLIT(1).ToString & " " & Form_Glowna.NUD_RPlyty_Szer_I.Value & " " & Form_Glowna.NUD_RPlyty_Wys_I.Value & " " & Form_Glowna.NUD_MarginesDolny_I.Value & " " & Form_Glowna.NUD_Lapki_I.Value)
 
             End If
         End Try
@@ -147,7 +147,7 @@ Partial Module SettingsFileWriter
 
 
         Try
-            Dim tSTRING_SPOLIT As String() = Form_Glowna.CB_papier_cyfra_text.Split() 'rozbijamy na czesi
+            Dim tSTRING_SPOLIT As String() = Split(Form_Glowna.CB_papier_cyfra_text, Resources2.StringTable.LookupText(60246)) 'rozbijamy na czesi
 
             If tSTRING_SPOLIT(0) = Messages.txtTymczasowy Then
                 e.WriteLine(tSTRING_SPOLIT(0).ToString & " " & Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value & " " & Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value)
@@ -155,14 +155,14 @@ Partial Module SettingsFileWriter
 
 
             If tSTRING_SPOLIT(0) <> Messages.txtTymczasowy Then
-                e.WriteLine(tSTRING_SPOLIT(2).ToString & " " & Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value & " " & Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value)
+                e.WriteLine(tSTRING_SPOLIT(1).ToString & " " & Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value & " " & Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value)
             End If
 
         Catch ex As Exception
             FillPaperComboBoxes()
             Form_Glowna.CB_papier_cyfra.SelectedIndex = 0
 
-            Dim tSTRING_SPOLIT As String() = Form_Glowna.CB_papier_cyfra.SelectedItem.ToString.Split() 'rozbijamy na czesi
+            Dim tSTRING_SPOLIT As String() = Split(Form_Glowna.CB_papier_cyfra.SelectedItem.ToString, Resources2.StringTable.LookupText(60246)) 'rozbijamy na czesi
 
             If tSTRING_SPOLIT(0) = Messages.txtTymczasowy Then
                 e.WriteLine(tSTRING_SPOLIT(0).ToString & " " & Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value & " " & Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value)
@@ -170,7 +170,7 @@ Partial Module SettingsFileWriter
 
 
             If tSTRING_SPOLIT(0) <> Messages.txtTymczasowy Then
-                e.WriteLine(tSTRING_SPOLIT(2).ToString & " " & Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value & " " & Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value)
+                e.WriteLine(tSTRING_SPOLIT(1).ToString & " " & Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value & " " & Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value)
             End If
         End Try
 
