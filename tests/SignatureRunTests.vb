@@ -24,17 +24,19 @@ Public Class SignatureRunTests
         Run(Sub()
                 Dim g = BookTab()
                 Dim d = Folder("skladki"), pages As New List(Of Double)
-                For i = 1 To 16 : pages.Add(148) : pages.Add(210) : Next
+                For i = 1 To 20 : pages.Add(148) : pages.Add(210) : Next
                 Expect(AnswerFile(MakePdf(d, "a.pdf", pages.ToArray())))
                 Item(g, "Button_WczytajPDF").RaiseClick()
-                ' Two signatures of two sides. Their fold orders are hidden strings (README), so the page cells are
-                ' filled as a fold order gives them.
+                ' Two signatures of two sides (pages 1-8 and 13-20). Their fold orders are hidden strings (README), so
+                ' the page cells are filled as a fold order gives them. The partial signature's row (pages 9-12) is
+                ' built by the branch of the pages' orientation (A5 upright: LookupText(28476)), as the full rows are.
                 Dim grid = CType(C(g, "DataGridView_Skladka_M"), DataGridView)
-                Assert.Equal(4, grid.RowCount)
+                Assert.Equal(5, grid.RowCount)
+                Assert.Equal("NIE DOTYKAĆ " & Impozycjoner.Messages.ResourceStringSB, grid.Item(Resources2.StringTable.LookupText(56644), 4).Value)
                 Dim order = {1, 8, 5, 4, 2, 7, 6, 3}, keys = {15130, 15146, 15162, 15178}
                 For r = 0 To 3
                     For p = 1 To 4
-                        grid.Item(Resources2.StringTable.LookupText(keys(p - 1)), r).Value = order((r Mod 2) * 4 + p - 1) + (r \ 2) * 8
+                        grid.Item(Resources2.StringTable.LookupText(keys(p - 1)), r).Value = order((r Mod 2) * 4 + p - 1) + (r \ 2) * 12
                     Next
                 Next
                 ' A digital SRA3 sheet, 450 x 320 mm, and the sides merged into one file.
@@ -48,14 +50,13 @@ Public Class SignatureRunTests
                 AddHandler DefaultForm("Form_PasekWykonaj").Load, Sub() g.Enabled = True
                 Expect(AnswerFile(Path.Combine(d, "wynik.pdf")))
                 Dim out = Job(d, Sub() ClickHidden(C(g, "ButtonX3_WykonajImpozycje_M")))
-                Assert.True(out.Count = 5, "outputs: " & String.Join(", ", out) & "; " & Dialogs())
+                Assert.True(out.Count = 6, "outputs: " & String.Join(", ", out) & "; " & Dialogs())
                 Dim merged = out.Single(Function(f) Sizes(f).Length > 1)
-                Assert.Equal(Enumerable.Repeat("450x320", 4), Sizes(merged))
-                Assert.Equal({4, 4, 4, 4}, Placed(merged))
-                Assert.All(out.Where(Function(f) f <> merged), Sub(f)
-                                                                   Assert.Equal({"450x320"}, Sizes(f))
-                                                                   Assert.Equal({4}, Placed(f))
-                                                               End Sub)
+                Assert.Equal(Enumerable.Repeat("450x320", 5), Sizes(merged))
+                ' The partial signature's page cells wait for a scheme code nothing sets (README), so its side is empty.
+                Assert.Equal({4, 4, 4, 4, 0}, Placed(merged))
+                Assert.All(out.Where(Function(f) f <> merged), Sub(f) Assert.Equal({"450x320"}, Sizes(f)))
+                Assert.Equal({0, 4, 4, 4, 4}, out.Where(Function(f) f <> merged).Select(Function(f) Placed(f).Single()).OrderBy(Function(n) n))
                 ' The run ends by opening the output folder, which Mono can't do (the files are written by then).
                 Assert.All(Raised, Sub(x) Assert.IsType(Of ComponentModel.Win32Exception)(x))
                 Raised.Clear()

@@ -76,7 +76,7 @@ Module SheetPainter
         ' Each orientation code gives its own permutation of the four page numbers over page columns
         ' 1 to 4. The colour pair and the values in the turnover grid follow the same permutation.
         ' A code not listed leaves those cells empty in the new row.
-        If ImpositionHelper.ModeName = "N" Then
+        If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) Then
             Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56644), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = "NIE DOTYKAĆ " & Messages.ResourceStringSB
             If SheetLayout.OrientationCodes(0) = "NLG" Then
                 SetRowCellColors(Color.Gold, Color.Gold, Color.Goldenrod, Color.Goldenrod)
@@ -109,7 +109,7 @@ Module SheetPainter
             End If
         End If
 
-        If ImpositionHelper.ModeName = "W" Then
+        If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) Then
             Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56644), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = "NIE DOTYKAĆ " & Messages.ResourceStringSC
 
             If SheetLayout.OrientationCodes(0) = "WLG" Then
@@ -141,7 +141,7 @@ Module SheetPainter
                 SetRowCellNumbers(SheetLayout.MarginLeft, SheetLayout.ScaleFactor, SheetLayout.MarginBottom, SheetLayout.MarginTop)
                 SetTurnoverRowValues(0, 0, 18, 18)
 
-                ' This overrides the hidden-column text set at the start of the "W" block for this
+                ' This overrides the hidden-column text set at the start of the 17202 block for this
                 ' code only.
                 Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56644), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = "NIE DOTYKAĆ " & Messages.ResourceStringSB
 
@@ -220,7 +220,7 @@ Module SheetPainter
             Form_Glowna.DataGridView_Skladka_M(ImpositionHelper.RowSpacing, Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor = System.Drawing.Color.LightGray
         Next
 
-        If ImpositionHelper.ModeName = "N" Then
+        If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) Then
             If SheetLayout.OrientationCodes(0) = "NLG" Or SheetLayout.OrientationCodes(0) = "NPG" Or SheetLayout.OrientationCodes(0) = "NLD" Or SheetLayout.OrientationCodes(0) = "NPD" Then
                 SetRowCellColors(Color.Gold, Color.Gold, Color.Gold, Color.Gold)
                 SetRowCellNumbers(SheetLayout.MarginTop, SheetLayout.ScaleFactor, SheetLayout.ScaleFactor, SheetLayout.MarginTop)
@@ -235,7 +235,7 @@ Module SheetPainter
         End If
 
 
-        If ImpositionHelper.ModeName = "W" Then
+        If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) Then
             If SheetLayout.OrientationCodes(0) = "WLG" Or SheetLayout.OrientationCodes(0) = "WLD" Then
                 SetRowCellColors(Color.Gold, Color.Gold, Color.Gold, Color.Gold)
                 SetRowCellNumbers(SheetLayout.ScaleFactor, SheetLayout.MarginTop, SheetLayout.MarginTop, SheetLayout.ScaleFactor)
@@ -416,7 +416,7 @@ Module SheetPainter
                 Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56644), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = "NIE DOTYKAĆ "
 
 
-                If ImpositionHelper.ModeName = "N" Then
+                If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) Then
                     ' Case labels must match OrientationCodes(0) exactly. Any other code adds the
                     ' row without page numbers or turnover values.
                     Select Case SheetLayout.OrientationCodes(0)
@@ -460,7 +460,7 @@ Module SheetPainter
                     End Select
                 End If
 
-                If ImpositionHelper.ModeName = "W" Then
+                If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) Then
                     Select Case SheetLayout.OrientationCodes(0)
                         Case "NLV"
                             If side = 1 Then
@@ -577,7 +577,7 @@ Module SheetPainter
                 If side = 1 Then SetRowCellNumbers(page, page, page, page)
                 If side = 2 Then SetRowCellNumbers(page + 1, page + 1, page + 1, page + 1)
 
-                If ImpositionHelper.ModeName = "N" Then
+                If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) Then
                     Select Case SheetLayout.OrientationCodes(0)
                         Case "NLV"
                             If side = 1 Then SetTurnoverRowValues(27, 27, 91, 91)
@@ -595,7 +595,7 @@ Module SheetPainter
                 End If
 
 
-                If ImpositionHelper.ModeName = "W" Then
+                If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) Then
                     Select Case SheetLayout.OrientationCodes(0)
                         Case "NLV"
                             If side = 1 Then SetTurnoverRowValues(18, 0, 18, 0)

@@ -59,7 +59,7 @@ Module GridRowFiller
                     Form_Glowna.DataGridView_Skladka_M.Item((c), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.LightGray
                 Next
 
-                If ImpositionHelper.ModeName = "K_9569" Then
+                If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) Then
                     Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
                     Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
                     Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15162)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
@@ -72,12 +72,12 @@ Module GridRowFiller
                     Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15178)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.PageOffset / 2 + 2 + (od)
                 End If
 
-                If ImpositionHelper.ModeName = "SW_17202" Then
+                If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) Then
                     Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
                     Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Goldenrod
                     Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15162)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
                     Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15178)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
-                    ' For SW_17202 the offsets differ from K_9569: cell 1 = od+3, 2 = od+2, 3 =
+                    ' For mode 17202 the offsets differ from 28476: cell 1 = od+3, 2 = od+2, 3 =
                     ' od+4, 4 = od+1. For od = 5 that is 8, 7, 9, 6. The Gold and
                     ' Goldenrod colours are also swapped between the two pairs.
                     Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = (SheetLayout.PageOffset / 2) + 1 + (od)
@@ -139,7 +139,7 @@ Module GridRowFiller
         ' Naswietlarkaa(0) is compared as a string. When neither the mode nor the code matches,
         ' the row keeps no page numbers. Its page cells 1 and 2 are not coloured, and its
         ' Obroty cells stay empty.
-        If ImpositionHelper.ModeName = "K_9569" Then
+        If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) Then
             If SheetLayout.Naswietlarkaa(0) = "2" Then
 
                 Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
@@ -166,7 +166,7 @@ Module GridRowFiller
             End If
         End If
 
-        If ImpositionHelper.ModeName = "SW_17202" Then
+        If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) Then
 
             If SheetLayout.Naswietlarkaa(0) = "2" Then
 
@@ -284,7 +284,7 @@ Module GridRowFiller
             Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
             Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
 
-            If ImpositionHelper.ModeName = "K_9569" Then
+            If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) Then
 
                 If SheetLayout.Naswietlarkaa(0) = "2" Then
                     Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.RowSpacing
@@ -302,7 +302,7 @@ Module GridRowFiller
 
             End If
 
-            If ImpositionHelper.ModeName = "SW_17202" Then
+            If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) Then
 
                 If SheetLayout.Naswietlarkaa(0) = "2" Then
                     Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = SheetLayout.RowSpacing
@@ -436,7 +436,7 @@ Module GridRowFiller
                 Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(56664)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = d
                 Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(56644)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = "ARKUSZE"
 
-                If ImpositionHelper.ModeName = "K_9569" Or ImpositionHelper.ModeName = "SW_17202" Then
+                If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) Or ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) Then
 
                     ' With doo = 16 and r = 1, the d = 1 row gets cell 1 = 16 and cell 2 = 1, and
                     ' the d = 2 row gets cell 1 = 2 and cell 2 = 15.
@@ -562,9 +562,9 @@ Module GridRowFiller
                 Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
                 Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15146)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
 
-                ' For K_9569, page numbers are written whatever Naswietlarkaa(0) holds. The Obroty
+                ' For mode 28476, page numbers are written whatever Naswietlarkaa(0) holds. The Obroty
                 ' cells are set only for "2" and "101".
-                If ImpositionHelper.ModeName = "K_9569" Then
+                If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) Then
 
                     If d = 1 Then
                         Form_Glowna.DataGridView_Skladka_M.Item((Form_Glowna.DataGridView_Skladka_M.Columns(Resources2.StringTable.LookupText(15130)).Index), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Value = c
@@ -595,9 +595,9 @@ Module GridRowFiller
                 End If
 
 
-                If ImpositionHelper.ModeName = "SW_17202" Then
+                If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) Then
 
-                    ' For SW_17202, page numbers and Obroty values are written only for "2" and
+                    ' For mode 17202, page numbers and Obroty values are written only for "2" and
                     ' "101". Any other code leaves the row's page cells 1 and 2 empty.
                     Select Case SheetLayout.Naswietlarkaa(0)
                         Case "2"

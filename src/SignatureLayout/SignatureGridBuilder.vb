@@ -69,22 +69,23 @@ Module SignatureGridBuilder
         For j = 1 To 4 Step 1
             Form_Glowna.DataGridView_Skladka_M.Item(j, Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor = Color.LightGray
         Next
-        ' The mode is compared against the exact literals "OFF SET" and "CYFRA". If no branch
-        ' matches, the page cells stay empty, and MatSkladki, ColorGrid4x9 and ValueGrid4x9 row 1
-        ' still hold the previous row's values.
-        If ImpositionHelper.ModeName = "OFF SET" Then
-            If SheetLayout.Szycie(0) = StringTable.LookupText(111916) Or SheetLayout.Szycie(0) = StringTable.LookupText(111968) Or SheetLayout.Szycie(0) = StringTable.LookupText(111942) Or SheetLayout.Szycie(0) = StringTable.LookupText(111994) Then
+        ' The mode is compared against the two texts ModeName is set to (LookupText 28476 and
+        ' 17202), the scheme against the chosen scheme's first part. If no branch matches, the
+        ' page cells stay empty, and MatSkladki, ColorGrid4x9 and ValueGrid4x9 row 1 still hold
+        ' the previous row's values.
+        If ImpositionHelper.ModeName = StringTable.LookupText(28476) Then
+            If SheetLayout.FoldingSchemeParts(0) = StringTable.LookupText(111916) Or SheetLayout.FoldingSchemeParts(0) = StringTable.LookupText(111968) Or SheetLayout.FoldingSchemeParts(0) = StringTable.LookupText(111942) Or SheetLayout.FoldingSchemeParts(0) = StringTable.LookupText(111994) Then
                 ApplyRowColors(Color.Gold, Color.Gold, Color.Gold, Color.Gold, Color.Gold, Color.Gold, Color.Gold, Color.Gold)
                 SaveSignatureRowValues(SheetLayout.ScaleFactor, SheetLayout.MarginTop, SheetLayout.ScaleFactor, SheetLayout.MarginTop, SheetLayout.MarginTop, SheetLayout.ScaleFactor, SheetLayout.MarginTop, SheetLayout.ScaleFactor)
                 SetTurnoverRowValues(18, 18, 18, 18, 0, 0, 0, 0)
             End If
-            If SheetLayout.Szycie(0) = StringTable.LookupText(112020) Or SheetLayout.Szycie(0) = StringTable.LookupText(112072) Or SheetLayout.Szycie(0) = StringTable.LookupText(112046) Or SheetLayout.Szycie(0) = StringTable.LookupText(112098) Then
+            If SheetLayout.FoldingSchemeParts(0) = StringTable.LookupText(112020) Or SheetLayout.FoldingSchemeParts(0) = StringTable.LookupText(112072) Or SheetLayout.FoldingSchemeParts(0) = StringTable.LookupText(112046) Or SheetLayout.FoldingSchemeParts(0) = StringTable.LookupText(112098) Then
                 ApplyRowColors(Color.Gold, Color.Gold, Color.Gold, Color.Gold, Color.Gold, Color.Gold, Color.Gold, Color.Gold)
                 SaveSignatureRowValues(SheetLayout.MarginTop, SheetLayout.ScaleFactor, SheetLayout.MarginTop, SheetLayout.ScaleFactor, SheetLayout.ScaleFactor, SheetLayout.MarginTop, SheetLayout.ScaleFactor, SheetLayout.MarginTop)
                 SetTurnoverRowValues(0, 0, 0, 0, 18, 18, 18, 18)
             End If
             'zeszytowa
-            If SheetLayout.Szycie(0) = StringTable.LookupText(112124) Then
+            If SheetLayout.FoldingSchemeParts(0) = StringTable.LookupText(112124) Then
                 ApplyRowColors(Color.Gold, Color.Gold, Color.Gold, Color.Gold, Color.Gold, Color.Gold, Color.Gold, Color.Gold)
                 SaveSignatureRowValues(SheetLayout.ScaleFactor, SheetLayout.MarginTop, SheetLayout.ScaleFactor, SheetLayout.MarginTop, SheetLayout.MarginTop, SheetLayout.ScaleFactor, SheetLayout.MarginTop, SheetLayout.ScaleFactor)
                 SetTurnoverRowValues(18, 18, 18, 18, 0, 0, 0, 0)
@@ -94,13 +95,13 @@ Module SignatureGridBuilder
             End If
 
         End If
-        If ImpositionHelper.ModeName = "CYFRA" Then
+        If ImpositionHelper.ModeName = StringTable.LookupText(17202) Then
             ApplyRowColors(Color.Gold, Color.Gold, Color.Gold, Color.Gold, Color.Gold, Color.Gold, Color.Gold, Color.Gold)
             SaveSignatureRowValues(SheetLayout.MarginTop, SheetLayout.ScaleFactor, SheetLayout.MarginTop, SheetLayout.ScaleFactor, SheetLayout.ScaleFactor, SheetLayout.MarginTop, SheetLayout.ScaleFactor, SheetLayout.MarginTop)
-            ' In CYFRA mode the rotations alternate 91 and 27 across the eight columns instead of
-            ' using the 18/0 halves of OFF SET.
+            ' In mode 17202 the rotations alternate 91 and 27 across the eight columns instead of
+            ' using the 18/0 halves of mode 28476.
             SetTurnoverRowValues(91, 27, 91, 27, 91, 27, 91, 27)
-            If SheetLayout.Szycie(0) = StringTable.LookupText(113466) Then
+            If SheetLayout.FoldingSchemeParts(0) = StringTable.LookupText(113466) Then
                 ApplyRowColors(Color.Gold, Color.Gold, Color.Gold, Color.Gold, Color.Gold, Color.Gold, Color.Gold, Color.Gold)
                 SaveSignatureRowValues(SheetLayout.MarginTop, SheetLayout.ScaleFactor, SheetLayout.MarginTop, SheetLayout.ScaleFactor, SheetLayout.ScaleFactor, SheetLayout.MarginTop, SheetLayout.ScaleFactor, SheetLayout.MarginTop)
                 SetTurnoverRowValues(91, 27, 91, 27, 91, 27, 91, 27)
@@ -173,60 +174,60 @@ Module SignatureGridBuilder
             Form_Glowna.DataGridView_Skladka_M.Item(j, Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor = Color.LightGray
         Next
 
-        If ImpositionHelper.ModeName = "OFF SET" Then
+        If ImpositionHelper.ModeName = StringTable.LookupText(28476) Then
             ' Each sewing type pairs its own page order with a matching colour pattern. In every
             ' case Goldenrod marks the same two outer pages in both ApplyRowColors and
             ' SaveSignatureRowValues.
-            If SheetLayout.Szycie(0) = StringTable.LookupText(111916) Or SheetLayout.Szycie(0) = StringTable.LookupText(111968) Then
+            If SheetLayout.FoldingSchemeParts(0) = StringTable.LookupText(111916) Or SheetLayout.FoldingSchemeParts(0) = StringTable.LookupText(111968) Then
                 ApplyRowColors(Color.Goldenrod, Color.Gold, Color.Gold, Color.Goldenrod, Color.Gold, Color.Goldenrod, Color.Goldenrod, Color.Gold)
                 SaveSignatureRowValues(SheetLayout.MarginBottom, SheetLayout.MarginTop, SheetLayout.ScaleFactor, SheetLayout.MarginLeft, SheetLayout.MarginTop, SheetLayout.MarginBottom, SheetLayout.MarginLeft, SheetLayout.ScaleFactor)
                 SetTurnoverRowValues(18, 18, 18, 18, 0, 0, 0, 0)
             End If
-            If SheetLayout.Szycie(0) = StringTable.LookupText(111942) Or SheetLayout.Szycie(0) = StringTable.LookupText(111994) Then
+            If SheetLayout.FoldingSchemeParts(0) = StringTable.LookupText(111942) Or SheetLayout.FoldingSchemeParts(0) = StringTable.LookupText(111994) Then
                 ApplyRowColors(Color.Gold, Color.Goldenrod, Color.Goldenrod, Color.Gold, Color.Goldenrod, Color.Gold, Color.Gold, Color.Goldenrod)
                 SaveSignatureRowValues(SheetLayout.ScaleFactor, SheetLayout.MarginLeft, SheetLayout.MarginBottom, SheetLayout.MarginTop, SheetLayout.MarginLeft, SheetLayout.ScaleFactor, SheetLayout.MarginTop, SheetLayout.MarginBottom)
                 SetTurnoverRowValues(18, 18, 18, 18, 0, 0, 0, 0)
             End If
-            If SheetLayout.Szycie(0) = StringTable.LookupText(112020) Or SheetLayout.Szycie(0) = StringTable.LookupText(112072) Then
+            If SheetLayout.FoldingSchemeParts(0) = StringTable.LookupText(112020) Or SheetLayout.FoldingSchemeParts(0) = StringTable.LookupText(112072) Then
                 ApplyRowColors(Color.Gold, Color.Goldenrod, Color.Goldenrod, Color.Gold, Color.Goldenrod, Color.Gold, Color.Gold, Color.Goldenrod)
                 SaveSignatureRowValues(SheetLayout.MarginTop, SheetLayout.MarginBottom, SheetLayout.MarginLeft, SheetLayout.ScaleFactor, SheetLayout.MarginBottom, SheetLayout.MarginTop, SheetLayout.ScaleFactor, SheetLayout.MarginLeft)
                 SetTurnoverRowValues(0, 0, 0, 0, 18, 18, 18, 18)
             End If
-            If SheetLayout.Szycie(0) = StringTable.LookupText(112046) Or SheetLayout.Szycie(0) = StringTable.LookupText(112098) Then
+            If SheetLayout.FoldingSchemeParts(0) = StringTable.LookupText(112046) Or SheetLayout.FoldingSchemeParts(0) = StringTable.LookupText(112098) Then
                 ApplyRowColors(Color.Goldenrod, Color.Gold, Color.Gold, Color.Goldenrod, Color.Gold, Color.Goldenrod, Color.Goldenrod, Color.Gold)
                 SaveSignatureRowValues(SheetLayout.MarginLeft, SheetLayout.ScaleFactor, SheetLayout.MarginTop, SheetLayout.MarginBottom, SheetLayout.ScaleFactor, SheetLayout.MarginLeft, SheetLayout.MarginBottom, SheetLayout.MarginTop)
                 SetTurnoverRowValues(0, 0, 0, 0, 18, 18, 18, 18)
             End If
             'zeszytowa
-            If SheetLayout.Szycie(0) = StringTable.LookupText(112124) Then
+            If SheetLayout.FoldingSchemeParts(0) = StringTable.LookupText(112124) Then
                 ApplyRowColors(Color.Goldenrod, Color.Gold, Color.Gold, Color.Goldenrod, Color.Gold, Color.Goldenrod, Color.Goldenrod, Color.Gold)
                 SaveSignatureRowValues(SheetLayout.MarginBottom, SheetLayout.MarginTop, SheetLayout.ScaleFactor, SheetLayout.MarginLeft, SheetLayout.MarginLeft, SheetLayout.ScaleFactor, SheetLayout.MarginTop, SheetLayout.MarginBottom)
                 SetTurnoverRowValues(18, 18, 18, 18, 0, 0, 0, 0)
                 Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(56644), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = StringTable.LookupText(56546) & Messages.ResourceStringSB & Messages.ResourceStringSC
             End If
         End If
-        If ImpositionHelper.ModeName = "CYFRA" Then
-            If SheetLayout.Szycie(0) = StringTable.LookupText(113362) Then
+        If ImpositionHelper.ModeName = StringTable.LookupText(17202) Then
+            If SheetLayout.FoldingSchemeParts(0) = StringTable.LookupText(113362) Then
                 ApplyRowColors(Color.Goldenrod, Color.Gold, Color.Gold, Color.Goldenrod, Color.Gold, Color.Goldenrod, Color.Goldenrod, Color.Gold)
                 SaveSignatureRowValues(SheetLayout.MarginLeft, SheetLayout.ScaleFactor, SheetLayout.MarginTop, SheetLayout.MarginBottom, SheetLayout.ScaleFactor, SheetLayout.MarginLeft, SheetLayout.MarginBottom, SheetLayout.MarginTop)
                 SetTurnoverRowValues(91, 27, 91, 27, 91, 27, 91, 27)
             End If
-            If SheetLayout.Szycie(0) = StringTable.LookupText(113388) Then
+            If SheetLayout.FoldingSchemeParts(0) = StringTable.LookupText(113388) Then
                 ApplyRowColors(Color.Gold, Color.Goldenrod, Color.Goldenrod, Color.Gold, Color.Goldenrod, Color.Gold, Color.Gold, Color.Goldenrod)
                 SaveSignatureRowValues(SheetLayout.MarginTop, SheetLayout.MarginBottom, SheetLayout.MarginLeft, SheetLayout.ScaleFactor, SheetLayout.MarginBottom, SheetLayout.MarginTop, SheetLayout.ScaleFactor, SheetLayout.MarginLeft)
                 SetTurnoverRowValues(91, 27, 91, 27, 91, 27, 91, 27)
             End If
-            If SheetLayout.Szycie(0) = StringTable.LookupText(113414) Then
+            If SheetLayout.FoldingSchemeParts(0) = StringTable.LookupText(113414) Then
                 ApplyRowColors(Color.Gold, Color.Goldenrod, Color.Goldenrod, Color.Gold, Color.Goldenrod, Color.Gold, Color.Gold, Color.Goldenrod)
                 SaveSignatureRowValues(SheetLayout.MarginTop, SheetLayout.MarginBottom, SheetLayout.MarginLeft, SheetLayout.ScaleFactor, SheetLayout.MarginBottom, SheetLayout.MarginTop, SheetLayout.ScaleFactor, SheetLayout.MarginLeft)
                 SetTurnoverRowValues(91, 27, 91, 27, 91, 27, 91, 27)
             End If
-            If SheetLayout.Szycie(0) = StringTable.LookupText(113440) Then
+            If SheetLayout.FoldingSchemeParts(0) = StringTable.LookupText(113440) Then
                 ApplyRowColors(Color.Goldenrod, Color.Gold, Color.Gold, Color.Goldenrod, Color.Gold, Color.Goldenrod, Color.Goldenrod, Color.Gold)
                 SaveSignatureRowValues(SheetLayout.MarginLeft, SheetLayout.ScaleFactor, SheetLayout.MarginTop, SheetLayout.MarginBottom, SheetLayout.ScaleFactor, SheetLayout.MarginLeft, SheetLayout.MarginBottom, SheetLayout.MarginTop)
                 SetTurnoverRowValues(91, 27, 91, 27, 91, 27, 91, 27)
             End If
-            If SheetLayout.Szycie(0) = StringTable.LookupText(113466) Then
+            If SheetLayout.FoldingSchemeParts(0) = StringTable.LookupText(113466) Then
                 ApplyRowColors(Color.Gold, Color.Goldenrod, Color.Goldenrod, Color.Gold, Color.Goldenrod, Color.Gold, Color.Gold, Color.Goldenrod)
                 SaveSignatureRowValues(SheetLayout.MarginTop, SheetLayout.MarginBottom, SheetLayout.MarginLeft, SheetLayout.ScaleFactor, SheetLayout.MarginBottom, SheetLayout.MarginTop, SheetLayout.ScaleFactor, SheetLayout.MarginLeft)
                 SetTurnoverRowValues(91, 27, 91, 27, 91, 27, 91, 27)
@@ -313,28 +314,28 @@ Module SignatureGridBuilder
             Form_Glowna.DataGridView_Skladka_M.Item(j, Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor = Color.LightGray
         Next
 
-        If ImpositionHelper.ModeName = "OFF SET" Then
-            If SheetLayout.Szycie(0) = StringTable.LookupText(111916) Or SheetLayout.Szycie(0) = StringTable.LookupText(111968) Then
+        If ImpositionHelper.ModeName = StringTable.LookupText(28476) Then
+            If SheetLayout.FoldingSchemeParts(0) = StringTable.LookupText(111916) Or SheetLayout.FoldingSchemeParts(0) = StringTable.LookupText(111968) Then
                 ApplyRowColors(Color.SteelBlue, Color.SkyBlue, Color.SkyBlue, Color.SteelBlue, Color.Gold, Color.Goldenrod, Color.Goldenrod, Color.Gold)
                 SaveSignatureRowValues(SheetLayout.MarginBottom, SheetLayout.RowSpacing, SheetLayout.MarginRight, SheetLayout.MarginLeft, SheetLayout.MarginTop, SheetLayout.ColumnSpacing, SheetLayout.TopOffset, SheetLayout.ScaleFactor)
                 SetTurnoverRowValues(18, 18, 18, 18, 0, 0, 0, 0)
             End If
-            If SheetLayout.Szycie(0) = StringTable.LookupText(111942) Or SheetLayout.Szycie(0) = StringTable.LookupText(111994) Then
+            If SheetLayout.FoldingSchemeParts(0) = StringTable.LookupText(111942) Or SheetLayout.FoldingSchemeParts(0) = StringTable.LookupText(111994) Then
                 ApplyRowColors(Color.Gold, Color.Goldenrod, Color.Goldenrod, Color.Gold, Color.SteelBlue, Color.SkyBlue, Color.SkyBlue, Color.SteelBlue)
                 SaveSignatureRowValues(SheetLayout.ScaleFactor, SheetLayout.TopOffset, SheetLayout.ColumnSpacing, SheetLayout.MarginTop, SheetLayout.MarginLeft, SheetLayout.MarginRight, SheetLayout.RowSpacing, SheetLayout.MarginBottom)
                 SetTurnoverRowValues(18, 18, 18, 18, 0, 0, 0, 0)
             End If
-            If SheetLayout.Szycie(0) = StringTable.LookupText(112020) Or SheetLayout.Szycie(0) = StringTable.LookupText(112072) Then
+            If SheetLayout.FoldingSchemeParts(0) = StringTable.LookupText(112020) Or SheetLayout.FoldingSchemeParts(0) = StringTable.LookupText(112072) Then
                 ApplyRowColors(Color.Gold, Color.Goldenrod, Color.Goldenrod, Color.Gold, Color.SteelBlue, Color.SkyBlue, Color.SkyBlue, Color.SteelBlue)
                 SaveSignatureRowValues(SheetLayout.MarginTop, SheetLayout.ColumnSpacing, SheetLayout.TopOffset, SheetLayout.ScaleFactor, SheetLayout.MarginBottom, SheetLayout.RowSpacing, SheetLayout.MarginRight, SheetLayout.MarginLeft)
                 SetTurnoverRowValues(0, 0, 0, 0, 18, 18, 18, 18)
             End If
-            If SheetLayout.Szycie(0) = StringTable.LookupText(112046) Or SheetLayout.Szycie(0) = StringTable.LookupText(112098) Then
+            If SheetLayout.FoldingSchemeParts(0) = StringTable.LookupText(112046) Or SheetLayout.FoldingSchemeParts(0) = StringTable.LookupText(112098) Then
                 ApplyRowColors(Color.SteelBlue, Color.SkyBlue, Color.SkyBlue, Color.SteelBlue, Color.Gold, Color.Goldenrod, Color.Goldenrod, Color.Gold)
                 SaveSignatureRowValues(SheetLayout.MarginLeft, SheetLayout.MarginRight, SheetLayout.RowSpacing, SheetLayout.MarginBottom, SheetLayout.ScaleFactor, SheetLayout.TopOffset, SheetLayout.ColumnSpacing, SheetLayout.MarginTop)
                 SetTurnoverRowValues(0, 0, 0, 0, 18, 18, 18, 18)
             End If
-            If SheetLayout.Szycie(0) = StringTable.LookupText(112124) Then
+            If SheetLayout.FoldingSchemeParts(0) = StringTable.LookupText(112124) Then
                 ApplyRowColors(Color.SteelBlue, Color.SkyBlue, Color.SkyBlue, Color.SteelBlue, Color.Gold, Color.Goldenrod, Color.Goldenrod, Color.Gold)
                 SaveSignatureRowValues(SheetLayout.MarginRight, SheetLayout.MarginLeft, SheetLayout.ScaleFactor, SheetLayout.TopOffset, SheetLayout.RowSpacing, SheetLayout.MarginBottom, SheetLayout.MarginTop, SheetLayout.ColumnSpacing)
                 SetTurnoverRowValues(18, 18, 18, 18, 0, 0, 0, 0)
@@ -343,32 +344,32 @@ Module SignatureGridBuilder
                 Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(56644), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = StringTable.LookupText(56536) & Messages.ResourceStringSC
             End If
         End If
-        If ImpositionHelper.ModeName = "CYFRA" Then
-            If SheetLayout.Szycie(0) = StringTable.LookupText(113362) Then
+        If ImpositionHelper.ModeName = StringTable.LookupText(17202) Then
+            If SheetLayout.FoldingSchemeParts(0) = StringTable.LookupText(113362) Then
                 ApplyRowColors(Color.SkyBlue, Color.Gold, Color.Gold, Color.SkyBlue, Color.SteelBlue, Color.Goldenrod, Color.Goldenrod, Color.SteelBlue)
                 SaveSignatureRowValues(SheetLayout.MarginLeft, SheetLayout.ScaleFactor, SheetLayout.MarginTop, SheetLayout.MarginBottom, SheetLayout.MarginRight, SheetLayout.TopOffset, SheetLayout.ColumnSpacing, SheetLayout.RowSpacing)
                 SetTurnoverRowValues(91, 27, 91, 27, 91, 27, 91, 27)
             End If
 
-            If SheetLayout.Szycie(0) = StringTable.LookupText(113388) Then
+            If SheetLayout.FoldingSchemeParts(0) = StringTable.LookupText(113388) Then
                 ApplyRowColors(Color.SteelBlue, Color.Goldenrod, Color.Goldenrod, Color.SteelBlue, Color.SkyBlue, Color.Gold, Color.Gold, Color.SkyBlue)
                 SaveSignatureRowValues(SheetLayout.RowSpacing, SheetLayout.ColumnSpacing, SheetLayout.TopOffset, SheetLayout.MarginRight, SheetLayout.MarginBottom, SheetLayout.MarginTop, SheetLayout.ScaleFactor, SheetLayout.MarginLeft)
                 SetTurnoverRowValues(91, 27, 91, 27, 91, 27, 91, 27)
             End If
 
-            If SheetLayout.Szycie(0) = StringTable.LookupText(113414) Then
+            If SheetLayout.FoldingSchemeParts(0) = StringTable.LookupText(113414) Then
                 ApplyRowColors(Color.Gold, Color.SkyBlue, Color.SkyBlue, Color.Gold, Color.Goldenrod, Color.SteelBlue, Color.SteelBlue, Color.Goldenrod)
                 SaveSignatureRowValues(SheetLayout.MarginTop, SheetLayout.MarginBottom, SheetLayout.MarginLeft, SheetLayout.ScaleFactor, SheetLayout.ColumnSpacing, SheetLayout.RowSpacing, SheetLayout.MarginRight, SheetLayout.TopOffset)
                 SetTurnoverRowValues(91, 27, 91, 27, 91, 27, 91, 27)
             End If
 
-            If SheetLayout.Szycie(0) = StringTable.LookupText(113440) Then
+            If SheetLayout.FoldingSchemeParts(0) = StringTable.LookupText(113440) Then
                 ApplyRowColors(Color.Goldenrod, Color.SteelBlue, Color.SteelBlue, Color.Goldenrod, Color.Gold, Color.SkyBlue, Color.SkyBlue, Color.Gold)
                 SaveSignatureRowValues(SheetLayout.TopOffset, SheetLayout.MarginRight, SheetLayout.RowSpacing, SheetLayout.ColumnSpacing, SheetLayout.ScaleFactor, SheetLayout.MarginLeft, SheetLayout.MarginBottom, SheetLayout.MarginTop)
                 SetTurnoverRowValues(91, 27, 91, 27, 91, 27, 91, 27)
             End If
 
-            If SheetLayout.Szycie(0) = StringTable.LookupText(113466) Then
+            If SheetLayout.FoldingSchemeParts(0) = StringTable.LookupText(113466) Then
                 ApplyRowColors(Color.Gold, Color.SkyBlue, Color.SkyBlue, Color.Gold, Color.Goldenrod, Color.SteelBlue, Color.SteelBlue, Color.Goldenrod)
                 SaveSignatureRowValues(SheetLayout.MarginTop, SheetLayout.MarginBottom, SheetLayout.MarginLeft, SheetLayout.ScaleFactor, SheetLayout.ColumnSpacing, SheetLayout.RowSpacing, SheetLayout.MarginRight, SheetLayout.TopOffset)
                 SetTurnoverRowValues(91, 27, 91, 27, 91, 27, 91, 27)
@@ -377,8 +378,8 @@ Module SignatureGridBuilder
 
         ' Must run after ApplyRowColors, SaveSignatureRowValues and SetTurnoverRowValues, because
         ' it builds rows 2 and 3 of the layout arrays from row 1. It changes those rows only when
-        ' ZeszytowaAWA is checked, in OFF SET mode, with sewing type 111916 or 111968.
-        MirrorStitchedSignatureGrid(SheetLayout.Szycie(0))
+        ' ZeszytowaAWA is checked, in mode 28476, with sewing type 111916 or 111968.
+        MirrorStitchedSignatureGrid(SheetLayout.FoldingSchemeParts(0))
 
         For j = 1 To SheetLayout.SignatureSize / 2 Step 1
             Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(j), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionBackColor = Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(j), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor
@@ -394,7 +395,7 @@ Module SignatureGridBuilder
         If Form_Glowna.ButtonItem_ZeszytowaAWA.Checked = True Then
             ' If the mode or sewing type does not match, rows 2 and 3 keep whatever an earlier
             ' call left in them.
-            If ImpositionHelper.ModeName = "OFF SET" Then
+            If ImpositionHelper.ModeName = StringTable.LookupText(28476) Then
                 If sewingType = StringTable.LookupText(111916) Or sewingType = StringTable.LookupText(111968) Then
                     ' Row 2 holds row 1's first four pages in reverse order and its last four
                     ' pages unchanged. Example with ZeszytowaAWA, startPage 1 and endPage 16: row
@@ -645,8 +646,8 @@ Module SignatureGridBuilder
 
                 ' There is no Case Else. An unlisted sewing type leaves the page cells empty and
                 ' the row-1 arrays holding the previous row's values.
-                If ImpositionHelper.ModeName = "OFF SET" Then
-                    Select Case SheetLayout.Szycie(0)
+                If ImpositionHelper.ModeName = StringTable.LookupText(28476) Then
+                    Select Case SheetLayout.FoldingSchemeParts(0)
                         'spad zwykły
                         Case StringTable.LookupText(106598)
                             ' Side 1 uses Layout5x2 rows 4 and 1, and side 2 uses rows 2 and 3.
@@ -692,8 +693,8 @@ Module SignatureGridBuilder
                     End Select
                 End If
 
-                If ImpositionHelper.ModeName = "CYFRA" Then
-                    Select Case SheetLayout.Szycie(0)
+                If ImpositionHelper.ModeName = StringTable.LookupText(17202) Then
+                    Select Case SheetLayout.FoldingSchemeParts(0)
                         Case StringTable.LookupText(106598)
                             If naklad = 1 Then
                                 ApplyRowColors(Color.Goldenrod, Color.Gold, Color.Goldenrod, Color.Gold, Color.Gold, Color.Goldenrod, Color.Gold, Color.Goldenrod)
@@ -802,10 +803,10 @@ Module SignatureGridBuilder
                 End If
 
                 ' Colours and page numbers are written whatever the mode, but rotations only for
-                ' the cases below. An unlisted sewing type in OFF SET leaves the rotation cells
+                ' the cases below. An unlisted sewing type in mode 28476 leaves the rotation cells
                 ' empty and ValueGrid4x9 row 1 unchanged.
-                If ImpositionHelper.ModeName = "OFF SET" Then
-                    Select Case SheetLayout.Szycie(0)
+                If ImpositionHelper.ModeName = StringTable.LookupText(28476) Then
+                    Select Case SheetLayout.FoldingSchemeParts(0)
                         Case StringTable.LookupText(106598)
                             If t = 1 Then
                                 ' 18 and 0 alternate across the columns, and the pattern is
@@ -826,7 +827,7 @@ Module SignatureGridBuilder
                     End Select
                 End If
 
-                If ImpositionHelper.ModeName = "CYFRA" Then
+                If ImpositionHelper.ModeName = StringTable.LookupText(17202) Then
                     If t = 1 Then
                         ' The first row gets 27 in the first four columns and 91 in the last four,
                         ' and the second row swaps them.
@@ -913,10 +914,10 @@ Module SignatureGridBuilder
             Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(j), row).Style.BackColor = rowColor
             Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(j), row).Style.SelectionBackColor = rowColor
             Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(j), row).Style.SelectionForeColor = Color.Black
-            ' OFF SET turns the first half 18 and the second 0; CYFRA alternates 91 and 27.
+            ' Mode 28476 turns the first half 18 and the second 0; mode 17202 alternates 91 and 27.
             Dim turn As Integer = 0
-            If ImpositionHelper.ModeName = "OFF SET" And j <= cells / 2 Then turn = 18
-            If ImpositionHelper.ModeName = "CYFRA" Then turn = IIf(j Mod 2 = 1, 91, 27)
+            If ImpositionHelper.ModeName = StringTable.LookupText(28476) And j <= cells / 2 Then turn = 18
+            If ImpositionHelper.ModeName = StringTable.LookupText(17202) Then turn = IIf(j Mod 2 = 1, 91, 27)
             Form_Glowna.DataGridView_Obroty_M.Item(SheetLayout.PageColumnName(j), row).Value = turn
             SheetLayout.SchemeGrid4x9(1, j) = page
             SheetLayout.ColorGrid4x9(1, j) = rowColor
