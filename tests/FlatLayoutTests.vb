@@ -44,6 +44,11 @@ Public Class FlatLayoutTests
                 CType(C(g, "NUD_UzytkiKolumny"), NumericUpDown).Value = 2
                 CType(C(g, "NUD_UzytkiKolumny"), NumericUpDown).Value = 1
                 While sheets.ColumnCount > 1 : Press(g, "ButtonX_UsunArkusz") : End While
+                ' A click turns pan mode on, and a click on the preview then places nothing; a second click turns it off.
+                Assert.True(Press(g, "btn_WorkMode_I") AndAlso C(g, "btn_WorkMode_I").Checked)
+                Place(g, 2, "1,1")
+                Assert.False(Marks(tab)(1))
+                Assert.True(Press(g, "btn_WorkMode_I") AndAlso Not C(g, "btn_WorkMode_I").Checked)
                 Place(g, 1, "1,1")
                 Assert.Equal("1 ✓", CStr(sheets(0, 0).Value))
                 ' Page 2 onto an added sheet, then back on sheet 1 page 3 takes page 1's cell.

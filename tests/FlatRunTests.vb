@@ -15,6 +15,12 @@ Public Class FlatRunTests
                                Expect(AnswerFile(src))
                                Expect(Direction("RB_Nieparzyste"))
                                Holds({"1,3", "5"}, Sheets(d, Sub() Item(g, "Button_WykonajImpozycje_TrybTabelaKolejno").RaiseClick()))
+                               ' Merged, the single sheets written to the start's temporary folder (BasePath & 55724) and deleted.
+                               C(g, "ChB_PolaczAll").Value = True : C(g, "ChB_UsunAll").Value = True
+                               Expect(AnswerFile(src))
+                               Expect(Direction("RB_All"))
+                               Holds({"1,2", "3,4", "5"}, Sheets(d, Sub() Item(g, "Button_WykonajImpozycje_TrybTabelaKolejno").RaiseClick()))
+                               Assert.Empty(Directory.GetFiles(Path.Combine(DataHome, "8848055724"), "*.pdf"))
                            End Sub)
     End Sub
 
@@ -56,14 +62,14 @@ Public Class FlatRunTests
         Flat("polacz", 6, Sub(g, d, src)
                               Expect(Function(f) f.Name = "Form_Powielanie" AndAlso Press(f, "OK_Button"))
                               Item(g, "Item_AutoWypelnianiePelne").RaiseClick()
-                              ' Merge on, the single sheets kept in the temporary folder and removed, a summary sheet for the printer.
+                              ' Merge on, the single sheets kept in the temporary folder and removed, a summary sheet for the printer, JPG previews.
                               For Each s In Switches
                                   C(g, s).Value = True
                               Next
                               Dim out = Sheets(d, Sub() CType(C(g, "ButtonX3_WykonajImpozycje"), Button).PerformClick())
-                              ' Every sheet saved and merged (the other file is the merged summary).
-                              Assert.True(out.Count = 2 AndAlso Not Seen.Any(Function(s) s.Contains("txtNie_mozna")), Dialogs())
-                              Holds({"1,2", "3,4", "5,6"}, out.Where(Function(f) f.Contains("txtFraza_impozycja")))
+                              ' Every sheet saved and merged (the other PDF is the merged summary), a JPG preview of each in the folder.
+                              Assert.True(out.Count = 5 AndAlso out.Where(Function(f) f.EndsWith(".jpg")).Count = 3 AndAlso Not Seen.Any(Function(s) s.Contains("txtNie_mozna")), Dialogs())
+                              Holds({"1,2", "3,4", "5,6"}, out.Where(Function(f) f.EndsWith("txtFraza_impozycja.pdf")))
                               ' The partial run writes the sheet shown (the last one) and tidies its temporary files without a word.
                               Seen.Clear()
                               Dim part = Job(d, Sub() Item(g, "ImpozycjaCzastkowa0").RaiseClick())
@@ -73,10 +79,10 @@ Public Class FlatRunTests
                           End Sub)
     End Sub
 
-    Private Shared ReadOnly Switches As String() = {"ChB_PolaczAll", "ChB_UsunAll", "sb_DodajSummary"}
+    Private Shared ReadOnly Switches As String() = {"ChB_PolaczAll", "ChB_UsunAll", "sb_DodajSummary", "ChB_GenerujPrevJpg"}
 
     ''' <summary>Runs a test on the main window with a fresh PDF of n A5 pages loaded and two cells on a 297 x 210 mm
-    ''' digital sheet, and leaves the window as the next test expects: merge and summary off, no page on a sheet, and
+    ''' digital sheet, and leaves the window as the next test expects: merge, summary and JPGs off, no page on a sheet, and
     ''' multi-file picking on (a run's last steps, which restore it, are cut short where Mono fails to open the result).</summary>
     Private Shared Sub Flat(name As String, pages As Integer, test As Action(Of Form, String, String))
         Run(Sub()

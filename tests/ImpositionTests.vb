@@ -13,7 +13,10 @@ Public Class ImpositionTests
                 C(g, "NUD_RPapieru_Wys_Cyfra").Value = 210
                 Expect(Function(f) f.Name = "Form_Powielanie" AndAlso Press(f, "OK_Button"))
                 Item(g, "Item_AutoWypelnianiePelne").RaiseClick()
-                Assert.Equal(2, CType(C(g, "DGW_Arkusze"), DataGridView).ColumnCount)
+                Dim sheets = CType(C(g, "DGW_Arkusze"), DataGridView)
+                Assert.Equal(2, sheets.ColumnCount)
+                ' The last sheet, which the preview shows, is the grid's current cell, so the sheet steps start from it.
+                Assert.Equal(1, sheets.CurrentCell.ColumnIndex)
                 Expect(AnswerFile(Path.Combine(d, "wynik.pdf")))
                 Dim out = Job(d, Sub() CType(C(g, "ButtonX3_WykonajImpozycje"), Button).PerformClick())
                 ' One PDF per sheet, each a single 297 x 210 mm sheet.

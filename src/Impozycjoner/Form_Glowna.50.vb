@@ -53,7 +53,7 @@ Partial Public Class Form_Glowna
                     If ImpositionHelper.ActiveSheetColumn = DGW_Arkusze.ColumnCount Then
                         DGW_Arkusze.FirstDisplayedScrollingColumnIndex = ImpositionHelper.ActiveSheetColumn - 1
                     End If
-                    DGW_Arkusze.Item(ImpositionHelper.ActiveSheetColumn - 1, 0).Selected = True
+                    DGW_Arkusze.CurrentCell = DGW_Arkusze.Item(ImpositionHelper.ActiveSheetColumn - 1, 0)
                     Podsumuj_skladke_I()
                     Przenumeruj()
                     rysuj_ctp()

@@ -2382,9 +2382,11 @@ Partial Class Form_Glowna
         Me.TableLayoutPanel19.Name = "TableLayoutPanel19"
         Me.TableLayoutPanel19.Size = New System.Drawing.Size(172, 60)
         Me.btn_WorkMode_I.Name = "btn_WorkMode_I"
+        Me.btn_WorkMode_I.AutoCheckOnClick = True
         Me.btn_WorkMode_I.Text = "btn_WorkMode_I"
         Me.btn_WorkMode_I.Size = New System.Drawing.Size(80, 24)
         Me.btn_Lupka_I.Name = "btn_Lupka_I"
+        Me.btn_Lupka_I.AutoCheckOnClick = True
         Me.btn_Lupka_I.Text = "btn_Lupka_I"
         Me.btn_Lupka_I.Size = New System.Drawing.Size(80, 24)
         Me.Split_MonoMulti.Panel1.Controls.Add(Me.GroupPanel_IMPOZYCJONER)
@@ -2443,9 +2445,11 @@ Partial Class Form_Glowna
         Me.tlp_ZoomViewerM.Name = "tlp_ZoomViewerM"
         Me.tlp_ZoomViewerM.Size = New System.Drawing.Size(700, 66)
         Me.btn_Lupka_M.Name = "btn_Lupka_M"
+        Me.btn_Lupka_M.AutoCheckOnClick = True
         Me.btn_Lupka_M.Text = "btn_Lupka_M"
         Me.btn_Lupka_M.Size = New System.Drawing.Size(80, 24)
         Me.btn_WorkMode_M.Name = "btn_WorkMode_M"
+        Me.btn_WorkMode_M.AutoCheckOnClick = True
         Me.btn_WorkMode_M.Text = "btn_WorkMode_M"
         Me.btn_WorkMode_M.Size = New System.Drawing.Size(80, 24)
         Me.btn_PaneleRowne_M.Name = "btn_PaneleRowne_M"

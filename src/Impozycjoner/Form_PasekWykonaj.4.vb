@@ -54,10 +54,10 @@ Partial Public Class Form_PasekWykonaj
 
         Dim ZapisanoDo As String = ""
 
-        ' When the delete-all option is enabled, output goes to the workbook folder under
+        ' When the delete-all option is enabled, output goes to the start's temporary folder under
         ' BasePath. Otherwise it goes beside the source file.
         If Form_Glowna.ChB_UsunAll.Value = True And Form_Glowna.ChB_UsunAll.Enabled = True Then
-            ZapisanoDo = SettingsFileWriter.BasePath & "\" & Messages.txtSkoroszyt
+            ZapisanoDo = SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(55724)
         End If
 
         If Form_Glowna.ChB_UsunAll.Value = True And Form_Glowna.ChB_UsunAll.Enabled = False Then
@@ -342,9 +342,9 @@ Partial Public Class Form_PasekWykonaj
         My.Settings.MarginesDolny = MarginesDolny
 
         Try
-            ' This removes the temporary ZNAC_*.pdf mark files from the workbook folder. Only a
-            ' missing folder is caught, and it is just written to the console.
-            Dim files() As String = Directory.GetFiles(SettingsFileWriter.BasePath & "\" & Messages.txtSkoroszyt, "ZNAC_*.pdf")
+            ' This removes the temporary ZNAC_*.pdf mark files from the start's temporary folder.
+            ' Only a missing folder is caught, and it is just written to the console.
+            Dim files() As String = Directory.GetFiles(SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(55724), "ZNAC_*.pdf")
             For Each File As String In files
                 System.IO.File.Delete(File)
             Next File

@@ -85,7 +85,7 @@ Partial Public Class Form_PasekWykonaj
         If Imposition.ImpositionHelper.FileLocked = False Then
 
             'Save the image to a file using JPEG format
-            pageImage.Save(plik_jpg, System.Drawing.Imaging.ImageFormat.Jpeg)
+            pageImage.Save(plik_jpg.Replace("\", System.IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Jpeg)
 
             'Destroy the object
             pdf.Dispose()
