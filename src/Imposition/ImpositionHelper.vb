@@ -424,7 +424,7 @@ Module ImpositionHelper
                 Case "IOException"
                     ' In the dialog, answer 1 is Retry. It returns False with FileLocked still
                     ' False, so the caller loops and tries the delete again. Any other answer
-                    ' returns True.
+                    ' returns True with FileLocked set, so the caller gives up.
                     Dim answer As Integer = SettingsFileWriter.ShowMessageDialog(Messages.txtNie_mozna_utworzyc_pliku & vbNewLine & filePath & vbNewLine & Messages.txtPlik_zajety_inna_aplikacja & vbNewLine & Messages.txtZwolnij_plik_iponow, Messages.txtKomunikat, Messages.txtPonow, Messages.txtAnuluj, "", "!"c)
                     If answer = 1 Then
                         canCreate = False
@@ -441,7 +441,7 @@ Module ImpositionHelper
                         Return canCreate
                     Else
                         canCreate = True
-                        FileLocked = False
+                        FileLocked = True
                         Return canCreate
                     End If
             End Select
@@ -563,8 +563,8 @@ Module ImpositionHelper
                     Do
                         ' This loop relies on the contract of CanCreateOutputFile. A False result
                         ' with FileLocked cleared means "retry", and the file check runs again. A
-                        ' False result with FileLocked set abandons the conversion and returns "".
-                        ' Any True result leaves the loop and the PDF is drawn.
+                        ' result with FileLocked set abandons the conversion and returns "". Any
+                        ' other True result leaves the loop and the PDF is drawn.
                         If CanCreateOutputFile(Replace(Path.GetFullPath(filePath), Path.GetExtension(filePath), "") & ".pdf") = False Then
                             If FileLocked = True Then
                                 Return ""
@@ -573,6 +573,9 @@ Module ImpositionHelper
                             Exit Do
                         End If
                     Loop
+                    If FileLocked = True Then
+                        Return ""
+                    End If
                     outDocument.Producer = My.Settings.docProducer
                     outDocument.Creator = My.Settings.docCreator
                     ' Empty metadata fields in the options fall back to the output PDF path.
