@@ -89,6 +89,10 @@ Partial Public Class Dodatkowe_Falcownica_OK
                         ProgressBar_Postep.Value = 0
                         ProgressBar_Postep.Text = ""
                         ProgressBar_Postep.Visible = False
+                        Cursor.Current = Cursors.Default
+                        GP_PDF.Enabled = True
+                        GP_Parametry.Enabled = True
+                        Button_Falcuj.Enabled = True
                         Exit Sub
                     Else
                         ' The flag is cleared so the same request does not ask again on the next
@@ -271,8 +275,7 @@ Partial Public Class Dodatkowe_Falcownica_OK
             ' This opens the saved PDF with whatever application the system associates with .pdf
             ' files.
             Process.Start(System.IO.Path.GetDirectoryName(_selectedFilePath) & "\" & System.IO.Path.GetFileNameWithoutExtension(_selectedFilePath) & SettingsFileWriter.PendingText & "z naddatkami.pdf")
-            ' The progress bar and controls are restored only on this path, which follows a
-            ' completed save.
+            ' The progress bar and controls are restored here after a completed save.
             ProgressBar_Postep.Value = 0
             ProgressBar_Postep.Text = ""
             ProgressBar_Postep.Visible = False
