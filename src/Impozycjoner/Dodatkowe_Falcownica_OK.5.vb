@@ -127,8 +127,10 @@ Partial Public Class Dodatkowe_Falcownica_OK
 
         ListaSchematow.DataSource = New BindingSource(falce.ToList(), Nothing)
         ListaSchematow.DisplayMember = "Key"
-        ' This throws if falce is empty.
-        ListaSchematow.SelectedIndex = 0
+        ' No item is selected if falce is empty.
+        If falce.Count > 0 Then
+            ListaSchematow.SelectedIndex = 0
+        End If
 
         If UseShade = False Then
             Button_KolorZnacznikaFalcu.Text = "Kolor znacznika falca [C" & FirstValue & " M" & SecondValue & " Y" & ThirdValue & " K" & FourthValue
@@ -160,8 +162,8 @@ Partial Public Class Dodatkowe_Falcownica_OK
             Exit Sub
         End If
 
-        ' PendingText is the suffix of the output file name. The test pass does not set it and
-        ' reuses the last value.
+        ' PendingText is the suffix of the output file name. The test pass sets it the same
+        ' way.
         SettingsExport.SettingsFileWriter.PendingText = Dodatkowe_Opcje.tb_Falcownica.Text
 
         ' The empty loop repeats until CanCreateOutputFile succeeds or FileLocked becomes True.
@@ -199,6 +201,8 @@ Partial Public Class Dodatkowe_Falcownica_OK
             SettingsExport.SettingsFileWriter.ShowMessageDialog(Messages.txtFalcownica_pyt2, Messages.txtKomunikat, Resources2.StringTable.LookupText(10596), "", "", "?"c)
             Exit Sub
         End If
+
+        SettingsExport.SettingsFileWriter.PendingText = Dodatkowe_Opcje.tb_Falcownica.Text
 
         Do While Imposition.ImpositionHelper.CanCreateOutputFile(IO.Path.GetDirectoryName(_selectedFilePath) & Resources2.StringTable.LookupText(10526) & IO.Path.GetFileNameWithoutExtension(_selectedFilePath) & SettingsExport.SettingsFileWriter.PendingText & ".pdf") = False AndAlso Imposition.ImpositionHelper.FileLocked = False
         Loop
