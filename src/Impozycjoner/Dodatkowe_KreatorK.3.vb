@@ -475,22 +475,22 @@ Namespace Impozycjoner
                 End If
                 If tryb = True Then
                     ' Loops until the output path can be created or ImpositionHelper.FileLocked
-                    ' turns true. A locked file restores the cursor and ends the method without
-                    ' writing, leaving _isDirty as it was.
+                    ' turns true. A locked file reloads the preview and skips writing, leaving
+                    ' _isDirty as it was.
                     While Not ImpositionHelper.CanCreateOutputFile(_outputBasePath)
                         If ImpositionHelper.FileLocked = True Then
                             Exit While
                         End If
                     End While
                     If ImpositionHelper.FileLocked = True Then
-                        Me.Cursor = Cursors.Default
-                        Exit Sub
+                        PdfDocument1.Load(SettingsFileWriter.BasePath + "Kalendarz_Pliki_TEMP.pdf")
+                    Else
+                        _isDirty = False
+                        pdfFile.Draw(_outputBasePath)
                     End If
-                    _isDirty = False
-                    pdfFile.Draw(_outputBasePath)
                 End If
                 pdfFile = Nothing
-                ' Only preview mode reloads. After output mode, the viewer is shown with the
+                ' Preview mode reloads here. After a written output, the viewer is shown with the
                 ' document that was closed at the start.
                 If tryb = False Then
                     PdfDocument1.Load(SettingsFileWriter.BasePath + "Kalendarz_Pliki_TEMP.pdf")
