@@ -112,10 +112,10 @@ Partial Public Class Dodatkowe_KreatorK
         Next
 
 
-        ' Entries are sorted by font name. Because DisplayMember is "Value", the list shows the
-        ' file path, not the name.
+        ' Entries are sorted by font name. Because DisplayMember is "Key", the list shows the
+        ' font name, not the file path.
         cb_NameFont.DataSource = New BindingSource(_fontDictionary, Nothing)
-        cb_NameFont.DisplayMember = "Value"
+        cb_NameFont.DisplayMember = "Key"
         ' This needs at least one font in the folder. Setting index 0 on an empty list throws.
         cb_NameFont.SelectedIndex = 0
         cb_NameFont.Refresh()
