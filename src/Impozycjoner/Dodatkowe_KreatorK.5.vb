@@ -257,6 +257,7 @@ Partial Public Class Dodatkowe_KreatorK
     Sub OdczytajBiezaceUstawienia_KreatorK(ByVal plik As String)
         IsLoaded = False
         Dim wsk_strumien As New StreamReader(plik)
+        Try
         Dim iii As Integer = 1, lll As Integer
         ' The first token of the first line is the count of lines that follow. They are stored
         ' from index 1, and the reads below need at least 50 of them.
@@ -306,9 +307,9 @@ Partial Public Class Dodatkowe_KreatorK
         'LInie 33-47 dane dla czacji
         For lll = 33 To 47
             Dim temp As String() = tab_string(lll).Split()
-            FontSizes(lll - 32) = Convert.ToInt32(Decimal.Parse(temp(0).Replace(".", ","), CultureInfo.InvariantCulture))
-            HorizontalMargins(lll - 32) = Convert.ToSingle(Decimal.Parse(temp(1).Replace(".", ","), CultureInfo.InvariantCulture))
-            RowMarginBottom(lll - 32) = Convert.ToSingle(Decimal.Parse(temp(2).Replace(".", ","), CultureInfo.InvariantCulture))
+            FontSizes(lll - 32) = Convert.ToInt32(Decimal.Parse(temp(0).Replace(",", "."), CultureInfo.InvariantCulture))
+            HorizontalMargins(lll - 32) = Convert.ToSingle(Decimal.Parse(temp(1).Replace(",", "."), CultureInfo.InvariantCulture))
+            RowMarginBottom(lll - 32) = Convert.ToSingle(Decimal.Parse(temp(2).Replace(",", "."), CultureInfo.InvariantCulture))
             ' W, S and P map to Left, Center and Right. Any other code leaves the previous
             ' alignment in place.
             If temp(3) = "W" Then _horizontalAligns(lll - 32) = ceTe.DynamicPDF.TextAlign.Left
@@ -322,29 +323,29 @@ Partial Public Class Dodatkowe_KreatorK
         Dim elem() As String = tab_string(48).Split()
         ' Setting these values raises ValueChanged when they differ. A new sheet size, left,
         ' bottom or right margin each redraws the preview during loading.
-        nud_SzerArkusz.Value = Decimal.Parse(elem(0).Replace(".", ","), CultureInfo.InvariantCulture)
-        nud_WysArkusz.Value = Decimal.Parse(elem(1).Replace(".", ","), CultureInfo.InvariantCulture)
-        nud_Boczek.Value = Decimal.Parse(elem(2).Replace(".", ","), CultureInfo.InvariantCulture)
-        nud_Glowka.Value = Decimal.Parse(elem(3).Replace(".", ","), CultureInfo.InvariantCulture)
+        nud_SzerArkusz.Value = Decimal.Parse(elem(0).Replace(",", "."), CultureInfo.InvariantCulture)
+        nud_WysArkusz.Value = Decimal.Parse(elem(1).Replace(",", "."), CultureInfo.InvariantCulture)
+        nud_Boczek.Value = Decimal.Parse(elem(2).Replace(",", "."), CultureInfo.InvariantCulture)
+        nud_Glowka.Value = Decimal.Parse(elem(3).Replace(",", "."), CultureInfo.InvariantCulture)
         ' A missing, unparsable or rejected top margin falls back to 13. Left, bottom and right
         ' fall back to 10, 7 and 10.
         Try
-            nud_Top.Value = Decimal.Parse(elem(4).Replace(".", ","), CultureInfo.InvariantCulture)
+            nud_Top.Value = Decimal.Parse(elem(4).Replace(",", "."), CultureInfo.InvariantCulture)
         Catch ex As Exception
             nud_Top.Value = 13
         End Try
         Try
-            nud_Left.Value = Decimal.Parse(elem(5).Replace(".", ","), CultureInfo.InvariantCulture)
+            nud_Left.Value = Decimal.Parse(elem(5).Replace(",", "."), CultureInfo.InvariantCulture)
         Catch ex As Exception
             nud_Left.Value = 10
         End Try
         Try
-            nud_Bottom.Value = Decimal.Parse(elem(6).Replace(".", ","), CultureInfo.InvariantCulture)
+            nud_Bottom.Value = Decimal.Parse(elem(6).Replace(",", "."), CultureInfo.InvariantCulture)
         Catch ex As Exception
             nud_Bottom.Value = 7
         End Try
         Try
-            nud_Right.Value = Decimal.Parse(elem(7).Replace(".", ","), CultureInfo.InvariantCulture)
+            nud_Right.Value = Decimal.Parse(elem(7).Replace(",", "."), CultureInfo.InvariantCulture)
         Catch ex As Exception
             nud_Right.Value = 10
         End Try
@@ -353,7 +354,7 @@ Partial Public Class Dodatkowe_KreatorK
         elem = tab_string(49).Split()
         ' Changing this switch raises ValueChanged, which redraws the preview.
         sb_RysujTabele.Value = CBool(elem(0))
-        nud_GruboscKreski.Value = Decimal.Parse(elem(1).Replace(".", ","), CultureInfo.InvariantCulture)
+        nud_GruboscKreski.Value = Decimal.Parse(elem(1).Replace(",", "."), CultureInfo.InvariantCulture)
         'Linia 50 - glowka pod kol, imieniny, spad imieniny
         elem = tab_string(50).Split()
         sb_GlowkaPodKolumnami.Value = CBool(elem(0))
@@ -361,7 +362,9 @@ Partial Public Class Dodatkowe_KreatorK
         sb_ImieninyKolorDnia.Value = CBool(elem(2))
         nud_Spad.Value = CDec(elem(3))
 
+        Finally
         wsk_strumien.Close()
+        End Try
 
     End Sub
 
