@@ -244,7 +244,7 @@ Partial Public Class Dodatkowe_KreatorK
             End If
 
             'ostatni miesiac
-            If (_calendarCells(12, 2, 5) = "0" Or InStr(_calendarCells(12, 2, 5), "-") <> 0) Then
+            If (_calendarCells(12, 2, 5) = "0") Then
                 ' Cells past 31 December become 1, 2, and onward, so the last week runs into the
                 ' next January.
                 _calendarCells(12, 2, 5) = 1
