@@ -17,11 +17,11 @@ Partial Public Class Dodatkowe_KreatorK
 
     Private Sub SaveSettingsClick(ByVal e As Object, ByVal i As System.EventArgs) Handles btn_SaveDefault.Click
         Dim nazwa As String = BasePath & Resources2.StringTable.LookupText(17090)
-        Dim zapisz As IO.StreamWriter
-        ' The writer is opened before the Try, so the Catch covers write errors only, not a
-        ' failure to create the file.
-        zapisz = New IO.StreamWriter(nazwa)
+        Dim zapisz As IO.StreamWriter = Nothing
+        ' The writer is opened inside the Try, so the Catch covers both a failure to create
+        ' the file and write errors.
         Try
+            zapisz = New IO.StreamWriter(nazwa)
             Cursor.Current = Cursors.WaitCursor
             zapisz.WriteLine(Resources2.StringTable.LookupText(17186) & My.Application.Info.Version.Major & Resources2.StringTable.LookupText(10574) & My.Application.Info.Version.Minor)
             Dim Prz_Pozio As String = ""
@@ -61,7 +61,7 @@ Partial Public Class Dodatkowe_KreatorK
             Cursor.Current = Cursors.Default
         Catch ex As Exception
             ShowMessageDialog(Messages.txtNie_mozna_zapisac_ustawien_do_pliku & Resources2.StringTable.LookupText(17372), Messages.txtKomunikat, Resources2.StringTable.LookupText(10596), "", "", "!"c)
-            zapisz.Close()
+            If zapisz IsNot Nothing Then zapisz.Close()
         End Try
     End Sub
 
@@ -114,8 +114,9 @@ Partial Public Class Dodatkowe_KreatorK
                         _fonts(ii - 17) = New OpenTypeFont(nazwaplikupom)
                         _fonts(ii - 17).Embed = True
                     Else
-                        ' A missing font file loads the fallback font from the same folder. Only
-                        ' _fonts changes here; _fontNames keeps its previous entry.
+                        ' A missing font file loads the fallback font from the same folder, and
+                        ' _fontNames records the fallback as well.
+                        _fontNames(ii - 17) = Path.Combine(sdbfontow_fonty, Resources2.StringTable.LookupText(17292))
                         _fonts(ii - 17) = New OpenTypeFont(Path.Combine(sdbfontow_fonty, Resources2.StringTable.LookupText(17292)))
                         _fonts(ii - 17).Embed = True
                         ' problemzciezkami turns False if any of the 15 fonts fell back. One
@@ -211,9 +212,10 @@ Partial Public Class Dodatkowe_KreatorK
                     End If
 
             Catch ex As Exception
-                ' Any failure closes the reader without a message. Arrays and controls set before
+                ' Any failure closes the reader and shows the error. Arrays and controls set before
                 ' the failing line keep their new values.
                 czytaj.Close()
+                ShowMessageDialog(ex.Message, Messages.txtKomunikat, Resources2.StringTable.LookupText(10596), "", "", "!"c)
             End Try
 
             IsLoaded = True
