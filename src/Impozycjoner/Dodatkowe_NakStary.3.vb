@@ -11,13 +11,13 @@ Partial Public Class Dodatkowe_NakStary
 
         If IsLoaded = True Then
 
-            ' The array index is the last character of the sender's string form, converted to
-            ' Integer, so this only works while that text ends in a digit from 0 to 9.
-            If EndIndexInputs(Microsoft.VisualBasic.Right(e.ToString, 1)).Value = FirstCountInputs(Microsoft.VisualBasic.Right(e.ToString, 1)).Value Then
-                AllSwitches(Microsoft.VisualBasic.Right(e.ToString, 1)).Enabled = True
+            ' The array index is the last character of the sender's control name, converted to
+            ' Integer, so this only works while that name ends in a digit from 0 to 9.
+            If EndIndexInputs(Microsoft.VisualBasic.Right(CType(e, System.Windows.Forms.Control).Name, 1)).Value = FirstCountInputs(Microsoft.VisualBasic.Right(CType(e, System.Windows.Forms.Control).Name, 1)).Value Then
+                AllSwitches(Microsoft.VisualBasic.Right(CType(e, System.Windows.Forms.Control).Name, 1)).Enabled = True
             Else
-                AllSwitches(Microsoft.VisualBasic.Right(e.ToString, 1)).Enabled = False
-                AllSwitches(Microsoft.VisualBasic.Right(e.ToString, 1)).Value = False
+                AllSwitches(Microsoft.VisualBasic.Right(CType(e, System.Windows.Forms.Control).Name, 1)).Enabled = False
+                AllSwitches(Microsoft.VisualBasic.Right(CType(e, System.Windows.Forms.Control).Name, 1)).Value = False
             End If
         End If
 
@@ -29,10 +29,10 @@ Partial Public Class Dodatkowe_NakStary
     Private Sub OnEndPageChanged(ByVal e As Object, ByVal i As System.EventArgs) Handles II_Do_strony_9.ValueChanged, II_Do_strony_8.ValueChanged, II_Do_strony_7.ValueChanged, II_Do_strony_6.ValueChanged, II_Do_strony_5.ValueChanged, II_Do_strony_4.ValueChanged, II_Do_strony_3.ValueChanged, II_Do_strony_2.ValueChanged, II_Do_strony_1.ValueChanged, II_Do_strony_0.ValueChanged
 
         If IsLoaded = True Then
-            If FirstCountInputs(Microsoft.VisualBasic.Right(e.ToString, 1)).Value = EndIndexInputs(Microsoft.VisualBasic.Right(e.ToString, 1)).Value Then
-                AllSwitches(Microsoft.VisualBasic.Right(e.ToString, 1)).Enabled = True
+            If FirstCountInputs(Microsoft.VisualBasic.Right(CType(e, System.Windows.Forms.Control).Name, 1)).Value = EndIndexInputs(Microsoft.VisualBasic.Right(CType(e, System.Windows.Forms.Control).Name, 1)).Value Then
+                AllSwitches(Microsoft.VisualBasic.Right(CType(e, System.Windows.Forms.Control).Name, 1)).Enabled = True
             Else
-                AllSwitches(Microsoft.VisualBasic.Right(e.ToString, 1)).Enabled = False
+                AllSwitches(Microsoft.VisualBasic.Right(CType(e, System.Windows.Forms.Control).Name, 1)).Enabled = False
             End If
         End If
 
