@@ -226,7 +226,8 @@ Partial Public Class Dodatkowe_NakStary
 
             For j = p To 9
                 If FilePaths(j) <> Nothing Then
-                    If I = 0 Then
+                    ' The test sheet is the middle one, so the sizes are read on that first pass.
+                    If I = CInt(lblIloscStron.Text) \ 2 Then
                         If GridValues(j, I) <> 0 Then
                             SettingsFileWriter.TryReadPageGeometry(FilePaths(j), GridValues(j, I), True)
                             width(j) = ImpositionHelper.ImageWidthMm
@@ -318,6 +319,7 @@ Partial Public Class Dodatkowe_NakStary
                     ProgressBar_Postep.Text = ""
                     ProgressBar_Postep.Value = 0
                     Me.Cursor = Cursors.Default
+                    Me.CancelButton = ButtonX_Anuluj
                     Exit Sub
                 End If
             End While
@@ -326,6 +328,7 @@ Partial Public Class Dodatkowe_NakStary
                 ProgressBar_Postep.Text = ""
                 ProgressBar_Postep.Value = 0
                 Me.Cursor = Cursors.Default
+                Me.CancelButton = ButtonX_Anuluj
                 Exit Sub
             End If
             myDoc.Draw(SettingsFileWriter.BasePath & "\" & ".pdf" & SettingsFileWriter.PendingText & ".pdf")
