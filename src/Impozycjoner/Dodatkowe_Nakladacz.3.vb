@@ -23,6 +23,7 @@ Partial Public Class Dodatkowe_Nakladacz
             ' An empty result means the file was not taken; the slot keeps its old settings.
             If BasePdfPath = "" Then
                 Me.Enabled = True
+                _isInitialized = True
                 Exit Sub
             End If
             ' A new file's range defaults to the whole file, 1 to its page count.
@@ -544,7 +545,7 @@ Partial Public Class Dodatkowe_Nakladacz
                 End If
                 ' A single page with "on all" checked is written to every position from PageStep
                 ' to PageCount, overwriting the one entry set above.
-                If RangeStart(fileIndex) = FromPages(fileIndex) And CHB_NaWszystkich.Value = True Then
+                If RangeStart(fileIndex) = FromPages(fileIndex) And AllPagesSelected(fileIndex) = True Then
 
 
                     Dim position As Integer = 0
