@@ -74,7 +74,7 @@ Partial Public Class Dodatkowe_Nakladacz
                         ProgressBar_Postep.Text = ""
                         Me.Cursor = Cursors.Default
                         Me.CancelButton = ButtonX_Anuluj
-                        Exit Sub
+                        GoTo zalecenie_zatrzymania
                     Else
                         _cancelRequested2 = False
                     End If
@@ -308,7 +308,7 @@ Partial Public Class Dodatkowe_Nakladacz
                         ProgressBar_Postep.Text = ""
                         ProgressBar_Postep.Value = 0
                         Me.Cursor = Cursors.Default
-                        Exit Sub
+                        GoTo zalecenie_zatrzymania
                     End If
                 Loop
 
@@ -316,7 +316,7 @@ Partial Public Class Dodatkowe_Nakladacz
                     ProgressBar_Postep.Text = ""
                     ProgressBar_Postep.Value = 0
                     Me.Cursor = Cursors.Default
-                    Exit Sub
+                    GoTo zalecenie_zatrzymania
 
                 End If
 
@@ -353,7 +353,7 @@ Partial Public Class Dodatkowe_Nakladacz
                             ProgressBar_Postep.Text = ""
                             Me.Cursor = Cursors.Default
                             Me.CancelButton = ButtonX_Anuluj
-                            Exit Sub
+                            GoTo zalecenie_zatrzymania
                         Else
                             _cancelRequested2 = False
                         End If
@@ -372,8 +372,7 @@ Partial Public Class Dodatkowe_Nakladacz
 
                 Next
 
-                ' On a locked target the method jumps to the label at its end, which bypasses the
-                ' UI reset below.
+                ' On a locked target the method jumps to the label before the final UI reset.
                 Do Until ImpositionHelper.CanCreateOutputFile(_baseFileName) = True
                     If ImpositionHelper.FileLocked = True Then
                         GoTo zalecenie_zatrzymania
@@ -449,7 +448,7 @@ Partial Public Class Dodatkowe_Nakladacz
                             ProgressBar_Postep.Value = 0
                             Me.Cursor = Cursors.Default
                             Me.CancelButton = ButtonX_Anuluj
-                            Exit Sub
+                            GoTo zalecenie_zatrzymania
                         Else
                             _cancelRequested2 = False
                         End If
@@ -463,10 +462,9 @@ Partial Public Class Dodatkowe_Nakladacz
                 Next
 
 
-                ' Opens the output folder and the merged PDF, passing the TopMost value as the
-                ' argument string.
-                Process.Start(System.IO.Path.GetDirectoryName(plik), CStr(Me.TopMost))
-                Process.Start(_baseFileName, CStr(Me.TopMost))
+                ' Opens the output folder and the merged PDF.
+                Process.Start(System.IO.Path.GetDirectoryName(plik))
+                Process.Start(_baseFileName)
 
             End If
 
@@ -513,6 +511,8 @@ Partial Public Class Dodatkowe_Nakladacz
             Me.Cursor = Cursors.Default
         End If
 
+zalecenie_zatrzymania:
+        Me.Cursor = Cursors.Default
         ' This is also reached when the save dialog is cancelled.
         TLP.Visible = False
         TLP.Dock = DockStyle.None
@@ -520,7 +520,6 @@ Partial Public Class Dodatkowe_Nakladacz
         CP.IsRunning = False
         Me.CancelButton = ButtonX_Anuluj
 
-zalecenie_zatrzymania:
     End Sub
 
 End Class
