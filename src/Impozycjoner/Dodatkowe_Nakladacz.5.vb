@@ -359,24 +359,24 @@ Partial Public Class Dodatkowe_Nakladacz
         Dim ysize As Integer
 
         ' OverlayPage must be assigned before this is called.
-        xsize = CInt(OverlayPage.Dimensions.Width * 2.8346456692913384)
+        xsize = CInt(OverlayPage.Dimensions.Width / 2.8346456692913384)
         s = 0
 
         While s <= (xsize)
-            ysize = CInt(OverlayPage.Dimensions.Height * 2.8346456692913384)
+            ysize = CInt(OverlayPage.Dimensions.Height / 2.8346456692913384)
 
             i = 0
             While i <= (ysize)
                 If i Mod 2 = 0 Then
                     ' Colour A goes where s and i have the same parity and colour B where they
                     ' differ, which gives the alternating pattern.
-                    If s Mod 2 = 0 Then : MyPage.Elements.Add(New Rectangle(s, i, 2.8346456692913384, 2.8346456692913384, 0, CheckerColorA)) : End If
-                    If s Mod 2 = 1 Then : MyPage.Elements.Add(New Rectangle(s, i, 2.8346456692913384, 2.8346456692913384, 0, CheckerColorB)) : End If
+                    If s Mod 2 = 0 Then : MyPage.Elements.Add(New Rectangle(s * 2.8346456692913384, i * 2.8346456692913384, 2.8346456692913384, 2.8346456692913384, 0, CheckerColorA)) : End If
+                    If s Mod 2 = 1 Then : MyPage.Elements.Add(New Rectangle(s * 2.8346456692913384, i * 2.8346456692913384, 2.8346456692913384, 2.8346456692913384, 0, CheckerColorB)) : End If
                 End If
                 If i Mod 2 = 1 Then
 
-                    If s Mod 2 = 0 Then : MyPage.Elements.Add(New Rectangle(s, i, 2.8346456692913384, 2.8346456692913384, 0, CheckerColorB)) : End If
-                    If s Mod 2 = 1 Then : MyPage.Elements.Add(New Rectangle(s, i, 2.8346456692913384, 2.8346456692913384, 0, CheckerColorA)) : End If
+                    If s Mod 2 = 0 Then : MyPage.Elements.Add(New Rectangle(s * 2.8346456692913384, i * 2.8346456692913384, 2.8346456692913384, 2.8346456692913384, 0, CheckerColorB)) : End If
+                    If s Mod 2 = 1 Then : MyPage.Elements.Add(New Rectangle(s * 2.8346456692913384, i * 2.8346456692913384, 2.8346456692913384, 2.8346456692913384, 0, CheckerColorA)) : End If
 
                 End If
 
