@@ -23,10 +23,10 @@ Partial Public Class Dodatkowe_Nakladacz
 
                 If _isCustomSize = False Then
                     ' Works as a re-entry guard while DoEvents below pumps messages. It is reset
-                    ' to False only after the file has been redrawn and reloaded.
+                    ' to False after the file has been reloaded, or when the render is abandoned.
                     _isCustomSize = True
                     ' The viewer's document is closed before Draw overwrites the file it was
-                    ' loaded from. It is reopened after Draw.
+                    ' loaded from. It is reopened after Draw, or when the file is locked.
                     GetPdfDocument().Close()
 
                     Dim outputPath As String = SettingsExport.SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(27064)
@@ -38,6 +38,8 @@ Partial Public Class Dodatkowe_Nakladacz
                         End If
                     Loop
                     If Imposition.ImpositionHelper.FileLocked = True Then
+                        GetPdfDocument().Load(outputPath)
+                        _isCustomSize = False
                         Exit Sub
                     End If
 
@@ -53,6 +55,7 @@ Partial Public Class Dodatkowe_Nakladacz
                             ProgressBar_Postep.Value = 0
                             ProgressBar_Postep.Text = ""
                             ProgressBar_Postep.Visible = False
+                            _isCustomSize = False
                             Exit Sub
                         End If
                         _cancelRequested = False
