@@ -598,7 +598,7 @@ Partial Public Class Dodatkowe_Oczkowator2
             End If
             If sb_RamkaBrutto.Value = True Then
                 ' This is the gross frame, inset by the marker thickness, with the same 1 mm line.
-                ptemp.Elements.Add(New Rectangle(Convert.ToSingle((nud_GruboscMarkera.Value / 1) * 2.8346456692913384), Convert.ToSingle((nud_GruboscMarkera.Value / 1) * 2.8346456692913384), Convert.ToSingle(_pageMarginTop - ((nud_GruboscMarkera.Value / 1) * 2.8346456692913384)), Convert.ToSingle(_pageHeight - ((nud_GruboscMarkera.Value / 1) * 2.8346456692913384)), KolorKonturu, Convert.ToSingle(72 / 25.4), LineStyle.Solid))
+                ptemp.Elements.Add(New Rectangle(Convert.ToSingle((nud_GruboscMarkera.Value / 1) * 2.8346456692913384), Convert.ToSingle((nud_GruboscMarkera.Value / 1) * 2.8346456692913384), Convert.ToSingle(_pageMarginTop - ((nud_GruboscMarkera.Value / 1) * 2 * 2.8346456692913384)), Convert.ToSingle(_pageHeight - ((nud_GruboscMarkera.Value / 1) * 2 * 2.8346456692913384)), KolorKonturu, Convert.ToSingle(72 / 25.4), LineStyle.Solid))
             End If
 
             'opis pliku
@@ -644,7 +644,7 @@ Partial Public Class Dodatkowe_Oczkowator2
 
             ptemp.Elements.Add(PdfLabelOpisDodatkowyTop)
 
-            Dim PdfLabelOpisDodatkowyBottom = New Label(TekstOpisu, 0, _pageHeight, _pageHeight, _pageHeight, font, Convert.ToSingle(nud_StopienPisma.Value), KolorKonturu)
+            Dim PdfLabelOpisDodatkowyBottom = New Label(TekstOpisu, 0, _pageHeight, _pageHeight, _pageMarginTop, font, Convert.ToSingle(nud_StopienPisma.Value), KolorKonturu)
 
             PdfLabelOpisDodatkowyBottom.Angle = 270
             PdfLabelOpisDodatkowyBottom.Align = TextAlign.Right
