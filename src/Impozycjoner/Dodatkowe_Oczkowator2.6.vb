@@ -94,6 +94,7 @@ Partial Public Class Dodatkowe_Oczkowator2
                 Narysuj_podglad(False)
                 btn_Szer.PerformClick()
                 ButtonX_Wykonaj.Enabled = True
+                Me.Cursor = Cursors.Default
             Else
                 _isFileLoaded = False
                 Me.Cursor = Cursors.Default
