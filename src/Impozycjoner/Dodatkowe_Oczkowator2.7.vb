@@ -188,7 +188,7 @@ Partial Public Class Dodatkowe_Oczkowator2
     ''' preview may be redrawn many times while loading.
     ''' </summary>
     Public Sub OdczytajBiezaceUstawienia_Oczkowator(plik As String)
-        Dim Sr As New StreamReader(plik)
+        Using Sr As New StreamReader(plik)
         Dim i As Integer = 1
         ' The first token of the first line is the number of rows that follow. At least 9 rows
         ' must be present, or a later Tablica index fails.
@@ -283,6 +283,7 @@ Partial Public Class Dodatkowe_Oczkowator2
         _contourShade = CByte(wiersz9(6))
 
         Sr.Close()
+        End Using
     End Sub
 
     ''' <summary>
