@@ -106,8 +106,9 @@ Partial Public Class Dodatkowe_Ploterownica
     End Sub
     Private Sub SaveSettings(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX2.Click
         Dim pathStr As String = SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(47004)
-        Dim SW As New System.IO.StreamWriter(pathStr)
+        Dim SW As System.IO.StreamWriter = Nothing
         Try
+            SW = New System.IO.StreamWriter(pathStr)
             Cursor.Current = Cursors.WaitCursor
             SW.WriteLine(Resources2.StringTable.LookupText(46980))
             SW.WriteLine("1 version=" & CStr(My.Application.Info.Version.Major) & ";" & CStr(My.Application.Info.Version.Minor))
@@ -136,7 +137,7 @@ Partial Public Class Dodatkowe_Ploterownica
             SW.Close()
             Cursor.Current = Cursors.Default
         Catch ex As Exception
-            SW.Close()
+            If SW IsNot Nothing Then SW.Close()
             SettingsFileWriter.ShowMessageDialog(Messages.txtNie_mozna_zapisac_ustawien_do_pliku & vbCrLf, Messages.txtKomunikat, "OK", "", "", "!"c)
         End Try
     End Sub
@@ -221,7 +222,7 @@ Partial Public Class Dodatkowe_Ploterownica
     Private Sub UpdateBackMargin(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuPK_Margines_LP.PopupClose
         ' The extra height is split evenly between the two sides. A base of 300 with the slider at
         ' 340 gives a 20 mm margin.
-        nud_MarginesLP.Value = (SliderItem3.Value - _baseVerticalSize) / 2
+        nud_MarginesLP.Value = Math.Max(nud_MarginesLP.Minimum, CDec((SliderItem3.Value - _baseVerticalSize) / 2))
 
     End Sub
     Private Sub UpdateSliderText(ByVal sender As Object, ByVal e As System.EventArgs) Handles SliderItem3.ValueChanged
