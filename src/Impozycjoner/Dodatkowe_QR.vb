@@ -398,6 +398,7 @@ Public Class Dodatkowe_QR
         ' end.
         Dim Pomocnicza = Path.GetDirectoryName(QR_plik) & "\" & Path.GetFileNameWithoutExtension(QR_plik) & "_kody.pdf"
 
+        Try
         FileOpen(1, QR_plik, OpenMode.Input)
         Dim DOC As New ceTe.DynamicPDF.Document
         Dim wiersz_QR As String = ""
@@ -415,6 +416,7 @@ Public Class Dodatkowe_QR
             If wiersz_QR <> "" Or wiersz_QR <> Nothing Then
 
                 Dim tAnnotRect As New O2S.Components.PDFView4NET.Annotations.PDFBarcodeAnnotation
+                Dim BC_QR As New O2S.Components.PDFView4NET.Graphics.Barcodes.PDFQRBarcode
 
                 BC_QR.Data = wiersz_QR
 
@@ -463,16 +465,19 @@ Public Class Dodatkowe_QR
         i = 0
         While Not EOF(1)
 
-            ProgressBar_Postep.Value = ProgressBar_Postep.Value + 1
-            Me.Refresh()
-
             wiersz_QR = LineInput(1)
 
             If wiersz_QR <> "" Or wiersz_QR <> Nothing Then
 
                 i = i + 1
 
+                ProgressBar_Postep.Value = ProgressBar_Postep.Value + 1
+                Me.Refresh()
+
                 Dim tAnnotRect As New O2S.Components.PDFView4NET.Annotations.PDFBarcodeAnnotation
+                Dim BC_QR As New O2S.Components.PDFView4NET.Graphics.Barcodes.PDFQRBarcode
+                BC_QR.BarColor = Me.BC_QR.BarColor
+                BC_QR.BackColor = Me.BC_QR.BackColor
 
                 BC_QR.Data = wiersz_QR
 
@@ -505,13 +510,17 @@ Public Class Dodatkowe_QR
 
         End While
 
-        FileClose(1)
+        Finally
+            FileClose(1)
+        End Try
 
+        Dim Zapisano As Boolean = False
         Try
             ' The output is written beside the input as name-wynik.pdf, and Ean holds its path for
             ' opening below.
             Ean = Path.GetDirectoryName(QR_plik) & "\" & Path.GetFileNameWithoutExtension(QR_plik) & "-wynik.pdf"
             PdfDocument.Save(Ean)
+            Zapisano = True
             PdfDocument.Dispose()
 
             ' This reloads 0.pdf, the file written by the last preview, so a preview must have
@@ -543,11 +552,13 @@ Public Class Dodatkowe_QR
             MsgBox(ex.ToString)
         End Try
 
+        If Zapisano Then
         SettingsFileWriter.ShowMessageDialog(Messages.txtEAN_Adnotacje, Messages.txtOstrzezenie, "OK", "", "", "i"c)
 
         Process.Start(IO.Path.GetDirectoryName(Ean), Me.TopMost)
 
         Process.Start(Ean, Me.TopMost)
+        End If
 
         Windows.Forms.Cursor.Current = Cursors.Default
 
