@@ -368,6 +368,7 @@ Public Class Dodatkowe_Rozcinacz_OK
                                 ProgressBar_Postep.Text = ""
                                 ProgressBar_Postep.Visible = False
                                 Me.Refresh()
+                                OpenedFilename = komendax
                                 Exit Sub
                             End If
 
