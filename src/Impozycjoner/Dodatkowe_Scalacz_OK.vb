@@ -333,7 +333,7 @@ Public Class Dodatkowe_Scalacz_OK
 
                 PlikWyj = PlikWe(LC_Plik)
                 LC_Strony = Strony_Loop
-                ProgressBar_Postep.Value = Strony_Loop
+                ProgressBar_Postep.Value += 1
                 ProgressBar_Postep.Text = Messages.txtStrona & " nr " & CStr(LC_Strony) & ". " & Messages.txtESC
                 If KolejneStronyDoScalania(LC_Strony) = True Then 'Jeżeli bieząca strona do Scalenia:
                     SzerokoscTrymu = ImpositionHelper.ImageWidthMm 'Rozmiar Template'a wyjściowy w punktach
