@@ -63,6 +63,7 @@ Public Class Dodatkowe_Wydzielacz2_OK
             ' CancelButton is cleared so Escape during the run does not close the dialog. KeyDown
             ' turns it into a stop request instead.
             Me.CancelButton = Nothing
+            UstawKontrolki(False)
             ZatrzymajModul = False
 
             ProgressBar_Postep.Visible = True
@@ -82,6 +83,8 @@ Public Class Dodatkowe_Wydzielacz2_OK
                         ProgressBar_Postep.Value = 0
                         ProgressBar_Postep.Text = ""
                         ProgressBar_Postep.Visible = False
+                        Me.CancelButton = ButtonX_Anuluj
+                        UstawKontrolki(True)
                         Exit Sub
 
                     Else
@@ -112,6 +115,7 @@ Public Class Dodatkowe_Wydzielacz2_OK
             ProgressBar_Postep.Maximum = wk + lw
             System.Diagnostics.Process.Start(IO.Path.GetDirectoryName(pliknad), CStr(Me.TopMost))
             Me.CancelButton = ButtonX_Anuluj
+            UstawKontrolki(True)
         End If
     End Sub
 
@@ -259,6 +263,13 @@ Public Class Dodatkowe_Wydzielacz2_OK
 
     Private Sub ButtonX_Anuluj_Click(sender As Object, e As System.EventArgs) Handles ButtonX_Anuluj.Click
         Me.Close()
+    End Sub
+
+    Private Sub UstawKontrolki(wlacz As Boolean)
+        II_StronWPliku.Enabled = wlacz
+        Button_Otworz.Enabled = wlacz
+        ButtonX_Wydziel.Enabled = wlacz
+        ButtonX_Anuluj.Enabled = wlacz
     End Sub
 
 
