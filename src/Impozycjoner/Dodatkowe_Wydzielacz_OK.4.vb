@@ -54,7 +54,7 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
 
         Dim DOC1 As New Document
 
-        ReDim _inputFiles(4)
+        ReDim _inputFiles(CInt(ImpositionHelper.PageCountText))
         ' The index is the page number, so slot 0 stays unused.
         ReDim _outputFiles(CInt(ImpositionHelper.PageCountText))
 
@@ -73,6 +73,7 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
                     ProgressBar_Postep.Value = 0
                     ProgressBar_Postep.Text = ""
                     ProgressBar_Postep.Visible = False
+                    Me.CancelButton = ButtonX_Anuluj
                     Exit Sub
                 Else
                     _cancelRequested = False
@@ -176,7 +177,7 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
                 _inputFiles(i) = SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(42516) & Path.GetFileNameWithoutExtension(_sourcePath) & _pageSeparator & zaTekst & i & Resources2.StringTable.LookupText(10686)
             End If
 
-            If i > 2 Or i < ImpositionHelper.PageTotal - 2 Then
+            If i > 2 And i < ImpositionHelper.PageTotal - 2 Then
                 _outputFiles(i) = SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(42516) & Path.GetFileNameWithoutExtension(_sourcePath) & _pageSeparator & zaTekst & i & Resources2.StringTable.LookupText(10686)
             End If
         Next
@@ -199,9 +200,8 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
         'okladkę
         Dim doc_target As New MergeDocument
 
-        ' The Double limit is rounded to an Integer with round-half-to-even, so 5 pages give 2
-        ' passes and 7 pages give 4.
-        For s = 1 To ImpositionHelper.PageCountText / 2
+        ' The limit is the page count, so every page slot is visited.
+        For s = 1 To ImpositionHelper.PageCountText
             System.Windows.Forms.Application.DoEvents()
 
             If _cancelRequested = True Then
@@ -308,7 +308,7 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
 
         ' Runs only after the merged cover file exists. File.Exists returns False for a null or
         ' missing path, so empty slots are passed over.
-        For s = 1 To ImpositionHelper.PageCountText / 2
+        For s = 1 To ImpositionHelper.PageCountText
             System.Windows.Forms.Application.DoEvents()
 
             If _cancelRequested = True Then
@@ -348,7 +348,7 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
         ' A new MergeDocument keeps the cover pages out of the inner file.
         doc_target = New MergeDocument
 
-        For s = 1 To ImpositionHelper.PageCountText / 2
+        For s = 1 To ImpositionHelper.PageCountText
             System.Windows.Forms.Application.DoEvents()
 
             If _cancelRequested = True Then
@@ -445,7 +445,7 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
 
 
 
-        For s = 1 To ImpositionHelper.PageCountText / 2
+        For s = 1 To ImpositionHelper.PageCountText
             System.Windows.Forms.Application.DoEvents()
 
             If _cancelRequested = True Then
