@@ -69,6 +69,7 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
                     ProgressBar_Postep.Value = 0
                     ProgressBar_Postep.Text = ""
                     ProgressBar_Postep.Visible = False
+                    Me.CancelButton = ButtonX_Anuluj
                     Exit Sub
                 Else
                     ' Any other answer clears the flag, and the run goes on with the same page.
@@ -81,24 +82,21 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
             '
             ' Dokladanie stron do pliku PARZYSTE
             Try
-                ' Appends one page, starting at page i. The second document gets page i - 1, so it
-                ' lags by one; with 5 pages it ends up holding pages 1 to 4.
-                MergeSourceDocument.Append(_sourcePath, i, 1)
+                ' Appends page i to the document matching its parity: even pages to the first
+                ' document, odd pages to the second; with 5 pages they hold 2, 4 and 1, 3, 5.
+                If i Mod 2 = 0 Then MergeSourceDocument.Append(_sourcePath, i, 1)
 
                 ' Dokladanie stron do pliku NIEPARZYSTE
-                If i > 1 Then MergeSourceDocument_Wkladay.Append(_sourcePath, i - 1, 1)
+                If i Mod 2 = 1 Then MergeSourceDocument_Nieparzyste.Append(_sourcePath, i, 1)
             Catch ex As Exception
-                ' After a failed append, the pages collected so far are dropped, and later pages
-                ' go into a fresh document.
-                MergeSourceDocument = Nothing
-                MergeSourceDocument = New MergeDocument
-
-                ' "i - 2" is computed before the string joins because "-" binds tighter than "&".
-                ' A failure at page 7 writes "<name> - Pages = 5.pdf". The document is then
-                ' replaced with an empty one.
-                MergeSourceDocument_Wkladay.Draw(Path.GetDirectoryName(_sourcePath) & "\" & Path.GetFileNameWithoutExtension(_sourcePath) & " - Pages = " & i - 2 & ".pdf")
-                MergeSourceDocument_Wkladay = Nothing
-                MergeSourceDocument_Wkladay = New MergeDocument
+                ' After a failed append, the UI is reset, the user is told, and no file is written.
+                ProgressBar_Postep.Visible = False
+                ProgressBar_Postep.Text = ""
+                ProgressBar_Postep.Value = 0
+                SettingsFileWriter.ShowMessageDialog(Messages.txtProgram_nie_moze_polaczyc1, Messages.txtBlad, Resources2.StringTable.LookupText(10596), "", "", "!"c)
+                Me.Cursor = Cursors.Default
+                Me.CancelButton = ButtonX_Anuluj
+                Exit Sub
             End Try
 
         Next
@@ -106,11 +104,11 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
         Dim endPlik_Parzyste As String = Dodatkowe_Opcje.tb_Wydzielacz_Parzyste.Text
         Dim endPlik_Nieparzyste As String = Dodatkowe_Opcje.tb_Wydzielacz_Nieparzyste.Text
         '
-        Dim SourecFile_Parzyste = Path.GetDirectoryName(_sourcePath) & "\" & Path.GetFileNameWithoutExtension(_sourcePath) & endPlik_Nieparzyste & ".pdf"
+        Dim SourecFile_Parzyste = Path.GetDirectoryName(_sourcePath) & "\" & Path.GetFileNameWithoutExtension(_sourcePath) & endPlik_Parzyste & ".pdf"
         ' Outputs sit next to the source as folder + base name + option suffix + ".pdf". For
         ' example, C:\job\book.pdf with suffix "_a" gives C:\job\book_a.pdf. An empty suffix
         ' yields the source path itself.
-        Dim SourecFile_Nieparzyste = Path.GetDirectoryName(_sourcePath) & "\" & Path.GetFileNameWithoutExtension(_sourcePath) & endPlik_Parzyste & ".pdf"
+        Dim SourecFile_Nieparzyste = Path.GetDirectoryName(_sourcePath) & "\" & Path.GetFileNameWithoutExtension(_sourcePath) & endPlik_Nieparzyste & ".pdf"
         '
         ' *** Parametry pliku wynikowego ***
         MergeSourceDocument.Producer = My.Settings.docProducer
@@ -222,6 +220,7 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
         ProgressBar_Postep.Value = 0
         ProgressBar_Postep.Text = ""
         ProgressBar_Postep.Visible = False
+        Me.CancelButton = ButtonX_Anuluj
         Refresh()
         '
     End Sub
