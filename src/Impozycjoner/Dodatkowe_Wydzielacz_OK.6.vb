@@ -57,6 +57,7 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
                     ProgressBar_Postep.Value = 0
                     ProgressBar_Postep.Text = ""
                     ProgressBar_Postep.Visible = False
+                    UsunPlikiTymczasowe()
                     Exit Sub
                 End If
                 _cancelRequested = False
@@ -155,8 +156,8 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
                 doc_Output.Keywords = IO.Path.GetFileNameWithoutExtension(_sourcePath) & PdfTmpData & VP_PStr & i1 & ".pdf"
             End If
             ' Retries until the temporary path can be written. The only other way out is
-            ' FileLocked turning True, which jumps past every later step, including the deletion
-            ' of temporary pages and hiding the progress bar.
+            ' FileLocked turning True, which jumps to the end of the method, where the temporary
+            ' pages are deleted and the progress bar is hidden.
             Do While ImpositionHelper.CanCreateOutputFile(SettingsFileWriter.BasePath & "\" & IO.Path.GetFileNameWithoutExtension(_sourcePath) & PdfTmpData & VP_PStr & i1 & ".pdf") = False
                 If ImpositionHelper.FileLocked = True Then GoTo Przerwij_Wydzielenie_Separacji
             Loop
@@ -403,7 +404,20 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
             End If
         End If
 Przerwij_Wydzielenie_Separacji:
+        UsunPlikiTymczasowe()
+        ProgressBar_Postep.Value = 0
+        ProgressBar_Postep.Text = ""
+        ProgressBar_Postep.Visible = False
         Exit Sub
+    End Sub
+
+    Private Sub UsunPlikiTymczasowe()
+        For i As Integer = 0 To UBound(_inputFiles)
+            If IO.File.Exists(_inputFiles(i)) Then IO.File.Delete(_inputFiles(i))
+        Next
+        For i As Integer = 0 To UBound(_outputFiles)
+            If IO.File.Exists(_outputFiles(i)) Then IO.File.Delete(_outputFiles(i))
+        Next
     End Sub
 
 End Class
