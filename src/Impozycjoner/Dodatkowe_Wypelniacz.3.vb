@@ -281,7 +281,7 @@ Partial Public Class Dodatkowe_Wypelniacz
                 If fileIndex > 0 Then
 
                     PageRotations(fileIndex) = SettingsFileWriter.PageRotation
-                    FileRadialMenu.Symbol = SettingsFileWriter.PageRotation
+                    RotationMenus(fileIndex).Symbol = SettingsFileWriter.PageRotation
                     Try
                         GetPdfDocument().Pages(Viewer.PageNumber).Annotations.Remove(_highlightAnnotations(fileIndex))
                     Catch ex As Exception
