@@ -139,8 +139,8 @@ Partial Public Class Dodatkowe_Wypelniacz
         ' The rotation before this click, used below to tell whether the area's orientation flips.
         Dim x As Integer = CInt(RotationMenus(n).Symbol)
         Dim zmiana As Boolean = False
-        If e.Name = "K0_1" Or e.Name = "K0_2" Or e.Name = "K0_3" Or e.Name = "K0_4" Or e.Name = "K0_5" Then RotationMenus(n).Symbol = 90
-        If e.Name = "K90_1" Or e.Name = "K90_2" Or e.Name = "K90_3" Or e.Name = "K90_4" Or e.Name = "K90_5" Then RotationMenus(n).Symbol = 0
+        If e.Name = "K0_1" Or e.Name = "K0_2" Or e.Name = "K0_3" Or e.Name = "K0_4" Or e.Name = "K0_5" Then RotationMenus(n).Symbol = 0
+        If e.Name = "K90_1" Or e.Name = "K90_2" Or e.Name = "K90_3" Or e.Name = "K90_4" Or e.Name = "K90_5" Then RotationMenus(n).Symbol = 90
         If e.Name = "K180_1" Or e.Name = "K180_2" Or e.Name = "K180_3" Or e.Name = "K180_4" Or e.Name = "K180_5" Then RotationMenus(n).Symbol = 180
         If e.Name = "K270_1" Or e.Name = "K270_2" Or e.Name = "K270_3" Or e.Name = "K270_4" Or e.Name = "K270_5" Then RotationMenus(n).Symbol = 270
         If PageRotations(n) <> CDbl(RotationMenus(n).Symbol) Then
