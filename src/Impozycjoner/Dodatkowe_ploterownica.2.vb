@@ -371,6 +371,7 @@ Partial Public Class Dodatkowe_Ploterownica
                 ' sprawdzenie czy pliku juz istnieje----------------------------------------------------------------------
                 While Not Imposition.ImpositionHelper.CanCreateOutputFile(Path.GetDirectoryName(svnm) & "\" & Path.GetFileNameWithoutExtension(svnm) & OpisStrony & PDFFiles & SettingsExport.SettingsFileWriter.PendingText & ".pdf")
                     If Imposition.ImpositionHelper.FileLocked = True Then
+                        Cursor = Cursors.Default
                         Exit Sub
                     End If
                 End While
@@ -378,6 +379,7 @@ Partial Public Class Dodatkowe_Ploterownica
                 ' A lock flag raised by the last check also stops the batch before this page is
                 ' drawn.
                 If Imposition.ImpositionHelper.FileLocked = True Then
+                    Cursor = Cursors.Default
                     Exit Sub
                 End If
 
