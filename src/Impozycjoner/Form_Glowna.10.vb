@@ -478,10 +478,10 @@ Partial Public Class Form_Glowna
                             Imposition.ImpositionHelper.CutPlacementG(Imposition.ImpositionHelper.UsageRows - k + 1, w, Komplet, 1) = 90
                         End If
                         If Imposition.ImpositionHelper.CutPlacementE(k, w, Komplet, 0) = 270 Then
-                            Imposition.ImpositionHelper.CutPlacementE(Imposition.ImpositionHelper.UsageRows - k + 1, w, Komplet, 1) = 90
+                            Imposition.ImpositionHelper.CutPlacementE(Imposition.ImpositionHelper.UsageRows - k + 1, w, Komplet, 1) = 270
                         End If
                         If Imposition.ImpositionHelper.CutPlacementG(k, w, Komplet, 0) = 270 Then
-                            Imposition.ImpositionHelper.CutPlacementG(Imposition.ImpositionHelper.UsageRows - k + 1, w, Komplet, 1) = 90
+                            Imposition.ImpositionHelper.CutPlacementG(Imposition.ImpositionHelper.UsageRows - k + 1, w, Komplet, 1) = 270
                         End If
 
                         If Imposition.ImpositionHelper.CutPlacementF(k, w, Komplet, 0) = 0 Then
