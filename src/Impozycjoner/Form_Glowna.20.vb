@@ -161,49 +161,49 @@ Partial Public Class Form_Glowna
                 tabela.Item(18, od_wiersza + ile).Value = SettingsFileWriter.PageRotation.ToString
                 tabela.Item(19, od_wiersza + ile).Value = CStr(ImpositionHelper.PdfXCompliant)
             Else
-                ' Skipped pages are not read. Even pages copy grid row 1 and odd pages copy grid
-                ' row 0, counted from the top of the grid rather than from od_wiersza. Rotation is
+                ' Skipped pages are not read. Even pages copy the row of page 2 and odd pages copy
+                ' the row of page 1 of this file, counted from od_wiersza. Rotation is
                 ' stored as "0" whatever those rows hold.
                 tabela.Rows.Insert(od_wiersza + ile, 1)
                 If ile Mod 2 = 0 Then
                     tabela.Item(0, od_wiersza + ile).Value = ile
                     tabela.Item(1, od_wiersza + ile).Value = ile
-                    tabela.Item(2, od_wiersza + ile).Value = tabela.Item(2, 1).Value
-                    tabela.Item(3, od_wiersza + ile).Value = tabela.Item(3, 1).Value
-                    tabela.Item(4, od_wiersza + ile).Value = tabela.Item(4, 1).Value
-                    tabela.Item(7, od_wiersza + ile).Value = tabela.Item(7, 1).Value
-                    tabela.Item(8, od_wiersza + ile).Value = tabela.Item(8, 1).Value
+                    tabela.Item(2, od_wiersza + ile).Value = tabela.Item(2, od_wiersza + 2).Value
+                    tabela.Item(3, od_wiersza + ile).Value = tabela.Item(3, od_wiersza + 2).Value
+                    tabela.Item(4, od_wiersza + ile).Value = tabela.Item(4, od_wiersza + 2).Value
+                    tabela.Item(7, od_wiersza + ile).Value = tabela.Item(7, od_wiersza + 2).Value
+                    tabela.Item(8, od_wiersza + ile).Value = tabela.Item(8, od_wiersza + 2).Value
 
-                    tabela.Item(10, od_wiersza + ile).Value = tabela.Item(10, 1).Value
-                    tabela.Item(11, od_wiersza + ile).Value = tabela.Item(11, 1).Value
-                    tabela.Item(5, od_wiersza + ile).Value = tabela.Item(5, 1).Value
-                    tabela.Item(6, od_wiersza + ile).Value = tabela.Item(6, 1).Value
-                    tabela.Item(12, od_wiersza + ile).Value = tabela.Item(12, 1).Value
-                    tabela.Item(13, od_wiersza + ile).Value = tabela.Item(13, 1).Value
-                    tabela.Item(14, od_wiersza + ile).Value = tabela.Item(14, 1).Value
-                    tabela.Item(15, od_wiersza + ile).Value = tabela.Item(15, 1).Value
+                    tabela.Item(10, od_wiersza + ile).Value = tabela.Item(10, od_wiersza + 2).Value
+                    tabela.Item(11, od_wiersza + ile).Value = tabela.Item(11, od_wiersza + 2).Value
+                    tabela.Item(5, od_wiersza + ile).Value = tabela.Item(5, od_wiersza + 2).Value
+                    tabela.Item(6, od_wiersza + ile).Value = tabela.Item(6, od_wiersza + 2).Value
+                    tabela.Item(12, od_wiersza + ile).Value = tabela.Item(12, od_wiersza + 2).Value
+                    tabela.Item(13, od_wiersza + ile).Value = tabela.Item(13, od_wiersza + 2).Value
+                    tabela.Item(14, od_wiersza + ile).Value = tabela.Item(14, od_wiersza + 2).Value
+                    tabela.Item(15, od_wiersza + ile).Value = tabela.Item(15, od_wiersza + 2).Value
                     tabela.Item(9, od_wiersza + ile).Value = Messages.txtDodany
                     tabela.Item(17, od_wiersza + ile).Value = 0
                     tabela.Item(18, od_wiersza + ile).Value = "0"
                     tabela.Item(19, od_wiersza + ile).Value = CStr(ImpositionHelper.PdfXCompliant)
                 Else
-                    ' Column 0 gets ile + 1 here, so an odd page carries an even number in column
-                    ' 0, which is the column the even and odd selection commands test.
-                    tabela.Item(0, od_wiersza + ile).Value = ile + 1
+                    ' Column 0 gets the page number here, which is the column the even and odd
+                    ' selection commands test.
+                    tabela.Item(0, od_wiersza + ile).Value = ile
                     tabela.Item(1, od_wiersza + ile).Value = ile
-                    tabela.Item(2, od_wiersza + ile).Value = tabela.Item(2, 0).Value
-                    tabela.Item(3, od_wiersza + ile).Value = tabela.Item(3, 0).Value
-                    tabela.Item(4, od_wiersza + ile).Value = tabela.Item(4, 0).Value
-                    tabela.Item(7, od_wiersza + ile).Value = tabela.Item(7, 0).Value
-                    tabela.Item(8, od_wiersza + ile).Value = tabela.Item(8, 0).Value
-                    tabela.Item(10, od_wiersza + ile).Value = tabela.Item(10, 0).Value
-                    tabela.Item(11, od_wiersza + ile).Value = tabela.Item(11, 0).Value
-                    tabela.Item(5, od_wiersza + ile).Value = tabela.Item(5, 0).Value
-                    tabela.Item(6, od_wiersza + ile).Value = tabela.Item(6, 0).Value
-                    tabela.Item(12, od_wiersza + ile).Value = tabela.Item(12, 0).Value
-                    tabela.Item(13, od_wiersza + ile).Value = tabela.Item(13, 0).Value
-                    tabela.Item(14, od_wiersza + ile).Value = tabela.Item(14, 0).Value
-                    tabela.Item(15, od_wiersza + ile).Value = tabela.Item(15, 0).Value
+                    tabela.Item(2, od_wiersza + ile).Value = tabela.Item(2, od_wiersza + 1).Value
+                    tabela.Item(3, od_wiersza + ile).Value = tabela.Item(3, od_wiersza + 1).Value
+                    tabela.Item(4, od_wiersza + ile).Value = tabela.Item(4, od_wiersza + 1).Value
+                    tabela.Item(7, od_wiersza + ile).Value = tabela.Item(7, od_wiersza + 1).Value
+                    tabela.Item(8, od_wiersza + ile).Value = tabela.Item(8, od_wiersza + 1).Value
+                    tabela.Item(10, od_wiersza + ile).Value = tabela.Item(10, od_wiersza + 1).Value
+                    tabela.Item(11, od_wiersza + ile).Value = tabela.Item(11, od_wiersza + 1).Value
+                    tabela.Item(5, od_wiersza + ile).Value = tabela.Item(5, od_wiersza + 1).Value
+                    tabela.Item(6, od_wiersza + ile).Value = tabela.Item(6, od_wiersza + 1).Value
+                    tabela.Item(12, od_wiersza + ile).Value = tabela.Item(12, od_wiersza + 1).Value
+                    tabela.Item(13, od_wiersza + ile).Value = tabela.Item(13, od_wiersza + 1).Value
+                    tabela.Item(14, od_wiersza + ile).Value = tabela.Item(14, od_wiersza + 1).Value
+                    tabela.Item(15, od_wiersza + ile).Value = tabela.Item(15, od_wiersza + 1).Value
                     tabela.Item(9, od_wiersza + ile).Value = Messages.txtDodany
                     tabela.Item(17, od_wiersza + ile).Value = 0
                     tabela.Item(18, od_wiersza + ile).Value = "0"
