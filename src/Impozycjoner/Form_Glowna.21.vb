@@ -137,7 +137,7 @@ Partial Public Class Form_Glowna
     Private Sub OnFileListCellEdit(ByVal e As System.Object, ByVal i As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGW_ListaPlikowI.CellDoubleClick
         ' The correction dialog opens only for rows that have a file path in column 6 and a 0 in
         ' column 17.
-        If DGW_ListaPlikowI.Item(6, DGW_ListaPlikowI.CurrentRow.Index).Value <> "" And DGW_ListaPlikowI.Item(17, DGW_ListaPlikowI.CurrentRow.Index).Value = 0 Then
+        If DGW_ListaPlikowI.Item(6, DGW_ListaPlikowI.CurrentRow.Index).Value <> "" AndAlso Not (TypeOf DGW_ListaPlikowI.Item(17, DGW_ListaPlikowI.CurrentRow.Index).Value Is String AndAlso Not IsNumeric(DGW_ListaPlikowI.Item(17, DGW_ListaPlikowI.CurrentRow.Index).Value)) AndAlso DGW_ListaPlikowI.Item(17, DGW_ListaPlikowI.CurrentRow.Index).Value = 0 Then
             ' ReverseOrder is False only while the dialog is open. It is set back to True on both
             ' OK and Cancel.
             ImpositionHelper.ReverseOrder = False
