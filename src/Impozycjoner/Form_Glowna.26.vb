@@ -491,15 +491,15 @@ Partial Public Class Form_Glowna
                 Next
                 Clipboard.SetDataObject(tabela.GetClipboardContent())
 
-                'Chowamy niewidoczne kolumny.
-                For licznik_kolumn = 5 To tabela.ColumnCount - 2
-                    tabela.Columns(licznik_kolumn).Visible = False
-                Next
-
             Catch ex As System.Runtime.InteropServices.ExternalException
                 SettingsFileWriter.ShowMessageDialog(Messages.txtSchowek_niedostepny, Messages.txtOstrzezenie, Resources2.StringTable.LookupText(10596), "", "", "!"c)
             End Try
         End If
+
+        'Chowamy niewidoczne kolumny.
+        For licznik_kolumn = 5 To tabela.ColumnCount - 2
+            tabela.Columns(licznik_kolumn).Visible = False
+        Next
 
         tabela.Focus()
 
