@@ -11,6 +11,7 @@ Partial Public Class Form_Glowna
 
         'schowek
         Dim row As DataGridViewRow
+        Dim schowekOk As Boolean = True
         'tymczsowo pokazujemy zawsze kolumny koszt,sztuk,opis
         For col As Integer = 5 To tabela.ColumnCount - 2
             tabela.Columns(col).Visible = True
@@ -28,14 +29,16 @@ Partial Public Class Form_Glowna
                 Next
 
                 Clipboard.SetDataObject(tabela.GetClipboardContent())
-                'ukryj ponownie kolumny koszt,sztuk,opis
-                For col As Integer = 5 To tabela.ColumnCount - 2
-                    tabela.Columns(col).Visible = False
-                Next
             Catch er As ExternalException
+                schowekOk = False
                 SettingsExport.SettingsFileWriter.ShowMessageDialog(Messages.txtSchowek_niedostepny, Messages.txtOstrzezenie, Resources2.StringTable.LookupText(10596), "", "", "!"c)
             End Try
         End If
+        'ukryj ponownie kolumny koszt,sztuk,opis
+        For col As Integer = 5 To tabela.ColumnCount - 2
+            tabela.Columns(col).Visible = False
+        Next
+        If Not schowekOk Then Exit Sub
 
         'usuń wiersze
         For Each row In tabela.SelectedRows
