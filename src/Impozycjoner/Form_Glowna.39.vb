@@ -62,8 +62,8 @@ Partial Public Class Form_Glowna
                 ' the even or the odd pages.
                 If Form_KierunekWypelniania.RB_Parzyste.Checked Then If DGW_ListaPlikowI.RowCount Mod 2 = 0 Then ImpositionHelper.SheetIndex = ImpositionHelper.PageTotal \ 2
                 If Form_KierunekWypelniania.RB_Parzyste.Checked Then If DGW_ListaPlikowI.RowCount Mod 2 = 1 Then ImpositionHelper.SheetIndex = ImpositionHelper.PageTotal \ 2
-                If Form_KierunekWypelniania.RB_Nieparzyste.Checked Then If DGW_ListaPlikowI.RowCount Mod 2 = 0 Then ImpositionHelper.SheetIndex = ImpositionHelper.PageTotal \ 2
-                If Form_KierunekWypelniania.RB_Nieparzyste.Checked Then If DGW_ListaPlikowI.RowCount Mod 2 = 1 Then ImpositionHelper.SheetIndex = ImpositionHelper.PageTotal \ 2 + 1
+                If Form_KierunekWypelniania.RB_Nieparzyste.Checked Then If ImpositionHelper.PageTotal Mod 2 = 0 Then ImpositionHelper.SheetIndex = ImpositionHelper.PageTotal \ 2
+                If Form_KierunekWypelniania.RB_Nieparzyste.Checked Then If ImpositionHelper.PageTotal Mod 2 = 1 Then ImpositionHelper.SheetIndex = ImpositionHelper.PageTotal \ 2 + 1
 
             Else
                 Exit Sub
