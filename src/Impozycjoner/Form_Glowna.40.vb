@@ -27,10 +27,11 @@ Partial Public Class Form_Glowna
         OpenFileDialog1.FileName = ""
 
         If sender.Tag = "PLIK" Then
-            ' Only one data file is read per run. Multiselect is set back to True at the end and
-            ' on the too-few-pages exit.
+            ' Only one data file is read per run. Multiselect is set back to True at the end, on
+            ' the too-few-pages exit and when this data-file step stops early.
             OpenFileDialog1.Multiselect = False
             If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then
+                OpenFileDialog1.Multiselect = True
                 Exit Sub
             End If
 
@@ -42,6 +43,7 @@ Partial Public Class Form_Glowna
             ' An empty result means no output path was produced, so nothing is imposed.
             If ImpositionHelper.OutputFolderText = "" Then
                 Me.Enabled = True
+                OpenFileDialog1.Multiselect = True
                 Exit Sub
             End If
 
@@ -49,6 +51,7 @@ Partial Public Class Form_Glowna
             Call SettingsFileWriter.ShowFormDialog(Form_KierunekWypelniania, Me)
             ' Cancelling the fill-direction dialog stops the run before any sheet data is built.
             If Form_KierunekWypelniania.DialogResult <> DialogResult.OK Then
+                OpenFileDialog1.Multiselect = True
                 Exit Sub
             Else
                 If Form_KierunekWypelniania.RB_All.Checked = True Then
@@ -61,8 +64,8 @@ Partial Public Class Form_Glowna
                     If DGW_ListaPlikowI.RowCount Mod 2 = 1 Then ImpositionHelper.SheetIndex = ImpositionHelper.PageTotal \ 2
                 End If
                 If Form_KierunekWypelniania.RB_Nieparzyste.Checked = True Then
-                    If DGW_ListaPlikowI.RowCount Mod 2 = 0 Then ImpositionHelper.SheetIndex = ImpositionHelper.PageTotal \ 2
-                    If DGW_ListaPlikowI.RowCount Mod 2 = 1 Then ImpositionHelper.SheetIndex = ImpositionHelper.PageTotal \ 2 + 1
+                    If ImpositionHelper.PageTotal Mod 2 = 0 Then ImpositionHelper.SheetIndex = ImpositionHelper.PageTotal \ 2
+                    If ImpositionHelper.PageTotal Mod 2 = 1 Then ImpositionHelper.SheetIndex = ImpositionHelper.PageTotal \ 2 + 1
                 End If
             End If
 
@@ -572,10 +575,10 @@ Partial Public Class Form_Glowna
         End If
 
         If sender.Tag = "PLIK" Then
-            ' The warning appears only when the last stacked code is below SheetIndex. It gives
-            ' the numbering from that code and the last sheet number, ColumnCount +
-            ' CopiesPerSheet. It does not stop the run.
-            If NumerArkuszaSTOS < ImpositionHelper.SheetIndex Then
+            ' The warning appears only when the full sheets hold fewer pages than SheetIndex. It
+            ' gives the numbering from the last stacked code and the last sheet number,
+            ' ColumnCount + CopiesPerSheet. It does not stop the run.
+            If ImpositionHelper.ColumnCount * (ImpositionHelper.UsageRows * ImpositionHelper.UsageColumns) < ImpositionHelper.SheetIndex Then
                 If Form_KierunekWypelniania.RB_All.Checked = True Then
                     SettingsFileWriter.ShowMessageDialog(Messages.txtStrony & " od " & NumerArkuszaSTOS & " powtórzą się na " & Messages.txtArkusz.ToLower _
                         & " " & ImpositionHelper.ColumnCount + ImpositionHelper.CopiesPerSheet & ". " & Messages.txtKolejno_zamiast_Stos, Messages.txtOstrzezenie, "OK", "", "", "?"c)
