@@ -56,7 +56,7 @@ Partial Public Class Form_Glowna
                 ' same as the table order, which SelectedRows does not guarantee.
                 For counter = 0 To tabela.RowCount - 1
                     If tabela.Rows(counter).Selected = True Then
-                        ProgressBar.Value = counter
+                        ProgressBar.Value += 1
                         Label_nazwa.Text = Messages.txtZapisuje_strone & ": " & (counter + 1) & " z " & tabela.SelectedRows.Count
 
                         ' Column 6 is passed as the source file and column 1 as its page number.
@@ -119,7 +119,6 @@ Partial Public Class Form_Glowna
                 ' is skipped.
                 merge.Draw(nazwapliku_check)
                 Process.Start(IO.Path.GetFullPath(nazwapliku_check), Me.TopMost)
-                Process.Start(nazwapliku_check, Me.TopMost)
             Else
                 SettingsFileWriter.ShowMessageDialog(Messages.txtNazwa_zajeta & System.Environment.NewLine & Messages.txtPodaj_inna_nazwa_pliku, Messages.txtOstrzezenie, "OK", "", "", "?"c)
             End If
@@ -170,7 +169,7 @@ Partial Public Class Form_Glowna
                 For counter = 0 To tabela.RowCount - 1
 
                     If tabela.Rows(counter).Selected = True Then
-                        ProgressBar.Value = counter
+                        ProgressBar.Value += 1
                         Label_nazwa.Text = Messages.txtZapisuje_strone & ": " & (counter + 1) & " z " & tabela.SelectedRows.Count
                         If tabela(6, counter).Value <> "" Then
                             SettingsFileWriter.TryReadPageGeometry(CStr(tabela(6, counter).Value), CInt(Val(tabela(1, counter).Value)), True)
@@ -216,7 +215,6 @@ Partial Public Class Form_Glowna
 
                 merge.Draw(nazwapliku_check)
                 Process.Start(IO.Path.GetFullPath(nazwapliku_check), Me.TopMost)
-                Process.Start(nazwapliku_check, Me.TopMost)
             Else
                 SettingsFileWriter.ShowMessageDialog(Messages.txtNazwa_zajeta & System.Environment.NewLine & Messages.txtPodaj_inna_nazwa_pliku, Messages.txtOstrzezenie, "OK", "", "", "?"c)
             End If
@@ -266,7 +264,7 @@ Partial Public Class Form_Glowna
 
                 For counter = 0 To tabela.RowCount - 1
                     If tabela.Rows(counter).Selected = True Then
-                        ProgressBar.Value = counter
+                        ProgressBar.Value += 1
                         Label_nazwa.Text = Messages.txtZapisuje_strone & ": " & (counter + 1) & " z " & tabela.SelectedRows.Count
 
                         If tabela(6, counter).Value <> "" Then
@@ -318,7 +316,6 @@ Partial Public Class Form_Glowna
 
                 merge.Draw(nazwapliku_check)
                 Process.Start(IO.Path.GetFullPath(nazwapliku_check), Me.TopMost)
-                Process.Start(nazwapliku_check, Me.TopMost)
             Else
                 SettingsFileWriter.ShowMessageDialog(Messages.txtNazwa_zajeta & System.Environment.NewLine & Messages.txtPodaj_inna_nazwa_pliku, Messages.txtOstrzezenie, "OK", "", "", "?"c)
             End If
