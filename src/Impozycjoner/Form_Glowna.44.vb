@@ -57,7 +57,7 @@ Partial Public Class Form_Glowna
 
                 For i = 0 To Me.tabela.RowCount - 1
                     If (Me.tabela.Rows.Item(i).Selected) Then
-                        Me.ProgressBar.Value = i
+                        Me.ProgressBar.Value += 1
                         Me.Label_nazwa.Text = Messages.txtZapisuje_strone & "(" & (i + 1) & "/" & Me.tabela.SelectedRows.Count
 
                         ' A row with an empty file column still adds a page to the output. That
@@ -170,7 +170,7 @@ Partial Public Class Form_Glowna
 
                 For i = 0 To Me.tabela.RowCount - 1
                     If (Me.tabela.Rows.Item(i).Selected) Then
-                        Me.ProgressBar.Value = i
+                        Me.ProgressBar.Value += 1
                         Me.Label_nazwa.Text = Messages.txtZapisuje_strone & "(" & (i + 1) & "/" & Me.tabela.SelectedRows.Count
 
                         If Me.tabela.Item(6, i).Value <> "" Then
