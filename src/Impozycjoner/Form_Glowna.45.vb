@@ -103,7 +103,7 @@ Partial Public Class Form_Glowna
 
                 Next
             Catch ex As Exception
-
+                System.Windows.Forms.MessageBox.Show(ex.Message)
             End Try
 
         End If
@@ -314,7 +314,8 @@ Partial Public Class Form_Glowna
                                         ' the following slots. After the last repeat it is left
                                         ' alone because Next does the step. The wrap below then
                                         ' carries the position onto the next row and, if needed,
-                                        ' the next sheet.
+                                        ' the next sheet. Occupied slots are stepped over.
+                                        Do
                                         If a < Form_Powielanie.NUD_Strona.Value Then kolumna_arkusza += 1
                                         If kolumna_arkusza > ilosc_wierszy Then
                                             kolumna_arkusza = 1
@@ -341,6 +342,7 @@ Partial Public Class Form_Glowna
                                                 kolumna_arkusza = 1
                                             End If
                                         End If
+                                        Loop While a < Form_Powielanie.NUD_Strona.Value AndAlso ImpositionHelper.CutPlacementB(kolumna_arkusza, wiersz_arkusza, Komplet, 0) <> 0
                                     Next
 
                                     Exit For
