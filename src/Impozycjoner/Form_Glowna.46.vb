@@ -7,9 +7,10 @@ Partial Public Class Form_Glowna
 
     Private Sub SaveFileList(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWykonajSzablon.Click
 
-        ' If RowCount equals LastIndex, StepValue is 0 and the integer division below throws
-        ' DivideByZeroException.
+        ' If RowCount equals LastIndex, StepValue is 0 and the handler ends before the integer
+        ' division below.
         SettingsFileWriter.StepValue = DGW_ListaPlikowI.RowCount - SettingsFileWriter.LastIndex
+        If SettingsFileWriter.StepValue = 0 Then Exit Sub
         ' Whole sheets only. For example, 10 rows with StepValue 4 give MaxValue 2 and a remainder
         ' of 2.
         SettingsFileWriter.MaxValue = DGW_ListaPlikowI.RowCount \ SettingsFileWriter.StepValue
