@@ -146,9 +146,9 @@ Partial Public Class Form_Glowna
 
 
         ' True only when the deleted sheet was the last one. Its column no longer exists, so the
-        ' new last column in row 0 is selected.
+        ' new last column in row 0 is made the current cell.
         If Skasowany_arkusz > DGW_Arkusze.ColumnCount Then
-            DGW_Arkusze.Item(DGW_Arkusze.ColumnCount - 1, 0).Selected = True
+            DGW_Arkusze.CurrentCell = DGW_Arkusze.Item(DGW_Arkusze.ColumnCount - 1, 0)
         End If
 
         ' Resets the shared active sheet, which the shift loop left one past the last column.
