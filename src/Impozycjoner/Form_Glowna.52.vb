@@ -38,8 +38,8 @@ Partial Public Class Form_Glowna
                     ' follow match the other rows by the old path.
                     plik_last = tabela.Item(6, i).Value
                     If tabela.Item(17, i).Value = 8 Then
-                        If Not IO.File.Exists(tabela.Item(6, i).Value) And test <> "" Then
-                            If IO.File.Exists(IO.Path.Combine(test, IO.Path.GetFileName(tabela.Item(6, i).Value))) Then
+                        If Not IO.File.Exists(tabela.Item(6, i).Value) Then
+                            If test <> "" AndAlso IO.File.Exists(IO.Path.Combine(test, IO.Path.GetFileName(tabela.Item(6, i).Value))) Then
                                 tabela.Item(6, i).Value = System.IO.Path.Combine(test, IO.Path.GetFileName(tabela.Item(6, i).Value))
                                 tabela.Item(17, i).Value = 0
 
