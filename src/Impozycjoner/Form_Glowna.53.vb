@@ -280,6 +280,13 @@ Partial Public Class Form_Glowna
                                 End If
                             Catch ex As Exception
                                 Me.btn_PreviewTrueI.Checked = False
+                                Try
+                                    ' With the toggle on, the streams were left empty; they are drawn now.
+                                    AppHosting.MyServices.Forms.Form_PasekWykonaj.GenerujSkladke_NormalPreview(Imposition.ImpositionHelper.ActiveSheetColumn)
+                                    GetPdfDocumentTwo().Load(outputStreamN(2))
+                                Catch ex2 As Exception
+                                    outputStreamN(2) = New System.IO.MemoryStream
+                                End Try
                                 rysuj_ctp()
                             End Try
                         Else
@@ -313,8 +320,18 @@ Partial Public Class Form_Glowna
                             GetPdfDocumentOne().Load(outputStreamK(1))
                         End If
                     Catch ex As Exception
-                        outputStreamK(1) = New System.IO.MemoryStream
-                        Me.btn_PreviewTrueI.Checked = False
+                        If Me.btn_PreviewTrueI.Checked = True Then
+                            Me.btn_PreviewTrueI.Checked = False
+                            Try
+                                ' With the toggle on, the streams were left empty; they are drawn now.
+                                AppHosting.MyServices.Forms.Form_PasekWykonaj.GenerujSkladke_KreatorPreview()
+                                GetPdfDocumentOne().Load(outputStreamK(1))
+                            Catch ex2 As Exception
+                                outputStreamK(1) = New System.IO.MemoryStream
+                            End Try
+                        Else
+                            outputStreamK(1) = New System.IO.MemoryStream
+                        End If
                         rysuj_ctp()
                     End Try
                     If AppHosting.MyServices.Forms.Form_WyborKreatora.ButtonX_DwustronnyPelnyKB.Checked = True Or AppHosting.MyServices.Forms.Form_WyborKreatora.ButtonX_DwustronnyPelnyKC.Checked = True Then
@@ -362,6 +379,7 @@ Partial Public Class Form_Glowna
 
             rysowanie_ctp = True
 
+            Try
             If Imposition.ImpositionHelper.OutputIsPdf = True And Imposition.ImpositionHelper.UseSpotColors = False And zmiana_kolorow = False And SettingsExport.SettingsFileWriter.IsOffline = False And SettingsExport.SettingsFileWriter.IsImporting = False Then
 
 
@@ -444,10 +462,12 @@ Partial Public Class Form_Glowna
 
             End If
 
+            Finally
             Me.Viewer1M.Visible = True
             Me.Viewer2M.Visible = True
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
             rysowanie_ctp = False
+            End Try
 
         End If
 
