@@ -490,7 +490,8 @@ Partial Public Class Form_Glowna
             ' the spacing is split evenly. Spacing 6 with saved 2 + 3 gives 3 and 3. Saved 4 + 4
             ' are kept. With minimum mode off, the spacing is always halved, so 5 gives 2.5 on
             ' each side.
-            If AppHosting.MyServices.Forms.Znaczniki_UCHIDA.UCHIDA_SB_OdstepWzdluzneMinimalny(SettingsFileWriter.ActiveSetNumber) = True Then
+            Dim wzdluzneGoraDol As Boolean = ((KP.Symbol = itemLeft.Symbol Or KP.Symbol = itemRight.Symbol) = (Not ButtonX_Obrot_90.Checked))
+            If If(wzdluzneGoraDol, AppHosting.MyServices.Forms.Znaczniki_UCHIDA.UCHIDA_SB_OdstepPoprzeczneMinimalny(SettingsFileWriter.ActiveSetNumber), AppHosting.MyServices.Forms.Znaczniki_UCHIDA.UCHIDA_SB_OdstepWzdluzneMinimalny(SettingsFileWriter.ActiveSetNumber)) = True Then
                 If NUD_Sl_i_temp + NUD_Sp_i_temp < odstepLewoPrawo Then
                     NUD_Sl_i.Value = odstepLewoPrawo / 2
                     NUD_Sp_i.Value = odstepLewoPrawo / 2
@@ -504,7 +505,7 @@ Partial Public Class Form_Glowna
             End If
 
             ' Same rule for top and bottom, using the other spacing.
-            If AppHosting.MyServices.Forms.Znaczniki_UCHIDA.UCHIDA_SB_OdstepPoprzeczneMinimalny(SettingsFileWriter.ActiveSetNumber) = True Then
+            If If(wzdluzneGoraDol, AppHosting.MyServices.Forms.Znaczniki_UCHIDA.UCHIDA_SB_OdstepWzdluzneMinimalny(SettingsFileWriter.ActiveSetNumber), AppHosting.MyServices.Forms.Znaczniki_UCHIDA.UCHIDA_SB_OdstepPoprzeczneMinimalny(SettingsFileWriter.ActiveSetNumber)) = True Then
                 If NUD_Sg_i_temp + NUD_Sd_i_temp < odstepGoraDol Then
                     NUD_Sg_i.Value = odstepGoraDol / 2
                     NUD_Sd_i.Value = odstepGoraDol / 2
