@@ -31,9 +31,9 @@ Partial Public Class Form_Glowna
                     ' before.
                     If GridLabelModule.Step1Visible(z, j, GridLabelModule.SelectedIndex) = True Then
 
-                        ' The page number is tested on the selected layer, but the colour, text
-                        ' and row lookup below read and write layer 0.
-                        If GridLabelModule.Step1Order(z, j, GridLabelModule.SelectedIndex) > 0 Then
+                        ' The page number is tested on layer 0, and the colour, text and row
+                        ' lookup below read and write layer 0 as well.
+                        If GridLabelModule.Step1Order(z, j, 0) > 0 Then
                             GridLabelModule.Step1Labels(z, j, 0).ForeColor = Color.Black
                             GridLabelModule.Step1Labels(z, j, 0).BackgroundStyle.BackColor = ImpositionHelper.PaletteColors((GridLabelModule.Step1Order(z, j, 0) - 1) Mod 25 + 1)
                             If GridLabelModule.Step1Captions(z, j, GridLabelModule.SelectedIndex) = "Niezadrukowana" Then
@@ -333,7 +333,7 @@ Partial Public Class Form_Glowna
             For j As Integer = 0 To GridLabelModule.Step1Labels.GetLength(1) - 1
                 For z As Integer = 0 To GridLabelModule.Step1Labels.GetLength(0) - 1
                     If GridLabelModule.Step1Visible(z, j, GridLabelModule.SelectedIndex) = True Then
-                        If GridLabelModule.Step1Order(z, j, GridLabelModule.SelectedIndex) > 0 Then
+                        If GridLabelModule.Step1Order(z, j, 0) > 0 Then
                             GridLabelModule.Step1Labels(z, j, 0).ForeColor = Color.Black
                             ' This pass follows the IsEnabledByDefault pass but splits the second
                             ' dimension, with the same floating-point half point. Because j is the
