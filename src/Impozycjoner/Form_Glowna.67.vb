@@ -213,8 +213,10 @@ Partial Public Class Form_Glowna
     End Sub
 
     Private Sub ForwardMouseEvent(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonX_ZnacznikiOpcje.Click
-        ' The event data must be MouseEventArgs. Any other type throws InvalidCastException here.
-        SettingsMenuClick(sender, CType(e, MouseEventArgs))
+        ' Event data other than MouseEventArgs is forwarded as a single left click.
+        Dim mouseArgs As MouseEventArgs = TryCast(e, MouseEventArgs)
+        If mouseArgs Is Nothing Then mouseArgs = New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)
+        SettingsMenuClick(sender, mouseArgs)
     End Sub
 
 End Class
