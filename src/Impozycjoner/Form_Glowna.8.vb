@@ -334,7 +334,7 @@ Partial Public Class Form_Glowna
             System.IO.File.Copy((SettingsFileWriter.BasePath + StringTable.LookupText(182692) + CStr(My.Settings.Zestaw) + StringTable.LookupText(182590)), (SettingsFileWriter.BasePath + StringTable.LookupText(96158)), True)
         End If
         SplashScreen1.ProgressBar_Splash1.Value = SplashScreen1.ProgressBar_Splash1.Value + 1
-        If System.IO.File.Exists(SettingsFileWriter.BasePath + StringTable.LookupText(182744) + CStr(My.Settings.Zestaw) + StringTable.LookupText(182784)) Then
+        If System.IO.File.Exists(SettingsFileWriter.BasePath + StringTable.LookupText(182744) + CStr(My.Settings.Zestaw) + StringTable.LookupText(182590)) Then
             System.IO.File.Copy((SettingsFileWriter.BasePath + StringTable.LookupText(182744) + CStr(My.Settings.Zestaw) + StringTable.LookupText(182590)), (SettingsFileWriter.BasePath + StringTable.LookupText(182796)), True)
         End If
         SplashScreen1.ProgressBar_Splash1.Value = SplashScreen1.ProgressBar_Splash1.Value + 1
