@@ -47,14 +47,14 @@ Public Class Form_KonwersjaBitmap
             zamiana = False
             ' dpi = pixels / mm * 25.4; for example, 2480 px over 210 mm gives 300.
             HorizontalDpi.Value = CDec(CStr(Math.Round(CSng(SourceWidth / HorizontalSize.Value * 25.4), 0)))
+            If sb_V_prop.Value Then
+                VerticalSize.Value = HorizontalSize.Value * (SourceHeight / SourceWidth)
+                VerticalDpi.Value = CDec(CStr(Math.Round(CSng(SourceHeight / VerticalSize.Value * 25.4), 0)))
+            End If
             ' Trim size is the size less the margin on both sides: 210 mm with a 3 mm margin gives
             ' 204 mm.
             LabelX_TrimBox.Text = "Trim:" + CStr(Math.Round(HorizontalSize.Value - (2 * di_Spad.Value), 1)) + " x " _
                                             + CStr(Math.Round(VerticalSize.Value - (2 * di_Spad.Value), 1)) + "mm"
-            If sb_V_prop.Value Then
-                VerticalSize.Value = HorizontalSize.Value * (SourceHeight / SourceWidth)
-                VerticalDpi.Value = CDec(CStr(Math.Round(CSng(SourceHeight / VerticalSize.Value * 72.281143) * 0.35278, 0)))
-            End If
 
             zamiana = True
         End If
@@ -63,13 +63,13 @@ Public Class Form_KonwersjaBitmap
         If zamiana Then
             zamiana = False
             VerticalDpi.Value = CDec(CStr(Math.Round(CSng(SourceHeight / VerticalSize.Value * 25.4), 0)))
-            LabelX_TrimBox.Text = "Trim:" + CStr(Math.Round(HorizontalSize.Value - (2 * di_Spad.Value), 1)) + " x " _
-                        + CStr(Math.Round(VerticalSize.Value - (2 * di_Spad.Value), 1)) + "mm"
             If sb_H_prop.Value = True Then
                 HorizontalSize.Value = VerticalSize.Value * (SourceWidth / SourceHeight)
-                HorizontalDpi.Value = CDec(CStr(Math.Round(CSng(SourceWidth / HorizontalSize.Value * 72.281143) * 0.35278, 0)))
+                HorizontalDpi.Value = CDec(CStr(Math.Round(CSng(SourceWidth / HorizontalSize.Value * 25.4), 0)))
 
             End If
+            LabelX_TrimBox.Text = "Trim:" + CStr(Math.Round(HorizontalSize.Value - (2 * di_Spad.Value), 1)) + " x " _
+                        + CStr(Math.Round(VerticalSize.Value - (2 * di_Spad.Value), 1)) + "mm"
             zamiana = True
         End If
     End Sub
@@ -128,14 +128,13 @@ Public Class Form_KonwersjaBitmap
             ' Rounded to one place to match the field's DecimalPlaces. A result outside 10–100000
             ' throws.
             HorizontalSize.Value = Math.Round(SourceWidth / HorizontalDpi.Value * 25.4, 1)
-            LabelX_TrimBox.Text = "Trim:" + CStr(Math.Round(HorizontalSize.Value - (2 * di_Spad.Value), 1)) + " x " _
-                                             + CStr(Math.Round(VerticalSize.Value - (2 * di_Spad.Value), 1)) + "mm"
-
             If sb_V_prop.Value Then
                 ' Keeping proportions means both axes share one dpi.
                 VerticalDpi.Value = HorizontalDpi.Value
                 VerticalSize.Value = HorizontalSize.Value * (SourceHeight / SourceWidth)
             End If
+            LabelX_TrimBox.Text = "Trim:" + CStr(Math.Round(HorizontalSize.Value - (2 * di_Spad.Value), 1)) + " x " _
+                                             + CStr(Math.Round(VerticalSize.Value - (2 * di_Spad.Value), 1)) + "mm"
             zamiana = True
         End If
     End Sub
