@@ -55,6 +55,7 @@ Partial Public Class Form_Opcje
             str.Close()
             Cursor.Current = Cursors.Default
         Catch ex As Exception
+            If str IsNot Nothing Then str.Close()
             SettingsFileWriter.ShowMessageDialog(Messages.txtNie_mozna_zapisac_papierow, Messages.txtKomunikat, "OK", "", "", "!"c)
         End Try
 
@@ -78,6 +79,7 @@ Partial Public Class Form_Opcje
             str.Close()
             Cursor.Current = Cursors.Default
         Catch ex As Exception
+            If str IsNot Nothing Then str.Close()
             SettingsFileWriter.ShowMessageDialog(Messages.txtNie_mozna_zapisac_plyt, Messages.txtKomunikat, "OK", "", "", "!"c)
         End Try
 
