@@ -142,6 +142,7 @@ Partial Public Class Form_Opcje
 
     Private Sub DeletePaperDefinition(sender As Object, e As EventArgs) Handles ButtonX_UsunPapiery.Click
         ' Removes the row under the current cell straight away, without asking.
+        If DGWX_RozmiaryPapierow.CurrentCell Is Nothing Then Return
         DGWX_RozmiaryPapierow.Rows.RemoveAt(DGWX_RozmiaryPapierow.CurrentCell.RowIndex)
     End Sub
 
