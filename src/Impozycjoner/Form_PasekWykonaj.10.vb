@@ -362,6 +362,10 @@ Partial Public Class Form_PasekWykonaj
                 ' posprzątaj pamięć:
                 PDF_Imp = Nothing
                 Imposition.ImpositionHelper.CurrentPage = Nothing
+                My.Settings.MarginesLewy = WidthPage
+                My.Settings.MarginesPrawy = HeightPage
+                My.Settings.MarginesGorny = Margin_LGDP
+                My.Settings.MarginesDolny = Margin_PLDP
                 Exit Sub
 
             End If
@@ -571,9 +575,13 @@ Partial Public Class Form_PasekWykonaj
                 Try
                     PDF_Imp.Draw(Imposition.ImpositionHelper.ProgressMessage)
                 Catch ex As Exception
-                    ' A failed save leaves the method, so later sides, the margin restore and
-                    ' closing the form are all skipped.
+                    ' A failed save leaves the method, so later sides and closing the form are
+                    ' skipped; the saved margins are restored first.
                     SettingsExport.SettingsFileWriter.ShowMessageDialog(Messages.txtNie_mozna_poprawnie_zapisac_pliku & vbCrLf & vbCrLf & Imposition.ImpositionHelper.ProgressMessage & ": " & Messages.txtNie_mozna_poprawnie_zapisac_pliku_b & ": " & Komplet & ": " & Messages.txtNie_mozna_poprawnie_zapisac_pliku_c & vbNewLine & vbNewLine & Messages.txtNie_mozna_poprawnie_zapisac_pliku_d & vbNewLine & vbNewLine & Messages.txtOstrzezenieWakat, Messages.txtKomunikat, "Error", "", "", "!"c)
+                    My.Settings.MarginesLewy = WidthPage
+                    My.Settings.MarginesPrawy = HeightPage
+                    My.Settings.MarginesGorny = Margin_LGDP
+                    My.Settings.MarginesDolny = Margin_PLDP
                     Exit Sub
                 End Try
 
@@ -657,6 +665,10 @@ Partial Public Class Form_PasekWykonaj
 
                 Catch ex As Exception
                     SettingsExport.SettingsFileWriter.ShowMessageDialog(Messages.txtNie_mozna_poprawnie_zapisac_pliku & vbCrLf & vbCrLf & Imposition.ImpositionHelper.ProgressMessage & ": " & Messages.txtNie_mozna_poprawnie_zapisac_pliku_b & ": " & Komplet & ": " & Messages.txtNie_mozna_poprawnie_zapisac_pliku_c & vbNewLine & vbNewLine & Messages.txtNie_mozna_poprawnie_zapisac_pliku_d & vbNewLine & vbNewLine & Messages.txtOstrzezenieWakat, Messages.txtKomunikat, "Error", "", "", "!"c)
+                    My.Settings.MarginesLewy = WidthPage
+                    My.Settings.MarginesPrawy = HeightPage
+                    My.Settings.MarginesGorny = Margin_LGDP
+                    My.Settings.MarginesDolny = Margin_PLDP
                     Exit Sub
                 End Try
 
