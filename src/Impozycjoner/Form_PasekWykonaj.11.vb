@@ -98,15 +98,15 @@ Partial Public Class Form_PasekWykonaj
 
                     'Konstruujemy obiekt importowanej strony. Pamietac o numerowaniu stron od 1 zamiast od 0 (przy innych odwolaniach strona 0 to 1 strona dokumentu
                     Dim PagesInGroup = 1
-                    ' X is moved right by the cut-off from nud_OdcieciePaska. The same cut-off, in
-                    ' points, is set as the clip below.
+                    ' X is the left margin, as for the top strip. No cut-off is applied to the
+                    ' untrimmed strip, so no clip is set below.
                     Dim TwojaStronaImportowana_BOTTOM = New ceTe.DynamicPDF.Merger.ImportedPageArea(ImpositionHelper.TemplateLabelsA(My.Forms.Znaczniki_Paski.ListBox1.SelectedIndex + 1), PagesInGroup,
-                                                                        (Convert.ToSingle(My.Forms.Znaczniki_Paski.nud_OdcieciePaska.Value) + My.Settings.MarginesLewy) * 2.83464,
+                                                                        CSng((My.Settings.MarginesLewy) * 2.83464),
                                                                         Poz_Y * 2.83464, 1.0F)
 
 
                     ' ClipRight copies ClipLeft, so both sides lose the same width.
-                    TwojaStronaImportowana_BOTTOM.Contents.ClipLeft = Pozy + (Convert.ToDouble(My.Forms.Znaczniki_Paski.nud_OdcieciePaska.Value) * 2.83464)
+                    TwojaStronaImportowana_BOTTOM.Contents.ClipLeft = Pozy
                     TwojaStronaImportowana_BOTTOM.Contents.ClipRight = TwojaStronaImportowana_BOTTOM.Contents.ClipLeft
 
 
@@ -122,11 +122,11 @@ Partial Public Class Form_PasekWykonaj
                     'Konstruujemy obiekt importowanej strony. Pamietac o numerowaniu stron od 1 zamiast od 0 (przy innych odwolaniach strona 0 to 1 strona dokumentu
                     Dim PagesInGroup = 1
                     Dim TwojaStronaImportowana_MIDDLE = New ceTe.DynamicPDF.Merger.ImportedPageArea(ImpositionHelper.TemplateLabelsA(My.Forms.Znaczniki_Paski.ListBox1.SelectedIndex + 1), PagesInGroup,
-                                                                        (Convert.ToSingle(My.Forms.Znaczniki_Paski.nud_OdcieciePaska.Value) + My.Settings.MarginesLewy) * 2.83464,
+                                                                        CSng((My.Settings.MarginesLewy) * 2.83464),
                                                                         Poz_Y * 2.83464, 1.0F)
 
 
-                    TwojaStronaImportowana_MIDDLE.Contents.ClipLeft = Pozy + (Convert.ToDouble(My.Forms.Znaczniki_Paski.nud_OdcieciePaska.Value) * 2.83464)
+                    TwojaStronaImportowana_MIDDLE.Contents.ClipLeft = Pozy
                     TwojaStronaImportowana_MIDDLE.Contents.ClipRight = TwojaStronaImportowana_MIDDLE.Contents.ClipLeft
 
 
