@@ -115,7 +115,7 @@ Partial Public Class Form_PasekWykonaj
                     If Form_Glowna.sb_RozmiarPlyty.Checked And Form_Glowna.sb_RozmiarPlyty_ZMB.Value Then
                         xm = (Form_Glowna.NUD_RPlyty_Szer_I.Value - Form_Glowna.NUD_RPapieru_Szer_I.Value) / 2 * 2.83464 - ImpositionHelper.PaperWidthMm / 2
 
-                        xp = ((SettingsFileWriter.ThresholdY - ((Form_Glowna.NUD_RPlyty_Szer_I.Value - Form_Glowna.NUD_RPapieru_Szer_I.Value) / 2)) * 2.83464) - ImpositionHelper.PaperWidthMm / 2
+                        xp = ((Form_Glowna.NUD_RPlyty_Szer_I.Value - ((Form_Glowna.NUD_RPlyty_Szer_I.Value - Form_Glowna.NUD_RPapieru_Szer_I.Value) / 2)) * 2.83464) - ImpositionHelper.PaperWidthMm / 2
                     End If
 
                     ' This is applied after every branch, so the grip offset moves the marks for
