@@ -89,7 +89,7 @@ Partial Public Class Form_PasekWykonaj
       ' Only a strip page taller than the target is trimmed. Otherwise it is placed unclipped.
       If WZG < PdfOrgPage.Height Then
         PdfOrgPageArea.Contents.ClipTop = System.Math.Abs((WZG - PdfOrgPage.Height) / 2)
-        PdfOrgPageArea.Contents.ClipBottom = System.Math.Abs(WZG - PdfOrgPage.Height)
+        PdfOrgPageArea.Contents.ClipBottom = System.Math.Abs((WZG - PdfOrgPage.Height) / 2)
       Else
         PdfOrgPageArea.Contents.ClipTop = 0
         PdfOrgPageArea.Contents.ClipBottom = 0
@@ -189,7 +189,7 @@ Partial Public Class Form_PasekWykonaj
       PdfOrgPageArea.Contents.ClipRight = 0
       If Razem_W < PdfOrgPage.Height Then
         PdfOrgPageArea.Contents.ClipTop = System.Math.Abs((Razem_W - PdfOrgPage.Height) / 2)
-        PdfOrgPageArea.Contents.ClipBottom = System.Math.Abs(Razem_W - PdfOrgPage.Height)
+        PdfOrgPageArea.Contents.ClipBottom = System.Math.Abs((Razem_W - PdfOrgPage.Height) / 2)
       Else
         PdfOrgPageArea.Contents.ClipTop = 0
         PdfOrgPageArea.Contents.ClipBottom = 0
