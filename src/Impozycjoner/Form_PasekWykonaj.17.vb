@@ -16,7 +16,7 @@ Partial Public Class Form_PasekWykonaj
         Dim pSred As Single = MyServices.Forms.Znaczniki_Pasery.nud_PaserySrednica.Value
 
         If ImpositionHelper.UseSpotColors Then
-            pSred = ImpositionHelper.SelectedTemplateIndex
+            pSred = MyServices.Forms.Znaczniki_Pasery.nud_PaserySrednica.Value
         Else
             pSred = MyServices.Forms.Znaczniki_Pasery.nud_PaserySrednica.Value
         End If
