@@ -339,7 +339,7 @@ Partial Public Class Form_PasekWykonaj
                             ' chain intact. Its zero width leaves the next ink where this one
                             ' would have started.
                             If p = 1 Then
-                                opisAdd(p) = New Label("", opisC.X + czcionkaArialOpis.GetTextWidth(_labelTextFour, CzcionkaOpisuSize), _tableY, szerOPIS, szerOPIS, czcionkaArialOpis, CzcionkaOpisuSize, TextAlign.Left, Nothing)
+                                opisAdd(p) = New Label("", opisC.X + czcionkaArialOpis.GetTextWidth(opisC.Text, CzcionkaOpisuSize), _tableY, szerOPIS, szerOPIS, czcionkaArialOpis, CzcionkaOpisuSize, TextAlign.Left, Nothing)
 
                             Else
                                 opisAdd(p) = New Label("", opisAdd(p - 1).X + czcionkaArialOpis.GetTextWidth(opisAdd(p - 1).Text, CzcionkaOpisuSize), _tableY, szerOPIS, szerOPIS, czcionkaArialOpis, CzcionkaOpisuSize, TextAlign.Left, Nothing)
@@ -430,7 +430,7 @@ Partial Public Class Form_PasekWykonaj
                     End If
                     Dim opDod1 As New Label(_labelTextNine, opisPlik.X + czcionkaArialOpis.GetTextWidth(opisPlik.Text, CzcionkaOpisuSize), _tableY, szerOPIS, szerOPIS, czcionkaArialNUMER, CzcionkaOpisuSize, TextAlign.Left, colorc)
 
-                    If opDod1.X + czcionkaArialNUMER.GetTextWidth(_labelTextNine, CzcionkaOpisuSize) < opP.X + opP.Width - (czcionkaArialOpis.GetTextWidth(_labelTextFifteen, CzcionkaOpisuSize)) Then
+                    If opDod1.X + czcionkaArialNUMER.GetTextWidth(_labelTextNine, CzcionkaOpisuSize) < opP.X + opP.Width - (czcionkaArialNUMER.GetTextWidth(_labelTextFifteen, CzcionkaOpisuSize)) Then
                         Imposition.ImpositionHelper.CurrentPage.Elements.Add(opDod1)
 
                     End If
@@ -448,7 +448,7 @@ Partial Public Class Form_PasekWykonaj
                     End If
 
                     Dim opDod2 As New Label(_labelTextTen, opDod1.X + czcionkaArialNUMER.GetTextWidth(opDod1.Text, CzcionkaOpisuSize), _tableY, szerOPIS, szerOPIS, czcionkaArialNUMER, CzcionkaOpisuSize, TextAlign.Left, colorc)
-                    If opDod2.X + czcionkaArialNUMER.GetTextWidth(_labelTextTen, CzcionkaOpisuSize) < opP.X + opP.Width - (czcionkaArialOpis.GetTextWidth(_labelTextFifteen, CzcionkaOpisuSize)) Then
+                    If opDod2.X + czcionkaArialNUMER.GetTextWidth(_labelTextTen, CzcionkaOpisuSize) < opP.X + opP.Width - (czcionkaArialNUMER.GetTextWidth(_labelTextFifteen, CzcionkaOpisuSize)) Then
                         Imposition.ImpositionHelper.CurrentPage.Elements.Add(opDod2)
 
 
@@ -461,7 +461,7 @@ Partial Public Class Form_PasekWykonaj
 
 
                     Dim opDod3 As New Label(_labelTextEleven, opDod2.X + czcionkaArialNUMER.GetTextWidth(opDod2.Text, CzcionkaOpisuSize), _tableY, szerOPIS, szerOPIS, czcionkaArialNUMER, CzcionkaOpisuSize, TextAlign.Left, colorc)
-                    If opDod3.X + czcionkaArialNUMER.GetTextWidth(_labelTextEleven, CzcionkaOpisuSize) < opP.X + opP.Width - (czcionkaArialOpis.GetTextWidth(_labelTextFifteen, CzcionkaOpisuSize)) Then
+                    If opDod3.X + czcionkaArialNUMER.GetTextWidth(_labelTextEleven, CzcionkaOpisuSize) < opP.X + opP.Width - (czcionkaArialNUMER.GetTextWidth(_labelTextFifteen, CzcionkaOpisuSize)) Then
                         Imposition.ImpositionHelper.CurrentPage.Elements.Add(opDod3)
 
                     End If
@@ -477,7 +477,7 @@ Partial Public Class Form_PasekWykonaj
 
 
                     Dim opDod4 As New Label(_labelTextTwelve, opDod3.X + czcionkaArialNUMER.GetTextWidth(opDod3.Text, CzcionkaOpisuSize), _tableY, szerOPIS, szerOPIS, czcionkaArialNUMER, CzcionkaOpisuSize, TextAlign.Left, colorc)
-                    If opDod4.X + czcionkaArialNUMER.GetTextWidth(_labelTextTwelve, CzcionkaOpisuSize) < opP.X + opP.Width - (czcionkaArialOpis.GetTextWidth(_labelTextFifteen, CzcionkaOpisuSize)) Then
+                    If opDod4.X + czcionkaArialNUMER.GetTextWidth(_labelTextTwelve, CzcionkaOpisuSize) < opP.X + opP.Width - (czcionkaArialNUMER.GetTextWidth(_labelTextFifteen, CzcionkaOpisuSize)) Then
                         Imposition.ImpositionHelper.CurrentPage.Elements.Add(opDod4)
 
                     End If
@@ -489,7 +489,7 @@ Partial Public Class Form_PasekWykonaj
 
 
                     Dim opDod5 As New Label(_labelTextThirteen, opDod4.X + czcionkaArialNUMER.GetTextWidth(opDod4.Text, CzcionkaOpisuSize), _tableY, szerOPIS, szerOPIS, czcionkaArialNUMER, CzcionkaOpisuSize, TextAlign.Left, colorc)
-                    If opDod5.X + czcionkaArialNUMER.GetTextWidth(_labelTextThirteen, CzcionkaOpisuSize) < opP.X + opP.Width - (czcionkaArialOpis.GetTextWidth(_labelTextFifteen, CzcionkaOpisuSize)) Then
+                    If opDod5.X + czcionkaArialNUMER.GetTextWidth(_labelTextThirteen, CzcionkaOpisuSize) < opP.X + opP.Width - (czcionkaArialNUMER.GetTextWidth(_labelTextFifteen, CzcionkaOpisuSize)) Then
                         Imposition.ImpositionHelper.CurrentPage.Elements.Add(opDod5)
 
                     End If
@@ -500,7 +500,7 @@ Partial Public Class Form_PasekWykonaj
                     End If
 
                     Dim opDod6 As New Label(_labelTextFourteen, opDod5.X + czcionkaArialNUMER.GetTextWidth(opDod5.Text, CzcionkaOpisuSize), _tableY, szerOPIS, szerOPIS, czcionkaArialNUMER, CzcionkaOpisuSize, TextAlign.Left, colorc)
-                    If opDod6.X + czcionkaArialNUMER.GetTextWidth(_labelTextFourteen, CzcionkaOpisuSize) < opP.X + opP.Width - (czcionkaArialOpis.GetTextWidth(_labelTextFifteen, CzcionkaOpisuSize)) Then
+                    If opDod6.X + czcionkaArialNUMER.GetTextWidth(_labelTextFourteen, CzcionkaOpisuSize) < opP.X + opP.Width - (czcionkaArialNUMER.GetTextWidth(_labelTextFifteen, CzcionkaOpisuSize)) Then
                         Imposition.ImpositionHelper.CurrentPage.Elements.Add(opDod6)
 
                     End If
@@ -661,7 +661,7 @@ Partial Public Class Form_PasekWykonaj
                         Else
 
                             If p = 1 Then
-                                opisAdd(p) = New Label("", _tableX, opisC.Y - czcionkaArialOpis.GetTextWidth(_labelTextFour, CzcionkaOpisuSize), xxOP1, xxOP1, czcionkaArialOpis, CzcionkaOpisuSize, TextAlign.Left, Nothing)
+                                opisAdd(p) = New Label("", _tableX, opisC.Y - czcionkaArialOpis.GetTextWidth(opisC.Text, CzcionkaOpisuSize), xxOP1, xxOP1, czcionkaArialOpis, CzcionkaOpisuSize, TextAlign.Left, Nothing)
 
                             Else
                                 opisAdd(p) = New Label("", _tableX, opisAdd(p - 1).Y - czcionkaArialOpis.GetTextWidth(opisAdd(p - 1).Text, CzcionkaOpisuSize), xxOP1, xxOP1, czcionkaArialOpis, CzcionkaOpisuSize, TextAlign.Left, Nothing)
