@@ -155,7 +155,7 @@ Partial Public Class Form_PasekWykonaj
         If Len(Opis1) <> 0 Then tabela_opis.Columns.Add(CSng((length_K5 + 1) * margines))
         If Len(Opis2) <> 0 Then tabela_opis.Columns.Add(CSng((length_K6 + 1) * margines))
         ' Each spot column adds its length plus one, which matches the column widths set above.
-        tabela_opis.Width = CSng((length_K1 + length_K2 + length_K3 + length_K4 + Total_length_K5 + length_K5 + length_K6 + 7 + lenght_form_ls) * margines)
+        tabela_opis.Width = CSng((length_K1 + length_K2 + length_K3 + length_K4 + Total_length_K5 + length_K5 + length_K6 + 6 + lenght_form_ls) * margines)
         Dim tabela_wiersz As ceTe.DynamicPDF.PageElements.Row = tabela_opis.Rows.Add
 
         Const size1 As Single = 5
