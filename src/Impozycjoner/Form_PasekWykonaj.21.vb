@@ -534,7 +534,7 @@ Partial Public Class Form_PasekWykonaj
                 BruttoV_A6 = bruttoA6H * 3 / 2
                 BruttoH_A5 = bruttoA6V * 2
                 BruttoV_A5 = bruttoA6H * 3 / 2
-                BruttoH_A4 = bruttoA6V
+                BruttoH_A4 = bruttoA6V * 2
                 BruttoV_A4 = bruttoA6H * 3
                 BruttoH_DL = bruttoA6V * 2
                 BruttoV_DL = bruttoA6H * 1
@@ -558,7 +558,7 @@ Partial Public Class Form_PasekWykonaj
                 BruttoV_A5 = bruttoA6H * 3 / 2
                 BruttoH_A4 = bruttoA6V
                 BruttoV_A4 = bruttoA6H * 3
-                BruttoH_A3 = bruttoA6V * 4
+                BruttoH_A3 = bruttoA6V * 2
                 BruttoV_A3 = bruttoA6H * 3
             End If
             If Strings.Right(GridLabelModule.LabelSuffix, 1) = "Z" And GridLabelModule.IsHeaderVisible Then
@@ -876,7 +876,7 @@ Partial Public Class Form_PasekWykonaj
                 End If
                 BruttoH_A3 = bruttoA6V * 3
                 BruttoV_A3 = bruttoA6H * 2
-                BruttoH_A2 = bruttoA6V * 2
+                BruttoH_A2 = bruttoA6V * 6
                 BruttoV_A2 = bruttoA6H * 2
             End If
             If Strings.Right(GridLabelModule.LabelSuffix, 1) = "F" And GridLabelModule.IsHeaderVisible Then
