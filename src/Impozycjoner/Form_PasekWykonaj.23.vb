@@ -204,10 +204,10 @@ Partial Public Class Form_PasekWykonaj
                         SettingsFileWriter.ColorMatrixA(UY, aktualna_s - 1) = SettingsFileWriter.ColorMatrixA(UY - 1, aktualna_s - 1) + SettingsFileWriter.ColorMatrixB(UY - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsX(UY - 1, aktualna_s - 1)
                     End If
 
-                    ' This branch only matches when UsageRows is even. With 4 rows, row 3 follows
+                    ' This branch takes the first row past the sheet's middle. With 4 rows, row 3 follows
                     ' the sheet's middle and gets the gap offset twice, which widens the gap
                     ' between the two halves.
-                    If UY = ImpositionHelper.UsageRows / 2.0# + 1 Then
+                    If UY > ImpositionHelper.UsageRows / 2.0# AndAlso UY <= ImpositionHelper.UsageRows / 2.0# + 1 Then
                         SettingsFileWriter.ColorMatrixA(UY, aktualna_s - 1) = SettingsFileWriter.ColorMatrixA(UY - 1, aktualna_s - 1) + SettingsFileWriter.ColorMatrixB(UY - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsX(UY - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsX(UY - 1, aktualna_s - 1)
                     End If
 
@@ -309,7 +309,7 @@ Partial Public Class Form_PasekWykonaj
 
                     ' This is the column counterpart of the centre split for rows. With 4 columns,
                     ' column 3 starts after column 2 plus two copies of its own offset.
-                    If UX = ImpositionHelper.UsageColumns / 2.0# + 1 Then
+                    If UX > ImpositionHelper.UsageColumns / 2.0# AndAlso UX <= ImpositionHelper.UsageColumns / 2.0# + 1 Then
                         SettingsFileWriter.ColorMatrixC(UX, aktualna_s - 1) = SettingsFileWriter.ColorMatrixC(UX - 1, aktualna_s - 1) + SettingsFileWriter.ColorMatrixD(UX - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsY(UX, aktualna_s - 1) + ImpositionHelper.CellOffsetsY(UX, aktualna_s - 1)
                     End If
 
