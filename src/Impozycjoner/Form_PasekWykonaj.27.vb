@@ -86,10 +86,10 @@ Partial Class Form_PasekWykonaj
             If Znaczniki_Brutto.zbSpot = True Then
                 Dim z As New CmykColor(Znaczniki_Brutto.zbC / 100.0, Znaczniki_Brutto.zbM / 100.0, Znaczniki_Brutto.zbY / 100.0, Znaczniki_Brutto.zbK / 100.0)
                 Dim m As New SpotColorInk(Znaczniki_Brutto.zbSpotName, z)
-                znacznik_brutto = New SpotColor(Znaczniki_Brutto.zbSpotTinta, m)
+                znacznik_brutto = New SpotColor(Znaczniki_Brutto.zbSpotTinta / 100.0, m)
                 ' The name "Zaznacz" maps to the registration ink and is never written to
                 ' ResourceMap.
-                If Znaczniki_Brutto.zbSpotName = "Zaznacz" Then znacznik_brutto = New SpotColor(Znaczniki_Brutto.zbSpotTinta, ImpositionHelper.RegistrationSpotInk)
+                If Znaczniki_Brutto.zbSpotName = "Zaznacz" Then znacznik_brutto = New SpotColor(Znaczniki_Brutto.zbSpotTinta / 100.0, ImpositionHelper.RegistrationSpotInk)
                 ' The ink name is removed first so that Add stores the current CMYK for it, even
                 ' when this or an earlier call already added the same name.
                 If Znaczniki_Brutto.zbSpotName <> "Zaznacz" Then SettingsFileWriter.ResourceMap.Remove(Znaczniki_Brutto.zbSpotName)
