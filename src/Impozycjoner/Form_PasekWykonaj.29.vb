@@ -106,11 +106,11 @@ Partial Public Class Form_PasekWykonaj
             If Znaczniki_Brutto.zbSpot = True Then
                 Dim cmykk As New CmykColor(Znaczniki_Brutto.zbC / 100, Znaczniki_Brutto.zbM / 100, Znaczniki_Brutto.zbY / 100, Znaczniki_Brutto.zbK / 100)
                 Dim spotinkkk As New SpotColorInk(Znaczniki_Brutto.zbSpotName, cmykk)
-                kolorznacznikow = New SpotColor(Znaczniki_Brutto.zbSpotTinta, spotinkkk)
+                kolorznacznikow = New SpotColor(Znaczniki_Brutto.zbSpotTinta / 100, spotinkkk)
                 ' "All" replaces the ink built above with the registration ink, and it is never
                 ' written to ResourceMap.
                 If Znaczniki_Brutto.zbSpotName = "All" Then
-                    kolorznacznikow = New SpotColor(Znaczniki_Brutto.zbSpotTinta, ImpositionHelper.RegistrationSpotInk)
+                    kolorznacznikow = New SpotColor(Znaczniki_Brutto.zbSpotTinta / 100, ImpositionHelper.RegistrationSpotInk)
                 End If
                 If Znaczniki_Brutto.zbSpotName <> "All" Then
                     ' Removing before adding keeps a single entry per spot name, holding the
