@@ -134,10 +134,10 @@ Partial Public Class Form_PasekWykonaj
             If Znaczniki_Brutto.zbSpot = True Then
                 Dim myCmykColor As New CmykColor(CType(Znaczniki_Brutto.zbC / 100, Single), CType(Znaczniki_Brutto.zbM / 100, Single), CType(Znaczniki_Brutto.zbY / 100, Single), CType(Znaczniki_Brutto.zbK / 100, Single)) ' 100%
                 Dim mySpotColorInk As New SpotColorInk(Znaczniki_Brutto.zbSpotName, myCmykColor)
-                kol1 = New SpotColor(CType(Znaczniki_Brutto.zbSpotTinta, Single), mySpotColorInk)
+                kol1 = New SpotColor(CType(Znaczniki_Brutto.zbSpotTinta / 100, Single), mySpotColorInk)
                 ' A spot name equal to this lookup string uses the shared registration ink and is
                 ' not recorded for export.
-                If Znaczniki_Brutto.zbSpotName = Resources2.StringTable.LookupText(16958) Then : kol1 = New SpotColor(CType(Znaczniki_Brutto.zbSpotTinta, Single), ImpositionHelper.RegistrationSpotInk) : End If
+                If Znaczniki_Brutto.zbSpotName = Resources2.StringTable.LookupText(16958) Then : kol1 = New SpotColor(CType(Znaczniki_Brutto.zbSpotTinta / 100, Single), ImpositionHelper.RegistrationSpotInk) : End If
                 ' Removing before adding replaces any earlier entry for this ink name. The entry
                 ' always carries the latest C, M, Y and K values, joined by the separator string.
                 If Znaczniki_Brutto.zbSpotName <> Resources2.StringTable.LookupText(16958) Then : SettingsFileWriter.ResourceMap.Remove(Znaczniki_Brutto.zbSpotName) : SettingsFileWriter.ResourceMap.Add(Znaczniki_Brutto.zbSpotName, CStr(Znaczniki_Brutto.zbC) & Resources2.StringTable.LookupText(16998) & CStr(Znaczniki_Brutto.zbM) & Resources2.StringTable.LookupText(16998) & CStr(Znaczniki_Brutto.zbY) & Resources2.StringTable.LookupText(16998) & CStr(Znaczniki_Brutto.zbK)) : End If
