@@ -20,7 +20,7 @@ Partial Public Class Form_PasekWykonaj
         ImpositionHelper.UseSpotColors = False
         ImpositionHelper.ApplyMarginSettings()
         ' The current margins are copied here because the digital custom-paper branch below
-        ' overwrites My.Settings. These copies are written back after the file is saved.
+        ' overwrites My.Settings. These copies are written back when the build ends.
         Dim MarginesPrawy As Single = My.Settings.MarginesPrawy
         Dim MarginesLewy As Single = My.Settings.MarginesLewy
         Dim MarginesGorny As Single = My.Settings.MarginesGorny
@@ -162,6 +162,10 @@ Partial Public Class Form_PasekWykonaj
         WykonajImpozycje_plik(aktualny_plik)
         ' In preview mode the imposed page is discarded here, before marks, metadata and saving.
         If ImpositionHelper.ShowPreview = True Then
+            My.Settings.MarginesPrawy = MarginesPrawy
+            My.Settings.MarginesLewy = MarginesLewy
+            My.Settings.MarginesGorny = MarginesGorny
+            My.Settings.MarginesDolny = MarginesDolny
             doc = Nothing
             ImpositionHelper.CurrentPage = Nothing
             Exit Sub
@@ -170,6 +174,10 @@ Partial Public Class Form_PasekWykonaj
         ' OffsetModeEnabled is used here as the signal that the imposition failed on sheet
         ' ErrorSheetNumber. The sheet is dropped without saving.
         If ImpositionHelper.OffsetModeEnabled = True Then
+            My.Settings.MarginesPrawy = MarginesPrawy
+            My.Settings.MarginesLewy = MarginesLewy
+            My.Settings.MarginesGorny = MarginesGorny
+            My.Settings.MarginesDolny = MarginesDolny
             SettingsFileWriter.ShowMessageDialog(Messages.txtZly_rozmiar_strony_nr & Messages.txtKoniecZdania & ErrorSheetNumber & Resources2.StringTable.LookupText(118306) & Messages.txtSprawdz_plik & Messages.txtSpace & Messages.txtWyczerpanie_zasobow & Messages.txtSpace & Messages.txtSproboj_podzielic_plik, Messages.txtKomunikat, Resources2.StringTable.LookupText(10596), "", "", "i"c)
             doc = Nothing
             ImpositionHelper.CurrentPage = Nothing
@@ -319,6 +327,11 @@ Partial Public Class Form_PasekWykonaj
             End If
         Catch ex As Exception
             SettingsFileWriter.ShowMessageDialog(Messages.txtNie_mozna_poprawnie_zapisac_pliku & Messages.txtSpacja & ImpositionHelper.ProgressMessage & Messages.txtKoniecZdania & Messages.txtNie_mozna_poprawnie_zapisac_pliku_b & Messages.txtKoniecZdania & ImpositionHelper.ActiveSheetColumn & Messages.txtKoniecZdania & Messages.txtNie_mozna_poprawnie_zapisac_pliku_c & Messages.txtSpace & Messages.txtNie_mozna_poprawnie_zapisac_pliku_d & Messages.txtSpace & Messages.txtOstrzezenieWakat, Messages.txtKomunikat, Resources2.StringTable.LookupText(10596), "", "", "!"c)
+            My.Settings.MarginesPrawy = MarginesPrawy
+            My.Settings.MarginesLewy = MarginesLewy
+            My.Settings.MarginesGorny = MarginesGorny
+            My.Settings.MarginesDolny = MarginesDolny
+            Me.Close()
             Exit Sub
         End Try
 
