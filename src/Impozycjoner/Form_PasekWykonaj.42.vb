@@ -58,11 +58,11 @@ Partial Public Class Form_PasekWykonaj
                 If Znaczniki_Wycinka.zwSpotName <> Resources2.StringTable.LookupText(16958) Then
                     SettingsFileWriter.ResourceMap.Remove(Znaczniki_Wycinka.zwSpotName) ' 
                     SettingsFileWriter.ResourceMap.Add( _
-                     Znaczniki_Sygnatura.zSG_SpotName, _
-                     Znaczniki_Sygnatura.zSG_C & "-" & _
-                     Znaczniki_Sygnatura.zSG_M & "-" & _
-                     Znaczniki_Sygnatura.zSG_Y & "-" & _
-                     Znaczniki_Sygnatura.zSG_K _
+                     Znaczniki_Wycinka.zwSpotName, _
+                     Znaczniki_Wycinka.zwC & "-" & _
+                     Znaczniki_Wycinka.zwM & "-" & _
+                     Znaczniki_Wycinka.zwY & "-" & _
+                     Znaczniki_Wycinka.zwK _
                     ) ' 
 
 
