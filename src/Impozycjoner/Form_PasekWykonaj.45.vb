@@ -289,7 +289,7 @@ Partial Public Class Form_PasekWykonaj
                     If ImpositionHelper.FileLocked Then
                         Process.Start(Path.GetDirectoryName(ImpositionHelper.ProgressMessage), TopMost)
                         Me.Close()
-                        Exit For
+                        Return
                     End If
                     Dim document As New ceTe.DynamicPDF.Document()
                     ImpositionHelper.CurrentPage = New ceTe.DynamicPDF.Page(gw_strony, gh_strony, 0)
@@ -458,14 +458,14 @@ Partial Public Class Form_PasekWykonaj
                         ' Trim box in points: the page size minus, on each side, margin + grip
                         ' offset + outer step, each converted from mm. For example, 10 mm per side
                         ' on a 907.09 pt wide page leaves 907.09 − 2 × 28.35 = 850.39 pt.
-                        dim2.TrimBox.Width = CSng(gw_strony - ((My.MySettings.Default.MarginesLewy + ImpositionHelper.GripOffsetA + ImpositionHelper.StepsB(1)) * 2.8346456692913384) - ((My.MySettings.Default.MarginesPrawy + ImpositionHelper.GripOffsetA + ImpositionHelper.StepsB(SheetLayout.RowCount)) * 2.8346456692913384))
+                        dim2.TrimBox.Width = CSng(gw_strony - ((My.MySettings.Default.MarginesLewy + ImpositionHelper.GripOffsetA + ImpositionHelper.StepsB(1)) * 2.8346456692913384) - ((My.MySettings.Default.MarginesPrawy + ImpositionHelper.GripOffsetA + ImpositionHelper.StepsB(SheetLayout.RowCount * 2)) * 2.8346456692913384))
                         dim2.TrimBox.Height = CSng(gh_strony - ((My.MySettings.Default.MarginesDolny + ImpositionHelper.GripOffsetB + ImpositionHelper.StepsA(SheetLayout.ColumnCount * 2)) * 2.8346456692913384) - ((My.MySettings.Default.MarginesGorny + ImpositionHelper.MarginTopA + ImpositionHelper.StepsA(1)) * 2.8346456692913384))
                         dim2.TrimBox.Top = CSng(((My.MySettings.Default.MarginesDolny + ImpositionHelper.GripOffsetB + ImpositionHelper.StepsA(SheetLayout.ColumnCount * 2)) * 2.8346456692913384))
                         dim2.TrimBox.Bottom = CSng(gh_strony - ((My.MySettings.Default.MarginesGorny + ImpositionHelper.MarginTopA + ImpositionHelper.StepsA(1)) * 2.8346456692913384))
-                        dim2.TrimBox.Left = CSng(((My.MySettings.Default.MarginesPrawy + ImpositionHelper.GripOffsetA + ImpositionHelper.StepsB(1)) * 2.8346456692913384))
-                        ' wyrownajTrimBox is subtracted twice inside the mm sum. A 2 mm axis
-                        ' offset therefore moves the right edge 4 mm (about 11.34 pt) outward.
-                        dim2.TrimBox.Right = CSng(gw_strony - ((My.MySettings.Default.MarginesLewy + ImpositionHelper.GripOffsetA + ImpositionHelper.StepsB(SheetLayout.RowCount * 2) - wyrownajTrimBox - wyrownajTrimBox) * 2.8346456692913384))
+                        dim2.TrimBox.Left = CSng(((My.MySettings.Default.MarginesPrawy + ImpositionHelper.GripOffsetA + ImpositionHelper.StepsB(1) + wyrownajTrimBox) * 2.8346456692913384))
+                        ' wyrownajTrimBox shifts both edges by the axis offset. A 2 mm axis
+                        ' offset therefore moves each edge 2 mm (about 5.67 pt).
+                        dim2.TrimBox.Right = CSng(gw_strony - ((My.MySettings.Default.MarginesLewy + ImpositionHelper.GripOffsetA + ImpositionHelper.StepsB(SheetLayout.RowCount * 2) - wyrownajTrimBox) * 2.8346456692913384))
                         ' The bleed box is the media box grown by 1 pt on every side, so width and
                         ' height grow by 2 pt.
                         dim2.BleedBox.Width = dim2.MediaBox.Width + 2
