@@ -74,7 +74,7 @@ Partial Public Class Form_PasekWykonaj
         ' When column 17 is 0, size, margins and internal rotation come from the grid row.
         ' Otherwise they come from the form's NUD values with zero margins, and obrot_wew takes
         ' the sheet rotation.
-        If Not (plik_pdf = "") And (Form_Glowna.DGW_ListaPlikowM.Item(17, Strona - 1).Value = 0) Then
+        If Not (plik_pdf = "") AndAlso (Form_Glowna.DGW_ListaPlikowM.Item(17, Strona - 1).Value = 0) Then
 
             ' Val reads only the leading number of column 1. The same text is then searched for
             ' two markers that set the internal rotation to 90 or 270. If neither marker is
@@ -459,7 +459,7 @@ Partial Public Class Form_PasekWykonaj
         ' twice.
         Dim Wykt_rotacji As Integer = 0
 
-        If Not (plik_pdf = "") And (Form_Glowna.DGW_ListaPlikowM.Item(17, Strona - 1).Value = 0) Then
+        If Not (plik_pdf = "") AndAlso (Form_Glowna.DGW_ListaPlikowM.Item(17, Strona - 1).Value = 0) Then
             Wykt_rotacji = obrot + obrot_wew
         Else
             Wykt_rotacji = obrot_wew
@@ -576,9 +576,9 @@ Partial Public Class Form_PasekWykonaj
 
                     End If
 
-                    ' The angle is the sheet rotation plus the internal rotation, reduced once.
-                    ' 270 + 270 gives 180.
-                    aAdvancedCropPage.Angle = obrot + obrot_wew
+                    ' The angle is Wykt_rotacji: the sheet rotation plus any internal rotation
+                    ' from the grid, reduced once. 270 + 270 gives 180.
+                    aAdvancedCropPage.Angle = Wykt_rotacji
 
                     If aAdvancedCropPage.Angle >= 360 Then aAdvancedCropPage.Angle = aAdvancedCropPage.Angle - 360
 
@@ -637,7 +637,7 @@ Partial Public Class Form_PasekWykonaj
 
                 End If
 
-                aAdvancedCropPage.Angle = obrot + obrot_wew
+                aAdvancedCropPage.Angle = Wykt_rotacji
 
                 If aAdvancedCropPage.Angle >= 360 Then aAdvancedCropPage.Angle = aAdvancedCropPage.Angle - 360
                 CurrentPageText = CurrentPageText & Strona & Resources2.StringTable.LookupText(16998)
