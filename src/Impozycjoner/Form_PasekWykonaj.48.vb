@@ -91,12 +91,12 @@ Partial Public Class Form_PasekWykonaj
         End If
 
         If ImpositionHelper.SingleCutMode = True Then
-            ' SpacingInput is added twice to each extent through 126 and 127. Example: column 3 =
-            ' 50 and SpacingInput = 2 give LineSpacing 54.
+            ' The side spacings are added to the extents through 126 and 127. Example: column 3 =
+            ' 50 with left and right spacing of 2 give LineSpacing 54.
             param_dod_przesuniecie_poziome1 = Form_Glowna.SpacingInput.Value
-            param_dod_przesuniecie_poziome2 = Form_Glowna.SpacingInput.Value
-            param_dod_przesuniecie_pionowe3 = Form_Glowna.SpacingInput.Value
-            param_dod_przesuniecie_pionowe4 = Form_Glowna.SpacingInput.Value
+            param_dod_przesuniecie_poziome2 = Form_Glowna.NUD_Sp_i.Value
+            param_dod_przesuniecie_pionowe3 = Form_Glowna.NUD_Sg_i.Value
+            param_dod_przesuniecie_pionowe4 = Form_Glowna.NUD_Sd_i.Value
         Else
 
             If wiersz = 1 Then 'Tylko pierwszy wiersz ma przesunięcie w poziomie
@@ -137,10 +137,9 @@ Partial Public Class Form_PasekWykonaj
             SettingsFileWriter.MarginBottom = Form_Glowna.DGW_ListaPlikowI(14, Strona - 1).Value
             SettingsFileWriter.MarginRight = Form_Glowna.DGW_ListaPlikowI(15, Strona - 1).Value
 
-            ' At this point obrot is 0 unless SingleCutMode is on. So for a non-empty slot outside
-            ' SingleCutMode, every rotation branch below sees 0, and the caller's angle survives
-            ' only for empty slots.
-            obrot_od_kreatora = obrot
+            ' At this point obrot is 0 unless SingleCutMode is on, so outside SingleCutMode the
+            ' rotation branches below use the caller's angle kept in obrot_od_kreatora.
+            If ImpositionHelper.SingleCutMode = True Then obrot_od_kreatora = obrot
 
             SettingsFileWriter.LineSpacing = Form_Glowna.DGW_ListaPlikowI(3, Strona - 1).Value + param_dod_przesuniecie_poziome1 + param_dod_przesuniecie_poziome2
             SettingsFileWriter.CharSpacing = Form_Glowna.DGW_ListaPlikowI(4, Strona - 1).Value + param_dod_przesuniecie_pionowe3 + param_dod_przesuniecie_pionowe4
@@ -717,6 +716,7 @@ Partial Public Class Form_PasekWykonaj
                                     Form_Glowna.DGW_ListaPlikowI.ClearSelection()
                                     Form_Glowna.DGW_ListaPlikowI.Rows(Strona - 1).Selected = True
                                     Me.Close()
+                                    Exit Sub
                                 End If
 
                             Else 'jeśli CMYK
@@ -731,6 +731,7 @@ Partial Public Class Form_PasekWykonaj
                                     Form_Glowna.DGW_ListaPlikowI.ClearSelection()
                                     Form_Glowna.DGW_ListaPlikowI.Rows(Strona - 1).Selected = True
                                     Me.Close()
+                                    Exit Sub
                                 End If
 
                             End If
