@@ -940,7 +940,7 @@ Partial Public Class Form_PasekWykonaj
 
         ' This path imports NumerStronyPlikuPDF directly and does not consult column 18 of the
         ' list.
-        If SettingsFileWriter.DetailLevel = Resources2.StringTable.LookupText(118286) Then
+        If SettingsFileWriter.DetailLevel = Resources2.StringTable.LookupText(118286) And Strona <> 0 And plik_pdf <> "" Then
 
             Try
                 myImportedPage = New ceTe.DynamicPDF.Merger.ImportedPageArea(plik_pdf, NumerStronyPlikuPDF, _originX, _originY, 1)
