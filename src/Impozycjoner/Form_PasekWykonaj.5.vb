@@ -83,7 +83,7 @@ Partial Public Class Form_PasekWykonaj
                     Try
 
                         'STRONY ZWYKLE
-                        If Imposition.ImpositionHelper.PlacementCodes(Numer_Aktualnej_Strony_PDF_I, Numer_Aktualnej_Strony_PDF_N, 1) <> 0 Then 'nie_jest_strona_pusta
+                        If Imposition.ImpositionHelper.PlacementCodes(Numer_Aktualnej_Strony_PDF_I, Numer_Aktualnej_Strony_PDF_N, 1) <> 0 AndAlso Imposition.ImpositionHelper.PlacementCodes(Numer_Aktualnej_Strony_PDF_I, Numer_Aktualnej_Strony_PDF_N, numer_arkusza) <> 0 Then 'nie_jest_strona_pusta
                             If Imposition.ImpositionHelper.CutPlacementB(Numer_Aktualnej_Strony_PDF_I, Numer_Aktualnej_Strony_PDF_N, 1, 0) = 0 Then
                                 Obrot = 0
                                 'Tu_obrot_odwrotnie
