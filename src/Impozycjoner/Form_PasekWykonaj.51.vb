@@ -69,7 +69,7 @@ Partial Public Class Form_PasekWykonaj
             ' The strip is one column wide (szerA4 = ScaleFactorA) and starts at the left edge of
             ' column na_kolumnie. It is centred vertically on the row boundary by subtracting half
             ' its thickness.
-            marg_pion = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + na_kolumnie * ImpositionHelper.ScaleFactorA - szerA4 + SettingsFileWriter.FadeLevel + x_SG
+            marg_pion = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + na_kolumnie * ImpositionHelper.ScaleFactorA - szerA4 + If(na_kolumnie > ImpositionHelper.SheetCountB / 2, SettingsFileWriter.FadeLevel, 0) + x_SG
             ' SheetCountA / 2 is a floating division. With 4 rows, row 2 takes half of FadeSpeed
             ' and rows 3 and 4 take all of it. With 3 rows the middle value is 1.5, which no row
             ' equals, so the equality branch never runs.
