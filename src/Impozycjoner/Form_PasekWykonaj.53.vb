@@ -232,7 +232,7 @@ Partial Public Class Form_PasekWykonaj
                         Rysuj_ZnacznikSG_poziomy((arkusz - 1) * 3 + 1, przesuniecie2, 3, 1, False, zSG_color)
                     End If
                     If oznaczenie = "PARZYSTA" Then
-                        Rysuj_ZnacznikSG_poziomy((arkusz - 1) * 3 + 1, przesuniecie2, 3, 1, True, zSG_color)
+                        Rysuj_ZnacznikSG_poziomy((arkusz - 1) * 3 + 1, przesuniecie2, 3, 1, False, zSG_color)
                     End If
                 End If
             Case 16
