@@ -128,7 +128,7 @@ Partial Public Class Form_PasekWykonaj
 
             wyl = SettingsFileWriter.ShowMessageDialog(Messages.txtWiersz & Resources2.StringTable.LookupText(10486) & ImpositionHelper.PageTotalA & Resources2.StringTable.LookupText(50726) & Messages.txtBlad_wyswietlania1 & Resources2.StringTable.LookupText(17058) & Messages.txtMozesz_pominac_strone, Messages.txtKomunikat, Messages.txtPomin_strone, Messages.txtPrzerwij, "", "!"c)
             ' Rows are indexed from zero, hence PageTotalA - 1. Close does not leave this method,
-            ' so the page is still built and saved below.
+            ' so the return below does, and no page is built or saved.
             If wyl = 2 Then
 
                 ImpositionHelper.ShowPreview = True
@@ -136,6 +136,7 @@ Partial Public Class Form_PasekWykonaj
                 Form_Glowna.DGW_ListaPlikowI.Rows(ImpositionHelper.PageTotalA - 1).Selected = True
                 Close()
             End If
+            Return ""
         End Try
 
         Dim page As New Page(ImpositionHelper.ImageWidthMm, ImpositionHelper.ImageHeightMm, 0)
