@@ -241,7 +241,7 @@ Partial Public Class Form_PasekWykonaj
             ' BasePath "C:\work\job" and row 3 give "C:\work\job-n-3.pdf".
             doc.Draw(SettingsFileWriter.BasePath & "-n-" & strona_z_listy & ".pdf")
             doc = Nothing
-            Return SettingsFileWriter.BasePath & "-n-" & ImpositionHelper.PageTotalA & ".pdf"
+            Return SettingsFileWriter.BasePath & "-n-" & strona_z_listy & ".pdf"
 
         Catch ex As Exception
             ' This message is the write failure case. It adds a second text to the read-failure
