@@ -78,6 +78,8 @@ Partial Public Class Form_PasekWykonaj
         ' method returns without saving.
         While Not Imposition.ImpositionHelper.CanCreateOutputFile(plik_jpg)
             If Imposition.ImpositionHelper.FileLocked Then
+                pageImage.Dispose()
+                pdf.Dispose()
                 Exit Sub
             End If
         End While
@@ -89,7 +91,10 @@ Partial Public Class Form_PasekWykonaj
 
             'Destroy the object
             pdf.Dispose()
+        Else
+            pdf.Dispose()
         End If
+        pageImage.Dispose()
     End Sub
 
 
