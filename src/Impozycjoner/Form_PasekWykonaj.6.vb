@@ -29,9 +29,9 @@ Partial Public Class Form_PasekWykonaj
         ImpositionHelper.ApplyMarginSettings()
 
         ' The four margins are saved here because the digital-paper branch overwrites My.Settings
-        ' with the settings file's values. They are put back only at the end of a successful run.
-        ' The Exit Sub branches for a locked file, preview, wrong page size and a failed save all
-        ' return before the restore.
+        ' with the settings file's values. They are put back at the end of a successful run and
+        ' when a preview run ends. The Exit Sub branches for a locked file, wrong page size and a
+        ' failed save return before the restore.
         Dim marginesLewy As Object = My.Settings.MarginesLewy
         Dim marginesPrawy As Object = My.Settings.MarginesPrawy
 
@@ -123,7 +123,7 @@ Partial Public Class Form_PasekWykonaj
 
         Dim biały_kolor As New CmykColor(0, 0, 0, 0)
         Dim czarny_kolor As New CmykColor(0, 1, 1, 0)
-        Dim szary_kolor As New CmykColor(0, 0, 0.3, 0)
+        Dim szary_kolor As New CmykColor(0, 0, 0, 0.3)
 
         ' These grey centre lines are drawn only for digital paper from a loaded settings file.
         If SettingsFileWriter.IsLoaded = True And Form_Glowna.SB_PZ_CyfraPapier.Value = True And Form_Glowna.RB_TrybOffsetowy.Value = False Then
@@ -196,6 +196,10 @@ Partial Public Class Form_PasekWykonaj
         If ImpositionHelper.ShowPreview = True Then
             Doc = Nothing
             ImpositionHelper.CurrentPage = Nothing
+            My.Settings.MarginesLewy = marginesLewy
+            My.Settings.MarginesPrawy = marginesPrawy
+            My.Settings.MarginesGorny = marginesGóra
+            My.Settings.MarginesDolny = marginesDół
 
             Exit Sub
         End If
@@ -376,14 +380,16 @@ Partial Public Class Form_PasekWykonaj
         My.Settings.MarginesDolny = marginesDół
 
         Try
-            ' Every PDF in the temporary folder is deleted. A missing folder is ignored, but any
-            ' other IO error from a locked file is not caught here.
+            ' Every PDF in the temporary folder is deleted. A missing folder is ignored, and any
+            ' other IO error, such as a locked file, ends the deletion and is ignored.
             For Each plik As String In System.IO.Directory.GetFiles(SettingsFileWriter.BasePath & StringTable.LookupText(55724), "*.pdf")
 
                 System.IO.File.Delete(plik)
             Next
         Catch dirEx As System.IO.DirectoryNotFoundException
             Console.WriteLine(dirEx.Message)
+        Catch ioEx As System.IO.IOException
+            Console.WriteLine(ioEx.Message)
         End Try
 
         Me.Close()
