@@ -156,9 +156,9 @@ Partial Public Class Form_PasekWykonaj
             If Znaczniki_UCHIDA.UCHIDA_1el_SB_H2_value(SettingsFileWriter.ActiveSetNumber) = False Then
                 If Znaczniki_UCHIDA.UCHIDA_1el_DI_H1_ml(SettingsFileWriter.ActiveSetNumber) = True Then
 
-                    ' Mirrors the top-side start from the far edge ThresholdX, less the mark
-                    ' length, so the mark ends at the same inset as the top one begins.
-                    CutOriginY = SettingsFileWriter.ThresholdX - (My.Settings.MarginesGorny + ImpositionHelper.LastSheetOffset + Spad) - Znaczniki_UCHIDA.UCHIDA_1el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
+                    ' Insets from the far edge ThresholdX by the bottom margin, offset and bleed,
+                    ' less the mark length, so the mark ends at that inset.
+                    CutOriginY = SettingsFileWriter.ThresholdX - (My.Settings.MarginesDolny + ImpositionHelper.LastSheetOffset + Spad) - Znaczniki_UCHIDA.UCHIDA_1el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
 
                     If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then
                         CutOriginY = CutOriginY - Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
