@@ -119,7 +119,7 @@ Partial Public Class Form_PasekWykonaj
         If Form_Glowna.ButtonX_Obrot_90.Checked Then Spad = Form_Glowna.NUD_Sg_i.Value
 
         If (Not My.Forms.Znaczniki_UCHIDA.UCHIDA_1el_SB_V_value(SettingsFileWriter.ActiveSetNumber)) Then
-            CutOriginX = Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value - My.Settings.MarginesLewy - ImpositionHelper.LastSheetGap - Spad + My.Forms.Znaczniki_UCHIDA.UCHIDA_1el_DI_V2_value(SettingsFileWriter.ActiveSetNumber)
+            CutOriginX = Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value - My.Settings.MarginesPrawy - ImpositionHelper.LastSheetGap - Spad + My.Forms.Znaczniki_UCHIDA.UCHIDA_1el_DI_V2_value(SettingsFileWriter.ActiveSetNumber)
 
             ' The length is taken from the origin before any adjustment, so the right end lands at
             ' sheet width minus V1.
