@@ -115,8 +115,8 @@ Partial Class Form_PasekWykonaj
             End If
         End If
         If Not Znaczniki_UCHIDA.UCHIDA_2el_SB_V1_value(SettingsFileWriter.ActiveSetNumber) Then
-            CutOriginY = CSng(Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value) - (My.Settings.MarginesGorny + ImpositionHelper.LastSheetOffset + Spad - Znaczniki_UCHIDA.UCHIDA_2el_DI_V_value(SettingsFileWriter.ActiveSetNumber) - Znaczniki_UCHIDA.UCHIDA_2el_DI_V2_value(SettingsFileWriter.ActiveSetNumber) + Znaczniki_UCHIDA.UCHIDA_2el_DI_V_value(SettingsFileWriter.ActiveSetNumber))
-            CutOriginY = CutOriginY + CSng(Form_Glowna.DI_Y_Nieparzysta.Value) + CSng(Form_Glowna.DI_Y_Nieparzysta.Value)
+            CutOriginY = CSng(Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value) - (My.Settings.MarginesDolny + ImpositionHelper.LastSheetOffset + Spad - Znaczniki_UCHIDA.UCHIDA_2el_DI_V_value(SettingsFileWriter.ActiveSetNumber) - Znaczniki_UCHIDA.UCHIDA_2el_DI_V2_value(SettingsFileWriter.ActiveSetNumber) + Znaczniki_UCHIDA.UCHIDA_2el_DI_V_value(SettingsFileWriter.ActiveSetNumber))
+            CutOriginY = CutOriginY + CSng(Form_Glowna.DI_Y_Nieparzysta.Value)
             CutLengthY = Znaczniki_UCHIDA.UCHIDA_2el_DI_V_value(SettingsFileWriter.ActiveSetNumber)
             If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked Then
                 CutOriginY = CutOriginY - CSng(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
