@@ -125,7 +125,7 @@ Partial Public Class Form_PasekWykonaj
         ' Example: with width 500, margin 10, gap 5, Spad 3 and V2 2, the origin is 484. With V1 4
         ' the length is 12, so the right end is at 496 = width - V1.
         If Znaczniki_UCHIDA.UCHIDA_2el_SB_V_value(SettingsExport.SettingsFileWriter.ActiveSetNumber) = False Then
-            CutOriginX = CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - My.Settings.MarginesLewy - Imposition.ImpositionHelper.LastSheetGap - Spad + Znaczniki_UCHIDA.UCHIDA_2el_DI_V2_value(SettingsExport.SettingsFileWriter.ActiveSetNumber)
+            CutOriginX = CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - My.Settings.MarginesPrawy - Imposition.ImpositionHelper.LastSheetGap - Spad + Znaczniki_UCHIDA.UCHIDA_2el_DI_V2_value(SettingsExport.SettingsFileWriter.ActiveSetNumber)
             CutLengthX = CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - CutOriginX - Znaczniki_UCHIDA.UCHIDA_2el_DI_V1_value(SettingsExport.SettingsFileWriter.ActiveSetNumber)
             ' The length grows by exactly as much as the origin moves left, so the right end stays
             ' at width - V1. The fold tolerance below follows the same rule.
