@@ -17,7 +17,7 @@ Partial Public Class Form_PasekWykonaj
     ''' <summary>
     ''' Builds the preview sheets for the wizard: one PDF page per pass, one pass normally and two
     ''' for the DP modes or when the even side is added in digital mode. It changes the My.Settings
-    ''' margins while running and restores them only after a full run. On success it deletes the
+    ''' margins while running and restores them after a full run or a stop at the imposition step. On success it deletes the
     ''' temporary digital files and closes the form.
     ''' </summary>
     Public Sub GenerujSkladke_KreatorPreview()
@@ -391,6 +391,10 @@ start_paczki_kreator:
                 'Plik nie zostnie wysłanay pamietajmy
                 '26.10.2016
                 '-----------------------------------------------------------------------------
+                My.Settings.MarginesLewy = a_backup
+                My.Settings.MarginesPrawy = b_backup
+                My.Settings.MarginesGorny = c_backup
+                My.Settings.MarginesDolny = d_backup
                 document = Nothing
                 ImpositionHelper.CurrentPage = Nothing
                 Exit Sub
