@@ -24,7 +24,7 @@ Partial Public Class Form_PasekWykonaj
         If Form_Glowna.RB_TrybOffsetowy.Value = False And Form_Glowna.SB_PZ_CyfraPapier.Value = True Then
 
             ' This colour is used for every element below, and every line is 1 point wide.
-            Dim pMagenta As New ceTe.DynamicPDF.CmykColor(0.0F, 1.0F, 1.0F, 0.0F)
+            Dim pMagenta As New ceTe.DynamicPDF.CmykColor(0.0F, 1.0F, 0.0F, 0.0F)
             Dim pMagentaPapier As New ceTe.DynamicPDF.CmykColor(0.0F, 0.0F, 0.0F, 0.5F)
 
             'dla górnej krawędzi
