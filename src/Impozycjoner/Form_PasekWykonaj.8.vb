@@ -433,10 +433,10 @@ Partial Public Class Form_PasekWykonaj
                 pgDims_extended.TrimBox.Top = (My.Settings.MarginesDolny + ImpositionHelper.GripOffsetB + wspY_PrawyIndent) * 2.8346456692913384
                 pgDims_extended.TrimBox.Bottom = v_und - (My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + wspX_PrawyIndent) * 2.8346456692913384
 
-                pgDims_extended.TrimBox.Left = (My.Settings.MarginesPrawy + ImpositionHelper.GripOffsetA + wspX_LewyIndent) * 2.8346456692913384
-                ' HV_DI is subtracted twice inside the bracket, which makes Right larger by 2 ×
-                ' HV_DI mm. At 1 mm that is about 5.67 pt. It stays 0 in offset mode.
-                pgDims_extended.TrimBox.Right = h_und - (My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + wspY_LewyIndent - HV_DI - HV_DI) * 2.8346456692913384
+                pgDims_extended.TrimBox.Left = (My.Settings.MarginesPrawy + ImpositionHelper.GripOffsetA + wspX_LewyIndent + HV_DI) * 2.8346456692913384
+                ' HV_DI shifts both Left and Right by HV_DI mm. At 1 mm that is about 2.83 pt.
+                ' It stays 0 in offset mode.
+                pgDims_extended.TrimBox.Right = h_und - (My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + wspY_LewyIndent - HV_DI) * 2.8346456692913384
 
                 ' The bleed box reaches 1 pt past the media box on every side, hence +2 on width
                 ' and height.
@@ -494,8 +494,12 @@ Partial Public Class Form_PasekWykonaj
                 Catch ggd As Exception
 
                     SettingsFileWriter.ShowMessageDialog(Messages.txtNie_mozna_poprawnie_zapisac_pliku & vbNewLine & "(" & ImpositionHelper.ProgressMessage & ")." & vbNewLine & Messages.txtNie_mozna_poprawnie_zapisac_pliku_d & Messages.txtOstrzezenieWakat, Messages.txtKomunikat, "", "", "", "!"c)
-                    ' A failed save leaves the loop early, so later passes and the margin restore
-                    ' do not run.
+                    ' A failed save leaves the loop early, so later passes do not run; the
+                    ' saved margins are restored first.
+                    My.Settings.MarginesLewy = zapamietany_lewy
+                    My.Settings.MarginesPrawy = zapamietany_prawy
+                    My.Settings.MarginesGorny = zapamietany_gorny
+                    My.Settings.MarginesDolny = zapamietany_dolny
                     Exit Sub
                 End Try
 
@@ -529,6 +533,10 @@ Partial Public Class Form_PasekWykonaj
                 Catch ggd As Exception
 
                     SettingsFileWriter.ShowMessageDialog(Messages.txtNie_mozna_poprawnie_zapisac_pliku & vbNewLine & "(" & ImpositionHelper.ProgressMessage & ")." & vbNewLine & Messages.txtNie_mozna_poprawnie_zapisac_pliku_d & Messages.txtOstrzezenieWakat, Messages.txtKomunikat, "", "", "", "!"c)
+                    My.Settings.MarginesLewy = zapamietany_lewy
+                    My.Settings.MarginesPrawy = zapamietany_prawy
+                    My.Settings.MarginesGorny = zapamietany_gorny
+                    My.Settings.MarginesDolny = zapamietany_dolny
                     Exit Sub
                 End Try
                 ' Here the name is stored only when IsLoaded is False.
