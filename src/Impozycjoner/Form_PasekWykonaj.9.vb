@@ -157,6 +157,10 @@ Partial Public Class Form_PasekWykonaj
             ' drawing anything.
             If ImpositionHelper.FileLocked = True Then
                 Process.Start(Path.GetDirectoryName(ImpositionHelper.CurrentTemplateName), Me.TopMost)
+                My.Settings.MarginesLewy = MargLeft
+                My.Settings.MarginesPrawy = MargRight
+                My.Settings.MarginesGorny = MargTop
+                My.Settings.MarginesDolny = MargBottom
                 Me.Close()
                 Exit Sub
             End If
@@ -169,6 +173,10 @@ Partial Public Class Form_PasekWykonaj
             If ImpositionHelper.ShowPreview = True Then
                 doc = Nothing
                 ImpositionHelper.CurrentPage = Nothing
+                My.Settings.MarginesLewy = MargLeft
+                My.Settings.MarginesPrawy = MargRight
+                My.Settings.MarginesGorny = MargTop
+                My.Settings.MarginesDolny = MargBottom
                 Exit Sub
             End If
             doc.Pages.Add(ImpositionHelper.CurrentPage)
@@ -203,11 +211,17 @@ Partial Public Class Form_PasekWykonaj
 
             Try
                 ' The document is written into the folder of CurrentTemplateName under a name from
-                ' the lookup table, not under CurrentTemplateName itself.
+                ' the lookup table, not under CurrentTemplateName itself. GenerujSkladke_Normal reads
+                ' it from there, puts it on its sheet, saves that as CurrentTemplateName and deletes it.
                 doc.Draw(Path.GetDirectoryName(ImpositionHelper.CurrentTemplateName) & StringTable.LookupText(118504))
             Catch ex As Exception
-                ' A failed draw ends the method here, so the margins are not restored and the form
-                ' stays open.
+                ' A failed draw is reported, the margins are restored and the form closes.
+                SettingsFileWriter.ShowMessageDialog(Messages.txtNie_mozna_poprawnie_zapisac_pliku & vbNewLine & "(" & ImpositionHelper.CurrentTemplateName & ")." & vbNewLine & Messages.txtNie_mozna_poprawnie_zapisac_pliku_d & Messages.txtOstrzezenieWakat, Messages.txtKomunikat, "", "", "", "!"c)
+                My.Settings.MarginesLewy = MargLeft
+                My.Settings.MarginesPrawy = MargRight
+                My.Settings.MarginesGorny = MargTop
+                My.Settings.MarginesDolny = MargBottom
+                Close()
                 Exit Sub
             End Try
 
