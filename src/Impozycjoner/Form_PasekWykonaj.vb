@@ -188,7 +188,7 @@ Partial Public Class Form_PasekWykonaj
         SegmentColorD = New CmykColor(0, 0, 0, 1) ' Black / Special Black
         ' CmykColor components run from 0 to 1, so 0.3 on K is a 30% tint, not 0.3%.
         _greyColor = New CmykColor(0, 0, 0, 0.3) ' 30% Black / Special Black
-        _whiteColor = New CmykColor(1, 1, 1, 1)
+        _whiteColor = New CmykColor(0, 0, 0, 0)
         ' All components are zero, so the frame prints no ink.
         FrameColor = New CmykColor(0, 0, 0, 0)
 
