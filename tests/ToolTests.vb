@@ -170,8 +170,8 @@ Public Class ToolTests
                 Expect(AnswerFolder(Path.Combine(d, "in")))
                 Assert.True(Press(t, "Button_Otworz"))
                 Press(t, "ButtonX_Wykonaj")
-                ' The output's name is the bitmap's full path with separators turned into "_", in the current folder.
-                Dim result = Path.Combine(Environment.CurrentDirectory, Path.GetFullPath(picture).Replace(Path.DirectorySeparatorChar, "_"c) & ".pdf")
+                ' The output is written beside the bitmap, as its full path plus ".pdf".
+                Dim result = Path.GetFullPath(picture) & ".pdf"
                 Assert.True(File.Exists(result), Dialogs())
                 Assert.Equal({"51x102"}, Sizes(result))
                 File.Delete(result)

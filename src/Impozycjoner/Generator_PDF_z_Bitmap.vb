@@ -98,7 +98,7 @@ Public Class Generator_PDF_z_Bitmap
 
 
         ProgressBar_Postep.Maximum = 0
-        For i = 1 To 6
+        For i = 1 To 1
 
 
             If GifSwitch.Value = False Then
@@ -202,10 +202,10 @@ Public Class Generator_PDF_z_Bitmap
                     doc.Pages.Add(page)
 
 
-                    ' The output name is the full source path with separators replaced by "_" plus
-                    ' ".pdf", e.g. C:\scans\a.png becomes C:_scans_a.png.pdf. The loop retries
+                    ' The output name is the full source path plus ".pdf", e.g. C:\scans\a.png
+                    ' becomes C:\scans\a.png.pdf. The loop retries
                     ' until the file can be created or ImpositionHelper reports it locked.
-                    Do Until ImpositionHelper.CanCreateOutputFile(Replace(Path.GetFullPath(pliczek), Path.DirectorySeparatorChar, "_") & ".pdf")
+                    Do Until ImpositionHelper.CanCreateOutputFile(Path.GetFullPath(pliczek) & ".pdf")
                         If ImpositionHelper.FileLocked Then Exit Do
                     Loop
                     ' A locked file leaves only this format's file loop; the next format still
@@ -214,7 +214,8 @@ Public Class Generator_PDF_z_Bitmap
 
                     doc.Producer = My.Settings.docProducer
                     doc.Creator = My.Settings.docCreator
-                    ' Each empty field on the options form falls back to the output file name.
+                    ' Each empty field on the options form falls back to the source path with
+                    ' separators replaced by "_" plus ".pdf".
                     If Form_Opcje.TextBoxX_Autor.Text <> "" Then
                         doc.Author = Form_Opcje.TextBoxX_Autor.Text
                     Else
@@ -238,7 +239,7 @@ Public Class Generator_PDF_z_Bitmap
                     Else
                         doc.Keywords = Replace(Path.GetFullPath(pliczek), Path.DirectorySeparatorChar, "_") & ".pdf"
                     End If
-                    doc.Draw(Replace(Path.GetFullPath(pliczek), Path.DirectorySeparatorChar, "_") & ".pdf")
+                    doc.Draw(Path.GetFullPath(pliczek) & ".pdf")
 
                     Me.Refresh()
                 Catch ex As Exception
