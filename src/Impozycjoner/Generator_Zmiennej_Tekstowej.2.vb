@@ -153,6 +153,7 @@ Partial Public Class Generator_Zmiennej_Tekstowej
                 Me.CancelButton = ButtonX_Anuluj
             End If
         End If
+        Me.CancelButton = ButtonX_Anuluj
     End Sub
 
     Private Sub UpdateProgressVisibility(sender As Object, e As EventArgs) Handles ProgressBar_Postep.VisibleChanged
@@ -203,6 +204,7 @@ Partial Public Class Generator_Zmiennej_Tekstowej
                 Me.PdfDocument1.Close()
                 If _selectedFont Is Nothing Then
                     SettingsExport.SettingsFileWriter.ShowMessageDialog(Messages.txtWskaz_font, Messages.txtKomunikat, Resources2.StringTable.LookupText(10596), "", "", "i"c)
+                    _isActive = False
                     Exit Sub
                 End If
                 Dim Plik_Tymczasowy As String = SettingsExport.SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(66182)
@@ -212,6 +214,7 @@ Partial Public Class Generator_Zmiennej_Tekstowej
                     End If
                 End While
                 If Imposition.ImpositionHelper.FileLocked = True Then
+                    _isActive = False
                     Exit Sub
                 End If
 
@@ -227,6 +230,7 @@ Partial Public Class Generator_Zmiennej_Tekstowej
                         Me.ProgressBar_Postep.Value = 0
                         ProgressBar_Postep.Text = ""
                         Me.ProgressBar_Postep.Visible = False
+                        _isActive = False
                         Exit Sub
                     Else
                         _cancelRequested = False
@@ -250,7 +254,7 @@ Partial Public Class Generator_Zmiennej_Tekstowej
 
                 _currentPage = New Page(Convert.ToSingle(Me.DI_OdstepPrzed.Value) + myTextArea.Width + Convert.ToSingle(Me.DI_OdstepPo.Value), Convert.ToSingle(Me.DI_OdstepNad.Value) + Convert.ToSingle(Me.NUP_FontRozmiar.Value) + Convert.ToSingle(Me.DI_OdstepPod.Value), 0)
                 If Me.SB_ZTlem.Value = True Then
-                    _currentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Rectangle(0, 0, myTextArea.Width, Convert.ToSingle(Me.NUP_FontRozmiar.Value), 0, _backgroundColor))
+                    _currentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Rectangle(0, 0, _currentPage.Dimensions.Width, _currentPage.Dimensions.Height, 0, _backgroundColor))
                 End If
                 If Me.SB_ZTlem.Value = False Then
                     Dim x As Integer = 0
