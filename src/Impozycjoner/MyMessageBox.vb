@@ -48,15 +48,15 @@ Partial Public Class MyMessageBox
             System.IO.File.Copy(path2, path1, True)
             kopiowanie = True
             Me.Visible = False
-            Me.Close()
             SplashScreen1.Close()
-            ' None of these calls stops the constructor. Execution continues, so
-            ' InitializeComponent still runs and the form is still returned to the caller.
+            ' None of these calls stops the constructor, so the form is initialized once
+            ' and is still returned to the caller.
             Windows.Forms.Application.Restart()
             Windows.Forms.Application.ExitThread()
             Windows.Forms.Application.Exit()
             ' caló aplikacja ma być przerwana
             InitializeComponent()
+            Return
         End If
 
         ' If user data still has no copy, a second folder is tried as the source. The file is
@@ -68,13 +68,13 @@ Partial Public Class MyMessageBox
                 System.IO.File.Copy(path2, System.IO.Path.Combine(path_apdata, Resources2.StringTable.LookupText(88584)), True)
                 kopiowanie = True
                 Me.Visible = False
-                Me.Close()
                 SplashScreen1.Close()
                 Windows.Forms.Application.Restart()
                 Windows.Forms.Application.ExitThread()
                 Windows.Forms.Application.Exit()
                 ' caló aplikacja ma być przerwana
                 InitializeComponent()
+                Return
             End If
         End If
         InitializeComponent()
