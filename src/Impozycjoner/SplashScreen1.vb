@@ -17,8 +17,9 @@ Public Class SplashScreen1
 
     End Sub
     Private Sub SplashScreen1_MouseDoubleClick(ByVal senderObject As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDoubleClick
-        ' A missing Logs folder throws here, so the install folder below is not opened.
-        System.Diagnostics.Process.Start(IO.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "Impozycjoner\Logs"))
+        ' The Logs folder is opened only when it exists, so the install folder below still opens.
+        Dim logsPath As String = IO.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "Impozycjoner\Logs")
+        If System.IO.Directory.Exists(logsPath) Then System.Diagnostics.Process.Start(logsPath)
         System.Diagnostics.Process.Start(Application.StartupPath)
 
     End Sub
