@@ -73,7 +73,7 @@ Partial Public Class Znaczniki_UCHIDA
             ' overwrites an existing file rather than appending.
             plik = SettingsExport.SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(95048)
 
-            Dim sw As New System.IO.StreamWriter(plik)
+            Using sw As New System.IO.StreamWriter(plik)
 
             ' Wersja programu
             sw.WriteLine(Resources2.StringTable.LookupText(95098) & CStr(AppHosting.MyServices.Application.Info.Version.Major) & Resources2.StringTable.LookupText(10574) & CStr(AppHosting.MyServices.Application.Info.Version.Minor))
@@ -138,6 +138,7 @@ Partial Public Class Znaczniki_UCHIDA
             ' Closing flushes the buffered text. Before this point the file may be incomplete on
             ' disk.
             sw.Close()
+            End Using
 
             ' The buttons are relabelled only after the whole file was written and closed. If
             ' writing fails, they keep their old text.
