@@ -197,7 +197,7 @@ Public Class Znaczniki_Wycinka
             sb_DodajPasekKalibracyjny.Enabled = False
         End If
 
-        If sb_ZnacznikPoleZadruku.Value Then
+        If Not sb_ZnacznikPoleZadruku.Value Then
             nud_WycinkaZnacznikiDlugosc.Enabled = True
         Else
             nud_WycinkaZnacznikiDlugosc.Enabled = False
