@@ -95,6 +95,11 @@ Partial Module GridLabelModule
         ' and panel and label references Nothing. Because the last dimension covers both pages,
         ' rebuilding one page also clears the other page's entries. An upper bound written as n -
         ' 1 gives n entries; for example, 0 To 4 - 1 gives indices 0 to 3.
+        If Level1Panels IsNot Nothing Then
+            For Each p As Object In Level1Panels
+                If p IsNot Nothing Then DirectCast(p, IDisposable).Dispose()
+            Next
+        End If
         ReDim Level1Panels(0 To 0, 0 To 0, 0 To 2 - 1)
         ReDim Level1Labels(0 To 2 - 1, 0 To 0, 0 To 2 - 1)
         ReDim CellPendingFlags(0 To 2 - 1, 0 To 0, 0 To 2 - 1)
