@@ -317,7 +317,7 @@ Partial Module GridLabelModule
             If (column & row) = Resources2.StringTable.LookupText(15296) Then
                 Value_R = 1
                 Value_C = 0
-                ColumnSpan = 0
+                ColumnSpan = 1
                 RowSpan = 1
             End If
 
