@@ -41,11 +41,11 @@ Partial Module GridLabelModule
         If LayoutMode = 2 Then
             panelColumn = e
             cellColumn = 0
-            If CStr(i) = "f" Then
+            If i = 0 Then
                 panelRow = 0
                 cellRow = 0
             End If
-            If CStr(i) = "r" Then
+            If i = 1 Then
                 panelRow = 0
                 cellRow = 1
             End If
@@ -54,19 +54,19 @@ Partial Module GridLabelModule
         If LayoutMode = 1 Or LayoutMode = 3 Then
             panelRow = i
             cellRow = 0
-            If CStr(e) = "f" Then
+            If e = 0 Then
                 panelColumn = 0
                 cellColumn = 0
             End If
-            If CStr(e) = "r" Then
+            If e = 1 Then
                 panelColumn = 0
                 cellColumn = 1
             End If
-            If CStr(e) = "f_o" Then
+            If e = 2 Then
                 panelColumn = 1
                 cellColumn = 0
             End If
-            If CStr(e) = "r_o" Then
+            If e = 3 Then
                 panelColumn = 1
                 cellColumn = 1
             End If
