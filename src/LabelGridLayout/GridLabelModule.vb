@@ -280,7 +280,7 @@ Partial Module GridLabelModule
         GridFiveShiftB = New Int32(1, 1, 1) {}
         Level4Value6 = New Int32(1, 1, 1) {}
         GridFiveLabel = New String(1, 1, 1) {}
-        Level5Panels = New TableLayoutPanel(1, 0, 1) {}
+        Level5Panels = New TableLayoutPanel(1, 1, 1) {}
         '-----------------------------------
 
         Labels = New DevComponents.DotNetBar.LabelX(1, 2, 1) {}
@@ -293,7 +293,7 @@ Partial Module GridLabelModule
         GridSixShiftB = New Int32(1, 2, 1) {}
         Level5Value6 = New Int32(1, 2, 1) {}
         GridSixLabel = New String(1, 2, 1) {}
-        CellPanels = New TableLayoutPanel(1, 1, 1) {}
+        CellPanels = New TableLayoutPanel(1, 2, 1) {}
         '-----------------------------------
 
         CellLabels = New DevComponents.DotNetBar.LabelX(3, 3, 1) {}
