@@ -39,6 +39,7 @@ Module FileLoader
             ' The version number is built by joining the major and minor lines as text before
             ' converting, so "3" and "4" give 34. The program's own major and minor are joined the
             ' same way, so on 3.5 a file of 34 passes and 36 is refused.
+            Try
             If CInt(SettingsFileWriter.DisplayName + SettingsFileWriter.ProductName) > CInt(My.Application.Info.Version.Major & My.Application.Info.Version.Minor) Then
                 SettingsFileWriter.ShowMessageDialog(Messages.txtPlik_z_nowszej_wersji & StringTable.LookupText(10580) & SettingsFileWriter.DisplayName & StringTable.LookupText(17332) & SettingsFileWriter.ProductName & StringTable.LookupText(106052) & Messages.txtUaktualnij_program, Messages.txtOstrzezenie, StringTable.LookupText(10596), "", "", "!"c)
                 ImpositionHelper.OutputIsPdf = True
@@ -52,9 +53,10 @@ Module FileLoader
             Else
                 SettingsFileWriter.StyleName = strumien.ReadLine
                 ImpositionHelper.LastInputPath = strumien.ReadLine
-                ' Only files above 33 carry a language line. For a 33 file Plik_LangId keeps
-                ' whatever value it held before this call, and TranslateName works from that
+                ' Only files above 33 carry a language line. For a 33 file Plik_LangId takes
+                ' the same fallback id as a failed read, and TranslateName works from that
                 ' value.
+                SettingsFileWriter.Plik_LangId = StringTable.LookupText(17788)
                 If CInt(SettingsFileWriter.DisplayName + SettingsFileWriter.ProductName) > 33 Then
                     Try
                         SettingsFileWriter.Plik_LangId = strumien.ReadLine
@@ -66,6 +68,9 @@ Module FileLoader
                 End If
                 strumien.Close()
             End If
+            Finally
+                strumien.Close()
+            End Try
         End If
         ' True only when the header matched and the joined version lies between 33 and the running
         ' program's own joined version.
@@ -203,6 +208,10 @@ Module FileLoader
 
         While linia <> StringTable.LookupText(106184)
             linia = strumien.ReadLine
+            If linia Is Nothing Then
+                strumien.Close()
+                Throw New IO.EndOfStreamException()
+            End If
         End While
         ' The first data line holds the rotation switch, the sheet count and the current sheet.
         ' The last two may be missing, and then default to 15 and 1.
