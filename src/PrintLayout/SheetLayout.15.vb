@@ -26,10 +26,10 @@ Namespace PrintLayout
                     Form_Glowna.DataGridView_Skladka_M.Select()
                     Form_Glowna.DataGridView_Skladka_M.Focus()
                     rij = Form_Glowna.DataGridView_Skladka_M.CurrentCellAddress.Y
-                    ' CurrentCellAddress.Y is -1 when the grid has no current cell. Selecting cell
-                    ' (0,0) is tried once before giving up.
-                    If rij = -1 Then
-                        Form_Glowna.DataGridView_Skladka_M.Item(0, 0).Selected = True
+                    ' CurrentCellAddress.Y is -1 when the grid has no current cell. Making cell
+                    ' (0,0) current is tried once before giving up.
+                    If rij = -1 And Form_Glowna.DataGridView_Skladka_M.RowCount > 0 And Form_Glowna.DataGridView_Skladka_M.ColumnCount > 0 Then
+                        Form_Glowna.DataGridView_Skladka_M.CurrentCell = Form_Glowna.DataGridView_Skladka_M.Item(0, 0)
                         rij = Form_Glowna.DataGridView_Skladka_M.CurrentCellAddress.Y
                     End If
                     ' Exiting here skips the final visibility step, so the viewer stays hidden.
