@@ -321,9 +321,8 @@ Partial Module SheetLayout
             v = LastMarkerIndex - 4 * SettingsExport.SettingsFileWriter.Counter
             h = LastMarkerIndex
 
-            ' Uses the same o as above, so this start offset matches the extra-page block and not
-            ' v.
-            Counter = (o - 1) * 4 * SettingsExport.SettingsFileWriter.Counter
+            ' Counter is set to this block's own start offset, v.
+            Counter = v
             Select Case SignatureSize
 
                 Case 16
