@@ -104,14 +104,14 @@ Partial Module SheetLayout
                     Case 6
                         CurrentPass = 1
                         SelectedIndex += CurrentPass
-                    ' For remainders of 8 and 10, ExtraPageCount is added rather than CurrentPass,
-                    ' so it must be set before this call.
+                    ' For remainders of 8 and 10, CurrentPass is added as for the other remainders,
+                    ' counting the single partial sheet.
                     Case 8
                         CurrentPass = 1
-                        SelectedIndex += ExtraPageCount
+                        SelectedIndex += CurrentPass
                     Case 10
                         CurrentPass = 1
-                        SelectedIndex += ExtraPageCount
+                        SelectedIndex += CurrentPass
                 End Select
             ' Extra sheets are the remainder split into 8-, 4- and 2-page parts, one sheet each.
             ' For example, 14 = 8 + 4 + 2 gives 3 and 10 = 8 + 2 gives 2, so the 38-page example
