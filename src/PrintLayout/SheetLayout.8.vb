@@ -117,10 +117,10 @@ Partial Module SheetLayout
         If Form_Glowna.DGW_ListaPlikowM.RowCount = 0 Then Exit Sub
         Select Case SignatureSize                   'W zależności ile stron na arkusz
             Case 16             '16 stronnicowe
-                ' ExtraPageCount is module-level, so a remainder not listed here, such as an odd
-                ' one, keeps the value from an earlier call. For 46 pages the result is 2 + 3 = 5
-                ' sheets.
-                Select Case BackPageCount         'Zależnie ile zostało stron dodatkowych
+                ' ExtraPageCount is module-level, so a remainder not listed here keeps the value
+                ' from an earlier call. An odd remainder counts as the next even one. For 46 pages
+                ' the result is 2 + 3 = 5 sheets.
+                Select Case BackPageCount + (BackPageCount Mod 2)         'Zależnie ile zostało stron dodatkowych
                     Case 14
                         ExtraPageCount = 3           'Dwie płyty 8 stronne i jedna 4 stronna, ponieważ powstają jeszcze: 3 strony i 1 strony
                     Case 12
@@ -133,7 +133,7 @@ Partial Module SheetLayout
                         ExtraPageCount = 2           'Bo dwie płyty 4 stronne
                     Case 4
                         ExtraPageCount = 1
-                    Case 2
+                    Case 2, 16
                         ExtraPageCount = 1
                     Case 0
                         ExtraPageCount = 0
@@ -147,12 +147,12 @@ Partial Module SheetLayout
                 SheetTotal = FoldCount + ExtraPageCount       'Ilość pełnych i ich uzupełniająca
 
             Case 8      '8 stronnicowe
-                Select Case BackPageCount         'Zależnie ile zostało stron dodatkowych
+                Select Case BackPageCount + (BackPageCount Mod 2)         'Zależnie ile zostało stron dodatkowych
                     Case 6
                         ExtraPageCount = 2
                     Case 4
                         ExtraPageCount = 1
-                    Case 2
+                    Case 2, 8
                         ExtraPageCount = 1
                     Case 0
                         ExtraPageCount = 0
@@ -160,18 +160,20 @@ Partial Module SheetLayout
                 SheetTotal = FoldCount + ExtraPageCount       'Ilość pełnych i ich uzupełniająca
 
             Case 4      '4 stronnicowe
-                Select Case BackPageCount         'Zależnie ile zostało stron dodatkowych
+                Select Case BackPageCount + (BackPageCount Mod 2)         'Zależnie ile zostało stron dodatkowych
                     Case 0
                         ExtraPageCount = 0
-                    Case 2
+                    Case 2, 4
                         ExtraPageCount = 1
                 End Select
                 SheetTotal = FoldCount + ExtraPageCount       'Ilość pełnych i ich uzupełniająca
 
             Case 2                                    '2 stronnicowe
-                Select Case BackPageCount         'Zależnie ile zostało stron dodatkowych
+                Select Case BackPageCount + (BackPageCount Mod 2)         'Zależnie ile zostało stron dodatkowych
                     Case 0
                         ExtraPageCount = 0
+                    Case 2
+                        ExtraPageCount = 1
                 End Select
                 SheetTotal = FoldCount + ExtraPageCount       'Ilość pełnych i ich uzupełniająca
 
@@ -238,10 +240,9 @@ Partial Module SheetLayout
         If Form_Glowna.DGW_ListaPlikowM.RowCount = 0 Then Exit Sub
         Select Case SignatureSize                   'W zależności ile stron na arkusz
             Case 16             '16 stronnicowe
-                ' For 46 rows on 16-page sheets SheetTotal is 2 + 3 = 5. An odd remainder matches
-                ' no case, which leaves SheetTotal equal to FoldCount and ExtraPageCount
-                ' unchanged.
-                Select Case BackPageCount         'Zależnie ile zostało stron dodatkowych
+                ' For 46 rows on 16-page sheets SheetTotal is 2 + 3 = 5. An odd remainder counts
+                ' as the next even one.
+                Select Case BackPageCount + (BackPageCount Mod 2)         'Zależnie ile zostało stron dodatkowych
                     Case 14
                         ExtraPageCount = 3           'Dwie płyty 8 stronne i jedna 4 stronna, ponieważ powstają jeszcze: 3 strony i 1 strony
                         SheetTotal = SheetTotal + ExtraPageCount
@@ -260,7 +261,7 @@ Partial Module SheetLayout
                     Case 4
                         ExtraPageCount = 1
                         SheetTotal = SheetTotal + ExtraPageCount
-                    Case 2
+                    Case 2, 16
                         ExtraPageCount = 1
                         SheetTotal = SheetTotal + ExtraPageCount
                     Case 0
@@ -303,14 +304,14 @@ Partial Module SheetLayout
 
                 End Select
             Case 8      '8 stronnicowe
-                Select Case BackPageCount         'Zależnie ile zostało stron dodatkowych
+                Select Case BackPageCount + (BackPageCount Mod 2)         'Zależnie ile zostało stron dodatkowych
                     Case 6
                         ExtraPageCount = 2           'Bo dwie płyty 4 stronne
                         SheetTotal = SheetTotal + ExtraPageCount
                     Case 4
                         ExtraPageCount = 1
                         SheetTotal = SheetTotal + ExtraPageCount
-                    Case 2
+                    Case 2, 8
                         ExtraPageCount = 1
                         SheetTotal = SheetTotal + ExtraPageCount
                     Case 0
