@@ -91,6 +91,7 @@ Module FileLoader
         Dim knb As Integer = 1
         While linia <> StringTable.LookupText(106064)
             linia = strumien.ReadLine
+            If linia Is Nothing Then strumien.Close() : Throw New IO.EndOfStreamException()
         End While
         ' This line holds the column count and then the row count, separated by whitespace.
         ' Assigning to the NumericUpDown controls throws if a count lies outside their Minimum and
@@ -142,6 +143,7 @@ Module FileLoader
         Dim knb As Integer = 1
         While linia <> StringTable.LookupText(106088)
             linia = strumien.ReadLine
+            If linia Is Nothing Then strumien.Close() : Throw New IO.EndOfStreamException()
         End While
         Dim wart() As String = strumien.ReadLine.Split
         Form_Glowna.NUD_UzytkiKolumny.Value = wart(0)
@@ -439,6 +441,7 @@ Module FileLoader
         Dim wart() As String
         While linia <> StringTable.LookupText(106204)
             linia = strumien.ReadLine
+            If linia Is Nothing Then strumien.Close() : Throw New IO.EndOfStreamException()
         End While
 
         ' This line holds seven fields: net width, net height, four bleeds and the equal-bleed
@@ -541,6 +544,7 @@ Module FileLoader
         Dim wie As Integer = 1
         While linia <> StringTable.LookupText(106224)
             linia = strumien.ReadLine
+            If linia Is Nothing Then strumien.Close() : Throw New IO.EndOfStreamException()
         End While
         ' This count is read only to step past it. The loop follows the grid's current row count,
         ' so the sheet grid must already hold as many rows as the file has colour lines.
@@ -574,6 +578,7 @@ Module FileLoader
         Dim wie As Integer = 1
         While linia <> StringTable.LookupText(106270)
             linia = strumien.ReadLine
+            If linia Is Nothing Then strumien.Close() : Throw New IO.EndOfStreamException()
         End While
         SettingsFileWriter.IsEnabled = True
         ' Zero rows ends the section early with IsEnabled False. The rotation grid, the marked
@@ -649,6 +654,7 @@ Module FileLoader
         If wersja < 36 Then znacznik = StringTable.LookupText(106328)
         While linia <> znacznik
             linia = strumien.ReadLine
+            If linia Is Nothing Then strumien.Close() : Throw New IO.EndOfStreamException()
         End While
         Form_Glowna.DGW_ListaPlikowM.RowCount = strumien.ReadLine
         For wie = 0 To Form_Glowna.DGW_ListaPlikowM.RowCount - 1
@@ -722,6 +728,7 @@ Module FileLoader
         Dim wie As Integer = 1
         While linia <> StringTable.LookupText(106328)
             linia = strumien.ReadLine
+            If linia Is Nothing Then strumien.Close() : Throw New IO.EndOfStreamException()
         End While
         Form_Glowna.DGW_ListaPlikowI.RowCount = strumien.ReadLine
         For wie = 0 To Form_Glowna.DGW_ListaPlikowI.RowCount - 1
@@ -788,6 +795,7 @@ Module FileLoader
         Dim linia As String = ""
         While linia <> StringTable.LookupText(104764)
             linia = strumien.ReadLine
+            If linia Is Nothing Then strumien.Close() : Throw New IO.EndOfStreamException()
         End While
         linia = strumien.ReadLine
         ' A different stored set number clicks ButtonX_CO without asking the user.
