@@ -174,6 +174,8 @@ Public Class ToolTests
                 Dim result = Path.GetFullPath(picture) & ".pdf"
                 Assert.True(File.Exists(result), Dialogs())
                 Assert.Equal({"51x102"}, Sizes(result))
+                ' The progress bar's range is the one included file, counted once.
+                Assert.Equal(1, CType(C(t, "ProgressBar_Postep"), DevComponents.DotNetBar.Controls.ProgressBarX).Maximum)
                 File.Delete(result)
             End Sub)
     End Sub
