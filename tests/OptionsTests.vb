@@ -80,6 +80,18 @@ Public Class OptionsTests
                 C(t, "nud_SzerArkusz").Value = 200
                 Pick(t, "ButtonX_Wczytaj", file)
                 Assert.True(320D = C(t, "nud_SzerArkusz").Value, Dialogs())
+                ' The font list shows font names; a fractional size in the default settings is read as written when the tool opens anew.
+                Assert.DoesNotContain(Path.DirectorySeparatorChar.ToString(), CStr(C(t, "cb_NameFont").Text))
+                Keeping(Sub()
+                            Dim defaults = SettingsExport.SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(17090), lines = IO.File.ReadAllLines(defaults)
+                            lines(48) = "297.5" & lines(48).Substring(lines(48).IndexOf(" "c))
+                            IO.File.WriteAllLines(defaults, lines)
+                            t = Reopened(t)
+                            Assert.All(Raised, Sub(x) Assert.Contains("'17238'", Assert.IsType(Of MissingMemberException)(x).Message))
+                            Raised.Clear()
+                            Assert.Equal(297.5D, C(t, "nud_SzerArkusz").Value)
+                            t.Close()
+                        End Sub, Resources2.StringTable.LookupText(17090))
             End Sub)
     End Sub
 
