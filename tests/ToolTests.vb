@@ -211,11 +211,20 @@ Public Class ToolTests
     Public Sub Wypelniacz_WritesTheBasePageWithItsFill()
         WithTool("Dodatkowe_Wypelniacz",
             Sub(t)
-                Dim d = Folder("wypelniacz"), base = MakePdf(d, "a.pdf", 300, 200), fill = MakePdf(d, "b.pdf", 50, 50)
+                Dim d = Folder("wypelniacz"), base = MakePdf(d, "a.pdf", 300, 200), fill = MakePdf(d, "b.pdf", 100, 20)
                 Pick(t, "btn_OpenFile0", base)
                 Pick(t, "btn_OpenFile1", fill)
                 Dim out = Only(Job(d, Sub() Press(t, "ButtonX_Wykonaj")))
                 Assert.Equal({"300x200"}, Sizes(out))
+                ' The 90 degree item turns the fill, so the page is drawn otherwise.
+                Dim drawn = Function(f As String)
+                                Using doc = PdfSharp.Pdf.IO.PdfReader.Open(f, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import)
+                                    Return String.Concat(doc.Pages(0).Contents.Elements.Select(Function(r) Text.Encoding.ASCII.GetString(CType(CType(r, PdfSharp.Pdf.Advanced.PdfReference).Value, PdfSharp.Pdf.PdfDictionary).Stream.UnfilteredValue)))
+                                End Using
+                            End Function
+                Dim upright = drawn(out)
+                CType(C(t, "RM1").Items, IEnumerable(Of Object)).First(Function(i) i.Name = "K90_1").RaiseClick()
+                Assert.NotEqual(upright, drawn(Only(Job(d, Sub() Press(t, "ButtonX_Wykonaj")))))
             End Sub)
     End Sub
 
