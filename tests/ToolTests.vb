@@ -143,7 +143,12 @@ Public Class ToolTests
                 Dim d = Folder("qr"), codes = Path.Combine(d, "in", "kody.txt")
                 File.WriteAllLines(codes, {"A-1", "B-22", "C-333"})
                 Pick(t, "Button_Otworz1", codes)
+                Dim preview = SettingsExport.SettingsFileWriter.BasePath & "0.pdf", shown = Drawn(preview)
                 Job(d, Sub() Press(t, "ButtonX_Wykonaj"))
+                ' A later redraw of the preview still shows the first code.
+                C(t, "nud_SzerokoscKodu").Value = 2
+                C(t, "nud_SzerokoscKodu").Value = 1
+                Assert.Equal(shown, Drawn(preview))
                 Dim result = Path.Combine(d, "in", "kody-wynik.pdf")
                 Assert.True(File.Exists(result), Dialogs())
                 Using doc = PdfSharp.Pdf.IO.PdfReader.Open(result, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import)
@@ -217,14 +222,9 @@ Public Class ToolTests
                 Dim out = Only(Job(d, Sub() Press(t, "ButtonX_Wykonaj")))
                 Assert.Equal({"300x200"}, Sizes(out))
                 ' The 90 degree item turns the fill, so the page is drawn otherwise.
-                Dim drawn = Function(f As String)
-                                Using doc = PdfSharp.Pdf.IO.PdfReader.Open(f, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import)
-                                    Return String.Concat(doc.Pages(0).Contents.Elements.Select(Function(r) Text.Encoding.ASCII.GetString(CType(CType(r, PdfSharp.Pdf.Advanced.PdfReference).Value, PdfSharp.Pdf.PdfDictionary).Stream.UnfilteredValue)))
-                                End Using
-                            End Function
-                Dim upright = drawn(out)
+                Dim upright = Drawn(out)
                 CType(C(t, "RM1").Items, IEnumerable(Of Object)).First(Function(i) i.Name = "K90_1").RaiseClick()
-                Assert.NotEqual(upright, drawn(Only(Job(d, Sub() Press(t, "ButtonX_Wykonaj")))))
+                Assert.NotEqual(upright, Drawn(Only(Job(d, Sub() Press(t, "ButtonX_Wykonaj")))))
             End Sub)
     End Sub
 
@@ -283,4 +283,11 @@ Public Class ToolTests
                 Assert.Equal({"100x100", "200x200", "200x200", "150x150", "150x150"}, Sizes(out))
             End Sub)
     End Sub
+
+    ''' <summary>What the first page of a PDF draws: its content streams as text.</summary>
+    Private Shared Function Drawn(file As String) As String
+        Using doc = PdfSharp.Pdf.IO.PdfReader.Open(file, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import)
+            Return String.Concat(doc.Pages(0).Contents.Elements.Select(Function(r) Text.Encoding.ASCII.GetString(CType(CType(r, PdfSharp.Pdf.Advanced.PdfReference).Value, PdfSharp.Pdf.PdfDictionary).Stream.UnfilteredValue)))
+        End Using
+    End Function
 End Class
