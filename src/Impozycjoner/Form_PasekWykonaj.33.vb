@@ -144,12 +144,12 @@ Partial Public Class Form_PasekWykonaj
             If Global.AppHosting.MyServices.Forms.Znaczniki_Brutto.zbSpot = True Then
                 Dim myCMYKColor As New CmykColor(Global.AppHosting.MyServices.Forms.Znaczniki_Brutto.zbC / 100, Global.AppHosting.MyServices.Forms.Znaczniki_Brutto.zbM / 100, Global.AppHosting.MyServices.Forms.Znaczniki_Brutto.zbY / 100, Global.AppHosting.MyServices.Forms.Znaczniki_Brutto.zbK / 100)
                 Dim myInk As New SpotColorInk(Global.AppHosting.MyServices.Forms.Znaczniki_Brutto.zbSpotName, myCMYKColor)
-                ' The gross tint is passed without scaling, unlike the net tint.
-                Color8 = New SpotColor(Global.AppHosting.MyServices.Forms.Znaczniki_Brutto.zbSpotTinta, myInk)
+                ' The gross tint is a percentage and is scaled to 0..1, as the net tint is.
+                Color8 = New SpotColor(Global.AppHosting.MyServices.Forms.Znaczniki_Brutto.zbSpotTinta / 100, myInk)
 
                 ' For the spot name that matches text 16958, the shared RegistrationSpotInk
                 ' replaces the ink built just above, and nothing is written to ResourceMap.
-                If Global.AppHosting.MyServices.Forms.Znaczniki_Brutto.zbSpotName = Global.Resources2.StringTable.LookupText(16958) Then Color8 = New SpotColor(Global.AppHosting.MyServices.Forms.Znaczniki_Brutto.zbSpotTinta, Global.Imposition.ImpositionHelper.RegistrationSpotInk)
+                If Global.AppHosting.MyServices.Forms.Znaczniki_Brutto.zbSpotName = Global.Resources2.StringTable.LookupText(16958) Then Color8 = New SpotColor(Global.AppHosting.MyServices.Forms.Znaczniki_Brutto.zbSpotTinta / 100, Global.Imposition.ImpositionHelper.RegistrationSpotInk)
                 If Global.AppHosting.MyServices.Forms.Znaczniki_Brutto.zbSpotName <> Global.Resources2.StringTable.LookupText(16958) Then
                     ' Removing before adding leaves one entry per spot name, holding the current
                     ' C, M, Y and K values joined with text 16998.
@@ -170,11 +170,11 @@ Partial Public Class Form_PasekWykonaj
                 ' The net tint is divided by 100 here, while the gross tint is passed as it
                 ' stands. A stored 50 therefore means 0.5 for net marks but is passed as 50 for
                 ' gross marks.
-                Color16 = New SpotColor(Global.AppHosting.MyServices.Forms.Znaczniki_Netto.znSpotTinta / 100, myInk2)      ' uwaga tutaj jest inaczej liczone (wspólczynnik "/" 100 przy tintach)
+                Color16 = New SpotColor(Global.AppHosting.MyServices.Forms.Znaczniki_Netto.znSpotTinta / 100, myInk2)
 
                 ' Same registration-ink rule as for gross marks, again with the tint divided by
                 ' 100.
-                If Global.AppHosting.MyServices.Forms.Znaczniki_Netto.znSpotName = Global.Resources2.StringTable.LookupText(16958) Then Color16 = New SpotColor(Global.AppHosting.MyServices.Forms.Znaczniki_Netto.znSpotTinta / 100, Global.Imposition.ImpositionHelper.RegistrationSpotInk)                                            ' uwaga tutaj jest inaczej liczone (wspólczynnik "/" przy tintach)
+                If Global.AppHosting.MyServices.Forms.Znaczniki_Netto.znSpotName = Global.Resources2.StringTable.LookupText(16958) Then Color16 = New SpotColor(Global.AppHosting.MyServices.Forms.Znaczniki_Netto.znSpotTinta / 100, Global.Imposition.ImpositionHelper.RegistrationSpotInk)
                 If Global.AppHosting.MyServices.Forms.Znaczniki_Netto.znSpotName <> Global.Resources2.StringTable.LookupText(16958) Then
                     Global.SettingsExport.SettingsFileWriter.ResourceMap.Remove(Global.AppHosting.MyServices.Forms.Znaczniki_Netto.znSpotName)
                     Global.SettingsExport.SettingsFileWriter.ResourceMap.Add(Global.AppHosting.MyServices.Forms.Znaczniki_Netto.znSpotName, CStr(Global.AppHosting.MyServices.Forms.Znaczniki_Netto.znC) & Global.Resources2.StringTable.LookupText(16998) & CStr(Global.AppHosting.MyServices.Forms.Znaczniki_Netto.znM) & Global.Resources2.StringTable.LookupText(16998) & CStr(Global.AppHosting.MyServices.Forms.Znaczniki_Netto.znY) & Global.Resources2.StringTable.LookupText(16998) & CStr(Global.AppHosting.MyServices.Forms.Znaczniki_Netto.znK))
