@@ -135,7 +135,7 @@ Partial Public Class Form_PasekWykonaj
         ' before it.
         If Not Znaczniki_UCHIDA.UCHIDA_1el_SB_V1_value(SettingsFileWriter.ActiveSetNumber) Then
             'dol - gora 
-            CutOriginY = CSng(Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value) - (My.Settings.MarginesGorny + ImpositionHelper.LastSheetOffset + Spad - Znaczniki_UCHIDA.UCHIDA_1el_DI_V_value(SettingsFileWriter.ActiveSetNumber) - Znaczniki_UCHIDA.UCHIDA_1el_DI_V2_value(SettingsFileWriter.ActiveSetNumber) + Znaczniki_UCHIDA.UCHIDA_1el_DI_V_value(SettingsFileWriter.ActiveSetNumber))
+            CutOriginY = CSng(Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value) - (My.Settings.MarginesDolny + ImpositionHelper.LastSheetOffset + Spad - Znaczniki_UCHIDA.UCHIDA_1el_DI_V_value(SettingsFileWriter.ActiveSetNumber) - Znaczniki_UCHIDA.UCHIDA_1el_DI_V2_value(SettingsFileWriter.ActiveSetNumber) + Znaczniki_UCHIDA.UCHIDA_1el_DI_V_value(SettingsFileWriter.ActiveSetNumber))
             CutOriginY = CutOriginY + CSng(Form_Glowna.DI_Y_Nieparzysta.Value)
 
             CutLengthY = Znaczniki_UCHIDA.UCHIDA_1el_DI_V_value(SettingsFileWriter.ActiveSetNumber)
