@@ -97,9 +97,9 @@ Partial Class Form_PasekWykonaj
 
                 If Znaczniki_UCHIDA.UCHIDA_2el_DI_H1_ml(SettingsFileWriter.ActiveSetNumber) = True Then
 
-                    ' Row 2 mirrors row 1 from the far edge. Example: ThresholdX 320, top offsets
+                    ' Row 2 is inset from the far edge. Example: ThresholdX 320, bottom offsets
                     ' summing to 15 and height 10 give origin 295, ending 15 from the bottom.
-                    CutOriginY = SettingsFileWriter.ThresholdX - (My.Settings.MarginesGorny + ImpositionHelper.LastSheetOffset + Spad) - Znaczniki_UCHIDA.UCHIDA_2el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
+                    CutOriginY = SettingsFileWriter.ThresholdX - (My.Settings.MarginesDolny + ImpositionHelper.LastSheetOffset + Spad) - Znaczniki_UCHIDA.UCHIDA_2el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
                     If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then CutOriginY -= Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
                     If Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And Znaczniki_Paski.SB_PasekNaDole.Value = True Then CutOriginY = CutOriginY - SettingsFileWriter.DampingFactor - Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
 
