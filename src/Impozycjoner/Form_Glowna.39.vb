@@ -46,6 +46,7 @@ Partial Public Class Form_Glowna
                 ' An empty result from ProcessInputFile aborts the run and enables the form again.
                 If ImpositionHelper.OutputFolderText = "" Then
                     Me.Enabled = True
+                    OpenFileDialog1.Multiselect = True
                     Exit Sub
                 End If
 
@@ -66,6 +67,7 @@ Partial Public Class Form_Glowna
                 If Form_KierunekWypelniania.RB_Nieparzyste.Checked Then If ImpositionHelper.PageTotal Mod 2 = 1 Then ImpositionHelper.SheetIndex = ImpositionHelper.PageTotal \ 2 + 1
 
             Else
+                OpenFileDialog1.Multiselect = True
                 Exit Sub
             End If
         End If
