@@ -597,7 +597,7 @@ Partial Public Class Form_Glowna
         End If
         If sender.Tag = "STOS" Then
             ' This is the same warning for grid-driven runs, worded in rows instead of pages.
-            If NumerArkuszaSTOS < ImpositionHelper.SheetIndex Then
+            If ImpositionHelper.ColumnCount * (ImpositionHelper.UsageRows * ImpositionHelper.UsageColumns) < ImpositionHelper.SheetIndex Then
                 If Form_KierunekWypelniania.RB_All.Checked = True Then
                     SettingsFileWriter.ShowMessageDialog(Messages.txtWiersz & " od " & NumerArkuszaSTOS & " powtórzą się na " & Messages.txtArkusz.ToLower _
                                   & " " & ImpositionHelper.ColumnCount + ImpositionHelper.CopiesPerSheet & ". " _
