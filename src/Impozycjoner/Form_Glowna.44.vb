@@ -121,7 +121,6 @@ Partial Public Class Form_Glowna
                 ' Draw writes the whole file at once, after every page has been built.
                 merge.Draw(Target)
                 Process.Start(System.IO.Path.GetFullPath(Target), Me.TopMost)
-                Process.Start(Target, Me.TopMost)
             Else
                 SettingsFileWriter.ShowMessageDialog(Messages.txtNazwa_zajeta & "||" & Messages.txtPodaj_inna_nazwa_pliku, Messages.txtOstrzezenie, vbOKOnly, "", "", "?"c)
             End If
@@ -225,7 +224,6 @@ Partial Public Class Form_Glowna
 
                 merge.Draw(Target)
                 Process.Start(System.IO.Path.GetFullPath(Target), Me.TopMost)
-                Process.Start(Target, Me.TopMost)
             Else
                 SettingsFileWriter.ShowMessageDialog(Messages.txtNazwa_zajeta & "||" & Messages.txtPodaj_inna_nazwa_pliku, Messages.txtOstrzezenie, vbOKOnly, "", "", "?"c)
             End If
