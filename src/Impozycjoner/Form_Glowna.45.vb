@@ -409,6 +409,7 @@ Partial Public Class Form_Glowna
                                         ostatni_F5_komplet = Komplet 'aktualizowanie informacji o ost komp
                                         pozostalo_do_ujecia -= 1
                                         If pozostalo_do_ujecia = 0 Then GoTo jest_lipa
+                                        Do
                                         If Not a >= ilosc_powtorzen Then wiersz_arkusza += 1
                                         If wiersz_arkusza > ilosc_kolumn Then
                                             wiersz_arkusza = 1
@@ -423,6 +424,7 @@ Partial Public Class Form_Glowna
                                                 kolumna_arkusza = 1
                                             End If
                                         End If
+                                        Loop While a < ilosc_powtorzen AndAlso ImpositionHelper.CutPlacementB(kolumna_arkusza, wiersz_arkusza, Komplet, 0) <> 0
                                     Next
                                     Exit For
                                 End If
@@ -458,6 +460,7 @@ Partial Public Class Form_Glowna
                                         ostatni_F5_komplet = Komplet
                                         pozostalo_do_ujecia -= 1
                                         If pozostalo_do_ujecia = 0 Then GoTo jest_lipa
+                                        Do
                                         If a < Form_Powielanie.NUD_Strona.Value Then kolumna_arkusza += 1
                                         If kolumna_arkusza > ilosc_wierszy Then
                                             kolumna_arkusza = 1
@@ -472,6 +475,7 @@ Partial Public Class Form_Glowna
                                                 kolumna_arkusza = 1
                                             End If
                                         End If
+                                        Loop While a < Form_Powielanie.NUD_Strona.Value AndAlso ImpositionHelper.CutPlacementB(kolumna_arkusza, wiersz_arkusza, Komplet, 0) <> 0
                                     Next
 
                                     Exit For
@@ -503,6 +507,7 @@ Partial Public Class Form_Glowna
                                         ostatni_F5_komplet = Komplet
                                         pozostalo_do_ujecia -= 1
                                         If pozostalo_do_ujecia = 0 Then GoTo jest_lipa
+                                        Do
                                         If Not a >= ilosc_powtorzen Then wiersz_arkusza += 1
                                         If wiersz_arkusza > ilosc_kolumn Then
                                             wiersz_arkusza = 1
@@ -517,6 +522,7 @@ Partial Public Class Form_Glowna
                                                 kolumna_arkusza = 1
                                             End If
                                         End If
+                                        Loop While a < ilosc_powtorzen AndAlso ImpositionHelper.CutPlacementB(kolumna_arkusza, wiersz_arkusza, Komplet, 0) <> 0
                                     Next
                                     Exit For
                                 End If
