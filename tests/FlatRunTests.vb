@@ -34,6 +34,12 @@ Public Class FlatRunTests
                             Expect(AnswerFile(MakePdf(d, "b.pdf", 148, 210, 148, 210, 148, 210, 148, 210)))
                             Expect(Direction("RB_All"))
                             Holds({"1,3", "2,4"}, Sheets(d, Sub() Item(g, "Button_WykonajImpozycje_TrybTabelaStos").RaiseClick()))
+                            ' The odd pages of a data file of six: page 5 goes on a sheet of its own, which the run warns of.
+                            Seen.Clear()
+                            Expect(AnswerFile(MakePdf(d, "c.pdf", 148, 210, 148, 210, 148, 210, 148, 210, 148, 210, 148, 210)))
+                            Expect(Direction("RB_Nieparzyste"))
+                            Holds({"1,3", "5"}, Sheets(d, Sub() Item(g, "Button_WykonajImpozycje_TrybTabelaStos").RaiseClick()))
+                            Assert.Contains(Seen, Function(s) s.Contains("txtKolejno_zamiast_Stos"))
                         End Sub)
     End Sub
 
