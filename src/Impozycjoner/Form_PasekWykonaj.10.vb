@@ -265,8 +265,12 @@ Partial Public Class Form_PasekWykonaj
 
                     Dim katalog As String = IO.Path.GetDirectoryName(Imposition.ImpositionHelper.ProgressMessage)
                     ' A locked output file opens its folder and closes the form without saving
-                    ' this sheet.
+                    ' this sheet. The saved margins are restored first.
                     Process.Start(katalog, TopMost)
+                    My.Settings.MarginesLewy = WidthPage
+                    My.Settings.MarginesPrawy = HeightPage
+                    My.Settings.MarginesGorny = Margin_LGDP
+                    My.Settings.MarginesDolny = Margin_PLDP
                     Me.Close()
                     Exit Sub
                 End If
