@@ -193,10 +193,14 @@ Partial Public Class Form_PasekWykonaj
             Do
             Loop While Not ImpositionHelper.CanCreateOutputFile(ImpositionHelper.ProgressMessage)
 
-            ' Returning here skips the margin restore after the loop, so any digital-paper margins
-            ' set above stay in My.Settings.
+            ' Returning here skips the margin restore after the loop, so the saved margins are
+            ' put back first.
             If ImpositionHelper.FileLocked Then
                 Process.Start(IO.Path.GetDirectoryName(ImpositionHelper.ProgressMessage), CStr(TopMost))
+                My.Settings.MarginesLewy = zapamietany_lewy
+                My.Settings.MarginesPrawy = zapamietany_prawy
+                My.Settings.MarginesGorny = zapamietany_gorny
+                My.Settings.MarginesDolny = zapamietany_dolny
                 Close()
                 Exit Sub
             End If
@@ -311,8 +315,12 @@ Partial Public Class Form_PasekWykonaj
             WykonajImpozycje_Kreator(paczka_idx)
 
             ' If ShowPreview is set by this point, the sheet is dropped, nothing is saved and
-            ' margins are not restored.
+            ' the saved margins are restored.
             If ImpositionHelper.ShowPreview Then
+                My.Settings.MarginesLewy = zapamietany_lewy
+                My.Settings.MarginesPrawy = zapamietany_prawy
+                My.Settings.MarginesGorny = zapamietany_gorny
+                My.Settings.MarginesDolny = zapamietany_dolny
                 document = Nothing
                 ImpositionHelper.CurrentPage = Nothing
                 Exit Sub
