@@ -30,8 +30,8 @@ Partial Public Class Form_PasekWykonaj
 
         ' The four margins are saved here because the digital-paper branch overwrites My.Settings
         ' with the settings file's values. They are put back at the end of a successful run and
-        ' when a preview run ends. The Exit Sub branches for a locked file, wrong page size and a
-        ' failed save return before the restore.
+        ' when a preview run, a wrong page size or a failed save ends it. The locked-file exit
+        ' returns before they are overwritten.
         Dim marginesLewy As Object = My.Settings.MarginesLewy
         Dim marginesPrawy As Object = My.Settings.MarginesPrawy
 
@@ -208,6 +208,10 @@ Partial Public Class Form_PasekWykonaj
         ' names ErrorSheetNumber and the sheet is not saved.
         If ImpositionHelper.OffsetModeEnabled = True Then
             SettingsFileWriter.ShowMessageDialog(Messages.txtZly_rozmiar_strony_nr & ErrorSheetNumber & StringTable.LookupText(17058) & Messages.txtSprawdz_plik & vbCrLf & Messages.txtJezeli_plik_poprawny & StringTable.LookupText(17058) & Messages.txtSproboj_podzielic_plik, Messages.txtKomunikat, StringTable.LookupText(10596), "", "", "!"c)
+            My.Settings.MarginesLewy = marginesLewy
+            My.Settings.MarginesPrawy = marginesPrawy
+            My.Settings.MarginesGorny = marginesGóra
+            My.Settings.MarginesDolny = marginesDół
             Doc = Nothing
             ImpositionHelper.CurrentPage = Nothing
 
@@ -361,6 +365,10 @@ Partial Public Class Form_PasekWykonaj
         Catch ex As Exception
 
             SettingsFileWriter.ShowMessageDialog(Messages.txtNie_mozna_poprawnie_zapisac_pliku & vbCrLf & ImpositionHelper.ProgressMessage & "'" & Messages.txtNie_mozna_poprawnie_zapisac_pliku_b & "'" & ImpositionHelper.ActiveSheetColumn & "'" & Messages.txtNie_mozna_poprawnie_zapisac_pliku_c & vbCrLf & Messages.txtNie_mozna_poprawnie_zapisac_pliku_d & vbCrLf & Messages.txtOstrzezenieWakat, Messages.txtKomunikat, StringTable.LookupText(10596), "", "", "!"c)
+            My.Settings.MarginesLewy = marginesLewy
+            My.Settings.MarginesPrawy = marginesPrawy
+            My.Settings.MarginesGorny = marginesGóra
+            My.Settings.MarginesDolny = marginesDół
             Exit Sub
         End Try
         ImpositionHelper.ExtraMarginText = ImpositionHelper.ProgressMessage
