@@ -308,10 +308,10 @@ Partial Public Class Form_PasekWykonaj
             NowyRozmiarstrony.TrimBox.Height = rozmiar_y - ((My.Settings.MarginesDolny + ImpositionHelper.GripOffsetB + SettingsFileWriter.MinRightMargin) * 2.8346456692913384) - ((My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.MinFirstColumnLimit) * 2.8346456692913384)
             NowyRozmiarstrony.TrimBox.Top = (My.Settings.MarginesDolny + ImpositionHelper.GripOffsetB + SettingsFileWriter.MinRightMargin) * 2.8346456692913384
             NowyRozmiarstrony.TrimBox.Bottom = rozmiar_y - ((My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.MinFirstColumnLimit) * 2.8346456692913384)
-            NowyRozmiarstrony.TrimBox.Left = (My.Settings.MarginesPrawy + ImpositionHelper.GripOffsetA + SettingsFileWriter.MinLeftMargin) * 2.8346456692913384
-            ' The axis offset is subtracted twice inside the inset, so the right edge moves
-            ' outward by twice the offset. For example, a 2 mm offset adds about 11.34 pt.
-            NowyRozmiarstrony.TrimBox.Right = rozmiar_x - ((My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.MinBottomLimit - Rozmiar_PW_CyfraPapier - Rozmiar_PW_CyfraPapier) * 2.8346456692913384)
+            NowyRozmiarstrony.TrimBox.Left = (My.Settings.MarginesPrawy + ImpositionHelper.GripOffsetA + SettingsFileWriter.MinLeftMargin + Rozmiar_PW_CyfraPapier) * 2.8346456692913384
+            ' The axis offset shifts both the left and the right edge by the offset. For example,
+            ' a 2 mm offset moves them by about 5.67 pt.
+            NowyRozmiarstrony.TrimBox.Right = rozmiar_x - ((My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.MinBottomLimit - Rozmiar_PW_CyfraPapier) * 2.8346456692913384)
             ' The bleed box extends 1 pt beyond the media box on every side.
             NowyRozmiarstrony.BleedBox.Width = NowyRozmiarstrony.MediaBox.Width + 2
             NowyRozmiarstrony.BleedBox.Height = NowyRozmiarstrony.MediaBox.Height + 2
