@@ -270,10 +270,10 @@ Partial Public Class Form_PasekWykonaj
             newPageDimensions.TrimBox.Height = wysokosc - (My.Settings.MarginesDolny + ImpositionHelper.GripOffsetB + SettingsFileWriter.MinRightMargin) * 2.8346456692913384 - (My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.MinFirstColumnLimit) * 2.8346456692913384
             newPageDimensions.TrimBox.Top = (My.Settings.MarginesDolny + ImpositionHelper.GripOffsetB + SettingsFileWriter.MinRightMargin) * 2.8346456692913384
             newPageDimensions.TrimBox.Bottom = wysokosc - (My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.MinFirstColumnLimit) * 2.8346456692913384
-            newPageDimensions.TrimBox.Left = (My.Settings.MarginesPrawy + ImpositionHelper.GripOffsetA + SettingsFileWriter.MinLeftMargin) * 2.8346456692913384
-            ' In digital mode the right edge is pushed outward by twice the side's X offset. The
-            ' value is 0 in offset mode.
-            newPageDimensions.TrimBox.Right = szerokosc - (My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.MinBottomLimit - Dystans_TrimBox - Dystans_TrimBox) * 2.8346456692913384
+            newPageDimensions.TrimBox.Left = (My.Settings.MarginesPrawy + ImpositionHelper.GripOffsetA + SettingsFileWriter.MinLeftMargin + Dystans_TrimBox) * 2.8346456692913384
+            ' In digital mode both edges are shifted by the side's X offset. The value is 0 in
+            ' offset mode.
+            newPageDimensions.TrimBox.Right = szerokosc - (My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.MinBottomLimit - Dystans_TrimBox) * 2.8346456692913384
 
             ' The bleed box extends 1 pt beyond the media box on every side.
             newPageDimensions.BleedBox.Width = newPageDimensions.MediaBox.Width + 2.0F
