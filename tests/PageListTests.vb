@@ -61,6 +61,37 @@ Public Class PageListTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub J2_PagesLeftUnreadAfterEscAreCopiedFromTheirOwnFile()
+        Run(Sub()
+                Dim g = MainWindow()
+                Dim d = Folder("pomin")
+                Dim t = LoadPdf(g, MakePdf(d, "a.pdf", 100, 200, 100, 200))
+                ' b.pdf (5 pages) inserted after a.pdf's last row; Esc once its second page is in, and "skip" chosen:
+                ' its pages 3-5 are filled without reading, from its own pages 1 and 2.
+                Dim esc As DataGridViewRowsAddedEventHandler = Sub(s, e) If t.RowCount = 4 Then Imposition.ImpositionHelper.ShowPreview = True
+                AddHandler t.RowsAdded, esc
+                t.ClearSelection()
+                t.Rows(1).Selected = True
+                Expect(AnswerFile(MakePdf(d, "b.pdf", 90, 90, 90, 90, 90, 90, 90, 90, 90, 90)))
+                Expect(Function(f) f.Controls.Find("LabelX_komunikat", True).Any(Function(l) l.Text.Contains("txtPomin_wczytywanie")) AndAlso Press(f, "ButtonX2"))
+                Try
+                    Item(g, "Item_WstawPilkPO").RaiseClick()
+                Finally
+                    RemoveHandler t.RowsAdded, esc
+                End Try
+                Assert.Equal({"a.pdf", "a.pdf", "b.pdf", "b.pdf", "b.pdf", "b.pdf", "b.pdf"}, t.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(2).Value)))
+                Assert.Equal({"90", "90", "90"}, Enumerable.Range(4, 3).Select(Function(r) CStr(t(3, r).Value)))
+                ' b.pdf's rows removed again, as the user does, for the tests after.
+                t.ClearSelection()
+                For r = 2 To 6
+                    t.Rows(r).Selected = True
+                Next
+                Item(g, "Item_UsunWiersz").RaiseClick()
+                Assert.Equal(2, t.RowCount)
+            End Sub)
+    End Sub
+
     Private Shared Function Turn(f As Form) As Boolean
         Item(f, "Rotate90Item").RaiseClick()
         Return Press(f, "ButtonX_Wybierz")
