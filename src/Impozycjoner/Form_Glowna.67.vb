@@ -188,7 +188,7 @@ Partial Public Class Form_Glowna
 
     Private Sub EditSelectedFileRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGW_ListaPlikowM.CellDoubleClick
         ' Correction opens only when column 6 is non-empty and column 17 is 0.
-        If DGW_ListaPlikowM.Item(6, DGW_ListaPlikowM.CurrentRow.Index).Value <> "" And DGW_ListaPlikowM.Item(17, DGW_ListaPlikowM.CurrentRow.Index).Value = 0 Then
+        If DGW_ListaPlikowM.Item(6, DGW_ListaPlikowM.CurrentRow.Index).Value <> "" AndAlso Not (TypeOf DGW_ListaPlikowM.Item(17, DGW_ListaPlikowM.CurrentRow.Index).Value Is String AndAlso Not IsNumeric(DGW_ListaPlikowM.Item(17, DGW_ListaPlikowM.CurrentRow.Index).Value)) AndAlso DGW_ListaPlikowM.Item(17, DGW_ListaPlikowM.CurrentRow.Index).Value = 0 Then
             ImpositionHelper.ReverseOrder = False
             If SettingsFileWriter.ShowFormDialog(Form_Koryguj, Me) <> DialogResult.Cancel Then
                 ImpositionHelper.ReverseOrder = True
