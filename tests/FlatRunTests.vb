@@ -15,6 +15,10 @@ Public Class FlatRunTests
                                Expect(AnswerFile(src))
                                Expect(Direction("RB_Nieparzyste"))
                                Holds({"1,3", "5"}, Sheets(d, Sub() Item(g, "Button_WykonajImpozycje_TrybTabelaKolejno").RaiseClick()))
+                               ' The odd pages of a file of four, whatever the list's row count: one sheet.
+                               Expect(AnswerFile(MakePdf(d, "b.pdf", 148, 210, 148, 210, 148, 210, 148, 210)))
+                               Expect(Direction("RB_Nieparzyste"))
+                               Holds({"1,3"}, Sheets(d, Sub() Item(g, "Button_WykonajImpozycje_TrybTabelaKolejno").RaiseClick()))
                                ' Merged, the single sheets written to the start's temporary folder (BasePath & 55724) and deleted.
                                C(g, "ChB_PolaczAll").Value = True : C(g, "ChB_UsunAll").Value = True
                                Expect(AnswerFile(src))
