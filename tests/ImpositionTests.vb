@@ -17,6 +17,11 @@ Public Class ImpositionTests
                 Assert.Equal(2, sheets.ColumnCount)
                 ' The last sheet, which the preview shows, is the grid's current cell, so the sheet steps start from it.
                 Assert.Equal(1, sheets.CurrentCell.ColumnIndex)
+                ' On paper the preview hatches the cut edge in magenta (0 1 0 0 K), not in red (0 1 1 0 K).
+                Using prev = PdfSharp.Pdf.IO.PdfReader.Open(New MemoryStream(CType(CType(g, Object).outputStreamN(1), MemoryStream).ToArray()), PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import)
+                    Dim ops = Text.Encoding.ASCII.GetString(prev.Pages(0).Contents.CreateSingleContent().Stream.UnfilteredValue)
+                    Assert.True(ops.Contains(vbLf & "0 1 0 0 K") AndAlso Not ops.Contains(vbLf & "0 1 1 0 K"), "cut lines not magenta")
+                End Using
                 Expect(AnswerFile(Path.Combine(d, "wynik.pdf")))
                 Dim out = Job(d, Sub() CType(C(g, "ButtonX3_WykonajImpozycje"), Button).PerformClick())
                 ' One PDF per sheet, each a single 297 x 210 mm sheet.
