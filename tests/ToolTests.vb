@@ -143,7 +143,12 @@ Public Class ToolTests
                 Dim d = Folder("qr"), codes = Path.Combine(d, "in", "kody.txt")
                 File.WriteAllLines(codes, {"A-1", "B-22", "C-333"})
                 Pick(t, "Button_Otworz1", codes)
+                Dim preview = SettingsExport.SettingsFileWriter.BasePath & "0.pdf", shown = Drawn(preview)
                 Job(d, Sub() Press(t, "ButtonX_Wykonaj"))
+                ' A later redraw of the preview still shows the first code.
+                C(t, "nud_SzerokoscKodu").Value = 2
+                C(t, "nud_SzerokoscKodu").Value = 1
+                Assert.Equal(shown, Drawn(preview))
                 Dim result = Path.Combine(d, "in", "kody-wynik.pdf")
                 Assert.True(File.Exists(result), Dialogs())
                 Using doc = PdfSharp.Pdf.IO.PdfReader.Open(result, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import)
@@ -170,10 +175,12 @@ Public Class ToolTests
                 Expect(AnswerFolder(Path.Combine(d, "in")))
                 Assert.True(Press(t, "Button_Otworz"))
                 Press(t, "ButtonX_Wykonaj")
-                ' The output's name is the bitmap's full path with separators turned into "_", in the current folder.
-                Dim result = Path.Combine(Environment.CurrentDirectory, Path.GetFullPath(picture).Replace(Path.DirectorySeparatorChar, "_"c) & ".pdf")
+                ' The output is written beside the bitmap, as its full path plus ".pdf".
+                Dim result = Path.GetFullPath(picture) & ".pdf"
                 Assert.True(File.Exists(result), Dialogs())
                 Assert.Equal({"51x102"}, Sizes(result))
+                ' The progress bar's range is the one included file, counted once.
+                Assert.Equal(1, CType(C(t, "ProgressBar_Postep"), DevComponents.DotNetBar.Controls.ProgressBarX).Maximum)
                 File.Delete(result)
             End Sub)
     End Sub
@@ -209,11 +216,15 @@ Public Class ToolTests
     Public Sub Wypelniacz_WritesTheBasePageWithItsFill()
         WithTool("Dodatkowe_Wypelniacz",
             Sub(t)
-                Dim d = Folder("wypelniacz"), base = MakePdf(d, "a.pdf", 300, 200), fill = MakePdf(d, "b.pdf", 50, 50)
+                Dim d = Folder("wypelniacz"), base = MakePdf(d, "a.pdf", 300, 200), fill = MakePdf(d, "b.pdf", 100, 20)
                 Pick(t, "btn_OpenFile0", base)
                 Pick(t, "btn_OpenFile1", fill)
                 Dim out = Only(Job(d, Sub() Press(t, "ButtonX_Wykonaj")))
                 Assert.Equal({"300x200"}, Sizes(out))
+                ' The 90 degree item turns the fill, so the page is drawn otherwise.
+                Dim upright = Drawn(out)
+                CType(C(t, "RM1").Items, IEnumerable(Of Object)).First(Function(i) i.Name = "K90_1").RaiseClick()
+                Assert.NotEqual(upright, Drawn(Only(Job(d, Sub() Press(t, "ButtonX_Wykonaj")))))
             End Sub)
     End Sub
 
@@ -272,4 +283,11 @@ Public Class ToolTests
                 Assert.Equal({"100x100", "200x200", "200x200", "150x150", "150x150"}, Sizes(out))
             End Sub)
     End Sub
+
+    ''' <summary>What the first page of a PDF draws: its content streams as text.</summary>
+    Private Shared Function Drawn(file As String) As String
+        Using doc = PdfSharp.Pdf.IO.PdfReader.Open(file, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import)
+            Return String.Concat(doc.Pages(0).Contents.Elements.Select(Function(r) Text.Encoding.ASCII.GetString(CType(CType(r, PdfSharp.Pdf.Advanced.PdfReference).Value, PdfSharp.Pdf.PdfDictionary).Stream.UnfilteredValue)))
+        End Using
+    End Function
 End Class

@@ -46,6 +46,7 @@ Partial Public Class Form_Glowna
                 ' An empty result from ProcessInputFile aborts the run and enables the form again.
                 If ImpositionHelper.OutputFolderText = "" Then
                     Me.Enabled = True
+                    OpenFileDialog1.Multiselect = True
                     Exit Sub
                 End If
 
@@ -62,10 +63,11 @@ Partial Public Class Form_Glowna
                 ' the even or the odd pages.
                 If Form_KierunekWypelniania.RB_Parzyste.Checked Then If DGW_ListaPlikowI.RowCount Mod 2 = 0 Then ImpositionHelper.SheetIndex = ImpositionHelper.PageTotal \ 2
                 If Form_KierunekWypelniania.RB_Parzyste.Checked Then If DGW_ListaPlikowI.RowCount Mod 2 = 1 Then ImpositionHelper.SheetIndex = ImpositionHelper.PageTotal \ 2
-                If Form_KierunekWypelniania.RB_Nieparzyste.Checked Then If DGW_ListaPlikowI.RowCount Mod 2 = 0 Then ImpositionHelper.SheetIndex = ImpositionHelper.PageTotal \ 2
-                If Form_KierunekWypelniania.RB_Nieparzyste.Checked Then If DGW_ListaPlikowI.RowCount Mod 2 = 1 Then ImpositionHelper.SheetIndex = ImpositionHelper.PageTotal \ 2 + 1
+                If Form_KierunekWypelniania.RB_Nieparzyste.Checked Then If ImpositionHelper.PageTotal Mod 2 = 0 Then ImpositionHelper.SheetIndex = ImpositionHelper.PageTotal \ 2
+                If Form_KierunekWypelniania.RB_Nieparzyste.Checked Then If ImpositionHelper.PageTotal Mod 2 = 1 Then ImpositionHelper.SheetIndex = ImpositionHelper.PageTotal \ 2 + 1
 
             Else
+                OpenFileDialog1.Multiselect = True
                 Exit Sub
             End If
         End If

@@ -57,7 +57,7 @@ Partial Public Class Form_Glowna
 
                 For i = 0 To Me.tabela.RowCount - 1
                     If (Me.tabela.Rows.Item(i).Selected) Then
-                        Me.ProgressBar.Value = i
+                        Me.ProgressBar.Value += 1
                         Me.Label_nazwa.Text = Messages.txtZapisuje_strone & "(" & (i + 1) & "/" & Me.tabela.SelectedRows.Count
 
                         ' A row with an empty file column still adds a page to the output. That
@@ -121,7 +121,6 @@ Partial Public Class Form_Glowna
                 ' Draw writes the whole file at once, after every page has been built.
                 merge.Draw(Target)
                 Process.Start(System.IO.Path.GetFullPath(Target), Me.TopMost)
-                Process.Start(Target, Me.TopMost)
             Else
                 SettingsFileWriter.ShowMessageDialog(Messages.txtNazwa_zajeta & "||" & Messages.txtPodaj_inna_nazwa_pliku, Messages.txtOstrzezenie, vbOKOnly, "", "", "?"c)
             End If
@@ -170,7 +169,7 @@ Partial Public Class Form_Glowna
 
                 For i = 0 To Me.tabela.RowCount - 1
                     If (Me.tabela.Rows.Item(i).Selected) Then
-                        Me.ProgressBar.Value = i
+                        Me.ProgressBar.Value += 1
                         Me.Label_nazwa.Text = Messages.txtZapisuje_strone & "(" & (i + 1) & "/" & Me.tabela.SelectedRows.Count
 
                         If Me.tabela.Item(6, i).Value <> "" Then
@@ -225,7 +224,6 @@ Partial Public Class Form_Glowna
 
                 merge.Draw(Target)
                 Process.Start(System.IO.Path.GetFullPath(Target), Me.TopMost)
-                Process.Start(Target, Me.TopMost)
             Else
                 SettingsFileWriter.ShowMessageDialog(Messages.txtNazwa_zajeta & "||" & Messages.txtPodaj_inna_nazwa_pliku, Messages.txtOstrzezenie, vbOKOnly, "", "", "?"c)
             End If

@@ -46,10 +46,10 @@ Partial Public Class Form_PasekWykonaj
             If Znaczniki_Brutto.zbSpot = True Then
                 Dim CMYK As New ceTe.DynamicPDF.CmykColor(CType(Znaczniki_Brutto.zbC / 100, Single), CType(Znaczniki_Brutto.zbM / 100, Single), CType(Znaczniki_Brutto.zbY / 100, Single), CType(Znaczniki_Brutto.zbK / 100, Single))
                 Dim CMYK_SPOT As New ceTe.DynamicPDF.SpotColorInk(CType(Znaczniki_Brutto.zbSpotName, String), CMYK)
-                litera = New ceTe.DynamicPDF.SpotColor(CType(Znaczniki_Brutto.zbSpotTinta, Single), CMYK_SPOT)
+                litera = New ceTe.DynamicPDF.SpotColor(CType(Znaczniki_Brutto.zbSpotTinta / 100, Single), CMYK_SPOT)
                 ' For CutContourLine, the shared RegistrationSpotInk replaces the ink built just
                 ' above, and the name is not written to ResourceMap.
-                If Znaczniki_Brutto.zbSpotName = "CutContourLine" Then litera = New ceTe.DynamicPDF.SpotColor(CType(Znaczniki_Brutto.zbSpotTinta, Single), Imposition.ImpositionHelper.RegistrationSpotInk)
+                If Znaczniki_Brutto.zbSpotName = "CutContourLine" Then litera = New ceTe.DynamicPDF.SpotColor(CType(Znaczniki_Brutto.zbSpotTinta / 100, Single), Imposition.ImpositionHelper.RegistrationSpotInk)
                 If Znaczniki_Brutto.zbSpotName <> "CutContourLine" Then
                     ' Removing first replaces any earlier entry for this spot name, so ResourceMap
                     ' holds the current CMYK as "C,M,Y,K" text.
@@ -255,7 +255,7 @@ Partial Public Class Form_PasekWykonaj
                         ' CutMarginX and CutMarginY are shared helper fields. This loop overwrites
                         ' them, and afterwards they hold the last cell's bottom-right corner.
                         Imposition.ImpositionHelper.CutMarginX = My.Settings.MarginesLewy + Imposition.ImpositionHelper.GripOffsetA + (i - 1) * Imposition.ImpositionHelper.ScaleFactorA + Dodaj
-                        Imposition.ImpositionHelper.CutMarginY = My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarginTopA + (j - 1) * Imposition.ImpositionHelper.ScaleFactorB + SettingsExport.SettingsFileWriter.FadeSpeed
+                        Imposition.ImpositionHelper.CutMarginY = My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarginTopA + (j - 1) * Imposition.ImpositionHelper.ScaleFactorB + If(j > Imposition.ImpositionHelper.SheetCountA / 2 And j > 1, SettingsExport.SettingsFileWriter.FadeSpeed, 0)
                         ' Each corner is an L of two 2 mm arms pointing into the cell. It is drawn
                         ' twice: first in FrameColor at double width, then in the mark colour at
                         ' normal width. The second pass is added afterwards so it paints over the
@@ -268,7 +268,7 @@ Partial Public Class Form_PasekWykonaj
 
                         ' Top-right corner: the horizontal arm runs back 2 mm toward -X.
                         Imposition.ImpositionHelper.CutMarginX = My.Settings.MarginesLewy + Imposition.ImpositionHelper.GripOffsetA + i * Imposition.ImpositionHelper.ScaleFactorA + Dodaj
-                        Imposition.ImpositionHelper.CutMarginY = My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarginTopA + (j - 1) * Imposition.ImpositionHelper.ScaleFactorB + SettingsExport.SettingsFileWriter.FadeSpeed
+                        Imposition.ImpositionHelper.CutMarginY = My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarginTopA + (j - 1) * Imposition.ImpositionHelper.ScaleFactorB + If(j > Imposition.ImpositionHelper.SheetCountA / 2 And j > 1, SettingsExport.SettingsFileWriter.FadeSpeed, 0)
                         Imposition.ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line((Imposition.ImpositionHelper.CutMarginX - 2) * 2.83464, Imposition.ImpositionHelper.CutMarginY * 2.83464, Imposition.ImpositionHelper.CutMarginX * 2.83464, Imposition.ImpositionHelper.CutMarginY * 2.83464, CType(Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2, Single), FrameColor))
                         Imposition.ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(Imposition.ImpositionHelper.CutMarginX * 2.83464, Imposition.ImpositionHelper.CutMarginY * 2.83464, Imposition.ImpositionHelper.CutMarginX * 2.83464, (Imposition.ImpositionHelper.CutMarginY + 2) * 2.83464, CType(Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2, Single), FrameColor))
                         Imposition.ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line((Imposition.ImpositionHelper.CutMarginX - 2) * 2.83464, Imposition.ImpositionHelper.CutMarginY * 2.83464, Imposition.ImpositionHelper.CutMarginX * 2.83464, Imposition.ImpositionHelper.CutMarginY * 2.83464, CType(Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value, Single), litera))
@@ -276,7 +276,7 @@ Partial Public Class Form_PasekWykonaj
 
                         ' Bottom-left corner: the vertical arm runs back 2 mm toward -Y.
                         Imposition.ImpositionHelper.CutMarginX = My.Settings.MarginesLewy + Imposition.ImpositionHelper.GripOffsetA + (i - 1) * Imposition.ImpositionHelper.ScaleFactorA + Dodaj
-                        Imposition.ImpositionHelper.CutMarginY = My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarginTopA + j * Imposition.ImpositionHelper.ScaleFactorB + SettingsExport.SettingsFileWriter.FadeSpeed
+                        Imposition.ImpositionHelper.CutMarginY = My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarginTopA + j * Imposition.ImpositionHelper.ScaleFactorB + If(j > Imposition.ImpositionHelper.SheetCountA / 2 And j > 1, SettingsExport.SettingsFileWriter.FadeSpeed, 0)
                         Imposition.ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(Imposition.ImpositionHelper.CutMarginX * 2.83464, Imposition.ImpositionHelper.CutMarginY * 2.83464, (Imposition.ImpositionHelper.CutMarginX + 2) * 2.83464, Imposition.ImpositionHelper.CutMarginY * 2.83464, CType(Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2, Single), FrameColor))
                         Imposition.ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(Imposition.ImpositionHelper.CutMarginX * 2.83464, (Imposition.ImpositionHelper.CutMarginY - 2) * 2.83464, Imposition.ImpositionHelper.CutMarginX * 2.83464, Imposition.ImpositionHelper.CutMarginY * 2.83464, CType(Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2, Single), FrameColor))
                         Imposition.ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(Imposition.ImpositionHelper.CutMarginX * 2.83464, Imposition.ImpositionHelper.CutMarginY * 2.83464, (Imposition.ImpositionHelper.CutMarginX + 2) * 2.83464, Imposition.ImpositionHelper.CutMarginY * 2.83464, CType(Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value, Single), litera))
@@ -284,7 +284,7 @@ Partial Public Class Form_PasekWykonaj
 
                         ' Bottom-right corner: both arms run back 2 mm.
                         Imposition.ImpositionHelper.CutMarginX = My.Settings.MarginesLewy + Imposition.ImpositionHelper.GripOffsetA + i * Imposition.ImpositionHelper.ScaleFactorA + Dodaj
-                        Imposition.ImpositionHelper.CutMarginY = My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarginTopA + j * Imposition.ImpositionHelper.ScaleFactorB + SettingsExport.SettingsFileWriter.FadeSpeed
+                        Imposition.ImpositionHelper.CutMarginY = My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarginTopA + j * Imposition.ImpositionHelper.ScaleFactorB + If(j > Imposition.ImpositionHelper.SheetCountA / 2 And j > 1, SettingsExport.SettingsFileWriter.FadeSpeed, 0)
                         Imposition.ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line((Imposition.ImpositionHelper.CutMarginX - 2) * 2.83464, Imposition.ImpositionHelper.CutMarginY * 2.83464, Imposition.ImpositionHelper.CutMarginX * 2.83464, Imposition.ImpositionHelper.CutMarginY * 2.83464, CType(Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2, Single), FrameColor))
                         Imposition.ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(Imposition.ImpositionHelper.CutMarginX * 2.83464, (Imposition.ImpositionHelper.CutMarginY - 2) * 2.83464, Imposition.ImpositionHelper.CutMarginX * 2.83464, Imposition.ImpositionHelper.CutMarginY * 2.83464, CType(Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2, Single), FrameColor))
                         Imposition.ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line((Imposition.ImpositionHelper.CutMarginX - 2) * 2.83464, Imposition.ImpositionHelper.CutMarginY * 2.83464, Imposition.ImpositionHelper.CutMarginX * 2.83464, Imposition.ImpositionHelper.CutMarginY * 2.83464, CType(Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value, Single), litera))

@@ -29,9 +29,9 @@ Partial Public Class Form_PasekWykonaj
         ImpositionHelper.ApplyMarginSettings()
 
         ' The four margins are saved here because the digital-paper branch overwrites My.Settings
-        ' with the settings file's values. They are put back only at the end of a successful run.
-        ' The Exit Sub branches for a locked file, preview, wrong page size and a failed save all
-        ' return before the restore.
+        ' with the settings file's values. They are put back at the end of a successful run and
+        ' when a preview run, a wrong page size or a failed save ends it. The locked-file exit
+        ' returns before they are overwritten.
         Dim marginesLewy As Object = My.Settings.MarginesLewy
         Dim marginesPrawy As Object = My.Settings.MarginesPrawy
 
@@ -123,7 +123,7 @@ Partial Public Class Form_PasekWykonaj
 
         Dim biały_kolor As New CmykColor(0, 0, 0, 0)
         Dim czarny_kolor As New CmykColor(0, 1, 1, 0)
-        Dim szary_kolor As New CmykColor(0, 0, 0.3, 0)
+        Dim szary_kolor As New CmykColor(0, 0, 0, 0.3)
 
         ' These grey centre lines are drawn only for digital paper from a loaded settings file.
         If SettingsFileWriter.IsLoaded = True And Form_Glowna.SB_PZ_CyfraPapier.Value = True And Form_Glowna.RB_TrybOffsetowy.Value = False Then
@@ -196,6 +196,10 @@ Partial Public Class Form_PasekWykonaj
         If ImpositionHelper.ShowPreview = True Then
             Doc = Nothing
             ImpositionHelper.CurrentPage = Nothing
+            My.Settings.MarginesLewy = marginesLewy
+            My.Settings.MarginesPrawy = marginesPrawy
+            My.Settings.MarginesGorny = marginesGóra
+            My.Settings.MarginesDolny = marginesDół
 
             Exit Sub
         End If
@@ -204,6 +208,10 @@ Partial Public Class Form_PasekWykonaj
         ' names ErrorSheetNumber and the sheet is not saved.
         If ImpositionHelper.OffsetModeEnabled = True Then
             SettingsFileWriter.ShowMessageDialog(Messages.txtZly_rozmiar_strony_nr & ErrorSheetNumber & StringTable.LookupText(17058) & Messages.txtSprawdz_plik & vbCrLf & Messages.txtJezeli_plik_poprawny & StringTable.LookupText(17058) & Messages.txtSproboj_podzielic_plik, Messages.txtKomunikat, StringTable.LookupText(10596), "", "", "!"c)
+            My.Settings.MarginesLewy = marginesLewy
+            My.Settings.MarginesPrawy = marginesPrawy
+            My.Settings.MarginesGorny = marginesGóra
+            My.Settings.MarginesDolny = marginesDół
             Doc = Nothing
             ImpositionHelper.CurrentPage = Nothing
 
@@ -300,10 +308,10 @@ Partial Public Class Form_PasekWykonaj
             NowyRozmiarstrony.TrimBox.Height = rozmiar_y - ((My.Settings.MarginesDolny + ImpositionHelper.GripOffsetB + SettingsFileWriter.MinRightMargin) * 2.8346456692913384) - ((My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.MinFirstColumnLimit) * 2.8346456692913384)
             NowyRozmiarstrony.TrimBox.Top = (My.Settings.MarginesDolny + ImpositionHelper.GripOffsetB + SettingsFileWriter.MinRightMargin) * 2.8346456692913384
             NowyRozmiarstrony.TrimBox.Bottom = rozmiar_y - ((My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.MinFirstColumnLimit) * 2.8346456692913384)
-            NowyRozmiarstrony.TrimBox.Left = (My.Settings.MarginesPrawy + ImpositionHelper.GripOffsetA + SettingsFileWriter.MinLeftMargin) * 2.8346456692913384
-            ' The axis offset is subtracted twice inside the inset, so the right edge moves
-            ' outward by twice the offset. For example, a 2 mm offset adds about 11.34 pt.
-            NowyRozmiarstrony.TrimBox.Right = rozmiar_x - ((My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.MinBottomLimit - Rozmiar_PW_CyfraPapier - Rozmiar_PW_CyfraPapier) * 2.8346456692913384)
+            NowyRozmiarstrony.TrimBox.Left = (My.Settings.MarginesPrawy + ImpositionHelper.GripOffsetA + SettingsFileWriter.MinLeftMargin + Rozmiar_PW_CyfraPapier) * 2.8346456692913384
+            ' The axis offset shifts both the left and the right edge by the offset. For example,
+            ' a 2 mm offset moves them by about 5.67 pt.
+            NowyRozmiarstrony.TrimBox.Right = rozmiar_x - ((My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.MinBottomLimit - Rozmiar_PW_CyfraPapier) * 2.8346456692913384)
             ' The bleed box extends 1 pt beyond the media box on every side.
             NowyRozmiarstrony.BleedBox.Width = NowyRozmiarstrony.MediaBox.Width + 2
             NowyRozmiarstrony.BleedBox.Height = NowyRozmiarstrony.MediaBox.Height + 2
@@ -357,6 +365,10 @@ Partial Public Class Form_PasekWykonaj
         Catch ex As Exception
 
             SettingsFileWriter.ShowMessageDialog(Messages.txtNie_mozna_poprawnie_zapisac_pliku & vbCrLf & ImpositionHelper.ProgressMessage & "'" & Messages.txtNie_mozna_poprawnie_zapisac_pliku_b & "'" & ImpositionHelper.ActiveSheetColumn & "'" & Messages.txtNie_mozna_poprawnie_zapisac_pliku_c & vbCrLf & Messages.txtNie_mozna_poprawnie_zapisac_pliku_d & vbCrLf & Messages.txtOstrzezenieWakat, Messages.txtKomunikat, StringTable.LookupText(10596), "", "", "!"c)
+            My.Settings.MarginesLewy = marginesLewy
+            My.Settings.MarginesPrawy = marginesPrawy
+            My.Settings.MarginesGorny = marginesGóra
+            My.Settings.MarginesDolny = marginesDół
             Exit Sub
         End Try
         ImpositionHelper.ExtraMarginText = ImpositionHelper.ProgressMessage
@@ -376,14 +388,16 @@ Partial Public Class Form_PasekWykonaj
         My.Settings.MarginesDolny = marginesDół
 
         Try
-            ' Every PDF in the temporary folder is deleted. A missing folder is ignored, but any
-            ' other IO error from a locked file is not caught here.
+            ' Every PDF in the temporary folder is deleted. A missing folder is ignored, and any
+            ' other IO error, such as a locked file, ends the deletion and is ignored.
             For Each plik As String In System.IO.Directory.GetFiles(SettingsFileWriter.BasePath & StringTable.LookupText(55724), "*.pdf")
 
                 System.IO.File.Delete(plik)
             Next
         Catch dirEx As System.IO.DirectoryNotFoundException
             Console.WriteLine(dirEx.Message)
+        Catch ioEx As System.IO.IOException
+            Console.WriteLine(ioEx.Message)
         End Try
 
         Me.Close()

@@ -193,10 +193,14 @@ Partial Public Class Form_PasekWykonaj
             Do
             Loop While Not ImpositionHelper.CanCreateOutputFile(ImpositionHelper.ProgressMessage)
 
-            ' Returning here skips the margin restore after the loop, so any digital-paper margins
-            ' set above stay in My.Settings.
+            ' Returning here skips the margin restore after the loop, so the saved margins are
+            ' put back first.
             If ImpositionHelper.FileLocked Then
                 Process.Start(IO.Path.GetDirectoryName(ImpositionHelper.ProgressMessage), CStr(TopMost))
+                My.Settings.MarginesLewy = zapamietany_lewy
+                My.Settings.MarginesPrawy = zapamietany_prawy
+                My.Settings.MarginesGorny = zapamietany_gorny
+                My.Settings.MarginesDolny = zapamietany_dolny
                 Close()
                 Exit Sub
             End If
@@ -311,8 +315,12 @@ Partial Public Class Form_PasekWykonaj
             WykonajImpozycje_Kreator(paczka_idx)
 
             ' If ShowPreview is set by this point, the sheet is dropped, nothing is saved and
-            ' margins are not restored.
+            ' the saved margins are restored.
             If ImpositionHelper.ShowPreview Then
+                My.Settings.MarginesLewy = zapamietany_lewy
+                My.Settings.MarginesPrawy = zapamietany_prawy
+                My.Settings.MarginesGorny = zapamietany_gorny
+                My.Settings.MarginesDolny = zapamietany_dolny
                 document = Nothing
                 ImpositionHelper.CurrentPage = Nothing
                 Exit Sub
@@ -433,10 +441,10 @@ Partial Public Class Form_PasekWykonaj
                 pgDims_extended.TrimBox.Top = (My.Settings.MarginesDolny + ImpositionHelper.GripOffsetB + wspY_PrawyIndent) * 2.8346456692913384
                 pgDims_extended.TrimBox.Bottom = v_und - (My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + wspX_PrawyIndent) * 2.8346456692913384
 
-                pgDims_extended.TrimBox.Left = (My.Settings.MarginesPrawy + ImpositionHelper.GripOffsetA + wspX_LewyIndent) * 2.8346456692913384
-                ' HV_DI is subtracted twice inside the bracket, which makes Right larger by 2 ×
-                ' HV_DI mm. At 1 mm that is about 5.67 pt. It stays 0 in offset mode.
-                pgDims_extended.TrimBox.Right = h_und - (My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + wspY_LewyIndent - HV_DI - HV_DI) * 2.8346456692913384
+                pgDims_extended.TrimBox.Left = (My.Settings.MarginesPrawy + ImpositionHelper.GripOffsetA + wspX_LewyIndent + HV_DI) * 2.8346456692913384
+                ' HV_DI shifts both Left and Right by HV_DI mm. At 1 mm that is about 2.83 pt.
+                ' It stays 0 in offset mode.
+                pgDims_extended.TrimBox.Right = h_und - (My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + wspY_LewyIndent - HV_DI) * 2.8346456692913384
 
                 ' The bleed box reaches 1 pt past the media box on every side, hence +2 on width
                 ' and height.
@@ -494,8 +502,12 @@ Partial Public Class Form_PasekWykonaj
                 Catch ggd As Exception
 
                     SettingsFileWriter.ShowMessageDialog(Messages.txtNie_mozna_poprawnie_zapisac_pliku & vbNewLine & "(" & ImpositionHelper.ProgressMessage & ")." & vbNewLine & Messages.txtNie_mozna_poprawnie_zapisac_pliku_d & Messages.txtOstrzezenieWakat, Messages.txtKomunikat, "", "", "", "!"c)
-                    ' A failed save leaves the loop early, so later passes and the margin restore
-                    ' do not run.
+                    ' A failed save leaves the loop early, so later passes do not run; the
+                    ' saved margins are restored first.
+                    My.Settings.MarginesLewy = zapamietany_lewy
+                    My.Settings.MarginesPrawy = zapamietany_prawy
+                    My.Settings.MarginesGorny = zapamietany_gorny
+                    My.Settings.MarginesDolny = zapamietany_dolny
                     Exit Sub
                 End Try
 
@@ -529,6 +541,10 @@ Partial Public Class Form_PasekWykonaj
                 Catch ggd As Exception
 
                     SettingsFileWriter.ShowMessageDialog(Messages.txtNie_mozna_poprawnie_zapisac_pliku & vbNewLine & "(" & ImpositionHelper.ProgressMessage & ")." & vbNewLine & Messages.txtNie_mozna_poprawnie_zapisac_pliku_d & Messages.txtOstrzezenieWakat, Messages.txtKomunikat, "", "", "", "!"c)
+                    My.Settings.MarginesLewy = zapamietany_lewy
+                    My.Settings.MarginesPrawy = zapamietany_prawy
+                    My.Settings.MarginesGorny = zapamietany_gorny
+                    My.Settings.MarginesDolny = zapamietany_dolny
                     Exit Sub
                 End Try
                 ' Here the name is stored only when IsLoaded is False.

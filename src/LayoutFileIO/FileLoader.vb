@@ -39,6 +39,7 @@ Module FileLoader
             ' The version number is built by joining the major and minor lines as text before
             ' converting, so "3" and "4" give 34. The program's own major and minor are joined the
             ' same way, so on 3.5 a file of 34 passes and 36 is refused.
+            Try
             If CInt(SettingsFileWriter.DisplayName + SettingsFileWriter.ProductName) > CInt(My.Application.Info.Version.Major & My.Application.Info.Version.Minor) Then
                 SettingsFileWriter.ShowMessageDialog(Messages.txtPlik_z_nowszej_wersji & StringTable.LookupText(10580) & SettingsFileWriter.DisplayName & StringTable.LookupText(17332) & SettingsFileWriter.ProductName & StringTable.LookupText(106052) & Messages.txtUaktualnij_program, Messages.txtOstrzezenie, StringTable.LookupText(10596), "", "", "!"c)
                 ImpositionHelper.OutputIsPdf = True
@@ -52,9 +53,10 @@ Module FileLoader
             Else
                 SettingsFileWriter.StyleName = strumien.ReadLine
                 ImpositionHelper.LastInputPath = strumien.ReadLine
-                ' Only files above 33 carry a language line. For a 33 file Plik_LangId keeps
-                ' whatever value it held before this call, and TranslateName works from that
+                ' Only files above 33 carry a language line. For a 33 file Plik_LangId takes
+                ' the same fallback id as a failed read, and TranslateName works from that
                 ' value.
+                SettingsFileWriter.Plik_LangId = StringTable.LookupText(17788)
                 If CInt(SettingsFileWriter.DisplayName + SettingsFileWriter.ProductName) > 33 Then
                     Try
                         SettingsFileWriter.Plik_LangId = strumien.ReadLine
@@ -66,6 +68,9 @@ Module FileLoader
                 End If
                 strumien.Close()
             End If
+            Finally
+                strumien.Close()
+            End Try
         End If
         ' True only when the header matched and the joined version lies between 33 and the running
         ' program's own joined version.
@@ -86,6 +91,7 @@ Module FileLoader
         Dim knb As Integer = 1
         While linia <> StringTable.LookupText(106064)
             linia = strumien.ReadLine
+            If linia Is Nothing Then strumien.Close() : Throw New IO.EndOfStreamException()
         End While
         ' This line holds the column count and then the row count, separated by whitespace.
         ' Assigning to the NumericUpDown controls throws if a count lies outside their Minimum and
@@ -137,6 +143,7 @@ Module FileLoader
         Dim knb As Integer = 1
         While linia <> StringTable.LookupText(106088)
             linia = strumien.ReadLine
+            If linia Is Nothing Then strumien.Close() : Throw New IO.EndOfStreamException()
         End While
         Dim wart() As String = strumien.ReadLine.Split
         Form_Glowna.NUD_UzytkiKolumny.Value = wart(0)
@@ -203,6 +210,10 @@ Module FileLoader
 
         While linia <> StringTable.LookupText(106184)
             linia = strumien.ReadLine
+            If linia Is Nothing Then
+                strumien.Close()
+                Throw New IO.EndOfStreamException()
+            End If
         End While
         ' The first data line holds the rotation switch, the sheet count and the current sheet.
         ' The last two may be missing, and then default to 15 and 1.
@@ -430,6 +441,7 @@ Module FileLoader
         Dim wart() As String
         While linia <> StringTable.LookupText(106204)
             linia = strumien.ReadLine
+            If linia Is Nothing Then strumien.Close() : Throw New IO.EndOfStreamException()
         End While
 
         ' This line holds seven fields: net width, net height, four bleeds and the equal-bleed
@@ -532,6 +544,7 @@ Module FileLoader
         Dim wie As Integer = 1
         While linia <> StringTable.LookupText(106224)
             linia = strumien.ReadLine
+            If linia Is Nothing Then strumien.Close() : Throw New IO.EndOfStreamException()
         End While
         ' This count is read only to step past it. The loop follows the grid's current row count,
         ' so the sheet grid must already hold as many rows as the file has colour lines.
@@ -565,6 +578,7 @@ Module FileLoader
         Dim wie As Integer = 1
         While linia <> StringTable.LookupText(106270)
             linia = strumien.ReadLine
+            If linia Is Nothing Then strumien.Close() : Throw New IO.EndOfStreamException()
         End While
         SettingsFileWriter.IsEnabled = True
         ' Zero rows ends the section early with IsEnabled False. The rotation grid, the marked
@@ -640,6 +654,7 @@ Module FileLoader
         If wersja < 36 Then znacznik = StringTable.LookupText(106328)
         While linia <> znacznik
             linia = strumien.ReadLine
+            If linia Is Nothing Then strumien.Close() : Throw New IO.EndOfStreamException()
         End While
         Form_Glowna.DGW_ListaPlikowM.RowCount = strumien.ReadLine
         For wie = 0 To Form_Glowna.DGW_ListaPlikowM.RowCount - 1
@@ -713,6 +728,7 @@ Module FileLoader
         Dim wie As Integer = 1
         While linia <> StringTable.LookupText(106328)
             linia = strumien.ReadLine
+            If linia Is Nothing Then strumien.Close() : Throw New IO.EndOfStreamException()
         End While
         Form_Glowna.DGW_ListaPlikowI.RowCount = strumien.ReadLine
         For wie = 0 To Form_Glowna.DGW_ListaPlikowI.RowCount - 1
@@ -779,6 +795,7 @@ Module FileLoader
         Dim linia As String = ""
         While linia <> StringTable.LookupText(104764)
             linia = strumien.ReadLine
+            If linia Is Nothing Then strumien.Close() : Throw New IO.EndOfStreamException()
         End While
         linia = strumien.ReadLine
         ' A different stored set number clicks ButtonX_CO without asking the user.
