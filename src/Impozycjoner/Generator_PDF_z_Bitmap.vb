@@ -98,29 +98,25 @@ Public Class Generator_PDF_z_Bitmap
 
 
         ProgressBar_Postep.Maximum = 0
-        For i = 1 To 1
+        If GifSwitch.Value = False Then
+            ProgressBar_Postep.Maximum += pliki_gif.GetLength(0)
+        End If
+        If BmpSwitch.Value = False Then
+            ProgressBar_Postep.Maximum += pliki_bmp.GetLength(0)
+        End If
+        If JpgSwitch.Value = False Then
+            ProgressBar_Postep.Maximum += pliki_jpg.GetLength(0)
+        End If
+        If Jp2Switch.Value = False Then
+            ProgressBar_Postep.Maximum += pliki_jp2.GetLength(0)
+        End If
+        If PNG.Value = False Then
+            ProgressBar_Postep.Maximum += pliki_png.GetLength(0)
+        End If
+        If TifSwitch.Value = False Then
+            ProgressBar_Postep.Maximum += pliki_tif.GetLength(0)
+        End If
 
-
-            If GifSwitch.Value = False Then
-                ProgressBar_Postep.Maximum += pliki_gif.GetLength(0)
-            End If
-            If BmpSwitch.Value = False Then
-                ProgressBar_Postep.Maximum += pliki_bmp.GetLength(0)
-            End If
-            If JpgSwitch.Value = False Then
-                ProgressBar_Postep.Maximum += pliki_jpg.GetLength(0)
-            End If
-            If Jp2Switch.Value = False Then
-                ProgressBar_Postep.Maximum += pliki_jp2.GetLength(0)
-            End If
-            If PNG.Value = False Then
-                ProgressBar_Postep.Maximum += pliki_png.GetLength(0)
-            End If
-            If TifSwitch.Value = False Then
-                ProgressBar_Postep.Maximum += pliki_tif.GetLength(0)
-            End If
-
-        Next
         ' Zero means no file of an included format exists in the folder.
         If ProgressBar_Postep.Maximum = 0 Then
             SettingsFileWriter.ShowMessageDialog(txtWskaz_inny_folder, txtKomunikat, , "", "", "i"c)
