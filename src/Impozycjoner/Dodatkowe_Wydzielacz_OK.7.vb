@@ -209,16 +209,10 @@ Sprawdzanie:
                     ' FileLocked, which leaves the whole method, so later pages and the combined
                     ' documents are not written.
                     If Not ImpositionHelper.CanCreateOutputFile(System.IO.Path.GetDirectoryName(_sourcePath) & StringTable.LookupText(10526) & System.IO.Path.GetFileNameWithoutExtension(_sourcePath) & WydzielacznaOsobnoStrony & liczebnik & i & StringTable.LookupText(10686)) Then
-                        If ImpositionHelper.FileLocked Then
-                            ProgressBar_Postep.Value = 0
-                            ProgressBar_Postep.Text = ""
-                            ProgressBar_Postep.Visible = False
-                            Exit Sub
-                        End If
-                        GoTo Sprawdzanie
+                        If Not ImpositionHelper.FileLocked Then GoTo Sprawdzanie
                     End If
-                    ' FileLocked is checked again after a successful check, so a lock seen here
-                    ' also stops the run before this page is drawn.
+                    ' A lock seen by a failed check, or left by a successful one, stops the run
+                    ' before this page is drawn.
                     If ImpositionHelper.FileLocked Then
                         ProgressBar_Postep.Value = 0
                         ProgressBar_Postep.Text = ""
