@@ -44,12 +44,10 @@ Module FileLoader
                 SettingsFileWriter.ShowMessageDialog(Messages.txtPlik_z_nowszej_wersji & StringTable.LookupText(10580) & SettingsFileWriter.DisplayName & StringTable.LookupText(17332) & SettingsFileWriter.ProductName & StringTable.LookupText(106052) & Messages.txtUaktualnij_program, Messages.txtOstrzezenie, StringTable.LookupText(10596), "", "", "!"c)
                 ImpositionHelper.OutputIsPdf = True
                 wynik = False
-                strumien.Close()
             ElseIf CInt(SettingsFileWriter.DisplayName + SettingsFileWriter.ProductName) < 33 Then
                 SettingsFileWriter.ShowMessageDialog(Messages.txtPlik_ze_starszej_wersji1 & StringTable.LookupText(10580) & SettingsFileWriter.DisplayName & StringTable.LookupText(17332) & SettingsFileWriter.ProductName & StringTable.LookupText(106052) & Messages.txtPlik_ze_starszej_wersji2, Messages.txtOstrzezenie, StringTable.LookupText(10596), "", "", "!"c)
                 ImpositionHelper.OutputIsPdf = True
                 wynik = False
-                strumien.Close()
             Else
                 SettingsFileWriter.StyleName = strumien.ReadLine
                 ImpositionHelper.LastInputPath = strumien.ReadLine
@@ -66,7 +64,6 @@ Module FileLoader
                         SettingsFileWriter.Plik_LangId = StringTable.LookupText(17788)
                     End Try
                 End If
-                strumien.Close()
             End If
             Finally
                 strumien.Close()
