@@ -103,7 +103,7 @@ Partial Public Class Form_Glowna
 
                 Next
             Catch ex As Exception
-                System.Windows.Forms.MessageBox.Show(ex.Message)
+                SettingsFileWriter.ShowMessageDialog(ex.Message, Messages.txtKomunikat, "OK", "", "", "!"c)
             End Try
 
         End If
