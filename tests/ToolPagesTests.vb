@@ -39,11 +39,8 @@ Public Class ToolPagesTests
 
     ''' <summary>The straight lines drawn on the first page of a PDF (x1, y1, x2, y2 in points from its lower left corner).</summary>
     Private Shared Function Lines(file As String) As List(Of Double())
-        Using doc = PdfReader.Open(file, PdfDocumentOpenMode.Import)
-            Dim content = String.Concat(doc.Pages(0).Contents.Elements.Select(Function(r) Text.Encoding.ASCII.GetString(CType(CType(r, PdfSharp.Pdf.Advanced.PdfReference).Value, PdfDictionary).Stream.UnfilteredValue)))
-            Return Text.RegularExpressions.Regex.Matches(content, "([-\d.]+) ([-\d.]+) m\s+([-\d.]+) ([-\d.]+) l\s+S").Cast(Of Text.RegularExpressions.Match).
-                Select(Function(m) Enumerable.Range(1, 4).Select(Function(i) Double.Parse(m.Groups(i).Value, Globalization.CultureInfo.InvariantCulture)).ToArray()).ToList()
-        End Using
+        Return Text.RegularExpressions.Regex.Matches(ToolTests.Drawn(file), "([-\d.]+) ([-\d.]+) m\s+([-\d.]+) ([-\d.]+) l\s+S").Cast(Of Text.RegularExpressions.Match).
+            Select(Function(m) Enumerable.Range(1, 4).Select(Function(i) Double.Parse(m.Groups(i).Value, Globalization.CultureInfo.InvariantCulture)).ToArray()).ToList()
     End Function
 
     ''' <summary>A page's TrimBox in whole millimetres from its lower left corner.</summary>

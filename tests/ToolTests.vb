@@ -285,7 +285,7 @@ Public Class ToolTests
     End Sub
 
     ''' <summary>What the first page of a PDF draws: its content streams as text.</summary>
-    Private Shared Function Drawn(file As String) As String
+    Friend Shared Function Drawn(file As String) As String
         Using doc = PdfSharp.Pdf.IO.PdfReader.Open(file, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import)
             Return String.Concat(doc.Pages(0).Contents.Elements.Select(Function(r) Text.Encoding.ASCII.GetString(CType(CType(r, PdfSharp.Pdf.Advanced.PdfReference).Value, PdfSharp.Pdf.PdfDictionary).Stream.UnfilteredValue)))
         End Using
