@@ -94,6 +94,7 @@ Partial Module SettingsFileWriter
     End Sub
     Public Sub LoadPlateSizes()
         Dim reader As IO.StreamReader = New IO.StreamReader(BasePath & "\Rozmiary_plyt.ini")
+        Try
         dim k as integer=1
         dim i As Integer = 1
         ' The first line holds the row count and is converted implicitly to Integer. Text that is
@@ -113,10 +114,13 @@ Partial Module SettingsFileWriter
             Form_Opcje.DGWX_RozmiaryPlyt.Item(3, i - 1).Value = row(3)
             Form_Opcje.DGWX_RozmiaryPlyt.Item(4, i - 1).Value = row(4)
         Next
-        reader.Close()
+        Finally
+            reader.Close()
+        End Try
     End Sub
     Public Sub LoadDocumentInfo()
         Dim reader As IO.StreamReader = New IO.StreamReader(BasePath & "\Doc_properites.ini")
+        Try
         Dim i As Integer = 1
         Dim k As Integer
         k = reader.ReadLine()
@@ -126,7 +130,6 @@ Partial Module SettingsFileWriter
         For i = 1 To k
             lines(i) = reader.ReadLine()
         Next
-        reader.Close()
 
         With Form_Opcje
             .TextBoxX_Tytul.Text = lines(1)
@@ -134,11 +137,15 @@ Partial Module SettingsFileWriter
             .TextBoxX_Temat.Text = lines(3)
             .TextBoxX_Keywords.Text = lines(4)
         End With
+        Finally
+            reader.Close()
+        End Try
     End Sub
 
 
     Public Sub LoadPaperSizes()
         Dim reader As IO.StreamReader = New IO.StreamReader(BasePath & "\Rozmiary_papierow.ini")
+        Try
         Dim iterator As Integer = 1
         Dim j As Integer = 1
         iterator = reader.ReadLine()
@@ -165,7 +172,9 @@ Partial Module SettingsFileWriter
                 Form_Opcje.DGWX_RozmiaryPapierow.Item(4, j - 1).Value = False
             End If
         Next
-        reader.Close()
+        Finally
+            reader.Close()
+        End Try
     End Sub
     Public Sub GenerateColorBarPdf()
         Try
