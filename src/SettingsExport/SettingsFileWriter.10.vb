@@ -133,7 +133,11 @@ Partial Module SettingsFileWriter
             ' "Preferred.confA.pdf". Overwrite is True because a zero-length Print.pdf.conf may
             ' already exist. If the preset is missing, nothing is copied and the target stays
             ' missing or empty.
-            If File.Exists(BasePath & "Preferred.conf" & My.Settings.Zestaw & ".pdf") = True Then File.Copy(BasePath & "Preferred.conf" & My.Settings.Zestaw & ".pdf", BasePath & "Print.pdf.conf", True)
+            Try
+                If File.Exists(BasePath & "Preferred.conf" & My.Settings.Zestaw & ".pdf") = True Then File.Copy(BasePath & "Preferred.conf" & My.Settings.Zestaw & ".pdf", BasePath & "Print.pdf.conf", True)
+            Catch ex As Exception
+                ShowMessageDialog(Messages.txtNie_mozna_zapisac_ustawien_do_pliku & vbCrLf & "Zaloguj się do systemu jako Administrator.", Messages.txtKomunikat, "", "", "", "!"c)
+            End Try
         End If
     End Sub
     'ustawienia dla Printer.conf przy i nie przy nazwach domyślnych
@@ -216,7 +220,11 @@ Partial Module SettingsFileWriter
         If (((File.Exists(BasePath & "Print.Printer.conf") = False)) Or (ff = True)) Then
             ' This copies from the same preset as Print.pdf.conf, so both targets get identical
             ' content. It also is not forced by e.
-            If File.Exists(BasePath & "Preferred.conf" & My.Settings.Zestaw & ".pdf") = True Then File.Copy(BasePath & "Preferred.conf" & My.Settings.Zestaw & ".pdf", BasePath & "Print.Printer.conf", True)
+            Try
+                If File.Exists(BasePath & "Preferred.conf" & My.Settings.Zestaw & ".pdf") = True Then File.Copy(BasePath & "Preferred.conf" & My.Settings.Zestaw & ".pdf", BasePath & "Print.Printer.conf", True)
+            Catch ex As Exception
+                ShowMessageDialog(Messages.txtNie_mozna_zapisac_ustawien_do_pliku & vbCrLf & "Zaloguj się do systemu jako Administrator.", Messages.txtKomunikat, "", "", "", "!"c)
+            End Try
         End If
     End Sub
     'ustawienia dla pliku stanu
