@@ -35,7 +35,7 @@ Partial Module SettingsFileWriter
 
                 ' This StreamWriter constructor truncates an existing file and writes UTF-8, which
                 ' keeps the Polish characters in the lines below.
-                Dim filewrite As New StreamWriter(BasePath & "\exactly.cfg")
+                Using filewrite As New StreamWriter(BasePath & "\exactly.cfg")
                 filewrite.WriteLine(";Plik ustawień dla zestawu: Exactly")
                 filewrite.WriteLine("[_subp] ;Program: Impozycjoner wersja " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor)
                 ' Settings file format version, kept separate from the program version above.
@@ -49,9 +49,11 @@ Partial Module SettingsFileWriter
                 filewrite.WriteLine(
                     "[ImportDruk] ;Zakładka Wejście - wyjście, sekcja: zestaw oraz wyjście (import i druk)")
                 filewrite.Close()
+                End Using
 
                 Cursor.Current = Cursors.Default
             Catch ex As Exception
+                Cursor.Current = Cursors.Default
                 ' Any exception from opening or writing the file lands here. The dialog is shown
                 ' and the method goes on to the next steps.
                 ShowMessageDialog(Impozycjoner.Messages.txtNie_mozna_zapisac_ustawien_do_pliku & ".impuwt",
@@ -74,7 +76,7 @@ Partial Module SettingsFileWriter
             Try
                 Cursor.Current = Cursors.WaitCursor
 
-                Dim filewrite As New StreamWriter(BasePath & "\exactly.cfg")
+                Using filewrite As New StreamWriter(BasePath & "\exactly.cfg")
                 filewrite.WriteLine(";Plik ustawień dla zestawu: Exactly")
                 filewrite.WriteLine("[_subp] ;Program: Impozycjoner wersja " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor)
                 filewrite.WriteLine("_ver=0 ;Wersja pliku ustawień")
@@ -86,9 +88,11 @@ Partial Module SettingsFileWriter
                     "[ImportDruk] ;Zakładka Wejście - wyjście, sekcja: zestaw oraz wyjście (import i druk)")
                 'close the file
                 filewrite.Close()
+                End Using
 
                 Cursor.Current = Cursors.Default
             Catch ex As Exception
+                Cursor.Current = Cursors.Default
                 ShowMessageDialog(Impozycjoner.Messages.txtNie_mozna_zapisac_ustawien_do_pliku & ".cfg",
                                Impozycjoner.Messages.txtKomunikat, "LACENT", "", "", "!"c)
             End Try
@@ -114,10 +118,15 @@ Partial Module SettingsFileWriter
             ' Zestaw "Exactly" this is Paski\PredefinedSettings_Exactly.cfg. If the template is
             ' missing, the list stays missing or empty and no message is shown.
             If File.Exists(BasePath & "\Paski\PredefinedSettings_" & My.Settings.Zestaw & ".cfg") Then
-                ' Overwrite must be True because an empty list file may already exist. This call
-                ' is outside any Try, so a copy failure goes to the caller.
-                File.Copy(BasePath & "\Paski\PredefinedSettings_" & My.Settings.Zestaw & ".cfg",
-                          BasePath & "\exactly_cfg.txt", True)
+                ' Overwrite must be True because an empty list file may already exist. A copy
+                ' failure is reported like a failed write.
+                Try
+                    File.Copy(BasePath & "\Paski\PredefinedSettings_" & My.Settings.Zestaw & ".cfg",
+                              BasePath & "\exactly_cfg.txt", True)
+                Catch ex As Exception
+                    ShowMessageDialog(Impozycjoner.Messages.txtNie_mozna_zapisac_ustawien_do_pliku & ".cfg",
+                                   Impozycjoner.Messages.txtKomunikat, "LACENT", "", "", "!"c)
+                End Try
             End If
         End If
     End Sub
@@ -145,14 +154,16 @@ Partial Module SettingsFileWriter
             Try
                 Cursor.Current = Cursors.WaitCursor
 
-                Dim filewrite As New StreamWriter(BasePath & "\exactly1.cfg")
+                Using filewrite As New StreamWriter(BasePath & "\exactly1.cfg")
                 filewrite.WriteLine(";Plik ustawień dla zestawu: Exactly")
                 filewrite.WriteLine("[_subp] ;Program: Impozycjoner wersja " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor)
                 filewrite.WriteLine("_ver=0 ;Wersja pliku ustawień")
                 filewrite.Close()
+                End Using
 
                 Cursor.Current = Cursors.Default
             Catch ex As Exception
+                Cursor.Current = Cursors.Default
                 ShowMessageDialog(Impozycjoner.Messages.txtNie_mozna_zapisac_ustawien_do_pliku & ".impuwt",
                                Impozycjoner.Messages.txtKomunikat, "LACENT", "", "", "!"c)
             End Try
@@ -171,15 +182,17 @@ Partial Module SettingsFileWriter
             Try
                 Cursor.Current = Cursors.WaitCursor
 
-                Dim filewrite As New StreamWriter(BasePath & "\exactly1.cfg")
+                Using filewrite As New StreamWriter(BasePath & "\exactly1.cfg")
                 filewrite.WriteLine(";Plik ustawień dla zestawu: Exactly")
                 filewrite.WriteLine("[_subp] ;Program: Impozycjoner wersja " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor)
                 filewrite.WriteLine("_ver=0 ;Wersja pliku ustawień")
                 'close the file
                 filewrite.Close()
+                End Using
 
                 Cursor.Current = Cursors.Default
             Catch ex As Exception
+                Cursor.Current = Cursors.Default
                 ShowMessageDialog(Impozycjoner.Messages.txtNie_mozna_zapisac_ustawien_do_pliku & ".cfg",
                                Impozycjoner.Messages.txtKomunikat, "LACENT", "", "", "!"c)
             End Try
@@ -202,8 +215,13 @@ Partial Module SettingsFileWriter
 
         If is_file_length0 Then
             If File.Exists(BasePath & "\Paski\PredefinedSettings_" & My.Settings.Zestaw & ".cfg") Then
-                File.Copy(BasePath & "\Paski\PredefinedSettings_" & My.Settings.Zestaw & ".cfg",
-                          BasePath & "\exactly1_cfg.txt", True)
+                Try
+                    File.Copy(BasePath & "\Paski\PredefinedSettings_" & My.Settings.Zestaw & ".cfg",
+                              BasePath & "\exactly1_cfg.txt", True)
+                Catch ex As Exception
+                    ShowMessageDialog(Impozycjoner.Messages.txtNie_mozna_zapisac_ustawien_do_pliku & ".cfg",
+                                   Impozycjoner.Messages.txtKomunikat, "LACENT", "", "", "!"c)
+                End Try
             End If
         End If
     End Sub
@@ -230,14 +248,16 @@ Partial Module SettingsFileWriter
             Try
                 Cursor.Current = Cursors.WaitCursor
 
-                Dim filewrite As New StreamWriter(BasePath & "\phoenix.cfg")
+                Using filewrite As New StreamWriter(BasePath & "\phoenix.cfg")
                 filewrite.WriteLine(";Plik ustawień dla zestawu: Phoenix")
                 filewrite.WriteLine("[_subp] ;Program: Impozycjoner wersja " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor)
                 filewrite.WriteLine("_ver=0 ;Wersja pliku ustawień")
                 filewrite.Close()
+                End Using
 
                 Cursor.Current = Cursors.Default
             Catch ex As Exception
+                Cursor.Current = Cursors.Default
                 ShowMessageDialog(Impozycjoner.Messages.txtNie_mozna_zapisac_ustawien_do_pliku & ".impuwt",
                                Impozycjoner.Messages.txtKomunikat, "LACENT", "", "", "!"c)
             End Try
@@ -256,15 +276,17 @@ Partial Module SettingsFileWriter
             Try
                 Cursor.Current = Cursors.WaitCursor
 
-                Dim filewrite As New StreamWriter(BasePath & "\phoenix.cfg")
+                Using filewrite As New StreamWriter(BasePath & "\phoenix.cfg")
                 filewrite.WriteLine(";Plik ustawień dla zestawu: Phoenix")
                 filewrite.WriteLine("[_subp] ;Program: Impozycjoner wersja " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor)
                 filewrite.WriteLine("_ver=0 ;Wersja pliku ustawień")
                 'close the file
                 filewrite.Close()
+                End Using
 
                 Cursor.Current = Cursors.Default
             Catch ex As Exception
+                Cursor.Current = Cursors.Default
                 ShowMessageDialog(Impozycjoner.Messages.txtNie_mozna_zapisac_ustawien_do_pliku & ".cfg",
                                Impozycjoner.Messages.txtKomunikat, "LACENT", "", "", "!"c)
             End Try
@@ -287,8 +309,13 @@ Partial Module SettingsFileWriter
 
         If is_file_length0 Then
             If File.Exists(BasePath & "\Paski\PredefinedSettings_" & My.Settings.Zestaw & ".cfg") Then
-                File.Copy(BasePath & "\Paski\PredefinedSettings_" & My.Settings.Zestaw & ".cfg",
-                          BasePath & "\phoenix_cfg.txt", True)
+                Try
+                    File.Copy(BasePath & "\Paski\PredefinedSettings_" & My.Settings.Zestaw & ".cfg",
+                              BasePath & "\phoenix_cfg.txt", True)
+                Catch ex As Exception
+                    ShowMessageDialog(Impozycjoner.Messages.txtNie_mozna_zapisac_ustawien_do_pliku & ".cfg",
+                                   Impozycjoner.Messages.txtKomunikat, "LACENT", "", "", "!"c)
+                End Try
             End If
         End If
     End Sub
@@ -314,20 +341,27 @@ Partial Module SettingsFileWriter
         If Not File.Exists(BasePath & name) OrElse My.Computer.FileSystem.GetFileInfo(BasePath & name).Length = 0 OrElse UPDATE Then
             Try
                 Cursor.Current = Cursors.WaitCursor
-                Dim filewrite As New StreamWriter(BasePath & name)
+                Using filewrite As New StreamWriter(BasePath & name)
                 filewrite.WriteLine(";Plik ustawień dla zestawu: " & setName)
                 filewrite.WriteLine("[_subp] ;Program: Impozycjoner wersja " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor)
                 filewrite.WriteLine("_ver=0 ;Wersja pliku ustawień")
                 filewrite.Close()
+                End Using
                 Cursor.Current = Cursors.Default
             Catch ex As Exception
+                Cursor.Current = Cursors.Default
                 ShowMessageDialog(Impozycjoner.Messages.txtNie_mozna_zapisac_ustawien_do_pliku & ".cfg",
                                Impozycjoner.Messages.txtKomunikat, "LACENT", "", "", "!"c)
             End Try
         End If
         If Not File.Exists(list) OrElse My.Computer.FileSystem.GetFileInfo(list).Length = 0 Then
             If File.Exists(BasePath & "\Paski\PredefinedSettings_" & My.Settings.Zestaw & ".cfg") Then
-                File.Copy(BasePath & "\Paski\PredefinedSettings_" & My.Settings.Zestaw & ".cfg", list, True)
+                Try
+                    File.Copy(BasePath & "\Paski\PredefinedSettings_" & My.Settings.Zestaw & ".cfg", list, True)
+                Catch ex As Exception
+                    ShowMessageDialog(Impozycjoner.Messages.txtNie_mozna_zapisac_ustawien_do_pliku & ".cfg",
+                                   Impozycjoner.Messages.txtKomunikat, "LACENT", "", "", "!"c)
+                End Try
             End If
         End If
     End Sub
