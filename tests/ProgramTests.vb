@@ -25,6 +25,21 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
+    Public Sub Start_DamagedMarksPdfTurnsTheBleedMarksOff()
+        Run(Sub()
+                MainWindow()
+                Dim file = SettingsExport.SettingsFileWriter.BasePath & "/Impozycja.pdf"
+                Try
+                    IO.File.WriteAllText(file, "not a pdf")
+                    SettingsExport.SettingsFileWriter.ValidatePdfFile()
+                    Assert.False(Imposition.ImpositionHelper.ShowBleedMarks, Dialogs())
+                Finally
+                    IO.File.Delete(file)
+                End Try
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub DialogHelpers_ReturnWhatTheUserChose()
         Run(Sub()
                 ' A message dialog returns the number of the button pressed; a button given no text stays hidden.

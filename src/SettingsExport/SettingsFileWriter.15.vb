@@ -16,14 +16,15 @@ Partial Module SettingsFileWriter
         If IO.File.Exists(BasePath & "\Format.txt") = False Or (IO.File.Exists(BasePath & "\Format.txt") And e) Or fi Then
             Try
                 Cursor.Current = Cursors.WaitCursor
-                Dim objWriter1 As New System.IO.StreamWriter(BasePath & "\Format.txt")
-                objWriter1.WriteLine("UWAGA: NIE WPROWADZAĆ ŻADNYCH ZMIAN W TYM PLIKU!")
-                ' Version 3.7 gives the tag "Format_3_7".
-                objWriter1.WriteLine("Format_" & CStr(AppHosting.MyServices.Application.Info.Version.Major) & "_" & CStr(AppHosting.MyServices.Application.Info.Version.Minor))
-                objWriter1.WriteLine("-----------------------------------")
-                objWriter1.Close()
+                Using objWriter1 As New System.IO.StreamWriter(BasePath & "\Format.txt")
+                    objWriter1.WriteLine("UWAGA: NIE WPROWADZAĆ ŻADNYCH ZMIAN W TYM PLIKU!")
+                    ' Version 3.7 gives the tag "Format_3_7".
+                    objWriter1.WriteLine("Format_" & CStr(AppHosting.MyServices.Application.Info.Version.Major) & "_" & CStr(AppHosting.MyServices.Application.Info.Version.Minor))
+                    objWriter1.WriteLine("-----------------------------------")
+                End Using
                 Cursor.Current = Cursors.Default
             Catch ex As Exception
+                Cursor.Current = Cursors.Default
                 ShowMessageDialog(Impozycjoner.Messages.txtNie_mozna_zapisac_ustawien_do_pliku & "\format.txt.", Impozycjoner.Messages.txtKomunikat, Resources2.StringTable.LookupText(10596), "", "", "!"c)
             End Try
         End If
@@ -39,13 +40,14 @@ Partial Module SettingsFileWriter
         If System.IO.File.Exists(BasePath & "\Formaty.txt") = False Or (System.IO.File.Exists(BasePath & "\Formaty.txt") And e) Or fi Then
             Try
                 Cursor.Current = Cursors.WaitCursor
-                Dim objWriter1 As New System.IO.StreamWriter(BasePath & "\Formaty.txt")
-                objWriter1.WriteLine("UWAGA: NIE WPROWADZAĆ ŻADNYCH ZMIAN W TYM PLIKU!")
-                objWriter1.WriteLine("Format_" & CStr(AppHosting.MyServices.Application.Info.Version.Major) & "_" & CStr(AppHosting.MyServices.Application.Info.Version.Minor))
-                objWriter1.WriteLine("-----------------------------------")
-                objWriter1.Close()
+                Using objWriter1 As New System.IO.StreamWriter(BasePath & "\Formaty.txt")
+                    objWriter1.WriteLine("UWAGA: NIE WPROWADZAĆ ŻADNYCH ZMIAN W TYM PLIKU!")
+                    objWriter1.WriteLine("Format_" & CStr(AppHosting.MyServices.Application.Info.Version.Major) & "_" & CStr(AppHosting.MyServices.Application.Info.Version.Minor))
+                    objWriter1.WriteLine("-----------------------------------")
+                End Using
                 Cursor.Current = Cursors.Default
             Catch ex As Exception
+                Cursor.Current = Cursors.Default
                 ShowMessageDialog(Impozycjoner.Messages.txtNie_mozna_zapisac_ustawien_do_pliku & "\formaty.txt.", Impozycjoner.Messages.txtKomunikat, Resources2.StringTable.LookupText(10596), "", "", "!"c)
             End Try
         End If
@@ -65,7 +67,11 @@ Partial Module SettingsFileWriter
         ' the source is szablonFormat2.txt. If that file is missing, nothing is copied.
         If fiX Then
             If System.IO.File.Exists(BasePath & "\szablonFormat" & CStr(My.Settings.Zestaw) & ".txt") Then
-                IO.File.Copy(BasePath & "\szablonFormat" & CStr(My.Settings.Zestaw) & ".txt", BasePath & "\szablonFormat.txt", True)
+                Try
+                    IO.File.Copy(BasePath & "\szablonFormat" & CStr(My.Settings.Zestaw) & ".txt", BasePath & "\szablonFormat.txt", True)
+                Catch ex As Exception
+                    ShowMessageDialog(Impozycjoner.Messages.txtNie_mozna_zapisac_ustawien_do_pliku & "\szablonFormat.txt.", Impozycjoner.Messages.txtKomunikat, Resources2.StringTable.LookupText(10596), "", "", "!"c)
+                End Try
             End If
         End If
     End Sub
@@ -85,7 +91,13 @@ Partial Module SettingsFileWriter
         Try
             ' Only files directly in Temp are deleted. Subfolders stay.
             For Each foundFile As String In System.IO.Directory.GetFiles(Application.StartupPath & "\Temp", "*.*")
-                System.IO.File.Delete(foundFile)
+                Try
+                    System.IO.File.Delete(foundFile)
+                Catch ex2 As System.IO.IOException
+                    System.Console.WriteLine(ex2.Message)
+                Catch ex3 As System.UnauthorizedAccessException
+                    System.Console.WriteLine(ex3.Message)
+                End Try
             Next
         Catch ex1 As System.IO.DirectoryNotFoundException
             System.Console.WriteLine(ex1.Message)
@@ -93,7 +105,7 @@ Partial Module SettingsFileWriter
     End Sub
 
     Public Sub LoadPaperSizes2()
-        Dim srglob As New System.IO.StreamReader(BasePath & "\vvv.txt")
+        Using srglob As New System.IO.StreamReader(BasePath & "\vvv.txt")
         Dim n As Integer = 1
         ' The first line holds the entry count. Each following line is split on whitespace: "a b"
         ' adds key a with value b.
@@ -110,7 +122,7 @@ Partial Module SettingsFileWriter
             ' Fields(1).
             PaperSizes.Add(Fields(0), Fields(1))
         Next n
-        srglob.Close()
+        End Using
     End Sub
     Public Sub FillPaperComboBoxes()
         '-----------------------lista papierów cyfrowych
@@ -223,12 +235,13 @@ Partial Module SettingsFileWriter
                 End If
             Catch ex As Exception
                 ' Only messages starting with "invalid", in any case, are reported as a damaged
-                ' file. Other errors are swallowed, and ShowBleedMarks keeps the True set above.
+                ' file. Other errors are not reported, and ShowBleedMarks is turned off.
                 If Left(ex.Message, 7).ToLower = "invalid" Then
                     ShowMessageDialog(Impozycjoner.Messages.txtPlik & " " & BasePath & "\Impozycja.pdf " & Impozycjoner.Messages.txt_Plik_uszkodzony1, Impozycjoner.Messages.txtOstrzezenie, Resources2.StringTable.LookupText(10596), "", "", "!"c)
                     Imposition.ImpositionHelper.ShowBleedMarks = False
                     Exit Sub
                 End If
+                Imposition.ImpositionHelper.ShowBleedMarks = False
             End Try
 
         Else
