@@ -16,6 +16,7 @@ Partial Module SettingsFileWriter
         Dim line As String = ""
         Dim counter As Integer = 1
         Dim reset As Boolean = False
+        Try
         While line <> Resources2.StringTable.LookupText(196066)
             line = sr.ReadLine()
             ' EndOfStream is tested after each read, so the marker must be followed by more lines.
@@ -75,7 +76,9 @@ Partial Module SettingsFileWriter
         ' The main form's toggle mirrors the section switch.
         My.Forms.Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = My.Forms.Znaczniki_Marginesy.sb_MARGINESY.Value
         'END MARGINESY
-        sr.Close()
+        Finally
+            sr.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -87,6 +90,7 @@ Partial Module SettingsFileWriter
         Dim line As String = ""
         Dim counter As Integer = 1
         Dim reset As Boolean = False
+        Try
         While line <> Resources2.StringTable.LookupText(195686)
             line = sr.ReadLine()
             If sr.EndOfStream = True Then
@@ -163,7 +167,9 @@ Partial Module SettingsFileWriter
         temp = Split(tablica(6), Resources2.StringTable.LookupText(10574))
         My.Forms.Znaczniki_Wycinka.sb_WYCINKA.Value = CBool(temp(0))
         My.Forms.Form_Glowna.ButtonX_ZnacznikiWycinka.Checked = My.Forms.Znaczniki_Wycinka.sb_WYCINKA.Value
-        sr.Close()
+        Finally
+            sr.Close()
+        End Try
     End Sub
 
     ''' <summary>
