@@ -84,4 +84,24 @@ Public Class ProgramTests
                 Assert.True(C(crop, "nud_CropTrimBox").Value = 7D AndAlso C(crop, "sb_CROP").Value, C(crop, "nud_CropTrimBox").Value & " " & Dialogs())
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub Start_TemplateListLeavesOutADamagedFileAndReadsEachEntrysOwnSlot()
+        Run(Sub()
+                Dim box As Object = Item(MainWindow(), "CB_template_I")
+                Dim make = SettingsExport.SettingsFileWriter.BasePath & "\bibliot_make\"
+                File.WriteAllText(make & "a.pdf", "damaged")
+                File.Copy(MakePdf(Folder("templates"), "b.pdf", 210, 297), make & "b.pdf")
+                Try
+                    SettingsExport.SettingsFileWriter.LoadTemplateLists()
+                    ' The jobs read the chosen entry's template at SelectedIndex + 1; the loading notice is gone.
+                    Assert.Equal(1, box.Items.Count)
+                    Assert.EndsWith("b.pdf", Imposition.ImpositionHelper.TemplateWidthsMm(box.SelectedIndex + 1))
+                    Assert.Equal("", Item(MainWindow(), "Label_nazwa").Text)
+                Finally
+                    File.Delete(make & "a.pdf") : File.Delete(make & "b.pdf")
+                    box.Items.Clear()
+                End Try
+            End Sub)
+    End Sub
 End Class

@@ -35,8 +35,8 @@ Partial Module SettingsFileWriter
             ReDim ImpositionHelper.TemplateWidthsPt(0)
             ReDim ImpositionHelper.TemplateEnabledFlags(0)
 
-            ' Each array gets one slot per file plus slot 0, which is never filled. File n in
-            ' folder order uses index n, so 3 files give length 4 and indices 1 to 3.
+            ' Each array gets one slot per file plus slot 0, which is never filled. The nth listed
+            ' file uses index n, the slot that CB_template_I.SelectedIndex + 1 reads.
             ReDim ImpositionHelper.TemplateWidthsMm(oFileIs.Length)
             ReDim ImpositionHelper.TemplateHeightsMm(oFileIs.Length)
             ReDim ImpositionHelper.TemplateHeightsPt(oFileIs.Length)
@@ -115,13 +115,14 @@ Partial Module SettingsFileWriter
                     ' This runs after every add, so the first listed template stays selected.
                     Form_Glowna.CB_template_I.SelectedIndex = 0
 
+                    ' The index advances only for listed files, so a skipped file uses no slot.
+                    Index_plik += 1
+
                 End If
 
-                ' The index advances for skipped files too. A skipped file leaves its slot empty,
-                ' and later files keep their folder position.
-                Index_plik += 1
-
             Next
+
+            Form_Glowna.Label_nazwa.Text = ""
 
         End If
 
@@ -202,9 +203,9 @@ Partial Module SettingsFileWriter
 
                     Form_Glowna.CB_template_cyfra.SelectedIndex = 0
 
-                End If
+                    Index_plik += 1
 
-                Index_plik += 1
+                End If
 
             Next
 
