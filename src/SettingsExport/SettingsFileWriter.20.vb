@@ -15,15 +15,16 @@ Partial Module SettingsFileWriter
             filePath = BasePath & Resources2.StringTable.LookupText(182840) & CStr(e) & Resources2.StringTable.LookupText(182590)
         End If
         ' The writer overwrites any existing file at this path.
-        Dim writer As New StreamWriter(filePath)
+        Dim writer As StreamWriter = Nothing
         Try
+            writer = New StreamWriter(filePath)
             Cursor.Current = Windows.Forms.Cursors.WaitCursor
             WriteReport2(writer)
             writer.Close()
             Cursor.Current = Windows.Forms.Cursors.Default
         Catch ex As Exception
             ' The file is closed before the error dialog appears.
-            writer.Close()
+            If writer IsNot Nothing Then writer.Close()
             ShowMessageDialog(Impozycjoner.Messages.txtNie_mozna_zapisac_ustawien_do_pliku + Resources2.StringTable.LookupText(197264), Impozycjoner.Messages.txtKomunikat, Resources2.StringTable.LookupText(10596), "", "", "!"c)
         End Try
     End Sub
