@@ -4,6 +4,7 @@ Partial Module SettingsFileWriter
     Public Sub LoadStripSettings(ByVal filePath As String)
 
         Dim reader As New IO.StreamReader(filePath)
+        Try
         Dim line As String = ""
         Dim index As Integer = 1
         Dim reachedEnd As Boolean = False
@@ -243,6 +244,9 @@ Partial Module SettingsFileWriter
         ' assignment rather than from the token.
         My.Forms.Form_Glowna.ButtonX_ZnacznikiPaski.Checked = My.Forms.Znaczniki_Paski.sb_PASKI.Value
 
+        Finally
+            reader.Close()
+        End Try
     End Sub
 #Region "START"
 
