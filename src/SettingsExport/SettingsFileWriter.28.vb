@@ -8,11 +8,13 @@ Partial Module SettingsFileWriter
 
     Public Sub LoadSettings(ByVal e As String, ByVal i As Boolean)
 
-        ' This flag stays True for the whole load and is cleared only at the end, so an exception
-        ' part-way through leaves it set and the reader open.
+        ' This flag stays True for the whole load and is cleared at the end, whether the load
+        ' completes or not, when the reader is also closed.
         ImpositionHelper.UseSpotColors = True
 
-        Dim reader As New System.IO.StreamReader(e)
+        Dim reader As System.IO.StreamReader = Nothing
+        Try
+        reader = New System.IO.StreamReader(e)
         Dim line = ""
 
         Dim lineCount = 1
@@ -554,8 +556,10 @@ Partial Module SettingsFileWriter
             RetryCount = 2
         End If
 
-        ImpositionHelper.UseSpotColors = False
-        reader.Close()
+        Finally
+            ImpositionHelper.UseSpotColors = False
+            If reader IsNot Nothing Then reader.Close()
+        End Try
     End Sub
 
     ''' <summary>
