@@ -5,6 +5,7 @@ Partial Module SettingsFileWriter
 
     Public Sub ImportSettingsFile(ByVal plik As String)
         Dim sr As New StreamReader(plik)
+        Try
         Dim wiersz As String = ""
         Dim indeks As Integer = 1
         Dim czyKoniec As Boolean = False
@@ -249,7 +250,9 @@ Partial Module SettingsFileWriter
 
         My.Forms.Form_Glowna.ButtonX_ZnacznikiOpis.Checked = My.Forms.Znaczniki_Opis.sb_OPIS.Value
 
-        sr.Close()
+        Finally
+            sr.Close()
+        End Try
 
     End Sub
 
