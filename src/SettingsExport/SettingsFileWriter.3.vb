@@ -472,7 +472,7 @@ Partial Module SettingsFileWriter
 
             ' Example: TopGutterMm 200 with MarginRightA 8 and MarginRightB 8 gives MarginBottomA
             ' 216 and the text "216 + 16/out".
-            If ImpositionHelper.MarginRightA = 0 Then
+            If ImpositionHelper.MarginRightA + ImpositionHelper.MarginRightB = 0 Then
                 ImpositionHelper.ProducerText = Math.Round(ImpositionHelper.MarginBottomA, 1)
             Else
                 ImpositionHelper.ProducerText = Math.Round(ImpositionHelper.MarginBottomA, 1) & " + " & Math.Round(ImpositionHelper.MarginRightA + ImpositionHelper.MarginRightB, 1) & "/out"
