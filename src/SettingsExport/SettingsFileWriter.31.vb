@@ -12,6 +12,7 @@ Partial Module SettingsFileWriter
     ''' </summary>
     Public Sub LoadMarkers(ByVal plik_UCHIDA_sciezka As String)
         Dim sr_um As New StreamReader(plik_UCHIDA_sciezka)
+        Try
         Dim s_um As String = ""
         Dim i_um As Integer = 1
         Dim l_um As Integer = 1
@@ -108,7 +109,9 @@ Partial Module SettingsFileWriter
 
         Next
 
-        sr_um.Close()
+        Finally
+            sr_um.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -117,6 +120,7 @@ Partial Module SettingsFileWriter
     ''' </summary>
     Public Sub LoadMarkerSettings(ByVal plik_settings_kolekcja As String)
         Dim sr_um As New StreamReader(plik_settings_kolekcja)
+        Try
         Dim s_um As String = ""
         Dim i_um As Integer = 1
 
@@ -171,7 +175,9 @@ Partial Module SettingsFileWriter
 
         My.Forms.Znaczniki_UCHIDA.sb_UCHIDA.Value = so(1)
 
-        sr_um.Close()
+        Finally
+            sr_um.Close()
+        End Try
 
 
     End Sub
@@ -246,12 +252,13 @@ Partial Module SettingsFileWriter
             Try
                 System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
 
-                Dim sw As New StreamWriter(BasePath & Resources2.StringTable.LookupText(197832))
+                Using sw As New StreamWriter(BasePath & Resources2.StringTable.LookupText(197832))
                 sw.WriteLine(Resources2.StringTable.LookupText(95106))
 
                 sw.WriteLine(Resources2.StringTable.LookupText(47118) & My.Application.Info.Version.Major & Resources2.StringTable.LookupText(10574) & My.Application.Info.Version.Minor)
                 sw.WriteLine(Resources2.StringTable.LookupText(197890))
                 sw.Close()
+                End Using
 
                 System.Windows.Forms.Cursor.Current = Cursors.Default
 
@@ -271,12 +278,13 @@ Partial Module SettingsFileWriter
             Try
                 System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
 
-                Dim sw As New StreamWriter(BasePath & Resources2.StringTable.LookupText(197948))
+                Using sw As New StreamWriter(BasePath & Resources2.StringTable.LookupText(197948))
                 sw.WriteLine(Resources2.StringTable.LookupText(95106))
 
                 sw.WriteLine(Resources2.StringTable.LookupText(47118) & My.Application.Info.Version.Major & Resources2.StringTable.LookupText(10574) & My.Application.Info.Version.Minor)
                 sw.WriteLine(Resources2.StringTable.LookupText(197890))
                 sw.Close()
+                End Using
 
                 System.Windows.Forms.Cursor.Current = Cursors.Default
 
