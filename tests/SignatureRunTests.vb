@@ -65,6 +65,32 @@ Public Class SignatureRunTests
     End Sub
 
     <Fact>
+    Public Sub SixteenPageMarginLimitsReadBothColumnsOfTheLoadedAngles()
+        Run(Sub()
+                Dim g = MainWindow()
+                Dim sz = C(g, "NUD_Sz_m").Value, sw = C(g, "NUD_Sw_m").Value
+                Dim rows = PrintLayout.SheetLayout.RowCount, cols = PrintLayout.SheetLayout.ColumnCount
+                Try
+                    C(g, "NUD_Sz_m").Value = 5
+                    C(g, "NUD_Sw_m").Value = 9
+                    C(g, "ButtonX_16").Checked = True
+                    ' The 4 x 2 sheet of 16 pages, sized and filled as the run does: column 1 upright, column 2 turned
+                    ' (Sz faces the edge).
+                    PrintLayout.SheetLayout.RowCount = 4 : PrintLayout.SheetLayout.ColumnCount = 2
+                    ReDim PrintLayout.SheetLayout.AngleGrid(4, 2)
+                    For i = 1 To 4 : PrintLayout.SheetLayout.AngleGrid(i, 2) = 180 : Next
+                    SettingsExport.SettingsFileWriter.CalculateBoundaryLimits()
+                    Assert.Equal(5.0F, SettingsExport.SettingsFileWriter.MinLeftMargin)
+                Finally
+                    C(g, "ButtonX_16").Checked = False
+                    PrintLayout.SheetLayout.RowCount = rows : PrintLayout.SheetLayout.ColumnCount = cols
+                    C(g, "NUD_Sz_m").Value = sz
+                    C(g, "NUD_Sw_m").Value = sw
+                End Try
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SavedDefaultFoldSchemeIsChosenAgainAfterTheDataIsReloaded()
         Run(Sub()
                 Dim g = BookTab()

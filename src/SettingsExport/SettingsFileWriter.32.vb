@@ -59,10 +59,9 @@ Partial Module SettingsFileWriter
 
     Public Sub CalculateBoundaryLimits()
 
-        ' ReDim without Preserve discards earlier contents. Both bounds start at 0, and the loops
-        ' below index from 1 up to W_limit and o33, so these must not exceed RowCount and
-        ' ColumnCount.
-        ReDim PrintLayout.SheetLayout.AngleGrid(PrintLayout.SheetLayout.RowCount, PrintLayout.SheetLayout.ColumnCount)
+        ' The caller sizes AngleGrid to (RowCount, ColumnCount) and LoadAngles fills it, so it is
+        ' read here as it stands. The loops below index from 1 up to W_limit and o33, so these
+        ' must not exceed RowCount and ColumnCount.
 
         Dim i As Integer
         Dim k As Integer
@@ -94,7 +93,7 @@ Partial Module SettingsFileWriter
             If .ButtonX_4.Checked Then o33 = 1
             If .ButtonX_8.Checked Then o33 = 2
             If .ButtonX_12.Checked Then o33 = 2
-            If .ButtonX_16.Checked Then o33 = 1
+            If .ButtonX_16.Checked Then o33 = 2
 
             ' Each row's first cell feeds MinFirstColumnLimit, and its cell in column o33 feeds
             ' MinRightMargin. The cell's angle chooses which margin input faces that edge.
