@@ -795,23 +795,23 @@ Partial Module SettingsFileWriter
         ' width with 0.
         If ImpositionHelper.BottomGutterMm > ImpositionHelper.SheetOffsetC And GridLabelModule.FifthAny Then
             ImpositionHelper.OffsetLimitMm = ImpositionHelper.OffsetLimitMm + ImpositionHelper.BottomGutterMm - ImpositionHelper.SheetOffsetC
-            ImpositionHelper.CropTolerance = ImpositionHelper.CropTolerance + ImpositionHelper.SheetOffsetB - ImpositionHelper.SheetOffsetD
+            ImpositionHelper.CropTolerance = ImpositionHelper.CropTolerance + ImpositionHelper.RightGutterMm - ImpositionHelper.SheetOffsetD
         End If
         If ImpositionHelper.BottomGutterMm > ImpositionHelper.ColumnGapMm And GridLabelModule.FourthAny Then
             ImpositionHelper.TrimTolerance = ImpositionHelper.TrimTolerance + ImpositionHelper.BottomGutterMm - ImpositionHelper.ColumnGapMm
-            ImpositionHelper.BleedTolerance = ImpositionHelper.BleedTolerance + ImpositionHelper.SheetOffsetB - ImpositionHelper.RowGapMm
+            ImpositionHelper.BleedTolerance = ImpositionHelper.BleedTolerance + ImpositionHelper.RightGutterMm - ImpositionHelper.RowGapMm
         End If
         If ImpositionHelper.BottomGutterMm > ImpositionHelper.ColumnCountA And GridLabelModule.IsCompact Then
             ImpositionHelper.SafeTolerance = ImpositionHelper.SafeTolerance + ImpositionHelper.BottomGutterMm - ImpositionHelper.ColumnCountA
-            ImpositionHelper.DefaultRotation = ImpositionHelper.DefaultRotation + ImpositionHelper.SheetOffsetB - ImpositionHelper.RowCountA
+            ImpositionHelper.DefaultRotation = ImpositionHelper.DefaultRotation + ImpositionHelper.RightGutterMm - ImpositionHelper.RowCountA
         End If
         If ImpositionHelper.BottomGutterMm > ImpositionHelper.InnerMarginMm And GridLabelModule.FirstAny Then
             ImpositionHelper.DefaultScale = ImpositionHelper.DefaultScale + ImpositionHelper.BottomGutterMm - ImpositionHelper.InnerMarginMm
-            ImpositionHelper.DefaultOffset = ImpositionHelper.DefaultOffset + ImpositionHelper.SheetOffsetB - ImpositionHelper.OuterMarginMm
+            ImpositionHelper.DefaultOffset = ImpositionHelper.DefaultOffset + ImpositionHelper.RightGutterMm - ImpositionHelper.OuterMarginMm
         End If
         If ImpositionHelper.BottomGutterMm > ImpositionHelper.SheetPaddingMm And GridLabelModule.IsHeaderVisible Then
             ImpositionHelper.PaddingSpareWidth = ImpositionHelper.PaddingSpareWidth + ImpositionHelper.BottomGutterMm - ImpositionHelper.SheetPaddingMm
-            ImpositionHelper.PaddingSpareHeight = ImpositionHelper.PaddingSpareHeight + ImpositionHelper.SheetOffsetB - ImpositionHelper.ImageRotationMm
+            ImpositionHelper.PaddingSpareHeight = ImpositionHelper.PaddingSpareHeight + ImpositionHelper.RightGutterMm - ImpositionHelper.ImageRotationMm
         End If
 
         ' SheetOffsetA is now the wider side. Its own shortfall against BottomGutterMm was handled
@@ -880,6 +880,13 @@ Partial Module SettingsFileWriter
         If ImpositionHelper.ColumnCountA > ImpositionHelper.SheetPaddingMm And GridLabelModule.IsHeaderVisible Then
             ImpositionHelper.PaddingSpareWidth = ImpositionHelper.PaddingSpareWidth + ImpositionHelper.ColumnCountA - ImpositionHelper.SheetPaddingMm
             ImpositionHelper.PaddingSpareHeight = ImpositionHelper.PaddingSpareHeight + ImpositionHelper.RowCountA - ImpositionHelper.ImageRotationMm
+        End If
+
+
+        ' InnerMarginMm is the wider side here, with OuterMarginMm supplying the height term.
+        If ImpositionHelper.InnerMarginMm > ImpositionHelper.SheetPaddingMm And GridLabelModule.IsHeaderVisible Then
+            ImpositionHelper.PaddingSpareWidth = ImpositionHelper.PaddingSpareWidth + ImpositionHelper.InnerMarginMm - ImpositionHelper.SheetPaddingMm
+            ImpositionHelper.PaddingSpareHeight = ImpositionHelper.PaddingSpareHeight + ImpositionHelper.OuterMarginMm - ImpositionHelper.ImageRotationMm
         End If
 
 
