@@ -134,10 +134,10 @@ Partial Module SettingsFileWriter
 
                 Form_Glowna.tabela.RowCount = Form_Glowna.tabela.RowCount + 1
                 ' Skipping is offered only once at least rows 0 and 1 exist, so these copies
-                ' always have a source. Even page indexes copy row 1 and odd ones copy row 0.
+                ' always have a source. Even page indexes copy row 0 and odd ones copy row 1.
                 ' Column 16 is left empty, and the rotation is written as "0.0" whatever the page
                 ' holds.
-                If streamreader11 Mod 2 = 0 Then
+                If streamreader11 Mod 2 = 1 Then
                     Form_Glowna.tabela.Item(0, streamreader11).Value = streamreader11 + 1
                     Form_Glowna.tabela.Item(1, streamreader11).Value = streamreader11 + 1
                     Form_Glowna.tabela.Item(2, streamreader11).Value = Form_Glowna.tabela.Item(2, 1).Value
