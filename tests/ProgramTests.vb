@@ -86,6 +86,24 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
+    Public Sub Start_DamagedSheetTemplateIsReportedAndItsMarksTurnedOff()
+        Run(Sub()
+                MainWindow()
+                ' The crop marks' sheet template (wwwPDF\pusta.pdf) is there but damaged.
+                Dim sheet = SettingsExport.SettingsFileWriter.BasePath & "\wwwPDF\pusta.pdf"
+                Directory.CreateDirectory(SettingsExport.SettingsFileWriter.BasePath & "\wwwPDF\")
+                File.WriteAllText(sheet, "damaged")
+                Try
+                    SettingsExport.SettingsFileWriter.CheckPrimaryTemplate()
+                    Assert.False(Imposition.ImpositionHelper.ShowCropMarks, Dialogs())
+                    Assert.Contains("txt_Plik_uszkodzony1", Dialogs())
+                Finally
+                    File.Delete(sheet)
+                End Try
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Start_TemplateListLeavesOutADamagedFileAndReadsEachEntrysOwnSlot()
         Run(Sub()
                 Dim box As Object = Item(MainWindow(), "CB_template_I")

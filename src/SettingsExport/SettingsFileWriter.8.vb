@@ -123,7 +123,7 @@ Partial Module SettingsFileWriter
 
             Catch ex As Exception
 
-                If Left(ex.Message, 7).ToLower = "pdf file" Then
+                If Left(ex.Message, 8).ToLower = "pdf file" Then
 
                     ShowMessageDialog(Impozycjoner.Messages.txtPlik & " """ & BasePath & "\wwwPDF\pusta.pdf"" " &
                               txt_Plik_uszkodzony1, txtOstrzezenie, "", "", "", "!"c)
@@ -243,7 +243,7 @@ Partial Module SettingsFileWriter
 
             Catch ex As Exception
 
-                If Left(ex.Message, 7).ToLower = "pdf file" Then
+                If Left(ex.Message, 8).ToLower = "pdf file" Then
 
                     ShowMessageDialog(Impozycjoner.Messages.txtPlik & " """ & BasePath & "\wwwPDF\pusta_tnij.pdf"" " &
                               txt_Plik_uszkodzony1, txtOstrzezenie, "", "", "", "!"c)
