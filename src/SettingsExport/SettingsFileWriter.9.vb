@@ -37,8 +37,8 @@ Partial Module SettingsFileWriter
             ReDim Imposition.ImpositionHelper.TemplateLabelsC(fileList.Length)
             ReDim Imposition.ImpositionHelper.TemplateLabelsD(fileList.Length)
 
-            ' The index follows the file's position in fileList, not its position in the list box.
-            ' A rejected file still uses up a slot.
+            ' The index follows the file's position in fileList and drives the progress bar. The
+            ' array slot follows the file's position in the list box, so a rejected file uses none.
             Dim index As Integer = 1
             Dim fileItem As FileInfo
             For Each fileItem In fileList
@@ -53,15 +53,16 @@ Partial Module SettingsFileWriter
                 ' are the values it left for this file.
                 If Imposition.ImpositionHelper.ProcessInputFile(BasePath & Resources2.StringTable.LookupText(185500) & fileItem.Name, 1, False) <> "" Then
                     Znaczniki_Paski.ListBox1.Items.Add(fileItem.Name)
-                    Imposition.ImpositionHelper.TemplateLabelsA(index) = BasePath & Resources2.StringTable.LookupText(185500) & fileItem.Name
-                    Imposition.ImpositionHelper.TemplateLabelsB(index) = Imposition.ImpositionHelper.ImageWidthMm
-                    Imposition.ImpositionHelper.TemplateLabelsC(index) = Imposition.ImpositionHelper.ImageHeightMm
-                    Imposition.ImpositionHelper.TemplateLabelsD(index) = Imposition.ImpositionHelper.ActiveTemplateKey
+                    Imposition.ImpositionHelper.TemplateLabelsA(Znaczniki_Paski.ListBox1.Items.Count) = BasePath & Resources2.StringTable.LookupText(185500) & fileItem.Name
+                    Imposition.ImpositionHelper.TemplateLabelsB(Znaczniki_Paski.ListBox1.Items.Count) = Imposition.ImpositionHelper.ImageWidthMm
+                    Imposition.ImpositionHelper.TemplateLabelsC(Znaczniki_Paski.ListBox1.Items.Count) = Imposition.ImpositionHelper.ImageHeightMm
+                    Imposition.ImpositionHelper.TemplateLabelsD(Znaczniki_Paski.ListBox1.Items.Count) = Imposition.ImpositionHelper.ActiveTemplateKey
                 End If
                 index += 1
             Next
 
             If Znaczniki_Paski.ListBox1.Items.Count > 0 Then
+                If Znaczniki_Paski.ListBox1.SelectedIndex < 0 Then Znaczniki_Paski.ListBox1.SelectedIndex = 0
                 ' 1 point is 0.35278 mm, so a width of 595 becomes 209.9 after rounding to one
                 ' decimal.
                 Znaczniki_Paski.L7.Text = Impozycjoner.Messages.txtSzerokosc & Resources2.StringTable.LookupText(10486) & Math.Round(CSng(Imposition.ImpositionHelper.TemplateLabelsB(Znaczniki_Paski.ListBox1.SelectedIndex + 1) * 0.35278), 1) & Resources2.StringTable.LookupText(185514) & Impozycjoner.Messages.txtWysokosc & Resources2.StringTable.LookupText(10486) & Math.Round(CSng(Imposition.ImpositionHelper.TemplateLabelsC(Znaczniki_Paski.ListBox1.SelectedIndex + 1) * 0.35278), 1) & Resources2.StringTable.LookupText(47068) & Imposition.ImpositionHelper.TemplateLabelsD(Znaczniki_Paski.ListBox1.SelectedIndex + 1)
