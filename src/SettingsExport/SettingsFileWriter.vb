@@ -195,19 +195,23 @@ Partial Module SettingsFileWriter
         Dim versionText As String = ""
         Dim infoText As String = ""
         Dim response As String = ""
-        Dim currentVersion As Integer = CInt(My.Application.Info.Version.Major & My.Application.Info.Version.Minor)
-        Dim latestVersion As Integer = currentVersion
+        Dim currentVersion As Version = New Version(My.Application.Info.Version.Major, My.Application.Info.Version.Minor)
+        Dim latestVersion As Version = currentVersion
 
         If Form_Opcje.SB_Aktualizacje.Value = True Then
             Try
                 Windows.Forms.Cursor.Current = Cursors.WaitCursor
-                stream = System.Net.WebRequest.Create(Resources2.StringTable.LookupText(&H2D0A6)).GetResponse.GetResponseStream
-                reader = New System.IO.StreamReader(stream)
-                response = reader.ReadToEnd          '' Odczytuje stream
-                reader.Close()
-                stream.Close()
+                Using webResponse As System.Net.WebResponse = System.Net.WebRequest.Create(Resources2.StringTable.LookupText(&H2D0A6)).GetResponse
+                    stream = webResponse.GetResponseStream
+                    reader = New System.IO.StreamReader(stream)
+                    Using reader
+                        response = reader.ReadToEnd          '' Odczytuje stream
+                        reader.Close()
+                    End Using
+                    stream.Close()
+                End Using
 
-                latestVersion = CInt(Val(CInt(Imposition.ImpositionHelper.ReadFirstToken(versionText)) & CInt(Imposition.ImpositionHelper.ReadLastToken(versionText))))
+                latestVersion = New Version(CInt(Imposition.ImpositionHelper.ReadFirstToken(versionText)), CInt(Imposition.ImpositionHelper.ReadLastToken(versionText)))
                 Form_ONowejWersji.TextBox_info.Text = infoText
                 My.Settings.Save() '' dla bezpieczeństwa ;)
                 My.Settings.BrakInternetu = False
