@@ -200,7 +200,7 @@ Module SignatureGridBuilder
             End If
             'zeszytowa
             If SheetLayout.FoldingSchemeParts(0) = StringTable.LookupText(112124) Then
-                ApplyRowColors(Color.Goldenrod, Color.Gold, Color.Gold, Color.Goldenrod, Color.Gold, Color.Goldenrod, Color.Goldenrod, Color.Gold)
+                ApplyRowColors(Color.Goldenrod, Color.Gold, Color.Gold, Color.Goldenrod, Color.Goldenrod, Color.Gold, Color.Gold, Color.Goldenrod)
                 SaveSignatureRowValues(SheetLayout.MarginBottom, SheetLayout.MarginTop, SheetLayout.ScaleFactor, SheetLayout.MarginLeft, SheetLayout.MarginLeft, SheetLayout.ScaleFactor, SheetLayout.MarginTop, SheetLayout.MarginBottom)
                 SetTurnoverRowValues(18, 18, 18, 18, 0, 0, 0, 0)
                 Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(56644), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = StringTable.LookupText(56546) & Messages.ResourceStringSB & Messages.ResourceStringSC
