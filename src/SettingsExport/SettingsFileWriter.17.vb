@@ -10,11 +10,12 @@ Partial Friend Module SettingsFileWriter
 
     'ODCZYT PARAMETROW FALCOWANIA PO NAZWIE PLIKU
     Public Sub ImportPrimarySettings(ByVal filePath As String)
+        Dim reader As StreamReader = Nothing
         Try
 
             'WCZYTANIE danych o arkuszu
             IsImporting = True
-            Dim reader As New StreamReader(filePath)
+            reader = New StreamReader(filePath)
             Dim line As String = ""
             Dim lineIndex As Integer = 1
 
@@ -102,15 +103,17 @@ Partial Friend Module SettingsFileWriter
             reader.Close()
         Catch ex As Exception
             IsImporting = False
+            If reader IsNot Nothing Then reader.Close()
         End Try
     End Sub
 
     'ODCZYT PARAMETROW FALCOWANIA PO NAZWIE PLIKU
     Public Sub ImportSecondarySettings(ByVal filePath As String)
+        Dim reader As StreamReader = Nothing
         Try
             'WCZYTANIE danych o arkuszu
             IsImporting = True
-            Dim reader As New StreamReader(filePath)
+            reader = New StreamReader(filePath)
             Dim line As String = ""
             Dim lineIndex As Integer = 1
 
@@ -195,6 +198,7 @@ Partial Friend Module SettingsFileWriter
             reader.Close()
         Catch ex As Exception
             IsImporting = False
+            If reader IsNot Nothing Then reader.Close()
         End Try
     End Sub
 End Module
