@@ -6,6 +6,7 @@ Partial Module SettingsFileWriter
 
     Sub LoadExtraOptions(ByVal e As String)
         Dim i As New StreamReader(e)
+        Try
         Dim o1 As String = ""
         Dim o2 As Integer = 1
 
@@ -61,10 +62,13 @@ Partial Module SettingsFileWriter
             MyServices.Forms.Dodatkowe_Opcje.tb_Powielacz.Text = My.Resources.Dodatkowe_opcje_ts
         End Try
 
-        i.Close()
+        Finally
+            i.Close()
+        End Try
     End Sub
     Sub LoadFormOptions(ByVal e As String)
         Dim i As New StreamReader(e)
+        Try
         Dim o1 As String = ""
         Dim o2 As Integer = 1
         Dim P_w As Integer = 1
@@ -169,7 +173,9 @@ Partial Module SettingsFileWriter
 
         ' The PDF version comes from My.Settings, not from the file, so the reader can be closed
         ' first. An unlisted value leaves every box unchecked.
-        i.Close()
+        Finally
+            i.Close()
+        End Try
         Try
             If My.Settings.Pdf_version = Resources2.StringTable.LookupText(104802) Then
                 MyServices.Forms.Form_Opcje.ChB_PdfVersion_13.Checked = True
@@ -190,6 +196,7 @@ Partial Module SettingsFileWriter
 
     Sub LoadSignatureOptions(ByVal e As String)
         Dim i As New StreamReader(e)
+        Try
         Dim o1 As String = ""
         Dim o2 As Integer = 1
         Dim delete As Boolean = False
@@ -256,7 +263,9 @@ Partial Module SettingsFileWriter
         ' The toolbar button mirrors the switch loaded above, so it must run after that switch is
         ' set.
         MyServices.Forms.Form_Glowna.ButtonX_ZnacznikiSygnaturaG.Checked = MyServices.Forms.Znaczniki_Sygnatura.sb_SYGNATURA.Value
-        i.Close()
+        Finally
+            i.Close()
+        End Try
     End Sub
 End Module
 End Namespace
