@@ -5,6 +5,7 @@ Partial Module SettingsFileWriter
 
     Public Sub LoadCropMarkers(ByVal Pfile As String)
         Dim sr As New IO.StreamReader(Pfile)
+        Try
         Dim linia As String = ""
         Dim i As Integer = 1
         Dim zm_flaga As Boolean = False
@@ -51,10 +52,13 @@ Partial Module SettingsFileWriter
         My.Forms.Znaczniki_Crop.sb_CROP.Value = CBool(dane_crop(1))
         ' This must follow the switch assignment so the toolbar button mirrors the loaded state.
         My.Forms.Form_Glowna.ButtonX_ZnacznikiCrop.Checked = My.Forms.Znaczniki_Crop.sb_CROP.Value
-        sr.Close()
+        Finally
+            sr.Close()
+        End Try
     End Sub
     Public Sub LoadReductionMarkers(ByVal Pfile As String)
         Dim sr As New IO.StreamReader(Pfile)
+        Try
         Dim linia As String = ""
         Dim i As Integer = 1
         Dim zm_flaga As Boolean = False
@@ -99,10 +103,13 @@ Partial Module SettingsFileWriter
             My.Forms.Znaczniki_Redukcja.sb_MetodaKadrowanie.Value = True
         End Try
 
-        sr.Close()
+        Finally
+            sr.Close()
+        End Try
     End Sub
     Public Sub LoadFoldMarkers(ByVal Pfile As String)
         Dim sr As New IO.StreamReader(Pfile)
+        Try
         Dim linia As String = ""
         Dim i As Integer = 1
         Dim zm_flaga As Boolean = False
@@ -147,7 +154,9 @@ Partial Module SettingsFileWriter
         My.Forms.Znaczniki_Falcowanie.zFK_SpotTinta = CByte(dane_zgięciePrzehylnia(8))
         My.Forms.Znaczniki_Falcowanie.sb_FALCOWANIE.Value = CBool(dane_zgięciePrzehylnia(9))
         My.Forms.Form_Glowna.ButtonX_ZnacznikiFalcowanie.Checked = My.Forms.Znaczniki_Falcowanie.sb_FALCOWANIE.Value
-        sr.Close()
+        Finally
+            sr.Close()
+        End Try
     End Sub
     ' The start-up load, the set switch and the job-file load read the folding-mark section
     ' written by SaveFoldingSettingsFile under these names.
