@@ -10,6 +10,7 @@ Partial Module SettingsFileWriter
     Public Sub LoadNettoLabels(ByVal plik As String)
 
         Dim sr As New StreamReader(plik)
+        Try
         Dim ln As String = ""
         Dim w As Integer = 1
         Dim koniec As Boolean = False
@@ -81,12 +82,15 @@ Partial Module SettingsFileWriter
         End Try
 
 
-        sr.Close()
+        Finally
+            sr.Close()
+        End Try
     End Sub
 
     Public Sub LoadBruttoLabels(ByVal plik As String)
 
         Dim sr As New StreamReader(plik)
+        Try
         Dim ln As String = ""
         Dim w As Integer = 1
         Dim koniec As Boolean = False
@@ -141,12 +145,15 @@ Partial Module SettingsFileWriter
         End Try
 
 
-        sr.Close()
+        Finally
+            sr.Close()
+        End Try
     End Sub
 
     Public Sub LoadParserLabels(ByVal plik As String)
 
         Dim sr As New StreamReader(plik)
+        Try
         Dim ln As String = ""
         Dim w As Integer = 1
         Dim koniec As Boolean = False
@@ -235,7 +242,9 @@ Partial Module SettingsFileWriter
             Znaczniki_Pasery.zpSpotName = "Plate trapping"
         End If
         Znaczniki_Pasery.zpSpotTinta = CByte(b(6))
-        sr.Close()
+        Finally
+            sr.Close()
+        End Try
     End Sub
     Public Function ShortenMiddle(ByVal tekst As String, ByVal szerokosc As Integer) As String
         Dim koncowy As String
