@@ -65,6 +65,30 @@ Public Class JobFileTests
                   End Sub)
     End Sub
 
+    <Fact>
+    Public Sub JobFile_SectionWithACountThatIsNoNumberFailsAndLeavesTheFileFree()
+        Run(Sub()
+                ' Each section's loader reads "x" for its count (after its marker; LoadMarkers on the first line): the load fails,
+                ' the file is closed again (a reader left open makes the write below a sharing violation), the spot-colour flag down.
+                Dim job = Path.Combine(Folder("zla-sekcja"), "praca.imp"), L = Function(n As Integer) Resources2.StringTable.LookupText(n)
+                Dim loads As New Dictionary(Of String, Action) From {
+                    {L(193586), Sub() SettingsExport.SettingsFileWriter.LoadSettings(job, False)},
+                    {L(186086), Sub() SettingsExport.SettingsFileWriter.ImportSettingsFile(job)},
+                    {L(187608), Sub() SettingsExport.SettingsFileWriter.LoadStripSettings(job)},
+                    {L(196066), Sub() SettingsExport.SettingsFileWriter.LoadMarginSettings(job)},
+                    {L(195686), Sub() SettingsExport.SettingsFileWriter.LoadCropSettings(job)},
+                    {L(191818), Sub() SettingsExport.SettingsFileWriter.LoadCropMarkers(job)},
+                    {L(95106), Sub() SettingsExport.SettingsFileWriter.LoadMarkerSettings(job)},
+                    {"x", Sub() SettingsExport.SettingsFileWriter.LoadMarkers(job)}}
+                For Each load In loads
+                    File.WriteAllLines(job, {load.Key, "x", "x"})
+                    Assert.Throws(Of InvalidCastException)(load.Value)
+                    File.WriteAllText(job, "")
+                Next
+                Assert.False(Imposition.ImpositionHelper.UseSpotColors)
+            End Sub)
+    End Sub
+
     ''' <summary>Runs a test on the main window with the program's own version (3.6) in My.Application.Info, which
     ''' under the test runner describes the runner (2.9, a version the job file's check refuses).</summary>
     Friend Shared Sub AsProgram(test As Action(Of Form))
