@@ -77,8 +77,12 @@ Partial Module SettingsFileWriter
             ' empty.
             If System.IO.File.Exists(BasePath & "\Ustawienia_A3_" & My.Settings.Zestaw & ".tmp") Then
                 ' Overwrite must be True because the target may already exist as an empty file.
-                System.IO.File.Copy(BasePath & "\Ustawienia_A3_" & My.Settings.Zestaw & ".tmp", _
-                                    BasePath & "\$$$$$_Ustawienia_A3.tmp", True)
+                Try
+                    System.IO.File.Copy(BasePath & "\Ustawienia_A3_" & My.Settings.Zestaw & ".tmp", _
+                                        BasePath & "\$$$$$_Ustawienia_A3.tmp", True)
+                Catch ex As Exception
+                    Call ShowMessageDialog(Impozycjoner.Messages.txtNie_mozna_zapisac_ustawien_do_pliku & vbCrLf & "(Ustawienia_A3.tmp)", Impozycjoner.Messages.txtKomunikat, Resources2.StringTable.LookupText(10596), "", "", "!"c)
+                End Try
             End If
         End If
 
@@ -147,8 +151,12 @@ Partial Module SettingsFileWriter
         If (Not System.IO.File.Exists(BasePath & "\$$$$$_Ustawienia_A4.tmp")) Then ew1 = True
         If ew1 Then
             If System.IO.File.Exists(BasePath & "\Ustawienia_A4_" & My.Settings.Zestaw & ".tmp") Then
-                System.IO.File.Copy(BasePath & "\Ustawienia_A4_" & My.Settings.Zestaw & ".tmp", _
-                                    BasePath & "\$$$$$_Ustawienia_A4.tmp", True)
+                Try
+                    System.IO.File.Copy(BasePath & "\Ustawienia_A4_" & My.Settings.Zestaw & ".tmp", _
+                                        BasePath & "\$$$$$_Ustawienia_A4.tmp", True)
+                Catch ex As Exception
+                    Call ShowMessageDialog(Impozycjoner.Messages.txtNie_mozna_zapisac_ustawien_do_pliku & vbCrLf & "(Ustawienia_A4.tmp)", Impozycjoner.Messages.txtKomunikat, Resources2.StringTable.LookupText(10596), "", "", "!"c)
+                End Try
             End If
         End If
 
@@ -217,8 +225,12 @@ Partial Module SettingsFileWriter
         If (Not System.IO.File.Exists(BasePath & "\$$$$$_Ustawienia_Impozycja.tmp")) Then ew1 = True
         If ew1 Then
             If System.IO.File.Exists(BasePath & "\Ustawienia_Impozycja_" & My.Settings.Zestaw & ".tmp") Then
-                System.IO.File.Copy(BasePath & "\Ustawienia_Impozycja_" & My.Settings.Zestaw & ".tmp", _
-                                    BasePath & "\$$$$$_Ustawienia_Impozycja.tmp", True)
+                Try
+                    System.IO.File.Copy(BasePath & "\Ustawienia_Impozycja_" & My.Settings.Zestaw & ".tmp", _
+                                        BasePath & "\$$$$$_Ustawienia_Impozycja.tmp", True)
+                Catch ex As Exception
+                    Call ShowMessageDialog(Impozycjoner.Messages.txtNie_mozna_zapisac_ustawien_do_pliku & vbCrLf & "(Ustawienia_Impozycja.tmp)", Impozycjoner.Messages.txtKomunikat, Resources2.StringTable.LookupText(10596), "", "", "!"c)
+                End Try
             End If
         End If
 
