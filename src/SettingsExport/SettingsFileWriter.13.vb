@@ -62,9 +62,12 @@ Partial Module SettingsFileWriter
         If nowy = True Then
             ' The preset name comes from My.Settings.Zestaw: a value of "2" gives Ustawienia2.wls.
             If IO.File.Exists(BasePath & "Ustawienia" & My.Settings.Zestaw & ".wls") Then
-                ' Overwrite is set because an empty Ustaw04.wls may already be there. Unlike the
-                ' writes above, this copy is outside a Try, so its exceptions reach the caller.
-                IO.File.Copy(BasePath & "Ustawienia" & My.Settings.Zestaw & ".wls", BasePath & "Ustaw04.wls", True)
+                ' Overwrite is set because an empty Ustaw04.wls may already be there.
+                Try
+                    IO.File.Copy(BasePath & "Ustawienia" & My.Settings.Zestaw & ".wls", BasePath & "Ustaw04.wls", True)
+                Catch ex As Exception
+                    ShowMessageDialog(Impozycjoner.Messages.txtNie_mozna_zapisac_ustawien_do_pliku & "Ustaw04.wls", Impozycjoner.Messages.txtKomunikat, Impozycjoner.Messages.txtBlad, " ", " ", "!"c)
+                End Try
             End If
         End If
 
