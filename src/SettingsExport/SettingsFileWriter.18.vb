@@ -5,8 +5,9 @@ Partial Module SettingsFileWriter
         Dim Fpath As String = BasePath + "\LayoutMulti.TaltelioMulti"
         ' This constructor creates the file or overwrites an existing one, so every save replaces
         ' the previous settings.
-        Dim objStreamWriter As New IO.StreamWriter(Fpath)
+        Dim objStreamWriter As IO.StreamWriter = Nothing
         Try
+            objStreamWriter = New IO.StreamWriter(Fpath)
             objStreamWriter.WriteLine("[PARAMETRY FALCOWANIA]")
             ' The count of data lines, then "V#major minor", so version 3.2 is written as "1 V#3 2".
             objStreamWriter.WriteLine("1 V#" & My.Application.Info.Version.Major & " " & My.Application.Info.Version.Minor)
@@ -63,14 +64,15 @@ Partial Module SettingsFileWriter
         Catch Exp As Exception
             ' The writer is closed here too, so the file handle is released before the message is
             ' shown.
-            objStreamWriter.Close()
+            If objStreamWriter IsNot Nothing Then objStreamWriter.Close()
             ShowMessageDialog(Messages.txtNie_mozna_zapisac_ustawien_do_pliku + vbNewLine + vbNewLine, Messages.txtKomunikat, "48", "", "", "!"c)
         End Try
     End Sub
     Public Sub SaveRotationSettings()
         Dim Fpath As String = BasePath + "\LayoutImpozycjoner.TaltelioImpozycjoner"
-        Dim objStreamWriter As New IO.StreamWriter(Fpath)
+        Dim objStreamWriter As IO.StreamWriter = Nothing
         Try
+            objStreamWriter = New IO.StreamWriter(Fpath)
             System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
             objStreamWriter.WriteLine("[PARAMETRY FALCOWANIA]")
             objStreamWriter.WriteLine("1 V#" & My.Application.Info.Version.Major & " " & My.Application.Info.Version.Minor)
@@ -92,7 +94,7 @@ Partial Module SettingsFileWriter
             objStreamWriter.Close()
             System.Windows.Forms.Cursor.Current = Cursors.Default
         Catch Exp As Exception
-            objStreamWriter.Close()
+            If objStreamWriter IsNot Nothing Then objStreamWriter.Close()
             ShowMessageDialog(Messages.txtNie_mozna_zapisac_ustawien_do_pliku + vbNewLine + vbNewLine, Messages.txtKomunikat, "48", "", "", "!"c)
         End Try
     End Sub
@@ -105,15 +107,16 @@ Partial Module SettingsFileWriter
         If LiczbaRodzajowArkuszy Then
             Fpath = BasePath + Resources2.StringTable.LookupText(183318) + CStr(Lo) + Resources2.StringTable.LookupText(182590)
         End If
-        Dim objStreamWriter As New IO.StreamWriter(Fpath)
+        Dim objStreamWriter As IO.StreamWriter = Nothing
 
         Try
+            objStreamWriter = New IO.StreamWriter(Fpath)
             System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
             WriteSettings2(objStreamWriter)
             objStreamWriter.Close()
             System.Windows.Forms.Cursor.Current = Cursors.Default
         Catch Exp As Exception
-            objStreamWriter.Close()
+            If objStreamWriter IsNot Nothing Then objStreamWriter.Close()
             ShowMessageDialog(Messages.txtNie_mozna_zapisac_ustawien_do_pliku + vbNewLine + vbNewLine, Messages.txtKomunikat, "48", "", "", "!"c)
         End Try
     End Sub
