@@ -17,10 +17,10 @@ Namespace SettingsExport
             ' LoadMarginSettings reads.
             If i = True Then Sciezka = BasePath & Resources2.StringTable.LookupText(183102) & e & Resources2.StringTable.LookupText(182590)
             ' A new StreamWriter replaces any existing file, so afterwards the file holds only
-            ' this block. It is created before the Try, so a failure to open the file goes to the
-            ' caller and no dialog is shown.
-            Dim OdczytZapis As New StreamWriter(Sciezka)
+            ' this block.
+            Dim OdczytZapis As StreamWriter = Nothing
             Try
+                OdczytZapis = New StreamWriter(Sciezka)
                 Cursor.Current = Cursors.WaitCursor
                 WriteMarginSettings(OdczytZapis)
                 ' Close flushes the buffered lines to disk; before this, part of the output may
@@ -30,7 +30,7 @@ Namespace SettingsExport
             Catch ex As Exception
                 ' Closing here releases the file so a later save can open it again; the file may
                 ' be left only partly written.
-                OdczytZapis.Close()
+                If OdczytZapis IsNot Nothing Then OdczytZapis.Close()
                 ShowMessageDialog(Messages.txtNie_mozna_zapisac_ustawien_do_pliku & Resources2.StringTable.LookupText(197302), Messages.txtKomunikat, Resources2.StringTable.LookupText(10596), "", "", "!"c)
             End Try
         End Sub
@@ -52,14 +52,15 @@ Namespace SettingsExport
         Public Sub SaveNettoSettings(ByVal e As Integer, ByVal i As Boolean)
             Dim Sciezka As String = BasePath & Resources2.StringTable.LookupText(182610)
             If i = True Then Sciezka = BasePath & Resources2.StringTable.LookupText(182552) & e & Resources2.StringTable.LookupText(182590)
-            Dim OdczytZapis As New StreamWriter(Sciezka)
+            Dim OdczytZapis As StreamWriter = Nothing
             Try
+                OdczytZapis = New StreamWriter(Sciezka)
                 Cursor.Current = Cursors.WaitCursor
                 WriteNettoSettings(OdczytZapis)
                 OdczytZapis.Close()
                 Cursor.Current = Cursors.Default
             Catch ex As Exception
-                OdczytZapis.Close()
+                If OdczytZapis IsNot Nothing Then OdczytZapis.Close()
                 ShowMessageDialog(Messages.txtNie_mozna_zapisac_ustawien_do_pliku & Resources2.StringTable.LookupText(197332), Messages.txtKomunikat, Resources2.StringTable.LookupText(10596), "", "", "!"c)
             End Try
         End Sub
@@ -78,14 +79,15 @@ Namespace SettingsExport
         Public Sub SaveBruttoSettings(ByVal e As Integer, ByVal i As Boolean)
             Dim Sciezka As String = BasePath & Resources2.StringTable.LookupText(96526)
             If i = True Then Sciezka = BasePath & Resources2.StringTable.LookupText(182652) & e & Resources2.StringTable.LookupText(182590)
-            Dim OdczytZapis As New StreamWriter(Sciezka)
+            Dim OdczytZapis As StreamWriter = Nothing
             Try
+                OdczytZapis = New StreamWriter(Sciezka)
                 Cursor.Current = Cursors.WaitCursor
                 WriteBruttoSettings(OdczytZapis)
                 OdczytZapis.Close()
                 Cursor.Current = Cursors.Default
             Catch ex As Exception
-                OdczytZapis.Close()
+                If OdczytZapis IsNot Nothing Then OdczytZapis.Close()
                 ShowMessageDialog(Messages.txtNie_mozna_zapisac_ustawien_do_pliku & Resources2.StringTable.LookupText(197358), Messages.txtKomunikat, Resources2.StringTable.LookupText(10596), "", "", "!"c)
             End Try
         End Sub
@@ -104,14 +106,15 @@ Namespace SettingsExport
         Public Sub SavePaserySettings(ByVal e As Integer, ByVal i As Boolean)
             Dim Sciezka As String = BasePath & Resources2.StringTable.LookupText(96158)
             If i = True Then Sciezka = BasePath & Resources2.StringTable.LookupText(182692) & e & Resources2.StringTable.LookupText(182590)
-            Dim OdczytZapis As New StreamWriter(Sciezka)
+            Dim OdczytZapis As StreamWriter = Nothing
             Try
+                OdczytZapis = New StreamWriter(Sciezka)
                 Cursor.Current = Cursors.WaitCursor
                 WritePaserySettings(OdczytZapis)
                 OdczytZapis.Close()
                 Cursor.Current = Cursors.Default
             Catch ex As Exception
-                OdczytZapis.Close()
+                If OdczytZapis IsNot Nothing Then OdczytZapis.Close()
                 ShowMessageDialog(Messages.txtNie_mozna_zapisac_ustawien_do_pliku & Resources2.StringTable.LookupText(197386), Messages.txtKomunikat, Resources2.StringTable.LookupText(10596), "", "", "!"c)
             End Try
         End Sub
@@ -144,14 +147,15 @@ Namespace SettingsExport
         Public Sub SaveOtherMarkSettings(ByVal e As Integer, ByVal i As Boolean)
             Dim Sciezka As String = BasePath & Resources2.StringTable.LookupText(182974) ' Plik.
             If i = True Then Sciezka = BasePath & Resources2.StringTable.LookupText(182928) & e & Resources2.StringTable.LookupText(182590)
-            Dim OdczytZapis As New StreamWriter(Sciezka)
+            Dim OdczytZapis As StreamWriter = Nothing
             Try
+                OdczytZapis = New StreamWriter(Sciezka)
                 Cursor.Current = Cursors.WaitCursor
                 WriteMarkSignatureSettings(OdczytZapis)
                 OdczytZapis.Close()
                 Cursor.Current = Cursors.Default
             Catch ex As Exception
-                OdczytZapis.Close()
+                If OdczytZapis IsNot Nothing Then OdczytZapis.Close()
                 ShowMessageDialog(Messages.txtNie_mozna_zapisac_ustawien_do_pliku & Resources2.StringTable.LookupText(197426), Messages.txtKomunikat, Resources2.StringTable.LookupText(10596), "", "", "!"c)
             End Try
         End Sub
