@@ -25,10 +25,9 @@ Partial Module SettingsFileWriter
     Public Sub SaveCropSettingsFile(ByVal presetNumber As Integer, ByVal zapis_pod_numerem As Boolean)
         Dim iniFile As String = BasePath & StringTable.LookupText(88440)
         If zapis_pod_numerem = True Then iniFile = BasePath & StringTable.LookupText(183024) & presetNumber & StringTable.LookupText(182590)
-        ' The writer is opened before the Try, so a failure to open the path reaches the caller
-        ' and no dialog is shown.
-        Dim SW_Preset_Sygnaura As New IO.StreamWriter(iniFile)
+        Dim SW_Preset_Sygnaura As IO.StreamWriter = Nothing
         Try
+            SW_Preset_Sygnaura = New IO.StreamWriter(iniFile)
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
             WriteCropSettings(SW_Preset_Sygnaura)
             SW_Preset_Sygnaura.Close()
@@ -36,7 +35,7 @@ Partial Module SettingsFileWriter
         Catch ex As Exception
             ' Closing here releases the file handle before the dialog. Whatever lines were already
             ' written stay in the file.
-            SW_Preset_Sygnaura.Close()
+            If SW_Preset_Sygnaura IsNot Nothing Then SW_Preset_Sygnaura.Close()
             ' Each Save method appends its own suffix to the shared message so the dialog shows
             ' which preset failed.
             ShowMessageDialog(Impozycjoner.Messages.txtNie_mozna_zapisac_ustawien_do_pliku & StringTable.LookupText(197460), Impozycjoner.Messages.txtKomunikat, StringTable.LookupText(10596), "", "", "!"c)
@@ -54,14 +53,15 @@ Partial Module SettingsFileWriter
     Public Sub SaveReductionSettingsFile(ByVal presetNumber As Integer, ByVal zapis_pod_numerem As Boolean)
         Dim iniFile As String = BasePath & StringTable.LookupText(93176)
         If zapis_pod_numerem = True Then iniFile = BasePath & StringTable.LookupText(182890) & presetNumber & StringTable.LookupText(182590)
-        Dim SW_Preset_Sygnaura As New IO.StreamWriter(iniFile)
+        Dim SW_Preset_Sygnaura As IO.StreamWriter = Nothing
         Try
+            SW_Preset_Sygnaura = New IO.StreamWriter(iniFile)
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
             WriteReductionSettings(SW_Preset_Sygnaura)
             SW_Preset_Sygnaura.Close()
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
         Catch ex As Exception
-            SW_Preset_Sygnaura.Close()
+            If SW_Preset_Sygnaura IsNot Nothing Then SW_Preset_Sygnaura.Close()
             ShowMessageDialog(Impozycjoner.Messages.txtNie_mozna_zapisac_ustawien_do_pliku & StringTable.LookupText(197484), Impozycjoner.Messages.txtKomunikat, StringTable.LookupText(10596), "", "", "!"c)
         End Try
     End Sub
@@ -78,14 +78,15 @@ Partial Module SettingsFileWriter
     Public Sub SaveFoldingSettingsFile(ByVal presetNumber As Integer, ByVal zapis_pod_numerem As Boolean)
         Dim iniFile As String = BasePath & StringTable.LookupText(90570)
         If zapis_pod_numerem = True Then iniFile = BasePath & StringTable.LookupText(183060) & presetNumber & StringTable.LookupText(182590)
-        Dim SW_Preset_Sygnaura As New IO.StreamWriter(iniFile)
+        Dim SW_Preset_Sygnaura As IO.StreamWriter = Nothing
         Try
+            SW_Preset_Sygnaura = New IO.StreamWriter(iniFile)
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
             WriteFoldingSettings(SW_Preset_Sygnaura)
             SW_Preset_Sygnaura.Close()
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
         Catch ex As Exception
-            SW_Preset_Sygnaura.Close()
+            If SW_Preset_Sygnaura IsNot Nothing Then SW_Preset_Sygnaura.Close()
             ShowMessageDialog(Impozycjoner.Messages.txtNie_mozna_zapisac_ustawien_do_pliku & StringTable.LookupText(197510), Impozycjoner.Messages.txtKomunikat, StringTable.LookupText(10596), "", "", "!"c)
         End Try
     End Sub
@@ -101,14 +102,15 @@ Partial Module SettingsFileWriter
     Public Sub SaveNumberedSettingsFile(ByVal presetNumber As Integer, ByVal zapis_pod_numerem As Boolean)
         Dim iniFile As String = BasePath & StringTable.LookupText(182796)
         If zapis_pod_numerem = True Then iniFile = BasePath & StringTable.LookupText(182744) & presetNumber & StringTable.LookupText(182590)
-        Dim SW_Preset_Sygnaura As New IO.StreamWriter(iniFile)
+        Dim SW_Preset_Sygnaura As IO.StreamWriter = Nothing
         Try
+            SW_Preset_Sygnaura = New IO.StreamWriter(iniFile)
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
             WriteReport(SW_Preset_Sygnaura)
             SW_Preset_Sygnaura.Close()
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
         Catch ex As Exception
-            SW_Preset_Sygnaura.Close()
+            If SW_Preset_Sygnaura IsNot Nothing Then SW_Preset_Sygnaura.Close()
             ShowMessageDialog(Impozycjoner.Messages.txtNie_mozna_zapisac_ustawien_do_pliku & StringTable.LookupText(197540), Impozycjoner.Messages.txtKomunikat, StringTable.LookupText(10596), "", "", "!"c)
         End Try
     End Sub
