@@ -25,6 +25,21 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
+    Public Sub Start_DamagedMarksPdfTurnsTheBleedMarksOff()
+        Run(Sub()
+                MainWindow()
+                Dim file = SettingsExport.SettingsFileWriter.BasePath & "/Impozycja.pdf"
+                Try
+                    IO.File.WriteAllText(file, "not a pdf")
+                    SettingsExport.SettingsFileWriter.ValidatePdfFile()
+                    Assert.False(Imposition.ImpositionHelper.ShowBleedMarks, Dialogs())
+                Finally
+                    IO.File.Delete(file)
+                End Try
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub DialogHelpers_ReturnWhatTheUserChose()
         Run(Sub()
                 ' A message dialog returns the number of the button pressed; a button given no text stays hidden.
@@ -67,6 +82,44 @@ Public Class ProgramTests
                     crop.ShowDialog(g)
                 Next
                 Assert.True(C(crop, "nud_CropTrimBox").Value = 7D AndAlso C(crop, "sb_CROP").Value, C(crop, "nud_CropTrimBox").Value & " " & Dialogs())
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Start_DamagedSheetTemplateIsReportedAndItsMarksTurnedOff()
+        Run(Sub()
+                MainWindow()
+                ' The crop marks' sheet template (wwwPDF\pusta.pdf) is there but damaged.
+                Dim sheet = SettingsExport.SettingsFileWriter.BasePath & "\wwwPDF\pusta.pdf"
+                Directory.CreateDirectory(SettingsExport.SettingsFileWriter.BasePath & "\wwwPDF\")
+                File.WriteAllText(sheet, "damaged")
+                Try
+                    SettingsExport.SettingsFileWriter.CheckPrimaryTemplate()
+                    Assert.False(Imposition.ImpositionHelper.ShowCropMarks, Dialogs())
+                    Assert.Contains("txt_Plik_uszkodzony1", Dialogs())
+                Finally
+                    File.Delete(sheet)
+                End Try
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Start_TemplateListLeavesOutADamagedFileAndReadsEachEntrysOwnSlot()
+        Run(Sub()
+                Dim box As Object = Item(MainWindow(), "CB_template_I")
+                Dim make = SettingsExport.SettingsFileWriter.BasePath & "\bibliot_make\"
+                File.WriteAllText(make & "a.pdf", "damaged")
+                File.Copy(MakePdf(Folder("templates"), "b.pdf", 210, 297), make & "b.pdf")
+                Try
+                    SettingsExport.SettingsFileWriter.LoadTemplateLists()
+                    ' The jobs read the chosen entry's template at SelectedIndex + 1; the loading notice is gone.
+                    Assert.Equal(1, box.Items.Count)
+                    Assert.EndsWith("b.pdf", Imposition.ImpositionHelper.TemplateWidthsMm(box.SelectedIndex + 1))
+                    Assert.Equal("", Item(MainWindow(), "Label_nazwa").Text)
+                Finally
+                    File.Delete(make & "a.pdf") : File.Delete(make & "b.pdf")
+                    box.Items.Clear()
+                End Try
             End Sub)
     End Sub
 End Class
