@@ -16,6 +16,8 @@ Public Class ProgramTests
                 Assert.Equal("[Ustawienia]", File.ReadLines(base & "Reset.wls").First())
                 Assert.Contains("#Wydanie ksiazkowe=Y", File.ReadAllLines(base & "IsoWylozenia.wls"))
                 Assert.StartsWith(";", File.ReadAllText(base & "/exactly.cfg"))
+                ' The start's checks read the mark pages it writes, so the three kinds of marks are on.
+                Assert.True(Imposition.ImpositionHelper.ShowCropMarks AndAlso Imposition.ImpositionHelper.ShowFoldMarks AndAlso Imposition.ImpositionHelper.ShowBleedMarks)
                 ' The paper and plate lists come from the options' grids, each ending with the temporary entry, one chosen.
                 For Each list In {"CB_papier_cyfra", "CB_papier_I", "CB_plyty_I"}
                     Dim box = C(g, list)
@@ -28,13 +30,14 @@ Public Class ProgramTests
     Public Sub Start_DamagedMarksPdfTurnsTheBleedMarksOff()
         Run(Sub()
                 MainWindow()
-                Dim file = SettingsExport.SettingsFileWriter.BasePath & "/Impozycja.pdf"
+                ' The registration mark page the start wrote is damaged; the start's check puts it back.
+                Dim file = SettingsExport.SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(118606)
                 Try
                     IO.File.WriteAllText(file, "not a pdf")
                     SettingsExport.SettingsFileWriter.ValidatePdfFile()
                     Assert.False(Imposition.ImpositionHelper.ShowBleedMarks, Dialogs())
                 Finally
-                    IO.File.Delete(file)
+                    IO.File.Delete(file) : SettingsExport.SettingsFileWriter.ValidatePdfFile()
                 End Try
             End Sub)
     End Sub
@@ -89,16 +92,15 @@ Public Class ProgramTests
     Public Sub Start_DamagedSheetTemplateIsReportedAndItsMarksTurnedOff()
         Run(Sub()
                 MainWindow()
-                ' The crop marks' sheet template (wwwPDF\pusta.pdf) is there but damaged.
-                Dim sheet = SettingsExport.SettingsFileWriter.BasePath & "\wwwPDF\pusta.pdf"
-                Directory.CreateDirectory(SettingsExport.SettingsFileWriter.BasePath & "\wwwPDF\")
+                ' The crop marks' strip the start wrote is there but damaged; the start's check puts it back.
+                Dim sheet = SettingsExport.SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(118634)
                 File.WriteAllText(sheet, "damaged")
                 Try
                     SettingsExport.SettingsFileWriter.CheckPrimaryTemplate()
                     Assert.False(Imposition.ImpositionHelper.ShowCropMarks, Dialogs())
                     Assert.Contains("txt_Plik_uszkodzony1", Dialogs())
                 Finally
-                    File.Delete(sheet)
+                    File.Delete(sheet) : SettingsExport.SettingsFileWriter.CheckPrimaryTemplate()
                 End Try
             End Sub)
     End Sub

@@ -183,8 +183,8 @@ Partial Module SettingsFileWriter
         Cursor.Current = Cursors.WaitCursor
 
         Try
-            If System.IO.File.Exists(BasePath & "\Impozycja.pdf") = False Then
-                ' A missing Impozycja.pdf is created first, so the check below has a file to open.
+            If System.IO.File.Exists(BasePath & Resources2.StringTable.LookupText(118606)) = False Then
+                ' A missing mark file is created first, so the check below has a file to open.
                 SaveRegistrationMarkDocument()
             End If
 
@@ -197,10 +197,10 @@ Partial Module SettingsFileWriter
         Imposition.ImpositionHelper.ShowBleedMarks = True
 
 
-        If System.IO.File.Exists(BasePath & "\Impozycja.pdf") Then
+        If System.IO.File.Exists(BasePath & Resources2.StringTable.LookupText(118606)) Then
 
             Try
-                Dim pl As New ceTe.DynamicPDF.Merger.PdfDocument(BasePath & "\Impozycja.pdf")
+                Dim pl As New ceTe.DynamicPDF.Merger.PdfDocument(BasePath & Resources2.StringTable.LookupText(118606))
                 Try
                     Dim nn As Integer = pl.Pages.Count
 
@@ -216,7 +216,7 @@ Partial Module SettingsFileWriter
                 End Try
 
                 ' The size is taken from page 1 only.
-                Dim page As ceTe.DynamicPDF.Page = New ceTe.DynamicPDF.Merger.ImportedPage(BasePath & "\Impozycja.pdf", 1)
+                Dim page As ceTe.DynamicPDF.Page = New ceTe.DynamicPDF.Merger.ImportedPage(BasePath & Resources2.StringTable.LookupText(118606), 1)
                 Imposition.ImpositionHelper.PaperWidthMm = page.Dimensions.Width
                 Imposition.ImpositionHelper.PaperHeightMm = page.Dimensions.Height
 

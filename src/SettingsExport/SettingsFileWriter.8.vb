@@ -9,9 +9,9 @@ Partial Module SettingsFileWriter
     '.............................. Wczytanie makiet z katalogu ...............................
 
     ''' <summary>
-    ''' Makes sure wwwPDF\pusta.pdf exists and can be read, then stores its first page width and
-    ''' height in SheetLeftMm and SheetRightMm. ShowCropMarks ends False if the file is missing,
-    ''' password-protected, or has no usable size.
+    ''' Makes sure the strip SaveSidebarDocument writes exists and can be read, then stores its
+    ''' first page width and height in SheetLeftMm and SheetRightMm. ShowCropMarks ends False if
+    ''' the file is missing, password-protected, or has no usable size.
     ''' </summary>
     Sub CheckPrimaryTemplate()
 
@@ -35,7 +35,7 @@ Partial Module SettingsFileWriter
         Try
             ' SaveSidebarDocument is called only when the file is absent, so an existing file is
             ' never overwritten.
-            If Not System.IO.File.Exists(BasePath & "\wwwPDF\pusta.pdf") Then
+            If Not System.IO.File.Exists(BasePath & Resources2.StringTable.LookupText(118634)) Then
 
                 SaveSidebarDocument()
 
@@ -52,11 +52,11 @@ Partial Module SettingsFileWriter
         ' Plik pusta has was created in BEFORE
 
 
-        If System.IO.File.Exists(BasePath & "\wwwPDF\pusta.pdf") Then
+        If System.IO.File.Exists(BasePath & Resources2.StringTable.LookupText(118634)) Then
 
             Try
 
-                Dim pdfDoc As New ceTe.DynamicPDF.Merger.PdfDocument(BasePath & "\wwwPDF\pusta.pdf")
+                Dim pdfDoc As New ceTe.DynamicPDF.Merger.PdfDocument(BasePath & Resources2.StringTable.LookupText(118634))
                 ' read file to see if it password protected
 
                 Try
@@ -87,7 +87,7 @@ Partial Module SettingsFileWriter
 
                 ' Only page 1 is read, and its size becomes the sheet size for crop marks.
                 Dim importedPage1 As ceTe.DynamicPDF.Page =
-                        New ceTe.DynamicPDF.Merger.ImportedPage(BasePath & "\wwwPDF\pusta.pdf", 1)
+                        New ceTe.DynamicPDF.Merger.ImportedPage(BasePath & Resources2.StringTable.LookupText(118634), 1)
 
                 ' Metoda 1
                 ImpositionHelper.SheetLeftMm = CType(importedPage1.Dimensions, ceTe.DynamicPDF.AreaDimensions).Width
@@ -145,16 +145,16 @@ Partial Module SettingsFileWriter
     End Sub
 
     ''' <summary>
-    ''' Runs the same checks as CheckPrimaryTemplate on wwwPDF\pusta_tnij.pdf. It stores the first
-    ''' page size in SheetTopMm and SheetBottomMm and drives ShowFoldMarks. It does not create the
-    ''' wwwPDF folder itself.
+    ''' Runs the same checks as CheckPrimaryTemplate on the strip SaveFooterDocument writes. It
+    ''' stores the first page size in SheetTopMm and SheetBottomMm and drives ShowFoldMarks. It does
+    ''' not create the wwwPDF folder itself.
     ''' </summary>
     Sub CheckSecondaryTemplate()
 
         Cursor.Current = Cursors.WaitCursor
 
         Try
-            If Not System.IO.File.Exists(BasePath & "\wwwPDF\pusta_tnij.pdf") Then
+            If Not System.IO.File.Exists(BasePath & Resources2.StringTable.LookupText(118664)) Then
 
                 SaveFooterDocument()
 
@@ -171,11 +171,11 @@ Partial Module SettingsFileWriter
         ' Plik pusta has was created in BEFORE
 
 
-        If System.IO.File.Exists(BasePath & "\wwwPDF\pusta_tnij.pdf") Then
+        If System.IO.File.Exists(BasePath & Resources2.StringTable.LookupText(118664)) Then
 
             Try
 
-                Dim pdfDoc As New ceTe.DynamicPDF.Merger.PdfDocument(BasePath & "\wwwPDF\pusta_tnij.pdf")
+                Dim pdfDoc As New ceTe.DynamicPDF.Merger.PdfDocument(BasePath & Resources2.StringTable.LookupText(118664))
                 ' read file to see if it password protected
 
                 Try
@@ -207,7 +207,7 @@ Partial Module SettingsFileWriter
 
 
                 Dim importedPage1 As ceTe.DynamicPDF.Page =
-                        New ceTe.DynamicPDF.Merger.ImportedPage(BasePath & "\wwwPDF\pusta_tnij.pdf", 1)
+                        New ceTe.DynamicPDF.Merger.ImportedPage(BasePath & Resources2.StringTable.LookupText(118664), 1)
 
                 ' Metoda 1
                 ImpositionHelper.SheetTopMm = CType(importedPage1.Dimensions, ceTe.DynamicPDF.AreaDimensions).Width
