@@ -48,7 +48,6 @@ Partial Module SettingsFileWriter
                 ' This section header is written with no keys under it.
                 filewrite.WriteLine(
                     "[ImportDruk] ;Zakładka Wejście - wyjście, sekcja: zestaw oraz wyjście (import i druk)")
-                filewrite.Close()
                 End Using
 
                 Cursor.Current = Cursors.Default
@@ -86,8 +85,6 @@ Partial Module SettingsFileWriter
                 filewrite.WriteLine("txtIloscStronImp=8 ;Maksymalna ilość stron, po których jeszcze pojawia się komunikat o brakujących stronach")
                 filewrite.WriteLine(
                     "[ImportDruk] ;Zakładka Wejście - wyjście, sekcja: zestaw oraz wyjście (import i druk)")
-                'close the file
-                filewrite.Close()
                 End Using
 
                 Cursor.Current = Cursors.Default
@@ -158,7 +155,6 @@ Partial Module SettingsFileWriter
                 filewrite.WriteLine(";Plik ustawień dla zestawu: Exactly")
                 filewrite.WriteLine("[_subp] ;Program: Impozycjoner wersja " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor)
                 filewrite.WriteLine("_ver=0 ;Wersja pliku ustawień")
-                filewrite.Close()
                 End Using
 
                 Cursor.Current = Cursors.Default
@@ -186,8 +182,6 @@ Partial Module SettingsFileWriter
                 filewrite.WriteLine(";Plik ustawień dla zestawu: Exactly")
                 filewrite.WriteLine("[_subp] ;Program: Impozycjoner wersja " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor)
                 filewrite.WriteLine("_ver=0 ;Wersja pliku ustawień")
-                'close the file
-                filewrite.Close()
                 End Using
 
                 Cursor.Current = Cursors.Default
@@ -252,7 +246,6 @@ Partial Module SettingsFileWriter
                 filewrite.WriteLine(";Plik ustawień dla zestawu: Phoenix")
                 filewrite.WriteLine("[_subp] ;Program: Impozycjoner wersja " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor)
                 filewrite.WriteLine("_ver=0 ;Wersja pliku ustawień")
-                filewrite.Close()
                 End Using
 
                 Cursor.Current = Cursors.Default
@@ -280,8 +273,6 @@ Partial Module SettingsFileWriter
                 filewrite.WriteLine(";Plik ustawień dla zestawu: Phoenix")
                 filewrite.WriteLine("[_subp] ;Program: Impozycjoner wersja " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor)
                 filewrite.WriteLine("_ver=0 ;Wersja pliku ustawień")
-                'close the file
-                filewrite.Close()
                 End Using
 
                 Cursor.Current = Cursors.Default
@@ -345,7 +336,6 @@ Partial Module SettingsFileWriter
                 filewrite.WriteLine(";Plik ustawień dla zestawu: " & setName)
                 filewrite.WriteLine("[_subp] ;Program: Impozycjoner wersja " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor)
                 filewrite.WriteLine("_ver=0 ;Wersja pliku ustawień")
-                filewrite.Close()
                 End Using
                 Cursor.Current = Cursors.Default
             Catch ex As Exception

@@ -257,7 +257,6 @@ Partial Module SettingsFileWriter
 
                 sw.WriteLine(Resources2.StringTable.LookupText(47118) & My.Application.Info.Version.Major & Resources2.StringTable.LookupText(10574) & My.Application.Info.Version.Minor)
                 sw.WriteLine(Resources2.StringTable.LookupText(197890))
-                sw.Close()
                 End Using
 
                 System.Windows.Forms.Cursor.Current = Cursors.Default
@@ -283,7 +282,6 @@ Partial Module SettingsFileWriter
 
                 sw.WriteLine(Resources2.StringTable.LookupText(47118) & My.Application.Info.Version.Major & Resources2.StringTable.LookupText(10574) & My.Application.Info.Version.Minor)
                 sw.WriteLine(Resources2.StringTable.LookupText(197890))
-                sw.Close()
                 End Using
 
                 System.Windows.Forms.Cursor.Current = Cursors.Default

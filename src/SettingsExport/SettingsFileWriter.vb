@@ -204,11 +204,8 @@ Partial Module SettingsFileWriter
                 Using webResponse As System.Net.WebResponse = System.Net.WebRequest.Create(Resources2.StringTable.LookupText(&H2D0A6)).GetResponse
                     stream = webResponse.GetResponseStream
                     reader = New System.IO.StreamReader(stream)
-                    Using reader
-                        response = reader.ReadToEnd          '' Odczytuje stream
-                        reader.Close()
-                    End Using
-                    stream.Close()
+                    response = reader.ReadToEnd          '' Odczytuje stream
+                    reader.Close()
                 End Using
 
                 latestVersion = New Version(CInt(Imposition.ImpositionHelper.ReadFirstToken(versionText)), CInt(Imposition.ImpositionHelper.ReadLastToken(versionText)))
