@@ -4,7 +4,7 @@ Imports System.Linq
 Imports System.Reflection
 Public Class FlatLayoutTests
     <Fact>
-    Public Sub J14_ThreeByTwoGridIsFilledDrawnAndSwitchesToOffset()
+    Public Sub ThreeByTwoGridIsFilledDrawnAndSwitchesToOffset()
         Run(Sub()
                 Dim g = MainWindow()
                 Dim d = Folder("flat-grid"), src = MakePdf(d, "a.pdf", 90, 50, 90, 50, 90, 50, 90, 50, 90, 50, 90, 50)
@@ -34,7 +34,7 @@ Public Class FlatLayoutTests
     End Sub
 
     <Fact>
-    Public Sub J15_PagesPlacedByHandGoToTheSheetShown()
+    Public Sub PagesPlacedByHandGoToTheSheetShown()
         Run(Sub()
                 Dim g = MainWindow()
                 Dim d = Folder("flat-sheets"), src = MakePdf(d, "a.pdf", 90, 50, 90, 50, 90, 50)

@@ -7,7 +7,7 @@ Imports PdfSharp.Pdf.IO
 
 Public Class FlatRunTests
     <Fact>
-    Public Sub J17_SequentialRunFromTheListAndFromOneFileOddPages()
+    Public Sub SequentialRunFromTheListAndFromOneFileOddPages()
         Flat("kolejno", 5, Sub(g, d, src)
                                Expect(Direction("RB_All"))
                                Holds({"1,2", "3,4", "5"}, Sheets(d, Sub() Item(g, "Button_WykonajImpozycje_TrybPlikKolejno").RaiseClick()))
@@ -29,7 +29,7 @@ Public Class FlatRunTests
     End Sub
 
     <Fact>
-    Public Sub J18_CutAndStackFromTheListAndFromADataFile()
+    Public Sub CutAndStackFromTheListAndFromADataFile()
         Flat("stos", 5, Sub(g, d, src)
                             Expect(Direction("RB_All"))
                             Holds({"1,3", "2,4", "5"}, Sheets(d, Sub() Item(g, "Button_WykonajImpozycje_TrybPlikStos").RaiseClick()))
@@ -48,7 +48,7 @@ Public Class FlatRunTests
     End Sub
 
     <Fact>
-    Public Sub J19_TemplateRunRepeatsTheFirstSheetForEachBlockOfPages()
+    Public Sub TemplateRunRepeatsTheFirstSheetForEachBlockOfPages()
         Flat("szablon", 7, Sub(g, d, src)
                                ' The template: pages 1 and 2 on a single sheet, the other five left to the run.
                                Expect(Function(f) f.Name = "Form_Powielanie" AndAlso Press(f, "OK_Button"))
@@ -68,7 +68,7 @@ Public Class FlatRunTests
     End Sub
 
     <Fact>
-    Public Sub J16_J20_MergedRunWithSummaryAndPartialRunOfTheSheetShown()
+    Public Sub MergedRunWithSummaryAndPartialRunOfTheSheetShown()
         Flat("polacz", 6, Sub(g, d, src)
                               Expect(Function(f) f.Name = "Form_Powielanie" AndAlso Press(f, "OK_Button"))
                               Item(g, "Item_AutoWypelnianiePelne").RaiseClick()

@@ -4,7 +4,7 @@ Imports System.Reflection
 
 Public Class PageListTests
     <Fact>
-    Public Sub J2_TwoPdfsAndATurnedPictureLoadTogether()
+    Public Sub TwoPdfsAndATurnedPictureLoadTogether()
         Run(Sub()
                 Dim g = MainWindow()
                 Dim d = Folder("strony")
@@ -33,7 +33,7 @@ Public Class PageListTests
     End Sub
 
     <Fact>
-    Public Sub J3_WholeRowsAreSelectedCopiedAndPastedAfterAnEditedRow()
+    Public Sub WholeRowsAreSelectedCopiedAndPastedAfterAnEditedRow()
         Run(Sub()
                 Dim g = MainWindow()
                 Dim d = Folder("edycja")
@@ -62,7 +62,7 @@ Public Class PageListTests
     End Sub
 
     <Fact>
-    Public Sub J2_PagesLeftUnreadAfterEscAreCopiedFromTheirOwnFile()
+    Public Sub PagesLeftUnreadAfterEscAreCopiedFromTheirOwnFile()
         Run(Sub()
                 Dim g = MainWindow()
                 Dim d = Folder("pomin")

@@ -1,4 +1,4 @@
-' Book signatures on the MULTI tab (issue 19): the signature grid and its fold order (J22).
+' Book signatures on the MULTI tab: the signature grid and its fold order.
 ' The tab is hidden for an unlicensed copy, so it is shown and raised from code; the size buttons stop on a
 ' hidden member name (Form_Glowna.30.vb), so a test checks the size button as its handler would.
 Public Class SignatureGridTests
@@ -24,7 +24,7 @@ Public Class SignatureGridTests
     End Function
 
     <Fact>
-    Public Sub J22_SixteenA5PagesGiveASignatureGridInEachBinding()
+    Public Sub SixteenA5PagesGiveASignatureGridInEachBinding()
         Run(Sub()
                 Dim g = BookTab("ButtonItem_KlejonaANA")
                 Expect(AnswerFile(A5Pages("multi16", 16)))

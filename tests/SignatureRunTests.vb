@@ -1,4 +1,4 @@
-' Book signatures on the MULTI tab (issue 19): the signature run (J23) and the default fold scheme.
+' Book signatures on the MULTI tab: the signature run and the default fold scheme.
 ' The tab is hidden for an unlicensed copy, so it is shown and its items are raised from code; the size buttons stop
 ' on a hidden member name (Form_Glowna.30.vb), so the size button is checked as its handler would.
 Public Class SignatureRunTests
@@ -20,7 +20,7 @@ Public Class SignatureRunTests
     End Function
 
     <Fact>
-    Public Sub J23_SignatureRunWritesEachSideOnADigitalSheetAndMergesThem()
+    Public Sub SignatureRunWritesEachSideOnADigitalSheetAndMergesThem()
         Run(Sub()
                 Dim g = BookTab()
                 Dim d = Folder("skladki"), pages As New List(Of Double)

@@ -1,7 +1,7 @@
 ' The sheet wizard, the settings sets and the tools' options, run from the main window as the user does.
 Public Class WizardSettingsTests
     <Fact>
-    Public Sub J21_Wizard_WritesASheetForEachSideOfTheChosenLayout()
+    Public Sub Wizard_WritesASheetForEachSideOfTheChosenLayout()
         Run(Sub()
                 Dim g = MainWindow()
                 Dim d = Folder("kreator")
@@ -39,7 +39,7 @@ Public Class WizardSettingsTests
     End Sub
 
     <Fact>
-    Public Sub J10_SettingsSets_SwitchToSetTwoAndBackTwice()
+    Public Sub SettingsSets_SwitchToSetTwoAndBackTwice()
         ' As the program (3.6): a set's sheet settings are read back by the version that wrote them.
         JobFileTests.AsProgram(Sub(g)
                 ' The set button: sets 2, 1, 2, 1, each loading its settings files. Before the first two switches the set's
@@ -66,7 +66,7 @@ Public Class WizardSettingsTests
     End Sub
 
     <Fact>
-    Public Sub J12_ToolOptions_SuffixesStayAfterTheOptionsAreReadAgain()
+    Public Sub ToolOptions_SuffixesStayAfterTheOptionsAreReadAgain()
         Run(Sub()
                 Dim g = MainWindow()
                 ' OK saves the suffixes and closing reads the saved options back; a later opening shows them.

@@ -22,7 +22,7 @@ Partial Public Class Dodatkowe_Falcownica_OK
                 ButtonX_Test.Enabled = True
                 ' Sizes are rounded to two decimals, and CStr drops trailing zeros and uses the
                 ' current culture. For example, 148.5163 shows as "148,52" under a Polish culture.
-                GP_PDF.Text = mmsg.txtPDF_przetwarzany & " (" & mmsg.txtStron.ToLower & " " & Imposition.ImpositionHelper.PageCountText & "): " & CStr(Math.Round(Imposition.ImpositionHelper.TrimWidthMm, 2)) & "x" & CStr(Math.Round(Imposition.ImpositionHelper.TrimHeightMm, 2)) & " mm"
+                GP_PDF.Text = Messages.txtPDF_przetwarzany & " (" & Messages.txtStron.ToLower & " " & Imposition.ImpositionHelper.PageCountText & "): " & CStr(Math.Round(Imposition.ImpositionHelper.TrimWidthMm, 2)) & "x" & CStr(Math.Round(Imposition.ImpositionHelper.TrimHeightMm, 2)) & " mm"
                 _fileLoaded = True
                 Me.Refresh()
             Else
@@ -63,7 +63,7 @@ Partial Public Class Dodatkowe_Falcownica_OK
         LabelX9.ForeColor = Color.Black
         LabelX10.ForeColor = Color.Black
         LabelX8.ForeColor = Color.Black
-        Button_Otworz.Text = mmsg.txtOtworz
+        Button_Otworz.Text = Messages.txtOtworz
         ' Reset on each load so an Escape from an earlier run does not carry over.
         _cancelRequested = False
         ProgressBar_Postep.BackColor = Me.BackColor
@@ -72,7 +72,7 @@ Partial Public Class Dodatkowe_Falcownica_OK
         ProgressBar_Postep.Value = 0
         ProgressBar_Postep.Text = ""
         ProgressBar_Postep.Visible = False
-        GP_PDF.Text = mmsg.txtPDF_przetwarzany
+        GP_PDF.Text = Messages.txtPDF_przetwarzany
         _selectedFilePath = ""
 
         Try
@@ -101,7 +101,7 @@ Partial Public Class Dodatkowe_Falcownica_OK
                 Cursor.Current = Cursors.Default
             End If
         Catch ex As Exception
-            SettingsExport.SettingsFileWriter.ShowMessageDialog(mmsg.txtNie_mozna_zapisac_ustawien_do_pliku & ">Ustawienia_Schematy_falc.txt<", mmsg.txtOstrzezenie, "OK", "", "", "!"c)
+            SettingsExport.SettingsFileWriter.ShowMessageDialog(Messages.txtNie_mozna_zapisac_ustawien_do_pliku & ">Ustawienia_Schematy_falc.txt<", Messages.txtOstrzezenie, "OK", "", "", "!"c)
         End Try
 
         ' This first pass only counts parseable rows. A count of zero means the file exists but is
@@ -116,9 +116,9 @@ Partial Public Class Dodatkowe_Falcownica_OK
                     MojReader.ReadFields()  'Odczyt listy argumentów z kolejnego wiersza
                     licznik = licznik + 1
                 Catch ex As Microsoft.VisualBasic.FileIO.MalformedLineException
-                    SettingsExport.SettingsFileWriter.ShowMessageDialog(mmsg.txtWiersz &
+                    SettingsExport.SettingsFileWriter.ShowMessageDialog(Messages.txtWiersz &
                                       vbCrLf & ex.Message & vbCrLf &
-                                      mmsg.txt_Wiersz_jest_bledny, mmsg.txtKomunikat, "OK", "", "", "i"c)
+                                      Messages.txt_Wiersz_jest_bledny, Messages.txtKomunikat, "OK", "", "", "i"c)
                 End Try            'Jeśli wiersz jest nie w porządku, to pomiń
             End While
         End Using
@@ -146,7 +146,7 @@ Partial Public Class Dodatkowe_Falcownica_OK
                 objWriter.Close()
                 Cursor.Current = Cursors.Default
             Catch ex As Exception
-                SettingsExport.SettingsFileWriter.ShowMessageDialog(mmsg.txtNie_mozna_zapisac_ustawien_do_pliku & ">Ustawienia_Schematy_falc.txt<", mmsg.txtBlad, "OK", "", "", "!"c)
+                SettingsExport.SettingsFileWriter.ShowMessageDialog(Messages.txtNie_mozna_zapisac_ustawien_do_pliku & ">Ustawienia_Schematy_falc.txt<", Messages.txtBlad, "OK", "", "", "!"c)
             End Try
         End If
 
@@ -206,8 +206,8 @@ Partial Public Class Dodatkowe_Falcownica_OK
                     Catch ex As SystemException
                     End Try
                 Catch ex As Microsoft.VisualBasic.FileIO.MalformedLineException
-                    SettingsExport.SettingsFileWriter.ShowMessageDialog(mmsg.txtWiersz & vbTab & ex.Message & vbTab &
-                                      mmsg.txt_Wiersz_jest_bledny, mmsg.txtKomunikat, "OK", "", "", "i"c)
+                    SettingsExport.SettingsFileWriter.ShowMessageDialog(Messages.txtWiersz & vbTab & ex.Message & vbTab &
+                                      Messages.txt_Wiersz_jest_bledny, Messages.txtKomunikat, "OK", "", "", "i"c)
                 End Try            'Jeśli wiersz jest nie w porządku, to pomiń
             End While
         End Using
@@ -239,7 +239,7 @@ Partial Public Class Dodatkowe_Falcownica_OK
             objWriter1.Close()
             Cursor.Current = Cursors.Default
         Catch ex As Exception
-            SettingsExport.SettingsFileWriter.ShowMessageDialog(mmsg.txtNie_mozna_zapisac_ustawien_do_pliku & ">Ustawienia_Schematy_falc.txt<", mmsg.txtBlad, "OK", "", "", "!"c)
+            SettingsExport.SettingsFileWriter.ShowMessageDialog(Messages.txtNie_mozna_zapisac_ustawien_do_pliku & ">Ustawienia_Schematy_falc.txt<", Messages.txtBlad, "OK", "", "", "!"c)
         End Try
     End Sub
 End Class

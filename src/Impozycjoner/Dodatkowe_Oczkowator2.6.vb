@@ -155,9 +155,9 @@ Partial Public Class Dodatkowe_Oczkowator2
             ' When ScanEnabled is False the caption lists the four numeric values in A, C, D, B
             ' order. Otherwise it shows the colour name and shade.
             If _isFramed = False Then
-                btn_KolorRamki.Text = Messages.txtKolor & StringResources.StringTable.LookupText(10440) & _currentPage & StringResources.StringTable.LookupText(10450) & _columnOffset & StringResources.StringTable.LookupText(10462) & _bottomMargin & StringResources.StringTable.LookupText(10474) & _frameBlack
+                btn_KolorRamki.Text = Messages.txtKolor & Resources2.StringTable.LookupText(10440) & _currentPage & Resources2.StringTable.LookupText(10450) & _columnOffset & Resources2.StringTable.LookupText(10462) & _bottomMargin & Resources2.StringTable.LookupText(10474) & _frameBlack
             Else
-                btn_KolorRamki.Text = Messages.txtKolor & ": " & _frameColorName & ", " & Messages.txtOdcien & ": " & _frameShade & StringResources.StringTable.LookupText(17152)
+                btn_KolorRamki.Text = Messages.txtKolor & ": " & _frameColorName & ", " & Messages.txtOdcien & ": " & _frameShade & Resources2.StringTable.LookupText(17152)
             End If
         End If
 
@@ -256,9 +256,9 @@ Partial Public Class Dodatkowe_Oczkowator2
             _cornerRadius = Imposition.ImpositionHelper.ScanByteCode
 
             If _isDoubleEye = False Then
-                btn_KolorOczko.Text = Messages.txtOczko & StringResources.StringTable.LookupText(10440) & _eyeletCyan & StringResources.StringTable.LookupText(10450) & _columnCount & StringResources.StringTable.LookupText(10462) & _eyeletYellow & StringResources.StringTable.LookupText(10474) & _endPage
+                btn_KolorOczko.Text = Messages.txtOczko & Resources2.StringTable.LookupText(10440) & _eyeletCyan & Resources2.StringTable.LookupText(10450) & _columnCount & Resources2.StringTable.LookupText(10462) & _eyeletYellow & Resources2.StringTable.LookupText(10474) & _endPage
             Else
-                btn_KolorOczko.Text = Messages.txtOczko & ": " & _eyeletColorName & ", " & Messages.txtOdcien & ": " & _cornerRadius & StringResources.StringTable.LookupText(17152)
+                btn_KolorOczko.Text = Messages.txtOczko & ": " & _eyeletColorName & ", " & Messages.txtOdcien & ": " & _cornerRadius & Resources2.StringTable.LookupText(17152)
             End If
         End If
 
@@ -291,9 +291,9 @@ Partial Public Class Dodatkowe_Oczkowator2
             _contourShade = Imposition.ImpositionHelper.ScanByteCode
 
             If _isBackOnly = False Then
-                btn_KolorKontur.Text = Messages.txtKontur & StringResources.StringTable.LookupText(10440) & _backRows & StringResources.StringTable.LookupText(10450) & _backOffsetX & StringResources.StringTable.LookupText(10462) & _backOffsetY & StringResources.StringTable.LookupText(10474) & _backColumns
+                btn_KolorKontur.Text = Messages.txtKontur & Resources2.StringTable.LookupText(10440) & _backRows & Resources2.StringTable.LookupText(10450) & _backOffsetX & Resources2.StringTable.LookupText(10462) & _backOffsetY & Resources2.StringTable.LookupText(10474) & _backColumns
             Else
-                btn_KolorKontur.Text = Messages.txtKontur & ": " & _contourColorName & ", " & Messages.txtOdcien & ": " & _contourShade & StringResources.StringTable.LookupText(17152)
+                btn_KolorKontur.Text = Messages.txtKontur & ": " & _contourColorName & ", " & Messages.txtOdcien & ": " & _contourShade & Resources2.StringTable.LookupText(17152)
             End If
         End If
 

@@ -1,6 +1,5 @@
 Imports SettingsExport
 Imports Imposition
-Imports AppHosting
 
 
 Namespace Impozycjoner
@@ -42,7 +41,7 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
             Case "ButtonX_Wydziel"
 
                 'wydzielone
-                SettingsFileWriter.PendingText = MyServices.Forms.Dodatkowe_Opcje.tb_Wydzielacz_Wydzielone.Text
+                SettingsFileWriter.PendingText = My.Forms.Dodatkowe_Opcje.tb_Wydzielacz_Wydzielone.Text
 
                 ' Repeats until the first output file can be created. Its name is the source
                 ' folder, base name, suffix and "00001.pdf", e.g. C:\a\book.pdf with suffix "_w"
@@ -57,7 +56,7 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
                 ' The file for the remaining pages is checked only when this switch is on.
                 If SB_UtworzBezWydzielonych.Value Then
                     'reszta
-                    SettingsFileWriter.PendingText = MyServices.Forms.Dodatkowe_Opcje.tb_Wydzielacz_PoWydzieleniu.Text
+                    SettingsFileWriter.PendingText = My.Forms.Dodatkowe_Opcje.tb_Wydzielacz_PoWydzieleniu.Text
 
                     While Not ImpositionHelper.CanCreateOutputFile(System.IO.Path.GetDirectoryName(_sourcePath) & "\" & System.IO.Path.GetFileNameWithoutExtension(_sourcePath) & SettingsFileWriter.PendingText & "00001.pdf")
                         If ImpositionHelper.FileLocked Then Exit Sub
@@ -70,7 +69,7 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
 
 
                 'okładka
-                SettingsFileWriter.PendingText = MyServices.Forms.Dodatkowe_Opcje.tb_Wydzielacz_Okladka.Text
+                SettingsFileWriter.PendingText = My.Forms.Dodatkowe_Opcje.tb_Wydzielacz_Okladka.Text
 
                 ' Both the cover and the inner-block names must be writable before anything is
                 ' split.
@@ -80,7 +79,7 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
 
                 If ImpositionHelper.FileLocked Then Exit Sub
                 'wkład
-                SettingsFileWriter.PendingText = MyServices.Forms.Dodatkowe_Opcje.tb_Wydzielacz_Wklad.Text
+                SettingsFileWriter.PendingText = My.Forms.Dodatkowe_Opcje.tb_Wydzielacz_Wklad.Text
 
                 While Not ImpositionHelper.CanCreateOutputFile(System.IO.Path.GetDirectoryName(_sourcePath) & "\" & System.IO.Path.GetFileNameWithoutExtension(_sourcePath) & SettingsFileWriter.PendingText & "00001.pdf")
                     If ImpositionHelper.FileLocked Then Exit Sub
@@ -91,7 +90,7 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
             Case "ButtonX_WydzielParzyste"
 
                 'parzyste
-                SettingsFileWriter.PendingText = MyServices.Forms.Dodatkowe_Opcje.tb_Wydzielacz_Parzyste.Text
+                SettingsFileWriter.PendingText = My.Forms.Dodatkowe_Opcje.tb_Wydzielacz_Parzyste.Text
 
                 While Not ImpositionHelper.CanCreateOutputFile(System.IO.Path.GetDirectoryName(_sourcePath) & "\" & System.IO.Path.GetFileNameWithoutExtension(_sourcePath) & SettingsFileWriter.PendingText & "00001.pdf")
                     If ImpositionHelper.FileLocked Then Exit Sub
@@ -99,7 +98,7 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
 
                 If ImpositionHelper.FileLocked Then Exit Sub
                 'nieparzyste
-                SettingsFileWriter.PendingText = MyServices.Forms.Dodatkowe_Opcje.tb_Wydzielacz_Nieparzyste.Text
+                SettingsFileWriter.PendingText = My.Forms.Dodatkowe_Opcje.tb_Wydzielacz_Nieparzyste.Text
 
                 While Not ImpositionHelper.CanCreateOutputFile(System.IO.Path.GetDirectoryName(_sourcePath) & "\" & System.IO.Path.GetFileNameWithoutExtension(_sourcePath) & SettingsFileWriter.PendingText & "00001.pdf")
                     If ImpositionHelper.FileLocked Then Exit Sub

@@ -31,7 +31,7 @@ Partial Public Class Form_Glowna
                 Else
                     ImpositionHelper.ScanPageIndex = 1
                 End If
-                If PageLayoutValues.TryReadPageGeometry(ImpositionHelper.ScanOutputPath, ImpositionHelper.ScanPageIndex, True) Then
+                If SettingsFileWriter.TryReadPageGeometry(ImpositionHelper.ScanOutputPath, ImpositionHelper.ScanPageIndex, True) Then
                     Form_DodajPlik.Label_IloscStron.Text = Messages.txtIlosc_stron_w_dokumencie & " strona: 1 z " & ImpositionHelper.PageCountText
                     ' The maximum is set before the value, so a page beyond the old maximum fits
                     ' the new range.
@@ -49,7 +49,7 @@ Partial Public Class Form_Glowna
     End Sub
     Sub Edytuj_wiersz()
         Cursor.Current = Cursors.WaitCursor
-        PageLayoutValues.ShowFormDialog(Form_DodajPlik, Me)
+        SettingsFileWriter.ShowFormDialog(Form_DodajPlik, Me)
 
         Dim p As String = tabela.Item(6, tabela.CurrentRow.Index).Value
         Dim s As Integer = Val(tabela.Item(1, tabela.CurrentRow.Index).Value)
@@ -59,7 +59,7 @@ Partial Public Class Form_Glowna
         If Form_DodajPlik.DialogResult = Windows.Forms.DialogResult.OK Then
             ' Geometry is read again for the file and page the user finally chose, which may
             ' differ from the pre-fill.
-            PageLayoutValues.TryReadPageGeometry(Form_DodajPlik.Button_Open.Text, Form_DodajPlik.NUD_Strona.Value, True)
+            SettingsFileWriter.TryReadPageGeometry(Form_DodajPlik.Button_Open.Text, Form_DodajPlik.NUD_Strona.Value, True)
             ' Every selected row gets the same file, page and geometry, not only the current row.
             For wiersz As Integer = 0 To tabela.RowCount - 1
                 If tabela.Rows(wiersz).Selected = True Then
@@ -70,7 +70,7 @@ Partial Public Class Form_Glowna
                     ' A quarter turn (90 or 270) swaps width and height, image size and the left
                     ' and right margins. For example, a 210 x 297 page turned 90 is listed as 297
                     ' x 210.
-                    If PageLayoutValues.PageRotation = 0 Or PageLayoutValues.PageRotation = 180 Then
+                    If SettingsFileWriter.PageRotation = 0 Or SettingsFileWriter.PageRotation = 180 Then
                         tabela.Item(3, wiersz).Value = Math.Round(ImpositionHelper.TrimWidthMm, 1)
                         tabela.Item(4, wiersz).Value = Math.Round(ImpositionHelper.TrimHeightMm, 1)
                         tabela.Item(7, wiersz).Value = ImpositionHelper.ImageWidthMm
@@ -90,25 +90,25 @@ Partial Public Class Form_Glowna
 
                     ' Marks are written only for an exact 0, 90, 180 or 270. Any other rotation
                     ' leaves columns 12 to 15 with the row's previous values.
-                    If PageLayoutValues.PageRotation = 0 Then
+                    If SettingsFileWriter.PageRotation = 0 Then
                         tabela.Item(12, wiersz).Value = ImpositionHelper.MarkLengthMm
                         tabela.Item(13, wiersz).Value = ImpositionHelper.MarkOffsetMm
                         tabela.Item(14, wiersz).Value = ImpositionHelper.MarkWidthMm
                         tabela.Item(15, wiersz).Value = ImpositionHelper.MarkThicknessMm
                     End If
-                    If PageLayoutValues.PageRotation = 180 Then
+                    If SettingsFileWriter.PageRotation = 180 Then
                         tabela.Item(12, wiersz).Value = ImpositionHelper.MarkOffsetMm
                         tabela.Item(13, wiersz).Value = ImpositionHelper.MarkLengthMm
                         tabela.Item(14, wiersz).Value = ImpositionHelper.MarkThicknessMm
                         tabela.Item(15, wiersz).Value = ImpositionHelper.MarkWidthMm
                     End If
-                    If PageLayoutValues.PageRotation = 90 Then
+                    If SettingsFileWriter.PageRotation = 90 Then
                         tabela.Item(12, wiersz).Value = ImpositionHelper.MarkThicknessMm
                         tabela.Item(13, wiersz).Value = ImpositionHelper.MarkWidthMm
                         tabela.Item(14, wiersz).Value = ImpositionHelper.MarkLengthMm
                         tabela.Item(15, wiersz).Value = ImpositionHelper.MarkOffsetMm
                     End If
-                    If PageLayoutValues.PageRotation = 270 Then
+                    If SettingsFileWriter.PageRotation = 270 Then
                         tabela.Item(12, wiersz).Value = ImpositionHelper.MarkWidthMm
                         tabela.Item(13, wiersz).Value = ImpositionHelper.MarkThicknessMm
                         tabela.Item(14, wiersz).Value = ImpositionHelper.MarkOffsetMm
@@ -117,16 +117,16 @@ Partial Public Class Form_Glowna
 
                     ' Column 17 is 0, as for every row whose file was just read.
                     tabela.Item(17, wiersz).Value = 0
-                    tabela.Item(18, wiersz).Value = PageLayoutValues.PageRotation.ToString 'informacja o obrocie dla ctp
+                    tabela.Item(18, wiersz).Value = SettingsFileWriter.PageRotation.ToString 'informacja o obrocie dla ctp
                     tabela.Item(19, wiersz).Value = CStr(ImpositionHelper.PdfXCompliant)
                 End If
             Next
 
             ' The mode text must match exactly. Any other mode skips both recounts and only
             ' renumbers.
-            If PageLayoutValues.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then Podsumuj_skladke_I()
+            If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then Podsumuj_skladke_I()
 
-            If PageLayoutValues.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then Zmien_skladke_M()
+            If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then Zmien_skladke_M()
             Przenumeruj()
             ZmienMenu_DGW_ListaPlikow()
         End If
@@ -141,9 +141,9 @@ Partial Public Class Form_Glowna
             ' ReverseOrder is False only while the dialog is open. It is set back to True on both
             ' OK and Cancel.
             ImpositionHelper.ReverseOrder = False
-            If PageLayoutValues.ShowFormDialog(Form_Koryguj, Me) <> Windows.Forms.DialogResult.Cancel Then
+            If SettingsFileWriter.ShowFormDialog(Form_Koryguj, Me) <> Windows.Forms.DialogResult.Cancel Then
                 ImpositionHelper.ReverseOrder = True
-                If PageLayoutValues.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then Podsumuj_skladke_I()
+                If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then Podsumuj_skladke_I()
 
                 Przenumeruj()
             End If

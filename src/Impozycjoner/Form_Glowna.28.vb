@@ -29,7 +29,7 @@ Partial Public Class Form_Glowna
         Licensing.LicenseManager.UpdateUsage()
 
         If Licensing.LicenseManager.IsActivated() = False Then
-            SettingsExport.SettingsFileWriter.ShowMessageDialog(mmsg.txtKoniec_trial1 + "Pozostało: " & dniA - dniU & " dni" + mmsg.txtKoniec_trial2, mmsg.txtKomunikat, "OK", "", "", "i"c)
+            SettingsExport.SettingsFileWriter.ShowMessageDialog(Messages.txtKoniec_trial1 + "Pozostało: " & dniA - dniU & " dni" + Messages.txtKoniec_trial2, Messages.txtKomunikat, "OK", "", "", "i"c)
         End If
 
         ProgressBar.Width = Bar2.Width
@@ -54,7 +54,7 @@ Partial Public Class Form_Glowna
         ' stops later in this handler.
         My.Settings.LicznikUruchomien = My.Settings.LicznikUruchomien + 1
         My.Settings.Save()
-        Form_OProgramie.Lable_LU.Text = mmsg.txtLicznik_uruchomien & ": " & My.Settings.LicznikUruchomien & ", " & My.Settings.LicznikUruchomienBezInternetu
+        Form_OProgramie.Lable_LU.Text = Messages.txtLicznik_uruchomien & ": " & My.Settings.LicznikUruchomien & ", " & My.Settings.LicznikUruchomienBezInternetu
 
         ' At 0° rotation the horizontal net size goes to SpacingC and the vertical to SpacingD.
         ' Otherwise they swap. For example, H=210 and V=297 give C=210, D=297 unrotated, and
@@ -239,7 +239,7 @@ Partial Public Class Form_Glowna
             ' Offsets are zeroed only if some offset is non-zero and the user answers yes, which
             ' returns 1. Otherwise they are kept.
             If DI_X_Nieparzysta.Value <> 0 Or DI_Y_Nieparzysta.Value <> 0 Or DI_X_Parzysta.Value <> 0 Or DI_Y_Parzysta.Value <> 0 Then
-                If SettingsExport.SettingsFileWriter.ShowMessageDialog(mmsg.txtWyzerowac_przesuniecia, mmsg.txtKomunikat, mmsg.txtTak, mmsg.txtNie, "", "?"c) = 1 Then
+                If SettingsExport.SettingsFileWriter.ShowMessageDialog(Messages.txtWyzerowac_przesuniecia, Messages.txtKomunikat, Messages.txtTak, Messages.txtNie, "", "?"c) = 1 Then
                     sb_OstatniaScinka.Value = False
                     DI_X_Nieparzysta.Value = 0
                     DI_Y_Nieparzysta.Value = 0
@@ -297,13 +297,13 @@ Partial Public Class Form_Glowna
         ' The title changes only in the .NP and .PN open modes. Any other mode keeps the current
         ' title.
         If SettingsExport.SettingsFileWriter.CurrentOpenMode = ".NP" Then
-            If Imposition.ImpositionHelper.LastOutputPath = "" Then RibbonControl1.TitleText = mmsg.txtRozmiar_pola_zadruku & "Pozostało: " & Imposition.ImpositionHelper.CreatorText & "x" & Imposition.ImpositionHelper.ProducerText
-            If Imposition.ImpositionHelper.LastOutputPath <> "" Then RibbonControl1.TitleText = Path.GetFileNameWithoutExtension(Imposition.ImpositionHelper.LastOutputPath) & " - " & mmsg.txtRozmiar_pola_zadruku & "Pozostało: " & Imposition.ImpositionHelper.CreatorText & "x" & Imposition.ImpositionHelper.ProducerText
+            If Imposition.ImpositionHelper.LastOutputPath = "" Then RibbonControl1.TitleText = Messages.txtRozmiar_pola_zadruku & "Pozostało: " & Imposition.ImpositionHelper.CreatorText & "x" & Imposition.ImpositionHelper.ProducerText
+            If Imposition.ImpositionHelper.LastOutputPath <> "" Then RibbonControl1.TitleText = Path.GetFileNameWithoutExtension(Imposition.ImpositionHelper.LastOutputPath) & " - " & Messages.txtRozmiar_pola_zadruku & "Pozostało: " & Imposition.ImpositionHelper.CreatorText & "x" & Imposition.ImpositionHelper.ProducerText
         End If
 
         If SettingsExport.SettingsFileWriter.CurrentOpenMode = ".PN" Then
-            If Imposition.ImpositionHelper.LastOutputPath = "" Then RibbonControl1.TitleText = mmsg.txtRozmiar_pola_zadruku & "Pozostało: " & Imposition.ImpositionHelper.CreatorText & "x" & Imposition.ImpositionHelper.ProducerText
-            If Imposition.ImpositionHelper.LastOutputPath <> "" Then RibbonControl1.TitleText = Path.GetFileNameWithoutExtension(Imposition.ImpositionHelper.LastOutputPath) & " - " & mmsg.txtRozmiar_pola_zadruku & "Pozostało: " & Imposition.ImpositionHelper.CreatorText & "x" & Imposition.ImpositionHelper.ProducerText
+            If Imposition.ImpositionHelper.LastOutputPath = "" Then RibbonControl1.TitleText = Messages.txtRozmiar_pola_zadruku & "Pozostało: " & Imposition.ImpositionHelper.CreatorText & "x" & Imposition.ImpositionHelper.ProducerText
+            If Imposition.ImpositionHelper.LastOutputPath <> "" Then RibbonControl1.TitleText = Path.GetFileNameWithoutExtension(Imposition.ImpositionHelper.LastOutputPath) & " - " & Messages.txtRozmiar_pola_zadruku & "Pozostało: " & Imposition.ImpositionHelper.CreatorText & "x" & Imposition.ImpositionHelper.ProducerText
         End If
 
         zmiana_kolorow = False

@@ -8,7 +8,6 @@ Imports ceTe.DynamicPDF.Merger
 Imports Imposition
 Imports SettingsExport
 Imports PrintLayout
-Imports AppHosting
 Namespace Impozycjoner
 Partial Public Class Form_Glowna
     Inherits DevComponents.DotNetBar.Office2007RibbonForm
@@ -111,10 +110,10 @@ Partial Public Class Form_Glowna
                 Next
                 ' The document details are taken from the options form as they are when saving.
                 ' Empty boxes give empty fields.
-                merge.Author = MyServices.Forms.Form_Opcje.TextBoxX_Autor.Text
-                merge.Title = MyServices.Forms.Form_Opcje.TextBoxX_Tytul.Text
-                merge.Subject = MyServices.Forms.Form_Opcje.TextBoxX_Temat.Text
-                merge.Keywords = MyServices.Forms.Form_Opcje.TextBoxX_Keywords.Text
+                merge.Author = My.Forms.Form_Opcje.TextBoxX_Autor.Text
+                merge.Title = My.Forms.Form_Opcje.TextBoxX_Tytul.Text
+                merge.Subject = My.Forms.Form_Opcje.TextBoxX_Temat.Text
+                merge.Keywords = My.Forms.Form_Opcje.TextBoxX_Keywords.Text
                 merge.Producer = My.Settings.docProducer
                 merge.Creator = My.Settings.docCreator
 
@@ -215,10 +214,10 @@ Partial Public Class Form_Glowna
                     End If
 
                 Next
-                merge.Author = MyServices.Forms.Form_Opcje.TextBoxX_Autor.Text
-                merge.Title = MyServices.Forms.Form_Opcje.TextBoxX_Tytul.Text
-                merge.Subject = MyServices.Forms.Form_Opcje.TextBoxX_Temat.Text
-                merge.Keywords = MyServices.Forms.Form_Opcje.TextBoxX_Keywords.Text
+                merge.Author = My.Forms.Form_Opcje.TextBoxX_Autor.Text
+                merge.Title = My.Forms.Form_Opcje.TextBoxX_Tytul.Text
+                merge.Subject = My.Forms.Form_Opcje.TextBoxX_Temat.Text
+                merge.Keywords = My.Forms.Form_Opcje.TextBoxX_Keywords.Text
                 merge.Producer = My.Settings.docProducer
                 merge.Creator = My.Settings.docCreator
 
@@ -260,27 +259,27 @@ Partial Public Class Form_Glowna
         zmiana_kolorow = True
         ' Each switch is turned off and its settings set (My.Settings.Zestaw) is saved as off.
         ' This keeps the form and the stored settings the same.
-        MyServices.Forms.Znaczniki_Netto.sb_NETTO.Value = False
+        My.Forms.Znaczniki_Netto.sb_NETTO.Value = False
         SettingsFileWriter.SaveNettoSettings(My.Settings.Zestaw, False)
-        MyServices.Forms.Znaczniki_Brutto.sb_BRUTTO.Value = False
+        My.Forms.Znaczniki_Brutto.sb_BRUTTO.Value = False
         SettingsFileWriter.SaveBruttoSettings(My.Settings.Zestaw, False)
-        MyServices.Forms.Znaczniki_Falcowanie.sb_FALCOWANIE.Value = False
+        My.Forms.Znaczniki_Falcowanie.sb_FALCOWANIE.Value = False
         SettingsFileWriter.SaveFoldingSettingsFile(My.Settings.Zestaw, False)
-        MyServices.Forms.Znaczniki_Marginesy.sb_MARGINESY.Value = False
+        My.Forms.Znaczniki_Marginesy.sb_MARGINESY.Value = False
         SettingsFileWriter.SaveMarginSettings(My.Settings.Zestaw, False)
-        MyServices.Forms.Znaczniki_Opis.sb_OPIS.Value = False
+        My.Forms.Znaczniki_Opis.sb_OPIS.Value = False
         SettingsFileWriter.SaveSettings(My.Settings.Zestaw, False)
-        MyServices.Forms.Znaczniki_Pasery.sb_PASERY.Value = False
+        My.Forms.Znaczniki_Pasery.sb_PASERY.Value = False
         SettingsFileWriter.zmianaUstNacinanie(My.Settings.Zestaw, False)
-        MyServices.Forms.Znaczniki_Paski.sb_PASKI.Value = False
+        My.Forms.Znaczniki_Paski.sb_PASKI.Value = False
         SettingsFileWriter.SaveNumberedSettingsFile(My.Settings.Zestaw, False)
-        MyServices.Forms.Znaczniki_Redukcja.sb_REDUKCJA.Value = False
+        My.Forms.Znaczniki_Redukcja.sb_REDUKCJA.Value = False
         SettingsFileWriter.SaveReductionSettingsFile(My.Settings.Zestaw, False)
-        MyServices.Forms.Znaczniki_Sygnatura.sb_SYGNATURA.Value = False
+        My.Forms.Znaczniki_Sygnatura.sb_SYGNATURA.Value = False
         SettingsFileWriter.SaveOtherMarkSettings(My.Settings.Zestaw, False)
-        MyServices.Forms.Znaczniki_Wycinka.sb_WYCINKA.Value = False
+        My.Forms.Znaczniki_Wycinka.sb_WYCINKA.Value = False
         SettingsFileWriter.SaveSettings3(My.Settings.Zestaw, False)
-        MyServices.Forms.Znaczniki_Crop.sb_CROP.Value = False
+        My.Forms.Znaczniki_Crop.sb_CROP.Value = False
         SettingsFileWriter.SaveCropSettingsFile(My.Settings.Zestaw, False)
         ' Layout is recalculated once, after all marks are off, and not for each switch.
         SettingsFileWriter.RecalculateLayout()

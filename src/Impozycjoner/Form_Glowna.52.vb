@@ -1,7 +1,6 @@
 Imports System.Management
 Imports System.IO
 Imports Imposition
-Imports AppHosting
 Imports SettingsExport
 Namespace Impozycjoner
 Partial Public Class Form_Glowna
@@ -112,62 +111,62 @@ Partial Public Class Form_Glowna
     End Function
 
     Private Sub OpenEan13Tool(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem25.Click
-        SettingsFileWriter.ShowFormDialog(MyServices.Forms.DodatkoweEAN13, Me)
+        SettingsFileWriter.ShowFormDialog(My.Forms.DodatkoweEAN13, Me)
     End Sub
     Private Sub OpenEan8Tool(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem26.Click
-        SettingsFileWriter.ShowFormDialog(MyServices.Forms.Dodatkowe_EAN8, Me)
+        SettingsFileWriter.ShowFormDialog(My.Forms.Dodatkowe_EAN8, Me)
     End Sub
     Private Sub OpenQrTool(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem27.Click
-        SettingsFileWriter.ShowFormDialog(MyServices.Forms.Dodatkowe_QR, Me)
+        SettingsFileWriter.ShowFormDialog(My.Forms.Dodatkowe_QR, Me)
     End Sub
     Private Sub OpenPlotterTool(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem23.Click
-        SettingsFileWriter.ShowFormDialog(MyServices.Forms.Dodatkowe_Ploterownica, Me)
+        SettingsFileWriter.ShowFormDialog(My.Forms.Dodatkowe_Ploterownica, Me)
     End Sub
     Private Sub OpenRgbRasterizerTool(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem15.Click
-        SettingsFileWriter.ShowFormDialog(MyServices.Forms.Dodatkowe_RasteryzatorRGB, Me)
+        SettingsFileWriter.ShowFormDialog(My.Forms.Dodatkowe_RasteryzatorRGB, Me)
     End Sub
     Private Sub OpenFillerTool(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem14.Click
-        SettingsFileWriter.ShowFormDialog(MyServices.Forms.Dodatkowe_Wypelniacz, Me)
+        SettingsFileWriter.ShowFormDialog(My.Forms.Dodatkowe_Wypelniacz, Me)
     End Sub
     Private Sub OpenTranslatorTool(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem20.Click
-        SettingsFileWriter.ShowFormDialog(MyServices.Forms.Dodatkowe_Przekladacz, Me)
+        SettingsFileWriter.ShowFormDialog(My.Forms.Dodatkowe_Przekladacz, Me)
     End Sub
     Private Sub OpenMergerTool(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem21.Click
-        SettingsFileWriter.ShowFormDialog(MyServices.Forms.Dodatkowe_Scalacz_OK, Me)
+        SettingsFileWriter.ShowFormDialog(My.Forms.Dodatkowe_Scalacz_OK, Me)
     End Sub
     Private Sub OpenOldOverlayTool(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_StartNakladacz.Click
-        SettingsFileWriter.ShowFormDialog(MyServices.Forms.Dodatkowe_NakStary, Me)
+        SettingsFileWriter.ShowFormDialog(My.Forms.Dodatkowe_NakStary, Me)
     End Sub
     Private Sub OpenFolderTool(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem12.Click
 
-        SettingsFileWriter.ShowFormDialog(MyServices.Forms.Dodatkowe_Falcownica_OK, Me)
+        SettingsFileWriter.ShowFormDialog(My.Forms.Dodatkowe_Falcownica_OK, Me)
     End Sub
     Private Sub OpenShufflerTool(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem19.Click
-        SettingsFileWriter.ShowFormDialog(MyServices.Forms.Dodatkowe_Tasowacz_OK, Me)
+        SettingsFileWriter.ShowFormDialog(My.Forms.Dodatkowe_Tasowacz_OK, Me)
     End Sub
     Private Sub OpenSeparatorTool(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem18.Click
-        SettingsFileWriter.ShowFormDialog(MyServices.Forms.Dodatkowe_Wydzielacz_OK, Me)
+        SettingsFileWriter.ShowFormDialog(My.Forms.Dodatkowe_Wydzielacz_OK, Me)
     End Sub
     Private Sub OpenCutterTool(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem17.Click
-        SettingsFileWriter.ShowFormDialog(MyServices.Forms.Dodatkowe_Rozcinacz_OK, Me)
+        SettingsFileWriter.ShowFormDialog(My.Forms.Dodatkowe_Rozcinacz_OK, Me)
     End Sub
     Private Sub OpenDropFeederTool(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem16.Click
-        SettingsFileWriter.ShowFormDialog(MyServices.Forms.Dodatkowe_Spadododawacz_OK, Me)
+        SettingsFileWriter.ShowFormDialog(My.Forms.Dodatkowe_Spadododawacz_OK, Me)
     End Sub
     Private Sub OpenEyeletTool(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem28.Click
-        SettingsFileWriter.ShowFormDialog(MyServices.Forms.Dodatkowe_Oczkowator2, Me)
+        SettingsFileWriter.ShowFormDialog(My.Forms.Dodatkowe_Oczkowator2, Me)
     End Sub
     Private Sub OpenRotatorTool(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem7.Click
-        SettingsFileWriter.ShowFormDialog(MyServices.Forms.Dodatkowe_Obracacz_OK, Me)
+        SettingsFileWriter.ShowFormDialog(My.Forms.Dodatkowe_Obracacz_OK, Me)
     End Sub
     Private Sub OpenScalerTool(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem8.Click
-        SettingsFileWriter.ShowFormDialog(MyServices.Forms.Dodatkowe_Skalowacz_OK, Me)
+        SettingsFileWriter.ShowFormDialog(My.Forms.Dodatkowe_Skalowacz_OK, Me)
     End Sub
     Private Sub OpenOptions(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem22.Click
-        SettingsFileWriter.ShowFormDialog(MyServices.Forms.Dodatkowe_Opcje, Me)
+        SettingsFileWriter.ShowFormDialog(My.Forms.Dodatkowe_Opcje, Me)
     End Sub
     Private Sub OpenCreatorTool(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem6.Click
-        SettingsFileWriter.ShowFormDialog(MyServices.Forms.Dodatkowe_KreatorK, Me)
+        SettingsFileWriter.ShowFormDialog(My.Forms.Dodatkowe_KreatorK, Me)
     End Sub
     Private Sub SelectPreviousSheetAndRefresh(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_KompletLeft.Click
         ' Left selects column ActiveSheetColumn - 2, while right selects ActiveSheetColumn itself.
@@ -190,13 +189,13 @@ Partial Public Class Form_Glowna
 
     End Sub
     Private Sub OpenDuplicatorTool(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem9.Click
-        SettingsFileWriter.ShowFormDialog(MyServices.Forms.Dodatkowe_Powielacz, Me)
+        SettingsFileWriter.ShowFormDialog(My.Forms.Dodatkowe_Powielacz, Me)
     End Sub
     Private Sub OnTableMouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ButtonX_ZnacznikiWycinarek.MouseUp
         If e.Button = MouseButtons.Left Then
             ' Left click opens the marks dialog and then mirrors the switch's value on the button.
-            SettingsFileWriter.ShowFormDialog(MyServices.Forms.Znaczniki_UCHIDA, Me)
-            ButtonX_ZnacznikiWycinarek.Checked = MyServices.Forms.Znaczniki_UCHIDA.sb_UCHIDA.Value
+            SettingsFileWriter.ShowFormDialog(My.Forms.Znaczniki_UCHIDA, Me)
+            ButtonX_ZnacznikiWycinarek.Checked = My.Forms.Znaczniki_UCHIDA.sb_UCHIDA.Value
 
             SettingsFileWriter.RecalculateLayout()
             tabela.Focus()
@@ -204,9 +203,9 @@ Partial Public Class Form_Glowna
         If e.Button = MouseButtons.Right Then
             ' Right click flips the switch without a dialog. It is toggled before saving so the
             ' new value is what gets stored. Only this path saves the settings set here.
-            MyServices.Forms.Znaczniki_UCHIDA.sb_UCHIDA.Value = Not MyServices.Forms.Znaczniki_UCHIDA.sb_UCHIDA.Value
+            My.Forms.Znaczniki_UCHIDA.sb_UCHIDA.Value = Not My.Forms.Znaczniki_UCHIDA.sb_UCHIDA.Value
             SettingsFileWriter.SaveSettings2(My.Settings.Zestaw, False)
-            ButtonX_ZnacznikiWycinarek.Checked = MyServices.Forms.Znaczniki_UCHIDA.sb_UCHIDA.Value
+            ButtonX_ZnacznikiWycinarek.Checked = My.Forms.Znaczniki_UCHIDA.sb_UCHIDA.Value
 
             ' Layout is recalculated after the switch changes so the marks follow the new state.
             ' Focus then returns to the file list.

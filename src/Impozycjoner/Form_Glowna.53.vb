@@ -248,7 +248,7 @@ Partial Public Class Form_Glowna
                     outputStreamN(1) = New System.IO.MemoryStream
                     outputStreamN(2) = New System.IO.MemoryStream
 
-                    AppHosting.MyServices.Forms.Form_PasekWykonaj.GenerujSkladke_NormalPreview(Imposition.ImpositionHelper.ActiveSheetColumn)
+                    My.Forms.Form_PasekWykonaj.GenerujSkladke_NormalPreview(Imposition.ImpositionHelper.ActiveSheetColumn)
 
                     Try
                         If Me.btn_PreviewTrueI.Checked = True Then
@@ -282,7 +282,7 @@ Partial Public Class Form_Glowna
                                 Me.btn_PreviewTrueI.Checked = False
                                 Try
                                     ' With the toggle on, the streams were left empty; they are drawn now.
-                                    AppHosting.MyServices.Forms.Form_PasekWykonaj.GenerujSkladke_NormalPreview(Imposition.ImpositionHelper.ActiveSheetColumn)
+                                    My.Forms.Form_PasekWykonaj.GenerujSkladke_NormalPreview(Imposition.ImpositionHelper.ActiveSheetColumn)
                                     GetPdfDocumentTwo().Load(outputStreamN(2))
                                 Catch ex2 As Exception
                                     outputStreamN(2) = New System.IO.MemoryStream
@@ -309,7 +309,7 @@ Partial Public Class Form_Glowna
                     outputStreamK(1) = New System.IO.MemoryStream
                     outputStreamK(2) = New System.IO.MemoryStream
 
-                    AppHosting.MyServices.Forms.Form_PasekWykonaj.GenerujSkladke_KreatorPreview()
+                    My.Forms.Form_PasekWykonaj.GenerujSkladke_KreatorPreview()
 
                     Try
                         If Me.btn_PreviewTrueI.Checked = True Then
@@ -324,7 +324,7 @@ Partial Public Class Form_Glowna
                             Me.btn_PreviewTrueI.Checked = False
                             Try
                                 ' With the toggle on, the streams were left empty; they are drawn now.
-                                AppHosting.MyServices.Forms.Form_PasekWykonaj.GenerujSkladke_KreatorPreview()
+                                My.Forms.Form_PasekWykonaj.GenerujSkladke_KreatorPreview()
                                 GetPdfDocumentOne().Load(outputStreamK(1))
                             Catch ex2 As Exception
                                 outputStreamK(1) = New System.IO.MemoryStream
@@ -334,7 +334,7 @@ Partial Public Class Form_Glowna
                         End If
                         rysuj_ctp()
                     End Try
-                    If AppHosting.MyServices.Forms.Form_WyborKreatora.ButtonX_DwustronnyPelnyKB.Checked = True Or AppHosting.MyServices.Forms.Form_WyborKreatora.ButtonX_DwustronnyPelnyKC.Checked = True Then
+                    If My.Forms.Form_WyborKreatora.ButtonX_DwustronnyPelnyKB.Checked = True Or My.Forms.Form_WyborKreatora.ButtonX_DwustronnyPelnyKC.Checked = True Then
                         If Me.btn_PreviewTrueI.Checked = True Then
                             Try
                                 If System.IO.File.Exists(SettingsExport.SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(183938)) Then
@@ -412,7 +412,7 @@ Partial Public Class Form_Glowna
                 End If
 
                 ' The cell value is reduced by one before it is passed, e.g. 3 becomes 2.
-                AppHosting.MyServices.Forms.Form_PasekWykonaj.GenerujSkladke_MultiPreview(CInt(Me.DataGridView_Skladka_M(Resources2.StringTable.LookupText(110510), Me.DataGridView_Skladka_M.CurrentCellAddress.Y).Value) - 1)
+                My.Forms.Form_PasekWykonaj.GenerujSkladke_MultiPreview(CInt(Me.DataGridView_Skladka_M(Resources2.StringTable.LookupText(110510), Me.DataGridView_Skladka_M.CurrentCellAddress.Y).Value) - 1)
 
                 Try
                     If Me.btn_PreviewTrueM.Checked = True Then

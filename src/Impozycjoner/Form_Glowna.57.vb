@@ -450,16 +450,16 @@ Partial Public Class Form_Glowna
 
             If KP.Symbol = itemLeft.Symbol Or KP.Symbol = itemRight.Symbol Then
                 If ButtonX_Obrot_0.Checked = True Then
-                    odstepGoraDol = AppHosting.MyServices.Forms.Znaczniki_UCHIDA.UCHIDA_II_OdstepWzdluzne(SettingsFileWriter.ActiveSetNumber)
-                    odstepLewoPrawo = AppHosting.MyServices.Forms.Znaczniki_UCHIDA.UCHIDA_II_OdstepPoprzeczne(SettingsFileWriter.ActiveSetNumber)
+                    odstepGoraDol = My.Forms.Znaczniki_UCHIDA.UCHIDA_II_OdstepWzdluzne(SettingsFileWriter.ActiveSetNumber)
+                    odstepLewoPrawo = My.Forms.Znaczniki_UCHIDA.UCHIDA_II_OdstepPoprzeczne(SettingsFileWriter.ActiveSetNumber)
                     spadLewy = NUD_Sl_i_temp
                     spadPrawy = NUD_Sp_i_temp
                     spadGorny = NUD_Sg_i_temp
                     spadDolny = NUD_Sd_i_temp
                 End If
                 If ButtonX_Obrot_90.Checked = True Then
-                    odstepGoraDol = AppHosting.MyServices.Forms.Znaczniki_UCHIDA.UCHIDA_II_OdstepPoprzeczne(SettingsFileWriter.ActiveSetNumber)
-                    odstepLewoPrawo = AppHosting.MyServices.Forms.Znaczniki_UCHIDA.UCHIDA_II_OdstepWzdluzne(SettingsFileWriter.ActiveSetNumber)
+                    odstepGoraDol = My.Forms.Znaczniki_UCHIDA.UCHIDA_II_OdstepPoprzeczne(SettingsFileWriter.ActiveSetNumber)
+                    odstepLewoPrawo = My.Forms.Znaczniki_UCHIDA.UCHIDA_II_OdstepWzdluzne(SettingsFileWriter.ActiveSetNumber)
                     spadLewy = NUD_Sl_i_temp
                     spadPrawy = NUD_Sp_i_temp
                     spadGorny = NUD_Sg_i_temp
@@ -469,16 +469,16 @@ Partial Public Class Form_Glowna
 
             If KP.Symbol = itemTop.Symbol Or KP.Symbol = itemBottom.Symbol Then
                 If ButtonX_Obrot_0.Checked = True Then
-                    odstepGoraDol = AppHosting.MyServices.Forms.Znaczniki_UCHIDA.UCHIDA_II_OdstepPoprzeczne(SettingsFileWriter.ActiveSetNumber)
-                    odstepLewoPrawo = AppHosting.MyServices.Forms.Znaczniki_UCHIDA.UCHIDA_II_OdstepWzdluzne(SettingsFileWriter.ActiveSetNumber)
+                    odstepGoraDol = My.Forms.Znaczniki_UCHIDA.UCHIDA_II_OdstepPoprzeczne(SettingsFileWriter.ActiveSetNumber)
+                    odstepLewoPrawo = My.Forms.Znaczniki_UCHIDA.UCHIDA_II_OdstepWzdluzne(SettingsFileWriter.ActiveSetNumber)
                     spadLewy = NUD_Sl_i_temp
                     spadPrawy = NUD_Sp_i_temp
                     spadGorny = NUD_Sg_i_temp
                     spadDolny = NUD_Sd_i_temp
                 End If
                 If ButtonX_Obrot_90.Checked = True Then
-                    odstepGoraDol = AppHosting.MyServices.Forms.Znaczniki_UCHIDA.UCHIDA_II_OdstepWzdluzne(SettingsFileWriter.ActiveSetNumber)
-                    odstepLewoPrawo = AppHosting.MyServices.Forms.Znaczniki_UCHIDA.UCHIDA_II_OdstepPoprzeczne(SettingsFileWriter.ActiveSetNumber)
+                    odstepGoraDol = My.Forms.Znaczniki_UCHIDA.UCHIDA_II_OdstepWzdluzne(SettingsFileWriter.ActiveSetNumber)
+                    odstepLewoPrawo = My.Forms.Znaczniki_UCHIDA.UCHIDA_II_OdstepPoprzeczne(SettingsFileWriter.ActiveSetNumber)
                     spadLewy = NUD_Sl_i_temp
                     spadPrawy = NUD_Sp_i_temp
                     spadGorny = NUD_Sg_i_temp
@@ -491,7 +491,7 @@ Partial Public Class Form_Glowna
             ' are kept. With minimum mode off, the spacing is always halved, so 5 gives 2.5 on
             ' each side.
             Dim wzdluzneGoraDol As Boolean = ((KP.Symbol = itemLeft.Symbol Or KP.Symbol = itemRight.Symbol) = (Not ButtonX_Obrot_90.Checked))
-            If If(wzdluzneGoraDol, AppHosting.MyServices.Forms.Znaczniki_UCHIDA.UCHIDA_SB_OdstepPoprzeczneMinimalny(SettingsFileWriter.ActiveSetNumber), AppHosting.MyServices.Forms.Znaczniki_UCHIDA.UCHIDA_SB_OdstepWzdluzneMinimalny(SettingsFileWriter.ActiveSetNumber)) = True Then
+            If If(wzdluzneGoraDol, My.Forms.Znaczniki_UCHIDA.UCHIDA_SB_OdstepPoprzeczneMinimalny(SettingsFileWriter.ActiveSetNumber), My.Forms.Znaczniki_UCHIDA.UCHIDA_SB_OdstepWzdluzneMinimalny(SettingsFileWriter.ActiveSetNumber)) = True Then
                 If NUD_Sl_i_temp + NUD_Sp_i_temp < odstepLewoPrawo Then
                     NUD_Sl_i.Value = odstepLewoPrawo / 2
                     NUD_Sp_i.Value = odstepLewoPrawo / 2
@@ -505,7 +505,7 @@ Partial Public Class Form_Glowna
             End If
 
             ' Same rule for top and bottom, using the other spacing.
-            If If(wzdluzneGoraDol, AppHosting.MyServices.Forms.Znaczniki_UCHIDA.UCHIDA_SB_OdstepWzdluzneMinimalny(SettingsFileWriter.ActiveSetNumber), AppHosting.MyServices.Forms.Znaczniki_UCHIDA.UCHIDA_SB_OdstepPoprzeczneMinimalny(SettingsFileWriter.ActiveSetNumber)) = True Then
+            If If(wzdluzneGoraDol, My.Forms.Znaczniki_UCHIDA.UCHIDA_SB_OdstepWzdluzneMinimalny(SettingsFileWriter.ActiveSetNumber), My.Forms.Znaczniki_UCHIDA.UCHIDA_SB_OdstepPoprzeczneMinimalny(SettingsFileWriter.ActiveSetNumber)) = True Then
                 If NUD_Sg_i_temp + NUD_Sd_i_temp < odstepGoraDol Then
                     NUD_Sg_i.Value = odstepGoraDol / 2
                     NUD_Sd_i.Value = odstepGoraDol / 2

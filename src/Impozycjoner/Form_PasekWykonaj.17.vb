@@ -2,7 +2,6 @@ Imports ceTe.DynamicPDF
 Imports ceTe.DynamicPDF.PageElements
 Imports Imposition
 Imports SettingsExport
-Imports AppHosting
 
 Namespace Impozycjoner
 Partial Public Class Form_PasekWykonaj
@@ -12,40 +11,40 @@ Partial Public Class Form_PasekWykonaj
 
     Public Sub RysujPaseryZnacznik(ByVal Yp As Single, ByVal Xp As Single, ByVal gdzie As String)
         ' pGrubosc is a stroke width in points, while pSred is a size in millimetres.
-        Dim pGrubosc As Single = MyServices.Forms.Znaczniki_Pasery.nud_PaseryGrubosc.Value
-        Dim pSred As Single = MyServices.Forms.Znaczniki_Pasery.nud_PaserySrednica.Value
+        Dim pGrubosc As Single = My.Forms.Znaczniki_Pasery.nud_PaseryGrubosc.Value
+        Dim pSred As Single = My.Forms.Znaczniki_Pasery.nud_PaserySrednica.Value
 
         If ImpositionHelper.UseSpotColors Then
-            pSred = MyServices.Forms.Znaczniki_Pasery.nud_PaserySrednica.Value
+            pSred = My.Forms.Znaczniki_Pasery.nud_PaserySrednica.Value
         Else
-            pSred = MyServices.Forms.Znaczniki_Pasery.nud_PaserySrednica.Value
+            pSred = My.Forms.Znaczniki_Pasery.nud_PaserySrednica.Value
         End If
 
         Dim ktoryKolor As Color = Nothing
-        If MyServices.Forms.Znaczniki_Pasery.zpSpot = False Then
+        If My.Forms.Znaczniki_Pasery.zpSpot = False Then
             ' The settings hold CMYK and tint as percentages from 0 to 100, and the colour objects
             ' take 0 to 1, so 50 becomes 0.5.
-            ktoryKolor = New CmykColor(MyServices.Forms.Znaczniki_Pasery.zpC / 100, MyServices.Forms.Znaczniki_Pasery.zpM / 100, MyServices.Forms.Znaczniki_Pasery.zpY / 100, MyServices.Forms.Znaczniki_Pasery.zpK / 100)
+            ktoryKolor = New CmykColor(My.Forms.Znaczniki_Pasery.zpC / 100, My.Forms.Znaczniki_Pasery.zpM / 100, My.Forms.Znaczniki_Pasery.zpY / 100, My.Forms.Znaczniki_Pasery.zpK / 100)
         End If
 
 
         Dim ktoryKolor2 As Color = Nothing
-        If MyServices.Forms.Znaczniki_Pasery.zpSpot = True Then
-            ktoryKolor2 = New CmykColor(MyServices.Forms.Znaczniki_Pasery.zpC / 100, MyServices.Forms.Znaczniki_Pasery.zpM / 100, MyServices.Forms.Znaczniki_Pasery.zpY / 100, MyServices.Forms.Znaczniki_Pasery.zpK / 100)
-            Dim NewSpot As New ceTe.DynamicPDF.SpotColorInk(MyServices.Forms.Znaczniki_Pasery.zpSpotName, ktoryKolor2)
-            ktoryKolor = New SpotColor(MyServices.Forms.Znaczniki_Pasery.zpSpotTinta / 100, NewSpot)
+        If My.Forms.Znaczniki_Pasery.zpSpot = True Then
+            ktoryKolor2 = New CmykColor(My.Forms.Znaczniki_Pasery.zpC / 100, My.Forms.Znaczniki_Pasery.zpM / 100, My.Forms.Znaczniki_Pasery.zpY / 100, My.Forms.Znaczniki_Pasery.zpK / 100)
+            Dim NewSpot As New ceTe.DynamicPDF.SpotColorInk(My.Forms.Znaczniki_Pasery.zpSpotName, ktoryKolor2)
+            ktoryKolor = New SpotColor(My.Forms.Znaczniki_Pasery.zpSpotTinta / 100, NewSpot)
             ' The White spot name reuses the shared RegistrationSpotInk instead of creating a new
             ' ink. It is also not recorded in ResourceMap.
-            If MyServices.Forms.Znaczniki_Pasery.zpSpotName = "White" Then
-                ktoryKolor = New SpotColor(MyServices.Forms.Znaczniki_Pasery.zpSpotTinta / 100, ImpositionHelper.RegistrationSpotInk)
+            If My.Forms.Znaczniki_Pasery.zpSpotName = "White" Then
+                ktoryKolor = New SpotColor(My.Forms.Znaczniki_Pasery.zpSpotTinta / 100, ImpositionHelper.RegistrationSpotInk)
             End If
 
-            If Not MyServices.Forms.Znaczniki_Pasery.zpSpotName = "White" Then
+            If Not My.Forms.Znaczniki_Pasery.zpSpotName = "White" Then
                 ' Removing the entry first lets the same spot name be recorded again on every
                 ' call, keeping its latest CMYK values. The values are stored as space-separated
                 ' percentages, such as "0 100 0 0".
-                SettingsFileWriter.ResourceMap.Remove(MyServices.Forms.Znaczniki_Pasery.zpSpotName)
-                SettingsFileWriter.ResourceMap.Add(MyServices.Forms.Znaczniki_Pasery.zpSpotName, MyServices.Forms.Znaczniki_Pasery.zpC & " " & MyServices.Forms.Znaczniki_Pasery.zpM & " " & MyServices.Forms.Znaczniki_Pasery.zpY & " " & MyServices.Forms.Znaczniki_Pasery.zpK)
+                SettingsFileWriter.ResourceMap.Remove(My.Forms.Znaczniki_Pasery.zpSpotName)
+                SettingsFileWriter.ResourceMap.Add(My.Forms.Znaczniki_Pasery.zpSpotName, My.Forms.Znaczniki_Pasery.zpC & " " & My.Forms.Znaczniki_Pasery.zpM & " " & My.Forms.Znaczniki_Pasery.zpY & " " & My.Forms.Znaczniki_Pasery.zpK)
             End If
         End If
         Dim pLinia As Single = pSred / 6

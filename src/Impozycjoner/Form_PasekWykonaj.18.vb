@@ -56,13 +56,13 @@ Partial Public Class Form_PasekWykonaj
         ' In the top layout the strip needs _longestMarkLength of at least 2, plus one of these:
         ' sb_BRUTTO or sb_NETTO marks, sb_PASERY marks without sb_PaseryNarozneIKrawedziowe, or a
         ' positive nud_PaseryLongBok. The side layout is always drawn.
-        If AppHosting.MyServices.Forms.Znaczniki_Opis.sb_OpisNaGorze.Value = True Then
-            If (AppHosting.MyServices.Forms.Znaczniki_Brutto.sb_BRUTTO.Value = True Or AppHosting.MyServices.Forms.Znaczniki_Netto.sb_NETTO.Value = True) And _longestMarkLength >= 2 Then
+        If My.Forms.Znaczniki_Opis.sb_OpisNaGorze.Value = True Then
+            If (My.Forms.Znaczniki_Brutto.sb_BRUTTO.Value = True Or My.Forms.Znaczniki_Netto.sb_NETTO.Value = True) And _longestMarkLength >= 2 Then
                 DoDodaniaOpisu = True
-            ElseIf AppHosting.MyServices.Forms.Znaczniki_Pasery.sb_PASERY.Value = True Then
-                If AppHosting.MyServices.Forms.Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value = False And _longestMarkLength >= 2 Then
+            ElseIf My.Forms.Znaczniki_Pasery.sb_PASERY.Value = True Then
+                If My.Forms.Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value = False And _longestMarkLength >= 2 Then
                     DoDodaniaOpisu = True
-                ElseIf AppHosting.MyServices.Forms.Znaczniki_Opis.sb_OpisNaGorze.Value = True And AppHosting.MyServices.Forms.Znaczniki_Pasery.nud_PaseryLongBok.Value > 0 And _longestMarkLength >= 2 Then
+                ElseIf My.Forms.Znaczniki_Opis.sb_OpisNaGorze.Value = True And My.Forms.Znaczniki_Pasery.nud_PaseryLongBok.Value > 0 And _longestMarkLength >= 2 Then
                     DoDodaniaOpisu = True
                 End If
             End If
@@ -79,14 +79,14 @@ Partial Public Class Form_PasekWykonaj
             Dim czcionkaArialOpis As New OpenTypeFont("arialbd.ttf")
             Dim czcionkaArialNUMER As New OpenTypeFont("ariblk.ttf")
 
-            If AppHosting.MyServices.Forms.Znaczniki_Opis.RB_Arial.Checked = True Then
+            If My.Forms.Znaczniki_Opis.RB_Arial.Checked = True Then
                 czcionkaArialOpis = New OpenTypeFont("arialbd.ttf")
                 czcionkaArialNUMER = New OpenTypeFont("ariblk.ttf")
             End If
 
             ' Both fonts are loaded by file name, so each file must be resolvable wherever the PDF
             ' is generated.
-            If AppHosting.MyServices.Forms.Znaczniki_Opis.RB_Courier.Checked = True Then
+            If My.Forms.Znaczniki_Opis.RB_Courier.Checked = True Then
                 czcionkaArialOpis = New OpenTypeFont("Courier New Bold.ttf")
                 czcionkaArialNUMER = New OpenTypeFont("MICR.ttf")
             End If
@@ -95,7 +95,7 @@ Partial Public Class Form_PasekWykonaj
             ' because of the check above. 2 gives 5.5 pt, 3 gives 8 pt, 4 gives 10 pt, and 5 or
             ' more gives 12 pt. _valueFourth is the lift in millimetres subtracted from the top
             ' margin for that size.
-            If AppHosting.MyServices.Forms.Znaczniki_Opis.sb_OpisNaGorze.Value = True Then
+            If My.Forms.Znaczniki_Opis.sb_OpisNaGorze.Value = True Then
                 If _longestMarkLength = 2 Then
                     CzcionkaOpisuSize = 5.5
                     _valueFourth = 0.25
@@ -121,28 +121,28 @@ Partial Public Class Form_PasekWykonaj
             ' description column toward smaller X, and _valueFifth does the same for the number
             ' column, both in millimetres. If no button is checked, both fields keep whatever an
             ' earlier call left in them.
-            If AppHosting.MyServices.Forms.Znaczniki_Opis.sb_OpisNaGorze.Value = False Then
-                If AppHosting.MyServices.Forms.Znaczniki_Opis.RB_5pt.Checked = True Then
+            If My.Forms.Znaczniki_Opis.sb_OpisNaGorze.Value = False Then
+                If My.Forms.Znaczniki_Opis.RB_5pt.Checked = True Then
                     CzcionkaOpisuSize = 5
                     _valueFourth = 1.8
                     _valueFifth = 0.2
                 End If
-                If AppHosting.MyServices.Forms.Znaczniki_Opis.RB_7pt.Checked = True Then
+                If My.Forms.Znaczniki_Opis.RB_7pt.Checked = True Then
                     CzcionkaOpisuSize = 7
                     _valueFourth = 2.2
                     _valueFifth = 0.5
                 End If
-                If AppHosting.MyServices.Forms.Znaczniki_Opis.RB_10pt.Checked = True Then
+                If My.Forms.Znaczniki_Opis.RB_10pt.Checked = True Then
                     CzcionkaOpisuSize = 10
                     _valueFifth = 0.8
                     _valueFourth = 3.4
                 End If
-                If AppHosting.MyServices.Forms.Znaczniki_Opis.RB_12pt.Checked = True Then
+                If My.Forms.Znaczniki_Opis.RB_12pt.Checked = True Then
                     CzcionkaOpisuSize = 12
                     _valueFifth = 0.8
                     _valueFourth = 4.2
                 End If
-                If AppHosting.MyServices.Forms.Znaczniki_Opis.RB_14pt.Checked = True Then
+                If My.Forms.Znaczniki_Opis.RB_14pt.Checked = True Then
                     CzcionkaOpisuSize = 14
                     _valueFifth = 0.8
                     _valueFourth = 5.2
@@ -154,22 +154,22 @@ Partial Public Class Form_PasekWykonaj
             ' are skipped. Removing the name first lets a repeated call replace the entry instead
             ' of adding the same key twice. This must run before ResourceMap is bound to
             ' ComboBoxEx2 below, or the new inks are not listed.
-            If AppHosting.MyServices.Forms.Znaczniki_Opis.sb_K5.Value = True And AppHosting.MyServices.Forms.Znaczniki_Opis.K5_text.Text <> "" And AppHosting.MyServices.Forms.Znaczniki_Opis.K5_text.Text <> "Nie zapisana nazwa kolor formy" Then
-                SettingsExport.SettingsFileWriter.ResourceMap.Remove(AppHosting.MyServices.Forms.Znaczniki_Opis.K5_text.Text)
-                SettingsExport.SettingsFileWriter.ResourceMap.Add(AppHosting.MyServices.Forms.Znaczniki_Opis.K5_text.Text, AppHosting.MyServices.Forms.Znaczniki_Opis.Tablica_C_Opis(5) & "," & AppHosting.MyServices.Forms.Znaczniki_Opis.Tablica_M_Opis(5) & "," & AppHosting.MyServices.Forms.Znaczniki_Opis.Tablica_Y_Opis(5) & "," & AppHosting.MyServices.Forms.Znaczniki_Opis.Tablica_K_Opis(5))
+            If My.Forms.Znaczniki_Opis.sb_K5.Value = True And My.Forms.Znaczniki_Opis.K5_text.Text <> "" And My.Forms.Znaczniki_Opis.K5_text.Text <> "Nie zapisana nazwa kolor formy" Then
+                SettingsExport.SettingsFileWriter.ResourceMap.Remove(My.Forms.Znaczniki_Opis.K5_text.Text)
+                SettingsExport.SettingsFileWriter.ResourceMap.Add(My.Forms.Znaczniki_Opis.K5_text.Text, My.Forms.Znaczniki_Opis.Tablica_C_Opis(5) & "," & My.Forms.Znaczniki_Opis.Tablica_M_Opis(5) & "," & My.Forms.Znaczniki_Opis.Tablica_Y_Opis(5) & "," & My.Forms.Znaczniki_Opis.Tablica_K_Opis(5))
             End If
 
-            If AppHosting.MyServices.Forms.Znaczniki_Opis.sb_K6.Value = True And AppHosting.MyServices.Forms.Znaczniki_Opis.K6_text.Text <> "" And AppHosting.MyServices.Forms.Znaczniki_Opis.K6_text.Text <> "Nie zapisana nazwa kolor formy" Then
-                SettingsExport.SettingsFileWriter.ResourceMap.Remove(AppHosting.MyServices.Forms.Znaczniki_Opis.K6_text.Text)
-                SettingsExport.SettingsFileWriter.ResourceMap.Add(AppHosting.MyServices.Forms.Znaczniki_Opis.K6_text.Text, AppHosting.MyServices.Forms.Znaczniki_Opis.Tablica_C_Opis(6) & "," & AppHosting.MyServices.Forms.Znaczniki_Opis.Tablica_M_Opis(6) & "," & AppHosting.MyServices.Forms.Znaczniki_Opis.Tablica_Y_Opis(6) & "," & AppHosting.MyServices.Forms.Znaczniki_Opis.Tablica_K_Opis(6))
+            If My.Forms.Znaczniki_Opis.sb_K6.Value = True And My.Forms.Znaczniki_Opis.K6_text.Text <> "" And My.Forms.Znaczniki_Opis.K6_text.Text <> "Nie zapisana nazwa kolor formy" Then
+                SettingsExport.SettingsFileWriter.ResourceMap.Remove(My.Forms.Znaczniki_Opis.K6_text.Text)
+                SettingsExport.SettingsFileWriter.ResourceMap.Add(My.Forms.Znaczniki_Opis.K6_text.Text, My.Forms.Znaczniki_Opis.Tablica_C_Opis(6) & "," & My.Forms.Znaczniki_Opis.Tablica_M_Opis(6) & "," & My.Forms.Znaczniki_Opis.Tablica_Y_Opis(6) & "," & My.Forms.Znaczniki_Opis.Tablica_K_Opis(6))
             End If
-            If AppHosting.MyServices.Forms.Znaczniki_Opis.sb_K7.Value = True And AppHosting.MyServices.Forms.Znaczniki_Opis.K7_text.Text <> "" And AppHosting.MyServices.Forms.Znaczniki_Opis.K7_text.Text <> "Nie zapisana nazwa kolor formy" Then
-                SettingsExport.SettingsFileWriter.ResourceMap.Remove(AppHosting.MyServices.Forms.Znaczniki_Opis.K7_text.Text)
-                SettingsExport.SettingsFileWriter.ResourceMap.Add(AppHosting.MyServices.Forms.Znaczniki_Opis.K7_text.Text, AppHosting.MyServices.Forms.Znaczniki_Opis.Tablica_C_Opis(7) & "," & AppHosting.MyServices.Forms.Znaczniki_Opis.Tablica_M_Opis(7) & "," & AppHosting.MyServices.Forms.Znaczniki_Opis.Tablica_Y_Opis(7) & "," & AppHosting.MyServices.Forms.Znaczniki_Opis.Tablica_K_Opis(7))
+            If My.Forms.Znaczniki_Opis.sb_K7.Value = True And My.Forms.Znaczniki_Opis.K7_text.Text <> "" And My.Forms.Znaczniki_Opis.K7_text.Text <> "Nie zapisana nazwa kolor formy" Then
+                SettingsExport.SettingsFileWriter.ResourceMap.Remove(My.Forms.Znaczniki_Opis.K7_text.Text)
+                SettingsExport.SettingsFileWriter.ResourceMap.Add(My.Forms.Znaczniki_Opis.K7_text.Text, My.Forms.Znaczniki_Opis.Tablica_C_Opis(7) & "," & My.Forms.Znaczniki_Opis.Tablica_M_Opis(7) & "," & My.Forms.Znaczniki_Opis.Tablica_Y_Opis(7) & "," & My.Forms.Znaczniki_Opis.Tablica_K_Opis(7))
             End If
-            If AppHosting.MyServices.Forms.Znaczniki_Opis.sb_K8.Value = True And AppHosting.MyServices.Forms.Znaczniki_Opis.K8_text.Text <> "" And AppHosting.MyServices.Forms.Znaczniki_Opis.K8_text.Text <> "Nie zapisana nazwa kolor formy" Then
-                SettingsExport.SettingsFileWriter.ResourceMap.Remove(AppHosting.MyServices.Forms.Znaczniki_Opis.K8_text.Text)
-                SettingsExport.SettingsFileWriter.ResourceMap.Add(AppHosting.MyServices.Forms.Znaczniki_Opis.K8_text.Text, AppHosting.MyServices.Forms.Znaczniki_Opis.Tablica_C_Opis(8) & "," & AppHosting.MyServices.Forms.Znaczniki_Opis.Tablica_M_Opis(8) & "," & AppHosting.MyServices.Forms.Znaczniki_Opis.Tablica_Y_Opis(8) & "," & AppHosting.MyServices.Forms.Znaczniki_Opis.Tablica_K_Opis(8))
+            If My.Forms.Znaczniki_Opis.sb_K8.Value = True And My.Forms.Znaczniki_Opis.K8_text.Text <> "" And My.Forms.Znaczniki_Opis.K8_text.Text <> "Nie zapisana nazwa kolor formy" Then
+                SettingsExport.SettingsFileWriter.ResourceMap.Remove(My.Forms.Znaczniki_Opis.K8_text.Text)
+                SettingsExport.SettingsFileWriter.ResourceMap.Add(My.Forms.Znaczniki_Opis.K8_text.Text, My.Forms.Znaczniki_Opis.Tablica_C_Opis(8) & "," & My.Forms.Znaczniki_Opis.Tablica_M_Opis(8) & "," & My.Forms.Znaczniki_Opis.Tablica_Y_Opis(8) & "," & My.Forms.Znaczniki_Opis.Tablica_K_Opis(8))
             End If
 
             ' Embedding puts the glyphs into the PDF, so the output does not depend on the fonts
@@ -177,7 +177,7 @@ Partial Public Class Form_PasekWykonaj
             czcionkaArialOpis.Embed = True
             czcionkaArialNUMER.Embed = True
 
-            If AppHosting.MyServices.Forms.Znaczniki_Opis.sb_OpisNaGorze.Value = True Then
+            If My.Forms.Znaczniki_Opis.sb_OpisNaGorze.Value = True Then
 
                 ' This is the baseline of the top strip: the top margin plus MarginRightA, raised
                 ' by _valueFourth. Example: 10 + 5 - 0.3 = 14.7 mm, which is 41.67 pt.
@@ -189,14 +189,14 @@ Partial Public Class Form_PasekWykonaj
                 ' _longestMarkLength. In modes other than SRA1+ and SRA2+, _tableX keeps its
                 ' previous value.
                 If SettingsExport.SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
-                    If AppHosting.MyServices.Forms.Znaczniki_Pasery.sb_PASERY.Value = True Then
-                        If AppHosting.MyServices.Forms.Znaczniki_Pasery.sb_PaseryPRZYRogach.Value = True And AppHosting.MyServices.Forms.Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value = False Then
+                    If My.Forms.Znaczniki_Pasery.sb_PASERY.Value = True Then
+                        If My.Forms.Znaczniki_Pasery.sb_PaseryPRZYRogach.Value = True And My.Forms.Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value = False Then
                             _tableX = ((My.Settings.MarginesLewy + _baseOffset + Imposition.ImpositionHelper.CutFourthIndex + _paseryOffset + Imposition.ImpositionHelper.FoldTolerance + 3) * 2.83464)
                         End If
-                        If AppHosting.MyServices.Forms.Znaczniki_Pasery.sb_PaseryPRZYRogach.Value = False And AppHosting.MyServices.Forms.Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value = False Then
+                        If My.Forms.Znaczniki_Pasery.sb_PaseryPRZYRogach.Value = False And My.Forms.Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value = False Then
                             _tableX = ((My.Settings.MarginesLewy + _baseOffset + Imposition.ImpositionHelper.CutFourthIndex + Imposition.ImpositionHelper.FoldTolerance + 3) * 2.83464)
                         End If
-                        If AppHosting.MyServices.Forms.Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value = True Then
+                        If My.Forms.Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value = True Then
                             _tableX = ((My.Settings.MarginesLewy + _baseOffset + _longestMarkLength + Imposition.ImpositionHelper.FoldTolerance + 3) * 2.83464)
                         End If
 
@@ -206,14 +206,14 @@ Partial Public Class Form_PasekWykonaj
                 End If
                 ' This applies the same rules as the SRA1+ block above.
                 If SettingsExport.SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then
-                    If AppHosting.MyServices.Forms.Znaczniki_Pasery.sb_PASERY.Value = True Then
-                        If AppHosting.MyServices.Forms.Znaczniki_Pasery.sb_PaseryPRZYRogach.Value = True And AppHosting.MyServices.Forms.Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value = False Then
+                    If My.Forms.Znaczniki_Pasery.sb_PASERY.Value = True Then
+                        If My.Forms.Znaczniki_Pasery.sb_PaseryPRZYRogach.Value = True And My.Forms.Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value = False Then
                             _tableX = ((My.Settings.MarginesLewy + _baseOffset + Imposition.ImpositionHelper.CutFourthIndex + _paseryOffset + Imposition.ImpositionHelper.FoldTolerance + 3) * 2.83464)
                         End If
-                        If AppHosting.MyServices.Forms.Znaczniki_Pasery.sb_PaseryPRZYRogach.Value = False And AppHosting.MyServices.Forms.Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value = False Then
+                        If My.Forms.Znaczniki_Pasery.sb_PaseryPRZYRogach.Value = False And My.Forms.Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value = False Then
                             _tableX = ((My.Settings.MarginesLewy + _baseOffset + Imposition.ImpositionHelper.CutFourthIndex + Imposition.ImpositionHelper.FoldTolerance + 3) * 2.83464)
                         End If
-                        If AppHosting.MyServices.Forms.Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value = True Then
+                        If My.Forms.Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value = True Then
                             _tableX = ((My.Settings.MarginesLewy + _baseOffset + _longestMarkLength + Imposition.ImpositionHelper.FoldTolerance + 3) * 2.83464)
                         End If
 
@@ -230,18 +230,18 @@ Partial Public Class Form_PasekWykonaj
                 ' The combo box also serves as the list of spot inks. Each item is selected in
                 ' turn and its first comma-separated field is read as the ink name. Selecting
                 ' items changes the visible selection on Form_Kolor.
-                AppHosting.MyServices.Forms.Form_Kolor.ComboBoxEx2.DataSource = (New BindingSource(SettingsExport.SettingsFileWriter.ResourceMap.ToList(), Nothing))
-                AppHosting.MyServices.Forms.Form_Kolor.ComboBoxEx2.DisplayMember = "Key"
+                My.Forms.Form_Kolor.ComboBoxEx2.DataSource = (New BindingSource(SettingsExport.SettingsFileWriter.ResourceMap.ToList(), Nothing))
+                My.Forms.Form_Kolor.ComboBoxEx2.DisplayMember = "Key"
 
 
                 Dim colili As Integer = 0
                 Dim p As Integer = 0
 
                 If SettingsExport.SettingsFileWriter.ResourceMap.Count > 0 Then
-                    For p = 0 To (AppHosting.MyServices.Forms.Form_Kolor.ComboBoxEx2.Items.Count - 1)
-                        AppHosting.MyServices.Forms.Form_Kolor.ComboBoxEx2.SelectedIndex = p
+                    For p = 0 To (My.Forms.Form_Kolor.ComboBoxEx2.Items.Count - 1)
+                        My.Forms.Form_Kolor.ComboBoxEx2.SelectedIndex = p
 
-                        If AppHosting.MyServices.Forms.Form_Kolor.ComboBoxEx2.SelectedItem.ToString().Split(",")(0) <> "Biały" Then
+                        If My.Forms.Form_Kolor.ComboBoxEx2.SelectedItem.ToString().Split(",")(0) <> "Biały" Then
                             colili += 1
 
                         End If
@@ -250,25 +250,25 @@ Partial Public Class Form_PasekWykonaj
 
                 ' A channel that is switched off gets empty text, which measures zero width. The
                 ' next label then starts exactly where this one would have.
-                If AppHosting.MyServices.Forms.Znaczniki_Opis.sb_K1.Value = False Then
+                If My.Forms.Znaczniki_Opis.sb_K1.Value = False Then
                     _labelTextOne = ""
                 Else
                     _labelTextOne = _labelTextOne & ""
                 End If
 
-                If AppHosting.MyServices.Forms.Znaczniki_Opis.sb_K2.Value = False Then
+                If My.Forms.Znaczniki_Opis.sb_K2.Value = False Then
                     _labelTextTwo = ""
                 Else
                     _labelTextTwo = _labelTextTwo & ""
                 End If
 
-                If AppHosting.MyServices.Forms.Znaczniki_Opis.sb_K3.Value = False Then
+                If My.Forms.Znaczniki_Opis.sb_K3.Value = False Then
                     _labelTextThree = ""
                 Else
                     _labelTextThree = _labelTextThree & ""
                 End If
 
-                If AppHosting.MyServices.Forms.Znaczniki_Opis.sb_K4.Value = False Then
+                If My.Forms.Znaczniki_Opis.sb_K4.Value = False Then
                     _labelTextFour = ""
                 Else
                     _labelTextFour = _labelTextFour & ""
@@ -292,15 +292,15 @@ Partial Public Class Form_PasekWykonaj
 
                 ' The slots run from 0 to Count. Slot 0 stays empty, and p = 1 chains from opisC
                 ' instead of opisAdd(0).
-                Dim opisAdd(AppHosting.MyServices.Forms.Form_Kolor.ComboBoxEx2.Items.Count) As Label
+                Dim opisAdd(My.Forms.Form_Kolor.ComboBoxEx2.Items.Count) As Label
 
 
                 If SettingsExport.SettingsFileWriter.ResourceMap.Count > 0 Then
-                    For p = 1 To AppHosting.MyServices.Forms.Form_Kolor.ComboBoxEx2.Items.Count
+                    For p = 1 To My.Forms.Form_Kolor.ComboBoxEx2.Items.Count
 
 
-                        AppHosting.MyServices.Forms.Form_Kolor.ComboBoxEx2.SelectedIndex = (p - 1)
-                        Dim dodajX As String() = AppHosting.MyServices.Forms.Form_Kolor.ComboBoxEx2.SelectedItem.ToString.Split(",")
+                        My.Forms.Form_Kolor.ComboBoxEx2.SelectedIndex = (p - 1)
+                        Dim dodajX As String() = My.Forms.Form_Kolor.ComboBoxEx2.SelectedItem.ToString.Split(",")
                         ' The "Pantone " prefix is removed before the name is used as both the
                         ' ResourceMap key and the ink name. The map must therefore be keyed by the
                         ' bare name.
@@ -357,16 +357,16 @@ Partial Public Class Form_PasekWykonaj
                 ' to ImpositionHelper.RegistrationSpotInk instead of a new ink with that name.
                 Dim colorx As Color
                 colorx = Nothing
-                If AppHosting.MyServices.Forms.Znaczniki_Opis.ipSpot = False Then
-                    colorx = New CmykColor(AppHosting.MyServices.Forms.Znaczniki_Opis.ipC / 100, AppHosting.MyServices.Forms.Znaczniki_Opis.ipM / 100, AppHosting.MyServices.Forms.Znaczniki_Opis.ipY / 100, AppHosting.MyServices.Forms.Znaczniki_Opis.ipK / 100)
+                If My.Forms.Znaczniki_Opis.ipSpot = False Then
+                    colorx = New CmykColor(My.Forms.Znaczniki_Opis.ipC / 100, My.Forms.Znaczniki_Opis.ipM / 100, My.Forms.Znaczniki_Opis.ipY / 100, My.Forms.Znaczniki_Opis.ipK / 100)
                 End If
-                If AppHosting.MyServices.Forms.Znaczniki_Opis.ipSpot = True Then
-                    Dim YellowInk As New CmykColor(AppHosting.MyServices.Forms.Znaczniki_Opis.ipC / 100, AppHosting.MyServices.Forms.Znaczniki_Opis.ipM / 100, AppHosting.MyServices.Forms.Znaczniki_Opis.ipY / 100, AppHosting.MyServices.Forms.Znaczniki_Opis.ipK / 100)
-                    Dim spot_ip As New SpotColorInk(AppHosting.MyServices.Forms.Znaczniki_Opis.ipSpotName, YellowInk)
+                If My.Forms.Znaczniki_Opis.ipSpot = True Then
+                    Dim YellowInk As New CmykColor(My.Forms.Znaczniki_Opis.ipC / 100, My.Forms.Znaczniki_Opis.ipM / 100, My.Forms.Znaczniki_Opis.ipY / 100, My.Forms.Znaczniki_Opis.ipK / 100)
+                    Dim spot_ip As New SpotColorInk(My.Forms.Znaczniki_Opis.ipSpotName, YellowInk)
 
-                    colorx = New SpotColor(AppHosting.MyServices.Forms.Znaczniki_Opis.ipSpotTinta / 100, spot_ip)
-                    If AppHosting.MyServices.Forms.Znaczniki_Opis.ipSpotName = "Biały" Or AppHosting.MyServices.Forms.Znaczniki_Opis.ipSpotName = "Registration" Then
-                        colorx = New SpotColor(AppHosting.MyServices.Forms.Znaczniki_Opis.ipSpotTinta / 100, Imposition.ImpositionHelper.RegistrationSpotInk)
+                    colorx = New SpotColor(My.Forms.Znaczniki_Opis.ipSpotTinta / 100, spot_ip)
+                    If My.Forms.Znaczniki_Opis.ipSpotName = "Biały" Or My.Forms.Znaczniki_Opis.ipSpotName = "Registration" Then
+                        colorx = New SpotColor(My.Forms.Znaczniki_Opis.ipSpotTinta / 100, Imposition.ImpositionHelper.RegistrationSpotInk)
                     End If
                 End If
 
@@ -374,22 +374,22 @@ Partial Public Class Form_PasekWykonaj
                 ' values.
                 Dim colorc As Color
                 colorc = Nothing
-                If AppHosting.MyServices.Forms.Znaczniki_Opis.idSpot = False Then
-                    colorc = New CmykColor(AppHosting.MyServices.Forms.Znaczniki_Opis.idC / 100, AppHosting.MyServices.Forms.Znaczniki_Opis.idM / 100, AppHosting.MyServices.Forms.Znaczniki_Opis.idY / 100, AppHosting.MyServices.Forms.Znaczniki_Opis.idK / 100)
+                If My.Forms.Znaczniki_Opis.idSpot = False Then
+                    colorc = New CmykColor(My.Forms.Znaczniki_Opis.idC / 100, My.Forms.Znaczniki_Opis.idM / 100, My.Forms.Znaczniki_Opis.idY / 100, My.Forms.Znaczniki_Opis.idK / 100)
                 End If
-                If AppHosting.MyServices.Forms.Znaczniki_Opis.idSpot = True Then
-                    Dim YellowInk As New CmykColor(AppHosting.MyServices.Forms.Znaczniki_Opis.idC / 100, AppHosting.MyServices.Forms.Znaczniki_Opis.idM / 100, AppHosting.MyServices.Forms.Znaczniki_Opis.idY / 100, AppHosting.MyServices.Forms.Znaczniki_Opis.idK / 100)
-                    Dim spot_id As New SpotColorInk(AppHosting.MyServices.Forms.Znaczniki_Opis.idSpotName, YellowInk)
+                If My.Forms.Znaczniki_Opis.idSpot = True Then
+                    Dim YellowInk As New CmykColor(My.Forms.Znaczniki_Opis.idC / 100, My.Forms.Znaczniki_Opis.idM / 100, My.Forms.Znaczniki_Opis.idY / 100, My.Forms.Znaczniki_Opis.idK / 100)
+                    Dim spot_id As New SpotColorInk(My.Forms.Znaczniki_Opis.idSpotName, YellowInk)
 
-                    colorc = New SpotColor(AppHosting.MyServices.Forms.Znaczniki_Opis.idSpotTinta / 100, spot_id)
-                    If AppHosting.MyServices.Forms.Znaczniki_Opis.idSpotName = "Biały" Or AppHosting.MyServices.Forms.Znaczniki_Opis.idSpotName = "Registration" Then
-                        colorc = New SpotColor(AppHosting.MyServices.Forms.Znaczniki_Opis.idSpotTinta / 100, Imposition.ImpositionHelper.RegistrationSpotInk)
+                    colorc = New SpotColor(My.Forms.Znaczniki_Opis.idSpotTinta / 100, spot_id)
+                    If My.Forms.Znaczniki_Opis.idSpotName = "Biały" Or My.Forms.Znaczniki_Opis.idSpotName = "Registration" Then
+                        colorc = New SpotColor(My.Forms.Znaczniki_Opis.idSpotTinta / 100, Imposition.ImpositionHelper.RegistrationSpotInk)
                     End If
                 End If
 
                 ' The file name is shown as " [name] ". When the option is off, the field is
                 ' cleared and stays empty for later calls.
-                If AppHosting.MyServices.Forms.Znaczniki_Opis.sb_OpisPlik.Value = False Then
+                If My.Forms.Znaczniki_Opis.sb_OpisPlik.Value = False Then
                     _labelTextFive = ""
                 Else
                     _labelTextFive = " [" & _labelTextFive & "] "
@@ -409,7 +409,7 @@ Partial Public Class Form_PasekWykonaj
 
                 Imposition.ImpositionHelper.CurrentPage.Elements.Add(opisPlik)
                 Dim opP As Label = Nothing
-                If AppHosting.MyServices.Forms.Znaczniki_Opis.sb_OpisP_ArkuszStrona.Value = True Then
+                If My.Forms.Znaczniki_Opis.sb_OpisP_ArkuszStrona.Value = True Then
                     ' The number label shares the strip's box but is right-aligned, so it ends at
                     ' the strip's right edge whatever its length.
                     opP = New Label(_labelTextFifteen, _tableX, _tableY, szerOPIS, szerOPIS, czcionkaArialNUMER, CzcionkaOpisuSize, TextAlign.Right, colorx)
@@ -422,8 +422,8 @@ Partial Public Class Form_PasekWykonaj
                 ' added only if its right end stays left of where the right-aligned number begins
                 ' (opP.X + opP.Width minus the number's width). A dropped note still advances the
                 ' chain, so once one note fails, every later note fails too.
-                If AppHosting.MyServices.Forms.Znaczniki_Opis.sb_OpisDod.Value = True Then
-                    If AppHosting.MyServices.Forms.Form_InfoDodatkoweDefinicja.OpisD1_OK.Checked = False Then
+                If My.Forms.Znaczniki_Opis.sb_OpisDod.Value = True Then
+                    If My.Forms.Form_InfoDodatkoweDefinicja.OpisD1_OK.Checked = False Then
                         _labelTextNine = ""
                     Else
                         _labelTextNine = " [" & _labelTextNine & "] "
@@ -435,7 +435,7 @@ Partial Public Class Form_PasekWykonaj
 
                     End If
 
-                    If AppHosting.MyServices.Forms.Form_InfoDodatkoweDefinicja.OpisD2_OK.Checked = False Then
+                    If My.Forms.Form_InfoDodatkoweDefinicja.OpisD2_OK.Checked = False Then
                         _labelTextTen = ""
                     Else
                         _labelTextTen = " [" & _labelTextTen & "] "
@@ -453,7 +453,7 @@ Partial Public Class Form_PasekWykonaj
 
 
                     End If
-                    If AppHosting.MyServices.Forms.Form_InfoDodatkoweDefinicja.OpisD3_OK.Checked = False Then
+                    If My.Forms.Form_InfoDodatkoweDefinicja.OpisD3_OK.Checked = False Then
                         _labelTextEleven = ""
                     Else
                         _labelTextEleven = " [" & _labelTextEleven & "] "
@@ -465,7 +465,7 @@ Partial Public Class Form_PasekWykonaj
                         Imposition.ImpositionHelper.CurrentPage.Elements.Add(opDod3)
 
                     End If
-                    If AppHosting.MyServices.Forms.Form_InfoDodatkoweDefinicja.OpisD4_OK.Checked = False Then
+                    If My.Forms.Form_InfoDodatkoweDefinicja.OpisD4_OK.Checked = False Then
                         _labelTextTwelve = ""
                     Else
                         _labelTextTwelve = " [" & _labelTextTwelve & "] "
@@ -481,7 +481,7 @@ Partial Public Class Form_PasekWykonaj
                         Imposition.ImpositionHelper.CurrentPage.Elements.Add(opDod4)
 
                     End If
-                    If AppHosting.MyServices.Forms.Form_InfoDodatkoweDefinicja.OpisD5_OK.Checked = False Then
+                    If My.Forms.Form_InfoDodatkoweDefinicja.OpisD5_OK.Checked = False Then
                         _labelTextThirteen = ""
                     Else
                         _labelTextThirteen = " [" & _labelTextThirteen & "] "
@@ -493,7 +493,7 @@ Partial Public Class Form_PasekWykonaj
                         Imposition.ImpositionHelper.CurrentPage.Elements.Add(opDod5)
 
                     End If
-                    If AppHosting.MyServices.Forms.Form_InfoDodatkoweDefinicja.OpisD6_OK.Checked = False Then
+                    If My.Forms.Form_InfoDodatkoweDefinicja.OpisD6_OK.Checked = False Then
                         _labelTextFourteen = ""
                     Else
                         _labelTextFourteen = " [" & _labelTextFourteen & "] "
@@ -510,7 +510,7 @@ Partial Public Class Form_PasekWykonaj
 
             ' In the side layout, _tableX is the column of the rotated description and
             ' _valueSecond is the column of the number label.
-            If AppHosting.MyServices.Forms.Znaczniki_Opis.sb_OpisNaGorze.Value = False Then
+            If My.Forms.Znaczniki_Opis.sb_OpisNaGorze.Value = False Then
                 ' Example: MarginTopB 12, _valueFourth 2.2, FoldTolerance 1 and MarginesLewy 10
                 ' give (12 - 2.2 - 1 + 10) × 2.83464 = 53.29 pt.
                 _tableX = ((Imposition.ImpositionHelper.MarginTopB - (_valueFourth) - (Imposition.ImpositionHelper.FoldTolerance) + My.Settings.MarginesLewy) * 2.83464)
@@ -522,14 +522,14 @@ Partial Public Class Form_PasekWykonaj
                 ' off, MarginRightB is not subtracted. In modes other than SRA1+ and SRA2+,
                 ' _tableY keeps its previous value.
                 If SettingsExport.SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
-                    If AppHosting.MyServices.Forms.Znaczniki_Pasery.sb_PASERY.Value = True Then
-                        If AppHosting.MyServices.Forms.Znaczniki_Pasery.sb_PaseryPRZYRogach.Value = True And AppHosting.MyServices.Forms.Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value = False Then
+                    If My.Forms.Znaczniki_Pasery.sb_PASERY.Value = True Then
+                        If My.Forms.Znaczniki_Pasery.sb_PaseryPRZYRogach.Value = True And My.Forms.Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value = False Then
                             _tableY = ((My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarginBottomA - Imposition.ImpositionHelper.MarginRightB - _baseOffset - Imposition.ImpositionHelper.CutFourthIndex - _paseryOffset - 3) * 2.83464)
                         End If
-                        If AppHosting.MyServices.Forms.Znaczniki_Pasery.sb_PaseryPRZYRogach.Value = False And AppHosting.MyServices.Forms.Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value = False Then
+                        If My.Forms.Znaczniki_Pasery.sb_PaseryPRZYRogach.Value = False And My.Forms.Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value = False Then
                             _tableY = ((My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarginBottomA - _baseOffset - _longestMarkLength - 3) * 2.83464)
                         End If
-                        If AppHosting.MyServices.Forms.Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value = True Then
+                        If My.Forms.Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value = True Then
                             _tableY = ((My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarginBottomA - Imposition.ImpositionHelper.MarginRightB - _baseOffset - _longestMarkLength - 3) * 2.83464)
 
                         End If
@@ -540,14 +540,14 @@ Partial Public Class Form_PasekWykonaj
                 End If
                 ' This applies the same rules as the SRA1+ block above.
                 If SettingsExport.SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then
-                    If AppHosting.MyServices.Forms.Znaczniki_Pasery.sb_PASERY.Value = True Then
-                        If AppHosting.MyServices.Forms.Znaczniki_Pasery.sb_PaseryPRZYRogach.Value = True And AppHosting.MyServices.Forms.Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value = False Then
+                    If My.Forms.Znaczniki_Pasery.sb_PASERY.Value = True Then
+                        If My.Forms.Znaczniki_Pasery.sb_PaseryPRZYRogach.Value = True And My.Forms.Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value = False Then
                             _tableY = ((My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarginBottomA - Imposition.ImpositionHelper.MarginRightB - _baseOffset - Imposition.ImpositionHelper.CutFourthIndex - _paseryOffset - 3) * 2.83464)
                         End If
-                        If AppHosting.MyServices.Forms.Znaczniki_Pasery.sb_PaseryPRZYRogach.Value = False And AppHosting.MyServices.Forms.Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value = False Then
+                        If My.Forms.Znaczniki_Pasery.sb_PaseryPRZYRogach.Value = False And My.Forms.Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value = False Then
                             _tableY = ((My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarginBottomA - _baseOffset - _longestMarkLength - 3) * 2.83464)
                         End If
-                        If AppHosting.MyServices.Forms.Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value = True Then
+                        If My.Forms.Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value = True Then
                             _tableY = ((My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarginBottomA - Imposition.ImpositionHelper.MarginRightB - _baseOffset - _longestMarkLength - 3) * 2.83464)
 
                         End If
@@ -562,18 +562,18 @@ Partial Public Class Form_PasekWykonaj
                 ' pt.
                 Dim xxOP1 As Single = ((Imposition.ImpositionHelper.TopGutterMm - _baseOffset - _longestMarkLength - 3) * 2.83464)
 
-                AppHosting.MyServices.Forms.Form_Kolor.ComboBoxEx2.DataSource = (New BindingSource(SettingsExport.SettingsFileWriter.ResourceMap.ToList(), Nothing))
-                AppHosting.MyServices.Forms.Form_Kolor.ComboBoxEx2.DisplayMember = "Key"
+                My.Forms.Form_Kolor.ComboBoxEx2.DataSource = (New BindingSource(SettingsExport.SettingsFileWriter.ResourceMap.ToList(), Nothing))
+                My.Forms.Form_Kolor.ComboBoxEx2.DisplayMember = "Key"
 
 
                 Dim colili As Integer = 0
                 Dim p As Integer = 0
 
                 If SettingsExport.SettingsFileWriter.ResourceMap.Count > 0 Then
-                    For p = 0 To (AppHosting.MyServices.Forms.Form_Kolor.ComboBoxEx2.Items.Count - 1)
-                        AppHosting.MyServices.Forms.Form_Kolor.ComboBoxEx2.SelectedIndex = p
+                    For p = 0 To (My.Forms.Form_Kolor.ComboBoxEx2.Items.Count - 1)
+                        My.Forms.Form_Kolor.ComboBoxEx2.SelectedIndex = p
 
-                        If AppHosting.MyServices.Forms.Form_Kolor.ComboBoxEx2.SelectedItem.ToString().Split(",")(0) <> "Biały" Then
+                        If My.Forms.Form_Kolor.ComboBoxEx2.SelectedItem.ToString().Split(",")(0) <> "Biały" Then
                             colili += 1
 
                         End If
@@ -581,25 +581,25 @@ Partial Public Class Form_PasekWykonaj
                 End If
 
 
-                If AppHosting.MyServices.Forms.Znaczniki_Opis.sb_K1.Value = False Then
+                If My.Forms.Znaczniki_Opis.sb_K1.Value = False Then
                     _labelTextOne = ""
                 Else
                     _labelTextOne = _labelTextOne & ""
                 End If
 
-                If AppHosting.MyServices.Forms.Znaczniki_Opis.sb_K2.Value = False Then
+                If My.Forms.Znaczniki_Opis.sb_K2.Value = False Then
                     _labelTextTwo = ""
                 Else
                     _labelTextTwo = _labelTextTwo & ""
                 End If
 
-                If AppHosting.MyServices.Forms.Znaczniki_Opis.sb_K3.Value = False Then
+                If My.Forms.Znaczniki_Opis.sb_K3.Value = False Then
                     _labelTextThree = ""
                 Else
                     _labelTextThree = _labelTextThree & ""
                 End If
 
-                If AppHosting.MyServices.Forms.Znaczniki_Opis.sb_K4.Value = False Then
+                If My.Forms.Znaczniki_Opis.sb_K4.Value = False Then
                     _labelTextFour = ""
                 Else
                     _labelTextFour = _labelTextFour & ""
@@ -627,14 +627,14 @@ Partial Public Class Form_PasekWykonaj
 
                 ' The slot rule is the same as above: slot 0 stays empty and p = 1 chains from
                 ' opisC.
-                Dim opisAdd(AppHosting.MyServices.Forms.Form_Kolor.ComboBoxEx2.Items.Count) As Label
+                Dim opisAdd(My.Forms.Form_Kolor.ComboBoxEx2.Items.Count) As Label
 
                 If SettingsExport.SettingsFileWriter.ResourceMap.Count > 0 Then
-                    For p = 1 To AppHosting.MyServices.Forms.Form_Kolor.ComboBoxEx2.Items.Count
+                    For p = 1 To My.Forms.Form_Kolor.ComboBoxEx2.Items.Count
 
 
-                        AppHosting.MyServices.Forms.Form_Kolor.ComboBoxEx2.SelectedIndex = (p - 1)
-                        Dim dodajX As String() = AppHosting.MyServices.Forms.Form_Kolor.ComboBoxEx2.SelectedItem.ToString.Split(",")
+                        My.Forms.Form_Kolor.ComboBoxEx2.SelectedIndex = (p - 1)
+                        Dim dodajX As String() = My.Forms.Form_Kolor.ComboBoxEx2.SelectedItem.ToString.Split(",")
                         dodajX(0) = dodajX(0).Replace("Pantone ", "")
                         If dodajX(0) <> "Biały" Then
                             Dim dodajCMYK As String() = Split(SettingsExport.SettingsFileWriter.ResourceMap(dodajX(0)).ToString().Replace("Nie zapisana nazwa kolor formy", ""), ",")
@@ -675,35 +675,35 @@ Partial Public Class Form_PasekWykonaj
                 End If
                 Dim colorx As Color
                 colorx = Nothing
-                If AppHosting.MyServices.Forms.Znaczniki_Opis.ipSpot = False Then
-                    colorx = New CmykColor(AppHosting.MyServices.Forms.Znaczniki_Opis.ipC / 100, AppHosting.MyServices.Forms.Znaczniki_Opis.ipM / 100, AppHosting.MyServices.Forms.Znaczniki_Opis.ipY / 100, AppHosting.MyServices.Forms.Znaczniki_Opis.ipK / 100)
+                If My.Forms.Znaczniki_Opis.ipSpot = False Then
+                    colorx = New CmykColor(My.Forms.Znaczniki_Opis.ipC / 100, My.Forms.Znaczniki_Opis.ipM / 100, My.Forms.Znaczniki_Opis.ipY / 100, My.Forms.Znaczniki_Opis.ipK / 100)
                 End If
-                If AppHosting.MyServices.Forms.Znaczniki_Opis.ipSpot = True Then
-                    Dim YellowInk As New CmykColor(AppHosting.MyServices.Forms.Znaczniki_Opis.ipC / 100, AppHosting.MyServices.Forms.Znaczniki_Opis.ipM / 100, AppHosting.MyServices.Forms.Znaczniki_Opis.ipY / 100, AppHosting.MyServices.Forms.Znaczniki_Opis.ipK / 100)
-                    Dim spot_ip As New SpotColorInk(AppHosting.MyServices.Forms.Znaczniki_Opis.ipSpotName, YellowInk)
+                If My.Forms.Znaczniki_Opis.ipSpot = True Then
+                    Dim YellowInk As New CmykColor(My.Forms.Znaczniki_Opis.ipC / 100, My.Forms.Znaczniki_Opis.ipM / 100, My.Forms.Znaczniki_Opis.ipY / 100, My.Forms.Znaczniki_Opis.ipK / 100)
+                    Dim spot_ip As New SpotColorInk(My.Forms.Znaczniki_Opis.ipSpotName, YellowInk)
 
-                    colorx = New SpotColor(AppHosting.MyServices.Forms.Znaczniki_Opis.ipSpotTinta / 100, spot_ip)
-                    If AppHosting.MyServices.Forms.Znaczniki_Opis.ipSpotName = "Biały" Or AppHosting.MyServices.Forms.Znaczniki_Opis.ipSpotName = "Registration" Then
-                        colorx = New SpotColor(AppHosting.MyServices.Forms.Znaczniki_Opis.ipSpotTinta / 100, Imposition.ImpositionHelper.RegistrationSpotInk)
+                    colorx = New SpotColor(My.Forms.Znaczniki_Opis.ipSpotTinta / 100, spot_ip)
+                    If My.Forms.Znaczniki_Opis.ipSpotName = "Biały" Or My.Forms.Znaczniki_Opis.ipSpotName = "Registration" Then
+                        colorx = New SpotColor(My.Forms.Znaczniki_Opis.ipSpotTinta / 100, Imposition.ImpositionHelper.RegistrationSpotInk)
                     End If
                 End If
 
                 Dim colorc As Color
                 colorc = Nothing
-                If AppHosting.MyServices.Forms.Znaczniki_Opis.idSpot = False Then
-                    colorc = New CmykColor(AppHosting.MyServices.Forms.Znaczniki_Opis.idC / 100, AppHosting.MyServices.Forms.Znaczniki_Opis.idM / 100, AppHosting.MyServices.Forms.Znaczniki_Opis.idY / 100, AppHosting.MyServices.Forms.Znaczniki_Opis.idK / 100)
+                If My.Forms.Znaczniki_Opis.idSpot = False Then
+                    colorc = New CmykColor(My.Forms.Znaczniki_Opis.idC / 100, My.Forms.Znaczniki_Opis.idM / 100, My.Forms.Znaczniki_Opis.idY / 100, My.Forms.Znaczniki_Opis.idK / 100)
                 End If
-                If AppHosting.MyServices.Forms.Znaczniki_Opis.idSpot = True Then
-                    Dim YellowInk As New CmykColor(AppHosting.MyServices.Forms.Znaczniki_Opis.idC / 100, AppHosting.MyServices.Forms.Znaczniki_Opis.idM / 100, AppHosting.MyServices.Forms.Znaczniki_Opis.idY / 100, AppHosting.MyServices.Forms.Znaczniki_Opis.idK / 100)
-                    Dim spot_id As New SpotColorInk(AppHosting.MyServices.Forms.Znaczniki_Opis.idSpotName, YellowInk)
+                If My.Forms.Znaczniki_Opis.idSpot = True Then
+                    Dim YellowInk As New CmykColor(My.Forms.Znaczniki_Opis.idC / 100, My.Forms.Znaczniki_Opis.idM / 100, My.Forms.Znaczniki_Opis.idY / 100, My.Forms.Znaczniki_Opis.idK / 100)
+                    Dim spot_id As New SpotColorInk(My.Forms.Znaczniki_Opis.idSpotName, YellowInk)
 
-                    colorc = New SpotColor(AppHosting.MyServices.Forms.Znaczniki_Opis.idSpotTinta / 100, spot_id)
-                    If AppHosting.MyServices.Forms.Znaczniki_Opis.idSpotName = "Biały" Or AppHosting.MyServices.Forms.Znaczniki_Opis.idSpotName = "Registration" Then
-                        colorc = New SpotColor(AppHosting.MyServices.Forms.Znaczniki_Opis.idSpotTinta / 100, Imposition.ImpositionHelper.RegistrationSpotInk)
+                    colorc = New SpotColor(My.Forms.Znaczniki_Opis.idSpotTinta / 100, spot_id)
+                    If My.Forms.Znaczniki_Opis.idSpotName = "Biały" Or My.Forms.Znaczniki_Opis.idSpotName = "Registration" Then
+                        colorc = New SpotColor(My.Forms.Znaczniki_Opis.idSpotTinta / 100, Imposition.ImpositionHelper.RegistrationSpotInk)
                     End If
                 End If
 
-                If AppHosting.MyServices.Forms.Znaczniki_Opis.sb_OpisPlik.Value = False Then
+                If My.Forms.Znaczniki_Opis.sb_OpisPlik.Value = False Then
                     _labelTextFive = ""
                 Else
                     _labelTextFive = " [" & _labelTextFive & "] "
@@ -725,7 +725,7 @@ Partial Public Class Form_PasekWykonaj
                 Dim opP As Label = Nothing
                 ' Unlike the top layout, the number label sits in its own column at _valueSecond.
                 ' It is left-aligned from the same start Y as opisP.
-                If AppHosting.MyServices.Forms.Znaczniki_Opis.sb_OpisP_ArkuszStrona.Value = True Then
+                If My.Forms.Znaczniki_Opis.sb_OpisP_ArkuszStrona.Value = True Then
                     opP = New Label(_labelTextFifteen, _valueSecond, _tableY, xxOP1, xxOP1, czcionkaArialNUMER, CzcionkaOpisuSize, TextAlign.Left, colorx)
                 Else
                     opP = New Label("", _valueSecond, _tableY, xxOP1, xxOP1, czcionkaArialNUMER, CzcionkaOpisuSize, TextAlign.Left, colorx)
@@ -739,8 +739,8 @@ Partial Public Class Form_PasekWykonaj
                 ' Here a note is added only if its far end stays beyond opisP.Y - xxOP1, that is,
                 ' within one box length of the strip's start. As in the top layout, once one note
                 ' fails, every later note fails as well.
-                If AppHosting.MyServices.Forms.Znaczniki_Opis.sb_OpisDod.Value = True Then
-                    If AppHosting.MyServices.Forms.Form_InfoDodatkoweDefinicja.OpisD1_OK.Checked = False Then
+                If My.Forms.Znaczniki_Opis.sb_OpisDod.Value = True Then
+                    If My.Forms.Form_InfoDodatkoweDefinicja.OpisD1_OK.Checked = False Then
                         _labelTextNine = ""
                     Else
                         _labelTextNine = " [" & _labelTextNine & "] "
@@ -754,7 +754,7 @@ Partial Public Class Form_PasekWykonaj
                     End If
 
 
-                    If AppHosting.MyServices.Forms.Form_InfoDodatkoweDefinicja.OpisD2_OK.Checked = False Then
+                    If My.Forms.Form_InfoDodatkoweDefinicja.OpisD2_OK.Checked = False Then
                         _labelTextTen = ""
                     Else
                         _labelTextTen = " [" & _labelTextTen & "] "
@@ -773,7 +773,7 @@ Partial Public Class Form_PasekWykonaj
 
                     End If
 
-                    If AppHosting.MyServices.Forms.Form_InfoDodatkoweDefinicja.OpisD3_OK.Checked = False Then
+                    If My.Forms.Form_InfoDodatkoweDefinicja.OpisD3_OK.Checked = False Then
                         _labelTextEleven = ""
                     Else
                         _labelTextEleven = " [" & _labelTextEleven & "] "
@@ -787,7 +787,7 @@ Partial Public Class Form_PasekWykonaj
 
                     End If
 
-                    If AppHosting.MyServices.Forms.Form_InfoDodatkoweDefinicja.OpisD4_OK.Checked = False Then
+                    If My.Forms.Form_InfoDodatkoweDefinicja.OpisD4_OK.Checked = False Then
                         _labelTextTwelve = ""
                     Else
                         _labelTextTwelve = " [" & _labelTextTwelve & "] "
@@ -807,7 +807,7 @@ Partial Public Class Form_PasekWykonaj
                     End If
 
 
-                    If AppHosting.MyServices.Forms.Form_InfoDodatkoweDefinicja.OpisD5_OK.Checked = False Then
+                    If My.Forms.Form_InfoDodatkoweDefinicja.OpisD5_OK.Checked = False Then
                         _labelTextThirteen = ""
                     Else
                         _labelTextThirteen = " [" & _labelTextThirteen & "] "
@@ -821,7 +821,7 @@ Partial Public Class Form_PasekWykonaj
 
                     End If
 
-                    If AppHosting.MyServices.Forms.Form_InfoDodatkoweDefinicja.OpisD6_OK.Checked = False Then
+                    If My.Forms.Form_InfoDodatkoweDefinicja.OpisD6_OK.Checked = False Then
                         _labelTextFourteen = ""
                     Else
                         _labelTextFourteen = " [" & _labelTextFourteen & "] "

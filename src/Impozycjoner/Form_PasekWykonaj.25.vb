@@ -9,7 +9,6 @@ Imports ceTe.DynamicPDF
 Imports ceTe.DynamicPDF.PageElements
 Imports ceTe.DynamicPDF.ReaderWriter
 
-Imports AppHosting
 Imports Imposition
 Imports PrintLayout
 Imports SettingsExport
@@ -34,11 +33,11 @@ Partial Public Class Form_PasekWykonaj
             ' over stale counts.
             ImpositionHelper.ScaleFactorA = ImpositionHelper.SpacingG
             ImpositionHelper.ScaleFactorB = ImpositionHelper.SpacingH
-            Dim Arkusz_netto_x As Single = CType(MyServices.Forms.Form_Glowna.NUD_HNetto_i.Value, Single)
-            Dim Arkusz_netto_y As Single = CType(MyServices.Forms.Form_Glowna.NUD_VNetto_i.Value, Single)
-            If MyServices.Forms.Form_Glowna.ButtonX_Obrot_90.Checked Then
-                Arkusz_netto_x = CType(MyServices.Forms.Form_Glowna.NUD_VNetto_i.Value, Single)
-                Arkusz_netto_y = CType(MyServices.Forms.Form_Glowna.NUD_HNetto_i.Value, Single)
+            Dim Arkusz_netto_x As Single = CType(My.Forms.Form_Glowna.NUD_HNetto_i.Value, Single)
+            Dim Arkusz_netto_y As Single = CType(My.Forms.Form_Glowna.NUD_VNetto_i.Value, Single)
+            If My.Forms.Form_Glowna.ButtonX_Obrot_90.Checked Then
+                Arkusz_netto_x = CType(My.Forms.Form_Glowna.NUD_VNetto_i.Value, Single)
+                Arkusz_netto_y = CType(My.Forms.Form_Glowna.NUD_HNetto_i.Value, Single)
             End If
             ImpositionHelper.SheetCountB = ImpositionHelper.UsageRows
             ImpositionHelper.SheetCountA = ImpositionHelper.UsageColumns
@@ -49,12 +48,12 @@ Partial Public Class Form_PasekWykonaj
         ' to.
         Dim a As Single = 0
         Dim b As Single = 0
-        If MyServices.Forms.Form_Glowna.ButtonX_ZnacznikiNetto.Checked = True Then
+        If My.Forms.Form_Glowna.ButtonX_ZnacznikiNetto.Checked = True Then
             Dim colorBlack As ceTe.DynamicPDF.Color = Nothing
             ' Process colour: the dialog percentages 0 to 100 become CMYK components 0 to 1, so
             ' 100/0/0/0 gives pure cyan.
-            If MyServices.Forms.Znaczniki_Netto.znSpot = False Then
-                colorBlack = New CmykColor(MyServices.Forms.Znaczniki_Netto.znC / 100, MyServices.Forms.Znaczniki_Netto.znM / 100, MyServices.Forms.Znaczniki_Netto.znY / 100, MyServices.Forms.Znaczniki_Netto.znK / 100)
+            If My.Forms.Znaczniki_Netto.znSpot = False Then
+                colorBlack = New CmykColor(My.Forms.Znaczniki_Netto.znC / 100, My.Forms.Znaczniki_Netto.znM / 100, My.Forms.Znaczniki_Netto.znY / 100, My.Forms.Znaczniki_Netto.znK / 100)
             End If
 
             Dim cmyk As ceTe.DynamicPDF.CmykColor
@@ -62,24 +61,24 @@ Partial Public Class Form_PasekWykonaj
             ' Spot colour: the CMYK values become the alternate colour of a named ink, and
             ' znSpotTinta is its tint in percent, so 50 gives a 0.5 tint. Exactly one of the two
             ' branches runs, so colorBlack is always set before any line is drawn.
-            If MyServices.Forms.Znaczniki_Netto.znSpot = True Then
+            If My.Forms.Znaczniki_Netto.znSpot = True Then
 
-                cmyk = New CmykColor(MyServices.Forms.Znaczniki_Netto.znC / 100, MyServices.Forms.Znaczniki_Netto.znM / 100, MyServices.Forms.Znaczniki_Netto.znY / 100, MyServices.Forms.Znaczniki_Netto.znK / 100)
-                spotCyan = New SpotColorInk(MyServices.Forms.Znaczniki_Netto.znSpotName, cmyk)
-                colorBlack = New SpotColor(MyServices.Forms.Znaczniki_Netto.znSpotTinta / 100, spotCyan)
+                cmyk = New CmykColor(My.Forms.Znaczniki_Netto.znC / 100, My.Forms.Znaczniki_Netto.znM / 100, My.Forms.Znaczniki_Netto.znY / 100, My.Forms.Znaczniki_Netto.znK / 100)
+                spotCyan = New SpotColorInk(My.Forms.Znaczniki_Netto.znSpotName, cmyk)
+                colorBlack = New SpotColor(My.Forms.Znaczniki_Netto.znSpotTinta / 100, spotCyan)
 
                 ' When the spot name matches this string-table entry, the shared
                 ' RegistrationSpotInk replaces the ink built above, keeping the same tint.
-                If MyServices.Forms.Znaczniki_Netto.znSpotName = Resources2.StringTable.LookupText(16958) Then
-                    colorBlack = New SpotColor(MyServices.Forms.Znaczniki_Netto.znSpotTinta / 100, ImpositionHelper.RegistrationSpotInk)
+                If My.Forms.Znaczniki_Netto.znSpotName = Resources2.StringTable.LookupText(16958) Then
+                    colorBlack = New SpotColor(My.Forms.Znaczniki_Netto.znSpotTinta / 100, ImpositionHelper.RegistrationSpotInk)
                 End If
 
                 ' Any other spot name is recorded in ResourceMap with its four CMYK values joined
                 ' by a separator string. The old entry is removed first, so a name used again gets
                 ' the current values instead of a second entry.
-                If MyServices.Forms.Znaczniki_Netto.znSpotName <> Resources2.StringTable.LookupText(16958) Then
-                    SettingsFileWriter.ResourceMap.Remove(MyServices.Forms.Znaczniki_Netto.znSpotName)
-                    SettingsFileWriter.ResourceMap.Add(MyServices.Forms.Znaczniki_Netto.znSpotName, MyServices.Forms.Znaczniki_Netto.znC & Resources2.StringTable.LookupText(16998) & MyServices.Forms.Znaczniki_Netto.znM & Resources2.StringTable.LookupText(16998) & MyServices.Forms.Znaczniki_Netto.znY & Resources2.StringTable.LookupText(16998) & MyServices.Forms.Znaczniki_Netto.znK)
+                If My.Forms.Znaczniki_Netto.znSpotName <> Resources2.StringTable.LookupText(16958) Then
+                    SettingsFileWriter.ResourceMap.Remove(My.Forms.Znaczniki_Netto.znSpotName)
+                    SettingsFileWriter.ResourceMap.Add(My.Forms.Znaczniki_Netto.znSpotName, My.Forms.Znaczniki_Netto.znC & Resources2.StringTable.LookupText(16998) & My.Forms.Znaczniki_Netto.znM & Resources2.StringTable.LookupText(16998) & My.Forms.Znaczniki_Netto.znY & Resources2.StringTable.LookupText(16998) & My.Forms.Znaczniki_Netto.znK)
                 End If
             End If
 
@@ -102,45 +101,45 @@ Partial Public Class Form_PasekWykonaj
                     ' always get a zero gap.
                     If SheetLayout.SignatureSize = 12 Then
                         If SheetLayout.BindingModes(0) = Resources2.StringTable.LookupText(110614) Then
-                            If CStr(MyServices.Forms.Form_Glowna.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(56664), Strona_p_n).Value) = Resources2.StringTable.LookupText(15130) Or CStr(MyServices.Forms.Form_Glowna.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(56664), Strona_p_n).Value) = Resources2.StringTable.LookupText(117104) Then
+                            If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(56664), Strona_p_n).Value) = Resources2.StringTable.LookupText(15130) Or CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(56664), Strona_p_n).Value) = Resources2.StringTable.LookupText(117104) Then
                                 If j > 2 Then
-                                    a = CType(MyServices.Forms.Form_Opcje.NUD_Odstep12.Value, Single)
+                                    a = CType(My.Forms.Form_Opcje.NUD_Odstep12.Value, Single)
                                 End If
                                 If j <= 2 Then
                                     a = 0
                                 End If
                             End If
-                            If CStr(MyServices.Forms.Form_Glowna.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(56664), Strona_p_n).Value) = Resources2.StringTable.LookupText(15146) Then
+                            If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(56664), Strona_p_n).Value) = Resources2.StringTable.LookupText(15146) Then
                                 If j = 1 Then
                                     a = 0
                                 End If
                                 If j > 1 Then
-                                    a = CType(MyServices.Forms.Form_Opcje.NUD_Odstep12.Value, Single)
+                                    a = CType(My.Forms.Form_Opcje.NUD_Odstep12.Value, Single)
                                 End If
                             End If
                         End If
 
                         If SheetLayout.BindingModes(0) = Resources2.StringTable.LookupText(110640) Then
-                            If CStr(MyServices.Forms.Form_Glowna.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(56664), Strona_p_n).Value) = Resources2.StringTable.LookupText(15146) Then
+                            If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(56664), Strona_p_n).Value) = Resources2.StringTable.LookupText(15146) Then
                                 If j > 2 Then
-                                    a = CType(MyServices.Forms.Form_Opcje.NUD_Odstep12.Value, Single)
+                                    a = CType(My.Forms.Form_Opcje.NUD_Odstep12.Value, Single)
                                 End If
                                 If j <= 2 Then
                                     a = 0
                                 End If
                             End If
-                            If CStr(MyServices.Forms.Form_Glowna.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(56664), Strona_p_n).Value) = Resources2.StringTable.LookupText(15130) Or CStr(MyServices.Forms.Form_Glowna.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(56664), Strona_p_n).Value) = Resources2.StringTable.LookupText(117104) Then
+                            If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(56664), Strona_p_n).Value) = Resources2.StringTable.LookupText(15130) Or CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(56664), Strona_p_n).Value) = Resources2.StringTable.LookupText(117104) Then
                                 If j = 1 Then
                                     a = 0
                                 End If
                                 If j > 1 Then
-                                    a = CType(MyServices.Forms.Form_Opcje.NUD_Odstep12.Value, Single)
+                                    a = CType(My.Forms.Form_Opcje.NUD_Odstep12.Value, Single)
                                 End If
                             End If
                         End If
 
                         If Not SheetLayout.BindingModes(0) = Resources2.StringTable.LookupText(110640) And Not SheetLayout.BindingModes(0) = Resources2.StringTable.LookupText(110614) Then
-                            If CStr(MyServices.Forms.Form_Glowna.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(56664), Strona_p_n).Value) = Resources2.StringTable.LookupText(15146) Then
+                            If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(56664), Strona_p_n).Value) = Resources2.StringTable.LookupText(15146) Then
                                 If j > 2 Then
                                     a = 0
                                 End If
@@ -148,7 +147,7 @@ Partial Public Class Form_PasekWykonaj
                                     a = 0
                                 End If
                             End If
-                            If CStr(MyServices.Forms.Form_Glowna.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(56664), Strona_p_n).Value) = Resources2.StringTable.LookupText(15130) Or CStr(MyServices.Forms.Form_Glowna.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(56664), Strona_p_n).Value) = Resources2.StringTable.LookupText(117104) Then
+                            If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(56664), Strona_p_n).Value) = Resources2.StringTable.LookupText(15130) Or CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(56664), Strona_p_n).Value) = Resources2.StringTable.LookupText(117104) Then
                                 If j = 1 Then
                                     a = 0
                                 End If
@@ -159,8 +158,8 @@ Partial Public Class Form_PasekWykonaj
                         End If
                         ' If any of these five buttons is checked, the gap is forced to zero,
                         ' overriding the binding rules above.
-                        If MyServices.Forms.Form_Glowna.ButtonItem_KartyPowielone.Checked = True Or MyServices.Forms.Form_Glowna.ButtonItem_KartyPowieloneK.Checked = True _
-                            Or MyServices.Forms.Form_Glowna.ButtonItem_StronyPowielone.Checked = True Or MyServices.Forms.Form_Glowna.ButtonItem_KlejonaANA.Checked = True Or MyServices.Forms.Form_Glowna.ButtonItem_ZeszytowaANA.Checked = True Then
+                        If My.Forms.Form_Glowna.ButtonItem_KartyPowielone.Checked = True Or My.Forms.Form_Glowna.ButtonItem_KartyPowieloneK.Checked = True _
+                            Or My.Forms.Form_Glowna.ButtonItem_StronyPowielone.Checked = True Or My.Forms.Form_Glowna.ButtonItem_KlejonaANA.Checked = True Or My.Forms.Form_Glowna.ButtonItem_ZeszytowaANA.Checked = True Then
                             a = 0
                         End If
                     Else
@@ -198,7 +197,7 @@ Partial Public Class Form_PasekWykonaj
                 ' Y1 is where the upper ticks start. Y2 is the lower limit minus the tick length,
                 ' so the lower ticks end at that limit rather than start there.
                 Y1 = My.Settings.MarginesGorny + ImpositionHelper.MarginRightA
-                Y2 = My.Settings.MarginesGorny + ImpositionHelper.MarginBottomA - ImpositionHelper.MarginRightB - CType(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)
+                Y2 = My.Settings.MarginesGorny + ImpositionHelper.MarginBottomA - ImpositionHelper.MarginRightB - CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)
 
                 i = i + 1
                 ' Left trim edge of position j: sheet margin, grip offset, start of the cell, its
@@ -206,28 +205,28 @@ Partial Public Class Form_PasekWykonaj
                 X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(j, Strona_p_n - 1) + ImpositionHelper.ScaleStepsB(i) + a
                 ' Tick thickness is passed to DynamicPDF without conversion, so it is in points
                 ' while positions are in millimetres.
-                ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y1 * 2.83464, X * 2.83464, (Y1 + CType(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, CType(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
-                If MyServices.Forms.Znaczniki_Netto.sb_ZaznaczSrodekNetto.Value = True Then
+                ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y1 * 2.83464, X * 2.83464, (Y1 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
+                If My.Forms.Znaczniki_Netto.sb_ZaznaczSrodekNetto.Value = True Then
                     ' The centre tick sits halfway between the left and right trim edges: X +
                     ' (cell width - left inset - right inset) / 2. For a 216 mm cell with 3 mm
                     ' insets on both sides, it lands 105 mm right of the left trim edge.
-                    ImpositionHelper.CurrentPage.Elements.Add(New Line((X + ((SettingsFileWriter.ColorMatrixB(j, Strona_p_n - 1) - ImpositionHelper.ScaleStepsB(i + 1) - ImpositionHelper.ScaleStepsB(i)) / 2)) * 2.83464, Y1 * 2.83464, (X + ((SettingsFileWriter.ColorMatrixB(j, Strona_p_n - 1) - ImpositionHelper.ScaleStepsB(i + 1) - ImpositionHelper.ScaleStepsB(i)) / 2)) * 2.83464, (Y1 + CType(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, CType(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
+                    ImpositionHelper.CurrentPage.Elements.Add(New Line((X + ((SettingsFileWriter.ColorMatrixB(j, Strona_p_n - 1) - ImpositionHelper.ScaleStepsB(i + 1) - ImpositionHelper.ScaleStepsB(i)) / 2)) * 2.83464, Y1 * 2.83464, (X + ((SettingsFileWriter.ColorMatrixB(j, Strona_p_n - 1) - ImpositionHelper.ScaleStepsB(i + 1) - ImpositionHelper.ScaleStepsB(i)) / 2)) * 2.83464, (Y1 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
                 End If
 
                 X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(j, Strona_p_n - 1) + ImpositionHelper.ScaleStepsC(i) + a
-                ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y2 * 2.83464, X * 2.83464, (Y2 + CType(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, CType(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
-                If MyServices.Forms.Znaczniki_Netto.sb_ZaznaczSrodekNetto.Value = True Then
-                    ImpositionHelper.CurrentPage.Elements.Add(New Line((X + ((SettingsFileWriter.ColorMatrixB(j, Strona_p_n - 1) - ImpositionHelper.ScaleStepsB(i + 1) - ImpositionHelper.ScaleStepsB(i)) / 2)) * 2.83464, Y2 * 2.83464, (X + ((SettingsFileWriter.ColorMatrixB(j, Strona_p_n - 1) - ImpositionHelper.ScaleStepsB(i + 1) - ImpositionHelper.ScaleStepsB(i)) / 2)) * 2.83464, (Y2 + CType(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, CType(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
+                ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y2 * 2.83464, X * 2.83464, (Y2 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
+                If My.Forms.Znaczniki_Netto.sb_ZaznaczSrodekNetto.Value = True Then
+                    ImpositionHelper.CurrentPage.Elements.Add(New Line((X + ((SettingsFileWriter.ColorMatrixB(j, Strona_p_n - 1) - ImpositionHelper.ScaleStepsB(i + 1) - ImpositionHelper.ScaleStepsB(i)) / 2)) * 2.83464, Y2 * 2.83464, (X + ((SettingsFileWriter.ColorMatrixB(j, Strona_p_n - 1) - ImpositionHelper.ScaleStepsB(i + 1) - ImpositionHelper.ScaleStepsB(i)) / 2)) * 2.83464, (Y2 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
                 End If
 
                 i = i + 1
                 ' The right trim edge is measured back from the cell's right side (ColorMatrixA +
                 ' ColorMatrixB) by the right inset.
                 X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(j, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixB(j, Strona_p_n - 1) - ImpositionHelper.ScaleStepsB(i) + a
-                ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y1 * 2.83464, X * 2.83464, (Y1 + CType(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, CType(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
+                ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y1 * 2.83464, X * 2.83464, (Y1 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
 
                 X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(j, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixB(j, Strona_p_n - 1) - ImpositionHelper.ScaleStepsC(i) + a
-                ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y2 * 2.83464, X * 2.83464, (Y2 + CType(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, CType(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
+                ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y2 * 2.83464, X * 2.83464, (Y2 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
             Next
 
             ' Horizontal ticks along the left side (X_R) and right side (X_R2) of the sheet, one
@@ -236,7 +235,7 @@ Partial Public Class Form_PasekWykonaj
             ' stays zero.
             Dim X_R, Y_R, X_R2 As Single
             X_R = My.Settings.MarginesLewy + ImpositionHelper.FoldTolerance
-            X_R2 = My.Settings.MarginesLewy + ImpositionHelper.MarginTopB - ImpositionHelper.FoldTolerance - CType(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)
+            X_R2 = My.Settings.MarginesLewy + ImpositionHelper.MarginTopB - ImpositionHelper.FoldTolerance - CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)
             ' i restarts so that ScaleStepsA and ScaleStepsD are read from index 1 again. Odd
             ' indices hold the top insets and even indices hold the bottom insets.
             i = 0
@@ -259,26 +258,26 @@ Partial Public Class Form_PasekWykonaj
 
                 i = i + 1
                 Y_R = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(k, Strona_p_n - 1) + ImpositionHelper.ScaleStepsA(i) + b
-                ImpositionHelper.CurrentPage.Elements.Add(New Line(X_R * 2.83464, Y_R * 2.83464, (X_R + CType(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, Y_R * 2.83464, CType(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
+                ImpositionHelper.CurrentPage.Elements.Add(New Line(X_R * 2.83464, Y_R * 2.83464, (X_R + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, Y_R * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
 
-                If MyServices.Forms.Znaczniki_Netto.sb_ZaznaczSrodekNetto.Value = True Then
+                If My.Forms.Znaczniki_Netto.sb_ZaznaczSrodekNetto.Value = True Then
                     ' The centre tick is halfway between the top and bottom trim edges. It is
                     ' computed like the vertical centre ticks, with ColorMatrixD as the cell
                     ' height.
-                    ImpositionHelper.CurrentPage.Elements.Add(New Line(X_R * 2.83464, (Y_R + ((SettingsFileWriter.ColorMatrixD(k, Strona_p_n - 1) - ImpositionHelper.ScaleStepsA(i + 1) - ImpositionHelper.ScaleStepsA(i)) / 2)) * 2.83464, (X_R + CType(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, (Y_R + ((SettingsFileWriter.ColorMatrixD(k, Strona_p_n - 1) - ImpositionHelper.ScaleStepsA(i + 1) - ImpositionHelper.ScaleStepsA(i)) / 2)) * 2.83464, CType(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
+                    ImpositionHelper.CurrentPage.Elements.Add(New Line(X_R * 2.83464, (Y_R + ((SettingsFileWriter.ColorMatrixD(k, Strona_p_n - 1) - ImpositionHelper.ScaleStepsA(i + 1) - ImpositionHelper.ScaleStepsA(i)) / 2)) * 2.83464, (X_R + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, (Y_R + ((SettingsFileWriter.ColorMatrixD(k, Strona_p_n - 1) - ImpositionHelper.ScaleStepsA(i + 1) - ImpositionHelper.ScaleStepsA(i)) / 2)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
                 End If
 
                 Y_R = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(k, Strona_p_n - 1) + ImpositionHelper.ScaleStepsD(i) + b
-                ImpositionHelper.CurrentPage.Elements.Add(New Line(X_R2 * 2.83464, Y_R * 2.83464, (X_R2 + CType(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, Y_R * 2.83464, CType(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
-                If MyServices.Forms.Znaczniki_Netto.sb_ZaznaczSrodekNetto.Value = True Then
-                    ImpositionHelper.CurrentPage.Elements.Add(New Line(X_R2 * 2.83464, (Y_R + ((SettingsFileWriter.ColorMatrixD(k, Strona_p_n - 1) - ImpositionHelper.ScaleStepsA(i + 1) - ImpositionHelper.ScaleStepsA(i)) / 2)) * 2.83464, (X_R2 + CType(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, (Y_R + ((SettingsFileWriter.ColorMatrixD(k, Strona_p_n - 1) - ImpositionHelper.ScaleStepsA(i + 1) - ImpositionHelper.ScaleStepsA(i)) / 2)) * 2.83464, CType(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
+                ImpositionHelper.CurrentPage.Elements.Add(New Line(X_R2 * 2.83464, Y_R * 2.83464, (X_R2 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, Y_R * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
+                If My.Forms.Znaczniki_Netto.sb_ZaznaczSrodekNetto.Value = True Then
+                    ImpositionHelper.CurrentPage.Elements.Add(New Line(X_R2 * 2.83464, (Y_R + ((SettingsFileWriter.ColorMatrixD(k, Strona_p_n - 1) - ImpositionHelper.ScaleStepsA(i + 1) - ImpositionHelper.ScaleStepsA(i)) / 2)) * 2.83464, (X_R2 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, (Y_R + ((SettingsFileWriter.ColorMatrixD(k, Strona_p_n - 1) - ImpositionHelper.ScaleStepsA(i + 1) - ImpositionHelper.ScaleStepsA(i)) / 2)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
                 End If
 
                 i = i + 1
                 Y_R = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(k, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixD(k, Strona_p_n - 1) - ImpositionHelper.ScaleStepsA(i) + b
-                ImpositionHelper.CurrentPage.Elements.Add(New Line(X_R * 2.83464, Y_R * 2.83464, (X_R + CType(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, Y_R * 2.83464, CType(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
+                ImpositionHelper.CurrentPage.Elements.Add(New Line(X_R * 2.83464, Y_R * 2.83464, (X_R + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, Y_R * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
                 Y_R = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(k, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixD(k, Strona_p_n - 1) - ImpositionHelper.ScaleStepsD(i) + b
-                ImpositionHelper.CurrentPage.Elements.Add(New Line(X_R2 * 2.83464, Y_R * 2.83464, (X_R2 + CType(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, Y_R * 2.83464, CType(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
+                ImpositionHelper.CurrentPage.Elements.Add(New Line(X_R2 * 2.83464, Y_R * 2.83464, (X_R2 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, Y_R * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
             Next
 
             'zaznaczam naroznki netto
@@ -288,7 +287,7 @@ Partial Public Class Form_PasekWykonaj
             b = 0
             ' Corner marks go at the four trim corners of every cell, for each position j and row
             ' k. Each mark is two 2 mm arms (about 5.67 pt) pointing into the cell.
-            If MyServices.Forms.Znaczniki_Netto.sb_ZaznaczNaroznikiN.Value = True Then
+            If My.Forms.Znaczniki_Netto.sb_ZaznaczNaroznikiN.Value = True Then
                 For j As Integer = 1 To ImpositionHelper.SheetCountB
                     For k As Integer = 1 To ImpositionHelper.SheetCountA
 
@@ -332,11 +331,11 @@ Partial Public Class Form_PasekWykonaj
                         ' ones, so the FrameColor stroke shows as a border on both sides. With
                         ' 0.25 pt marks the border is 0.125 pt on each side. Swapping the order
                         ' would cover the mark.
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y * 2.83464, (X + 2) * 2.83464, Y * 2.83464, CType(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value * 2, Single), FrameColor))
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y * 2.83464, X * 2.83464, (Y + 2) * 2.83464, CType(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value * 2, Single), FrameColor))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y * 2.83464, (X + 2) * 2.83464, Y * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value * 2, Single), FrameColor))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y * 2.83464, X * 2.83464, (Y + 2) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value * 2, Single), FrameColor))
 
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y * 2.83464, (X + 2) * 2.83464, Y * 2.83464, CType(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y * 2.83464, X * 2.83464, (Y + 2) * 2.83464, CType(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y * 2.83464, (X + 2) * 2.83464, Y * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y * 2.83464, X * 2.83464, (Y + 2) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
 
                         ' Top-right corner: measured back from the cell's right side by
                         ' GridCellWidths(2j, k). The horizontal arm points left.
@@ -346,11 +345,11 @@ Partial Public Class Form_PasekWykonaj
                         X -= ImpositionHelper.GridCellWidths(j * 2, k)
                         Y += ImpositionHelper.GridCellHeights(k * 2 - 1, j)
 
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line((X - 2) * 2.83464, Y * 2.83464, X * 2.83464, Y * 2.83464, CType(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value * 2, Single), FrameColor))
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y * 2.83464, X * 2.83464, (Y + 2) * 2.83464, CType(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value * 2, Single), FrameColor))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line((X - 2) * 2.83464, Y * 2.83464, X * 2.83464, Y * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value * 2, Single), FrameColor))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y * 2.83464, X * 2.83464, (Y + 2) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value * 2, Single), FrameColor))
 
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line((X - 2) * 2.83464, Y * 2.83464, X * 2.83464, Y * 2.83464, CType(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y * 2.83464, X * 2.83464, (Y + 2) * 2.83464, CType(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line((X - 2) * 2.83464, Y * 2.83464, X * 2.83464, Y * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y * 2.83464, X * 2.83464, (Y + 2) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
 
                         ' Bottom-left corner: measured up from the cell's bottom by
                         ' GridCellHeights(2k, j). The vertical arm points up.
@@ -360,11 +359,11 @@ Partial Public Class Form_PasekWykonaj
                         X += ImpositionHelper.GridCellWidths(j * 2 - 1, k)
                         Y -= ImpositionHelper.GridCellHeights(k * 2, j)
 
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y * 2.83464, (X + 2) * 2.83464, Y * 2.83464, CType(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value * 2, Single), FrameColor))
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, (Y - 2) * 2.83464, X * 2.83464, Y * 2.83464, CType(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value * 2, Single), FrameColor))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y * 2.83464, (X + 2) * 2.83464, Y * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value * 2, Single), FrameColor))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, (Y - 2) * 2.83464, X * 2.83464, Y * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value * 2, Single), FrameColor))
 
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y * 2.83464, (X + 2) * 2.83464, Y * 2.83464, CType(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, (Y - 2) * 2.83464, X * 2.83464, Y * 2.83464, CType(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y * 2.83464, (X + 2) * 2.83464, Y * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, (Y - 2) * 2.83464, X * 2.83464, Y * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
 
                         ' Bottom-right corner: both insets are measured back from the far sides,
                         ' and the arms point left and up.
@@ -374,11 +373,11 @@ Partial Public Class Form_PasekWykonaj
                         X -= ImpositionHelper.GridCellWidths(j * 2, k)
                         Y -= ImpositionHelper.GridCellHeights(k * 2, j)
 
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line((X - 2) * 2.83464, Y * 2.83464, X * 2.83464, Y * 2.83464, CType(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value * 2, Single), FrameColor))
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, (Y - 2) * 2.83464, X * 2.83464, Y * 2.83464, CType(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value * 2, Single), FrameColor))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line((X - 2) * 2.83464, Y * 2.83464, X * 2.83464, Y * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value * 2, Single), FrameColor))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, (Y - 2) * 2.83464, X * 2.83464, Y * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value * 2, Single), FrameColor))
 
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line((X - 2) * 2.83464, Y * 2.83464, X * 2.83464, Y * 2.83464, CType(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, (Y - 2) * 2.83464, X * 2.83464, Y * 2.83464, CType(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line((X - 2) * 2.83464, Y * 2.83464, X * 2.83464, Y * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, (Y - 2) * 2.83464, X * 2.83464, Y * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
                     Next
                 Next
             End If

@@ -2,7 +2,6 @@ Imports ceTe.DynamicPDF
 Imports Imposition
 Imports LabelGridLayout
 Imports SettingsExport
-Imports AppHosting
 
 Namespace Impozycjoner
 
@@ -70,91 +69,91 @@ Namespace Impozycjoner
 			' the same way.
 			If GridLabelModule.LabelPrefix = Resources2.StringTable.LookupText(47044) Then
 				If szereg_t = 1 And BruttoH_A1 >= BruttoV_A1 Then
-					y = BruttoV_A1 - CSng(594 + 2 * MyServices.Forms.Form_Glowna.SpacingInput.Value)
+					y = BruttoV_A1 - CSng(594 + 2 * My.Forms.Form_Glowna.SpacingInput.Value)
 				End If
 				If szereg_t = 1 And BruttoH_A1 < BruttoV_A1 Then
-					y = BruttoV_A1 - CSng(841 + 2 * MyServices.Forms.Form_Glowna.SpacingInput.Value)
+					y = BruttoV_A1 - CSng(841 + 2 * My.Forms.Form_Glowna.SpacingInput.Value)
 				End If
 				If szereg_t = 2 And BruttoH_A2 >= BruttoV_A2 Then
-					y = BruttoV_A2 - CSng(420 + 2 * MyServices.Forms.Form_Glowna.SpacingInput.Value)
+					y = BruttoV_A2 - CSng(420 + 2 * My.Forms.Form_Glowna.SpacingInput.Value)
 				End If
 				If szereg_t = 2 And BruttoH_A2 < BruttoV_A2 Then
-					y = BruttoV_A2 - CSng(594 + 2 * MyServices.Forms.Form_Glowna.SpacingInput.Value)
+					y = BruttoV_A2 - CSng(594 + 2 * My.Forms.Form_Glowna.SpacingInput.Value)
 				End If
 				If szereg_t = 3 And BruttoH_A3 >= BruttoV_A3 Then
-					y = BruttoV_A3 - CSng(297 + 2 * MyServices.Forms.Form_Glowna.SpacingInput.Value)
+					y = BruttoV_A3 - CSng(297 + 2 * My.Forms.Form_Glowna.SpacingInput.Value)
 				End If
 				If szereg_t = 3 And BruttoH_A3 < BruttoV_A3 Then
-					y = BruttoV_A3 - CSng(420 + 2 * MyServices.Forms.Form_Glowna.SpacingInput.Value)
+					y = BruttoV_A3 - CSng(420 + 2 * My.Forms.Form_Glowna.SpacingInput.Value)
 				End If
 				If szereg_t = 4 And BruttoH_A4 >= BruttoV_A4 Then
-					y = BruttoV_A4 - CSng(210 + 2 * MyServices.Forms.Form_Glowna.SpacingInput.Value)
+					y = BruttoV_A4 - CSng(210 + 2 * My.Forms.Form_Glowna.SpacingInput.Value)
 				End If
 				If szereg_t = 4 And BruttoH_A4 < BruttoV_A4 Then
-					y = BruttoV_A4 - CSng(297 + 2 * MyServices.Forms.Form_Glowna.SpacingInput.Value)
+					y = BruttoV_A4 - CSng(297 + 2 * My.Forms.Form_Glowna.SpacingInput.Value)
 				End If
 				If szereg_t = 5 And BruttoH_A5 >= BruttoV_A5 Then
-					y = BruttoV_A5 - CSng(148 + 2 * MyServices.Forms.Form_Glowna.SpacingInput.Value)
+					y = BruttoV_A5 - CSng(148 + 2 * My.Forms.Form_Glowna.SpacingInput.Value)
 				End If
 				If szereg_t = 5 And BruttoH_A5 < BruttoV_A5 Then
-					y = BruttoV_A5 - CSng(210 + 2 * MyServices.Forms.Form_Glowna.SpacingInput.Value)
+					y = BruttoV_A5 - CSng(210 + 2 * My.Forms.Form_Glowna.SpacingInput.Value)
 				End If
 				If szereg_t = 6 And BruttoH_A6 >= BruttoV_A6 Then
-					y = BruttoV_A6 - CSng(105 + 2 * MyServices.Forms.Form_Glowna.SpacingInput.Value)
+					y = BruttoV_A6 - CSng(105 + 2 * My.Forms.Form_Glowna.SpacingInput.Value)
 				End If
 				If szereg_t = 6 And BruttoH_A6 < BruttoV_A6 Then
-					y = BruttoV_A6 - CSng(148 + 2 * MyServices.Forms.Form_Glowna.SpacingInput.Value)
+					y = BruttoV_A6 - CSng(148 + 2 * My.Forms.Form_Glowna.SpacingInput.Value)
 				End If
 				If szereg_t = 7 And BruttoH_DL >= BruttoV_DL Then
-					y = BruttoV_DL - CSng(99 + 2 * MyServices.Forms.Form_Glowna.SpacingInput.Value)
+					y = BruttoV_DL - CSng(99 + 2 * My.Forms.Form_Glowna.SpacingInput.Value)
 				End If
 				If szereg_t = 7 And BruttoH_DL < BruttoV_DL Then
-					y = BruttoV_DL - CSng(210 + 2 * MyServices.Forms.Form_Glowna.SpacingInput.Value)
+					y = BruttoV_DL - CSng(210 + 2 * My.Forms.Form_Glowna.SpacingInput.Value)
 				End If
 			End If
 
 			If GridLabelModule.LabelPrefix = Resources2.StringTable.LookupText(17220) Then
 				If szereg_t = 1 And BruttoH_A1 >= BruttoV_A1 Then
-					y = BruttoV_A1 - CSng(707 + 2 * MyServices.Forms.Form_Glowna.SpacingInput.Value)
+					y = BruttoV_A1 - CSng(707 + 2 * My.Forms.Form_Glowna.SpacingInput.Value)
 				End If
 				If szereg_t = 1 And BruttoH_A1 < BruttoV_A1 Then
-					y = BruttoV_A1 - CSng(1000 + 2 * MyServices.Forms.Form_Glowna.SpacingInput.Value)
+					y = BruttoV_A1 - CSng(1000 + 2 * My.Forms.Form_Glowna.SpacingInput.Value)
 				End If
 				If szereg_t = 2 And BruttoH_A2 >= BruttoV_A2 Then
-					y = BruttoV_A2 - CSng(500 + 2 * MyServices.Forms.Form_Glowna.SpacingInput.Value)
+					y = BruttoV_A2 - CSng(500 + 2 * My.Forms.Form_Glowna.SpacingInput.Value)
 				End If
 				If szereg_t = 2 And BruttoH_A2 < BruttoV_A2 Then
-					y = BruttoV_A2 - CSng(707 + 2 * MyServices.Forms.Form_Glowna.SpacingInput.Value)
+					y = BruttoV_A2 - CSng(707 + 2 * My.Forms.Form_Glowna.SpacingInput.Value)
 				End If
 				If szereg_t = 3 And BruttoH_A3 >= BruttoV_A3 Then
-					y = BruttoV_A3 - CSng(353 + 2 * MyServices.Forms.Form_Glowna.SpacingInput.Value)
+					y = BruttoV_A3 - CSng(353 + 2 * My.Forms.Form_Glowna.SpacingInput.Value)
 				End If
 				If szereg_t = 3 And BruttoH_A3 < BruttoV_A3 Then
-					y = BruttoV_A3 - CSng(500 + 2 * MyServices.Forms.Form_Glowna.SpacingInput.Value)
+					y = BruttoV_A3 - CSng(500 + 2 * My.Forms.Form_Glowna.SpacingInput.Value)
 				End If
 				If szereg_t = 4 And BruttoH_A4 >= BruttoV_A4 Then
-					y = BruttoV_A4 - CSng(250 + 2 * MyServices.Forms.Form_Glowna.SpacingInput.Value)
+					y = BruttoV_A4 - CSng(250 + 2 * My.Forms.Form_Glowna.SpacingInput.Value)
 				End If
 				If szereg_t = 4 And BruttoH_A4 < BruttoV_A4 Then
-					y = BruttoV_A4 - CSng(353 + 2 * MyServices.Forms.Form_Glowna.SpacingInput.Value)
+					y = BruttoV_A4 - CSng(353 + 2 * My.Forms.Form_Glowna.SpacingInput.Value)
 				End If
 				If szereg_t = 5 And BruttoH_A5 >= BruttoV_A5 Then
-					y = BruttoV_A5 - CSng(176 + 2 * MyServices.Forms.Form_Glowna.SpacingInput.Value)
+					y = BruttoV_A5 - CSng(176 + 2 * My.Forms.Form_Glowna.SpacingInput.Value)
 				End If
 				If szereg_t = 5 And BruttoH_A5 < BruttoV_A5 Then
-					y = BruttoV_A5 - CSng(250 + 2 * MyServices.Forms.Form_Glowna.SpacingInput.Value)
+					y = BruttoV_A5 - CSng(250 + 2 * My.Forms.Form_Glowna.SpacingInput.Value)
 				End If
 				If szereg_t = 6 And BruttoH_A6 >= BruttoV_A6 Then
-					y = BruttoV_A6 - CSng(125 + 2 * MyServices.Forms.Form_Glowna.SpacingInput.Value)
+					y = BruttoV_A6 - CSng(125 + 2 * My.Forms.Form_Glowna.SpacingInput.Value)
 				End If
 				If szereg_t = 6 And BruttoH_A6 < BruttoV_A6 Then
-					y = BruttoV_A6 - CSng(176 + 2 * MyServices.Forms.Form_Glowna.SpacingInput.Value)
+					y = BruttoV_A6 - CSng(176 + 2 * My.Forms.Form_Glowna.SpacingInput.Value)
 				End If
 				If szereg_t = 7 And BruttoH_DL >= BruttoV_DL Then
-					y = BruttoV_DL - CSng(117 + 2 * MyServices.Forms.Form_Glowna.SpacingInput.Value)
+					y = BruttoV_DL - CSng(117 + 2 * My.Forms.Form_Glowna.SpacingInput.Value)
 				End If
 				If szereg_t = 7 And BruttoH_DL < BruttoV_DL Then
-					y = BruttoV_DL - CSng(250 + 2 * MyServices.Forms.Form_Glowna.SpacingInput.Value)
+					y = BruttoV_DL - CSng(250 + 2 * My.Forms.Form_Glowna.SpacingInput.Value)
 				End If
 			End If
 
@@ -188,15 +187,15 @@ Namespace Impozycjoner
 			End If
 			If w Mod 2 = 1 Then
 				' The upper mark sits one spacing below the computed edge.
-				r = e + CSng(MyServices.Forms.Form_Glowna.SpacingInput.Value)
+				r = e + CSng(My.Forms.Form_Glowna.SpacingInput.Value)
 			End If
 			If w Mod 2 = 0 Then
-				r = e + CSng(MyServices.Forms.Form_Glowna.SpacingInput.Value)
+				r = e + CSng(My.Forms.Form_Glowna.SpacingInput.Value)
 			End If
 
 			' 2.83464 converts millimetres to PDF points (72 / 25.4), so 10 mm becomes 28.35 pt.
 			' The mark starts at o and runs right for half of MarginTopB.
-			ImpositionHelper.CurrentPage.Elements.Add(New PageElements.Line(CSng(o * 2.83464), CSng(r * 2.83464), CSng((o + ImpositionHelper.MarginTopB / 2) * 2.83464), CSng(r * 2.83464), CSng(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), _lineColor, LineStyle.Solid))
+			ImpositionHelper.CurrentPage.Elements.Add(New PageElements.Line(CSng(o * 2.83464), CSng(r * 2.83464), CSng((o + ImpositionHelper.MarginTopB / 2) * 2.83464), CSng(r * 2.83464), CSng(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), _lineColor, LineStyle.Solid))
 
 			If w Mod 2 = 1 Then
 				i = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + w * ImpositionHelper.ScaleFactorB + x - y
@@ -206,13 +205,13 @@ Namespace Impozycjoner
 			End If
 			If w Mod 2 = 1 Then
 				' The lower mark sits one spacing above the computed edge, mirroring r.
-				s = i - CSng(MyServices.Forms.Form_Glowna.SpacingInput.Value)
+				s = i - CSng(My.Forms.Form_Glowna.SpacingInput.Value)
 			End If
 			If w Mod 2 = 0 Then
-				s = i - CSng(MyServices.Forms.Form_Glowna.SpacingInput.Value)
+				s = i - CSng(My.Forms.Form_Glowna.SpacingInput.Value)
 			End If
 
-			ImpositionHelper.CurrentPage.Elements.Add(New PageElements.Line(CSng(o * 2.83464), CSng(s * 2.83464), CSng((o + ImpositionHelper.MarginTopB / 2) * 2.83464), CSng(s * 2.83464), CSng(MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), _lineColor, LineStyle.Solid))
+			ImpositionHelper.CurrentPage.Elements.Add(New PageElements.Line(CSng(o * 2.83464), CSng(s * 2.83464), CSng((o + ImpositionHelper.MarginTopB / 2) * 2.83464), CSng(s * 2.83464), CSng(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), _lineColor, LineStyle.Solid))
 		End Sub
 
 	End Class

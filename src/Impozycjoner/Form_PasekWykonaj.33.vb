@@ -67,66 +67,66 @@ Partial Public Class Form_PasekWykonaj
             ' tall, the smaller one otherwise. Example for A4 with BruttoH 313, BruttoV 216 and
             ' spacing 3: 313 − (297 + 6) = 10. If LabelPrefix matches neither text, BoostRamki
             ' stays 0 and the marks sit on the plain grid.
-            If szereg_t = 1 And Me.BruttoH_A1 >= Me.BruttoV_A1 Then BoostRamki = Me.BruttoH_A1 - (841 + 2 * Global.AppHosting.MyServices.Forms.Form_Glowna.SpacingInput.Value)
+            If szereg_t = 1 And Me.BruttoH_A1 >= Me.BruttoV_A1 Then BoostRamki = Me.BruttoH_A1 - (841 + 2 * Global.My.Forms.Form_Glowna.SpacingInput.Value)
 
-            If szereg_t = 1 And Me.BruttoH_A1 < Me.BruttoV_A1 Then BoostRamki = Me.BruttoH_A1 - (594 + 2 * Global.AppHosting.MyServices.Forms.Form_Glowna.SpacingInput.Value)
+            If szereg_t = 1 And Me.BruttoH_A1 < Me.BruttoV_A1 Then BoostRamki = Me.BruttoH_A1 - (594 + 2 * Global.My.Forms.Form_Glowna.SpacingInput.Value)
 
-            If szereg_t = 2 And Me.BruttoH_A2 >= Me.BruttoV_A2 Then BoostRamki = Me.BruttoH_A2 - (594 + 2 * Global.AppHosting.MyServices.Forms.Form_Glowna.SpacingInput.Value)
+            If szereg_t = 2 And Me.BruttoH_A2 >= Me.BruttoV_A2 Then BoostRamki = Me.BruttoH_A2 - (594 + 2 * Global.My.Forms.Form_Glowna.SpacingInput.Value)
 
-            If szereg_t = 2 And Me.BruttoH_A2 < Me.BruttoV_A2 Then BoostRamki = Me.BruttoH_A2 - (420 + 2 * Global.AppHosting.MyServices.Forms.Form_Glowna.SpacingInput.Value)
+            If szereg_t = 2 And Me.BruttoH_A2 < Me.BruttoV_A2 Then BoostRamki = Me.BruttoH_A2 - (420 + 2 * Global.My.Forms.Form_Glowna.SpacingInput.Value)
 
-            If szereg_t = 3 And Me.BruttoH_A3 >= Me.BruttoV_A3 Then BoostRamki = Me.BruttoH_A3 - (420 + 2 * Global.AppHosting.MyServices.Forms.Form_Glowna.SpacingInput.Value)
+            If szereg_t = 3 And Me.BruttoH_A3 >= Me.BruttoV_A3 Then BoostRamki = Me.BruttoH_A3 - (420 + 2 * Global.My.Forms.Form_Glowna.SpacingInput.Value)
 
-            If szereg_t = 3 And Me.BruttoH_A3 < Me.BruttoV_A3 Then BoostRamki = Me.BruttoH_A3 - (297 + 2 * Global.AppHosting.MyServices.Forms.Form_Glowna.SpacingInput.Value)
+            If szereg_t = 3 And Me.BruttoH_A3 < Me.BruttoV_A3 Then BoostRamki = Me.BruttoH_A3 - (297 + 2 * Global.My.Forms.Form_Glowna.SpacingInput.Value)
 
-            If szereg_t = 4 And Me.BruttoH_A4 >= Me.BruttoV_A4 Then BoostRamki = Me.BruttoH_A4 - (297 + 2 * Global.AppHosting.MyServices.Forms.Form_Glowna.SpacingInput.Value)
+            If szereg_t = 4 And Me.BruttoH_A4 >= Me.BruttoV_A4 Then BoostRamki = Me.BruttoH_A4 - (297 + 2 * Global.My.Forms.Form_Glowna.SpacingInput.Value)
 
-            If szereg_t = 4 And Me.BruttoH_A4 < Me.BruttoV_A4 Then BoostRamki = Me.BruttoH_A4 - (210 + 2 * Global.AppHosting.MyServices.Forms.Form_Glowna.SpacingInput.Value)
+            If szereg_t = 4 And Me.BruttoH_A4 < Me.BruttoV_A4 Then BoostRamki = Me.BruttoH_A4 - (210 + 2 * Global.My.Forms.Form_Glowna.SpacingInput.Value)
 
-            If szereg_t = 5 And Me.BruttoH_A5 >= Me.BruttoV_A5 Then BoostRamki = Me.BruttoH_A5 - (210 + 2 * Global.AppHosting.MyServices.Forms.Form_Glowna.SpacingInput.Value)
+            If szereg_t = 5 And Me.BruttoH_A5 >= Me.BruttoV_A5 Then BoostRamki = Me.BruttoH_A5 - (210 + 2 * Global.My.Forms.Form_Glowna.SpacingInput.Value)
 
-            If szereg_t = 5 And Me.BruttoH_A5 < Me.BruttoV_A5 Then BoostRamki = Me.BruttoH_A5 - (148 + 2 * Global.AppHosting.MyServices.Forms.Form_Glowna.SpacingInput.Value)
+            If szereg_t = 5 And Me.BruttoH_A5 < Me.BruttoV_A5 Then BoostRamki = Me.BruttoH_A5 - (148 + 2 * Global.My.Forms.Form_Glowna.SpacingInput.Value)
 
-            If szereg_t = 6 And Me.BruttoH_A6 >= Me.BruttoV_A6 Then BoostRamki = Me.BruttoH_A6 - (148 + 2 * Global.AppHosting.MyServices.Forms.Form_Glowna.SpacingInput.Value)
+            If szereg_t = 6 And Me.BruttoH_A6 >= Me.BruttoV_A6 Then BoostRamki = Me.BruttoH_A6 - (148 + 2 * Global.My.Forms.Form_Glowna.SpacingInput.Value)
 
-            If szereg_t = 6 And Me.BruttoH_A6 < Me.BruttoV_A6 Then BoostRamki = Me.BruttoH_A6 - (105 + 2 * Global.AppHosting.MyServices.Forms.Form_Glowna.SpacingInput.Value)
+            If szereg_t = 6 And Me.BruttoH_A6 < Me.BruttoV_A6 Then BoostRamki = Me.BruttoH_A6 - (105 + 2 * Global.My.Forms.Form_Glowna.SpacingInput.Value)
 
-            If szereg_t = 7 And Me.BruttoH_DL >= Me.BruttoV_DL Then BoostRamki = Me.BruttoH_DL - (210 + 2 * Global.AppHosting.MyServices.Forms.Form_Glowna.SpacingInput.Value)
+            If szereg_t = 7 And Me.BruttoH_DL >= Me.BruttoV_DL Then BoostRamki = Me.BruttoH_DL - (210 + 2 * Global.My.Forms.Form_Glowna.SpacingInput.Value)
 
-            If szereg_t = 7 And Me.BruttoH_DL < Me.BruttoV_DL Then BoostRamki = Me.BruttoH_DL - (99 + 2 * Global.AppHosting.MyServices.Forms.Form_Glowna.SpacingInput.Value)
+            If szereg_t = 7 And Me.BruttoH_DL < Me.BruttoV_DL Then BoostRamki = Me.BruttoH_DL - (99 + 2 * Global.My.Forms.Form_Glowna.SpacingInput.Value)
         End If
 
         ' This block applies the same rule with the second set of constants. Because it runs last,
         ' it wins if LabelPrefix were to match both texts.
         If Global.LabelGridLayout.GridLabelModule.LabelPrefix = Global.Resources2.StringTable.LookupText(17220) Then
 
-            If szereg_t = 1 And Me.BruttoH_A1 >= Me.BruttoV_A1 Then BoostRamki = Me.BruttoH_A1 - (1000 + 2 * Global.AppHosting.MyServices.Forms.Form_Glowna.SpacingInput.Value)
+            If szereg_t = 1 And Me.BruttoH_A1 >= Me.BruttoV_A1 Then BoostRamki = Me.BruttoH_A1 - (1000 + 2 * Global.My.Forms.Form_Glowna.SpacingInput.Value)
 
-            If szereg_t = 1 And Me.BruttoH_A1 < Me.BruttoV_A1 Then BoostRamki = Me.BruttoH_A1 - (707 + 2 * Global.AppHosting.MyServices.Forms.Form_Glowna.SpacingInput.Value)
+            If szereg_t = 1 And Me.BruttoH_A1 < Me.BruttoV_A1 Then BoostRamki = Me.BruttoH_A1 - (707 + 2 * Global.My.Forms.Form_Glowna.SpacingInput.Value)
 
-            If szereg_t = 2 And Me.BruttoH_A2 >= Me.BruttoV_A2 Then BoostRamki = Me.BruttoH_A2 - (707 + 2 * Global.AppHosting.MyServices.Forms.Form_Glowna.SpacingInput.Value)
+            If szereg_t = 2 And Me.BruttoH_A2 >= Me.BruttoV_A2 Then BoostRamki = Me.BruttoH_A2 - (707 + 2 * Global.My.Forms.Form_Glowna.SpacingInput.Value)
 
-            If szereg_t = 2 And Me.BruttoH_A2 < Me.BruttoV_A2 Then BoostRamki = Me.BruttoH_A2 - (500 + 2 * Global.AppHosting.MyServices.Forms.Form_Glowna.SpacingInput.Value)
+            If szereg_t = 2 And Me.BruttoH_A2 < Me.BruttoV_A2 Then BoostRamki = Me.BruttoH_A2 - (500 + 2 * Global.My.Forms.Form_Glowna.SpacingInput.Value)
 
-            If szereg_t = 3 And Me.BruttoH_A3 >= Me.BruttoV_A3 Then BoostRamki = Me.BruttoH_A3 - (500 + 2 * Global.AppHosting.MyServices.Forms.Form_Glowna.SpacingInput.Value)
+            If szereg_t = 3 And Me.BruttoH_A3 >= Me.BruttoV_A3 Then BoostRamki = Me.BruttoH_A3 - (500 + 2 * Global.My.Forms.Form_Glowna.SpacingInput.Value)
 
-            If szereg_t = 3 And Me.BruttoH_A3 < Me.BruttoV_A3 Then BoostRamki = Me.BruttoH_A3 - (353 + 2 * Global.AppHosting.MyServices.Forms.Form_Glowna.SpacingInput.Value)
+            If szereg_t = 3 And Me.BruttoH_A3 < Me.BruttoV_A3 Then BoostRamki = Me.BruttoH_A3 - (353 + 2 * Global.My.Forms.Form_Glowna.SpacingInput.Value)
 
-            If szereg_t = 4 And Me.BruttoH_A4 >= Me.BruttoV_A4 Then BoostRamki = Me.BruttoH_A4 - (353 + 2 * Global.AppHosting.MyServices.Forms.Form_Glowna.SpacingInput.Value)
+            If szereg_t = 4 And Me.BruttoH_A4 >= Me.BruttoV_A4 Then BoostRamki = Me.BruttoH_A4 - (353 + 2 * Global.My.Forms.Form_Glowna.SpacingInput.Value)
 
-            If szereg_t = 4 And Me.BruttoH_A4 < Me.BruttoV_A4 Then BoostRamki = Me.BruttoH_A4 - (250 + 2 * Global.AppHosting.MyServices.Forms.Form_Glowna.SpacingInput.Value)
+            If szereg_t = 4 And Me.BruttoH_A4 < Me.BruttoV_A4 Then BoostRamki = Me.BruttoH_A4 - (250 + 2 * Global.My.Forms.Form_Glowna.SpacingInput.Value)
 
-            If szereg_t = 5 And Me.BruttoH_A5 >= Me.BruttoV_A5 Then BoostRamki = Me.BruttoH_A5 - (250 + 2 * Global.AppHosting.MyServices.Forms.Form_Glowna.SpacingInput.Value)
+            If szereg_t = 5 And Me.BruttoH_A5 >= Me.BruttoV_A5 Then BoostRamki = Me.BruttoH_A5 - (250 + 2 * Global.My.Forms.Form_Glowna.SpacingInput.Value)
 
-            If szereg_t = 5 And Me.BruttoH_A5 < Me.BruttoV_A5 Then BoostRamki = Me.BruttoH_A5 - (176 + 2 * Global.AppHosting.MyServices.Forms.Form_Glowna.SpacingInput.Value)
+            If szereg_t = 5 And Me.BruttoH_A5 < Me.BruttoV_A5 Then BoostRamki = Me.BruttoH_A5 - (176 + 2 * Global.My.Forms.Form_Glowna.SpacingInput.Value)
 
-            If szereg_t = 6 And Me.BruttoH_A6 >= Me.BruttoV_A6 Then BoostRamki = Me.BruttoH_A6 - (176 + 2 * Global.AppHosting.MyServices.Forms.Form_Glowna.SpacingInput.Value)
+            If szereg_t = 6 And Me.BruttoH_A6 >= Me.BruttoV_A6 Then BoostRamki = Me.BruttoH_A6 - (176 + 2 * Global.My.Forms.Form_Glowna.SpacingInput.Value)
 
-            If szereg_t = 6 And Me.BruttoH_A6 < Me.BruttoV_A6 Then BoostRamki = Me.BruttoH_A6 - (125 + 2 * Global.AppHosting.MyServices.Forms.Form_Glowna.SpacingInput.Value)
+            If szereg_t = 6 And Me.BruttoH_A6 < Me.BruttoV_A6 Then BoostRamki = Me.BruttoH_A6 - (125 + 2 * Global.My.Forms.Form_Glowna.SpacingInput.Value)
 
-            If szereg_t = 7 And Me.BruttoH_DL >= Me.BruttoV_DL Then BoostRamki = Me.BruttoH_DL - (250 + 2 * Global.AppHosting.MyServices.Forms.Form_Glowna.SpacingInput.Value)
+            If szereg_t = 7 And Me.BruttoH_DL >= Me.BruttoV_DL Then BoostRamki = Me.BruttoH_DL - (250 + 2 * Global.My.Forms.Form_Glowna.SpacingInput.Value)
 
-            If szereg_t = 7 And Me.BruttoH_DL < Me.BruttoV_DL Then BoostRamki = Me.BruttoH_DL - (117 + 2 * Global.AppHosting.MyServices.Forms.Form_Glowna.SpacingInput.Value)
+            If szereg_t = 7 And Me.BruttoH_DL < Me.BruttoV_DL Then BoostRamki = Me.BruttoH_DL - (117 + 2 * Global.My.Forms.Form_Glowna.SpacingInput.Value)
         End If
 
         ' SheetCountB has to be assigned before the half-way test further down reads it.
@@ -136,48 +136,48 @@ Partial Public Class Form_PasekWykonaj
         ' Color8 stays Nothing when gross marks are off. Every gross line below is guarded by the
         ' same check, so Nothing never reaches a Line.
         Dim Color8 As ceTe.DynamicPDF.Color = Nothing
-        If Global.AppHosting.MyServices.Forms.Form_Glowna.ButtonX_ZnacznikiBrutto.Checked = True Then
-            If Global.AppHosting.MyServices.Forms.Znaczniki_Brutto.zbSpot = False Then
+        If Global.My.Forms.Form_Glowna.ButtonX_ZnacznikiBrutto.Checked = True Then
+            If Global.My.Forms.Znaczniki_Brutto.zbSpot = False Then
                 ' CMYK percentages from 0 to 100 become fractions, for example 40 becomes 0.4.
-                Color8 = New ceTe.DynamicPDF.CmykColor(Global.AppHosting.MyServices.Forms.Znaczniki_Brutto.zbC / 100, Global.AppHosting.MyServices.Forms.Znaczniki_Brutto.zbM / 100, Global.AppHosting.MyServices.Forms.Znaczniki_Brutto.zbY / 100, Global.AppHosting.MyServices.Forms.Znaczniki_Brutto.zbK / 100)
+                Color8 = New ceTe.DynamicPDF.CmykColor(Global.My.Forms.Znaczniki_Brutto.zbC / 100, Global.My.Forms.Znaczniki_Brutto.zbM / 100, Global.My.Forms.Znaczniki_Brutto.zbY / 100, Global.My.Forms.Znaczniki_Brutto.zbK / 100)
             End If
-            If Global.AppHosting.MyServices.Forms.Znaczniki_Brutto.zbSpot = True Then
-                Dim myCMYKColor As New CmykColor(Global.AppHosting.MyServices.Forms.Znaczniki_Brutto.zbC / 100, Global.AppHosting.MyServices.Forms.Znaczniki_Brutto.zbM / 100, Global.AppHosting.MyServices.Forms.Znaczniki_Brutto.zbY / 100, Global.AppHosting.MyServices.Forms.Znaczniki_Brutto.zbK / 100)
-                Dim myInk As New SpotColorInk(Global.AppHosting.MyServices.Forms.Znaczniki_Brutto.zbSpotName, myCMYKColor)
+            If Global.My.Forms.Znaczniki_Brutto.zbSpot = True Then
+                Dim myCMYKColor As New CmykColor(Global.My.Forms.Znaczniki_Brutto.zbC / 100, Global.My.Forms.Znaczniki_Brutto.zbM / 100, Global.My.Forms.Znaczniki_Brutto.zbY / 100, Global.My.Forms.Znaczniki_Brutto.zbK / 100)
+                Dim myInk As New SpotColorInk(Global.My.Forms.Znaczniki_Brutto.zbSpotName, myCMYKColor)
                 ' The gross tint is a percentage and is scaled to 0..1, as the net tint is.
-                Color8 = New SpotColor(Global.AppHosting.MyServices.Forms.Znaczniki_Brutto.zbSpotTinta / 100, myInk)
+                Color8 = New SpotColor(Global.My.Forms.Znaczniki_Brutto.zbSpotTinta / 100, myInk)
 
                 ' For the spot name that matches text 16958, the shared RegistrationSpotInk
                 ' replaces the ink built just above, and nothing is written to ResourceMap.
-                If Global.AppHosting.MyServices.Forms.Znaczniki_Brutto.zbSpotName = Global.Resources2.StringTable.LookupText(16958) Then Color8 = New SpotColor(Global.AppHosting.MyServices.Forms.Znaczniki_Brutto.zbSpotTinta / 100, Global.Imposition.ImpositionHelper.RegistrationSpotInk)
-                If Global.AppHosting.MyServices.Forms.Znaczniki_Brutto.zbSpotName <> Global.Resources2.StringTable.LookupText(16958) Then
+                If Global.My.Forms.Znaczniki_Brutto.zbSpotName = Global.Resources2.StringTable.LookupText(16958) Then Color8 = New SpotColor(Global.My.Forms.Znaczniki_Brutto.zbSpotTinta / 100, Global.Imposition.ImpositionHelper.RegistrationSpotInk)
+                If Global.My.Forms.Znaczniki_Brutto.zbSpotName <> Global.Resources2.StringTable.LookupText(16958) Then
                     ' Removing before adding leaves one entry per spot name, holding the current
                     ' C, M, Y and K values joined with text 16998.
-                    Global.SettingsExport.SettingsFileWriter.ResourceMap.Remove(Global.AppHosting.MyServices.Forms.Znaczniki_Brutto.zbSpotName)
-                    Global.SettingsExport.SettingsFileWriter.ResourceMap.Add(Global.AppHosting.MyServices.Forms.Znaczniki_Brutto.zbSpotName, CStr(Global.AppHosting.MyServices.Forms.Znaczniki_Brutto.zbC) & Global.Resources2.StringTable.LookupText(16998) & CStr(Global.AppHosting.MyServices.Forms.Znaczniki_Brutto.zbM) & Global.Resources2.StringTable.LookupText(16998) & CStr(Global.AppHosting.MyServices.Forms.Znaczniki_Brutto.zbY) & Global.Resources2.StringTable.LookupText(16998) & CStr(Global.AppHosting.MyServices.Forms.Znaczniki_Brutto.zbK))
+                    Global.SettingsExport.SettingsFileWriter.ResourceMap.Remove(Global.My.Forms.Znaczniki_Brutto.zbSpotName)
+                    Global.SettingsExport.SettingsFileWriter.ResourceMap.Add(Global.My.Forms.Znaczniki_Brutto.zbSpotName, CStr(Global.My.Forms.Znaczniki_Brutto.zbC) & Global.Resources2.StringTable.LookupText(16998) & CStr(Global.My.Forms.Znaczniki_Brutto.zbM) & Global.Resources2.StringTable.LookupText(16998) & CStr(Global.My.Forms.Znaczniki_Brutto.zbY) & Global.Resources2.StringTable.LookupText(16998) & CStr(Global.My.Forms.Znaczniki_Brutto.zbK))
                 End If
             End If
         End If
 
         Dim Color16 As ceTe.DynamicPDF.Color = Nothing
-        If Global.AppHosting.MyServices.Forms.Form_Glowna.ButtonX_ZnacznikiNetto.Checked = True Then
-            If Global.AppHosting.MyServices.Forms.Znaczniki_Netto.znSpot = False Then
-                Color16 = New ceTe.DynamicPDF.CmykColor(Global.AppHosting.MyServices.Forms.Znaczniki_Netto.znC / 100, Global.AppHosting.MyServices.Forms.Znaczniki_Netto.znM / 100, Global.AppHosting.MyServices.Forms.Znaczniki_Netto.znY / 100, Global.AppHosting.MyServices.Forms.Znaczniki_Netto.znK / 100)
+        If Global.My.Forms.Form_Glowna.ButtonX_ZnacznikiNetto.Checked = True Then
+            If Global.My.Forms.Znaczniki_Netto.znSpot = False Then
+                Color16 = New ceTe.DynamicPDF.CmykColor(Global.My.Forms.Znaczniki_Netto.znC / 100, Global.My.Forms.Znaczniki_Netto.znM / 100, Global.My.Forms.Znaczniki_Netto.znY / 100, Global.My.Forms.Znaczniki_Netto.znK / 100)
             End If
-            If Global.AppHosting.MyServices.Forms.Znaczniki_Netto.znSpot = True Then
-                Dim myCMYKColor2 As New CmykColor(Global.AppHosting.MyServices.Forms.Znaczniki_Netto.znC / 100, Global.AppHosting.MyServices.Forms.Znaczniki_Netto.znM / 100, Global.AppHosting.MyServices.Forms.Znaczniki_Netto.znY / 100, Global.AppHosting.MyServices.Forms.Znaczniki_Netto.znK / 100)
-                Dim myInk2 As New SpotColorInk(Global.AppHosting.MyServices.Forms.Znaczniki_Netto.znSpotName, myCMYKColor2)
+            If Global.My.Forms.Znaczniki_Netto.znSpot = True Then
+                Dim myCMYKColor2 As New CmykColor(Global.My.Forms.Znaczniki_Netto.znC / 100, Global.My.Forms.Znaczniki_Netto.znM / 100, Global.My.Forms.Znaczniki_Netto.znY / 100, Global.My.Forms.Znaczniki_Netto.znK / 100)
+                Dim myInk2 As New SpotColorInk(Global.My.Forms.Znaczniki_Netto.znSpotName, myCMYKColor2)
                 ' The net tint is divided by 100 here, while the gross tint is passed as it
                 ' stands. A stored 50 therefore means 0.5 for net marks but is passed as 50 for
                 ' gross marks.
-                Color16 = New SpotColor(Global.AppHosting.MyServices.Forms.Znaczniki_Netto.znSpotTinta / 100, myInk2)
+                Color16 = New SpotColor(Global.My.Forms.Znaczniki_Netto.znSpotTinta / 100, myInk2)
 
                 ' Same registration-ink rule as for gross marks, again with the tint divided by
                 ' 100.
-                If Global.AppHosting.MyServices.Forms.Znaczniki_Netto.znSpotName = Global.Resources2.StringTable.LookupText(16958) Then Color16 = New SpotColor(Global.AppHosting.MyServices.Forms.Znaczniki_Netto.znSpotTinta / 100, Global.Imposition.ImpositionHelper.RegistrationSpotInk)
-                If Global.AppHosting.MyServices.Forms.Znaczniki_Netto.znSpotName <> Global.Resources2.StringTable.LookupText(16958) Then
-                    Global.SettingsExport.SettingsFileWriter.ResourceMap.Remove(Global.AppHosting.MyServices.Forms.Znaczniki_Netto.znSpotName)
-                    Global.SettingsExport.SettingsFileWriter.ResourceMap.Add(Global.AppHosting.MyServices.Forms.Znaczniki_Netto.znSpotName, CStr(Global.AppHosting.MyServices.Forms.Znaczniki_Netto.znC) & Global.Resources2.StringTable.LookupText(16998) & CStr(Global.AppHosting.MyServices.Forms.Znaczniki_Netto.znM) & Global.Resources2.StringTable.LookupText(16998) & CStr(Global.AppHosting.MyServices.Forms.Znaczniki_Netto.znY) & Global.Resources2.StringTable.LookupText(16998) & CStr(Global.AppHosting.MyServices.Forms.Znaczniki_Netto.znK))
+                If Global.My.Forms.Znaczniki_Netto.znSpotName = Global.Resources2.StringTable.LookupText(16958) Then Color16 = New SpotColor(Global.My.Forms.Znaczniki_Netto.znSpotTinta / 100, Global.Imposition.ImpositionHelper.RegistrationSpotInk)
+                If Global.My.Forms.Znaczniki_Netto.znSpotName <> Global.Resources2.StringTable.LookupText(16958) Then
+                    Global.SettingsExport.SettingsFileWriter.ResourceMap.Remove(Global.My.Forms.Znaczniki_Netto.znSpotName)
+                    Global.SettingsExport.SettingsFileWriter.ResourceMap.Add(Global.My.Forms.Znaczniki_Netto.znSpotName, CStr(Global.My.Forms.Znaczniki_Netto.znC) & Global.Resources2.StringTable.LookupText(16998) & CStr(Global.My.Forms.Znaczniki_Netto.znM) & Global.Resources2.StringTable.LookupText(16998) & CStr(Global.My.Forms.Znaczniki_Netto.znY) & Global.Resources2.StringTable.LookupText(16998) & CStr(Global.My.Forms.Znaczniki_Netto.znK))
                 End If
             End If
         End If
@@ -194,10 +194,10 @@ Partial Public Class Form_PasekWykonaj
         End If
 
         ' brutto na wiersz
-        ZnacznikBrutto_Gora = My.Settings.MarginesGorny + Global.Imposition.ImpositionHelper.MarginBottomA - Global.Imposition.ImpositionHelper.MarginRightB - System.Convert.ToSingle(Global.AppHosting.MyServices.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)
+        ZnacznikBrutto_Gora = My.Settings.MarginesGorny + Global.Imposition.ImpositionHelper.MarginBottomA - Global.Imposition.ImpositionHelper.MarginRightB - System.Convert.ToSingle(Global.My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)
 
         ' netto na siatke
-        ZnacznikNetto_Gora = My.Settings.MarginesGorny + Global.Imposition.ImpositionHelper.MarginBottomA - Global.Imposition.ImpositionHelper.MarginRightB - System.Convert.ToSingle(Global.AppHosting.MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value)
+        ZnacznikNetto_Gora = My.Settings.MarginesGorny + Global.Imposition.ImpositionHelper.MarginBottomA - Global.Imposition.ImpositionHelper.MarginRightB - System.Convert.ToSingle(Global.My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value)
 
         ' The left gross mark lies margin, grip offset and k − 1 whole gross widths from the sheet
         ' edge. Example with MarginesLewy 10, GripOffsetA 5, ScaleFactorA 303, k 3 and no shift:
@@ -215,21 +215,21 @@ Partial Public Class Form_PasekWykonaj
         ' ZnacznikBrutto_Gora and runs its full length, so its far end always lands at
         ' MarginesGorny + MarginBottomA − MarginRightB whatever length is chosen. Thickness is
         ' passed without conversion.
-        If Global.AppHosting.MyServices.Forms.Form_Glowna.ButtonX_ZnacznikiBrutto.Checked = True Then Global.Imposition.ImpositionHelper.CurrentPage.Elements.Add(New PageElements.Line((ZnacznikBrutto_X1) * 2.83464, (ZnacznikBrutto_Gora) * 2.83464, (ZnacznikBrutto_X1) * 2.83464, (ZnacznikBrutto_Gora + Global.AppHosting.MyServices.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value) * 2.83464, CSng(Global.AppHosting.MyServices.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Color8))
+        If Global.My.Forms.Form_Glowna.ButtonX_ZnacznikiBrutto.Checked = True Then Global.Imposition.ImpositionHelper.CurrentPage.Elements.Add(New PageElements.Line((ZnacznikBrutto_X1) * 2.83464, (ZnacznikBrutto_Gora) * 2.83464, (ZnacznikBrutto_X1) * 2.83464, (ZnacznikBrutto_Gora + Global.My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value) * 2.83464, CSng(Global.My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Color8))
 
         ' The net mark sits one spacing inside the left gross mark, and both parities use the same
         ' rule.
         If k Mod 2 = 1 Then 'numer slupka: nieparzyste
-            ZnacznikNetto_X = ZnacznikBrutto_X1 + Global.AppHosting.MyServices.Forms.Form_Glowna.SpacingInput.Value
+            ZnacznikNetto_X = ZnacznikBrutto_X1 + Global.My.Forms.Form_Glowna.SpacingInput.Value
         End If
 
         If k Mod 2 = 0 Then 'numer slupka: parzyste
-            ZnacznikNetto_X = ZnacznikBrutto_X1 + Global.AppHosting.MyServices.Forms.Form_Glowna.SpacingInput.Value
+            ZnacznikNetto_X = ZnacznikBrutto_X1 + Global.My.Forms.Form_Glowna.SpacingInput.Value
         End If
 
         ' The net line uses its own length and thickness settings, and Color16 is Nothing only
         ' when this check is false.
-        If Global.AppHosting.MyServices.Forms.Form_Glowna.ButtonX_ZnacznikiNetto.Checked = True Then Global.Imposition.ImpositionHelper.CurrentPage.Elements.Add(New PageElements.Line((ZnacznikNetto_X) * 2.83464, (ZnacznikNetto_Gora) * 2.83464, (ZnacznikNetto_X) * 2.83464, (ZnacznikNetto_Gora + Global.AppHosting.MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value) * 2.83464, CSng(Global.AppHosting.MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), Color16))
+        If Global.My.Forms.Form_Glowna.ButtonX_ZnacznikiNetto.Checked = True Then Global.Imposition.ImpositionHelper.CurrentPage.Elements.Add(New PageElements.Line((ZnacznikNetto_X) * 2.83464, (ZnacznikNetto_Gora) * 2.83464, (ZnacznikNetto_X) * 2.83464, (ZnacznikNetto_Gora + Global.My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value) * 2.83464, CSng(Global.My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), Color16))
 
         If k Mod 2 = 1 Then 'numer slupka: nieparzyste
             ' For odd columns the right gross mark is pulled left by BoostRamki, while even
@@ -247,18 +247,18 @@ Partial Public Class Form_PasekWykonaj
             ZnacznikBrutto_X2 = My.Settings.MarginesLewy + Global.Imposition.ImpositionHelper.GripOffsetA + (k) * Global.Imposition.ImpositionHelper.ScaleFactorA + DmiennaPomocniczaDoObsluzeniaSztywnejOprawionegoPionowego
         End If
 
-        If Global.AppHosting.MyServices.Forms.Form_Glowna.ButtonX_ZnacznikiBrutto.Checked = True Then Global.Imposition.ImpositionHelper.CurrentPage.Elements.Add(New PageElements.Line((ZnacznikBrutto_X2) * 2.83464, (ZnacznikBrutto_Gora) * 2.83464, (ZnacznikBrutto_X2) * 2.83464, (ZnacznikBrutto_Gora + Global.AppHosting.MyServices.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value) * 2.83464, CSng(Global.AppHosting.MyServices.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Color8))
+        If Global.My.Forms.Form_Glowna.ButtonX_ZnacznikiBrutto.Checked = True Then Global.Imposition.ImpositionHelper.CurrentPage.Elements.Add(New PageElements.Line((ZnacznikBrutto_X2) * 2.83464, (ZnacznikBrutto_Gora) * 2.83464, (ZnacznikBrutto_X2) * 2.83464, (ZnacznikBrutto_Gora + Global.My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value) * 2.83464, CSng(Global.My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Color8))
 
         ' The net mark sits one spacing inside the right gross mark, for both parities.
         If k Mod 2 = 1 Then 'numer slupka: nieparzyste
-            ZnacznikNetto_X = ZnacznikBrutto_X2 - Global.AppHosting.MyServices.Forms.Form_Glowna.SpacingInput.Value
+            ZnacznikNetto_X = ZnacznikBrutto_X2 - Global.My.Forms.Form_Glowna.SpacingInput.Value
         End If
 
         If k Mod 2 = 0 Then 'numer slupka: parzyste
-            ZnacznikNetto_X = ZnacznikBrutto_X2 - Global.AppHosting.MyServices.Forms.Form_Glowna.SpacingInput.Value
+            ZnacznikNetto_X = ZnacznikBrutto_X2 - Global.My.Forms.Form_Glowna.SpacingInput.Value
         End If
 
-        If Global.AppHosting.MyServices.Forms.Form_Glowna.ButtonX_ZnacznikiNetto.Checked = True Then Global.Imposition.ImpositionHelper.CurrentPage.Elements.Add(New PageElements.Line((ZnacznikNetto_X) * 2.83464, (ZnacznikNetto_Gora) * 2.83464, (ZnacznikNetto_X) * 2.83464, (ZnacznikNetto_Gora + Global.AppHosting.MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value) * 2.83464, CSng(Global.AppHosting.MyServices.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), Color16))
+        If Global.My.Forms.Form_Glowna.ButtonX_ZnacznikiNetto.Checked = True Then Global.Imposition.ImpositionHelper.CurrentPage.Elements.Add(New PageElements.Line((ZnacznikNetto_X) * 2.83464, (ZnacznikNetto_Gora) * 2.83464, (ZnacznikNetto_X) * 2.83464, (ZnacznikNetto_Gora + Global.My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value) * 2.83464, CSng(Global.My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), Color16))
 
     End Sub
 

@@ -2,7 +2,6 @@ Imports ceTe.DynamicPDF.PageElements
 Imports SettingsExport
 Imports Imposition
 Imports PrintLayout
-Imports AppHosting
 
 Namespace Impozycjoner
 Partial Public Class Form_PasekWykonaj
@@ -52,32 +51,32 @@ Partial Public Class Form_PasekWykonaj
 
         End If
 
-        If MyServices.Forms.Form_Glowna.ButtonX_ZnacznikiBrutto.Checked = True Then
+        If My.Forms.Form_Glowna.ButtonX_ZnacznikiBrutto.Checked = True Then
             Dim Cmyk_Brutto_Ramka As ceTe.DynamicPDF.Color = Nothing
-            If MyServices.Forms.Znaczniki_Brutto.zbSpot = False Then
+            If My.Forms.Znaczniki_Brutto.zbSpot = False Then
                 ' The CMYK values are percentages. They are scaled to the 0 to 1 range, so zbK =
                 ' 100 gives 1.0 and zbC = 50 gives 0.5.
-                Cmyk_Brutto_Ramka = New ceTe.DynamicPDF.CmykColor(MyServices.Forms.Znaczniki_Brutto.zbC / 100, MyServices.Forms.Znaczniki_Brutto.zbM / 100, MyServices.Forms.Znaczniki_Brutto.zbY / 100, MyServices.Forms.Znaczniki_Brutto.zbK / 100)
+                Cmyk_Brutto_Ramka = New ceTe.DynamicPDF.CmykColor(My.Forms.Znaczniki_Brutto.zbC / 100, My.Forms.Znaczniki_Brutto.zbM / 100, My.Forms.Znaczniki_Brutto.zbY / 100, My.Forms.Znaczniki_Brutto.zbK / 100)
             End If
-            If MyServices.Forms.Znaczniki_Brutto.zbSpot = True Then
+            If My.Forms.Znaczniki_Brutto.zbSpot = True Then
                 ' The CMYK ink is the alternate colour for the named spot ink. zbSpotTinta sets
                 ' how strongly the spot is applied.
-                Dim Cmyk_Brutto_Ramka2 As New ceTe.DynamicPDF.CmykColor(MyServices.Forms.Znaczniki_Brutto.zbC / 100, MyServices.Forms.Znaczniki_Brutto.zbM / 100, MyServices.Forms.Znaczniki_Brutto.zbY / 100, MyServices.Forms.Znaczniki_Brutto.zbK / 100)
-                Dim SIBrutto_Ramka As New ceTe.DynamicPDF.SpotColorInk(MyServices.Forms.Znaczniki_Brutto.zbSpotName, Cmyk_Brutto_Ramka2)
-                Cmyk_Brutto_Ramka = New ceTe.DynamicPDF.SpotColor(MyServices.Forms.Znaczniki_Brutto.zbSpotTinta, SIBrutto_Ramka)
+                Dim Cmyk_Brutto_Ramka2 As New ceTe.DynamicPDF.CmykColor(My.Forms.Znaczniki_Brutto.zbC / 100, My.Forms.Znaczniki_Brutto.zbM / 100, My.Forms.Znaczniki_Brutto.zbY / 100, My.Forms.Znaczniki_Brutto.zbK / 100)
+                Dim SIBrutto_Ramka As New ceTe.DynamicPDF.SpotColorInk(My.Forms.Znaczniki_Brutto.zbSpotName, Cmyk_Brutto_Ramka2)
+                Cmyk_Brutto_Ramka = New ceTe.DynamicPDF.SpotColor(My.Forms.Znaczniki_Brutto.zbSpotTinta, SIBrutto_Ramka)
                 ' A spot named "Registration" uses the shared RegistrationSpotInk instead of the
                 ' ink built just above, so these marks use the same ink as other registration
                 ' elements. The tint is still taken from zbSpotTinta.
-                If MyServices.Forms.Znaczniki_Brutto.zbSpotName = "Registration" Then
-                    Cmyk_Brutto_Ramka = New ceTe.DynamicPDF.SpotColor(MyServices.Forms.Znaczniki_Brutto.zbSpotTinta, ImpositionHelper.RegistrationSpotInk)
+                If My.Forms.Znaczniki_Brutto.zbSpotName = "Registration" Then
+                    Cmyk_Brutto_Ramka = New ceTe.DynamicPDF.SpotColor(My.Forms.Znaczniki_Brutto.zbSpotTinta, ImpositionHelper.RegistrationSpotInk)
                 End If
-                If MyServices.Forms.Znaczniki_Brutto.zbSpotName <> "Registration" Then
+                If My.Forms.Znaczniki_Brutto.zbSpotName <> "Registration" Then
                     ' The old entry is removed before Add, so repeated calls with the same spot
                     ' name keep one entry with the latest CMYK values. The value is stored as
                     ' percentages, for example "0;100;0;0". A "Registration" ink is never written
                     ' here.
-                    SettingsFileWriter.ResourceMap.Remove(MyServices.Forms.Znaczniki_Brutto.zbSpotName)
-                    SettingsFileWriter.ResourceMap.Add(MyServices.Forms.Znaczniki_Brutto.zbSpotName, CStr(MyServices.Forms.Znaczniki_Brutto.zbC) & ";" & CStr(MyServices.Forms.Znaczniki_Brutto.zbM) & ";" & CStr(MyServices.Forms.Znaczniki_Brutto.zbY) & ";" & CStr(MyServices.Forms.Znaczniki_Brutto.zbK))
+                    SettingsFileWriter.ResourceMap.Remove(My.Forms.Znaczniki_Brutto.zbSpotName)
+                    SettingsFileWriter.ResourceMap.Add(My.Forms.Znaczniki_Brutto.zbSpotName, CStr(My.Forms.Znaczniki_Brutto.zbC) & ";" & CStr(My.Forms.Znaczniki_Brutto.zbM) & ";" & CStr(My.Forms.Znaczniki_Brutto.zbY) & ";" & CStr(My.Forms.Znaczniki_Brutto.zbK))
                 End If
             End If
             CFR = 0
@@ -93,43 +92,43 @@ Partial Public Class Form_PasekWykonaj
                     ' the value from the previous column.
                     If SheetLayout.SignatureSize = 12 Then
                         If SheetLayout.BindingSides(0) = "L" Then
-                            If CStr(MyServices.Forms.Form_Glowna.DataGridView_Skladka_M.Item("Skladka", Strona_p_n).Value) = "B/B" Or CStr(MyServices.Forms.Form_Glowna.DataGridView_Skladka_M.Item("Skladka", Strona_p_n).Value) = "B/B z ZAPASEM" Then
+                            If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M.Item("Skladka", Strona_p_n).Value) = "B/B" Or CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M.Item("Skladka", Strona_p_n).Value) = "B/B z ZAPASEM" Then
                                 If CFS > 2 Then
-                                    PRZESUN_S = MyServices.Forms.Form_Opcje.NUD_Odstep12.Value
+                                    PRZESUN_S = My.Forms.Form_Opcje.NUD_Odstep12.Value
                                 End If
                                 If CFS <= 2 Then
                                     PRZESUN_S = 0
                                 End If
                             End If
-                            If CStr(MyServices.Forms.Form_Glowna.DataGridView_Skladka_M.Item("Skladka", Strona_p_n).Value) = "S/S" Then
+                            If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M.Item("Skladka", Strona_p_n).Value) = "S/S" Then
                                 If CFS = 1 Then
                                     PRZESUN_S = 0
                                 End If
                                 If CFS > 1 Then
-                                    PRZESUN_S = MyServices.Forms.Form_Opcje.NUD_Odstep12.Value
+                                    PRZESUN_S = My.Forms.Form_Opcje.NUD_Odstep12.Value
                                 End If
                             End If
                         End If
                         If SheetLayout.BindingSides(0) = "P" Then
-                            If CStr(MyServices.Forms.Form_Glowna.DataGridView_Skladka_M.Item("Skladka", Strona_p_n).Value) = "S/S" Then
+                            If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M.Item("Skladka", Strona_p_n).Value) = "S/S" Then
                                 If CFS > 2 Then
-                                    PRZESUN_S = MyServices.Forms.Form_Opcje.NUD_Odstep12.Value
+                                    PRZESUN_S = My.Forms.Form_Opcje.NUD_Odstep12.Value
                                 End If
                                 If CFS <= 2 Then
                                     PRZESUN_S = 0
                                 End If
                             End If
-                            If CStr(MyServices.Forms.Form_Glowna.DataGridView_Skladka_M.Item("Skladka", Strona_p_n).Value) = "B/B" Or CStr(MyServices.Forms.Form_Glowna.DataGridView_Skladka_M.Item("Skladka", Strona_p_n).Value) = "B/B z ZAPASEM" Then
+                            If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M.Item("Skladka", Strona_p_n).Value) = "B/B" Or CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M.Item("Skladka", Strona_p_n).Value) = "B/B z ZAPASEM" Then
                                 If CFS = 1 Then
                                     PRZESUN_S = 0
                                 End If
                                 If CFS > 1 Then
-                                    PRZESUN_S = MyServices.Forms.Form_Opcje.NUD_Odstep12.Value
+                                    PRZESUN_S = My.Forms.Form_Opcje.NUD_Odstep12.Value
                                 End If
                             End If
                         End If
                         If SheetLayout.BindingSides(0) <> "P" And SheetLayout.BindingSides(0) <> "L" Then
-                            If CStr(MyServices.Forms.Form_Glowna.DataGridView_Skladka_M.Item("Skladka", Strona_p_n).Value) = "S/S" Then
+                            If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M.Item("Skladka", Strona_p_n).Value) = "S/S" Then
                                 If CFS > 2 Then
                                     PRZESUN_S = 0
                                 End If
@@ -137,7 +136,7 @@ Partial Public Class Form_PasekWykonaj
                                     PRZESUN_S = 0
                                 End If
                             End If
-                            If CStr(MyServices.Forms.Form_Glowna.DataGridView_Skladka_M.Item("Skladka", Strona_p_n).Value) = "B/B" Or CStr(MyServices.Forms.Form_Glowna.DataGridView_Skladka_M.Item("Skladka", Strona_p_n).Value) = "B/B z ZAPASEM" Then
+                            If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M.Item("Skladka", Strona_p_n).Value) = "B/B" Or CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M.Item("Skladka", Strona_p_n).Value) = "B/B z ZAPASEM" Then
                                 If CFS = 1 Then
                                     PRZESUN_S = 0
                                 End If
@@ -148,7 +147,7 @@ Partial Public Class Form_PasekWykonaj
                         End If
                         ' Duplicated cards or pages and the ANA binding layouts always cancel the
                         ' 12-page gap, whatever was chosen above.
-                        If MyServices.Forms.Form_Glowna.ButtonItem_KartyPowielone.Checked = True Or MyServices.Forms.Form_Glowna.ButtonItem_KartyPowieloneK.Checked = True Or MyServices.Forms.Form_Glowna.ButtonItem_StronyPowielone.Checked = True Or MyServices.Forms.Form_Glowna.ButtonItem_KlejonaANA.Checked = True Or MyServices.Forms.Form_Glowna.ButtonItem_ZeszytowaANA.Checked = True Then
+                        If My.Forms.Form_Glowna.ButtonItem_KartyPowielone.Checked = True Or My.Forms.Form_Glowna.ButtonItem_KartyPowieloneK.Checked = True Or My.Forms.Form_Glowna.ButtonItem_StronyPowielone.Checked = True Or My.Forms.Form_Glowna.ButtonItem_KlejonaANA.Checked = True Or My.Forms.Form_Glowna.ButtonItem_ZeszytowaANA.Checked = True Then
                             PRZESUN_S = 0
                         End If
                     Else
@@ -188,13 +187,13 @@ Partial Public Class Form_PasekWykonaj
                 XTmp5 = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(CFS, Strona_p_n - 1) + PRZESUN_S
                 YTmp5 = My.Settings.MarginesGorny + ImpositionHelper.MarginRightA
 
-                ImpositionHelper.CurrentPage.Elements.Add(New Line(XTmp5 * 2.83464, YTmp5 * 2.83464, XTmp5 * 2.83464, (YTmp5 + CSng(MyServices.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)) * 2.83464, CSng(MyServices.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
+                ImpositionHelper.CurrentPage.Elements.Add(New Line(XTmp5 * 2.83464, YTmp5 * 2.83464, XTmp5 * 2.83464, (YTmp5 + CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)) * 2.83464, CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
 
                 ' The tick length is subtracted so the tick ends, rather than starts, at
                 ' MarginBottomA - MarginRightB. For example, with MarginBottomA 320, MarginRightB
                 ' 5 and length 3, the tick runs from 312 to 315, each plus MarginesGorny.
-                YTmp5 = My.Settings.MarginesGorny + ImpositionHelper.MarginBottomA - ImpositionHelper.MarginRightB - CSng(MyServices.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)
-                ImpositionHelper.CurrentPage.Elements.Add(New Line(XTmp5 * 2.83464, YTmp5 * 2.83464, XTmp5 * 2.83464, (YTmp5 + CSng(MyServices.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)) * 2.83464, CSng(MyServices.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
+                YTmp5 = My.Settings.MarginesGorny + ImpositionHelper.MarginBottomA - ImpositionHelper.MarginRightB - CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)
+                ImpositionHelper.CurrentPage.Elements.Add(New Line(XTmp5 * 2.83464, YTmp5 * 2.83464, XTmp5 * 2.83464, (YTmp5 + CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)) * 2.83464, CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
 
                 CFR = CFR + 1
 
@@ -202,10 +201,10 @@ Partial Public Class Form_PasekWykonaj
                 XTmp5 = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(CFS, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixB(CFS, Strona_p_n - 1) + PRZESUN_S
                 YTmp5 = My.Settings.MarginesGorny + ImpositionHelper.MarginRightA
 
-                ImpositionHelper.CurrentPage.Elements.Add(New Line(XTmp5 * 2.83464, YTmp5 * 2.83464, XTmp5 * 2.83464, (YTmp5 + CSng(MyServices.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)) * 2.83464, CSng(MyServices.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
+                ImpositionHelper.CurrentPage.Elements.Add(New Line(XTmp5 * 2.83464, YTmp5 * 2.83464, XTmp5 * 2.83464, (YTmp5 + CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)) * 2.83464, CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
 
-                YTmp5 = My.Settings.MarginesGorny + ImpositionHelper.MarginBottomA - ImpositionHelper.MarginRightB - CSng(MyServices.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)
-                ImpositionHelper.CurrentPage.Elements.Add(New Line(XTmp5 * 2.83464, YTmp5 * 2.83464, XTmp5 * 2.83464, (YTmp5 + CSng(MyServices.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)) * 2.83464, CSng(MyServices.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
+                YTmp5 = My.Settings.MarginesGorny + ImpositionHelper.MarginBottomA - ImpositionHelper.MarginRightB - CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)
+                ImpositionHelper.CurrentPage.Elements.Add(New Line(XTmp5 * 2.83464, YTmp5 * 2.83464, XTmp5 * 2.83464, (YTmp5 + CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)) * 2.83464, CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
             Next
 
 
@@ -235,12 +234,12 @@ Partial Public Class Form_PasekWykonaj
                 YTmp5 = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(CKR, Strona_p_n - 1) + PRZESUN_R
                 XTmp5 = My.Settings.MarginesLewy + ImpositionHelper.FoldTolerance
 
-                ImpositionHelper.CurrentPage.Elements.Add(New Line(XTmp5 * 2.83464, YTmp5 * 2.83464, (XTmp5 + CSng(MyServices.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)) * 2.83464, YTmp5 * 2.83464, CSng(MyServices.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
+                ImpositionHelper.CurrentPage.Elements.Add(New Line(XTmp5 * 2.83464, YTmp5 * 2.83464, (XTmp5 + CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)) * 2.83464, YTmp5 * 2.83464, CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
 
                 ' Mirror of the bottom tick: the length is subtracted so the right tick ends at
                 ' MarginTopB - FoldTolerance.
-                XTmp5 = My.Settings.MarginesLewy + ImpositionHelper.MarginTopB - ImpositionHelper.FoldTolerance - CSng(MyServices.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)
-                ImpositionHelper.CurrentPage.Elements.Add(New Line(XTmp5 * 2.83464, YTmp5 * 2.83464, (XTmp5 + CSng(MyServices.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)) * 2.83464, YTmp5 * 2.83464, CSng(MyServices.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
+                XTmp5 = My.Settings.MarginesLewy + ImpositionHelper.MarginTopB - ImpositionHelper.FoldTolerance - CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)
+                ImpositionHelper.CurrentPage.Elements.Add(New Line(XTmp5 * 2.83464, YTmp5 * 2.83464, (XTmp5 + CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)) * 2.83464, YTmp5 * 2.83464, CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
 
                 CFR = CFR + 1
 
@@ -248,10 +247,10 @@ Partial Public Class Form_PasekWykonaj
                 YTmp5 = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(CKR, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixD(CKR, Strona_p_n - 1) + PRZESUN_R
                 XTmp5 = My.Settings.MarginesLewy + ImpositionHelper.FoldTolerance
 
-                ImpositionHelper.CurrentPage.Elements.Add(New Line(XTmp5 * 2.83464, YTmp5 * 2.83464, (XTmp5 + CSng(MyServices.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)) * 2.83464, YTmp5 * 2.83464, CSng(MyServices.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
+                ImpositionHelper.CurrentPage.Elements.Add(New Line(XTmp5 * 2.83464, YTmp5 * 2.83464, (XTmp5 + CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)) * 2.83464, YTmp5 * 2.83464, CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
 
-                XTmp5 = My.Settings.MarginesLewy + ImpositionHelper.MarginTopB - ImpositionHelper.FoldTolerance - CSng(MyServices.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)
-                ImpositionHelper.CurrentPage.Elements.Add(New Line(XTmp5 * 2.83464, YTmp5 * 2.83464, (XTmp5 + CSng(MyServices.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)) * 2.83464, YTmp5 * 2.83464, CSng(MyServices.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
+                XTmp5 = My.Settings.MarginesLewy + ImpositionHelper.MarginTopB - ImpositionHelper.FoldTolerance - CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)
+                ImpositionHelper.CurrentPage.Elements.Add(New Line(XTmp5 * 2.83464, YTmp5 * 2.83464, (XTmp5 + CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)) * 2.83464, YTmp5 * 2.83464, CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
             Next
 
             ' Both shifts are reset so the corner loop does not start with the last values from
@@ -260,7 +259,7 @@ Partial Public Class Form_PasekWykonaj
             PRZESUN_R = 0
             ' Corner marks are drawn only in "Q" mode, so the mode checks inside the loop always
             ' pass. The loop covers every cell: SheetCountB columns by SheetCountA rows.
-            If MyServices.Forms.Znaczniki_Brutto.sb_ZaznaczNaroznikiB.Value = True And SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
+            If My.Forms.Znaczniki_Brutto.sb_ZaznaczNaroznikiB.Value = True And SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
                 For CFS = 1 To ImpositionHelper.SheetCountB
                     For CKR = 1 To ImpositionHelper.SheetCountA
                         If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
@@ -302,38 +301,38 @@ Partial Public Class Form_PasekWykonaj
                         ' they hold the bottom-right corner of the last cell.
                         ImpositionHelper.CutMarginY = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(CKR, Strona_p_n - 1) + PRZESUN_R
 
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line(ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, (ImpositionHelper.CutMarginX + 2) * 2.83464, ImpositionHelper.CutMarginY * 2.83464, (MyServices.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2), FrameColor))
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line(ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, ImpositionHelper.CutMarginX * 2.83464, (ImpositionHelper.CutMarginY + 2) * 2.83464, (MyServices.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2), FrameColor))
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line(ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, (ImpositionHelper.CutMarginX + 2) * 2.83464, ImpositionHelper.CutMarginY * 2.83464, CSng(MyServices.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line(ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, ImpositionHelper.CutMarginX * 2.83464, (ImpositionHelper.CutMarginY + 2) * 2.83464, CSng(MyServices.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line(ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, (ImpositionHelper.CutMarginX + 2) * 2.83464, ImpositionHelper.CutMarginY * 2.83464, (My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2), FrameColor))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line(ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, ImpositionHelper.CutMarginX * 2.83464, (ImpositionHelper.CutMarginY + 2) * 2.83464, (My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2), FrameColor))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line(ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, (ImpositionHelper.CutMarginX + 2) * 2.83464, ImpositionHelper.CutMarginY * 2.83464, CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line(ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, ImpositionHelper.CutMarginX * 2.83464, (ImpositionHelper.CutMarginY + 2) * 2.83464, CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
 
                         ' Top-right corner: the horizontal arm points back to -X, into the cell.
                         ImpositionHelper.CutMarginX = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(CFS, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixB(CFS, Strona_p_n - 1) + PRZESUN_S
                         ImpositionHelper.CutMarginY = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(CKR, Strona_p_n - 1) + PRZESUN_R
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line((ImpositionHelper.CutMarginX - 2) * 2.83464, ImpositionHelper.CutMarginY * 2.83464, ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, (MyServices.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2), FrameColor))
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line(ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, ImpositionHelper.CutMarginX * 2.83464, (ImpositionHelper.CutMarginY + 2) * 2.83464, (MyServices.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2), FrameColor))
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line((ImpositionHelper.CutMarginX - 2) * 2.83464, ImpositionHelper.CutMarginY * 2.83464, ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, CSng(MyServices.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line(ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, ImpositionHelper.CutMarginX * 2.83464, (ImpositionHelper.CutMarginY + 2) * 2.83464, CSng(MyServices.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line((ImpositionHelper.CutMarginX - 2) * 2.83464, ImpositionHelper.CutMarginY * 2.83464, ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, (My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2), FrameColor))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line(ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, ImpositionHelper.CutMarginX * 2.83464, (ImpositionHelper.CutMarginY + 2) * 2.83464, (My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2), FrameColor))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line((ImpositionHelper.CutMarginX - 2) * 2.83464, ImpositionHelper.CutMarginY * 2.83464, ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line(ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, ImpositionHelper.CutMarginX * 2.83464, (ImpositionHelper.CutMarginY + 2) * 2.83464, CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
 
                         ImpositionHelper.CutMarginX = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(CFS, Strona_p_n - 1) + PRZESUN_S
                         ' Bottom-left corner: the vertical arm points up to -Y, into the cell.
                         ImpositionHelper.CutMarginY = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(CKR, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixD(CKR, Strona_p_n - 1) + PRZESUN_R
 
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line(ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, (ImpositionHelper.CutMarginX + 2) * 2.83464, ImpositionHelper.CutMarginY * 2.83464, (MyServices.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2), FrameColor))
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line(ImpositionHelper.CutMarginX * 2.83464, (ImpositionHelper.CutMarginY - 2) * 2.83464, ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, (MyServices.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2), FrameColor))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line(ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, (ImpositionHelper.CutMarginX + 2) * 2.83464, ImpositionHelper.CutMarginY * 2.83464, (My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2), FrameColor))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line(ImpositionHelper.CutMarginX * 2.83464, (ImpositionHelper.CutMarginY - 2) * 2.83464, ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, (My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2), FrameColor))
 
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line(ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, (ImpositionHelper.CutMarginX + 2) * 2.83464, ImpositionHelper.CutMarginY * 2.83464, CSng(MyServices.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line(ImpositionHelper.CutMarginX * 2.83464, (ImpositionHelper.CutMarginY - 2) * 2.83464, ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, CSng(MyServices.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line(ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, (ImpositionHelper.CutMarginX + 2) * 2.83464, ImpositionHelper.CutMarginY * 2.83464, CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line(ImpositionHelper.CutMarginX * 2.83464, (ImpositionHelper.CutMarginY - 2) * 2.83464, ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
 
                         ' Bottom-right corner: both arms point back into the cell.
                         ImpositionHelper.CutMarginX = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(CFS, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixB(CFS, Strona_p_n - 1) + PRZESUN_S
                         ImpositionHelper.CutMarginY = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(CKR, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixD(CKR, Strona_p_n - 1) + PRZESUN_R
 
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line((ImpositionHelper.CutMarginX - 2) * 2.83464, ImpositionHelper.CutMarginY * 2.83464, ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, (MyServices.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2), FrameColor))
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line(ImpositionHelper.CutMarginX * 2.83464, (ImpositionHelper.CutMarginY - 2) * 2.83464, ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, (MyServices.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2), FrameColor))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line((ImpositionHelper.CutMarginX - 2) * 2.83464, ImpositionHelper.CutMarginY * 2.83464, ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, (My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2), FrameColor))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line(ImpositionHelper.CutMarginX * 2.83464, (ImpositionHelper.CutMarginY - 2) * 2.83464, ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, (My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2), FrameColor))
 
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line((ImpositionHelper.CutMarginX - 2) * 2.83464, ImpositionHelper.CutMarginY * 2.83464, ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, CSng(MyServices.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line(ImpositionHelper.CutMarginX * 2.83464, (ImpositionHelper.CutMarginY - 2) * 2.83464, ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, CSng(MyServices.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line((ImpositionHelper.CutMarginX - 2) * 2.83464, ImpositionHelper.CutMarginY * 2.83464, ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line(ImpositionHelper.CutMarginX * 2.83464, (ImpositionHelper.CutMarginY - 2) * 2.83464, ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
                     Next
                 Next
 

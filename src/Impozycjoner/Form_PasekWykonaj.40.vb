@@ -4,7 +4,6 @@ Imports SettingsExport
 Imports Imposition
 Imports PrintLayout
 Imports LabelGridLayout
-Imports AppHosting
 
 Namespace Impozycjoner
 Partial Public Class Form_PasekWykonaj
@@ -92,37 +91,37 @@ Partial Public Class Form_PasekWykonaj
             Dim color2 As Color = Nothing
 
             ' Percentages from 0 to 100 become the 0–1 range of CmykColor, so 50 becomes 0.5.
-            If MyServices.Forms.Znaczniki_Wycinka.zwSpot = False Then
-                color2 = New CmykColor(MyServices.Forms.Znaczniki_Wycinka.zwC / 100.0R, MyServices.Forms.Znaczniki_Wycinka.zwM / 100.0R, MyServices.Forms.Znaczniki_Wycinka.zwY / 100.0R, MyServices.Forms.Znaczniki_Wycinka.zwK / 100.0R)
+            If My.Forms.Znaczniki_Wycinka.zwSpot = False Then
+                color2 = New CmykColor(My.Forms.Znaczniki_Wycinka.zwC / 100.0R, My.Forms.Znaczniki_Wycinka.zwM / 100.0R, My.Forms.Znaczniki_Wycinka.zwY / 100.0R, My.Forms.Znaczniki_Wycinka.zwK / 100.0R)
             End If
 
-            If MyServices.Forms.Znaczniki_Wycinka.zwSpot = True Then
+            If My.Forms.Znaczniki_Wycinka.zwSpot = True Then
 
-                Dim SPOT_Color As CmykColor = New CmykColor(MyServices.Forms.Znaczniki_Wycinka.zwC / 100.0R, MyServices.Forms.Znaczniki_Wycinka.zwM / 100.0R, MyServices.Forms.Znaczniki_Wycinka.zwY / 100.0R, MyServices.Forms.Znaczniki_Wycinka.zwK / 100.0R)
-                Dim Ink As SpotColorInk = New SpotColorInk(MyServices.Forms.Znaczniki_Wycinka.zwSpotName, SPOT_Color)
-                color2 = New SpotColor(MyServices.Forms.Znaczniki_Wycinka.zwSpotTinta / 100.0R, Ink)
+                Dim SPOT_Color As CmykColor = New CmykColor(My.Forms.Znaczniki_Wycinka.zwC / 100.0R, My.Forms.Znaczniki_Wycinka.zwM / 100.0R, My.Forms.Znaczniki_Wycinka.zwY / 100.0R, My.Forms.Znaczniki_Wycinka.zwK / 100.0R)
+                Dim Ink As SpotColorInk = New SpotColorInk(My.Forms.Znaczniki_Wycinka.zwSpotName, SPOT_Color)
+                color2 = New SpotColor(My.Forms.Znaczniki_Wycinka.zwSpotTinta / 100.0R, Ink)
 
                 ' This spot name uses RegistrationSpotInk instead of a named ink and is never
                 ' written to ResourceMap.
-                If MyServices.Forms.Znaczniki_Wycinka.zwSpotName = Form_Nazwij_Spot.QuareTra_Kolor_Biały Then
-                    color2 = New SpotColor(MyServices.Forms.Znaczniki_Wycinka.zwSpotTinta / 100.0R, ImpositionHelper.RegistrationSpotInk)
+                If My.Forms.Znaczniki_Wycinka.zwSpotName = Form_Nazwij_Spot.QuareTra_Kolor_Biały Then
+                    color2 = New SpotColor(My.Forms.Znaczniki_Wycinka.zwSpotTinta / 100.0R, ImpositionHelper.RegistrationSpotInk)
                 End If
 
-                If MyServices.Forms.Znaczniki_Wycinka.zwSpotName <> Form_Nazwij_Spot.QuareTra_Kolor_Biały Then
+                If My.Forms.Znaczniki_Wycinka.zwSpotName <> Form_Nazwij_Spot.QuareTra_Kolor_Biały Then
                     ' Removing the entry before adding it lets each call store the current values
                     ' as C_M_Y_K, for example "0_100_0_0".
-                    SettingsFileWriter.ResourceMap.Remove(MyServices.Forms.Znaczniki_Wycinka.zwSpotName)
-                    SettingsFileWriter.ResourceMap.Add(MyServices.Forms.Znaczniki_Wycinka.zwSpotName, MyServices.Forms.Znaczniki_Wycinka.zwC & "_" & MyServices.Forms.Znaczniki_Wycinka.zwM & "_" & MyServices.Forms.Znaczniki_Wycinka.zwY & "_" & MyServices.Forms.Znaczniki_Wycinka.zwK)
+                    SettingsFileWriter.ResourceMap.Remove(My.Forms.Znaczniki_Wycinka.zwSpotName)
+                    SettingsFileWriter.ResourceMap.Add(My.Forms.Znaczniki_Wycinka.zwSpotName, My.Forms.Znaczniki_Wycinka.zwC & "_" & My.Forms.Znaczniki_Wycinka.zwM & "_" & My.Forms.Znaczniki_Wycinka.zwY & "_" & My.Forms.Znaczniki_Wycinka.zwK)
                 End If
 
             End If
 
 
-            If MyServices.Forms.Znaczniki_Wycinka.sb_ZaznaczSrodekWycinkiPionowej.Value = True And MyServices.Forms.Znaczniki_Wycinka.sb_ZaznaczSrodekWycinkiPionowej.Enabled = True Then
+            If My.Forms.Znaczniki_Wycinka.sb_ZaznaczSrodekWycinkiPionowej.Value = True And My.Forms.Znaczniki_Wycinka.sb_ZaznaczSrodekWycinkiPionowej.Enabled = True Then
 
                 ' Short mode draws a cross arm centred on the grid middle. Print-area mode draws a
                 ' strip across the gutter instead.
-                If MyServices.Forms.Znaczniki_Wycinka.sb_ZnacznikPoleZadruku.Value = False Then
+                If My.Forms.Znaczniki_Wycinka.sb_ZnacznikPoleZadruku.Value = False Then
 
                     ' "/" gives a floating-point result, so an odd count of 3 gives 1.5 cells and
                     ' places the mark mid-cell. For example, margin 10 + offset 5 + 2 × 50 gives
@@ -134,12 +133,12 @@ Partial Public Class Form_PasekWykonaj
 
                     ' 2.83464 converts mm to PDF points (72/25.4). The arm spans Y ± length/2, so
                     ' a length of 6 puts 3 mm on each side.
-                    ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, (Y - MyServices.Forms.Znaczniki_Wycinka.nud_WycinkaZnacznikiDlugosc.Value / 2) * 2.83464, X * 2.83464, (Y + MyServices.Forms.Znaczniki_Wycinka.nud_WycinkaZnacznikiDlugosc.Value / 2) * 2.83464, MyServices.Forms.Znaczniki_Wycinka.nud_WycinkaZnacznikiGrubosc.Value, color2))
+                    ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, (Y - My.Forms.Znaczniki_Wycinka.nud_WycinkaZnacznikiDlugosc.Value / 2) * 2.83464, X * 2.83464, (Y + My.Forms.Znaczniki_Wycinka.nud_WycinkaZnacznikiDlugosc.Value / 2) * 2.83464, My.Forms.Znaczniki_Wycinka.nud_WycinkaZnacznikiGrubosc.Value, color2))
 
                 End If
 
 
-                If MyServices.Forms.Znaczniki_Wycinka.sb_ZnacznikPoleZadruku.Value = True Then
+                If My.Forms.Znaczniki_Wycinka.sb_ZnacznikPoleZadruku.Value = True Then
 
                     X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA _
                     + (ImpositionHelper.SheetCountB / 2) * BruttoH_Slupek + SettingsFileWriter.FadeLevel / 2
@@ -148,7 +147,7 @@ Partial Public Class Form_PasekWykonaj
 
                     ' The strip starts at the top margin edge and runs down for TopGutterMm. It
                     ' uses the same X as the short mark.
-                    ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y * 2.83464, X * 2.83464, (Y + ImpositionHelper.TopGutterMm) * 2.83464, MyServices.Forms.Znaczniki_Wycinka.nud_WycinkaZnacznikiGrubosc.Value, color2))
+                    ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y * 2.83464, X * 2.83464, (Y + ImpositionHelper.TopGutterMm) * 2.83464, My.Forms.Znaczniki_Wycinka.nud_WycinkaZnacznikiGrubosc.Value, color2))
 
                 End If
 
@@ -164,32 +163,32 @@ Partial Public Class Form_PasekWykonaj
 
             Dim color2 As Color = Nothing
 
-            If MyServices.Forms.Znaczniki_Wycinka.zwSpot = False Then
-                color2 = New CmykColor(MyServices.Forms.Znaczniki_Wycinka.zwC / 100.0R, MyServices.Forms.Znaczniki_Wycinka.zwM / 100.0R, MyServices.Forms.Znaczniki_Wycinka.zwY / 100.0R, MyServices.Forms.Znaczniki_Wycinka.zwK / 100.0R)
+            If My.Forms.Znaczniki_Wycinka.zwSpot = False Then
+                color2 = New CmykColor(My.Forms.Znaczniki_Wycinka.zwC / 100.0R, My.Forms.Znaczniki_Wycinka.zwM / 100.0R, My.Forms.Znaczniki_Wycinka.zwY / 100.0R, My.Forms.Znaczniki_Wycinka.zwK / 100.0R)
             End If
 
-            If MyServices.Forms.Znaczniki_Wycinka.zwSpot = True Then
+            If My.Forms.Znaczniki_Wycinka.zwSpot = True Then
 
-                Dim SPOT_Color As CmykColor = New CmykColor(MyServices.Forms.Znaczniki_Wycinka.zwC / 100.0R, MyServices.Forms.Znaczniki_Wycinka.zwM / 100.0R, MyServices.Forms.Znaczniki_Wycinka.zwY / 100.0R, MyServices.Forms.Znaczniki_Wycinka.zwK / 100.0R)
-                Dim Ink As SpotColorInk = New SpotColorInk(MyServices.Forms.Znaczniki_Wycinka.zwSpotName, SPOT_Color)
-                color2 = New SpotColor(MyServices.Forms.Znaczniki_Wycinka.zwSpotTinta / 100.0R, Ink)
+                Dim SPOT_Color As CmykColor = New CmykColor(My.Forms.Znaczniki_Wycinka.zwC / 100.0R, My.Forms.Znaczniki_Wycinka.zwM / 100.0R, My.Forms.Znaczniki_Wycinka.zwY / 100.0R, My.Forms.Znaczniki_Wycinka.zwK / 100.0R)
+                Dim Ink As SpotColorInk = New SpotColorInk(My.Forms.Znaczniki_Wycinka.zwSpotName, SPOT_Color)
+                color2 = New SpotColor(My.Forms.Znaczniki_Wycinka.zwSpotTinta / 100.0R, Ink)
 
-                If MyServices.Forms.Znaczniki_Wycinka.zwSpotName = Form_Nazwij_Spot.QuareTra_Kolor_Biały Then
-                    color2 = New SpotColor(MyServices.Forms.Znaczniki_Wycinka.zwSpotTinta / 100.0R, ImpositionHelper.RegistrationSpotInk)
+                If My.Forms.Znaczniki_Wycinka.zwSpotName = Form_Nazwij_Spot.QuareTra_Kolor_Biały Then
+                    color2 = New SpotColor(My.Forms.Znaczniki_Wycinka.zwSpotTinta / 100.0R, ImpositionHelper.RegistrationSpotInk)
                 End If
 
 
-                If MyServices.Forms.Znaczniki_Wycinka.zwSpotName <> Form_Nazwij_Spot.QuareTra_Kolor_Biały Then
-                    SettingsFileWriter.ResourceMap.Remove(MyServices.Forms.Znaczniki_Wycinka.zwSpotName)
-                    SettingsFileWriter.ResourceMap.Add(MyServices.Forms.Znaczniki_Wycinka.zwSpotName, MyServices.Forms.Znaczniki_Wycinka.zwC & "_" & MyServices.Forms.Znaczniki_Wycinka.zwM & "_" & MyServices.Forms.Znaczniki_Wycinka.zwY & "_" & MyServices.Forms.Znaczniki_Wycinka.zwK)
+                If My.Forms.Znaczniki_Wycinka.zwSpotName <> Form_Nazwij_Spot.QuareTra_Kolor_Biały Then
+                    SettingsFileWriter.ResourceMap.Remove(My.Forms.Znaczniki_Wycinka.zwSpotName)
+                    SettingsFileWriter.ResourceMap.Add(My.Forms.Znaczniki_Wycinka.zwSpotName, My.Forms.Znaczniki_Wycinka.zwC & "_" & My.Forms.Znaczniki_Wycinka.zwM & "_" & My.Forms.Znaczniki_Wycinka.zwY & "_" & My.Forms.Znaczniki_Wycinka.zwK)
                 End If
 
             End If
 
 
-            If MyServices.Forms.Znaczniki_Wycinka.sb_ZaznaczSrodekWycinkiPoziomej.Value = True And MyServices.Forms.Znaczniki_Wycinka.sb_ZaznaczSrodekWycinkiPoziomej.Enabled = True Then
+            If My.Forms.Znaczniki_Wycinka.sb_ZaznaczSrodekWycinkiPoziomej.Value = True And My.Forms.Znaczniki_Wycinka.sb_ZaznaczSrodekWycinkiPoziomej.Enabled = True Then
 
-                If MyServices.Forms.Znaczniki_Wycinka.sb_ZnacznikPoleZadruku.Value = False Then
+                If My.Forms.Znaczniki_Wycinka.sb_ZnacznikPoleZadruku.Value = False Then
 
                     X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA _
                     + (ImpositionHelper.SheetCountB / 2) * BruttoH_Slupek + SettingsFileWriter.FadeLevel / 2
@@ -197,18 +196,18 @@ Partial Public Class Form_PasekWykonaj
                     Y = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + ((ImpositionHelper.SheetCountA / 2) * BruttoV_Wiersz) + SettingsFileWriter.FadeSpeed / 2
 
                     ' Same centre as the vertical mark, but the length here is spread along X.
-                    ImpositionHelper.CurrentPage.Elements.Add(New Line((X - MyServices.Forms.Znaczniki_Wycinka.nud_WycinkaZnacznikiDlugosc.Value / 2) * 2.83464, Y * 2.83464, (X + MyServices.Forms.Znaczniki_Wycinka.nud_WycinkaZnacznikiDlugosc.Value / 2) * 2.83464, Y * 2.83464, MyServices.Forms.Znaczniki_Wycinka.nud_WycinkaZnacznikiGrubosc.Value, color2))
+                    ImpositionHelper.CurrentPage.Elements.Add(New Line((X - My.Forms.Znaczniki_Wycinka.nud_WycinkaZnacznikiDlugosc.Value / 2) * 2.83464, Y * 2.83464, (X + My.Forms.Znaczniki_Wycinka.nud_WycinkaZnacznikiDlugosc.Value / 2) * 2.83464, Y * 2.83464, My.Forms.Znaczniki_Wycinka.nud_WycinkaZnacznikiGrubosc.Value, color2))
 
                 End If
 
-                If MyServices.Forms.Znaczniki_Wycinka.sb_ZnacznikPoleZadruku.Value = True Then
+                If My.Forms.Znaczniki_Wycinka.sb_ZnacznikPoleZadruku.Value = True Then
 
                     X = My.Settings.MarginesLewy + ImpositionHelper.FoldTolerance
                     Y = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + ((ImpositionHelper.SheetCountA / 2) * BruttoV_Wiersz) + SettingsFileWriter.FadeSpeed / 2
 
                     ' The strip runs right from the left offset for LeftGutterMm, at the same Y as
                     ' the short horizontal mark.
-                    ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y * 2.83464, (X + ImpositionHelper.LeftGutterMm) * 2.83464, Y * 2.83464, MyServices.Forms.Znaczniki_Wycinka.nud_WycinkaZnacznikiGrubosc.Value, color2))
+                    ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y * 2.83464, (X + ImpositionHelper.LeftGutterMm) * 2.83464, Y * 2.83464, My.Forms.Znaczniki_Wycinka.nud_WycinkaZnacznikiGrubosc.Value, color2))
 
                 End If
 

@@ -34,7 +34,7 @@ Partial Public Class Form_PasekWykonaj
 
             ' Each Checked test overwrites p_txt2. If none is checked, p_txt2 stays empty, and if
             ' several are checked, the last one wins.
-            If PageLayoutValues.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
+            If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
                 If Form_Glowna.ButtonX_DwustronnyPelnyB.Checked Then
                     p_txt2 = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & "_" & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtDPB & p_txt & ".pdf"
                 End If
@@ -54,7 +54,7 @@ Partial Public Class Form_PasekWykonaj
 
             ' In this mode the name carries SignatureSize instead of the column, row and product
             ' counts.
-            If PageLayoutValues.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then
+            If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then
 
                 If Form_Glowna.ButtonItem_KlejonaAOA.Checked Then
                     p_txt2 = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & "_" & SheetLayout.SignatureSize & Messages.txtK_AOA & p_txt & ".pdf"
@@ -71,7 +71,7 @@ Partial Public Class Form_PasekWykonaj
                 If Form_Glowna.ButtonItem_SzytoKlejona.Checked Then
                     ' This matches the digital variant below except for the number between the two
                     ' looked-up texts, which is RetryCount here and Counter there.
-                    p_txt2 = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & "_" & SheetLayout.SignatureSize & Messages.txtSymbol_SK & Resources2.StringTable.LookupText(55920) & PageLayoutValues.RetryCount & Resources2.StringTable.LookupText(26946) & p_txt & ".pdf"
+                    p_txt2 = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & "_" & SheetLayout.SignatureSize & Messages.txtSymbol_SK & Resources2.StringTable.LookupText(55920) & SettingsFileWriter.RetryCount & Resources2.StringTable.LookupText(26946) & p_txt & ".pdf"
                 End If
 
 
@@ -88,7 +88,7 @@ Partial Public Class Form_PasekWykonaj
                 End If
 
                 If Form_Glowna.ButtonItem_SzytoKlejonaCyfra.Checked Then
-                    p_txt2 = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & "_" & SheetLayout.SignatureSize & Messages.txtSymbol_SK & Resources2.StringTable.LookupText(55920) & PageLayoutValues.Counter & Resources2.StringTable.LookupText(26946) & p_txt & ".pdf"
+                    p_txt2 = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & "_" & SheetLayout.SignatureSize & Messages.txtSymbol_SK & Resources2.StringTable.LookupText(55920) & SettingsFileWriter.Counter & Resources2.StringTable.LookupText(26946) & p_txt & ".pdf"
                 End If
 
             End If
@@ -138,12 +138,12 @@ Partial Public Class Form_PasekWykonaj
         ' to the end. The open-result step near the end requires it to be above 0, so the other
         ' paths never open the merged file, only its folder.
         ImpositionHelper.CutColumnCount = 0
-        PageLayoutValues.ResourceMap.Clear()
+        SettingsFileWriter.ResourceMap.Clear()
 
         ProgressBarX1.Visible = False
         ProgressBarX2.Value = 0
 
-        If PageLayoutValues.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
+        If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
 
             ' With spot colours on, only the partial generator runs and all DetailLevel paths are
             ' skipped. The merge and cleanup block later runs only if UseSpotColors is False by
@@ -152,7 +152,7 @@ Partial Public Class Form_PasekWykonaj
                 GenerujSkladkeCzastkowa(ImpositionHelper.SelectedTemplateIndex)
             Else
 
-                If PageLayoutValues.DetailLevel = Resources2.StringTable.LookupText(118980) Then
+                If SettingsFileWriter.DetailLevel = Resources2.StringTable.LookupText(118980) Then
 
                     _copyCountFirst = 1
 
@@ -179,21 +179,21 @@ Partial Public Class Form_PasekWykonaj
                 End If
 
 
-                If PageLayoutValues.DetailLevel = Resources2.StringTable.LookupText(118998) Then
+                If SettingsFileWriter.DetailLevel = Resources2.StringTable.LookupText(118998) Then
 
                     _copyCountFirst = 1
 
                     ' t is the number of sheet columns to walk: 1 without grid rows, otherwise the
                     ' column count of DGW_Arkusze.
                     t = 1
-                    If PageLayoutValues.GridRows = 0 Then
+                    If SettingsFileWriter.GridRows = 0 Then
                         t = 1
                         ProgressBarX2.Maximum = ImpositionHelper.UsageRows * ImpositionHelper.UsageColumns
                     Else
                         t = Form_Glowna.DGW_Arkusze.ColumnCount
                         ' Example: 5 grid rows with 2 by 3 placements gives 30. Full duplex
                         ' doubles this to 60, and adding an even page doubles it again to 120.
-                        ProgressBarX2.Maximum = PageLayoutValues.GridRows * (ImpositionHelper.UsageRows * ImpositionHelper.UsageColumns)
+                        ProgressBarX2.Maximum = SettingsFileWriter.GridRows * (ImpositionHelper.UsageRows * ImpositionHelper.UsageColumns)
                     End If
 
                     If Form_Glowna.ButtonX_DwustronnyPelnyB.Checked Or Form_Glowna.ButtonX_DwustronnyPelnyC.Checked Then
@@ -219,9 +219,9 @@ Partial Public Class Form_PasekWykonaj
 
                         ' With a grid, only flagged columns are generated, and any summary is made
                         ' before the normal output.
-                        If ImpositionHelper.SheetFlags(ImpositionHelper.ActiveSheetColumn) = True And PageLayoutValues.GridRows <> 0 Then
+                        If ImpositionHelper.SheetFlags(ImpositionHelper.ActiveSheetColumn) = True And SettingsFileWriter.GridRows <> 0 Then
 
-                            If PageLayoutValues.IsLoaded = False Then
+                            If SettingsFileWriter.IsLoaded = False Then
                                 ' Summary sheets are made only when nothing is loaded, offset mode
                                 ' is off, and the summary switch is both enabled and on. The same
                                 ' four tests gate the summary merge, its metadata, its write and
@@ -236,7 +236,7 @@ Partial Public Class Form_PasekWykonaj
                         End If
 
                         ' Without grid rows, Hk is 1, so column 1 is generated exactly once.
-                        If PageLayoutValues.GridRows = 0 Then GenerujSkladke_Normal(1)
+                        If SettingsFileWriter.GridRows = 0 Then GenerujSkladke_Normal(1)
 
                         If ImpositionHelper.ShowPreview = True Then Me.Close() : Exit Sub
 
@@ -250,14 +250,14 @@ Partial Public Class Form_PasekWykonaj
 
                 End If
 
-                If PageLayoutValues.DetailLevel = Resources2.StringTable.LookupText(118536) Then
+                If SettingsFileWriter.DetailLevel = Resources2.StringTable.LookupText(118536) Then
 
                     _copyCountFirst = 1
 
 
                     ' Example: 2 by 3 placements with MaxValue 4 gives 24, before the same
                     ' doublings as above.
-                    ProgressBarX2.Maximum = ImpositionHelper.UsageRows * ImpositionHelper.UsageColumns * PageLayoutValues.MaxValue
+                    ProgressBarX2.Maximum = ImpositionHelper.UsageRows * ImpositionHelper.UsageColumns * SettingsFileWriter.MaxValue
 
                     If Form_Glowna.ButtonX_DwustronnyPelnyB.Checked Or Form_Glowna.ButtonX_DwustronnyPelnyC.Checked Then
                         ProgressBarX2.Maximum = ProgressBarX2.Maximum * 2
@@ -312,15 +312,15 @@ Partial Public Class Form_PasekWykonaj
 
                     ' MinValue serves as the pass counter from 1 to MaxValue, and the upper bound
                     ' is read once into Hk.
-                    Hk = PageLayoutValues.MaxValue
-                    PageLayoutValues.MinValue = 1
+                    Hk = SettingsFileWriter.MaxValue
+                    SettingsFileWriter.MinValue = 1
 
-                    Do While PageLayoutValues.MinValue <= Hk
+                    Do While SettingsFileWriter.MinValue <= Hk
 
                         ImpositionHelper.UseSpotColors = False
                         Windows.Forms.Cursor.Current = Cursors.WaitCursor
 
-                        If PageLayoutValues.IsLoaded = False Then
+                        If SettingsFileWriter.IsLoaded = False Then
                             If Form_Glowna.RB_TrybOffsetowy.Value = False And Form_Glowna.sb_DodajSummary.Enabled = True And Form_Glowna.sb_DodajSummary.Value = True Then
                                 GenerujSkladke_Podsumowanie(ImpositionHelper.ActiveSheetColumn)
                             End If
@@ -366,14 +366,14 @@ Partial Public Class Form_PasekWykonaj
                         ' the next pass starts from consistent numbering.
                         Form_Glowna.Podsumuj_skladke_I_KreatorFalse()
 
-                        PageLayoutValues.ClearMarkedRows()
+                        SettingsFileWriter.ClearMarkedRows()
                         Form_Glowna.Przenumeruj()
 
                         If ImpositionHelper.ShowPreview = True Then Me.Close() : Exit Sub
 
                         Me.Refresh()
                         Windows.Forms.Cursor.Current = Cursors.Default
-                        PageLayoutValues.MinValue = PageLayoutValues.MinValue + 1
+                        SettingsFileWriter.MinValue = SettingsFileWriter.MinValue + 1
 
                     Loop
 
@@ -402,13 +402,13 @@ Partial Public Class Form_PasekWykonaj
                     Next
 
                     Form_Glowna.Podsumuj_skladke_I_KreatorFalse()
-                    PageLayoutValues.ClearMarkedRows()
+                    SettingsFileWriter.ClearMarkedRows()
                     Form_Glowna.Przenumeruj()
                     Form_Glowna.ContextMenuBar1.SetContextMenuEx(Form_Glowna.DGW_ListaPlikowI, Form_Glowna.MenuPK_TabelaStron)
 
                 End If
 
-                If PageLayoutValues.DetailLevel = Resources2.StringTable.LookupText(118286) Then
+                If SettingsFileWriter.DetailLevel = Resources2.StringTable.LookupText(118286) Then
 
                     Dim PP As Integer = 1
 
@@ -463,7 +463,7 @@ Partial Public Class Form_PasekWykonaj
 
                 End If
 
-                If PageLayoutValues.DetailLevel = Resources2.StringTable.LookupText(118316) Then
+                If SettingsFileWriter.DetailLevel = Resources2.StringTable.LookupText(118316) Then
 
                     Dim PP As Integer = 1
 
@@ -515,7 +515,7 @@ Partial Public Class Form_PasekWykonaj
         '----------------------------------- kafle powielone - karta lub PSO -------------------------------------
 
 
-        If PageLayoutValues.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then
+        If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then
 
 
             ' IsDirty is True only when tabela has no rows.
@@ -556,7 +556,7 @@ Partial Public Class Form_PasekWykonaj
 
                 ' In "Crease to crease" mode neither output path is assigned here, so
                 ' _outputPathFirst keeps whatever value the field already holds.
-                If PageLayoutValues.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
+                If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
 
 
                     Dim p_txt20 As String
@@ -665,9 +665,9 @@ Partial Public Class Form_PasekWykonaj
                         k.Append(pdf_doc)
                     End If
 
-                    If PageLayoutValues.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
+                    If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
 
-                        If PageLayoutValues.IsLoaded = False And Form_Glowna.RB_TrybOffsetowy.Value = False And Form_Glowna.sb_DodajSummary.Enabled = True And Form_Glowna.sb_DodajSummary.Value = True Then
+                        If SettingsFileWriter.IsLoaded = False And Form_Glowna.RB_TrybOffsetowy.Value = False And Form_Glowna.sb_DodajSummary.Enabled = True And Form_Glowna.sb_DodajSummary.Value = True Then
                             If ImpositionHelper.natemat(ImpositionHelper.RowSpacing) <> Nothing Then
                                 Dim pdf_doc2 As New Merger.PdfDocument(ImpositionHelper.natemat(ImpositionHelper.RowSpacing))
                                 l.Append(pdf_doc2)
@@ -711,7 +711,7 @@ Partial Public Class Form_PasekWykonaj
                 End If
 
 
-                If PageLayoutValues.IsLoaded = False And Form_Glowna.RB_TrybOffsetowy.Value = False And Form_Glowna.sb_DodajSummary.Enabled = True And Form_Glowna.sb_DodajSummary.Value = True Then
+                If SettingsFileWriter.IsLoaded = False And Form_Glowna.RB_TrybOffsetowy.Value = False And Form_Glowna.sb_DodajSummary.Enabled = True And Form_Glowna.sb_DodajSummary.Value = True Then
                     l.Producer = My.Settings.docProducer
                     l.Creator = My.Settings.docCreator
 
@@ -744,7 +744,7 @@ Partial Public Class Form_PasekWykonaj
 
                 ' Besides the summary gate, the summary document is written only outside
                 ' single-cut mode and only in "Break to cut" mode.
-                If PageLayoutValues.IsLoaded = False And Form_Glowna.RB_TrybOffsetowy.Value = False And Form_Glowna.sb_DodajSummary.Enabled = True And Form_Glowna.sb_DodajSummary.Value = True And Not ImpositionHelper.SingleCutMode And PageLayoutValues.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
+                If SettingsFileWriter.IsLoaded = False And Form_Glowna.RB_TrybOffsetowy.Value = False And Form_Glowna.sb_DodajSummary.Enabled = True And Form_Glowna.sb_DodajSummary.Value = True And Not ImpositionHelper.SingleCutMode And SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
                     l.Draw(_outputPathSecond)
                 End If
 
@@ -783,7 +783,7 @@ Partial Public Class Form_PasekWykonaj
                         If IO.File.Exists(Path.Combine(IO.Path.GetDirectoryName(ImpositionHelper.PdfVersionText), IO.Path.GetFileName(ImpositionHelper.ButtonNameCache(ImpositionHelper.RowSpacing)))) Then
                             IO.File.Delete(Path.Combine(IO.Path.GetDirectoryName(ImpositionHelper.PdfVersionText), IO.Path.GetFileName(ImpositionHelper.ButtonNameCache(ImpositionHelper.RowSpacing))))
                         End If
-                        If PageLayoutValues.IsLoaded = False And Form_Glowna.RB_TrybOffsetowy.Value = False And Form_Glowna.sb_DodajSummary.Enabled = True And Form_Glowna.sb_DodajSummary.Value = True And PageLayoutValues.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
+                        If SettingsFileWriter.IsLoaded = False And Form_Glowna.RB_TrybOffsetowy.Value = False And Form_Glowna.sb_DodajSummary.Enabled = True And Form_Glowna.sb_DodajSummary.Value = True And SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
                             If IO.File.Exists(ImpositionHelper.natemat(ImpositionHelper.RowSpacing)) Then
                                 IO.File.Delete(ImpositionHelper.natemat(ImpositionHelper.RowSpacing))
                             End If
@@ -826,7 +826,7 @@ Partial Public Class Form_PasekWykonaj
             '------------------------------------------------------------------------
             ' usuwanie 2 plik
             '--------------------------------------------------------------------------------------
-            If PageLayoutValues.IsLoaded = False And Form_Glowna.RB_TrybOffsetowy.Value = False And Form_Glowna.sb_DodajSummary.Enabled = True And Form_Glowna.sb_DodajSummary.Value = True And PageLayoutValues.CurrentOpenMode = Resources2.StringTable.LookupText(104850) And ImpositionHelper.ButtonNameCache.Length - 1 = 1 Then
+            If SettingsFileWriter.IsLoaded = False And Form_Glowna.RB_TrybOffsetowy.Value = False And Form_Glowna.sb_DodajSummary.Enabled = True And Form_Glowna.sb_DodajSummary.Value = True And SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) And ImpositionHelper.ButtonNameCache.Length - 1 = 1 Then
                 ' A single summary file is moved into the source folder in the same way. This runs
                 ' whether or not ChB_UsunAll is set.
                 If ImpositionHelper.natemat(1) <> Path.Combine(Path.GetDirectoryName(ImpositionHelper.PdfVersionText), Path.GetFileName(ImpositionHelper.natemat(1))) Then
@@ -874,7 +874,7 @@ Partial Public Class Form_PasekWykonaj
             ' The .tmp files in the working subfolder are deleted after every run that reaches
             ' this point. Preview runs return before it. A missing folder is written to the
             ' console and ignored, and any other exception propagates.
-            Dim fileEntries As String() = Directory.GetFiles(PageLayoutValues.BasePath & Resources2.StringTable.LookupText(55724), "*.tmp")
+            Dim fileEntries As String() = Directory.GetFiles(SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(55724), "*.tmp")
             For Each fileName As String In fileEntries
                 File.Delete(fileName)
             Next fileName

@@ -144,7 +144,7 @@ Namespace Impozycjoner
                 Dim txt_kom As String = Form_Glowna.DataGridView_Skladka_M.Item(ColSkladM_NazwaKomletu, Kompletm).Value
                 Dim ileS As String = Form_Glowna.DataGridView_Skladka_M.Item(ColSkladM_Komplet, Kompletm).Value
                 Dim nrs_ As String = Form_Glowna.DataGridView_Skladka_M.Item(ColSkladM_NazwaKomletu, Kompletm).Value
-                Dim txtSygn As String = Form_Glowna.DataGridView_Skladka_M.Item(StringResources.StringTable.LookupText(56644), Kompletm).Value
+                Dim txtSygn As String = Form_Glowna.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(56644), Kompletm).Value
                 If Form_Glowna.ButtonItem_SzytoKlejona.Checked = True Then txtSygn = txtSygn & txtSymbol_SK
                 If Form_Glowna.ButtonItem_KlejonaAOA.Checked = True Then txtSygn = txtSygn & txtSymbol_K
                 If Form_Glowna.ButtonItem_ZeszytowaAWA.Checked = True Then txtSygn = txtSygn & txtSymbol_Z
@@ -201,11 +201,11 @@ Namespace Impozycjoner
                 ' Suffix of the name: the set type for non-brutto sets; for brutto sets, the pass
                 ' number when an even page is added, otherwise "n".
                 If ileS <> ComBox_Komplet.brutto Then
-                    ImpositionHelper.ProgressMessage = nazwaPliku & "\" & System.IO.Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & " - " & txtSygn & " - " & skladX & StringResources.StringTable.LookupText(47044) & ImpositionHelper.ErrorMessage & txtS.ToLower & ileS & fraza & ".pdf"
+                    ImpositionHelper.ProgressMessage = nazwaPliku & "\" & System.IO.Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & " - " & txtSygn & " - " & skladX & Resources2.StringTable.LookupText(47044) & ImpositionHelper.ErrorMessage & txtS.ToLower & ileS & fraza & ".pdf"
                 ElseIf Form_Glowna.ChB_Cyfra_DodajParzysta.Enabled = True And Form_Glowna.ChB_Cyfra_DodajParzysta.Value = True Then
-                    ImpositionHelper.ProgressMessage = nazwaPliku & "\" & System.IO.Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & " - " & txtSygn & " - " & skladX & StringResources.StringTable.LookupText(47044) & ImpositionHelper.ErrorMessage & txtS.ToLower & _currentIndex & fraza & ".pdf"
+                    ImpositionHelper.ProgressMessage = nazwaPliku & "\" & System.IO.Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & " - " & txtSygn & " - " & skladX & Resources2.StringTable.LookupText(47044) & ImpositionHelper.ErrorMessage & txtS.ToLower & _currentIndex & fraza & ".pdf"
                 Else
-                    ImpositionHelper.ProgressMessage = nazwaPliku & "\" & System.IO.Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & " - " & txtSygn & " - " & skladX & StringResources.StringTable.LookupText(47044) & ImpositionHelper.ErrorMessage & txtS.ToLower & "n" & fraza & ".pdf"
+                    ImpositionHelper.ProgressMessage = nazwaPliku & "\" & System.IO.Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & " - " & txtSygn & " - " & skladX & Resources2.StringTable.LookupText(47044) & ImpositionHelper.ErrorMessage & txtS.ToLower & "n" & fraza & ".pdf"
                 End If
 
                 Form_Glowna.aktualny_preview = SettingsFileWriter.BasePath & "\strona_tmp_" & _currentIndex & ".pdf"
@@ -426,7 +426,7 @@ Namespace Impozycjoner
                 Catch ex As Exception
                     ' A failed file write shows the dialog and leaves at once. The second pass,
                     ' the temp-file cleanup and the form close are all skipped.
-                    SettingsFileWriter.ShowMessageDialog(Messages.txtNie_mozna_poprawnie_zapisac_pliku & vbCrLf & ImpositionHelper.ProgressMessage & vbCrLf & Messages.txtNie_mozna_poprawnie_zapisac_pliku_b & vbCrLf & Form_Glowna.DataGridView_Skladka_M.Item(ColSkladM_NazwaKomletu, Kompletm).Value & vbCrLf & Messages.txtNie_mozna_poprawnie_zapisac_pliku_c & vbCrLf & vbCrLf & Messages.txtNie_mozna_poprawnie_zapisac_pliku_d & vbCrLf & vbCrLf & Messages.txtOstrzezenieWakat, Messages.txtKomunikat, StringResources.StringTable.LookupText(10596), "", "", "!"c)
+                    SettingsFileWriter.ShowMessageDialog(Messages.txtNie_mozna_poprawnie_zapisac_pliku & vbCrLf & ImpositionHelper.ProgressMessage & vbCrLf & Messages.txtNie_mozna_poprawnie_zapisac_pliku_b & vbCrLf & Form_Glowna.DataGridView_Skladka_M.Item(ColSkladM_NazwaKomletu, Kompletm).Value & vbCrLf & Messages.txtNie_mozna_poprawnie_zapisac_pliku_c & vbCrLf & vbCrLf & Messages.txtNie_mozna_poprawnie_zapisac_pliku_d & vbCrLf & vbCrLf & Messages.txtOstrzezenieWakat, Messages.txtKomunikat, Resources2.StringTable.LookupText(10596), "", "", "!"c)
                     Exit Sub
                 End Try
                 ' Counts completed passes. It was reset to 0 before the loop.

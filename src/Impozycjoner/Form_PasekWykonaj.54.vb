@@ -62,132 +62,132 @@ Partial Public Class Form_PasekWykonaj
                 If stronaarkusza = "A" Then
                     ' Modes and schemes are compared with localised string table text. A mode
                     ' matching neither branch draws nothing.
-                    If Imposition.ImpositionHelper.ModeName = StringResources.StringTable.LookupText(28476) Then
+                    If Imposition.ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) Then
                         ' Only the first scheme code is checked.
-                        If PrintLayout.SheetLayout.SchemeCodes(0) = StringResources.StringTable.LookupText(115322) Then Rysuj_ZnacznikLamaniaKrzyzowego(1, Kolor)
-                        If PrintLayout.SheetLayout.SchemeCodes(0) = StringResources.StringTable.LookupText(115340) Then Rysuj_ZnacznikLamaniaKrzyzowego(1, Kolor)
-                        If PrintLayout.SheetLayout.SchemeCodes(0) = StringResources.StringTable.LookupText(115358) Then Rysuj_ZnacznikLamaniaKrzyzowego(1, Kolor)
-                        If PrintLayout.SheetLayout.SchemeCodes(0) = StringResources.StringTable.LookupText(115376) Then Rysuj_ZnacznikLamaniaKrzyzowego(1, Kolor)
+                        If PrintLayout.SheetLayout.SchemeCodes(0) = Resources2.StringTable.LookupText(115322) Then Rysuj_ZnacznikLamaniaKrzyzowego(1, Kolor)
+                        If PrintLayout.SheetLayout.SchemeCodes(0) = Resources2.StringTable.LookupText(115340) Then Rysuj_ZnacznikLamaniaKrzyzowego(1, Kolor)
+                        If PrintLayout.SheetLayout.SchemeCodes(0) = Resources2.StringTable.LookupText(115358) Then Rysuj_ZnacznikLamaniaKrzyzowego(1, Kolor)
+                        If PrintLayout.SheetLayout.SchemeCodes(0) = Resources2.StringTable.LookupText(115376) Then Rysuj_ZnacznikLamaniaKrzyzowego(1, Kolor)
                     End If
 
-                    If Imposition.ImpositionHelper.ModeName = StringResources.StringTable.LookupText(17202) Then
-                        If PrintLayout.SheetLayout.SchemeCodes(0) = StringResources.StringTable.LookupText(115994) Then Rysuj_ZnacznikLamaniaKrzyzowego(1, Kolor)
-                        If PrintLayout.SheetLayout.SchemeCodes(0) = StringResources.StringTable.LookupText(116012) Then Rysuj_ZnacznikLamaniaKrzyzowego(1, Kolor)
-                        If PrintLayout.SheetLayout.SchemeCodes(0) = StringResources.StringTable.LookupText(116030) Then Rysuj_ZnacznikLamaniaKrzyzowego(1, Kolor)
-                        If PrintLayout.SheetLayout.SchemeCodes(0) = StringResources.StringTable.LookupText(116048) Then Rysuj_ZnacznikLamaniaKrzyzowego(1, Kolor)
+                    If Imposition.ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) Then
+                        If PrintLayout.SheetLayout.SchemeCodes(0) = Resources2.StringTable.LookupText(115994) Then Rysuj_ZnacznikLamaniaKrzyzowego(1, Kolor)
+                        If PrintLayout.SheetLayout.SchemeCodes(0) = Resources2.StringTable.LookupText(116012) Then Rysuj_ZnacznikLamaniaKrzyzowego(1, Kolor)
+                        If PrintLayout.SheetLayout.SchemeCodes(0) = Resources2.StringTable.LookupText(116030) Then Rysuj_ZnacznikLamaniaKrzyzowego(1, Kolor)
+                        If PrintLayout.SheetLayout.SchemeCodes(0) = Resources2.StringTable.LookupText(116048) Then Rysuj_ZnacznikLamaniaKrzyzowego(1, Kolor)
                     End If
                 End If
 
             Case 12
                 ' The 12-page branch checks neither the mode nor the side. Its marks are drawn on
                 ' whatever side this is called for, except the "A2"-only mark below.
-                If PrintLayout.SheetLayout.SchemeCodes(0) = StringResources.StringTable.LookupText(110614) Then
+                If PrintLayout.SheetLayout.SchemeCodes(0) = Resources2.StringTable.LookupText(110614) Then
                     Rysuj_ZnacznikLamaniaKrzyzowego(3, Kolor)
                     ' Uses And, not AndAlso, so the grid cell is read even when the side is not
                     ' "A2". The cell comes from the column named by the lookup, at row
                     ' _columnCountFirst, and must equal the literal followed by
                     ' Messages.ResourceStringSB. The extra mark is drawn only on side "A2".
-                    If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M(StringResources.StringTable.LookupText(56644), _columnCountFirst).Value) = "dość na brzegu" & Messages.ResourceStringSB And stronaarkusza = "A2" Then Rysuj_ZnacznikLamaniaKrzyzowego(2, Kolor)
+                    If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56644), _columnCountFirst).Value) = "dość na brzegu" & Messages.ResourceStringSB And stronaarkusza = "A2" Then Rysuj_ZnacznikLamaniaKrzyzowego(2, Kolor)
                 End If
-                If PrintLayout.SheetLayout.SchemeCodes(0) = StringResources.StringTable.LookupText(110640) Then Rysuj_ZnacznikLamaniaKrzyzowego(1, Kolor)
+                If PrintLayout.SheetLayout.SchemeCodes(0) = Resources2.StringTable.LookupText(110640) Then Rysuj_ZnacznikLamaniaKrzyzowego(1, Kolor)
 
-                If PrintLayout.SheetLayout.SchemeCodes(0) = StringResources.StringTable.LookupText(110666) Then Rysuj_ZnacznikLamaniaKrzyzowego(3, Kolor)
+                If PrintLayout.SheetLayout.SchemeCodes(0) = Resources2.StringTable.LookupText(110666) Then Rysuj_ZnacznikLamaniaKrzyzowego(3, Kolor)
 
-                If PrintLayout.SheetLayout.SchemeCodes(0) = StringResources.StringTable.LookupText(110692) Then Rysuj_ZnacznikLamaniaKrzyzowego(1, Kolor)
+                If PrintLayout.SheetLayout.SchemeCodes(0) = Resources2.StringTable.LookupText(110692) Then Rysuj_ZnacznikLamaniaKrzyzowego(1, Kolor)
 
 
             Case 16
                 ' Each scheme test is a separate If, not ElseIf. If two looked-up codes were equal
                 ' text, the marks of both blocks would be drawn.
-                If Imposition.ImpositionHelper.ModeName = StringResources.StringTable.LookupText(28476) Then
-                    If PrintLayout.SheetLayout.SchemeCodes(0) = StringResources.StringTable.LookupText(111916) Then
+                If Imposition.ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) Then
+                    If PrintLayout.SheetLayout.SchemeCodes(0) = Resources2.StringTable.LookupText(111916) Then
                         If stronaarkusza = "A" Then Rysuj_ZnacznikLamaniaKrzyzowego(2, Kolor)
                         If stronaarkusza = "A" Then Rysuj_ZnacznikLamaniaKrzyzowego(3, Kolor)
                         ' On "A2", this repeats one of the marks already drawn on "A" for the same
                         ' scheme.
-                        If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M(StringResources.StringTable.LookupText(56644), _columnCountFirst).Value) = "dość na brzegu" & Messages.ResourceStringSB And stronaarkusza = "A2" Then Rysuj_ZnacznikLamaniaKrzyzowego(3, Kolor)
+                        If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56644), _columnCountFirst).Value) = "dość na brzegu" & Messages.ResourceStringSB And stronaarkusza = "A2" Then Rysuj_ZnacznikLamaniaKrzyzowego(3, Kolor)
                     End If
 
-                    If PrintLayout.SheetLayout.SchemeCodes(0) = StringResources.StringTable.LookupText(111942) Then
+                    If PrintLayout.SheetLayout.SchemeCodes(0) = Resources2.StringTable.LookupText(111942) Then
                         If stronaarkusza = "A" Then Rysuj_ZnacznikLamaniaKrzyzowego(2, Kolor)
                         If stronaarkusza = "A" Then Rysuj_ZnacznikLamaniaKrzyzowego(1, Kolor)
-                        If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M(StringResources.StringTable.LookupText(56644), _columnCountFirst).Value) = "dość na brzegu" & Messages.ResourceStringSB And stronaarkusza = "A2" Then Rysuj_ZnacznikLamaniaKrzyzowego(1, Kolor)
+                        If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56644), _columnCountFirst).Value) = "dość na brzegu" & Messages.ResourceStringSB And stronaarkusza = "A2" Then Rysuj_ZnacznikLamaniaKrzyzowego(1, Kolor)
                     End If
 
-                    If PrintLayout.SheetLayout.SchemeCodes(0) = StringResources.StringTable.LookupText(111968) Then
-                        If stronaarkusza = "A" Then Rysuj_ZnacznikLamaniaKrzyzowego(1, Kolor)
-                        If stronaarkusza = "A" Then Rysuj_ZnacznikLamaniaKrzyzowego(2, Kolor)
-                        If stronaarkusza = "A" Then Rysuj_ZnacznikLamaniaKrzyzowego(3, Kolor)
-                        If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M(StringResources.StringTable.LookupText(56644), _columnCountFirst).Value) = "dość na brzegu" & Messages.ResourceStringSB And stronaarkusza = "A2" Then Rysuj_ZnacznikLamaniaKrzyzowego(3, Kolor)
-                    End If
-
-                    If PrintLayout.SheetLayout.SchemeCodes(0) = StringResources.StringTable.LookupText(111994) Then
+                    If PrintLayout.SheetLayout.SchemeCodes(0) = Resources2.StringTable.LookupText(111968) Then
                         If stronaarkusza = "A" Then Rysuj_ZnacznikLamaniaKrzyzowego(1, Kolor)
                         If stronaarkusza = "A" Then Rysuj_ZnacznikLamaniaKrzyzowego(2, Kolor)
                         If stronaarkusza = "A" Then Rysuj_ZnacznikLamaniaKrzyzowego(3, Kolor)
-                        If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M(StringResources.StringTable.LookupText(56644), _columnCountFirst).Value) = "dość na brzegu" & Messages.ResourceStringSB And stronaarkusza = "A2" Then Rysuj_ZnacznikLamaniaKrzyzowego(1, Kolor)
+                        If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56644), _columnCountFirst).Value) = "dość na brzegu" & Messages.ResourceStringSB And stronaarkusza = "A2" Then Rysuj_ZnacznikLamaniaKrzyzowego(3, Kolor)
                     End If
 
-                    If PrintLayout.SheetLayout.SchemeCodes(0) = StringResources.StringTable.LookupText(112020) Then
-                        If stronaarkusza = "A" Then Rysuj_ZnacznikLamaniaKrzyzowego(2, Kolor)
-                        If stronaarkusza = "A" Then Rysuj_ZnacznikLamaniaKrzyzowego(3, Kolor)
-                        If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M(StringResources.StringTable.LookupText(56644), _columnCountFirst).Value) = "dość na brzegu" & Messages.ResourceStringSB And stronaarkusza = "A2" Then Rysuj_ZnacznikLamaniaKrzyzowego(3, Kolor)
-                    End If
-
-                    If PrintLayout.SheetLayout.SchemeCodes(0) = StringResources.StringTable.LookupText(112046) Then
-                        If stronaarkusza = "A" Then Rysuj_ZnacznikLamaniaKrzyzowego(1, Kolor)
-                        If stronaarkusza = "A" Then Rysuj_ZnacznikLamaniaKrzyzowego(2, Kolor)
-                        If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M(StringResources.StringTable.LookupText(56644), _columnCountFirst).Value) = "dość na brzegu" & Messages.ResourceStringSB And stronaarkusza = "A2" Then Rysuj_ZnacznikLamaniaKrzyzowego(1, Kolor)
-                    End If
-
-                    If PrintLayout.SheetLayout.SchemeCodes(0) = StringResources.StringTable.LookupText(112072) Then
+                    If PrintLayout.SheetLayout.SchemeCodes(0) = Resources2.StringTable.LookupText(111994) Then
                         If stronaarkusza = "A" Then Rysuj_ZnacznikLamaniaKrzyzowego(1, Kolor)
                         If stronaarkusza = "A" Then Rysuj_ZnacznikLamaniaKrzyzowego(2, Kolor)
                         If stronaarkusza = "A" Then Rysuj_ZnacznikLamaniaKrzyzowego(3, Kolor)
-                        If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M(StringResources.StringTable.LookupText(56644), _columnCountFirst).Value) = "dość na brzegu" & Messages.ResourceStringSB And stronaarkusza = "A2" Then Rysuj_ZnacznikLamaniaKrzyzowego(3, Kolor)
+                        If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56644), _columnCountFirst).Value) = "dość na brzegu" & Messages.ResourceStringSB And stronaarkusza = "A2" Then Rysuj_ZnacznikLamaniaKrzyzowego(1, Kolor)
                     End If
 
-                    If PrintLayout.SheetLayout.SchemeCodes(0) = StringResources.StringTable.LookupText(112098) Then
+                    If PrintLayout.SheetLayout.SchemeCodes(0) = Resources2.StringTable.LookupText(112020) Then
+                        If stronaarkusza = "A" Then Rysuj_ZnacznikLamaniaKrzyzowego(2, Kolor)
+                        If stronaarkusza = "A" Then Rysuj_ZnacznikLamaniaKrzyzowego(3, Kolor)
+                        If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56644), _columnCountFirst).Value) = "dość na brzegu" & Messages.ResourceStringSB And stronaarkusza = "A2" Then Rysuj_ZnacznikLamaniaKrzyzowego(3, Kolor)
+                    End If
+
+                    If PrintLayout.SheetLayout.SchemeCodes(0) = Resources2.StringTable.LookupText(112046) Then
+                        If stronaarkusza = "A" Then Rysuj_ZnacznikLamaniaKrzyzowego(1, Kolor)
+                        If stronaarkusza = "A" Then Rysuj_ZnacznikLamaniaKrzyzowego(2, Kolor)
+                        If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56644), _columnCountFirst).Value) = "dość na brzegu" & Messages.ResourceStringSB And stronaarkusza = "A2" Then Rysuj_ZnacznikLamaniaKrzyzowego(1, Kolor)
+                    End If
+
+                    If PrintLayout.SheetLayout.SchemeCodes(0) = Resources2.StringTable.LookupText(112072) Then
                         If stronaarkusza = "A" Then Rysuj_ZnacznikLamaniaKrzyzowego(1, Kolor)
                         If stronaarkusza = "A" Then Rysuj_ZnacznikLamaniaKrzyzowego(2, Kolor)
                         If stronaarkusza = "A" Then Rysuj_ZnacznikLamaniaKrzyzowego(3, Kolor)
-                        If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M(StringResources.StringTable.LookupText(56644), _columnCountFirst).Value) = "dość na brzegu" & Messages.ResourceStringSB And stronaarkusza = "A2" Then Rysuj_ZnacznikLamaniaKrzyzowego(1, Kolor)
+                        If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56644), _columnCountFirst).Value) = "dość na brzegu" & Messages.ResourceStringSB And stronaarkusza = "A2" Then Rysuj_ZnacznikLamaniaKrzyzowego(3, Kolor)
+                    End If
+
+                    If PrintLayout.SheetLayout.SchemeCodes(0) = Resources2.StringTable.LookupText(112098) Then
+                        If stronaarkusza = "A" Then Rysuj_ZnacznikLamaniaKrzyzowego(1, Kolor)
+                        If stronaarkusza = "A" Then Rysuj_ZnacznikLamaniaKrzyzowego(2, Kolor)
+                        If stronaarkusza = "A" Then Rysuj_ZnacznikLamaniaKrzyzowego(3, Kolor)
+                        If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56644), _columnCountFirst).Value) = "dość na brzegu" & Messages.ResourceStringSB And stronaarkusza = "A2" Then Rysuj_ZnacznikLamaniaKrzyzowego(1, Kolor)
                     End If
                 End If
 
                 ' The second mode has its own scheme codes. The last scheme splits its marks
                 ' between "A" and a looked-up side text.
-                If Imposition.ImpositionHelper.ModeName = StringResources.StringTable.LookupText(17202) Then
-                    If PrintLayout.SheetLayout.SchemeCodes(0) = StringResources.StringTable.LookupText(113362) Then
+                If Imposition.ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) Then
+                    If PrintLayout.SheetLayout.SchemeCodes(0) = Resources2.StringTable.LookupText(113362) Then
                         If stronaarkusza = "A" Then Rysuj_ZnacznikLamaniaKrzyzowego(1, Kolor)
                         If stronaarkusza = "A" Then Rysuj_ZnacznikLamaniaKrzyzowego(2, Kolor)
-                        If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M(StringResources.StringTable.LookupText(56644), _columnCountFirst).Value) = "dość na brzegu" & Messages.ResourceStringSB And stronaarkusza = "A2" Then Rysuj_ZnacznikLamaniaKrzyzowego(1, Kolor)
+                        If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56644), _columnCountFirst).Value) = "dość na brzegu" & Messages.ResourceStringSB And stronaarkusza = "A2" Then Rysuj_ZnacznikLamaniaKrzyzowego(1, Kolor)
                     End If
 
-                    If PrintLayout.SheetLayout.SchemeCodes(0) = StringResources.StringTable.LookupText(113388) Then
+                    If PrintLayout.SheetLayout.SchemeCodes(0) = Resources2.StringTable.LookupText(113388) Then
                         If stronaarkusza = "A" Then Rysuj_ZnacznikLamaniaKrzyzowego(2, Kolor)
                         If stronaarkusza = "A" Then Rysuj_ZnacznikLamaniaKrzyzowego(3, Kolor)
-                        If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M(StringResources.StringTable.LookupText(56644), _columnCountFirst).Value) = "dość na brzegu" & Messages.ResourceStringSB And stronaarkusza = "A2" Then Rysuj_ZnacznikLamaniaKrzyzowego(3, Kolor)
+                        If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56644), _columnCountFirst).Value) = "dość na brzegu" & Messages.ResourceStringSB And stronaarkusza = "A2" Then Rysuj_ZnacznikLamaniaKrzyzowego(3, Kolor)
                     End If
 
-                    If PrintLayout.SheetLayout.SchemeCodes(0) = StringResources.StringTable.LookupText(113414) Then
+                    If PrintLayout.SheetLayout.SchemeCodes(0) = Resources2.StringTable.LookupText(113414) Then
                         If stronaarkusza = "A" Then Rysuj_ZnacznikLamaniaKrzyzowego(2, Kolor)
                         If stronaarkusza = "A" Then Rysuj_ZnacznikLamaniaKrzyzowego(3, Kolor)
-                        If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M(StringResources.StringTable.LookupText(56644), _columnCountFirst).Value) = "dość na brzegu" & Messages.ResourceStringSB And stronaarkusza = "A2" Then Rysuj_ZnacznikLamaniaKrzyzowego(3, Kolor)
+                        If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56644), _columnCountFirst).Value) = "dość na brzegu" & Messages.ResourceStringSB And stronaarkusza = "A2" Then Rysuj_ZnacznikLamaniaKrzyzowego(3, Kolor)
                     End If
 
-                    If PrintLayout.SheetLayout.SchemeCodes(0) = StringResources.StringTable.LookupText(113440) Then
+                    If PrintLayout.SheetLayout.SchemeCodes(0) = Resources2.StringTable.LookupText(113440) Then
                         If stronaarkusza = "A" Then Rysuj_ZnacznikLamaniaKrzyzowego(1, Kolor)
                         If stronaarkusza = "A" Then Rysuj_ZnacznikLamaniaKrzyzowego(2, Kolor)
-                        If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M(StringResources.StringTable.LookupText(56644), _columnCountFirst).Value) = "dość na brzegu" & Messages.ResourceStringSB And stronaarkusza = "A2" Then Rysuj_ZnacznikLamaniaKrzyzowego(1, Kolor)
+                        If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56644), _columnCountFirst).Value) = "dość na brzegu" & Messages.ResourceStringSB And stronaarkusza = "A2" Then Rysuj_ZnacznikLamaniaKrzyzowego(1, Kolor)
                     End If
 
-                    If PrintLayout.SheetLayout.SchemeCodes(0) = StringResources.StringTable.LookupText(113466) Then
+                    If PrintLayout.SheetLayout.SchemeCodes(0) = Resources2.StringTable.LookupText(113466) Then
                         If stronaarkusza = "A" Then Rysuj_ZnacznikLamaniaKrzyzowego(1, Kolor)
                         If stronaarkusza = "A" Then Rysuj_ZnacznikLamaniaKrzyzowego(3, Kolor)
                         ' Mark 2 for this scheme goes on the looked-up side, not on "A".
-                        If stronaarkusza = StringResources.StringTable.LookupText(15146) Then Rysuj_ZnacznikLamaniaKrzyzowego(2, Kolor)
-                        If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M(StringResources.StringTable.LookupText(56644), _columnCountFirst).Value) = "dość na brzegu" & Messages.ResourceStringSB And stronaarkusza = "A2" Then Rysuj_ZnacznikLamaniaKrzyzowego(3, Kolor)
+                        If stronaarkusza = Resources2.StringTable.LookupText(15146) Then Rysuj_ZnacznikLamaniaKrzyzowego(2, Kolor)
+                        If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56644), _columnCountFirst).Value) = "dość na brzegu" & Messages.ResourceStringSB And stronaarkusza = "A2" Then Rysuj_ZnacznikLamaniaKrzyzowego(3, Kolor)
                     End If
                 End If
 

@@ -177,17 +177,17 @@ Partial Public Class Generator_Zmiennej_Tekstowej
 
 
         If My.Settings.Zestaw = 1 Then
-            ExP.Style.BackColor1.Color = AppHosting.MyServices.Forms.Form_Glowna.Color1
-            ExP.Style.BackColor2.Color = AppHosting.MyServices.Forms.Form_Glowna.Color1
-            ExP.TitleStyle.BackColor1.Color = AppHosting.MyServices.Forms.Form_Glowna.Color1
-            ExP.TitleStyle.BackColor2.Color = AppHosting.MyServices.Forms.Form_Glowna.Color1
+            ExP.Style.BackColor1.Color = My.Forms.Form_Glowna.Color1
+            ExP.Style.BackColor2.Color = My.Forms.Form_Glowna.Color1
+            ExP.TitleStyle.BackColor1.Color = My.Forms.Form_Glowna.Color1
+            ExP.TitleStyle.BackColor2.Color = My.Forms.Form_Glowna.Color1
             ExP.TitleStyle.ForeColor.Color = System.Drawing.Color.White
         End If
         If My.Settings.Zestaw = 2 Then
-            ExP.Style.BackColor1.Color = AppHosting.MyServices.Forms.Form_Glowna.Color2
-            ExP.Style.BackColor2.Color = AppHosting.MyServices.Forms.Form_Glowna.Color2
-            ExP.TitleStyle.BackColor1.Color = AppHosting.MyServices.Forms.Form_Glowna.Color2
-            ExP.TitleStyle.BackColor2.Color = AppHosting.MyServices.Forms.Form_Glowna.Color2
+            ExP.Style.BackColor1.Color = My.Forms.Form_Glowna.Color2
+            ExP.Style.BackColor2.Color = My.Forms.Form_Glowna.Color2
+            ExP.TitleStyle.BackColor1.Color = My.Forms.Form_Glowna.Color2
+            ExP.TitleStyle.BackColor2.Color = My.Forms.Form_Glowna.Color2
             ExP.TitleStyle.ForeColor.Color = System.Drawing.Color.Black
         End If
 

@@ -76,7 +76,7 @@ Partial Public Class Znaczniki_UCHIDA
             Using sw As New System.IO.StreamWriter(plik)
 
             ' Wersja programu
-            sw.WriteLine(Resources2.StringTable.LookupText(95098) & CStr(AppHosting.MyServices.Application.Info.Version.Major) & Resources2.StringTable.LookupText(10574) & CStr(AppHosting.MyServices.Application.Info.Version.Minor))
+            sw.WriteLine(Resources2.StringTable.LookupText(95098) & CStr(My.Application.Info.Version.Major) & Resources2.StringTable.LookupText(10574) & CStr(My.Application.Info.Version.Minor))
 
             'wielokrotnosc/format
             For Imposition.ImpositionHelper.PageIndexA = 1 To 5

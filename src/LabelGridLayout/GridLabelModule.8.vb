@@ -155,7 +155,7 @@ Namespace LabelGridLayout
             ' The handler is added once per new label, because each call creates a fresh control.
             AddHandler Level4Labels(kolumna, wiersz, strona).DoubleClick, AddressOf HandleMouseDoubleClick
             Level4Labels(kolumna, wiersz, strona).Cursor = System.Windows.Forms.Cursors.Hand
-            AppHosting.MyServices.Forms.Form_Glowna.ContextMenuBar1.SetContextMenuEx(Level4Labels(kolumna, wiersz, strona), AppHosting.MyServices.Forms.Form_Glowna.MenuPK_Impozycjoner)
+            My.Forms.Form_Glowna.ContextMenuBar1.SetContextMenuEx(Level4Labels(kolumna, wiersz, strona), My.Forms.Form_Glowna.MenuPK_Impozycjoner)
         End Sub
 
         ' Labels of CreateGridLabel: the cell is split by BuildCellPanel.
@@ -176,50 +176,50 @@ Namespace LabelGridLayout
                 '.....................
                 ostatniI = Group2Counts.GetLength(0) - 1 : For i = 0 To ostatniI : ostatniK = Group2Counts.GetLength(1) - 1 : k = 0
                     Do Until k > ostatniK
-                        If Group2Counts(i, k, 0) > AppHosting.MyServices.Forms.Form_Glowna.DGW_ListaPlikowI.Rows.Count Then Group2Counts(i, k, 0) = 0
-                        If Group2Counts(i, k, 1) > AppHosting.MyServices.Forms.Form_Glowna.DGW_ListaPlikowI.Rows.Count Then Group2Counts(i, k, 1) = 0
+                        If Group2Counts(i, k, 0) > My.Forms.Form_Glowna.DGW_ListaPlikowI.Rows.Count Then Group2Counts(i, k, 0) = 0
+                        If Group2Counts(i, k, 1) > My.Forms.Form_Glowna.DGW_ListaPlikowI.Rows.Count Then Group2Counts(i, k, 1) = 0
                         k += 1 : Loop
                 Next
 
                 ostatniI = FirstLevel.GetLength(0) - 1 : For i = 0 To ostatniI : ostatniK = FirstLevel.GetLength(1) - 1 : k = 0
                     Do Until k > ostatniK
-                        If FirstLevel(i, k, 0) > AppHosting.MyServices.Forms.Form_Glowna.DGW_ListaPlikowI.Rows.Count Then FirstLevel(i, k, 0) = 0
-                        If FirstLevel(i, k, 1) > AppHosting.MyServices.Forms.Form_Glowna.DGW_ListaPlikowI.Rows.Count Then FirstLevel(i, k, 1) = 0
+                        If FirstLevel(i, k, 0) > My.Forms.Form_Glowna.DGW_ListaPlikowI.Rows.Count Then FirstLevel(i, k, 0) = 0
+                        If FirstLevel(i, k, 1) > My.Forms.Form_Glowna.DGW_ListaPlikowI.Rows.Count Then FirstLevel(i, k, 1) = 0
                         k += 1 : Loop
                 Next
 
                 ostatniI = Group3Counts.GetLength(0) - 1 : For i = 0 To ostatniI : ostatniK = Group3Counts.GetLength(1) - 1 : k = 0
                     Do Until k > ostatniK
-                        If Group3Counts(i, k, 0) > AppHosting.MyServices.Forms.Form_Glowna.DGW_ListaPlikowI.Rows.Count Then Group3Counts(i, k, 0) = 0
-                        If Group3Counts(i, k, 1) > AppHosting.MyServices.Forms.Form_Glowna.DGW_ListaPlikowI.Rows.Count Then Group3Counts(i, k, 1) = 0
+                        If Group3Counts(i, k, 0) > My.Forms.Form_Glowna.DGW_ListaPlikowI.Rows.Count Then Group3Counts(i, k, 0) = 0
+                        If Group3Counts(i, k, 1) > My.Forms.Form_Glowna.DGW_ListaPlikowI.Rows.Count Then Group3Counts(i, k, 1) = 0
                         k += 1 : Loop
                 Next
 
                 ostatniI = FourthLevel.GetLength(0) - 1 : For i = 0 To ostatniI : ostatniK = FourthLevel.GetLength(1) - 1 : k = 0
                     Do Until k > ostatniK
-                        If FourthLevel(i, k, 0) > AppHosting.MyServices.Forms.Form_Glowna.DGW_ListaPlikowI.Rows.Count Then FourthLevel(i, k, 0) = 0
-                        If FourthLevel(i, k, 1) > AppHosting.MyServices.Forms.Form_Glowna.DGW_ListaPlikowI.Rows.Count Then FourthLevel(i, k, 1) = 0
+                        If FourthLevel(i, k, 0) > My.Forms.Form_Glowna.DGW_ListaPlikowI.Rows.Count Then FourthLevel(i, k, 0) = 0
+                        If FourthLevel(i, k, 1) > My.Forms.Form_Glowna.DGW_ListaPlikowI.Rows.Count Then FourthLevel(i, k, 1) = 0
                         k += 1 : Loop
                 Next
 
                 ostatniI = FifthLevel.GetLength(0) - 1 : For i = 0 To ostatniI : ostatniK = FifthLevel.GetLength(1) - 1 : k = 0
                     Do Until k > ostatniK
-                        If FifthLevel(i, k, 0) > AppHosting.MyServices.Forms.Form_Glowna.DGW_ListaPlikowI.Rows.Count Then FifthLevel(i, k, 0) = 0
-                        If FifthLevel(i, k, 1) > AppHosting.MyServices.Forms.Form_Glowna.DGW_ListaPlikowI.Rows.Count Then FifthLevel(i, k, 1) = 0
+                        If FifthLevel(i, k, 0) > My.Forms.Form_Glowna.DGW_ListaPlikowI.Rows.Count Then FifthLevel(i, k, 0) = 0
+                        If FifthLevel(i, k, 1) > My.Forms.Form_Glowna.DGW_ListaPlikowI.Rows.Count Then FifthLevel(i, k, 1) = 0
                         k += 1 : Loop
                 Next
 
                 ostatniI = Group6Counts.GetLength(0) - 1 : For i = 0 To ostatniI : ostatniK = Group6Counts.GetLength(1) - 1 : k = 0
                     Do Until k > ostatniK
-                        If Group6Counts(i, k, 0) > AppHosting.MyServices.Forms.Form_Glowna.DGW_ListaPlikowI.Rows.Count Then Group6Counts(i, k, 0) = 0
-                        If Group6Counts(i, k, 1) > AppHosting.MyServices.Forms.Form_Glowna.DGW_ListaPlikowI.Rows.Count Then Group6Counts(i, k, 1) = 0
+                        If Group6Counts(i, k, 0) > My.Forms.Form_Glowna.DGW_ListaPlikowI.Rows.Count Then Group6Counts(i, k, 0) = 0
+                        If Group6Counts(i, k, 1) > My.Forms.Form_Glowna.DGW_ListaPlikowI.Rows.Count Then Group6Counts(i, k, 1) = 0
                         k += 1 : Loop
                 Next
 
                 ostatniI = Group7Counts.GetLength(0) - 1 : For i = 0 To ostatniI : ostatniK = Group7Counts.GetLength(1) - 1 : k = 0
                     Do Until k > ostatniK
-                        If Group7Counts(i, k, 0) > AppHosting.MyServices.Forms.Form_Glowna.DGW_ListaPlikowI.Rows.Count Then Group7Counts(i, k, 0) = 0
-                        If Group7Counts(i, k, 1) > AppHosting.MyServices.Forms.Form_Glowna.DGW_ListaPlikowI.Rows.Count Then Group7Counts(i, k, 1) = 0
+                        If Group7Counts(i, k, 0) > My.Forms.Form_Glowna.DGW_ListaPlikowI.Rows.Count Then Group7Counts(i, k, 0) = 0
+                        If Group7Counts(i, k, 1) > My.Forms.Form_Glowna.DGW_ListaPlikowI.Rows.Count Then Group7Counts(i, k, 1) = 0
                         k += 1 : Loop
                 Next
 
@@ -241,12 +241,12 @@ Namespace LabelGridLayout
             Step1Captions = GridOneLabel : _
             Imposition.ImpositionHelper.CountC = 1 : _
             SelectedIndex = 0 : _
-            AppHosting.MyServices.Forms.Form_Glowna.Podsumuj_skladke_I_KreatorTrue()
+            My.Forms.Form_Glowna.Podsumuj_skladke_I_KreatorTrue()
 
             ' When either flag that marks the edges of side 1 is on, a second summary runs with
             ' SelectedIndex 1. It reuses every other field from the block above.
             If ShowSideBorders Or ExtraLayerEnabledB Then
-                SelectedIndex = 1 : AppHosting.MyServices.Forms.Form_Glowna.Podsumuj_skladke_I_KreatorTrue()
+                SelectedIndex = 1 : My.Forms.Form_Glowna.Podsumuj_skladke_I_KreatorTrue()
             End If
 
             Step1Labels = Level1Labels : _
@@ -260,10 +260,10 @@ Namespace LabelGridLayout
             Step1Captions = GridTwoLabel : _
             Imposition.ImpositionHelper.CountC = 2 : _
             SelectedIndex = 0 : _
-            AppHosting.MyServices.Forms.Form_Glowna.Podsumuj_skladke_I_KreatorTrue()
+            My.Forms.Form_Glowna.Podsumuj_skladke_I_KreatorTrue()
 
             If ShowSideBorders Or ExtraLayerEnabledB Then
-                SelectedIndex = 1 : AppHosting.MyServices.Forms.Form_Glowna.Podsumuj_skladke_I_KreatorTrue()
+                SelectedIndex = 1 : My.Forms.Form_Glowna.Podsumuj_skladke_I_KreatorTrue()
             End If
 
             Step1Labels = FifthOwner : _
@@ -277,10 +277,10 @@ Namespace LabelGridLayout
             Step1Captions = GridThreeLabel : _
             Imposition.ImpositionHelper.CountC = 3 : _
             SelectedIndex = 0 : _
-            AppHosting.MyServices.Forms.Form_Glowna.Podsumuj_skladke_I_KreatorTrue()
+            My.Forms.Form_Glowna.Podsumuj_skladke_I_KreatorTrue()
 
             If ShowSideBorders Or ExtraLayerEnabledB Then
-                SelectedIndex = 1 : AppHosting.MyServices.Forms.Form_Glowna.Podsumuj_skladke_I_KreatorTrue()
+                SelectedIndex = 1 : My.Forms.Form_Glowna.Podsumuj_skladke_I_KreatorTrue()
             End If
 
             Step1Labels = FourthOwner : _
@@ -294,10 +294,10 @@ Namespace LabelGridLayout
             Step1Captions = GridFourLabel : _
             Imposition.ImpositionHelper.CountC = 4 : _
             SelectedIndex = 0 : _
-            AppHosting.MyServices.Forms.Form_Glowna.Podsumuj_skladke_I_KreatorTrue()
+            My.Forms.Form_Glowna.Podsumuj_skladke_I_KreatorTrue()
 
             If ShowSideBorders Or ExtraLayerEnabledB Then
-                SelectedIndex = 1 : AppHosting.MyServices.Forms.Form_Glowna.Podsumuj_skladke_I_KreatorTrue()
+                SelectedIndex = 1 : My.Forms.Form_Glowna.Podsumuj_skladke_I_KreatorTrue()
             End If
 
             Step1Labels = Level4Labels : _
@@ -311,10 +311,10 @@ Namespace LabelGridLayout
             Step1Captions = GridFiveLabel : _
             Imposition.ImpositionHelper.CountC = 5 : _
             SelectedIndex = 0 : _
-            AppHosting.MyServices.Forms.Form_Glowna.Podsumuj_skladke_I_KreatorTrue()
+            My.Forms.Form_Glowna.Podsumuj_skladke_I_KreatorTrue()
 
             If ShowSideBorders Or ExtraLayerEnabledB Then
-                SelectedIndex = 1 : AppHosting.MyServices.Forms.Form_Glowna.Podsumuj_skladke_I_KreatorTrue()
+                SelectedIndex = 1 : My.Forms.Form_Glowna.Podsumuj_skladke_I_KreatorTrue()
             End If
 
             Step1Labels = CellLabels : _
@@ -328,10 +328,10 @@ Namespace LabelGridLayout
             Step1Captions = GridSevenLabel : _
             Imposition.ImpositionHelper.CountC = 6 : _
             SelectedIndex = 0 : _
-            AppHosting.MyServices.Forms.Form_Glowna.Podsumuj_skladke_I_KreatorTrue()
+            My.Forms.Form_Glowna.Podsumuj_skladke_I_KreatorTrue()
 
             If ShowSideBorders Or ExtraLayerEnabledB Then
-                SelectedIndex = 1 : AppHosting.MyServices.Forms.Form_Glowna.Podsumuj_skladke_I_KreatorTrue()
+                SelectedIndex = 1 : My.Forms.Form_Glowna.Podsumuj_skladke_I_KreatorTrue()
             End If
 
             ' This is the last level, CountC 7. After this block the Step1 fields stay pointed at
@@ -347,10 +347,10 @@ Namespace LabelGridLayout
             Step1Captions = GridSixLabel : _
             Imposition.ImpositionHelper.CountC = 7 : _
             SelectedIndex = 0 : _
-            AppHosting.MyServices.Forms.Form_Glowna.Podsumuj_skladke_I_KreatorTrue()
+            My.Forms.Form_Glowna.Podsumuj_skladke_I_KreatorTrue()
 
             If ShowSideBorders Or ExtraLayerEnabledB Then
-                SelectedIndex = 1 : AppHosting.MyServices.Forms.Form_Glowna.Podsumuj_skladke_I_KreatorTrue()
+                SelectedIndex = 1 : My.Forms.Form_Glowna.Podsumuj_skladke_I_KreatorTrue()
             End If
         End Sub
 

@@ -11,7 +11,7 @@ Partial Module GridLabelModule
     ''' </summary>
     Public Sub CalculateMaxProgress()
         ' Reset first so repeated calls do not add to an earlier total.
-        AppHosting.MyServices.Forms.Form_PasekWykonaj.Max_progress_kreator = 0
+        My.Forms.Form_PasekWykonaj.Max_progress_kreator = 0
             Dim i As Integer
             Dim iH As Integer
 
@@ -23,7 +23,7 @@ Partial Module GridLabelModule
                     ' even when its flag is True. And does not short-circuit, so both arrays are
                     ' indexed on every pass.
                     If CellOccupied(i, iH, 0) = True And FirstLevel(i, iH, 0) <> Nothing Then
-                        AppHosting.MyServices.Forms.Form_PasekWykonaj.Max_progress_kreator = AppHosting.MyServices.Forms.Form_PasekWykonaj.Max_progress_kreator + 1
+                        My.Forms.Form_PasekWykonaj.Max_progress_kreator = My.Forms.Form_PasekWykonaj.Max_progress_kreator + 1
                     End If
                 Next
             Next
@@ -35,42 +35,42 @@ Partial Module GridLabelModule
             For i = 0 To Group2Counts.GetLength(0) - 1
                 For iH = 0 To Group2Counts.GetLength(1) - 1
                     If GridSixActive(i, iH, 0) = True And Group2Counts(i, iH, 0) <> Nothing Then
-                        AppHosting.MyServices.Forms.Form_PasekWykonaj.Max_progress_kreator = AppHosting.MyServices.Forms.Form_PasekWykonaj.Max_progress_kreator + 1
+                        My.Forms.Form_PasekWykonaj.Max_progress_kreator = My.Forms.Form_PasekWykonaj.Max_progress_kreator + 1
                     End If
                 Next
             Next
             For i = 0 To Group3Counts.GetLength(0) - 1
                 For iH = 0 To Group3Counts.GetLength(1) - 1
                     If GridFiveActive(i, iH, 0) = True And Group3Counts(i, iH, 0) <> Nothing Then
-                        AppHosting.MyServices.Forms.Form_PasekWykonaj.Max_progress_kreator = AppHosting.MyServices.Forms.Form_PasekWykonaj.Max_progress_kreator + 1
+                        My.Forms.Form_PasekWykonaj.Max_progress_kreator = My.Forms.Form_PasekWykonaj.Max_progress_kreator + 1
                     End If
                 Next
             Next
             For i = 0 To FourthLevel.GetLength(0) - 1
                 For iH = 0 To FourthLevel.GetLength(1) - 1
                     If CellOccupied2(i, iH, 0) = True And FourthLevel(i, iH, 0) <> Nothing Then
-                        AppHosting.MyServices.Forms.Form_PasekWykonaj.Max_progress_kreator = AppHosting.MyServices.Forms.Form_PasekWykonaj.Max_progress_kreator + 1
+                        My.Forms.Form_PasekWykonaj.Max_progress_kreator = My.Forms.Form_PasekWykonaj.Max_progress_kreator + 1
                     End If
                 Next
             Next
             For i = 0 To FifthLevel.GetLength(0) - 1
                 For iH = 0 To FifthLevel.GetLength(1) - 1
                     If FifthAlive(i, iH, 0) = True And FifthLevel(i, iH, 0) <> Nothing Then
-                        AppHosting.MyServices.Forms.Form_PasekWykonaj.Max_progress_kreator = AppHosting.MyServices.Forms.Form_PasekWykonaj.Max_progress_kreator + 1
+                        My.Forms.Form_PasekWykonaj.Max_progress_kreator = My.Forms.Form_PasekWykonaj.Max_progress_kreator + 1
                     End If
                 Next
             Next
             For i = 0 To Group6Counts.GetLength(0) - 1
                 For iH = 0 To Group6Counts.GetLength(1) - 1
                     If CellPendingFlags(i, iH, 0) = True And Group6Counts(i, iH, 0) <> Nothing Then
-                        AppHosting.MyServices.Forms.Form_PasekWykonaj.Max_progress_kreator = AppHosting.MyServices.Forms.Form_PasekWykonaj.Max_progress_kreator + 1
+                        My.Forms.Form_PasekWykonaj.Max_progress_kreator = My.Forms.Form_PasekWykonaj.Max_progress_kreator + 1
                     End If
                 Next
             Next
             For i = 0 To Group7Counts.GetLength(0) - 1
                 For iH = 0 To Group7Counts.GetLength(1) - 1
                     If GridOneActive(i, iH, 0) = True And Group7Counts(i, iH, 0) <> Nothing Then
-                        AppHosting.MyServices.Forms.Form_PasekWykonaj.Max_progress_kreator = AppHosting.MyServices.Forms.Form_PasekWykonaj.Max_progress_kreator + 1
+                        My.Forms.Form_PasekWykonaj.Max_progress_kreator = My.Forms.Form_PasekWykonaj.Max_progress_kreator + 1
                     End If
                 Next
             Next
@@ -81,7 +81,7 @@ Partial Module GridLabelModule
                 For i = 0 To FirstLevel.GetLength(0) - 1
                     For iH = 0 To FirstLevel.GetLength(1) - 1
                         If CellOccupied(i, iH, 1) = True And FirstLevel(i, iH, 1) <> Nothing Then
-                            AppHosting.MyServices.Forms.Form_PasekWykonaj.Max_progress_kreator = AppHosting.MyServices.Forms.Form_PasekWykonaj.Max_progress_kreator + 1
+                            My.Forms.Form_PasekWykonaj.Max_progress_kreator = My.Forms.Form_PasekWykonaj.Max_progress_kreator + 1
                         End If
                     Next
                 Next
@@ -89,49 +89,49 @@ Partial Module GridLabelModule
                 For i = 0 To Group2Counts.GetLength(0) - 1
                     For iH = 0 To Group2Counts.GetLength(1) - 1
                         If GridSixActive(i, iH, 1) = True And Group2Counts(i, iH, 1) <> Nothing Then
-                            AppHosting.MyServices.Forms.Form_PasekWykonaj.Max_progress_kreator = AppHosting.MyServices.Forms.Form_PasekWykonaj.Max_progress_kreator + 1
+                            My.Forms.Form_PasekWykonaj.Max_progress_kreator = My.Forms.Form_PasekWykonaj.Max_progress_kreator + 1
                         End If
                     Next
                 Next
                 For i = 0 To Group3Counts.GetLength(0) - 1
                     For iH = 0 To Group3Counts.GetLength(1) - 1
                         If GridFiveActive(i, iH, 1) = True And Group3Counts(i, iH, 1) <> Nothing Then
-                            AppHosting.MyServices.Forms.Form_PasekWykonaj.Max_progress_kreator = AppHosting.MyServices.Forms.Form_PasekWykonaj.Max_progress_kreator + 1
+                            My.Forms.Form_PasekWykonaj.Max_progress_kreator = My.Forms.Form_PasekWykonaj.Max_progress_kreator + 1
                         End If
                     Next
                 Next
                 For i = 0 To FourthLevel.GetLength(0) - 1
                     For iH = 0 To FourthLevel.GetLength(1) - 1
                         If CellOccupied2(i, iH, 1) = True And FourthLevel(i, iH, 1) <> Nothing Then
-                            AppHosting.MyServices.Forms.Form_PasekWykonaj.Max_progress_kreator = AppHosting.MyServices.Forms.Form_PasekWykonaj.Max_progress_kreator + 1
+                            My.Forms.Form_PasekWykonaj.Max_progress_kreator = My.Forms.Form_PasekWykonaj.Max_progress_kreator + 1
                         End If
                     Next
                 Next
                 For i = 0 To FifthLevel.GetLength(0) - 1
                     For iH = 0 To FifthLevel.GetLength(1) - 1
                         If FifthAlive(i, iH, 1) = True And FifthLevel(i, iH, 1) <> Nothing Then
-                            AppHosting.MyServices.Forms.Form_PasekWykonaj.Max_progress_kreator = AppHosting.MyServices.Forms.Form_PasekWykonaj.Max_progress_kreator + 1
+                            My.Forms.Form_PasekWykonaj.Max_progress_kreator = My.Forms.Form_PasekWykonaj.Max_progress_kreator + 1
                         End If
                     Next
                 Next
                 For i = 0 To Group6Counts.GetLength(0) - 1
                     For iH = 0 To Group6Counts.GetLength(1) - 1
                         If CellPendingFlags(i, iH, 1) = True And Group6Counts(i, iH, 1) <> Nothing Then
-                            AppHosting.MyServices.Forms.Form_PasekWykonaj.Max_progress_kreator = AppHosting.MyServices.Forms.Form_PasekWykonaj.Max_progress_kreator + 1
+                            My.Forms.Form_PasekWykonaj.Max_progress_kreator = My.Forms.Form_PasekWykonaj.Max_progress_kreator + 1
                         End If
                     Next
                 Next
                 For i = 0 To Group7Counts.GetLength(0) - 1
                     For iH = 0 To Group7Counts.GetLength(1) - 1
                         If GridOneActive(i, iH, 1) = True And Group7Counts(i, iH, 1) <> Nothing Then
-                            AppHosting.MyServices.Forms.Form_PasekWykonaj.Max_progress_kreator = AppHosting.MyServices.Forms.Form_PasekWykonaj.Max_progress_kreator + 1
+                            My.Forms.Form_PasekWykonaj.Max_progress_kreator = My.Forms.Form_PasekWykonaj.Max_progress_kreator + 1
                         End If
                     Next
                 Next
             End If
             ' The total is never negative, so this assignment cannot fail on a negative maximum. A
             ' total of 0 gives a bar with no range.
-            AppHosting.MyServices.Forms.Form_PasekWykonaj.ProgressBarX2.Maximum = AppHosting.MyServices.Forms.Form_PasekWykonaj.Max_progress_kreator
+            My.Forms.Form_PasekWykonaj.ProgressBarX2.Maximum = My.Forms.Form_PasekWykonaj.Max_progress_kreator
         End Sub
 
     End Module

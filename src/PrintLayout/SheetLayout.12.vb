@@ -49,7 +49,7 @@ Partial Module SheetLayout
         End If
         ' These formats are not among the cases above, so this block adds formats rather than
         ' overriding earlier settings. The main form must already exist when the checkbox is read.
-        If AppHosting.MyServices.Forms.Form_Glowna.ButtonItem_StronyPowielone.Checked Then
+        If My.Forms.Form_Glowna.ButtonItem_StronyPowielone.Checked Then
             If WykonawcaWydruku.ModeName = Resources2.StringTable.LookupText(28476) Then
                 Select Case FoldingSchemeParts(0)
                     Case Resources2.StringTable.LookupText(106598)

@@ -51,19 +51,19 @@ Partial Module SheetLayout
                                 If colorSlots(position) = slot Then GroupMinimums(slot) = Imposition.ImpositionHelper.ColumnLineCodes(position)
                             Next
                         Next
-                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M.Rows.Add(1)
+                        My.Forms.Form_Glowna.DataGridView_Skladka_M.Rows.Add(1)
                         ' Both grids get a row together and are addressed with the row count of
                         ' DataGridView_Skladka_M, so both must keep the same number of rows.
-                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Obroty_M.Rows.Add(1)
-                        rowCount = AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M.Rows.Count
+                        My.Forms.Form_Glowna.DataGridView_Obroty_M.Rows.Add(1)
+                        rowCount = My.Forms.Form_Glowna.DataGridView_Skladka_M.Rows.Count
                         ' Column 0 gets the row's 1-based number. The numbered cells need grid
                         ' page columns 1 up to SignatureSize / 2 (PageColumnName).
-                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(0, rowCount - 1).Value = rowCount
-                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(1, rowCount - 1).Value = True
-                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(110528), rowCount - 1).Value = code
-                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56664), rowCount - 1).Value = pass
-                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(60008), rowCount - 1).Value = value
-                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56644), rowCount - 1).Value = Imposition.ImpositionHelper.PaperSizeName
+                        My.Forms.Form_Glowna.DataGridView_Skladka_M(0, rowCount - 1).Value = rowCount
+                        My.Forms.Form_Glowna.DataGridView_Skladka_M(1, rowCount - 1).Value = True
+                        My.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(110528), rowCount - 1).Value = code
+                        My.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56664), rowCount - 1).Value = pass
+                        My.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(60008), rowCount - 1).Value = value
+                        My.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56644), rowCount - 1).Value = Imposition.ImpositionHelper.PaperSizeName
 
                         ' For SignatureSize 1, CInt(0.5) rounds to 0, so no numbered cells are
                         ' written on either row.
@@ -72,34 +72,34 @@ Partial Module SheetLayout
                         Do While Imposition.ImpositionHelper.RowSpacing <= halfCount
                             ' Adds firstPage - 1 to turn a position within the range into a real
                             ' page number. With firstPage 17, minimum 1 shows page 17.
-                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Value = GroupMinimums(Imposition.ImpositionHelper.RowSpacing) + firstPage - 1
-                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Style.BackColor = RowColors(Imposition.ImpositionHelper.RowSpacing)
-                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Style.SelectionBackColor = RowColors(Imposition.ImpositionHelper.RowSpacing)
-                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Style.SelectionForeColor = Color.Black
-                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Obroty_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Value = GroupTotals(Imposition.ImpositionHelper.RowSpacing)
+                            My.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Value = GroupMinimums(Imposition.ImpositionHelper.RowSpacing) + firstPage - 1
+                            My.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Style.BackColor = RowColors(Imposition.ImpositionHelper.RowSpacing)
+                            My.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Style.SelectionBackColor = RowColors(Imposition.ImpositionHelper.RowSpacing)
+                            My.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Style.SelectionForeColor = Color.Black
+                            My.Forms.Form_Glowna.DataGridView_Obroty_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Value = GroupTotals(Imposition.ImpositionHelper.RowSpacing)
                             Imposition.ImpositionHelper.RowSpacing += 1
                         Loop
                     End If
                     If pass = 2 Then
-                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M.Rows.Add(1)
-                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Obroty_M.Rows.Add(1)
-                        rowCount = AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M.Rows.Count
-                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(0, rowCount - 1).Value = rowCount
-                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(1, rowCount - 1).Value = True
-                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(110528), rowCount - 1).Value = code
-                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56664), rowCount - 1).Value = pass
-                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(60008), rowCount - 1).Value = value
-                        AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56644), rowCount - 1).Value = Imposition.ImpositionHelper.PaperSizeName
+                        My.Forms.Form_Glowna.DataGridView_Skladka_M.Rows.Add(1)
+                        My.Forms.Form_Glowna.DataGridView_Obroty_M.Rows.Add(1)
+                        rowCount = My.Forms.Form_Glowna.DataGridView_Skladka_M.Rows.Count
+                        My.Forms.Form_Glowna.DataGridView_Skladka_M(0, rowCount - 1).Value = rowCount
+                        My.Forms.Form_Glowna.DataGridView_Skladka_M(1, rowCount - 1).Value = True
+                        My.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(110528), rowCount - 1).Value = code
+                        My.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56664), rowCount - 1).Value = pass
+                        My.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(60008), rowCount - 1).Value = value
+                        My.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56644), rowCount - 1).Value = Imposition.ImpositionHelper.PaperSizeName
                         Dim halfCount = CInt(SignatureSize / 2)
                         Imposition.ImpositionHelper.RowSpacing = 1
                         Do While Imposition.ImpositionHelper.RowSpacing <= halfCount
                             ' The second row shows the upper half of the slots. For SignatureSize
                             ' 8, page columns 1 to 4 show slots 5 to 8.
-                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Value = GroupMinimums(Imposition.ImpositionHelper.RowSpacing + SignatureSize / 2) + firstPage - 1
-                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Style.BackColor = RowColors(Imposition.ImpositionHelper.RowSpacing + SignatureSize / 2)
-                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Style.SelectionBackColor = RowColors(Imposition.ImpositionHelper.RowSpacing + SignatureSize / 2)
-                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Style.SelectionForeColor = Color.Black
-                            AppHosting.MyServices.Forms.Form_Glowna.DataGridView_Obroty_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Value = GroupTotals(Imposition.ImpositionHelper.RowSpacing + SignatureSize / 2)
+                            My.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Value = GroupMinimums(Imposition.ImpositionHelper.RowSpacing + SignatureSize / 2) + firstPage - 1
+                            My.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Style.BackColor = RowColors(Imposition.ImpositionHelper.RowSpacing + SignatureSize / 2)
+                            My.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Style.SelectionBackColor = RowColors(Imposition.ImpositionHelper.RowSpacing + SignatureSize / 2)
+                            My.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Style.SelectionForeColor = Color.Black
+                            My.Forms.Form_Glowna.DataGridView_Obroty_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Value = GroupTotals(Imposition.ImpositionHelper.RowSpacing + SignatureSize / 2)
                             Imposition.ImpositionHelper.RowSpacing += 1
                         Loop
                     End If

@@ -7,7 +7,7 @@ Partial Module SettingsFileWriter
 
         If IO.File.Exists(BasePath & "\Format.txt") Then
             ' An empty file is treated the same as a missing one.
-            If AppHosting.MyServices.Computer.FileSystem.GetFileInfo(BasePath & "\Format.txt").Length = 0 Then
+            If My.Computer.FileSystem.GetFileInfo(BasePath & "\Format.txt").Length = 0 Then
                 fi = True
             End If
         End If
@@ -19,7 +19,7 @@ Partial Module SettingsFileWriter
                 Using objWriter1 As New System.IO.StreamWriter(BasePath & "\Format.txt")
                     objWriter1.WriteLine("UWAGA: NIE WPROWADZAĆ ŻADNYCH ZMIAN W TYM PLIKU!")
                     ' Version 3.7 gives the tag "Format_3_7".
-                    objWriter1.WriteLine("Format_" & CStr(AppHosting.MyServices.Application.Info.Version.Major) & "_" & CStr(AppHosting.MyServices.Application.Info.Version.Minor))
+                    objWriter1.WriteLine("Format_" & CStr(My.Application.Info.Version.Major) & "_" & CStr(My.Application.Info.Version.Minor))
                     objWriter1.WriteLine("-----------------------------------")
                 End Using
                 Cursor.Current = Cursors.Default
@@ -31,7 +31,7 @@ Partial Module SettingsFileWriter
 
         fi = False
         If System.IO.File.Exists(BasePath & "\Formaty.txt") Then
-            If AppHosting.MyServices.Computer.FileSystem.GetFileInfo(BasePath & "\Formaty.txt").Length = 0 Then
+            If My.Computer.FileSystem.GetFileInfo(BasePath & "\Formaty.txt").Length = 0 Then
                 fi = True
             End If
         End If
@@ -42,7 +42,7 @@ Partial Module SettingsFileWriter
                 Cursor.Current = Cursors.WaitCursor
                 Using objWriter1 As New System.IO.StreamWriter(BasePath & "\Formaty.txt")
                     objWriter1.WriteLine("UWAGA: NIE WPROWADZAĆ ŻADNYCH ZMIAN W TYM PLIKU!")
-                    objWriter1.WriteLine("Format_" & CStr(AppHosting.MyServices.Application.Info.Version.Major) & "_" & CStr(AppHosting.MyServices.Application.Info.Version.Minor))
+                    objWriter1.WriteLine("Format_" & CStr(My.Application.Info.Version.Major) & "_" & CStr(My.Application.Info.Version.Minor))
                     objWriter1.WriteLine("-----------------------------------")
                 End Using
                 Cursor.Current = Cursors.Default
@@ -55,7 +55,7 @@ Partial Module SettingsFileWriter
 
         Dim fiX As Boolean = False
         If System.IO.File.Exists(BasePath & "\szablonFormat.txt") Then
-            If AppHosting.MyServices.Computer.FileSystem.GetFileInfo(BasePath & "\szablonFormat.txt").Length = 0 Then
+            If My.Computer.FileSystem.GetFileInfo(BasePath & "\szablonFormat.txt").Length = 0 Then
                 fiX = True
             End If
         End If
@@ -127,7 +127,7 @@ Partial Module SettingsFileWriter
     Public Sub FillPaperComboBoxes()
         '-----------------------lista papierów cyfrowych
         Dim sNazwa As String = ""
-        With AppHosting.MyServices.Forms.Form_Glowna
+        With My.Forms.Form_Glowna
             .CB_papier_I.Items.Clear()
             .CB_papier_cyfra.Items.Clear()
         End With
@@ -139,45 +139,45 @@ Partial Module SettingsFileWriter
         Dim i As Integer = 0
         ' Column 3 puts a row in the classic list and column 4 in the digital one. A row may go to
         ' both lists or to neither.
-        With AppHosting.MyServices.Forms.Form_Opcje.DGWX_RozmiaryPapierow
+        With My.Forms.Form_Opcje.DGWX_RozmiaryPapierow
             While i <= .RowCount - 1
                 sNazwa = CStr(.Item(szerokosc, i).Value & Resources2.StringTable.LookupText(10634) & .Item(wysokosc, i).Value & Resources2.StringTable.LookupText(60246) & .Item(NazwaP, i).Value)
                 If .Item(uzywany, i).Value = True Then
-                    AppHosting.MyServices.Forms.Form_Glowna.CB_papier_I.Items.Add(sNazwa)
+                    My.Forms.Form_Glowna.CB_papier_I.Items.Add(sNazwa)
                 End If
                 If .Item(uzywanyCyfra, i).Value = True Then
-                    AppHosting.MyServices.Forms.Form_Glowna.CB_papier_cyfra.Items.Add(sNazwa)
+                    My.Forms.Form_Glowna.CB_papier_cyfra.Items.Add(sNazwa)
                 End If
                 i = i + 1
             End While
         End With
         ' The temporary entry is always added last, after the grid rows.
-        AppHosting.MyServices.Forms.Form_Glowna.CB_papier_I.Items.Add(Impozycjoner.Messages.txtTymczasowy)
-        AppHosting.MyServices.Forms.Form_Glowna.CB_papier_cyfra.Items.Add(Impozycjoner.Messages.txtTymczasowy)
+        My.Forms.Form_Glowna.CB_papier_I.Items.Add(Impozycjoner.Messages.txtTymczasowy)
+        My.Forms.Form_Glowna.CB_papier_cyfra.Items.Add(Impozycjoner.Messages.txtTymczasowy)
     End Sub
     Public Sub FillDiscComboBox()
         '-----------------------lista płyt
         Dim sNazwa As String = ""
-        AppHosting.MyServices.Forms.Form_Glowna.CB_plyty_I.Items.Clear()
+        My.Forms.Form_Glowna.CB_plyty_I.Items.Clear()
         Const NazwaP = 0
         Const szerokosc = 1
         Const wysokosc = 2
         Const Orient = 3
         Const uzywanyYNN = 4
         Dim i As Integer = 0
-        With AppHosting.MyServices.Forms.Form_Opcje.DGWX_RozmiaryPlyt
+        With My.Forms.Form_Opcje.DGWX_RozmiaryPlyt
             While i <= .RowCount - 1
                 ' This label also carries the orientation and the column 4 value, unlike the paper
                 ' labels.
                 sNazwa = CStr(.Item(szerokosc, i).Value & Resources2.StringTable.LookupText(10634) & .Item(wysokosc, i).Value & Resources2.StringTable.LookupText(60246) & .Item(NazwaP, i).Value & Resources2.StringTable.LookupText(60246) & .Item(Orient, i).Value & Resources2.StringTable.LookupText(60246) & .Item(uzywanyYNN, i).Value)
                 ' Rows with no name are left out of the list.
                 If .Item(NazwaP, i).Value <> Nothing Then
-                    AppHosting.MyServices.Forms.Form_Glowna.CB_plyty_I.Items.Add(sNazwa)
+                    My.Forms.Form_Glowna.CB_plyty_I.Items.Add(sNazwa)
                 End If
                 i = i + 1
             End While
         End With
-        AppHosting.MyServices.Forms.Form_Glowna.CB_plyty_I.Items.Add(Impozycjoner.Messages.txtTymczasowy)
+        My.Forms.Form_Glowna.CB_plyty_I.Items.Add(Impozycjoner.Messages.txtTymczasowy)
     End Sub
     Public Sub ValidatePdfFile()
         Cursor.Current = Cursors.WaitCursor

@@ -1,5 +1,4 @@
 Imports Resources2
-Imports AppHosting
 
 Namespace SettingsExport
 Partial Module SettingsFileWriter
@@ -11,12 +10,12 @@ Partial Module SettingsFileWriter
         e.WriteLine(StringTable.LookupText(191462))
         ' The version is written as major, separator, minor, so a reader can split it with the
         ' same separator as the data line.
-        e.WriteLine(StringTable.LookupText(47118) & MyServices.Application.Info.Version.Major & StringTable.LookupText(10574) & MyServices.Application.Info.Version.Minor)
+        e.WriteLine(StringTable.LookupText(47118) & My.Application.Info.Version.Major & StringTable.LookupText(10574) & My.Application.Info.Version.Minor)
         ' The field order here is the file format, and a reader must split it in this order.
         ' Decimals use InvariantCulture so the text does not depend on the user's locale. The
         ' separator is replaced inside the spot name so the field count stays fixed. Booleans
         ' concatenate as True or False.
-        e.WriteLine(MyServices.Forms.Znaczniki_Sygnatura.SignatureValue.Value.ToString(Globalization.CultureInfo.InvariantCulture) & StringTable.LookupText(10574) & MyServices.Forms.Znaczniki_Sygnatura.zSG_Spot & StringTable.LookupText(10574) & MyServices.Forms.Znaczniki_Sygnatura.zSG_C & StringTable.LookupText(10574) & MyServices.Forms.Znaczniki_Sygnatura.zSG_K & StringTable.LookupText(10574) & MyServices.Forms.Znaczniki_Sygnatura.zSG_M & StringTable.LookupText(10574) & MyServices.Forms.Znaczniki_Sygnatura.zSG_Y & StringTable.LookupText(10574) & MyServices.Forms.Znaczniki_Sygnatura.zSG_SpotName.Replace(StringTable.LookupText(10574), StringTable.LookupText(17196)) & StringTable.LookupText(10574) & MyServices.Forms.Znaczniki_Sygnatura.zSG_SpotTinta & StringTable.LookupText(10574) & MyServices.Forms.Znaczniki_Sygnatura.nud_PasekKlejowy.Value.ToString(Globalization.CultureInfo.InvariantCulture) & StringTable.LookupText(10574) & MyServices.Forms.Form_Glowna.ButtonX_ZnacznikiSygnaturaG.Checked & StringTable.LookupText(10574) & MyServices.Forms.Znaczniki_Sygnatura.SB_SygnaturaPolozenieStale.Value & StringTable.LookupText(10574) & MyServices.Forms.Znaczniki_Sygnatura.nud_DlugoscSygnatury.Value.ToString(Globalization.CultureInfo.InvariantCulture) & StringTable.LookupText(10574) & MyServices.Forms.Znaczniki_Sygnatura.nud_PoczatekSygnatury.Value.ToString(Globalization.CultureInfo.InvariantCulture))
+        e.WriteLine(My.Forms.Znaczniki_Sygnatura.SignatureValue.Value.ToString(Globalization.CultureInfo.InvariantCulture) & StringTable.LookupText(10574) & My.Forms.Znaczniki_Sygnatura.zSG_Spot & StringTable.LookupText(10574) & My.Forms.Znaczniki_Sygnatura.zSG_C & StringTable.LookupText(10574) & My.Forms.Znaczniki_Sygnatura.zSG_K & StringTable.LookupText(10574) & My.Forms.Znaczniki_Sygnatura.zSG_M & StringTable.LookupText(10574) & My.Forms.Znaczniki_Sygnatura.zSG_Y & StringTable.LookupText(10574) & My.Forms.Znaczniki_Sygnatura.zSG_SpotName.Replace(StringTable.LookupText(10574), StringTable.LookupText(17196)) & StringTable.LookupText(10574) & My.Forms.Znaczniki_Sygnatura.zSG_SpotTinta & StringTable.LookupText(10574) & My.Forms.Znaczniki_Sygnatura.nud_PasekKlejowy.Value.ToString(Globalization.CultureInfo.InvariantCulture) & StringTable.LookupText(10574) & My.Forms.Form_Glowna.ButtonX_ZnacznikiSygnaturaG.Checked & StringTable.LookupText(10574) & My.Forms.Znaczniki_Sygnatura.SB_SygnaturaPolozenieStale.Value & StringTable.LookupText(10574) & My.Forms.Znaczniki_Sygnatura.nud_DlugoscSygnatury.Value.ToString(Globalization.CultureInfo.InvariantCulture) & StringTable.LookupText(10574) & My.Forms.Znaczniki_Sygnatura.nud_PoczatekSygnatury.Value.ToString(Globalization.CultureInfo.InvariantCulture))
     End Sub
     ''' <summary>
     ''' With zapis_pod_numerem set, the preset number goes into the file name. Otherwise the single
@@ -43,9 +42,9 @@ Partial Module SettingsFileWriter
     End Sub
     Public Sub WriteCropSettings(ByVal e As IO.StreamWriter)
         e.WriteLine(StringTable.LookupText(191818))
-        e.WriteLine(StringTable.LookupText(47118) & MyServices.Application.Info.Version.Major & StringTable.LookupText(10574) & MyServices.Application.Info.Version.Minor)
+        e.WriteLine(StringTable.LookupText(47118) & My.Application.Info.Version.Major & StringTable.LookupText(10574) & My.Application.Info.Version.Minor)
         ' The trim-box value and the toggle state go on one line in this order.
-        e.WriteLine(MyServices.Forms.Znaczniki_Crop.nud_CropTrimBox.Value.ToString(Globalization.CultureInfo.InvariantCulture) & StringTable.LookupText(10574) & MyServices.Forms.Form_Glowna.ButtonX_ZnacznikiCrop.Checked)
+        e.WriteLine(My.Forms.Znaczniki_Crop.nud_CropTrimBox.Value.ToString(Globalization.CultureInfo.InvariantCulture) & StringTable.LookupText(10574) & My.Forms.Form_Glowna.ButtonX_ZnacznikiCrop.Checked)
     End Sub
     ''' <summary>
     ''' Same flow as SaveCropSettingsFile, with the reduction file names.
@@ -67,10 +66,10 @@ Partial Module SettingsFileWriter
     End Sub
     Public Sub WriteReductionSettings(ByVal e As IO.StreamWriter)
         e.WriteLine(StringTable.LookupText(192048))
-        e.WriteLine(StringTable.LookupText(47118) & MyServices.Application.Info.Version.Major & StringTable.LookupText(10574) & MyServices.Application.Info.Version.Minor)
+        e.WriteLine(StringTable.LookupText(47118) & My.Application.Info.Version.Major & StringTable.LookupText(10574) & My.Application.Info.Version.Minor)
         ' The field order is the file format: method switch, manual value, thickness, quality,
         ' toggle state, cropping method switch.
-        e.WriteLine(MyServices.Forms.Znaczniki_Redukcja.SB_RedukcjaMetodaReczna.Value & StringTable.LookupText(10574) & MyServices.Forms.Znaczniki_Redukcja.nud_RedukcjaReczna.Value.ToString(Globalization.CultureInfo.InvariantCulture) & StringTable.LookupText(10574) & MyServices.Forms.Znaczniki_Redukcja.nud_RedukcjaGrubosc.Value.ToString(Globalization.CultureInfo.InvariantCulture) & StringTable.LookupText(10574) & MyServices.Forms.Znaczniki_Redukcja.nud_RedukcjaJakosc.Value.ToString(Globalization.CultureInfo.InvariantCulture) & StringTable.LookupText(10574) & MyServices.Forms.Form_Glowna.ButtonX_ZnacznikiRedukcja.Checked & StringTable.LookupText(10574) & MyServices.Forms.Znaczniki_Redukcja.sb_MetodaKadrowanie.Value)
+        e.WriteLine(My.Forms.Znaczniki_Redukcja.SB_RedukcjaMetodaReczna.Value & StringTable.LookupText(10574) & My.Forms.Znaczniki_Redukcja.nud_RedukcjaReczna.Value.ToString(Globalization.CultureInfo.InvariantCulture) & StringTable.LookupText(10574) & My.Forms.Znaczniki_Redukcja.nud_RedukcjaGrubosc.Value.ToString(Globalization.CultureInfo.InvariantCulture) & StringTable.LookupText(10574) & My.Forms.Znaczniki_Redukcja.nud_RedukcjaJakosc.Value.ToString(Globalization.CultureInfo.InvariantCulture) & StringTable.LookupText(10574) & My.Forms.Form_Glowna.ButtonX_ZnacznikiRedukcja.Checked & StringTable.LookupText(10574) & My.Forms.Znaczniki_Redukcja.sb_MetodaKadrowanie.Value)
     End Sub
     ''' <summary>
     ''' Same flow as SaveCropSettingsFile, with the folding file names.
@@ -92,9 +91,9 @@ Partial Module SettingsFileWriter
     End Sub
     Public Sub WriteFoldingSettings(ByVal e As IO.StreamWriter)
         e.WriteLine(StringTable.LookupText(191148))
-        e.WriteLine(StringTable.LookupText(47118) & MyServices.Application.Info.Version.Major & StringTable.LookupText(10574) & MyServices.Application.Info.Version.Minor)
+        e.WriteLine(StringTable.LookupText(47118) & My.Application.Info.Version.Major & StringTable.LookupText(10574) & My.Application.Info.Version.Minor)
         ' The separator is replaced in the spot name for the same reason as in the signature line.
-        e.WriteLine(MyServices.Forms.Znaczniki_Falcowanie.nud_ZnacznikFalcowanieDlugosc.Value.ToString(Globalization.CultureInfo.InvariantCulture) & StringTable.LookupText(10574) & MyServices.Forms.Znaczniki_Falcowanie.nud_ZnacznikFalcowanieGrubosc.Value.ToString(Globalization.CultureInfo.InvariantCulture) & StringTable.LookupText(10574) & MyServices.Forms.Znaczniki_Falcowanie.zFK_Spot & StringTable.LookupText(10574) & MyServices.Forms.Znaczniki_Falcowanie.zFK_C & StringTable.LookupText(10574) & MyServices.Forms.Znaczniki_Falcowanie.zFK_K & StringTable.LookupText(10574) & MyServices.Forms.Znaczniki_Falcowanie.zFK_M & StringTable.LookupText(10574) & MyServices.Forms.Znaczniki_Falcowanie.zFK_Y & StringTable.LookupText(10574) & MyServices.Forms.Znaczniki_Falcowanie.zFK_SpotName.Replace(StringTable.LookupText(10574), StringTable.LookupText(17196)) & StringTable.LookupText(10574) & MyServices.Forms.Znaczniki_Falcowanie.zFK_SpotTinta & StringTable.LookupText(10574) & MyServices.Forms.Form_Glowna.ButtonX_ZnacznikiFalcowanie.Checked)
+        e.WriteLine(My.Forms.Znaczniki_Falcowanie.nud_ZnacznikFalcowanieDlugosc.Value.ToString(Globalization.CultureInfo.InvariantCulture) & StringTable.LookupText(10574) & My.Forms.Znaczniki_Falcowanie.nud_ZnacznikFalcowanieGrubosc.Value.ToString(Globalization.CultureInfo.InvariantCulture) & StringTable.LookupText(10574) & My.Forms.Znaczniki_Falcowanie.zFK_Spot & StringTable.LookupText(10574) & My.Forms.Znaczniki_Falcowanie.zFK_C & StringTable.LookupText(10574) & My.Forms.Znaczniki_Falcowanie.zFK_K & StringTable.LookupText(10574) & My.Forms.Znaczniki_Falcowanie.zFK_M & StringTable.LookupText(10574) & My.Forms.Znaczniki_Falcowanie.zFK_Y & StringTable.LookupText(10574) & My.Forms.Znaczniki_Falcowanie.zFK_SpotName.Replace(StringTable.LookupText(10574), StringTable.LookupText(17196)) & StringTable.LookupText(10574) & My.Forms.Znaczniki_Falcowanie.zFK_SpotTinta & StringTable.LookupText(10574) & My.Forms.Form_Glowna.ButtonX_ZnacznikiFalcowanie.Checked)
     End Sub
     ''' <summary>
     ''' Same flow as the other Save methods, with WriteReport producing the content.

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports AppHosting
 
 Namespace SettingsExport
 Partial Module SettingsFileWriter
@@ -29,37 +28,37 @@ Partial Module SettingsFileWriter
             tab(o2) = i.ReadLine()
         Next
 
-        MyServices.Forms.Dodatkowe_Opcje.tb_Obracacz.Text = tab(1)
-        MyServices.Forms.Dodatkowe_Opcje.tb_Skalowacz.Text = tab(2)
-        MyServices.Forms.Dodatkowe_Opcje.tb_Spadododawacz.Text = tab(3)
+        My.Forms.Dodatkowe_Opcje.tb_Obracacz.Text = tab(1)
+        My.Forms.Dodatkowe_Opcje.tb_Skalowacz.Text = tab(2)
+        My.Forms.Dodatkowe_Opcje.tb_Spadododawacz.Text = tab(3)
 
-        MyServices.Forms.Dodatkowe_Opcje.tb_Wydzielacz_Wydzielone.Text = tab(4)
-        MyServices.Forms.Dodatkowe_Opcje.tb_Wydzielacz_PoWydzieleniu.Text = tab(5)
-        MyServices.Forms.Dodatkowe_Opcje.tb_Wydzielacz_Okladka.Text = tab(6)
-        MyServices.Forms.Dodatkowe_Opcje.tb_Wydzielacz_Wklad.Text = tab(7)
-        MyServices.Forms.Dodatkowe_Opcje.tb_Wydzielacz_Parzyste.Text = tab(8)
-        MyServices.Forms.Dodatkowe_Opcje.tb_Wydzielacz_Nieparzyste.Text = tab(9)
+        My.Forms.Dodatkowe_Opcje.tb_Wydzielacz_Wydzielone.Text = tab(4)
+        My.Forms.Dodatkowe_Opcje.tb_Wydzielacz_PoWydzieleniu.Text = tab(5)
+        My.Forms.Dodatkowe_Opcje.tb_Wydzielacz_Okladka.Text = tab(6)
+        My.Forms.Dodatkowe_Opcje.tb_Wydzielacz_Wklad.Text = tab(7)
+        My.Forms.Dodatkowe_Opcje.tb_Wydzielacz_Parzyste.Text = tab(8)
+        My.Forms.Dodatkowe_Opcje.tb_Wydzielacz_Nieparzyste.Text = tab(9)
 
-        MyServices.Forms.Dodatkowe_Opcje.tb_Tasowacz.Text = tab(10)
-        MyServices.Forms.Dodatkowe_Opcje.tb_Nakladacz.Text = tab(11)
-        MyServices.Forms.Dodatkowe_Opcje.tb_Falcownica.Text = tab(12)
-        MyServices.Forms.Dodatkowe_Opcje.tb_Przekladacz.Text = tab(13)
-        MyServices.Forms.Dodatkowe_Opcje.tb_Scalony.Text = tab(14)
-        MyServices.Forms.Dodatkowe_Opcje.tb_Wypelniacz.Text = tab(15)
-        MyServices.Forms.Dodatkowe_Opcje.tb_Ploterownica.Text = tab(16)
+        My.Forms.Dodatkowe_Opcje.tb_Tasowacz.Text = tab(10)
+        My.Forms.Dodatkowe_Opcje.tb_Nakladacz.Text = tab(11)
+        My.Forms.Dodatkowe_Opcje.tb_Falcownica.Text = tab(12)
+        My.Forms.Dodatkowe_Opcje.tb_Przekladacz.Text = tab(13)
+        My.Forms.Dodatkowe_Opcje.tb_Scalony.Text = tab(14)
+        My.Forms.Dodatkowe_Opcje.tb_Wypelniacz.Text = tab(15)
+        My.Forms.Dodatkowe_Opcje.tb_Ploterownica.Text = tab(16)
 
         ' Entries 17 and 18 may be absent from shorter files. The index error is caught and a
         ' default resource text is used instead.
         Try
-            MyServices.Forms.Dodatkowe_Opcje.tb_Oczkowator.Text = tab(17)
+            My.Forms.Dodatkowe_Opcje.tb_Oczkowator.Text = tab(17)
         Catch ex As Exception
-            MyServices.Forms.Dodatkowe_Opcje.tb_Oczkowator.Text = My.Resources.Dodatkowe_opcje_termo
+            My.Forms.Dodatkowe_Opcje.tb_Oczkowator.Text = My.Resources.Dodatkowe_opcje_termo
         End Try
 
         Try
-            MyServices.Forms.Dodatkowe_Opcje.tb_Powielacz.Text = tab(18)
+            My.Forms.Dodatkowe_Opcje.tb_Powielacz.Text = tab(18)
         Catch ex As Exception
-            MyServices.Forms.Dodatkowe_Opcje.tb_Powielacz.Text = My.Resources.Dodatkowe_opcje_ts
+            My.Forms.Dodatkowe_Opcje.tb_Powielacz.Text = My.Resources.Dodatkowe_opcje_ts
         End Try
 
         Finally
@@ -104,54 +103,54 @@ Partial Module SettingsFileWriter
 
         ' Each token is compared as a Boolean, so it must read "True" or "False" or be numeric.
         ' Any other text raises.
-        MyServices.Forms.Form_Opcje.SB_Aktualizacje.Value = tmf(0) = True
-        MyServices.Forms.Form_Opcje.SB_zmiana_rozmiaru.Value = tmf(1) = True
-        MyServices.Forms.Form_Opcje.SB_fraza.Value = tmf(2) = True
-        MyServices.Forms.Form_Opcje.SB_DodakowyObrot.Value = tmf(3) = True
-        MyServices.Forms.Form_Opcje.SB_ZapisujUstawienia.Value = tmf(4) = True
-        MyServices.Forms.Form_Opcje.SB_Nadpisuj.Value = tmf(5) = True
-        MyServices.Forms.Form_Opcje.SB_ChwytNew.Value = tmf(6) = True
-        MyServices.Forms.Form_Opcje.SB_KreatorRoznicaRozmiarow.Value = tmf(7) = True
+        My.Forms.Form_Opcje.SB_Aktualizacje.Value = tmf(0) = True
+        My.Forms.Form_Opcje.SB_zmiana_rozmiaru.Value = tmf(1) = True
+        My.Forms.Form_Opcje.SB_fraza.Value = tmf(2) = True
+        My.Forms.Form_Opcje.SB_DodakowyObrot.Value = tmf(3) = True
+        My.Forms.Form_Opcje.SB_ZapisujUstawienia.Value = tmf(4) = True
+        My.Forms.Form_Opcje.SB_Nadpisuj.Value = tmf(5) = True
+        My.Forms.Form_Opcje.SB_ChwytNew.Value = tmf(6) = True
+        My.Forms.Form_Opcje.SB_KreatorRoznicaRozmiarow.Value = tmf(7) = True
         ' CDec follows the current culture, unlike the cut-mark values below.
-        MyServices.Forms.Form_Opcje.NUD_RoznicaRozmiarow.Value = CDec(tmf(8))
-        MyServices.Forms.Form_Opcje.NUD_Odstep12.Value = CDec(tmf(9))
-        MyServices.Forms.Form_Opcje.SB_ObliczAutomatycznie.Value = tmf(10) = True
-        MyServices.Forms.Form_Opcje.SB_RozdzielczoscWPliku.Value = tmf(11) = True
-        MyServices.Forms.Form_Opcje.II_Rozdzielczosc.Value = tmf(12)
+        My.Forms.Form_Opcje.NUD_RoznicaRozmiarow.Value = CDec(tmf(8))
+        My.Forms.Form_Opcje.NUD_Odstep12.Value = CDec(tmf(9))
+        My.Forms.Form_Opcje.SB_ObliczAutomatycznie.Value = tmf(10) = True
+        My.Forms.Form_Opcje.SB_RozdzielczoscWPliku.Value = tmf(11) = True
+        My.Forms.Form_Opcje.II_Rozdzielczosc.Value = tmf(12)
         Try
-            MyServices.Forms.Form_Opcje.SB_Ukryj.Value = tmf(13) = True
+            My.Forms.Form_Opcje.SB_Ukryj.Value = tmf(13) = True
         Catch ex As Exception
-            MyServices.Forms.Form_Opcje.SB_Ukryj.Value = False
+            My.Forms.Form_Opcje.SB_Ukryj.Value = False
         End Try
         Dim tmcc As String() = tab(2).Split(";"c)
         ' The comma is turned into a dot and the text is parsed invariantly, so "2,5" and "2.5"
         ' both load as 2.5.
-        MyServices.Forms.Form_Opcje.ZnacznikiCieciaOdleglosc.Value = Decimal.Parse(tmcc(0).Replace(",", "."),
+        My.Forms.Form_Opcje.ZnacznikiCieciaOdleglosc.Value = Decimal.Parse(tmcc(0).Replace(",", "."),
                                                                    System.Globalization.CultureInfo.InvariantCulture)
-        MyServices.Forms.Form_Opcje.ZnacznikiCieciaGrubosc.Value = Decimal.Parse(tmcc(1).Replace(",", "."),
+        My.Forms.Form_Opcje.ZnacznikiCieciaGrubosc.Value = Decimal.Parse(tmcc(1).Replace(",", "."),
                                                                 System.Globalization.CultureInfo.InvariantCulture)
-        MyServices.Forms.Form_Opcje.zcSpot = tmcc(2)
-        MyServices.Forms.Form_Opcje.zcC = tmcc(3)
-        MyServices.Forms.Form_Opcje.zcK = tmcc(4)
-        MyServices.Forms.Form_Opcje.zcM = tmcc(5)
-        MyServices.Forms.Form_Opcje.zcY = tmcc(6)
+        My.Forms.Form_Opcje.zcSpot = tmcc(2)
+        My.Forms.Form_Opcje.zcC = tmcc(3)
+        My.Forms.Form_Opcje.zcK = tmcc(4)
+        My.Forms.Form_Opcje.zcM = tmcc(5)
+        My.Forms.Form_Opcje.zcY = tmcc(6)
         ' "(None)" means no spot colour. The stored label "Wszystkie kolory" is normalised to
         ' "All".
-        MyServices.Forms.Form_Opcje.zcName = tmcc(7).Replace("(None)", "")
-        If MyServices.Forms.Form_Opcje.zcName = "Wszystkie kolory" Then MyServices.Forms.Form_Opcje.zcName = "All"
-        MyServices.Forms.Form_Opcje.zcTinta = tmcc(8)
-        MyServices.Forms.Form_Opcje.SB_KreatorDodajZnacznikiCiecia.Value = tmcc(9)
+        My.Forms.Form_Opcje.zcName = tmcc(7).Replace("(None)", "")
+        If My.Forms.Form_Opcje.zcName = "Wszystkie kolory" Then My.Forms.Form_Opcje.zcName = "All"
+        My.Forms.Form_Opcje.zcTinta = tmcc(8)
+        My.Forms.Form_Opcje.SB_KreatorDodajZnacznikiCiecia.Value = tmcc(9)
         ' This realigns the sheets using the cut-mark values just set, so it must stay after them.
-        MyServices.Forms.Form_Glowna.Wyrownaj_ustawienia_na_arkuszach(Imposition.ImpositionHelper.ActiveSheetColumn)
+        My.Forms.Form_Glowna.Wyrownaj_ustawienia_na_arkuszach(Imposition.ImpositionHelper.ActiveSheetColumn)
 
-        MyServices.Forms.Form_Opcje.TextBoxX_Tytul.Text = tab(3)
-        MyServices.Forms.Form_Opcje.TextBoxX_Autor.Text = tab(4)
-        MyServices.Forms.Form_Opcje.TextBoxX_Temat.Text = tab(5)
-        MyServices.Forms.Form_Opcje.TextBoxX_Keywords.Text = tab(6)
+        My.Forms.Form_Opcje.TextBoxX_Tytul.Text = tab(3)
+        My.Forms.Form_Opcje.TextBoxX_Autor.Text = tab(4)
+        My.Forms.Form_Opcje.TextBoxX_Temat.Text = tab(5)
+        My.Forms.Form_Opcje.TextBoxX_Keywords.Text = tab(6)
         Try
-            MyServices.Forms.Form_Opcje.SwitchButton_UsuwajPdfy.Value = tab(7)
+            My.Forms.Form_Opcje.SwitchButton_UsuwajPdfy.Value = tab(7)
         Catch ex As Exception
-            MyServices.Forms.Form_Opcje.SwitchButton_UsuwajPdfy.Value = True
+            My.Forms.Form_Opcje.SwitchButton_UsuwajPdfy.Value = True
         End Try
         Try
             ' "True" selects code page 65001 (UTF-8). A missing or non-Boolean entry leaves the
@@ -165,9 +164,9 @@ Partial Module SettingsFileWriter
         ' missing or unreadable entry turns the switch off.
         If iki < 34 Then
             Try
-                MyServices.Forms.Form_Glowna.SB_DodajTrimBox.Value = CBool(tab(12))
+                My.Forms.Form_Glowna.SB_DodajTrimBox.Value = CBool(tab(12))
             Catch
-                MyServices.Forms.Form_Glowna.SB_DodajTrimBox.Value = False
+                My.Forms.Form_Glowna.SB_DodajTrimBox.Value = False
             End Try
         End If
 
@@ -178,19 +177,19 @@ Partial Module SettingsFileWriter
         End Try
         Try
             If My.Settings.Pdf_version = Resources2.StringTable.LookupText(104802) Then
-                MyServices.Forms.Form_Opcje.ChB_PdfVersion_13.Checked = True
+                My.Forms.Form_Opcje.ChB_PdfVersion_13.Checked = True
             End If
             If My.Settings.Pdf_version = Resources2.StringTable.LookupText(104814) Then
-                MyServices.Forms.Form_Opcje.ChB_PdfVersion_14.Checked = True
+                My.Forms.Form_Opcje.ChB_PdfVersion_14.Checked = True
             End If
             If My.Settings.Pdf_version = Resources2.StringTable.LookupText(104826) Then
-                MyServices.Forms.Form_Opcje.ChB_PdfVersion_15.Checked = True
+                My.Forms.Form_Opcje.ChB_PdfVersion_15.Checked = True
             End If
             If My.Settings.Pdf_version = Resources2.StringTable.LookupText(104838) Then
-                MyServices.Forms.Form_Opcje.ChB_PdfVersion_16.Checked = True
+                My.Forms.Form_Opcje.ChB_PdfVersion_16.Checked = True
             End If
         Catch
-            MyServices.Forms.Form_Opcje.ChB_PdfVersion_15.Checked = True
+            My.Forms.Form_Opcje.ChB_PdfVersion_15.Checked = True
         End Try
     End Sub
 
@@ -228,41 +227,41 @@ Partial Module SettingsFileWriter
             tab(o2) = i.ReadLine
         Next
         Dim td As String() = Split(tab(1), Resources2.StringTable.LookupText(10574))
-        MyServices.Forms.Znaczniki_Sygnatura.SignatureValue.Value = Decimal.Parse(td(0).Replace(",", "."),
+        My.Forms.Znaczniki_Sygnatura.SignatureValue.Value = Decimal.Parse(td(0).Replace(",", "."),
                                          System.Globalization.CultureInfo.InvariantCulture)
-        MyServices.Forms.Znaczniki_Sygnatura.zSG_Spot = td(1)
-        MyServices.Forms.Znaczniki_Sygnatura.zSG_C = td(2)
-        MyServices.Forms.Znaczniki_Sygnatura.zSG_K = td(3)
-        MyServices.Forms.Znaczniki_Sygnatura.zSG_M = td(4)
-        MyServices.Forms.Znaczniki_Sygnatura.zSG_Y = td(5)
-        MyServices.Forms.Znaczniki_Sygnatura.zSG_SpotName = td(6).Replace("(None)", "")
-        If MyServices.Forms.Znaczniki_Sygnatura.zSG_SpotName = "Wszystkie kolory" Then MyServices.Forms.Znaczniki_Sygnatura.zSG_SpotName = "All"
-        MyServices.Forms.Znaczniki_Sygnatura.zSG_SpotTinta = td(7)
-        MyServices.Forms.Znaczniki_Sygnatura.nud_PasekKlejowy.Value = Decimal.Parse(td(8).Replace(",", "."),
+        My.Forms.Znaczniki_Sygnatura.zSG_Spot = td(1)
+        My.Forms.Znaczniki_Sygnatura.zSG_C = td(2)
+        My.Forms.Znaczniki_Sygnatura.zSG_K = td(3)
+        My.Forms.Znaczniki_Sygnatura.zSG_M = td(4)
+        My.Forms.Znaczniki_Sygnatura.zSG_Y = td(5)
+        My.Forms.Znaczniki_Sygnatura.zSG_SpotName = td(6).Replace("(None)", "")
+        If My.Forms.Znaczniki_Sygnatura.zSG_SpotName = "Wszystkie kolory" Then My.Forms.Znaczniki_Sygnatura.zSG_SpotName = "All"
+        My.Forms.Znaczniki_Sygnatura.zSG_SpotTinta = td(7)
+        My.Forms.Znaczniki_Sygnatura.nud_PasekKlejowy.Value = Decimal.Parse(td(8).Replace(",", "."),
                                                    System.Globalization.CultureInfo.InvariantCulture)
-        MyServices.Forms.Znaczniki_Sygnatura.sb_SYGNATURA.Value = CBool(td(9))
+        My.Forms.Znaczniki_Sygnatura.sb_SYGNATURA.Value = CBool(td(9))
         ' Fields 10 to 12 are optional. If they are missing or unreadable, they fall back to
         ' False, 14 and 25.
         Try
-            MyServices.Forms.Znaczniki_Sygnatura.SB_SygnaturaPolozenieStale.Value = CBool(td(10))
+            My.Forms.Znaczniki_Sygnatura.SB_SygnaturaPolozenieStale.Value = CBool(td(10))
         Catch ex As Exception
-            MyServices.Forms.Znaczniki_Sygnatura.SB_SygnaturaPolozenieStale.Value = False
+            My.Forms.Znaczniki_Sygnatura.SB_SygnaturaPolozenieStale.Value = False
         End Try
         Try
-            MyServices.Forms.Znaczniki_Sygnatura.nud_DlugoscSygnatury.Value = Decimal.Parse(td(11).Replace(",", "."),
+            My.Forms.Znaczniki_Sygnatura.nud_DlugoscSygnatury.Value = Decimal.Parse(td(11).Replace(",", "."),
                                                            System.Globalization.CultureInfo.InvariantCulture)
         Catch ex As Exception
-            MyServices.Forms.Znaczniki_Sygnatura.nud_DlugoscSygnatury.Value = 14
+            My.Forms.Znaczniki_Sygnatura.nud_DlugoscSygnatury.Value = 14
         End Try
         Try
-            MyServices.Forms.Znaczniki_Sygnatura.nud_PoczatekSygnatury.Value = Decimal.Parse(td(12).Replace(",", "."),
+            My.Forms.Znaczniki_Sygnatura.nud_PoczatekSygnatury.Value = Decimal.Parse(td(12).Replace(",", "."),
                                                             System.Globalization.CultureInfo.InvariantCulture)
         Catch ex As Exception
-            MyServices.Forms.Znaczniki_Sygnatura.nud_PoczatekSygnatury.Value = 25
+            My.Forms.Znaczniki_Sygnatura.nud_PoczatekSygnatury.Value = 25
         End Try
         ' The toolbar button mirrors the switch loaded above, so it must run after that switch is
         ' set.
-        MyServices.Forms.Form_Glowna.ButtonX_ZnacznikiSygnaturaG.Checked = MyServices.Forms.Znaczniki_Sygnatura.sb_SYGNATURA.Value
+        My.Forms.Form_Glowna.ButtonX_ZnacznikiSygnaturaG.Checked = My.Forms.Znaczniki_Sygnatura.sb_SYGNATURA.Value
         Finally
             i.Close()
         End Try
