@@ -13,7 +13,7 @@ Partial Public Class Dodatkowe_NakStary
 
             ' The array index is the last character of the sender's control name, converted to
             ' Integer, so this only works while that name ends in a digit from 0 to 9.
-            If EndIndexInputs(Microsoft.VisualBasic.Right(CType(e, System.Windows.Forms.Control).Name, 1)).Value = FirstCountInputs(Microsoft.VisualBasic.Right(CType(e, System.Windows.Forms.Control).Name, 1)).Value Then
+            If FromPageInputs(Microsoft.VisualBasic.Right(CType(e, System.Windows.Forms.Control).Name, 1)).Value = ToPageInputs(Microsoft.VisualBasic.Right(CType(e, System.Windows.Forms.Control).Name, 1)).Value Then
                 AllSwitches(Microsoft.VisualBasic.Right(CType(e, System.Windows.Forms.Control).Name, 1)).Enabled = True
             Else
                 AllSwitches(Microsoft.VisualBasic.Right(CType(e, System.Windows.Forms.Control).Name, 1)).Enabled = False
@@ -29,7 +29,7 @@ Partial Public Class Dodatkowe_NakStary
     Private Sub OnEndPageChanged(ByVal e As Object, ByVal i As System.EventArgs) Handles II_Do_strony_9.ValueChanged, II_Do_strony_8.ValueChanged, II_Do_strony_7.ValueChanged, II_Do_strony_6.ValueChanged, II_Do_strony_5.ValueChanged, II_Do_strony_4.ValueChanged, II_Do_strony_3.ValueChanged, II_Do_strony_2.ValueChanged, II_Do_strony_1.ValueChanged, II_Do_strony_0.ValueChanged
 
         If IsLoaded = True Then
-            If FirstCountInputs(Microsoft.VisualBasic.Right(CType(e, System.Windows.Forms.Control).Name, 1)).Value = EndIndexInputs(Microsoft.VisualBasic.Right(CType(e, System.Windows.Forms.Control).Name, 1)).Value Then
+            If ToPageInputs(Microsoft.VisualBasic.Right(CType(e, System.Windows.Forms.Control).Name, 1)).Value = FromPageInputs(Microsoft.VisualBasic.Right(CType(e, System.Windows.Forms.Control).Name, 1)).Value Then
                 AllSwitches(Microsoft.VisualBasic.Right(CType(e, System.Windows.Forms.Control).Name, 1)).Enabled = True
             Else
                 AllSwitches(Microsoft.VisualBasic.Right(CType(e, System.Windows.Forms.Control).Name, 1)).Enabled = False
@@ -68,11 +68,11 @@ Partial Public Class Dodatkowe_NakStary
             ' Rows without a file name stay zero, which means an empty position.
             If FileLabels(x).Text <> Nothing Then
 
-                If EndIndexInputs(x).Value <= FirstCountInputs(x).Value Then
+                If FromPageInputs(x).Value <= ToPageInputs(x).Value Then
                     Dim strona As Integer
                     strona = 0
 
-                    For xx = EndIndexInputs(x).Value To FirstCountInputs(x).Value
+                    For xx = FromPageInputs(x).Value To ToPageInputs(x).Value
 
                         ' Stops before a column past the end. With 8 pages and a sheet value of 3,
                         ' the writes start at column 2, so the loop stops at column 7.
@@ -93,13 +93,13 @@ Partial Public Class Dodatkowe_NakStary
                 End If
 
 
-                If EndIndexInputs(x).Value > FirstCountInputs(x).Value Then
+                If FromPageInputs(x).Value > ToPageInputs(x).Value Then
 
                     Dim strona As Integer
                     strona = 0
 
                     ' A descending range, such as 5 to 2, is written in reverse order: 5, 4, 3, 2.
-                    For xx = EndIndexInputs(x).Value To FirstCountInputs(x).Value Step -1
+                    For xx = FromPageInputs(x).Value To ToPageInputs(x).Value Step -1
 
                         If strona + SheetInputs(x).Value - 1 > CInt(lblIloscStron.Text) - 1 Then
                             Exit For
@@ -124,7 +124,7 @@ Partial Public Class Dodatkowe_NakStary
                     For xx = 0 To CInt(lblIloscStron.Text) - 1
                         ' This overwrites the whole row, including any range written above, with
                         ' one page number. The switch is enabled only when both inputs are equal.
-                        GridValues(x, xx) = EndIndexInputs(x).Value
+                        GridValues(x, xx) = FromPageInputs(x).Value
                     Next xx
 
                 End If

@@ -142,21 +142,21 @@ Partial Public Class Dodatkowe_NakStary
                         ' from it is placed.
                         If GridValues(licznik_obrotu, licznik) <> Nothing Then
                             'drukowanie treści z nałożonych plików na stronę
-                            Dim w1, w2 As Single : w1 = 0 : w2 = 0
+                            Dim pozycjaX, pozycjaY As Single : pozycjaX = 0 : pozycjaY = 0
                             ' The anchor sets which point of the page sits at the entered X. L
                             ' means the left edge, C the centre and P the right edge. For example,
-                            ' X = 100 mm gives 283.46 pt; with a 200 pt wide page and C chosen, w1
+                            ' X = 100 mm gives 283.46 pt; with a 200 pt wide page and C chosen, pozycjaX
                             ' = 283.46 - 100 = 183.46. If no choice matches, the offset stays 0.
-                            If FirstChoiceBoxes(licznik_obrotu).Text = Messages.ResourceStringL Then w1 = FirstRatioInputs(licznik_obrotu).Value * 2.8346456692913384
-                            If FirstChoiceBoxes(licznik_obrotu).Text = Messages.ResourceStringC Then w1 = FirstRatioInputs(licznik_obrotu).Value * 2.8346456692913384 - (UkPion(licznik_obrotu) / 2)
-                            If FirstChoiceBoxes(licznik_obrotu).Text = Messages.ResourceStringP Then w1 = FirstRatioInputs(licznik_obrotu).Value * 2.8346456692913384 - UkPion(licznik_obrotu)
+                            If HorizontalAlignBoxes(licznik_obrotu).Text = Messages.ResourceStringL Then pozycjaX = XPositionInputs(licznik_obrotu).Value * 2.8346456692913384
+                            If HorizontalAlignBoxes(licznik_obrotu).Text = Messages.ResourceStringC Then pozycjaX = XPositionInputs(licznik_obrotu).Value * 2.8346456692913384 - (UkPion(licznik_obrotu) / 2)
+                            If HorizontalAlignBoxes(licznik_obrotu).Text = Messages.ResourceStringP Then pozycjaX = XPositionInputs(licznik_obrotu).Value * 2.8346456692913384 - UkPion(licznik_obrotu)
                             ' G, C and D work the same way vertically, using the page height in
                             ' UkPoziom.
-                            If SecondChoiceBoxes(licznik_obrotu).Text = Messages.ResourceStringG Then w2 = HorizontalInputs(licznik_obrotu).Value * 2.8346456692913384
-                            If SecondChoiceBoxes(licznik_obrotu).Text = Messages.ResourceStringC Then w2 = HorizontalInputs(licznik_obrotu).Value * 2.8346456692913384 - UkPoziom(licznik_obrotu) / 2
-                            If SecondChoiceBoxes(licznik_obrotu).Text = Messages.ResourceStringD Then w2 = HorizontalInputs(licznik_obrotu).Value * 2.8346456692913384 - UkPoziom(licznik_obrotu)
+                            If VerticalAlignBoxes(licznik_obrotu).Text = Messages.ResourceStringG Then pozycjaY = YPositionInputs(licznik_obrotu).Value * 2.8346456692913384
+                            If VerticalAlignBoxes(licznik_obrotu).Text = Messages.ResourceStringC Then pozycjaY = YPositionInputs(licznik_obrotu).Value * 2.8346456692913384 - UkPoziom(licznik_obrotu) / 2
+                            If VerticalAlignBoxes(licznik_obrotu).Text = Messages.ResourceStringD Then pozycjaY = YPositionInputs(licznik_obrotu).Value * 2.8346456692913384 - UkPoziom(licznik_obrotu)
 
-                            ImportedArea = New ceTe.DynamicPDF.Merger.ImportedPageArea(FilePaths(licznik_obrotu), GridValues(licznik_obrotu, licznik), w1, w2, 1.0F)
+                            ImportedArea = New ceTe.DynamicPDF.Merger.ImportedPageArea(FilePaths(licznik_obrotu), GridValues(licznik_obrotu, licznik), pozycjaX, pozycjaY, 1.0F)
                             ImportedArea.Width = UkPion(licznik_obrotu)
                             ImportedArea.Height = UkPoziom(licznik_obrotu)
 

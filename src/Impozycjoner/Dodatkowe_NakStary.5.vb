@@ -65,11 +65,11 @@ Partial Public Class Dodatkowe_NakStary
                 If FileLabels(i).Text <> "" And AllSwitches(i).Value = False Then
                     ' The count is the inclusive length of the page range in either direction, so
                     ' 3 to 7 and 7 to 3 both give 5.
-                    If FirstCountInputs(i).Value >= EndIndexInputs(i).Value Then
-                        Pol_Przedni = FirstCountInputs(i).Value - EndIndexInputs(i).Value + 1
+                    If ToPageInputs(i).Value >= FromPageInputs(i).Value Then
+                        Pol_Przedni = ToPageInputs(i).Value - FromPageInputs(i).Value + 1
                     End If
-                    If FirstCountInputs(i).Value < EndIndexInputs(i).Value Then
-                        Pol_Przedni = Math.Abs(FirstCountInputs(i).Value - EndIndexInputs(i).Value - 1)
+                    If ToPageInputs(i).Value < FromPageInputs(i).Value Then
+                        Pol_Przedni = Math.Abs(ToPageInputs(i).Value - FromPageInputs(i).Value - 1)
                     End If
                     SheetInputs(i).Enabled = False
                     lblIloscStron.Text = Pol_Przedni
@@ -255,25 +255,25 @@ Partial Public Class Dodatkowe_NakStary
                         ' own size. The first choice puts the left edge on the anchor, the second
                         ' the centre, the third the right edge. For example, 100 mm centred with
                         ' width 200 gives 283.46 - 100 = 183.46. With no match, x_1 stays 0.
-                        If FirstChoiceBoxes(j).Text = Messages.ResourceStringL Then
-                            x_1 = FirstRatioInputs(j).Value * 2.8346456692913384
+                        If HorizontalAlignBoxes(j).Text = Messages.ResourceStringL Then
+                            x_1 = XPositionInputs(j).Value * 2.8346456692913384
                         End If
-                        If FirstChoiceBoxes(j).Text = Messages.ResourceStringC Then
-                            x_1 = FirstRatioInputs(j).Value * 2.8346456692913384 - width(j) / 2
+                        If HorizontalAlignBoxes(j).Text = Messages.ResourceStringC Then
+                            x_1 = XPositionInputs(j).Value * 2.8346456692913384 - width(j) / 2
                         End If
-                        If FirstChoiceBoxes(j).Text = Messages.ResourceStringP Then
-                            x_1 = FirstRatioInputs(j).Value * 2.8346456692913384 - width(j)
+                        If HorizontalAlignBoxes(j).Text = Messages.ResourceStringP Then
+                            x_1 = XPositionInputs(j).Value * 2.8346456692913384 - width(j)
                         End If
                         ' The same rule applies vertically, with the top edge, centre or bottom
                         ' edge on the anchor.
-                        If SecondChoiceBoxes(j).Text = Messages.ResourceStringG Then
-                            y_1 = HorizontalInputs(j).Value * 2.8346456692913384
+                        If VerticalAlignBoxes(j).Text = Messages.ResourceStringG Then
+                            y_1 = YPositionInputs(j).Value * 2.8346456692913384
                         End If
-                        If SecondChoiceBoxes(j).Text = Messages.ResourceStringC Then
-                            y_1 = HorizontalInputs(j).Value * 2.8346456692913384 - height(j) / 2
+                        If VerticalAlignBoxes(j).Text = Messages.ResourceStringC Then
+                            y_1 = YPositionInputs(j).Value * 2.8346456692913384 - height(j) / 2
                         End If
-                        If SecondChoiceBoxes(j).Text = Messages.ResourceStringD Then
-                            y_1 = HorizontalInputs(j).Value * 2.8346456692913384 - height(j)
+                        If VerticalAlignBoxes(j).Text = Messages.ResourceStringD Then
+                            y_1 = YPositionInputs(j).Value * 2.8346456692913384 - height(j)
                         End If
 
                         ' Add an imported page

@@ -220,11 +220,11 @@ Partial Public Class Dodatkowe_NakStary
     ''' </summary>
     Private EditButtons As DevComponents.DotNetBar.ButtonX()
     Private ApplyButtons As DevComponents.DotNetBar.ButtonX()
-    Private FirstCountInputs As DevComponents.Editors.IntegerInput()
-    Private EndIndexInputs As DevComponents.Editors.IntegerInput()
+    Private ToPageInputs As DevComponents.Editors.IntegerInput()
+    Private FromPageInputs As DevComponents.Editors.IntegerInput()
     Private SheetInputs As DevComponents.Editors.IntegerInput()
-    Private FirstRatioInputs As DevComponents.Editors.DoubleInput()
-    Private HorizontalInputs As DevComponents.Editors.DoubleInput()
+    Private XPositionInputs As DevComponents.Editors.DoubleInput()
+    Private YPositionInputs As DevComponents.Editors.DoubleInput()
     Private FileLabels As DevComponents.DotNetBar.LabelX()
     Private FilePaths As String()
     Private ClearButtons As DevComponents.DotNetBar.ButtonX()
@@ -232,12 +232,12 @@ Partial Public Class Dodatkowe_NakStary
     ''' The element type is the base ComboBox, so members that exist only on a derived control class
     ''' need a cast before they can be used through this array.
     ''' </summary>
-    Private FirstChoiceBoxes As ComboBox()
+    Private HorizontalAlignBoxes As ComboBox()
     ''' <summary>
     ''' This uses the same base ComboBox element type as the first array, so reaching derived
     ''' members needs the same cast.
     ''' </summary>
-    Private SecondChoiceBoxes As ComboBox()
+    Private VerticalAlignBoxes As ComboBox()
     ''' <summary>
     ''' Like the other control arrays here, this is Nothing until assigned. Its elements are only
     ''' references, so the controls it points to are still owned and disposed by the form.
