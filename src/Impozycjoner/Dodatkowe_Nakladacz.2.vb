@@ -15,12 +15,12 @@ Partial Public Class Dodatkowe_Nakladacz
     Dim CheckerColorA As New CmykColor(0, 0, 0, 0.1F)
     Dim CheckerColorB As New CmykColor(0, 0, 0, 0.3F)
 
-    Dim _marginLeft As Single = 0
-    Dim _marginTop As Single = 0
-    Dim _marginRight As Single = 0
-    Dim _marginBottom As Single = 0
-    Dim _marginLeft2 As Single = 0
-    Dim _marginTop2 As Single = 0
+    Dim _pageWidth As Single = 0
+    Dim _pageHeight As Single = 0
+    Dim _trimWidth As Single = 0
+    Dim _trimHeight As Single = 0
+    Dim _trimTop As Single = 0
+    Dim _trimLeft As Single = 0
     Dim PageCount As Integer = 0
     Dim SelectedFileIndex As Integer = 0
     Dim _isCustomSize As Boolean = False
@@ -38,16 +38,16 @@ Partial Public Class Dodatkowe_Nakladacz
     ''' file, and sets some slot-0 entries separately.
     ''' </summary>
     Dim PageCounts(8) As Integer
-    Dim FromPages(8) As Integer
+    Dim RangeEnd(8) As Integer
     Dim RangeStart(8) As Integer
-    Dim PageStep(8) As Integer
+    Dim StartPosition(8) As Integer
     Dim HorizontalOffsets(8) As Single
     Dim OffsetY(8) As Single
     Dim BaseFileNames(8) As String
     Dim _overlayFileNames(8) As String
     Dim AllPagesSelected(8) As Boolean
     Dim _colorPalette(8) As RgbColor
-    Dim _horizontalSpacings(8) As Single
+    Dim _widthValues(8) As Single
     Dim _heightValues(8) As Single
     Dim HorizontalAlignments(8) As String
     Dim VerticalAlignments(8) As String
@@ -113,7 +113,7 @@ Partial Public Class Dodatkowe_Nakladacz
         nud_Spad.Value = 3
         II_IloscStronDefiniowany.Value = 1
 
-        FromPages(0) = 1
+        RangeEnd(0) = 1
 
         RangeStart(0) = 1
 
@@ -130,10 +130,10 @@ Partial Public Class Dodatkowe_Nakladacz
         ' The same range controls are rewritten on every pass, so they end holding slot 8's values
         ' (all 1).
         For i_ik = 1 To 8
-            FromPages(i_ik) = 1
+            RangeEnd(i_ik) = 1
             PageCounts(i_ik) = 1
             RangeStart(i_ik) = 1
-            PageStep(i_ik) = 1
+            StartPosition(i_ik) = 1
             ' Maximum must be set before Value, because NumericUpDown throws if Value falls
             ' outside Minimum..Maximum.
             II_Do_strony_0.Maximum = PageCounts(i_ik)

@@ -27,10 +27,10 @@ Partial Public Class Dodatkowe_Nakladacz
                 Exit Sub
             End If
             ' A new file's range defaults to the whole file, 1 to its page count.
-            FromPages(SelectedFileIndex) = CInt(Global.Imposition.ImpositionHelper.PageCountText)
+            RangeEnd(SelectedFileIndex) = CInt(Global.Imposition.ImpositionHelper.PageCountText)
             PageCounts(SelectedFileIndex) = CInt(Global.Imposition.ImpositionHelper.PageCountText)
             RangeStart(SelectedFileIndex) = 1
-            PageStep(SelectedFileIndex) = 1
+            StartPosition(SelectedFileIndex) = 1
 
             ' Maximum goes first so that the new page count is within range when it is assigned to
             ' Value.
@@ -45,7 +45,7 @@ Partial Public Class Dodatkowe_Nakladacz
 
             ' "On all" is only offered when the range is a single page; any other range switches
             ' it off.
-            If FromPages(SelectedFileIndex) = RangeStart(SelectedFileIndex) Then
+            If RangeEnd(SelectedFileIndex) = RangeStart(SelectedFileIndex) Then
                 CHB_NaWszystkich.Enabled = True
             Else
                 CHB_NaWszystkich.Value = False
@@ -187,10 +187,10 @@ Partial Public Class Dodatkowe_Nakladacz
     Private Sub ResetFileSettings(ByVal e As System.Object, ByVal i As System.EventArgs) Handles Button_K0.Click
         _isInitialized = False
         ' A cleared slot goes back to a one-page range, 1 to 1.
-        FromPages(SelectedFileIndex) = 1
+        RangeEnd(SelectedFileIndex) = 1
         PageCounts(SelectedFileIndex) = 1
         RangeStart(SelectedFileIndex) = 1
-        PageStep(SelectedFileIndex) = 1
+        StartPosition(SelectedFileIndex) = 1
 
         II_Do_strony_0.Maximum = PageCounts(SelectedFileIndex)
         II_Od_strony_0.Maximum = PageCounts(SelectedFileIndex)
@@ -332,7 +332,7 @@ Partial Public Class Dodatkowe_Nakladacz
         If _isInitialized = True Then
             RangeStart(SelectedFileIndex) = II_Od_strony_0.Value
 
-            If FromPages(SelectedFileIndex) = RangeStart(SelectedFileIndex) Then
+            If RangeEnd(SelectedFileIndex) = RangeStart(SelectedFileIndex) Then
                 CHB_NaWszystkich.Enabled = True
             Else
                 CHB_NaWszystkich.Value = False
@@ -347,9 +347,9 @@ Partial Public Class Dodatkowe_Nakladacz
     'Zmiana wartość strony na KONIEC 
     Private Sub OnRangeEndChanged(ByVal e As System.Object, ByVal i As System.EventArgs) Handles II_Do_strony_0.ValueChanged
         If _isInitialized = True Then
-            FromPages(SelectedFileIndex) = II_Do_strony_0.Value
+            RangeEnd(SelectedFileIndex) = II_Do_strony_0.Value
 
-            If FromPages(SelectedFileIndex) = RangeStart(SelectedFileIndex) Then
+            If RangeEnd(SelectedFileIndex) = RangeStart(SelectedFileIndex) Then
                 CHB_NaWszystkich.Enabled = True
             Else
                 CHB_NaWszystkich.Value = False
@@ -394,7 +394,7 @@ Partial Public Class Dodatkowe_Nakladacz
 
             Else
 
-                If RangeStart(0) <= FromPages(0) Then
+                If RangeStart(0) <= RangeEnd(0) Then
 
 
                     Dim page As Integer = 0
@@ -406,7 +406,7 @@ Partial Public Class Dodatkowe_Nakladacz
                     For repeat = 1 To II_MnoznikBazowy.Value
 
 
-                        For page = RangeStart(0) To FromPages(0)
+                        For page = RangeStart(0) To RangeEnd(0)
 
                             PageTable(0, position) = page
 
@@ -419,7 +419,7 @@ Partial Public Class Dodatkowe_Nakladacz
 
                 End If
 
-                If RangeStart(0) > FromPages(0) Then
+                If RangeStart(0) > RangeEnd(0) Then
 
 
                     Dim PROstrony_NakladaneWgKIERUNKU_II As Integer = 0
@@ -430,7 +430,7 @@ Partial Public Class Dodatkowe_Nakladacz
 
 
                         ' Reverse range: start 5 and end 3 give 5, 4, 3.
-                        For PROstrony_NakladaneWgKIERUNKU_II = RangeStart(0) To FromPages(0) Step -1
+                        For PROstrony_NakladaneWgKIERUNKU_II = RangeStart(0) To RangeEnd(0) Step -1
 
                             PageTable(0, PROCESIKWSZYSTKIE_pomocnicze_ostruony) = PROstrony_NakladaneWgKIERUNKU_II
 
@@ -444,7 +444,7 @@ Partial Public Class Dodatkowe_Nakladacz
 
                 ' A single page with a multiplier above 1 fills every position, overwriting what
                 ' the first branch wrote. With a multiplier of 1, only position 1 is set.
-                If RangeStart(0) = FromPages(0) And II_MnoznikBazowy.Value > 1 Then
+                If RangeStart(0) = RangeEnd(0) And II_MnoznikBazowy.Value > 1 Then
 
 
                     Dim position As Integer = 1
@@ -487,26 +487,26 @@ Partial Public Class Dodatkowe_Nakladacz
 
             Else
 
-                If RangeStart(fileIndex) <= FromPages(fileIndex) Then
+                If RangeStart(fileIndex) <= RangeEnd(fileIndex) Then
 
 
                     Dim page As Integer = 0
                     Dim position As Integer = 1
 
 
-                    For page = RangeStart(fileIndex) To FromPages(fileIndex)
+                    For page = RangeStart(fileIndex) To RangeEnd(fileIndex)
 
-                        ' Stops once the shifted position would pass PageCount. With PageStep 3
+                        ' Stops once the shifted position would pass PageCount. With StartPosition 3
                         ' and PageCount 10, at most 8 pages are placed, because position 9 fails
                         ' (9 + 3 > 11).
-                        If position + PageStep(fileIndex) > PageCount + 1 Then Exit For
+                        If position + StartPosition(fileIndex) > PageCount + 1 Then Exit For
 
-                        ' With StartFrom active, each page moves PageStep - 1 positions later.
-                        ' With PageStep 3, pages 1 to 8 go to positions 3 to 10. Without the
+                        ' With StartFrom active, each page moves StartPosition - 1 positions later.
+                        ' With StartPosition 3, pages 1 to 8 go to positions 3 to 10. Without the
                         ' shift, they go to positions 1 to 8.
                         If StartFrom.Enabled And StartFrom.Value > 1 Then
 
-                            PageTable(fileIndex, position + PageStep(fileIndex) - 1) = page
+                            PageTable(fileIndex, position + StartPosition(fileIndex) - 1) = page
 
 
                         Else
@@ -519,20 +519,20 @@ Partial Public Class Dodatkowe_Nakladacz
 
                 End If
 
-                If RangeStart(fileIndex) > FromPages(fileIndex) Then
+                If RangeStart(fileIndex) > RangeEnd(fileIndex) Then
 
                     Dim PROStrony_NakladaneWgKIERUNKU_II As Integer = 0
                     Dim PROCESIKWSZYSTKIE_pomocnicze_ostruony As Integer = 1
 
-                    For PROStrony_NakladaneWgKIERUNKU_II = RangeStart(fileIndex) To FromPages(fileIndex) Step -1
+                    For PROStrony_NakladaneWgKIERUNKU_II = RangeStart(fileIndex) To RangeEnd(fileIndex) Step -1
 
                         ' Same bound and shift as the ascending case, applied to a reversed range.
-                        If PROCESIKWSZYSTKIE_pomocnicze_ostruony + PageStep(fileIndex) > PageCount + 1 Then Exit For
+                        If PROCESIKWSZYSTKIE_pomocnicze_ostruony + StartPosition(fileIndex) > PageCount + 1 Then Exit For
 
 
                         If StartFrom.Enabled And StartFrom.Value > 1 Then
 
-                            PageTable(fileIndex, PROCESIKWSZYSTKIE_pomocnicze_ostruony + PageStep(fileIndex) - 1) = PROStrony_NakladaneWgKIERUNKU_II
+                            PageTable(fileIndex, PROCESIKWSZYSTKIE_pomocnicze_ostruony + StartPosition(fileIndex) - 1) = PROStrony_NakladaneWgKIERUNKU_II
 
                         Else
                             PageTable(fileIndex, PROCESIKWSZYSTKIE_pomocnicze_ostruony) = PROStrony_NakladaneWgKIERUNKU_II
@@ -543,15 +543,15 @@ Partial Public Class Dodatkowe_Nakladacz
                     Next
 
                 End If
-                ' A single page with "on all" checked is written to every position from PageStep
+                ' A single page with "on all" checked is written to every position from StartPosition
                 ' to PageCount, overwriting the one entry set above.
-                If RangeStart(fileIndex) = FromPages(fileIndex) And AllPagesSelected(fileIndex) = True Then
+                If RangeStart(fileIndex) = RangeEnd(fileIndex) And AllPagesSelected(fileIndex) = True Then
 
 
                     Dim position As Integer = 0
 
 
-                    For position = PageStep(fileIndex) To PageCount
+                    For position = StartPosition(fileIndex) To PageCount
 
                         PageTable(fileIndex, position) = RangeStart(fileIndex)
 

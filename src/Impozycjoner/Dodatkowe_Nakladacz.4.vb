@@ -97,41 +97,41 @@ Partial Public Class Dodatkowe_Nakladacz
                         If PageTable(0, a) <> PageTable(0, a - 1) Then
                             SettingsFileWriter.TryReadPageGeometry(_overlayFileNames(0), PageTable(0, a), True)
 
-                            ' These fields hold page geometry. _marginLeft and _marginTop become
-                            ' the page width and height, _marginRight and _marginBottom the trim
-                            ' width and height, _marginLeft2 the trim top and _marginTop2 the trim
+                            ' These fields hold page geometry. _pageWidth and _pageHeight become
+                            ' the page width and height, _trimWidth and _trimHeight the trim
+                            ' width and height, _trimTop the trim top and _trimLeft the trim
                             ' left.
-                            _marginLeft = ImpositionHelper.ImageWidthMm
-                            _marginTop = ImpositionHelper.ImageHeightMm
-                            _marginRight = ImpositionHelper.PrintMarginLeft
-                            _marginBottom = ImpositionHelper.PrintMarginRight
-                            _marginLeft2 = ImpositionHelper.FoldOffsetMm
-                            _marginTop2 = ImpositionHelper.RegistrationSizeMm
+                            _pageWidth = ImpositionHelper.ImageWidthMm
+                            _pageHeight = ImpositionHelper.ImageHeightMm
+                            _trimWidth = ImpositionHelper.PrintMarginLeft
+                            _trimHeight = ImpositionHelper.PrintMarginRight
+                            _trimTop = ImpositionHelper.FoldOffsetMm
+                            _trimLeft = ImpositionHelper.RegistrationSizeMm
                         End If
                     Else
                         SettingsFileWriter.TryReadPageGeometry(_overlayFileNames(0), PageTable(0, a), True)
 
-                        _marginLeft = ImpositionHelper.ImageWidthMm
-                        _marginTop = ImpositionHelper.ImageHeightMm
-                        _marginRight = ImpositionHelper.PrintMarginLeft
-                        _marginBottom = ImpositionHelper.PrintMarginRight
-                        _marginLeft2 = ImpositionHelper.FoldOffsetMm
-                        _marginTop2 = ImpositionHelper.RegistrationSizeMm
+                        _pageWidth = ImpositionHelper.ImageWidthMm
+                        _pageHeight = ImpositionHelper.ImageHeightMm
+                        _trimWidth = ImpositionHelper.PrintMarginLeft
+                        _trimHeight = ImpositionHelper.PrintMarginRight
+                        _trimTop = ImpositionHelper.FoldOffsetMm
+                        _trimLeft = ImpositionHelper.RegistrationSizeMm
                     End If
 
-                    OverlayPage = New Page(_marginLeft, _marginTop, 0)
+                    OverlayPage = New Page(_pageWidth, _pageHeight, 0)
 
                     Dim Strona_Tymczasowa_ExtendedPageDimensions As New ExtendedPageDimensions(OverlayPage.Dimensions.Edge, OverlayPage.Dimensions.Body)
 
 
-                    Strona_Tymczasowa_ExtendedPageDimensions.TrimBox.Width = _marginRight
-                    Strona_Tymczasowa_ExtendedPageDimensions.TrimBox.Height = _marginBottom
-                    Strona_Tymczasowa_ExtendedPageDimensions.TrimBox.Top = _marginLeft2
+                    Strona_Tymczasowa_ExtendedPageDimensions.TrimBox.Width = _trimWidth
+                    Strona_Tymczasowa_ExtendedPageDimensions.TrimBox.Height = _trimHeight
+                    Strona_Tymczasowa_ExtendedPageDimensions.TrimBox.Top = _trimTop
                     ' Bottom and Right are derived from Top and Left plus the size, so the box
                     ' edges agree with Width and Height.
-                    Strona_Tymczasowa_ExtendedPageDimensions.TrimBox.Bottom = Strona_Tymczasowa_ExtendedPageDimensions.TrimBox.Top + _marginBottom
-                    Strona_Tymczasowa_ExtendedPageDimensions.TrimBox.Left = _marginTop2
-                    Strona_Tymczasowa_ExtendedPageDimensions.TrimBox.Right = Strona_Tymczasowa_ExtendedPageDimensions.TrimBox.Left + _marginRight
+                    Strona_Tymczasowa_ExtendedPageDimensions.TrimBox.Bottom = Strona_Tymczasowa_ExtendedPageDimensions.TrimBox.Top + _trimHeight
+                    Strona_Tymczasowa_ExtendedPageDimensions.TrimBox.Left = _trimLeft
+                    Strona_Tymczasowa_ExtendedPageDimensions.TrimBox.Right = Strona_Tymczasowa_ExtendedPageDimensions.TrimBox.Left + _trimWidth
 
 
                     ' The bleed box is the media box grown by 1 point on every side, hence +2 on
@@ -149,8 +149,8 @@ Partial Public Class Dodatkowe_Nakladacz
                     ' Slot 0 supplies the base page. It is imported at the origin, stretched to
                     ' the full page size and added before the overlays.
                     _importedArea = New ImportedPageArea(_overlayFileNames(0), PageTable(0, a), 0, 0, 1)
-                    _importedArea.Width = _marginLeft
-                    _importedArea.Height = _marginTop
+                    _importedArea.Width = _pageWidth
+                    _importedArea.Height = _pageHeight
 
                     OverlayPage.Elements.Add(_importedArea)
 
@@ -204,36 +204,36 @@ Partial Public Class Dodatkowe_Nakladacz
                             imagWidth(apage) = ImpositionHelper.ImageWidthMm
                             imagHeight(apage) = ImpositionHelper.ImageHeightMm
 
-                            Dim tmpxx As Single = 0
-                            Dim tmpyy As Single = 0
+                            Dim posX As Single = 0
+                            Dim posY As Single = 0
                             ' Alignment picks which edge of the placed page sits on the offset
                             ' point. Left keeps the offset, centre moves back by half the width,
                             ' and right moves back by the full width. Example: an offset of 100 mm
                             ' is 283.46 pt, and centred with width 200 this gives 183.46. An
                             ' alignment matching none of the three leaves x at 0.
                             If (HorizontalAlignments(apage)) = Messages.ResourceStringL Then
-                                tmpxx = CSng(HorizontalOffsets(apage) * 2.8346456692913384)
+                                posX = CSng(HorizontalOffsets(apage) * 2.8346456692913384)
                             End If
                             If (HorizontalAlignments(apage)) = Messages.ResourceStringC Then
-                                tmpxx = CSng(HorizontalOffsets(apage) * 2.8346456692913384 - imagWidth(apage) / 2)
+                                posX = CSng(HorizontalOffsets(apage) * 2.8346456692913384 - imagWidth(apage) / 2)
                             End If
 
                             If (HorizontalAlignments(apage)) = Messages.ResourceStringP Then
-                                tmpxx = CSng(HorizontalOffsets(apage) * 2.8346456692913384 - imagWidth(apage))
+                                posX = CSng(HorizontalOffsets(apage) * 2.8346456692913384 - imagWidth(apage))
                             End If
 
                             ' The same rule applies vertically, putting the top, centre or bottom
                             ' edge on the offset point. An unmatched alignment leaves y at 0.
                             If (VerticalAlignments(apage)) = Messages.ResourceStringG Then
-                                tmpyy = CSng(OffsetY(apage) * 2.8346456692913384)
+                                posY = CSng(OffsetY(apage) * 2.8346456692913384)
                             End If
                             If (VerticalAlignments(apage)) = Messages.ResourceStringC Then
-                                tmpyy = CSng(OffsetY(apage) * 2.8346456692913384 - imagHeight(apage) / 2)
+                                posY = CSng(OffsetY(apage) * 2.8346456692913384 - imagHeight(apage) / 2)
                             End If
                             If (VerticalAlignments(apage)) = Messages.ResourceStringD Then
-                                tmpyy = CSng(OffsetY(apage) * 2.8346456692913384 - imagHeight(apage))
+                                posY = CSng(OffsetY(apage) * 2.8346456692913384 - imagHeight(apage))
                             End If
-                            _importedArea = New ImportedPageArea(_overlayFileNames(apage), PageTable(apage, a), tmpxx, tmpyy, 1)
+                            _importedArea = New ImportedPageArea(_overlayFileNames(apage), PageTable(apage, a), posX, posY, 1)
                             _importedArea.Width = imagWidth(apage)
                             _importedArea.Height = imagHeight(apage)
 

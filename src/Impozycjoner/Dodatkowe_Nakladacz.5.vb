@@ -13,37 +13,37 @@ Partial Public Class Dodatkowe_Nakladacz
                       ByVal V_strony As Single)
 
 
-        Dim zz1i As CmykColor
-        zz1i = New CmykColor(0, 0, 0, 0.3)
+        Dim kolorSiatki As CmykColor
+        kolorSiatki = New CmykColor(0, 0, 0, 0.3)
 
         ' The loop counter is the shared field ImpositionHelper.PageIndexA, so it keeps its last
         ' value after this method returns.
         For ImpositionHelper.PageIndexA = 0 To H_strony
             ' The counter is multiplied by 72 / 25.4, the number of PDF points per millimetre,
             ' which gives one line per millimetre.
-            MyPage.Elements.Add(New Line(ImpositionHelper.PageIndexA * 2.8346456692913384, 0, ImpositionHelper.PageIndexA * 2.8346456692913384, V_strony + 0.0, 0.1, zz1i))
+            MyPage.Elements.Add(New Line(ImpositionHelper.PageIndexA * 2.8346456692913384, 0, ImpositionHelper.PageIndexA * 2.8346456692913384, V_strony + 0.0, 0.1, kolorSiatki))
         Next
 
         ' The 5 and 10 passes draw over the thin lines with wider strokes (0.3 and 0.6) to mark
         ' every fifth and tenth millimetre.
         For ImpositionHelper.PageIndexA = 0 To H_strony Step 5
-            MyPage.Elements.Add(New Line(ImpositionHelper.PageIndexA * 2.8346456692913384, 0, ImpositionHelper.PageIndexA * 2.8346456692913384, V_strony + 0.0, 0.3, zz1i))
+            MyPage.Elements.Add(New Line(ImpositionHelper.PageIndexA * 2.8346456692913384, 0, ImpositionHelper.PageIndexA * 2.8346456692913384, V_strony + 0.0, 0.3, kolorSiatki))
         Next
 
         For ImpositionHelper.PageIndexA = 0 To H_strony Step 10
-            MyPage.Elements.Add(New Line(ImpositionHelper.PageIndexA * 2.8346456692913384, 0, ImpositionHelper.PageIndexA * 2.8346456692913384, V_strony + 0.0, 0.6, zz1i))
+            MyPage.Elements.Add(New Line(ImpositionHelper.PageIndexA * 2.8346456692913384, 0, ImpositionHelper.PageIndexA * 2.8346456692913384, V_strony + 0.0, 0.6, kolorSiatki))
         Next
 
         For ImpositionHelper.PageIndexA = 0 To V_strony + 0 Step 1
-            MyPage.Elements.Add(New Line(0, ImpositionHelper.PageIndexA * 2.8346456692913384, H_strony + 0.0, ImpositionHelper.PageIndexA * 2.8346456692913384, 0.1, zz1i))
+            MyPage.Elements.Add(New Line(0, ImpositionHelper.PageIndexA * 2.8346456692913384, H_strony + 0.0, ImpositionHelper.PageIndexA * 2.8346456692913384, 0.1, kolorSiatki))
         Next
 
         For ImpositionHelper.PageIndexA = 0 To V_strony + 0 Step 5
-            MyPage.Elements.Add(New Line(0, ImpositionHelper.PageIndexA * 2.8346456692913384, H_strony + 0.0, ImpositionHelper.PageIndexA * 2.8346456692913384, 0.3, zz1i))
+            MyPage.Elements.Add(New Line(0, ImpositionHelper.PageIndexA * 2.8346456692913384, H_strony + 0.0, ImpositionHelper.PageIndexA * 2.8346456692913384, 0.3, kolorSiatki))
         Next
 
         For ImpositionHelper.PageIndexA = 0 To V_strony + 0 Step 10
-            MyPage.Elements.Add(New Line(0, ImpositionHelper.PageIndexA * 2.8346456692913384, H_strony + 0.0, ImpositionHelper.PageIndexA * 2.8346456692913384, 0.6, zz1i))
+            MyPage.Elements.Add(New Line(0, ImpositionHelper.PageIndexA * 2.8346456692913384, H_strony + 0.0, ImpositionHelper.PageIndexA * 2.8346456692913384, 0.6, kolorSiatki))
         Next
 
     End Sub
@@ -61,17 +61,17 @@ Partial Public Class Dodatkowe_Nakladacz
                 'Czy jest podkład?
                 If _overlayFileNames(0) <> "" Then
                     'Czy podklad został wybrany?
-                    If FromPages(0) <> RangeStart(0) Then
+                    If RangeEnd(0) <> RangeStart(0) Then
 
-                        If FromPages(0) >= RangeStart(0) Then
+                        If RangeEnd(0) >= RangeStart(0) Then
                             ' The count is inclusive, so pages 3 to 7 give 7 - 3 + 1 = 5. That
                             ' result is then multiplied by the repeat count.
-                            PageCount = FromPages(0) - RangeStart(0) + 1
+                            PageCount = RangeEnd(0) - RangeStart(0) + 1
                         End If
-                        If FromPages(0) < RangeStart(0) Then
+                        If RangeEnd(0) < RangeStart(0) Then
                             ' A reversed range still counts both ends: end page 2 and start page 6
                             ' give Abs(2 - 6 - 1) = 5 pages.
-                            PageCount = (Math.Abs(FromPages(0) - RangeStart(0) - 1))
+                            PageCount = (Math.Abs(RangeEnd(0) - RangeStart(0) - 1))
                         End If
 
                         PageCount = PageCount * II_MnoznikBazowy.Value
@@ -171,13 +171,13 @@ Partial Public Class Dodatkowe_Nakladacz
                 Exit Sub
             Else
                 ' PageCountText is read only after ProcessInputFile has returned a non-empty path.
-                FromPages(0) = CInt(ImpositionHelper.PageCountText)
+                RangeEnd(0) = CInt(ImpositionHelper.PageCountText)
                 RangeStart(0) = 1
 
                 ' Maxima are set before values here too, for the same reason.
-                II_DoStronyBazowy.Maximum = FromPages(0)
-                II_OdStronyBazowy.Maximum = FromPages(0)
-                II_DoStronyBazowy.Value = FromPages(0)
+                II_DoStronyBazowy.Maximum = RangeEnd(0)
+                II_OdStronyBazowy.Maximum = RangeEnd(0)
+                II_DoStronyBazowy.Value = RangeEnd(0)
                 II_OdStronyBazowy.Value = 1
 
                 BaseFileNames(0) = System.IO.Path.GetFileName(BasePdfPath)
@@ -200,16 +200,16 @@ Partial Public Class Dodatkowe_Nakladacz
         End If
     End Sub
 
-    Private Sub OnFromPageChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles II_DoStronyBazowy.ValueChanged
-        ' FromPages(0) holds the end of the base range (II_DoStronyBazowy), and RangeStart(0)
+    Private Sub OnToPageChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles II_DoStronyBazowy.ValueChanged
+        ' RangeEnd(0) holds the end of the base range (II_DoStronyBazowy), and RangeStart(0)
         ' holds its start.
-        FromPages(0) = II_DoStronyBazowy.Value
+        RangeEnd(0) = II_DoStronyBazowy.Value
         Otworz_pliki_PDFNaklada()
         RenderPreview()
 
     End Sub
 
-    Private Sub OnToPageChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles II_OdStronyBazowy.ValueChanged
+    Private Sub OnFromPageChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles II_OdStronyBazowy.ValueChanged
         RangeStart(0) = II_OdStronyBazowy.Value
         Otworz_pliki_PDFNaklada()
         RenderPreview()
@@ -246,14 +246,14 @@ Partial Public Class Dodatkowe_Nakladacz
             ' not rejected.
             II_Do_strony_0.Maximum = PageCounts(SelectedFileIndex)
             II_Od_strony_0.Maximum = PageCounts(SelectedFileIndex)
-            II_Do_strony_0.Value = FromPages(SelectedFileIndex)
+            II_Do_strony_0.Value = RangeEnd(SelectedFileIndex)
             II_Od_strony_0.Value = RangeStart(SelectedFileIndex)
-            StartFrom.Value = PageStep(SelectedFileIndex)
+            StartFrom.Value = StartPosition(SelectedFileIndex)
             CHB_NaWszystkich.Value = AllPagesSelected(SelectedFileIndex)
 
             ' Applying to all pages is only offered when the range is a single page, i.e. start
             ' equals end.
-            If FromPages(SelectedFileIndex) = RangeStart(SelectedFileIndex) Then
+            If RangeEnd(SelectedFileIndex) = RangeStart(SelectedFileIndex) Then
                 CHB_NaWszystkich.Enabled = True
             Else
                 CHB_NaWszystkich.Enabled = False
@@ -279,7 +279,7 @@ Partial Public Class Dodatkowe_Nakladacz
     End Sub
 
     Private Sub ResetBaseSettings(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX_KasujPodklad.Click
-        FromPages(0) = 1
+        RangeEnd(0) = 1
         RangeStart(0) = 1
         II_DoStronyBazowy.Value = 1
         II_OdStronyBazowy.Value = 1
@@ -325,7 +325,7 @@ Partial Public Class Dodatkowe_Nakladacz
     Private Sub OnStartPageChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StartFrom.ValueChanged
         If _isInitialized Then
             'Czyta liczbę strony od której zaczyna nakładanie 
-            PageStep(SelectedFileIndex) = StartFrom.Value
+            StartPosition(SelectedFileIndex) = StartFrom.Value
             Wypelnij_tablice_stron()
             RenderPreview()
         End If

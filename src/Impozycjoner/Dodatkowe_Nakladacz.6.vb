@@ -145,7 +145,7 @@ Partial Public Class Dodatkowe_Nakladacz
                             SettingsExport.SettingsFileWriter.TryReadPageGeometry(_overlayFileNames(w), PageTable(w, pageNumber), True)
                             ' These arrays hold the current item's width and height in points,
                             ' taken from the geometry just read.
-                            _horizontalSpacings(w) = Imposition.ImpositionHelper.ImageWidthMm
+                            _widthValues(w) = Imposition.ImpositionHelper.ImageWidthMm
                             _heightValues(w) = Imposition.ImpositionHelper.ImageHeightMm
 
                             Dim posX As Single = 0
@@ -159,10 +159,10 @@ Partial Public Class Dodatkowe_Nakladacz
                                 posX = CSng(HorizontalOffsets(w) * 2.8346456692913384)
                             End If
                             If HorizontalAlignments(w) = Messages.ResourceStringC Then
-                                posX = CSng(HorizontalOffsets(w) * 2.8346456692913384 - _horizontalSpacings(w) / 2)
+                                posX = CSng(HorizontalOffsets(w) * 2.8346456692913384 - _widthValues(w) / 2)
                             End If
                             If HorizontalAlignments(w) = Messages.ResourceStringP Then
-                                posX = CSng(HorizontalOffsets(w) * 2.8346456692913384 - _horizontalSpacings(w))
+                                posX = CSng(HorizontalOffsets(w) * 2.8346456692913384 - _widthValues(w))
                             End If
 
                             If VerticalAlignments(w) = Messages.ResourceStringG Then
@@ -179,7 +179,7 @@ Partial Public Class Dodatkowe_Nakladacz
                             ' Guide lines pass through the anchor across the whole sheet, and a 2
                             ' mm black cross with a dot marks the anchor.
                             If btn_PreviewTrue.Checked = False Then
-                                OverlayPage.Elements.Add(New PageElements.Rectangle(posX, posY, _horizontalSpacings(w), _heightValues(w), 0, _colorPalette(w)))
+                                OverlayPage.Elements.Add(New PageElements.Rectangle(posX, posY, _widthValues(w), _heightValues(w), 0, _colorPalette(w)))
                                 OverlayPage.Elements.Add(New PageElements.Line(CSng(HorizontalOffsets(w) * 2.8346456692913384), 0, CSng(HorizontalOffsets(w) * 2.8346456692913384), OverlayPage.Dimensions.Height, 0.1F, _colorPalette(w)))
                                 OverlayPage.Elements.Add(New PageElements.Line(0, CSng(OffsetY(w) * 2.8346456692913384), OverlayPage.Dimensions.Width, CSng(OffsetY(w) * 2.8346456692913384), 0.1F, _colorPalette(w)))
                                 OverlayPage.Elements.Add(New PageElements.Line(CSng(HorizontalOffsets(w) * 2.8346456692913384), CSng((OffsetY(w) - 1) * 2.8346456692913384), CSng(HorizontalOffsets(w) * 2.8346456692913384), CSng((OffsetY(w) + 1) * 2.8346456692913384), 0.5F, RgbColor.Black))
@@ -191,7 +191,7 @@ Partial Public Class Dodatkowe_Nakladacz
                             ' computed position and scaled to its own size.
                             If btn_PreviewTrue.Checked = True Then
                                 _importedArea = New PDFMerger.ImportedPageArea(_overlayFileNames(w), PageTable(w, pageNumber), posX, posY, 1)
-                                _importedArea.Width = _horizontalSpacings(w)
+                                _importedArea.Width = _widthValues(w)
                                 _importedArea.Height = _heightValues(w)
                                 OverlayPage.Elements.Add(_importedArea)
                             End If
