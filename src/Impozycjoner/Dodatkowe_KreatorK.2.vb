@@ -22,7 +22,7 @@ Partial Public Class Dodatkowe_KreatorK
 #Region "Zmiene dla przycisków do zaznaczania szerokości"
 
     Dim _fontSelectionReady As Boolean = False
-    Dim _selectedIndex As Integer = 0       'Liczba która aktualnie jest zaznaczona na buttonach
+    Dim _firstWeekday As Integer = 0       'Liczba która aktualnie jest zaznaczona na buttonach
 
 #End Region
 
@@ -59,7 +59,7 @@ Partial Public Class Dodatkowe_KreatorK
 
 #Region "Szerokość miesięcy abowiadzającym rokom"
 
-    Dim _columnWidths(12) As Integer
+    Dim _monthEndDays(12) As Integer
 
     Dim _currentValue As String = ""
     Dim _isDirty As Boolean = False
@@ -87,8 +87,8 @@ Partial Public Class Dodatkowe_KreatorK
     Dim _fonts(15) As OpenTypeFont
     Dim _fontNames(15) As String
     Dim FontSizes(15) As Integer
-    Dim HorizontalMargins(15) As Single
-    Dim RowMarginBottom(15) As Single
+    Dim ElementOffsetsX(15) As Single
+    Dim ElementOffsetsY(15) As Single
     Dim _horizontalAligns(15) As TextAlign
     Dim _verticalAligns(15) As TextAlign
 
@@ -112,8 +112,8 @@ Partial Public Class Dodatkowe_KreatorK
 
     Dim _filePaths(4) As String
 
-    Dim _marginLeft As Single = 0
-    Dim _lineSpacing As Single = 0
+    Dim _sheetWidth As Single = 0
+    Dim _sheetHeight As Single = 0
 
     Dim IsLoaded As Boolean = False
 

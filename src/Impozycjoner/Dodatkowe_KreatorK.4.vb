@@ -265,8 +265,8 @@ Partial Public Class Dodatkowe_KreatorK
                 ' version numbers, joined by Separator.
                 sw.WriteLine("50" & Separator & "impozycjoner_ver" & My.Application.Info.Version.Major & Separator & My.Application.Info.Version.Minor)
 
-                Dim r1 As String = ""
-                Dim r2 As String = ""
+                Dim wyrownanieH As String = ""
+                Dim wyrownanieV As String = ""
 
                 ' This writes 17 colour lines, slots 1 to 16 plus the frame colour in slot 17.
                 ' Field order: shaded flag, First, Second, Third, Fourth, name, shade level.
@@ -281,31 +281,31 @@ Partial Public Class Dodatkowe_KreatorK
                 Next
                 For ImpositionHelper.PageIndexA = 1 To 15
                     If _horizontalAligns(ImpositionHelper.PageIndexA) = TextAlign.Left Then
-                        r1 = Resources2.StringTable.LookupText(17202)
+                        wyrownanieH = Resources2.StringTable.LookupText(17202)
                     End If
                     If _horizontalAligns(ImpositionHelper.PageIndexA) = TextAlign.Center Then
-                        r1 = Resources2.StringTable.LookupText(17146)
+                        wyrownanieH = Resources2.StringTable.LookupText(17146)
                     End If
                     If _horizontalAligns(ImpositionHelper.PageIndexA) = TextAlign.Right Then
-                        r1 = Resources2.StringTable.LookupText(17208)
+                        wyrownanieH = Resources2.StringTable.LookupText(17208)
                     End If
 
                     ' Vertical alignment is held in TextAlign values: Left means top, Center means
                     ' middle, Right means bottom. They are written as the codes the load compares.
                     If _verticalAligns(ImpositionHelper.PageIndexA) = TextAlign.Left Then
-                        r2 = Resources2.StringTable.LookupText(17214)
+                        wyrownanieV = Resources2.StringTable.LookupText(17214)
                     End If
                     If _verticalAligns(ImpositionHelper.PageIndexA) = TextAlign.Center Then
-                        r2 = Resources2.StringTable.LookupText(17146)
+                        wyrownanieV = Resources2.StringTable.LookupText(17146)
                     End If
                     If _verticalAligns(ImpositionHelper.PageIndexA) = TextAlign.Right Then
-                        r2 = Resources2.StringTable.LookupText(17220)
+                        wyrownanieV = Resources2.StringTable.LookupText(17220)
                     End If
 
                     ' InvariantCulture always writes "." as the decimal mark, so the file reads
                     ' the same under any regional setting. For example, 12.5 is never written as
                     ' 12,5.
-                    sw.WriteLine(FontSizes(ImpositionHelper.PageIndexA).ToString(System.Globalization.CultureInfo.InvariantCulture) & Separator & HorizontalMargins(ImpositionHelper.PageIndexA).ToString(System.Globalization.CultureInfo.InvariantCulture) & Separator & RowMarginBottom(ImpositionHelper.PageIndexA).ToString(System.Globalization.CultureInfo.InvariantCulture) & Separator & r1 & Separator & r2)
+                    sw.WriteLine(FontSizes(ImpositionHelper.PageIndexA).ToString(System.Globalization.CultureInfo.InvariantCulture) & Separator & ElementOffsetsX(ImpositionHelper.PageIndexA).ToString(System.Globalization.CultureInfo.InvariantCulture) & Separator & ElementOffsetsY(ImpositionHelper.PageIndexA).ToString(System.Globalization.CultureInfo.InvariantCulture) & Separator & wyrownanieH & Separator & wyrownanieV)
                 Next
                 ' Sheet width, sheet height, nud_Boczek, nud_Glowka, then the top, left, bottom
                 ' and right margins. A reader must take the fields in this order.

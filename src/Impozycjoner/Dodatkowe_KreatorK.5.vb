@@ -286,7 +286,7 @@ Partial Public Class Dodatkowe_KreatorK
 
         Next
         'Linie 18-32 dane dla czcionek
-        Dim fjgk As Boolean = True
+        Dim fontyZnalezione As Boolean = True
         For lll = 18 To 32
             uuu = tab_string(lll)
 
@@ -300,16 +300,16 @@ Partial Public Class Dodatkowe_KreatorK
                 _fonts(lll - 17).Embed = True
                 ' The fallback is only reported when a different font was asked for, compared
                 ' without case. One message covers all missing fonts.
-                If uuu.ToLower <> "pagb___.ttf" Then fjgk = False
+                If uuu.ToLower <> "pagb___.ttf" Then fontyZnalezione = False
             End If
         Next
-        If fjgk = False Then SettingsExport.SettingsFileWriter.ShowMessageDialog(Messages.txtKK_blad_fonty, Messages.txtKomunikat, "OK", "", "", "!")
+        If fontyZnalezione = False Then SettingsExport.SettingsFileWriter.ShowMessageDialog(Messages.txtKK_blad_fonty, Messages.txtKomunikat, "OK", "", "", "!")
         'LInie 33-47 dane dla czacji
         For lll = 33 To 47
             Dim temp As String() = tab_string(lll).Split()
             FontSizes(lll - 32) = Convert.ToInt32(Decimal.Parse(temp(0).Replace(",", "."), CultureInfo.InvariantCulture))
-            HorizontalMargins(lll - 32) = Convert.ToSingle(Decimal.Parse(temp(1).Replace(",", "."), CultureInfo.InvariantCulture))
-            RowMarginBottom(lll - 32) = Convert.ToSingle(Decimal.Parse(temp(2).Replace(",", "."), CultureInfo.InvariantCulture))
+            ElementOffsetsX(lll - 32) = Convert.ToSingle(Decimal.Parse(temp(1).Replace(",", "."), CultureInfo.InvariantCulture))
+            ElementOffsetsY(lll - 32) = Convert.ToSingle(Decimal.Parse(temp(2).Replace(",", "."), CultureInfo.InvariantCulture))
             ' W, S and P map to Left, Center and Right. Any other code leaves the previous
             ' alignment in place.
             If temp(3) = "W" Then _horizontalAligns(lll - 32) = ceTe.DynamicPDF.TextAlign.Left

@@ -64,8 +64,8 @@ Partial Public Class Dodatkowe_KreatorK
         ' values land in the previous element. A value outside a spinner's Minimum..Maximum
         ' throws.
         nud_StopienPisma.Value = FontSizes(_elementIndex)
-        nud_LP.Value = HorizontalMargins(_elementIndex)
-        nud_GD.Value = RowMarginBottom(_elementIndex)
+        nud_LP.Value = ElementOffsetsX(_elementIndex)
+        nud_GD.Value = ElementOffsetsY(_elementIndex)
         ' Only values 1, 2 and 3 select a button. Any other value leaves the current alignment
         ' buttons as they are.
         If _horizontalAligns(_elementIndex) = 1 Then btn_Left.PerformClick()
@@ -116,13 +116,13 @@ Partial Public Class Dodatkowe_KreatorK
     End Sub
     Private Sub OnHorizontalMarginChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nud_LP.ValueChanged
         nud_LP.Enabled = False
-        HorizontalMargins(_elementIndex) = Convert.ToSingle(nud_LP.Value)
+        ElementOffsetsX(_elementIndex) = Convert.ToSingle(nud_LP.Value)
         Narysuj_podglad(False, _previewIndex)
         nud_LP.Enabled = True
     End Sub
     Private Sub OnVerticalMarginChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nud_GD.ValueChanged
         nud_GD.Enabled = False
-        RowMarginBottom(_elementIndex) = Convert.ToSingle(nud_GD.Value)
+        ElementOffsetsY(_elementIndex) = Convert.ToSingle(nud_GD.Value)
         Narysuj_podglad(False, _previewIndex)
         nud_GD.Enabled = True
     End Sub

@@ -17,41 +17,41 @@ Partial Public Class Dodatkowe_KreatorK
     ''' </summary>
     Private Sub OnYearSelected(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Year2015Item.Click, Year2016Item.Click, Year2017Item.Click, Year2018Item.Click, Year2019Item.Click, Year2020Item.Click, Year2021Item.Click, Year2022Item.Click, Year2023Item.Click, Year2024Item.Click, Year2025Item.Click, Year2026Item.Click, Year2027Item.Click, Year2028Item.Click, Year2029Item.Click, Year2030Item.Click
         Dim rok_wybrany_old As Integer
-        rok_wybrany_old = _marginTop
+        rok_wybrany_old = _selectedYear
         ' Every "r" is stripped and Val reads the leading digits, so "r2016" gives 2016. A name
         ' with no digits would give 0.
-        _marginTop = Val(sender.Name.ToString.Replace("r", ""))
+        _selectedYear = Val(sender.Name.ToString.Replace("r", ""))
         btn_ROK.Text = "Rok " + Messages.txtRok + ":  " + sender.Name.ToString.Replace("r", "") + "  "
-        If rok_wybrany_old <> _marginTop Then
+        If rok_wybrany_old <> _selectedYear Then
             Me.Cursor = Cursors.WaitCursor
-            ' _columnWidths(m) is the day of the year on which month m ends. For example, (1)=31
+            ' _monthEndDays(m) is the day of the year on which month m ends. For example, (1)=31
             ' and (2)=59, or 60 in a leap year, up to (12)=365 or 366.
-            _columnWidths(0) = 0
-            _columnWidths(1) = 31
+            _monthEndDays(0) = 0
+            _monthEndDays(1) = 31
 
             ' Only the leap years among the year buttons are listed here, so any new year button
             ' needs its leap status added here and again below.
-            If _marginTop = 2016 Or _marginTop = 2020 Or _marginTop = 2024 Or _marginTop = 2028 Then
-                _columnWidths(2) = 60
+            If _selectedYear = 2016 Or _selectedYear = 2020 Or _selectedYear = 2024 Or _selectedYear = 2028 Then
+                _monthEndDays(2) = 60
             Else
-                _columnWidths(2) = 59
+                _monthEndDays(2) = 59
             End If
 
-            _columnWidths(3) = _columnWidths(2) + 31
-            _columnWidths(4) = _columnWidths(3) + 30
-            _columnWidths(5) = _columnWidths(4) + 31
-            _columnWidths(6) = _columnWidths(5) + 30
-            _columnWidths(7) = _columnWidths(6) + 31
-            _columnWidths(8) = _columnWidths(7) + 31
-            _columnWidths(9) = _columnWidths(8) + 30
-            _columnWidths(10) = _columnWidths(9) + 31
-            _columnWidths(11) = _columnWidths(10) + 30
-            _columnWidths(12) = _columnWidths(11) + 31
+            _monthEndDays(3) = _monthEndDays(2) + 31
+            _monthEndDays(4) = _monthEndDays(3) + 30
+            _monthEndDays(5) = _monthEndDays(4) + 31
+            _monthEndDays(6) = _monthEndDays(5) + 30
+            _monthEndDays(7) = _monthEndDays(6) + 31
+            _monthEndDays(8) = _monthEndDays(7) + 31
+            _monthEndDays(9) = _monthEndDays(8) + 30
+            _monthEndDays(10) = _monthEndDays(9) + 31
+            _monthEndDays(11) = _monthEndDays(10) + 30
+            _monthEndDays(12) = _monthEndDays(11) + 31
 
             ' Day count of each month, indexed 1 to 12; index 0 is unused.
             Dim nazwa_miesiecy_D(12) As Integer
             nazwa_miesiecy_D(1) = 31
-            If _marginTop = 2016 Or _marginTop = 2020 Or _marginTop = 2024 Or _marginTop = 2028 Then
+            If _selectedYear = 2016 Or _selectedYear = 2020 Or _selectedYear = 2024 Or _selectedYear = 2028 Then
                 nazwa_miesiecy_D(2) = 29
             Else
                 nazwa_miesiecy_D(2) = 28
@@ -68,7 +68,7 @@ Partial Public Class Dodatkowe_KreatorK
             nazwa_miesiecy_D(12) = 31
 
             ' The year length is 365 or 366, because month 12 ends on the last day of the year.
-            _daysInYear = _columnWidths(12)  'ostatnia vartość
+            _daysInYear = _monthEndDays(12)  'ostatnia vartość
 
             ReDim _dayLabels(0)
             ' Indexed by day of the year from 1. For example, _dayLabels(32) = "1", which is 1
@@ -86,61 +86,61 @@ Partial Public Class Dodatkowe_KreatorK
                 Next
             Next
             'rok
-            If _marginTop = 2015 Then
+            If _selectedYear = 2015 Then
                 ' This is the weekday column of 1 January, with 1 for Monday through 7 for Sunday.
                 ' 2015 began on a Thursday, so it gets 4. A year with no entry keeps the previous
                 ' value.
-                _selectedIndex = 4
+                _firstWeekday = 4
             End If
-            If _marginTop = 2016 Then
-                _selectedIndex = 5
+            If _selectedYear = 2016 Then
+                _firstWeekday = 5
             End If
-            If _marginTop = 2017 Then
-                _selectedIndex = 7
+            If _selectedYear = 2017 Then
+                _firstWeekday = 7
             End If
-            If _marginTop = 2018 Then
-                _selectedIndex = 1
+            If _selectedYear = 2018 Then
+                _firstWeekday = 1
             End If
-            If _marginTop = 2019 Then
-                _selectedIndex = 2
+            If _selectedYear = 2019 Then
+                _firstWeekday = 2
             End If
-            If _marginTop = 2020 Then
-                _selectedIndex = 3
+            If _selectedYear = 2020 Then
+                _firstWeekday = 3
             End If
-            If _marginTop = 2021 Then
-                _selectedIndex = 5
+            If _selectedYear = 2021 Then
+                _firstWeekday = 5
             End If
-            If _marginTop = 2022 Then
-                _selectedIndex = 6
+            If _selectedYear = 2022 Then
+                _firstWeekday = 6
             End If
-            If _marginTop = 2023 Then
-                _selectedIndex = 7
-            End If
-
-            If _marginTop = 2024 Then
-                _selectedIndex = 1
-            End If
-            If _marginTop = 2025 Then
-                _selectedIndex = 3
+            If _selectedYear = 2023 Then
+                _firstWeekday = 7
             End If
 
-            If _marginTop = 2026 Then
-                _selectedIndex = 4
+            If _selectedYear = 2024 Then
+                _firstWeekday = 1
             End If
-            If _marginTop = 2027 Then
-                _selectedIndex = 5
-            End If
-
-            If _marginTop = 2028 Then
-                _selectedIndex = 6
+            If _selectedYear = 2025 Then
+                _firstWeekday = 3
             End If
 
-            If _marginTop = 2029 Then
-                _selectedIndex = 1
+            If _selectedYear = 2026 Then
+                _firstWeekday = 4
+            End If
+            If _selectedYear = 2027 Then
+                _firstWeekday = 5
             End If
 
-            If _marginTop = 2030 Then
-                _selectedIndex = 2
+            If _selectedYear = 2028 Then
+                _firstWeekday = 6
+            End If
+
+            If _selectedYear = 2029 Then
+                _firstWeekday = 1
+            End If
+
+            If _selectedYear = 2030 Then
+                _firstWeekday = 2
             End If
 
             'wyznacz tydnie
@@ -148,12 +148,12 @@ Partial Public Class Dodatkowe_KreatorK
             ' Row = week of the year, columns 1 to 7 = day of the year, column 0 = week number,
             ' and 0 marks a day outside the year. For 2015, (365+4-1)/7+1 is about 53.6, which
             ' CInt rounds to 54 rows.
-            ReDim tmp_tydzien(CInt((_daysInYear + _selectedIndex - 1) / 7 + 1), 7)
+            ReDim tmp_tydzien(CInt((_daysInYear + _firstWeekday - 1) / 7 + 1), 7)
             Dim tydz As Integer
             Dim dzien As Integer
             tydz = 1
-            ' Starting one column early puts day 1 into column _selectedIndex.
-            dzien = _selectedIndex - 1
+            ' Starting one column early puts day 1 into column _firstWeekday.
+            dzien = _firstWeekday - 1
             For Imposition.ImpositionHelper.PageIndexA = 1 To _daysInYear
                 dzien = dzien + 1
                 tmp_tydzien(tydz, 0) = tydz
@@ -172,9 +172,9 @@ Partial Public Class Dodatkowe_KreatorK
             ReDim _calendarCells(12, 7, 5)
 
             For m = 1 To 12
-                For tydz = 1 To CInt((_daysInYear + _selectedIndex - 1) / 7 + 1)
+                For tydz = 1 To CInt((_daysInYear + _firstWeekday - 1) / 7 + 1)
                     For dzien = 1 To 7
-                        If tmp_tydzien(tydz, dzien) = _columnWidths(m - 1) + 1 Then
+                        If tmp_tydzien(tydz, dzien) = _monthEndDays(m - 1) + 1 Then
                             ' Exit For leaves only the day loop, but 1st of the month occurs in
                             ' just one row, so tydz_start still ends up on that week.
                             tydz_start = tydz
@@ -191,8 +191,8 @@ Partial Public Class Dodatkowe_KreatorK
                         ' Tuesday. Those days are joined into week 5 as "a-b" so five rows are
                         ' enough.
                         If tydz = 5 And dzien = 7 Then
-                            If _calendarCells(m, dzien, tydz) < _columnWidths(m) And _calendarCells(m, dzien, tydz) > 7 Then
-                                If tmp_tydzien(tydz_start + tydz, 2) = _columnWidths(m) Then
+                            If _calendarCells(m, dzien, tydz) < _monthEndDays(m) And _calendarCells(m, dzien, tydz) > 7 Then
+                                If tmp_tydzien(tydz_start + tydz, 2) = _monthEndDays(m) Then
                                     _calendarCells(m, 2, tydz) = _calendarCells(m, 2, tydz) + "-" + CStr(tmp_tydzien(tydz_start + tydz - 1 + 1, 2))
                                     _calendarCells(m, 1, tydz) = _calendarCells(m, 1, tydz) + "-" + CStr(tmp_tydzien(tydz_start + tydz - 1 + 1, 1))
                                 Else

@@ -50,7 +50,7 @@ Partial Public Class Dodatkowe_KreatorK
 
                 ' InvariantCulture keeps the decimal mark independent of the system locale. The
                 ' load also normalises the mark before parsing.
-                zapisz.WriteLine(FontSizes(PageIndexA).ToString(Globalization.CultureInfo.InvariantCulture) & Resources2.StringTable.LookupText(10574) & HorizontalMargins(PageIndexA).ToString(Globalization.CultureInfo.InvariantCulture) & Resources2.StringTable.LookupText(10574) & RowMarginBottom(PageIndexA).ToString(Globalization.CultureInfo.InvariantCulture) & Resources2.StringTable.LookupText(10574) & Prz_Pozio & Resources2.StringTable.LookupText(10574) & Prz_Pioni)
+                zapisz.WriteLine(FontSizes(PageIndexA).ToString(Globalization.CultureInfo.InvariantCulture) & Resources2.StringTable.LookupText(10574) & ElementOffsetsX(PageIndexA).ToString(Globalization.CultureInfo.InvariantCulture) & Resources2.StringTable.LookupText(10574) & ElementOffsetsY(PageIndexA).ToString(Globalization.CultureInfo.InvariantCulture) & Resources2.StringTable.LookupText(10574) & Prz_Pozio & Resources2.StringTable.LookupText(10574) & Prz_Pioni)
             Next
 
             zapisz.WriteLine(nud_SzerArkusz.Value.ToString(Globalization.CultureInfo.InvariantCulture) & Resources2.StringTable.LookupText(10574) & nud_WysArkusz.Value.ToString(Globalization.CultureInfo.InvariantCulture) & Resources2.StringTable.LookupText(10574) & nud_Boczek.Value.ToString(Globalization.CultureInfo.InvariantCulture) & Resources2.StringTable.LookupText(10574) & nud_Glowka.Value.ToString(Globalization.CultureInfo.InvariantCulture) & Resources2.StringTable.LookupText(10574) & nud_Top.Value.ToString(Globalization.CultureInfo.InvariantCulture) & Resources2.StringTable.LookupText(10574) & nud_Left.Value.ToString(Globalization.CultureInfo.InvariantCulture) & Resources2.StringTable.LookupText(10574) & nud_Bottom.Value.ToString(Globalization.CultureInfo.InvariantCulture) & Resources2.StringTable.LookupText(10574) & nud_Right.Value.ToString(Globalization.CultureInfo.InvariantCulture))
@@ -133,8 +133,8 @@ Partial Public Class Dodatkowe_KreatorK
                     ' Convert.ToInt32 on a Decimal rounds half to even, so "10.5" becomes 10 and
                     ' "11.5" becomes 12.
                     FontSizes(ii - 32) = System.Convert.ToInt32(System.Decimal.Parse(temp2(0).Replace(Resources2.StringTable.LookupText(16998), Resources2.StringTable.LookupText(17332)), Globalization.CultureInfo.InvariantCulture))
-                    HorizontalMargins(ii - 32) = System.Convert.ToSingle(System.Decimal.Parse(temp2(1).Replace(Resources2.StringTable.LookupText(16998), Resources2.StringTable.LookupText(17332)), Globalization.CultureInfo.InvariantCulture))
-                    RowMarginBottom(ii - 32) = System.Convert.ToSingle(System.Decimal.Parse(temp2(2).Replace(Resources2.StringTable.LookupText(16998), Resources2.StringTable.LookupText(17332)), Globalization.CultureInfo.InvariantCulture))
+                    ElementOffsetsX(ii - 32) = System.Convert.ToSingle(System.Decimal.Parse(temp2(1).Replace(Resources2.StringTable.LookupText(16998), Resources2.StringTable.LookupText(17332)), Globalization.CultureInfo.InvariantCulture))
+                    ElementOffsetsY(ii - 32) = System.Convert.ToSingle(System.Decimal.Parse(temp2(2).Replace(Resources2.StringTable.LookupText(16998), Resources2.StringTable.LookupText(17332)), Globalization.CultureInfo.InvariantCulture))
                     ' An unrecognised alignment token leaves the current alignment unchanged.
                     If temp2(3) = Resources2.StringTable.LookupText(17202) Then _horizontalAligns(ii - 32) = TextAlign.Left
                     If temp2(3) = Resources2.StringTable.LookupText(17146) Then _horizontalAligns(ii - 32) = TextAlign.Center

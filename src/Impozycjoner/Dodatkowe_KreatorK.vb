@@ -13,23 +13,23 @@ Partial Public Class Dodatkowe_KreatorK
     ''' False and String fields at Nothing.
     ''' </summary>
     Dim Sciezka_Default_XML As String
-    Dim _zoomFactor As Single
+    Dim _bleed As Single
 
     Dim _daysInYear As Integer
     Dim CurrentFillIndex As Integer
     Dim _elementIndex As Integer
     Dim _fileIndex As Integer
     ''' <summary>
-    ''' Integer, unlike the Single _marginLeft, so a fractional top margin is rounded half to even:
+    ''' Integer, so a fractional value from Val is rounded half to even:
     ''' 2.5 becomes 2 and 3.5 becomes 4.
     ''' </summary>
-    Dim _marginTop As Integer
+    Dim _selectedYear As Integer
     Dim _previewIndex As Integer
 
     Dim _isDrawingTables As Boolean
     Dim _layoutFileName As String
-    Dim _pageCount As Integer
-    Dim _currentPage As Integer
+    Dim _scrollX As Integer
+    Dim _scrollY As Integer
     Dim _pixelScale As Single
 
     Dim _specialDayNames() As String
