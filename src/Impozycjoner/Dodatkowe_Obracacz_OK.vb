@@ -70,8 +70,7 @@ Public Class Dodatkowe_Obracacz_OK
                         ' that is not a digit, space, hyphen or comma. "1-3, 7" passes; "1;3"
                         ' stops with ";" shown. Order and bounds of the numbers are not checked
                         ' here.
-                        Dim i1 As Integer = TextBox_Zakres.Text.Length
-                        For i = 1 To i1
+                        For i = 1 To TextBox_Zakres.Text.Length
                             If Mid(TextBox_Zakres.Text, i, 1) = "1" Or Mid(TextBox_Zakres.Text, i, 1) = "2" Or Mid(TextBox_Zakres.Text, i, 1) = "3" _
                                 Or Mid(TextBox_Zakres.Text, i, 1) = "4" Or Mid(TextBox_Zakres.Text, i, 1) = "5" Or Mid(TextBox_Zakres.Text, i, 1) = "6" _
                                 Or Mid(TextBox_Zakres.Text, i, 1) = "7" Or Mid(TextBox_Zakres.Text, i, 1) = "8" Or Mid(TextBox_Zakres.Text, i, 1) = "9" _
@@ -133,8 +132,8 @@ tutaj:
             ' Lets the Escape key press and the progress bar repaint be handled between pages.
             ' przerwano is only checked here, once per page.
             System.Windows.Forms.Application.DoEvents()
-            Dim ssc As Integer
-            Dim s As String
+            Dim numerStrony As Integer
+            Dim plikStrony As String
             If przerwano Then
                 If SettingsFileWriter.ShowMessageDialog(Messages.txtPrzerwac_dzialanie_modulu, Messages.txtKomunikat, Messages.txtTak, Messages.txtNie, "", "?"c) = 1 Then
                     Me.ProgressBar_Postep.Value = 0
@@ -148,105 +147,105 @@ tutaj:
             ' The sizes and rotation read below come from ImpositionHelper and SettingsFileWriter
             ' after this call, so it must stay ahead of them.
             SettingsFileWriter.TryReadPageGeometry(sciezka_do_pliku, ii, True)
-            s = sciezka_do_pliku
-            ssc = ii
+            plikStrony = sciezka_do_pliku
+            numerStrony = ii
             ' When SB_DodajAA is on and the page has a non-zero rotation, the page is replaced by
             ' the file from Wykonaj_plik_rotate. Page 1 of that file is imported, and its geometry
             ' is read again.
             If SB_DodajAA.Value Then
                 If SettingsFileWriter.PageRotation <> 0 Then
-                    s = Form_PasekWykonaj.Wykonaj_plik_rotate(sciezka_do_pliku, ii)
-                    ssc = 1
+                    plikStrony = Form_PasekWykonaj.Wykonaj_plik_rotate(sciezka_do_pliku, ii)
+                    numerStrony = 1
 
-                    SettingsFileWriter.TryReadPageGeometry(s, 1, False)
+                    SettingsFileWriter.TryReadPageGeometry(plikStrony, 1, False)
                 End If
             End If
             Dim page_theOriginal As New Document
             Dim pageOriginal_theOriginal As PdfMerge.ImportedPageArea
 
-            Dim rr As Single
-            Dim ss As Single
-            Dim xxr As Single
-            Dim yyr As Single
+            Dim przesuniecieX As Single
+            Dim przesuniecieY As Single
+            Dim szerokosc As Single
+            Dim wysokosc As Single
             Dim ang As Integer
 
             ProgressBar_Postep.Value = ii
-            ProgressBar_Postep.Text = Messages.txtStrona & " " & ssc & " / " & Messages.txtESC & ""
+            ProgressBar_Postep.Text = Messages.txtStrona & " " & numerStrony & " / " & Messages.txtESC & ""
             If flaga(ii) Then
-                ' RM.Symbol must be one of these four characters, or xxr and yyr stay 0. The
+                ' RM.Symbol must be one of these four characters, or szerokosc and wysokosc stay 0. The
                 ' designer default, ChrW(57418), is &HE04A, so a run with no menu choice uses the
                 ' 0 branch. For 90 and 270, width and height swap: a 210 by 297 page gives a 297
                 ' by 210 page.
                 If RM.Symbol = ChrW(&HE052) Or RM.Symbol = ChrW(&HE05A) Then
-                    xxr = ImpositionHelper.ImageHeightMm
-                    yyr = ImpositionHelper.ImageWidthMm
+                    szerokosc = ImpositionHelper.ImageHeightMm
+                    wysokosc = ImpositionHelper.ImageWidthMm
                 End If
                 If RM.Symbol = ChrW(&HE04A) Or RM.Symbol = ChrW(&HE04B) Then
-                    xxr = ImpositionHelper.ImageWidthMm
-                    yyr = ImpositionHelper.ImageHeightMm
+                    szerokosc = ImpositionHelper.ImageWidthMm
+                    wysokosc = ImpositionHelper.ImageHeightMm
                 End If
-                myPage = New Page(xxr, yyr, 0)
-                ' rr and ss are the import offsets that put the rotated content back on the page.
+                myPage = New Page(szerokosc, wysokosc, 0)
+                ' przesuniecieX and przesuniecieY are the import offsets that put the rotated content back on the page.
                 ' 90 shifts by the new width, 270 by the new height, and 180 by both. With
                 ' SB_Parzyste180 on, even pages take the opposite angle: 90 and 270 swap, and 0
                 ' and 180 swap.
                 If RM.Symbol = ChrW(&HE052) Then
                     ang = 90
-                    rr = xxr
-                    ss = 0
+                    przesuniecieX = szerokosc
+                    przesuniecieY = 0
                     If ii Mod 2 = 0 And SB_Parzyste180.Value = True Then
                         ang = 270
-                        rr = 0
-                        ss = yyr
+                        przesuniecieX = 0
+                        przesuniecieY = wysokosc
                     End If
                 End If
                 If RM.Symbol = ChrW(&HE05A) Then
                     ang = 270
-                    rr = 0
-                    ss = yyr
+                    przesuniecieX = 0
+                    przesuniecieY = wysokosc
                     If ii Mod 2 = 0 And SB_Parzyste180.Value = True Then
                         ang = 90
-                        rr = xxr
-                        ss = 0
+                        przesuniecieX = szerokosc
+                        przesuniecieY = 0
                     End If
                 End If
                 If RM.Symbol = ChrW(&HE04A) Then
                     ang = 0
-                    rr = 0
-                    ss = 0
+                    przesuniecieX = 0
+                    przesuniecieY = 0
                     If ii Mod 2 = 0 And SB_Parzyste180.Value = True Then
                         ang = 180
-                        rr = xxr
-                        ss = yyr
+                        przesuniecieX = szerokosc
+                        przesuniecieY = wysokosc
                     End If
                 End If
                 If RM.Symbol = ChrW(&HE04B) Then
                     ang = 180
-                    rr = xxr
-                    ss = yyr
+                    przesuniecieX = szerokosc
+                    przesuniecieY = wysokosc
                     If ii Mod 2 = 0 And SB_Parzyste180.Value = True Then
                         ang = 0
-                        rr = 0
-                        ss = 0
+                        przesuniecieX = 0
+                        przesuniecieY = 0
                     End If
                 End If
             End If
             ' Pages not in the range are copied at their own size with no rotation.
             If ((flaga(ii) = False)) Then
                 ang = 0
-                rr = 0
-                ss = 0
-                xxr = ImpositionHelper.ImageWidthMm
-                yyr = ImpositionHelper.ImageHeightMm
-                myPage = New Page(xxr, yyr, 0)
+                przesuniecieX = 0
+                przesuniecieY = 0
+                szerokosc = ImpositionHelper.ImageWidthMm
+                wysokosc = ImpositionHelper.ImageHeightMm
+                myPage = New Page(szerokosc, wysokosc, 0)
             End If
 
             ' The area is created before the angle is known, so Angle is set inside each branch
             ' below. ang is always 0, 90, 180 or 270 here.
-            pageOriginal_theOriginal = New PdfMerge.ImportedPageArea(s, ssc, rr, ss, 1)
-            Dim ddd As PageDimensions = myPage.Dimensions
+            pageOriginal_theOriginal = New PdfMerge.ImportedPageArea(plikStrony, numerStrony, przesuniecieX, przesuniecieY, 1)
+            Dim wymiary As PageDimensions = myPage.Dimensions
             If ang = 0 Then
-                Dim pageSize As New ExtendedPageDimensions(ddd.Edge, ddd.Body)
+                Dim pageSize As New ExtendedPageDimensions(wymiary.Edge, wymiary.Body)
 
                 ' Trim box values come from ImpositionHelper. For 90 and 270, the PrintMarginLeft
                 ' and PrintMarginRight spans move between the vertical and horizontal edges.
@@ -271,7 +270,7 @@ tutaj:
                 pageOriginal_theOriginal.Angle = ang
             End If
             If ang = 180 Then
-                Dim pageSize As New ExtendedPageDimensions(ddd.Edge, ddd.Body)
+                Dim pageSize As New ExtendedPageDimensions(wymiary.Edge, wymiary.Body)
 
                 pageSize.TrimBox.Width = ImpositionHelper.PrintMarginLeft
                 pageSize.TrimBox.Height = ImpositionHelper.PrintMarginRight
@@ -291,7 +290,7 @@ tutaj:
                 pageOriginal_theOriginal.Angle = ang
             End If
             If ang = 90 Then
-                Dim pageSize As New ExtendedPageDimensions(ddd.Edge, ddd.Body)
+                Dim pageSize As New ExtendedPageDimensions(wymiary.Edge, wymiary.Body)
 
                 pageSize.TrimBox.Width = ImpositionHelper.PrintMarginLeft
                 pageSize.TrimBox.Height = ImpositionHelper.PrintMarginRight
@@ -310,7 +309,7 @@ tutaj:
                 pageOriginal_theOriginal.Angle = ang
             End If
             If ang = 270 Then
-                Dim pageSize As New ExtendedPageDimensions(ddd.Edge, ddd.Body)
+                Dim pageSize As New ExtendedPageDimensions(wymiary.Edge, wymiary.Body)
 
                 pageSize.TrimBox.Width = ImpositionHelper.PrintMarginLeft
                 pageSize.TrimBox.Height = ImpositionHelper.PrintMarginRight
