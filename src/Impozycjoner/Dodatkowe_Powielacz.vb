@@ -312,11 +312,9 @@ Public Class Dodatkowe_Powielacz
             Output_File.Keywords = Path.GetFileNameWithoutExtension(Plik_PDF) & SettingsFileWriter.PendingText & ".pdf"
         End If
 
-        Dim JMO As Integer = Page_Powielony.Length - 1
-
-        ' The loop counter is ImpositionHelper.RowSpacing itself, so that member holds JMO + 1
-        ' when the loop ends.
-        For ImpositionHelper.RowSpacing = 1 To JMO Step 1
+        ' The loop counter is ImpositionHelper.RowSpacing itself, so that member holds
+        ' Page_Powielony.Length when the loop ends.
+        For ImpositionHelper.RowSpacing = 1 To Page_Powielony.Length - 1 Step 1
             If Page_Powielony(ImpositionHelper.RowSpacing) <> Nothing Then
                 Try
                     Dim i_doc As New Merger.PdfDocument(Page_Powielony(ImpositionHelper.RowSpacing))
@@ -363,10 +361,10 @@ Public Class Dodatkowe_Powielacz
             End Try
         End If
 
-        Dim LMN As Integer = Page_Powielony.Length - 1
+        Dim ostatniIndeks As Integer = Page_Powielony.Length - 1
         ImpositionHelper.RowSpacing = 1
         ' A file that cannot be deleted shows a warning, and the loop goes on to the next file.
-        While ImpositionHelper.RowSpacing <= LMN
+        While ImpositionHelper.RowSpacing <= ostatniIndeks
             Try
                 If File.Exists(Page_Powielony(ImpositionHelper.RowSpacing)) Then
                     File.Delete(Page_Powielony(ImpositionHelper.RowSpacing))
