@@ -182,8 +182,8 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
         ' ********************************************************************************************************************
         ' Wypalanie separacji parz/nieparz
         ' ********************************************************************************************************************
-        Dim r As String = Dodatkowe_Opcje.tb_Wydzielacz_Parzyste.Text
-        Dim rf As String = Dodatkowe_Opcje.tb_Wydzielacz_Nieparzyste.Text
+        Dim przyrostekParzyste As String = Dodatkowe_Opcje.tb_Wydzielacz_Parzyste.Text
+        Dim przyrostekNieparzyste As String = Dodatkowe_Opcje.tb_Wydzielacz_Nieparzyste.Text
         Dim i7 As Integer = 0
         ' ********************************************************************************************************************
         ' Ustawiam informacje o stanie procesu
@@ -210,13 +210,13 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
             Me.Refresh()
             ' VB string comparison treats Nothing and "" as equal, so both are skipped.
             If _inputFiles(i7) <> Nothing Then
-                Dim doo As New ceTe.DynamicPDF.Merger.PdfDocument(_inputFiles(i7))
-                re.Append(doo)
+                Dim dokument As New ceTe.DynamicPDF.Merger.PdfDocument(_inputFiles(i7))
+                re.Append(dokument)
             End If
         Next i7
         ' The odd-page file goes next to the source PDF, named after it plus the odd-page suffix
-        ' in rf. For example, book.pdf with suffix "_n" gives book_n.pdf.
-        Dim Out_FileName As String = IO.Path.GetDirectoryName(_sourcePath) & "\" & IO.Path.GetFileNameWithoutExtension(_sourcePath) & rf & ".pdf"
+        ' in przyrostekNieparzyste. For example, book.pdf with suffix "_n" gives book_n.pdf.
+        Dim Out_FileName As String = IO.Path.GetDirectoryName(_sourcePath) & "\" & IO.Path.GetFileNameWithoutExtension(_sourcePath) & przyrostekNieparzyste & ".pdf"
         Do While ImpositionHelper.CanCreateOutputFile(Out_FileName) = False
             If ImpositionHelper.FileLocked = True Then GoTo Przerwij_Wydzielenie_Separacji
         Loop
@@ -312,12 +312,12 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
                 Me.Refresh()
                 ' For an odd page count the last even slot is Nothing and is skipped here.
                 If _outputFiles(i7) <> Nothing Then
-                    Dim doo As New ceTe.DynamicPDF.Merger.PdfDocument(_outputFiles(i7))
-                    re.Append(doo)
+                    Dim dokument As New ceTe.DynamicPDF.Merger.PdfDocument(_outputFiles(i7))
+                    re.Append(dokument)
                 End If
             Next i7
-            ' The even-page file uses r, the even-page suffix, in the same folder as the source.
-            Out_FileName = IO.Path.GetDirectoryName(_sourcePath) & "\" & IO.Path.GetFileNameWithoutExtension(_sourcePath) & r & ".pdf"
+            ' The even-page file uses przyrostekParzyste, the even-page suffix, in the same folder as the source.
+            Out_FileName = IO.Path.GetDirectoryName(_sourcePath) & "\" & IO.Path.GetFileNameWithoutExtension(_sourcePath) & przyrostekParzyste & ".pdf"
             Do While ImpositionHelper.CanCreateOutputFile(Out_FileName) = False
                 If ImpositionHelper.FileLocked = True Then GoTo Przerwij_Wydzielenie_Separacji
             Loop

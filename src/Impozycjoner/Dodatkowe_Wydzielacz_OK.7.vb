@@ -180,13 +180,13 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
                     Dim liczebnik As String = ""
 
                     ' Pads the page number to the digit count of the page count. Example: with 120
-                    ' pages, page 7 gives ttczr = 3 - 1 = 2, so two copies of the pad text precede
+                    ' pages, page 7 gives brakujaceCyfry = 3 - 1 = 2, so two copies of the pad text precede
                     ' the 7.
                     If Len(CStr(i)) < Len(ImpositionHelper.PageCountText) Then
-                        Dim tnp As Integer = 0
-                        Dim ttczr As Integer = Len(CStr(Val(ImpositionHelper.PageCountText))) - Len(CStr(Val(i)))
+                        Dim licznik As Integer = 0
+                        Dim brakujaceCyfry As Integer = Len(CStr(Val(ImpositionHelper.PageCountText))) - Len(CStr(Val(i)))
 
-                        For tnp = 1 To ttczr
+                        For licznik = 1 To brakujaceCyfry
                             liczebnik += StringTable.LookupText(10628)
                         Next
                     End If
