@@ -26,16 +26,16 @@ Partial Public Class Dodatkowe_Ploterownica
             If _previewEnabled Then
                 If Not _useShadeColor Then
                     ' Each channel field is divided by 100, so 40 becomes 0.4. The four fields are
-                    ' passed in the order _colorCyan, _colorGreen, _colorAlpha, _colorBlack.
-                    _markerColor = New CmykColor(_colorCyan / 100, _colorGreen / 100, _colorAlpha / 100, _colorBlack / 100)
+                    ' passed in the order _colorCyan, _colorMagenta, _colorYellow, _colorBlack.
+                    _markerColor = New CmykColor(_colorCyan / 100, _colorMagenta / 100, _colorYellow / 100, _colorBlack / 100)
                 End If
 
 
                 ' In spot mode the CMYK mix is only the alternate colour for a named ink, and
                 ' _markerShade sets the tint.
                 If _useShadeColor Then
-                    Dim dddd As New CmykColor(_colorCyan / 100, _colorGreen / 100, _colorAlpha / 100, _colorBlack / 100)
-                    Dim sp As New SpotColorInk(_markerColorName, dddd)
+                    Dim kolorCmyk As New CmykColor(_colorCyan / 100, _colorMagenta / 100, _colorYellow / 100, _colorBlack / 100)
+                    Dim sp As New SpotColorInk(_markerColorName, kolorCmyk)
 
 
                     _markerColor = New SpotColor(_markerShade, sp)
@@ -53,7 +53,7 @@ Partial Public Class Dodatkowe_Ploterownica
                         ' this ink name instead of adding a second entry. The value is the four
                         ' channels joined by "|", so 0, 100, 0 and 0 give "0|100|0|0".
                         SettingsExport.SettingsFileWriter.ResourceMap.Remove(_markerColorName)
-                        SettingsExport.SettingsFileWriter.ResourceMap.Add(_markerColorName, _colorCyan & "|" & _colorGreen & "|" & _colorAlpha & "|" & _colorBlack)
+                        SettingsExport.SettingsFileWriter.ResourceMap.Add(_markerColorName, _colorCyan & "|" & _colorMagenta & "|" & _colorYellow & "|" & _colorBlack)
 
                     End If
                 End If
@@ -240,12 +240,12 @@ Partial Public Class Dodatkowe_Ploterownica
                 ' The imported page is centred in the artwork area. Across, it is shifted by half
                 ' of what _markerCount exceeds _cropWidth, which is 1 mm in the example. Down, it
                 ' is centred in the whole sheet height.
-                Dim BB_1 As Single = ((_markerSpacing) + ((_markerCount - _cropWidth) / 2)) * 2.83464
-                Dim BB_2 As Single = ((_cropY - _cropHeight) / 2) * 2.83464
+                Dim pozycjaX As Single = ((_markerSpacing) + ((_markerCount - _cropWidth) / 2)) * 2.83464
+                Dim pozycjaY As Single = ((_cropY - _cropHeight) / 2) * 2.83464
 
                 Dim BB As New Merger.ImportedPageArea(_filePath, _
                                                       CInt(nud_Filepage.Value), _
-                                                      BB_1, BB_2, 1)
+                                                      pozycjaX, pozycjaY, 1)
                 BB.Width = _cropWidth * 2.83464
                 BB.Height = _cropHeight * 2.83464
 
@@ -281,12 +281,12 @@ Partial Public Class Dodatkowe_Ploterownica
                 ' Landscape swaps width and height and sets the angle to 90. The anchor x is taken
                 ' from the right edge of the artwork area (_markerSpacing + _markerCount), and the
                 ' centring shift is subtracted there instead of added.
-                Dim BB_1 As Single = ((_markerSpacing) - ((_markerCount - _cropWidth) / 2) + _markerCount) * 2.83464
-                Dim BB_2 As Single = ((_cropY - _cropHeight) / 2) * 2.83464
+                Dim pozycjaX As Single = ((_markerSpacing) - ((_markerCount - _cropWidth) / 2) + _markerCount) * 2.83464
+                Dim pozycjaY As Single = ((_cropY - _cropHeight) / 2) * 2.83464
 
                 Dim BB As New Merger.ImportedPageArea(_filePath, _
                                                       CInt(nud_Filepage.Value), _
-                                                      BB_1, BB_2, 1)
+                                                      pozycjaX, pozycjaY, 1)
                 BB.Width = _cropHeight * 2.83464
                 BB.Height = _cropWidth * 2.83464
 

@@ -116,7 +116,7 @@ Partial Public Class Dodatkowe_Ploterownica
             ' The line has 22 fields split by " ". They are colour mode, cyan, black, green,
             ' alpha, colour name, shade %, marker type, length, thickness, LM top, LM bottom,
             ' front, back and LP margin, MM X, MM Y, pages, KN, 270, long markers and KN width.
-            linia = CStr(_useShadeColor) & " " & CStr(_colorCyan) & " " & CStr(_colorBlack) & " " & CStr(_colorGreen) & " " & CStr(_colorAlpha) & " " & _markerColorName.Replace(Resources2.StringTable.LookupText(10574), Resources2.StringTable.LookupText(17196)) & " " & CStr(_shadePercent)
+            linia = CStr(_useShadeColor) & " " & CStr(_colorCyan) & " " & CStr(_colorBlack) & " " & CStr(_colorMagenta) & " " & CStr(_colorYellow) & " " & _markerColorName.Replace(Resources2.StringTable.LookupText(10574), Resources2.StringTable.LookupText(17196)) & " " & CStr(_shadePercent)
             Dim Marker_TYP As String = ""
             ' If more than one button is checked, the last code wins. With none checked the
             ' field is empty.
@@ -145,8 +145,8 @@ Partial Public Class Dodatkowe_Ploterownica
         ' Form_Kolor reads and writes the colour through shared ImpositionHelper fields. On cancel
         ' the form's own fields are left unchanged.
         ImpositionHelper.ScanCountA = _colorCyan
-        ImpositionHelper.ScanCountC = _colorGreen
-        ImpositionHelper.ScanCountD = _colorAlpha
+        ImpositionHelper.ScanCountC = _colorMagenta
+        ImpositionHelper.ScanCountD = _colorYellow
         ImpositionHelper.ScanCountB = _colorBlack
         ImpositionHelper.ScanEnabled = _useShadeColor
         ImpositionHelper.ScanLabel = _markerColorName
@@ -154,14 +154,14 @@ Partial Public Class Dodatkowe_Ploterownica
         My.Forms.Form_Kolor.ShowDialog()
         If My.Forms.Form_Kolor.DialogResult = DialogResult.OK Then
             _colorCyan = ImpositionHelper.ScanCountA
-            _colorGreen = ImpositionHelper.ScanCountC
-            _colorAlpha = ImpositionHelper.ScanCountD
+            _colorMagenta = ImpositionHelper.ScanCountC
+            _colorYellow = ImpositionHelper.ScanCountD
             _colorBlack = ImpositionHelper.ScanCountB
             _useShadeColor = ImpositionHelper.ScanEnabled
             _markerColorName = ImpositionHelper.ScanLabel
             _shadePercent = ImpositionHelper.ScanByteCode
             ' The numbers on the button appear in the order cyan, green, alpha, black.
-            If _useShadeColor = False Then btn_KolorMarkera.Text = Messages.txtKolor & " " & _colorCyan & "," & _colorGreen & "," & _colorAlpha & "," & _colorBlack
+            If _useShadeColor = False Then btn_KolorMarkera.Text = Messages.txtKolor & " " & _colorCyan & "," & _colorMagenta & "," & _colorYellow & "," & _colorBlack
             If _useShadeColor = True Then btn_KolorMarkera.Text = Messages.txtKolor & " " & _markerColorName & " - " & Messages.txtOdcien & " " & _shadePercent & "%"
         End If
     End Sub

@@ -166,8 +166,8 @@ Partial Class Dodatkowe_Ploterownica
     Private _useShadeColor As Boolean
     Private _colorCyan As Integer
     Private _colorBlack As Integer
-    Private _colorGreen As Integer
-    Private _colorAlpha As Integer
+    Private _colorMagenta As Integer
+    Private _colorYellow As Integer
     Private _markerColorName As String
     Private _colorByte As Byte
     Private _markerButtons(4) As DevComponents.DotNetBar.ButtonX

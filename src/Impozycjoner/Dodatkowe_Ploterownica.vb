@@ -142,8 +142,8 @@ Partial Public Class Dodatkowe_Ploterownica
         _useShadeColor = _pageLabels(0)
         _colorCyan = _pageLabels(1)
         _colorBlack = _pageLabels(2)
-        _colorGreen = _pageLabels(3)
-        _colorAlpha = _pageLabels(4)
+        _colorMagenta = _pageLabels(3)
+        _colorYellow = _pageLabels(4)
         ' The substitution is applied before the comparison on the next line.
         _markerColorName = _pageLabels(5).Replace(StringTable.LookupText(17196), StringTable.LookupText(10574))
 
@@ -204,7 +204,7 @@ Partial Public Class Dodatkowe_Ploterownica
 
         If _useShadeColor = False Then
             _markerColorName = StringTable.LookupText(32318)
-            btn_KolorMarkera.Text = Messages.txtKolor & StringTable.LookupText(10440) & _colorCyan & StringTable.LookupText(10450) & _colorGreen & StringTable.LookupText(10462) & _colorAlpha & StringTable.LookupText(10474) & _colorBlack
+            btn_KolorMarkera.Text = Messages.txtKolor & StringTable.LookupText(10440) & _colorCyan & StringTable.LookupText(10450) & _colorMagenta & StringTable.LookupText(10462) & _colorYellow & StringTable.LookupText(10474) & _colorBlack
         End If
 
         If _useShadeColor = True Then btn_KolorMarkera.Text = Messages.txtKolor & StringTable.LookupText(10486) & _markerColorName & StringTable.LookupText(10580) & Messages.txtOdcien & StringTable.LookupText(10486) & _markerShade & StringTable.LookupText(17152)

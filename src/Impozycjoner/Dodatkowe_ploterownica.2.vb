@@ -31,11 +31,11 @@ Partial Public Class Dodatkowe_Ploterownica
             If _useShadeColor = False Then
                 ' Channel values are percentages from 0 to 100, while CmykColor takes 0 to 1, so
                 ' 40 becomes 0.4.
-                _markerColor = New CmykColor(_colorCyan / 100, _colorGreen / 100, _colorAlpha / 100, _colorBlack / 100)
+                _markerColor = New CmykColor(_colorCyan / 100, _colorMagenta / 100, _colorYellow / 100, _colorBlack / 100)
             End If
 
             If _useShadeColor = True Then
-                Dim mmCol1 As New CmykColor(_colorCyan / 100, _colorGreen / 100, _colorAlpha / 100, _colorBlack / 100)
+                Dim mmCol1 As New CmykColor(_colorCyan / 100, _colorMagenta / 100, _colorYellow / 100, _colorBlack / 100)
 
                 ' In spot mode the ink is named _markerColorName and uses the same CMYK values as
                 ' its alternate.
@@ -53,7 +53,7 @@ Partial Public Class Dodatkowe_Ploterownica
                     ' "0,100,100,0". Removing first means an existing entry for that name is
                     ' replaced rather than added twice.
                     SettingsExport.SettingsFileWriter.ResourceMap.Remove(_markerColorName)
-                    SettingsExport.SettingsFileWriter.ResourceMap.Add(_markerColorName, _colorCyan & "," & _colorGreen & "," & _colorAlpha & "," & _colorBlack)
+                    SettingsExport.SettingsFileWriter.ResourceMap.Add(_markerColorName, _colorCyan & "," & _colorMagenta & "," & _colorYellow & "," & _colorBlack)
                 End If
             End If
 
