@@ -70,13 +70,13 @@ Partial Public Class Dodatkowe_Oczkowator2
             MyPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(ImpositionHelper.PageIndexA * 2.8346456692913384, 0, ImpositionHelper.PageIndexA * 2.8346456692913384, V_strony * 2.8346456692913384, 0.6, kolor))
         Next
 
-        For ImpositionHelper.PageIndexA = 0 To CInt(V_strony + 0)
+        For ImpositionHelper.PageIndexA = 0 To CInt(V_strony)
             MyPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(0, ImpositionHelper.PageIndexA * 2.8346456692913384, H_strony * 2.8346456692913384, ImpositionHelper.PageIndexA * 2.8346456692913384, 0.1, kolor))
         Next
-        For ImpositionHelper.PageIndexA = 0 To CInt(V_strony + 0) Step 5
+        For ImpositionHelper.PageIndexA = 0 To CInt(V_strony) Step 5
             MyPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(0, ImpositionHelper.PageIndexA * 2.8346456692913384, H_strony * 2.8346456692913384, ImpositionHelper.PageIndexA * 2.8346456692913384, 0.3, kolor))
         Next
-        For ImpositionHelper.PageIndexA = 0 To CInt(V_strony + 0) Step 10
+        For ImpositionHelper.PageIndexA = 0 To CInt(V_strony) Step 10
             MyPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(0, ImpositionHelper.PageIndexA * 2.8346456692913384, H_strony * 2.8346456692913384, ImpositionHelper.PageIndexA * 2.8346456692913384, 0.6, kolor))
         Next
 
