@@ -60,12 +60,12 @@ Partial Module SettingsFileWriter
     Public Sub CalculateBoundaryLimits()
 
         ' The caller sizes AngleGrid to (RowCount, ColumnCount) and LoadAngles fills it, so it is
-        ' read here as it stands. The loops below index from 1 up to W_limit and o33, so these
+        ' read here as it stands. The loops below index from 1 up to W_limit and K_limit, so these
         ' must not exceed RowCount and ColumnCount.
 
         Dim i As Integer
         Dim k As Integer
-        Dim o33 As Integer
+        Dim K_limit As Integer
         Dim W_limit As Integer
         With My.Forms.Form_Glowna
             ' Every limit starts at 1000 so that the first matching margin replaces it. A limit
@@ -79,8 +79,8 @@ Partial Module SettingsFileWriter
             i = 0
             k = 0
             W_limit = 0
-            o33 = 0
-            ' Later checks override earlier ones. Example: 12 gives W_limit 3 and o33 2, so rows
+            K_limit = 0
+            ' Later checks override earlier ones. Example: 12 gives W_limit 3 and K_limit 2, so rows
             ' 1..3 and columns 1..2 are scanned. If nothing is checked, both stay 0 and neither
             ' loop runs.
             If .ButtonX_2.Checked Then W_limit = 1
@@ -89,13 +89,13 @@ Partial Module SettingsFileWriter
             If .ButtonX_12.Checked Then W_limit = 3
             If .ButtonX_16.Checked Then W_limit = 4
 
-            If .ButtonX_2.Checked Then o33 = 1
-            If .ButtonX_4.Checked Then o33 = 1
-            If .ButtonX_8.Checked Then o33 = 2
-            If .ButtonX_12.Checked Then o33 = 2
-            If .ButtonX_16.Checked Then o33 = 2
+            If .ButtonX_2.Checked Then K_limit = 1
+            If .ButtonX_4.Checked Then K_limit = 1
+            If .ButtonX_8.Checked Then K_limit = 2
+            If .ButtonX_12.Checked Then K_limit = 2
+            If .ButtonX_16.Checked Then K_limit = 2
 
-            ' Each row's first cell feeds MinFirstColumnLimit, and its cell in column o33 feeds
+            ' Each row's first cell feeds MinFirstColumnLimit, and its cell in column K_limit feeds
             ' MinRightMargin. The cell's angle chooses which margin input faces that edge.
             For i = 1 To W_limit
 
@@ -118,17 +118,17 @@ Partial Module SettingsFileWriter
                 End If
 
                 ' The mapping mirrors the first-column checks, with Sg and Sd swapped.
-                If PrintLayout.SheetLayout.AngleGrid(i, o33) = 0 Then 'lewy
+                If PrintLayout.SheetLayout.AngleGrid(i, K_limit) = 0 Then 'lewy
                     If MinRightMargin > .NUD_Sd_m.Value Then MinRightMargin = .NUD_Sd_m.Value
                 End If
-                If PrintLayout.SheetLayout.AngleGrid(i, o33) = 180 Then 'prawy
+                If PrintLayout.SheetLayout.AngleGrid(i, K_limit) = 180 Then 'prawy
                     If MinRightMargin > .NUD_Sg_m.Value Then MinRightMargin = .NUD_Sg_m.Value
                 End If
-                If PrintLayout.SheetLayout.AngleGrid(i, o33) = 90 Then 'gorny
+                If PrintLayout.SheetLayout.AngleGrid(i, K_limit) = 90 Then 'gorny
                     If PrintLayout.SheetLayout.ColumnValues(i, 1) Mod 2 = 0 And MinRightMargin > .NUD_Sz_m.Value Then MinRightMargin = .NUD_Sz_m.Value
                     If PrintLayout.SheetLayout.ColumnValues(i, 1) Mod 2 = 1 And MinRightMargin > .NUD_Sw_m.Value Then MinRightMargin = .NUD_Sw_m.Value
                 End If
-                If PrintLayout.SheetLayout.AngleGrid(i, o33) = 270 Then 'dolny
+                If PrintLayout.SheetLayout.AngleGrid(i, K_limit) = 270 Then 'dolny
                     If PrintLayout.SheetLayout.ColumnValues(i, 1) Mod 2 = 0 And MinRightMargin > .NUD_Sw_m.Value Then MinRightMargin = .NUD_Sw_m.Value
                     If PrintLayout.SheetLayout.ColumnValues(i, 1) Mod 2 = 1 And MinRightMargin > .NUD_Sz_m.Value Then MinRightMargin = .NUD_Sz_m.Value
                 End If
@@ -136,7 +136,7 @@ Partial Module SettingsFileWriter
 
             ' Cells in row 1 feed MinLeftMargin, and cells in row W_limit feed MinBottomLimit.
             ' When W_limit is 1, the same cells feed both limits.
-            For k = 1 To o33
+            For k = 1 To K_limit
                 If PrintLayout.SheetLayout.AngleGrid(1, k) = 0 Then 'lewy
                     If MinLeftMargin > .NUD_Sw_m.Value Then MinLeftMargin = .NUD_Sw_m.Value
                 End If
