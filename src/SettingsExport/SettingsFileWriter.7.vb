@@ -144,11 +144,11 @@ Namespace SettingsExport
             page.Elements.Add(New ceTe.DynamicPDF.PageElements.Rectangle(0.0F, pageHeight / 2 - (110 * 2.83464), 56.6928F, 623.6208F, 0.0F, CmykGray10))
 
 
-            Dim pkp30 As ceTe.DynamicPDF.Text.OpenTypeFont = New ceTe.DynamicPDF.Text.OpenTypeFont(Resources2.StringTable.LookupText(105996))
-            pkp30.Embed = True
+            Dim labelFont As ceTe.DynamicPDF.Text.OpenTypeFont = New ceTe.DynamicPDF.Text.OpenTypeFont(Resources2.StringTable.LookupText(105996))
+            labelFont.Embed = True
             Dim tekstLabel As String = Resources2.StringTable.LookupText(184900)
 
-            Dim TitleLabel As ceTe.DynamicPDF.PageElements.Label = New ceTe.DynamicPDF.PageElements.Label(tekstLabel, 10.0F, 830.0F, 512.0F, 14.0F, pkp30, 32.0F, ceTe.DynamicPDF.TextAlign.Right, CmykGray100)
+            Dim TitleLabel As ceTe.DynamicPDF.PageElements.Label = New ceTe.DynamicPDF.PageElements.Label(tekstLabel, 10.0F, 830.0F, 512.0F, 14.0F, labelFont, 32.0F, ceTe.DynamicPDF.TextAlign.Right, CmykGray100)
             ' The label is turned 270° so its text runs along the tall strip.
             TitleLabel.Angle = 270.0F
             page.Elements.Add(TitleLabel)
@@ -185,18 +185,18 @@ Namespace SettingsExport
             Dim page As New ceTe.DynamicPDF.Page(pageWidth, pageHeight, 0)
 
 
-            ' The colour is 30% K only, whatever its variable name says.
-            Dim CmykGray50 As ceTe.DynamicPDF.Color = New ceTe.DynamicPDF.CmykColor(0.0F, 0.0F, 0.0F, 0.3F)
+            ' The colour is 30% K only.
+            Dim CmykGray30 As ceTe.DynamicPDF.Color = New ceTe.DynamicPDF.CmykColor(0.0F, 0.0F, 0.0F, 0.3F)
             Dim CmykGray100 As ceTe.DynamicPDF.Color = New ceTe.DynamicPDF.CmykColor(0.0F, 0.0F, 0.0F, 1.0F)
 
-            page.Elements.Add(New ceTe.DynamicPDF.PageElements.Rectangle(0.0F, 0.0F, pageWidth, pageHeight, 0.0F, CmykGray50))
+            page.Elements.Add(New ceTe.DynamicPDF.PageElements.Rectangle(0.0F, 0.0F, pageWidth, pageHeight, 0.0F, CmykGray30))
 
 
-            Dim pkp30 As ceTe.DynamicPDF.Text.OpenTypeFont = New ceTe.DynamicPDF.Text.OpenTypeFont(Resources2.StringTable.LookupText(105996))
-            pkp30.Embed = True
+            Dim labelFont As ceTe.DynamicPDF.Text.OpenTypeFont = New ceTe.DynamicPDF.Text.OpenTypeFont(Resources2.StringTable.LookupText(105996))
+            labelFont.Embed = True
             Dim tekstLabel As String = Resources2.StringTable.LookupText(184948)
 
-            Dim TitleLabel As ceTe.DynamicPDF.PageElements.Label = New ceTe.DynamicPDF.PageElements.Label(tekstLabel, 0.0F, 0.0F, pageWidth, pageHeight, pkp30, 24.0F, ceTe.DynamicPDF.TextAlign.Right, CmykGray100)
+            Dim TitleLabel As ceTe.DynamicPDF.PageElements.Label = New ceTe.DynamicPDF.PageElements.Label(tekstLabel, 0.0F, 0.0F, pageWidth, pageHeight, labelFont, 24.0F, ceTe.DynamicPDF.TextAlign.Right, CmykGray100)
             TitleLabel.Angle = 0.0F
             page.Elements.Add(TitleLabel)
 
