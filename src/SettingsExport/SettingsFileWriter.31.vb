@@ -156,11 +156,11 @@ Partial Module SettingsFileWriter
         Dim s() As String = Split(sr_um.ReadLine, Resources2.StringTable.LookupText(10574))
         i_um = s(0)
 
-        Dim arr1(i_um) As String
+        Dim storedLines(i_um) As String
         ' The upper bound is evaluated once, before i_um is reused as the counter, so exactly the
         ' counted lines are read; afterwards i_um is count + 1.
         For i_um = 1 To i_um
-            arr1(i_um) = sr_um.ReadLine()
+            storedLines(i_um) = sr_um.ReadLine()
         Next
         My.Forms.Znaczniki_UCHIDA.btn_dz1.Text = My.Forms.Znaczniki_UCHIDA.UCHIDA_Nazwa(1)
         My.Forms.Znaczniki_UCHIDA.btn_dz2.Text = My.Forms.Znaczniki_UCHIDA.UCHIDA_Nazwa(2)
@@ -170,7 +170,7 @@ Partial Module SettingsFileWriter
 
         ' The first stored line holds "set switch", e.g. "2 True" gives active set 2 with the
         ' switch on.
-        Dim so() As String = Split(arr1(1), Resources2.StringTable.LookupText(10574))
+        Dim so() As String = Split(storedLines(1), Resources2.StringTable.LookupText(10574))
         ActiveSetNumber = so(0)
 
         My.Forms.Znaczniki_UCHIDA.sb_UCHIDA.Value = so(1)
