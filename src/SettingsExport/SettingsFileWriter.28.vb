@@ -6,7 +6,7 @@ Namespace SettingsExport
 Partial Module SettingsFileWriter
 
 
-    Public Sub LoadSettings(ByVal e As String, ByVal i As Boolean)
+    Public Sub LoadSettings(ByVal filePath As String, ByVal atStartup As Boolean)
 
         ' This flag stays True for the whole load and is cleared at the end, whether the load
         ' completes or not, when the reader is also closed.
@@ -14,7 +14,7 @@ Partial Module SettingsFileWriter
 
         Dim reader As System.IO.StreamReader = Nothing
         Try
-        reader = New System.IO.StreamReader(e)
+        reader = New System.IO.StreamReader(filePath)
         Dim line = ""
 
         Dim lineCount = 1
@@ -31,8 +31,8 @@ Partial Module SettingsFileWriter
                 reader.Close()
                 ' A file without the marker is deleted and written again from scratch, then
                 ' reopened below.
-                If System.IO.File.Exists(e) Then
-                    System.IO.File.Delete(e)
+                If System.IO.File.Exists(filePath) Then
+                    System.IO.File.Delete(filePath)
                 End If
 
                 WriteSettingsWithPresetCopy(False)
@@ -42,7 +42,7 @@ Partial Module SettingsFileWriter
         If reachedEnd Then
             ' Only one line is skipped in the regenerated file, so the header must be on its
             ' second line. A file of a single line ends the load with nothing applied.
-            reader = New System.IO.StreamReader(e)
+            reader = New System.IO.StreamReader(filePath)
             line = reader.ReadLine()
 
             If reader.EndOfStream = True Then
@@ -177,38 +177,38 @@ Partial Module SettingsFileWriter
         End Select
 
         Dim TxtTab1() As String
-        Dim OL1 As String
-        Dim OL2 As String
-        Dim OL3 As String
+        Dim paperName As String
+        Dim paperWidth As String
+        Dim paperHeight As String
         TxtTab1 = lines(3).Split()
-        OL1 = TxtTab1(0)
-        OL2 = TxtTab1(1)
-        OL3 = TxtTab1(2)
+        paperName = TxtTab1(0)
+        paperWidth = TxtTab1(1)
+        paperHeight = TxtTab1(2)
 
         Dim paperFound As Boolean = False
         ' The temporary paper needs no lookup; the stored sizes are applied as they are.
-        If OL1 = Messages.txtTymczasowy Then
-            Form_Glowna.CB_papier_I.SelectedItem = OL1
-            Form_Glowna.NUD_RPapieru_Szer_I.Value = OL2
-            Form_Glowna.NUD_RPapieru_Wys_I.Value = OL3
+        If paperName = Messages.txtTymczasowy Then
+            Form_Glowna.CB_papier_I.SelectedItem = paperName
+            Form_Glowna.NUD_RPapieru_Szer_I.Value = paperWidth
+            Form_Glowna.NUD_RPapieru_Wys_I.Value = paperHeight
             paperFound = True
         End If
-        If Not OL1 = Messages.txtTymczasowy Then
+        If Not paperName = Messages.txtTymczasowy Then
 
             Dim row As Integer = 0
             For row = 0 To Form_Opcje.DGWX_RozmiaryPapierow.RowCount - 1
                 ' A preset matches only when the name, width and height agree and column 3 is set.
                 ' CInt throws here if the stored size is not a whole number.
-                If Form_Opcje.DGWX_RozmiaryPapierow.Item(0, row).Value.ToString = OL1 And
-                    Form_Opcje.DGWX_RozmiaryPapierow.Item(1, row).Value = CInt(OL2) And
-                    Form_Opcje.DGWX_RozmiaryPapierow.Item(2, row).Value = CInt(OL3) And
+                If Form_Opcje.DGWX_RozmiaryPapierow.Item(0, row).Value.ToString = paperName And
+                    Form_Opcje.DGWX_RozmiaryPapierow.Item(1, row).Value = CInt(paperWidth) And
+                    Form_Opcje.DGWX_RozmiaryPapierow.Item(2, row).Value = CInt(paperHeight) And
                     Form_Opcje.DGWX_RozmiaryPapierow.Item(3, row).Value = True Then
                     paperFound = True
                     ' Preset items are shown as width, separator, height, separator, name, so the
                     ' text must be built the same way for the selection to find it.
-                    Form_Glowna.CB_papier_I.SelectedItem = OL2 & StringTable.LookupText(10634) & OL3 & StringTable.LookupText(60246) & OL1
-                    Form_Glowna.NUD_RPapieru_Szer_I.Value = OL2
-                    Form_Glowna.NUD_RPapieru_Wys_I.Value = OL3
+                    Form_Glowna.CB_papier_I.SelectedItem = paperWidth & StringTable.LookupText(10634) & paperHeight & StringTable.LookupText(60246) & paperName
+                    Form_Glowna.NUD_RPapieru_Szer_I.Value = paperWidth
+                    Form_Glowna.NUD_RPapieru_Wys_I.Value = paperHeight
                     Exit For
                 Else
                     paperFound = False
@@ -218,56 +218,56 @@ Partial Module SettingsFileWriter
 
         ' A paper name that no longer matches a preset is turned into the temporary entry. This
         ' keeps the stored sizes instead of dropping them.
-        If paperFound = False Then OL1 = Messages.txtTymczasowy
-        If OL1 = Messages.txtTymczasowy Then
-            Form_Glowna.CB_papier_I.SelectedItem = OL1
-            Form_Glowna.NUD_RPapieru_Szer_I.Value = OL2
-            Form_Glowna.NUD_RPapieru_Wys_I.Value = OL3
+        If paperFound = False Then paperName = Messages.txtTymczasowy
+        If paperName = Messages.txtTymczasowy Then
+            Form_Glowna.CB_papier_I.SelectedItem = paperName
+            Form_Glowna.NUD_RPapieru_Szer_I.Value = paperWidth
+            Form_Glowna.NUD_RPapieru_Wys_I.Value = paperHeight
             paperFound = True
         End If
 
-        Dim S1 As String
-        Dim S2 As String
-        Dim S3 As String
-        Dim S4 As String
-        Dim S5 As String
+        Dim plateName As String
+        Dim plateWidth As String
+        Dim plateHeight As String
+        Dim plateBottomMargin As String
+        Dim plateGrippers As String
 
         Dim TxtTab2() As String
         TxtTab2 = lines(4).Split()
-        S1 = TxtTab2(0)
-        S2 = TxtTab2(1)
-        S3 = TxtTab2(2)
-        S4 = TxtTab2(3)
-        S5 = TxtTab2(4)
+        plateName = TxtTab2(0)
+        plateWidth = TxtTab2(1)
+        plateHeight = TxtTab2(2)
+        plateBottomMargin = TxtTab2(3)
+        plateGrippers = TxtTab2(4)
 
         Dim plateFound As Boolean = False
-        If S1 = Messages.txtTymczasowy Then
-            Form_Glowna.CB_plyty_I.SelectedItem = S1
-            Form_Glowna.NUD_RPlyty_Szer_I.Value = S2
-            Form_Glowna.NUD_RPlyty_Wys_I.Value = S3
-            Form_Glowna.NUD_MarginesDolny_I.Value = S4
-            Form_Glowna.NUD_Lapki_I.Value = S5
+        If plateName = Messages.txtTymczasowy Then
+            Form_Glowna.CB_plyty_I.SelectedItem = plateName
+            Form_Glowna.NUD_RPlyty_Szer_I.Value = plateWidth
+            Form_Glowna.NUD_RPlyty_Wys_I.Value = plateHeight
+            Form_Glowna.NUD_MarginesDolny_I.Value = plateBottomMargin
+            Form_Glowna.NUD_Lapki_I.Value = plateGrippers
             plateFound = True
         End If
 
-        If Not S1 = Messages.txtTymczasowy Then
+        If Not plateName = Messages.txtTymczasowy Then
 
             Dim row As Integer = 0
             For row = 0 To Form_Opcje.DGWX_RozmiaryPlyt.RowCount - 1
                 ' Plates match on all five stored fields: name, width, height, bottom margin and
                 ' the NUD_Lapki_I value.
-                If Form_Opcje.DGWX_RozmiaryPlyt.Item(0, row).Value.ToString = S1 And
-                    Form_Opcje.DGWX_RozmiaryPlyt.Item(1, row).Value = CInt(S2) And
-                    Form_Opcje.DGWX_RozmiaryPlyt.Item(2, row).Value = CInt(S3) And
-                    Form_Opcje.DGWX_RozmiaryPlyt.Item(3, row).Value = CInt(S4) And
-                    Form_Opcje.DGWX_RozmiaryPlyt.Item(4, row).Value = CInt(S5) Then
+                If Form_Opcje.DGWX_RozmiaryPlyt.Item(0, row).Value.ToString = plateName And
+                    Form_Opcje.DGWX_RozmiaryPlyt.Item(1, row).Value = CInt(plateWidth) And
+                    Form_Opcje.DGWX_RozmiaryPlyt.Item(2, row).Value = CInt(plateHeight) And
+                    Form_Opcje.DGWX_RozmiaryPlyt.Item(3, row).Value = CInt(plateBottomMargin) And
+                    Form_Opcje.DGWX_RozmiaryPlyt.Item(4, row).Value = CInt(plateGrippers) Then
                     plateFound = True
-                    Form_Glowna.CB_plyty_I.SelectedItem = CInt(S2) & StringTable.LookupText(10634) & CInt(S3) & StringTable.LookupText(60246) & S1 & StringTable.LookupText(60246) & CInt(S4) & StringTable.LookupText(60246) & CInt(S5)
-                    Form_Glowna.NUD_RPlyty_Szer_I.Value = S2
-                    Form_Glowna.NUD_RPlyty_Wys_I.Value = S3
+                    Form_Glowna.CB_plyty_I.SelectedItem = CInt(plateWidth) & StringTable.LookupText(10634) & CInt(plateHeight) & StringTable.LookupText(60246) & plateName & StringTable.LookupText(60246) & CInt(plateBottomMargin) & StringTable.LookupText(60246) & CInt(plateGrippers)
+                    Form_Glowna.NUD_RPlyty_Szer_I.Value = plateWidth
+                    Form_Glowna.NUD_RPlyty_Wys_I.Value = plateHeight
 
-                    Form_Glowna.NUD_MarginesDolny_I.Value = S4
-                    Form_Glowna.NUD_Lapki_I.Value = S5
+                    Form_Glowna.NUD_MarginesDolny_I.Value = plateBottomMargin
+                    Form_Glowna.NUD_Lapki_I.Value = plateGrippers
                     Exit For
                 Else
                     plateFound = False
@@ -278,13 +278,13 @@ Partial Module SettingsFileWriter
 
         ' As with paper, a plate with no matching preset falls back to the temporary entry with
         ' the stored values.
-        If plateFound = False Then S1 = Messages.txtTymczasowy
-        If S1 = Messages.txtTymczasowy Then
-            Form_Glowna.CB_plyty_I.SelectedItem = S1
-            Form_Glowna.NUD_RPlyty_Szer_I.Value = S2
-            Form_Glowna.NUD_RPlyty_Wys_I.Value = S3
-            Form_Glowna.NUD_MarginesDolny_I.Value = S4
-            Form_Glowna.NUD_Lapki_I.Value = S5
+        If plateFound = False Then plateName = Messages.txtTymczasowy
+        If plateName = Messages.txtTymczasowy Then
+            Form_Glowna.CB_plyty_I.SelectedItem = plateName
+            Form_Glowna.NUD_RPlyty_Szer_I.Value = plateWidth
+            Form_Glowna.NUD_RPlyty_Wys_I.Value = plateHeight
+            Form_Glowna.NUD_MarginesDolny_I.Value = plateBottomMargin
+            Form_Glowna.NUD_Lapki_I.Value = plateGrippers
             plateFound = True
         End If
 
@@ -301,59 +301,59 @@ Partial Module SettingsFileWriter
         End If
         Form_Glowna.SB_ZMBNP_na13_I.Value = CBool(marksParts(2))
 
-        Dim OH1() As String
-        OH1 = lines(6).Split()
-        Form_Glowna.SB_PZ_CyfraPapier.Value = CBool(OH1(0))
-        Form_Glowna.ChB_Cyfra_DodajParzysta.Value = CBool(OH1(1))
+        Dim digitalOptionsParts() As String
+        digitalOptionsParts = lines(6).Split()
+        Form_Glowna.SB_PZ_CyfraPapier.Value = CBool(digitalOptionsParts(0))
+        Form_Glowna.ChB_Cyfra_DodajParzysta.Value = CBool(digitalOptionsParts(1))
         ' The third field is absent in older files; the missing index is caught and treated as
         ' False.
         Try
-            Form_Glowna.sb_DodajSummary.Value = CBool(OH1(2))
+            Form_Glowna.sb_DodajSummary.Value = CBool(digitalOptionsParts(2))
         Catch ex As Exception
             Form_Glowna.sb_DodajSummary.Value = False
         End Try
 
-        Dim X1 As String
-        Dim X2 As String
-        Dim X3 As String
+        Dim digitalPaperName As String
+        Dim digitalPaperWidth As String
+        Dim digitalPaperHeight As String
 
         Dim digitalPaperParts() As String
         digitalPaperParts = lines(7).Split()
-        X1 = digitalPaperParts(0)
-        X2 = digitalPaperParts(1)
-        X3 = digitalPaperParts(2)
+        digitalPaperName = digitalPaperParts(0)
+        digitalPaperWidth = digitalPaperParts(1)
+        digitalPaperHeight = digitalPaperParts(2)
 
         Dim digitalPaperFound As Boolean = False
-        If X1 = Messages.txtTymczasowy Then
-            Form_Glowna.CB_papier_cyfra.SelectedItem = X1
-            Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value = X2
-            Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value = X3
+        If digitalPaperName = Messages.txtTymczasowy Then
+            Form_Glowna.CB_papier_cyfra.SelectedItem = digitalPaperName
+            Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value = digitalPaperWidth
+            Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value = digitalPaperHeight
             digitalPaperFound = True
         End If
 
-        If Not X1 = Messages.txtTymczasowy Then
+        If Not digitalPaperName = Messages.txtTymczasowy Then
 
             Dim row As Integer = 0
             For row = 0 To Form_Opcje.DGWX_RozmiaryPapierow.RowCount - 1
                 ' Digital paper uses column 4 as its flag. Val is used here, so non-numeric sizes
                 ' compare as 0 instead of throwing.
-                If Form_Opcje.DGWX_RozmiaryPapierow.Item(0, row).Value.ToString = X1 And
+                If Form_Opcje.DGWX_RozmiaryPapierow.Item(0, row).Value.ToString = digitalPaperName And
                     Form_Opcje.DGWX_RozmiaryPapierow.Item(4, row).Value = True Then
-                    If Form_Opcje.DGWX_RozmiaryPapierow.Item(1, row).Value = Val(X2) And
-                        Form_Opcje.DGWX_RozmiaryPapierow.Item(2, row).Value = Val(X3) Then
-                        Form_Glowna.CB_papier_cyfra.SelectedItem = X2 & StringTable.LookupText(10634) & X3 & StringTable.LookupText(60246) & X1
-                        Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value = X2
-                        Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value = X3
+                    If Form_Opcje.DGWX_RozmiaryPapierow.Item(1, row).Value = Val(digitalPaperWidth) And
+                        Form_Opcje.DGWX_RozmiaryPapierow.Item(2, row).Value = Val(digitalPaperHeight) Then
+                        Form_Glowna.CB_papier_cyfra.SelectedItem = digitalPaperWidth & StringTable.LookupText(10634) & digitalPaperHeight & StringTable.LookupText(60246) & digitalPaperName
+                        Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value = digitalPaperWidth
+                        Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value = digitalPaperHeight
                         digitalPaperFound = True
                         Exit For
                     End If
                     ' A preset stored the other way round also matches. The listed item swaps the
                     ' order, but the numeric boxes keep the stored width and height.
-                    If Form_Opcje.DGWX_RozmiaryPapierow.Item(1, row).Value = Val(X3) And
-                        Form_Opcje.DGWX_RozmiaryPapierow.Item(2, row).Value = Val(X2) Then
-                        Form_Glowna.CB_papier_cyfra.SelectedItem = X3 & StringTable.LookupText(10634) & X2 & StringTable.LookupText(60246) & X1
-                        Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value = X2
-                        Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value = X3
+                    If Form_Opcje.DGWX_RozmiaryPapierow.Item(1, row).Value = Val(digitalPaperHeight) And
+                        Form_Opcje.DGWX_RozmiaryPapierow.Item(2, row).Value = Val(digitalPaperWidth) Then
+                        Form_Glowna.CB_papier_cyfra.SelectedItem = digitalPaperHeight & StringTable.LookupText(10634) & digitalPaperWidth & StringTable.LookupText(60246) & digitalPaperName
+                        Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value = digitalPaperWidth
+                        Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value = digitalPaperHeight
                         digitalPaperFound = True
                         Exit For
 
@@ -363,18 +363,18 @@ Partial Module SettingsFileWriter
 
         End If
 
-        If digitalPaperFound = False Then X1 = Messages.txtTymczasowy
+        If digitalPaperFound = False Then digitalPaperName = Messages.txtTymczasowy
 
         ' If setting the temporary item fails, the first list entry is selected instead.
-        If X1 = Messages.txtTymczasowy And digitalPaperFound = False Then
+        If digitalPaperName = Messages.txtTymczasowy And digitalPaperFound = False Then
             Try
-                Form_Glowna.CB_papier_cyfra.SelectedItem = X1
+                Form_Glowna.CB_papier_cyfra.SelectedItem = digitalPaperName
             Catch ex As Exception
                 Form_Glowna.CB_papier_cyfra.SelectedIndex = 0
             End Try
 
-            Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value = X2
-            Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value = X3
+            Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value = digitalPaperWidth
+            Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value = digitalPaperHeight
             digitalPaperFound = True
         End If
 
@@ -473,16 +473,13 @@ Partial Module SettingsFileWriter
 
 
         If formatVersion >= 35 Then
-            Dim M1 As String = lines(15)
-            Form_Glowna.SB_DodajTrimBox.Value = CBool(M1)
-            Dim M3 As String = lines(16)
-            Form_Glowna.sb_PokazujArkusz.Value = CBool(M3)
+            Form_Glowna.SB_DodajTrimBox.Value = CBool(lines(15))
+            Form_Glowna.sb_PokazujArkusz.Value = CBool(lines(16))
         End If
 
         If formatVersion > 33 And formatVersion < 35 Then
             Try
-                Dim M1 As String = lines(18)
-                Form_Glowna.SB_DodajTrimBox.Value = CBool(M1)
+                Form_Glowna.SB_DodajTrimBox.Value = CBool(lines(18))
             Catch ex As Exception
                 Form_Glowna.SB_DodajTrimBox.Value = False
             End Try
@@ -492,7 +489,7 @@ Partial Module SettingsFileWriter
 
 
         If formatVersion < 35 Then
-            If i = False Then
+            If atStartup = False Then
                 Dim tabl() As String
                 tabl = lines(15).Split()
                 If CBool(tabl(0)) = True Then
@@ -506,12 +503,11 @@ Partial Module SettingsFileWriter
         Form_Glowna.CB_papier_offset_text = Form_Glowna.CB_papier_I.SelectedItem.ToString
         Form_Glowna.CB_plates_text = Form_Glowna.CB_plyty_I.SelectedItem.ToString
 
-        If i = True Then
+        If atStartup = True Then
 
             If formatVersion >= 35 Then
                 Try
-                    Dim M3 As String = lines(16)
-                    Form_Glowna.sb_PokazujArkusz.Value = CBool(M3)
+                    Form_Glowna.sb_PokazujArkusz.Value = CBool(lines(16))
                 Catch ex As Exception
                     Form_Glowna.sb_PokazujArkusz.Value = False
                 End Try
@@ -564,13 +560,13 @@ Partial Module SettingsFileWriter
 
     ''' <summary>
     ''' Start-up writer of the file LoadSettings reads. The preset of the current set gets the
-    ''' marker line when it is missing or empty, or always when e is True; it is then copied over a
+    ''' marker line when it is missing or empty, or always when overwrite is True; it is then copied over a
     ''' missing or empty working file. A file holding only the marker loads nothing.
     ''' </summary>
-    Public Sub WriteSettingsWithPresetCopy(ByVal e As Boolean)
+    Public Sub WriteSettingsWithPresetCopy(ByVal overwrite As Boolean)
         Dim preset As String = BasePath & StringTable.LookupText(183318) & My.Settings.Zestaw & StringTable.LookupText(182590)
         Dim working As String = BasePath & StringTable.LookupText(183356)
-        If Not System.IO.File.Exists(preset) OrElse My.Computer.FileSystem.GetFileInfo(preset).Length = 0 OrElse e Then
+        If Not System.IO.File.Exists(preset) OrElse My.Computer.FileSystem.GetFileInfo(preset).Length = 0 OrElse overwrite Then
             Try
                 Dim sw As New System.IO.StreamWriter(preset)
                 sw.WriteLine(StringTable.LookupText(193586))
