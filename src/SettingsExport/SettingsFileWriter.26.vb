@@ -3,18 +3,18 @@ Imports System.IO
 Namespace SettingsExport
 Partial Module SettingsFileWriter
 
-    Sub LoadExtraOptions(ByVal e As String)
-        Dim i As New StreamReader(e)
+    Sub LoadExtraOptions(ByVal filePath As String)
+        Dim reader As New StreamReader(filePath)
         Try
-        Dim o1 As String = ""
-        Dim o2 As Integer = 1
+        Dim line As String = ""
+        Dim index As Integer = 1
 
         ' Lines are read until the marker appears. If the stream ends first, the forms are left
         ' unchanged.
-        Do While o1 <> My.Resources.Dodatkowe_opcje_quiet_mode
-            o1 = i.ReadLine()
-            If i.EndOfStream = True Then
-                i.Close()
+        Do While line <> My.Resources.Dodatkowe_opcje_quiet_mode
+            line = reader.ReadLine()
+            If reader.EndOfStream = True Then
+                reader.Close()
                 Exit Sub
             End If
         Loop
@@ -22,10 +22,10 @@ Partial Module SettingsFileWriter
         ' The first token after the marker is the number of lines that follow. The array has
         ' tabsize + 1 slots and index 0 is never used, so "18" fills tab(1) to tab(18). A count
         ' below 16 raises on the first missing index.
-        Dim tabsize As Integer = i.ReadLine.Split()(0)
+        Dim tabsize As Integer = reader.ReadLine.Split()(0)
         Dim tab(tabsize) As String
-        For o2 = 1 To tabsize
-            tab(o2) = i.ReadLine()
+        For index = 1 To tabsize
+            tab(index) = reader.ReadLine()
         Next
 
         My.Forms.Dodatkowe_Opcje.tb_Obracacz.Text = tab(1)
@@ -62,40 +62,40 @@ Partial Module SettingsFileWriter
         End Try
 
         Finally
-            i.Close()
+            reader.Close()
         End Try
     End Sub
-    Sub LoadFormOptions(ByVal e As String)
-        Dim i As New StreamReader(e)
+    Sub LoadFormOptions(ByVal filePath As String)
+        Dim reader As New StreamReader(filePath)
         Try
-        Dim o1 As String = ""
-        Dim o2 As Integer = 1
+        Dim line As String = ""
+        Dim lineCount As Integer = 1
         Dim P_w As Integer = 1
 
-        Do While o1 <> My.Resources.ustawienia_pozostale
-            o1 = i.ReadLine()
-            If i.EndOfStream = True Then
-                i.Close()
+        Do While line <> My.Resources.ustawienia_pozostale
+            line = reader.ReadLine()
+            If reader.EndOfStream = True Then
+                reader.Close()
                 Exit Sub
             End If
         Loop
 
-        Dim tmp As String() = i.ReadLine.Split(";"c)
+        Dim tmp As String() = reader.ReadLine.Split(";"c)
 
-        o2 = tmp(0)
-        Dim iki As Integer = 0
+        lineCount = tmp(0)
+        Dim formatVersion As Integer = 0
         Try
             ' The two tokens after the count are joined as text and then converted to a number, so
             ' "1" and "2" give 12. If either token is missing, the value is 33, which is still
             ' below 34 and so reads the trim-box setting below.
-            iki = tmp(1) & tmp(2)
+            formatVersion = tmp(1) & tmp(2)
         Catch ex As Exception
-            iki = 33
+            formatVersion = 33
         End Try
-        Dim tabsize As Integer = o2
+        Dim tabsize As Integer = lineCount
         Dim tab(tabsize) As String
         For P_w = 1 To tabsize
-            tab(P_w) = i.ReadLine
+            tab(P_w) = reader.ReadLine
         Next
 
 
@@ -162,7 +162,7 @@ Partial Module SettingsFileWriter
         End Try
         ' The trim-box switch is read from tab(12) only when the version value is below 34. A
         ' missing or unreadable entry turns the switch off.
-        If iki < 34 Then
+        If formatVersion < 34 Then
             Try
                 My.Forms.Form_Glowna.SB_DodajTrimBox.Value = CBool(tab(12))
             Catch
@@ -173,7 +173,7 @@ Partial Module SettingsFileWriter
         ' The PDF version comes from My.Settings, not from the file, so the reader can be closed
         ' first. An unlisted value leaves every box unchecked.
         Finally
-            i.Close()
+            reader.Close()
         End Try
         Try
             If My.Settings.Pdf_version = Resources2.StringTable.LookupText(104802) Then
@@ -193,38 +193,38 @@ Partial Module SettingsFileWriter
         End Try
     End Sub
 
-    Sub LoadSignatureOptions(ByVal e As String)
-        Dim i As New StreamReader(e)
+    Sub LoadSignatureOptions(ByVal filePath As String)
+        Dim reader As New StreamReader(filePath)
         Try
-        Dim o1 As String = ""
-        Dim o2 As Integer = 1
+        Dim line As String = ""
+        Dim index As Integer = 1
         Dim delete As Boolean = False
         ' If the signature marker is never found, the file is deleted and rebuilt by
         ' EnsureSecondarySettingsFiles(False). The rebuilt file is then reopened and its first
         ' line is skipped as the marker without being checked.
-        Do While o1 <> Resources2.StringTable.LookupText(191462)
-            o1 = i.ReadLine()
-            If i.EndOfStream = True Then
+        Do While line <> Resources2.StringTable.LookupText(191462)
+            line = reader.ReadLine()
+            If reader.EndOfStream = True Then
                 delete = True
-                i.Close()
-                If File.Exists(e) Then File.Delete(e)
+                reader.Close()
+                If File.Exists(filePath) Then File.Delete(filePath)
                 EnsureSecondarySettingsFiles(False)
                 Exit Do
             End If
         Loop
 
         If delete = True Then
-            i = New StreamReader(e)
-            o1 = i.ReadLine()
-            If i.EndOfStream = True Then
-                i.Close()
+            reader = New StreamReader(filePath)
+            line = reader.ReadLine()
+            If reader.EndOfStream = True Then
+                reader.Close()
                 Exit Sub
             End If
         End If
-        Dim tabsize As Integer = Split(i.ReadLine, Resources2.StringTable.LookupText(10574))(0)
+        Dim tabsize As Integer = Split(reader.ReadLine, Resources2.StringTable.LookupText(10574))(0)
         Dim tab(tabsize) As String
-        For o2 = 1 To tabsize
-            tab(o2) = i.ReadLine
+        For index = 1 To tabsize
+            tab(index) = reader.ReadLine
         Next
         Dim td As String() = Split(tab(1), Resources2.StringTable.LookupText(10574))
         My.Forms.Znaczniki_Sygnatura.SignatureValue.Value = Decimal.Parse(td(0).Replace(",", "."),
@@ -263,7 +263,7 @@ Partial Module SettingsFileWriter
         ' set.
         My.Forms.Form_Glowna.ButtonX_ZnacznikiSygnaturaG.Checked = My.Forms.Znaczniki_Sygnatura.sb_SYGNATURA.Value
         Finally
-            i.Close()
+            reader.Close()
         End Try
     End Sub
 End Module
