@@ -327,50 +327,50 @@ Partial Module GridLabelModule
         Call RefreshGroupStates()
     End Sub
     ''' <summary>
-    ''' Splits an existing cell into two side-by-side halves. The first character of e is ignored.
-    ''' Characters 2, 3 and 4 are the three indices, one digit each; for example, "x100" gives o1 =
-    ''' 1, o2 = 0, o3 = 0. A string that is too short or holds a non-digit in these places fails
+    ''' Splits an existing cell into two side-by-side halves. The first character of cellKey is ignored.
+    ''' Characters 2, 3 and 4 are the three indices, one digit each; for example, "x100" gives column =
+    ''' 1, row = 0, page = 0. A string that is too short or holds a non-digit in these places fails
     ''' when it is converted to Integer.
     ''' </summary>
-    Sub BuildLeafPanel(ByVal e As String)
+    Sub BuildLeafPanel(ByVal cellKey As String)
         ' dzielenie istniejacego elementu na dwa
-        Dim o1 As Integer
-        Dim o2 As Integer
-        Dim o3 As Integer
-        ' Each index is one character, so only values 0 to 9 can be given, and o3 must be 0 or 1
+        Dim column As Integer
+        Dim row As Integer
+        Dim page As Integer
+        ' Each index is one character, so only values 0 to 9 can be given, and page must be 0 or 1
         ' to fit the page dimension.
-        o1 = Mid(e, 2, 1)
-        o2 = Mid(e, 3, 1)
-        o3 = Mid(e, 4, 1)
+        column = Mid(cellKey, 2, 1)
+        row = Mid(cellKey, 3, 1)
+        page = Mid(cellKey, 4, 1)
         ' The old reference in this slot is replaced here; the shown code does not dispose it.
-        Level1Panels(o1, o2, o3) = New TableLayoutPanel
-        ' The new panel is placed in the root panel's grid at column o1 and row o2.
-        RootPanels(o1, o2, o3).Controls.Add(Level1Panels(o1, o2, o3), o1, o2)
-        Level1Panels(o1, o2, o3).Visible = True
-        Level1Panels(o1, o2, o3).Name = "  " & o1 & o2 & o3
-        Level1Panels(o1, o2, o3).AutoScroll = False
-        Level1Panels(o1, o2, o3).BackColor = Color.Transparent
-        Level1Panels(o1, o2, o3).CellBorderStyle = TableLayoutPanelCellBorderStyle.None
+        Level1Panels(column, row, page) = New TableLayoutPanel
+        ' The new panel is placed in the root panel's grid at its column and row.
+        RootPanels(column, row, page).Controls.Add(Level1Panels(column, row, page), column, row)
+        Level1Panels(column, row, page).Visible = True
+        Level1Panels(column, row, page).Name = "  " & column & row & page
+        Level1Panels(column, row, page).AutoScroll = False
+        Level1Panels(column, row, page).BackColor = Color.Transparent
+        Level1Panels(column, row, page).CellBorderStyle = TableLayoutPanelCellBorderStyle.None
 
         ' Two 50% columns in one full-height row give the left and right halves.
-        Level1Panels(o1, o2, o3).ColumnCount = 2
-        Level1Panels(o1, o2, o3).ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 50))
-        Level1Panels(o1, o2, o3).ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 50))
-        Level1Panels(o1, o2, o3).RowCount = 1
-        Level1Panels(o1, o2, o3).RowStyles.Add(New RowStyle(SizeType.Percent, 100))
-        Level1Panels(o1, o2, o3).Dock = DockStyle.Fill
-        Level1Panels(o1, o2, o3).Padding = New Windows.Forms.Padding(0, 0, 0, 0)
-        Level1Panels(o1, o2, o3).Margin = New Windows.Forms.Padding(0, 0, 0, 0)
+        Level1Panels(column, row, page).ColumnCount = 2
+        Level1Panels(column, row, page).ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 50))
+        Level1Panels(column, row, page).ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 50))
+        Level1Panels(column, row, page).RowCount = 1
+        Level1Panels(column, row, page).RowStyles.Add(New RowStyle(SizeType.Percent, 100))
+        Level1Panels(column, row, page).Dock = DockStyle.Fill
+        Level1Panels(column, row, page).Padding = New Windows.Forms.Padding(0, 0, 0, 0)
+        Level1Panels(column, row, page).Margin = New Windows.Forms.Padding(0, 0, 0, 0)
 
         ' The two halves are always created at indices 0 and 1 of the first dimension, with row 0,
-        ' on page o3. This holds whatever o1 and o2 are.
-        CreatePrimaryLabel(0, 0, o3)
-        CreatePrimaryLabel(1, 0, o3)
+        ' on that page. This holds whatever column and row are.
+        CreatePrimaryLabel(0, 0, page)
+        CreatePrimaryLabel(1, 0, page)
         ' Cleared only for entry (0, 0) of the page. It was set to True when the root panel was
         ' built.
-        GridOneActive(0, 0, o3) = False
-        CellPendingFlags(0, 0, o3) = True
-        CellPendingFlags(1, 0, o3) = True
+        GridOneActive(0, 0, page) = False
+        CellPendingFlags(0, 0, page) = True
+        CellPendingFlags(1, 0, page) = True
         ' Runs after the flags are updated, so the refresh reflects the split.
         Call RefreshGroupStates()
     End Sub
