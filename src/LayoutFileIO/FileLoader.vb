@@ -152,8 +152,7 @@ Module FileLoader
         Do
             For kol = 1 To CInt(Form_Glowna.NUD_UzytkiKolumny.Value)
                 For wie = 1 To CInt(Form_Glowna.NUD_UzytkiWiersze.Value)
-                    Dim wart_ As String = strumien.ReadLine
-                    ImpositionHelper.moznaDzielicRownosc(kol, wie, knb) = wart_
+                    ImpositionHelper.moznaDzielicRownosc(kol, wie, knb) = strumien.ReadLine
                 Next
             Next
             knb += 1

@@ -168,10 +168,9 @@ Namespace PrintLayout
                         ' When the current row is 0 and its D6 is not 1, rij2 is -1 and the labels
                         ' keep their previous contents.
                         If rij2 >= 0 Then
-                            Dim RNP As Integer = HalfFoldSize
                             ' The loop counter is the shared field ImpositionHelper.RowSpacing, so
                             ' after the second loop it holds SignatureSize + 1.
-                            For ImpositionHelper.RowSpacing = 1 To RNP
+                            For ImpositionHelper.RowSpacing = 1 To HalfFoldSize
                                 Dim tmp As String = ""
                                 ' Rotation codes 0, 18, 91 and 27 select a suffix. Any other code
                                 ' leaves the page number without a suffix.
@@ -236,8 +235,7 @@ Namespace PrintLayout
                         Form_Glowna.Viewer2M.ZoomMode = CType(3, O2S.Components.PDFView4NET.PDFZoomMode)
 
                         rij = Form_Glowna.DataGridView_Skladka_M.CurrentCellAddress.Y
-                        Dim RNP As Integer = HalfFoldSize
-                        For ImpositionHelper.RowSpacing = 1 To RNP
+                        For ImpositionHelper.RowSpacing = 1 To HalfFoldSize
                             Dim tmp As String = ""
                             If Form_Glowna.DataGridView_Obroty_M.Item(PageColumnName(ImpositionHelper.RowSpacing), rij).Value = 0 Then
                                 tmp = FormPodglad.ObrotyP._0

@@ -44,10 +44,8 @@ Partial Module SheetLayout
                 For pass = 1 To 2
                     If pass = 1 Then
                         Dim slot, position As Integer
-                        Dim outerLimit = SignatureSize
-                        For slot = 1 To outerLimit Step 1
-                            Dim innerLimit = SignatureSize
-                            For position = 1 To innerLimit Step 1
+                        For slot = 1 To SignatureSize Step 1
+                            For position = 1 To SignatureSize Step 1
                                 If colorSlots(position) = slot Then GroupMinimums(slot) = Imposition.ImpositionHelper.ColumnLineCodes(position)
                             Next
                         Next

@@ -236,8 +236,7 @@ Partial Module SettingsFileWriter
             ' as the load reads them.
             Dim FF As New StreamWriter(BasePath & "\KolorySymulacyjne.csv")
             For CX = 0 To Form_Kolor.ComboBoxEx1.Items.Count - 1
-                Dim LIN As String = Form_Kolor.ComboBoxEx1.Items(CX).Key & "," & Form_Kolor.ComboBoxEx1.Items(CX).Value
-                FF.WriteLine(LIN)
+                FF.WriteLine(Form_Kolor.ComboBoxEx1.Items(CX).Key & "," & Form_Kolor.ComboBoxEx1.Items(CX).Value)
             Next
             FF.Close()
             Cursor.Current = Cursors.Default
