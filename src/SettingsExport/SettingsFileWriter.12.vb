@@ -62,16 +62,16 @@ Partial Module SettingsFileWriter
         End If
 
 
-        Dim ew1 As Boolean = False
+        Dim nowy As Boolean = False
         If System.IO.File.Exists(BasePath & "\$$$$$_Ustawienia_A3.tmp") AndAlso _
            My.Computer.FileSystem.GetFileInfo(BasePath & "\$$$$$_Ustawienia_A3.tmp").Length = 0 Then
-            ew1 = True
+            nowy = True
         End If
 
         ' The working settings file ignores e. It is only filled when it is missing or empty,
         ' never reset over existing content.
-        If (Not System.IO.File.Exists(BasePath & "\$$$$$_Ustawienia_A3.tmp")) Then ew1 = True
-        If ew1 Then
+        If (Not System.IO.File.Exists(BasePath & "\$$$$$_Ustawienia_A3.tmp")) Then nowy = True
+        If nowy Then
             ' The source name comes from the selected set, so Zestaw "2" reads
             ' "Ustawienia_A3_2.tmp". If that file is absent, the working file stays missing or
             ' empty.
@@ -141,15 +141,15 @@ Partial Module SettingsFileWriter
         End If
 
 
-        Dim ew1 As Boolean = False
+        Dim nowy As Boolean = False
         If System.IO.File.Exists(BasePath & "\$$$$$_Ustawienia_A4.tmp") AndAlso _
            My.Computer.FileSystem.GetFileInfo(BasePath & "\$$$$$_Ustawienia_A4.tmp").Length = 0 Then
-            ew1 = True
+            nowy = True
         End If
         ' Same rule as the A3 working file: only a missing or empty file is filled from the
         ' selected set.
-        If (Not System.IO.File.Exists(BasePath & "\$$$$$_Ustawienia_A4.tmp")) Then ew1 = True
-        If ew1 Then
+        If (Not System.IO.File.Exists(BasePath & "\$$$$$_Ustawienia_A4.tmp")) Then nowy = True
+        If nowy Then
             If System.IO.File.Exists(BasePath & "\Ustawienia_A4_" & My.Settings.Zestaw & ".tmp") Then
                 Try
                     System.IO.File.Copy(BasePath & "\Ustawienia_A4_" & My.Settings.Zestaw & ".tmp", _
@@ -215,15 +215,15 @@ Partial Module SettingsFileWriter
         End If
 
 
-        Dim ew1 As Boolean = False
+        Dim nowy As Boolean = False
         If System.IO.File.Exists(BasePath & "\$$$$$_Ustawienia_Impozycja.tmp") AndAlso _
            My.Computer.FileSystem.GetFileInfo(BasePath & "\$$$$$_Ustawienia_Impozycja.tmp").Length = 0 Then
-            ew1 = True
+            nowy = True
         End If
         ' Same rule as the A3 working file: only a missing or empty file is filled from the
         ' selected set.
-        If (Not System.IO.File.Exists(BasePath & "\$$$$$_Ustawienia_Impozycja.tmp")) Then ew1 = True
-        If ew1 Then
+        If (Not System.IO.File.Exists(BasePath & "\$$$$$_Ustawienia_Impozycja.tmp")) Then nowy = True
+        If nowy Then
             If System.IO.File.Exists(BasePath & "\Ustawienia_Impozycja_" & My.Settings.Zestaw & ".tmp") Then
                 Try
                     System.IO.File.Copy(BasePath & "\Ustawienia_Impozycja_" & My.Settings.Zestaw & ".tmp", _

@@ -5,15 +5,15 @@ Partial Module SettingsFileWriter
     ''' </summary>
     ''' <param name="e">Czy nadpisywac plik, gdy juz istnieje</param>
     Public Sub WriteVersionFilesAndCopyDefaults(ByVal e As Boolean) '4 plik ustawien
-        Dim naaamec As Boolean = False
+        Dim pusty As Boolean = False
         If IO.File.Exists(BasePath & "Impo3.ini") Then
             ' A zero-length file is treated the same as a missing one and gets the defaults.
-            If My.Computer.FileSystem.GetFileInfo(BasePath & "Impo3.ini").Length = 0 Then naaamec = True
+            If My.Computer.FileSystem.GetFileInfo(BasePath & "Impo3.ini").Length = 0 Then pusty = True
         End If
 
         ' This reduces to: missing, forced by e, or empty. A non-empty file is kept unless e is
         ' True.
-        If IO.File.Exists(BasePath & "Impo3.ini") = False Or (IO.File.Exists(BasePath & "Impo3.ini") = True And e = True) Or naaamec = True Then
+        If IO.File.Exists(BasePath & "Impo3.ini") = False Or (IO.File.Exists(BasePath & "Impo3.ini") = True And e = True) Or pusty = True Then
             Try
                 Cursor.Current = Cursors.WaitCursor
                 ' This constructor replaces any existing content rather than appending.
@@ -31,12 +31,12 @@ Partial Module SettingsFileWriter
         End If
 
         ' Reset so the empty-file result for Impo3.ini does not carry over to PrawaPodstrony.ini.
-        naaamec = False
+        pusty = False
         If IO.File.Exists(BasePath & "PrawaPodstrony.ini") Then
-            If My.Computer.FileSystem.GetFileInfo(BasePath & "PrawaPodstrony.ini").Length = 0 Then naaamec = True
+            If My.Computer.FileSystem.GetFileInfo(BasePath & "PrawaPodstrony.ini").Length = 0 Then pusty = True
         End If
 
-        If IO.File.Exists(BasePath & "PrawaPodstrony.ini") = False Or (IO.File.Exists(BasePath & "PrawaPodstrony.ini") = True And e = True) Or naaamec = True Then
+        If IO.File.Exists(BasePath & "PrawaPodstrony.ini") = False Or (IO.File.Exists(BasePath & "PrawaPodstrony.ini") = True And e = True) Or pusty = True Then
             Try
                 Cursor.Current = Cursors.WaitCursor
                 Dim objWriter As New System.IO.StreamWriter(BasePath & "PrawaPodstrony.ini")
@@ -76,12 +76,12 @@ Partial Module SettingsFileWriter
     ''' Writes the ISO layout defaults: book edition Y and every other option N.
     ''' </summary>
     Public Sub WriteDefaultConfig(ByVal e As Boolean) '4 plik rozmieszczenia ISO
-        Dim naaamec As Boolean = False
+        Dim pusty As Boolean = False
         If IO.File.Exists(BasePath & "IsoWylozenia.wls") Then
-            If My.Computer.FileSystem.GetFileInfo(BasePath & "IsoWylozenia.wls").Length = 0 Then naaamec = True
+            If My.Computer.FileSystem.GetFileInfo(BasePath & "IsoWylozenia.wls").Length = 0 Then pusty = True
         End If
 
-        If IO.File.Exists(BasePath & "IsoWylozenia.wls") = False Or (IO.File.Exists(BasePath & "IsoWylozenia.wls") = True And e = True) Or naaamec = True Then
+        If IO.File.Exists(BasePath & "IsoWylozenia.wls") = False Or (IO.File.Exists(BasePath & "IsoWylozenia.wls") = True And e = True) Or pusty = True Then
             Try
                 Cursor.Current = Cursors.WaitCursor
                 Dim objWriter As New System.IO.StreamWriter(BasePath & "IsoWylozenia.wls")
@@ -113,12 +113,12 @@ Partial Module SettingsFileWriter
     ''' is empty or e forces a rewrite.
     ''' </summary>
     Public Sub WriteLanguageConfig(ByVal e As Boolean) '4 plik resetowania
-        Dim naaamec As Boolean = False
+        Dim pusty As Boolean = False
         If IO.File.Exists(BasePath & "Reset.wls") Then
-            If My.Computer.FileSystem.GetFileInfo(BasePath & "Reset.wls").Length = 0 Then naaamec = True
+            If My.Computer.FileSystem.GetFileInfo(BasePath & "Reset.wls").Length = 0 Then pusty = True
         End If
 
-        If IO.File.Exists(BasePath & "Reset.wls") = False Or (IO.File.Exists(BasePath & "Reset.wls") = True And e = True) Or naaamec = True Then
+        If IO.File.Exists(BasePath & "Reset.wls") = False Or (IO.File.Exists(BasePath & "Reset.wls") = True And e = True) Or pusty = True Then
             Try
                 Cursor.Current = Cursors.WaitCursor
                 Dim objWriter As New System.IO.StreamWriter(BasePath & "Reset.wls")
