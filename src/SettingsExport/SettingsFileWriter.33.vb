@@ -141,15 +141,15 @@ Partial Module SettingsFileWriter
         LastMessage = sender.Text.ToString
         ' The last character of the text must be a digit. 1 keeps the listed order and 2 swaps it.
         ' Any other digit leaves the size unchanged, but the imposition still runs.
-        Dim aux4 As Integer = (Right(LastMessage, 1))
+        Dim sizeOrder As Integer = (Right(LastMessage, 1))
 
         ' The switch and both sizes are saved here and put back once the imposition has run.
-        Dim aux1 As Boolean = Form_Glowna.SB_PZ_CyfraPapier.Value
+        Dim savedSwitch As Boolean = Form_Glowna.SB_PZ_CyfraPapier.Value
 
         If Form_Glowna.SB_PZ_CyfraPapier.Value = False Then Form_Glowna.SB_PZ_CyfraPapier.Value = True
 
-        Dim aux2 As Single = Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value
-        Dim aux3 As Single = Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value
+        Dim savedWidth As Single = Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value
+        Dim savedHeight As Single = Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value
 
 
         ' The first whitespace token is split on "x". For "320x450 1" this gives width 320 and
@@ -157,12 +157,12 @@ Partial Module SettingsFileWriter
         Dim WymArr() As String = sender.Text.ToString.Split()(0).ToString.Split("x")
         ImpositionHelper.IsUpdating = True
 
-        If aux4 = 1 Then
+        If sizeOrder = 1 Then
             Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value = CInt(Val(WymArr(0)))
             Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value = CInt(Val(WymArr(1)))
         End If
 
-        If aux4 = 2 Then
+        If sizeOrder = 2 Then
             Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value = CInt(Val(WymArr(1)))
             Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value = CInt(Val(WymArr(0)))
         End If
@@ -171,9 +171,9 @@ Partial Module SettingsFileWriter
         Form_Glowna.ButtonX3_WykonajImpozycje.PerformClick()
         ' PerformClick runs the handler before returning, so the user's values come back only
         ' after the standard size has been used.
-        Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value = aux2
-        Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value = aux3
-        Form_Glowna.SB_PZ_CyfraPapier.Value = aux1
+        Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value = savedWidth
+        Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value = savedHeight
+        Form_Glowna.SB_PZ_CyfraPapier.Value = savedSwitch
 
     End Sub ' Ustawianie wymiarów standartowych formatów
 
