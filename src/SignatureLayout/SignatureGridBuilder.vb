@@ -475,24 +475,24 @@ Module SignatureGridBuilder
     ''' SaveSignatureRowValues and SetTurnoverRowValues, so index n means the same page cell in all
     ''' three.
     ''' </summary>
-    Sub ApplyRowColors(ByVal KRed1 As Color, ByVal KRed2 As Color, ByVal KRed3 As Color, ByVal KRed4 As Color, ByVal KRed5 As Color, ByVal KRed6 As Color, ByVal KRed7 As Color, ByVal KRed8 As Color)
-        Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15130), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor = KRed1
-        Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15146), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor = KRed2
-        Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15162), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor = KRed3
-        Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15178), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor = KRed4
-        Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15194), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor = KRed5
-        Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15210), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor = KRed6
-        Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15226), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor = KRed7
-        Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15242), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor = KRed8
+    Sub ApplyRowColors(ByVal color1 As Color, ByVal color2 As Color, ByVal color3 As Color, ByVal color4 As Color, ByVal color5 As Color, ByVal color6 As Color, ByVal color7 As Color, ByVal color8 As Color)
+        Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15130), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor = color1
+        Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15146), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor = color2
+        Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15162), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor = color3
+        Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15178), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor = color4
+        Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15194), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor = color5
+        Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15210), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor = color6
+        Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15226), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor = color7
+        Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15242), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor = color8
 
-        SheetLayout.ColorGrid4x9(1, 1) = KRed1
-        SheetLayout.ColorGrid4x9(1, 2) = KRed2
-        SheetLayout.ColorGrid4x9(1, 3) = KRed3
-        SheetLayout.ColorGrid4x9(1, 4) = KRed4
-        SheetLayout.ColorGrid4x9(1, 5) = KRed5
-        SheetLayout.ColorGrid4x9(1, 6) = KRed6
-        SheetLayout.ColorGrid4x9(1, 7) = KRed7
-        SheetLayout.ColorGrid4x9(1, 8) = KRed8
+        SheetLayout.ColorGrid4x9(1, 1) = color1
+        SheetLayout.ColorGrid4x9(1, 2) = color2
+        SheetLayout.ColorGrid4x9(1, 3) = color3
+        SheetLayout.ColorGrid4x9(1, 4) = color4
+        SheetLayout.ColorGrid4x9(1, 5) = color5
+        SheetLayout.ColorGrid4x9(1, 6) = color6
+        SheetLayout.ColorGrid4x9(1, 7) = color7
+        SheetLayout.ColorGrid4x9(1, 8) = color8
     End Sub
 
     ''' <summary>
@@ -500,24 +500,24 @@ Module SignatureGridBuilder
     ''' ValueGrid4x9 row 1. This relies on both grids having been grown together, so their last rows
     ''' describe the same signature row.
     ''' </summary>
-    Sub SetTurnoverRowValues(ByVal LnStr9 As Integer, ByVal LnStr10 As Integer, ByVal LnStr1 As Integer, ByVal LnStr2 As Integer, ByVal LnStr3 As Integer, ByVal LnStr4 As Integer, ByVal LnStr5 As Integer, ByVal LnStr6 As Integer)
-        Form_Glowna.DataGridView_Obroty_M.Item(StringTable.LookupText(15130), Form_Glowna.DataGridView_Obroty_M.RowCount - 1).Value = LnStr9
-        Form_Glowna.DataGridView_Obroty_M.Item(StringTable.LookupText(15146), Form_Glowna.DataGridView_Obroty_M.RowCount - 1).Value = LnStr10
-        Form_Glowna.DataGridView_Obroty_M.Item(StringTable.LookupText(15162), Form_Glowna.DataGridView_Obroty_M.RowCount - 1).Value = LnStr1
-        Form_Glowna.DataGridView_Obroty_M.Item(StringTable.LookupText(15178), Form_Glowna.DataGridView_Obroty_M.RowCount - 1).Value = LnStr2
-        Form_Glowna.DataGridView_Obroty_M.Item(StringTable.LookupText(15194), Form_Glowna.DataGridView_Obroty_M.RowCount - 1).Value = LnStr3
-        Form_Glowna.DataGridView_Obroty_M.Item(StringTable.LookupText(15210), Form_Glowna.DataGridView_Obroty_M.RowCount - 1).Value = LnStr4
-        Form_Glowna.DataGridView_Obroty_M.Item(StringTable.LookupText(15226), Form_Glowna.DataGridView_Obroty_M.RowCount - 1).Value = LnStr5
-        Form_Glowna.DataGridView_Obroty_M.Item(StringTable.LookupText(15242), Form_Glowna.DataGridView_Obroty_M.RowCount - 1).Value = LnStr6
+    Sub SetTurnoverRowValues(ByVal rotation1 As Integer, ByVal rotation2 As Integer, ByVal rotation3 As Integer, ByVal rotation4 As Integer, ByVal rotation5 As Integer, ByVal rotation6 As Integer, ByVal rotation7 As Integer, ByVal rotation8 As Integer)
+        Form_Glowna.DataGridView_Obroty_M.Item(StringTable.LookupText(15130), Form_Glowna.DataGridView_Obroty_M.RowCount - 1).Value = rotation1
+        Form_Glowna.DataGridView_Obroty_M.Item(StringTable.LookupText(15146), Form_Glowna.DataGridView_Obroty_M.RowCount - 1).Value = rotation2
+        Form_Glowna.DataGridView_Obroty_M.Item(StringTable.LookupText(15162), Form_Glowna.DataGridView_Obroty_M.RowCount - 1).Value = rotation3
+        Form_Glowna.DataGridView_Obroty_M.Item(StringTable.LookupText(15178), Form_Glowna.DataGridView_Obroty_M.RowCount - 1).Value = rotation4
+        Form_Glowna.DataGridView_Obroty_M.Item(StringTable.LookupText(15194), Form_Glowna.DataGridView_Obroty_M.RowCount - 1).Value = rotation5
+        Form_Glowna.DataGridView_Obroty_M.Item(StringTable.LookupText(15210), Form_Glowna.DataGridView_Obroty_M.RowCount - 1).Value = rotation6
+        Form_Glowna.DataGridView_Obroty_M.Item(StringTable.LookupText(15226), Form_Glowna.DataGridView_Obroty_M.RowCount - 1).Value = rotation7
+        Form_Glowna.DataGridView_Obroty_M.Item(StringTable.LookupText(15242), Form_Glowna.DataGridView_Obroty_M.RowCount - 1).Value = rotation8
 
-        SheetLayout.ValueGrid4x9(1, 1) = LnStr9
-        SheetLayout.ValueGrid4x9(1, 2) = LnStr10
-        SheetLayout.ValueGrid4x9(1, 3) = LnStr1
-        SheetLayout.ValueGrid4x9(1, 4) = LnStr2
-        SheetLayout.ValueGrid4x9(1, 5) = LnStr3
-        SheetLayout.ValueGrid4x9(1, 6) = LnStr4
-        SheetLayout.ValueGrid4x9(1, 7) = LnStr5
-        SheetLayout.ValueGrid4x9(1, 8) = LnStr6
+        SheetLayout.ValueGrid4x9(1, 1) = rotation1
+        SheetLayout.ValueGrid4x9(1, 2) = rotation2
+        SheetLayout.ValueGrid4x9(1, 3) = rotation3
+        SheetLayout.ValueGrid4x9(1, 4) = rotation4
+        SheetLayout.ValueGrid4x9(1, 5) = rotation5
+        SheetLayout.ValueGrid4x9(1, 6) = rotation6
+        SheetLayout.ValueGrid4x9(1, 7) = rotation7
+        SheetLayout.ValueGrid4x9(1, 8) = rotation8
     End Sub
 
     ''' <summary>
@@ -526,15 +526,15 @@ Module SignatureGridBuilder
     ''' target is always RowCount - 1. The nth argument goes to the nth named column and to
     ''' MatSkladki(1, n).
     ''' </summary>
-    Sub SaveSignatureRowValues(ByVal LnStr9 As Integer, ByVal LnStr10 As Integer, ByVal LnStr1 As Integer, ByVal LnStr2 As Integer, ByVal LnStr3 As Integer, ByVal LnStr4 As Integer, ByVal LnStr5 As Integer, ByVal LnStr6 As Integer)
-        Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15130), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = LnStr9
-        Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15146), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = LnStr10
-        Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15162), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = LnStr1
-        Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15178), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = LnStr2
-        Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15194), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = LnStr3
-        Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15210), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = LnStr4
-        Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15226), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = LnStr5
-        Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15242), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = LnStr6
+    Sub SaveSignatureRowValues(ByVal page1 As Integer, ByVal page2 As Integer, ByVal page3 As Integer, ByVal page4 As Integer, ByVal page5 As Integer, ByVal page6 As Integer, ByVal page7 As Integer, ByVal page8 As Integer)
+        Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15130), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = page1
+        Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15146), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = page2
+        Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15162), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = page3
+        Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15178), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = page4
+        Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15194), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = page5
+        Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15210), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = page6
+        Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15226), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = page7
+        Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15242), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = page8
 
         SheetLayout.SchemeGrid4x9(1, 1) = Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15130), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value
         SheetLayout.SchemeGrid4x9(1, 2) = Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15146), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value
