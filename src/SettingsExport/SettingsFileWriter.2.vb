@@ -88,8 +88,8 @@ Partial Module SettingsFileWriter
                                     Case 1
                                         '- 25
                                         If CInt(Mid(CPS, 2, CPS.Length - 1)) >= 1 And CInt(Mid(CPS, 2, CPS.Length - 1)) <= CDbl(ImpositionHelper.PageCountText) Then
-                                            Dim M1 As Integer = CInt(Mid(CPS, 2, CPS.Length - 1))
-                                            For X3 As Integer = 1 To M1
+                                            Dim Koniec As Integer = CInt(Mid(CPS, 2, CPS.Length - 1))
+                                            For X3 As Integer = 1 To Koniec
                                                 'Dodaje strone do listy plikow do konwersjii
                                                 colorList(X3) = True
                                             Next
@@ -112,9 +112,9 @@ Partial Module SettingsFileWriter
                                                 Exit Function
                                             End If
 
-                                            Dim M1 As Integer = CInt(Mid(CPS, 1, X2 - 1))
-                                            Dim M2 As Integer = CInt(Mid(CPS, X2 + 1, CPS.Length))
-                                            For X3 As Integer = M1 To M2
+                                            Dim Poczatek As Integer = CInt(Mid(CPS, 1, X2 - 1))
+                                            Dim Koniec As Integer = CInt(Mid(CPS, X2 + 1, CPS.Length))
+                                            For X3 As Integer = Poczatek To Koniec
                                                 'Dodaje strone do listy plikow do konwersjii
                                                 colorList(X3) = True
                                             Next
@@ -129,10 +129,10 @@ Partial Module SettingsFileWriter
 
                                         ' 5-
                                         If CInt(Mid(CPS, 1, CPS.Length - 1)) >= 1 And CInt(Mid(CPS, 1, CPS.Length - 1)) <= CDbl(ImpositionHelper.PageCountText) Then
-                                            Dim M1 As Integer = CInt(Mid(CPS, 1, CPS.Length - 1))
-                                            Dim M2 As Integer = CInt(ImpositionHelper.PageCountText)
+                                            Dim Poczatek As Integer = CInt(Mid(CPS, 1, CPS.Length - 1))
+                                            Dim Koniec As Integer = CInt(ImpositionHelper.PageCountText)
 
-                                            For X3 As Integer = M1 To M2
+                                            For X3 As Integer = Poczatek To Koniec
                                                 'Dodaje strone do listy plikow do konwersjii
                                                 colorList(X3) = True
                                             Next
@@ -181,14 +181,14 @@ Partial Module SettingsFileWriter
 
                         B = MojParser.ReadFields()
                         Dim E As Boolean = False
-                        Dim Z1 As String
-                        Dim Z5 As Integer = 0
+                        Dim Pole As String
+                        Dim LiczbaPol As Integer = 0
 
                         ' The fields of each row are copied into row 0 of ButtonLabels before they
                         ' are checked.
-                        For Each Z1 In B
-                            Z5 += 1
-                            ButtonLabels(0, Z5 - 1) = Z1
+                        For Each Pole In B
+                            LiczbaPol += 1
+                            ButtonLabels(0, LiczbaPol - 1) = Pole
                         Next
 
                         ' A row is kept only with a name and four values, each from 0 to 100.
