@@ -280,26 +280,26 @@ Partial Module SettingsFileWriter
 
                 If child.GetType.ToString = Resources2.StringTable.LookupText(&H2D112) Then
 
-                    Dim cb1 As DevComponents.DotNetBar.ButtonX = CType(child, DevComponents.DotNetBar.ButtonX)
+                    Dim button As DevComponents.DotNetBar.ButtonX = CType(child, DevComponents.DotNetBar.ButtonX)
 
 
                     If My.Settings.KolorInterfejsu = 4 Then
                         If My.Settings.Zestaw = 2 Then
-                            cb1.ColorTable = 3
+                            button.ColorTable = 3
                         End If
                         If My.Settings.Zestaw = 1 Then
-                            cb1.ColorTable = 1
+                            button.ColorTable = 1
                         End If
 
-                        cb1.Checked = False
-                        cb1.BackColor = Color.Gainsboro
+                        button.Checked = False
+                        button.BackColor = Color.Gainsboro
 
                     Else
-                        cb1.ColorTable = 8
+                        button.ColorTable = 8
 
 
-                        cb1.Checked = True
-                        cb1.BackColor = Color.Transparent
+                        button.Checked = True
+                        button.BackColor = Color.Transparent
                     End If
                 End If
 
@@ -338,18 +338,18 @@ Partial Module SettingsFileWriter
             For Each child In target.Controls
                 ApplyTransparentTheme(child)
                 If child.GetType.ToString = Resources2.StringTable.LookupText(&H2D112) Then
-                    Dim cb1 As DevComponents.DotNetBar.ButtonX = CType(child, DevComponents.DotNetBar.ButtonX)
+                    Dim button As DevComponents.DotNetBar.ButtonX = CType(child, DevComponents.DotNetBar.ButtonX)
                     If My.Settings.KolorInterfejsu = 4 Then
-                        cb1.BackColor = Color.Transparent
+                        button.BackColor = Color.Transparent
                         If My.Settings.Zestaw = 2 Then
-                            cb1.ColorTable = 3
+                            button.ColorTable = 3
                         End If
                         If My.Settings.Zestaw = 1 Then
-                            cb1.ColorTable = 1
+                            button.ColorTable = 1
                         End If
                     Else
-                        cb1.BackColor = Color.Transparent
-                        cb1.ColorTable = 8
+                        button.BackColor = Color.Transparent
+                        button.ColorTable = 8
                     End If
 
                 End If
