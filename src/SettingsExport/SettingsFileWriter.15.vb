@@ -53,19 +53,19 @@ Partial Module SettingsFileWriter
         End If
 
 
-        Dim fiX As Boolean = False
+        Dim nowy As Boolean = False
         If System.IO.File.Exists(BasePath & "\szablonFormat.txt") Then
             If My.Computer.FileSystem.GetFileInfo(BasePath & "\szablonFormat.txt").Length = 0 Then
-                fiX = True
+                nowy = True
             End If
         End If
 
         If Not IO.File.Exists(BasePath & "\szablonFormat.txt") Then
-            fiX = True
+            nowy = True
         End If
         ' The template is restored only when missing or empty, never because of e. With Zestaw 2
         ' the source is szablonFormat2.txt. If that file is missing, nothing is copied.
-        If fiX Then
+        If nowy Then
             If System.IO.File.Exists(BasePath & "\szablonFormat" & CStr(My.Settings.Zestaw) & ".txt") Then
                 Try
                     IO.File.Copy(BasePath & "\szablonFormat" & CStr(My.Settings.Zestaw) & ".txt", BasePath & "\szablonFormat.txt", True)
