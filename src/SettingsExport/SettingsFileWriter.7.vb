@@ -71,11 +71,11 @@ Namespace SettingsExport
             Catch ex As Exception
 
                 Try
-                    Dim objs As New ceTe.DynamicPDF.Merger.ImportedPage(filePath, pageNumber)
+                    Dim sourcePage As New ceTe.DynamicPDF.Merger.ImportedPage(filePath, pageNumber)
                     PageRotation = New ceTe.DynamicPDF.Merger.ImportedPage(filePath, pageNumber).Rotate
 
-                    ImpositionHelper.ImageWidthMm = objs.Dimensions.Width
-                    ImpositionHelper.ImageHeightMm = objs.Dimensions.Height
+                    ImpositionHelper.ImageWidthMm = sourcePage.Dimensions.Width
+                    ImpositionHelper.ImageHeightMm = sourcePage.Dimensions.Height
 
 
                     ImpositionHelper.TrimWidthMm = CSng(Math.Round(ImpositionHelper.ImageWidthMm * 0.35278, 5))
