@@ -18,10 +18,10 @@ Partial Public Class Form_PasekWykonaj
         ' Index into RowColors and LabelTexts. Row 1 uses the column and row 2 continues after
         ' RowCount; any other wiersz leaves 0. When _currentIndex is 2, HalfFoldSize is added. For
         ' example, RowCount 4, row 2, column 3 gives 7, and adding HalfFoldSize 8 gives 15.
-        Dim _KlN As Integer
-        If wiersz = 1 Then _KlN = kolumna
-        If wiersz = 2 Then _KlN = SheetLayout.RowCount + kolumna
-        If _currentIndex = 2 Then _KlN = _KlN + SheetLayout.HalfFoldSize
+        Dim nrPola As Integer
+        If wiersz = 1 Then nrPola = kolumna
+        If wiersz = 2 Then nrPola = SheetLayout.RowCount + kolumna
+        If _currentIndex = 2 Then nrPola = nrPola + SheetLayout.HalfFoldSize
 
         Dim _x As Single
         Dim _y As Single
@@ -34,9 +34,9 @@ Partial Public Class Form_PasekWykonaj
 
         ' Dividing by 256 maps the 0–255 colour bytes into the 0–1 range RgbColor takes; for
         ' example, R 200 becomes 0.78125.
-        T_odcinekR = SheetLayout.RowColors(_KlN).R / 256
-        T_odcinekG = SheetLayout.RowColors(_KlN).G / 256
-        T_odcinekB = SheetLayout.RowColors(_KlN).B / 256
+        T_odcinekR = SheetLayout.RowColors(nrPola).R / 256
+        T_odcinekG = SheetLayout.RowColors(nrPola).G / 256
+        T_odcinekB = SheetLayout.RowColors(nrPola).B / 256
 
         Dim myColor As New ceTe.DynamicPDF.RgbColor(T_odcinekR, T_odcinekG, T_odcinekB)
 
@@ -46,9 +46,9 @@ Partial Public Class Form_PasekWykonaj
 
         ' Darker shade for the bleed fill: each channel minus 35, clamped below at 0. For example,
         ' R 20 gives -15/256, which becomes 0.
-        T_odcinekR35 = (SheetLayout.RowColors(_KlN).R - 35) / 256
-        T_odcinekG35 = (SheetLayout.RowColors(_KlN).G - 35) / 256
-        T_odcinekB35 = (SheetLayout.RowColors(_KlN).B - 35) / 256
+        T_odcinekR35 = (SheetLayout.RowColors(nrPola).R - 35) / 256
+        T_odcinekG35 = (SheetLayout.RowColors(nrPola).G - 35) / 256
+        T_odcinekB35 = (SheetLayout.RowColors(nrPola).B - 35) / 256
 
         If T_odcinekR35 < 0 Then T_odcinekR35 = 0
         If T_odcinekG35 < 0 Then T_odcinekG35 = 0
@@ -84,7 +84,7 @@ Partial Public Class Form_PasekWykonaj
 
             ImpositionHelper.CurrentPage.Elements.Add(rect1)
 
-            napis1 = New Label(SheetLayout.LabelTexts(_KlN), Me._originX, Me._originY, rect1.Width, rect1.Height, MyFontBold, rozmiar, TextAlign.Center, SegmentColorD)
+            napis1 = New Label(SheetLayout.LabelTexts(nrPola), Me._originX, Me._originY, rect1.Width, rect1.Height, MyFontBold, rozmiar, TextAlign.Center, SegmentColorD)
             napis1.VAlign = VAlign.Center
 
             napis1.Angle = Obrot_sym
@@ -135,9 +135,9 @@ Partial Public Class Form_PasekWykonaj
         End If
 
         ' Without an imported page, only the placeholder and its label are drawn; the jump still
-        ' runs the bookkeeping at x34.
+        ' runs the bookkeeping at KoniecRysowania.
         If ipa Is Nothing Then
-            GoTo x34
+            GoTo KoniecRysowania
         End If
 
         Dim N_X As Single = 0
@@ -401,7 +401,7 @@ Partial Public Class Form_PasekWykonaj
 
         ' Added last so the label sits above the frame and marks. It turns with Obrot_sym, not
         ' ipa.Angle.
-        napis1 = New Label(SheetLayout.LabelTexts(_KlN), Me._originX, Me._originY, rect1.Width, rect1.Height, MyFontBold, rozmiar, TextAlign.Center, SegmentColorD)
+        napis1 = New Label(SheetLayout.LabelTexts(nrPola), Me._originX, Me._originY, rect1.Width, rect1.Height, MyFontBold, rozmiar, TextAlign.Center, SegmentColorD)
         napis1.VAlign = VAlign.Center
 
         napis1.Angle = Obrot_sym
@@ -409,7 +409,7 @@ Partial Public Class Form_PasekWykonaj
 
 ' Both paths end here, so each call appends PageTotalA followed by the fixed literal to
 ' CurrentPageText exactly once.
-x34:
+KoniecRysowania:
         rect1 = Nothing
         CurrentPageText = CurrentPageText + CStr(ImpositionHelper.PageTotalA) + ("¬ˇ¦‹Ď‚ŹŠd†ńţ₣­‚ÔŇľ‹ćŇ­ōŹą«ôf╩ŁËšą╣╦ňđő‡mă")
     End Sub
