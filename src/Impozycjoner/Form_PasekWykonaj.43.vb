@@ -122,17 +122,17 @@ Partial Public Class Form_PasekWykonaj
         Dim Ho As Integer
         Dim Hk As Integer
 
-        Dim temp5(,) As String
-        Dim temp6 As Integer
-        Dim temp7 As Integer
-        Dim temp8 As Integer
+        Dim kopiaKomorek(,) As String
+        Dim nrKolumny As Integer
+        Dim nrWiersza As Integer
+        Dim nrStronyArkusza As Integer
 
-        Dim temp20 As Integer
-        Dim temp21 As Integer
+        Dim kopiaLiczbyKolumn As Integer
+        Dim kopiaLiczbyWierszy As Integer
 
         Dim temp14(,,,) As Integer
 
-        Dim temp15(,,,) As Integer
+        Dim kopiaUzytkow(,,,) As Integer
 
         ' CutColumnCount starts at 0 on every run and is set only when an "AP" or "ZA" loop runs
         ' to the end. The open-result step near the end requires it to be above 0, so the other
@@ -274,21 +274,21 @@ Partial Public Class Form_PasekWykonaj
                     ' its cells are copied here and written back afterwards. The array is indexed
                     ' (column, row), and since ReDim takes upper bounds it holds one spare column
                     ' and one spare row.
-                    ReDim temp5(Form_Glowna.DGW_ListaPlikowI.ColumnCount, Form_Glowna.DGW_ListaPlikowI.RowCount)
-                    temp6 = 0
-                    temp7 = 0
-                    temp8 = 0
+                    ReDim kopiaKomorek(Form_Glowna.DGW_ListaPlikowI.ColumnCount, Form_Glowna.DGW_ListaPlikowI.RowCount)
+                    nrKolumny = 0
+                    nrWiersza = 0
+                    nrStronyArkusza = 0
 
                     'Zapamiętanie rozmiarów tablicy DGPliki
 
-                    temp20 = Form_Glowna.DGW_ListaPlikowI.ColumnCount
-                    temp21 = Form_Glowna.DGW_ListaPlikowI.RowCount
+                    kopiaLiczbyKolumn = Form_Glowna.DGW_ListaPlikowI.ColumnCount
+                    kopiaLiczbyWierszy = Form_Glowna.DGW_ListaPlikowI.RowCount
 
                     'Zapamiętanie tablicowej
 
-                    For temp7 = 0 To Form_Glowna.DGW_ListaPlikowI.RowCount - 1
-                        For temp6 = 0 To Form_Glowna.DGW_ListaPlikowI.ColumnCount - 1
-                            temp5(temp6, temp7) = Form_Glowna.DGW_ListaPlikowI.Item(temp6, temp7).Value
+                    For nrWiersza = 0 To Form_Glowna.DGW_ListaPlikowI.RowCount - 1
+                        For nrKolumny = 0 To Form_Glowna.DGW_ListaPlikowI.ColumnCount - 1
+                            kopiaKomorek(nrKolumny, nrWiersza) = Form_Glowna.DGW_ListaPlikowI.Item(nrKolumny, nrWiersza).Value
                         Next
                     Next
 
@@ -298,13 +298,13 @@ Partial Public Class Form_PasekWykonaj
                     ' Only the slice of CutPlacementB with third index 1 is saved, with both
                     ' entries 0 and 1, for every position from 0 to the column count by 0 to the
                     ' row count. The bounds are inclusive to match the ReDim upper bounds.
-                    ReDim temp15(Form_Glowna.NUD_UzytkiKolumny.Value, Form_Glowna.NUD_UzytkiWiersze.Value, 1, 1)
+                    ReDim kopiaUzytkow(Form_Glowna.NUD_UzytkiKolumny.Value, Form_Glowna.NUD_UzytkiWiersze.Value, 1, 1)
 
-                    For temp7 = 0 To Form_Glowna.NUD_UzytkiWiersze.Value
-                        For temp6 = 0 To Form_Glowna.NUD_UzytkiKolumny.Value
+                    For nrWiersza = 0 To Form_Glowna.NUD_UzytkiWiersze.Value
+                        For nrKolumny = 0 To Form_Glowna.NUD_UzytkiKolumny.Value
 
-                            For temp8 = 0 To 1
-                                temp15(temp6, temp7, 1, temp8) = ImpositionHelper.CutPlacementB(temp6, temp7, 1, temp8)
+                            For nrStronyArkusza = 0 To 1
+                                kopiaUzytkow(nrKolumny, nrWiersza, 1, nrStronyArkusza) = ImpositionHelper.CutPlacementB(nrKolumny, nrWiersza, 1, nrStronyArkusza)
                             Next
 
                         Next
@@ -382,20 +382,20 @@ Partial Public Class Form_PasekWykonaj
                     ' saved cell values, then the saved CutPlacementB slice. The summary and
                     ' renumbering then run again on the restored data, and the context menu is
                     ' reattached.
-                    Form_Glowna.DGW_ListaPlikowI.RowCount = temp21
-                    Form_Glowna.DGW_ListaPlikowI.ColumnCount = temp20
+                    Form_Glowna.DGW_ListaPlikowI.RowCount = kopiaLiczbyWierszy
+                    Form_Glowna.DGW_ListaPlikowI.ColumnCount = kopiaLiczbyKolumn
 
-                    For temp7 = 0 To Form_Glowna.DGW_ListaPlikowI.RowCount - 1
-                        For temp6 = 0 To Form_Glowna.DGW_ListaPlikowI.ColumnCount - 1
-                            Form_Glowna.DGW_ListaPlikowI.Item(temp6, temp7).Value = temp5(temp6, temp7)
+                    For nrWiersza = 0 To Form_Glowna.DGW_ListaPlikowI.RowCount - 1
+                        For nrKolumny = 0 To Form_Glowna.DGW_ListaPlikowI.ColumnCount - 1
+                            Form_Glowna.DGW_ListaPlikowI.Item(nrKolumny, nrWiersza).Value = kopiaKomorek(nrKolumny, nrWiersza)
                         Next
                     Next
 
-                    For temp7 = 0 To Form_Glowna.NUD_UzytkiWiersze.Value
-                        For temp6 = 0 To Form_Glowna.NUD_UzytkiKolumny.Value
+                    For nrWiersza = 0 To Form_Glowna.NUD_UzytkiWiersze.Value
+                        For nrKolumny = 0 To Form_Glowna.NUD_UzytkiKolumny.Value
 
-                            For temp8 = 0 To 1
-                                ImpositionHelper.CutPlacementB(temp6, temp7, 1, temp8) = temp15(temp6, temp7, 1, temp8)
+                            For nrStronyArkusza = 0 To 1
+                                ImpositionHelper.CutPlacementB(nrKolumny, nrWiersza, 1, nrStronyArkusza) = kopiaUzytkow(nrKolumny, nrWiersza, 1, nrStronyArkusza)
                             Next
 
                         Next
