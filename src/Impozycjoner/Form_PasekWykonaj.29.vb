@@ -23,7 +23,7 @@ Partial Public Class Form_PasekWykonaj
     ''' and a bottom mark, and all positions are in mm until they are drawn.
     ''' </summary>
     Public Sub RysujZnacznikiBruttoNettoKreator_PrawaKrawedz(ByVal szereg_t As Integer, ByVal w As Integer, ByVal k As Integer)
-        Dim hohxpx As Single
+        Dim x_brutto As Single
 
         Dim x_polowa_b As Single = 0
         Dim y_polowa_b As Single = 0
@@ -149,7 +149,7 @@ Partial Public Class Form_PasekWykonaj
 
         ' The gross mark starts one mark length left of the reference x, so its right end always
         ' lands on margin + MarginTopB - FoldTolerance.
-        hohxpx = My.Settings.MarginesLewy + ImpositionHelper.MarginTopB - ImpositionHelper.FoldTolerance - System.Convert.ToSingle(Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)
+        x_brutto = My.Settings.MarginesLewy + ImpositionHelper.MarginTopB - ImpositionHelper.FoldTolerance - System.Convert.ToSingle(Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)
         ' This value is stored on ImpositionHelper rather than in a local, so it keeps the last
         ' value computed here after the method returns.
         ImpositionHelper.CutMarginX = My.Settings.MarginesLewy + ImpositionHelper.MarginTopB - ImpositionHelper.FoldTolerance - System.Convert.ToSingle(Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value)
@@ -166,7 +166,7 @@ Partial Public Class Form_PasekWykonaj
             ' 2.83464 converts millimetres to PDF points (72 / 25.4). For example, 199 mm becomes
             ' about 564.1 pt. The thickness is not converted, so the thickness control is read
             ' directly in points.
-            ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(hohxpx * 2.83464, yy * 2.83464, (hohxpx + System.Convert.ToSingle(Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)) * 2.83464, yy * 2.83464, System.Convert.ToSingle(Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), kolorznacznikow))
+            ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(x_brutto * 2.83464, yy * 2.83464, (x_brutto + System.Convert.ToSingle(Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)) * 2.83464, yy * 2.83464, System.Convert.ToSingle(Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), kolorznacznikow))
         End If
         ' The net (trim) mark sits one spacing inside the gross top edge.
         If w Mod 2 = 1 Then yc = yy + System.Convert.ToSingle(Form_Glowna.SpacingInput.Value)
@@ -180,7 +180,7 @@ Partial Public Class Form_PasekWykonaj
         If w Mod 2 = 1 Then ys = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + w * ImpositionHelper.ScaleFactorB + x_polowa_b - y_polowa_b
         If w Mod 2 = 0 Then ys = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + w * ImpositionHelper.ScaleFactorB + x_polowa_b
         If Form_Glowna.ButtonX_ZnacznikiBrutto.Checked Then
-            ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(hohxpx * 2.83464, ys * 2.83464, (hohxpx + System.Convert.ToSingle(Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)) * 2.83464, ys * 2.83464, System.Convert.ToSingle(Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), kolorznacznikow))
+            ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(x_brutto * 2.83464, ys * 2.83464, (x_brutto + System.Convert.ToSingle(Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)) * 2.83464, ys * 2.83464, System.Convert.ToSingle(Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), kolorznacznikow))
         End If
         ' The bottom net mark moves one spacing up from the gross bottom edge, mirroring the top
         ' mark.
