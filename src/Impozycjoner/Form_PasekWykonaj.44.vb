@@ -389,19 +389,19 @@ Namespace Impozycjoner
                     ' The cross size is one tenth of the shorter sheet side, in points. For
                     ' example, 297 × 420 mm gives 29.7 mm ≈ 84.2 pt, so each arm reaches about
                     ' ±126 pt and the stroke is 84.2 pt wide.
-                    Dim grb273_2xx As Single = 0
+                    Dim rozmiar_krzyza As Single = 0
                     If SettingsFileWriter.ThresholdY > SettingsFileWriter.ThresholdX Then
-                        grb273_2xx = CSng(SettingsFileWriter.ThresholdX / 10 * 2.8346456692913384)
+                        rozmiar_krzyza = CSng(SettingsFileWriter.ThresholdX / 10 * 2.8346456692913384)
                     Else
-                        grb273_2xx = CSng(SettingsFileWriter.ThresholdY / 10 * 2.8346456692913384)
+                        rozmiar_krzyza = CSng(SettingsFileWriter.ThresholdY / 10 * 2.8346456692913384)
                     End If
                     ' The first pair is offset by 3 pt and drawn before the second pair, so it
                     ' shows as a shadow beside the main cross.
-                    ImpositionHelper.CurrentPage.Elements.Add(New Line(CSng(SettingsFileWriter.ThresholdY / 2 * 2.8346456692913384 - 1.5 * grb273_2xx + 3), CSng(SettingsFileWriter.ThresholdX / 2 * 2.8346456692913384 - 1.5 * grb273_2xx + 3), CSng(SettingsFileWriter.ThresholdY / 2 * 2.8346456692913384 + 1.5 * grb273_2xx + 3), CSng(SettingsFileWriter.ThresholdX / 2 * 2.8346456692913384 + 1.5 * grb273_2xx + 3), grb273_2xx, SegmentColorD))
-                    ImpositionHelper.CurrentPage.Elements.Add(New Line(CSng(SettingsFileWriter.ThresholdY / 2 * 2.8346456692913384 + 1.5 * grb273_2xx + 3), CSng(SettingsFileWriter.ThresholdX / 2 * 2.8346456692913384 - 1.5 * grb273_2xx + 3), CSng(SettingsFileWriter.ThresholdY / 2 * 2.8346456692913384 - 1.5 * grb273_2xx + 3), CSng(SettingsFileWriter.ThresholdX / 2 * 2.8346456692913384 + 1.5 * grb273_2xx + 3), grb273_2xx, SegmentColorD))
+                    ImpositionHelper.CurrentPage.Elements.Add(New Line(CSng(SettingsFileWriter.ThresholdY / 2 * 2.8346456692913384 - 1.5 * rozmiar_krzyza + 3), CSng(SettingsFileWriter.ThresholdX / 2 * 2.8346456692913384 - 1.5 * rozmiar_krzyza + 3), CSng(SettingsFileWriter.ThresholdY / 2 * 2.8346456692913384 + 1.5 * rozmiar_krzyza + 3), CSng(SettingsFileWriter.ThresholdX / 2 * 2.8346456692913384 + 1.5 * rozmiar_krzyza + 3), rozmiar_krzyza, SegmentColorD))
+                    ImpositionHelper.CurrentPage.Elements.Add(New Line(CSng(SettingsFileWriter.ThresholdY / 2 * 2.8346456692913384 + 1.5 * rozmiar_krzyza + 3), CSng(SettingsFileWriter.ThresholdX / 2 * 2.8346456692913384 - 1.5 * rozmiar_krzyza + 3), CSng(SettingsFileWriter.ThresholdY / 2 * 2.8346456692913384 - 1.5 * rozmiar_krzyza + 3), CSng(SettingsFileWriter.ThresholdX / 2 * 2.8346456692913384 + 1.5 * rozmiar_krzyza + 3), rozmiar_krzyza, SegmentColorD))
 
-                    ImpositionHelper.CurrentPage.Elements.Add(New Line(CSng(SettingsFileWriter.ThresholdY / 2 * 2.8346456692913384 - 1.5 * grb273_2xx), CSng(SettingsFileWriter.ThresholdX / 2 * 2.8346456692913384 - 1.5 * grb273_2xx), CSng(SettingsFileWriter.ThresholdY / 2 * 2.8346456692913384 + 1.5 * grb273_2xx), CSng(SettingsFileWriter.ThresholdX / 2 * 2.8346456692913384 + 1.5 * grb273_2xx), grb273_2xx, BorderColor))
-                    ImpositionHelper.CurrentPage.Elements.Add(New Line(CSng(SettingsFileWriter.ThresholdY / 2 * 2.8346456692913384 + 1.5 * grb273_2xx), CSng(SettingsFileWriter.ThresholdX / 2 * 2.8346456692913384 - 1.5 * grb273_2xx), CSng(SettingsFileWriter.ThresholdY / 2 * 2.8346456692913384 - 1.5 * grb273_2xx), CSng(SettingsFileWriter.ThresholdX / 2 * 2.8346456692913384 + 1.5 * grb273_2xx), grb273_2xx, BorderColor))
+                    ImpositionHelper.CurrentPage.Elements.Add(New Line(CSng(SettingsFileWriter.ThresholdY / 2 * 2.8346456692913384 - 1.5 * rozmiar_krzyza), CSng(SettingsFileWriter.ThresholdX / 2 * 2.8346456692913384 - 1.5 * rozmiar_krzyza), CSng(SettingsFileWriter.ThresholdY / 2 * 2.8346456692913384 + 1.5 * rozmiar_krzyza), CSng(SettingsFileWriter.ThresholdX / 2 * 2.8346456692913384 + 1.5 * rozmiar_krzyza), rozmiar_krzyza, BorderColor))
+                    ImpositionHelper.CurrentPage.Elements.Add(New Line(CSng(SettingsFileWriter.ThresholdY / 2 * 2.8346456692913384 + 1.5 * rozmiar_krzyza), CSng(SettingsFileWriter.ThresholdX / 2 * 2.8346456692913384 - 1.5 * rozmiar_krzyza), CSng(SettingsFileWriter.ThresholdY / 2 * 2.8346456692913384 - 1.5 * rozmiar_krzyza), CSng(SettingsFileWriter.ThresholdX / 2 * 2.8346456692913384 + 1.5 * rozmiar_krzyza), rozmiar_krzyza, BorderColor))
                 End If
                 'dodanie strony do dokumentu
                 PreviewDocument.Pages.Add(ImpositionHelper.CurrentPage)
