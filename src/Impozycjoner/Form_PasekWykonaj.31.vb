@@ -175,9 +175,9 @@ Partial Public Class Form_PasekWykonaj
         Else
             mm = 0
         End If
-        Dim oo As Single
+        Dim yZnacznikow As Single
         ' Every mark starts at this y and extends by its configured length.
-        oo = My.Settings.MarginesGorny + ImpositionHelper.MarginRightA
+        yZnacznikow = My.Settings.MarginesGorny + ImpositionHelper.MarginRightA
         ' Even cells are pushed right by PPT, and odd cells pull their right mark in by PPT. With
         ' a margin of 10, grip 5, ScaleFactorA 100 and PPT 7, cell 1 spans 15 to 108 and cell 2
         ' spans 122 to 215, leaving 2 * PPT = 14 between them.
@@ -185,20 +185,20 @@ Partial Public Class Form_PasekWykonaj
         If k Mod 2 = 0 Then : xk1 = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + ((k - 1) * ImpositionHelper.ScaleFactorA) + mm + PPT : End If
         ' 2.83464 converts millimetres to PDF points (72 / 25.4), so 10 mm becomes about 28.35 pt.
         ' Thickness is passed unconverted and is therefore in points.
-        If Form_Glowna.ButtonX_ZnacznikiBrutto.Checked = True Then : ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(CSng(xk1 * 2.83464), CSng(oo * 2.83464), CSng(xk1 * 2.83464), CSng((oo + System.Convert.ToSingle(Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)) * 2.83464), System.Convert.ToSingle(Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), kol1)) : End If
+        If Form_Glowna.ButtonX_ZnacznikiBrutto.Checked = True Then : ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(CSng(xk1 * 2.83464), CSng(yZnacznikow * 2.83464), CSng(xk1 * 2.83464), CSng((yZnacznikow + System.Convert.ToSingle(Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)) * 2.83464), System.Convert.ToSingle(Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), kol1)) : End If
         ' The net mark sits one spacing inside the gross mark, on the same side, for both odd and
         ' even cells.
         If k Mod 2 = 1 Then : xk2 = xk1 + System.Convert.ToSingle(Form_Glowna.SpacingInput.Value) : End If
         If k Mod 2 = 0 Then : xk2 = xk1 + System.Convert.ToSingle(Form_Glowna.SpacingInput.Value) : End If
-        If Form_Glowna.ButtonX_ZnacznikiNetto.Checked = True Then : ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(CSng(xk2 * 2.83464), CSng(oo * 2.83464), CSng(xk2 * 2.83464), CSng((oo + System.Convert.ToSingle(Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value)) * 2.83464), System.Convert.ToSingle(Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), kol2)) : End If
+        If Form_Glowna.ButtonX_ZnacznikiNetto.Checked = True Then : ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(CSng(xk2 * 2.83464), CSng(yZnacznikow * 2.83464), CSng(xk2 * 2.83464), CSng((yZnacznikow + System.Convert.ToSingle(Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value)) * 2.83464), System.Convert.ToSingle(Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), kol2)) : End If
         If k Mod 2 = 1 Then : xk5 = xk1 + ImpositionHelper.ScaleFactorA - PPT : End If
         ' For even cells the right gross mark is the cell's full right edge, with no PPT
         ' correction.
         If k Mod 2 = 0 Then : xk5 = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + (k * ImpositionHelper.ScaleFactorA) + mm : End If
-        If Form_Glowna.ButtonX_ZnacznikiBrutto.Checked = True Then : ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(CSng(xk5 * 2.83464), CSng(oo * 2.83464), CSng(xk5 * 2.83464), CSng((oo + System.Convert.ToSingle(Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)) * 2.83464), System.Convert.ToSingle(Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), kol1)) : End If
+        If Form_Glowna.ButtonX_ZnacznikiBrutto.Checked = True Then : ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(CSng(xk5 * 2.83464), CSng(yZnacznikow * 2.83464), CSng(xk5 * 2.83464), CSng((yZnacznikow + System.Convert.ToSingle(Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)) * 2.83464), System.Convert.ToSingle(Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), kol1)) : End If
         If k Mod 2 = 1 Then : xk6 = xk5 - System.Convert.ToSingle(Form_Glowna.SpacingInput.Value) : End If
         If k Mod 2 = 0 Then : xk6 = xk5 - System.Convert.ToSingle(Form_Glowna.SpacingInput.Value) : End If
-        If Form_Glowna.ButtonX_ZnacznikiNetto.Checked = True Then : ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(CSng(xk6 * 2.83464), CSng(oo * 2.83464), CSng(xk6 * 2.83464), CSng((oo + System.Convert.ToSingle(Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value)) * 2.83464), System.Convert.ToSingle(Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), kol2)) : End If
+        If Form_Glowna.ButtonX_ZnacznikiNetto.Checked = True Then : ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(CSng(xk6 * 2.83464), CSng(yZnacznikow * 2.83464), CSng(xk6 * 2.83464), CSng((yZnacznikow + System.Convert.ToSingle(Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value)) * 2.83464), System.Convert.ToSingle(Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), kol2)) : End If
 
     End Sub
 
