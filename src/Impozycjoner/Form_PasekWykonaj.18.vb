@@ -560,7 +560,7 @@ Partial Public Class Form_PasekWykonaj
                 ' This is the box length for every rotated label. Example: TopGutterMm 300,
                 ' _baseOffset 5 and _longestMarkLength 4 give (300 - 5 - 4 - 3) × 2.83464 = 816.38
                 ' pt.
-                Dim xxOP1 As Single = ((Imposition.ImpositionHelper.TopGutterMm - _baseOffset - _longestMarkLength - 3) * 2.83464)
+                Dim dlugoscOpisu As Single = ((Imposition.ImpositionHelper.TopGutterMm - _baseOffset - _longestMarkLength - 3) * 2.83464)
 
                 My.Forms.Form_Kolor.ComboBoxEx2.DataSource = (New BindingSource(SettingsExport.SettingsFileWriter.ResourceMap.ToList(), Nothing))
                 My.Forms.Form_Kolor.ComboBoxEx2.DisplayMember = "Key"
@@ -609,10 +609,10 @@ Partial Public Class Form_PasekWykonaj
                 ' The chaining is the same as in the top layout, but along Y. Each label starts at
                 ' the previous Y minus the previous text width, so the strip runs toward smaller
                 ' Y.
-                Dim opisP As New Label(_labelTextOne, _tableX, _tableY, xxOP1, xxOP1, czcionkaArialOpis, CzcionkaOpisuSize, TextAlign.Left, _cyanColor)
-                Dim opisM As New Label(_labelTextTwo.ToUpper(), _tableX, opisP.Y - czcionkaArialOpis.GetTextWidth(opisP.Text, CzcionkaOpisuSize), xxOP1, xxOP1, czcionkaArialOpis, CzcionkaOpisuSize, TextAlign.Left, _lineColor)
-                Dim opisY As New Label(_labelTextThree.ToUpper(), _tableX, opisM.Y - czcionkaArialOpis.GetTextWidth(opisM.Text, CzcionkaOpisuSize), xxOP1, xxOP1, czcionkaArialOpis, CzcionkaOpisuSize, TextAlign.Left, SegmentColorC)
-                Dim opisC As New Label(_labelTextFour.ToUpper(), _tableX, opisY.Y - czcionkaArialOpis.GetTextWidth(opisY.Text, CzcionkaOpisuSize), xxOP1, xxOP1, czcionkaArialOpis, CzcionkaOpisuSize, TextAlign.Left, SegmentColorD)
+                Dim opisP As New Label(_labelTextOne, _tableX, _tableY, dlugoscOpisu, dlugoscOpisu, czcionkaArialOpis, CzcionkaOpisuSize, TextAlign.Left, _cyanColor)
+                Dim opisM As New Label(_labelTextTwo.ToUpper(), _tableX, opisP.Y - czcionkaArialOpis.GetTextWidth(opisP.Text, CzcionkaOpisuSize), dlugoscOpisu, dlugoscOpisu, czcionkaArialOpis, CzcionkaOpisuSize, TextAlign.Left, _lineColor)
+                Dim opisY As New Label(_labelTextThree.ToUpper(), _tableX, opisM.Y - czcionkaArialOpis.GetTextWidth(opisM.Text, CzcionkaOpisuSize), dlugoscOpisu, dlugoscOpisu, czcionkaArialOpis, CzcionkaOpisuSize, TextAlign.Left, SegmentColorC)
+                Dim opisC As New Label(_labelTextFour.ToUpper(), _tableX, opisY.Y - czcionkaArialOpis.GetTextWidth(opisY.Text, CzcionkaOpisuSize), dlugoscOpisu, dlugoscOpisu, czcionkaArialOpis, CzcionkaOpisuSize, TextAlign.Left, SegmentColorD)
                 ' The angle is set after the positions are computed. A text width measured
                 ' unrotated equals its length along the rotated line, so the spacing still holds.
                 opisP.Angle = 270
@@ -649,10 +649,10 @@ Partial Public Class Form_PasekWykonaj
 
                             Dim UU_spot As Color = New SpotColor(1, UU_spotinktoedit)
                             If p = 1 Then
-                                opisAdd(p) = New Label(UU_spotinktoedit.Name & " ", _tableX, opisC.Y - czcionkaArialOpis.GetTextWidth(opisC.Text, CzcionkaOpisuSize), xxOP1, xxOP1, czcionkaArialOpis, CzcionkaOpisuSize, TextAlign.Left, UU_spot)
+                                opisAdd(p) = New Label(UU_spotinktoedit.Name & " ", _tableX, opisC.Y - czcionkaArialOpis.GetTextWidth(opisC.Text, CzcionkaOpisuSize), dlugoscOpisu, dlugoscOpisu, czcionkaArialOpis, CzcionkaOpisuSize, TextAlign.Left, UU_spot)
 
                             Else
-                                opisAdd(p) = New Label(UU_spotinktoedit.Name & " ", _tableX, opisAdd(p - 1).Y - czcionkaArialOpis.GetTextWidth(opisAdd(p - 1).Text, CzcionkaOpisuSize), xxOP1, xxOP1, czcionkaArialOpis, CzcionkaOpisuSize, TextAlign.Left, UU_spot)
+                                opisAdd(p) = New Label(UU_spotinktoedit.Name & " ", _tableX, opisAdd(p - 1).Y - czcionkaArialOpis.GetTextWidth(opisAdd(p - 1).Text, CzcionkaOpisuSize), dlugoscOpisu, dlugoscOpisu, czcionkaArialOpis, CzcionkaOpisuSize, TextAlign.Left, UU_spot)
 
                             End If
                             opisAdd(p).Angle = 270
@@ -661,10 +661,10 @@ Partial Public Class Form_PasekWykonaj
                         Else
 
                             If p = 1 Then
-                                opisAdd(p) = New Label("", _tableX, opisC.Y - czcionkaArialOpis.GetTextWidth(opisC.Text, CzcionkaOpisuSize), xxOP1, xxOP1, czcionkaArialOpis, CzcionkaOpisuSize, TextAlign.Left, Nothing)
+                                opisAdd(p) = New Label("", _tableX, opisC.Y - czcionkaArialOpis.GetTextWidth(opisC.Text, CzcionkaOpisuSize), dlugoscOpisu, dlugoscOpisu, czcionkaArialOpis, CzcionkaOpisuSize, TextAlign.Left, Nothing)
 
                             Else
-                                opisAdd(p) = New Label("", _tableX, opisAdd(p - 1).Y - czcionkaArialOpis.GetTextWidth(opisAdd(p - 1).Text, CzcionkaOpisuSize), xxOP1, xxOP1, czcionkaArialOpis, CzcionkaOpisuSize, TextAlign.Left, Nothing)
+                                opisAdd(p) = New Label("", _tableX, opisAdd(p - 1).Y - czcionkaArialOpis.GetTextWidth(opisAdd(p - 1).Text, CzcionkaOpisuSize), dlugoscOpisu, dlugoscOpisu, czcionkaArialOpis, CzcionkaOpisuSize, TextAlign.Left, Nothing)
 
                             End If
 
@@ -713,11 +713,11 @@ Partial Public Class Form_PasekWykonaj
                 ' from opisC.
                 Dim opisPlik As Label = Nothing
                 If SettingsExport.SettingsFileWriter.ResourceMap.Count > 0 Then
-                    opisPlik = New Label(_labelTextFive, _tableX, opisAdd(p - 1).Y - czcionkaArialOpis.GetTextWidth(opisAdd(p - 1).Text, CzcionkaOpisuSize), xxOP1, xxOP1, czcionkaArialOpis, CzcionkaOpisuSize, TextAlign.Left, colorx)
+                    opisPlik = New Label(_labelTextFive, _tableX, opisAdd(p - 1).Y - czcionkaArialOpis.GetTextWidth(opisAdd(p - 1).Text, CzcionkaOpisuSize), dlugoscOpisu, dlugoscOpisu, czcionkaArialOpis, CzcionkaOpisuSize, TextAlign.Left, colorx)
                 End If
 
                 If SettingsExport.SettingsFileWriter.ResourceMap.Count = 0 Then
-                    opisPlik = New Label(_labelTextFive, _tableX, opisC.Y - czcionkaArialOpis.GetTextWidth(opisC.Text, CzcionkaOpisuSize), xxOP1, xxOP1, czcionkaArialOpis, CzcionkaOpisuSize, TextAlign.Left, colorx)
+                    opisPlik = New Label(_labelTextFive, _tableX, opisC.Y - czcionkaArialOpis.GetTextWidth(opisC.Text, CzcionkaOpisuSize), dlugoscOpisu, dlugoscOpisu, czcionkaArialOpis, CzcionkaOpisuSize, TextAlign.Left, colorx)
                 End If
 
                 opisPlik.Angle = 270
@@ -726,9 +726,9 @@ Partial Public Class Form_PasekWykonaj
                 ' Unlike the top layout, the number label sits in its own column at _valueSecond.
                 ' It is left-aligned from the same start Y as opisP.
                 If My.Forms.Znaczniki_Opis.sb_OpisP_ArkuszStrona.Value = True Then
-                    opP = New Label(_labelTextFifteen, _valueSecond, _tableY, xxOP1, xxOP1, czcionkaArialNUMER, CzcionkaOpisuSize, TextAlign.Left, colorx)
+                    opP = New Label(_labelTextFifteen, _valueSecond, _tableY, dlugoscOpisu, dlugoscOpisu, czcionkaArialNUMER, CzcionkaOpisuSize, TextAlign.Left, colorx)
                 Else
-                    opP = New Label("", _valueSecond, _tableY, xxOP1, xxOP1, czcionkaArialNUMER, CzcionkaOpisuSize, TextAlign.Left, colorx)
+                    opP = New Label("", _valueSecond, _tableY, dlugoscOpisu, dlugoscOpisu, czcionkaArialNUMER, CzcionkaOpisuSize, TextAlign.Left, colorx)
                 End If
                 opP.Angle = 270
 
@@ -736,7 +736,7 @@ Partial Public Class Form_PasekWykonaj
                 Imposition.ImpositionHelper.CurrentPage.Elements.Add(opP)
 
 
-                ' Here a note is added only if its far end stays beyond opisP.Y - xxOP1, that is,
+                ' Here a note is added only if its far end stays beyond opisP.Y - dlugoscOpisu, that is,
                 ' within one box length of the strip's start. As in the top layout, once one note
                 ' fails, every later note fails as well.
                 If My.Forms.Znaczniki_Opis.sb_OpisDod.Value = True Then
@@ -745,10 +745,10 @@ Partial Public Class Form_PasekWykonaj
                     Else
                         _labelTextNine = " [" & _labelTextNine & "] "
                     End If
-                    Dim opDod1 As New Label(_labelTextNine, _tableX, opisPlik.Y - czcionkaArialOpis.GetTextWidth(opisPlik.Text, CzcionkaOpisuSize), xxOP1, xxOP1, czcionkaArialNUMER, CzcionkaOpisuSize, TextAlign.Left, colorc)
+                    Dim opDod1 As New Label(_labelTextNine, _tableX, opisPlik.Y - czcionkaArialOpis.GetTextWidth(opisPlik.Text, CzcionkaOpisuSize), dlugoscOpisu, dlugoscOpisu, czcionkaArialNUMER, CzcionkaOpisuSize, TextAlign.Left, colorc)
 
                     opDod1.Angle = 270
-                    If opDod1.Y - czcionkaArialNUMER.GetTextWidth(_labelTextNine, CzcionkaOpisuSize) > opisP.Y - xxOP1 Then
+                    If opDod1.Y - czcionkaArialNUMER.GetTextWidth(_labelTextNine, CzcionkaOpisuSize) > opisP.Y - dlugoscOpisu Then
                         Imposition.ImpositionHelper.CurrentPage.Elements.Add(opDod1)
 
                     End If
@@ -766,9 +766,9 @@ Partial Public Class Form_PasekWykonaj
 
                     End If
 
-                    Dim opDod2 As New Label(_labelTextTen, _tableX, opDod1.Y - czcionkaArialNUMER.GetTextWidth(opDod1.Text, CzcionkaOpisuSize), xxOP1, xxOP1, czcionkaArialNUMER, CzcionkaOpisuSize, TextAlign.Left, colorc)
+                    Dim opDod2 As New Label(_labelTextTen, _tableX, opDod1.Y - czcionkaArialNUMER.GetTextWidth(opDod1.Text, CzcionkaOpisuSize), dlugoscOpisu, dlugoscOpisu, czcionkaArialNUMER, CzcionkaOpisuSize, TextAlign.Left, colorc)
                     opDod2.Angle = 270
-                    If opDod2.Y - czcionkaArialNUMER.GetTextWidth(_labelTextTen, CzcionkaOpisuSize) > opisP.Y - xxOP1 Then
+                    If opDod2.Y - czcionkaArialNUMER.GetTextWidth(_labelTextTen, CzcionkaOpisuSize) > opisP.Y - dlugoscOpisu Then
                         Imposition.ImpositionHelper.CurrentPage.Elements.Add(opDod2)
 
                     End If
@@ -780,9 +780,9 @@ Partial Public Class Form_PasekWykonaj
                     End If
 
 
-                    Dim opDod3 As New Label(_labelTextEleven, _tableX, opDod2.Y - czcionkaArialNUMER.GetTextWidth(opDod2.Text, CzcionkaOpisuSize), xxOP1, xxOP1, czcionkaArialNUMER, CzcionkaOpisuSize, TextAlign.Left, colorc)
+                    Dim opDod3 As New Label(_labelTextEleven, _tableX, opDod2.Y - czcionkaArialNUMER.GetTextWidth(opDod2.Text, CzcionkaOpisuSize), dlugoscOpisu, dlugoscOpisu, czcionkaArialNUMER, CzcionkaOpisuSize, TextAlign.Left, colorc)
                     opDod3.Angle = 270
-                    If opDod3.Y - czcionkaArialNUMER.GetTextWidth(_labelTextEleven, CzcionkaOpisuSize) > opisP.Y - xxOP1 Then
+                    If opDod3.Y - czcionkaArialNUMER.GetTextWidth(_labelTextEleven, CzcionkaOpisuSize) > opisP.Y - dlugoscOpisu Then
                         Imposition.ImpositionHelper.CurrentPage.Elements.Add(opDod3)
 
                     End If
@@ -799,9 +799,9 @@ Partial Public Class Form_PasekWykonaj
                     End If
 
 
-                    Dim opDod4 As New Label(_labelTextTwelve, _tableX, opDod3.Y - czcionkaArialNUMER.GetTextWidth(opDod3.Text, CzcionkaOpisuSize), xxOP1, xxOP1, czcionkaArialNUMER, CzcionkaOpisuSize, TextAlign.Left, colorc)
+                    Dim opDod4 As New Label(_labelTextTwelve, _tableX, opDod3.Y - czcionkaArialNUMER.GetTextWidth(opDod3.Text, CzcionkaOpisuSize), dlugoscOpisu, dlugoscOpisu, czcionkaArialNUMER, CzcionkaOpisuSize, TextAlign.Left, colorc)
                     opDod4.Angle = 270
-                    If opDod4.Y - czcionkaArialNUMER.GetTextWidth(_labelTextTwelve, CzcionkaOpisuSize) > opisP.Y - xxOP1 Then
+                    If opDod4.Y - czcionkaArialNUMER.GetTextWidth(_labelTextTwelve, CzcionkaOpisuSize) > opisP.Y - dlugoscOpisu Then
                         Imposition.ImpositionHelper.CurrentPage.Elements.Add(opDod4)
 
                     End If
@@ -814,9 +814,9 @@ Partial Public Class Form_PasekWykonaj
                     End If
 
 
-                    Dim opDod5 As New Label(_labelTextThirteen, _tableX, opDod4.Y - czcionkaArialNUMER.GetTextWidth(opDod4.Text, CzcionkaOpisuSize), xxOP1, xxOP1, czcionkaArialNUMER, CzcionkaOpisuSize, TextAlign.Left, colorc)
+                    Dim opDod5 As New Label(_labelTextThirteen, _tableX, opDod4.Y - czcionkaArialNUMER.GetTextWidth(opDod4.Text, CzcionkaOpisuSize), dlugoscOpisu, dlugoscOpisu, czcionkaArialNUMER, CzcionkaOpisuSize, TextAlign.Left, colorc)
                     opDod5.Angle = 270
-                    If opDod5.Y - czcionkaArialNUMER.GetTextWidth(_labelTextThirteen, CzcionkaOpisuSize) > opisP.Y - xxOP1 Then
+                    If opDod5.Y - czcionkaArialNUMER.GetTextWidth(_labelTextThirteen, CzcionkaOpisuSize) > opisP.Y - dlugoscOpisu Then
                         Imposition.ImpositionHelper.CurrentPage.Elements.Add(opDod5)
 
                     End If
@@ -827,9 +827,9 @@ Partial Public Class Form_PasekWykonaj
                         _labelTextFourteen = " [" & _labelTextFourteen & "] "
                     End If
 
-                    Dim opDod6 As New Label(_labelTextFourteen, _tableX, opDod5.Y - czcionkaArialNUMER.GetTextWidth(opDod5.Text, CzcionkaOpisuSize), xxOP1, xxOP1, czcionkaArialNUMER, CzcionkaOpisuSize, TextAlign.Left, colorc)
+                    Dim opDod6 As New Label(_labelTextFourteen, _tableX, opDod5.Y - czcionkaArialNUMER.GetTextWidth(opDod5.Text, CzcionkaOpisuSize), dlugoscOpisu, dlugoscOpisu, czcionkaArialNUMER, CzcionkaOpisuSize, TextAlign.Left, colorc)
                     opDod6.Angle = 270
-                    If opDod6.Y - czcionkaArialNUMER.GetTextWidth(_labelTextFourteen, CzcionkaOpisuSize) > opisP.Y - xxOP1 Then
+                    If opDod6.Y - czcionkaArialNUMER.GetTextWidth(_labelTextFourteen, CzcionkaOpisuSize) > opisP.Y - dlugoscOpisu Then
                         Imposition.ImpositionHelper.CurrentPage.Elements.Add(opDod6)
 
                     End If
