@@ -121,10 +121,10 @@ Partial Public Class Form_PasekWykonaj
 
         Dim UY As Integer = 0
         Dim UX As Integer = 0
-        Dim SSS As Single = 0.0#
-        Dim SPO As Single = 0.0#
-        Dim SCC As Single = 0.0#
-        Dim SR As Single = 0.0#
+        Dim szerokoscUzytku As Single = 0.0#
+        Dim wysokoscUzytku As Single = 0.0#
+        Dim szerokoscKomorki As Single = 0.0#
+        Dim wysokoscKomorki As Single = 0.0#
 
 
         ' The arrays are reallocated only for side 1, and ReDim clears them. Side 2 writes into
@@ -138,18 +138,18 @@ Partial Public Class Form_PasekWykonaj
             ReDim SettingsFileWriter.ColorMatrixD(ImpositionHelper.UsageColumns, 1)
         End If
         For UY = 1 To ImpositionHelper.UsageRows
-            SSS = ImpositionHelper.CellWidths(UY, aktualna_s - 1)
+            szerokoscUzytku = ImpositionHelper.CellWidths(UY, aktualna_s - 1)
 
 
             If Form_Glowna.ButtonX_Obrot_0.Checked = True Then
 
-                SCC = SSS + System.Convert.ToSingle(Form_Glowna.SpacingInput.Value) + System.Convert.ToSingle(Form_Glowna.NUD_Sp_i.Value)
+                szerokoscKomorki = szerokoscUzytku + System.Convert.ToSingle(Form_Glowna.SpacingInput.Value) + System.Convert.ToSingle(Form_Glowna.NUD_Sp_i.Value)
 
             End If
 
             If Form_Glowna.ButtonX_Obrot_90.Checked = True Then
 
-                SCC = SSS + System.Convert.ToSingle(Form_Glowna.NUD_Sd_i.Value) + System.Convert.ToSingle(Form_Glowna.NUD_Sg_i.Value)
+                szerokoscKomorki = szerokoscUzytku + System.Convert.ToSingle(Form_Glowna.NUD_Sd_i.Value) + System.Convert.ToSingle(Form_Glowna.NUD_Sg_i.Value)
 
             End If
 
@@ -157,7 +157,7 @@ Partial Public Class Form_PasekWykonaj
             ' The row step is the cell width plus the two gaps that lie along that axis. Rotating
             ' by 90 degrees swaps which gap inputs apply. With width 210 and gaps 3 and 2, the
             ' step is 215.
-            SettingsFileWriter.ColorMatrixB(UY, aktualna_s - 1) = SCC
+            SettingsFileWriter.ColorMatrixB(UY, aktualna_s - 1) = szerokoscKomorki
 
 
             ' The first row and column always start at 0, and later ones are built from it.
@@ -234,25 +234,25 @@ Partial Public Class Form_PasekWykonaj
 
 
         For UX = 1 To ImpositionHelper.UsageColumns
-            SPO = ImpositionHelper.CellHeights(UX, aktualna_s - 1)
+            wysokoscUzytku = ImpositionHelper.CellHeights(UX, aktualna_s - 1)
 
 
             If Form_Glowna.ButtonX_Obrot_0.Checked = True Then
 
-                SR = SPO + System.Convert.ToSingle(Form_Glowna.NUD_Sd_i.Value) + System.Convert.ToSingle(Form_Glowna.NUD_Sg_i.Value)
+                wysokoscKomorki = wysokoscUzytku + System.Convert.ToSingle(Form_Glowna.NUD_Sd_i.Value) + System.Convert.ToSingle(Form_Glowna.NUD_Sg_i.Value)
 
             End If
 
             If Form_Glowna.ButtonX_Obrot_90.Checked = True Then
 
-                SR = SPO + System.Convert.ToSingle(Form_Glowna.SpacingInput.Value) + System.Convert.ToSingle(Form_Glowna.NUD_Sp_i.Value)
+                wysokoscKomorki = wysokoscUzytku + System.Convert.ToSingle(Form_Glowna.SpacingInput.Value) + System.Convert.ToSingle(Form_Glowna.NUD_Sp_i.Value)
 
             End If
 
 
             ' Column steps use the gap pair that rows do not, so the two axes stay consistent
             ' under rotation.
-            SettingsFileWriter.ColorMatrixD(UX, aktualna_s - 1) = SR
+            SettingsFileWriter.ColorMatrixD(UX, aktualna_s - 1) = wysokoscKomorki
 
 
             If UX = 1 Then
