@@ -13,7 +13,7 @@ Partial Public Class Form_PasekWykonaj
 
 #End Region
 
-    Private cusk1U6HIDp As CmykColor
+    Private GrossBoxColor As CmykColor
 
 #Region "NOWE ZNACZNIKI BRUTTO"
 
@@ -123,7 +123,7 @@ Partial Public Class Form_PasekWykonaj
 
         ' 2.83464 converts mm to PDF points (72 / 25.4). X is PozycjaX minus the width, so the
         ' box's right side sits on PozycjaX. The line width is passed through without conversion.
-        ImpositionHelper.CurrentPage.Elements.Add(New PageElements.Rectangle((PozycjaX - ImpositionHelper.ScaleFactorA) * 2.83464, PozycjaY * 2.83464, ImpositionHelper.ScaleFactorA * 2.83464, ImpositionHelper.ScaleFactorB * 2.83464, cusk1U6HIDp, Convert.ToSingle(Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), LineStyle.Solid))
+        ImpositionHelper.CurrentPage.Elements.Add(New PageElements.Rectangle((PozycjaX - ImpositionHelper.ScaleFactorA) * 2.83464, PozycjaY * 2.83464, ImpositionHelper.ScaleFactorA * 2.83464, ImpositionHelper.ScaleFactorB * 2.83464, GrossBoxColor, Convert.ToSingle(Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), LineStyle.Solid))
 
 
         '############################################################################################
