@@ -119,45 +119,45 @@ Namespace Impozycjoner
             If Color3_A3 < 0 Then Color3_A3 = 0
             Dim Color3_A_ As New RgbColor(Color3_A, Color3_A2, Color3_A3)
 
-            ' impared3 gets a value only when PageTotalA is 0, and the final block reads it only
+            ' obramowkaFormatu gets a value only when PageTotalA is 0, and the final block reads it only
             ' under that same condition. It is never added to the page; only its edges are stored.
-            Dim impared3 As Rectangle = Nothing
+            Dim obramowkaFormatu As Rectangle = Nothing
             If ImpositionHelper.PageTotalA = 0 Then
                 ' 2.8346456692913384 is 72 / 25.4, which converts millimetres to PDF points. For
                 ' example, a 210 mm SpacingG gives 595.28 pt.
-                impared3 = New Rectangle(_originX, _originY, ImpositionHelper.SpacingG * 2.8346456692913384, ImpositionHelper.SpacingH * 2.8346456692913384, Color3_Z_, _whiteColor, 2)
+                obramowkaFormatu = New Rectangle(_originX, _originY, ImpositionHelper.SpacingG * 2.8346456692913384, ImpositionHelper.SpacingH * 2.8346456692913384, Color3_Z_, _whiteColor, 2)
             End If
 
             'Rysowanie aury szarej
             If Not Form_Glowna.btn_PreviewTrueI.Checked Then
                 ' Everything in this block is skipped when btn_PreviewTrueI is checked. The three
-                ' conditions below cover every case, so impared2 is always set before its Angle is
+                ' conditions below cover every case, so prostokatAury is always set before its Angle is
                 ' used. PageTotalA = 0 gives the base fill with a darker 2 pt border. A nonzero
                 ' PageTotalA without ipa gives a flat block in the base colour. With ipa, the
                 ' block takes the imported page's size in the darker shade with no border.
-                Dim impared2 As Rectangle = Nothing
+                Dim prostokatAury As Rectangle = Nothing
                 If ImpositionHelper.PageTotalA = 0 Then
-                    impared2 = New Rectangle(_originX, _originY, ImpositionHelper.SpacingG * 2.8346456692913384, ImpositionHelper.SpacingH * 2.8346456692913384, Color3_A_, Color3_Z_, 2)
+                    prostokatAury = New Rectangle(_originX, _originY, ImpositionHelper.SpacingG * 2.8346456692913384, ImpositionHelper.SpacingH * 2.8346456692913384, Color3_A_, Color3_Z_, 2)
                 End If
                 If ImpositionHelper.PageTotalA <> 0 And ipa Is Nothing Then
-                    impared2 = New Rectangle(_originX, _originY, ImpositionHelper.SpacingG * 2.8346456692913384, ImpositionHelper.SpacingH * 2.8346456692913384, Color3_Z_, Color3_Z_, 2)
+                    prostokatAury = New Rectangle(_originX, _originY, ImpositionHelper.SpacingG * 2.8346456692913384, ImpositionHelper.SpacingH * 2.8346456692913384, Color3_Z_, Color3_Z_, 2)
                 End If
                 If ImpositionHelper.PageTotalA <> 0 And Not ipa Is Nothing Then
-                    impared2 = New Rectangle(_originX, _originY, ipa.Width, ipa.Height, Color3_A_, Color3_A_, 0)
+                    prostokatAury = New Rectangle(_originX, _originY, ipa.Width, ipa.Height, Color3_A_, Color3_A_, 0)
                 End If
 
-                impared2.Angle = Obrot_sym
-                ImpositionHelper.CurrentPage.Elements.Add(impared2)
+                prostokatAury.Angle = Obrot_sym
+                ImpositionHelper.CurrentPage.Elements.Add(prostokatAury)
                 ' With PageTotalA = 0, only this caption is added. The trim box and markers below
                 ' are drawn only for a nonzero PageTotalA.
                 If ImpositionHelper.PageTotalA = 0 Then
                     Dim rozmiarIX As Single
                     ' The caption font size is an eighth of the shorter side, so a 595 x 842 pt
                     ' block gets 74.4 pt text.
-                    If impared2.Width > impared2.Height Then
-                        rozmiarIX = impared2.Height / 8
+                    If prostokatAury.Width > prostokatAury.Height Then
+                        rozmiarIX = prostokatAury.Height / 8
                     Else
-                        rozmiarIX = impared2.Width / 8
+                        rozmiarIX = prostokatAury.Width / 8
                     End If
                     Dim rozmiarIXX1 As Single, rozmiarIXY1 As Single
 
@@ -166,22 +166,22 @@ Namespace Impozycjoner
                         rozmiarIXY1 = 0
                     End If
                     If Obrot_sym = 180 Then
-                        rozmiarIXX1 = impared2.Width
-                        rozmiarIXY1 = impared2.Height
+                        rozmiarIXX1 = prostokatAury.Width
+                        rozmiarIXY1 = prostokatAury.Height
                     End If
                     If Obrot_sym = 90 Then
-                        rozmiarIXX1 = impared2.Width
+                        rozmiarIXX1 = prostokatAury.Width
                         rozmiarIXY1 = 0
                     End If
                     If Obrot_sym = 270 Then
                         rozmiarIXX1 = 0
-                        rozmiarIXY1 = impared2.Height
+                        rozmiarIXY1 = prostokatAury.Height
                     End If
                     Dim Text_Prod5 As Label = Nothing
-                    If Obrot_sym = 0 Or Obrot_sym = 180 Then Text_Prod5 = New Label(txt5, impared2.X + rozmiarIXX1, impared2.Y + rozmiarIXY1, impared2.Width, impared2.Height, MyFontBold, rozmiarIX, TextAlign.Center, SegmentColorD)
+                    If Obrot_sym = 0 Or Obrot_sym = 180 Then Text_Prod5 = New Label(txt5, prostokatAury.X + rozmiarIXX1, prostokatAury.Y + rozmiarIXY1, prostokatAury.Width, prostokatAury.Height, MyFontBold, rozmiarIX, TextAlign.Center, SegmentColorD)
                     ' For a quarter turn, the label's width and height are swapped so that the
                     ' rotated text box keeps the block's proportions.
-                    If Obrot_sym = 90 Or Obrot_sym = 270 Then Text_Prod5 = New Label(txt5, impared2.X + rozmiarIXX1, impared2.Y + rozmiarIXY1, impared2.Height, impared2.Width, MyFontBold, rozmiarIX, TextAlign.Center, SegmentColorD)
+                    If Obrot_sym = 90 Or Obrot_sym = 270 Then Text_Prod5 = New Label(txt5, prostokatAury.X + rozmiarIXX1, prostokatAury.Y + rozmiarIXY1, prostokatAury.Height, prostokatAury.Width, MyFontBold, rozmiarIX, TextAlign.Center, SegmentColorD)
                     Text_Prod5.VAlign = VAlign.Center
                     Text_Prod5.Angle = Obrot_sym
                     ImpositionHelper.CurrentPage.Elements.Add(Text_Prod5)
@@ -212,25 +212,25 @@ Namespace Impozycjoner
                     ' The trim box is the block minus SpacingInput and NUD_Sp_i across, and minus
                     ' NUD_Sg_i and NUD_Sd_i down. For example, a 595 pt wide ipa with 3 mm on both
                     ' sides gives 595 - 2 x 8.504 = 577.99 pt.
-                    Dim zdjecie_odchWY As Rectangle = New Rectangle(Y_wyrY, Y_wyrY2, CSng(impared2.Width - Convert.ToDouble(Form_Glowna.SpacingInput.Value) * 2.8346456692913384 - Convert.ToDouble(Form_Glowna.NUD_Sp_i.Value) * 2.8346456692913384), CSng(impared2.Height - Convert.ToDouble(Form_Glowna.NUD_Sg_i.Value) * 2.8346456692913384 - Convert.ToDouble(Form_Glowna.NUD_Sd_i.Value) * 2.8346456692913384), 0F, Color3_Z_)
+                    Dim zdjecie_odchWY As Rectangle = New Rectangle(Y_wyrY, Y_wyrY2, CSng(prostokatAury.Width - Convert.ToDouble(Form_Glowna.SpacingInput.Value) * 2.8346456692913384 - Convert.ToDouble(Form_Glowna.NUD_Sp_i.Value) * 2.8346456692913384), CSng(prostokatAury.Height - Convert.ToDouble(Form_Glowna.NUD_Sg_i.Value) * 2.8346456692913384 - Convert.ToDouble(Form_Glowna.NUD_Sd_i.Value) * 2.8346456692913384), 0F, Color3_Z_)
                     ' The trim box takes the block's angle, so it turns about its own anchor in
                     ' the same direction.
-                    zdjecie_odchWY.Angle = impared2.Angle
+                    zdjecie_odchWY.Angle = prostokatAury.Angle
                     ImpositionHelper.CurrentPage.Elements.Add(zdjecie_odchWY)
 
                     Dim Color_Fo_T1_3 As CmykColor = FrameColor
 
                     ' Both orientation branches below assign these again, so the divisors that
                     ' take effect are the ones set there.
-                    Dim zak_Rozm5 As Integer = CInt(impared2.Width / 15)
-                    Dim zak_Rozm6 As Integer = CInt(impared2.Height / 15)
+                    Dim zak_Rozm5 As Integer = CInt(prostokatAury.Width / 15)
+                    Dim zak_Rozm6 As Integer = CInt(prostokatAury.Height / 15)
                     'rysowanie zakladek biegnie od dolu
                     Dim zakladki_T5 As Path = Nothing
                     Dim zakladki_T6 As Path = Nothing
                     Dim smuga_T1 As Line = Nothing
                     Dim smuga_T2 As Line = Nothing
                     'produkt stojacy
-                    If impared2.Width <= impared2.Height Then
+                    If prostokatAury.Width <= prostokatAury.Height Then
                         ' This is the portrait case, judged on the outer block (width not greater
                         ' than height). The tab unit is a fifteenth of the trim width and the
                         ' spacing unit a ninth of the trim height. CInt rounds to the nearest
@@ -263,7 +263,7 @@ Namespace Impozycjoner
                         End If
                     End If
                     'produkt lezacy
-                    If impared2.Width > impared2.Height Then
+                    If prostokatAury.Width > prostokatAury.Height Then
                         ' This is the landscape case, where both units come from the trim height.
                         ' Together with the portrait case, this means zak_Rozm5 is always taken
                         ' from the shorter trim side.
@@ -421,17 +421,17 @@ Namespace Impozycjoner
                     ImpositionHelper.CurrentPage.Elements.Add(group7)
 
                     Dim rozmiarIX2 As Single
-                    If impared2.Width > impared2.Height Then
-                        rozmiarIX2 = impared2.Height / 8
+                    If prostokatAury.Width > prostokatAury.Height Then
+                        rozmiarIX2 = prostokatAury.Height / 8
                     Else
-                        rozmiarIX2 = impared2.Width / 8
+                        rozmiarIX2 = prostokatAury.Width / 8
                     End If
                     ' This second caption adds PageTotalA and the angle to txt5. It is anchored at
                     ' _originX/_originY with the block's angle, so it turns about the same point
-                    ' as impared2. Its font is again an eighth of the shorter side.
-                    Dim Diag_Prod6 As Label = New Label(txt5 & StringTable.LookupText(17058) & CStr(ImpositionHelper.PageTotalA) & StringTable.LookupText(17046) & CStr(impared2.Angle), _originX, _originY, impared2.Width, impared2.Height, MyFontBold, rozmiarIX2, TextAlign.Center, SegmentColorD)
+                    ' as prostokatAury. Its font is again an eighth of the shorter side.
+                    Dim Diag_Prod6 As Label = New Label(txt5 & StringTable.LookupText(17058) & CStr(ImpositionHelper.PageTotalA) & StringTable.LookupText(17046) & CStr(prostokatAury.Angle), _originX, _originY, prostokatAury.Width, prostokatAury.Height, MyFontBold, rozmiarIX2, TextAlign.Center, SegmentColorD)
                     Diag_Prod6.VAlign = VAlign.Center
-                    Diag_Prod6.Angle = impared2.Angle
+                    Diag_Prod6.Angle = prostokatAury.Angle
                     ImpositionHelper.CurrentPage.Elements.Add(Diag_Prod6)
                     zdjecie_odchWY = Nothing
                 End If
@@ -445,49 +445,49 @@ Namespace Impozycjoner
                 If szereg_temp = 1 AndAlso GridLabelModule.GridOneActive(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = True Then
                     ' For example, an origin of (100, 50) with a 595.28 x 841.89 pt block stores
                     ' 100, 695, 50 and 892.
-                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step2Order(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(impared3.X) 'Obramowka formatu
-                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step2Offset(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(impared3.X + impared3.Width) 'Obramowka formatu
-                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step2Span(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(impared3.Y) 'Obramowka formatu
-                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step2Weight(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(impared3.Y + impared3.Height) 'Obramowka formatu
+                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step2Order(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(obramowkaFormatu.X) 'Obramowka formatu
+                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step2Offset(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(obramowkaFormatu.X + obramowkaFormatu.Width) 'Obramowka formatu
+                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step2Span(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(obramowkaFormatu.Y) 'Obramowka formatu
+                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step2Weight(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(obramowkaFormatu.Y + obramowkaFormatu.Height) 'Obramowka formatu
                 End If
                 If szereg_temp = 2 AndAlso GridLabelModule.CellPendingFlags(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = True Then
-                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step3Order(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(impared3.X) 'Obramowka formatu
-                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step3Offset(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(impared3.X + impared3.Width) 'Obramowka formatu
-                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step3Span(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(impared3.Y) 'Obramowka formatu
-                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step3Weight(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(impared3.Y + impared3.Height) 'Obramowka formatu
+                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step3Order(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(obramowkaFormatu.X) 'Obramowka formatu
+                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step3Offset(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(obramowkaFormatu.X + obramowkaFormatu.Width) 'Obramowka formatu
+                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step3Span(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(obramowkaFormatu.Y) 'Obramowka formatu
+                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step3Weight(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(obramowkaFormatu.Y + obramowkaFormatu.Height) 'Obramowka formatu
                 End If
                 If szereg_temp = 3 AndAlso GridLabelModule.FifthAlive(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = True Then
-                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step4Order(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(impared3.X) 'Obramowka formatu
-                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step4Offset(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(impared3.X + impared3.Width) 'Obramowka formatu
-                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step4Span(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(impared3.Y) 'Obramowka formatu
-                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step4Weight(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(impared3.Y + impared3.Height) 'Obramowka formatu
+                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step4Order(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(obramowkaFormatu.X) 'Obramowka formatu
+                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step4Offset(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(obramowkaFormatu.X + obramowkaFormatu.Width) 'Obramowka formatu
+                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step4Span(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(obramowkaFormatu.Y) 'Obramowka formatu
+                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step4Weight(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(obramowkaFormatu.Y + obramowkaFormatu.Height) 'Obramowka formatu
                 End If
                 If szereg_temp = 4 AndAlso GridLabelModule.CellOccupied2(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = True Then
-                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step5Order(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(impared3.X) 'Obramowka formatu
-                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step5Offset(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(impared3.X + impared3.Width) 'Obramowka formatu
-                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step5Span(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(impared3.Y) 'Obramowka formatu
-                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step5Weight(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(impared3.Y + impared3.Height) 'Obramowka formatu
+                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step5Order(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(obramowkaFormatu.X) 'Obramowka formatu
+                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step5Offset(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(obramowkaFormatu.X + obramowkaFormatu.Width) 'Obramowka formatu
+                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step5Span(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(obramowkaFormatu.Y) 'Obramowka formatu
+                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step5Weight(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(obramowkaFormatu.Y + obramowkaFormatu.Height) 'Obramowka formatu
                 End If
 
                 If szereg_temp = 5 AndAlso GridLabelModule.GridFiveActive(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = True Then
-                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step6Order(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(impared3.X) 'Obramowka formatu
-                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step6Offset(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(impared3.X + impared3.Width) 'Obramowka formatu
-                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step6Span(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(impared3.Y) 'Obramowka formatu
-                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step6Weight(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(impared3.Y + impared3.Height) 'Obramowka formatu
+                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step6Order(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(obramowkaFormatu.X) 'Obramowka formatu
+                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step6Offset(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(obramowkaFormatu.X + obramowkaFormatu.Width) 'Obramowka formatu
+                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step6Span(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(obramowkaFormatu.Y) 'Obramowka formatu
+                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step6Weight(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(obramowkaFormatu.Y + obramowkaFormatu.Height) 'Obramowka formatu
                 End If
                 ' Series 6 writes the Step8 arrays and series 7 the Step7 arrays. Code that reads
                 ' these edges back has to use the same pairing.
                 If szereg_temp = 6 AndAlso GridLabelModule.CellOccupied(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = True Then
-                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step8Order(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(impared3.X) 'Obramowka formatu
-                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step8Offset(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(impared3.X + impared3.Width) 'Obramowka formatu
-                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step8Span(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(impared3.Y) 'Obramowka formatu
-                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step8Weight(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(impared3.Y + impared3.Height) 'Obramowka formatu
+                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step8Order(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(obramowkaFormatu.X) 'Obramowka formatu
+                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step8Offset(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(obramowkaFormatu.X + obramowkaFormatu.Width) 'Obramowka formatu
+                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step8Span(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(obramowkaFormatu.Y) 'Obramowka formatu
+                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step8Weight(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(obramowkaFormatu.Y + obramowkaFormatu.Height) 'Obramowka formatu
                 End If
                 If szereg_temp = 7 AndAlso GridLabelModule.GridSixActive(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = True Then
-                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step7Order(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(impared3.X) 'Obramowka formatu
-                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step7Offset(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(impared3.X + impared3.Width) 'Obramowka formatu
-                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step7Span(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(impared3.Y) 'Obramowka formatu
-                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step7Weight(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(impared3.Y + impared3.Height) 'Obramowka formatu
+                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step7Order(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(obramowkaFormatu.X) 'Obramowka formatu
+                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step7Offset(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(obramowkaFormatu.X + obramowkaFormatu.Width) 'Obramowka formatu
+                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step7Span(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(obramowkaFormatu.Y) 'Obramowka formatu
+                    If ImpositionHelper.PageTotalA = 0 Then GridLabelModule.Step7Weight(kolumna - 1, wiersz - 1, Strona_arkusza - 1) = CInt(obramowkaFormatu.Y + obramowkaFormatu.Height) 'Obramowka formatu
                 End If
             End If
         End Sub
