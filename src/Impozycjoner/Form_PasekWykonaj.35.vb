@@ -16,9 +16,9 @@ Partial Public Class Form_PasekWykonaj
     Public Sub RysujZnacznikiBrutto_Normal(ByVal Strona_p_n As Integer)
         Dim XTmp5 As Single
         Dim YTmp5 As Single
-        Dim CFR As Integer
-        Dim CKR As Integer
-        Dim CFS As Integer
+        Dim licznikKrawedzi As Integer
+        Dim wiersz As Integer
+        Dim kolumna As Integer
         Dim PRZESUN_R As Single = 0
         Dim PRZESUN_S As Single = 0
 
@@ -79,11 +79,11 @@ Partial Public Class Form_PasekWykonaj
                     SettingsFileWriter.ResourceMap.Add(My.Forms.Znaczniki_Brutto.zbSpotName, CStr(My.Forms.Znaczniki_Brutto.zbC) & ";" & CStr(My.Forms.Znaczniki_Brutto.zbM) & ";" & CStr(My.Forms.Znaczniki_Brutto.zbY) & ";" & CStr(My.Forms.Znaczniki_Brutto.zbK))
                 End If
             End If
-            CFR = 0
-            ' Vertical ticks: each CFS has two edges, its start from ColorMatrixA and its start
+            licznikKrawedzi = 0
+            ' Vertical ticks: each kolumna has two edges, its start from ColorMatrixA and its start
             ' plus the width in ColorMatrixB. Each edge gets a tick at the top and at the bottom
             ' of the sheet.
-            For CFS = 1 To ImpositionHelper.SheetCountB
+            For kolumna = 1 To ImpositionHelper.SheetCountB
                 If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then
                     ' For 12-page signatures the gap NUD_Odstep12 depends on the binding side and
                     ' the fold type. With binding "L", B/B shifts from the third column on and S/S
@@ -93,54 +93,54 @@ Partial Public Class Form_PasekWykonaj
                     If SheetLayout.SignatureSize = 12 Then
                         If SheetLayout.BindingSides(0) = "L" Then
                             If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M.Item("Skladka", Strona_p_n).Value) = "B/B" Or CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M.Item("Skladka", Strona_p_n).Value) = "B/B z ZAPASEM" Then
-                                If CFS > 2 Then
+                                If kolumna > 2 Then
                                     PRZESUN_S = My.Forms.Form_Opcje.NUD_Odstep12.Value
                                 End If
-                                If CFS <= 2 Then
+                                If kolumna <= 2 Then
                                     PRZESUN_S = 0
                                 End If
                             End If
                             If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M.Item("Skladka", Strona_p_n).Value) = "S/S" Then
-                                If CFS = 1 Then
+                                If kolumna = 1 Then
                                     PRZESUN_S = 0
                                 End If
-                                If CFS > 1 Then
+                                If kolumna > 1 Then
                                     PRZESUN_S = My.Forms.Form_Opcje.NUD_Odstep12.Value
                                 End If
                             End If
                         End If
                         If SheetLayout.BindingSides(0) = "P" Then
                             If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M.Item("Skladka", Strona_p_n).Value) = "S/S" Then
-                                If CFS > 2 Then
+                                If kolumna > 2 Then
                                     PRZESUN_S = My.Forms.Form_Opcje.NUD_Odstep12.Value
                                 End If
-                                If CFS <= 2 Then
+                                If kolumna <= 2 Then
                                     PRZESUN_S = 0
                                 End If
                             End If
                             If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M.Item("Skladka", Strona_p_n).Value) = "B/B" Or CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M.Item("Skladka", Strona_p_n).Value) = "B/B z ZAPASEM" Then
-                                If CFS = 1 Then
+                                If kolumna = 1 Then
                                     PRZESUN_S = 0
                                 End If
-                                If CFS > 1 Then
+                                If kolumna > 1 Then
                                     PRZESUN_S = My.Forms.Form_Opcje.NUD_Odstep12.Value
                                 End If
                             End If
                         End If
                         If SheetLayout.BindingSides(0) <> "P" And SheetLayout.BindingSides(0) <> "L" Then
                             If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M.Item("Skladka", Strona_p_n).Value) = "S/S" Then
-                                If CFS > 2 Then
+                                If kolumna > 2 Then
                                     PRZESUN_S = 0
                                 End If
-                                If CFS <= 2 Then
+                                If kolumna <= 2 Then
                                     PRZESUN_S = 0
                                 End If
                             End If
                             If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M.Item("Skladka", Strona_p_n).Value) = "B/B" Or CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M.Item("Skladka", Strona_p_n).Value) = "B/B z ZAPASEM" Then
-                                If CFS = 1 Then
+                                If kolumna = 1 Then
                                     PRZESUN_S = 0
                                 End If
-                                If CFS > 1 Then
+                                If kolumna > 1 Then
                                     PRZESUN_S = 0
                                 End If
                             End If
@@ -156,10 +156,10 @@ Partial Public Class Form_PasekWykonaj
                         ' SheetCountB = 4, columns 3 and 4 move; with SheetCountB = 5, the half is
                         ' 2.5, so columns 3 to 5 move.
                         If SettingsFileWriter.FadeLevel > 0 Then
-                            If CFS <= ImpositionHelper.SheetCountB / 2 Then
+                            If kolumna <= ImpositionHelper.SheetCountB / 2 Then
                                 PRZESUN_S = 0
                             End If
-                            If CFS > ImpositionHelper.SheetCountB / 2 Then
+                            If kolumna > ImpositionHelper.SheetCountB / 2 Then
                                 PRZESUN_S = SettingsFileWriter.FadeLevel
                             End If
                         Else
@@ -170,10 +170,10 @@ Partial Public Class Form_PasekWykonaj
                 End If
                 If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
                     If SettingsFileWriter.FadeLevel > 0 Then
-                        If CFS <= ImpositionHelper.SheetCountB / 2 Then
+                        If kolumna <= ImpositionHelper.SheetCountB / 2 Then
                             PRZESUN_S = 0
                         End If
-                        If CFS > ImpositionHelper.SheetCountB / 2 Then
+                        If kolumna > ImpositionHelper.SheetCountB / 2 Then
                             PRZESUN_S = SettingsFileWriter.FadeLevel
                         End If
                     Else
@@ -181,10 +181,10 @@ Partial Public Class Form_PasekWykonaj
                     End If
                 End If
 
-                CFR = CFR + 1
+                licznikKrawedzi = licznikKrawedzi + 1
                 ' The X position is the left margin plus GripOffsetA, the column start and the
                 ' signature or fade shift, all in millimetres.
-                XTmp5 = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(CFS, Strona_p_n - 1) + PRZESUN_S
+                XTmp5 = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(kolumna, Strona_p_n - 1) + PRZESUN_S
                 YTmp5 = My.Settings.MarginesGorny + ImpositionHelper.MarginRightA
 
                 ImpositionHelper.CurrentPage.Elements.Add(New Line(XTmp5 * 2.83464, YTmp5 * 2.83464, XTmp5 * 2.83464, (YTmp5 + CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)) * 2.83464, CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
@@ -195,10 +195,10 @@ Partial Public Class Form_PasekWykonaj
                 YTmp5 = My.Settings.MarginesGorny + ImpositionHelper.MarginBottomA - ImpositionHelper.MarginRightB - CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)
                 ImpositionHelper.CurrentPage.Elements.Add(New Line(XTmp5 * 2.83464, YTmp5 * 2.83464, XTmp5 * 2.83464, (YTmp5 + CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)) * 2.83464, CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
 
-                CFR = CFR + 1
+                licznikKrawedzi = licznikKrawedzi + 1
 
                 ' Second edge of the same column: same shift, offset by the ColorMatrixB width.
-                XTmp5 = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(CFS, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixB(CFS, Strona_p_n - 1) + PRZESUN_S
+                XTmp5 = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(kolumna, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixB(kolumna, Strona_p_n - 1) + PRZESUN_S
                 YTmp5 = My.Settings.MarginesGorny + ImpositionHelper.MarginRightA
 
                 ImpositionHelper.CurrentPage.Elements.Add(New Line(XTmp5 * 2.83464, YTmp5 * 2.83464, XTmp5 * 2.83464, (YTmp5 + CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)) * 2.83464, CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
@@ -208,18 +208,18 @@ Partial Public Class Form_PasekWykonaj
             Next
 
 
-            CFR = 0
+            licznikKrawedzi = 0
             ' Horizontal ticks: the shift uses FadeSpeed and applies only in "Q" mode. In "S" mode
             ' PRZESUN_R stays 0 for every row.
-            For CKR = 1 To ImpositionHelper.SheetCountA
+            For wiersz = 1 To ImpositionHelper.SheetCountA
                 If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
                     If SettingsFileWriter.FadeSpeed > 0 Then
                         ' Same half split as the columns: rows above SheetCountA / 2 move by
                         ' FadeSpeed.
-                        If CKR <= ImpositionHelper.SheetCountA / 2 Then
+                        If wiersz <= ImpositionHelper.SheetCountA / 2 Then
                             PRZESUN_R = 0
                         End If
-                        If CKR > ImpositionHelper.SheetCountA / 2 Then
+                        If wiersz > ImpositionHelper.SheetCountA / 2 Then
                             PRZESUN_R = SettingsFileWriter.FadeSpeed
                         End If
                     Else
@@ -228,10 +228,10 @@ Partial Public Class Form_PasekWykonaj
 
                 End If
 
-                CFR = CFR + 1
+                licznikKrawedzi = licznikKrawedzi + 1
                 ' The Y position is the top margin plus MarginTopA, the row start and the shift.
                 ' The left tick starts at FoldTolerance in from the left margin.
-                YTmp5 = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(CKR, Strona_p_n - 1) + PRZESUN_R
+                YTmp5 = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(wiersz, Strona_p_n - 1) + PRZESUN_R
                 XTmp5 = My.Settings.MarginesLewy + ImpositionHelper.FoldTolerance
 
                 ImpositionHelper.CurrentPage.Elements.Add(New Line(XTmp5 * 2.83464, YTmp5 * 2.83464, (XTmp5 + CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)) * 2.83464, YTmp5 * 2.83464, CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
@@ -241,10 +241,10 @@ Partial Public Class Form_PasekWykonaj
                 XTmp5 = My.Settings.MarginesLewy + ImpositionHelper.MarginTopB - ImpositionHelper.FoldTolerance - CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)
                 ImpositionHelper.CurrentPage.Elements.Add(New Line(XTmp5 * 2.83464, YTmp5 * 2.83464, (XTmp5 + CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)) * 2.83464, YTmp5 * 2.83464, CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
 
-                CFR = CFR + 1
+                licznikKrawedzi = licznikKrawedzi + 1
 
                 ' Second edge of the same row, offset by the ColorMatrixD height.
-                YTmp5 = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(CKR, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixD(CKR, Strona_p_n - 1) + PRZESUN_R
+                YTmp5 = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(wiersz, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixD(wiersz, Strona_p_n - 1) + PRZESUN_R
                 XTmp5 = My.Settings.MarginesLewy + ImpositionHelper.FoldTolerance
 
                 ImpositionHelper.CurrentPage.Elements.Add(New Line(XTmp5 * 2.83464, YTmp5 * 2.83464, (XTmp5 + CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)) * 2.83464, YTmp5 * 2.83464, CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
@@ -260,15 +260,15 @@ Partial Public Class Form_PasekWykonaj
             ' Corner marks are drawn only in "Q" mode, so the mode checks inside the loop always
             ' pass. The loop covers every cell: SheetCountB columns by SheetCountA rows.
             If My.Forms.Znaczniki_Brutto.sb_ZaznaczNaroznikiB.Value = True And SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
-                For CFS = 1 To ImpositionHelper.SheetCountB
-                    For CKR = 1 To ImpositionHelper.SheetCountA
+                For kolumna = 1 To ImpositionHelper.SheetCountB
+                    For wiersz = 1 To ImpositionHelper.SheetCountA
                         If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
 
                             If SettingsFileWriter.FadeLevel > 0 Then
-                                If CFS <= ImpositionHelper.SheetCountB / 2 Then
+                                If kolumna <= ImpositionHelper.SheetCountB / 2 Then
                                     PRZESUN_S = 0
                                 End If
-                                If CFS > ImpositionHelper.SheetCountB / 2 Then
+                                If kolumna > ImpositionHelper.SheetCountB / 2 Then
                                     PRZESUN_S = SettingsFileWriter.FadeLevel
                                 End If
                             Else
@@ -279,10 +279,10 @@ Partial Public Class Form_PasekWykonaj
                         If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
 
                             If SettingsFileWriter.FadeSpeed > 0 Then
-                                If CKR <= ImpositionHelper.SheetCountA / 2 Then
+                                If wiersz <= ImpositionHelper.SheetCountA / 2 Then
                                     PRZESUN_R = 0
                                 End If
-                                If CKR > ImpositionHelper.SheetCountA / 2 Then
+                                If wiersz > ImpositionHelper.SheetCountA / 2 Then
                                     PRZESUN_R = SettingsFileWriter.FadeSpeed
                                 End If
                             Else
@@ -296,10 +296,10 @@ Partial Public Class Form_PasekWykonaj
                         ' in the mark colour at normal width. Later elements paint over earlier
                         ' ones, so this order leaves a FrameColor edge around the mark. Swapping
                         ' the order would hide the mark.
-                        ImpositionHelper.CutMarginX = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(CFS, Strona_p_n - 1) + PRZESUN_S
+                        ImpositionHelper.CutMarginX = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(kolumna, Strona_p_n - 1) + PRZESUN_S
                         ' CutMarginX and CutMarginY are shared fields, not locals. After the loop
                         ' they hold the bottom-right corner of the last cell.
-                        ImpositionHelper.CutMarginY = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(CKR, Strona_p_n - 1) + PRZESUN_R
+                        ImpositionHelper.CutMarginY = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(wiersz, Strona_p_n - 1) + PRZESUN_R
 
                         ImpositionHelper.CurrentPage.Elements.Add(New Line(ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, (ImpositionHelper.CutMarginX + 2) * 2.83464, ImpositionHelper.CutMarginY * 2.83464, (My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2), FrameColor))
                         ImpositionHelper.CurrentPage.Elements.Add(New Line(ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, ImpositionHelper.CutMarginX * 2.83464, (ImpositionHelper.CutMarginY + 2) * 2.83464, (My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2), FrameColor))
@@ -307,16 +307,16 @@ Partial Public Class Form_PasekWykonaj
                         ImpositionHelper.CurrentPage.Elements.Add(New Line(ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, ImpositionHelper.CutMarginX * 2.83464, (ImpositionHelper.CutMarginY + 2) * 2.83464, CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
 
                         ' Top-right corner: the horizontal arm points back to -X, into the cell.
-                        ImpositionHelper.CutMarginX = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(CFS, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixB(CFS, Strona_p_n - 1) + PRZESUN_S
-                        ImpositionHelper.CutMarginY = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(CKR, Strona_p_n - 1) + PRZESUN_R
+                        ImpositionHelper.CutMarginX = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(kolumna, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixB(kolumna, Strona_p_n - 1) + PRZESUN_S
+                        ImpositionHelper.CutMarginY = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(wiersz, Strona_p_n - 1) + PRZESUN_R
                         ImpositionHelper.CurrentPage.Elements.Add(New Line((ImpositionHelper.CutMarginX - 2) * 2.83464, ImpositionHelper.CutMarginY * 2.83464, ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, (My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2), FrameColor))
                         ImpositionHelper.CurrentPage.Elements.Add(New Line(ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, ImpositionHelper.CutMarginX * 2.83464, (ImpositionHelper.CutMarginY + 2) * 2.83464, (My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2), FrameColor))
                         ImpositionHelper.CurrentPage.Elements.Add(New Line((ImpositionHelper.CutMarginX - 2) * 2.83464, ImpositionHelper.CutMarginY * 2.83464, ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
                         ImpositionHelper.CurrentPage.Elements.Add(New Line(ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, ImpositionHelper.CutMarginX * 2.83464, (ImpositionHelper.CutMarginY + 2) * 2.83464, CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
 
-                        ImpositionHelper.CutMarginX = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(CFS, Strona_p_n - 1) + PRZESUN_S
+                        ImpositionHelper.CutMarginX = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(kolumna, Strona_p_n - 1) + PRZESUN_S
                         ' Bottom-left corner: the vertical arm points up to -Y, into the cell.
-                        ImpositionHelper.CutMarginY = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(CKR, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixD(CKR, Strona_p_n - 1) + PRZESUN_R
+                        ImpositionHelper.CutMarginY = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(wiersz, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixD(wiersz, Strona_p_n - 1) + PRZESUN_R
 
                         ImpositionHelper.CurrentPage.Elements.Add(New Line(ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, (ImpositionHelper.CutMarginX + 2) * 2.83464, ImpositionHelper.CutMarginY * 2.83464, (My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2), FrameColor))
                         ImpositionHelper.CurrentPage.Elements.Add(New Line(ImpositionHelper.CutMarginX * 2.83464, (ImpositionHelper.CutMarginY - 2) * 2.83464, ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, (My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2), FrameColor))
@@ -325,8 +325,8 @@ Partial Public Class Form_PasekWykonaj
                         ImpositionHelper.CurrentPage.Elements.Add(New Line(ImpositionHelper.CutMarginX * 2.83464, (ImpositionHelper.CutMarginY - 2) * 2.83464, ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
 
                         ' Bottom-right corner: both arms point back into the cell.
-                        ImpositionHelper.CutMarginX = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(CFS, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixB(CFS, Strona_p_n - 1) + PRZESUN_S
-                        ImpositionHelper.CutMarginY = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(CKR, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixD(CKR, Strona_p_n - 1) + PRZESUN_R
+                        ImpositionHelper.CutMarginX = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(kolumna, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixB(kolumna, Strona_p_n - 1) + PRZESUN_S
+                        ImpositionHelper.CutMarginY = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(wiersz, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixD(wiersz, Strona_p_n - 1) + PRZESUN_R
 
                         ImpositionHelper.CurrentPage.Elements.Add(New Line((ImpositionHelper.CutMarginX - 2) * 2.83464, ImpositionHelper.CutMarginY * 2.83464, ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, (My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2), FrameColor))
                         ImpositionHelper.CurrentPage.Elements.Add(New Line(ImpositionHelper.CutMarginX * 2.83464, (ImpositionHelper.CutMarginY - 2) * 2.83464, ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, (My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2), FrameColor))
