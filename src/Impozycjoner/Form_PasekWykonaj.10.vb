@@ -324,22 +324,22 @@ Partial Public Class Form_PasekWykonaj
 
                         ' The paper axis is moved from the sheet centre by the odd-side offset in
                         ' millimetres. For example, 5 mm moves it 5 × 2.83464 ≈ 14.17 pt.
-                        Imposition.ImpositionHelper.CurrentPage.Elements.Add(New Line(width / 2 + Convert.ToDouble(Form_Glowna.DI_X_Nieparzysta.Value) * 2.83464, 0.0F, width / 2 + Convert.ToDouble(Form_Glowna.DI_X_Nieparzysta.Value) * 2.83464, height, 0.5F, CType(color_origin_linii, Color), LineStyle.Solid))
-                        Imposition.ImpositionHelper.CurrentPage.Elements.Add(New Line(0.0F, height / 2 + Convert.ToDouble(Form_Glowna.DI_Y_Nieparzysta.Value) * 2.83464, width, height / 2 + Convert.ToDouble(Form_Glowna.DI_Y_Nieparzysta.Value) * 2.83464, 0.5F, CType(color_origin_linii, Color), LineStyle.Solid))
+                        Imposition.ImpositionHelper.CurrentPage.Elements.Add(New Line(width / 2 + Convert.ToDouble(Form_Glowna.DI_X_Nieparzysta.Value) * 2.83464, 0.0F, width / 2 + Convert.ToDouble(Form_Glowna.DI_X_Nieparzysta.Value) * 2.83464, height, 0.5F, color_origin_linii, LineStyle.Solid))
+                        Imposition.ImpositionHelper.CurrentPage.Elements.Add(New Line(0.0F, height / 2 + Convert.ToDouble(Form_Glowna.DI_Y_Nieparzysta.Value) * 2.83464, width, height / 2 + Convert.ToDouble(Form_Glowna.DI_Y_Nieparzysta.Value) * 2.83464, 0.5F, color_origin_linii, LineStyle.Solid))
                     End If
                     If ImpoLoop = 2 Then
 
                         ' The second side uses the even-side offsets, so each side of the paper
                         ' can be aligned separately.
-                        Imposition.ImpositionHelper.CurrentPage.Elements.Add(New Line(width / 2 + Convert.ToDouble(Form_Glowna.DI_X_Parzysta.Value) * 2.83464, 0.0F, width / 2 + Convert.ToDouble(Form_Glowna.DI_X_Parzysta.Value) * 2.83464, height, 0.5F, CType(color_origin_linii, Color), LineStyle.Solid))
-                        Imposition.ImpositionHelper.CurrentPage.Elements.Add(New Line(0.0F, height / 2 + Convert.ToDouble(Form_Glowna.DI_Y_Parzysta.Value) * 2.83464, width, height / 2 + Convert.ToDouble(Form_Glowna.DI_Y_Parzysta.Value) * 2.83464, 0.5F, CType(color_origin_linii, Color), LineStyle.Solid))
+                        Imposition.ImpositionHelper.CurrentPage.Elements.Add(New Line(width / 2 + Convert.ToDouble(Form_Glowna.DI_X_Parzysta.Value) * 2.83464, 0.0F, width / 2 + Convert.ToDouble(Form_Glowna.DI_X_Parzysta.Value) * 2.83464, height, 0.5F, color_origin_linii, LineStyle.Solid))
+                        Imposition.ImpositionHelper.CurrentPage.Elements.Add(New Line(0.0F, height / 2 + Convert.ToDouble(Form_Glowna.DI_Y_Parzysta.Value) * 2.83464, width, height / 2 + Convert.ToDouble(Form_Glowna.DI_Y_Parzysta.Value) * 2.83464, 0.5F, color_origin_linii, LineStyle.Solid))
                     End If
 
                     Dim color_origin_linii_srodkowe As Color = New CmykColor(0, 0, 0, 0.5F)
                     ' naniesienie linii srodkowych
 
-                    Imposition.ImpositionHelper.CurrentPage.Elements.Add(New Line(width / 2, 0.0F, width / 2, height, 0.5F, CType(color_origin_linii_srodkowe, Color), LineStyle.DashLarge))
-                    Imposition.ImpositionHelper.CurrentPage.Elements.Add(New Line(0.0F, height / 2, width, height / 2, 0.5F, CType(color_origin_linii_srodkowe, Color), LineStyle.DashLarge))
+                    Imposition.ImpositionHelper.CurrentPage.Elements.Add(New Line(width / 2, 0.0F, width / 2, height, 0.5F, color_origin_linii_srodkowe, LineStyle.DashLarge))
+                    Imposition.ImpositionHelper.CurrentPage.Elements.Add(New Line(0.0F, height / 2, width, height / 2, 0.5F, color_origin_linii_srodkowe, LineStyle.DashLarge))
 
 
                     RysujPozycjonowanie()

@@ -45,7 +45,7 @@ Partial Public Class Form_PasekWykonaj
             If Znaczniki_Brutto.zbSpot = False Then litera = New ceTe.DynamicPDF.CmykColor(CType(Znaczniki_Brutto.zbC / 100, Single), CType(Znaczniki_Brutto.zbM / 100, Single), CType(Znaczniki_Brutto.zbY / 100, Single), CType(Znaczniki_Brutto.zbK / 100, Single))
             If Znaczniki_Brutto.zbSpot = True Then
                 Dim CMYK As New ceTe.DynamicPDF.CmykColor(CType(Znaczniki_Brutto.zbC / 100, Single), CType(Znaczniki_Brutto.zbM / 100, Single), CType(Znaczniki_Brutto.zbY / 100, Single), CType(Znaczniki_Brutto.zbK / 100, Single))
-                Dim CMYK_SPOT As New ceTe.DynamicPDF.SpotColorInk(CType(Znaczniki_Brutto.zbSpotName, String), CMYK)
+                Dim CMYK_SPOT As New ceTe.DynamicPDF.SpotColorInk(Znaczniki_Brutto.zbSpotName, CMYK)
                 litera = New ceTe.DynamicPDF.SpotColor(CType(Znaczniki_Brutto.zbSpotTinta / 100, Single), CMYK_SPOT)
                 ' For CutContourLine, the shared RegistrationSpotInk replaces the ink built just
                 ' above, and the name is not written to ResourceMap.

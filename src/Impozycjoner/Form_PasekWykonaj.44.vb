@@ -82,10 +82,10 @@ Namespace Impozycjoner
                         End If
                         ' The horizontal slack is split evenly on both sides. For example, width
                         ' 720, content 500 and margins 10 + 10 give (720 - 500 - 20) / 2 = 100.
-                        korektaH_prev_plyta = ((CSng(SettingsFileWriter.ThresholdY) - ImpositionHelper.MarginTopB) - My.Settings.MarginesPrawy - My.Settings.MarginesLewy) / 2
+                        korektaH_prev_plyta = ((SettingsFileWriter.ThresholdY - ImpositionHelper.MarginTopB) - My.Settings.MarginesPrawy - My.Settings.MarginesLewy) / 2
                         ' The vertical slack is not halved: all of it goes into the top margin, so
                         ' the content sits against the bottom edge.
-                        korektaV_prev_plyta = ((CSng(SettingsFileWriter.ThresholdX) - ImpositionHelper.MarginBottomA) - My.Settings.MarginesGorny - My.Settings.MarginesDolny)
+                        korektaV_prev_plyta = ((SettingsFileWriter.ThresholdX - ImpositionHelper.MarginBottomA) - My.Settings.MarginesGorny - My.Settings.MarginesDolny)
                         If Form_Glowna.sb_PoleZadruku.Checked = True Then
                             ' With the print area on, the press's bottom margin is kept free below
                             ' the content.

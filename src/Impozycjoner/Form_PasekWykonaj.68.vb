@@ -58,16 +58,16 @@ Partial Public Class Form_PasekWykonaj
             Dim Font_size As Single
             ' Text height is one eighth of the shorter side. Example: 80 by 120 pt gives 10 pt.
             If prostokat.Width > prostokat.Height Then
-                Font_size = CSng(prostokat.Height / 8.0F)
+                Font_size = prostokat.Height / 8.0F
             Else
-                Font_size = CSng(prostokat.Width / 8.0F)
+                Font_size = prostokat.Width / 8.0F
             End If
             ' The label is rotated about its own origin, so the origin is moved to the corner that
             ' brings the turned text back over the block.
             If Obrot_sym = 0 Then xmn = 0 : ymn = 0
-            If Obrot_sym = 180 Then xmn = CSng(prostokat.Width) : ymn = CSng(prostokat.Height)
-            If Obrot_sym = 90 Then xmn = CSng(prostokat.Width) : ymn = 0
-            If Obrot_sym = 270 Then xmn = 0 : ymn = CSng(prostokat.Height)
+            If Obrot_sym = 180 Then xmn = prostokat.Width : ymn = prostokat.Height
+            If Obrot_sym = 90 Then xmn = prostokat.Width : ymn = 0
+            If Obrot_sym = 270 Then xmn = 0 : ymn = prostokat.Height
 
 
             Dim InsDes As Label = Nothing
@@ -219,8 +219,8 @@ Partial Public Class Form_PasekWykonaj
             End If
 
             If Obrazek.Angle = 180 Then
-                xmn = CSng(-obrazek.Width)
-                ymn = CSng(-obrazek.Height)
+                xmn = -obrazek.Width
+                ymn = -obrazek.Height
                 If ImpositionHelper.PageTotalA Mod 2 = 1 Then
 
                     TrimBox = New Path(x_ark_img + Lpx + xmn, y_ark_img + Lpx + ymn, CzarnyColor, Nothing, CSng(Lpx / 2), LineStyle.Solid, True)
@@ -252,7 +252,7 @@ Partial Public Class Form_PasekWykonaj
             If Obrazek.Angle = 90 Then
                 ' Turning 90 about the origin puts the box at x from -Height to 0 and y from 0 to
                 ' Width, so only x is shifted and the Height and Width terms swap below.
-                xmn = CSng(-obrazek.Height)
+                xmn = -obrazek.Height
                 ymn = 0
                 If ImpositionHelper.PageTotalA Mod 2 = 1 Then
 
@@ -288,7 +288,7 @@ Partial Public Class Form_PasekWykonaj
                 xmn = 0
                 ' Turning 270 puts the box at x from 0 to Height and y from -Width to 0, so only y
                 ' is shifted.
-                ymn = CSng(-obrazek.Width)
+                ymn = -obrazek.Width
                 If ImpositionHelper.PageTotalA Mod 2 = 1 Then
 
                     TrimBox = New Path(x_ark_img + Lpx + xmn, y_ark_img + Lpx + Lpx + Lpx + Lpx + ymn, CzarnyColor, Nothing, CSng(Lpx / 2), LineStyle.Solid, True)
@@ -336,9 +336,9 @@ Partial Public Class Form_PasekWykonaj
             Dim Font_size As Single
             ' Font size comes from the full bleed frame, not the trimmed image.
             If prostokat.Width > prostokat.Height Then
-                Font_size = CSng(prostokat.Height / 8.0F)
+                Font_size = prostokat.Height / 8.0F
             Else
-                Font_size = CSng(prostokat.Width / 8.0F)
+                Font_size = prostokat.Width / 8.0F
             End If
 
             ' The label shares the frame's origin, size and angle, so it rotates with the frame
