@@ -76,8 +76,8 @@ Partial Public Class Form_PasekWykonaj
                         Dim Cell_adnotacja_stopka As ceTe.DynamicPDF.PageElements.TableCell
                         pdfwork_adnotacji_stopka.BorderWidth = 1
                         pdfwork_adnotacji_stopka.Padding = 2
-                        pdfwork_adnotacji_stopka.Align = CType(2, ceTe.DynamicPDF.TextAlign)
-                        pdfwork_adnotacji_stopka.VAlign = CType(2, ceTe.DynamicPDF.VAlign)
+                        pdfwork_adnotacji_stopka.Align = ceTe.DynamicPDF.TextAlign.Right
+                        pdfwork_adnotacji_stopka.VAlign = ceTe.DynamicPDF.VAlign.Bottom
 
                         ' One column as wide as the cell, so the label spans the full cell width.
                         pdfwork_adnotacji_stopka.Columns.Add(Imposition.ImpositionHelper.SpacingG * 2.8346456692913384)
@@ -95,8 +95,8 @@ Partial Public Class Form_PasekWykonaj
                         Dim Cell_adnotacja_stopka2 As ceTe.DynamicPDF.PageElements.TableCell
                         pdfwork_adnotacji_stopka2.BorderWidth = 1
                         pdfwork_adnotacji_stopka2.Padding = 0
-                        pdfwork_adnotacji_stopka2.Align = CType(1, ceTe.DynamicPDF.TextAlign)
-                        pdfwork_adnotacji_stopka2.VAlign = CType(2, ceTe.DynamicPDF.VAlign)
+                        pdfwork_adnotacji_stopka2.Align = ceTe.DynamicPDF.TextAlign.Center
+                        pdfwork_adnotacji_stopka2.VAlign = ceTe.DynamicPDF.VAlign.Bottom
                         pdfwork_adnotacji_stopka2.Columns.Add(Imposition.ImpositionHelper.SpacingG * 2.8346456692913384)
 
 
