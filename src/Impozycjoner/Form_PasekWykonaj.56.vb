@@ -120,9 +120,7 @@ Partial Public Class Form_PasekWykonaj
 
         Try
 
-            Dim Wynik As Boolean = SettingsFileWriter.TryReadPageGeometry(nazwa_pliku, strona_pliku, True)
-
-            If Wynik = False Then Return ""
+            If SettingsFileWriter.TryReadPageGeometry(nazwa_pliku, strona_pliku, True) = False Then Return ""
         Catch ex As Exception
             Dim wyl As Integer
 
