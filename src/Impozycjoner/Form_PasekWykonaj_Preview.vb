@@ -21,7 +21,7 @@ Partial Public Class Form_PasekWykonaj
         ' call set during this run.
         ImpositionHelper.ShowPreview = False
         CurrentPage = 0
-        Dim LL As Integer = 0
+        Dim liczbaStronArkusza As Integer = 0
         ' The user's margins are saved once because each pass of the loop overwrites My.Settings
         ' margins for its own side.
         Dim MarginesLewy As Single = My.Settings.MarginesLewy
@@ -31,10 +31,10 @@ Partial Public Class Form_PasekWykonaj
 
         ' Full duplex (B or C) gives two sides, front N=1 and back N=2; every other mode gives
         ' one.
-        If Form_Glowna.ButtonX_DwustronnyPelnyB.Checked Or Form_Glowna.ButtonX_DwustronnyPelnyC.Checked Then LL = 2 Else LL = 1
+        If Form_Glowna.ButtonX_DwustronnyPelnyB.Checked Or Form_Glowna.ButtonX_DwustronnyPelnyC.Checked Then liczbaStronArkusza = 2 Else liczbaStronArkusza = 1
 
 
-        For N As Integer = 1 To LL
+        For N As Integer = 1 To liczbaStronArkusza
 
             ' Restores the saved margins so the second side starts from the user's values and not
             ' from the first side's adjusted ones.
