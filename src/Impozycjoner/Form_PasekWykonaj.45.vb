@@ -295,12 +295,12 @@ Partial Public Class Form_PasekWykonaj
                     ImpositionHelper.CurrentPage = New ceTe.DynamicPDF.Page(gw_strony, gh_strony, 0)
                     Dim cp1 As New ceTe.DynamicPDF.CmykColor(0, 0, 0, 0)
                     Dim cp2 As New ceTe.DynamicPDF.CmykColor(0, 1, 1, 0)
-                    Dim cp3 As New ceTe.DynamicPDF.CmykColor(0, 0, 0.25, 0)
+                    Dim kolorLiniiSrodkowych As New ceTe.DynamicPDF.CmykColor(0, 0, 0.25, 0)
                     If SettingsFileWriter.IsLoaded And Form_Glowna.SB_PZ_CyfraPapier.Value = True And Form_Glowna.RB_TrybOffsetowy.Value = False Then
                         ' With a loaded settings file on digital custom paper, thin yellow guides
                         ' (0.5 pt) mark the sheet's centre lines.
-                        ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(gw_strony / 2, 0, gw_strony / 2, gh_strony, 0.5, cp3))
-                        ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(0, gh_strony / 2, gw_strony, gh_strony / 2, 0.5, cp3))
+                        ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(gw_strony / 2, 0, gw_strony / 2, gh_strony, 0.5, kolorLiniiSrodkowych))
+                        ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(0, gh_strony / 2, gw_strony, gh_strony / 2, 0.5, kolorLiniiSrodkowych))
                     End If
                     ' Column values and angles for this row must be loaded before ComputeOffsets,
                     ' and all of the placement and mark drawing below uses the result.
