@@ -20,26 +20,26 @@ Partial Public Class Form_PasekWykonaj
         '======================================================================================================================
         'funkcja rysująca znaczniki netto
         '======================================================================================================================
-        Dim l, t, tmp1, tmp2, horizoffsetnetto As Single
+        Dim l, t, szerNetto, wysNetto, horizoffsetnetto As Single
         Dim i, j, kontrolaN, kontrolaP As Int32
 
-        ' tmp1 and tmp2 stay 0 when no mode or angle branch below matches. The centre marks then
+        ' szerNetto and wysNetto stay 0 when no mode or angle branch below matches. The centre marks then
         ' land on top of the edge marks.
-        tmp1 = 0
-        tmp2 = 0
+        szerNetto = 0
+        wysNetto = 0
         ' If CurrentOpenMode matches neither looked-up mode, SheetCountA, SheetCountB and both
         ' scale factors keep their earlier values.
         If SettingsFileWriter.CurrentOpenMode = StringTable.LookupText(104850) Then
             ImpositionHelper.ScaleFactorA = ImpositionHelper.SpacingG
             ImpositionHelper.ScaleFactorB = ImpositionHelper.SpacingH
-            tmp1 = Form_Glowna.NUD_HNetto_i.Value
-            tmp2 = Form_Glowna.NUD_VNetto_i.Value
+            szerNetto = Form_Glowna.NUD_HNetto_i.Value
+            wysNetto = Form_Glowna.NUD_VNetto_i.Value
 
             ' Under the 90 degree rotation, the horizontal and vertical net sizes swap, so the
             ' centre-mark offsets follow the turned pages.
             If Form_Glowna.ButtonX_Obrot_90.Checked = True Then
-                tmp1 = Form_Glowna.NUD_VNetto_i.Value
-                tmp2 = Form_Glowna.NUD_HNetto_i.Value
+                szerNetto = Form_Glowna.NUD_VNetto_i.Value
+                wysNetto = Form_Glowna.NUD_HNetto_i.Value
             End If
             ' SheetCountB drives the loop of marks along l, and SheetCountA drives the loop along
             ' t.
@@ -49,18 +49,18 @@ Partial Public Class Form_PasekWykonaj
 
         If SettingsFileWriter.CurrentOpenMode = StringTable.LookupText(96570) Then
             ' Only angles 0, 90, 180 and 270 are handled. For any other value, ScaleFactorA and
-            ' ScaleFactorB keep whatever they held before, and tmp1 and tmp2 stay 0.
+            ' ScaleFactorB keep whatever they held before, and szerNetto and wysNetto stay 0.
             If SheetLayout.AngleGrid(1, 1) = 0 Or SheetLayout.AngleGrid(1, 1) = 180 Then
                 ImpositionHelper.ScaleFactorA = ImpositionHelper.SpacingG
                 ImpositionHelper.ScaleFactorB = ImpositionHelper.SpacingH
-                tmp1 = ImpositionHelper.SpacingE
-                tmp2 = ImpositionHelper.SpacingF
+                szerNetto = ImpositionHelper.SpacingE
+                wysNetto = ImpositionHelper.SpacingF
             End If
             If SheetLayout.AngleGrid(1, 1) = 90 Or SheetLayout.AngleGrid(1, 1) = 270 Then
                 ImpositionHelper.ScaleFactorA = ImpositionHelper.SpacingH
                 ImpositionHelper.ScaleFactorB = ImpositionHelper.SpacingG
-                tmp1 = ImpositionHelper.SpacingF
-                tmp2 = ImpositionHelper.SpacingE
+                szerNetto = ImpositionHelper.SpacingF
+                wysNetto = ImpositionHelper.SpacingE
             End If
             ImpositionHelper.SheetCountB = SheetLayout.RowCount
             ImpositionHelper.SheetCountA = SheetLayout.ColumnCount
@@ -211,11 +211,11 @@ Partial Public Class Form_PasekWykonaj
                     t = My.Settings.MarginesGorny + ImpositionHelper.MarginRightA
                     'Rysowanie linii- pomiar netto górny- lewy
                     ImpositionHelper.CurrentPage.Elements.Add(New Line(l * 2.83464, t * 2.83464, l * 2.83464, (t + CSng(Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value)) * 2.83464, CSng(Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), NetKolor))
-                    ' Centre marks are drawn only beside the first mark of each pair, half of tmp1
-                    ' to the right of it. With tmp1 = 90, the centre mark sits 45 mm further
+                    ' Centre marks are drawn only beside the first mark of each pair, half of szerNetto
+                    ' to the right of it. With szerNetto = 90, the centre mark sits 45 mm further
                     ' right.
                     If Znaczniki_Netto.sb_ZaznaczSrodekNetto.Value = True Then
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line((l + tmp1 / 2) * 2.83464, t * 2.83464, (l + tmp1 / 2) * 2.83464, (t + CSng(Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value)) * 2.83464, CSng(Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), NetKolor))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line((l + szerNetto / 2) * 2.83464, t * 2.83464, (l + szerNetto / 2) * 2.83464, (t + CSng(Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value)) * 2.83464, CSng(Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), NetKolor))
                     End If
 
                     l = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + (i - 1) * ImpositionHelper.ScaleFactorA + ImpositionHelper.StepsC(kontrolaN) + horizoffsetnetto
@@ -226,7 +226,7 @@ Partial Public Class Form_PasekWykonaj
 
                     ImpositionHelper.CurrentPage.Elements.Add(New Line(l * 2.83464, t * 2.83464, l * 2.83464, (t + CSng(Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value)) * 2.83464, CSng(Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), NetKolor))
                     If Znaczniki_Netto.sb_ZaznaczSrodekNetto.Value = True Then
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line((l + tmp1 / 2) * 2.83464, t * 2.83464, (l + tmp1 / 2) * 2.83464, (t + CSng(Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value)) * 2.83464, CSng(Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), NetKolor))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line((l + szerNetto / 2) * 2.83464, t * 2.83464, (l + szerNetto / 2) * 2.83464, (t + CSng(Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value)) * 2.83464, CSng(Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), NetKolor))
                     End If
 
                     kontrolaN = kontrolaN + 1
@@ -251,7 +251,7 @@ Partial Public Class Form_PasekWykonaj
 
                     ImpositionHelper.CurrentPage.Elements.Add(New Line(l * 2.83464, t * 2.83464, l * 2.83464, (t + CSng(Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value)) * 2.83464, CSng(Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), NetKolor))
                     If Znaczniki_Netto.sb_ZaznaczSrodekNetto.Value = True Then
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line((l + tmp1 / 2) * 2.83464, t * 2.83464, (l + tmp1 / 2) * 2.83464, (t + CSng(Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value)) * 2.83464, CSng(Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), NetKolor))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line((l + szerNetto / 2) * 2.83464, t * 2.83464, (l + szerNetto / 2) * 2.83464, (t + CSng(Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value)) * 2.83464, CSng(Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), NetKolor))
                     End If
                     l = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + (i - 1) * ImpositionHelper.ScaleFactorA + ImpositionHelper.StepsC(kontrolaN) + horizoffsetnetto
                     t = My.Settings.MarginesGorny + ImpositionHelper.MarginBottomA - ImpositionHelper.MarginRightB - CSng(Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value)
@@ -259,7 +259,7 @@ Partial Public Class Form_PasekWykonaj
 
                     ImpositionHelper.CurrentPage.Elements.Add(New Line(l * 2.83464, t * 2.83464, l * 2.83464, (t + CSng(Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value)) * 2.83464, CSng(Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), NetKolor))
                     If Znaczniki_Netto.sb_ZaznaczSrodekNetto.Value = True Then
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line((l + tmp1 / 2) * 2.83464, t * 2.83464, (l + tmp1 / 2) * 2.83464, (t + CSng(Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value)) * 2.83464, CSng(Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), NetKolor))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line((l + szerNetto / 2) * 2.83464, t * 2.83464, (l + szerNetto / 2) * 2.83464, (t + CSng(Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value)) * 2.83464, CSng(Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), NetKolor))
                     End If
                     kontrolaN = kontrolaN + 1
                     l = CSng(My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + i * ImpositionHelper.ScaleFactorA - ImpositionHelper.StepsB(kontrolaN) + horizoffsetnetto)
@@ -295,9 +295,9 @@ Partial Public Class Form_PasekWykonaj
 
                     ImpositionHelper.CurrentPage.Elements.Add(New Line(l * 2.83464, t * 2.83464, (l + CSng(Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value)) * 2.83464, t * 2.83464, CSng(Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), NetKolor))
                     If Znaczniki_Netto.sb_ZaznaczSrodekNetto.Value = True Then
-                        ' The row centre mark sits half of tmp2 below the first mark of the pair,
-                        ' so tmp2 = 60 puts it 30 mm lower.
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line(l * 2.83464, (t + tmp2 / 2) * 2.83464, (l + CSng(Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value)) * 2.83464, (t + tmp2 / 2) * 2.83464, CSng(Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), NetKolor))
+                        ' The row centre mark sits half of wysNetto below the first mark of the pair,
+                        ' so wysNetto = 60 puts it 30 mm lower.
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line(l * 2.83464, (t + wysNetto / 2) * 2.83464, (l + CSng(Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value)) * 2.83464, (t + wysNetto / 2) * 2.83464, CSng(Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), NetKolor))
                     End If
 
                     t = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + (j - 1) * ImpositionHelper.ScaleFactorB + ImpositionHelper.StepsD(kontrolaP)
@@ -308,7 +308,7 @@ Partial Public Class Form_PasekWykonaj
 
                     ImpositionHelper.CurrentPage.Elements.Add(New Line(l * 2.83464, t * 2.83464, (l + CSng(Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value)) * 2.83464, t * 2.83464, CSng(Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), NetKolor))
                     If Znaczniki_Netto.sb_ZaznaczSrodekNetto.Value = True Then
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line(l * 2.83464, (t + tmp2 / 2) * 2.83464, (l + CSng(Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value)) * 2.83464, (t + tmp2 / 2) * 2.83464, CSng(Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), NetKolor))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line(l * 2.83464, (t + wysNetto / 2) * 2.83464, (l + CSng(Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value)) * 2.83464, (t + wysNetto / 2) * 2.83464, CSng(Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), NetKolor))
                     End If
                     kontrolaP = kontrolaP + 1
                     t = CSng(My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + j * ImpositionHelper.ScaleFactorB - ImpositionHelper.StepsA(kontrolaP))
@@ -330,7 +330,7 @@ Partial Public Class Form_PasekWykonaj
 
                     ImpositionHelper.CurrentPage.Elements.Add(New Line(l * 2.83464, t * 2.83464, (l + CSng(Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value)) * 2.83464, t * 2.83464, CSng(Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), NetKolor))
                     If Znaczniki_Netto.sb_ZaznaczSrodekNetto.Value = True Then
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line(l * 2.83464, (t + tmp2 / 2) * 2.83464, (l + CSng(Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value)) * 2.83464, (t + tmp2 / 2) * 2.83464, CSng(Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), NetKolor))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line(l * 2.83464, (t + wysNetto / 2) * 2.83464, (l + CSng(Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value)) * 2.83464, (t + wysNetto / 2) * 2.83464, CSng(Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), NetKolor))
                     End If
                     t = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + (j - 1) * ImpositionHelper.ScaleFactorB + ImpositionHelper.StepsD(kontrolaP) + SettingsFileWriter.FadeSpeed
                     l = My.Settings.MarginesLewy + ImpositionHelper.MarginTopB - ImpositionHelper.FoldTolerance - CSng(Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value)
@@ -338,7 +338,7 @@ Partial Public Class Form_PasekWykonaj
 
                     ImpositionHelper.CurrentPage.Elements.Add(New Line(l * 2.83464, t * 2.83464, (l + CSng(Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value)) * 2.83464, t * 2.83464, CSng(Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), NetKolor))
                     If Znaczniki_Netto.sb_ZaznaczSrodekNetto.Value = True Then
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line(l * 2.83464, (t + tmp2 / 2) * 2.83464, (l + CSng(Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value)) * 2.83464, (t + tmp2 / 2) * 2.83464, CSng(Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), NetKolor))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line(l * 2.83464, (t + wysNetto / 2) * 2.83464, (l + CSng(Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value)) * 2.83464, (t + wysNetto / 2) * 2.83464, CSng(Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), NetKolor))
                     End If
                     kontrolaP = kontrolaP + 1
                     t = CSng(My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + j * ImpositionHelper.ScaleFactorB - ImpositionHelper.StepsA(kontrolaP) + SettingsFileWriter.FadeSpeed)
