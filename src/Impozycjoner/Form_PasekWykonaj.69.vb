@@ -19,28 +19,28 @@ Partial Public Class Form_PasekWykonaj
             If Form_Glowna.sb_OsiePapieru.Value = True Then
                 ' Shifted axes use 25% black; the dashed centre lines below use 50% black, so the
                 ' two sets stay distinguishable.
-                Dim JPDF As CmykColor = New CmykColor(0, 0, 0, 0.25)
+                Dim kolorOsiPrzesuniecia As CmykColor = New CmykColor(0, 0, 0, 0.25)
                 ' Shifts are in millimetres; 2.83464 converts them to points, so a 10 mm shift
                 ' moves the axis about 28.35 pt from the sheet centre.
                 If aktual_page = 1 Then
                     '--- linia horyzontalna
-                    ImpositionHelper.CurrentPage.Elements.Add(New Line((H1pt / 2.0!) + (Form_Glowna.DI_X_Nieparzysta.Value * 2.83464), 0, (H1pt / 2) + (Form_Glowna.DI_X_Nieparzysta.Value * 2.83464), V1pt, 0.5, JPDF, ceTe.DynamicPDF.LineStyle.Solid))
+                    ImpositionHelper.CurrentPage.Elements.Add(New Line((H1pt / 2.0!) + (Form_Glowna.DI_X_Nieparzysta.Value * 2.83464), 0, (H1pt / 2) + (Form_Glowna.DI_X_Nieparzysta.Value * 2.83464), V1pt, 0.5, kolorOsiPrzesuniecia, ceTe.DynamicPDF.LineStyle.Solid))
                     '--- linia vertikalna
-                    ImpositionHelper.CurrentPage.Elements.Add(New Line(0, (V1pt / 2.0!) + (Form_Glowna.DI_Y_Nieparzysta.Value * 2.83464), H1pt, (V1pt / 2.0!) + (Form_Glowna.DI_Y_Nieparzysta.Value * 2.83464), 0.5, JPDF, ceTe.DynamicPDF.LineStyle.Solid))
+                    ImpositionHelper.CurrentPage.Elements.Add(New Line(0, (V1pt / 2.0!) + (Form_Glowna.DI_Y_Nieparzysta.Value * 2.83464), H1pt, (V1pt / 2.0!) + (Form_Glowna.DI_Y_Nieparzysta.Value * 2.83464), 0.5, kolorOsiPrzesuniecia, ceTe.DynamicPDF.LineStyle.Solid))
                 End If
                 ' Page 2 uses the even-page shifts. Any page other than 1 or 2 gets only the
                 ' dashed centre lines.
                 If aktual_page = 2 Then
                     '--- linia horyzontalna
-                    ImpositionHelper.CurrentPage.Elements.Add(New Line((H1pt / 2) + (Form_Glowna.DI_X_Parzysta.Value * 2.83464), 0, (H1pt / 2) + (Form_Glowna.DI_X_Parzysta.Value * 2.83464), V1pt, 0.5, JPDF, ceTe.DynamicPDF.LineStyle.Solid))
+                    ImpositionHelper.CurrentPage.Elements.Add(New Line((H1pt / 2) + (Form_Glowna.DI_X_Parzysta.Value * 2.83464), 0, (H1pt / 2) + (Form_Glowna.DI_X_Parzysta.Value * 2.83464), V1pt, 0.5, kolorOsiPrzesuniecia, ceTe.DynamicPDF.LineStyle.Solid))
                     '--- linia vertikalna
-                    ImpositionHelper.CurrentPage.Elements.Add(New Line(0, (V1pt / 2) + (Form_Glowna.DI_Y_Parzysta.Value * 2.83464), H1pt, (V1pt / 2) + (Form_Glowna.DI_Y_Parzysta.Value * 2.83464), 0.5, JPDF, ceTe.DynamicPDF.LineStyle.Solid))
+                    ImpositionHelper.CurrentPage.Elements.Add(New Line(0, (V1pt / 2) + (Form_Glowna.DI_Y_Parzysta.Value * 2.83464), H1pt, (V1pt / 2) + (Form_Glowna.DI_Y_Parzysta.Value * 2.83464), 0.5, kolorOsiPrzesuniecia, ceTe.DynamicPDF.LineStyle.Solid))
                 End If
-                Dim JPDF2 As CmykColor = New CmykColor(0, 0, 0, 0.5)
+                Dim kolorOsiSrodkowych As CmykColor = New CmykColor(0, 0, 0, 0.5)
                 '--- linia horyzontalna - poziom srodek środek. 
-                ImpositionHelper.CurrentPage.Elements.Add(New Line((H1pt / 2.0!), 0, (H1pt / 2.0!), V1pt, 0.5, JPDF2, ceTe.DynamicPDF.LineStyle.DashLarge))
+                ImpositionHelper.CurrentPage.Elements.Add(New Line((H1pt / 2.0!), 0, (H1pt / 2.0!), V1pt, 0.5, kolorOsiSrodkowych, ceTe.DynamicPDF.LineStyle.DashLarge))
                 '--- linia vertikalna - poziom srodek środek. 
-                ImpositionHelper.CurrentPage.Elements.Add(New Line(0, (V1pt / 2.0!), H1pt, (V1pt / 2.0!), 0.5, JPDF2, ceTe.DynamicPDF.LineStyle.DashLarge))
+                ImpositionHelper.CurrentPage.Elements.Add(New Line(0, (V1pt / 2.0!), H1pt, (V1pt / 2.0!), 0.5, kolorOsiSrodkowych, ceTe.DynamicPDF.LineStyle.DashLarge))
                 RysujPozycjonowanie()
             End If
         End If
