@@ -133,23 +133,23 @@ Partial Public Class Form_PasekWykonaj
         Global.Imposition.ImpositionHelper.SheetCountB = Global.Imposition.ImpositionHelper.UsageRows   ' tymczasowo ustawienie zmiennej 
         Global.Imposition.ImpositionHelper.SheetCountA = Global.Imposition.ImpositionHelper.UsageColumns       ' tymczasowo ustawienie zmiennej
 
-        ' Color8 stays Nothing when gross marks are off. Every gross line below is guarded by the
+        ' kolorBrutto stays Nothing when gross marks are off. Every gross line below is guarded by the
         ' same check, so Nothing never reaches a Line.
-        Dim Color8 As ceTe.DynamicPDF.Color = Nothing
+        Dim kolorBrutto As ceTe.DynamicPDF.Color = Nothing
         If Global.My.Forms.Form_Glowna.ButtonX_ZnacznikiBrutto.Checked = True Then
             If Global.My.Forms.Znaczniki_Brutto.zbSpot = False Then
                 ' CMYK percentages from 0 to 100 become fractions, for example 40 becomes 0.4.
-                Color8 = New ceTe.DynamicPDF.CmykColor(Global.My.Forms.Znaczniki_Brutto.zbC / 100, Global.My.Forms.Znaczniki_Brutto.zbM / 100, Global.My.Forms.Znaczniki_Brutto.zbY / 100, Global.My.Forms.Znaczniki_Brutto.zbK / 100)
+                kolorBrutto = New ceTe.DynamicPDF.CmykColor(Global.My.Forms.Znaczniki_Brutto.zbC / 100, Global.My.Forms.Znaczniki_Brutto.zbM / 100, Global.My.Forms.Znaczniki_Brutto.zbY / 100, Global.My.Forms.Znaczniki_Brutto.zbK / 100)
             End If
             If Global.My.Forms.Znaczniki_Brutto.zbSpot = True Then
                 Dim myCMYKColor As New CmykColor(Global.My.Forms.Znaczniki_Brutto.zbC / 100, Global.My.Forms.Znaczniki_Brutto.zbM / 100, Global.My.Forms.Znaczniki_Brutto.zbY / 100, Global.My.Forms.Znaczniki_Brutto.zbK / 100)
                 Dim myInk As New SpotColorInk(Global.My.Forms.Znaczniki_Brutto.zbSpotName, myCMYKColor)
                 ' The gross tint is a percentage and is scaled to 0..1, as the net tint is.
-                Color8 = New SpotColor(Global.My.Forms.Znaczniki_Brutto.zbSpotTinta / 100, myInk)
+                kolorBrutto = New SpotColor(Global.My.Forms.Znaczniki_Brutto.zbSpotTinta / 100, myInk)
 
                 ' For the spot name that matches text 16958, the shared RegistrationSpotInk
                 ' replaces the ink built just above, and nothing is written to ResourceMap.
-                If Global.My.Forms.Znaczniki_Brutto.zbSpotName = Global.Resources2.StringTable.LookupText(16958) Then Color8 = New SpotColor(Global.My.Forms.Znaczniki_Brutto.zbSpotTinta / 100, Global.Imposition.ImpositionHelper.RegistrationSpotInk)
+                If Global.My.Forms.Znaczniki_Brutto.zbSpotName = Global.Resources2.StringTable.LookupText(16958) Then kolorBrutto = New SpotColor(Global.My.Forms.Znaczniki_Brutto.zbSpotTinta / 100, Global.Imposition.ImpositionHelper.RegistrationSpotInk)
                 If Global.My.Forms.Znaczniki_Brutto.zbSpotName <> Global.Resources2.StringTable.LookupText(16958) Then
                     ' Removing before adding leaves one entry per spot name, holding the current
                     ' C, M, Y and K values joined with text 16998.
@@ -159,10 +159,10 @@ Partial Public Class Form_PasekWykonaj
             End If
         End If
 
-        Dim Color16 As ceTe.DynamicPDF.Color = Nothing
+        Dim kolorNetto As ceTe.DynamicPDF.Color = Nothing
         If Global.My.Forms.Form_Glowna.ButtonX_ZnacznikiNetto.Checked = True Then
             If Global.My.Forms.Znaczniki_Netto.znSpot = False Then
-                Color16 = New ceTe.DynamicPDF.CmykColor(Global.My.Forms.Znaczniki_Netto.znC / 100, Global.My.Forms.Znaczniki_Netto.znM / 100, Global.My.Forms.Znaczniki_Netto.znY / 100, Global.My.Forms.Znaczniki_Netto.znK / 100)
+                kolorNetto = New ceTe.DynamicPDF.CmykColor(Global.My.Forms.Znaczniki_Netto.znC / 100, Global.My.Forms.Znaczniki_Netto.znM / 100, Global.My.Forms.Znaczniki_Netto.znY / 100, Global.My.Forms.Znaczniki_Netto.znK / 100)
             End If
             If Global.My.Forms.Znaczniki_Netto.znSpot = True Then
                 Dim myCMYKColor2 As New CmykColor(Global.My.Forms.Znaczniki_Netto.znC / 100, Global.My.Forms.Znaczniki_Netto.znM / 100, Global.My.Forms.Znaczniki_Netto.znY / 100, Global.My.Forms.Znaczniki_Netto.znK / 100)
@@ -170,11 +170,11 @@ Partial Public Class Form_PasekWykonaj
                 ' The net tint is divided by 100 here, while the gross tint is passed as it
                 ' stands. A stored 50 therefore means 0.5 for net marks but is passed as 50 for
                 ' gross marks.
-                Color16 = New SpotColor(Global.My.Forms.Znaczniki_Netto.znSpotTinta / 100, myInk2)
+                kolorNetto = New SpotColor(Global.My.Forms.Znaczniki_Netto.znSpotTinta / 100, myInk2)
 
                 ' Same registration-ink rule as for gross marks, again with the tint divided by
                 ' 100.
-                If Global.My.Forms.Znaczniki_Netto.znSpotName = Global.Resources2.StringTable.LookupText(16958) Then Color16 = New SpotColor(Global.My.Forms.Znaczniki_Netto.znSpotTinta / 100, Global.Imposition.ImpositionHelper.RegistrationSpotInk)
+                If Global.My.Forms.Znaczniki_Netto.znSpotName = Global.Resources2.StringTable.LookupText(16958) Then kolorNetto = New SpotColor(Global.My.Forms.Znaczniki_Netto.znSpotTinta / 100, Global.Imposition.ImpositionHelper.RegistrationSpotInk)
                 If Global.My.Forms.Znaczniki_Netto.znSpotName <> Global.Resources2.StringTable.LookupText(16958) Then
                     Global.SettingsExport.SettingsFileWriter.ResourceMap.Remove(Global.My.Forms.Znaczniki_Netto.znSpotName)
                     Global.SettingsExport.SettingsFileWriter.ResourceMap.Add(Global.My.Forms.Znaczniki_Netto.znSpotName, CStr(Global.My.Forms.Znaczniki_Netto.znC) & Global.Resources2.StringTable.LookupText(16998) & CStr(Global.My.Forms.Znaczniki_Netto.znM) & Global.Resources2.StringTable.LookupText(16998) & CStr(Global.My.Forms.Znaczniki_Netto.znY) & Global.Resources2.StringTable.LookupText(16998) & CStr(Global.My.Forms.Znaczniki_Netto.znK))
@@ -215,7 +215,7 @@ Partial Public Class Form_PasekWykonaj
         ' ZnacznikBrutto_Gora and runs its full length, so its far end always lands at
         ' MarginesGorny + MarginBottomA − MarginRightB whatever length is chosen. Thickness is
         ' passed without conversion.
-        If Global.My.Forms.Form_Glowna.ButtonX_ZnacznikiBrutto.Checked = True Then Global.Imposition.ImpositionHelper.CurrentPage.Elements.Add(New PageElements.Line((ZnacznikBrutto_X1) * 2.83464, (ZnacznikBrutto_Gora) * 2.83464, (ZnacznikBrutto_X1) * 2.83464, (ZnacznikBrutto_Gora + Global.My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value) * 2.83464, CSng(Global.My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Color8))
+        If Global.My.Forms.Form_Glowna.ButtonX_ZnacznikiBrutto.Checked = True Then Global.Imposition.ImpositionHelper.CurrentPage.Elements.Add(New PageElements.Line((ZnacznikBrutto_X1) * 2.83464, (ZnacznikBrutto_Gora) * 2.83464, (ZnacznikBrutto_X1) * 2.83464, (ZnacznikBrutto_Gora + Global.My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value) * 2.83464, CSng(Global.My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), kolorBrutto))
 
         ' The net mark sits one spacing inside the left gross mark, and both parities use the same
         ' rule.
@@ -227,9 +227,9 @@ Partial Public Class Form_PasekWykonaj
             ZnacznikNetto_X = ZnacznikBrutto_X1 + Global.My.Forms.Form_Glowna.SpacingInput.Value
         End If
 
-        ' The net line uses its own length and thickness settings, and Color16 is Nothing only
+        ' The net line uses its own length and thickness settings, and kolorNetto is Nothing only
         ' when this check is false.
-        If Global.My.Forms.Form_Glowna.ButtonX_ZnacznikiNetto.Checked = True Then Global.Imposition.ImpositionHelper.CurrentPage.Elements.Add(New PageElements.Line((ZnacznikNetto_X) * 2.83464, (ZnacznikNetto_Gora) * 2.83464, (ZnacznikNetto_X) * 2.83464, (ZnacznikNetto_Gora + Global.My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value) * 2.83464, CSng(Global.My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), Color16))
+        If Global.My.Forms.Form_Glowna.ButtonX_ZnacznikiNetto.Checked = True Then Global.Imposition.ImpositionHelper.CurrentPage.Elements.Add(New PageElements.Line((ZnacznikNetto_X) * 2.83464, (ZnacznikNetto_Gora) * 2.83464, (ZnacznikNetto_X) * 2.83464, (ZnacznikNetto_Gora + Global.My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value) * 2.83464, CSng(Global.My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), kolorNetto))
 
         If k Mod 2 = 1 Then 'numer slupka: nieparzyste
             ' For odd columns the right gross mark is pulled left by BoostRamki, while even
@@ -247,7 +247,7 @@ Partial Public Class Form_PasekWykonaj
             ZnacznikBrutto_X2 = My.Settings.MarginesLewy + Global.Imposition.ImpositionHelper.GripOffsetA + (k) * Global.Imposition.ImpositionHelper.ScaleFactorA + DmiennaPomocniczaDoObsluzeniaSztywnejOprawionegoPionowego
         End If
 
-        If Global.My.Forms.Form_Glowna.ButtonX_ZnacznikiBrutto.Checked = True Then Global.Imposition.ImpositionHelper.CurrentPage.Elements.Add(New PageElements.Line((ZnacznikBrutto_X2) * 2.83464, (ZnacznikBrutto_Gora) * 2.83464, (ZnacznikBrutto_X2) * 2.83464, (ZnacznikBrutto_Gora + Global.My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value) * 2.83464, CSng(Global.My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Color8))
+        If Global.My.Forms.Form_Glowna.ButtonX_ZnacznikiBrutto.Checked = True Then Global.Imposition.ImpositionHelper.CurrentPage.Elements.Add(New PageElements.Line((ZnacznikBrutto_X2) * 2.83464, (ZnacznikBrutto_Gora) * 2.83464, (ZnacznikBrutto_X2) * 2.83464, (ZnacznikBrutto_Gora + Global.My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value) * 2.83464, CSng(Global.My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), kolorBrutto))
 
         ' The net mark sits one spacing inside the right gross mark, for both parities.
         If k Mod 2 = 1 Then 'numer slupka: nieparzyste
@@ -258,7 +258,7 @@ Partial Public Class Form_PasekWykonaj
             ZnacznikNetto_X = ZnacznikBrutto_X2 - Global.My.Forms.Form_Glowna.SpacingInput.Value
         End If
 
-        If Global.My.Forms.Form_Glowna.ButtonX_ZnacznikiNetto.Checked = True Then Global.Imposition.ImpositionHelper.CurrentPage.Elements.Add(New PageElements.Line((ZnacznikNetto_X) * 2.83464, (ZnacznikNetto_Gora) * 2.83464, (ZnacznikNetto_X) * 2.83464, (ZnacznikNetto_Gora + Global.My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value) * 2.83464, CSng(Global.My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), Color16))
+        If Global.My.Forms.Form_Glowna.ButtonX_ZnacznikiNetto.Checked = True Then Global.Imposition.ImpositionHelper.CurrentPage.Elements.Add(New PageElements.Line((ZnacznikNetto_X) * 2.83464, (ZnacznikNetto_Gora) * 2.83464, (ZnacznikNetto_X) * 2.83464, (ZnacznikNetto_Gora + Global.My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value) * 2.83464, CSng(Global.My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), kolorNetto))
 
     End Sub
 
