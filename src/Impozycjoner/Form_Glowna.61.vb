@@ -320,27 +320,27 @@ Partial Public Class Form_Glowna
         If wybrana_kolumna >= 1 And wybrany_wiersz >= 1 And wybrana_kolumna_DOWN >= 1 And wybrany_wiersz_DOWN >= 1 Then
             Dim ik As Int32 = 0 'Kolumna
             Dim j As Int32 = 0 'Wiersz
-            Dim kC1 As Int32 = 0
-            Dim kC22 As Int32 = 0
-            Dim z1 As Int32 = 0
-            Dim z22 As Int32 = 0
+            Dim kolumna_od As Int32 = 0
+            Dim kolumna_do As Int32 = 0
+            Dim wiersz_od As Int32 = 0
+            Dim wiersz_do As Int32 = 0
             '===============================
             If wybrana_kolumna >= wybrana_kolumna_DOWN Then
-                kC22 = wybrana_kolumna
-                kC1 = wybrana_kolumna_DOWN
+                kolumna_do = wybrana_kolumna
+                kolumna_od = wybrana_kolumna_DOWN
             Else
-                kC1 = wybrana_kolumna
-                kC22 = wybrana_kolumna_DOWN
+                kolumna_od = wybrana_kolumna
+                kolumna_do = wybrana_kolumna_DOWN
             End If
             If wybrany_wiersz >= wybrany_wiersz_DOWN Then
-                z22 = wybrany_wiersz
-                z1 = wybrany_wiersz_DOWN
+                wiersz_do = wybrany_wiersz
+                wiersz_od = wybrany_wiersz_DOWN
             Else
-                z1 = wybrany_wiersz
-                z22 = wybrany_wiersz_DOWN
+                wiersz_od = wybrany_wiersz
+                wiersz_do = wybrany_wiersz_DOWN
             End If
-            For ik = kC1 To kC22
-                For j = z1 To z22
+            For ik = kolumna_od To kolumna_do
+                For j = wiersz_od To wiersz_do
                     If ImpositionHelper.Pozycja_Zablokowana(ik, j, wybrana_strona) = True Then
                         ImpositionHelper.Pozycja_Zablokowana(ik, j, wybrana_strona) = False
                     Else
