@@ -224,8 +224,8 @@ Namespace Impozycjoner
             ' The file list is rebuilt from column 6 on every call. Duplicate paths are skipped,
             ' so five pages taken from two files give a count of 2.
             ImpositionHelper.ListaWszystkichAdresowdopliku.Clear()
-            For Each s333 As DataGridViewRow In DGW_ListaPlikowI.Rows
-                Dim Adres As String = DGW_ListaPlikowI(6, s333.Index).Value
+            For Each wiersz As DataGridViewRow In DGW_ListaPlikowI.Rows
+                Dim Adres As String = DGW_ListaPlikowI(6, wiersz.Index).Value
                 If ImpositionHelper.ListaWszystkichAdresowdopliku.Contains(Adres) = False Then
                     ImpositionHelper.ListaWszystkichAdresowdopliku.Add(Adres)
                 End If
