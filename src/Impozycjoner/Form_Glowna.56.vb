@@ -247,13 +247,13 @@ Partial Public Class Form_Glowna
             ' selection must then exist, or SelectedItem.ToString fails.
             If SB_PZ_CyfraPapier.Value Then
 
-                Dim T1() As String
+                Dim wymiary() As String
                 ' The item's part before its name separator must hold width and height joined by
                 ' their separator, as the paper list builds them. Val reads only the leading number of
-                ' each part and gives 0 when none is there. With no separator, T1(1) is out of range.
-                T1 = Split(Split(CB_papier_cyfra.SelectedItem.ToString, Resources2.StringTable.LookupText(60246))(0), Resources2.StringTable.LookupText(10634))
-                NUD_RPapieru_Szer_Cyfra.Value = CInt(Val(T1(0)))
-                NUD_RPapieru_Wys_Cyfra.Value = CInt(Val(T1(1)))
+                ' each part and gives 0 when none is there. With no separator, wymiary(1) is out of range.
+                wymiary = Split(Split(CB_papier_cyfra.SelectedItem.ToString, Resources2.StringTable.LookupText(60246))(0), Resources2.StringTable.LookupText(10634))
+                NUD_RPapieru_Szer_Cyfra.Value = CInt(Val(wymiary(0)))
+                NUD_RPapieru_Wys_Cyfra.Value = CInt(Val(wymiary(1)))
                 NUD_RPapieru_Szer_Cyfra.Enabled = False
 
                 NUD_RPapieru_Wys_Cyfra.Enabled = False
@@ -293,13 +293,13 @@ Partial Public Class Form_Glowna
             NUD_RPapieru_Szer_I.Enabled = True
             NUD_RPapieru_Wys_I.Enabled = True
         Else
-            Dim T1() As String
+            Dim wymiary() As String
             ' Same format as the digital paper list: width and height before the name separator. A
             ' NumericUpDown rejects a value outside its Minimum/Maximum with an exception, so the
             ' preset sizes must fit those ranges.
-            T1 = Split(Split(CB_papier_I.SelectedItem.ToString, Resources2.StringTable.LookupText(60246))(0), Resources2.StringTable.LookupText(10634))
-            NUD_RPapieru_Szer_I.Value = CInt(Val(T1(0)))
-            NUD_RPapieru_Wys_I.Value = CInt(Val(T1(1)))
+            wymiary = Split(Split(CB_papier_I.SelectedItem.ToString, Resources2.StringTable.LookupText(60246))(0), Resources2.StringTable.LookupText(10634))
+            NUD_RPapieru_Szer_I.Value = CInt(Val(wymiary(0)))
+            NUD_RPapieru_Wys_I.Value = CInt(Val(wymiary(1)))
             NUD_RPapieru_Szer_I.Enabled = False
             NUD_RPapieru_Wys_I.Enabled = False
             CB_papier_offset_text = CB_papier_I.SelectedItem.ToString
@@ -313,18 +313,18 @@ Partial Public Class Form_Glowna
             NUD_MarginesDolny_I.Enabled = True
             NUD_Lapki_I.Enabled = True
         Else
-            Dim T1() As String
-            T1 = Split(Split(CB_plyty_I.SelectedItem.ToString, Resources2.StringTable.LookupText(60246))(0), Resources2.StringTable.LookupText(10634))
-            NUD_RPlyty_Szer_I.Value = CInt(Val(T1(0)))
-            NUD_RPlyty_Wys_I.Value = CInt(Val(T1(1)))
+            Dim wymiary() As String
+            wymiary = Split(Split(CB_plyty_I.SelectedItem.ToString, Resources2.StringTable.LookupText(60246))(0), Resources2.StringTable.LookupText(10634))
+            NUD_RPlyty_Szer_I.Value = CInt(Val(wymiary(0)))
+            NUD_RPlyty_Wys_I.Value = CInt(Val(wymiary(1)))
 
-            Dim T2() As String
+            Dim pola() As String
             ' The plate item must have at least four fields between its separators. Index 2 feeds
             ' the bottom margin and index 3 feeds NUD_Lapki_I, e.g. fields 12 and 8 give margin
             ' 12 and 8. Val skips leading spaces and stops at the first non-numeric character.
-            T2 = Split(CB_plyty_I.SelectedItem.ToString, Resources2.StringTable.LookupText(60246))
-            NUD_Lapki_I.Value = CInt(Val(T2(3)))
-            NUD_MarginesDolny_I.Value = CInt(Val(T2(2)))
+            pola = Split(CB_plyty_I.SelectedItem.ToString, Resources2.StringTable.LookupText(60246))
+            NUD_Lapki_I.Value = CInt(Val(pola(3)))
+            NUD_MarginesDolny_I.Value = CInt(Val(pola(2)))
             NUD_RPlyty_Szer_I.Enabled = False
             NUD_RPlyty_Wys_I.Enabled = False
             NUD_MarginesDolny_I.Enabled = False
