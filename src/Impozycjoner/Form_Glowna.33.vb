@@ -31,17 +31,17 @@ Partial Public Class Form_Glowna
         zmiana_kolorow = True
 
         SettingsFileWriter.IsRegistered = True
-        Dim UiLPP As Single
-        Dim UiLPP2 As Single
-        Dim UiLPP3 As Single
-        Dim UiLPP4 As Single
+        Dim spadLewy As Single
+        Dim spadPrawy As Single
+        Dim spadGorny As Single
+        Dim spadDolny As Single
 
         ' The margins are read before any file is loaded so that they can be written back
         ' afterwards, whatever the loads set. They pass through Single on the way.
-        UiLPP = NUD_Sl_i.Value
-        UiLPP2 = NUD_Sp_i.Value
-        UiLPP3 = NUD_Sg_i.Value
-        UiLPP4 = NUD_Sd_i.Value
+        spadLewy = NUD_Sl_i.Value
+        spadPrawy = NUD_Sp_i.Value
+        spadGorny = NUD_Sg_i.Value
+        spadDolny = NUD_Sd_i.Value
 
         ' Any value other than 2, including 0 or an unset value, switches to set 2. The button
         ' text shows the label of the other set, and Checked ends up True in both branches.
@@ -155,10 +155,10 @@ Partial Public Class Form_Glowna
 
         ' Writing the saved values back makes the margins survive the set switch, even if the
         ' loads changed them.
-        NUD_Sl_i.Value = UiLPP
-        NUD_Sp_i.Value = UiLPP2
-        NUD_Sg_i.Value = UiLPP3
-        NUD_Sd_i.Value = UiLPP4
+        NUD_Sl_i.Value = spadLewy
+        NUD_Sp_i.Value = spadPrawy
+        NUD_Sg_i.Value = spadGorny
+        NUD_Sd_i.Value = spadDolny
 
         zmiana_kolorow = False
 
