@@ -174,25 +174,25 @@ Partial Public Class Form_Glowna
                 ' One prompt covers both sides; it is not repeated per side.
                 If Do_porownania_rozmiarow_strony_w = True Or Do_porownania_rozmiarow_strony_h = True Then
                     ' rw is shown as-is, so the row number in the message is zero-based.
-                    Dim mmm As String = Messages.txtWiersz & " " & CStr(rw) & Resources2.StringTable.LookupText(50726) & Messages.txt_Przynajmniej_jeden_rozmiar_rozny
-                    Dim mmm_xy As String = ""
+                    Dim komunikat As String = Messages.txtWiersz & " " & CStr(rw) & Resources2.StringTable.LookupText(50726) & Messages.txt_Przynajmniej_jeden_rozmiar_rozny
+                    Dim komunikat_rozmiary As String = ""
                     ' The reference text is printed in the page's own orientation so the two sizes
                     ' line up. For CountC 4, a 210 x 297 page shows 210 x 297 as the reference,
                     ' and a 297 x 210 page shows 297 x 210.
                     If DGW_ListaPlikowI(3, rw).Value <= DGW_ListaPlikowI(4, rw).Value Then
-                        mmm_xy = GridLabelModule.LabelPrefix & Imposition.ImpositionHelper.CountC & " = " & CStr(Do_porownania_rozmiarow_strony_x) & " x " & CStr(Do_porownania_rozmiarow_strony_y) & ", " & DGW_ListaPlikowI(3, rw).Value & " x " & DGW_ListaPlikowI(4, rw).Value & "." & " "
+                        komunikat_rozmiary = GridLabelModule.LabelPrefix & Imposition.ImpositionHelper.CountC & " = " & CStr(Do_porownania_rozmiarow_strony_x) & " x " & CStr(Do_porownania_rozmiarow_strony_y) & ", " & DGW_ListaPlikowI(3, rw).Value & " x " & DGW_ListaPlikowI(4, rw).Value & "." & " "
                     End If
                     ' This is the exact complement of the test above, so exactly one of the two
                     ' texts is built.
                     If DGW_ListaPlikowI(3, rw).Value > DGW_ListaPlikowI(4, rw).Value Then
-                        mmm_xy = GridLabelModule.LabelPrefix & Imposition.ImpositionHelper.CountC & " = " & CStr(Do_porownania_rozmiarow_strony_y) & " x " & CStr(Do_porownania_rozmiarow_strony_x) & ", " & DGW_ListaPlikowI(3, rw).Value & " x " & DGW_ListaPlikowI(4, rw).Value & "." & " "
+                        komunikat_rozmiary = GridLabelModule.LabelPrefix & Imposition.ImpositionHelper.CountC & " = " & CStr(Do_porownania_rozmiarow_strony_y) & " x " & CStr(Do_porownania_rozmiarow_strony_x) & ", " & DGW_ListaPlikowI(3, rw).Value & " x " & DGW_ListaPlikowI(4, rw).Value & "." & " "
                     End If
-                    mmm = mmm & mmm_xy & " " & Messages.txtMimo_to_umiescic
+                    komunikat = komunikat & komunikat_rozmiary & " " & Messages.txtMimo_to_umiescic
 
                     ' A result of 2 jumps to pomin_rozmiary and skips all placement for this page,
                     ' leaving every grid and the Step1 set as they were. Any other result carries
                     ' on as if the sizes had matched.
-                    If SettingsExport.SettingsFileWriter.ShowMessageDialog(mmm, Messages.txtOstrzezenie, Messages.txtTak, Messages.txtNie, "", "!"c) = 2 Then
+                    If SettingsExport.SettingsFileWriter.ShowMessageDialog(komunikat, Messages.txtOstrzezenie, Messages.txtTak, Messages.txtNie, "", "!"c) = 2 Then
                         GoTo pomin_rozmiary
                     End If
                 End If
