@@ -86,7 +86,7 @@ Partial Public Class Form_Glowna
                 Dim ii As Integer
 
                 Dim j As Integer
-                Dim jjj As Integer
+                Dim powtorzenie As Integer
 
                 ' The source row stays above every insertion point, so ii keeps pointing at the
                 ' original while copies are added.
@@ -96,7 +96,7 @@ Partial Public Class Form_Glowna
 
                 ' A repeat count of 0 skips the loop. For row 3 with a count of 2, rows 4 and 5
                 ' become copies of row 3.
-                For jjj = 1 To Form_Powtorzenia.nud_IloscPowtorzen.Value
+                For powtorzenie = 1 To Form_Powtorzenia.nud_IloscPowtorzen.Value
 
                     tabela.Rows.Insert(j + 1, 1)
 
