@@ -290,10 +290,10 @@ Partial Public Class Form_Glowna
                     ' NUD_Sw_m.
                     If (NUD_Sw_m.Value > 0 And (ButtonItem_ZeszytowaAWA.Checked = True Or ButtonItem_ZeszytowaANA.Checked = True Or
                                          ButtonItem_KartyPowielone.Checked = True Or ButtonItem_SzytoKlejona.Checked = True)) Then
-                        Dim dsd = SettingsFileWriter.ShowMessageDialog(Messages.txtFrez_wiekszy_od_0a, Messages.txtOstrzezenie, Messages.txtTak, Messages.txtNie, Messages.txtAnuluj, "?"c)
-                        If dsd = 1 Then NUD_Sw_m.Value = 0 : bw_frez_1 = True
-                        If dsd = 2 Then bw_frez_1 = True : NUD_Sw_m.Focus()
-                        If dsd = 3 Then bw_frez_1 = False : NUD_Sw_m.Focus()
+                        Dim odp = SettingsFileWriter.ShowMessageDialog(Messages.txtFrez_wiekszy_od_0a, Messages.txtOstrzezenie, Messages.txtTak, Messages.txtNie, Messages.txtAnuluj, "?"c)
+                        If odp = 1 Then NUD_Sw_m.Value = 0 : bw_frez_1 = True
+                        If odp = 2 Then bw_frez_1 = True : NUD_Sw_m.Focus()
+                        If odp = 3 Then bw_frez_1 = False : NUD_Sw_m.Focus()
                     End If
                 Else
                     bw_frez_1 = True
