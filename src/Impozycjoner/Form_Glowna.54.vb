@@ -15,74 +15,74 @@ Partial Public Class Form_Glowna
   ''' </summary>
   Private Sub ValidateSheetSizeDifference(ByVal grupa As Integer, ByVal si As Integer, ByVal sk As Integer, ByVal so As Integer)
     If DGW_ListaPlikowI.RowCount > 0 Then
-      Dim Ty1 As Single
-      Dim Ty2 As Single
-      Dim dlg As Integer
-      dlg = DGW_ListaPlikowI.CurrentRow.Index
+      Dim bok_krotszy As Single
+      Dim bok_dluzszy As Single
+      Dim wiersz As Integer
+      wiersz = DGW_ListaPlikowI.CurrentRow.Index
       ' With this option off, the size check is skipped entirely and the page is recorded
       ' unconditionally.
       If Form_Opcje.SB_KreatorRoznicaRozmiarow.Value = True Then
         Dim x1 As Boolean = False
         Dim x2 As Boolean = False
-        ' Ty1 is the nominal short side and Ty2 the long side, in mm. For groups 1 to 6, each
-        ' group's long side equals the previous group's short side; group 7 breaks that pattern.
+        ' bok_krotszy is the nominal short side and bok_dluzszy the long side, in mm. For groups 1
+        ' to 6, each group's long side equals the previous group's short side; group 7 breaks that pattern.
         ' With any other prefix, or a group outside 1 to 7, both stay 0, so each page side is
         ' compared against zero.
         If GridLabelModule.LabelPrefix = Resources2.StringTable.LookupText(47044) Then
-          If grupa = 1 Then Ty1 = 594
-          If grupa = 1 Then Ty2 = 841
-          If grupa = 2 Then Ty1 = 420
-          If grupa = 2 Then Ty2 = 594
-          If grupa = 3 Then Ty1 = 297
-          If grupa = 3 Then Ty2 = 420
-          If grupa = 4 Then Ty1 = 210
-          If grupa = 4 Then Ty2 = 297
-          If grupa = 5 Then Ty1 = 148
-          If grupa = 5 Then Ty2 = 210
-          If grupa = 6 Then Ty1 = 105
-          If grupa = 6 Then Ty2 = 148
-          If grupa = 7 Then Ty1 = 99
-          If grupa = 7 Then Ty2 = 210
+          If grupa = grp1 Then bok_krotszy = 594
+          If grupa = grp1 Then bok_dluzszy = 841
+          If grupa = grp2 Then bok_krotszy = 420
+          If grupa = grp2 Then bok_dluzszy = 594
+          If grupa = grp3 Then bok_krotszy = 297
+          If grupa = grp3 Then bok_dluzszy = 420
+          If grupa = grp4 Then bok_krotszy = 210
+          If grupa = grp4 Then bok_dluzszy = 297
+          If grupa = grp5 Then bok_krotszy = 148
+          If grupa = grp5 Then bok_dluzszy = 210
+          If grupa = grp6 Then bok_krotszy = 105
+          If grupa = grp6 Then bok_dluzszy = 148
+          If grupa = grp7 Then bok_krotszy = 99
+          If grupa = grp7 Then bok_dluzszy = 210
         End If
         If GridLabelModule.LabelPrefix = Resources2.StringTable.LookupText(17220) Then
-          If grupa = 1 Then Ty1 = 707
-          If grupa = 1 Then Ty2 = 1000
-          If grupa = 2 Then Ty1 = 500
-          If grupa = 2 Then Ty2 = 707
-          If grupa = 3 Then Ty1 = 353
-          If grupa = 3 Then Ty2 = 500
-          If grupa = 4 Then Ty1 = 250
-          If grupa = 4 Then Ty2 = 353
-          If grupa = 5 Then Ty1 = 176
-          If grupa = 5 Then Ty2 = 250
-          If grupa = 6 Then Ty1 = 125
-          If grupa = 6 Then Ty2 = 176
-          If grupa = 7 Then Ty1 = 117
-          If grupa = 7 Then Ty2 = 250
+          If grupa = grp1 Then bok_krotszy = 707
+          If grupa = grp1 Then bok_dluzszy = 1000
+          If grupa = grp2 Then bok_krotszy = 500
+          If grupa = grp2 Then bok_dluzszy = 707
+          If grupa = grp3 Then bok_krotszy = 353
+          If grupa = grp3 Then bok_dluzszy = 500
+          If grupa = grp4 Then bok_krotszy = 250
+          If grupa = grp4 Then bok_dluzszy = 353
+          If grupa = grp5 Then bok_krotszy = 176
+          If grupa = grp5 Then bok_dluzszy = 250
+          If grupa = grp6 Then bok_krotszy = 125
+          If grupa = grp6 Then bok_dluzszy = 176
+          If grupa = grp7 Then bok_krotszy = 117
+          If grupa = grp7 Then bok_dluzszy = 250
         End If
         ' Column 3 is compared with column 4 to find the page's orientation. The nominal sides are
         ' then paired to match, so a rotated page is not flagged. For example, ISO group 4 against
         ' a 297 x 212 page checks 297 against 297 and 212 against 210.
-        If DGW_ListaPlikowI.Item(3, dlg).Value <= DGW_ListaPlikowI.Item(4, dlg).Value Then
+        If DGW_ListaPlikowI.Item(3, wiersz).Value <= DGW_ListaPlikowI.Item(4, wiersz).Value Then
           ' A difference equal to the limit also counts. With a limit of 5, a 215 x 297 page in
           ' ISO group 4 is flagged because |215 - 210| = 5.
-          If Math.Abs(DGW_ListaPlikowI.Item(3, dlg).Value - Ty1) >= Form_Opcje.NUD_RoznicaRozmiarow.Value Then
+          If Math.Abs(DGW_ListaPlikowI.Item(3, wiersz).Value - bok_krotszy) >= Form_Opcje.NUD_RoznicaRozmiarow.Value Then
             x1 = True
           Else
             x1 = False
           End If
-          If Math.Abs(DGW_ListaPlikowI.Item(4, dlg).Value - Ty2) >= Form_Opcje.NUD_RoznicaRozmiarow.Value Then
+          If Math.Abs(DGW_ListaPlikowI.Item(4, wiersz).Value - bok_dluzszy) >= Form_Opcje.NUD_RoznicaRozmiarow.Value Then
             x2 = True
           Else
             x2 = False
           End If
         Else
-          If Math.Abs(DGW_ListaPlikowI.Item(3, dlg).Value - Ty2) >= Form_Opcje.NUD_RoznicaRozmiarow.Value Then
+          If Math.Abs(DGW_ListaPlikowI.Item(3, wiersz).Value - bok_dluzszy) >= Form_Opcje.NUD_RoznicaRozmiarow.Value Then
             x2 = True
           Else
             x2 = False
           End If
-          If Math.Abs(DGW_ListaPlikowI.Item(4, dlg).Value - Ty1) >= Form_Opcje.NUD_RoznicaRozmiarow.Value Then
+          If Math.Abs(DGW_ListaPlikowI.Item(4, wiersz).Value - bok_krotszy) >= Form_Opcje.NUD_RoznicaRozmiarow.Value Then
             x1 = True
           Else
             x1 = False
@@ -93,11 +93,11 @@ Partial Public Class Form_Glowna
           Dim strWym As String = ""
           ' The nominal size is printed in the same orientation as the page, so the two pairs read
           ' side by side.
-          If DGW_ListaPlikowI.Item(3, dlg).Value <= DGW_ListaPlikowI.Item(4, dlg).Value Then
-            strWym = GridLabelModule.LabelPrefix + CStr(ImpositionHelper.CountC) + " " + CStr(Ty1) + " x " + CStr(Ty2) + " mm / " & DGW_ListaPlikowI.Item(3, dlg).Value & " x " & DGW_ListaPlikowI.Item(4, dlg).Value & " mm" & " "
+          If DGW_ListaPlikowI.Item(3, wiersz).Value <= DGW_ListaPlikowI.Item(4, wiersz).Value Then
+            strWym = GridLabelModule.LabelPrefix + CStr(ImpositionHelper.CountC) + " " + CStr(bok_krotszy) + " x " + CStr(bok_dluzszy) + " mm / " & DGW_ListaPlikowI.Item(3, wiersz).Value & " x " & DGW_ListaPlikowI.Item(4, wiersz).Value & " mm" & " "
           End If
-          If DGW_ListaPlikowI.Item(3, dlg).Value > DGW_ListaPlikowI.Item(4, dlg).Value Then
-            strWym = GridLabelModule.LabelPrefix + CStr(ImpositionHelper.CountC) + " " + CStr(Ty2) + " x " + CStr(Ty1) + " mm / " & DGW_ListaPlikowI.Item(3, dlg).Value & " x " & DGW_ListaPlikowI.Item(4, dlg).Value & " mm" & " "
+          If DGW_ListaPlikowI.Item(3, wiersz).Value > DGW_ListaPlikowI.Item(4, wiersz).Value Then
+            strWym = GridLabelModule.LabelPrefix + CStr(ImpositionHelper.CountC) + " " + CStr(bok_dluzszy) + " x " + CStr(bok_krotszy) + " mm / " & DGW_ListaPlikowI.Item(3, wiersz).Value & " x " & DGW_ListaPlikowI.Item(4, wiersz).Value & " mm" & " "
           End If
           strPytanie = strPytanie + " " + strWym + " " + Messages.txtMimo_to_umiescic
           ' A result of 2 is the second button (txtNie), which leaves the slot untouched.
@@ -106,12 +106,11 @@ Partial Public Class Form_Glowna
           End If
         End If
       End If
-      ' Recording is keyed on grp1 to grp7, not on the literal group numbers used for the size
-      ' table.
+      ' Recording is keyed on grp1 to grp7, as the size table is.
       If grupa = grp1 Then
         ' The slot is written before the Step1 fields are set from this group's fields. This way,
         ' Step1Order is taken from the grid after it already holds the new value.
-        GridLabelModule.Group7Counts(si, sk, so) = DGW_ListaPlikowI.Item(0, dlg).Value
+        GridLabelModule.Group7Counts(si, sk, so) = DGW_ListaPlikowI.Item(0, wiersz).Value
         GridLabelModule.Step1Labels = GridLabelModule.RootLabels
         GridLabelModule.Step1Visible = GridLabelModule.GridOneActive
         GridLabelModule.Step1Order = GridLabelModule.Group7Counts
@@ -123,7 +122,7 @@ Partial Public Class Form_Glowna
         GridLabelModule.Step1Captions = GridLabelModule.GridOneLabel
       End If
       If grupa = grp2 Then
-        GridLabelModule.Group6Counts(si, sk, so) = DGW_ListaPlikowI.Item(0, dlg).Value
+        GridLabelModule.Group6Counts(si, sk, so) = DGW_ListaPlikowI.Item(0, wiersz).Value
         GridLabelModule.Step1Labels = GridLabelModule.Level1Labels
         GridLabelModule.Step1Visible = GridLabelModule.CellPendingFlags
         GridLabelModule.Step1Order = GridLabelModule.Group6Counts
@@ -135,7 +134,7 @@ Partial Public Class Form_Glowna
         GridLabelModule.Step1Captions = GridLabelModule.GridTwoLabel
       End If
       If grupa = grp3 Then
-        GridLabelModule.FifthLevel(si, sk, so) = DGW_ListaPlikowI.Item(0, dlg).Value
+        GridLabelModule.FifthLevel(si, sk, so) = DGW_ListaPlikowI.Item(0, wiersz).Value
         GridLabelModule.Step1Labels = GridLabelModule.FifthOwner
         GridLabelModule.Step1Visible = GridLabelModule.FifthAlive
         GridLabelModule.Step1Order = GridLabelModule.FifthLevel
@@ -147,7 +146,7 @@ Partial Public Class Form_Glowna
         GridLabelModule.Step1Captions = GridLabelModule.GridThreeLabel
       End If
       If grupa = grp4 Then
-        GridLabelModule.FourthLevel(si, sk, so) = DGW_ListaPlikowI.Item(0, dlg).Value
+        GridLabelModule.FourthLevel(si, sk, so) = DGW_ListaPlikowI.Item(0, wiersz).Value
         GridLabelModule.Step1Labels = GridLabelModule.FourthOwner
         GridLabelModule.Step1Visible = GridLabelModule.CellOccupied2
         GridLabelModule.Step1Order = GridLabelModule.FourthLevel
@@ -159,7 +158,7 @@ Partial Public Class Form_Glowna
         GridLabelModule.Step1Captions = GridLabelModule.GridFourLabel
       End If
       If grupa = grp5 Then
-        GridLabelModule.Group3Counts(si, sk, so) = DGW_ListaPlikowI.Item(0, dlg).Value
+        GridLabelModule.Group3Counts(si, sk, so) = DGW_ListaPlikowI.Item(0, wiersz).Value
         GridLabelModule.Step1Labels = GridLabelModule.Level4Labels
         GridLabelModule.Step1Visible = GridLabelModule.GridFiveActive
         GridLabelModule.Step1Order = GridLabelModule.Group3Counts
@@ -171,7 +170,7 @@ Partial Public Class Form_Glowna
         GridLabelModule.Step1Captions = GridLabelModule.GridFiveLabel
       End If
       If grupa = grp6 Then
-        GridLabelModule.FirstLevel(si, sk, so) = DGW_ListaPlikowI.Item(0, dlg).Value
+        GridLabelModule.FirstLevel(si, sk, so) = DGW_ListaPlikowI.Item(0, wiersz).Value
         GridLabelModule.Step1Labels = GridLabelModule.CellLabels
         GridLabelModule.Step1Visible = GridLabelModule.CellOccupied
         GridLabelModule.Step1Order = GridLabelModule.FirstLevel
@@ -183,7 +182,7 @@ Partial Public Class Form_Glowna
         GridLabelModule.Step1Captions = GridLabelModule.GridSevenLabel
       End If
       If grupa = grp7 Then
-        GridLabelModule.Group2Counts(si, sk, so) = DGW_ListaPlikowI.Item(0, dlg).Value
+        GridLabelModule.Group2Counts(si, sk, so) = DGW_ListaPlikowI.Item(0, wiersz).Value
         GridLabelModule.Step1Labels = GridLabelModule.Labels
         GridLabelModule.Step1Visible = GridLabelModule.GridSixActive
         GridLabelModule.Step1Order = GridLabelModule.Group2Counts
