@@ -16,7 +16,7 @@ Partial Public Class Form_Glowna
 
     Private Sub ResetGridFromSource(ByVal e As System.Object, ByVal i As System.EventArgs) Handles Item_Wyczysc_wszystkie_uzytki_all.Click
 
-        Dim e_zz_All As Int32 = 1
+        Dim arkusz As Int32 = 1
 
         ' In single-cut mode nothing is cleared, and the recount, renumber and redraw are skipped
         ' too.
@@ -26,16 +26,16 @@ Partial Public Class Form_Glowna
             ' one past their bounds when this handler returns.
             For ImpositionHelper.PageIndexA = 1 To ImpositionHelper.UsageColumns
                 For ImpositionHelper.PageIndexB = 1 To ImpositionHelper.UsageRows
-                    For e_zz_All = 1 To DGW_Arkusze.ColumnCount
+                    For arkusz = 1 To DGW_Arkusze.ColumnCount
                         ' For every cell, sheet column and both values of the fourth index, B is
                         ' zeroed, F is restored from H and E from G.
-                        ImpositionHelper.CutPlacementB(ImpositionHelper.PageIndexB, ImpositionHelper.PageIndexA, e_zz_All, 0) = 0
-                        ImpositionHelper.CutPlacementF(ImpositionHelper.PageIndexB, ImpositionHelper.PageIndexA, e_zz_All, 0) = ImpositionHelper.CutPlacementH(ImpositionHelper.PageIndexB, ImpositionHelper.PageIndexA, e_zz_All, 0)
-                        ImpositionHelper.CutPlacementE(ImpositionHelper.PageIndexB, ImpositionHelper.PageIndexA, e_zz_All, 0) = ImpositionHelper.CutPlacementG(ImpositionHelper.PageIndexB, ImpositionHelper.PageIndexA, e_zz_All, 0)
+                        ImpositionHelper.CutPlacementB(ImpositionHelper.PageIndexB, ImpositionHelper.PageIndexA, arkusz, 0) = 0
+                        ImpositionHelper.CutPlacementF(ImpositionHelper.PageIndexB, ImpositionHelper.PageIndexA, arkusz, 0) = ImpositionHelper.CutPlacementH(ImpositionHelper.PageIndexB, ImpositionHelper.PageIndexA, arkusz, 0)
+                        ImpositionHelper.CutPlacementE(ImpositionHelper.PageIndexB, ImpositionHelper.PageIndexA, arkusz, 0) = ImpositionHelper.CutPlacementG(ImpositionHelper.PageIndexB, ImpositionHelper.PageIndexA, arkusz, 0)
 
-                        ImpositionHelper.CutPlacementB(ImpositionHelper.PageIndexB, ImpositionHelper.PageIndexA, e_zz_All, 1) = 0
-                        ImpositionHelper.CutPlacementF(ImpositionHelper.PageIndexB, ImpositionHelper.PageIndexA, e_zz_All, 1) = ImpositionHelper.CutPlacementH(ImpositionHelper.PageIndexB, ImpositionHelper.PageIndexA, e_zz_All, 1)
-                        ImpositionHelper.CutPlacementE(ImpositionHelper.PageIndexB, ImpositionHelper.PageIndexA, e_zz_All, 1) = ImpositionHelper.CutPlacementG(ImpositionHelper.PageIndexB, ImpositionHelper.PageIndexA, e_zz_All, 1)
+                        ImpositionHelper.CutPlacementB(ImpositionHelper.PageIndexB, ImpositionHelper.PageIndexA, arkusz, 1) = 0
+                        ImpositionHelper.CutPlacementF(ImpositionHelper.PageIndexB, ImpositionHelper.PageIndexA, arkusz, 1) = ImpositionHelper.CutPlacementH(ImpositionHelper.PageIndexB, ImpositionHelper.PageIndexA, arkusz, 1)
+                        ImpositionHelper.CutPlacementE(ImpositionHelper.PageIndexB, ImpositionHelper.PageIndexA, arkusz, 1) = ImpositionHelper.CutPlacementG(ImpositionHelper.PageIndexB, ImpositionHelper.PageIndexA, arkusz, 1)
                     Next
                 Next
             Next
