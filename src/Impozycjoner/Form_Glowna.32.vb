@@ -51,8 +51,8 @@ Partial Class Form_Glowna
             Dim sw As New IO.StreamWriter(SettingsExport.SettingsFileWriter.BasePath & "\vvv.txt")
             ' The entry count is written before the "key value" pairs, as LoadPaperSizes2 reads them.
             sw.WriteLine(SettingsExport.SettingsFileWriter.PaperSizes.Count)
-            For Each paraSST As KeyValuePair(Of String, String) In SettingsExport.SettingsFileWriter.PaperSizes
-                sw.WriteLine(paraSST.Key & " " & paraSST.Value)
+            For Each para As KeyValuePair(Of String, String) In SettingsExport.SettingsFileWriter.PaperSizes
+                sw.WriteLine(para.Key & " " & para.Value)
             Next
             sw.Close()
             Cursor.Current = Cursors.Default
