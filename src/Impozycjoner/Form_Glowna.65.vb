@@ -233,12 +233,12 @@ Partial Public Class Form_Glowna
 
 
             Dim i As Integer
-            Dim serce As Integer = 0
+            Dim suma_szerokosci As Integer = 0
 
 
             For i = 1 To PrintLayout.SheetLayout.SignatureSize / 2
 
-                serce = serce + DataGridView_Skladka_M.Columns.Item(4 + i).Width
+                suma_szerokosci = suma_szerokosci + DataGridView_Skladka_M.Columns.Item(4 + i).Width
 
             Next
 
@@ -247,7 +247,7 @@ Partial Public Class Form_Glowna
 
                 ' The sum is split evenly. The Integer conversion rounds half to even: widths 100
                 ' and 101 give 201 / 2 = 100.5, so both columns become 100.
-                DataGridView_Skladka_M.Columns.Item(4 + i).Width = serce / (PrintLayout.SheetLayout.SignatureSize / 2)
+                DataGridView_Skladka_M.Columns.Item(4 + i).Width = suma_szerokosci / (PrintLayout.SheetLayout.SignatureSize / 2)
 
             Next
 
