@@ -51,8 +51,8 @@ Partial Public Class Form_Glowna
         Try
             ' The matching files in this folder are deleted on every start. The first failure
             ' stops the loop and shows the raw exception text.
-            For Each noweplik1 As String In System.IO.Directory.GetFiles(SettingsFileWriter.BasePath + StringTable.LookupText(55724), StringTable.LookupText(181548))
-                System.IO.File.Delete(noweplik1)
+            For Each plik As String In System.IO.Directory.GetFiles(SettingsFileWriter.BasePath + StringTable.LookupText(55724), StringTable.LookupText(181548))
+                System.IO.File.Delete(plik)
             Next
         Catch ex As Exception
             MsgBox(ex.ToString)
