@@ -160,12 +160,12 @@ Partial Public Class Form_Glowna
     ''' </summary>
     Private Sub OnPaperSizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CB_papier_cyfra.SelectedIndexChanged
         If ImpositionHelper.UseSpotColors = False Then
-            If CType(CB_papier_cyfra.SelectedItem, Object) = txtTymczasowy Then
+            If CB_papier_cyfra.SelectedItem = txtTymczasowy Then
                 NUD_RPapieru_Szer_Cyfra.Enabled = True
                 NUD_RPapieru_Wys_Cyfra.Enabled = True
 
             Else
-                Dim a = Split(CType(CB_papier_cyfra.SelectedItem, Object).ToString, Resources2.StringTable.LookupText(60246))
+                Dim a = Split(CB_papier_cyfra.SelectedItem.ToString, Resources2.StringTable.LookupText(60246))
                 Dim b = Split(a(0), Resources2.StringTable.LookupText(10634))
                 ' The flag is raised so both field changes redraw once, after the flag is cleared.
                 ImpositionHelper.UseSpotColors = True
@@ -369,7 +369,7 @@ Partial Public Class Form_Glowna
         If ImpositionHelper.OutputIsPdf Then
             rysuj_ctp()
             ' The size fields stay editable only while txtTymczasowy is selected.
-            If CType(CB_papier_I.SelectedItem, Object) = txtTymczasowy Then
+            If CB_papier_I.SelectedItem = txtTymczasowy Then
                 NUD_RPapieru_Szer_I.Enabled = True
                 NUD_RPapieru_Wys_I.Enabled = True
             End If
@@ -382,7 +382,7 @@ Partial Public Class Form_Glowna
     Private Sub OnPlateChanged(ByVal sender As Object, ByVal e As EventArgs) Handles NUD_RPlyty_Szer_I.ValueChanged, NUD_RPlyty_Wys_I.ValueChanged
         If ImpositionHelper.OutputIsPdf Then
             rysuj_ctp()
-            If CType(CB_plyty_I.SelectedItem, Object) = txtTymczasowy Then
+            If CB_plyty_I.SelectedItem = txtTymczasowy Then
                 NUD_RPlyty_Szer_I.Enabled = True
                 NUD_RPlyty_Wys_I.Enabled = True
             End If

@@ -720,16 +720,16 @@ Partial Public Class Form_Glowna
         ' The arrays get an upper bound of (Count - 2) * 2, but the loop below fills only indexes
         ' 0 to Count - 2, and the last combo item gets no menu entry. Example: with 5 paper items
         ' the arrays hold 7 slots and each pass builds 4 entries, so each button gets 8.
-        ReDim itemy((CInt(CB_papier_cyfra.Items.Count) - 2) * 2)
-        ReDim itemm((CInt(CB_papier_cyfra.Items.Count) - 2) * 2)
-        ReDim itemi((CInt(CB_papier_cyfra.Items.Count) - 2) * 2)
+        ReDim itemy((CB_papier_cyfra.Items.Count - 2) * 2)
+        ReDim itemm((CB_papier_cyfra.Items.Count - 2) * 2)
+        ReDim itemi((CB_papier_cyfra.Items.Count - 2) * 2)
 
         ' Pass 1 labels each size as first by second dimension and pass 2 swaps them, so every
         ' sheet size appears twice. Pass 2 writes to the same array slots as pass 1, but pass 1's
         ' items are already in SubItems by then, so both passes stay in the menus.
         For l = 1 To 2
 
-            For indeks = 0 To ((CInt(CB_papier_cyfra.Items.Count) - 2))
+            For indeks = 0 To (CB_papier_cyfra.Items.Count - 2)
 
                 Dim list() As String
                 ' This is a late-bound read of a property named by the looked-up text on each
