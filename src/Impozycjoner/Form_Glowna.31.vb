@@ -205,12 +205,9 @@ Partial Public Class Form_Glowna
                 ' ActiveSheetColumn doubles as the loop variable below, so its value is saved here
                 ' and restored after the loops.
                 Dim j_tmp As Integer = ImpositionHelper.ActiveSheetColumn
-                Dim j_tmp_max As Integer = DGW_Arkusze.ColumnCount
-                For ImpositionHelper.ActiveSheetColumn = 1 To j_tmp_max
-                    Dim ip_tmp_max As Integer = ImpositionHelper.UsageColumns
-                    For ImpositionHelper.CountA = 1 To ip_tmp_max
-                        Dim it_tmp_max As Integer = ImpositionHelper.UsageRows
-                        For ImpositionHelper.CountB = 1 To it_tmp_max
+                For ImpositionHelper.ActiveSheetColumn = 1 To DGW_Arkusze.ColumnCount
+                    For ImpositionHelper.CountA = 1 To ImpositionHelper.UsageColumns
+                        For ImpositionHelper.CountB = 1 To ImpositionHelper.UsageRows
                             ' Both slots, 0 and 1, of each placement are checked the same way.
                             If ImpositionHelper.CutPlacementB(ImpositionHelper.CountB, ImpositionHelper.CountA, ImpositionHelper.ActiveSheetColumn, 0) > DGW_ListaPlikowI.Rows.Count Then ImpositionHelper.CutPlacementB(ImpositionHelper.CountB, ImpositionHelper.CountA, ImpositionHelper.ActiveSheetColumn, 0) = 0
                             If ImpositionHelper.CutPlacementB(ImpositionHelper.CountB, ImpositionHelper.CountA, ImpositionHelper.ActiveSheetColumn, 1) > DGW_ListaPlikowI.Rows.Count Then ImpositionHelper.CutPlacementB(ImpositionHelper.CountB, ImpositionHelper.CountA, ImpositionHelper.ActiveSheetColumn, 1) = 0

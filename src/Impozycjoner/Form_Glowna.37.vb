@@ -133,9 +133,7 @@ Partial Public Class Form_Glowna
     ''' </summary>
     Private Sub RotateColumnBy180(ByVal e As System.Object, ByVal i As System.EventArgs) Handles Item_Plus180Kolumna.Click
 
-        Dim ile_wierszy As Int32 = ImpositionHelper.UsageColumns
-
-        For ImpositionHelper.PageIndexA = 1 To ile_wierszy
+        For ImpositionHelper.PageIndexA = 1 To ImpositionHelper.UsageColumns
             ImpositionHelper.CutPlacementE(wybrana_kolumna, ImpositionHelper.PageIndexA, ImpositionHelper.ActiveSheetColumn, wybrana_strona) = ImpositionHelper.CutPlacementE(wybrana_kolumna, ImpositionHelper.PageIndexA, ImpositionHelper.ActiveSheetColumn, wybrana_strona) + 180
             ImpositionHelper.CutPlacementF(wybrana_kolumna, ImpositionHelper.PageIndexA, ImpositionHelper.ActiveSheetColumn, wybrana_strona) = ImpositionHelper.CutPlacementF(wybrana_kolumna, ImpositionHelper.PageIndexA, ImpositionHelper.ActiveSheetColumn, wybrana_strona) + 180
             ImpositionHelper.CutPlacementA(wybrana_kolumna, ImpositionHelper.PageIndexA, ImpositionHelper.ActiveSheetColumn, wybrana_strona) = ImpositionHelper.CutPlacementA(wybrana_kolumna, ImpositionHelper.PageIndexA, ImpositionHelper.ActiveSheetColumn, wybrana_strona) + 180
