@@ -278,10 +278,9 @@ Partial Public Class Form_Glowna
     ''' CutLabelsB must reach ColumnCount.
     ''' </summary>
     Public Sub Oblicz_wyrownania()
-        Dim t1 As Integer
-        Dim t3 = DGW_Arkusze.ColumnCount
-        For t1 = 1 To t3
-            Oblicz_wyrownania_na_komplecie(t1)
+        Dim arkusz As Integer
+        For arkusz = 1 To DGW_Arkusze.ColumnCount
+            Oblicz_wyrownania_na_komplecie(arkusz)
         Next
     End Sub
 End Class
