@@ -84,7 +84,7 @@ Partial Public Class Form_Glowna
         ' was applied last: 1 here, and 2 and 3 in the other two handlers. OnMultiMenuPopupOpen
         ' reads it to tick the matching menu item.
         SheetLayout.SchemeGrid4x9(0, 0) = 1
-        DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(56644), odszukiwanie).Value = Resources2.StringTable.LookupText(56536) & Messages.ResourceStringSB
+        DataGridView_Skladka_M.Item(COLUMN_PATH, odszukiwanie).Value = Resources2.StringTable.LookupText(56536) & Messages.ResourceStringSB
         ' This is called last, after the cells and the marker in (0, 0) are set.
         SheetLayout.RefreshImpositionControls(True)
     End Sub
@@ -116,7 +116,7 @@ Partial Public Class Form_Glowna
         DataGridView_Skladka_M(Resources2.StringTable.LookupText(15226), odszukiwanie).Style.BackColor = SheetLayout.ColorGrid4x9(2, 7)
         DataGridView_Skladka_M(Resources2.StringTable.LookupText(15242), odszukiwanie).Style.BackColor = SheetLayout.ColorGrid4x9(2, 8)
         SheetLayout.SchemeGrid4x9(0, 0) = 2
-        DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(56644), odszukiwanie).Value = Resources2.StringTable.LookupText(56536) & Messages.ResourceStringSB
+        DataGridView_Skladka_M.Item(COLUMN_PATH, odszukiwanie).Value = Resources2.StringTable.LookupText(56536) & Messages.ResourceStringSB
         SheetLayout.RefreshImpositionControls(True)
     End Sub
 
@@ -149,7 +149,7 @@ Partial Public Class Form_Glowna
         SheetLayout.SchemeGrid4x9(0, 0) = 3
         ' Rows 1 and 2 append ResourceStringSB to the text written into this row, while row 3
         ' appends ResourceStringSC.
-        DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(56644), odszukiwanie).Value = Resources2.StringTable.LookupText(56536) & Messages.ResourceStringSC
+        DataGridView_Skladka_M.Item(COLUMN_PATH, odszukiwanie).Value = Resources2.StringTable.LookupText(56536) & Messages.ResourceStringSC
         SheetLayout.RefreshImpositionControls(True)
     End Sub
 

@@ -412,7 +412,7 @@ Partial Public Class Form_Glowna
                 End If
 
                 ' The cell value is reduced by one before it is passed, e.g. 3 becomes 2.
-                My.Forms.Form_PasekWykonaj.GenerujSkladke_MultiPreview(CInt(Me.DataGridView_Skladka_M(Resources2.StringTable.LookupText(110510), Me.DataGridView_Skladka_M.CurrentCellAddress.Y).Value) - 1)
+                My.Forms.Form_PasekWykonaj.GenerujSkladke_MultiPreview(CInt(Me.DataGridView_Skladka_M(col_Id_Pozycji, Me.DataGridView_Skladka_M.CurrentCellAddress.Y).Value) - 1)
 
                 Try
                     If Me.btn_PreviewTrueM.Checked = True Then

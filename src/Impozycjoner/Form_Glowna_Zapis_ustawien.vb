@@ -241,7 +241,7 @@ Partial Public Class Form_Glowna
             For j = 0 To Me.DataGridView_Skladka_M.RowCount - 1
                 ' Lists the indexes of rows whose print-check cell is False or Nothing, for example
                 ' "1 4 ". The line is empty when every row is visible.
-                If Me.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(106292), j).Value = False Then wier = wier + j.ToString + " "
+                If Me.DataGridView_Skladka_M.Item(COLUMN_CHB_SET, j).Value = False Then wier = wier + j.ToString + " "
             Next
             objSW.WriteLine(wier)
 
