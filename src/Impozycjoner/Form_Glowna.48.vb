@@ -21,22 +21,22 @@ Partial Public Class Form_Glowna
                     Exit Sub
                 End If
                 'tablice robocze
-                Dim mTablica_Robocza_mkV(ImpositionHelper.CutPlacementB.GetLength(0), ImpositionHelper.CutPlacementB.GetLength(1), DGW_Arkusze.ColumnCount, 1) As Integer
-                mTablica_Robocza_mkV = ImpositionHelper.CutPlacementB
-                Dim mTablica_Robocza_mYt(ImpositionHelper.CutPlacementA.GetLength(0), ImpositionHelper.CutPlacementA.GetLength(1), DGW_Arkusze.ColumnCount, 1) As Integer
-                mTablica_Robocza_mYt = ImpositionHelper.CutPlacementA
-                Dim mTablica_Robocza_ZjukMD(ImpositionHelper.CutLabels.GetLength(0), ImpositionHelper.CutLabels.GetLength(1), DGW_Arkusze.ColumnCount, 1) As String
-                mTablica_Robocza_ZjukMD = ImpositionHelper.CutLabels
-                Dim mTablica_Robocza_Krajalnia(ImpositionHelper.CutLabelsB.GetLength(0), ImpositionHelper.CutLabelsB.GetLength(1), DGW_Arkusze.ColumnCount, 1) As String
-                mTablica_Robocza_Krajalnia = ImpositionHelper.CutLabelsB
-                Dim mTablica_Robocza_mCIDArkusz(ImpositionHelper.CutPlacementE.GetLength(0), ImpositionHelper.CutPlacementE.GetLength(1), DGW_Arkusze.ColumnCount, 1) As Integer
-                mTablica_Robocza_mCIDArkusz = ImpositionHelper.CutPlacementE
-                Dim mTablica_Robocza_mCID_Id_Pliku_PDF(ImpositionHelper.CutPlacementF.GetLength(0), ImpositionHelper.CutPlacementF.GetLength(1), DGW_Arkusze.ColumnCount, 1) As Integer
-                mTablica_Robocza_mCID_Id_Pliku_PDF = ImpositionHelper.CutPlacementF
-                Dim mTablica_Robocza_mGID_Kom(ImpositionHelper.CutPlacementG.GetLength(0), ImpositionHelper.CutPlacementG.GetLength(1), DGW_Arkusze.ColumnCount, 1) As Integer
-                mTablica_Robocza_mGID_Kom = ImpositionHelper.CutPlacementG
-                Dim mTablica_Robocza_mEcy(ImpositionHelper.CutPlacementH.GetLength(0), ImpositionHelper.CutPlacementH.GetLength(1), DGW_Arkusze.ColumnCount, 1) As Integer
-                mTablica_Robocza_mEcy = ImpositionHelper.CutPlacementH
+                Dim mTablica_Robocza_B(ImpositionHelper.CutPlacementB.GetLength(0), ImpositionHelper.CutPlacementB.GetLength(1), DGW_Arkusze.ColumnCount, 1) As Integer
+                mTablica_Robocza_B = ImpositionHelper.CutPlacementB
+                Dim mTablica_Robocza_A(ImpositionHelper.CutPlacementA.GetLength(0), ImpositionHelper.CutPlacementA.GetLength(1), DGW_Arkusze.ColumnCount, 1) As Integer
+                mTablica_Robocza_A = ImpositionHelper.CutPlacementA
+                Dim mTablica_Robocza_Labels(ImpositionHelper.CutLabels.GetLength(0), ImpositionHelper.CutLabels.GetLength(1), DGW_Arkusze.ColumnCount, 1) As String
+                mTablica_Robocza_Labels = ImpositionHelper.CutLabels
+                Dim mTablica_Robocza_LabelsB(ImpositionHelper.CutLabelsB.GetLength(0), ImpositionHelper.CutLabelsB.GetLength(1), DGW_Arkusze.ColumnCount, 1) As String
+                mTablica_Robocza_LabelsB = ImpositionHelper.CutLabelsB
+                Dim mTablica_Robocza_E(ImpositionHelper.CutPlacementE.GetLength(0), ImpositionHelper.CutPlacementE.GetLength(1), DGW_Arkusze.ColumnCount, 1) As Integer
+                mTablica_Robocza_E = ImpositionHelper.CutPlacementE
+                Dim mTablica_Robocza_F(ImpositionHelper.CutPlacementF.GetLength(0), ImpositionHelper.CutPlacementF.GetLength(1), DGW_Arkusze.ColumnCount, 1) As Integer
+                mTablica_Robocza_F = ImpositionHelper.CutPlacementF
+                Dim mTablica_Robocza_G(ImpositionHelper.CutPlacementG.GetLength(0), ImpositionHelper.CutPlacementG.GetLength(1), DGW_Arkusze.ColumnCount, 1) As Integer
+                mTablica_Robocza_G = ImpositionHelper.CutPlacementG
+                Dim mTablica_Robocza_H(ImpositionHelper.CutPlacementH.GetLength(0), ImpositionHelper.CutPlacementH.GetLength(1), DGW_Arkusze.ColumnCount, 1) As Integer
+                mTablica_Robocza_H = ImpositionHelper.CutPlacementH
 
                 ' The new sheet goes right after the selected one. Its 1-based number is the
                 ' selected cell's value plus one; for example, a cell showing 3 gives new sheet 4.
@@ -66,33 +66,33 @@ Partial Public Class Form_Glowna
                 ' sheet see it set to that sheet's number. When the loop ends it is left one past
                 ' the last column.
                 For ImpositionHelper.ActiveSheetColumn = 1 To DGW_Arkusze.ColumnCount Step 1
-                    Dim Zakres As Integer = 0
+                    Dim stary_arkusz As Integer = 0
 
                     ' Sheets before the insertion point keep their number and their data.
                     If ImpositionHelper.ActiveSheetColumn < mLiczba_Arkuszy Then
-                        Zakres = ImpositionHelper.ActiveSheetColumn
+                        stary_arkusz = ImpositionHelper.ActiveSheetColumn
                         ' Only indices from 1 upward are copied. Index 0 of each dimension stays
                         ' at its cleared value.
                         For ImpositionHelper.PageIndexB = 1 To ImpositionHelper.UsageColumns Step 1
                             For ImpositionHelper.PageIndexA = 1 To ImpositionHelper.UsageRows Step 1
                                 ' The last dimension holds two entries, 0 and 1. Both are copied
                                 ' for every page slot.
-                                ImpositionHelper.CutPlacementB(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = mTablica_Robocza_mkV(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, Zakres, 0)
-                                ImpositionHelper.CutPlacementA(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = mTablica_Robocza_mYt(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, Zakres, 0)
-                                ImpositionHelper.CutLabels(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = mTablica_Robocza_ZjukMD(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, Zakres, 0)
-                                ImpositionHelper.CutLabelsB(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = mTablica_Robocza_Krajalnia(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, Zakres, 0)
-                                ImpositionHelper.CutPlacementE(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = mTablica_Robocza_mCIDArkusz(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, Zakres, 0)
-                                ImpositionHelper.CutPlacementF(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = mTablica_Robocza_mCID_Id_Pliku_PDF(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, Zakres, 0)
-                                ImpositionHelper.CutPlacementG(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = mTablica_Robocza_mGID_Kom(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, Zakres, 0)
-                                ImpositionHelper.CutPlacementH(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = mTablica_Robocza_mEcy(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, Zakres, 0)
-                                ImpositionHelper.CutPlacementB(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = mTablica_Robocza_mkV(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, Zakres, 1)
-                                ImpositionHelper.CutPlacementA(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = mTablica_Robocza_mYt(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, Zakres, 1)
-                                ImpositionHelper.CutLabels(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = mTablica_Robocza_ZjukMD(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, Zakres, 1)
-                                ImpositionHelper.CutLabelsB(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = mTablica_Robocza_Krajalnia(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, Zakres, 1)
-                                ImpositionHelper.CutPlacementE(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = mTablica_Robocza_mCIDArkusz(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, Zakres, 1)
-                                ImpositionHelper.CutPlacementF(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = mTablica_Robocza_mCID_Id_Pliku_PDF(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, Zakres, 1)
-                                ImpositionHelper.CutPlacementG(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = mTablica_Robocza_mGID_Kom(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, Zakres, 1)
-                                ImpositionHelper.CutPlacementH(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = mTablica_Robocza_mEcy(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, Zakres, 1)
+                                ImpositionHelper.CutPlacementB(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = mTablica_Robocza_B(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, stary_arkusz, 0)
+                                ImpositionHelper.CutPlacementA(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = mTablica_Robocza_A(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, stary_arkusz, 0)
+                                ImpositionHelper.CutLabels(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = mTablica_Robocza_Labels(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, stary_arkusz, 0)
+                                ImpositionHelper.CutLabelsB(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = mTablica_Robocza_LabelsB(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, stary_arkusz, 0)
+                                ImpositionHelper.CutPlacementE(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = mTablica_Robocza_E(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, stary_arkusz, 0)
+                                ImpositionHelper.CutPlacementF(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = mTablica_Robocza_F(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, stary_arkusz, 0)
+                                ImpositionHelper.CutPlacementG(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = mTablica_Robocza_G(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, stary_arkusz, 0)
+                                ImpositionHelper.CutPlacementH(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = mTablica_Robocza_H(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, stary_arkusz, 0)
+                                ImpositionHelper.CutPlacementB(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = mTablica_Robocza_B(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, stary_arkusz, 1)
+                                ImpositionHelper.CutPlacementA(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = mTablica_Robocza_A(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, stary_arkusz, 1)
+                                ImpositionHelper.CutLabels(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = mTablica_Robocza_Labels(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, stary_arkusz, 1)
+                                ImpositionHelper.CutLabelsB(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = mTablica_Robocza_LabelsB(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, stary_arkusz, 1)
+                                ImpositionHelper.CutPlacementE(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = mTablica_Robocza_E(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, stary_arkusz, 1)
+                                ImpositionHelper.CutPlacementF(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = mTablica_Robocza_F(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, stary_arkusz, 1)
+                                ImpositionHelper.CutPlacementG(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = mTablica_Robocza_G(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, stary_arkusz, 1)
+                                ImpositionHelper.CutPlacementH(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = mTablica_Robocza_H(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, stary_arkusz, 1)
                             Next
                         Next
 
@@ -102,25 +102,25 @@ Partial Public Class Form_Glowna
                     ' old sheet k-1. For example, inserting at 4 into 5 sheets gives new 5 from
                     ' old 4 and new 6 from old 5.
                     If ImpositionHelper.ActiveSheetColumn > mLiczba_Arkuszy Then
-                        Zakres = ImpositionHelper.ActiveSheetColumn - 1
+                        stary_arkusz = ImpositionHelper.ActiveSheetColumn - 1
                         For ImpositionHelper.PageIndexB = 1 To ImpositionHelper.UsageColumns Step 1
                             For ImpositionHelper.PageIndexA = 1 To ImpositionHelper.UsageRows Step 1
-                                ImpositionHelper.CutPlacementB(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = mTablica_Robocza_mkV(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, Zakres, 0)
-                                ImpositionHelper.CutPlacementA(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = mTablica_Robocza_mYt(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, Zakres, 0)
-                                ImpositionHelper.CutLabels(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = mTablica_Robocza_ZjukMD(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, Zakres, 0)
-                                ImpositionHelper.CutLabelsB(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = mTablica_Robocza_Krajalnia(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, Zakres, 0)
-                                ImpositionHelper.CutPlacementE(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = mTablica_Robocza_mCIDArkusz(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, Zakres, 0)
-                                ImpositionHelper.CutPlacementF(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = mTablica_Robocza_mCID_Id_Pliku_PDF(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, Zakres, 0)
-                                ImpositionHelper.CutPlacementG(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = mTablica_Robocza_mGID_Kom(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, Zakres, 0)
-                                ImpositionHelper.CutPlacementH(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = mTablica_Robocza_mEcy(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, Zakres, 0)
-                                ImpositionHelper.CutPlacementB(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = mTablica_Robocza_mkV(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, Zakres, 1)
-                                ImpositionHelper.CutPlacementA(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = mTablica_Robocza_mYt(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, Zakres, 1)
-                                ImpositionHelper.CutLabels(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = mTablica_Robocza_ZjukMD(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, Zakres, 1)
-                                ImpositionHelper.CutLabelsB(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = mTablica_Robocza_Krajalnia(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, Zakres, 1)
-                                ImpositionHelper.CutPlacementE(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = mTablica_Robocza_mCIDArkusz(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, Zakres, 1)
-                                ImpositionHelper.CutPlacementF(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = mTablica_Robocza_mCID_Id_Pliku_PDF(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, Zakres, 1)
-                                ImpositionHelper.CutPlacementG(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = mTablica_Robocza_mGID_Kom(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, Zakres, 1)
-                                ImpositionHelper.CutPlacementH(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = mTablica_Robocza_mEcy(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, Zakres, 1)
+                                ImpositionHelper.CutPlacementB(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = mTablica_Robocza_B(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, stary_arkusz, 0)
+                                ImpositionHelper.CutPlacementA(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = mTablica_Robocza_A(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, stary_arkusz, 0)
+                                ImpositionHelper.CutLabels(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = mTablica_Robocza_Labels(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, stary_arkusz, 0)
+                                ImpositionHelper.CutLabelsB(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = mTablica_Robocza_LabelsB(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, stary_arkusz, 0)
+                                ImpositionHelper.CutPlacementE(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = mTablica_Robocza_E(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, stary_arkusz, 0)
+                                ImpositionHelper.CutPlacementF(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = mTablica_Robocza_F(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, stary_arkusz, 0)
+                                ImpositionHelper.CutPlacementG(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = mTablica_Robocza_G(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, stary_arkusz, 0)
+                                ImpositionHelper.CutPlacementH(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = mTablica_Robocza_H(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, stary_arkusz, 0)
+                                ImpositionHelper.CutPlacementB(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = mTablica_Robocza_B(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, stary_arkusz, 1)
+                                ImpositionHelper.CutPlacementA(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = mTablica_Robocza_A(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, stary_arkusz, 1)
+                                ImpositionHelper.CutLabels(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = mTablica_Robocza_Labels(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, stary_arkusz, 1)
+                                ImpositionHelper.CutLabelsB(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = mTablica_Robocza_LabelsB(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, stary_arkusz, 1)
+                                ImpositionHelper.CutPlacementE(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = mTablica_Robocza_E(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, stary_arkusz, 1)
+                                ImpositionHelper.CutPlacementF(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = mTablica_Robocza_F(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, stary_arkusz, 1)
+                                ImpositionHelper.CutPlacementG(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = mTablica_Robocza_G(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, stary_arkusz, 1)
+                                ImpositionHelper.CutPlacementH(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = mTablica_Robocza_H(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, stary_arkusz, 1)
                             Next
                         Next
                     End If
