@@ -14,13 +14,13 @@ Partial Public Class Form_Glowna
         _verificationOk = True
 
         Dim i As Integer
-        Dim test As String = ""
+        Dim ostatni_folder As String = ""
 
         If tabela.RowCount <> 0 Then
 
             ' Example: a last output of D:\out\job.pdf gives D:\out, so a missing C:\old\a.pdf is
             ' looked for as D:\out\a.pdf.
-            If ImpositionHelper.LastOutputPath <> "" Then test = System.IO.Path.GetDirectoryName(ImpositionHelper.LastOutputPath)
+            If ImpositionHelper.LastOutputPath <> "" Then ostatni_folder = System.IO.Path.GetDirectoryName(ImpositionHelper.LastOutputPath)
 
             Dim plik_last As String = tabela.Item(6, 0).Value
 
@@ -38,8 +38,8 @@ Partial Public Class Form_Glowna
                     plik_last = tabela.Item(6, i).Value
                     If tabela.Item(17, i).Value = 8 Then
                         If Not IO.File.Exists(tabela.Item(6, i).Value) Then
-                            If test <> "" AndAlso IO.File.Exists(IO.Path.Combine(test, IO.Path.GetFileName(tabela.Item(6, i).Value))) Then
-                                tabela.Item(6, i).Value = System.IO.Path.Combine(test, IO.Path.GetFileName(tabela.Item(6, i).Value))
+                            If ostatni_folder <> "" AndAlso IO.File.Exists(IO.Path.Combine(ostatni_folder, IO.Path.GetFileName(tabela.Item(6, i).Value))) Then
+                                tabela.Item(6, i).Value = System.IO.Path.Combine(ostatni_folder, IO.Path.GetFileName(tabela.Item(6, i).Value))
                                 tabela.Item(17, i).Value = 0
 
                                 ' Gives every row with the same old path the new path and the
@@ -47,7 +47,7 @@ Partial Public Class Form_Glowna
                                 ' it at RowCount afterwards.
                                 For ImpositionHelper.PageIndexA = 0 To tabela.RowCount - 1
                                     If tabela.Item(6, ImpositionHelper.PageIndexA).Value = plik_last Then
-                                        tabela.Item(6, ImpositionHelper.PageIndexA).Value = System.IO.Path.Combine(test, IO.Path.GetFileName(tabela.Item(6, ImpositionHelper.PageIndexA).Value))
+                                        tabela.Item(6, ImpositionHelper.PageIndexA).Value = System.IO.Path.Combine(ostatni_folder, IO.Path.GetFileName(tabela.Item(6, ImpositionHelper.PageIndexA).Value))
                                         tabela.Item(17, ImpositionHelper.PageIndexA).Value = 0
                                     End If
                                 Next
