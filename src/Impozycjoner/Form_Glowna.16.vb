@@ -158,7 +158,7 @@ Partial Public Class Form_Glowna
             If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
                 If Not ImpositionHelper.SingleCutMode Then
 
-                    Dim impow As Integer
+                    Dim aktualna As Integer
 
                     ' The six tests cover every pair of the four bleed values, so any mismatch is
                     ' caught. wyjscie lets only the first mismatch raise a prompt. Answer 2 leaves
@@ -204,7 +204,7 @@ Partial Public Class Form_Glowna
                     ' ActiveSheetColumn is saved here and restored after the save dialog, whether
                     ' it is accepted or cancelled. An exit at the GridRows prompt does not reach
                     ' the restore.
-                    impow = ImpositionHelper.ActiveSheetColumn
+                    aktualna = ImpositionHelper.ActiveSheetColumn
                     SettingsFileWriter.DetailLevel = Resources2.StringTable.LookupText(118998)
 
                     ImpositionHelper.CutColumnCount = 0
@@ -226,7 +226,7 @@ Partial Public Class Form_Glowna
 
                         Form_PasekWykonaj.ShowDialog()
                     End If
-                    ImpositionHelper.ActiveSheetColumn = impow
+                    ImpositionHelper.ActiveSheetColumn = aktualna
 
                 End If
 
