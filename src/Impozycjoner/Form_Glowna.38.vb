@@ -9,12 +9,10 @@ Partial Public Class Form_Glowna
     Private ReadOnly Tekst_M As String = Resources2.StringTable.LookupText(96570)
 
     Private Sub ShiftRotationsByHalfTurn(ByVal e As System.Object, ByVal i As System.EventArgs) Handles Item_Plus180Rzad.Click
-        Dim ppp As Integer
-        ppp = ImpositionHelper.UsageRows
 
         ' The loop counter is the shared field ImpositionHelper.PageIndexB, so it keeps its last
         ' value after the loop. Rows are numbered from 1 to UsageRows.
-        For ImpositionHelper.PageIndexB = 1 To ppp
+        For ImpositionHelper.PageIndexB = 1 To ImpositionHelper.UsageRows
             ' The E, F and A angles of the same cell all get the same half turn.
             ImpositionHelper.CutPlacementE(ImpositionHelper.PageIndexB, wybrany_wiersz, ImpositionHelper.ActiveSheetColumn, wybrana_strona) = ImpositionHelper.CutPlacementE(ImpositionHelper.PageIndexB, wybrany_wiersz, ImpositionHelper.ActiveSheetColumn, wybrana_strona) + 180
             ImpositionHelper.CutPlacementF(ImpositionHelper.PageIndexB, wybrany_wiersz, ImpositionHelper.ActiveSheetColumn, wybrana_strona) = ImpositionHelper.CutPlacementF(ImpositionHelper.PageIndexB, wybrany_wiersz, ImpositionHelper.ActiveSheetColumn, wybrana_strona) + 180
@@ -35,10 +33,7 @@ Partial Public Class Form_Glowna
             ' from 1 to ColumnCount. This runs after the wrap, so the copies are already reduced.
             If Form_Opcje.SB_DodakowyObrot.Value = False Then
 
-                Dim kolumn As Integer
-                kolumn = DGW_Arkusze.ColumnCount
-
-                For ImpositionHelper.PageIndexA = 1 To kolumn
+                For ImpositionHelper.PageIndexA = 1 To DGW_Arkusze.ColumnCount
                     ImpositionHelper.CutPlacementE(ImpositionHelper.PageIndexB, wybrany_wiersz, ImpositionHelper.PageIndexA, wybrana_strona) = ImpositionHelper.CutPlacementE(ImpositionHelper.PageIndexB, wybrany_wiersz, ImpositionHelper.ActiveSheetColumn, wybrana_strona)
                     ImpositionHelper.CutPlacementF(ImpositionHelper.PageIndexB, wybrany_wiersz, ImpositionHelper.PageIndexA, wybrana_strona) = ImpositionHelper.CutPlacementF(ImpositionHelper.PageIndexB, wybrany_wiersz, ImpositionHelper.ActiveSheetColumn, wybrana_strona)
                     ImpositionHelper.CutPlacementA(ImpositionHelper.PageIndexB, wybrany_wiersz, ImpositionHelper.PageIndexA, wybrana_strona) = ImpositionHelper.CutPlacementA(ImpositionHelper.PageIndexB, wybrany_wiersz, ImpositionHelper.ActiveSheetColumn, wybrana_strona)

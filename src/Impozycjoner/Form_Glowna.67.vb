@@ -59,11 +59,9 @@ Partial Public Class Form_Glowna
         End If
         If DGW_ListaPlikowI.SelectedRows.Count = 1 Then Label_nazwa.Text = DGW_ListaPlikowI.Item(6, DGW_ListaPlikowI.CurrentRow.Index).Value
 
-        Dim iL As Integer
-        iL = DGW_Arkusze.ColumnCount
         ' The loop counters are shared ImpositionHelper fields, so after these loops PageIndexA,
         ' CountA and CountB are left one past their upper bounds.
-        For ImpositionHelper.PageIndexA = 1 To iL
+        For ImpositionHelper.PageIndexA = 1 To DGW_Arkusze.ColumnCount
             For ImpositionHelper.CountA = 1 To NUD_UzytkiWiersze.Value
                 For ImpositionHelper.CountB = 1 To NUD_UzytkiKolumny.Value
                     ' Placements pointing at a file row beyond the new list length are reset to 0,
