@@ -16,7 +16,7 @@ Partial Public Class Form_Glowna
 
     Private Sub ResetGridFromSource(ByVal e As System.Object, ByVal i As System.EventArgs) Handles Item_Wyczysc_wszystkie_uzytki_all.Click
 
-        Dim e_zz_All As Int32 = 1
+        Dim arkusz As Int32 = 1
 
         ' In single-cut mode nothing is cleared, and the recount, renumber and redraw are skipped
         ' too.
@@ -26,16 +26,16 @@ Partial Public Class Form_Glowna
             ' one past their bounds when this handler returns.
             For ImpositionHelper.PageIndexA = 1 To ImpositionHelper.UsageColumns
                 For ImpositionHelper.PageIndexB = 1 To ImpositionHelper.UsageRows
-                    For e_zz_All = 1 To DGW_Arkusze.ColumnCount
+                    For arkusz = 1 To DGW_Arkusze.ColumnCount
                         ' For every cell, sheet column and both values of the fourth index, B is
                         ' zeroed, F is restored from H and E from G.
-                        ImpositionHelper.CutPlacementB(ImpositionHelper.PageIndexB, ImpositionHelper.PageIndexA, e_zz_All, 0) = 0
-                        ImpositionHelper.CutPlacementF(ImpositionHelper.PageIndexB, ImpositionHelper.PageIndexA, e_zz_All, 0) = ImpositionHelper.CutPlacementH(ImpositionHelper.PageIndexB, ImpositionHelper.PageIndexA, e_zz_All, 0)
-                        ImpositionHelper.CutPlacementE(ImpositionHelper.PageIndexB, ImpositionHelper.PageIndexA, e_zz_All, 0) = ImpositionHelper.CutPlacementG(ImpositionHelper.PageIndexB, ImpositionHelper.PageIndexA, e_zz_All, 0)
+                        ImpositionHelper.CutPlacementB(ImpositionHelper.PageIndexB, ImpositionHelper.PageIndexA, arkusz, 0) = 0
+                        ImpositionHelper.CutPlacementF(ImpositionHelper.PageIndexB, ImpositionHelper.PageIndexA, arkusz, 0) = ImpositionHelper.CutPlacementH(ImpositionHelper.PageIndexB, ImpositionHelper.PageIndexA, arkusz, 0)
+                        ImpositionHelper.CutPlacementE(ImpositionHelper.PageIndexB, ImpositionHelper.PageIndexA, arkusz, 0) = ImpositionHelper.CutPlacementG(ImpositionHelper.PageIndexB, ImpositionHelper.PageIndexA, arkusz, 0)
 
-                        ImpositionHelper.CutPlacementB(ImpositionHelper.PageIndexB, ImpositionHelper.PageIndexA, e_zz_All, 1) = 0
-                        ImpositionHelper.CutPlacementF(ImpositionHelper.PageIndexB, ImpositionHelper.PageIndexA, e_zz_All, 1) = ImpositionHelper.CutPlacementH(ImpositionHelper.PageIndexB, ImpositionHelper.PageIndexA, e_zz_All, 1)
-                        ImpositionHelper.CutPlacementE(ImpositionHelper.PageIndexB, ImpositionHelper.PageIndexA, e_zz_All, 1) = ImpositionHelper.CutPlacementG(ImpositionHelper.PageIndexB, ImpositionHelper.PageIndexA, e_zz_All, 1)
+                        ImpositionHelper.CutPlacementB(ImpositionHelper.PageIndexB, ImpositionHelper.PageIndexA, arkusz, 1) = 0
+                        ImpositionHelper.CutPlacementF(ImpositionHelper.PageIndexB, ImpositionHelper.PageIndexA, arkusz, 1) = ImpositionHelper.CutPlacementH(ImpositionHelper.PageIndexB, ImpositionHelper.PageIndexA, arkusz, 1)
+                        ImpositionHelper.CutPlacementE(ImpositionHelper.PageIndexB, ImpositionHelper.PageIndexA, arkusz, 1) = ImpositionHelper.CutPlacementG(ImpositionHelper.PageIndexB, ImpositionHelper.PageIndexA, arkusz, 1)
                     Next
                 Next
             Next
@@ -133,9 +133,7 @@ Partial Public Class Form_Glowna
     ''' </summary>
     Private Sub RotateColumnBy180(ByVal e As System.Object, ByVal i As System.EventArgs) Handles Item_Plus180Kolumna.Click
 
-        Dim ile_wierszy As Int32 = ImpositionHelper.UsageColumns
-
-        For ImpositionHelper.PageIndexA = 1 To ile_wierszy
+        For ImpositionHelper.PageIndexA = 1 To ImpositionHelper.UsageColumns
             ImpositionHelper.CutPlacementE(wybrana_kolumna, ImpositionHelper.PageIndexA, ImpositionHelper.ActiveSheetColumn, wybrana_strona) = ImpositionHelper.CutPlacementE(wybrana_kolumna, ImpositionHelper.PageIndexA, ImpositionHelper.ActiveSheetColumn, wybrana_strona) + 180
             ImpositionHelper.CutPlacementF(wybrana_kolumna, ImpositionHelper.PageIndexA, ImpositionHelper.ActiveSheetColumn, wybrana_strona) = ImpositionHelper.CutPlacementF(wybrana_kolumna, ImpositionHelper.PageIndexA, ImpositionHelper.ActiveSheetColumn, wybrana_strona) + 180
             ImpositionHelper.CutPlacementA(wybrana_kolumna, ImpositionHelper.PageIndexA, ImpositionHelper.ActiveSheetColumn, wybrana_strona) = ImpositionHelper.CutPlacementA(wybrana_kolumna, ImpositionHelper.PageIndexA, ImpositionHelper.ActiveSheetColumn, wybrana_strona) + 180
