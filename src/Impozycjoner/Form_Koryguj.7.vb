@@ -148,7 +148,7 @@ Partial Public Class Form_Koryguj
         PdfDocumentPrev.Pages(Viewer.PageNumber).Annotations.Add(netto_prev)
         Dim _pdfAnnotationView As New PDFAnnotationsView()
         _pdfAnnotationView.SelectedAnnotation = netto_prev
-        Viewer.WorkMode = 3
+        Viewer.WorkMode = UserInteractiveWorkMode.Select
 
         PDFprev_Wczytany = True
 

@@ -203,7 +203,7 @@ Partial Public Class Generator_Zmiennej_Tekstowej
         txtCiagTestowy.Text = My.Settings.GeneratorTXT
         _fontsLoaded = True
         Me.BuildPreview()
-        Viewer2.ZoomMode = 2
+        Viewer2.ZoomMode = PDFZoomMode.FitHeight
     End Sub
 
 
