@@ -6,7 +6,7 @@ Namespace Impozycjoner
 Partial Public Class Form_Koryguj
     Inherits DevComponents.DotNetBar.Office2007Form
 
-    Private Sub SynchronizeCropFields(e As Object, i As EventArgs) Handles NUD_HNetto.ValueChanged, NUD_VNetto.ValueChanged
+    Private Sub SynchronizeCropFields(sender As Object, e As EventArgs) Handles NUD_HNetto.ValueChanged, NUD_VNetto.ValueChanged
         If zamiana = True Then
             If PDFprev_Wczytany = True Then
                 ' Cleared while the margin fields are rewritten and set again before the preview
@@ -151,14 +151,14 @@ Partial Public Class Form_Koryguj
         End If
     End Sub
 
-    Private Sub ResetViewerMode(e As Object, i As EventArgs) Handles btn_Szer.Click
+    Private Sub ResetViewerMode(sender As Object, e As EventArgs) Handles btn_Szer.Click
         Viewer.ZoomMode = PDFZoomMode.FitWidth
         ' Reads the zoom that FitWidth produced, so the numeric field matches the viewer.
         nud_Zoom.Value = Viewer.Zoom
         Viewer.WorkMode = UserInteractiveWorkMode.Zoom
     End Sub
 
-    Private Sub ButtonX_Koryguj_Click(e As Object, i As EventArgs) Handles ButtonX_Koryguj.Click
+    Private Sub ButtonX_Koryguj_Click(sender As Object, e As EventArgs) Handles ButtonX_Koryguj.Click
         ' Set before the correction runs. The dialog closes below only if it is still True
         ' afterwards.
         CanClose = True

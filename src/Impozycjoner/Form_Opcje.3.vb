@@ -16,7 +16,7 @@ Partial Public Class Form_Opcje
     Public zcY As Integer
     Public zcK As Integer
 
-    Private Sub SaveSettingsAndClose(ByVal e As System.Object, ByVal i As System.EventArgs) Handles btn_OK.Click
+    Private Sub SaveSettingsAndClose(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_OK.Click
         Dim str As System.IO.StreamWriter
 
         Dim i_rozmiar As Integer
@@ -157,7 +157,7 @@ Partial Public Class Form_Opcje
 
     End Sub
 
-    Private Sub HandleFormClosing(ByVal e As Object, ByVal i As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub HandleFormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
         ' All three files are reloaded on every close, whether the dialog is confirmed or
         ' cancelled.
         Form_Glowna.zmiana_kolorow = True
@@ -171,7 +171,7 @@ Partial Public Class Form_Opcje
         End If
     End Sub
 
-    Private Sub InitializeColors(ByVal e As Object, ByVal i As EventArgs) Handles Me.Load
+    Private Sub InitializeColors(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
         SettingsFileWriter.ApplyTheme(Me)
         SettingsFileWriter.LoadFormOptions(SettingsFileWriter.BasePath & "opcje.txt")
 
@@ -241,7 +241,7 @@ Partial Public Class Form_Opcje
 
     End Sub
 
-    Private Sub ConfirmPaperReset(ByVal e As System.Object, ByVal i As System.EventArgs) Handles ButtonX_PrzywrocPapiery.Click
+    Private Sub ConfirmPaperReset(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX_PrzywrocPapiery.Click
         ' A return of 1 means the first button was chosen. Only then are the defaults written and
         ' the paper sizes reloaded.
         If SettingsFileWriter.ShowMessageDialog(Messages.txtDefnicje_papierow_zastapione & ". " & Messages.txtKontynuowac, Messages.txtOstrzezenie, Messages.txtTak, Messages.txtNie, "", "?"c) = 1 Then

@@ -15,7 +15,7 @@ Public Class Znaczniki_Netto
         ' This call is required by the designer.
         InitializeComponent()
     End Sub
-    Private Sub btn_KolorZnacznikaPelny_Click(ByVal e As Object, ByVal i As System.EventArgs) Handles btn_KolorZnacznikaNetto.Click
+    Private Sub btn_KolorZnacznikaPelny_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_KolorZnacznikaNetto.Click
         ' The colour dialog reads and writes these shared fields, so they must be filled before
         ' ShowDialog. Cyan maps to A, magenta to C, yellow to D and black to B, and the read-back
         ' below must keep the same mapping.
@@ -48,13 +48,13 @@ Public Class Znaczniki_Netto
         ' Runs even when the colour dialog is cancelled.
         Form_Glowna.rysuj_ctp()
     End Sub
-    Private Sub btn_OK_Click(ByVal e As Object, ByVal i As System.EventArgs) Handles btn_OK.Click
+    Private Sub btn_OK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_OK.Click
         SettingsExport.SettingsFileWriter.SaveNettoSettings(My.Settings.Zestaw, False)
 
         OK = True
         Me.Close()
     End Sub
-    Private Sub form_FormClosing(ByVal e As Object, ByVal i As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub form_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
 
         ' The flag is True only for this reload of the labels and is set back to False straight
         ' after it.
@@ -67,7 +67,7 @@ Public Class Znaczniki_Netto
         If OK = False And PrintLayout.SheetLayout.ValidatePageCount() = True Then Form_Glowna.rysuj_ctp()
 
     End Sub
-    Private Sub form_Load(ByVal e As Object, ByVal i As EventArgs) Handles Me.Load
+    Private Sub form_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
 
         SettingsExport.SettingsFileWriter.ApplyTheme(Me)
 
@@ -96,12 +96,12 @@ Public Class Znaczniki_Netto
         OK = False
     End Sub
 
-    Private Sub btn_Anuluj_Click(ByVal e As Object, ByVal i As System.EventArgs) Handles btn_Anuluj.Click
+    Private Sub btn_Anuluj_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_Anuluj.Click
         OK = False
         Me.Close()
     End Sub
 
-    Private Sub sb_NETTO_ValueChanged(ByVal e As Object, ByVal i As System.EventArgs) Handles sb_NETTO.ValueChanged
+    Private Sub sb_NETTO_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles sb_NETTO.ValueChanged
         Form_Glowna.ButtonX_ZnacznikiNetto.Checked = sb_NETTO.Value
         OptionsPanel.Enabled = sb_NETTO.Value
         SettingsExport.SettingsFileWriter.RecalculateLayout()
@@ -109,7 +109,7 @@ Public Class Znaczniki_Netto
         Me.Refresh()
     End Sub
 
-    Private Sub btn_ZapiszDomyslne_Click(ByVal e As Object, ByVal i As System.EventArgs) Handles btn_ZapiszDomyslne.Click
+    Private Sub btn_ZapiszDomyslne_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_ZapiszDomyslne.Click
         ' Saves the defaults first, then the current set.
         SettingsExport.SettingsFileWriter.SaveNettoSettings(My.Settings.Zestaw, True)
         SettingsExport.SettingsFileWriter.SaveNettoSettings(My.Settings.Zestaw, False)
@@ -117,7 +117,7 @@ Public Class Znaczniki_Netto
         OK = True
         Me.Close()
     End Sub
-    Private Sub nud_ZnacznikiNettoDlugosc_ValueChanged(ByVal e As Object, ByVal i As EventArgs) Handles nud_ZnacznikiNettoDlugosc.ValueChanged
+    Private Sub nud_ZnacznikiNettoDlugosc_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles nud_ZnacznikiNettoDlugosc.ValueChanged
         ' Length needs a layout recalculation before the redraw; thickness below only redraws.
         nud_ZnacznikiNettoDlugosc.Enabled = False
         SettingsExport.SettingsFileWriter.RecalculateLayout()
@@ -125,13 +125,13 @@ Public Class Znaczniki_Netto
         nud_ZnacznikiNettoDlugosc.Enabled = True
     End Sub
 
-    Private Sub CenterSwitch_ValueChanged(ByVal e As Object, ByVal i As EventArgs) Handles sb_ZaznaczSrodekNetto.ValueChanged
+    Private Sub CenterSwitch_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles sb_ZaznaczSrodekNetto.ValueChanged
         Form_Glowna.rysuj_ctp()
     End Sub
-    Private Sub CornersSwitch_ValueChanged(ByVal e As Object, ByVal i As EventArgs) Handles sb_ZaznaczNaroznikiN.ValueChanged
+    Private Sub CornersSwitch_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles sb_ZaznaczNaroznikiN.ValueChanged
         Form_Glowna.rysuj_ctp()
     End Sub
-    Private Sub nud_ZnacznikiNettoGrubosc_ValueChanged(ByVal e As Object, ByVal i As EventArgs) Handles nud_ZnacznikiNettoGrubosc.ValueChanged
+    Private Sub nud_ZnacznikiNettoGrubosc_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles nud_ZnacznikiNettoGrubosc.ValueChanged
         nud_ZnacznikiNettoGrubosc.Enabled = False
         Form_Glowna.rysuj_ctp()
         nud_ZnacznikiNettoGrubosc.Enabled = True

@@ -6,7 +6,7 @@ Partial Public Class Znaczniki_UCHIDA
     Inherits DevComponents.DotNetBar.Office2007Form
 
 
-    Private Sub PrepareView(ByVal e As Object, ByVal i As System.EventArgs) Handles MyBase.Load
+    Private Sub PrepareView(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' Stays True while the controls are set up and through OdrysujInterface. It is cleared
         ' only afterwards.
@@ -111,10 +111,10 @@ Partial Public Class Znaczniki_UCHIDA
 
     End Sub
 #Region "Kontrolki z wartością"
-    Private Sub OnBarHChanged(ByVal e As Object, ByVal i As System.EventArgs) Handles HorizontalSwitch.ValueChanged
-        ' Here e is the sender. Only the outermost handler records its value. Handlers raised by
+    Private Sub OnBarHChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles HorizontalSwitch.ValueChanged
+        ' Only the outermost handler records the sender's value. Handlers raised by
         ' the switch assignments below find it already set.
-        If _triggerName = "" Then _triggerName = CallByName(e, Resources2.StringTable.LookupText(17238), CallType.Get).ToString
+        If _triggerName = "" Then _triggerName = CallByName(sender, Resources2.StringTable.LookupText(17238), CallType.Get).ToString
         ImpositionHelper.UseSpotColors = True
         ' Rule for the horizontal group: turning one switch off forces the other two on, so at
         ' most one of the three is off after a user change.
@@ -168,7 +168,7 @@ Partial Public Class Znaczniki_UCHIDA
 
         ' The spot colour flag and the recorded value are reset only when the handler that started
         ' the chain finishes. Nested handlers leave both as they are.
-        If CallByName(e, Resources2.StringTable.LookupText(17238), CallType.Get).ToString = _triggerName Then
+        If CallByName(sender, Resources2.StringTable.LookupText(17238), CallType.Get).ToString = _triggerName Then
             _triggerName = "" : ImpositionHelper.UseSpotColors = False
         End If
 
@@ -177,8 +177,8 @@ Partial Public Class Znaczniki_UCHIDA
 
 
     End Sub
-    Private Sub OnBarH1Changed(ByVal e As Object, ByVal i As System.EventArgs) Handles HorizontalSwitchOne.ValueChanged
-        If _triggerName = "" Then _triggerName = CallByName(e, Resources2.StringTable.LookupText(17238), CallType.Get).ToString
+    Private Sub OnBarH1Changed(ByVal sender As Object, ByVal e As System.EventArgs) Handles HorizontalSwitchOne.ValueChanged
+        If _triggerName = "" Then _triggerName = CallByName(sender, Resources2.StringTable.LookupText(17238), CallType.Get).ToString
         ImpositionHelper.UseSpotColors = True
         ' Same rule as the H handler, seen from switch H1.
         If HorizontalSwitchOne.Value = False Then
@@ -222,15 +222,15 @@ Partial Public Class Znaczniki_UCHIDA
 
         End If
 
-        If CallByName(e, Resources2.StringTable.LookupText(17238), CallType.Get).ToString = _triggerName Then
+        If CallByName(sender, Resources2.StringTable.LookupText(17238), CallType.Get).ToString = _triggerName Then
             _triggerName = "" : ImpositionHelper.UseSpotColors = False
         End If
 
         Form_Glowna.rysuj_ctp()
 
     End Sub
-    Private Sub OnBarH2Changed(ByVal e As Object, ByVal i As System.EventArgs) Handles HorizontalSwitchTwo.ValueChanged
-        If _triggerName = "" Then _triggerName = CallByName(e, Resources2.StringTable.LookupText(17238), CallType.Get).ToString
+    Private Sub OnBarH2Changed(ByVal sender As Object, ByVal e As System.EventArgs) Handles HorizontalSwitchTwo.ValueChanged
+        If _triggerName = "" Then _triggerName = CallByName(sender, Resources2.StringTable.LookupText(17238), CallType.Get).ToString
         ImpositionHelper.UseSpotColors = True
 
         ' Same rule as the H handler, seen from switch H2.
@@ -276,15 +276,15 @@ Partial Public Class Znaczniki_UCHIDA
         End If
 
 
-        If CallByName(e, Resources2.StringTable.LookupText(17238), CallType.Get).ToString = _triggerName Then
+        If CallByName(sender, Resources2.StringTable.LookupText(17238), CallType.Get).ToString = _triggerName Then
             _triggerName = "" : ImpositionHelper.UseSpotColors = False
         End If
 
         Form_Glowna.rysuj_ctp()
 
     End Sub
-    Private Sub OnBarVChanged(ByVal e As Object, ByVal i As System.EventArgs) Handles VerticalSwitch.ValueChanged
-        If _triggerName = "" Then _triggerName = CallByName(e, Resources2.StringTable.LookupText(17238), CallType.Get).ToString
+    Private Sub OnBarVChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles VerticalSwitch.ValueChanged
+        If _triggerName = "" Then _triggerName = CallByName(sender, Resources2.StringTable.LookupText(17238), CallType.Get).ToString
         ImpositionHelper.UseSpotColors = True
         ' The vertical group follows the same rules, but it has no lock checkboxes.
         If VerticalSwitch.Value = False Then
@@ -328,7 +328,7 @@ Partial Public Class Znaczniki_UCHIDA
 
         End If
 
-        If CallByName(e, Resources2.StringTable.LookupText(17238), CallType.Get).ToString = _triggerName Then
+        If CallByName(sender, Resources2.StringTable.LookupText(17238), CallType.Get).ToString = _triggerName Then
             _triggerName = "" : ImpositionHelper.UseSpotColors = False
         End If
 
@@ -336,8 +336,8 @@ Partial Public Class Znaczniki_UCHIDA
         Form_Glowna.rysuj_ctp()
 
     End Sub
-    Private Sub OnBarV1Changed(ByVal e As Object, ByVal i As System.EventArgs) Handles VerticalSwitchOne.ValueChanged
-        If _triggerName = "" Then _triggerName = CallByName(e, Resources2.StringTable.LookupText(17238), CallType.Get).ToString
+    Private Sub OnBarV1Changed(ByVal sender As Object, ByVal e As System.EventArgs) Handles VerticalSwitchOne.ValueChanged
+        If _triggerName = "" Then _triggerName = CallByName(sender, Resources2.StringTable.LookupText(17238), CallType.Get).ToString
         ImpositionHelper.UseSpotColors = True
 
         ' Same rule as the V handler, seen from switch V1.
@@ -378,7 +378,7 @@ Partial Public Class Znaczniki_UCHIDA
             nud_V2.Visible = False
 
         End If
-        If CallByName(e, Resources2.StringTable.LookupText(17238), CallType.Get).ToString = _triggerName Then
+        If CallByName(sender, Resources2.StringTable.LookupText(17238), CallType.Get).ToString = _triggerName Then
             _triggerName = "" : ImpositionHelper.UseSpotColors = False
         End If
 
@@ -386,8 +386,8 @@ Partial Public Class Znaczniki_UCHIDA
         Form_Glowna.rysuj_ctp()
 
     End Sub
-    Private Sub OnBarV2Changed(ByVal e As Object, ByVal i As System.EventArgs) Handles VerticalSwitchTwo.ValueChanged
-        If _triggerName = "" Then _triggerName = CallByName(e, Resources2.StringTable.LookupText(17238), CallType.Get).ToString
+    Private Sub OnBarV2Changed(ByVal sender As Object, ByVal e As System.EventArgs) Handles VerticalSwitchTwo.ValueChanged
+        If _triggerName = "" Then _triggerName = CallByName(sender, Resources2.StringTable.LookupText(17238), CallType.Get).ToString
         ImpositionHelper.UseSpotColors = True
 
         ' Same rule as the V handler, seen from switch V2.
@@ -429,7 +429,7 @@ Partial Public Class Znaczniki_UCHIDA
 
         End If
 
-        If CallByName(e, Resources2.StringTable.LookupText(17238), CallType.Get).ToString = _triggerName Then
+        If CallByName(sender, Resources2.StringTable.LookupText(17238), CallType.Get).ToString = _triggerName Then
             _triggerName = "" : ImpositionHelper.UseSpotColors = False
         End If
 
@@ -439,7 +439,7 @@ Partial Public Class Znaczniki_UCHIDA
     End Sub
 #End Region
 #Region "Miary z lewej i górnej"
-    Private Sub OnH1CheckChanged(ByVal e As Object, ByVal i As System.EventArgs) Handles LockCheckBox.CheckedChanged
+    Private Sub OnH1CheckChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles LockCheckBox.CheckedChanged
         ' Stays disabled until the value is stored and the preview redrawn. A further click cannot
         ' start a second pass during the redraw.
         LockCheckBox.Enabled = False
@@ -455,7 +455,7 @@ Partial Public Class Znaczniki_UCHIDA
         Form_Glowna.rysuj_ctp()
         LockCheckBox.Enabled = True
     End Sub
-    Private Sub OnH2CheckChanged(ByVal e As Object, ByVal i As System.EventArgs) Handles PinCheckBox.CheckedChanged
+    Private Sub OnH2CheckChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles PinCheckBox.CheckedChanged
 
         ' Same pattern as LockCheckBox, applied to H2.
         PinCheckBox.Enabled = False
@@ -473,7 +473,7 @@ Partial Public Class Znaczniki_UCHIDA
 #End Region
 #Region "Wspólne"
 
-    Private Sub OnDrawElementChanged(ByVal e As Object, ByVal i As System.EventArgs) Handles SB_RysujElement.ValueChanged
+    Private Sub OnDrawElementChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles SB_RysujElement.ValueChanged
         ' The element definition table is shown only while the element is drawn.
         If SB_RysujElement.Value = False Then : tlp_DefinicjaElementu.Visible = False
         Else : tlp_DefinicjaElementu.Visible = True
@@ -503,13 +503,13 @@ Partial Public Class Znaczniki_UCHIDA
         OdrysujInterface()
         Form_Glowna.rysuj_ctp()
     End Sub
-    Private Sub OnRefreshRequested(ByVal e As Object, ByVal i As System.EventArgs) Handles SB_ElementNr2.ValueChanged
+    Private Sub OnRefreshRequested(ByVal sender As Object, ByVal e As System.EventArgs) Handles SB_ElementNr2.ValueChanged
         ' Switching elements only refreshes the controls from the arrays. Nothing is stored and
         ' the preview is not redrawn.
         OdrysujInterface()
     End Sub
 
-    Private Sub OnCenteredChanged(ByVal e As Object, ByVal i As System.EventArgs) Handles SB_Wycentrowany.ValueChanged
+    Private Sub OnCenteredChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles SB_Wycentrowany.ValueChanged
         ' Stored for the selected element only, and the interface is refreshed before the preview
         ' redraw.
         If SB_ElementNr2.Value = False Then
