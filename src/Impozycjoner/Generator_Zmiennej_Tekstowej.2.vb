@@ -318,15 +318,15 @@ Partial Public Class Generator_Zmiennej_Tekstowej
     Private Sub PickColor(sender As System.Object, e As System.EventArgs) Handles ButtonX_KolorTXT.Click
 
         ' Form_Kolor exchanges its values through these shared fields. They are loaded before the
-        ' dialog and read back only on OK. _columns is the third CMYK component.
+        ' dialog and read back only on OK. _yellowValue is the third CMYK component.
         Imposition.ImpositionHelper.ScanCountA = _cyanValue
         Imposition.ImpositionHelper.ScanCountC = _magentaValue
-        Imposition.ImpositionHelper.ScanCountD = _columns
+        Imposition.ImpositionHelper.ScanCountD = _yellowValue
         Imposition.ImpositionHelper.ScanCountB = _blackValue
 
-        Imposition.ImpositionHelper.ScanEnabled = _isRotated
-        Imposition.ImpositionHelper.ScanLabel = _outputName
-        Imposition.ImpositionHelper.ScanByteCode = _alignment
+        Imposition.ImpositionHelper.ScanEnabled = _textIsSpot
+        Imposition.ImpositionHelper.ScanLabel = _textSpotName
+        Imposition.ImpositionHelper.ScanByteCode = _textSpotTint
 
         My.Forms.Form_Kolor.ShowDialog()
 
@@ -334,47 +334,47 @@ Partial Public Class Generator_Zmiennej_Tekstowej
 
             _cyanValue = Imposition.ImpositionHelper.ScanCountA
             _magentaValue = Imposition.ImpositionHelper.ScanCountC
-            _columns = Imposition.ImpositionHelper.ScanCountD
+            _yellowValue = Imposition.ImpositionHelper.ScanCountD
             _blackValue = Imposition.ImpositionHelper.ScanCountB
 
-            _isRotated = Imposition.ImpositionHelper.ScanEnabled
-            _outputName = Imposition.ImpositionHelper.ScanLabel
-            _alignment = Imposition.ImpositionHelper.ScanByteCode
+            _textIsSpot = Imposition.ImpositionHelper.ScanEnabled
+            _textSpotName = Imposition.ImpositionHelper.ScanLabel
+            _textSpotTint = Imposition.ImpositionHelper.ScanByteCode
 
-            If _isRotated = False Then
-                ButtonX_KolorTXT.Text = Messages.txtKolor & Resources2.StringTable.LookupText(10440) & _cyanValue & Resources2.StringTable.LookupText(10450) & _magentaValue & Resources2.StringTable.LookupText(10462) & _columns & Resources2.StringTable.LookupText(10474) & _blackValue
+            If _textIsSpot = False Then
+                ButtonX_KolorTXT.Text = Messages.txtKolor & Resources2.StringTable.LookupText(10440) & _cyanValue & Resources2.StringTable.LookupText(10450) & _magentaValue & Resources2.StringTable.LookupText(10462) & _yellowValue & Resources2.StringTable.LookupText(10474) & _blackValue
             End If
 
-            If _isRotated = True Then
-                ButtonX_KolorTXT.Text = Messages.txtKolor & Resources2.StringTable.LookupText(10486) & _outputName & Resources2.StringTable.LookupText(10580) & Messages.txtOdcien & Resources2.StringTable.LookupText(10486) & _alignment & Resources2.StringTable.LookupText(17152)
+            If _textIsSpot = True Then
+                ButtonX_KolorTXT.Text = Messages.txtKolor & Resources2.StringTable.LookupText(10486) & _textSpotName & Resources2.StringTable.LookupText(10580) & Messages.txtOdcien & Resources2.StringTable.LookupText(10486) & _textSpotTint & Resources2.StringTable.LookupText(17152)
             End If
 
         End If
 
-        If _isRotated = False Then
+        If _textIsSpot = False Then
             ' VB's / on integers gives a Double, so a value of 35 becomes 0.35 and not 0. This
             ' runs after a cancelled dialog too, rebuilding the colour from the unchanged values.
-            _textColor = New CmykColor(_cyanValue / 100, _magentaValue / 100, _columns / 100, _blackValue / 100)
+            _textColor = New CmykColor(_cyanValue / 100, _magentaValue / 100, _yellowValue / 100, _blackValue / 100)
         End If
 
-        If _isRotated = True Then
+        If _textIsSpot = True Then
 
-            Dim myShade As New CmykColor(_cyanValue / 100, _magentaValue / 100, _columns / 100, _blackValue / 100)
-            Dim MySpotColor As New SpotColorInk(_outputName, myShade)
-            ' Tint is _alignment / 100, so 50 gives a half-strength spot. The CMYK shade is the
+            Dim myShade As New CmykColor(_cyanValue / 100, _magentaValue / 100, _yellowValue / 100, _blackValue / 100)
+            Dim MySpotColor As New SpotColorInk(_textSpotName, myShade)
+            ' Tint is _textSpotTint / 100, so 50 gives a half-strength spot. The CMYK shade is the
             ' ink's alternate colour.
-            _textColor = New SpotColor(_alignment / 100, MySpotColor)
+            _textColor = New SpotColor(_textSpotTint / 100, MySpotColor)
 
             ' This ink name maps to the shared registration ink instead of a new spot ink.
-            If _outputName = Resources2.StringTable.LookupText(16958) Then
-                _textColor = New SpotColor(_alignment / 100, Imposition.ImpositionHelper.RegistrationSpotInk)
+            If _textSpotName = Resources2.StringTable.LookupText(16958) Then
+                _textColor = New SpotColor(_textSpotTint / 100, Imposition.ImpositionHelper.RegistrationSpotInk)
             End If
 
-            If Not _outputName = Resources2.StringTable.LookupText(16958) Then
+            If Not _textSpotName = Resources2.StringTable.LookupText(16958) Then
                 ' Removing first keeps one entry per ink name when the same name is picked again.
                 ' The stored value is the four components joined by a separator.
-                SettingsExport.SettingsFileWriter.ResourceMap.Remove(_outputName)
-                SettingsExport.SettingsFileWriter.ResourceMap.Add(_outputName, _cyanValue & Resources2.StringTable.LookupText(16998) & _magentaValue & Resources2.StringTable.LookupText(16998) & _columns & Resources2.StringTable.LookupText(16998) & _blackValue)
+                SettingsExport.SettingsFileWriter.ResourceMap.Remove(_textSpotName)
+                SettingsExport.SettingsFileWriter.ResourceMap.Add(_textSpotName, _cyanValue & Resources2.StringTable.LookupText(16998) & _magentaValue & Resources2.StringTable.LookupText(16998) & _yellowValue & Resources2.StringTable.LookupText(16998) & _blackValue)
             End If
 
         End If

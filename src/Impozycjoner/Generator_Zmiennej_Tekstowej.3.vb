@@ -20,7 +20,7 @@ Partial Public Class Generator_Zmiennej_Tekstowej
         Imposition.ImpositionHelper.ScanCountC = _backgroundMagenta
         Imposition.ImpositionHelper.ScanCountD = _backgroundYellow
         Imposition.ImpositionHelper.ScanCountB = _backgroundBlack
-        Imposition.ImpositionHelper.ScanEnabled = _isGridVisible
+        Imposition.ImpositionHelper.ScanEnabled = _backgroundIsSpot
         Imposition.ImpositionHelper.ScanLabel = _backgroundSpotName
         Imposition.ImpositionHelper.ScanByteCode = _backgroundSpotTint
         Form_Kolor.ShowDialog()
@@ -29,23 +29,23 @@ Partial Public Class Generator_Zmiennej_Tekstowej
             _backgroundMagenta = Imposition.ImpositionHelper.ScanCountC
             _backgroundYellow = Imposition.ImpositionHelper.ScanCountD
             _backgroundBlack = Imposition.ImpositionHelper.ScanCountB
-            _isGridVisible = Imposition.ImpositionHelper.ScanEnabled
+            _backgroundIsSpot = Imposition.ImpositionHelper.ScanEnabled
             _backgroundSpotName = Imposition.ImpositionHelper.ScanLabel
             _backgroundSpotTint = Imposition.ImpositionHelper.ScanByteCode
-            If _isGridVisible = False Then
+            If _backgroundIsSpot = False Then
                 ButtonX_KolorTlo.Text = Messages.txtKolor + "CMYK" + _backgroundCyan.ToString + "," + _backgroundMagenta.ToString + "," + _backgroundYellow.ToString + "," + _backgroundBlack.ToString
             End If
-            If _isGridVisible Then
+            If _backgroundIsSpot Then
                 ButtonX_KolorTlo.Text = Messages.txtKolor + "CMS: " + _backgroundSpotName + "" + Messages.txtOdcien + "CMS: " + _backgroundSpotTint.ToString + ")"
 
             End If
         End If
         ' This runs even when the dialog was cancelled, so the colour is always rebuilt from the
         ' stored values. Each component is divided by 100, so 25 becomes 0.25.
-        If _isGridVisible = False Then _backgroundColor = New CmykColor(_backgroundCyan / 100, _backgroundMagenta / 100, _backgroundYellow / 100, _backgroundBlack / 100)
-        ' When _isGridVisible is True the background is a spot colour. The CMYK values only give
+        If _backgroundIsSpot = False Then _backgroundColor = New CmykColor(_backgroundCyan / 100, _backgroundMagenta / 100, _backgroundYellow / 100, _backgroundBlack / 100)
+        ' When _backgroundIsSpot is True the background is a spot colour. The CMYK values only give
         ' the ink its alternate colour, and the tint is scaled the same way, so 40 becomes 0.40.
-        If _isGridVisible Then
+        If _backgroundIsSpot Then
             Dim TempColor As New CmykColor(_backgroundCyan / 100, _backgroundMagenta / 100, _backgroundYellow / 100, _backgroundBlack / 100)
             Dim spotInk1 As New SpotColorInk(_backgroundSpotName, TempColor)
             _backgroundColor = New SpotColor(_backgroundSpotTint / 100, spotInk1)

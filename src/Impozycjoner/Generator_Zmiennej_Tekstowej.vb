@@ -19,15 +19,15 @@ Partial Public Class Generator_Zmiennej_Tekstowej
     Private _fontFiles As New SortedDictionary(Of String, String) ' Nazwa Czcionki , Sciezka do Czcionki
 
     Private _fontsLoaded As Boolean = False
-    Private _isRotated As Boolean = False
-    Private _outputName As String = "Registration"
-    Private _alignment As Byte = 100
+    Private _textIsSpot As Boolean = False
+    Private _textSpotName As String = "Registration"
+    Private _textSpotTint As Byte = 100
     Private _cyanValue As Integer = 0
     Private _magentaValue As Integer = 0
-    Private _columns As Integer = 0
+    Private _yellowValue As Integer = 0
     Private _blackValue As Integer = 100
 
-    Private _isGridVisible As Boolean = False
+    Private _backgroundIsSpot As Boolean = False
     Private _backgroundSpotName As String = "Registration"
     Private _backgroundSpotTint As Byte = 100
     Private _backgroundCyan As Integer = 0
@@ -67,38 +67,38 @@ Partial Public Class Generator_Zmiennej_Tekstowej
         Else
             ProgressBar_Postep.BackgroundStyle.TextColor = System.Drawing.Color.Black
         End If
-        ' _columns is used as the yellow percentage in this label, in the CMYK colour and in the
+        ' _yellowValue is used as the yellow percentage in this label, in the CMYK colour and in the
         ' stored ink string.
-        If Not _isRotated Then ButtonX_KolorTXT.Text = Messages.txtKolor & ": C" & _cyanValue & " M" & _magentaValue & " Y:" & _columns & " K:" & _blackValue
-        If _isRotated Then ButtonX_KolorTXT.Text = Messages.txtKolor & ": " & _outputName & " " & Messages.txtOdcien & ": " & _alignment & "%"
-        If Not _isGridVisible Then ButtonX_KolorTlo.Text = Messages.txtKolor & ": C" & _backgroundCyan & " M" & _backgroundMagenta & " Y:" & _backgroundYellow & " K:" & _backgroundBlack
-        If _isGridVisible Then ButtonX_KolorTlo.Text = Messages.txtKolor & ": " & _backgroundSpotName & " " & Messages.txtOdcien & ": " & _backgroundSpotTint & "%"
+        If Not _textIsSpot Then ButtonX_KolorTXT.Text = Messages.txtKolor & ": C" & _cyanValue & " M" & _magentaValue & " Y:" & _yellowValue & " K:" & _blackValue
+        If _textIsSpot Then ButtonX_KolorTXT.Text = Messages.txtKolor & ": " & _textSpotName & " " & Messages.txtOdcien & ": " & _textSpotTint & "%"
+        If Not _backgroundIsSpot Then ButtonX_KolorTlo.Text = Messages.txtKolor & ": C" & _backgroundCyan & " M" & _backgroundMagenta & " Y:" & _backgroundYellow & " K:" & _backgroundBlack
+        If _backgroundIsSpot Then ButtonX_KolorTlo.Text = Messages.txtKolor & ": " & _backgroundSpotName & " " & Messages.txtOdcien & ": " & _backgroundSpotTint & "%"
         ' The percentages become fractions: 50 / 100 gives 0.5 in VB, so K100 becomes 1.0.
-        If Not _isRotated Then _textColor = New CmykColor(_cyanValue / 100, _magentaValue / 100, _columns / 100, _blackValue / 100)
-        If _isRotated Then
-            Dim mojKolor_Txt As New CmykColor(_cyanValue / 100, _magentaValue / 100, _columns / 100, _blackValue / 100)
-            Dim ThisReSpotInkTXT As New SpotColorInk(_outputName, mojKolor_Txt)
-            ' _alignment is the tint in percent, so the default 100 gives a full-strength spot
+        If Not _textIsSpot Then _textColor = New CmykColor(_cyanValue / 100, _magentaValue / 100, _yellowValue / 100, _blackValue / 100)
+        If _textIsSpot Then
+            Dim mojKolor_Txt As New CmykColor(_cyanValue / 100, _magentaValue / 100, _yellowValue / 100, _blackValue / 100)
+            Dim ThisReSpotInkTXT As New SpotColorInk(_textSpotName, mojKolor_Txt)
+            ' _textSpotTint is the tint in percent, so the default 100 gives a full-strength spot
             ' colour.
-            _textColor = New SpotColor(_alignment / 100, ThisReSpotInkTXT)
+            _textColor = New SpotColor(_textSpotTint / 100, ThisReSpotInkTXT)
             ' The name "Registration" always maps to the shared registration ink and replaces the
             ' custom ink built just above.
-            If _outputName = "Registration" Then _textColor = New SpotColor(_alignment / 100, Imposition.ImpositionHelper.RegistrationSpotInk)
+            If _textSpotName = "Registration" Then _textColor = New SpotColor(_textSpotTint / 100, Imposition.ImpositionHelper.RegistrationSpotInk)
 
             ' Only custom spot inks are recorded in the resource map, stored as "C,M,Y,K"
             ' percentages, for example "0,0,0,100".
-            If _outputName <> "Registration" Then
+            If _textSpotName <> "Registration" Then
                 ' Removing first makes the Add a replacement, so opening the form again with the
                 ' same ink name updates the entry instead of colliding with it.
-                SettingsExport.SettingsFileWriter.ResourceMap.Remove(_outputName)
-                SettingsExport.SettingsFileWriter.ResourceMap.Add(_outputName, _cyanValue & "," & _magentaValue & "," & _columns & "," & _blackValue) 'tu jest info o kolorze
+                SettingsExport.SettingsFileWriter.ResourceMap.Remove(_textSpotName)
+                SettingsExport.SettingsFileWriter.ResourceMap.Add(_textSpotName, _cyanValue & "," & _magentaValue & "," & _yellowValue & "," & _blackValue) 'tu jest info o kolorze
             End If
 
         End If
-        If Not _isGridVisible Then _backgroundColor = New CmykColor(_backgroundCyan / 100, _backgroundMagenta / 100, _backgroundYellow / 100, _backgroundBlack / 100)
+        If Not _backgroundIsSpot Then _backgroundColor = New CmykColor(_backgroundCyan / 100, _backgroundMagenta / 100, _backgroundYellow / 100, _backgroundBlack / 100)
         Dim mojKolor_Y As CmykColor
         Dim ThisReSpotInk As SpotColorInk
-        If _isGridVisible Then
+        If _backgroundIsSpot Then
             mojKolor_Y = New CmykColor(_backgroundCyan / 100, _backgroundMagenta / 100, _backgroundYellow / 100, _backgroundBlack / 100)
             ThisReSpotInk = New SpotColorInk(_backgroundSpotName, mojKolor_Y)
             _backgroundColor = New SpotColor(_backgroundSpotTint / 100, ThisReSpotInk)
