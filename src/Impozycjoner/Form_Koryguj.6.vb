@@ -133,13 +133,13 @@ Partial Public Class Form_Koryguj
 
     End Sub
 
-    Private Sub OnCropSizeAClick(sender As System.Object, e As System.EventArgs) Handles ToolStrip_KadrujNetto.Click
+    Private Sub OnCropNettoClick(sender As System.Object, e As System.EventArgs) Handles ToolStrip_KadrujNetto.Click
         ' Column 6 holds the source file and column 1 holds the page number. A current row must be
         ' selected.
         Kadruj(Messages.txtUzytkiem_netto, Form_Glowna.tabela.Item(6, Form_Glowna.tabela.CurrentRow.Index).Value, Form_Glowna.tabela.Item(1, Form_Glowna.tabela.CurrentRow.Index).Value)
     End Sub
 
-    Private Sub OnCropSizeBClick(sender As System.Object, e As System.EventArgs) Handles ToolStrip_KadrujBrutto.Click
+    Private Sub OnCropBruttoClick(sender As System.Object, e As System.EventArgs) Handles ToolStrip_KadrujBrutto.Click
         Kadruj(Messages.txtUzytkiem_brutto, Form_Glowna.tabela.Item(6, Form_Glowna.tabela.CurrentRow.Index).Value, Form_Glowna.tabela.Item(1, Form_Glowna.tabela.CurrentRow.Index).Value)
     End Sub
 

@@ -209,14 +209,14 @@ Partial Public Class Form_Opcje
         Me.Close()
     End Sub
 
-    Private Sub OnCutMarkWizardChanged(sender As Object, e As EventArgs) Handles ZnacznikiCieciaGrubosc.ValueChanged
+    Private Sub OnCutMarkThicknessChanged(sender As Object, e As EventArgs) Handles ZnacznikiCieciaGrubosc.ValueChanged
         ' Redraws only while the cut-mark switch is on, as well as in CTP single cut mode.
         If SettingsExport.SettingsFileWriter.CurrentOpenMode = "IMPOZYCJA_CTP" And Imposition.ImpositionHelper.SingleCutMode = True And SB_KreatorDodajZnacznikiCiecia.Value = True Then
             Form_Glowna.rysuj_ctp()
         End If
     End Sub
 
-    Private Sub OnCutMarkWizardShown(sender As Object, e As EventArgs) Handles ZnacznikiCieciaOdleglosc.ValueChanged
+    Private Sub OnCutMarkDistanceChanged(sender As Object, e As EventArgs) Handles ZnacznikiCieciaOdleglosc.ValueChanged
         If SettingsExport.SettingsFileWriter.CurrentOpenMode = "IMPOZYCJA_CTP" And Imposition.ImpositionHelper.SingleCutMode = True And SB_KreatorDodajZnacznikiCiecia.Value = True Then
             Form_Glowna.rysuj_ctp()
         End If

@@ -222,7 +222,7 @@ Partial Public Class Generator_Zmiennej_Tekstowej
     Private Sub OnViewerMouseMove(sender As System.Object, e As System.Windows.Forms.MouseEventArgs)
     End Sub
 
-    Private Sub OnZoomFitWidthClick(sender As System.Object, e As System.EventArgs) Handles btn_ViewerWysokosc.Click
+    Private Sub OnZoomFitHeightClick(sender As System.Object, e As System.EventArgs) Handles btn_ViewerWysokosc.Click
         ' Every zoom button first leaves pan mode, so the toggle button, work mode and cursor stay
         ' consistent.
         btn_WorkMode.Checked = False
@@ -231,7 +231,7 @@ Partial Public Class Generator_Zmiennej_Tekstowej
         Viewer2.ZoomMode = PDFZoomMode.FitHeight
     End Sub
 
-    Private Sub OnZoomFitPageClick(sender As System.Object, e As System.EventArgs) Handles btn_ViewerSzerokosc.Click
+    Private Sub OnZoomFitWidthClick(sender As System.Object, e As System.EventArgs) Handles btn_ViewerSzerokosc.Click
         btn_WorkMode.Checked = False
         Viewer2.WorkMode = UserInteractiveWorkMode.None
         Viewer2.Cursor = Cursors.Default
@@ -239,7 +239,7 @@ Partial Public Class Generator_Zmiennej_Tekstowej
     End Sub
 
 
-    Private Sub OnZoomDecreaseFineClick(sender As System.Object, e As System.EventArgs) Handles btn_ViewerFit.Click
+    Private Sub OnZoomFitPageClick(sender As System.Object, e As System.EventArgs) Handles btn_ViewerFit.Click
         btn_WorkMode.Checked = False
         Viewer2.WorkMode = UserInteractiveWorkMode.None
         Viewer2.Cursor = Cursors.Default
@@ -283,33 +283,33 @@ Partial Public Class Generator_Zmiennej_Tekstowej
     End Sub
 
 
-    Private Sub OnRangeStartChanged(sender As System.Object, e As System.EventArgs) Handles NUP_PrzesuniecieH.ValueChanged, NUP_PrzesuniecieV.ValueChanged, DI_OdstepPrzed.ValueChanged, DI_OdstepNad.ValueChanged, DI_OdstepPo.ValueChanged, DI_OdstepPod.ValueChanged, NUP_FontRozmiar.ValueChanged
+    Private Sub OnLayoutValueChanged(sender As System.Object, e As System.EventArgs) Handles NUP_PrzesuniecieH.ValueChanged, NUP_PrzesuniecieV.ValueChanged, DI_OdstepPrzed.ValueChanged, DI_OdstepNad.ValueChanged, DI_OdstepPo.ValueChanged, DI_OdstepPod.ValueChanged, NUP_FontRozmiar.ValueChanged
         BuildPreview()
     End Sub
 
 
-    Private Sub OnRangeEndChanged(sender As System.Object, e As System.EventArgs) Handles txtCiagTestowy.TextChanged
+    Private Sub OnSampleTextChanged(sender As System.Object, e As System.EventArgs) Handles txtCiagTestowy.TextChanged
         BuildPreview()
     End Sub
 
-    Private Sub OnStepChanged(sender As System.Object, e As System.EventArgs) Handles TextBox_TekstPRZED.TextChanged
+    Private Sub OnPrefixTextChanged(sender As System.Object, e As System.EventArgs) Handles TextBox_TekstPRZED.TextChanged
         BuildPreview()
     End Sub
 
-    Private Sub OnDigitCountChanged(sender As System.Object, e As System.EventArgs) Handles TextBox_TekstPO.TextChanged
+    Private Sub OnSuffixTextChanged(sender As System.Object, e As System.EventArgs) Handles TextBox_TekstPO.TextChanged
         BuildPreview()
     End Sub
 
-    Private Sub OnPrefixTextChanged(sender As System.Object, e As System.EventArgs) Handles btn_SIATKA.Click
+    Private Sub OnGridClick(sender As System.Object, e As System.EventArgs) Handles btn_SIATKA.Click
         BuildPreview()
     End Sub
 
 
-    Private Sub OnPanelResized(sender As System.Object, e As System.EventArgs) Handles ProgressBar_Postep.Click
+    Private Sub OnProgressBarClick(sender As System.Object, e As System.EventArgs) Handles ProgressBar_Postep.Click
 
     End Sub
 
-    Private Sub OnPanelHidden(sender As System.Object, e As System.EventArgs) Handles ExP.Click
+    Private Sub OnPanelClick(sender As System.Object, e As System.EventArgs) Handles ExP.Click
 
     End Sub
 
@@ -318,7 +318,7 @@ Partial Public Class Generator_Zmiennej_Tekstowej
         If ExP.Expanded Then nud_OD.Focus()
     End Sub
 
-    Private Sub OnFormActivated(sender As System.Object, e As System.EventArgs) Handles GroupPanel7.Click
+    Private Sub OnGroupPanelClick(sender As System.Object, e As System.EventArgs) Handles GroupPanel7.Click
 
     End Sub
 End Class

@@ -304,17 +304,17 @@ Partial Public Class Znaczniki_UCHIDA
     End Sub
 
     ''' <summary>
-    ''' Discard still calls SaveSettings2 with False. The extra call with True is the only thing
-    ''' Apply adds.
+    ''' OK calls SaveSettings2 with False only. The extra call with True is the only thing
+    ''' save-as-default adds.
     ''' </summary>
-    Private Sub OnDiscardClicked(sender As System.Object, e As System.EventArgs) Handles btn_OK.Click
+    Private Sub OnOkClicked(sender As System.Object, e As System.EventArgs) Handles btn_OK.Click
         SettingsFileWriter.SaveSettings2(My.Settings.Zestaw, False)
         ' Set before Close, because Close raises the closing events straight away.
         _closeRequested = True
         Close()
     End Sub
 
-    Private Sub OnApplyClicked(sender As System.Object, e As System.EventArgs) Handles btn_ZapiszDomyslne.Click
+    Private Sub OnSaveDefaultsClicked(sender As System.Object, e As System.EventArgs) Handles btn_ZapiszDomyslne.Click
         SettingsFileWriter.SaveSettings2(My.Settings.Zestaw, True)
         SettingsFileWriter.SaveSettings2(My.Settings.Zestaw, False)
         _closeRequested = True
