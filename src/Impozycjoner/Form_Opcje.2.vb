@@ -1,6 +1,6 @@
 Namespace Impozycjoner
 Partial Public Class Form_Opcje
-    Private _isInitialized As Boolean = False
+    Private _closedWithOk As Boolean = False
     ''' <summary>
     ''' Controls exist only after InitializeComponent runs, so use them afterwards.
     ''' </summary>

@@ -152,7 +152,7 @@ Partial Public Class Form_Opcje
         If My.Settings.Pdf_version = Resources2.StringTable.LookupText(104838) Then ceTe.DynamicPDF.Document.DefaultPdfVersion = ceTe.DynamicPDF.PdfVersion.v1_6
 
         ' Marks that the dialog closed through OK, so HandleFormClosing skips its redraw.
-        _isInitialized = True
+        _closedWithOk = True
         Me.Close()
 
     End Sub
@@ -166,7 +166,7 @@ Partial Public Class Form_Opcje
         SettingsFileWriter.LoadFormOptions(SettingsFileWriter.BasePath & "opcje.txt")
         Form_Glowna.zmiana_kolorow = False
         'wczytaj opcje nie przerysowuj
-        If Not _isInitialized And PrintLayout.SheetLayout.ValidatePageCount() Then
+        If Not _closedWithOk And PrintLayout.SheetLayout.ValidatePageCount() Then
             Form_Glowna.rysuj_ctp()
         End If
     End Sub
@@ -236,7 +236,7 @@ Partial Public Class Form_Opcje
         Me.LabelCB.BackColor = RSB.FillColor
 
         ' Reset so that closing without OK triggers the redraw in HandleFormClosing.
-        _isInitialized = False
+        _closedWithOk = False
         Me.Refresh()
 
     End Sub

@@ -12,18 +12,18 @@ Namespace Impozycjoner
 ''' </summary>
 Public Class Form_WyborKreatora
     Private Sub btn_OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_OK.Click
-        Dim KeyPress_Counter_Global As Integer = 1
+        Dim pageNumber As Integer = 1
         ' Writes strona1.pdf to strona7.pdf in BasePath. A file that already exists is never
         ' overwritten, so confirming again only adds the missing pages. If Draw throws, the dialog
         ' stays open with the earlier pages already written.
-        For KeyPress_Counter_Global = 1 To 7
+        For pageNumber = 1 To 7
             Dim document As New Document()
             ' Every placeholder is a single blank page with equal width and height and zero
             ' margin.
             Dim page As New Page(1984.248, 1984.248, 0)
             document.Pages.Add(page)
-            If System.IO.File.Exists(SettingsFileWriter.BasePath & "\strona" & KeyPress_Counter_Global & ".pdf") = False Then
-                document.Draw(SettingsFileWriter.BasePath & "\strona" & KeyPress_Counter_Global & ".pdf")
+            If System.IO.File.Exists(SettingsFileWriter.BasePath & "\strona" & pageNumber & ".pdf") = False Then
+                document.Draw(SettingsFileWriter.BasePath & "\strona" & pageNumber & ".pdf")
             End If
         Next
 
