@@ -15,7 +15,7 @@ Public Class Znaczniki_Brutto
     ''' <summary>
     ''' Only OK and save-as-default set this, which stops FormClosing from redrawing.
     ''' </summary>
-    Private bEsc As Boolean = False
+    Private bZapisano As Boolean = False
 
     ''' <summary>
     ''' Form_Kolor reads and writes the colour through shared ImpositionHelper fields, so M maps to
@@ -51,7 +51,7 @@ Public Class Znaczniki_Brutto
 
     Private Sub btn_OK_Click(sender As System.Object, e As System.EventArgs) Handles btn_OK.Click
         SettingsFileWriter.SaveBruttoSettings(My.Settings.Zestaw, False)
-        bEsc = True
+        bZapisano = True
         Me.Close()
     End Sub
 
@@ -61,7 +61,7 @@ Public Class Znaczniki_Brutto
         ImpositionHelper.UseSpotColors = True
         SettingsFileWriter.LoadBruttoLabels(SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(96526))
         ImpositionHelper.UseSpotColors = False
-        If Not bEsc And SheetLayout.ValidatePageCount() Then Form_Glowna.rysuj_ctp()
+        If Not bZapisano And SheetLayout.ValidatePageCount() Then Form_Glowna.rysuj_ctp()
     End Sub
 
     Private Sub Znaczniki_Brutto_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
@@ -88,7 +88,7 @@ Public Class Znaczniki_Brutto
         If (SettingsFileWriter.CurrentOpenMode = "Robin") Then sb_ZaznaczNaroznikiB.Enabled = False Else sb_ZaznaczNaroznikiB.Enabled = True
 
         ' Reset on every Load so a reshown form does not keep the flag from its last close.
-        bEsc = False
+        bZapisano = False
     End Sub
 
     Private Sub btn_Anuluj_Click(sender As System.Object, e As System.EventArgs) Handles btn_Anuluj.Click
@@ -110,7 +110,7 @@ Public Class Znaczniki_Brutto
         ' Writes the defaults first, then the current set.
         SettingsFileWriter.SaveBruttoSettings(My.Settings.Zestaw, True)
         SettingsFileWriter.SaveBruttoSettings(My.Settings.Zestaw, False)
-        bEsc = True
+        bZapisano = True
 
         Me.Close()
     End Sub

@@ -8,11 +8,11 @@ Public Class Znaczniki_Crop
     ''' <summary>
     ''' Only OK and save-as-default set this; closing without it reads the saved values back.
     ''' </summary>
-    Private bEsc As Boolean = False
+    Private bZapisano As Boolean = False
 
     Private Sub btn_OK_Click(sender As Object, e As EventArgs) Handles btn_OK.Click
         SettingsFileWriter.SaveCropSettingsFile(My.Settings.Zestaw, False)
-        bEsc = True
+        bZapisano = True
         Me.Close()
     End Sub
 
@@ -20,7 +20,7 @@ Public Class Znaczniki_Crop
         ' Writes the defaults first, then the current set.
         SettingsFileWriter.SaveCropSettingsFile(My.Settings.Zestaw, True)
         SettingsFileWriter.SaveCropSettingsFile(My.Settings.Zestaw, False)
-        bEsc = True
+        bZapisano = True
         Me.Close()
     End Sub
 
@@ -33,11 +33,11 @@ Public Class Znaczniki_Crop
         Form_Glowna.ButtonX_ZnacznikiCrop.Checked = sb_CROP.Value
         gp1.Enabled = sb_CROP.Value
         ' Reset on every Load so a reshown form does not keep the flag from its last close.
-        bEsc = False
+        bZapisano = False
     End Sub
 
     Private Sub Znaczniki_Crop_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
-        If Not bEsc Then SettingsFileWriter.LoadCropMarkers(SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(88440))
+        If Not bZapisano Then SettingsFileWriter.LoadCropMarkers(SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(88440))
         SettingsFileWriter.RecalculateLayout()
         If SheetLayout.ValidatePageCount() Then Form_Glowna.rysuj_ctp()
     End Sub

@@ -13,7 +13,7 @@ Public Class Znaczniki_Falcowanie
     ''' <summary>
     ''' Only OK and save-as-default set this; closing without it reads the saved values back.
     ''' </summary>
-    Private bEsc As Boolean = False
+    Private bZapisano As Boolean = False
 
     Private Sub btn_Kolor_Click(sender As Object, e As EventArgs) Handles btn_Kolor.Click
         EdytujKolor(zFK_C, zFK_M, zFK_Y, zFK_K, zFK_Spot, zFK_SpotName, zFK_SpotTinta, btn_Kolor)
@@ -21,7 +21,7 @@ Public Class Znaczniki_Falcowanie
 
     Private Sub btn_OK_Click(sender As Object, e As EventArgs) Handles btn_OK.Click
         SettingsFileWriter.SaveFoldingSettingsFile(My.Settings.Zestaw, False)
-        bEsc = True
+        bZapisano = True
         Me.Close()
     End Sub
 
@@ -29,7 +29,7 @@ Public Class Znaczniki_Falcowanie
         ' Writes the defaults first, then the current set.
         SettingsFileWriter.SaveFoldingSettingsFile(My.Settings.Zestaw, True)
         SettingsFileWriter.SaveFoldingSettingsFile(My.Settings.Zestaw, False)
-        bEsc = True
+        bZapisano = True
         Me.Close()
     End Sub
 
@@ -43,11 +43,11 @@ Public Class Znaczniki_Falcowanie
         Form_Glowna.ButtonX_ZnacznikiFalcowanie.Checked = sb_FALCOWANIE.Value
         gp1.Enabled = sb_FALCOWANIE.Value
         ' Reset on every Load so a reshown form does not keep the flag from its last close.
-        bEsc = False
+        bZapisano = False
     End Sub
 
     Private Sub Znaczniki_Falcowanie_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
-        If Not bEsc Then SettingsFileWriter.LoadFoldMarkers(SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(90570))
+        If Not bZapisano Then SettingsFileWriter.LoadFoldMarkers(SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(90570))
         SettingsFileWriter.RecalculateLayout()
         If SheetLayout.ValidatePageCount() Then Form_Glowna.rysuj_ctp()
     End Sub

@@ -13,7 +13,7 @@ Public Class Znaczniki_Marginesy
     ''' <summary>
     ''' Only OK and save-as-default set this; closing without it reads the saved values back.
     ''' </summary>
-    Private bEsc As Boolean = False
+    Private bZapisano As Boolean = False
 
     Private Sub btn_Kolor_Click(sender As Object, e As EventArgs) Handles btn_Kolor.Click
         EdytujKolor(kaC, kaM, kaY, kaK, kaSpot, kaSpotName, kaSpotTinta, btn_Kolor)
@@ -21,7 +21,7 @@ Public Class Znaczniki_Marginesy
 
     Private Sub btn_OK_Click(sender As Object, e As EventArgs) Handles btn_OK.Click
         SettingsFileWriter.SaveMarginSettings(My.Settings.Zestaw, False)
-        bEsc = True
+        bZapisano = True
         Me.Close()
     End Sub
 
@@ -29,7 +29,7 @@ Public Class Znaczniki_Marginesy
         ' Writes the defaults first, then the current set.
         SettingsFileWriter.SaveMarginSettings(My.Settings.Zestaw, True)
         SettingsFileWriter.SaveMarginSettings(My.Settings.Zestaw, False)
-        bEsc = True
+        bZapisano = True
         Me.Close()
     End Sub
 
@@ -43,11 +43,11 @@ Public Class Znaczniki_Marginesy
         Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = sb_MARGINESY.Value
         gp1.Enabled = sb_MARGINESY.Value
         ' Reset on every Load so a reshown form does not keep the flag from its last close.
-        bEsc = False
+        bZapisano = False
     End Sub
 
     Private Sub Znaczniki_Marginesy_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
-        If Not bEsc Then SettingsFileWriter.LoadMarginSettings(SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(183144))
+        If Not bZapisano Then SettingsFileWriter.LoadMarginSettings(SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(183144))
         SettingsFileWriter.RecalculateLayout()
         If SheetLayout.ValidatePageCount() Then Form_Glowna.rysuj_ctp()
     End Sub

@@ -20,7 +20,7 @@ Public Class Znaczniki_Opis
     ''' <summary>
     ''' Only OK and save-as-default set this; closing without it reads the saved values back.
     ''' </summary>
-    Private bEsc As Boolean = False
+    Private bZapisano As Boolean = False
 
     Private Sub btn_KolorPlik_Click(sender As Object, e As EventArgs) Handles btn_KolorPlik.Click
         EdytujKolor(iplikC, iplikM, iplikY, iplikK, iplikSpot, iplikSpotName, iplikSpotTinta, btn_KolorPlik)
@@ -44,7 +44,7 @@ Public Class Znaczniki_Opis
 
     Private Sub btn_OK_Click(sender As Object, e As EventArgs) Handles btn_OK.Click
         SettingsFileWriter.SaveSettings(My.Settings.Zestaw, False)
-        bEsc = True
+        bZapisano = True
         Me.Close()
     End Sub
 
@@ -52,7 +52,7 @@ Public Class Znaczniki_Opis
         ' Writes the defaults first, then the current set.
         SettingsFileWriter.SaveSettings(My.Settings.Zestaw, True)
         SettingsFileWriter.SaveSettings(My.Settings.Zestaw, False)
-        bEsc = True
+        bZapisano = True
         Me.Close()
     End Sub
 
@@ -72,11 +72,11 @@ Public Class Znaczniki_Opis
         Form_Glowna.ButtonX_ZnacznikiOpis.Checked = sb_OPIS.Value
         gp1.Enabled = sb_OPIS.Value
         ' Reset on every Load so a reshown form does not keep the flag from its last close.
-        bEsc = False
+        bZapisano = False
     End Sub
 
     Private Sub Znaczniki_Opis_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
-        If Not bEsc Then SettingsFileWriter.ImportSettingsFile(SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(91564))
+        If Not bZapisano Then SettingsFileWriter.ImportSettingsFile(SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(91564))
         SettingsFileWriter.RecalculateLayout()
         If SheetLayout.ValidatePageCount() Then Form_Glowna.rysuj_ctp()
     End Sub

@@ -13,7 +13,7 @@ Public Class Znaczniki_Pasery
     ''' <summary>
     ''' Only OK and save-as-default set this; closing without it reads the saved values back.
     ''' </summary>
-    Private bEsc As Boolean = False
+    Private bZapisano As Boolean = False
 
     Private Sub btn_Kolor_Click(sender As Object, e As EventArgs) Handles btn_Kolor.Click
         EdytujKolor(zpC, zpM, zpY, zpK, zpSpot, zpSpotName, zpSpotTinta, btn_Kolor)
@@ -31,7 +31,7 @@ Public Class Znaczniki_Pasery
 
     Private Sub btn_OK_Click(sender As Object, e As EventArgs) Handles btn_OK.Click
         SettingsFileWriter.SavePaserySettings(My.Settings.Zestaw, False)
-        bEsc = True
+        bZapisano = True
         Me.Close()
     End Sub
 
@@ -39,7 +39,7 @@ Public Class Znaczniki_Pasery
         ' Writes the defaults first, then the current set.
         SettingsFileWriter.SavePaserySettings(My.Settings.Zestaw, True)
         SettingsFileWriter.SavePaserySettings(My.Settings.Zestaw, False)
-        bEsc = True
+        bZapisano = True
         Me.Close()
     End Sub
 
@@ -53,11 +53,11 @@ Public Class Znaczniki_Pasery
         Form_Glowna.ButtonX_ZnacznikiPasery.Checked = sb_PASERY.Value
         gp1.Enabled = sb_PASERY.Value
         ' Reset on every Load so a reshown form does not keep the flag from its last close.
-        bEsc = False
+        bZapisano = False
     End Sub
 
     Private Sub Znaczniki_Pasery_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
-        If Not bEsc Then SettingsFileWriter.LoadParserLabels(SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(96158))
+        If Not bZapisano Then SettingsFileWriter.LoadParserLabels(SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(96158))
         SettingsFileWriter.RecalculateLayout()
         If SheetLayout.ValidatePageCount() Then Form_Glowna.rysuj_ctp()
     End Sub

@@ -8,11 +8,11 @@ Public Class Znaczniki_Paski
     ''' <summary>
     ''' Only OK and save-as-default set this; closing without it reads the saved values back.
     ''' </summary>
-    Private bEsc As Boolean = False
+    Private bZapisano As Boolean = False
 
     Private Sub btn_OK_Click(sender As Object, e As EventArgs) Handles btn_OK.Click
         SettingsFileWriter.SaveNumberedSettingsFile(My.Settings.Zestaw, False)
-        bEsc = True
+        bZapisano = True
         Me.Close()
     End Sub
 
@@ -20,7 +20,7 @@ Public Class Znaczniki_Paski
         ' Writes the defaults first, then the current set.
         SettingsFileWriter.SaveNumberedSettingsFile(My.Settings.Zestaw, True)
         SettingsFileWriter.SaveNumberedSettingsFile(My.Settings.Zestaw, False)
-        bEsc = True
+        bZapisano = True
         Me.Close()
     End Sub
 
@@ -33,11 +33,11 @@ Public Class Znaczniki_Paski
         Form_Glowna.ButtonX_ZnacznikiPaski.Checked = sb_PASKI.Value
         gp1.Enabled = sb_PASKI.Value
         ' Reset on every Load so a reshown form does not keep the flag from its last close.
-        bEsc = False
+        bZapisano = False
     End Sub
 
     Private Sub Znaczniki_Paski_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
-        If Not bEsc Then SettingsFileWriter.LoadStripSettings(SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(182796))
+        If Not bZapisano Then SettingsFileWriter.LoadStripSettings(SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(182796))
         SettingsFileWriter.RecalculateLayout()
         If SheetLayout.ValidatePageCount() Then Form_Glowna.rysuj_ctp()
     End Sub

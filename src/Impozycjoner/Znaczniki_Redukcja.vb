@@ -8,11 +8,11 @@ Public Class Znaczniki_Redukcja
     ''' <summary>
     ''' Only OK and save-as-default set this; closing without it reads the saved values back.
     ''' </summary>
-    Private bEsc As Boolean = False
+    Private bZapisano As Boolean = False
 
     Private Sub btn_OK_Click(sender As Object, e As EventArgs) Handles btn_OK.Click
         SettingsFileWriter.SaveReductionSettingsFile(My.Settings.Zestaw, False)
-        bEsc = True
+        bZapisano = True
         Me.Close()
     End Sub
 
@@ -20,7 +20,7 @@ Public Class Znaczniki_Redukcja
         ' Writes the defaults first, then the current set.
         SettingsFileWriter.SaveReductionSettingsFile(My.Settings.Zestaw, True)
         SettingsFileWriter.SaveReductionSettingsFile(My.Settings.Zestaw, False)
-        bEsc = True
+        bZapisano = True
         Me.Close()
     End Sub
 
@@ -33,11 +33,11 @@ Public Class Znaczniki_Redukcja
         Form_Glowna.ButtonX_ZnacznikiRedukcja.Checked = sb_REDUKCJA.Value
         gp1.Enabled = sb_REDUKCJA.Value
         ' Reset on every Load so a reshown form does not keep the flag from its last close.
-        bEsc = False
+        bZapisano = False
     End Sub
 
     Private Sub Znaczniki_Redukcja_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
-        If Not bEsc Then SettingsFileWriter.LoadReductionMarkers(SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(93176))
+        If Not bZapisano Then SettingsFileWriter.LoadReductionMarkers(SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(93176))
         SettingsFileWriter.RecalculateLayout()
         If SheetLayout.ValidatePageCount() Then Form_Glowna.rysuj_ctp()
     End Sub

@@ -13,7 +13,7 @@ Public Class Znaczniki_Sygnatura
     ''' <summary>
     ''' Only OK and save-as-default set this; closing without it reads the saved values back.
     ''' </summary>
-    Private bEsc As Boolean = False
+    Private bZapisano As Boolean = False
 
     Private Sub btn_Kolor_Click(sender As Object, e As EventArgs) Handles btn_Kolor.Click
         EdytujKolor(zSG_C, zSG_M, zSG_Y, zSG_K, zSG_Spot, zSG_SpotName, zSG_SpotTinta, btn_Kolor)
@@ -21,7 +21,7 @@ Public Class Znaczniki_Sygnatura
 
     Private Sub btn_OK_Click(sender As Object, e As EventArgs) Handles btn_OK.Click
         SettingsFileWriter.SaveOtherMarkSettings(My.Settings.Zestaw, False)
-        bEsc = True
+        bZapisano = True
         Me.Close()
     End Sub
 
@@ -29,7 +29,7 @@ Public Class Znaczniki_Sygnatura
         ' Writes the defaults first, then the current set.
         SettingsFileWriter.SaveOtherMarkSettings(My.Settings.Zestaw, True)
         SettingsFileWriter.SaveOtherMarkSettings(My.Settings.Zestaw, False)
-        bEsc = True
+        bZapisano = True
         Me.Close()
     End Sub
 
@@ -43,11 +43,11 @@ Public Class Znaczniki_Sygnatura
         Form_Glowna.ButtonX_ZnacznikiSygnaturaG.Checked = sb_SYGNATURA.Value
         gp1.Enabled = sb_SYGNATURA.Value
         ' Reset on every Load so a reshown form does not keep the flag from its last close.
-        bEsc = False
+        bZapisano = False
     End Sub
 
     Private Sub Znaczniki_Sygnatura_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
-        If Not bEsc Then SettingsFileWriter.LoadSignatureOptions(SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(182974))
+        If Not bZapisano Then SettingsFileWriter.LoadSignatureOptions(SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(182974))
         SettingsFileWriter.RecalculateLayout()
         If SheetLayout.ValidatePageCount() Then Form_Glowna.rysuj_ctp()
     End Sub

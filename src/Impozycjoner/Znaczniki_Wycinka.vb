@@ -22,15 +22,15 @@ Public Class Znaczniki_Wycinka
 #Region "ZMIENNE LOKALNE"
 
 
-    Private czy_ESC As Boolean = False
+    Private czy_zapisano As Boolean = False
 
 #End Region
 
 
     ''' <summary>
-    ''' With `And`, ValidatePageCount runs even when czy_ESC is True. czy_ESC is True only after OK
-    ''' or save-as-default, so the preview is redrawn here only when the dialog closes another way,
-    ''' such as Cancel, Esc or the title bar.
+    ''' With `And`, ValidatePageCount runs even when czy_zapisano is True. czy_zapisano is True only
+    ''' after OK or save-as-default, so the preview is redrawn here only when the dialog closes another
+    ''' way, such as Cancel, Esc or the title bar.
     ''' </summary>
     Private Sub Znaczniki_Wycinka_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' UseSpotColors is left False after the reload, whatever it was before.
@@ -38,7 +38,7 @@ Public Class Znaczniki_Wycinka
         SettingsFileWriter.LoadCropSettings(SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(183232))
         ImpositionHelper.UseSpotColors = False
 
-        If Not czy_ESC And SheetLayout.ValidatePageCount() Then Form_Glowna.rysuj_ctp()
+        If Not czy_zapisano And SheetLayout.ValidatePageCount() Then Form_Glowna.rysuj_ctp()
     End Sub
     Private Sub Znaczniki_Wycinka_Load(sender As Object, e As EventArgs) Handles Me.Load
 
@@ -84,7 +84,7 @@ Public Class Znaczniki_Wycinka
         ' below the main form's top.
         Me.Location = New Point(Form_Glowna.Location.X + Form_Glowna.Width - Me.Width - 68, Form_Glowna.Location.Y + 70)
         ' Reset on every load, so an instance last closed with OK starts again as not confirmed.
-        czy_ESC = False
+        czy_zapisano = False
         SettingsFileWriter.RecalculateLayout()
     End Sub
 
@@ -158,7 +158,7 @@ Public Class Znaczniki_Wycinka
 
     Private Sub btn_OK_Click(sender As Object, e As EventArgs) Handles btn_OK.Click
         SettingsFileWriter.SaveSettings3(My.Settings.Zestaw, False)
-        czy_ESC = True
+        czy_zapisano = True
         Me.Close()
     End Sub
     Private Sub sb_Wycinka_ValueChanged(sender As Object, e As EventArgs) Handles sb_WYCINKA.ValueChanged
@@ -175,7 +175,7 @@ Public Class Znaczniki_Wycinka
     Private Sub ZapiszDomyslnie(sender As Object, e As EventArgs) Handles btn_ZapiszDomyslne.Click
         SettingsFileWriter.SaveSettings3(My.Settings.Zestaw, True)
         SettingsFileWriter.SaveSettings3(My.Settings.Zestaw, False)
-        czy_ESC = True
+        czy_zapisano = True
         Me.Close()
     End Sub
 
