@@ -162,41 +162,36 @@ Partial Public Class Form_Koryguj
     Private Sub OnYellowColorClick(sender As Object, e As EventArgs) Handles yellow.Click
         Me.RadialMenu1.Colors.RadialMenuButtonBackground = Color.Yellow
         RadialMenu1.BackColor = Color.Transparent
-        Dim c As New O2S.Components.PDFView4NET.Graphics.PDFRgbColor(Color.Yellow)
         ' Also changes the highlight drawn on the preview. netto_prev must not be Nothing.
-        Me.netto_prev.Color = c
+        Me.netto_prev.Color = New O2S.Components.PDFView4NET.Graphics.PDFRgbColor(Color.Yellow)
         Me.Refresh()
     End Sub
 
     Private Sub OnGreenColorClick(sender As Object, e As EventArgs) Handles green.Click
         Me.RadialMenu1.Colors.RadialMenuButtonBackground = Color.Green
         RadialMenu1.BackColor = Color.Transparent
-        Dim c As New O2S.Components.PDFView4NET.Graphics.PDFRgbColor(Color.Green)
-        Me.netto_prev.Color = c
+        Me.netto_prev.Color = New O2S.Components.PDFView4NET.Graphics.PDFRgbColor(Color.Green)
         Me.Refresh()
     End Sub
 
     Private Sub OnBlueColorClick(sender As Object, e As EventArgs) Handles blue.Click
         Me.RadialMenu1.Colors.RadialMenuButtonBackground = Color.Blue
         RadialMenu1.BackColor = Color.Transparent
-        Dim c As New O2S.Components.PDFView4NET.Graphics.PDFRgbColor(Color.Blue)
-        Me.netto_prev.Color = c
+        Me.netto_prev.Color = New O2S.Components.PDFView4NET.Graphics.PDFRgbColor(Color.Blue)
         Me.Refresh()
     End Sub
 
     Private Sub OnRedColorClick(sender As Object, e As EventArgs) Handles red.Click
         Me.RadialMenu1.Colors.RadialMenuButtonBackground = Color.Red
         RadialMenu1.BackColor = Color.Transparent
-        Dim c As New O2S.Components.PDFView4NET.Graphics.PDFRgbColor(Color.Red)
-        Me.netto_prev.Color = c
+        Me.netto_prev.Color = New O2S.Components.PDFView4NET.Graphics.PDFRgbColor(Color.Red)
         Me.Refresh()
     End Sub
 
     Private Sub OnBlackColorClick(sender As Object, e As EventArgs) Handles black.Click
         Me.RadialMenu1.Colors.RadialMenuButtonBackground = Color.Black
         RadialMenu1.BackColor = Color.Transparent
-        Dim c As New O2S.Components.PDFView4NET.Graphics.PDFRgbColor(Color.Black)
-        Me.netto_prev.Color = c
+        Me.netto_prev.Color = New O2S.Components.PDFView4NET.Graphics.PDFRgbColor(Color.Black)
         Me.Refresh()
     End Sub
 
