@@ -131,13 +131,13 @@ Public Class Form_Kolor
             Exit Sub
         End If
 
-        Dim nazwa As String = ComboBoxEx1.Text.ToString
+        Dim nazwa As String = ComboBoxEx1.Text
 
         'usun kolor
-        SettingsFileWriter.ColorDefinitions.Remove(ComboBoxEx1.Text.ToString)
+        SettingsFileWriter.ColorDefinitions.Remove(ComboBoxEx1.Text)
 
         'zapisz nowy kolor
-        SettingsFileWriter.ColorDefinitions.Add(ComboBoxEx1.Text.ToString, CStr(nudC.Value) & "," & CStr(nudM.Value) & "," & CStr(nudY.Value) & "," & CStr(nudK.Value))
+        SettingsFileWriter.ColorDefinitions.Add(ComboBoxEx1.Text, CStr(nudC.Value) & "," & CStr(nudM.Value) & "," & CStr(nudY.Value) & "," & CStr(nudK.Value))
 
         'odswiez pozycje powiazane
         ComboBoxEx1.DataSource = New BindingSource(SettingsFileWriter.ColorDefinitions, Nothing)
