@@ -96,11 +96,11 @@ Partial Public Class Generator_Zmiennej_Tekstowej
 
         End If
         If Not _backgroundIsSpot Then _backgroundColor = New CmykColor(_backgroundCyan / 100, _backgroundMagenta / 100, _backgroundYellow / 100, _backgroundBlack / 100)
-        Dim mojKolor_Y As CmykColor
+        Dim mojKolor_Tlo As CmykColor
         Dim ThisReSpotInk As SpotColorInk
         If _backgroundIsSpot Then
-            mojKolor_Y = New CmykColor(_backgroundCyan / 100, _backgroundMagenta / 100, _backgroundYellow / 100, _backgroundBlack / 100)
-            ThisReSpotInk = New SpotColorInk(_backgroundSpotName, mojKolor_Y)
+            mojKolor_Tlo = New CmykColor(_backgroundCyan / 100, _backgroundMagenta / 100, _backgroundYellow / 100, _backgroundBlack / 100)
+            ThisReSpotInk = New SpotColorInk(_backgroundSpotName, mojKolor_Tlo)
             _backgroundColor = New SpotColor(_backgroundSpotTint / 100, ThisReSpotInk)
             If _backgroundSpotName = "Registration" Then
                 _backgroundColor = New SpotColor(_backgroundSpotTint / 100, Imposition.ImpositionHelper.RegistrationSpotInk)
