@@ -20,7 +20,7 @@ Partial Public Class Generator_Zmiennej_Tekstowej
         Imposition.ImpositionHelper.ScanCountC = _backgroundMagenta
         Imposition.ImpositionHelper.ScanCountD = _backgroundYellow
         Imposition.ImpositionHelper.ScanCountB = _backgroundBlack
-        Imposition.ImpositionHelper.ScanEnabled = _isGridVisible
+        Imposition.ImpositionHelper.ScanEnabled = _backgroundIsSpot
         Imposition.ImpositionHelper.ScanLabel = _backgroundSpotName
         Imposition.ImpositionHelper.ScanByteCode = _backgroundSpotTint
         Form_Kolor.ShowDialog()
@@ -29,23 +29,23 @@ Partial Public Class Generator_Zmiennej_Tekstowej
             _backgroundMagenta = Imposition.ImpositionHelper.ScanCountC
             _backgroundYellow = Imposition.ImpositionHelper.ScanCountD
             _backgroundBlack = Imposition.ImpositionHelper.ScanCountB
-            _isGridVisible = Imposition.ImpositionHelper.ScanEnabled
+            _backgroundIsSpot = Imposition.ImpositionHelper.ScanEnabled
             _backgroundSpotName = Imposition.ImpositionHelper.ScanLabel
             _backgroundSpotTint = Imposition.ImpositionHelper.ScanByteCode
-            If _isGridVisible = False Then
+            If _backgroundIsSpot = False Then
                 ButtonX_KolorTlo.Text = Messages.txtKolor + "CMYK" + _backgroundCyan.ToString + "," + _backgroundMagenta.ToString + "," + _backgroundYellow.ToString + "," + _backgroundBlack.ToString
             End If
-            If _isGridVisible Then
+            If _backgroundIsSpot Then
                 ButtonX_KolorTlo.Text = Messages.txtKolor + "CMS: " + _backgroundSpotName + "" + Messages.txtOdcien + "CMS: " + _backgroundSpotTint.ToString + ")"
 
             End If
         End If
         ' This runs even when the dialog was cancelled, so the colour is always rebuilt from the
         ' stored values. Each component is divided by 100, so 25 becomes 0.25.
-        If _isGridVisible = False Then _backgroundColor = New CmykColor(_backgroundCyan / 100, _backgroundMagenta / 100, _backgroundYellow / 100, _backgroundBlack / 100)
-        ' When _isGridVisible is True the background is a spot colour. The CMYK values only give
+        If _backgroundIsSpot = False Then _backgroundColor = New CmykColor(_backgroundCyan / 100, _backgroundMagenta / 100, _backgroundYellow / 100, _backgroundBlack / 100)
+        ' When _backgroundIsSpot is True the background is a spot colour. The CMYK values only give
         ' the ink its alternate colour, and the tint is scaled the same way, so 40 becomes 0.40.
-        If _isGridVisible Then
+        If _backgroundIsSpot Then
             Dim TempColor As New CmykColor(_backgroundCyan / 100, _backgroundMagenta / 100, _backgroundYellow / 100, _backgroundBlack / 100)
             Dim spotInk1 As New SpotColorInk(_backgroundSpotName, TempColor)
             _backgroundColor = New SpotColor(_backgroundSpotTint / 100, spotInk1)
@@ -222,7 +222,7 @@ Partial Public Class Generator_Zmiennej_Tekstowej
     Private Sub OnViewerMouseMove(sender As System.Object, e As System.Windows.Forms.MouseEventArgs)
     End Sub
 
-    Private Sub OnZoomFitWidthClick(sender As System.Object, e As System.EventArgs) Handles btn_ViewerWysokosc.Click
+    Private Sub OnZoomFitHeightClick(sender As System.Object, e As System.EventArgs) Handles btn_ViewerWysokosc.Click
         ' Every zoom button first leaves pan mode, so the toggle button, work mode and cursor stay
         ' consistent.
         btn_WorkMode.Checked = False
@@ -231,7 +231,7 @@ Partial Public Class Generator_Zmiennej_Tekstowej
         Viewer2.ZoomMode = PDFZoomMode.FitHeight
     End Sub
 
-    Private Sub OnZoomFitPageClick(sender As System.Object, e As System.EventArgs) Handles btn_ViewerSzerokosc.Click
+    Private Sub OnZoomFitWidthClick(sender As System.Object, e As System.EventArgs) Handles btn_ViewerSzerokosc.Click
         btn_WorkMode.Checked = False
         Viewer2.WorkMode = UserInteractiveWorkMode.None
         Viewer2.Cursor = Cursors.Default
@@ -239,7 +239,7 @@ Partial Public Class Generator_Zmiennej_Tekstowej
     End Sub
 
 
-    Private Sub OnZoomDecreaseFineClick(sender As System.Object, e As System.EventArgs) Handles btn_ViewerFit.Click
+    Private Sub OnZoomFitPageClick(sender As System.Object, e As System.EventArgs) Handles btn_ViewerFit.Click
         btn_WorkMode.Checked = False
         Viewer2.WorkMode = UserInteractiveWorkMode.None
         Viewer2.Cursor = Cursors.Default
@@ -283,33 +283,33 @@ Partial Public Class Generator_Zmiennej_Tekstowej
     End Sub
 
 
-    Private Sub OnRangeStartChanged(sender As System.Object, e As System.EventArgs) Handles NUP_PrzesuniecieH.ValueChanged, NUP_PrzesuniecieV.ValueChanged, DI_OdstepPrzed.ValueChanged, DI_OdstepNad.ValueChanged, DI_OdstepPo.ValueChanged, DI_OdstepPod.ValueChanged, NUP_FontRozmiar.ValueChanged
+    Private Sub OnLayoutValueChanged(sender As System.Object, e As System.EventArgs) Handles NUP_PrzesuniecieH.ValueChanged, NUP_PrzesuniecieV.ValueChanged, DI_OdstepPrzed.ValueChanged, DI_OdstepNad.ValueChanged, DI_OdstepPo.ValueChanged, DI_OdstepPod.ValueChanged, NUP_FontRozmiar.ValueChanged
         BuildPreview()
     End Sub
 
 
-    Private Sub OnRangeEndChanged(sender As System.Object, e As System.EventArgs) Handles txtCiagTestowy.TextChanged
+    Private Sub OnSampleTextChanged(sender As System.Object, e As System.EventArgs) Handles txtCiagTestowy.TextChanged
         BuildPreview()
     End Sub
 
-    Private Sub OnStepChanged(sender As System.Object, e As System.EventArgs) Handles TextBox_TekstPRZED.TextChanged
+    Private Sub OnPrefixTextChanged(sender As System.Object, e As System.EventArgs) Handles TextBox_TekstPRZED.TextChanged
         BuildPreview()
     End Sub
 
-    Private Sub OnDigitCountChanged(sender As System.Object, e As System.EventArgs) Handles TextBox_TekstPO.TextChanged
+    Private Sub OnSuffixTextChanged(sender As System.Object, e As System.EventArgs) Handles TextBox_TekstPO.TextChanged
         BuildPreview()
     End Sub
 
-    Private Sub OnPrefixTextChanged(sender As System.Object, e As System.EventArgs) Handles btn_SIATKA.Click
+    Private Sub OnGridClick(sender As System.Object, e As System.EventArgs) Handles btn_SIATKA.Click
         BuildPreview()
     End Sub
 
 
-    Private Sub OnPanelResized(sender As System.Object, e As System.EventArgs) Handles ProgressBar_Postep.Click
+    Private Sub OnProgressBarClick(sender As System.Object, e As System.EventArgs) Handles ProgressBar_Postep.Click
 
     End Sub
 
-    Private Sub OnPanelHidden(sender As System.Object, e As System.EventArgs) Handles ExP.Click
+    Private Sub OnPanelClick(sender As System.Object, e As System.EventArgs) Handles ExP.Click
 
     End Sub
 
@@ -318,7 +318,7 @@ Partial Public Class Generator_Zmiennej_Tekstowej
         If ExP.Expanded Then nud_OD.Focus()
     End Sub
 
-    Private Sub OnFormActivated(sender As System.Object, e As System.EventArgs) Handles GroupPanel7.Click
+    Private Sub OnGroupPanelClick(sender As System.Object, e As System.EventArgs) Handles GroupPanel7.Click
 
     End Sub
 End Class
