@@ -10,7 +10,7 @@ Partial Public Class Form_Glowna
 	''' Runs on every change of NUD_UzytkiKolumny, but the tables are rebuilt only while OutputIsPdf
 	''' is True. The header text at the end is refreshed either way.
 	''' </summary>
-	Private Sub RecalculateGrid(ByVal e As Object, ByVal i As System.EventArgs) Handles NUD_UzytkiKolumny.ValueChanged
+	Private Sub RecalculateGrid(ByVal sender As Object, ByVal e As System.EventArgs) Handles NUD_UzytkiKolumny.ValueChanged
 		If Imposition.ImpositionHelper.OutputIsPdf Then
 
 			' zmiana_kolorow and the wait cursor are reset only at the end of this branch. An

@@ -218,7 +218,7 @@ Partial Public Class Form_Glowna
     End Sub
 
 
-    Private Sub OnOpenFilesClick(ByVal e As System.Object, ByVal i As System.EventArgs) Handles Item_WstawPilkPO.Click
+    Private Sub OnOpenFilesClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Item_WstawPilkPO.Click
         Cursor = Cursors.WaitCursor
         Dim nr_pliku, plik_ustaw As Integer
         If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then

@@ -15,7 +15,7 @@ Partial Public Class Form_Glowna
     Inherits DevComponents.DotNetBar.Office2007RibbonForm
 
 #Region "PLIKI"
-    Private Sub OnOpenFileClick(ByVal e As System.Object, ByVal i As System.EventArgs) Handles Item_EdytujWiersz.Click
+    Private Sub OnOpenFileClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Item_EdytujWiersz.Click
         If Form_DodajPlik.OpenFileDialog2.ShowDialog = Windows.Forms.DialogResult.OK Then
             ImpositionHelper.ScanOutputPath = Form_DodajPlik.OpenFileDialog2.FileName
 
@@ -134,7 +134,7 @@ Partial Public Class Form_Glowna
 #End Region
 
 #Region "TABELA"
-    Private Sub OnFileListCellEdit(ByVal e As System.Object, ByVal i As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGW_ListaPlikowI.CellDoubleClick
+    Private Sub OnFileListCellEdit(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGW_ListaPlikowI.CellDoubleClick
         ' The correction dialog opens only for rows that have a file path in column 6 and a 0 in
         ' column 17.
         If DGW_ListaPlikowI.Item(6, DGW_ListaPlikowI.CurrentRow.Index).Value <> "" AndAlso Not (TypeOf DGW_ListaPlikowI.Item(17, DGW_ListaPlikowI.CurrentRow.Index).Value Is String AndAlso Not IsNumeric(DGW_ListaPlikowI.Item(17, DGW_ListaPlikowI.CurrentRow.Index).Value)) AndAlso DGW_ListaPlikowI.Item(17, DGW_ListaPlikowI.CurrentRow.Index).Value = 0 Then
@@ -150,7 +150,7 @@ Partial Public Class Form_Glowna
             ImpositionHelper.ReverseOrder = True
         End If
     End Sub
-    Private Sub OnLayoutFormClick(ByVal e As System.Object, ByVal i As System.EventArgs) Handles Item_ObliczIloscUzytkow.Click
+    Private Sub OnLayoutFormClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Item_ObliczIloscUzytkow.Click
         Form_RozmiescWstepnie.ShowDialog()
     End Sub
 
@@ -160,7 +160,7 @@ Partial Public Class Form_Glowna
     ''' reset from H and E from G. When r holds for an entry, that entry is cleared in every sheet
     ''' column, not just the active one.
     ''' </summary>
-    Private Sub CopyRowValues(ByVal e As System.Object, ByVal i As System.EventArgs) Handles Item_Wyczysc_wiersz.Click
+    Private Sub CopyRowValues(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Item_Wyczysc_wiersz.Click
         Dim ps As Integer = ImpositionHelper.UsageRows
         ImpositionHelper.PageIndexB = 1
         While ImpositionHelper.PageIndexB <= ps
@@ -193,7 +193,7 @@ Partial Public Class Form_Glowna
     ''' Same as clearing a row, except the first index is the selected column and the second runs
     ''' from 1 to UsageColumns.
     ''' </summary>
-    Private Sub CopyColumnValues(ByVal e As System.Object, ByVal i As System.EventArgs) Handles Item_WyczyscKolumne.Click
+    Private Sub CopyColumnValues(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Item_WyczyscKolumne.Click
         Dim ilk As Integer = ImpositionHelper.UsageColumns
         ImpositionHelper.PageIndexA = 1
         While ImpositionHelper.PageIndexA <= ilk

@@ -7,7 +7,7 @@ Partial Public Class Form_Glowna
 
 #Region "Wklejanie,Wytnij, Kopiuj, Wstaw"
 
-    Private Sub CopyAndRemoveSelectedRows(ByVal e As System.Object, ByVal i As System.EventArgs) Handles Item_Wytnij.Click
+    Private Sub CopyAndRemoveSelectedRows(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Item_Wytnij.Click
 
         'schowek
         Dim row As DataGridViewRow
@@ -64,18 +64,18 @@ Partial Public Class Form_Glowna
     ''' <summary>
     ''' Clicking one of these number fields sends the same key sequence as focusing them.
     ''' </summary>
-    Private Sub PressKeysFirst(ByVal e As System.Object, ByVal i As System.EventArgs) Handles NUD_HNetto_m.Click, NUD_VNetto_m.Click, NUD_UzytkiWiersze.Click, NUD_UzytkiKolumny.Click
+    Private Sub PressKeysFirst(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NUD_HNetto_m.Click, NUD_VNetto_m.Click, NUD_UzytkiWiersze.Click, NUD_UzytkiKolumny.Click
         SendKeys.Send(Resources2.StringTable.LookupText(183548))
     End Sub
 
-    Private Sub PressKeysSecond(ByVal e As System.Object, ByVal i As System.EventArgs) Handles NUD_VNetto_i.Click, NUD_HNetto_i.Click
+    Private Sub PressKeysSecond(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NUD_VNetto_i.Click, NUD_HNetto_i.Click
         SendKeys.Send(Resources2.StringTable.LookupText(183548))
     End Sub
 
     ''' <summary>
     ''' This runs on every focus entry, so keyboard tabbing sends the keys too.
     ''' </summary>
-    Private Sub PressKeysThird(ByVal e As System.Object, ByVal i As System.EventArgs) Handles NUD_VNetto_i.GotFocus, NUD_HNetto_i.GotFocus, NUD_HNetto_m.GotFocus, NUD_VNetto_m.GotFocus, NUD_UzytkiWiersze.GotFocus, NUD_UzytkiKolumny.GotFocus
+    Private Sub PressKeysThird(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NUD_VNetto_i.GotFocus, NUD_HNetto_i.GotFocus, NUD_HNetto_m.GotFocus, NUD_VNetto_m.GotFocus, NUD_UzytkiWiersze.GotFocus, NUD_UzytkiKolumny.GotFocus
         SendKeys.Send(Resources2.StringTable.LookupText(183548))
     End Sub
 

@@ -24,7 +24,7 @@ Partial Public Class Form_Glowna
     ''' Shared handler for the five pages-per-sheet buttons; here e is the sender and i the event
     ''' arguments.
     ''' </summary>
-    Private Sub ApplyInitialState(ByVal e As Object, ByVal i As System.EventArgs) Handles ButtonX_2.Click, ButtonX_4.Click, ButtonX_8.Click, ButtonX_12.Click, ButtonX_16.Click
+    Private Sub ApplyInitialState(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonX_2.Click, ButtonX_4.Click, ButtonX_8.Click, ButtonX_12.Click, ButtonX_16.Click
         Dim schowaj As Integer = SplitContainer_ArkuszeM.SplitterDistance
         ' The preview panel stays hidden unless the page count validates further down, where it is
         ' shown again.
@@ -35,7 +35,7 @@ Partial Public Class Form_Glowna
         ' Indexes 1 to 5 match the five buttons; only the entry whose label equals the sender's
         ' value stays checked, so exactly one acts as selected.
         For n = 1 To 5
-            If CallByName(e, Resources2.StringTable.LookupText(17238), CallType.Get).ToString = SheetLayout.ActionLabels(n).ToString Then
+            If CallByName(sender, Resources2.StringTable.LookupText(17238), CallType.Get).ToString = SheetLayout.ActionLabels(n).ToString Then
                 SheetLayout.ActionButtons(n).Checked = True
             Else
                 SheetLayout.ActionButtons(n).Checked = False
@@ -44,7 +44,7 @@ Partial Public Class Form_Glowna
         ' A selected scheme from the first group moves to KlejonaAOA, and one from the second
         ' group moves to KlejonaANA. The second test runs after the first may already have changed
         ' the selection.
-        If CallByName(e, Resources2.StringTable.LookupText(17238), CallType.Get).ToString = "colorpick" Then
+        If CallByName(sender, Resources2.StringTable.LookupText(17238), CallType.Get).ToString = "colorpick" Then
             If ButtonItem_ZeszytowaAWA.Checked Or ButtonItem_SzytoKlejona.Checked Then
                 ButtonItem_KlejonaAOA.RaiseClick()
                 ButtonItem_KlejonaAOA.Checked = True
@@ -141,7 +141,7 @@ Partial Public Class Form_Glowna
 
     End Sub
 
-    Private Sub ClearSelectedRows(ByVal e As Object, ByVal i As System.EventArgs) Handles Item_WyczyscWiersz.Click
+    Private Sub ClearSelectedRows(ByVal sender As Object, ByVal e As System.EventArgs) Handles Item_WyczyscWiersz.Click
         Dim r As Integer
         Me.Cursor = Cursors.WaitCursor
         For Each row As DataGridViewRow In tabela.SelectedRows
@@ -167,7 +167,7 @@ Partial Public Class Form_Glowna
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub MenuPK_TabelaStron_PopupOpen(ByVal e As Object, ByVal i As DevComponents.DotNetBar.PopupOpenEventArgs) Handles MenuPK_TabelaStron.PopupOpen
+    Private Sub MenuPK_TabelaStron_PopupOpen(ByVal sender As Object, ByVal e As DevComponents.DotNetBar.PopupOpenEventArgs) Handles MenuPK_TabelaStron.PopupOpen
         ' Menu texts change only while ReverseOrder is True; otherwise they keep whatever they
         ' last showed.
         If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
@@ -214,7 +214,7 @@ Partial Public Class Form_Glowna
 
     End Sub
 
-    Private Sub OnEqualDropsCheckChanged(ByVal e As Object, ByVal i As DevComponents.DotNetBar.CheckBoxChangeEventArgs) Handles ChB_SpadyRowne_m.CheckedChanged
+    Private Sub OnEqualDropsCheckChanged(ByVal sender As Object, ByVal e As DevComponents.DotNetBar.CheckBoxChangeEventArgs) Handles ChB_SpadyRowne_m.CheckedChanged
         ' Top and bottom bleeds copy the Sz value only at the moment the box is checked, and they
         ' are locked so they cannot drift apart by hand.
         If ChB_SpadyRowne_m.Checked = True Then
@@ -236,7 +236,7 @@ Partial Public Class Form_Glowna
 
     End Sub
 
-    Private Sub OnFileListRowsRemoved(ByVal e As Object, ByVal i As System.Windows.Forms.DataGridViewRowsRemovedEventArgs) Handles DGW_ListaPlikowI.RowsRemoved
+    Private Sub OnFileListRowsRemoved(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsRemovedEventArgs) Handles DGW_ListaPlikowI.RowsRemoved
         If Not SettingsFileWriter.IsRegistered Then
             ' An empty list loses its context menu and resets ReverseOrder, so the page-table menu
             ' stops rewriting its texts.
@@ -251,7 +251,7 @@ Partial Public Class Form_Glowna
 
     End Sub
 
-    Private Sub OnMainListRowsRemoved(ByVal e As Object, ByVal i As System.Windows.Forms.DataGridViewRowsRemovedEventArgs) Handles DGW_ListaPlikowM.RowsRemoved
+    Private Sub OnMainListRowsRemoved(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsRemovedEventArgs) Handles DGW_ListaPlikowM.RowsRemoved
         If Me.DGW_ListaPlikowM.RowCount = 0 Then
             ContextMenuBar1.SetContextMenuEx(Me.DGW_ListaPlikowM, Nothing)
             ImpositionHelper.ReverseOrder = False

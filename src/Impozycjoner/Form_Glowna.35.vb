@@ -141,20 +141,20 @@ Partial Public Class Form_Glowna
     ''' <summary>
     ''' Each flag is cleared when its key is released. Other keys leave every flag unchanged.
     ''' </summary>
-    Private Sub OnMainFormKeyUp(ByVal e As Object, ByVal i As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
-        If i.KeyCode = Keys.F4 Then
+    Private Sub OnMainFormKeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
+        If e.KeyCode = Keys.F4 Then
             GridLabelModule.IsAutoSized = False
         End If
-        If i.KeyCode = Keys.F3 Then
+        If e.KeyCode = Keys.F3 Then
             GridLabelModule.IsCentered = False
         End If
-        If i.KeyCode = Keys.F2 Then
+        If e.KeyCode = Keys.F2 Then
             GridLabelModule.GridEnabled = False
         End If
-        If i.KeyCode = Keys.ShiftKey Then
+        If e.KeyCode = Keys.ShiftKey Then
             GridLabelModule.IsHighlighted = False
         End If
-        If i.KeyCode = Keys.F9 Then
+        If e.KeyCode = Keys.F9 Then
             GridLabelModule.IsWrapped = False
         End If
 
@@ -165,13 +165,13 @@ Partial Public Class Form_Glowna
     ''' Handles both rotation buttons. The loop counter is the shared PageIndexA field, so its value
     ''' is changed for any other code that reads it.
     ''' </summary>
-    Private Sub OnRecalculateImposition(ByVal e As Object, ByVal i As System.EventArgs) Handles ButtonX_Obrot_90.Click, ButtonX_Obrot_0.Click
+    Private Sub OnRecalculateImposition(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonX_Obrot_90.Click, ButtonX_Obrot_0.Click
         Cursor.Current = Cursors.WaitCursor
 
         For ImpositionHelper.PageIndexA = 0 To 1
             ' The sender property named by the lookup is compared with each option name, so the
             ' clicked button ends up checked and the other unchecked.
-            If CallByName(e, Resources2.StringTable.LookupText(17238), CallType.Get).ToString = ImpositionHelper.RotationOptionNames.GetValue(ImpositionHelper.PageIndexA).ToString Then
+            If CallByName(sender, Resources2.StringTable.LookupText(17238), CallType.Get).ToString = ImpositionHelper.RotationOptionNames.GetValue(ImpositionHelper.PageIndexA).ToString Then
 
                 ImpositionHelper.RotationOptionButtons(ImpositionHelper.PageIndexA).Checked = True
             Else

@@ -14,7 +14,7 @@ Partial Public Class Form_Glowna
 
     ' ############################################################
 
-    Private Sub ResetGridFromSource(ByVal e As System.Object, ByVal i As System.EventArgs) Handles Item_Wyczysc_wszystkie_uzytki_all.Click
+    Private Sub ResetGridFromSource(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Item_Wyczysc_wszystkie_uzytki_all.Click
 
         Dim arkusz As Int32 = 1
 
@@ -52,7 +52,7 @@ Partial Public Class Form_Glowna
     ''' Adds 180 degrees to E, F and A for each cell of the selected block on the active sheet
     ''' column.
     ''' </summary>
-    Private Sub RotateSelectionBy180(ByVal e As System.Object, ByVal i As System.EventArgs) Handles Item_Plus180.Click
+    Private Sub RotateSelectionBy180(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Item_Plus180.Click
 
         ' All four corners must be set before anything is rotated. The recount and redraw at the
         ' end still run when they are not.
@@ -131,7 +131,7 @@ Partial Public Class Form_Glowna
     ''' index 1 to UsageColumns. wybrana_kolumna must already hold a valid index, because it is not
     ''' checked here.
     ''' </summary>
-    Private Sub RotateColumnBy180(ByVal e As System.Object, ByVal i As System.EventArgs) Handles Item_Plus180Kolumna.Click
+    Private Sub RotateColumnBy180(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Item_Plus180Kolumna.Click
 
         For ImpositionHelper.PageIndexA = 1 To ImpositionHelper.UsageColumns
             ImpositionHelper.CutPlacementE(wybrana_kolumna, ImpositionHelper.PageIndexA, ImpositionHelper.ActiveSheetColumn, wybrana_strona) = ImpositionHelper.CutPlacementE(wybrana_kolumna, ImpositionHelper.PageIndexA, ImpositionHelper.ActiveSheetColumn, wybrana_strona) + 180

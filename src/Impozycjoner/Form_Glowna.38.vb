@@ -8,7 +8,7 @@ Partial Public Class Form_Glowna
     Private ReadOnly Tekst_MLDP As String = Resources2.StringTable.LookupText(104850)
     Private ReadOnly Tekst_M As String = Resources2.StringTable.LookupText(96570)
 
-    Private Sub ShiftRotationsByHalfTurn(ByVal e As System.Object, ByVal i As System.EventArgs) Handles Item_Plus180Rzad.Click
+    Private Sub ShiftRotationsByHalfTurn(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Item_Plus180Rzad.Click
 
         ' The loop counter is the shared field ImpositionHelper.PageIndexB, so it keeps its last
         ' value after the loop. Rows are numbered from 1 to UsageRows.
@@ -47,12 +47,12 @@ Partial Public Class Form_Glowna
         rysuj_ctp()
     End Sub
 
-    Private Sub ChangeInterfaceColor(ByVal e As System.Object, ByVal i As System.EventArgs) Handles buttonBialy2014.Click, buttonCzarny2014.Click, buttonSzary2014.Click, buttonCzarny2012.Click
+    Private Sub ChangeInterfaceColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonBialy2014.Click, buttonCzarny2014.Click, buttonSzary2014.Click, buttonCzarny2012.Click
 
 
         ' The sender is typed as Object, so Name and Checked are resolved at run time. An unknown
         ' name changes no style but still saves and redraws.
-        Select Case e.Name
+        Select Case sender.Name
 
             Case "buttonCzarny2014"
                 My.Settings.KolorInterfejsu = 1
@@ -89,7 +89,7 @@ Partial Public Class Form_Glowna
         buttonSzary2014.Checked = False
         buttonCzarny2012.Checked = False
 
-        e.Checked = True
+        sender.Checked = True
 
         ZamienKoloryInterfejsu()
 

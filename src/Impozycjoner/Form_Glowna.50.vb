@@ -10,7 +10,7 @@ Partial Public Class Form_Glowna
 #Region "eventy"
 
     'dopelnianie kompletow
-    Private Sub CopySheetsButtonClick(ByVal e As Object, ByVal i As System.EventArgs) Handles Item_AutoWypelnianiePelne.Click
+    Private Sub CopySheetsButtonClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Item_AutoWypelnianiePelne.Click
         If DGW_ListaPlikowI.Rows.Count > 0 Then
             If SettingsFileWriter.ShowFormDialog(Form_Powielanie, Me) = System.Windows.Forms.DialogResult.OK Then
                 If Form_Powielanie.sb_ZakresBiezacyArkusz.Value = False Then
@@ -85,7 +85,7 @@ Partial Public Class Form_Glowna
         End If
     End Sub
 
-    Private Sub OnCurrentSheetChanged(ByVal e As Object, ByVal i As System.EventArgs) Handles DGW_Arkusze.CurrentCellChanged
+    Private Sub OnCurrentSheetChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DGW_Arkusze.CurrentCellChanged
         If SettingsFileWriter.IsRegistered = False Then
             ' Reacts only while _sheetChanged is True, so clearing the flag mutes this handler.
             If _sheetChanged = True Then

@@ -20,11 +20,11 @@ Partial Public Class Form_Glowna
     ''' e.Name, and i is the event data. Only one of the two branches below runs because the two
     ''' button names differ.
     ''' </summary>
-    Private Sub ExportViewerImages(ByVal e As System.Object, ByVal i As System.EventArgs) Handles btn_Zapisz_I.Click, btn_Zapisz_M.Click
+    Private Sub ExportViewerImages(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Zapisz_I.Click, btn_Zapisz_M.Click
 
         Cursor = Cursors.WaitCursor
         SaveFileDialog1.FileName = Slowa_kluczowe.bmp_mono
-        If e.Name = btn_Zapisz_I.Name Then
+        If sender.Name = btn_Zapisz_I.Name Then
             If DGW_ListaPlikowI.RowCount > 0 Then
                 Dim l As Integer
                 l = DGW_ListaPlikowI.RowCount - 1
@@ -91,7 +91,7 @@ Partial Public Class Form_Glowna
             End If
         End If
 
-        If e.Name = btn_Zapisz_M.Name Then    ' czy ma być zap na M czyli arkuszach
+        If sender.Name = btn_Zapisz_M.Name Then    ' czy ma być zap na M czyli arkuszach
             If DGW_ListaPlikowM.RowCount > 0 Then
                 Dim l As Integer
                 l = DGW_ListaPlikowM.RowCount - 1

@@ -28,7 +28,7 @@ Partial Public Class Form_Glowna
 
 #Region "Bound Methods"
 
-    Private Sub DataGridView_Skladka_M_CellContentClick(ByVal e As System.Object, ByVal i As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView_Skladka_M.CellContentClick
+    Private Sub DataGridView_Skladka_M_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView_Skladka_M.CellContentClick
 
         ' The row is taken from the grid's current cell, not from the event arguments.
         Dim tn_wiersz As Integer = Me.DataGridView_Skladka_M.CurrentCellAddress.Y 'wiersz w zaleźności o nału na którym wykonano przypsianie
@@ -98,7 +98,7 @@ Partial Public Class Form_Glowna
         End If
     End Sub
 
-    Private Sub DataGridView_Skladka_M_SelectionChanged(ByVal e As System.Object, ByVal i As System.EventArgs) Handles DataGridView_Skladka_M.SelectionChanged
+    Private Sub DataGridView_Skladka_M_SelectionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DataGridView_Skladka_M.SelectionChanged
         If Imposition.ImpositionHelper.ReverseOrder Then
             ' The grid is disabled for the duration of the refresh and re-enabled afterwards.
             DataGridView_Skladka_M.Enabled = False
@@ -108,7 +108,7 @@ Partial Public Class Form_Glowna
         End If
     End Sub
 
-    Private Sub HandleFormClosing(ByVal e As System.Object, ByVal i As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub HandleFormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         'task 405
         If powodzenie = False Then
             ' Shown after a failed run, followed by opening the application folder and BasePath in
@@ -121,12 +121,12 @@ Partial Public Class Form_Glowna
         My.Settings.Save()
     End Sub
 
-    Private Sub HandleKeyPress(ByVal e As System.Object, ByVal i As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub HandleKeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim strVkod As Integer
         'Linijki
         'znaczniki
         'Znaczniki netto
-        strVkod = Asc(i.KeyChar)
+        strVkod = Asc(e.KeyChar)
         If strVkod = 78 Or strVkod = 110 Then 'Litera N netto 
             ' The dialog's sb_ flag is copied to the button after it closes, the layout is
             ' recalculated, and focus returns to tabela.

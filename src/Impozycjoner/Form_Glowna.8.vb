@@ -5,7 +5,7 @@ Imports Resources2
 Namespace Impozycjoner
 Partial Public Class Form_Glowna
     Inherits DevComponents.DotNetBar.Office2007RibbonForm
-    Private Sub OnMainFormLoad(ByVal e As System.Object, ByVal i As System.EventArgs) Handles Me.Load
+    Private Sub OnMainFormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.Hide()
         SplashScreen1.Show()
         ' Load runs on the UI thread and blocks painting, so the splash screen is refreshed
