@@ -34,7 +34,7 @@ Partial Public Class Form_Glowna
         ' The Id column is read with Val, so an empty or non-numeric cell gives 0.
         ix_a = Val(DataGridView_Skladka_M.Item(col_Id_Pozycji, ImpositionHelper.PageIndexA).Value)
         Dim liczba_przerzucanych_stron As Integer
-        liczba_przerzucanych_stron = SheetLayout.Indexes1(ix_a)
+        liczba_przerzucanych_stron = SheetLayout.GroupPageCounts(ix_a)
         Dim dodatek As Integer
 
         ' The section that takes over gains only these extra pages: 4 for "Arc" types at signature
@@ -57,44 +57,44 @@ Partial Public Class Form_Glowna
 
         If sender Is btn_PrzerzucDoPoprzedniej_Wew Or sender Is btn_PrzerzucDoPoprzedniej_Zew Then
             ' ix_a + 1 must not exceed the old SegmentCount.
-            SheetLayout.Indexes1(ix_a + 1) = SheetLayout.Indexes1(ix_a + 1) + dodatek
-            SheetLayout.Indexes1(ix_a) = 0
-            SheetLayout.Codes1(ix_a + 1) = Transpozycja
+            SheetLayout.GroupPageCounts(ix_a + 1) = SheetLayout.GroupPageCounts(ix_a + 1) + dodatek
+            SheetLayout.GroupPageCounts(ix_a) = 0
+            SheetLayout.GroupNames(ix_a + 1) = Transpozycja
 
             ' ReDim without Preserve clears these arrays; they are fully refilled below.
-            ReDim SheetLayout.Ranks1(SheetLayout.SegmentCount - 1)
+            ReDim SheetLayout.GroupStartPages(SheetLayout.SegmentCount - 1)
             ReDim SheetLayout.SegmentEnds(SheetLayout.SegmentCount - 1)
-            ReDim SheetLayout.Counts1(SheetLayout.SegmentCount - 1)
+            ReDim SheetLayout.GroupNumbers(SheetLayout.SegmentCount - 1)
 
 
             For ix = 0 To SheetLayout.SegmentCount - 1
 
                 'zmiana 15.07.2015
-                If ix < ix_a Then Tablica_przej_IX(ix) = SheetLayout.Indexes1(ix)
+                If ix < ix_a Then Tablica_przej_IX(ix) = SheetLayout.GroupPageCounts(ix)
                 ' From ix_a on, each entry moves down one slot, so the emptied section is removed.
-                If ix >= ix_a Then Tablica_przej_IX(ix) = SheetLayout.Indexes1(ix + 1)
-                If ix < ix_a Then Tablica_przej_Liczba_Cyfrowych(ix) = SheetLayout.Codes1(ix)
-                If ix >= ix_a Then Tablica_przej_Liczba_Cyfrowych(ix) = SheetLayout.Codes1(ix + 1)
+                If ix >= ix_a Then Tablica_przej_IX(ix) = SheetLayout.GroupPageCounts(ix + 1)
+                If ix < ix_a Then Tablica_przej_Liczba_Cyfrowych(ix) = SheetLayout.GroupNames(ix)
+                If ix >= ix_a Then Tablica_przej_Liczba_Cyfrowych(ix) = SheetLayout.GroupNames(ix + 1)
             Next
         End If
 
         If sender Is btn_PrzerzucDoNastepnej_Wew Or sender Is btn_PrzerzucDoNastepnej_Zew Then
             ' ix_a - 1 must be at least 0.
-            SheetLayout.Indexes1(ix_a - 1) = SheetLayout.Indexes1(ix_a - 1) + dodatek
-            SheetLayout.Indexes1(ix_a) = 0
-            SheetLayout.Codes1(ix_a - 1) = Transpozycja
+            SheetLayout.GroupPageCounts(ix_a - 1) = SheetLayout.GroupPageCounts(ix_a - 1) + dodatek
+            SheetLayout.GroupPageCounts(ix_a) = 0
+            SheetLayout.GroupNames(ix_a - 1) = Transpozycja
 
-            ReDim SheetLayout.Ranks1(SheetLayout.SegmentCount - 1)
+            ReDim SheetLayout.GroupStartPages(SheetLayout.SegmentCount - 1)
             ReDim SheetLayout.SegmentEnds(SheetLayout.SegmentCount - 1)
-            ReDim SheetLayout.Counts1(SheetLayout.SegmentCount - 1)
+            ReDim SheetLayout.GroupNumbers(SheetLayout.SegmentCount - 1)
 
 
             For ix = 0 To SheetLayout.SegmentCount - 1
                 'zmiana 15.07.2015
-                If ix < ix_a Then Tablica_przej_IX(ix) = SheetLayout.Indexes1(ix)
-                If ix >= ix_a Then Tablica_przej_IX(ix) = SheetLayout.Indexes1(ix + 1)
-                If ix < ix_a Then Tablica_przej_Liczba_Cyfrowych(ix) = SheetLayout.Codes1(ix)
-                If ix >= ix_a Then Tablica_przej_Liczba_Cyfrowych(ix) = SheetLayout.Codes1(ix + 1)
+                If ix < ix_a Then Tablica_przej_IX(ix) = SheetLayout.GroupPageCounts(ix)
+                If ix >= ix_a Then Tablica_przej_IX(ix) = SheetLayout.GroupPageCounts(ix + 1)
+                If ix < ix_a Then Tablica_przej_Liczba_Cyfrowych(ix) = SheetLayout.GroupNames(ix)
+                If ix >= ix_a Then Tablica_przej_Liczba_Cyfrowych(ix) = SheetLayout.GroupNames(ix + 1)
             Next
         End If
 
@@ -103,30 +103,30 @@ Partial Public Class Form_Glowna
         SheetLayout.GroupCount = SheetLayout.GroupCount
 
         ' These arrays are wiped here and refilled from the compacted copies.
-        ReDim SheetLayout.Indexes1(SheetLayout.SegmentCount)
-        ReDim SheetLayout.Codes1(SheetLayout.SegmentCount)
+        ReDim SheetLayout.GroupPageCounts(SheetLayout.SegmentCount)
+        ReDim SheetLayout.GroupNames(SheetLayout.SegmentCount)
 
         For ix = 0 To SheetLayout.SegmentCount
-            SheetLayout.Indexes1(ix) = Tablica_przej_IX(ix)
-            SheetLayout.Codes1(ix) = Tablica_przej_Liczba_Cyfrowych(ix)
+            SheetLayout.GroupPageCounts(ix) = Tablica_przej_IX(ix)
+            SheetLayout.GroupNames(ix) = Tablica_przej_Liczba_Cyfrowych(ix)
         Next
 
 
         ' Slot 0 holds the totals; sections use slots 1 to SegmentCount.
-        SheetLayout.Counts1(0) = SheetLayout.SegmentCount
-        SheetLayout.Ranks1(0) = SheetLayout.ActiveStep
+        SheetLayout.GroupNumbers(0) = SheetLayout.SegmentCount
+        SheetLayout.GroupStartPages(0) = SheetLayout.ActiveStep
         SheetLayout.SegmentEnds(0) = SheetLayout.GroupCount
 
-        SheetLayout.Counts1(1) = 1
-        SheetLayout.Ranks1(1) = 1
+        SheetLayout.GroupNumbers(1) = 1
+        SheetLayout.GroupStartPages(1) = 1
         ' Page ranges run on without gaps: with page counts 16, 8, 4 they are 1-16, 17-24, 25-28.
         ' A section with 0 pages ends one page before it starts.
-        SheetLayout.SegmentEnds(1) = SheetLayout.Ranks1(1) + SheetLayout.Indexes1(1) - 1
+        SheetLayout.SegmentEnds(1) = SheetLayout.GroupStartPages(1) + SheetLayout.GroupPageCounts(1) - 1
 
         For ix = 2 To SheetLayout.SegmentCount
-            SheetLayout.Counts1(ix) = ix
-            SheetLayout.Ranks1(ix) = SheetLayout.SegmentEnds(ix - 1) + 1
-            SheetLayout.SegmentEnds(ix) = SheetLayout.Ranks1(ix) + SheetLayout.Indexes1(ix) - 1
+            SheetLayout.GroupNumbers(ix) = ix
+            SheetLayout.GroupStartPages(ix) = SheetLayout.SegmentEnds(ix - 1) + 1
+            SheetLayout.SegmentEnds(ix) = SheetLayout.GroupStartPages(ix) + SheetLayout.GroupPageCounts(ix) - 1
         Next
 
         ' The tables are rebuilt from the new ranges before any section is exported.
@@ -137,12 +137,12 @@ Partial Public Class Form_Glowna
         sekw = 0
         For sekw = 1 To SheetLayout.SegmentCount
 
-            If SheetLayout.Codes1(sekw) = Messages.ResourceStringSN Then
-                SheetLayout.ExportLayout(SheetLayout.Ranks1(sekw), SheetLayout.SegmentEnds(sekw), SheetLayout.Counts1(sekw) & "-" & SheetLayout.Codes1(sekw) & Wklejka2, Strona_wiersza)
-            ElseIf SheetLayout.Codes1(sekw) = Transpozycja Then
-                SheetLayout.ExportLayout(SheetLayout.Ranks1(sekw), SheetLayout.SegmentEnds(sekw), SheetLayout.Counts1(sekw) & "-" & SheetLayout.Codes1(sekw) & Wklejka2, Strona_wiersza)
+            If SheetLayout.GroupNames(sekw) = Messages.ResourceStringSN Then
+                SheetLayout.ExportLayout(SheetLayout.GroupStartPages(sekw), SheetLayout.SegmentEnds(sekw), SheetLayout.GroupNumbers(sekw) & "-" & SheetLayout.GroupNames(sekw) & Wklejka2, Strona_wiersza)
+            ElseIf SheetLayout.GroupNames(sekw) = Transpozycja Then
+                SheetLayout.ExportLayout(SheetLayout.GroupStartPages(sekw), SheetLayout.SegmentEnds(sekw), SheetLayout.GroupNumbers(sekw) & "-" & SheetLayout.GroupNames(sekw) & Wklejka2, Strona_wiersza)
             Else
-                SheetLayout.ExportLayout(SheetLayout.Ranks1(sekw), SheetLayout.SegmentEnds(sekw), CStr(SheetLayout.Counts1(sekw)), Strona_wiersza)
+                SheetLayout.ExportLayout(SheetLayout.GroupStartPages(sekw), SheetLayout.SegmentEnds(sekw), CStr(SheetLayout.GroupNumbers(sekw)), Strona_wiersza)
             End If
         Next
 

@@ -66,9 +66,9 @@ Namespace PrintLayout
                     If Form_Glowna.ButtonItem_SzytoKlejona.Checked = True And ActiveStep > 0 And Form_Glowna.ButtonX_12.Checked = False Then
                         ' Val returns 0 for a non-numeric D10, so y1 is 0 in that case.
                         Dim y1 As Integer = Val(Form_Glowna.DataGridView_Skladka_M.Item("D10", rij).Value)
-                        Dim y2 As Integer = Indexes1(y1)
+                        Dim y2 As Integer = GroupPageCounts(y1)
                         ' y3 stays 0 when the D4 prefix matches neither case or SignatureSize is
-                        ' neither 8 nor 16. The move buttons then appear only if Indexes1(y1) is
+                        ' neither 8 nor 16. The move buttons then appear only if GroupPageCounts(y1) is
                         ' also 0.
                         Dim y3 As Integer = 0
                         If SignatureSize = 8 Then
@@ -89,16 +89,16 @@ Namespace PrintLayout
                         ' The move buttons are offered only when this segment holds exactly y3
                         ' entries.
                         If y2 = y3 Then
-                            ' Reading Indexes1(y1 + 1) only when y1 < SegmentCount keeps the
+                            ' Reading GroupPageCounts(y1 + 1) only when y1 < SegmentCount keeps the
                             ' lookup inside the segment range. The last segment never shows the
                             ' move-to-next button.
                             If y1 < SegmentCount Then
                                 ' Moving to a neighbouring segment is offered only when that
                                 ' neighbour is full, meaning it holds GroupSize entries.
-                                If Indexes1(y1 + 1) = GroupSize Then
+                                If GroupPageCounts(y1 + 1) = GroupSize Then
                                     Form_Glowna.btn_PrzerzucDoNastepnej.Visible = True
                                 End If
-                                If Indexes1(y1 + 1) <> GroupSize Then
+                                If GroupPageCounts(y1 + 1) <> GroupSize Then
                                     Form_Glowna.btn_PrzerzucDoNastepnej.Visible = False
                                 End If
                             Else
@@ -107,10 +107,10 @@ Namespace PrintLayout
 
                             ' Segments count from 1, so segment 1 has no previous neighbour.
                             If y1 > 1 Then
-                                If Indexes1(y1 - 1) = GroupSize Then
+                                If GroupPageCounts(y1 - 1) = GroupSize Then
                                     Form_Glowna.btn_PrzerzucDoPoprzedniej.Visible = True
                                 End If
-                                If Indexes1(y1 - 1) <> GroupSize Then
+                                If GroupPageCounts(y1 - 1) <> GroupSize Then
                                     Form_Glowna.btn_PrzerzucDoPoprzedniej.Visible = False
                                 End If
                             Else

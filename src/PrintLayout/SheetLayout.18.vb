@@ -196,10 +196,10 @@ Partial Module SheetLayout
             For n As Integer = 1 To SegmentCount
                 ' Only segments whose code equals ResourceStringSN get the code added to their
                 ' label.
-                If Codes1(n) = Impozycjoner.Messages.ResourceStringSN Then
-                    ExportLayout(Ranks1(n), SegmentEnds(n), CStr(Counts1(n)) + Resources2.StringTable.LookupText(55920) + Codes1(n) + Resources2.StringTable.LookupText(26946), Resources2.StringTable.LookupText(69520))
+                If GroupNames(n) = Impozycjoner.Messages.ResourceStringSN Then
+                    ExportLayout(GroupStartPages(n), SegmentEnds(n), CStr(GroupNumbers(n)) + Resources2.StringTable.LookupText(55920) + GroupNames(n) + Resources2.StringTable.LookupText(26946), Resources2.StringTable.LookupText(69520))
                 Else
-                    ExportLayout(Ranks1(n), SegmentEnds(n), CStr(Counts1(n)), Resources2.StringTable.LookupText(69520))
+                    ExportLayout(GroupStartPages(n), SegmentEnds(n), CStr(GroupNumbers(n)), Resources2.StringTable.LookupText(69520))
                 End If
             Next
         End If

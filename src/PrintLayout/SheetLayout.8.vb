@@ -13,24 +13,24 @@ Partial Module SheetLayout
     ''' already be set, as ComputeGroupLayout does before calling this.
     ''' </summary>
     Sub BuildSegments() 'przygotowuje Tablice z sygnaturami stron
-        ReDim Counts1(SegmentCount) 'numer zesztytu - pierwszy, ostatni itp.
-        ReDim Ranks1(SegmentCount) 'Numer pierwszej strony zeszytu
+        ReDim GroupNumbers(SegmentCount) 'numer zesztytu - pierwszy, ostatni itp.
+        ReDim GroupStartPages(SegmentCount) 'Numer pierwszej strony zeszytu
         ReDim SegmentEnds(SegmentCount) 'Numer ostatniej strony zeszytu
-        ReDim Codes1(SegmentCount) 'Będzie zawierała nazwę sygnatury  pierwszy, ostatni itp.
-        ReDim Indexes1(SegmentCount) 'Ilość stron w zeszycie, będzie zmieniana przy tworzeniu ostatniego zeszytu, gdy uzupełnilibyśmy pustymi stronami
+        ReDim GroupNames(SegmentCount) 'Będzie zawierała nazwę sygnatury  pierwszy, ostatni itp.
+        ReDim GroupPageCounts(SegmentCount) 'Ilość stron w zeszycie, będzie zmieniana przy tworzeniu ostatniego zeszytu, gdy uzupełnilibyśmy pustymi stronami
         ' Slot 0 is not a group: it keeps SheetTotal, ActiveStep (1 when a remainder group exists)
         ' and GroupCount, so SegmentEnds(0) is a group count, not a page number.
-        Counts1(0) = SheetTotal                         'Pomijam pierwszy zeszyt, bo jest wstawiany inaczej - przy kompletowaniu na końcu
-        Ranks1(0) = ActiveStep 'Pomijam pierwszy zeszyt, bo jest wstawiany inaczej - przy kompletowaniu na końcu
+        GroupNumbers(0) = SheetTotal                         'Pomijam pierwszy zeszyt, bo jest wstawiany inaczej - przy kompletowaniu na końcu
+        GroupStartPages(0) = ActiveStep 'Pomijam pierwszy zeszyt, bo jest wstawiany inaczej - przy kompletowaniu na końcu
         SegmentEnds(0) = GroupCount 'Pomijam pierwszy zeszyt, bo jest wstawiany inaczej - przy kompletowaniu na końcu
         ' Fills every full group except the last one, which is written after the remainder group.
         ' With GroupSize 16, i3 = 2 gives pages 17 to 32.
         For i3 As Int32 = 1 To GroupCount - 1      'GroupCount - ilość zeszytów pełnych, czyli iloscelementow/(StronNaZeszyt*SztukNaStrone)
-            Counts1(i3) = i3                          'numer zeszytu
-            Ranks1(i3) = GroupSize * (i3 - 1) + 1        'numer strony, na której beginuje zeszyt
+            GroupNumbers(i3) = i3                          'numer zeszytu
+            GroupStartPages(i3) = GroupSize * (i3 - 1) + 1        'numer strony, na której beginuje zeszyt
             SegmentEnds(i3) = GroupSize * i3      'nr strony, na ktorej konczy sie zeszyt
-            Codes1(i3) = Messages.ResourceStringSK                       'Nazwa zeszytu Pierwszy, Drugi, ...
-            Indexes1(i3) = GroupSize               'Ilość stron w zeszycie, na wypadek gdyby można było zmienić
+            GroupNames(i3) = Messages.ResourceStringSK                       'Nazwa zeszytu Pierwszy, Drugi, ...
+            GroupPageCounts(i3) = GroupSize               'Ilość stron w zeszycie, na wypadek gdyby można było zmienić
         Next
 
         ' The remainder group goes into slot SegmentCount - 1, before the last full group. With 40
@@ -39,49 +39,49 @@ Partial Module SheetLayout
         If LastRow > 0 Then
             'Jeżeli po pełnych zeszytach zostały jeszcze jakieś strony to je się traktuje jako ostatni zeszyt
             If GroupCount > 1 Then             'Czyli jak są zeszyty pełne
-                Counts1(SegmentCount - 1) = SegmentCount - 1                          'numer zeszytu, jeżeli jest to pierwszy zeszyt, to 1
-                Ranks1(SegmentCount - 1) = SegmentEnds(SegmentCount - 2) + 1         'numer strony, na której beginuje zeszyt
-                SegmentEnds(SegmentCount - 1) = Ranks1(SegmentCount - 1) + LastRow - 1       'nr strony, na ktorej konczy sie zeszyt
-                Codes1(SegmentCount - 1) = Messages.ResourceStringSN                   'Nazwa zeszytu Pierwszy, Drugi, ...
-                Indexes1(SegmentCount - 1) = LastRow               'Ilość stron w zeszycie, na wypadek gdyby można było zmienić
+                GroupNumbers(SegmentCount - 1) = SegmentCount - 1                          'numer zeszytu, jeżeli jest to pierwszy zeszyt, to 1
+                GroupStartPages(SegmentCount - 1) = SegmentEnds(SegmentCount - 2) + 1         'numer strony, na której beginuje zeszyt
+                SegmentEnds(SegmentCount - 1) = GroupStartPages(SegmentCount - 1) + LastRow - 1       'nr strony, na ktorej konczy sie zeszyt
+                GroupNames(SegmentCount - 1) = Messages.ResourceStringSN                   'Nazwa zeszytu Pierwszy, Drugi, ...
+                GroupPageCounts(SegmentCount - 1) = LastRow               'Ilość stron w zeszycie, na wypadek gdyby można było zmienić
             End If
             ' With one full group the remainder starts at page 1 and the single full group follows
             ' it.
             If GroupCount = 1 Then             'Czyli jak jest tylko jeden zeszyt pełny
-                Counts1(SegmentCount - 1) = SegmentCount - 1                          'numer zeszytu, jeżeli jest to pierwszy zeszyt, to 1
-                Ranks1(SegmentCount - 1) = 1         'numer strony, na której beginuje zeszyt
-                SegmentEnds(SegmentCount - 1) = Ranks1(SegmentCount - 1) + LastRow - 1       'nr strony, na ktorej konczy sie zeszyt
-                Codes1(SegmentCount - 1) = Messages.ResourceStringSN                   'Nazwa zeszytu Pierwszy, Drugi, ...
-                Indexes1(SegmentCount - 1) = LastRow               'Ilość stron w zeszycie, na wypadek gdyby można było zmienić
+                GroupNumbers(SegmentCount - 1) = SegmentCount - 1                          'numer zeszytu, jeżeli jest to pierwszy zeszyt, to 1
+                GroupStartPages(SegmentCount - 1) = 1         'numer strony, na której beginuje zeszyt
+                SegmentEnds(SegmentCount - 1) = GroupStartPages(SegmentCount - 1) + LastRow - 1       'nr strony, na ktorej konczy sie zeszyt
+                GroupNames(SegmentCount - 1) = Messages.ResourceStringSN                   'Nazwa zeszytu Pierwszy, Drugi, ...
+                GroupPageCounts(SegmentCount - 1) = LastRow               'Ilość stron w zeszycie, na wypadek gdyby można było zmienić
             End If
             ' With no full group SegmentCount is 1, so the remainder alone fills slot 1 with pages
             ' 1 to LastRow.
             If GroupCount = 0 Then             'Czyli jak nie ma żadnego zeszytu pełnego
-                Counts1(SegmentCount) = SegmentCount                          'numer zeszytu, jeżeli jest to pierwszy zeszyt, to 1
-                Ranks1(SegmentCount) = 1         'numer strony, na której beginuje zeszyt
-                SegmentEnds(SegmentCount) = Ranks1(SegmentCount) + LastRow - 1       'nr strony, na ktorej konczy sie zeszyt
-                Codes1(SegmentCount) = Messages.ResourceStringSN                   'Nazwa zeszytu Pierwszy, Drugi, ...
-                Indexes1(SegmentCount) = LastRow               'Ilość stron w zeszycie, na wypadek gdyby można było zmienić
+                GroupNumbers(SegmentCount) = SegmentCount                          'numer zeszytu, jeżeli jest to pierwszy zeszyt, to 1
+                GroupStartPages(SegmentCount) = 1         'numer strony, na której beginuje zeszyt
+                SegmentEnds(SegmentCount) = GroupStartPages(SegmentCount) + LastRow - 1       'nr strony, na ktorej konczy sie zeszyt
+                GroupNames(SegmentCount) = Messages.ResourceStringSN                   'Nazwa zeszytu Pierwszy, Drugi, ...
+                GroupPageCounts(SegmentCount) = LastRow               'Ilość stron w zeszycie, na wypadek gdyby można było zmienić
             End If
         End If
         ' The last full group starts right after slot SegmentCount - 1. When that slot is 0 the
         ' start would be GroupCount + 1, because slot 0 holds GroupCount, so the block below
         ' rewrites that case.
         If GroupCount >= 1 Then           'bylo = , ale jezeli nie ma zeszytów pełnych, to zwala      'Sprawdza czy jest jakikolwiek zeszyt pełny. Jeżeli chociaż jeden – to uzupełnia ostatni – pełnymi arkuszami.
-            Counts1(SegmentCount) = SegmentCount                          'numer zeszytu
-            Ranks1(SegmentCount) = SegmentEnds(SegmentCount - 1) + 1       'numer strony, na której beginuje zeszyt
-            SegmentEnds(SegmentCount) = Ranks1(SegmentCount) + GroupSize - 1 'nr strony, na ktorej konczy sie zeszyt
-            Codes1(SegmentCount) = Messages.ResourceStringSK                       'Nazwa zeszytu Pierwszy, Drugi, ...
-            Indexes1(SegmentCount) = GroupSize                   'Ilość stron w zeszycie, na wypadek gdyby można było zmienić
+            GroupNumbers(SegmentCount) = SegmentCount                          'numer zeszytu
+            GroupStartPages(SegmentCount) = SegmentEnds(SegmentCount - 1) + 1       'numer strony, na której beginuje zeszyt
+            SegmentEnds(SegmentCount) = GroupStartPages(SegmentCount) + GroupSize - 1 'nr strony, na ktorej konczy sie zeszyt
+            GroupNames(SegmentCount) = Messages.ResourceStringSK                       'Nazwa zeszytu Pierwszy, Drugi, ...
+            GroupPageCounts(SegmentCount) = GroupSize                   'Ilość stron w zeszycie, na wypadek gdyby można było zmienić
         End If
         ' One full group and no remainder means SegmentCount is 1, so slot 1 is set directly to
         ' pages 1 to GroupSize.
         If GroupCount = 1 And LastRow = 0 Then     'Jeżeli nie ma reszty - a tylko jeden zeszyt - to wypełniamy go jako pierwszy
-            Counts1(1) = 1
-            Ranks1(1) = 1
+            GroupNumbers(1) = 1
+            GroupStartPages(1) = 1
             SegmentEnds(1) = GroupSize
-            Codes1(1) = Messages.ResourceStringSK
-            Indexes1(1) = GroupSize
+            GroupNames(1) = Messages.ResourceStringSK
+            GroupPageCounts(1) = GroupSize
         End If
     End Sub
 

@@ -91,11 +91,11 @@ Partial Module SheetLayout
     Public Names1(0) As String
 
     Public Flags1(0) As Integer
-    Public Counts1(0) As Integer
-    Public Ranks1(0) As Integer
+    Public GroupNumbers(0) As Integer
+    Public GroupStartPages(0) As Integer
     Public SegmentEnds(0) As Integer
-    Public Codes1(0) As String
-    Public Indexes1(0) As Integer
+    Public GroupNames(0) As String
+    Public GroupPageCounts(0) As Integer
     Public ColorIndexes(16) As Integer
     Public GroupTotals(16) As Integer
     Public GroupMinimums(16) As Integer
