@@ -131,24 +131,24 @@ Partial Class Dodatkowe_Ploterownica
 
     Private _pageLabels As String()
     Private _previewEnabled As Boolean = False
-    Private _pageIndex As Integer
-    Private _offsetX As Single
-    Private _markerCount As Integer
-    Private _columnCount As Integer
+    Private _markerLength As Integer
+    Private _markerBandWidth As Single
+    Private _artworkWidth As Integer
+    Private _artworkHeight As Integer
     Private _offsetY As Single
     Private _pageWidth As Single
     Private _pageHeight As Single
     Private _marginLeft As Single
-    Private _marginTop As Single = 0.0F
-    Private _marginRight As Single = 0.0F
-    Private _marginBottom As Single = 0.0F
-    Private _headerMargin As Single = 0.0F
+    Private _markerSpanX As Single = 0.0F
+    Private _markerSpanY As Single = 0.0F
+    Private _nearEdgeSpacing As Single = 0.0F
+    Private _farEdgeSpacing As Single = 0.0F
     Private _markerOffset As Single = 0.0F
-    Private _markerSpacing As Single
-    Private _paperWidth As Single
-    Private _paperHeight As Single
+    Private _artworkX As Single
+    Private _artworkY As Single
+    Private _halfMarkerThickness As Single
     Private _scaleFactor As Single
-    Private _rotationAngle As Single = 0.0F
+    Private _knLineWidth As Single = 0.0F
     Private _markersVisible As Boolean = False
     Private _gridEnabled As Boolean
     Private _overlayEnabled As Boolean = False

@@ -80,13 +80,13 @@ Partial Public Class Dodatkowe_Ploterownica
                 Dim ec As New Page(_cropX * (72 / 25.4), _cropY * (72 / 25.4), 0)
 
                 If _isLandscape = False Then
-                    _markerSpacing = nud_MarginesCzolowy.Value + _offsetX + nud_MM_X.Value
-                    _paperWidth = nud_MarginesLP.Value + _offsetX + nud_MM_Y.Value
+                    _artworkX = nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value
+                    _artworkY = nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value
 
-                    ' Places source page PDFFiles centred in a span of _markerCount mm that starts
-                    ' _markerSpacing mm in, and centres it vertically on the sheet. For example,
+                    ' Places source page PDFFiles centred in a span of _artworkWidth mm that starts
+                    ' _artworkX mm in, and centres it vertically on the sheet. For example,
                     ' _cropY 300 and _cropHeight 280 give a 10 mm top offset, which is 28.35 pt.
-                    Dim placePg As New ImportedPageArea(_filePath, PDFFiles, (_markerSpacing + (_markerCount - _cropWidth) / 2) * 2.83464, (_cropY - _cropHeight) / 2 * 2.83464, 1)
+                    Dim placePg As New ImportedPageArea(_filePath, PDFFiles, (_artworkX + (_artworkWidth - _cropWidth) / 2) * 2.83464, (_cropY - _cropHeight) / 2 * 2.83464, 1)
                     placePg.Width = _cropWidth * 2.83464
                     placePg.Height = _cropHeight * 2.83464
                     ec.Elements.Add(placePg)
@@ -94,12 +94,12 @@ Partial Public Class Dodatkowe_Ploterownica
                 End If
 
                 If _isLandscape = True Then
-                    _markerSpacing = nud_MarginesCzolowy.Value + _offsetX + nud_MM_X.Value
-                    _paperWidth = nud_MarginesLP.Value + _offsetX + nud_MM_Y.Value
+                    _artworkX = nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value
+                    _artworkY = nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value
 
-                    ' For the quarter turn, x is measured from the far end of the _markerCount
+                    ' For the quarter turn, x is measured from the far end of the _artworkWidth
                     ' span instead of the near one, with the same centring offset.
-                    Dim placePgR As New ImportedPageArea(_filePath, PDFFiles, (_markerSpacing - (_markerCount - _cropWidth) / 2 + _markerCount) * 2.83464, (_cropY - _cropHeight) / 2 * 2.83464, 1)
+                    Dim placePgR As New ImportedPageArea(_filePath, PDFFiles, (_artworkX - (_artworkWidth - _cropWidth) / 2 + _artworkWidth) * 2.83464, (_cropY - _cropHeight) / 2 * 2.83464, 1)
 
                     ' Width and height are swapped because the area is turned 90°.
                     placePgR.Width = _cropHeight * 2.83464
@@ -113,10 +113,10 @@ Partial Public Class Dodatkowe_Ploterownica
                 If _markersVisible = True Then
                     If btn_MarkerD.Checked = True Then
                         ' Frame D runs through the centres of the corner cells, hence the
-                        ' _pageIndex/2 inset. Its width and height equal the spans between the
+                        ' _markerLength/2 inset. Its width and height equal the spans between the
                         ' left and right corners and between the top and bottom corners used
                         ' below.
-                        ec.Elements.Add(New PageElements.Rectangle((nud_MarginesCzolowy.Value + _pageIndex / 2) * 2.83464, (nud_MarginesLP.Value + _pageIndex / 2) * 2.83464, (_offsetX + nud_MM_X.Value + _markerCount + nud_MM_X.Value) * 2.83464, (_offsetX + nud_MM_Y.Value + _columnCount + nud_MM_Y.Value) * 2.83464, _markerColor, nud_GruboscMarkera.Value * 2.83464))
+                        ec.Elements.Add(New PageElements.Rectangle((nud_MarginesCzolowy.Value + _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + _markerLength / 2) * 2.83464, (_markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value) * 2.83464, (_markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464, _markerColor, nud_GruboscMarkera.Value * 2.83464))
                     End If
 
                     ' Markery narożniki-------------------
@@ -127,12 +127,12 @@ Partial Public Class Dodatkowe_Ploterownica
                         ' mark.
                         If btn_MarkerA.Checked = True Or btn_MarkerB.Checked = True Or btn_MarkerC.Checked = True Then
                             If btn_MarkerA.Checked = True Then
-                                ' A is an L with arms _pageIndex long and its inner corner at
-                                ' _pageIndex from both margins. For example, _pageIndex 5 gives
+                                ' A is an L with arms _markerLength long and its inner corner at
+                                ' _markerLength from both margins. For example, _markerLength 5 gives
                                 ' arms of 14.17 pt.
-                                Dim PthA As New PageElements.Path((nud_MarginesCzolowy.Value + _pageIndex) * 2.83464, nud_MarginesLP.Value * 2.83464, _markerColor, Nothing, nud_GruboscMarkera.Value * 2.83464, LineStyle.Solid, False)
-                                PthA.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _pageIndex) * 2.83464, (nud_MarginesLP.Value + _pageIndex) * 2.83464))
-                                PthA.SubPaths.Add(New PageElements.LineSubPath(nud_MarginesCzolowy.Value * 2.83464, (nud_MarginesLP.Value + _pageIndex) * 2.83464))
+                                Dim PthA As New PageElements.Path((nud_MarginesCzolowy.Value + _markerLength) * 2.83464, nud_MarginesLP.Value * 2.83464, _markerColor, Nothing, nud_GruboscMarkera.Value * 2.83464, LineStyle.Solid, False)
+                                PthA.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _markerLength) * 2.83464, (nud_MarginesLP.Value + _markerLength) * 2.83464))
+                                PthA.SubPaths.Add(New PageElements.LineSubPath(nud_MarginesCzolowy.Value * 2.83464, (nud_MarginesLP.Value + _markerLength) * 2.83464))
 
                                 ec.Elements.Add(PthA)
                             End If
@@ -141,9 +141,9 @@ Partial Public Class Dodatkowe_Ploterownica
                             If btn_MarkerB.Checked = True Then
                                 ' B is the opposite L, with its corner on the margin lines
                                 ' themselves.
-                                Dim PthA As New PageElements.Path(nud_MarginesCzolowy.Value * 2.83464, (nud_MarginesLP.Value + _pageIndex) * 2.83464, _markerColor, Nothing, nud_GruboscMarkera.Value * 2.83464, LineStyle.Solid, False)
+                                Dim PthA As New PageElements.Path(nud_MarginesCzolowy.Value * 2.83464, (nud_MarginesLP.Value + _markerLength) * 2.83464, _markerColor, Nothing, nud_GruboscMarkera.Value * 2.83464, LineStyle.Solid, False)
                                 PthA.SubPaths.Add(New PageElements.LineSubPath(nud_MarginesCzolowy.Value * 2.83464, nud_MarginesLP.Value * 2.83464))
-                                PthA.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _pageIndex) * 2.83464, nud_MarginesLP.Value * 2.83464))
+                                PthA.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _markerLength) * 2.83464, nud_MarginesLP.Value * 2.83464))
 
                                 ec.Elements.Add(PthA)
                             End If
@@ -157,8 +157,8 @@ Partial Public Class Dodatkowe_Ploterownica
 
                         If btn_MarkerE.Checked = True Then
                             ' E is a filled circle whose diameter equals the thickness, centred in
-                            ' the _pageIndex cell.
-                            ec.Elements.Add(New PageElements.Circle((nud_MarginesCzolowy.Value + _pageIndex / 2) * 2.83464, (nud_MarginesLP.Value + _pageIndex / 2) * 2.83464, nud_GruboscMarkera.Value / 2 * 2.83464, _markerColor, _markerColor, 0))
+                            ' the _markerLength cell.
+                            ec.Elements.Add(New PageElements.Circle((nud_MarginesCzolowy.Value + _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + _markerLength / 2) * 2.83464, nud_GruboscMarkera.Value / 2 * 2.83464, _markerColor, _markerColor, 0))
                         End If
                     End If
 
@@ -166,28 +166,28 @@ Partial Public Class Dodatkowe_Ploterownica
                     If nud_LMTop.Value > 1 Then
                         If btn_MarkerA.Checked = True Or btn_MarkerC.Checked = True Then
                             If btn_MarkerA.Checked = True Then
-                                ' Right-hand x is the left margin plus _offsetX, plus nud_MM_X
-                                ' twice, plus _markerCount. This is the same span that frame D
+                                ' Right-hand x is the left margin plus _markerBandWidth, plus nud_MM_X
+                                ' twice, plus _artworkWidth. This is the same span that frame D
                                 ' uses.
-                                Dim PthA As New PageElements.Path((nud_MarginesCzolowy.Value + _offsetX + nud_MM_X.Value + _markerCount + nud_MM_X.Value) * 2.83464, nud_MarginesLP.Value * 2.83464, _markerColor, Nothing, nud_GruboscMarkera.Value * 2.83464, LineStyle.Solid, False)
-                                PthA.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _offsetX + nud_MM_X.Value + _markerCount + nud_MM_X.Value) * 2.83464, (nud_MarginesLP.Value + _pageIndex) * 2.83464))
-                                PthA.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _offsetX + nud_MM_X.Value + _markerCount + nud_MM_X.Value + _pageIndex) * 2.83464, (nud_MarginesLP.Value + _pageIndex) * 2.83464))
+                                Dim PthA As New PageElements.Path((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value) * 2.83464, nud_MarginesLP.Value * 2.83464, _markerColor, Nothing, nud_GruboscMarkera.Value * 2.83464, LineStyle.Solid, False)
+                                PthA.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value) * 2.83464, (nud_MarginesLP.Value + _markerLength) * 2.83464))
+                                PthA.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value + _markerLength) * 2.83464, (nud_MarginesLP.Value + _markerLength) * 2.83464))
                                 ec.Elements.Add(PthA)
                             End If
 
                             If btn_MarkerC.Checked = True Then
-                                ec.Elements.Add(New PageElements.Rectangle((nud_MarginesCzolowy.Value + _offsetX + nud_MM_X.Value + _markerCount + nud_MM_X.Value + _scaleFactor) * 2.83464, (nud_MarginesLP.Value + _scaleFactor) * 2.83464, nud_GruboscMarkera.Value * 2.83464, nud_GruboscMarkera.Value * 2.83464, 0, _markerColor))
+                                ec.Elements.Add(New PageElements.Rectangle((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value + _scaleFactor) * 2.83464, (nud_MarginesLP.Value + _scaleFactor) * 2.83464, nud_GruboscMarkera.Value * 2.83464, nud_GruboscMarkera.Value * 2.83464, 0, _markerColor))
                             End If
                         End If
                         If btn_MarkerB.Checked = True AndAlso btn_MarkerB.Checked = True Then
-                            Dim PthA As New PageElements.Path((nud_MarginesCzolowy.Value + _offsetX + nud_MM_X.Value + _markerCount + nud_MM_X.Value - nud_DlugoscMarkera.Value) * 2.83464, nud_MarginesLP.Value * 2.83464, _markerColor, Nothing, nud_GruboscMarkera.Value * 2.83464, LineStyle.Solid, False)
-                            PthA.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _offsetX + nud_MM_X.Value + _markerCount + nud_MM_X.Value - nud_DlugoscMarkera.Value + _pageIndex) * 2.83464, nud_MarginesLP.Value * 2.83464))
-                            PthA.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _offsetX + nud_MM_X.Value + _markerCount + nud_MM_X.Value - nud_DlugoscMarkera.Value + _pageIndex) * 2.83464, (nud_MarginesLP.Value + _pageIndex) * 2.83464))
+                            Dim PthA As New PageElements.Path((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value - nud_DlugoscMarkera.Value) * 2.83464, nud_MarginesLP.Value * 2.83464, _markerColor, Nothing, nud_GruboscMarkera.Value * 2.83464, LineStyle.Solid, False)
+                            PthA.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value - nud_DlugoscMarkera.Value + _markerLength) * 2.83464, nud_MarginesLP.Value * 2.83464))
+                            PthA.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value - nud_DlugoscMarkera.Value + _markerLength) * 2.83464, (nud_MarginesLP.Value + _markerLength) * 2.83464))
                             ec.Elements.Add(PthA)
                         End If
 
                         If btn_MarkerE.Checked = True Then
-                            ec.Elements.Add(New PageElements.Circle((nud_MarginesCzolowy.Value + _offsetX + nud_MM_X.Value + _markerCount + nud_MM_X.Value + _pageIndex / 2) * 2.83464, (nud_MarginesLP.Value + _pageIndex / 2) * 2.83464, nud_GruboscMarkera.Value / 2 * 2.83464, _markerColor, _markerColor, 0))
+                            ec.Elements.Add(New PageElements.Circle((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value + _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + _markerLength / 2) * 2.83464, nud_GruboscMarkera.Value / 2 * 2.83464, _markerColor, _markerColor, 0))
                         End If
                     End If
 
@@ -196,119 +196,119 @@ Partial Public Class Dodatkowe_Ploterownica
 
                         If btn_MarkerA.Checked = True Or btn_MarkerC.Checked = True Then
                             If btn_MarkerA.Checked = True Then
-                                ' Bottom y is the top margin plus _offsetX, plus nud_MM_Y twice,
-                                ' plus _columnCount.
-                                Dim PthA As New PageElements.Path(nud_MarginesCzolowy.Value * 2.83464, (nud_MarginesLP.Value + _offsetX + nud_MM_Y.Value + _columnCount + nud_MM_Y.Value) * 2.83464, _markerColor, Nothing, nud_GruboscMarkera.Value * 2.83464, LineStyle.Solid, False)
-                                PthA.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _pageIndex) * 2.83464, (nud_MarginesLP.Value + _offsetX + nud_MM_Y.Value + _columnCount + nud_MM_Y.Value) * 2.83464))
-                                PthA.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _pageIndex) * 2.83464, (nud_MarginesLP.Value + _offsetX + nud_MM_Y.Value + _columnCount + nud_MM_Y.Value + _pageIndex) * 2.83464))
+                                ' Bottom y is the top margin plus _markerBandWidth, plus nud_MM_Y twice,
+                                ' plus _artworkHeight.
+                                Dim PthA As New PageElements.Path(nud_MarginesCzolowy.Value * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464, _markerColor, Nothing, nud_GruboscMarkera.Value * 2.83464, LineStyle.Solid, False)
+                                PthA.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _markerLength) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464))
+                                PthA.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _markerLength) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value + _markerLength) * 2.83464))
                                 ec.Elements.Add(PthA)
                             End If
                             If btn_MarkerC.Checked = True Then
-                                ec.Elements.Add(New PageElements.Rectangle((nud_MarginesCzolowy.Value + _scaleFactor) * 2.83464, (nud_MarginesLP.Value + _offsetX + nud_MM_Y.Value + _columnCount + nud_MM_Y.Value + _scaleFactor) * 2.83464, nud_GruboscMarkera.Value * 2.83464, nud_GruboscMarkera.Value * 2.83464, 0, _markerColor))
+                                ec.Elements.Add(New PageElements.Rectangle((nud_MarginesCzolowy.Value + _scaleFactor) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value + _scaleFactor) * 2.83464, nud_GruboscMarkera.Value * 2.83464, nud_GruboscMarkera.Value * 2.83464, 0, _markerColor))
                             End If
                         End If
 
                         If btn_MarkerB.Checked = True AndAlso btn_MarkerB.Checked = True Then
-                            Dim PthA As New PageElements.Path(nud_MarginesCzolowy.Value * 2.83464, (nud_MarginesLP.Value + _offsetX + nud_MM_Y.Value + _columnCount + nud_MM_Y.Value - nud_DlugoscMarkera.Value) * 2.83464, _markerColor, Nothing, nud_GruboscMarkera.Value * 2.83464, LineStyle.Solid, False)
-                            PthA.SubPaths.Add(New PageElements.LineSubPath(nud_MarginesCzolowy.Value * 2.83464, (nud_MarginesLP.Value + _offsetX + nud_MM_Y.Value + _columnCount + nud_MM_Y.Value - nud_DlugoscMarkera.Value + _pageIndex) * 2.83464))
-                            PthA.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _pageIndex) * 2.83464, (nud_MarginesLP.Value + _offsetX + nud_MM_Y.Value + _columnCount + nud_MM_Y.Value - nud_DlugoscMarkera.Value + _pageIndex) * 2.83464))
+                            Dim PthA As New PageElements.Path(nud_MarginesCzolowy.Value * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value - nud_DlugoscMarkera.Value) * 2.83464, _markerColor, Nothing, nud_GruboscMarkera.Value * 2.83464, LineStyle.Solid, False)
+                            PthA.SubPaths.Add(New PageElements.LineSubPath(nud_MarginesCzolowy.Value * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value - nud_DlugoscMarkera.Value + _markerLength) * 2.83464))
+                            PthA.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _markerLength) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value - nud_DlugoscMarkera.Value + _markerLength) * 2.83464))
                             ec.Elements.Add(PthA)
                         End If
                         If btn_MarkerE.Checked = True Then
-                            ec.Elements.Add(New PageElements.Circle((nud_MarginesCzolowy.Value + _pageIndex / 2) * 2.83464, (nud_MarginesLP.Value + _offsetX + nud_MM_Y.Value + _columnCount + nud_MM_Y.Value + _pageIndex / 2) * 2.83464, nud_GruboscMarkera.Value / 2 * 2.83464, _markerColor, _markerColor, 0))
+                            ec.Elements.Add(New PageElements.Circle((nud_MarginesCzolowy.Value + _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value + _markerLength / 2) * 2.83464, nud_GruboscMarkera.Value / 2 * 2.83464, _markerColor, _markerColor, 0))
                         End If
                     End If
                     If nud_LMBottom.Value > 1 Then
                         If btn_MarkerA.Checked = True Or btn_MarkerC.Checked = True Then
                             If btn_MarkerA.Checked = True Then
-                                Dim PthA As New PageElements.Path((nud_MarginesCzolowy.Value + _offsetX + nud_MM_X.Value + _markerCount + nud_MM_X.Value) * 2.83464, (nud_MarginesLP.Value + _offsetX + nud_MM_Y.Value + _columnCount + nud_MM_Y.Value + _pageIndex) * 2.83464, _markerColor, Nothing, nud_GruboscMarkera.Value * 2.83464, LineStyle.Solid, False)
-                                PthA.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _offsetX + nud_MM_X.Value + _markerCount + nud_MM_X.Value) * 2.83464, (nud_MarginesLP.Value + _offsetX + nud_MM_Y.Value + _columnCount + nud_MM_Y.Value) * 2.83464))
-                                PthA.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _offsetX + nud_MM_X.Value + _markerCount + nud_MM_X.Value + _pageIndex) * 2.83464, (nud_MarginesLP.Value + _offsetX + nud_MM_Y.Value + _columnCount + nud_MM_Y.Value) * 2.83464))
+                                Dim PthA As New PageElements.Path((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value + _markerLength) * 2.83464, _markerColor, Nothing, nud_GruboscMarkera.Value * 2.83464, LineStyle.Solid, False)
+                                PthA.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464))
+                                PthA.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value + _markerLength) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464))
                                 ec.Elements.Add(PthA)
                             End If
                             If btn_MarkerC.Checked = True Then
-                                ec.Elements.Add(New PageElements.Rectangle((nud_MarginesCzolowy.Value + _offsetX + nud_MM_X.Value + _markerCount + nud_MM_X.Value + _scaleFactor) * 2.83464, (nud_MarginesLP.Value + _offsetX + nud_MM_Y.Value + _columnCount + nud_MM_Y.Value + _scaleFactor) * 2.83464, nud_GruboscMarkera.Value * 2.83464, nud_GruboscMarkera.Value * 2.83464, 0, _markerColor))
+                                ec.Elements.Add(New PageElements.Rectangle((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value + _scaleFactor) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value + _scaleFactor) * 2.83464, nud_GruboscMarkera.Value * 2.83464, nud_GruboscMarkera.Value * 2.83464, 0, _markerColor))
                             End If
                         End If
 
                         If btn_MarkerB.Checked = True AndAlso btn_MarkerB.Checked = True Then
-                            Dim PthA As New PageElements.Path((nud_MarginesCzolowy.Value + _offsetX + nud_MM_X.Value + _markerCount + nud_MM_X.Value) * 2.83464, (nud_MarginesLP.Value + _offsetX + nud_MM_Y.Value + _columnCount + nud_MM_Y.Value - nud_DlugoscMarkera.Value) * 2.83464, _markerColor, Nothing, nud_GruboscMarkera.Value * 2.83464, LineStyle.Solid, False)
-                            PthA.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _offsetX + nud_MM_X.Value + _markerCount + nud_MM_X.Value) * 2.83464, (nud_MarginesLP.Value + _offsetX + nud_MM_Y.Value + _columnCount + nud_MM_Y.Value - nud_DlugoscMarkera.Value + _pageIndex) * 2.83464))
-                            PthA.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _offsetX + nud_MM_X.Value + _markerCount + nud_MM_X.Value - _pageIndex) * 2.83464, (nud_MarginesLP.Value + _offsetX + nud_MM_Y.Value + _columnCount + nud_MM_Y.Value - nud_DlugoscMarkera.Value + _pageIndex) * 2.83464))
+                            Dim PthA As New PageElements.Path((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value - nud_DlugoscMarkera.Value) * 2.83464, _markerColor, Nothing, nud_GruboscMarkera.Value * 2.83464, LineStyle.Solid, False)
+                            PthA.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value - nud_DlugoscMarkera.Value + _markerLength) * 2.83464))
+                            PthA.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value - _markerLength) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value - nud_DlugoscMarkera.Value + _markerLength) * 2.83464))
                             ec.Elements.Add(PthA)
                         End If
 
                         If btn_MarkerE.Checked = True Then
-                            ec.Elements.Add(New PageElements.Circle((nud_MarginesCzolowy.Value + _offsetX + nud_MM_X.Value + _markerCount + nud_MM_X.Value + _pageIndex / 2) * 2.83464, (nud_MarginesLP.Value + _offsetX + nud_MM_Y.Value + _columnCount + nud_MM_Y.Value + _pageIndex / 2) * 2.83464, nud_GruboscMarkera.Value / 2 * 2.83464, _markerColor, _markerColor, 0))
+                            ec.Elements.Add(New PageElements.Circle((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value + _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value + _markerLength / 2) * 2.83464, nud_GruboscMarkera.Value / 2 * 2.83464, _markerColor, _markerColor, 0))
                         End If
                     End If
                     ' --- markery posrednie
                     Dim CPaC As Integer = 0
                     ' nud_LMBottom counts both corners, so LMBottom - 2 intermediate marks sit
-                    ' between them at steps of _headerMargin. For example, 5 gives marks at 1, 2
+                    ' between them at steps of _farEdgeSpacing. For example, 5 gives marks at 1, 2
                     ' and 3 steps.
                     If nud_LMBottom.Value > 2 Then
                         For CPaC = 1 To CInt(nud_LMBottom.Value - 2)
                             If btn_MarkerA.Checked = True Then
-                                ' The short variant spans one _pageIndex, from 0.5 to 1.5 ×
-                                ' _pageIndex after the step. The long variant spans 0 to 2 ×
-                                ' _pageIndex. For example, with _pageIndex 5 that is 2.5–7.5 mm
+                                ' The short variant spans one _markerLength, from 0.5 to 1.5 ×
+                                ' _markerLength after the step. The long variant spans 0 to 2 ×
+                                ' _markerLength. For example, with _markerLength 5 that is 2.5–7.5 mm
                                 ' against 0–10 mm.
-                                If sb_MarkeryPosrednieDlugie.Value = False Then ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _headerMargin * CPaC + _pageIndex / 2) * 2.83464, (nud_MarginesLP.Value + _offsetX + nud_MM_Y.Value + _columnCount + nud_MM_Y.Value) * 2.83464, (nud_MarginesCzolowy.Value + _headerMargin * CPaC + _pageIndex + _pageIndex / 2) * 2.83464, (nud_MarginesLP.Value + _offsetX + nud_MM_Y.Value + _columnCount + nud_MM_Y.Value) * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
+                                If sb_MarkeryPosrednieDlugie.Value = False Then ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _farEdgeSpacing * CPaC + _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464, (nud_MarginesCzolowy.Value + _farEdgeSpacing * CPaC + _markerLength + _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
                                 If sb_MarkeryPosrednieDlugie.Value = True Then
 
-                                    ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _headerMargin * CPaC) * 2.83464, (nud_MarginesLP.Value + _offsetX + nud_MM_Y.Value + _columnCount + nud_MM_Y.Value) * 2.83464, (nud_MarginesCzolowy.Value + _headerMargin * CPaC + _pageIndex + _pageIndex) * 2.83464, (nud_MarginesLP.Value + _offsetX + nud_MM_Y.Value + _columnCount + nud_MM_Y.Value) * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
+                                    ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _farEdgeSpacing * CPaC) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464, (nud_MarginesCzolowy.Value + _farEdgeSpacing * CPaC + _markerLength + _markerLength) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
                                 End If
-                                ' A vertical tick at step + _pageIndex forms a T with the
+                                ' A vertical tick at step + _markerLength forms a T with the
                                 ' horizontal line.
-                                ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _headerMargin * CPaC + _pageIndex) * 2.83464, (nud_MarginesLP.Value + _offsetX + nud_MM_Y.Value + _columnCount + nud_MM_Y.Value) * 2.83464, (nud_MarginesCzolowy.Value + _headerMargin * CPaC + _pageIndex) * 2.83464, (nud_MarginesLP.Value + _offsetX + nud_MM_Y.Value + _columnCount + nud_MM_Y.Value + _pageIndex) * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
+                                ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _farEdgeSpacing * CPaC + _markerLength) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464, (nud_MarginesCzolowy.Value + _farEdgeSpacing * CPaC + _markerLength) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value + _markerLength) * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
                             End If
 
                             If btn_MarkerB.Checked = True Then
-                                If sb_MarkeryPosrednieDlugie.Value = False Then ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _headerMargin * CPaC - _pageIndex / 2) * 2.83464, (nud_MarginesLP.Value + nud_MM_Y.Value + _columnCount + nud_MM_Y.Value) * 2.83464, (nud_MarginesCzolowy.Value + _headerMargin * CPaC + _pageIndex / 2) * 2.83464, (nud_MarginesLP.Value + _offsetX + nud_MM_Y.Value + _columnCount + nud_MM_Y.Value) * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
+                                If sb_MarkeryPosrednieDlugie.Value = False Then ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _farEdgeSpacing * CPaC - _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464, (nud_MarginesCzolowy.Value + _farEdgeSpacing * CPaC + _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
                                 If sb_MarkeryPosrednieDlugie.Value = True Then
 
-                                    ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _headerMargin * CPaC - _pageIndex) * 2.83464, (nud_MarginesLP.Value + nud_MM_Y.Value + _columnCount + nud_MM_Y.Value) * 2.83464, (nud_MarginesCzolowy.Value + _headerMargin * CPaC + _pageIndex) * 2.83464, (nud_MarginesLP.Value + _offsetX + nud_MM_Y.Value + _columnCount + nud_MM_Y.Value) * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
+                                    ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _farEdgeSpacing * CPaC - _markerLength) * 2.83464, (nud_MarginesLP.Value + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464, (nud_MarginesCzolowy.Value + _farEdgeSpacing * CPaC + _markerLength) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
                                 End If
-                                ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _headerMargin * CPaC) * 2.83464, (nud_MarginesLP.Value + nud_MM_Y.Value + _columnCount + nud_MM_Y.Value - _pageIndex) * 2.83464, (nud_MarginesCzolowy.Value + _headerMargin * CPaC) * 2.83464, (nud_MarginesLP.Value + _offsetX + nud_MM_Y.Value + _columnCount + nud_MM_Y.Value) * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
+                                ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _farEdgeSpacing * CPaC) * 2.83464, (nud_MarginesLP.Value + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value - _markerLength) * 2.83464, (nud_MarginesCzolowy.Value + _farEdgeSpacing * CPaC) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
                             End If
                             If btn_MarkerC.Checked = True Then
-                                ec.Elements.Add(New PageElements.Rectangle((nud_MarginesCzolowy.Value + _headerMargin * CPaC + _scaleFactor) * 2.83464, (nud_MarginesLP.Value + _offsetX + nud_MM_Y.Value + _columnCount + nud_MM_Y.Value + _scaleFactor) * 2.83464, nud_GruboscMarkera.Value * 2.83464, nud_GruboscMarkera.Value * 2.83464, 0, _markerColor))
+                                ec.Elements.Add(New PageElements.Rectangle((nud_MarginesCzolowy.Value + _farEdgeSpacing * CPaC + _scaleFactor) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value + _scaleFactor) * 2.83464, nud_GruboscMarkera.Value * 2.83464, nud_GruboscMarkera.Value * 2.83464, 0, _markerColor))
                             End If
 
                             If btn_MarkerE.Checked = True Then
-                                ec.Elements.Add(New PageElements.Circle((nud_MarginesCzolowy.Value + _headerMargin * CPaC + _pageIndex / 2) * 2.83464, (nud_MarginesLP.Value + _offsetX + nud_MM_Y.Value + _columnCount + nud_MM_Y.Value + _pageIndex / 2) * 2.83464, nud_GruboscMarkera.Value / 2 * 2.83464, _markerColor, _markerColor, 0))
+                                ec.Elements.Add(New PageElements.Circle((nud_MarginesCzolowy.Value + _farEdgeSpacing * CPaC + _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value + _markerLength / 2) * 2.83464, nud_GruboscMarkera.Value / 2 * 2.83464, _markerColor, _markerColor, 0))
                             End If
                         Next
                     End If
-                    ' The top row steps by _marginBottom, not by _headerMargin.
+                    ' The top row steps by _nearEdgeSpacing, not by _farEdgeSpacing.
                     If nud_LMTop.Value > 2 Then
                         For CPaC = 1 To CInt(nud_LMTop.Value - 2)
                             If btn_MarkerA.Checked = True Then
-                                If sb_MarkeryPosrednieDlugie.Value = False Then ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _marginBottom * CPaC + _pageIndex / 2) * 2.83464, (nud_MarginesLP.Value + _pageIndex) * 2.83464, (nud_MarginesCzolowy.Value + _marginBottom * CPaC + _pageIndex + _pageIndex / 2) * 2.83464, (nud_MarginesLP.Value + _pageIndex) * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
+                                If sb_MarkeryPosrednieDlugie.Value = False Then ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _nearEdgeSpacing * CPaC + _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + _markerLength) * 2.83464, (nud_MarginesCzolowy.Value + _nearEdgeSpacing * CPaC + _markerLength + _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + _markerLength) * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
                                 If sb_MarkeryPosrednieDlugie.Value = True Then
 
-                                    ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _marginBottom * CPaC) * 2.83464, (nud_MarginesLP.Value + _pageIndex) * 2.83464, (nud_MarginesCzolowy.Value + _marginBottom * CPaC + _pageIndex + _pageIndex) * 2.83464, (nud_MarginesLP.Value + _pageIndex) * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
+                                    ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _nearEdgeSpacing * CPaC) * 2.83464, (nud_MarginesLP.Value + _markerLength) * 2.83464, (nud_MarginesCzolowy.Value + _nearEdgeSpacing * CPaC + _markerLength + _markerLength) * 2.83464, (nud_MarginesLP.Value + _markerLength) * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
 
                                 End If
-                                ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _marginBottom * CPaC + _pageIndex) * 2.83464, nud_MarginesLP.Value * 2.83464, (nud_MarginesCzolowy.Value + _marginBottom * CPaC + _pageIndex) * 2.83464, (nud_MarginesLP.Value + _pageIndex) * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
+                                ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _nearEdgeSpacing * CPaC + _markerLength) * 2.83464, nud_MarginesLP.Value * 2.83464, (nud_MarginesCzolowy.Value + _nearEdgeSpacing * CPaC + _markerLength) * 2.83464, (nud_MarginesLP.Value + _markerLength) * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
                             End If
 
                             If btn_MarkerB.Checked = True Then
-                                If sb_MarkeryPosrednieDlugie.Value = False Then ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _marginBottom * CPaC - _pageIndex / 2) * 2.83464, nud_MarginesLP.Value * 2.83464, (nud_MarginesCzolowy.Value + _marginBottom * CPaC + _pageIndex / 2) * 2.83464, nud_MarginesLP.Value * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
+                                If sb_MarkeryPosrednieDlugie.Value = False Then ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _nearEdgeSpacing * CPaC - _markerLength / 2) * 2.83464, nud_MarginesLP.Value * 2.83464, (nud_MarginesCzolowy.Value + _nearEdgeSpacing * CPaC + _markerLength / 2) * 2.83464, nud_MarginesLP.Value * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
                                 If sb_MarkeryPosrednieDlugie.Value = True Then
 
-                                    ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _marginBottom * CPaC - _pageIndex) * 2.83464, nud_MarginesLP.Value * 2.83464, (nud_MarginesCzolowy.Value + _marginBottom * CPaC + _pageIndex) * 2.83464, nud_MarginesLP.Value * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
+                                    ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _nearEdgeSpacing * CPaC - _markerLength) * 2.83464, nud_MarginesLP.Value * 2.83464, (nud_MarginesCzolowy.Value + _nearEdgeSpacing * CPaC + _markerLength) * 2.83464, nud_MarginesLP.Value * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
                                 End If
 
-                                ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _marginBottom * CPaC) * 2.83464, nud_MarginesLP.Value * 2.83464, (nud_MarginesCzolowy.Value + _marginBottom * CPaC) * 2.83464, (nud_MarginesLP.Value + _pageIndex) * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
+                                ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _nearEdgeSpacing * CPaC) * 2.83464, nud_MarginesLP.Value * 2.83464, (nud_MarginesCzolowy.Value + _nearEdgeSpacing * CPaC) * 2.83464, (nud_MarginesLP.Value + _markerLength) * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
                             End If
                             If btn_MarkerC.Checked = True Then
-                                ec.Elements.Add(New PageElements.Rectangle((nud_MarginesCzolowy.Value + _marginBottom * CPaC + _scaleFactor) * 2.83464, (nud_MarginesLP.Value + _scaleFactor) * 2.83464, nud_GruboscMarkera.Value * 2.83464, nud_GruboscMarkera.Value * 2.83464, 0, _markerColor))
+                                ec.Elements.Add(New PageElements.Rectangle((nud_MarginesCzolowy.Value + _nearEdgeSpacing * CPaC + _scaleFactor) * 2.83464, (nud_MarginesLP.Value + _scaleFactor) * 2.83464, nud_GruboscMarkera.Value * 2.83464, nud_GruboscMarkera.Value * 2.83464, 0, _markerColor))
                             End If
 
                             If btn_MarkerE.Checked = True Then
-                                ec.Elements.Add(New PageElements.Circle((nud_MarginesCzolowy.Value + _marginBottom * CPaC + _pageIndex / 2) * 2.83464, (nud_MarginesLP.Value + _pageIndex / 2) * 2.83464, nud_GruboscMarkera.Value / 2 * 2.83464, _markerColor, _markerColor, 0))
+                                ec.Elements.Add(New PageElements.Circle((nud_MarginesCzolowy.Value + _nearEdgeSpacing * CPaC + _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + _markerLength / 2) * 2.83464, nud_GruboscMarkera.Value / 2 * 2.83464, _markerColor, _markerColor, 0))
                             End If
                         Next
                     End If
@@ -319,18 +319,18 @@ Partial Public Class Dodatkowe_Ploterownica
 
                         ' nud_SzerKN is both the line width and, halved, the x inset of the A
                         ' variant, so that line's edge meets the margin.
-                        _rotationAngle = nud_SzerKN.Value
-                        ' The B side line sits on the margin and stops _offsetX plus 3 ×
-                        ' _pageIndex short of each margin. For example, _cropY 300, nud_MarginesLP
-                        ' 10, _offsetX 5 and _pageIndex 5 give a line from 30 to 270 mm.
-                        If btn_MarkerB.Checked = True Then ec.Elements.Add(New PageElements.Line(nud_MarginesCzolowy.Value * 2.83464, (nud_MarginesLP.Value + _offsetX + _pageIndex + _pageIndex + _pageIndex) * 2.83464, nud_MarginesCzolowy.Value * 2.83464, (_cropY - nud_MarginesLP.Value - _offsetX - _pageIndex - _pageIndex - _pageIndex) * 2.83464, _rotationAngle * 2.83464, _markerColor))
+                        _knLineWidth = nud_SzerKN.Value
+                        ' The B side line sits on the margin and stops _markerBandWidth plus 3 ×
+                        ' _markerLength short of each margin. For example, _cropY 300, nud_MarginesLP
+                        ' 10, _markerBandWidth 5 and _markerLength 5 give a line from 30 to 270 mm.
+                        If btn_MarkerB.Checked = True Then ec.Elements.Add(New PageElements.Line(nud_MarginesCzolowy.Value * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + _markerLength + _markerLength + _markerLength) * 2.83464, nud_MarginesCzolowy.Value * 2.83464, (_cropY - nud_MarginesLP.Value - _markerBandWidth - _markerLength - _markerLength - _markerLength) * 2.83464, _knLineWidth * 2.83464, _markerColor))
 
                         ' srodek kn-tny
-                        If btn_MarkerA.Checked = True Then ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _rotationAngle / 2) * 2.83464, (nud_MarginesLP.Value + _offsetX + _pageIndex + _pageIndex) * 2.83464, (nud_MarginesCzolowy.Value + _rotationAngle / 2) * 2.83464, (_cropY - nud_MarginesLP.Value - _offsetX - _pageIndex - _pageIndex) * 2.83464, _rotationAngle * 2.83464, _markerColor))
-                        ' C and E draw the same line, centred in the _pageIndex cell and inset 2 ×
-                        ' _pageIndex at each end.
-                        If btn_MarkerC.Checked = True Then ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _pageIndex / 2) * 2.83464, (nud_MarginesLP.Value + _offsetX + _pageIndex + _pageIndex) * 2.83464, (nud_MarginesCzolowy.Value + _pageIndex / 2) * 2.83464, (_cropY - nud_MarginesLP.Value - _offsetX - _pageIndex - _pageIndex) * 2.83464, _rotationAngle * 2.83464, _markerColor))
-                        If btn_MarkerE.Checked = True Then ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _pageIndex / 2) * 2.83464, (nud_MarginesLP.Value + _offsetX + _pageIndex + _pageIndex) * 2.83464, (nud_MarginesCzolowy.Value + _pageIndex / 2) * 2.83464, (_cropY - nud_MarginesLP.Value - _offsetX - _pageIndex - _pageIndex) * 2.83464, _rotationAngle * 2.83464, _markerColor))
+                        If btn_MarkerA.Checked = True Then ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _knLineWidth / 2) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + _markerLength + _markerLength) * 2.83464, (nud_MarginesCzolowy.Value + _knLineWidth / 2) * 2.83464, (_cropY - nud_MarginesLP.Value - _markerBandWidth - _markerLength - _markerLength) * 2.83464, _knLineWidth * 2.83464, _markerColor))
+                        ' C and E draw the same line, centred in the _markerLength cell and inset 2 ×
+                        ' _markerLength at each end.
+                        If btn_MarkerC.Checked = True Then ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + _markerLength + _markerLength) * 2.83464, (nud_MarginesCzolowy.Value + _markerLength / 2) * 2.83464, (_cropY - nud_MarginesLP.Value - _markerBandWidth - _markerLength - _markerLength) * 2.83464, _knLineWidth * 2.83464, _markerColor))
+                        If btn_MarkerE.Checked = True Then ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + _markerLength + _markerLength) * 2.83464, (nud_MarginesCzolowy.Value + _markerLength / 2) * 2.83464, (_cropY - nud_MarginesLP.Value - _markerBandWidth - _markerLength - _markerLength) * 2.83464, _knLineWidth * 2.83464, _markerColor))
                     End If
                 End If
 
