@@ -23,8 +23,8 @@ Partial Public Class Dodatkowe_Ploterownica
         ' written gets a page suffix and is checked before drawing.
         SaveFileDialog1.OverwritePrompt = False
         If SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
-            ' Only the folder and the base name of svnm are used; its extension is dropped.
-            Dim svnm As String = SaveFileDialog1.FileName
+            ' Only the folder and the base name of savePath are used; its extension is dropped.
+            Dim savePath As String = SaveFileDialog1.FileName
             Cursor = Cursors.WaitCursor
 
             ' kolorystyka markeryA,B,C,D
@@ -77,7 +77,7 @@ Partial Public Class Dodatkowe_Ploterownica
 
                 ' Converts the sheet size from mm to points at 72/25.4 per mm, so 210 mm gives
                 ' 595.3 pt.
-                Dim ec As New Page(_cropX * (72 / 25.4), _cropY * (72 / 25.4), 0)
+                Dim sheet As New Page(_cropX * (72 / 25.4), _cropY * (72 / 25.4), 0)
 
                 If _isLandscape = False Then
                     _artworkX = nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value
@@ -89,7 +89,7 @@ Partial Public Class Dodatkowe_Ploterownica
                     Dim placePg As New ImportedPageArea(_filePath, PDFFiles, (_artworkX + (_artworkWidth - _cropWidth) / 2) * 2.83464, (_cropY - _cropHeight) / 2 * 2.83464, 1)
                     placePg.Width = _cropWidth * 2.83464
                     placePg.Height = _cropHeight * 2.83464
-                    ec.Elements.Add(placePg)
+                    sheet.Elements.Add(placePg)
                     placePg.Angle = 0
                 End If
 
@@ -104,7 +104,7 @@ Partial Public Class Dodatkowe_Ploterownica
                     ' Width and height are swapped because the area is turned 90°.
                     placePgR.Width = _cropHeight * 2.83464
                     placePgR.Height = _cropWidth * 2.83464
-                    ec.Elements.Add(placePgR)
+                    sheet.Elements.Add(placePgR)
                     placePgR.Angle = 90
                 End If
 
@@ -116,7 +116,7 @@ Partial Public Class Dodatkowe_Ploterownica
                         ' _markerLength/2 inset. Its width and height equal the spans between the
                         ' left and right corners and between the top and bottom corners used
                         ' below.
-                        ec.Elements.Add(New PageElements.Rectangle((nud_MarginesCzolowy.Value + _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + _markerLength / 2) * 2.83464, (_markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value) * 2.83464, (_markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464, _markerColor, nud_GruboscMarkera.Value * 2.83464))
+                        sheet.Elements.Add(New PageElements.Rectangle((nud_MarginesCzolowy.Value + _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + _markerLength / 2) * 2.83464, (_markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value) * 2.83464, (_markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464, _markerColor, nud_GruboscMarkera.Value * 2.83464))
                     End If
 
                     ' Markery narożniki-------------------
@@ -130,35 +130,35 @@ Partial Public Class Dodatkowe_Ploterownica
                                 ' A is an L with arms _markerLength long and its inner corner at
                                 ' _markerLength from both margins. For example, _markerLength 5 gives
                                 ' arms of 14.17 pt.
-                                Dim PthA As New PageElements.Path((nud_MarginesCzolowy.Value + _markerLength) * 2.83464, nud_MarginesLP.Value * 2.83464, _markerColor, Nothing, nud_GruboscMarkera.Value * 2.83464, LineStyle.Solid, False)
-                                PthA.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _markerLength) * 2.83464, (nud_MarginesLP.Value + _markerLength) * 2.83464))
-                                PthA.SubPaths.Add(New PageElements.LineSubPath(nud_MarginesCzolowy.Value * 2.83464, (nud_MarginesLP.Value + _markerLength) * 2.83464))
+                                Dim cornerPath As New PageElements.Path((nud_MarginesCzolowy.Value + _markerLength) * 2.83464, nud_MarginesLP.Value * 2.83464, _markerColor, Nothing, nud_GruboscMarkera.Value * 2.83464, LineStyle.Solid, False)
+                                cornerPath.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _markerLength) * 2.83464, (nud_MarginesLP.Value + _markerLength) * 2.83464))
+                                cornerPath.SubPaths.Add(New PageElements.LineSubPath(nud_MarginesCzolowy.Value * 2.83464, (nud_MarginesLP.Value + _markerLength) * 2.83464))
 
-                                ec.Elements.Add(PthA)
+                                sheet.Elements.Add(cornerPath)
                             End If
 
 
                             If btn_MarkerB.Checked = True Then
                                 ' B is the opposite L, with its corner on the margin lines
                                 ' themselves.
-                                Dim PthA As New PageElements.Path(nud_MarginesCzolowy.Value * 2.83464, (nud_MarginesLP.Value + _markerLength) * 2.83464, _markerColor, Nothing, nud_GruboscMarkera.Value * 2.83464, LineStyle.Solid, False)
-                                PthA.SubPaths.Add(New PageElements.LineSubPath(nud_MarginesCzolowy.Value * 2.83464, nud_MarginesLP.Value * 2.83464))
-                                PthA.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _markerLength) * 2.83464, nud_MarginesLP.Value * 2.83464))
+                                Dim cornerPath As New PageElements.Path(nud_MarginesCzolowy.Value * 2.83464, (nud_MarginesLP.Value + _markerLength) * 2.83464, _markerColor, Nothing, nud_GruboscMarkera.Value * 2.83464, LineStyle.Solid, False)
+                                cornerPath.SubPaths.Add(New PageElements.LineSubPath(nud_MarginesCzolowy.Value * 2.83464, nud_MarginesLP.Value * 2.83464))
+                                cornerPath.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _markerLength) * 2.83464, nud_MarginesLP.Value * 2.83464))
 
-                                ec.Elements.Add(PthA)
+                                sheet.Elements.Add(cornerPath)
                             End If
 
                             If btn_MarkerC.Checked = True Then
                                 ' C is a solid square whose side equals the mark thickness, offset
                                 ' _scaleFactor from both margins.
-                                ec.Elements.Add(New PageElements.Rectangle((nud_MarginesCzolowy.Value + _scaleFactor) * 2.83464, (nud_MarginesLP.Value + _scaleFactor) * 2.83464, nud_GruboscMarkera.Value * 2.83464, nud_GruboscMarkera.Value * 2.83464, 0, _markerColor))
+                                sheet.Elements.Add(New PageElements.Rectangle((nud_MarginesCzolowy.Value + _scaleFactor) * 2.83464, (nud_MarginesLP.Value + _scaleFactor) * 2.83464, nud_GruboscMarkera.Value * 2.83464, nud_GruboscMarkera.Value * 2.83464, 0, _markerColor))
                             End If
                         End If
 
                         If btn_MarkerE.Checked = True Then
                             ' E is a filled circle whose diameter equals the thickness, centred in
                             ' the _markerLength cell.
-                            ec.Elements.Add(New PageElements.Circle((nud_MarginesCzolowy.Value + _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + _markerLength / 2) * 2.83464, nud_GruboscMarkera.Value / 2 * 2.83464, _markerColor, _markerColor, 0))
+                            sheet.Elements.Add(New PageElements.Circle((nud_MarginesCzolowy.Value + _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + _markerLength / 2) * 2.83464, nud_GruboscMarkera.Value / 2 * 2.83464, _markerColor, _markerColor, 0))
                         End If
                     End If
 
@@ -169,25 +169,25 @@ Partial Public Class Dodatkowe_Ploterownica
                                 ' Right-hand x is the left margin plus _markerBandWidth, plus nud_MM_X
                                 ' twice, plus _artworkWidth. This is the same span that frame D
                                 ' uses.
-                                Dim PthA As New PageElements.Path((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value) * 2.83464, nud_MarginesLP.Value * 2.83464, _markerColor, Nothing, nud_GruboscMarkera.Value * 2.83464, LineStyle.Solid, False)
-                                PthA.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value) * 2.83464, (nud_MarginesLP.Value + _markerLength) * 2.83464))
-                                PthA.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value + _markerLength) * 2.83464, (nud_MarginesLP.Value + _markerLength) * 2.83464))
-                                ec.Elements.Add(PthA)
+                                Dim cornerPath As New PageElements.Path((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value) * 2.83464, nud_MarginesLP.Value * 2.83464, _markerColor, Nothing, nud_GruboscMarkera.Value * 2.83464, LineStyle.Solid, False)
+                                cornerPath.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value) * 2.83464, (nud_MarginesLP.Value + _markerLength) * 2.83464))
+                                cornerPath.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value + _markerLength) * 2.83464, (nud_MarginesLP.Value + _markerLength) * 2.83464))
+                                sheet.Elements.Add(cornerPath)
                             End If
 
                             If btn_MarkerC.Checked = True Then
-                                ec.Elements.Add(New PageElements.Rectangle((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value + _scaleFactor) * 2.83464, (nud_MarginesLP.Value + _scaleFactor) * 2.83464, nud_GruboscMarkera.Value * 2.83464, nud_GruboscMarkera.Value * 2.83464, 0, _markerColor))
+                                sheet.Elements.Add(New PageElements.Rectangle((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value + _scaleFactor) * 2.83464, (nud_MarginesLP.Value + _scaleFactor) * 2.83464, nud_GruboscMarkera.Value * 2.83464, nud_GruboscMarkera.Value * 2.83464, 0, _markerColor))
                             End If
                         End If
                         If btn_MarkerB.Checked = True AndAlso btn_MarkerB.Checked = True Then
-                            Dim PthA As New PageElements.Path((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value - nud_DlugoscMarkera.Value) * 2.83464, nud_MarginesLP.Value * 2.83464, _markerColor, Nothing, nud_GruboscMarkera.Value * 2.83464, LineStyle.Solid, False)
-                            PthA.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value - nud_DlugoscMarkera.Value + _markerLength) * 2.83464, nud_MarginesLP.Value * 2.83464))
-                            PthA.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value - nud_DlugoscMarkera.Value + _markerLength) * 2.83464, (nud_MarginesLP.Value + _markerLength) * 2.83464))
-                            ec.Elements.Add(PthA)
+                            Dim cornerPath As New PageElements.Path((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value - nud_DlugoscMarkera.Value) * 2.83464, nud_MarginesLP.Value * 2.83464, _markerColor, Nothing, nud_GruboscMarkera.Value * 2.83464, LineStyle.Solid, False)
+                            cornerPath.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value - nud_DlugoscMarkera.Value + _markerLength) * 2.83464, nud_MarginesLP.Value * 2.83464))
+                            cornerPath.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value - nud_DlugoscMarkera.Value + _markerLength) * 2.83464, (nud_MarginesLP.Value + _markerLength) * 2.83464))
+                            sheet.Elements.Add(cornerPath)
                         End If
 
                         If btn_MarkerE.Checked = True Then
-                            ec.Elements.Add(New PageElements.Circle((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value + _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + _markerLength / 2) * 2.83464, nud_GruboscMarkera.Value / 2 * 2.83464, _markerColor, _markerColor, 0))
+                            sheet.Elements.Add(New PageElements.Circle((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value + _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + _markerLength / 2) * 2.83464, nud_GruboscMarkera.Value / 2 * 2.83464, _markerColor, _markerColor, 0))
                         End If
                     End If
 
@@ -198,117 +198,117 @@ Partial Public Class Dodatkowe_Ploterownica
                             If btn_MarkerA.Checked = True Then
                                 ' Bottom y is the top margin plus _markerBandWidth, plus nud_MM_Y twice,
                                 ' plus _artworkHeight.
-                                Dim PthA As New PageElements.Path(nud_MarginesCzolowy.Value * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464, _markerColor, Nothing, nud_GruboscMarkera.Value * 2.83464, LineStyle.Solid, False)
-                                PthA.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _markerLength) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464))
-                                PthA.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _markerLength) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value + _markerLength) * 2.83464))
-                                ec.Elements.Add(PthA)
+                                Dim cornerPath As New PageElements.Path(nud_MarginesCzolowy.Value * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464, _markerColor, Nothing, nud_GruboscMarkera.Value * 2.83464, LineStyle.Solid, False)
+                                cornerPath.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _markerLength) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464))
+                                cornerPath.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _markerLength) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value + _markerLength) * 2.83464))
+                                sheet.Elements.Add(cornerPath)
                             End If
                             If btn_MarkerC.Checked = True Then
-                                ec.Elements.Add(New PageElements.Rectangle((nud_MarginesCzolowy.Value + _scaleFactor) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value + _scaleFactor) * 2.83464, nud_GruboscMarkera.Value * 2.83464, nud_GruboscMarkera.Value * 2.83464, 0, _markerColor))
+                                sheet.Elements.Add(New PageElements.Rectangle((nud_MarginesCzolowy.Value + _scaleFactor) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value + _scaleFactor) * 2.83464, nud_GruboscMarkera.Value * 2.83464, nud_GruboscMarkera.Value * 2.83464, 0, _markerColor))
                             End If
                         End If
 
                         If btn_MarkerB.Checked = True AndAlso btn_MarkerB.Checked = True Then
-                            Dim PthA As New PageElements.Path(nud_MarginesCzolowy.Value * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value - nud_DlugoscMarkera.Value) * 2.83464, _markerColor, Nothing, nud_GruboscMarkera.Value * 2.83464, LineStyle.Solid, False)
-                            PthA.SubPaths.Add(New PageElements.LineSubPath(nud_MarginesCzolowy.Value * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value - nud_DlugoscMarkera.Value + _markerLength) * 2.83464))
-                            PthA.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _markerLength) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value - nud_DlugoscMarkera.Value + _markerLength) * 2.83464))
-                            ec.Elements.Add(PthA)
+                            Dim cornerPath As New PageElements.Path(nud_MarginesCzolowy.Value * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value - nud_DlugoscMarkera.Value) * 2.83464, _markerColor, Nothing, nud_GruboscMarkera.Value * 2.83464, LineStyle.Solid, False)
+                            cornerPath.SubPaths.Add(New PageElements.LineSubPath(nud_MarginesCzolowy.Value * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value - nud_DlugoscMarkera.Value + _markerLength) * 2.83464))
+                            cornerPath.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _markerLength) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value - nud_DlugoscMarkera.Value + _markerLength) * 2.83464))
+                            sheet.Elements.Add(cornerPath)
                         End If
                         If btn_MarkerE.Checked = True Then
-                            ec.Elements.Add(New PageElements.Circle((nud_MarginesCzolowy.Value + _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value + _markerLength / 2) * 2.83464, nud_GruboscMarkera.Value / 2 * 2.83464, _markerColor, _markerColor, 0))
+                            sheet.Elements.Add(New PageElements.Circle((nud_MarginesCzolowy.Value + _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value + _markerLength / 2) * 2.83464, nud_GruboscMarkera.Value / 2 * 2.83464, _markerColor, _markerColor, 0))
                         End If
                     End If
                     If nud_LMBottom.Value > 1 Then
                         If btn_MarkerA.Checked = True Or btn_MarkerC.Checked = True Then
                             If btn_MarkerA.Checked = True Then
-                                Dim PthA As New PageElements.Path((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value + _markerLength) * 2.83464, _markerColor, Nothing, nud_GruboscMarkera.Value * 2.83464, LineStyle.Solid, False)
-                                PthA.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464))
-                                PthA.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value + _markerLength) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464))
-                                ec.Elements.Add(PthA)
+                                Dim cornerPath As New PageElements.Path((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value + _markerLength) * 2.83464, _markerColor, Nothing, nud_GruboscMarkera.Value * 2.83464, LineStyle.Solid, False)
+                                cornerPath.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464))
+                                cornerPath.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value + _markerLength) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464))
+                                sheet.Elements.Add(cornerPath)
                             End If
                             If btn_MarkerC.Checked = True Then
-                                ec.Elements.Add(New PageElements.Rectangle((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value + _scaleFactor) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value + _scaleFactor) * 2.83464, nud_GruboscMarkera.Value * 2.83464, nud_GruboscMarkera.Value * 2.83464, 0, _markerColor))
+                                sheet.Elements.Add(New PageElements.Rectangle((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value + _scaleFactor) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value + _scaleFactor) * 2.83464, nud_GruboscMarkera.Value * 2.83464, nud_GruboscMarkera.Value * 2.83464, 0, _markerColor))
                             End If
                         End If
 
                         If btn_MarkerB.Checked = True AndAlso btn_MarkerB.Checked = True Then
-                            Dim PthA As New PageElements.Path((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value - nud_DlugoscMarkera.Value) * 2.83464, _markerColor, Nothing, nud_GruboscMarkera.Value * 2.83464, LineStyle.Solid, False)
-                            PthA.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value - nud_DlugoscMarkera.Value + _markerLength) * 2.83464))
-                            PthA.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value - _markerLength) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value - nud_DlugoscMarkera.Value + _markerLength) * 2.83464))
-                            ec.Elements.Add(PthA)
+                            Dim cornerPath As New PageElements.Path((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value - nud_DlugoscMarkera.Value) * 2.83464, _markerColor, Nothing, nud_GruboscMarkera.Value * 2.83464, LineStyle.Solid, False)
+                            cornerPath.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value - nud_DlugoscMarkera.Value + _markerLength) * 2.83464))
+                            cornerPath.SubPaths.Add(New PageElements.LineSubPath((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value - _markerLength) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value - nud_DlugoscMarkera.Value + _markerLength) * 2.83464))
+                            sheet.Elements.Add(cornerPath)
                         End If
 
                         If btn_MarkerE.Checked = True Then
-                            ec.Elements.Add(New PageElements.Circle((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value + _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value + _markerLength / 2) * 2.83464, nud_GruboscMarkera.Value / 2 * 2.83464, _markerColor, _markerColor, 0))
+                            sheet.Elements.Add(New PageElements.Circle((nud_MarginesCzolowy.Value + _markerBandWidth + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value + _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value + _markerLength / 2) * 2.83464, nud_GruboscMarkera.Value / 2 * 2.83464, _markerColor, _markerColor, 0))
                         End If
                     End If
                     ' --- markery posrednie
-                    Dim CPaC As Integer = 0
+                    Dim markerNo As Integer = 0
                     ' nud_LMBottom counts both corners, so LMBottom - 2 intermediate marks sit
                     ' between them at steps of _farEdgeSpacing. For example, 5 gives marks at 1, 2
                     ' and 3 steps.
                     If nud_LMBottom.Value > 2 Then
-                        For CPaC = 1 To CInt(nud_LMBottom.Value - 2)
+                        For markerNo = 1 To CInt(nud_LMBottom.Value - 2)
                             If btn_MarkerA.Checked = True Then
                                 ' The short variant spans one _markerLength, from 0.5 to 1.5 ×
                                 ' _markerLength after the step. The long variant spans 0 to 2 ×
                                 ' _markerLength. For example, with _markerLength 5 that is 2.5–7.5 mm
                                 ' against 0–10 mm.
-                                If sb_MarkeryPosrednieDlugie.Value = False Then ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _farEdgeSpacing * CPaC + _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464, (nud_MarginesCzolowy.Value + _farEdgeSpacing * CPaC + _markerLength + _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
+                                If sb_MarkeryPosrednieDlugie.Value = False Then sheet.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _farEdgeSpacing * markerNo + _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464, (nud_MarginesCzolowy.Value + _farEdgeSpacing * markerNo + _markerLength + _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
                                 If sb_MarkeryPosrednieDlugie.Value = True Then
 
-                                    ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _farEdgeSpacing * CPaC) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464, (nud_MarginesCzolowy.Value + _farEdgeSpacing * CPaC + _markerLength + _markerLength) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
+                                    sheet.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _farEdgeSpacing * markerNo) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464, (nud_MarginesCzolowy.Value + _farEdgeSpacing * markerNo + _markerLength + _markerLength) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
                                 End If
                                 ' A vertical tick at step + _markerLength forms a T with the
                                 ' horizontal line.
-                                ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _farEdgeSpacing * CPaC + _markerLength) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464, (nud_MarginesCzolowy.Value + _farEdgeSpacing * CPaC + _markerLength) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value + _markerLength) * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
+                                sheet.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _farEdgeSpacing * markerNo + _markerLength) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464, (nud_MarginesCzolowy.Value + _farEdgeSpacing * markerNo + _markerLength) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value + _markerLength) * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
                             End If
 
                             If btn_MarkerB.Checked = True Then
-                                If sb_MarkeryPosrednieDlugie.Value = False Then ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _farEdgeSpacing * CPaC - _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464, (nud_MarginesCzolowy.Value + _farEdgeSpacing * CPaC + _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
+                                If sb_MarkeryPosrednieDlugie.Value = False Then sheet.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _farEdgeSpacing * markerNo - _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464, (nud_MarginesCzolowy.Value + _farEdgeSpacing * markerNo + _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
                                 If sb_MarkeryPosrednieDlugie.Value = True Then
 
-                                    ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _farEdgeSpacing * CPaC - _markerLength) * 2.83464, (nud_MarginesLP.Value + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464, (nud_MarginesCzolowy.Value + _farEdgeSpacing * CPaC + _markerLength) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
+                                    sheet.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _farEdgeSpacing * markerNo - _markerLength) * 2.83464, (nud_MarginesLP.Value + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464, (nud_MarginesCzolowy.Value + _farEdgeSpacing * markerNo + _markerLength) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
                                 End If
-                                ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _farEdgeSpacing * CPaC) * 2.83464, (nud_MarginesLP.Value + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value - _markerLength) * 2.83464, (nud_MarginesCzolowy.Value + _farEdgeSpacing * CPaC) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
+                                sheet.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _farEdgeSpacing * markerNo) * 2.83464, (nud_MarginesLP.Value + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value - _markerLength) * 2.83464, (nud_MarginesCzolowy.Value + _farEdgeSpacing * markerNo) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value) * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
                             End If
                             If btn_MarkerC.Checked = True Then
-                                ec.Elements.Add(New PageElements.Rectangle((nud_MarginesCzolowy.Value + _farEdgeSpacing * CPaC + _scaleFactor) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value + _scaleFactor) * 2.83464, nud_GruboscMarkera.Value * 2.83464, nud_GruboscMarkera.Value * 2.83464, 0, _markerColor))
+                                sheet.Elements.Add(New PageElements.Rectangle((nud_MarginesCzolowy.Value + _farEdgeSpacing * markerNo + _scaleFactor) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value + _scaleFactor) * 2.83464, nud_GruboscMarkera.Value * 2.83464, nud_GruboscMarkera.Value * 2.83464, 0, _markerColor))
                             End If
 
                             If btn_MarkerE.Checked = True Then
-                                ec.Elements.Add(New PageElements.Circle((nud_MarginesCzolowy.Value + _farEdgeSpacing * CPaC + _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value + _markerLength / 2) * 2.83464, nud_GruboscMarkera.Value / 2 * 2.83464, _markerColor, _markerColor, 0))
+                                sheet.Elements.Add(New PageElements.Circle((nud_MarginesCzolowy.Value + _farEdgeSpacing * markerNo + _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value + _markerLength / 2) * 2.83464, nud_GruboscMarkera.Value / 2 * 2.83464, _markerColor, _markerColor, 0))
                             End If
                         Next
                     End If
                     ' The top row steps by _nearEdgeSpacing, not by _farEdgeSpacing.
                     If nud_LMTop.Value > 2 Then
-                        For CPaC = 1 To CInt(nud_LMTop.Value - 2)
+                        For markerNo = 1 To CInt(nud_LMTop.Value - 2)
                             If btn_MarkerA.Checked = True Then
-                                If sb_MarkeryPosrednieDlugie.Value = False Then ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _nearEdgeSpacing * CPaC + _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + _markerLength) * 2.83464, (nud_MarginesCzolowy.Value + _nearEdgeSpacing * CPaC + _markerLength + _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + _markerLength) * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
+                                If sb_MarkeryPosrednieDlugie.Value = False Then sheet.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _nearEdgeSpacing * markerNo + _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + _markerLength) * 2.83464, (nud_MarginesCzolowy.Value + _nearEdgeSpacing * markerNo + _markerLength + _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + _markerLength) * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
                                 If sb_MarkeryPosrednieDlugie.Value = True Then
 
-                                    ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _nearEdgeSpacing * CPaC) * 2.83464, (nud_MarginesLP.Value + _markerLength) * 2.83464, (nud_MarginesCzolowy.Value + _nearEdgeSpacing * CPaC + _markerLength + _markerLength) * 2.83464, (nud_MarginesLP.Value + _markerLength) * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
+                                    sheet.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _nearEdgeSpacing * markerNo) * 2.83464, (nud_MarginesLP.Value + _markerLength) * 2.83464, (nud_MarginesCzolowy.Value + _nearEdgeSpacing * markerNo + _markerLength + _markerLength) * 2.83464, (nud_MarginesLP.Value + _markerLength) * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
 
                                 End If
-                                ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _nearEdgeSpacing * CPaC + _markerLength) * 2.83464, nud_MarginesLP.Value * 2.83464, (nud_MarginesCzolowy.Value + _nearEdgeSpacing * CPaC + _markerLength) * 2.83464, (nud_MarginesLP.Value + _markerLength) * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
+                                sheet.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _nearEdgeSpacing * markerNo + _markerLength) * 2.83464, nud_MarginesLP.Value * 2.83464, (nud_MarginesCzolowy.Value + _nearEdgeSpacing * markerNo + _markerLength) * 2.83464, (nud_MarginesLP.Value + _markerLength) * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
                             End If
 
                             If btn_MarkerB.Checked = True Then
-                                If sb_MarkeryPosrednieDlugie.Value = False Then ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _nearEdgeSpacing * CPaC - _markerLength / 2) * 2.83464, nud_MarginesLP.Value * 2.83464, (nud_MarginesCzolowy.Value + _nearEdgeSpacing * CPaC + _markerLength / 2) * 2.83464, nud_MarginesLP.Value * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
+                                If sb_MarkeryPosrednieDlugie.Value = False Then sheet.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _nearEdgeSpacing * markerNo - _markerLength / 2) * 2.83464, nud_MarginesLP.Value * 2.83464, (nud_MarginesCzolowy.Value + _nearEdgeSpacing * markerNo + _markerLength / 2) * 2.83464, nud_MarginesLP.Value * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
                                 If sb_MarkeryPosrednieDlugie.Value = True Then
 
-                                    ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _nearEdgeSpacing * CPaC - _markerLength) * 2.83464, nud_MarginesLP.Value * 2.83464, (nud_MarginesCzolowy.Value + _nearEdgeSpacing * CPaC + _markerLength) * 2.83464, nud_MarginesLP.Value * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
+                                    sheet.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _nearEdgeSpacing * markerNo - _markerLength) * 2.83464, nud_MarginesLP.Value * 2.83464, (nud_MarginesCzolowy.Value + _nearEdgeSpacing * markerNo + _markerLength) * 2.83464, nud_MarginesLP.Value * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
                                 End If
 
-                                ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _nearEdgeSpacing * CPaC) * 2.83464, nud_MarginesLP.Value * 2.83464, (nud_MarginesCzolowy.Value + _nearEdgeSpacing * CPaC) * 2.83464, (nud_MarginesLP.Value + _markerLength) * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
+                                sheet.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _nearEdgeSpacing * markerNo) * 2.83464, nud_MarginesLP.Value * 2.83464, (nud_MarginesCzolowy.Value + _nearEdgeSpacing * markerNo) * 2.83464, (nud_MarginesLP.Value + _markerLength) * 2.83464, nud_GruboscMarkera.Value * 2.83464, _markerColor))
                             End If
                             If btn_MarkerC.Checked = True Then
-                                ec.Elements.Add(New PageElements.Rectangle((nud_MarginesCzolowy.Value + _nearEdgeSpacing * CPaC + _scaleFactor) * 2.83464, (nud_MarginesLP.Value + _scaleFactor) * 2.83464, nud_GruboscMarkera.Value * 2.83464, nud_GruboscMarkera.Value * 2.83464, 0, _markerColor))
+                                sheet.Elements.Add(New PageElements.Rectangle((nud_MarginesCzolowy.Value + _nearEdgeSpacing * markerNo + _scaleFactor) * 2.83464, (nud_MarginesLP.Value + _scaleFactor) * 2.83464, nud_GruboscMarkera.Value * 2.83464, nud_GruboscMarkera.Value * 2.83464, 0, _markerColor))
                             End If
 
                             If btn_MarkerE.Checked = True Then
-                                ec.Elements.Add(New PageElements.Circle((nud_MarginesCzolowy.Value + _nearEdgeSpacing * CPaC + _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + _markerLength / 2) * 2.83464, nud_GruboscMarkera.Value / 2 * 2.83464, _markerColor, _markerColor, 0))
+                                sheet.Elements.Add(New PageElements.Circle((nud_MarginesCzolowy.Value + _nearEdgeSpacing * markerNo + _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + _markerLength / 2) * 2.83464, nud_GruboscMarkera.Value / 2 * 2.83464, _markerColor, _markerColor, 0))
                             End If
                         Next
                     End If
@@ -323,19 +323,19 @@ Partial Public Class Dodatkowe_Ploterownica
                         ' The B side line sits on the margin and stops _markerBandWidth plus 3 ×
                         ' _markerLength short of each margin. For example, _cropY 300, nud_MarginesLP
                         ' 10, _markerBandWidth 5 and _markerLength 5 give a line from 30 to 270 mm.
-                        If btn_MarkerB.Checked = True Then ec.Elements.Add(New PageElements.Line(nud_MarginesCzolowy.Value * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + _markerLength + _markerLength + _markerLength) * 2.83464, nud_MarginesCzolowy.Value * 2.83464, (_cropY - nud_MarginesLP.Value - _markerBandWidth - _markerLength - _markerLength - _markerLength) * 2.83464, _knLineWidth * 2.83464, _markerColor))
+                        If btn_MarkerB.Checked = True Then sheet.Elements.Add(New PageElements.Line(nud_MarginesCzolowy.Value * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + _markerLength + _markerLength + _markerLength) * 2.83464, nud_MarginesCzolowy.Value * 2.83464, (_cropY - nud_MarginesLP.Value - _markerBandWidth - _markerLength - _markerLength - _markerLength) * 2.83464, _knLineWidth * 2.83464, _markerColor))
 
                         ' srodek kn-tny
-                        If btn_MarkerA.Checked = True Then ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _knLineWidth / 2) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + _markerLength + _markerLength) * 2.83464, (nud_MarginesCzolowy.Value + _knLineWidth / 2) * 2.83464, (_cropY - nud_MarginesLP.Value - _markerBandWidth - _markerLength - _markerLength) * 2.83464, _knLineWidth * 2.83464, _markerColor))
+                        If btn_MarkerA.Checked = True Then sheet.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _knLineWidth / 2) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + _markerLength + _markerLength) * 2.83464, (nud_MarginesCzolowy.Value + _knLineWidth / 2) * 2.83464, (_cropY - nud_MarginesLP.Value - _markerBandWidth - _markerLength - _markerLength) * 2.83464, _knLineWidth * 2.83464, _markerColor))
                         ' C and E draw the same line, centred in the _markerLength cell and inset 2 ×
                         ' _markerLength at each end.
-                        If btn_MarkerC.Checked = True Then ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + _markerLength + _markerLength) * 2.83464, (nud_MarginesCzolowy.Value + _markerLength / 2) * 2.83464, (_cropY - nud_MarginesLP.Value - _markerBandWidth - _markerLength - _markerLength) * 2.83464, _knLineWidth * 2.83464, _markerColor))
-                        If btn_MarkerE.Checked = True Then ec.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + _markerLength + _markerLength) * 2.83464, (nud_MarginesCzolowy.Value + _markerLength / 2) * 2.83464, (_cropY - nud_MarginesLP.Value - _markerBandWidth - _markerLength - _markerLength) * 2.83464, _knLineWidth * 2.83464, _markerColor))
+                        If btn_MarkerC.Checked = True Then sheet.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + _markerLength + _markerLength) * 2.83464, (nud_MarginesCzolowy.Value + _markerLength / 2) * 2.83464, (_cropY - nud_MarginesLP.Value - _markerBandWidth - _markerLength - _markerLength) * 2.83464, _knLineWidth * 2.83464, _markerColor))
+                        If btn_MarkerE.Checked = True Then sheet.Elements.Add(New PageElements.Line((nud_MarginesCzolowy.Value + _markerLength / 2) * 2.83464, (nud_MarginesLP.Value + _markerBandWidth + _markerLength + _markerLength) * 2.83464, (nud_MarginesCzolowy.Value + _markerLength / 2) * 2.83464, (_cropY - nud_MarginesLP.Value - _markerBandWidth - _markerLength - _markerLength) * 2.83464, _knLineWidth * 2.83464, _markerColor))
                     End If
                 End If
 
 
-                pdfFile.Pages.Add(ec)
+                pdfFile.Pages.Add(sheet)
                 pdfFile.Producer = My.Settings.docProducer
                 pdfFile.Creator = My.Settings.docCreator
 
@@ -350,18 +350,18 @@ Partial Public Class Dodatkowe_Ploterownica
                     ' Without an author in the options, the output file name is used instead,
                     ' built as base, OpisStrony, page number, suffix and ".pdf". Title and subject
                     ' follow the same rule.
-                    pdfFile.Author = Path.GetFileNameWithoutExtension(svnm) & OpisStrony & PDFFiles & SettingsExport.SettingsFileWriter.PendingText & ".pdf"
+                    pdfFile.Author = Path.GetFileNameWithoutExtension(savePath) & OpisStrony & PDFFiles & SettingsExport.SettingsFileWriter.PendingText & ".pdf"
                 End If
 
                 If Form_Opcje.TextBoxX_Tytul.Text <> "" Then
                     pdfFile.Title = Form_Opcje.TextBoxX_Tytul.Text
                 Else
-                    pdfFile.Title = Path.GetFileNameWithoutExtension(svnm) & OpisStrony & PDFFiles & SettingsExport.SettingsFileWriter.PendingText & ".pdf"
+                    pdfFile.Title = Path.GetFileNameWithoutExtension(savePath) & OpisStrony & PDFFiles & SettingsExport.SettingsFileWriter.PendingText & ".pdf"
                 End If
                 If Form_Opcje.TextBoxX_Temat.Text <> "" Then
                     pdfFile.Subject = Form_Opcje.TextBoxX_Temat.Text
                 Else
-                    pdfFile.Subject = Path.GetFileNameWithoutExtension(svnm) & OpisStrony & PDFFiles & SettingsExport.SettingsFileWriter.PendingText & ".pdf"
+                    pdfFile.Subject = Path.GetFileNameWithoutExtension(savePath) & OpisStrony & PDFFiles & SettingsExport.SettingsFileWriter.PendingText & ".pdf"
                 End If
 
                 ' Keywords record the mark settings, so they can be read back from the file's
@@ -369,7 +369,7 @@ Partial Public Class Dodatkowe_Ploterownica
                 pdfFile.Keywords = Messages.txtOdleglosc_markerow_w_osi_X & ": " & lbl_OdstepMarkeryX.Text & ", " & Messages.txtIlosc_markerow_w_osi_X & ": " & nud_LMBottom.Value & " | " & Messages.txtOdleglosc_markerow_w_osi_Y & ": " & lbl_OdstepMarkeryY.Text & ", " & Messages.txtWymiary_markera & ": " & nud_DlugoscMarkera.Value & ", " & Messages.txtGrubosc_markera & ": " & nud_GruboscMarkera.Value & "."
 
                 ' sprawdzenie czy pliku juz istnieje----------------------------------------------------------------------
-                While Not Imposition.ImpositionHelper.CanCreateOutputFile(Path.GetDirectoryName(svnm) & "\" & Path.GetFileNameWithoutExtension(svnm) & OpisStrony & PDFFiles & SettingsExport.SettingsFileWriter.PendingText & ".pdf")
+                While Not Imposition.ImpositionHelper.CanCreateOutputFile(Path.GetDirectoryName(savePath) & "\" & Path.GetFileNameWithoutExtension(savePath) & OpisStrony & PDFFiles & SettingsExport.SettingsFileWriter.PendingText & ".pdf")
                     If Imposition.ImpositionHelper.FileLocked = True Then
                         Cursor = Cursors.Default
                         Exit Sub
@@ -385,10 +385,10 @@ Partial Public Class Dodatkowe_Ploterownica
 
                 ' The output path is the chosen folder, then base name, separator, page number,
                 ' suffix and ".pdf".
-                pdfFile.Draw(Path.GetDirectoryName(svnm) & "\" & Path.GetFileNameWithoutExtension(svnm) & OpisStrony & PDFFiles & SettingsExport.SettingsFileWriter.PendingText & ".pdf")
+                pdfFile.Draw(Path.GetDirectoryName(savePath) & "\" & Path.GetFileNameWithoutExtension(savePath) & OpisStrony & PDFFiles & SettingsExport.SettingsFileWriter.PendingText & ".pdf")
 
                 pdfFile = Nothing
-                ec = Nothing
+                sheet = Nothing
 
                 ' Rotation step. The numbered file just written is renamed to <name>_OBR.pdf and
                 ' imported again. It is then turned 270° onto a sheet with width and height
@@ -398,21 +398,21 @@ Partial Public Class Dodatkowe_Ploterownica
                     ' The temporary name carries no page number, so every page reuses it. A
                     ' leftover copy is deleted first because Rename fails when the target already
                     ' exists.
-                    If System.IO.File.Exists(Path.GetDirectoryName(svnm) & "\" & Path.GetFileNameWithoutExtension(svnm) & "_OBR.pdf") = True Then
-                        System.IO.File.Delete(Path.GetDirectoryName(svnm) & "\" & Path.GetFileNameWithoutExtension(svnm) & "_OBR.pdf")
+                    If System.IO.File.Exists(Path.GetDirectoryName(savePath) & "\" & Path.GetFileNameWithoutExtension(savePath) & "_OBR.pdf") = True Then
+                        System.IO.File.Delete(Path.GetDirectoryName(savePath) & "\" & Path.GetFileNameWithoutExtension(savePath) & "_OBR.pdf")
                     End If
-                    Rename(Path.GetDirectoryName(svnm) & "\" & Path.GetFileNameWithoutExtension(svnm) & OpisStrony & PDFFiles & SettingsExport.SettingsFileWriter.PendingText & ".pdf", Path.GetDirectoryName(svnm) & "\" & Path.GetFileNameWithoutExtension(svnm) & "_OBR.pdf")
+                    Rename(Path.GetDirectoryName(savePath) & "\" & Path.GetFileNameWithoutExtension(savePath) & OpisStrony & PDFFiles & SettingsExport.SettingsFileWriter.PendingText & ".pdf", Path.GetDirectoryName(savePath) & "\" & Path.GetFileNameWithoutExtension(savePath) & "_OBR.pdf")
                     pdfFile = New Document()
 
                     ' Width is _cropY and height is _cropX, which is the original sheet turned a
                     ' quarter.
-                    ec = New Page(_cropY * (72 / 25.4), _cropX * (72 / 25.4), 0)
+                    sheet = New Page(_cropY * (72 / 25.4), _cropX * (72 / 25.4), 0)
                     ' Page 1 of the temporary file is placed at x 0 and y = _cropX in points, the
                     ' lower-left corner of the new sheet, and turned 270°.
-                    Dim placePg As New ImportedPageArea(Path.GetDirectoryName(svnm) & "\" & Path.GetFileNameWithoutExtension(svnm) & "_OBR.pdf", 1, 0, _cropX * (72 / 25.4), 1)
+                    Dim placePg As New ImportedPageArea(Path.GetDirectoryName(savePath) & "\" & Path.GetFileNameWithoutExtension(savePath) & "_OBR.pdf", 1, 0, _cropX * (72 / 25.4), 1)
                     placePg.Angle = 270
-                    ec.Elements.Add(placePg)
-                    pdfFile.Pages.Add(ec)
+                    sheet.Elements.Add(placePg)
+                    pdfFile.Pages.Add(sheet)
                     pdfFile.Producer = My.Settings.docProducer
                     pdfFile.Creator = My.Settings.docCreator
 
@@ -420,31 +420,31 @@ Partial Public Class Dodatkowe_Ploterownica
                     If Form_Opcje.TextBoxX_Autor.Text <> "" Then
                         pdfFile.Author = Form_Opcje.TextBoxX_Autor.Text
                     Else
-                        pdfFile.Author = Path.GetFileNameWithoutExtension(svnm) & OpisStrony & PDFFiles & SettingsExport.SettingsFileWriter.PendingText & ".pdf"
+                        pdfFile.Author = Path.GetFileNameWithoutExtension(savePath) & OpisStrony & PDFFiles & SettingsExport.SettingsFileWriter.PendingText & ".pdf"
                     End If
 
                     If Form_Opcje.TextBoxX_Tytul.Text <> "" Then
                         pdfFile.Title = Form_Opcje.TextBoxX_Tytul.Text
                     Else
-                        pdfFile.Title = Path.GetFileNameWithoutExtension(svnm) & OpisStrony & PDFFiles & SettingsExport.SettingsFileWriter.PendingText & ".pdf"
+                        pdfFile.Title = Path.GetFileNameWithoutExtension(savePath) & OpisStrony & PDFFiles & SettingsExport.SettingsFileWriter.PendingText & ".pdf"
                     End If
 
                     If Form_Opcje.TextBoxX_Temat.Text <> "" Then
                         pdfFile.Subject = Form_Opcje.TextBoxX_Temat.Text
                     Else
-                        pdfFile.Subject = Path.GetFileNameWithoutExtension(svnm) & OpisStrony & PDFFiles & SettingsExport.SettingsFileWriter.PendingText & ".pdf"
+                        pdfFile.Subject = Path.GetFileNameWithoutExtension(savePath) & OpisStrony & PDFFiles & SettingsExport.SettingsFileWriter.PendingText & ".pdf"
                     End If
 
                     pdfFile.Keywords = Messages.txtOdleglosc_markerow_w_osi_X & ": " & lbl_OdstepMarkeryX.Text & ", " & Messages.txtIlosc_markerow_w_osi_X & ": " & nud_LMBottom.Value & " | " & Messages.txtOdleglosc_markerow_w_osi_Y & ": " & lbl_OdstepMarkeryY.Text & ", " & Messages.txtWymiary_markera & ": " & nud_DlugoscMarkera.Value & ", " & Messages.txtGrubosc_markera & ": " & nud_GruboscMarkera.Value & "."
 
-                    pdfFile.Draw(Path.GetDirectoryName(svnm) & "\" & Path.GetFileNameWithoutExtension(svnm) & OpisStrony & PDFFiles & SettingsExport.SettingsFileWriter.PendingText & ".pdf")
+                    pdfFile.Draw(Path.GetDirectoryName(savePath) & "\" & Path.GetFileNameWithoutExtension(savePath) & OpisStrony & PDFFiles & SettingsExport.SettingsFileWriter.PendingText & ".pdf")
                     ' Removes the temporary file once the rotated copy is written, so only
                     ' numbered files remain.
-                    If System.IO.File.Exists(Path.GetDirectoryName(svnm) & "\" & Path.GetFileNameWithoutExtension(svnm) & "_OBR.pdf") = True Then System.IO.File.Delete(Path.GetDirectoryName(svnm) & "\" & Path.GetFileNameWithoutExtension(svnm) & "_OBR.pdf")
+                    If System.IO.File.Exists(Path.GetDirectoryName(savePath) & "\" & Path.GetFileNameWithoutExtension(savePath) & "_OBR.pdf") = True Then System.IO.File.Delete(Path.GetDirectoryName(savePath) & "\" & Path.GetFileNameWithoutExtension(savePath) & "_OBR.pdf")
                 End If
             Next
             ' Opens the output folder once every page has been written.
-            Process.Start(Path.GetDirectoryName(svnm), Me.TopMost)
+            Process.Start(Path.GetDirectoryName(savePath), Me.TopMost)
             Cursor = Cursors.Default
         End If
     End Sub
