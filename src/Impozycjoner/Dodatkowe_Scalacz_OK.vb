@@ -36,7 +36,7 @@ Public Class Dodatkowe_Scalacz_OK
     ''' Page count per slot, 0 when the slot is empty. It sizes the flag arrays and bounds the page
     ''' loop, so an empty slot contributes no pages.
     ''' </summary>
-    Dim McTab(4) As Integer 'Maksymalna liczba stron dla danego pliku
+    Dim LiczbaStron(4) As Integer 'Maksymalna liczba stron dla danego pliku
 
 
     ''' <summary>
@@ -71,10 +71,10 @@ Public Class Dodatkowe_Scalacz_OK
 
         Anulowac_Proces = False
 
-        McTab(1) = 0
-        McTab(2) = 0
-        McTab(3) = 0
-        McTab(4) = 0
+        LiczbaStron(1) = 0
+        LiczbaStron(2) = 0
+        LiczbaStron(3) = 0
+        LiczbaStron(4) = 0
 
         ButtonTab(1) = Button_Otworz1
         ButtonTab(2) = Button_Otworz2
@@ -145,14 +145,14 @@ Public Class Dodatkowe_Scalacz_OK
 
         'Wstępna weryfikacja, czy na pewno włączone pliki:
 
-        Dim A As Integer = 0
+        Dim NrPliku As Integer = 0
         ' At least two filled slots are required, in any positions.
         iPlik = 0
-        For A = 1 To 4
-            If Not PlikWe(A) = "" Then
+        For NrPliku = 1 To 4
+            If Not PlikWe(NrPliku) = "" Then
                 iPlik += 1 'Jeżeli wybrany plik to zwiększam licznik plików
             End If
-        Next A
+        Next NrPliku
 
         'Jeżeli tylko jeden plik to zwracam komunikat
         If iPlik < 2 Then
@@ -163,12 +163,12 @@ Public Class Dodatkowe_Scalacz_OK
         'Weryfikaja zaliczona, zaczynamy scalanie
 
         'Szybkie uzyskanie pierwszego pliku na liście
-        For A = 1 To 4
-            If Not PlikWe(A) = "" Then
-                iButton = A 'Zapamiętuję nr tabu, gdzie pliki nie puste (to ten aktualny Taby)
+        For NrPliku = 1 To 4
+            If Not PlikWe(NrPliku) = "" Then
+                iButton = NrPliku 'Zapamiętuję nr tabu, gdzie pliki nie puste (to ten aktualny Taby)
                 Exit For
             End If
-        Next A
+        Next NrPliku
         SettingsFileWriter.PendingText = Dodatkowe_Opcje.tb_Scalony.Text
         ' Repeats until the output path can be created, or gives up when FileLocked is set. For
         ' C:\a\x.pdf with a suffix of _s, the path is C:\a\x_s.pdf. Draw at 992 must write to the
@@ -181,21 +181,21 @@ Public Class Dodatkowe_Scalacz_OK
         If Not ImpositionHelper.FileLocked Then
 
             'Sprawdzanie czy zakresy wpisano prawidłowo:
-            For A = 1 To 4
-                If SwitchTab(A).Value = True Then
-                    If TextBoxTab(A).Text.Length = 0 Then
-                        SettingsFileWriter.ShowMessageDialog(Messages.txtPodaj_numery_stron_do_scalenia & " " & Messages.txtNr & " " & CStr(A), Messages.txtKomunikat, "OK", "", "", "?"c)
+            For NrPliku = 1 To 4
+                If SwitchTab(NrPliku).Value = True Then
+                    If TextBoxTab(NrPliku).Text.Length = 0 Then
+                        SettingsFileWriter.ShowMessageDialog(Messages.txtPodaj_numery_stron_do_scalenia & " " & Messages.txtNr & " " & CStr(NrPliku), Messages.txtKomunikat, "OK", "", "", "?"c)
                         Exit Sub
                     Else
                         ' Only digits, spaces, hyphens and commas pass, so "1-3, 5" is accepted
                         ' and the first other character stops the merge. An empty range with the
                         ' switch on is rejected above.
-                        For j = 1 To TextBoxTab(A).Text.Length
-                            If Not (Mid(TextBoxTab(A).Text, j, 1) = "1" Or Mid(TextBoxTab(A).Text, j, 1) = "2" Or Mid(TextBoxTab(A).Text, j, 1) = "3" _
-                                Or Mid(TextBoxTab(A).Text, j, 1) = "4" Or Mid(TextBoxTab(A).Text, j, 1) = "5" Or Mid(TextBoxTab(A).Text, j, 1) = "6" Or Mid(TextBoxTab(A).Text, j, 1) = "7" _
-                                Or Mid(TextBoxTab(A).Text, j, 1) = "8" Or Mid(TextBoxTab(A).Text, j, 1) = "9" Or Mid(TextBoxTab(A).Text, j, 1) = "0" Or Mid(TextBoxTab(A).Text, j, 1) = " " _
-                                Or Mid(TextBoxTab(A).Text, j, 1) = "-" Or Mid(TextBoxTab(A).Text, j, 1) = ",") Then
-                                SettingsFileWriter.ShowMessageDialog(Messages.txtNiedozwolony_znak_w_definicji_zakresu & " " & Mid(TextBoxTab(A).Text, j, 1), Messages.txtKomunikat, "OK", "", "", "!"c)
+                        For j = 1 To TextBoxTab(NrPliku).Text.Length
+                            If Not (Mid(TextBoxTab(NrPliku).Text, j, 1) = "1" Or Mid(TextBoxTab(NrPliku).Text, j, 1) = "2" Or Mid(TextBoxTab(NrPliku).Text, j, 1) = "3" _
+                                Or Mid(TextBoxTab(NrPliku).Text, j, 1) = "4" Or Mid(TextBoxTab(NrPliku).Text, j, 1) = "5" Or Mid(TextBoxTab(NrPliku).Text, j, 1) = "6" Or Mid(TextBoxTab(NrPliku).Text, j, 1) = "7" _
+                                Or Mid(TextBoxTab(NrPliku).Text, j, 1) = "8" Or Mid(TextBoxTab(NrPliku).Text, j, 1) = "9" Or Mid(TextBoxTab(NrPliku).Text, j, 1) = "0" Or Mid(TextBoxTab(NrPliku).Text, j, 1) = " " _
+                                Or Mid(TextBoxTab(NrPliku).Text, j, 1) = "-" Or Mid(TextBoxTab(NrPliku).Text, j, 1) = ",") Then
+                                SettingsFileWriter.ShowMessageDialog(Messages.txtNiedozwolony_znak_w_definicji_zakresu & " " & Mid(TextBoxTab(NrPliku).Text, j, 1), Messages.txtKomunikat, "OK", "", "", "!"c)
                                 Exit Sub
                             End If
                         Next j
@@ -204,67 +204,67 @@ Public Class Dodatkowe_Scalacz_OK
 
                 ' Every slot is rebuilt here, empty ones too, so no flags from an earlier run
                 ' remain. Slots before a rejected range are already rebuilt when Exit Sub leaves.
-                If A = 1 Then
+                If NrPliku = 1 Then
                     ReDim Tablica_DoScalania1(0)
                 End If
-                If A = 1 Then
-                    ReDim Tablica_DoScalania1(McTab(A))
+                If NrPliku = 1 Then
+                    ReDim Tablica_DoScalania1(LiczbaStron(NrPliku))
                 End If
-                If A = 2 Then
+                If NrPliku = 2 Then
                     ReDim Tablica_DoScalania2(0)
                 End If
-                If A = 2 Then
-                    ReDim Tablica_DoScalania2(McTab(A))
+                If NrPliku = 2 Then
+                    ReDim Tablica_DoScalania2(LiczbaStron(NrPliku))
                 End If
-                If A = 3 Then
+                If NrPliku = 3 Then
                     ReDim Tablica_DoScalania3(0)
                 End If
-                If A = 3 Then
-                    ReDim Tablica_DoScalania3(McTab(A))
+                If NrPliku = 3 Then
+                    ReDim Tablica_DoScalania3(LiczbaStron(NrPliku))
                 End If
-                If A = 4 Then
+                If NrPliku = 4 Then
                     ReDim Tablica_DoScalania4(0)
                 End If
-                If A = 4 Then
-                    ReDim Tablica_DoScalania4(McTab(A))
+                If NrPliku = 4 Then
+                    ReDim Tablica_DoScalania4(LiczbaStron(NrPliku))
                 End If
-                ' With no range, every page 1 to McTab(A) is merged.
-                If SwitchTab(A).Value = False Then
-                    For aa = 1 To McTab(A)
-                        If A = 1 Then
+                ' With no range, every page 1 to LiczbaStron(NrPliku) is merged.
+                If SwitchTab(NrPliku).Value = False Then
+                    For aa = 1 To LiczbaStron(NrPliku)
+                        If NrPliku = 1 Then
                             Tablica_DoScalania1(aa) = True
                         End If
-                        If A = 2 Then
+                        If NrPliku = 2 Then
                             Tablica_DoScalania2(aa) = True
                         End If
-                        If A = 3 Then
+                        If NrPliku = 3 Then
                             Tablica_DoScalania3(aa) = True
                         End If
-                        If A = 4 Then
+                        If NrPliku = 4 Then
                             Tablica_DoScalania4(aa) = True
                         End If
                     Next aa
                 Else
                     'Tworzenie tabel scalel: Tablica_DoScalania()
-                    ImpositionHelper.PageCountText = McTab(A)
-                    If A = 1 Then
-                        ' The array passed here has McTab(A)+1 elements, so page numbers above the
+                    ImpositionHelper.PageCountText = LiczbaStron(NrPliku)
+                    If NrPliku = 1 Then
+                        ' The array passed here has LiczbaStron(NrPliku)+1 elements, so page numbers above the
                         ' file's page count have no slot.
-                        SettingsFileWriter.ParsePageRanges(TextBoxTab(A).Text, Tablica_DoScalania1)
+                        SettingsFileWriter.ParsePageRanges(TextBoxTab(NrPliku).Text, Tablica_DoScalania1)
                     End If
-                    If A = 2 Then
-                        SettingsFileWriter.ParsePageRanges(TextBoxTab(A).Text, Tablica_DoScalania2)
+                    If NrPliku = 2 Then
+                        SettingsFileWriter.ParsePageRanges(TextBoxTab(NrPliku).Text, Tablica_DoScalania2)
                     End If
-                    If A = 3 Then
-                        SettingsFileWriter.ParsePageRanges(TextBoxTab(A).Text, Tablica_DoScalania3)
+                    If NrPliku = 3 Then
+                        SettingsFileWriter.ParsePageRanges(TextBoxTab(NrPliku).Text, Tablica_DoScalania3)
                     End If
-                    If A = 4 Then
-                        SettingsFileWriter.ParsePageRanges(TextBoxTab(A).Text, Tablica_DoScalania4)
+                    If NrPliku = 4 Then
+                        SettingsFileWriter.ParsePageRanges(TextBoxTab(NrPliku).Text, Tablica_DoScalania4)
                     End If
 
                 End If
 
-            Next A
+            Next NrPliku
             Polacz()
             ' Runs after Polacz returns, including when the user aborts, so Esc can close the form
             ' again.
@@ -282,7 +282,7 @@ Public Class Dodatkowe_Scalacz_OK
 
         ProgressBar_Postep.Visible = True
         ProgressBar_Postep.Value = 0
-        ProgressBar_Postep.Maximum = McTab(0) + McTab(1) + McTab(2) + McTab(3) + McTab(4)
+        ProgressBar_Postep.Maximum = LiczbaStron(0) + LiczbaStron(1) + LiczbaStron(2) + LiczbaStron(3) + LiczbaStron(4)
         Refresh()
 
         Dim PlikWyj As String 'Nazwa Plku Wyjsciowego który po zapisie należy otworzyc
@@ -310,7 +310,7 @@ Public Class Dodatkowe_Scalacz_OK
                 KolejneStronyDoScalania = Tablica_DoScalania4
             End If
 
-            For Strony_Loop = 1 To McTab(LC_Plik) 'Po kolei wszystkie strony...
+            For Strony_Loop = 1 To LiczbaStron(LC_Plik) 'Po kolei wszystkie strony...
 
                 ' Lets the Esc key press and repaints be processed during the loop.
                 System.Windows.Forms.Application.DoEvents()
@@ -348,29 +348,29 @@ Public Class Dodatkowe_Scalacz_OK
                     'Merger.ImportedPageArea object defines an imported page in a Document. Optionally, you can specify a crop area.
 
                     'Strona Common
-                    Dim ED As ExtendedPageDimensions = New ExtendedPageDimensions(aPage.Dimensions.Edge, aPage.Dimensions.Body)
+                    Dim Wymiary As ExtendedPageDimensions = New ExtendedPageDimensions(aPage.Dimensions.Edge, aPage.Dimensions.Body)
                     ' Trim size comes from PrintMarginLeft for the width and PrintMarginRight for
                     ' the height.
-                    ED.TrimBox.Width = ImpositionHelper.PrintMarginLeft
-                    ED.TrimBox.Height = ImpositionHelper.PrintMarginRight
-                    ED.TrimBox.Top = ImpositionHelper.FoldOffsetMm
+                    Wymiary.TrimBox.Width = ImpositionHelper.PrintMarginLeft
+                    Wymiary.TrimBox.Height = ImpositionHelper.PrintMarginRight
+                    Wymiary.TrimBox.Top = ImpositionHelper.FoldOffsetMm
                     ' Bottom and Right are offsets from Top and Left, keeping the box consistent
                     ' with its size. For example, Top 10 with a height of 200 gives Bottom 210.
-                    ED.TrimBox.Bottom = ED.TrimBox.Top + ImpositionHelper.PrintMarginRight
-                    ED.TrimBox.Left = ImpositionHelper.RegistrationSizeMm
-                    ED.TrimBox.Right = ED.TrimBox.Left + ImpositionHelper.PrintMarginLeft
+                    Wymiary.TrimBox.Bottom = Wymiary.TrimBox.Top + ImpositionHelper.PrintMarginRight
+                    Wymiary.TrimBox.Left = ImpositionHelper.RegistrationSizeMm
+                    Wymiary.TrimBox.Right = Wymiary.TrimBox.Left + ImpositionHelper.PrintMarginLeft
                     ' The bleed box extends 1 unit beyond the media box on each side. A media box
                     ' of 0 to 595 gives a bleed box of -1 to 596 and a width of 597.
-                    ED.BleedBox.Width = ED.MediaBox.Width + 2
-                    ED.BleedBox.Height = ED.MediaBox.Height + 2
-                    ED.BleedBox.Left = ED.MediaBox.Left - 1
-                    ED.BleedBox.Top = ED.MediaBox.Top - 1
-                    ED.BleedBox.Right = ED.MediaBox.Right + 1
-                    ED.BleedBox.Bottom = ED.MediaBox.Bottom + 1
+                    Wymiary.BleedBox.Width = Wymiary.MediaBox.Width + 2
+                    Wymiary.BleedBox.Height = Wymiary.MediaBox.Height + 2
+                    Wymiary.BleedBox.Left = Wymiary.MediaBox.Left - 1
+                    Wymiary.BleedBox.Top = Wymiary.MediaBox.Top - 1
+                    Wymiary.BleedBox.Right = Wymiary.MediaBox.Right + 1
+                    Wymiary.BleedBox.Bottom = Wymiary.MediaBox.Bottom + 1
 
                     ' The boxes take effect only once the new dimensions replace those made by the
                     ' constructor.
-                    aPage.Dimensions = ED
+                    aPage.Dimensions = Wymiary
                     aPage.Elements.Add(ImportedPageAreaScale)
                     ' Every output page gets the same rotation.
                     aPage.Rotate = SettingsFileWriter.PageRotation
@@ -445,25 +445,25 @@ Public Class Dodatkowe_Scalacz_OK
                     GP_1.Text = "Plik " + Messages.txtNr + " 1: " + ImpositionHelper.PageCountText + " " + Messages.txtStron.ToLower & "."
                     ' Conversion fails when PageCountText is not a number. This count bounds both
                     ' the flag array and the page loop.
-                    McTab(1) = CInt(ImpositionHelper.PageCountText)
+                    LiczbaStron(1) = CInt(ImpositionHelper.PageCountText)
                 End If
                 If sender.Name = "Button_Otworz2" Then 'Drugi przydzielony do pliku
                     PlikWe(2) = PlikOtw
                     Button_Otworz2.Text = SettingsFileWriter.ShortenMiddle(PlikWe(2), 45)
                     GP_2.Text = "Plik " + Messages.txtNr + " 2: " + ImpositionHelper.PageCountText + " " + Messages.txtStron.ToLower & "."
-                    McTab(2) = CInt(ImpositionHelper.PageCountText)
+                    LiczbaStron(2) = CInt(ImpositionHelper.PageCountText)
                 End If
                 If sender.Name = "Button_Otworz3" Then 'Trzeci przydzielony do pliku
                     PlikWe(3) = PlikOtw
                     Button_Otworz3.Text = SettingsFileWriter.ShortenMiddle(PlikWe(3), 45)
                     GP_3.Text = "Plik " + Messages.txtNr + " 3: " + ImpositionHelper.PageCountText + " " + Messages.txtStron.ToLower & "."
-                    McTab(3) = CInt(ImpositionHelper.PageCountText)
+                    LiczbaStron(3) = CInt(ImpositionHelper.PageCountText)
                 End If
                 If sender.Name = "Button_Otworz4" Then 'Czwarty przydzielony do pliku
                     PlikWe(4) = PlikOtw
                     Button_Otworz4.Text = SettingsFileWriter.ShortenMiddle(PlikWe(4), 45)
                     GP_4.Text = "Plik " + Messages.txtNr + " 4: " + ImpositionHelper.PageCountText + " " + Messages.txtStron.ToLower & "."
-                    McTab(4) = CInt(ImpositionHelper.PageCountText)
+                    LiczbaStron(4) = CInt(ImpositionHelper.PageCountText)
                 End If
             End If
 
@@ -501,7 +501,7 @@ Public Class Dodatkowe_Scalacz_OK
         ButtonTab(Microsoft.VisualBasic.Right(sender.Name, 1)).Text = Messages.txtOtworz
         PlikWe(Microsoft.VisualBasic.Right(sender.Name, 1)) = ""
         SwitchTab(Microsoft.VisualBasic.Right(sender.Name, 1)).Value = False
-        McTab(Microsoft.VisualBasic.Right(sender.Name, 1)) = 0
+        LiczbaStron(Microsoft.VisualBasic.Right(sender.Name, 1)) = 0
     End Sub
 
     ''' <summary>
