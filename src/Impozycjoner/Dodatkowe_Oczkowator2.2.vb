@@ -130,7 +130,7 @@ Namespace Impozycjoner
                     System.IO.File.Delete(SettingsExport.SettingsFileWriter.BasePath & "\tmpPDF.pdf")
                 End If
 
-                Dim P1 As New ceTe.DynamicPDF.Page(Imposition.ImpositionHelper.ImageWidthMm, Imposition.ImpositionHelper.ImageHeightMm, 0)
+                Dim strona As New ceTe.DynamicPDF.Page(Imposition.ImpositionHelper.ImageWidthMm, Imposition.ImpositionHelper.ImageHeightMm, 0)
 
                 ' _pageMarginTop holds the full page width in points, and _pageHeight the full
                 ' height. Each is the imported size plus the added bleed (nud_SpadDodany mm) on
@@ -140,7 +140,7 @@ Namespace Impozycjoner
                 _pageMarginTop = Imposition.ImpositionHelper.ImageWidthMm + 2 * Me.nud_SpadDodany.Value * 2.8346456692913384
                 _pageHeight = Imposition.ImpositionHelper.ImageHeightMm + (2 * Me.nud_SpadDodany.Value * 2.8346456692913384)
 
-                P1 = New ceTe.DynamicPDF.Page(_pageMarginTop, _pageHeight, 0)
+                strona = New ceTe.DynamicPDF.Page(_pageMarginTop, _pageHeight, 0)
 
                 Dim areX As ceTe.DynamicPDF.Merger.ImportedPageArea = Nothing
                 ' The whole source page is placed at scale 1, offset by the bleed on both axes, so
@@ -149,7 +149,7 @@ Namespace Impozycjoner
 
                 'UMIESZCZANIE SPADU DO PDF
                 If (Me.nud_SpadDodany.Value > 0) And (Me.sb_WypelnienieWycinkiem.Value = False) Then
-                    P1.Elements.Add(New ceTe.DynamicPDF.PageElements.Rectangle(0, 0, _pageMarginTop, _pageHeight, 0, KOLOR_M))
+                    strona.Elements.Add(New ceTe.DynamicPDF.PageElements.Rectangle(0, 0, _pageMarginTop, _pageHeight, 0, KOLOR_M))
                 Else
                     Dim areXLeft As ceTe.DynamicPDF.Merger.ImportedPageArea = Nothing
                     areXLeft = New ceTe.DynamicPDF.Merger.ImportedPageArea(Path_X, numer_strony, 0, Me.nud_SpadDodany.Value * 2.8346456692913384, (1 / 1))
@@ -237,25 +237,25 @@ Namespace Impozycjoner
                     ' The strips and corners are added before areX, so the full page, drawn after
                     ' them, covers their inner ends. Only the part in the bleed band stays
                     ' visible.
-                    P1.Elements.Add(areXLeft)
-                    P1.Elements.Add(areXRight)
-                    P1.Elements.Add(areXTop)
-                    P1.Elements.Add(areXBottom)
-                    P1.Elements.Add(areLeftTopCorner)
-                    P1.Elements.Add(areRightTopCorner)
-                    P1.Elements.Add(areLeftBottomCorner)
-                    P1.Elements.Add(areRightBottomCorner)
+                    strona.Elements.Add(areXLeft)
+                    strona.Elements.Add(areXRight)
+                    strona.Elements.Add(areXTop)
+                    strona.Elements.Add(areXBottom)
+                    strona.Elements.Add(areLeftTopCorner)
+                    strona.Elements.Add(areRightTopCorner)
+                    strona.Elements.Add(areLeftBottomCorner)
+                    strona.Elements.Add(areRightBottomCorner)
 
                 End If
                 '___________________Spady_____________________________________________________________''
                 'UMIESZCZANIE OBRAZKA O ROZMIARACH PO CIĘCIU
-                P1.Elements.Add(areX)
+                strona.Elements.Add(areX)
 
                 '_________________RAMKA NETTO______________________________________________''
-                P1.Elements.Add(New ceTe.DynamicPDF.PageElements.Rectangle((_leftPadding * 2) * 2.8346456692913384, (_leftPadding * 2) * 2.8346456692913384, _pageMarginTop - (((_leftPadding * 2) * 2.8346456692913384) * 2), _pageHeight - (((_leftPadding * 2) * 2.8346456692913384) * 2), _cyanColor, 1.0, ceTe.DynamicPDF.LineStyle.Dash))
+                strona.Elements.Add(New ceTe.DynamicPDF.PageElements.Rectangle((_leftPadding * 2) * 2.8346456692913384, (_leftPadding * 2) * 2.8346456692913384, _pageMarginTop - (((_leftPadding * 2) * 2.8346456692913384) * 2), _pageHeight - (((_leftPadding * 2) * 2.8346456692913384) * 2), _cyanColor, 1.0, ceTe.DynamicPDF.LineStyle.Dash))
 
                 '__________________RAMKA BRUTTO_________________________________________________''
-                P1.Elements.Add(New ceTe.DynamicPDF.PageElements.Rectangle((_leftPadding / 1) * 2.8346456692913384, (_leftPadding / 1) * 2.8346456692913384, _pageMarginTop - ((_leftPadding * 2) * 2.8346456692913384), _pageHeight - ((_leftPadding * 2) * 2.8346456692913384), _cyanColor, 1.0, ceTe.DynamicPDF.LineStyle.Dash)) '_pageMarginTop - ramka szerokosc, _pageHeight - wysokosc 
+                strona.Elements.Add(New ceTe.DynamicPDF.PageElements.Rectangle((_leftPadding / 1) * 2.8346456692913384, (_leftPadding / 1) * 2.8346456692913384, _pageMarginTop - ((_leftPadding * 2) * 2.8346456692913384), _pageHeight - ((_leftPadding * 2) * 2.8346456692913384), _cyanColor, 1.0, ceTe.DynamicPDF.LineStyle.Dash)) '_pageMarginTop - ramka szerokosc, _pageHeight - wysokosc 
 
                 '------------------------zmienne dla pozycji oczkowania odcinka gornego------------------------------------'
                 Dim Pozycja_OGX_ As Single = 0
@@ -270,10 +270,10 @@ Namespace Impozycjoner
                     ' These four dashed lines run diagonally across the corners, from 2 ×
                     ' _leftPadding mm along one edge to the same distance along the other. They
                     ' appear only in Back mode.
-                    P1.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(0, (_leftPadding * 2) * 2.8346456692913384, (_leftPadding * 2) * 2.8346456692913384, 0, 1.0, _cyanColor, ceTe.DynamicPDF.LineStyle.DashLarge))
-                    P1.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(0, _pageHeight - ((_leftPadding * 2) * 2.8346456692913384), (_leftPadding * 2) * 2.8346456692913384, _pageHeight, 1.0, _cyanColor, ceTe.DynamicPDF.LineStyle.DashLarge))
-                    P1.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(_pageMarginTop - ((_leftPadding * 2) * 2.8346456692913384), 0, _pageMarginTop, (_leftPadding * 2) * 2.8346456692913384, 1.0, _cyanColor, ceTe.DynamicPDF.LineStyle.DashLarge))
-                    P1.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(_pageMarginTop - ((_leftPadding * 2) * 2.8346456692913384), _pageHeight, _pageMarginTop, _pageHeight - ((_leftPadding * 2) * 2.8346456692913384), 1.0, _cyanColor, ceTe.DynamicPDF.LineStyle.DashLarge))
+                    strona.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(0, (_leftPadding * 2) * 2.8346456692913384, (_leftPadding * 2) * 2.8346456692913384, 0, 1.0, _cyanColor, ceTe.DynamicPDF.LineStyle.DashLarge))
+                    strona.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(0, _pageHeight - ((_leftPadding * 2) * 2.8346456692913384), (_leftPadding * 2) * 2.8346456692913384, _pageHeight, 1.0, _cyanColor, ceTe.DynamicPDF.LineStyle.DashLarge))
+                    strona.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(_pageMarginTop - ((_leftPadding * 2) * 2.8346456692913384), 0, _pageMarginTop, (_leftPadding * 2) * 2.8346456692913384, 1.0, _cyanColor, ceTe.DynamicPDF.LineStyle.DashLarge))
+                    strona.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(_pageMarginTop - ((_leftPadding * 2) * 2.8346456692913384), _pageHeight, _pageMarginTop, _pageHeight - ((_leftPadding * 2) * 2.8346456692913384), 1.0, _cyanColor, ceTe.DynamicPDF.LineStyle.DashLarge))
 
                     Pozycja_OGX_ = ((_leftPadding / 2) * 3) * 2.8346456692913384
                     Pozycja_OGY_ = ((_leftPadding / 2) * 3) * 2.8346456692913384
@@ -283,25 +283,25 @@ Namespace Impozycjoner
                     '###########################################################################
                     '            r o g i    g o r n e    l e w y  ' i     p r a w y  
                     '###########################################################################|
-                    Rysuj_Oczko(Pozycja_OGX_, Pozycja_OGY_ - (_leftPadding * 2.8346456692913384), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
-                    Rysuj_Oczko(_X, Pozycja_OGY_ - (_leftPadding * 2.8346456692913384), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
+                    Rysuj_Oczko(Pozycja_OGX_, Pozycja_OGY_ - (_leftPadding * 2.8346456692913384), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
+                    Rysuj_Oczko(_X, Pozycja_OGY_ - (_leftPadding * 2.8346456692913384), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
                     '###########################################################################
                     '            r o g i    d o l n e     l e w y        i      p r a w y
                     '###########################################################################|
-                    Rysuj_Oczko(Pozycja_OGX_, _Y + (_leftPadding * 2.8346456692913384), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
-                    Rysuj_Oczko(_X, _Y + (_leftPadding * 2.8346456692913384), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
+                    Rysuj_Oczko(Pozycja_OGX_, _Y + (_leftPadding * 2.8346456692913384), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
+                    Rysuj_Oczko(_X, _Y + (_leftPadding * 2.8346456692913384), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
 
                     If sb_Podwojne.Value = True Then
                         '###########################################################################
                         '            r o g i    g o r n e  1   l e w y   po    d w o j n y m    o c z k o w a n i u  ' i     p r a w y   1 
                         '###########################################################################|
-                        Rysuj_Oczko(Pozycja_OGX_ + ROZNICAP, Pozycja_OGY_ - (_leftPadding * 2.8346456692913384), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
-                        Rysuj_Oczko(_X - ROZNICAP, Pozycja_OGY_ - (_leftPadding * 2.8346456692913384), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
+                        Rysuj_Oczko(Pozycja_OGX_ + ROZNICAP, Pozycja_OGY_ - (_leftPadding * 2.8346456692913384), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
+                        Rysuj_Oczko(_X - ROZNICAP, Pozycja_OGY_ - (_leftPadding * 2.8346456692913384), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
                         '###########################################################################
                         '            r o g i    d o l n e    1   l e w y       p o    d w o j n y m   oczkowaniu  i      p r a w y    1
                         '###########################################################################|
-                        Rysuj_Oczko(Pozycja_OGX_ + ROZNICAP, _Y + (_leftPadding * 2.8346456692913384), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
-                        Rysuj_Oczko(_X - ROZNICAP, _Y + (_leftPadding * 2.8346456692913384), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
+                        Rysuj_Oczko(Pozycja_OGX_ + ROZNICAP, _Y + (_leftPadding * 2.8346456692913384), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
+                        Rysuj_Oczko(_X - ROZNICAP, _Y + (_leftPadding * 2.8346456692913384), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
 
                     End If
 
@@ -309,19 +309,19 @@ Namespace Impozycjoner
                     '####################################################################################################################################################################
                     '                   r o g i    L E W Y    |   |   p r a w y
                     '####################################################################################################################################################################
-                    Rysuj_Oczko(Pozycja_OGX_ - (_leftPadding * 2.8346456692913384), Pozycja_OGY_, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
-                    Rysuj_Oczko(_X + (_leftPadding * 2.8346456692913384), Pozycja_OGY_, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
+                    Rysuj_Oczko(Pozycja_OGX_ - (_leftPadding * 2.8346456692913384), Pozycja_OGY_, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
+                    Rysuj_Oczko(_X + (_leftPadding * 2.8346456692913384), Pozycja_OGY_, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
 
-                    Rysuj_Oczko(Pozycja_OGX_ - (_leftPadding * 2.8346456692913384), _Y, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
-                    Rysuj_Oczko(_X + (_leftPadding * 2.8346456692913384), _Y, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
+                    Rysuj_Oczko(Pozycja_OGX_ - (_leftPadding * 2.8346456692913384), _Y, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
+                    Rysuj_Oczko(_X + (_leftPadding * 2.8346456692913384), _Y, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
                     If sb_Podwojne.Value = True Then
                         '####################################################################################################################################################################
                         '                   r o g i    L E W Y    |   po d w o j n y m  o c z k o w a n i u   |   p r a w y
                         '####################################################################################################################################################################
-                        Rysuj_Oczko(Pozycja_OGX_ - (_leftPadding * 2.8346456692913384), Pozycja_OGY_ + ROZNICAP, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
-                        Rysuj_Oczko(_X + (_leftPadding * 2.8346456692913384), Pozycja_OGY_ + ROZNICAP, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
-                        Rysuj_Oczko(Pozycja_OGX_ - (_leftPadding * 2.8346456692913384), _Y - ROZNICAP, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
-                        Rysuj_Oczko(_X + (_leftPadding * 2.8346456692913384), _Y - ROZNICAP, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
+                        Rysuj_Oczko(Pozycja_OGX_ - (_leftPadding * 2.8346456692913384), Pozycja_OGY_ + ROZNICAP, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
+                        Rysuj_Oczko(_X + (_leftPadding * 2.8346456692913384), Pozycja_OGY_ + ROZNICAP, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
+                        Rysuj_Oczko(Pozycja_OGX_ - (_leftPadding * 2.8346456692913384), _Y - ROZNICAP, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
+                        Rysuj_Oczko(_X + (_leftPadding * 2.8346456692913384), _Y - ROZNICAP, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
 
                     End If
                     ' Spacing used when a side has no intermediate grommets: the corner-to-corner
@@ -341,14 +341,14 @@ Namespace Impozycjoner
                             'może iść na oczkach
                             Dim PozycjaOczkaX As Single = (Imposition.ImpositionHelper.PageIndexA * ((_X - Pozycja_OGX_) / ((Me.nud_Top.Value - 2) + 1))) + Pozycja_OGX_
                             If sb_Podwojne.Value = False Then
-                                Rysuj_Oczko(PozycjaOczkaX, Pozycja_OGY_ - (_leftPadding * 2.8346456692913384), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
+                                Rysuj_Oczko(PozycjaOczkaX, Pozycja_OGY_ - (_leftPadding * 2.8346456692913384), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
                             End If
                             If sb_Podwojne.Value = True Then
                                 ' With double grommets, each intermediate position becomes a pair
                                 ' centred on the computed spot, ROZNICAP / 2 to each side. The two
                                 ' centres are therefore nud_OdstepSrodkow mm apart.
-                                Rysuj_Oczko(PozycjaOczkaX - (ROZNICAP / 2), Pozycja_OGY_ - (_leftPadding * 2.8346456692913384), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
-                                Rysuj_Oczko(PozycjaOczkaX + (ROZNICAP / 2), Pozycja_OGY_ - (_leftPadding * 2.8346456692913384), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
+                                Rysuj_Oczko(PozycjaOczkaX - (ROZNICAP / 2), Pozycja_OGY_ - (_leftPadding * 2.8346456692913384), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
+                                Rysuj_Oczko(PozycjaOczkaX + (ROZNICAP / 2), Pozycja_OGY_ - (_leftPadding * 2.8346456692913384), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
                             End If
                         Next
                         ' Spacing shown in the caption is (span − ROZNICAP) / (N − 1), converted
@@ -363,11 +363,11 @@ Namespace Impozycjoner
                             'może iść na oczkach
                             Dim PozycjaOczkaX As Single = (Imposition.ImpositionHelper.PageIndexA * ((_X - Pozycja_OGX_) / ((Me.nud_Bottom.Value - 2) + 1))) + Pozycja_OGX_
                             If sb_Podwojne.Value = False Then
-                                Rysuj_Oczko(PozycjaOczkaX, _Y + (_leftPadding * 2.8346456692913384), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
+                                Rysuj_Oczko(PozycjaOczkaX, _Y + (_leftPadding * 2.8346456692913384), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
                             End If
                             If sb_Podwojne.Value = True Then
-                                Rysuj_Oczko(PozycjaOczkaX - (ROZNICAP / 2), _Y + (_leftPadding * 2.8346456692913384), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
-                                Rysuj_Oczko(PozycjaOczkaX + (ROZNICAP / 2), _Y + (_leftPadding * 2.8346456692913384), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
+                                Rysuj_Oczko(PozycjaOczkaX - (ROZNICAP / 2), _Y + (_leftPadding * 2.8346456692913384), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
+                                Rysuj_Oczko(PozycjaOczkaX + (ROZNICAP / 2), _Y + (_leftPadding * 2.8346456692913384), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
                             End If
 
                         Next
@@ -387,11 +387,11 @@ Namespace Impozycjoner
                             'może iść na oczkach
                             Dim PozycjaOczkaY As Single = (Imposition.ImpositionHelper.PageIndexA * ((_Y - Pozycja_OGY_) / ((Me.nud_Left.Value - 2) + 1))) + Pozycja_OGY_
                             If sb_Podwojne.Value = False Then
-                                Rysuj_Oczko(Pozycja_OGX_ - (_leftPadding * 2.8346456692913384), PozycjaOczkaY, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
+                                Rysuj_Oczko(Pozycja_OGX_ - (_leftPadding * 2.8346456692913384), PozycjaOczkaY, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
                             End If
                             If sb_Podwojne.Value = True Then
-                                Rysuj_Oczko(Pozycja_OGX_ - (_leftPadding * 2.8346456692913384), PozycjaOczkaY - (ROZNICAP / 2), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
-                                Rysuj_Oczko(Pozycja_OGX_ - (_leftPadding * 2.8346456692913384), PozycjaOczkaY + (ROZNICAP / 2), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
+                                Rysuj_Oczko(Pozycja_OGX_ - (_leftPadding * 2.8346456692913384), PozycjaOczkaY - (ROZNICAP / 2), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
+                                Rysuj_Oczko(Pozycja_OGX_ - (_leftPadding * 2.8346456692913384), PozycjaOczkaY + (ROZNICAP / 2), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
                             End If
                         Next
 
@@ -405,11 +405,11 @@ Namespace Impozycjoner
                             'może iść na oczkach
                             Dim PozycjaOczkaY As Single = (Imposition.ImpositionHelper.PageIndexA * ((_Y - Pozycja_OGY_) / ((Me.nud_Right.Value - 2) + 1))) + Pozycja_OGY_
                             If sb_Podwojne.Value = False Then
-                                Rysuj_Oczko((_X + (_leftPadding * 2.8346456692913384)), PozycjaOczkaY, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
+                                Rysuj_Oczko((_X + (_leftPadding * 2.8346456692913384)), PozycjaOczkaY, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
                             End If
                             If sb_Podwojne.Value = True Then
-                                Rysuj_Oczko((_X + (_leftPadding * 2.8346456692913384)), PozycjaOczkaY - (ROZNICAP / 2), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
-                                Rysuj_Oczko((_X + (_leftPadding * 2.8346456692913384)), PozycjaOczkaY + (ROZNICAP / 2), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
+                                Rysuj_Oczko((_X + (_leftPadding * 2.8346456692913384)), PozycjaOczkaY - (ROZNICAP / 2), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
+                                Rysuj_Oczko((_X + (_leftPadding * 2.8346456692913384)), PozycjaOczkaY + (ROZNICAP / 2), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
                             End If
 
                         Next
@@ -436,13 +436,13 @@ Namespace Impozycjoner
                     '###########################################################################
                     '            r o g i    g o r n e    l e w y  ' i     p r a w y  
                     '###########################################################################|
-                    Rysuj_Oczko(Pozycja_OGX_, Pozycja_OGY_, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
-                    Rysuj_Oczko(_X, Pozycja_OGY_, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
+                    Rysuj_Oczko(Pozycja_OGX_, Pozycja_OGY_, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
+                    Rysuj_Oczko(_X, Pozycja_OGY_, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
                     '###########################################################################
                     '            r o g i    d o l n e     l e w y        i      p r a w y
                     '###########################################################################|
-                    Rysuj_Oczko(Pozycja_OGX_, _Y, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
-                    Rysuj_Oczko(_X, _Y, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
+                    Rysuj_Oczko(Pozycja_OGX_, _Y, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
+                    Rysuj_Oczko(_X, _Y, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
 
                     PozycjaTop = Math.Round(((_X - Pozycja_OGX_) - ROZNICAP) * 0.35278, 0)
                     PozycjaBottom = Math.Round(((_X - Pozycja_OGX_) - ROZNICAP) * 0.35278, 0)
@@ -451,18 +451,18 @@ Namespace Impozycjoner
                         '###########################################################################
                         '            r o g i    g o r n e  1   l e w y   i     p r a w y   1 
                         '###########################################################################|
-                        Rysuj_Oczko(Pozycja_OGX_ + ROZNICAP, Pozycja_OGY_, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
-                        Rysuj_Oczko(_X - ROZNICAP, Pozycja_OGY_, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
+                        Rysuj_Oczko(Pozycja_OGX_ + ROZNICAP, Pozycja_OGY_, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
+                        Rysuj_Oczko(_X - ROZNICAP, Pozycja_OGY_, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
 
-                        Rysuj_Oczko(Pozycja_OGX_, Pozycja_OGY_ + ROZNICAP, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
-                        Rysuj_Oczko(_X, Pozycja_OGY_ + ROZNICAP, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
+                        Rysuj_Oczko(Pozycja_OGX_, Pozycja_OGY_ + ROZNICAP, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
+                        Rysuj_Oczko(_X, Pozycja_OGY_ + ROZNICAP, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
                         '###########################################################################
                         '            r o g i    d o l n e    1   l e w y       p o    d w o j n y m   oczkowaniu  i      p r a w y    1
                         '###########################################################################|
-                        Rysuj_Oczko(Pozycja_OGX_ + ROZNICAP, _Y, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
-                        Rysuj_Oczko(_X - ROZNICAP, _Y, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
-                        Rysuj_Oczko(Pozycja_OGX_, _Y - ROZNICAP, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
-                        Rysuj_Oczko(_X, _Y - ROZNICAP, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
+                        Rysuj_Oczko(Pozycja_OGX_ + ROZNICAP, _Y, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
+                        Rysuj_Oczko(_X - ROZNICAP, _Y, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
+                        Rysuj_Oczko(Pozycja_OGX_, _Y - ROZNICAP, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
+                        Rysuj_Oczko(_X, _Y - ROZNICAP, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
 
                     End If
                     'oczkowanie  górne
@@ -471,11 +471,11 @@ Namespace Impozycjoner
                             'może iść na oczkach
                             Dim PozycjaOczkaX As Single = (Imposition.ImpositionHelper.PageIndexA * ((_X - Pozycja_OGX_) / ((Me.nud_Top.Value - 2) + 1))) + Pozycja_OGX_
                             If sb_Podwojne.Value = False Then
-                                Rysuj_Oczko(PozycjaOczkaX, Pozycja_OGY_, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
+                                Rysuj_Oczko(PozycjaOczkaX, Pozycja_OGY_, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
                             End If
                             If sb_Podwojne.Value = True Then
-                                Rysuj_Oczko(PozycjaOczkaX - (ROZNICAP / 2), Pozycja_OGY_, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
-                                Rysuj_Oczko(PozycjaOczkaX + (ROZNICAP / 2), Pozycja_OGY_, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
+                                Rysuj_Oczko(PozycjaOczkaX - (ROZNICAP / 2), Pozycja_OGY_, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
+                                Rysuj_Oczko(PozycjaOczkaX + (ROZNICAP / 2), Pozycja_OGY_, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
                             End If
 
                         Next
@@ -489,11 +489,11 @@ Namespace Impozycjoner
                             'może iść na oczkach
                             Dim PozycjaOczkaX As Single = (Imposition.ImpositionHelper.PageIndexA * ((_X - Pozycja_OGX_) / ((Me.nud_Bottom.Value - 2) + 1))) + Pozycja_OGX_
                             If sb_Podwojne.Value = False Then
-                                Rysuj_Oczko(PozycjaOczkaX, _Y, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
+                                Rysuj_Oczko(PozycjaOczkaX, _Y, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
                             End If
                             If sb_Podwojne.Value = True Then
-                                Rysuj_Oczko(PozycjaOczkaX - (ROZNICAP / 2), _Y, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
-                                Rysuj_Oczko(PozycjaOczkaX + (ROZNICAP / 2), _Y, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
+                                Rysuj_Oczko(PozycjaOczkaX - (ROZNICAP / 2), _Y, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
+                                Rysuj_Oczko(PozycjaOczkaX + (ROZNICAP / 2), _Y, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
                             End If
                         Next
                         PozycjaBottom = Math.Round((((_X - Pozycja_OGX_) - ROZNICAP) / ((Me.nud_Bottom.Value - 2) + 1)) * 0.35278, 0)
@@ -510,11 +510,11 @@ Namespace Impozycjoner
                             'może iść na oczkach
                             Dim PozycjaOczkaY As Single = (Imposition.ImpositionHelper.PageIndexA * ((_Y - Pozycja_OGY_) / ((Me.nud_Left.Value - 2) + 1))) + Pozycja_OGY_
                             If sb_Podwojne.Value = False Then
-                                Rysuj_Oczko(Pozycja_OGX_, PozycjaOczkaY, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
+                                Rysuj_Oczko(Pozycja_OGX_, PozycjaOczkaY, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
                             End If
                             If sb_Podwojne.Value = True Then
-                                Rysuj_Oczko(Pozycja_OGX_, PozycjaOczkaY - (ROZNICAP / 2), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
-                                Rysuj_Oczko(Pozycja_OGX_, PozycjaOczkaY + (ROZNICAP / 2), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
+                                Rysuj_Oczko(Pozycja_OGX_, PozycjaOczkaY - (ROZNICAP / 2), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
+                                Rysuj_Oczko(Pozycja_OGX_, PozycjaOczkaY + (ROZNICAP / 2), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
                             End If
 
 
@@ -530,11 +530,11 @@ Namespace Impozycjoner
                             'może iść na oczkach
                             Dim PozycjaOczkaY As Single = (Imposition.ImpositionHelper.PageIndexA * ((_Y - Pozycja_OGY_) / ((Me.nud_Right.Value - 2) + 1))) + Pozycja_OGY_
                             If sb_Podwojne.Value = False Then
-                                Rysuj_Oczko(_X, PozycjaOczkaY, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
+                                Rysuj_Oczko(_X, PozycjaOczkaY, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
                             End If
                             If sb_Podwojne.Value = True Then
-                                Rysuj_Oczko(_X, PozycjaOczkaY - (ROZNICAP / 2), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
-                                Rysuj_Oczko(_X, PozycjaOczkaY + (ROZNICAP / 2), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
+                                Rysuj_Oczko(_X, PozycjaOczkaY - (ROZNICAP / 2), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
+                                Rysuj_Oczko(_X, PozycjaOczkaY + (ROZNICAP / 2), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
                             End If
 
                         Next
@@ -560,29 +560,29 @@ Namespace Impozycjoner
                     '###########################################################################
                     '            r o g i    g o r n e    l e w y  ' i     p r a w y  
                     '###########################################################################|
-                    Rysuj_Oczko(Pozycja_OGX_, Pozycja_OGY_, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
-                    Rysuj_Oczko(_X, Pozycja_OGY_, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
+                    Rysuj_Oczko(Pozycja_OGX_, Pozycja_OGY_, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
+                    Rysuj_Oczko(_X, Pozycja_OGY_, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
                     '###########################################################################
                     '            r o g i    d o l n e     l e w y        i      p r a w y
                     '###########################################################################|
-                    Rysuj_Oczko(Pozycja_OGX_, _Y, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
-                    Rysuj_Oczko(_X, _Y, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
+                    Rysuj_Oczko(Pozycja_OGX_, _Y, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
+                    Rysuj_Oczko(_X, _Y, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
                     If sb_Podwojne.Value = True Then
                         '###########################################################################
                         '            r o g i    g o r n e  1   l e w y   i     p r a w y   1 
                         '###########################################################################|
-                        Rysuj_Oczko(Pozycja_OGX_ + ROZNICAP, Pozycja_OGY_, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
-                        Rysuj_Oczko(_X - ROZNICAP, Pozycja_OGY_, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
+                        Rysuj_Oczko(Pozycja_OGX_ + ROZNICAP, Pozycja_OGY_, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
+                        Rysuj_Oczko(_X - ROZNICAP, Pozycja_OGY_, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
 
-                        Rysuj_Oczko(Pozycja_OGX_, Pozycja_OGY_ + ROZNICAP, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
-                        Rysuj_Oczko(_X, Pozycja_OGY_ + ROZNICAP, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
+                        Rysuj_Oczko(Pozycja_OGX_, Pozycja_OGY_ + ROZNICAP, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
+                        Rysuj_Oczko(_X, Pozycja_OGY_ + ROZNICAP, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
                         '###########################################################################
                         '            r o g i    d o l n e    1   l e w y       p o    d w o j n y m   oczkowaniu  i      p r a w y    1
                         '###########################################################################|
-                        Rysuj_Oczko(Pozycja_OGX_ + ROZNICAP, _Y, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
-                        Rysuj_Oczko(_X - ROZNICAP, _Y, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
-                        Rysuj_Oczko(Pozycja_OGX_, _Y - ROZNICAP, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
-                        Rysuj_Oczko(_X, _Y - ROZNICAP, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
+                        Rysuj_Oczko(Pozycja_OGX_ + ROZNICAP, _Y, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
+                        Rysuj_Oczko(_X - ROZNICAP, _Y, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
+                        Rysuj_Oczko(Pozycja_OGX_, _Y - ROZNICAP, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
+                        Rysuj_Oczko(_X, _Y - ROZNICAP, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
                     End If
 
                     PozycjaTop = Math.Round(((_X - Pozycja_OGX_) - ROZNICAP) * 0.35278, 0)
@@ -595,11 +595,11 @@ Namespace Impozycjoner
                             'może iść na oczkach
                             Dim PozycjaX As Single = (Imposition.ImpositionHelper.PageIndexA * ((_X - Pozycja_OGX_) / ((nud_Top.Value - 2) + 1))) + Pozycja_OGX_
                             If sb_Podwojne.Value = False Then
-                                Rysuj_Oczko(PozycjaX, Pozycja_OGY_, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
+                                Rysuj_Oczko(PozycjaX, Pozycja_OGY_, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
                             End If
                             If sb_Podwojne.Value = True Then
-                                Rysuj_Oczko(PozycjaX - (ROZNICAP / 2), Pozycja_OGY_, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
-                                Rysuj_Oczko(PozycjaX + (ROZNICAP / 2), Pozycja_OGY_, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
+                                Rysuj_Oczko(PozycjaX - (ROZNICAP / 2), Pozycja_OGY_, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
+                                Rysuj_Oczko(PozycjaX + (ROZNICAP / 2), Pozycja_OGY_, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
                             End If
                         Next
                         PozycjaTop = Math.Round((((_X - Pozycja_OGX_) - ROZNICAP) / ((nud_Top.Value - 2) + 1)) * 0.35278, 0)
@@ -611,11 +611,11 @@ Namespace Impozycjoner
                             'może iść na oczkach
                             Dim PozycjaX As Single = (Imposition.ImpositionHelper.PageIndexA * ((_X - Pozycja_OGX_) / ((nud_Bottom.Value - 2) + 1))) + Pozycja_OGX_
                             If sb_Podwojne.Value = False Then
-                                Rysuj_Oczko(PozycjaX, _Y, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
+                                Rysuj_Oczko(PozycjaX, _Y, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
                             End If
                             If sb_Podwojne.Value = True Then
-                                Rysuj_Oczko(PozycjaX - (ROZNICAP / 2), _Y, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
-                                Rysuj_Oczko(PozycjaX + (ROZNICAP / 2), _Y, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
+                                Rysuj_Oczko(PozycjaX - (ROZNICAP / 2), _Y, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
+                                Rysuj_Oczko(PozycjaX + (ROZNICAP / 2), _Y, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
                             End If
                         Next
                         PozycjaBottom = Math.Round((((_X - Pozycja_OGX_) - ROZNICAP) / ((nud_Bottom.Value - 2) + 1)) * 0.35278, 0)
@@ -632,11 +632,11 @@ Namespace Impozycjoner
                             'może iść na oczkach
                             Dim PozycjaOczkaY As Single = (Imposition.ImpositionHelper.PageIndexA * ((_Y - Pozycja_OGY_) / ((Me.nud_Left.Value - 2) + 1))) + Pozycja_OGY_
                             If sb_Podwojne.Value = False Then
-                                Rysuj_Oczko(Pozycja_OGX_, PozycjaOczkaY, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
+                                Rysuj_Oczko(Pozycja_OGX_, PozycjaOczkaY, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
                             End If
                             If sb_Podwojne.Value = True Then
-                                Rysuj_Oczko(Pozycja_OGX_, PozycjaOczkaY - (ROZNICAP / 2), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
-                                Rysuj_Oczko(Pozycja_OGX_, PozycjaOczkaY + (ROZNICAP / 2), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
+                                Rysuj_Oczko(Pozycja_OGX_, PozycjaOczkaY - (ROZNICAP / 2), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
+                                Rysuj_Oczko(Pozycja_OGX_, PozycjaOczkaY + (ROZNICAP / 2), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
                             End If
                         Next
 
@@ -650,11 +650,11 @@ Namespace Impozycjoner
                             'może iść na oczkach
                             Dim PozycjaOczkaY As Single = (Imposition.ImpositionHelper.PageIndexA * ((_Y - Pozycja_OGY_) / ((Me.nud_Right.Value - 2) + 1))) + Pozycja_OGY_
                             If sb_Podwojne.Value = False Then
-                                Rysuj_Oczko(_X, PozycjaOczkaY, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
+                                Rysuj_Oczko(_X, PozycjaOczkaY, srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
                             End If
                             If sb_Podwojne.Value = True Then
-                                Rysuj_Oczko(_X, PozycjaOczkaY - (ROZNICAP / 2), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
-                                Rysuj_Oczko(_X, PozycjaOczkaY + (ROZNICAP / 2), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, P1)
+                                Rysuj_Oczko(_X, PozycjaOczkaY - (ROZNICAP / 2), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
+                                Rysuj_Oczko(_X, PozycjaOczkaY + (ROZNICAP / 2), srednica_mzacki - (gruoscka / 2), KOLOR_RN, KOLOR_OCZKA, gruoscka, strona)
                             End If
                         Next
 
@@ -681,14 +681,14 @@ Namespace Impozycjoner
                 If sb_RamkaNetto.Value = True Then
                     ' Solid frame in KOLOR_RN, 2.8346457 pt (1 mm) wide, inset _leftPadding mm on
                     ' every side.
-                    P1.Elements.Add(New ceTe.DynamicPDF.PageElements.Rectangle(((_leftPadding / 1) * 2.8346456692913384), ((_leftPadding / 1) * 2.8346456692913384), _pageMarginTop - ((_leftPadding * 2) * 2.8346456692913384), _pageHeight - ((_leftPadding * 2) * 2.8346456692913384), KOLOR_RN, 2.8346457, ceTe.DynamicPDF.LineStyle.Solid))
+                    strona.Elements.Add(New ceTe.DynamicPDF.PageElements.Rectangle(((_leftPadding / 1) * 2.8346456692913384), ((_leftPadding / 1) * 2.8346456692913384), _pageMarginTop - ((_leftPadding * 2) * 2.8346456692913384), _pageHeight - ((_leftPadding * 2) * 2.8346456692913384), KOLOR_RN, 2.8346457, ceTe.DynamicPDF.LineStyle.Solid))
 
                 End If
 
                 '--------------------ramka brutto----------------------------------------'
                 If sb_RamkaBrutto.Value = True Then
                     ' Solid frame in KOLOR_RN whose offset comes from nud_GruboscMarkera, in mm.
-                    P1.Elements.Add(New ceTe.DynamicPDF.PageElements.Rectangle(((Me.nud_GruboscMarkera.Value / 1) * 2.8346456692913384), ((Me.nud_GruboscMarkera.Value / 1) * 2.8346456692913384), _pageMarginTop - ((Me.nud_GruboscMarkera.Value / 1) * 2.8346456692913384), _pageHeight - ((Me.nud_GruboscMarkera.Value / 1) * 2.8346456692913384), KOLOR_RN, 2.8346457, ceTe.DynamicPDF.LineStyle.Solid))
+                    strona.Elements.Add(New ceTe.DynamicPDF.PageElements.Rectangle(((Me.nud_GruboscMarkera.Value / 1) * 2.8346456692913384), ((Me.nud_GruboscMarkera.Value / 1) * 2.8346456692913384), _pageMarginTop - ((Me.nud_GruboscMarkera.Value / 1) * 2.8346456692913384), _pageHeight - ((Me.nud_GruboscMarkera.Value / 1) * 2.8346456692913384), KOLOR_RN, 2.8346457, ceTe.DynamicPDF.LineStyle.Solid))
 
                 End If
 
@@ -727,14 +727,14 @@ Namespace Impozycjoner
                 ETYKIETKA.Angle = 90
                 ETYKIETKA.Align = ceTe.DynamicPDF.TextAlign.Right
                 ETYKIETKA.VAlign = ceTe.DynamicPDF.VAlign.Center
-                P1.Elements.Add(ETYKIETKA)
+                strona.Elements.Add(ETYKIETKA)
 
                 '___________________TEKSTY LUSTRZANE________________________________________________''
                 Dim ETYKIETKA2 As New ceTe.DynamicPDF.PageElements.Label(opiss, 0, _pageHeight, _pageHeight, _pageHeight, Czcionka, Me.nud_StopienPisma.Value, KOLOR_RN)
                 ETYKIETKA2.Angle = 270.0F
                 ETYKIETKA2.Align = ceTe.DynamicPDF.TextAlign.Right
                 ETYKIETKA2.VAlign = ceTe.DynamicPDF.VAlign.Center
-                P1.Elements.Add(ETYKIETKA2)
+                strona.Elements.Add(ETYKIETKA2)
 
                 If (Me.nud_CiecPZ.Value > 0) Or (Me.nud_CiecPI.Value > 0) Then
                     If (Me.nud_CiecPZ.Value > 0) Then
@@ -744,7 +744,7 @@ Namespace Impozycjoner
                             ' to nud_CiecPZ. Each cut is a 2 pt line of constant x running the
                             ' full page height. The shared field _horizontalIndex is the loop
                             ' counter.
-                            P1.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(_eyeSizes(_horizontalIndex), 0, _eyeSizes(_horizontalIndex), _pageHeight, 2.0, _magentaColor, ceTe.DynamicPDF.LineStyle.Solid))
+                            strona.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(_eyeSizes(_horizontalIndex), 0, _eyeSizes(_horizontalIndex), _pageHeight, 2.0, _magentaColor, ceTe.DynamicPDF.LineStyle.Solid))
 
                             '##################################################################################################################################''
                             '                          o d l a d k i
@@ -754,11 +754,11 @@ Namespace Impozycjoner
                                 ' A fold-tab guide is a dashed line TabNumeric mm to the right of
                                 ' the cut when sb_ZzPrawej is on, and to the left when it is off.
                                 ' It is not drawn when TabNumeric is 0.
-                                P1.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(_eyeSizes(_horizontalIndex) + (Me.TabNumeric.Value * 2.8346456692913384), 0, _eyeSizes(_horizontalIndex) + (Me.TabNumeric.Value * 2.8346456692913384), _pageHeight, 1.0, _magentaColor, ceTe.DynamicPDF.LineStyle.DashLarge))
+                                strona.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(_eyeSizes(_horizontalIndex) + (Me.TabNumeric.Value * 2.8346456692913384), 0, _eyeSizes(_horizontalIndex) + (Me.TabNumeric.Value * 2.8346456692913384), _pageHeight, 1.0, _magentaColor, ceTe.DynamicPDF.LineStyle.DashLarge))
                             End If
                             'lewa strona
                             If (Me.sb_ZzPrawej.Value = False) And (Me.TabNumeric.Value > 0) Then
-                                P1.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(_eyeSizes(_horizontalIndex) - (Me.TabNumeric.Value * 2.8346456692913384), 0, _eyeSizes(_horizontalIndex) - (Me.TabNumeric.Value * 2.8346456692913384), _pageHeight, 1.0, _magentaColor, ceTe.DynamicPDF.LineStyle.DashLarge))
+                                strona.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(_eyeSizes(_horizontalIndex) - (Me.TabNumeric.Value * 2.8346456692913384), 0, _eyeSizes(_horizontalIndex) - (Me.TabNumeric.Value * 2.8346456692913384), _pageHeight, 1.0, _magentaColor, ceTe.DynamicPDF.LineStyle.DashLarge))
                             End If
                         Next
 
@@ -770,7 +770,7 @@ Namespace Impozycjoner
                             ' _eyeOffsets holds the y positions of the cuts, for indices 1 to
                             ' nud_CiecPI. Each cut is a line of constant y across the full page
                             ' width.
-                            P1.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(0, _eyeOffsets(_startIndex), _pageMarginTop, _eyeOffsets(_startIndex), 2.0, _magentaColor, ceTe.DynamicPDF.LineStyle.Solid))
+                            strona.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(0, _eyeOffsets(_startIndex), _pageMarginTop, _eyeOffsets(_startIndex), 2.0, _magentaColor, ceTe.DynamicPDF.LineStyle.Solid))
 
                             '##################################################################################################################################''
                             '                          o d l a d k a   D O L
@@ -778,14 +778,14 @@ Namespace Impozycjoner
                             If (Me.sb_ZDolu.Value = True) And (Me.nud_ZakladkaGD.Value > 0) Then
                                 ' The fold-tab guide is drawn nud_ZakladkaGD mm below the cut when
                                 ' sb_ZDolu is on, and above it when it is off.
-                                P1.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(0, _eyeOffsets(_startIndex) + (Me.nud_ZakladkaGD.Value * 2.8346456692913384), _pageMarginTop, _eyeOffsets(_startIndex) + (Me.nud_ZakladkaGD.Value * 2.8346456692913384), 1.0, _magentaColor, ceTe.DynamicPDF.LineStyle.DashLarge))
+                                strona.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(0, _eyeOffsets(_startIndex) + (Me.nud_ZakladkaGD.Value * 2.8346456692913384), _pageMarginTop, _eyeOffsets(_startIndex) + (Me.nud_ZakladkaGD.Value * 2.8346456692913384), 1.0, _magentaColor, ceTe.DynamicPDF.LineStyle.DashLarge))
                             End If
 
                             '##################################################################################################################################''
                             '                          o d l a d k a   G O R A 
                             '##################################################################################################################################''
                             If (Me.sb_ZDolu.Value = False) And (Me.nud_ZakladkaGD.Value > 0) Then
-                                P1.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(0, _eyeOffsets(_startIndex) - (Me.nud_ZakladkaGD.Value * 2.8346456692913384), _pageMarginTop, _eyeOffsets(_startIndex) - (Me.nud_ZakladkaGD.Value * 2.8346456692913384), 1.0, _magentaColor, ceTe.DynamicPDF.LineStyle.DashLarge))
+                                strona.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(0, _eyeOffsets(_startIndex) - (Me.nud_ZakladkaGD.Value * 2.8346456692913384), _pageMarginTop, _eyeOffsets(_startIndex) - (Me.nud_ZakladkaGD.Value * 2.8346456692913384), 1.0, _magentaColor, ceTe.DynamicPDF.LineStyle.DashLarge))
                             End If
 
                         Next
@@ -829,7 +829,7 @@ Namespace Impozycjoner
                                 _labelGrid(_horizontalIndex, _startIndex).Align = ceTe.DynamicPDF.TextAlign.Right
                                 _labelGrid(_horizontalIndex, _startIndex).VAlign = ceTe.DynamicPDF.VAlign.Bottom
 
-                                P1.Elements.Add(_labelGrid(_horizontalIndex, _startIndex))
+                                strona.Elements.Add(_labelGrid(_horizontalIndex, _startIndex))
                             Catch ex As Exception
                             End Try
 
@@ -839,7 +839,7 @@ Namespace Impozycjoner
 
                 End If
 
-                pdfFile.Pages.Add(P1)
+                pdfFile.Pages.Add(strona)
 
                 'obsluga metadanych
                 pdfFile.Producer = My.Settings.docProducer
