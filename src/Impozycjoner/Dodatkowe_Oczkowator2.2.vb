@@ -132,15 +132,15 @@ Namespace Impozycjoner
 
                 Dim strona As New ceTe.DynamicPDF.Page(Imposition.ImpositionHelper.ImageWidthMm, Imposition.ImpositionHelper.ImageHeightMm, 0)
 
-                ' _pageMarginTop holds the full page width in points, and _pageHeight the full
+                ' _pageWidth holds the full page width in points, and _pageHeight the full
                 ' height. Each is the imported size plus the added bleed (nud_SpadDodany mm) on
                 ' both sides. 2.8346456692913384 is 72 / 25.4, points per millimetre. Example:
                 ' 2834.65 pt with 5 mm bleed gives 2834.65 + 28.35 = 2863.0 pt. Everything drawn
                 ' below is placed relative to these two values.
-                _pageMarginTop = Imposition.ImpositionHelper.ImageWidthMm + 2 * Me.nud_SpadDodany.Value * 2.8346456692913384
+                _pageWidth = Imposition.ImpositionHelper.ImageWidthMm + 2 * Me.nud_SpadDodany.Value * 2.8346456692913384
                 _pageHeight = Imposition.ImpositionHelper.ImageHeightMm + (2 * Me.nud_SpadDodany.Value * 2.8346456692913384)
 
-                strona = New ceTe.DynamicPDF.Page(_pageMarginTop, _pageHeight, 0)
+                strona = New ceTe.DynamicPDF.Page(_pageWidth, _pageHeight, 0)
 
                 Dim areX As ceTe.DynamicPDF.Merger.ImportedPageArea = Nothing
                 ' The whole source page is placed at scale 1, offset by the bleed on both axes, so
@@ -149,7 +149,7 @@ Namespace Impozycjoner
 
                 'UMIESZCZANIE SPADU DO PDF
                 If (Me.nud_SpadDodany.Value > 0) And (Me.sb_WypelnienieWycinkiem.Value = False) Then
-                    strona.Elements.Add(New ceTe.DynamicPDF.PageElements.Rectangle(0, 0, _pageMarginTop, _pageHeight, 0, KOLOR_M))
+                    strona.Elements.Add(New ceTe.DynamicPDF.PageElements.Rectangle(0, 0, _pageWidth, _pageHeight, 0, KOLOR_M))
                 Else
                     Dim areXLeft As ceTe.DynamicPDF.Merger.ImportedPageArea = Nothing
                     areXLeft = New ceTe.DynamicPDF.Merger.ImportedPageArea(Path_X, numer_strony, 0, Me.nud_SpadDodany.Value * 2.8346456692913384, (1 / 1))
@@ -167,7 +167,7 @@ Namespace Impozycjoner
                     Dim areXRight As ceTe.DynamicPDF.Merger.ImportedPageArea = Nothing
                     ' The right strip is placed so that it ends at the page's right edge. Its left
                     ' and right clip values are the mirror of the left strip's.
-                    areXRight = New ceTe.DynamicPDF.Merger.ImportedPageArea(Path_X, numer_strony, (_pageMarginTop - (OwlNumeric.Value + SwlNumeric.Value + Me.nud_SpadDodany.Value) * 2.8346456692913384), (Me.nud_SpadDodany.Value * 2.8346456692913384), (1 / 1))
+                    areXRight = New ceTe.DynamicPDF.Merger.ImportedPageArea(Path_X, numer_strony, (_pageWidth - (OwlNumeric.Value + SwlNumeric.Value + Me.nud_SpadDodany.Value) * 2.8346456692913384), (Me.nud_SpadDodany.Value * 2.8346456692913384), (1 / 1))
                     areXRight.Contents.ClipLeft = Imposition.ImpositionHelper.ImageWidthMm - ((OwlNumeric.Value + SwlNumeric.Value) * 2.8346456692913384)
                     areXRight.Contents.ClipRight = OwlNumeric.Value * 2.8346456692913384
                     areXRight.Contents.ClipTop = 0
@@ -207,7 +207,7 @@ Namespace Impozycjoner
                     areLeftTopCorner.Height = (OwlNumeric.Value + SwlNumeric.Value + Me.nud_SpadDodany.Value) * 2.8346456692913384
 
                     Dim areRightTopCorner As ceTe.DynamicPDF.Merger.ImportedPageArea = Nothing
-                    areRightTopCorner = New ceTe.DynamicPDF.Merger.ImportedPageArea(Path_X, numer_strony, (_pageMarginTop - (OwlNumeric.Value + SwlNumeric.Value + Me.nud_SpadDodany.Value) * 2.8346456692913384), 0, (1 / 1))
+                    areRightTopCorner = New ceTe.DynamicPDF.Merger.ImportedPageArea(Path_X, numer_strony, (_pageWidth - (OwlNumeric.Value + SwlNumeric.Value + Me.nud_SpadDodany.Value) * 2.8346456692913384), 0, (1 / 1))
 
                     areRightTopCorner.Contents.ClipLeft = Imposition.ImpositionHelper.ImageWidthMm - ((OwlNumeric.Value + SwlNumeric.Value) * 2.8346456692913384)
                     areRightTopCorner.Contents.ClipRight = OwlNumeric.Value * 2.8346456692913384
@@ -227,7 +227,7 @@ Namespace Impozycjoner
                     areLeftBottomCorner.Height = (OwlNumeric.Value + SwlNumeric.Value + Me.nud_SpadDodany.Value) * 2.8346456692913384
 
                     Dim areRightBottomCorner As ceTe.DynamicPDF.Merger.ImportedPageArea = Nothing
-                    areRightBottomCorner = New ceTe.DynamicPDF.Merger.ImportedPageArea(Path_X, numer_strony, (_pageMarginTop - (OwlNumeric.Value + SwlNumeric.Value + Me.nud_SpadDodany.Value) * 2.8346456692913384), (_pageHeight - (OwlNumeric.Value + SwlNumeric.Value + Me.nud_SpadDodany.Value) * 2.8346456692913384), (1 / 1))
+                    areRightBottomCorner = New ceTe.DynamicPDF.Merger.ImportedPageArea(Path_X, numer_strony, (_pageWidth - (OwlNumeric.Value + SwlNumeric.Value + Me.nud_SpadDodany.Value) * 2.8346456692913384), (_pageHeight - (OwlNumeric.Value + SwlNumeric.Value + Me.nud_SpadDodany.Value) * 2.8346456692913384), (1 / 1))
                     areRightBottomCorner.Contents.ClipLeft = Imposition.ImpositionHelper.ImageWidthMm - ((OwlNumeric.Value + SwlNumeric.Value) * 2.8346456692913384)
                     areRightBottomCorner.Contents.ClipRight = OwlNumeric.Value * 2.8346456692913384
                     areRightBottomCorner.Contents.ClipTop = Imposition.ImpositionHelper.ImageHeightMm - ((OwlNumeric.Value + SwlNumeric.Value) * 2.8346456692913384)
@@ -252,10 +252,10 @@ Namespace Impozycjoner
                 strona.Elements.Add(areX)
 
                 '_________________RAMKA NETTO______________________________________________''
-                strona.Elements.Add(New ceTe.DynamicPDF.PageElements.Rectangle((_leftPadding * 2) * 2.8346456692913384, (_leftPadding * 2) * 2.8346456692913384, _pageMarginTop - (((_leftPadding * 2) * 2.8346456692913384) * 2), _pageHeight - (((_leftPadding * 2) * 2.8346456692913384) * 2), _cyanColor, 1.0, ceTe.DynamicPDF.LineStyle.Dash))
+                strona.Elements.Add(New ceTe.DynamicPDF.PageElements.Rectangle((_leftPadding * 2) * 2.8346456692913384, (_leftPadding * 2) * 2.8346456692913384, _pageWidth - (((_leftPadding * 2) * 2.8346456692913384) * 2), _pageHeight - (((_leftPadding * 2) * 2.8346456692913384) * 2), _cyanColor, 1.0, ceTe.DynamicPDF.LineStyle.Dash))
 
                 '__________________RAMKA BRUTTO_________________________________________________''
-                strona.Elements.Add(New ceTe.DynamicPDF.PageElements.Rectangle((_leftPadding / 1) * 2.8346456692913384, (_leftPadding / 1) * 2.8346456692913384, _pageMarginTop - ((_leftPadding * 2) * 2.8346456692913384), _pageHeight - ((_leftPadding * 2) * 2.8346456692913384), _cyanColor, 1.0, ceTe.DynamicPDF.LineStyle.Dash)) '_pageMarginTop - ramka szerokosc, _pageHeight - wysokosc 
+                strona.Elements.Add(New ceTe.DynamicPDF.PageElements.Rectangle((_leftPadding / 1) * 2.8346456692913384, (_leftPadding / 1) * 2.8346456692913384, _pageWidth - ((_leftPadding * 2) * 2.8346456692913384), _pageHeight - ((_leftPadding * 2) * 2.8346456692913384), _cyanColor, 1.0, ceTe.DynamicPDF.LineStyle.Dash)) '_pageWidth - ramka szerokosc, _pageHeight - wysokosc 
 
                 '------------------------zmienne dla pozycji oczkowania odcinka gornego------------------------------------'
                 Dim Pozycja_OGX_ As Single = 0
@@ -272,12 +272,12 @@ Namespace Impozycjoner
                     ' appear only in Back mode.
                     strona.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(0, (_leftPadding * 2) * 2.8346456692913384, (_leftPadding * 2) * 2.8346456692913384, 0, 1.0, _cyanColor, ceTe.DynamicPDF.LineStyle.DashLarge))
                     strona.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(0, _pageHeight - ((_leftPadding * 2) * 2.8346456692913384), (_leftPadding * 2) * 2.8346456692913384, _pageHeight, 1.0, _cyanColor, ceTe.DynamicPDF.LineStyle.DashLarge))
-                    strona.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(_pageMarginTop - ((_leftPadding * 2) * 2.8346456692913384), 0, _pageMarginTop, (_leftPadding * 2) * 2.8346456692913384, 1.0, _cyanColor, ceTe.DynamicPDF.LineStyle.DashLarge))
-                    strona.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(_pageMarginTop - ((_leftPadding * 2) * 2.8346456692913384), _pageHeight, _pageMarginTop, _pageHeight - ((_leftPadding * 2) * 2.8346456692913384), 1.0, _cyanColor, ceTe.DynamicPDF.LineStyle.DashLarge))
+                    strona.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(_pageWidth - ((_leftPadding * 2) * 2.8346456692913384), 0, _pageWidth, (_leftPadding * 2) * 2.8346456692913384, 1.0, _cyanColor, ceTe.DynamicPDF.LineStyle.DashLarge))
+                    strona.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(_pageWidth - ((_leftPadding * 2) * 2.8346456692913384), _pageHeight, _pageWidth, _pageHeight - ((_leftPadding * 2) * 2.8346456692913384), 1.0, _cyanColor, ceTe.DynamicPDF.LineStyle.DashLarge))
 
                     Pozycja_OGX_ = ((_leftPadding / 2) * 3) * 2.8346456692913384
                     Pozycja_OGY_ = ((_leftPadding / 2) * 3) * 2.8346456692913384
-                    _X = _pageMarginTop - (((_leftPadding / 2) * 3) * 2.8346456692913384)
+                    _X = _pageWidth - (((_leftPadding / 2) * 3) * 2.8346456692913384)
                     _Y = _pageHeight - (((_leftPadding / 2) * 3) * 2.8346456692913384)
 
                     '###########################################################################
@@ -430,7 +430,7 @@ Namespace Impozycjoner
                     ' drawn.
                     Pozycja_OGX_ = ((_leftPadding / 2) * 3) * 2.8346456692913384
                     Pozycja_OGY_ = ((_leftPadding / 2) * 3) * 2.8346456692913384
-                    _X = _pageMarginTop - (((_leftPadding / 2) * 3) * 2.8346456692913384)
+                    _X = _pageWidth - (((_leftPadding / 2) * 3) * 2.8346456692913384)
                     _Y = _pageHeight - (((_leftPadding / 2) * 3) * 2.8346456692913384)
 
                     '###########################################################################
@@ -554,7 +554,7 @@ Namespace Impozycjoner
                     ' pt.
                     Pozycja_OGX_ = (Me.nud_Odsuniecie.Value + (_leftPadding * 1)) * 2.8346456692913384
                     Pozycja_OGY_ = (Me.nud_Odsuniecie.Value + (_leftPadding * 1)) * 2.8346456692913384
-                    _X = _pageMarginTop - ((Me.nud_Odsuniecie.Value + (_leftPadding * 1)) * 2.8346456692913384)
+                    _X = _pageWidth - ((Me.nud_Odsuniecie.Value + (_leftPadding * 1)) * 2.8346456692913384)
                     _Y = _pageHeight - ((Me.nud_Odsuniecie.Value + (_leftPadding * 1)) * 2.8346456692913384)
 
                     '###########################################################################
@@ -681,14 +681,14 @@ Namespace Impozycjoner
                 If sb_RamkaNetto.Value = True Then
                     ' Solid frame in KOLOR_RN, 2.8346457 pt (1 mm) wide, inset _leftPadding mm on
                     ' every side.
-                    strona.Elements.Add(New ceTe.DynamicPDF.PageElements.Rectangle(((_leftPadding / 1) * 2.8346456692913384), ((_leftPadding / 1) * 2.8346456692913384), _pageMarginTop - ((_leftPadding * 2) * 2.8346456692913384), _pageHeight - ((_leftPadding * 2) * 2.8346456692913384), KOLOR_RN, 2.8346457, ceTe.DynamicPDF.LineStyle.Solid))
+                    strona.Elements.Add(New ceTe.DynamicPDF.PageElements.Rectangle(((_leftPadding / 1) * 2.8346456692913384), ((_leftPadding / 1) * 2.8346456692913384), _pageWidth - ((_leftPadding * 2) * 2.8346456692913384), _pageHeight - ((_leftPadding * 2) * 2.8346456692913384), KOLOR_RN, 2.8346457, ceTe.DynamicPDF.LineStyle.Solid))
 
                 End If
 
                 '--------------------ramka brutto----------------------------------------'
                 If sb_RamkaBrutto.Value = True Then
                     ' Solid frame in KOLOR_RN whose offset comes from nud_GruboscMarkera, in mm.
-                    strona.Elements.Add(New ceTe.DynamicPDF.PageElements.Rectangle(((Me.nud_GruboscMarkera.Value / 1) * 2.8346456692913384), ((Me.nud_GruboscMarkera.Value / 1) * 2.8346456692913384), _pageMarginTop - ((Me.nud_GruboscMarkera.Value / 1) * 2.8346456692913384), _pageHeight - ((Me.nud_GruboscMarkera.Value / 1) * 2.8346456692913384), KOLOR_RN, 2.8346457, ceTe.DynamicPDF.LineStyle.Solid))
+                    strona.Elements.Add(New ceTe.DynamicPDF.PageElements.Rectangle(((Me.nud_GruboscMarkera.Value / 1) * 2.8346456692913384), ((Me.nud_GruboscMarkera.Value / 1) * 2.8346456692913384), _pageWidth - ((Me.nud_GruboscMarkera.Value / 1) * 2.8346456692913384), _pageHeight - ((Me.nud_GruboscMarkera.Value / 1) * 2.8346456692913384), KOLOR_RN, 2.8346457, ceTe.DynamicPDF.LineStyle.Solid))
 
                 End If
 
@@ -723,7 +723,7 @@ Namespace Impozycjoner
                 Czcionka.Embed = True
                 '######################################################################################''
                 '   k s z t a l t o w a n i e   l a b e l  ' i
-                Dim ETYKIETKA As New ceTe.DynamicPDF.PageElements.Label(opiss, _pageMarginTop, 0, _pageHeight, _pageMarginTop, Czcionka, Me.nud_StopienPisma.Value, KOLOR_RN)
+                Dim ETYKIETKA As New ceTe.DynamicPDF.PageElements.Label(opiss, _pageWidth, 0, _pageHeight, _pageWidth, Czcionka, Me.nud_StopienPisma.Value, KOLOR_RN)
                 ETYKIETKA.Angle = 90
                 ETYKIETKA.Align = ceTe.DynamicPDF.TextAlign.Right
                 ETYKIETKA.VAlign = ceTe.DynamicPDF.VAlign.Center
@@ -770,7 +770,7 @@ Namespace Impozycjoner
                             ' _eyeOffsets holds the y positions of the cuts, for indices 1 to
                             ' nud_CiecPI. Each cut is a line of constant y across the full page
                             ' width.
-                            strona.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(0, _eyeOffsets(_startIndex), _pageMarginTop, _eyeOffsets(_startIndex), 2.0, _magentaColor, ceTe.DynamicPDF.LineStyle.Solid))
+                            strona.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(0, _eyeOffsets(_startIndex), _pageWidth, _eyeOffsets(_startIndex), 2.0, _magentaColor, ceTe.DynamicPDF.LineStyle.Solid))
 
                             '##################################################################################################################################''
                             '                          o d l a d k a   D O L
@@ -778,14 +778,14 @@ Namespace Impozycjoner
                             If (Me.sb_ZDolu.Value = True) And (Me.nud_ZakladkaGD.Value > 0) Then
                                 ' The fold-tab guide is drawn nud_ZakladkaGD mm below the cut when
                                 ' sb_ZDolu is on, and above it when it is off.
-                                strona.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(0, _eyeOffsets(_startIndex) + (Me.nud_ZakladkaGD.Value * 2.8346456692913384), _pageMarginTop, _eyeOffsets(_startIndex) + (Me.nud_ZakladkaGD.Value * 2.8346456692913384), 1.0, _magentaColor, ceTe.DynamicPDF.LineStyle.DashLarge))
+                                strona.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(0, _eyeOffsets(_startIndex) + (Me.nud_ZakladkaGD.Value * 2.8346456692913384), _pageWidth, _eyeOffsets(_startIndex) + (Me.nud_ZakladkaGD.Value * 2.8346456692913384), 1.0, _magentaColor, ceTe.DynamicPDF.LineStyle.DashLarge))
                             End If
 
                             '##################################################################################################################################''
                             '                          o d l a d k a   G O R A 
                             '##################################################################################################################################''
                             If (Me.sb_ZDolu.Value = False) And (Me.nud_ZakladkaGD.Value > 0) Then
-                                strona.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(0, _eyeOffsets(_startIndex) - (Me.nud_ZakladkaGD.Value * 2.8346456692913384), _pageMarginTop, _eyeOffsets(_startIndex) - (Me.nud_ZakladkaGD.Value * 2.8346456692913384), 1.0, _magentaColor, ceTe.DynamicPDF.LineStyle.DashLarge))
+                                strona.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(0, _eyeOffsets(_startIndex) - (Me.nud_ZakladkaGD.Value * 2.8346456692913384), _pageWidth, _eyeOffsets(_startIndex) - (Me.nud_ZakladkaGD.Value * 2.8346456692913384), 1.0, _magentaColor, ceTe.DynamicPDF.LineStyle.DashLarge))
                             End If
 
                         Next
@@ -807,9 +807,9 @@ Namespace Impozycjoner
                                     ' spans the whole page. Example: cuts at 500 and 1200 pt on a
                                     ' 2000 pt page give widths 700 and 800 pt for cells 1 and 2.
                                     If _horizontalIndex < Me.nud_CiecPZ.Value Then Width_Ob = (_eyeSizes(_horizontalIndex + 1) - _eyeSizes(_horizontalIndex))
-                                    If _horizontalIndex = Me.nud_CiecPZ.Value Then Width_Ob = _pageMarginTop - _eyeSizes(_horizontalIndex)
+                                    If _horizontalIndex = Me.nud_CiecPZ.Value Then Width_Ob = _pageWidth - _eyeSizes(_horizontalIndex)
                                 End If
-                                If (Me.nud_CiecPZ.Value = 0) Then Width_Ob = _pageMarginTop
+                                If (Me.nud_CiecPZ.Value = 0) Then Width_Ob = _pageWidth
 
                                 Dim Height_Ob As Single = 0
                                 If Me.nud_CiecPI.Value > 0 Then

@@ -133,14 +133,14 @@ Partial Public Class Dodatkowe_Oczkowator2
             'tworzymy bazową strone
             'nowsze wymiary
             'dorobiony spad
-            _pageMarginTop = Convert.ToSingle(Imposition.ImpositionHelper.ImageWidthMm + (nud_SpadDodany.Value * 2 * 2.8346456692913384))
-            ' _pageMarginTop holds the output page width and _pageHeight its height. Each is the
+            _pageWidth = Convert.ToSingle(Imposition.ImpositionHelper.ImageWidthMm + (nud_SpadDodany.Value * 2 * 2.8346456692913384))
+            ' _pageWidth holds the output page width and _pageHeight its height. Each is the
             ' source size plus the added bleed on both sides, so a 3 mm bleed adds 2 × 3 × 2.8346
             ' = 17.01 pt to each.
             _pageHeight = Convert.ToSingle(Imposition.ImpositionHelper.ImageHeightMm + (nud_SpadDodany.Value * 2 * 2.8346456692913384))
             ' The page is rebuilt at the bled size. All later coordinates, including eyelets,
             ' frames and captions, are measured on this page.
-            ptemp = New Page(_pageMarginTop, _pageHeight, 0)
+            ptemp = New Page(_pageWidth, _pageHeight, 0)
 
             Dim ImportedPageArea1 As ImportedPageArea = Nothing
             ' The source page sits at scale 1, offset by the bleed on both axes, so the bleed band
@@ -155,7 +155,7 @@ Partial Public Class Dodatkowe_Oczkowator2
                 ' The whole page is painted in the bleed colour, and then the image area is
                 ' painted CMYK white. This way the bleed colour shows only in the margin around
                 ' the source page.
-                ptemp.Elements.Add(New Rectangle(0, 0, _pageMarginTop, _pageHeight, 0, KolorCutDodatkowy))
+                ptemp.Elements.Add(New Rectangle(0, 0, _pageWidth, _pageHeight, 0, KolorCutDodatkowy))
                 ptemp.Elements.Add(New Rectangle(Convert.ToSingle(nud_SpadDodany.Value * 2.8346456692913384), Convert.ToSingle(nud_SpadDodany.Value * 2.8346456692913384), Imposition.ImpositionHelper.ImageWidthMm, Imposition.ImpositionHelper.ImageHeightMm, 0, New CmykColor(0, 0, 0, 0)))
             Else
                 ' This is the left strip. The clips keep only the source band from OwlNumeric to
@@ -173,7 +173,7 @@ Partial Public Class Dodatkowe_Oczkowator2
 
                 ' The right strip mirrors the left one. It keeps the band ending OwlNumeric mm
                 ' inside the right edge and is placed so it ends at the right page edge.
-                Dim ImportedPageArea3 = New ImportedPageArea(SciezkaPliku, NrStrony, Convert.ToSingle(_pageMarginTop - ((OwlNumeric.Value + SwlNumeric.Value + nud_SpadDodany.Value) * 2.8346456692913384)), Convert.ToSingle(nud_SpadDodany.Value * 2.8346456692913384), 1)
+                Dim ImportedPageArea3 = New ImportedPageArea(SciezkaPliku, NrStrony, Convert.ToSingle(_pageWidth - ((OwlNumeric.Value + SwlNumeric.Value + nud_SpadDodany.Value) * 2.8346456692913384)), Convert.ToSingle(nud_SpadDodany.Value * 2.8346456692913384), 1)
                 ImportedPageArea3.Contents.ClipLeft = Convert.ToSingle(Imposition.ImpositionHelper.ImageWidthMm - ((OwlNumeric.Value + SwlNumeric.Value) * 2.8346456692913384))
                 ImportedPageArea3.Contents.ClipRight = Convert.ToSingle(OwlNumeric.Value * 2.8346456692913384)
                 ImportedPageArea3.Contents.ClipTop = 0
@@ -211,7 +211,7 @@ Partial Public Class Dodatkowe_Oczkowator2
                 ImportedPageArea6.Width = Convert.ToSingle((OwlNumeric.Value + SwlNumeric.Value + nud_SpadDodany.Value) * 2.8346456692913384)
                 ImportedPageArea6.Height = Convert.ToSingle((OwlNumeric.Value + SwlNumeric.Value + nud_SpadDodany.Value) * 2.8346456692913384)
 
-                Dim ImportedPageArea7 = New ImportedPageArea(SciezkaPliku, NrStrony, Convert.ToSingle(_pageMarginTop - ((OwlNumeric.Value + SwlNumeric.Value + nud_SpadDodany.Value) * 2.8346456692913384)), 0, 1)
+                Dim ImportedPageArea7 = New ImportedPageArea(SciezkaPliku, NrStrony, Convert.ToSingle(_pageWidth - ((OwlNumeric.Value + SwlNumeric.Value + nud_SpadDodany.Value) * 2.8346456692913384)), 0, 1)
                 ImportedPageArea7.Contents.ClipLeft = Convert.ToSingle(Imposition.ImpositionHelper.ImageWidthMm - ((OwlNumeric.Value + SwlNumeric.Value) * 2.8346456692913384))
                 ImportedPageArea7.Contents.ClipRight = Convert.ToSingle(OwlNumeric.Value * 2.8346456692913384)
                 ImportedPageArea7.Contents.ClipTop = Convert.ToSingle(OwlNumeric.Value * 2.8346456692913384)
@@ -227,7 +227,7 @@ Partial Public Class Dodatkowe_Oczkowator2
                 ImportedPageArea8.Width = Convert.ToSingle((OwlNumeric.Value + SwlNumeric.Value + nud_SpadDodany.Value) * 2.8346456692913384)
                 ImportedPageArea8.Height = Convert.ToSingle((OwlNumeric.Value + SwlNumeric.Value + nud_SpadDodany.Value) * 2.8346456692913384)
 
-                Dim ImportedPageArea9 = New ImportedPageArea(SciezkaPliku, NrStrony, Convert.ToSingle(_pageMarginTop - ((OwlNumeric.Value + SwlNumeric.Value + nud_SpadDodany.Value) * 2.8346456692913384)), Convert.ToSingle(_pageHeight - ((OwlNumeric.Value + SwlNumeric.Value + nud_SpadDodany.Value) * 2.8346456692913384)), 1)
+                Dim ImportedPageArea9 = New ImportedPageArea(SciezkaPliku, NrStrony, Convert.ToSingle(_pageWidth - ((OwlNumeric.Value + SwlNumeric.Value + nud_SpadDodany.Value) * 2.8346456692913384)), Convert.ToSingle(_pageHeight - ((OwlNumeric.Value + SwlNumeric.Value + nud_SpadDodany.Value) * 2.8346456692913384)), 1)
                 ImportedPageArea9.Contents.ClipLeft = Convert.ToSingle(Imposition.ImpositionHelper.ImageWidthMm - ((OwlNumeric.Value + SwlNumeric.Value) * 2.8346456692913384))
                 ImportedPageArea9.Contents.ClipRight = Convert.ToSingle(OwlNumeric.Value * 2.8346456692913384)
                 ImportedPageArea9.Contents.ClipTop = Convert.ToSingle(Imposition.ImpositionHelper.ImageHeightMm - ((OwlNumeric.Value + SwlNumeric.Value) * 2.8346456692913384))
@@ -273,7 +273,7 @@ Partial Public Class Dodatkowe_Oczkowator2
                 UstawieniaA3Top = ((_leftPadding / 2) * 3) * 2.8346456692913384
                 UstawieniaA3Bottom = ((_leftPadding / 2) * 3) * 2.8346456692913384
 
-                UstawieniaA3Left = _pageMarginTop - (((_leftPadding / 2) * 3) * 2.8346456692913384)
+                UstawieniaA3Left = _pageWidth - (((_leftPadding / 2) * 3) * 2.8346456692913384)
                 ' In this mode, rows are then moved _leftPadding toward the edge and columns
                 ' likewise. The top row sits at 0.5 × padding (5 mm for 10 mm) while its corner
                 ' eyelets keep x at 1.5 × padding. As a result, each corner gets one eyelet on the
@@ -398,7 +398,7 @@ Partial Public Class Dodatkowe_Oczkowator2
                 UstawieniaA3Top = ((_leftPadding / 2) * 3) * 2.8346456692913384
                 UstawieniaA3Bottom = ((_leftPadding / 2) * 3) * 2.8346456692913384
 
-                UstawieniaA3Left = _pageMarginTop - (((_leftPadding / 2) * 3) * 2.8346456692913384)
+                UstawieniaA3Left = _pageWidth - (((_leftPadding / 2) * 3) * 2.8346456692913384)
                 UstawieniaA3Right = _pageHeight - (((_leftPadding / 2) * 3) * 2.8346456692913384)
 
 
@@ -501,7 +501,7 @@ Partial Public Class Dodatkowe_Oczkowator2
                 UstawieniaA3Top = Convert.ToSingle((nud_Odsuniecie.Value + _leftPadding) * 2.8346456692913384)
                 UstawieniaA3Bottom = Convert.ToSingle((nud_Odsuniecie.Value + _leftPadding) * 2.8346456692913384)
 
-                UstawieniaA3Left = Convert.ToSingle(_pageMarginTop - ((nud_Odsuniecie.Value + _leftPadding) * 2.8346456692913384))
+                UstawieniaA3Left = Convert.ToSingle(_pageWidth - ((nud_Odsuniecie.Value + _leftPadding) * 2.8346456692913384))
                 UstawieniaA3Right = Convert.ToSingle(_pageHeight - ((nud_Odsuniecie.Value + _leftPadding) * 2.8346456692913384))
                 'narozniki
                 Rysuj_Oczko(UstawieniaA3Top, UstawieniaA3Bottom, PromienOczka - (Linia / 2), KolorKonturu, KolorCut, Linia, ptemp)
@@ -594,11 +594,11 @@ Partial Public Class Dodatkowe_Oczkowator2
             If sb_RamkaNetto.Value = True Then
                 ' This is the net frame, inset _leftPadding on every side. Its line width of 72 /
                 ' 25.4 pt equals 1 mm.
-                ptemp.Elements.Add(New Rectangle(Convert.ToSingle(_leftPadding / 1 * 2.8346456692913384), Convert.ToSingle(_leftPadding / 1 * 2.8346456692913384), Convert.ToSingle(_pageMarginTop - (_leftPadding * 2 * 2.8346456692913384)), Convert.ToSingle(_pageHeight - (_leftPadding * 2 * 2.8346456692913384)), KolorKonturu, Convert.ToSingle(72 / 25.4), LineStyle.Solid))
+                ptemp.Elements.Add(New Rectangle(Convert.ToSingle(_leftPadding / 1 * 2.8346456692913384), Convert.ToSingle(_leftPadding / 1 * 2.8346456692913384), Convert.ToSingle(_pageWidth - (_leftPadding * 2 * 2.8346456692913384)), Convert.ToSingle(_pageHeight - (_leftPadding * 2 * 2.8346456692913384)), KolorKonturu, Convert.ToSingle(72 / 25.4), LineStyle.Solid))
             End If
             If sb_RamkaBrutto.Value = True Then
                 ' This is the gross frame, inset by the marker thickness, with the same 1 mm line.
-                ptemp.Elements.Add(New Rectangle(Convert.ToSingle((nud_GruboscMarkera.Value / 1) * 2.8346456692913384), Convert.ToSingle((nud_GruboscMarkera.Value / 1) * 2.8346456692913384), Convert.ToSingle(_pageMarginTop - ((nud_GruboscMarkera.Value / 1) * 2 * 2.8346456692913384)), Convert.ToSingle(_pageHeight - ((nud_GruboscMarkera.Value / 1) * 2 * 2.8346456692913384)), KolorKonturu, Convert.ToSingle(72 / 25.4), LineStyle.Solid))
+                ptemp.Elements.Add(New Rectangle(Convert.ToSingle((nud_GruboscMarkera.Value / 1) * 2.8346456692913384), Convert.ToSingle((nud_GruboscMarkera.Value / 1) * 2.8346456692913384), Convert.ToSingle(_pageWidth - ((nud_GruboscMarkera.Value / 1) * 2 * 2.8346456692913384)), Convert.ToSingle(_pageHeight - ((nud_GruboscMarkera.Value / 1) * 2 * 2.8346456692913384)), KolorKonturu, Convert.ToSingle(72 / 25.4), LineStyle.Solid))
             End If
 
             'opis pliku
@@ -637,14 +637,14 @@ Partial Public Class Dodatkowe_Oczkowator2
             ' they run along the two side edges in opposite directions. Each box is as long as the
             ' page height. Font size comes in points from nud_StopienPisma, and the colour is the
             ' contour colour.
-            Dim PdfLabelOpisDodatkowyTop = New Label(TekstOpisu, _pageMarginTop, 0, _pageHeight, _pageMarginTop, font, Convert.ToSingle(nud_StopienPisma.Value), KolorKonturu)
+            Dim PdfLabelOpisDodatkowyTop = New Label(TekstOpisu, _pageWidth, 0, _pageHeight, _pageWidth, font, Convert.ToSingle(nud_StopienPisma.Value), KolorKonturu)
             PdfLabelOpisDodatkowyTop.Angle = 90
             PdfLabelOpisDodatkowyTop.Align = TextAlign.Right
             PdfLabelOpisDodatkowyTop.VAlign = VAlign.Center
 
             ptemp.Elements.Add(PdfLabelOpisDodatkowyTop)
 
-            Dim PdfLabelOpisDodatkowyBottom = New Label(TekstOpisu, 0, _pageHeight, _pageHeight, _pageMarginTop, font, Convert.ToSingle(nud_StopienPisma.Value), KolorKonturu)
+            Dim PdfLabelOpisDodatkowyBottom = New Label(TekstOpisu, 0, _pageHeight, _pageHeight, _pageWidth, font, Convert.ToSingle(nud_StopienPisma.Value), KolorKonturu)
 
             PdfLabelOpisDodatkowyBottom.Angle = 270
             PdfLabelOpisDodatkowyBottom.Align = TextAlign.Right
@@ -768,12 +768,12 @@ Partial Public Class Dodatkowe_Oczkowator2
                                     If sb_ZzPrawej.Value = True Then
                                         width = _eyeSizes(_horizontalIndex + 1) - _eyeSizes(_horizontalIndex) + PrzesunieciePoziome
                                         ImportedPageArea0.Contents.ClipLeft = Convert.ToSingle(_eyeSizes(_horizontalIndex))
-                                        ImportedPageArea0.Contents.ClipRight = Convert.ToSingle(_pageMarginTop - _eyeSizes(_horizontalIndex + 1) - PrzesunieciePoziome)
+                                        ImportedPageArea0.Contents.ClipRight = Convert.ToSingle(_pageWidth - _eyeSizes(_horizontalIndex + 1) - PrzesunieciePoziome)
                                     Else
                                         'wycinanie po lewej
                                         width = _eyeSizes(_horizontalIndex + 1) - _eyeSizes(_horizontalIndex)
                                         ImportedPageArea0.Contents.ClipLeft = Convert.ToSingle(_eyeSizes(_horizontalIndex))
-                                        ImportedPageArea0.Contents.ClipRight = Convert.ToSingle(_pageMarginTop - _eyeSizes(_horizontalIndex + 1))
+                                        ImportedPageArea0.Contents.ClipRight = Convert.ToSingle(_pageWidth - _eyeSizes(_horizontalIndex + 1))
                                     End If
                                 End If
                                 ' Middle tiles are always one overlap wider; only the side the
@@ -782,19 +782,19 @@ Partial Public Class Dodatkowe_Oczkowator2
                                     width = _eyeSizes(_horizontalIndex + 1) - _eyeSizes(_horizontalIndex) + PrzesunieciePoziome
                                     If sb_ZzPrawej.Value = True Then
                                         ImportedPageArea0.Contents.ClipLeft = Convert.ToSingle(_eyeSizes(_horizontalIndex))
-                                        ImportedPageArea0.Contents.ClipRight = Convert.ToSingle(_pageMarginTop - _eyeSizes(_horizontalIndex + 1) - PrzesunieciePoziome)
+                                        ImportedPageArea0.Contents.ClipRight = Convert.ToSingle(_pageWidth - _eyeSizes(_horizontalIndex + 1) - PrzesunieciePoziome)
                                     Else
                                         ImportedPageArea0.Contents.ClipLeft = _eyeSizes(_horizontalIndex) - PrzesunieciePoziome
-                                        ImportedPageArea0.Contents.ClipRight = Convert.ToSingle(_pageMarginTop - _eyeSizes(_horizontalIndex + 1))
+                                        ImportedPageArea0.Contents.ClipRight = Convert.ToSingle(_pageWidth - _eyeSizes(_horizontalIndex + 1))
                                     End If
                                 End If
                                 If _horizontalIndex = nud_CiecPZ.Value Then
                                     If sb_ZzPrawej.Value = True Then
-                                        width = _pageMarginTop - _eyeSizes(_horizontalIndex)
+                                        width = _pageWidth - _eyeSizes(_horizontalIndex)
                                         ImportedPageArea0.Contents.ClipLeft = Convert.ToSingle(_eyeSizes(_horizontalIndex))
                                         ImportedPageArea0.Contents.ClipRight = 0
                                     Else
-                                        width = _pageMarginTop - _eyeSizes(_horizontalIndex) + PrzesunieciePoziome
+                                        width = _pageWidth - _eyeSizes(_horizontalIndex) + PrzesunieciePoziome
                                         ImportedPageArea0.Contents.ClipLeft = _eyeSizes(_horizontalIndex) - PrzesunieciePoziome
                                         ImportedPageArea0.Contents.ClipRight = 0
                                     End If
@@ -803,7 +803,7 @@ Partial Public Class Dodatkowe_Oczkowator2
 
                             ' With no cuts on this axis, the tile is the full page width.
                             If nud_CiecPZ.Value = 0 Then
-                                width = _pageMarginTop
+                                width = _pageWidth
                             End If
 
                             If nud_CiecPI.Value > 0 Then

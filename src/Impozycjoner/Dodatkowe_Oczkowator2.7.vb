@@ -55,9 +55,9 @@ Partial Public Class Dodatkowe_Oczkowator2
             ' Index 0 is never filled; cuts are numbered from 1 to match nud_NrKorektyPZ. With a
             ' count of zero the array keeps only slot 0 and the loop is skipped.
             ReDim _eyeSizes(Convert.ToInt32(nud_CiecPZ.Value))
-            ' Spaces the cuts evenly inside _pageMarginTop with N+1 gaps. For example, 600 / (3 +
+            ' Spaces the cuts evenly inside _pageWidth with N+1 gaps. For example, 600 / (3 +
             ' 1) = 150 gives cuts at 150, 300 and 450 points.
-            _horizontalStep = CInt(_pageMarginTop / Convert.ToSingle(nud_CiecPZ.Value + 1))
+            _horizontalStep = CInt(_pageWidth / Convert.ToSingle(nud_CiecPZ.Value + 1))
             For _horizontalIndex = 1 To Convert.ToInt32(nud_CiecPZ.Value)
                 _eyeSizes(_horizontalIndex) = _horizontalStep * _horizontalIndex
             Next
@@ -71,7 +71,7 @@ Partial Public Class Dodatkowe_Oczkowator2
                 ' The range is widened to the full extent first because assigning a Value outside
                 ' Minimum..Maximum throws. Only after the value is set is the range narrowed to
                 ' ±100 mm around it.
-                nud_KLewa.Maximum = CInt(_pageMarginTop) * 0.35278
+                nud_KLewa.Maximum = CInt(_pageWidth) * 0.35278
                 ' Points to millimetres at 0.35278 mm per point. Setting Value raises
                 ' OnPzLeftEdited, which writes the value back into _eyeSizes rounded to whole
                 ' millimetres.
@@ -141,7 +141,7 @@ Partial Public Class Dodatkowe_Oczkowator2
             ' spinner keeps its previous range.
             Try
                 nud_KLewa.Minimum = 0
-                nud_KLewa.Maximum = CInt(_pageMarginTop) * 0.35278
+                nud_KLewa.Maximum = CInt(_pageWidth) * 0.35278
                 nud_KLewa.Value = CInt(_eyeSizes(Convert.ToInt32(nud_NrKorektyPZ.Value)) * 0.35278)
                 nud_KLewa.Minimum = CInt(_eyeSizes(Convert.ToInt32(nud_NrKorektyPZ.Value)) * 0.35278) - 100
                 nud_KLewa.Maximum = CInt(_eyeSizes(Convert.ToInt32(nud_NrKorektyPZ.Value)) * 0.35278) + 100

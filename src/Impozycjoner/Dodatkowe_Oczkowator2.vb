@@ -45,7 +45,7 @@ Partial Public Class Dodatkowe_Oczkowator2
     Private _leftPadding As Integer = 0
     Private _horizontalStep As Integer = 0
     Private _correctionCount As Integer = 0
-    Private _pageMarginTop As Single = 0
+    Private _pageWidth As Single = 0
     Private _pageMarginLeft As Single = 0
     Private _horizontalIndex As Integer = 0
     Private _startIndex As Integer = 0
