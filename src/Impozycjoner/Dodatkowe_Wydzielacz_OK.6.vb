@@ -184,13 +184,13 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
         ' ********************************************************************************************************************
         Dim przyrostekParzyste As String = Dodatkowe_Opcje.tb_Wydzielacz_Parzyste.Text
         Dim przyrostekNieparzyste As String = Dodatkowe_Opcje.tb_Wydzielacz_Nieparzyste.Text
-        Dim i7 As Integer = 0
+        Dim nrPliku As Integer = 0
         ' ********************************************************************************************************************
         ' Ustawiam informacje o stanie procesu
         ' ********************************************************************************************************************
         ProgressBar_Postep.Text = Messages.txtCzekaj_trwa_laczenie_plikow & " " & Messages.txtESC & " " & Messages.txtNacisnij_ESC
-        Dim re As New ceTe.DynamicPDF.Merger.MergeDocument()
-        For i7 = 1 To (CInt(ImpositionHelper.PageCountText) + 1) \ 2
+        Dim scalony As New ceTe.DynamicPDF.Merger.MergeDocument()
+        For nrPliku = 1 To (CInt(ImpositionHelper.PageCountText) + 1) \ 2
             ' ********************************************************************************************************************
             ' Wyłączamy proces po naciśnięciu klawisza
             ' ********************************************************************************************************************
@@ -206,14 +206,14 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
                 End If
                 _cancelRequested = False
             End If
-            ProgressBar_Postep.Value = i7 + 1
+            ProgressBar_Postep.Value = nrPliku + 1
             Me.Refresh()
             ' VB string comparison treats Nothing and "" as equal, so both are skipped.
-            If _inputFiles(i7) <> Nothing Then
-                Dim dokument As New ceTe.DynamicPDF.Merger.PdfDocument(_inputFiles(i7))
-                re.Append(dokument)
+            If _inputFiles(nrPliku) <> Nothing Then
+                Dim dokument As New ceTe.DynamicPDF.Merger.PdfDocument(_inputFiles(nrPliku))
+                scalony.Append(dokument)
             End If
-        Next i7
+        Next nrPliku
         ' The odd-page file goes next to the source PDF, named after it plus the odd-page suffix
         ' in przyrostekNieparzyste. For example, book.pdf with suffix "_n" gives book_n.pdf.
         Dim Out_FileName As String = IO.Path.GetDirectoryName(_sourcePath) & "\" & IO.Path.GetFileNameWithoutExtension(_sourcePath) & przyrostekNieparzyste & ".pdf"
@@ -221,35 +221,35 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
             If ImpositionHelper.FileLocked = True Then GoTo Przerwij_Wydzielenie_Separacji
         Loop
         If ImpositionHelper.FileLocked = False Then
-            re.Producer = My.Settings.docProducer
-            re.Creator = My.Settings.docCreator
+            scalony.Producer = My.Settings.docProducer
+            scalony.Creator = My.Settings.docCreator
             If Form_Opcje.TextBoxX_Autor.Text <> "" Then
-                re.Author = Form_Opcje.TextBoxX_Autor.Text
+                scalony.Author = Form_Opcje.TextBoxX_Autor.Text
             Else
-                re.Author = IO.Path.GetFileName(Out_FileName)
+                scalony.Author = IO.Path.GetFileName(Out_FileName)
             End If
             If Form_Opcje.TextBoxX_Tytul.Text <> "" Then
-                re.Title = Form_Opcje.TextBoxX_Tytul.Text
+                scalony.Title = Form_Opcje.TextBoxX_Tytul.Text
             Else
-                re.Title = IO.Path.GetFileName(Out_FileName)
+                scalony.Title = IO.Path.GetFileName(Out_FileName)
             End If
             If Form_Opcje.TextBoxX_Temat.Text <> "" Then
-                re.Subject = Form_Opcje.TextBoxX_Temat.Text
+                scalony.Subject = Form_Opcje.TextBoxX_Temat.Text
             Else
-                re.Subject = IO.Path.GetFileName(Out_FileName)
+                scalony.Subject = IO.Path.GetFileName(Out_FileName)
             End If
             If Form_Opcje.TextBoxX_Keywords.Text <> "" Then
-                re.Keywords = Form_Opcje.TextBoxX_Keywords.Text
+                scalony.Keywords = Form_Opcje.TextBoxX_Keywords.Text
             Else
-                re.Keywords = IO.Path.GetFileName(Out_FileName)
+                scalony.Keywords = IO.Path.GetFileName(Out_FileName)
             End If
             ' A merge with no pages writes nothing, e.g. the even file of a one-page job.
             ' Temporary file deletion and the later steps still run.
-            If re.Pages.Count > 0 Then
+            If scalony.Pages.Count > 0 Then
                 ProgressBar_Postep.Text = Messages.txtCzekaj_zapisywanie_pliku
                 ProgressBar_Postep.Value = 0
                 Try
-                    re.Draw(Out_FileName)
+                    scalony.Draw(Out_FileName)
                 Catch ex As Exception
                     ProgressBar_Postep.Visible = False
                     ProgressBar_Postep.Text = ""
@@ -260,7 +260,7 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
                     Exit Sub
                 End Try
             End If
-            For i7 = 1 To (CInt(ImpositionHelper.PageCountText) + 1) \ 2
+            For nrPliku = 1 To (CInt(ImpositionHelper.PageCountText) + 1) \ 2
                 ' ********************************************************************************************************************
                 ' Wyłączamy proces po naciśnięciu klawisza
                 ' ********************************************************************************************************************
@@ -277,22 +277,22 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
                     _cancelRequested = False
                 End If
                 ProgressBar_Postep.Text = Messages.txtCzekaj_trwa_usuwanie & " " & Messages.txtESC & " " & Messages.txtNacisnij_ESC
-                If IO.File.Exists(_inputFiles(i7)) Then
-                    IO.File.Delete(_inputFiles(i7))
+                If IO.File.Exists(_inputFiles(nrPliku)) Then
+                    IO.File.Delete(_inputFiles(nrPliku))
                 End If
-            Next i7
+            Next nrPliku
             ProgressBar_Postep.Value = 0
             ProgressBar_Postep.Text = ""
             ' ********************************************************************************************************************
             ' Wypalanie separacji z nieparz/nieparz
             ' ********************************************************************************************************************
-            i7 = 0
+            nrPliku = 0
             ' ********************************************************************************************************************
             ' Ustawiam informacje o stanie procesu
             ' ********************************************************************************************************************
             ProgressBar_Postep.Text = Messages.txtCzekaj_trwa_laczenie_plikow & " " & Messages.txtESC & " " & Messages.txtNacisnij_ESC
-            re = New ceTe.DynamicPDF.Merger.MergeDocument()
-            For i7 = 1 To (CInt(ImpositionHelper.PageCountText) + 1) \ 2
+            scalony = New ceTe.DynamicPDF.Merger.MergeDocument()
+            For nrPliku = 1 To (CInt(ImpositionHelper.PageCountText) + 1) \ 2
                 ' ********************************************************************************************************************
                 ' Wyłączamy proces po naciśnięciu klawisza
                 ' ********************************************************************************************************************
@@ -308,47 +308,47 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
                     End If
                     _cancelRequested = False
                 End If
-                ProgressBar_Postep.Value = i7 + 1
+                ProgressBar_Postep.Value = nrPliku + 1
                 Me.Refresh()
                 ' For an odd page count the last even slot is Nothing and is skipped here.
-                If _outputFiles(i7) <> Nothing Then
-                    Dim dokument As New ceTe.DynamicPDF.Merger.PdfDocument(_outputFiles(i7))
-                    re.Append(dokument)
+                If _outputFiles(nrPliku) <> Nothing Then
+                    Dim dokument As New ceTe.DynamicPDF.Merger.PdfDocument(_outputFiles(nrPliku))
+                    scalony.Append(dokument)
                 End If
-            Next i7
+            Next nrPliku
             ' The even-page file uses przyrostekParzyste, the even-page suffix, in the same folder as the source.
             Out_FileName = IO.Path.GetDirectoryName(_sourcePath) & "\" & IO.Path.GetFileNameWithoutExtension(_sourcePath) & przyrostekParzyste & ".pdf"
             Do While ImpositionHelper.CanCreateOutputFile(Out_FileName) = False
                 If ImpositionHelper.FileLocked = True Then GoTo Przerwij_Wydzielenie_Separacji
             Loop
             If ImpositionHelper.FileLocked = False Then
-                re.Producer = My.Settings.docProducer
-                re.Creator = My.Settings.docCreator
+                scalony.Producer = My.Settings.docProducer
+                scalony.Creator = My.Settings.docCreator
                 If Form_Opcje.TextBoxX_Autor.Text <> "" Then
-                    re.Author = Form_Opcje.TextBoxX_Autor.Text
+                    scalony.Author = Form_Opcje.TextBoxX_Autor.Text
                 Else
-                    re.Author = IO.Path.GetFileName(Out_FileName)
+                    scalony.Author = IO.Path.GetFileName(Out_FileName)
                 End If
                 If Form_Opcje.TextBoxX_Tytul.Text <> "" Then
-                    re.Title = Form_Opcje.TextBoxX_Tytul.Text
+                    scalony.Title = Form_Opcje.TextBoxX_Tytul.Text
                 Else
-                    re.Title = IO.Path.GetFileName(Out_FileName)
+                    scalony.Title = IO.Path.GetFileName(Out_FileName)
                 End If
                 If Form_Opcje.TextBoxX_Temat.Text <> "" Then
-                    re.Subject = Form_Opcje.TextBoxX_Temat.Text
+                    scalony.Subject = Form_Opcje.TextBoxX_Temat.Text
                 Else
-                    re.Subject = IO.Path.GetFileName(Out_FileName)
+                    scalony.Subject = IO.Path.GetFileName(Out_FileName)
                 End If
                 If Form_Opcje.TextBoxX_Keywords.Text <> "" Then
-                    re.Keywords = Form_Opcje.TextBoxX_Keywords.Text
+                    scalony.Keywords = Form_Opcje.TextBoxX_Keywords.Text
                 Else
-                    re.Keywords = IO.Path.GetFileName(Out_FileName)
+                    scalony.Keywords = IO.Path.GetFileName(Out_FileName)
                 End If
-                If re.Pages.Count > 0 Then
+                If scalony.Pages.Count > 0 Then
                     ProgressBar_Postep.Text = Messages.txtCzekaj_zapisywanie_pliku
                     ProgressBar_Postep.Value = 0
                     Try
-                        re.Draw(Out_FileName)
+                        scalony.Draw(Out_FileName)
                     Catch ex As Exception
                         ProgressBar_Postep.Visible = False
                         ProgressBar_Postep.Text = ""
@@ -359,7 +359,7 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
                         Exit Sub
                     End Try
                 End If
-                For i7 = 1 To (CInt(ImpositionHelper.PageCountText) + 1) \ 2
+                For nrPliku = 1 To (CInt(ImpositionHelper.PageCountText) + 1) \ 2
                     ' ********************************************************************************************************************
                     ' Wyłączamy proces po naciśnięciu klawisza
                     ' ********************************************************************************************************************
@@ -378,10 +378,10 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
                     ProgressBar_Postep.Text = Messages.txtCzekaj_trwa_usuwanie & " " & Messages.txtESC & " " & Messages.txtNacisnij_ESC
                     ' File.Exists returns False for Nothing, so the empty last slot of an odd page
                     ' count is passed over.
-                    If IO.File.Exists(_outputFiles(i7)) Then
-                        IO.File.Delete(_outputFiles(i7))
+                    If IO.File.Exists(_outputFiles(nrPliku)) Then
+                        IO.File.Delete(_outputFiles(nrPliku))
                     End If
-                Next i7
+                Next nrPliku
                 ' Opens the folder holding the output files, which is the source PDF's folder.
                 Process.Start(Path.GetDirectoryName(Out_FileName), CStr(Me.TopMost))
                 Me.Refresh()
