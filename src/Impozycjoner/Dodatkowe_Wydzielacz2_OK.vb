@@ -10,8 +10,8 @@ Public Class Dodatkowe_Wydzielacz2_OK
     Dim limitkopiowania As Single
     Dim ilosckopiowania As Single
     Dim blokowaniekopiowania As Boolean = False
-    Dim wk As Integer
-    Dim lw As Integer
+    Dim pelnepliki As Integer
+    Dim plikreszty As Integer
     Public Sub New()
         InitializeComponent()
     End Sub
@@ -68,10 +68,10 @@ Public Class Dodatkowe_Wydzielacz2_OK
 
             ProgressBar_Postep.Visible = True
             ProgressBar_Postep.Value = 0
-            ProgressBar_Postep.Maximum = wk + lw
+            ProgressBar_Postep.Maximum = pelnepliki + plikreszty
 
             Dim y As Integer
-            For y = 0 To wk + lw - 1
+            For y = 0 To pelnepliki + plikreszty - 1
                 ' DoEvents lets KeyDown run between files. Without it, Escape would not be seen
                 ' until the loop ends.
                 System.Windows.Forms.Application.DoEvents()
@@ -95,11 +95,11 @@ Public Class Dodatkowe_Wydzielacz2_OK
 
                 ProgressBar_Postep.Value = y + 1
 
-                If lw > 0 Then
-                    If y = wk + lw - 1 Then
+                If plikreszty > 0 Then
+                    If y = pelnepliki + plikreszty - 1 Then
                         ' Only the last file takes the remainder. In the 50-page example, file 4
                         ' starts at page 3 * 16 + 1 = 49 and holds 50 - 48 = 2 pages.
-                        Wydziel(y + 1, y * II_StronWPliku.Value + 1, ((ImpositionHelper.PageCountText - (II_StronWPliku.Value * wk))))
+                        Wydziel(y + 1, y * II_StronWPliku.Value + 1, ((ImpositionHelper.PageCountText - (II_StronWPliku.Value * pelnepliki))))
                     Else
                         Wydziel(y + 1, y * II_StronWPliku.Value + 1, II_StronWPliku.Value)
                     End If
@@ -112,7 +112,7 @@ Public Class Dodatkowe_Wydzielacz2_OK
 
             ProgressBar_Postep.Visible = False
             ProgressBar_Postep.Value = 0
-            ProgressBar_Postep.Maximum = wk + lw
+            ProgressBar_Postep.Maximum = pelnepliki + plikreszty
             System.Diagnostics.Process.Start(IO.Path.GetDirectoryName(pliknad), CStr(Me.TopMost))
             Me.CancelButton = ButtonX_Anuluj
             UstawKontrolki(True)
@@ -139,12 +139,12 @@ Public Class Dodatkowe_Wydzielacz2_OK
 
         '''''' WYLICZANIE NUMERU PLIKU
 
-        If Len(CStr(Val(nrpliku))) < Len(CStr(Val(wk + lw))) Then
+        If Len(CStr(Val(nrpliku))) < Len(CStr(Val(pelnepliki + plikreszty))) Then
             Dim s As Integer = 0
 
             Dim _line As String = ""
 
-            For s = 1 To Len(CStr(Val(wk + lw))) - Len(CStr(Val(nrpliku)))
+            For s = 1 To Len(CStr(Val(pelnepliki + plikreszty))) - Len(CStr(Val(nrpliku)))
                 _line = _line & "0"
             Next
             _nr_pliku = _line & nrpliku
@@ -276,21 +276,21 @@ Public Class Dodatkowe_Wydzielacz2_OK
     Public Sub Oblicz_liczbe_plikow()
 
 
-        ' wk counts the full files and lw is 1 when pages remain. For example, 50 pages at 16 per
-        ' file gives wk = 3 and lw = 1, so 4 files.
-        wk = CLng(ImpositionHelper.PageCountText) \ II_StronWPliku.Value
+        ' pelnepliki counts the full files and plikreszty is 1 when pages remain. For example, 50 pages at 16 per
+        ' file gives pelnepliki = 3 and plikreszty = 1, so 4 files.
+        pelnepliki = CLng(ImpositionHelper.PageCountText) \ II_StronWPliku.Value
         ' The Mod result is used as a Boolean, so any nonzero remainder counts as True.
         If ImpositionHelper.PageCountText Mod II_StronWPliku.Value Then
-            lw = 1
+            plikreszty = 1
         Else
-            lw = 0
+            plikreszty = 0
         End If
 
-        If lw = 0 Then
-            GP_LiczbaPlikow.Text = Messages.txtLiczba_wynikowych_plikow & ": " & wk + lw
+        If plikreszty = 0 Then
+            GP_LiczbaPlikow.Text = Messages.txtLiczba_wynikowych_plikow & ": " & pelnepliki + plikreszty
         End If
-        If lw > 0 Then
-            GP_LiczbaPlikow.Text = Messages.txtLiczba_wynikowych_plikow & ": " & wk + lw & " (" & (ImpositionHelper.PageCountText - (II_StronWPliku.Value * wk)) & ")"
+        If plikreszty > 0 Then
+            GP_LiczbaPlikow.Text = Messages.txtLiczba_wynikowych_plikow & ": " & pelnepliki + plikreszty & " (" & (ImpositionHelper.PageCountText - (II_StronWPliku.Value * pelnepliki)) & ")"
         End If
     End Sub
 
