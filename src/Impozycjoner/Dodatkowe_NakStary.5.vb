@@ -248,39 +248,39 @@ Partial Public Class Dodatkowe_NakStary
                     ' A GridValues entry of 0 means this file has no page on this sheet.
                     If GridValues(j, I) <> 0 Then
 
-                        Dim x_1 As Single = 0
-                        Dim y_1 As Single = 0
+                        Dim pozycjaX As Single = 0
+                        Dim pozycjaY As Single = 0
 
                         ' The anchor in millimetres becomes points, then the box is shifted by its
                         ' own size. The first choice puts the left edge on the anchor, the second
                         ' the centre, the third the right edge. For example, 100 mm centred with
-                        ' width 200 gives 283.46 - 100 = 183.46. With no match, x_1 stays 0.
+                        ' width 200 gives 283.46 - 100 = 183.46. With no match, pozycjaX stays 0.
                         If HorizontalAlignBoxes(j).Text = Messages.ResourceStringL Then
-                            x_1 = XPositionInputs(j).Value * 2.8346456692913384
+                            pozycjaX = XPositionInputs(j).Value * 2.8346456692913384
                         End If
                         If HorizontalAlignBoxes(j).Text = Messages.ResourceStringC Then
-                            x_1 = XPositionInputs(j).Value * 2.8346456692913384 - width(j) / 2
+                            pozycjaX = XPositionInputs(j).Value * 2.8346456692913384 - width(j) / 2
                         End If
                         If HorizontalAlignBoxes(j).Text = Messages.ResourceStringP Then
-                            x_1 = XPositionInputs(j).Value * 2.8346456692913384 - width(j)
+                            pozycjaX = XPositionInputs(j).Value * 2.8346456692913384 - width(j)
                         End If
                         ' The same rule applies vertically, with the top edge, centre or bottom
                         ' edge on the anchor.
                         If VerticalAlignBoxes(j).Text = Messages.ResourceStringG Then
-                            y_1 = YPositionInputs(j).Value * 2.8346456692913384
+                            pozycjaY = YPositionInputs(j).Value * 2.8346456692913384
                         End If
                         If VerticalAlignBoxes(j).Text = Messages.ResourceStringC Then
-                            y_1 = YPositionInputs(j).Value * 2.8346456692913384 - height(j) / 2
+                            pozycjaY = YPositionInputs(j).Value * 2.8346456692913384 - height(j) / 2
                         End If
                         If VerticalAlignBoxes(j).Text = Messages.ResourceStringD Then
-                            y_1 = YPositionInputs(j).Value * 2.8346456692913384 - height(j)
+                            pozycjaY = YPositionInputs(j).Value * 2.8346456692913384 - height(j)
                         End If
 
                         ' Add an imported page
                         ImportedArea = New ceTe.DynamicPDF.Merger.ImportedPageArea(FilePaths(j), _
                                                                                    GridValues(j, I), _
-                                                                                   x_1, _
-                                                                                   y_1, 1)
+                                                                                   pozycjaX, _
+                                                                                   pozycjaY, 1)
                         ImportedArea.Width = width(j)
                         ImportedArea.Height = height(j)
                         SourcePage.Elements.Add(ImportedArea)
@@ -296,9 +296,9 @@ Partial Public Class Dodatkowe_NakStary
             myDoc.Pages.Add(SourcePage)
             Dim Strona As String = I + 1
             If Len(CStr(Val(Strona))) < Len(CStr(Val(lblIloscStron.Text))) Then
-                Dim i3 As Integer = 0
+                Dim nrZera As Integer = 0
                 Dim tekstPomocniczy4 As String = ""
-                For i3 = 1 To Len(CStr(Val(lblIloscStron.Text))) - Len(CStr(Val(Strona)))
+                For nrZera = 1 To Len(CStr(Val(lblIloscStron.Text))) - Len(CStr(Val(Strona)))
                     tekstPomocniczy4 = tekstPomocniczy4 & "0"
                 Next
                 Strona = tekstPomocniczy4 & Strona
