@@ -254,13 +254,13 @@ Partial Public Class Dodatkowe_Nakladacz
                 ' page 7 give 007.
                 Dim pageNumber As String = CStr(a)
                 If Len(CStr(Val(pageNumber))) < Len(CStr(Val(lblIloscStron.Text))) Then
-                    Dim tmpx As Integer = 0
-                    Dim tmps As String = ""
-                    For tmpx = 1 To (Len(CStr(Val(lblIloscStron.Text))) - Len(CStr(Val(pageNumber))))
-                        tmps &= "0"
+                    Dim zeroIndex As Integer = 0
+                    Dim zeros As String = ""
+                    For zeroIndex = 1 To (Len(CStr(Val(lblIloscStron.Text))) - Len(CStr(Val(pageNumber))))
+                        zeros &= "0"
                     Next
 
-                    pageNumber = tmps & pageNumber
+                    pageNumber = zeros & pageNumber
                 End If
 
                 ' The text from Dodatkowe_Opcje becomes a suffix between the chosen stem and
