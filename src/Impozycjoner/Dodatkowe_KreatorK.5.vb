@@ -28,30 +28,30 @@ Partial Public Class Dodatkowe_KreatorK
             If _fileIndex = 1 Then
                 'Odczyt pliku miesiecy
                 Dim Plik_m As New StreamReader(_filePaths(1))
-                Dim iii As Integer = 1
+                Dim nrMiesiaca As Integer = 1
                 Dim wiersze(12) As String, tablica() As String
-                iii = 1
+                nrMiesiaca = 1
                 Do
                     Try
                         ' ReadLine returns Nothing past the end of the file, so Split throws and a
                         ' short file ends in the error message. Months already read keep their new
                         ' names; later ones keep their old ones.
-                        wiersze(iii) = Plik_m.ReadLine
-                        tablica = wiersze(iii).Split("#")
-                        _monthNames(iii) = tablica(0)
+                        wiersze(nrMiesiaca) = Plik_m.ReadLine
+                        tablica = wiersze(nrMiesiaca).Split("#")
+                        _monthNames(nrMiesiaca) = tablica(0)
                         Try
                             ' A line without "#" has no short name. It gets an empty string
                             ' instead of failing the whole line.
-                            _monthShortNames(iii) = tablica(1)
+                            _monthShortNames(nrMiesiaca) = tablica(1)
                         Catch ex As Exception
-                            _monthShortNames(iii) = ""
+                            _monthShortNames(nrMiesiaca) = ""
                         End Try
                     Catch ex As Exception
                         SettingsExport.SettingsFileWriter.ShowMessageDialog(Messages.txtKK_blad_miesiace, Messages.txtKomunikat, "OK", "", "", "!")
                         Exit Do
                     End Try
-                    iii += 1
-                Loop While iii <= 12
+                    nrMiesiaca += 1
+                Loop While nrMiesiaca <= 12
                 Plik_m.Close()
 
             End If
@@ -59,62 +59,62 @@ Partial Public Class Dodatkowe_KreatorK
             If _fileIndex = 2 Then
                 'Odczyt pliku tygodni
                 Dim Plik_t As New StreamReader(_filePaths(2))
-                Dim iii As Integer = 1
+                Dim nrDnia As Integer = 1
                 Dim wiersze(7) As String, tablica() As String
                 ' Weekdays start at index 0 and the loop runs through 7, so up to eight lines are
                 ' read into indexes 0 to 7.
-                iii = 0
+                nrDnia = 0
                 Do
                     Try
-                        wiersze(iii) = Plik_t.ReadLine
-                        tablica = wiersze(iii).Split("#")
-                        _weekdayNames(iii) = tablica(0)
+                        wiersze(nrDnia) = Plik_t.ReadLine
+                        tablica = wiersze(nrDnia).Split("#")
+                        _weekdayNames(nrDnia) = tablica(0)
                         Try
-                            _weekdayShortNames(iii) = tablica(1)
+                            _weekdayShortNames(nrDnia) = tablica(1)
                         Catch ex As Exception
-                            _weekdayShortNames(iii) = ""
+                            _weekdayShortNames(nrDnia) = ""
                         End Try
                     Catch ex As Exception
                         SettingsExport.SettingsFileWriter.ShowMessageDialog(Messages.txtKK_blad_tydzien, Messages.txtKomunikat, "OK", "", "", "!")
                         Exit Do
                     End Try
-                    iii += 1
-                Loop While iii <= 7
+                    nrDnia += 1
+                Loop While nrDnia <= 7
                 Plik_t.Close()
             End If
 
             If _fileIndex = 3 Then
                 'Odczyt pliku swiaeta
                 Dim Plik_swieta As New StreamReader(_filePaths(3))
-                Dim iii As Integer = 1
+                Dim nrDnia As Integer = 1
                 Dim wiersz(_daysInYear) As String, tablica() As String
                 ' ReDim drops the previous holiday data. After a read error, the days not yet read
                 ' are Nothing rather than empty strings. Index 0 stays unused.
                 ReDim _holidayNames(_daysInYear), _dayNotes(_daysInYear), _dayTitles(_daysInYear)
-                iii = 1
-                For iii = 1 To _daysInYear
+                nrDnia = 1
+                For nrDnia = 1 To _daysInYear
                     Try
-                        wiersz(iii) = Plik_swieta.ReadLine
-                        tablica = wiersz(iii).Split("#")
+                        wiersz(nrDnia) = Plik_swieta.ReadLine
+                        tablica = wiersz(nrDnia).Split("#")
                         ' Field 0 of each holiday line is skipped. A line without "#" fails here,
                         ' shows the error and ends the read.
-                        _holidayNames(iii) = tablica(1)
+                        _holidayNames(nrDnia) = tablica(1)
                         Try
-                            _dayNotes(iii) = tablica(2)
+                            _dayNotes(nrDnia) = tablica(2)
                         Catch ex As Exception
-                            _dayNotes(iii) = ""
+                            _dayNotes(nrDnia) = ""
                         End Try
                         Try
-                            _dayTitles(iii) = tablica(3)
+                            _dayTitles(nrDnia) = tablica(3)
                         Catch ex As Exception
-                            _dayTitles(iii) = ""
+                            _dayTitles(nrDnia) = ""
                         End Try
                     Catch ex As Exception
                         SettingsExport.SettingsFileWriter.ShowMessageDialog(Messages.txtKK_blad_swieta, Messages.txtKomunikat, "OK", "", "", "!")
 
                         Exit For
                     End Try
-                Next iii
+                Next nrDnia
                 Plik_swieta.Close()
             End If
             ' Runs after every OK in the dialog, whichever file was chosen, so the preview shows
@@ -258,46 +258,46 @@ Partial Public Class Dodatkowe_KreatorK
         IsLoaded = False
         Dim wsk_strumien As New StreamReader(plik)
         Try
-        Dim iii As Integer = 1, lll As Integer
+        Dim nrWiersza As Integer = 1, nrLinii As Integer
         ' The first token of the first line is the count of lines that follow. They are stored
         ' from index 1, and the reads below need at least 50 of them.
         Dim ile As Integer = CInt(wsk_strumien.ReadLine.Split()(0))
         Dim tab_string(), uuu As String
         ReDim tab_string(ile)
-        For iii = 1 To ile
-            tab_string(iii) = wsk_strumien.ReadLine
+        For nrWiersza = 1 To ile
+            tab_string(nrWiersza) = wsk_strumien.ReadLine
         Next
         'Odczyt danych
         'Linie: 1-17 dane dla podloza i kratki
-        For lll = 1 To 17
-            Dim temp As String() = tab_string(lll).Split()
-            IsShaded(lll) = CBool(temp(0))
-            BorderColorFirst(lll) = CInt(temp(1))
-            BorderColorSecond(lll) = CInt(temp(2))
-            BorderColorThird(lll) = CInt(temp(3))
-            BorderColorFourth(lll) = CInt(temp(4))
-            ColorName(lll) = temp(5).Replace("#", " ")
+        For nrLinii = 1 To 17
+            Dim temp As String() = tab_string(nrLinii).Split()
+            IsShaded(nrLinii) = CBool(temp(0))
+            BorderColorFirst(nrLinii) = CInt(temp(1))
+            BorderColorSecond(nrLinii) = CInt(temp(2))
+            BorderColorThird(nrLinii) = CInt(temp(3))
+            BorderColorFourth(nrLinii) = CInt(temp(4))
+            ColorName(nrLinii) = temp(5).Replace("#", " ")
 
             ' "Bez wypełnienia" is stored as "Brak", so both names give the same fill name.
-            If ColorName(lll) = "Bez wypełnienia" Then
-                ColorName(lll) = "Brak"
+            If ColorName(nrLinii) = "Bez wypełnienia" Then
+                ColorName(nrLinii) = "Brak"
             End If
-            ShadeLevel(lll) = CByte(temp(6))
+            ShadeLevel(nrLinii) = CByte(temp(6))
 
         Next
         'Linie 18-32 dane dla czcionek
         Dim fontyZnalezione As Boolean = True
-        For lll = 18 To 32
-            uuu = tab_string(lll)
+        For nrLinii = 18 To 32
+            uuu = tab_string(nrLinii)
 
             If IO.File.Exists(IO.Path.Combine(_fontFolder, uuu)) = True Then
-                _fontNames(lll - 17) = IO.Path.Combine(_fontFolder, uuu)
-                _fonts(lll - 17) = New ceTe.DynamicPDF.Text.OpenTypeFont(IO.Path.Combine(_fontFolder, uuu))
-                _fonts(lll - 17).Embed = True
+                _fontNames(nrLinii - 17) = IO.Path.Combine(_fontFolder, uuu)
+                _fonts(nrLinii - 17) = New ceTe.DynamicPDF.Text.OpenTypeFont(IO.Path.Combine(_fontFolder, uuu))
+                _fonts(nrLinii - 17).Embed = True
             Else
-                _fontNames(lll - 17) = IO.Path.Combine(_fontFolder, "pagb___.ttf")
-                _fonts(lll - 17) = New ceTe.DynamicPDF.Text.OpenTypeFont(IO.Path.Combine(_fontFolder, "pagb___.ttf"))
-                _fonts(lll - 17).Embed = True
+                _fontNames(nrLinii - 17) = IO.Path.Combine(_fontFolder, "pagb___.ttf")
+                _fonts(nrLinii - 17) = New ceTe.DynamicPDF.Text.OpenTypeFont(IO.Path.Combine(_fontFolder, "pagb___.ttf"))
+                _fonts(nrLinii - 17).Embed = True
                 ' The fallback is only reported when a different font was asked for, compared
                 ' without case. One message covers all missing fonts.
                 If uuu.ToLower <> "pagb___.ttf" Then fontyZnalezione = False
@@ -305,19 +305,19 @@ Partial Public Class Dodatkowe_KreatorK
         Next
         If fontyZnalezione = False Then SettingsExport.SettingsFileWriter.ShowMessageDialog(Messages.txtKK_blad_fonty, Messages.txtKomunikat, "OK", "", "", "!")
         'LInie 33-47 dane dla czacji
-        For lll = 33 To 47
-            Dim temp As String() = tab_string(lll).Split()
-            FontSizes(lll - 32) = Convert.ToInt32(Decimal.Parse(temp(0).Replace(",", "."), CultureInfo.InvariantCulture))
-            ElementOffsetsX(lll - 32) = Convert.ToSingle(Decimal.Parse(temp(1).Replace(",", "."), CultureInfo.InvariantCulture))
-            ElementOffsetsY(lll - 32) = Convert.ToSingle(Decimal.Parse(temp(2).Replace(",", "."), CultureInfo.InvariantCulture))
+        For nrLinii = 33 To 47
+            Dim temp As String() = tab_string(nrLinii).Split()
+            FontSizes(nrLinii - 32) = Convert.ToInt32(Decimal.Parse(temp(0).Replace(",", "."), CultureInfo.InvariantCulture))
+            ElementOffsetsX(nrLinii - 32) = Convert.ToSingle(Decimal.Parse(temp(1).Replace(",", "."), CultureInfo.InvariantCulture))
+            ElementOffsetsY(nrLinii - 32) = Convert.ToSingle(Decimal.Parse(temp(2).Replace(",", "."), CultureInfo.InvariantCulture))
             ' W, S and P map to Left, Center and Right. Any other code leaves the previous
             ' alignment in place.
-            If temp(3) = "W" Then _horizontalAligns(lll - 32) = ceTe.DynamicPDF.TextAlign.Left
-            If temp(3) = "S" Then _horizontalAligns(lll - 32) = ceTe.DynamicPDF.TextAlign.Center
-            If temp(3) = "P" Then _horizontalAligns(lll - 32) = ceTe.DynamicPDF.TextAlign.Right
-            If temp(4) = "W" Then _verticalAligns(lll - 32) = ceTe.DynamicPDF.TextAlign.Left
-            If temp(4) = "S" Then _verticalAligns(lll - 32) = ceTe.DynamicPDF.TextAlign.Center
-            If temp(4) = "P" Then _verticalAligns(lll - 32) = ceTe.DynamicPDF.TextAlign.Right
+            If temp(3) = "W" Then _horizontalAligns(nrLinii - 32) = ceTe.DynamicPDF.TextAlign.Left
+            If temp(3) = "S" Then _horizontalAligns(nrLinii - 32) = ceTe.DynamicPDF.TextAlign.Center
+            If temp(3) = "P" Then _horizontalAligns(nrLinii - 32) = ceTe.DynamicPDF.TextAlign.Right
+            If temp(4) = "W" Then _verticalAligns(nrLinii - 32) = ceTe.DynamicPDF.TextAlign.Left
+            If temp(4) = "S" Then _verticalAligns(nrLinii - 32) = ceTe.DynamicPDF.TextAlign.Center
+            If temp(4) = "P" Then _verticalAligns(nrLinii - 32) = ceTe.DynamicPDF.TextAlign.Right
         Next
         'Linia 48 - Arkusz, marginesy itp.
         Dim elem() As String = tab_string(48).Split()
