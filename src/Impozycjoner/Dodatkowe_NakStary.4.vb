@@ -59,7 +59,7 @@ Partial Public Class Dodatkowe_NakStary
                 End If
                 ' A new document is made for each sheet, so each sheet is saved as its own
                 ' one-page PDF.
-                Dim dv2 As New ceTe.DynamicPDF.Document
+                Dim dokument As New ceTe.DynamicPDF.Document
                 ProgressBar_Postep.Value = licznik + 1 : ProgressBar_Postep.Text = Messages.txtCzekaj_zapisywanie_pliku & Resources2.StringTable.LookupText(10574) & Messages.txtNr & Resources2.StringTable.LookupText(10574) & (licznik + 1).ToString & Resources2.StringTable.LookupText(10580) & Messages.txtESC & Resources2.StringTable.LookupText(26946) : Refresh()
                 If SB_RozmiarStronyDefiniowany.Value = False Then 'rysowanie strony o rozmiarze wynikającym z dopasowania się projektów
                     ' This runs first so the ImpositionHelper size values read on the next line
@@ -166,7 +166,7 @@ Partial Public Class Dodatkowe_NakStary
                 Next licznik_obrotu
 
                 If SB_SiatkaMM.Value = True Then Rysuj_Siatke_mm(SourcePage, SourcePage.Dimensions.Width, SourcePage.Dimensions.Height)
-                dv2.Pages.Add(SourcePage)
+                dokument.Pages.Add(SourcePage)
                 Dim s1 As String = (licznik + 1).ToString
 
                 ' The sheet number is padded on the left with one copy of text 10628 per missing
@@ -181,13 +181,13 @@ Partial Public Class Dodatkowe_NakStary
                 ' The text from tb_Nakladacz goes into every sheet file name and into the merged
                 ' name.
                 SettingsFileWriter.PendingText = Dodatkowe_Opcje.tb_Nakladacz.Text
-                dv2.Producer = My.Settings.docProducer : dv2.Creator = My.Settings.docCreator
+                dokument.Producer = My.Settings.docProducer : dokument.Creator = My.Settings.docCreator
                 ' Empty option fields fall back to the output name built from the same parts as
                 ' the sheet file name.
-                If Form_Opcje.TextBoxX_Autor.Text <> "" Then dv2.Author = Form_Opcje.TextBoxX_Autor.Text Else : dv2.Author = System.IO.Path.GetFileNameWithoutExtension(System.IO.Path.GetFileNameWithoutExtension(SciezkaPliku) & SettingsFileWriter.PendingText & Resources2.StringTable.LookupText(26952) & s1 & Resources2.StringTable.LookupText(10686))
-                If Form_Opcje.TextBoxX_Tytul.Text <> "" Then dv2.Title = Form_Opcje.TextBoxX_Tytul.Text Else : dv2.Title = System.IO.Path.GetFileNameWithoutExtension(System.IO.Path.GetFileNameWithoutExtension(SciezkaPliku) & SettingsFileWriter.PendingText & Resources2.StringTable.LookupText(26952) & s1 & Resources2.StringTable.LookupText(10686))
-                If Form_Opcje.TextBoxX_Temat.Text <> "" Then dv2.Subject = Form_Opcje.TextBoxX_Temat.Text Else : dv2.Subject = System.IO.Path.GetFileNameWithoutExtension(System.IO.Path.GetFileNameWithoutExtension(SciezkaPliku) & SettingsFileWriter.PendingText & Resources2.StringTable.LookupText(26952) & s1 & Resources2.StringTable.LookupText(10686))
-                If Form_Opcje.TextBoxX_Keywords.Text <> "" Then dv2.Keywords = Form_Opcje.TextBoxX_Keywords.Text Else : dv2.Keywords = System.IO.Path.GetFileNameWithoutExtension(System.IO.Path.GetFileNameWithoutExtension(SciezkaPliku) & SettingsFileWriter.PendingText & Resources2.StringTable.LookupText(26952) & s1 & Resources2.StringTable.LookupText(10686))
+                If Form_Opcje.TextBoxX_Autor.Text <> "" Then dokument.Author = Form_Opcje.TextBoxX_Autor.Text Else : dokument.Author = System.IO.Path.GetFileNameWithoutExtension(System.IO.Path.GetFileNameWithoutExtension(SciezkaPliku) & SettingsFileWriter.PendingText & Resources2.StringTable.LookupText(26952) & s1 & Resources2.StringTable.LookupText(10686))
+                If Form_Opcje.TextBoxX_Tytul.Text <> "" Then dokument.Title = Form_Opcje.TextBoxX_Tytul.Text Else : dokument.Title = System.IO.Path.GetFileNameWithoutExtension(System.IO.Path.GetFileNameWithoutExtension(SciezkaPliku) & SettingsFileWriter.PendingText & Resources2.StringTable.LookupText(26952) & s1 & Resources2.StringTable.LookupText(10686))
+                If Form_Opcje.TextBoxX_Temat.Text <> "" Then dokument.Subject = Form_Opcje.TextBoxX_Temat.Text Else : dokument.Subject = System.IO.Path.GetFileNameWithoutExtension(System.IO.Path.GetFileNameWithoutExtension(SciezkaPliku) & SettingsFileWriter.PendingText & Resources2.StringTable.LookupText(26952) & s1 & Resources2.StringTable.LookupText(10686))
+                If Form_Opcje.TextBoxX_Keywords.Text <> "" Then dokument.Keywords = Form_Opcje.TextBoxX_Keywords.Text Else : dokument.Keywords = System.IO.Path.GetFileNameWithoutExtension(System.IO.Path.GetFileNameWithoutExtension(SciezkaPliku) & SettingsFileWriter.PendingText & Resources2.StringTable.LookupText(26952) & s1 & Resources2.StringTable.LookupText(10686))
                 ' This retries until the output file can be created. If ImpositionHelper reports
                 ' the file as locked, the method stops, and sheets already written stay on disk.
                 Do Until ImpositionHelper.CanCreateOutputFile(System.IO.Path.GetDirectoryName(SciezkaPliku) & Resources2.StringTable.LookupText(10526) & System.IO.Path.GetFileNameWithoutExtension(SciezkaPliku) & SettingsFileWriter.PendingText & Resources2.StringTable.LookupText(26952) & s1 & Resources2.StringTable.LookupText(10686)) = True
@@ -195,7 +195,7 @@ Partial Public Class Dodatkowe_NakStary
                 Loop
                 If ImpositionHelper.FileLocked = True Then ProgressBar_Postep.Visible = False : ProgressBar_Postep.Text = "" : ProgressBar_Postep.Value = 0 : Me.Cursor = Cursors.Default : Exit Sub
 
-                dv2.Draw(System.IO.Path.GetDirectoryName(SciezkaPliku) & Resources2.StringTable.LookupText(10526) & System.IO.Path.GetFileNameWithoutExtension(SciezkaPliku) & SettingsFileWriter.PendingText & Resources2.StringTable.LookupText(26952) & s1 & Resources2.StringTable.LookupText(10686))
+                dokument.Draw(System.IO.Path.GetDirectoryName(SciezkaPliku) & Resources2.StringTable.LookupText(10526) & System.IO.Path.GetFileNameWithoutExtension(SciezkaPliku) & SettingsFileWriter.PendingText & Resources2.StringTable.LookupText(26952) & s1 & Resources2.StringTable.LookupText(10686))
                 ' This must be the same path passed to Draw, because the merge and delete steps
                 ' open and remove files by these names.
                 filenames_temp(licznik) = System.IO.Path.GetDirectoryName(SciezkaPliku) & Resources2.StringTable.LookupText(10526) & System.IO.Path.GetFileNameWithoutExtension(SciezkaPliku) & SettingsFileWriter.PendingText & Resources2.StringTable.LookupText(26952) & s1 & Resources2.StringTable.LookupText(10686)
