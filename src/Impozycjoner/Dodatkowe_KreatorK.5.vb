@@ -262,7 +262,7 @@ Partial Public Class Dodatkowe_KreatorK
         ' The first token of the first line is the count of lines that follow. They are stored
         ' from index 1, and the reads below need at least 50 of them.
         Dim ile As Integer = CInt(wsk_strumien.ReadLine.Split()(0))
-        Dim tab_string(), uuu As String
+        Dim tab_string(), plikFontu As String
         ReDim tab_string(ile)
         For nrWiersza = 1 To ile
             tab_string(nrWiersza) = wsk_strumien.ReadLine
@@ -288,11 +288,11 @@ Partial Public Class Dodatkowe_KreatorK
         'Linie 18-32 dane dla czcionek
         Dim fontyZnalezione As Boolean = True
         For nrLinii = 18 To 32
-            uuu = tab_string(nrLinii)
+            plikFontu = tab_string(nrLinii)
 
-            If IO.File.Exists(IO.Path.Combine(_fontFolder, uuu)) = True Then
-                _fontNames(nrLinii - 17) = IO.Path.Combine(_fontFolder, uuu)
-                _fonts(nrLinii - 17) = New ceTe.DynamicPDF.Text.OpenTypeFont(IO.Path.Combine(_fontFolder, uuu))
+            If IO.File.Exists(IO.Path.Combine(_fontFolder, plikFontu)) = True Then
+                _fontNames(nrLinii - 17) = IO.Path.Combine(_fontFolder, plikFontu)
+                _fonts(nrLinii - 17) = New ceTe.DynamicPDF.Text.OpenTypeFont(IO.Path.Combine(_fontFolder, plikFontu))
                 _fonts(nrLinii - 17).Embed = True
             Else
                 _fontNames(nrLinii - 17) = IO.Path.Combine(_fontFolder, "pagb___.ttf")
@@ -300,7 +300,7 @@ Partial Public Class Dodatkowe_KreatorK
                 _fonts(nrLinii - 17).Embed = True
                 ' The fallback is only reported when a different font was asked for, compared
                 ' without case. One message covers all missing fonts.
-                If uuu.ToLower <> "pagb___.ttf" Then fontyZnalezione = False
+                If plikFontu.ToLower <> "pagb___.ttf" Then fontyZnalezione = False
             End If
         Next
         If fontyZnalezione = False Then SettingsExport.SettingsFileWriter.ShowMessageDialog(Messages.txtKK_blad_fonty, Messages.txtKomunikat, "OK", "", "", "!")
