@@ -4,7 +4,7 @@ Namespace Impozycjoner
 Partial Public Class Dodatkowe_Falcownica_OK
     Inherits DevComponents.DotNetBar.Office2007Form
 
-    Private Sub OpenPdfClick(ByVal e As Object, ByVal i As EventArgs) Handles Button_Otworz.Click
+    Private Sub OpenPdfClick(ByVal sender As Object, ByVal e As EventArgs) Handles Button_Otworz.Click
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then        'Pokazanie okna wyboru pliku do otwarcia
             ' An empty return means the chosen file was not accepted. The path, controls and
             ' caption then stay as they were, and only _fileLoaded is cleared.
@@ -31,13 +31,13 @@ Partial Public Class Dodatkowe_Falcownica_OK
         End If
     End Sub
 
-    Private Sub HandleKeyDown(ByVal e As Object, ByVal i As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        If i.KeyCode = Keys.Escape Then
+    Private Sub HandleKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.Escape Then
             _cancelRequested = True
         End If
     End Sub
 
-    Private Sub OnFormLoad(ByVal e As Object, ByVal i As EventArgs) Handles Me.Load
+    Private Sub OnFormLoad(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
         SettingsExport.SettingsFileWriter.ApplyTheme(Me)
         If My.Settings.KolorInterfejsu = 1 Or My.Settings.KolorInterfejsu = 4 Then
             ProgressBar_Postep.BackgroundStyle.TextColor = Color.White

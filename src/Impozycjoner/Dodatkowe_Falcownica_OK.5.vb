@@ -5,7 +5,7 @@ Partial Public Class Dodatkowe_Falcownica_OK
     Inherits DevComponents.DotNetBar.Office2007Form
 
 #Region "Programik"
-    Private Sub LoadSelectedScheme(ByVal e As System.Object, ByVal i As System.EventArgs) Handles ListaSchematow.SelectedIndexChanged
+    Private Sub LoadSelectedScheme(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListaSchematow.SelectedIndexChanged
         If _hasSchemeData = True Then
 
             ' A record is one string split on double quotes: 0-5 PZ, 6-11 PI, 12-17 radio states,
@@ -67,7 +67,7 @@ Partial Public Class Dodatkowe_Falcownica_OK
     End Sub
 
 
-    Private Sub SaveScheme(ByVal e As System.Object, ByVal i As System.EventArgs) Handles ButtonX_Zapisz.Click
+    Private Sub SaveScheme(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX_Zapisz.Click
 
         ' An empty name and "Biały" are rejected as scheme names.
         If ListaSchematow.Text = "" Or ListaSchematow.Text = "Biały" Then
@@ -123,7 +123,7 @@ Partial Public Class Dodatkowe_Falcownica_OK
         ListaSchematow.Text = tmp
     End Sub
 
-    Private Sub InitializeSchemeList(ByVal e As Object, ByVal i As System.EventArgs) Handles Me.Shown
+    Private Sub InitializeSchemeList(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
 
         ListaSchematow.DataSource = New BindingSource(falce.ToList(), Nothing)
         ListaSchematow.DisplayMember = "Key"
@@ -144,7 +144,7 @@ Partial Public Class Dodatkowe_Falcownica_OK
 
     End Sub
 
-    Private Sub DeleteScheme(ByVal e As System.Object, ByVal i As System.EventArgs) Handles ButtonX_Usun.Click
+    Private Sub DeleteScheme(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX_Usun.Click
         ' The scheme is removed by its displayed text. If that text is not a key, nothing is
         ' removed, but the list is still saved.
         falce.Remove(ListaSchematow.Text)
@@ -156,7 +156,7 @@ Partial Public Class Dodatkowe_Falcownica_OK
         ZapiszListeSchematowFalcowania()
     End Sub
 
-    Private Sub OpenFolding(ByVal e As Object, ByVal i As System.EventArgs) Handles Button_Falcuj.Click
+    Private Sub OpenFolding(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Falcuj.Click
         If _selectedFilePath = "" Then
             SettingsExport.SettingsFileWriter.ShowMessageDialog(Messages.txtFalcownica_pyt2, Messages.txtKomunikat, Resources2.StringTable.LookupText(10596), "", "", "?"c)
             Exit Sub
@@ -179,10 +179,10 @@ Partial Public Class Dodatkowe_Falcownica_OK
         End If
     End Sub
 
-    Private Sub HandleFormClosing(ByVal e As Object, ByVal i As System.ComponentModel.CancelEventArgs) Handles ZnacznikiFalcOdleglosc.Validating
+    Private Sub HandleFormClosing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ZnacznikiFalcOdleglosc.Validating
 
     End Sub
-    Private Sub UpdateDistanceColor(ByVal e As Object, ByVal i As System.EventArgs) Handles ZnacznikiFalcOdleglosc.ValueChanged
+    Private Sub UpdateDistanceColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles ZnacznikiFalcOdleglosc.ValueChanged
         ' Marker distance colouring: above 0 is normal, 0 is orange, below 0 is red.
         If ZnacznikiFalcOdleglosc.Value > 0 Then
             ZnacznikiFalcOdleglosc.BackgroundStyle.BackColor = Me.BackColor
@@ -196,7 +196,7 @@ Partial Public Class Dodatkowe_Falcownica_OK
     End Sub
 
 
-    Private Sub ValidateAndRunFolding(ByVal e As Object, ByVal i As System.EventArgs) Handles ButtonX_Test.Click
+    Private Sub ValidateAndRunFolding(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonX_Test.Click
         If _selectedFilePath = "" Then
             SettingsExport.SettingsFileWriter.ShowMessageDialog(Messages.txtFalcownica_pyt2, Messages.txtKomunikat, Resources2.StringTable.LookupText(10596), "", "", "?"c)
             Exit Sub

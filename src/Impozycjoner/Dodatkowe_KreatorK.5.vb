@@ -10,7 +10,7 @@ Partial Public Class Dodatkowe_KreatorK
     Dim _holidayNames As String()
 #End Region
 
-    Private Sub ButtonX_Wybierz_plik_Click(ByVal e As Object, ByVal i As System.EventArgs) Handles ButtonX_Otworz.Click 'Wyszukiwanie na dysku pliku tekstowego z kontentem PDF
+    Private Sub ButtonX_Wybierz_plik_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonX_Otworz.Click 'Wyszukiwanie na dysku pliku tekstowego z kontentem PDF
         If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             _filePaths(_fileIndex) = OpenFileDialog1.FileName
 
@@ -125,9 +125,9 @@ Partial Public Class Dodatkowe_KreatorK
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub OnFillColorItemClick(ByVal e As Object, ByVal i As System.EventArgs) Handles MenuItem1.Click, MenuItem3.Click, MenuItem4.Click, MenuItem9.Click, MenuItem10.Click, MenuItem112.Click, MenuItem13.Click, MenuItem122.Click, MenuItem142.Click, MenuItem152.Click, MenuItem7.Click, MenuItem8.Click, PrimaryMenuItem.Click, ToolItem5.Click, ToolItem62.Click, bi16.Click
+    Private Sub OnFillColorItemClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem1.Click, MenuItem3.Click, MenuItem4.Click, MenuItem9.Click, MenuItem10.Click, MenuItem112.Click, MenuItem13.Click, MenuItem122.Click, MenuItem142.Click, MenuItem152.Click, MenuItem7.Click, MenuItem8.Click, PrimaryMenuItem.Click, ToolItem5.Click, ToolItem62.Click, bi16.Click
         'Zmiana koloru tła
-        CurrentFillIndex = CInt(Val(e.Name.ToString.Replace("bi", "")))
+        CurrentFillIndex = CInt(Val(sender.Name.ToString.Replace("bi", "")))
 
         If IsShaded(CurrentFillIndex) = False Then 'Odkreskowane
             ' Plain fills list the border values in the order First, Third, Fourth, Second. Shaded
@@ -141,7 +141,7 @@ Partial Public Class Dodatkowe_KreatorK
 
 
 #Region "Numericupdown"
-    Private Sub OnSheetSizeChanged(ByVal e As Object, ByVal i As System.EventArgs) Handles nud_WysArkusz.ValueChanged, nud_SzerArkusz.ValueChanged
+    Private Sub OnSheetSizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nud_WysArkusz.ValueChanged, nud_SzerArkusz.ValueChanged
         ' Both sheet fields stay disabled until the redraw returns, so neither takes input during
         ' it.
         nud_SzerArkusz.Enabled = False
@@ -152,25 +152,25 @@ Partial Public Class Dodatkowe_KreatorK
 
     End Sub
 
-    Private Sub OnBottomMarginChanged(ByVal e As Object, ByVal i As System.EventArgs) Handles nud_Bottom.ValueChanged
+    Private Sub OnBottomMarginChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nud_Bottom.ValueChanged
         nud_Bottom.Enabled = False
         Narysuj_podglad(False, _previewIndex)
         nud_Bottom.Enabled = True
     End Sub
 
-    Private Sub OnLeftMarginChanged(ByVal e As Object, ByVal i As System.EventArgs) Handles nud_Left.ValueChanged
+    Private Sub OnLeftMarginChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nud_Left.ValueChanged
         nud_Left.Enabled = False
         Narysuj_podglad(False, _previewIndex)
         nud_Left.Enabled = True
     End Sub
 
-    Private Sub OnRightMarginChanged(ByVal e As Object, ByVal i As System.EventArgs) Handles nud_Right.ValueChanged
+    Private Sub OnRightMarginChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nud_Right.ValueChanged
         nud_Right.Enabled = False
         Narysuj_podglad(False, _previewIndex)
         nud_Right.Enabled = True
     End Sub
 
-    Private Sub OnExpandablePanel1Changed(ByVal e As Object, ByVal i As DevComponents.DotNetBar.ExpandedChangeEventArgs) Handles ExpandablePanel1.ExpandedChanged
+    Private Sub OnExpandablePanel1Changed(ByVal sender As Object, ByVal e As DevComponents.DotNetBar.ExpandedChangeEventArgs) Handles ExpandablePanel1.ExpandedChanged
         ' Only one panel is open at a time. Collapsing the others raises their own handlers, which
         ' set their titles back to regular.
         If ExpandablePanel1.Expanded = True Then
@@ -186,7 +186,7 @@ Partial Public Class Dodatkowe_KreatorK
         End If
     End Sub
 
-    Private Sub OnExpandablePanel2Changed(ByVal e As Object, ByVal i As DevComponents.DotNetBar.ExpandedChangeEventArgs) Handles ExpandablePanel2.ExpandedChanged
+    Private Sub OnExpandablePanel2Changed(ByVal sender As Object, ByVal e As DevComponents.DotNetBar.ExpandedChangeEventArgs) Handles ExpandablePanel2.ExpandedChanged
         If ExpandablePanel2.Expanded = True Then
             ExpandablePanel1.Expanded = False
             ExpandablePanel3.Expanded = False
@@ -200,7 +200,7 @@ Partial Public Class Dodatkowe_KreatorK
         End If
     End Sub
 
-    Private Sub OnExpandablePanel3Changed(ByVal e As Object, ByVal i As DevComponents.DotNetBar.ExpandedChangeEventArgs) Handles ExpandablePanel3.ExpandedChanged
+    Private Sub OnExpandablePanel3Changed(ByVal sender As Object, ByVal e As DevComponents.DotNetBar.ExpandedChangeEventArgs) Handles ExpandablePanel3.ExpandedChanged
         If ExpandablePanel3.Expanded = True Then
             ExpandablePanel1.Expanded = False
             ExpandablePanel2.Expanded = False
@@ -213,7 +213,7 @@ Partial Public Class Dodatkowe_KreatorK
             ExpandablePanel3.TitleStyle.Font = New Font("MS Sans Serif", 9.0!, FontStyle.Regular)
         End If
     End Sub
-    Private Sub OnExpandablePanel4Changed(ByVal e As Object, ByVal i As DevComponents.DotNetBar.ExpandedChangeEventArgs) Handles ExpandablePanel4.ExpandedChanged
+    Private Sub OnExpandablePanel4Changed(ByVal sender As Object, ByVal e As DevComponents.DotNetBar.ExpandedChangeEventArgs) Handles ExpandablePanel4.ExpandedChanged
         If ExpandablePanel4.Expanded = True Then
             ExpandablePanel1.Expanded = False
             ExpandablePanel2.Expanded = False
@@ -227,7 +227,7 @@ Partial Public Class Dodatkowe_KreatorK
         End If
     End Sub
 
-    Private Sub OnExpandablePanel5Changed(ByVal e As Object, ByVal i As DevComponents.DotNetBar.ExpandedChangeEventArgs) Handles ExpandablePanel5.ExpandedChanged
+    Private Sub OnExpandablePanel5Changed(ByVal sender As Object, ByVal e As DevComponents.DotNetBar.ExpandedChangeEventArgs) Handles ExpandablePanel5.ExpandedChanged
         If ExpandablePanel5.Expanded = True Then
             ExpandablePanel1.Expanded = False
             ExpandablePanel2.Expanded = False
@@ -241,12 +241,12 @@ Partial Public Class Dodatkowe_KreatorK
         End If
     End Sub
 
-    Private Sub OnPreviewRefreshRequested(ByVal e As Object, ByVal i As System.EventArgs) Handles sb_RysujTabele.ValueChanged
+    Private Sub OnPreviewRefreshRequested(ByVal sender As Object, ByVal e As System.EventArgs) Handles sb_RysujTabele.ValueChanged
         Narysuj_podglad(False, _previewIndex)
 
     End Sub
 
-    Private Sub OnLineWidthChanged(ByVal e As Object, ByVal i As System.EventArgs) Handles nud_GruboscKreski.ValueChanged
+    Private Sub OnLineWidthChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nud_GruboscKreski.ValueChanged
         nud_GruboscKreski.Enabled = False
         Narysuj_podglad(False, _previewIndex)
         nud_GruboscKreski.Enabled = True

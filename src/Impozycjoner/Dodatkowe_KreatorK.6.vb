@@ -53,10 +53,10 @@ Partial Public Class Dodatkowe_KreatorK
     Private Sub ShowElementSubItems(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_ElementTekstowy.Click
         btn_ElementTekstowy.ShowSubItems = True
     End Sub
-    Private Sub LoadElementSettings(ByVal e As System.Object, ByVal i As System.EventArgs) Handles ToolItem2.Click, ToolItem1.Click, ToolItem4.Click, ToolItem7.Click, ToolItem8.Click, ToolItem6.Click, ToolItem10.Click, ExitMenuItem.Click, OptionsMenuItem.Click, HelpMenuItem.Click, AboutMenuItem.Click, MenuItem11.Click, MenuItem14.Click, MenuItem12.Click, MenuItem15.Click
+    Private Sub LoadElementSettings(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolItem2.Click, ToolItem1.Click, ToolItem4.Click, ToolItem7.Click, ToolItem8.Click, ToolItem6.Click, ToolItem10.Click, ExitMenuItem.Click, OptionsMenuItem.Click, HelpMenuItem.Click, AboutMenuItem.Click, MenuItem11.Click, MenuItem14.Click, MenuItem12.Click, MenuItem15.Click
         ' If nothing with leading digits remains after the prefix is removed, Val gives 0 and
         ' element 0 is loaded. The result must lie within the bounds of the per-element arrays.
-        _elementIndex = CInt(Val(CallByName(e, Resources2.StringTable.LookupText(17238), CallType.Get).ToString.Replace(Resources2.StringTable.LookupText(17138), "")))
+        _elementIndex = CInt(Val(CallByName(sender, Resources2.StringTable.LookupText(17238), CallType.Get).ToString.Replace(Resources2.StringTable.LookupText(17138), "")))
         cb_NameFont.Text = _fonts(_elementIndex).Name
         btn_ElementTekstowy.Text = ElementItems(_elementIndex).Text
         ' Setting these spinners fires their ValueChanged handlers, which write back at
@@ -98,8 +98,8 @@ Partial Public Class Dodatkowe_KreatorK
         End If
         Narysuj_podglad(False, _previewIndex)
     End Sub
-    Private Sub UpdateFileButtonText(ByVal e As System.Object, ByVal i As System.EventArgs) Handles PageWidthOneItem.Click, PageWidthTwoItem.Click, PageWidthThreeItem.Click
-        _fileIndex = CInt(Val(CallByName(e, Resources2.StringTable.LookupText(17238), CallType.Get).ToString.Replace(Resources2.StringTable.LookupText(17178), "")))
+    Private Sub UpdateFileButtonText(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PageWidthOneItem.Click, PageWidthTwoItem.Click, PageWidthThreeItem.Click
+        _fileIndex = CInt(Val(CallByName(sender, Resources2.StringTable.LookupText(17238), CallType.Get).ToString.Replace(Resources2.StringTable.LookupText(17178), "")))
         ' The sub-item key is the prefix stripped on the line above plus the index, so each
         ' button's name must match an existing sub-item. An empty path shows the "no choice" text;
         ' otherwise only the file name is shown, without its folder.

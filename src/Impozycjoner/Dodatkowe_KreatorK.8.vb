@@ -15,7 +15,7 @@ Partial Public Class Dodatkowe_KreatorK
 
 
 
-    Private Sub SaveSettingsClick(ByVal e As Object, ByVal i As System.EventArgs) Handles btn_SaveDefault.Click
+    Private Sub SaveSettingsClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_SaveDefault.Click
         Dim nazwa As String = BasePath & Resources2.StringTable.LookupText(17090)
         Dim zapisz As IO.StreamWriter = Nothing
         ' The writer is opened inside the Try, so the Catch covers both a failure to create
@@ -66,7 +66,7 @@ Partial Public Class Dodatkowe_KreatorK
     End Sub
 
 
-    Private Sub LoadSettingsClick(ByVal e As Object, ByVal i As System.EventArgs) Handles ButtonX_Wczytaj.Click
+    Private Sub LoadSettingsClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonX_Wczytaj.Click
         If OpenFileDialog_GK.ShowDialog = DialogResult.OK Then
             nazwapliku = OpenFileDialog_GK.FileName
             'wczytaj ustawienia z pliku

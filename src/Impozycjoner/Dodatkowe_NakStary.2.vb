@@ -42,7 +42,7 @@ Partial Public Class Dodatkowe_NakStary
     ''' <summary>
     ''' Wybór pliku
     ''' </summary>
-    Private Sub OnBrowseFileClicked(ByVal e As Object, ByVal i As EventArgs) Handles Button_O0.Click, Button_O9.Click, Button_O8.Click, Button_O7.Click, Button_O6.Click, Button_O5.Click, Button_O4.Click, Button_O3.Click, Button_O2.Click, Button_O1.Click
+    Private Sub OnBrowseFileClicked(ByVal sender As Object, ByVal e As EventArgs) Handles Button_O0.Click, Button_O9.Click, Button_O8.Click, Button_O7.Click, Button_O6.Click, Button_O5.Click, Button_O4.Click, Button_O3.Click, Button_O2.Click, Button_O1.Click
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
             OutputFolder = OpenFileDialog1.FileName
             ' The path kept for the slot is the one returned by ProcessInputFile, not the picked
@@ -57,40 +57,40 @@ Partial Public Class Dodatkowe_NakStary
             End If
             'Aktywowanie wszystkich potrzebnych do dalszej pracy komponentów
             'wybór arkuszy
-            ApplyButtons(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).Enabled = True
-            ClearButtons(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).Enabled = True
-            ToPageInputs(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).Enabled = True
+            ApplyButtons(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).Enabled = True
+            ClearButtons(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).Enabled = True
+            ToPageInputs(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).Enabled = True
             ' PageCountText is read only after ProcessInputFile has run on this file. MaxValue is
             ' raised before Value so the page count fits the input's range when assigned.
-            ToPageInputs(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).MaxValue = CInt(Imposition.ImpositionHelper.PageCountText)
-            ToPageInputs(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).Value = CInt(Imposition.ImpositionHelper.PageCountText)
+            ToPageInputs(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).MaxValue = CInt(Imposition.ImpositionHelper.PageCountText)
+            ToPageInputs(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).Value = CInt(Imposition.ImpositionHelper.PageCountText)
             '----
-            FromPageInputs(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).Enabled = True
-            FromPageInputs(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).MaxValue = CInt(Imposition.ImpositionHelper.PageCountText)
-            FromPageInputs(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).Value = 1
+            FromPageInputs(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).Enabled = True
+            FromPageInputs(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).MaxValue = CInt(Imposition.ImpositionHelper.PageCountText)
+            FromPageInputs(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).Value = 1
             '----
-            FileLabels(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).Enabled = True
-            FileLabels(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).Text = IO.Path.GetFileName(OutputFolder)
-            FilePaths(CInt(Microsoft.VisualBasic.Right(e.Name, 1))) = OutputFolder
+            FileLabels(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).Enabled = True
+            FileLabels(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).Text = IO.Path.GetFileName(OutputFolder)
+            FilePaths(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))) = OutputFolder
             '----
-            XPositionInputs(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).Enabled = True
-            YPositionInputs(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).Enabled = True
+            XPositionInputs(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).Enabled = True
+            YPositionInputs(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).Enabled = True
             '----
-            SheetInputs(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).Enabled = True
-            SheetInputs(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).Value = 1
+            SheetInputs(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).Enabled = True
+            SheetInputs(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).Value = 1
             '----
-            HorizontalAlignBoxes(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).Enabled = True
-            VerticalAlignBoxes(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).Enabled = True
+            HorizontalAlignBoxes(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).Enabled = True
+            VerticalAlignBoxes(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).Enabled = True
             ' The first input starts at the page count and the second at 1, so they are equal only
             ' for a one-page file. For example, a 1-page PDF gives 1 and 1, which enables the
             ' switch. A 12-page PDF gives 12 and 1, which disables it.
-            If FromPageInputs(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).Value = ToPageInputs(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).Value Then
-                AllSwitches(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).Enabled = True
+            If FromPageInputs(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).Value = ToPageInputs(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).Value Then
+                AllSwitches(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).Enabled = True
             Else
-                AllSwitches(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).Enabled = False
+                AllSwitches(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).Enabled = False
             End If
             '----
-            SuperTooltip1.SetSuperTooltip(FileLabels(CInt(Microsoft.VisualBasic.Right(e.Name, 1))), New DevComponents.DotNetBar.SuperTooltipInfo("", Nothing, OutputFolder, Nothing, Nothing, CType(18, DevComponents.DotNetBar.eTooltipColor)))
+            SuperTooltip1.SetSuperTooltip(FileLabels(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))), New DevComponents.DotNetBar.SuperTooltipInfo("", Nothing, OutputFolder, Nothing, Nothing, CType(18, DevComponents.DotNetBar.eTooltipColor)))
             UpdateControlStates()
 
         End If
@@ -99,45 +99,45 @@ Partial Public Class Dodatkowe_NakStary
     ''' <summary>
     ''' Usunięcie pliku, skasowanie ustawień
     ''' </summary>
-    Private Sub ResetControls(ByVal e As Object, ByVal i As EventArgs) Handles Button_K0.Click, Button_K9.Click, Button_K8.Click, Button_K7.Click, Button_K6.Click, Button_K5.Click, Button_K4.Click, Button_K3.Click, Button_K2.Click, Button_K1.Click
+    Private Sub ResetControls(ByVal sender As Object, ByVal e As EventArgs) Handles Button_K0.Click, Button_K9.Click, Button_K8.Click, Button_K7.Click, Button_K6.Click, Button_K5.Click, Button_K4.Click, Button_K3.Click, Button_K2.Click, Button_K1.Click
         ' Same name-suffix indexing as the browse buttons: Button_K3 clears slot 3 back to its
         ' defaults.
-        ToPageInputs(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).Enabled = False
-        ToPageInputs(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).MaxValue = 1
-        ToPageInputs(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).MinValue = 1
-        ToPageInputs(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).Value = 1
+        ToPageInputs(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).Enabled = False
+        ToPageInputs(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).MaxValue = 1
+        ToPageInputs(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).MinValue = 1
+        ToPageInputs(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).Value = 1
 
-        FromPageInputs(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).Enabled = False
-        FromPageInputs(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).Value = 1
-        FromPageInputs(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).MaxValue = 1
-        FromPageInputs(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).MinValue = 1
+        FromPageInputs(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).Enabled = False
+        FromPageInputs(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).Value = 1
+        FromPageInputs(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).MaxValue = 1
+        FromPageInputs(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).MinValue = 1
 
 
-        FileLabels(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).Enabled = False
-        FileLabels(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).Text = Nothing
-        FilePaths(CInt(Microsoft.VisualBasic.Right(e.Name, 1))) = Nothing
+        FileLabels(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).Enabled = False
+        FileLabels(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).Text = Nothing
+        FilePaths(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))) = Nothing
 
-        XPositionInputs(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).Enabled = False
-        XPositionInputs(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).Value = 0.0
-        YPositionInputs(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).Enabled = False
-        YPositionInputs(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).Value = 0.0
+        XPositionInputs(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).Enabled = False
+        XPositionInputs(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).Value = 0.0
+        YPositionInputs(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).Enabled = False
+        YPositionInputs(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).Value = 0.0
 
-        SheetInputs(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).Enabled = False
-        SheetInputs(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).Value = 1
+        SheetInputs(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).Enabled = False
+        SheetInputs(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).Value = 1
 
-        HorizontalAlignBoxes(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).Enabled = False
-        HorizontalAlignBoxes(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).SelectedIndex = 0
+        HorizontalAlignBoxes(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).Enabled = False
+        HorizontalAlignBoxes(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).SelectedIndex = 0
 
-        VerticalAlignBoxes(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).Enabled = False
-        VerticalAlignBoxes(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).SelectedIndex = 0
+        VerticalAlignBoxes(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).Enabled = False
+        VerticalAlignBoxes(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).SelectedIndex = 0
 
-        AllSwitches(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).Value = False
-        AllSwitches(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).Enabled = False
+        AllSwitches(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).Value = False
+        AllSwitches(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).Enabled = False
 
-        ApplyButtons(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).Enabled = False
-        SheetInputs(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).Enabled = False
+        ApplyButtons(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).Enabled = False
+        SheetInputs(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).Enabled = False
 
-        ClearButtons(CInt(Microsoft.VisualBasic.Right(e.Name, 1))).Enabled = False
+        ClearButtons(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))).Enabled = False
 
         UpdateControlStates()
 
@@ -147,9 +147,9 @@ Partial Public Class Dodatkowe_NakStary
     ''' <summary>
     ''' Podgląd
     ''' </summary>
-    Private Sub OpenFileLink(ByVal e As Object, ByVal i As EventArgs) Handles Button_E0.Click, Button_E1.Click, Button_E2.Click, Button_E3.Click, Button_E4.Click, Button_E5.Click, Button_E6.Click, Button_E7.Click, Button_E8.Click, Button_E9.Click
+    Private Sub OpenFileLink(ByVal sender As Object, ByVal e As EventArgs) Handles Button_E0.Click, Button_E1.Click, Button_E2.Click, Button_E3.Click, Button_E4.Click, Button_E5.Click, Button_E6.Click, Button_E7.Click, Button_E8.Click, Button_E9.Click
         ' Opens the path stored for the slot with the program the system associates with it.
-        Process.Start(FilePaths(CInt(Microsoft.VisualBasic.Right(e.Name, 1))))
+        Process.Start(FilePaths(CInt(Microsoft.VisualBasic.Right(sender.Name, 1))))
     End Sub
 
 

@@ -7,17 +7,17 @@ Namespace Impozycjoner
 Partial Public Class Dodatkowe_NakStary
     Inherits Office2007Form
 
-    Private Sub II_Od_strony_ValueChanged_0(ByVal e As Object, ByVal i As System.EventArgs) Handles II_Od_strony_0.ValueChanged, II_Od_strony_1.ValueChanged, II_Od_strony_2.ValueChanged, II_Od_strony_3.ValueChanged, II_Od_strony_4.ValueChanged, II_Od_strony_5.ValueChanged, II_Od_strony_6.ValueChanged, II_Od_strony_7.ValueChanged, II_Od_strony_8.ValueChanged, II_Od_strony_9.ValueChanged
+    Private Sub II_Od_strony_ValueChanged_0(ByVal sender As Object, ByVal e As System.EventArgs) Handles II_Od_strony_0.ValueChanged, II_Od_strony_1.ValueChanged, II_Od_strony_2.ValueChanged, II_Od_strony_3.ValueChanged, II_Od_strony_4.ValueChanged, II_Od_strony_5.ValueChanged, II_Od_strony_6.ValueChanged, II_Od_strony_7.ValueChanged, II_Od_strony_8.ValueChanged, II_Od_strony_9.ValueChanged
 
         If IsLoaded = True Then
 
             ' The array index is the last character of the sender's control name, converted to
             ' Integer, so this only works while that name ends in a digit from 0 to 9.
-            If FromPageInputs(Microsoft.VisualBasic.Right(CType(e, System.Windows.Forms.Control).Name, 1)).Value = ToPageInputs(Microsoft.VisualBasic.Right(CType(e, System.Windows.Forms.Control).Name, 1)).Value Then
-                AllSwitches(Microsoft.VisualBasic.Right(CType(e, System.Windows.Forms.Control).Name, 1)).Enabled = True
+            If FromPageInputs(Microsoft.VisualBasic.Right(CType(sender, System.Windows.Forms.Control).Name, 1)).Value = ToPageInputs(Microsoft.VisualBasic.Right(CType(sender, System.Windows.Forms.Control).Name, 1)).Value Then
+                AllSwitches(Microsoft.VisualBasic.Right(CType(sender, System.Windows.Forms.Control).Name, 1)).Enabled = True
             Else
-                AllSwitches(Microsoft.VisualBasic.Right(CType(e, System.Windows.Forms.Control).Name, 1)).Enabled = False
-                AllSwitches(Microsoft.VisualBasic.Right(CType(e, System.Windows.Forms.Control).Name, 1)).Value = False
+                AllSwitches(Microsoft.VisualBasic.Right(CType(sender, System.Windows.Forms.Control).Name, 1)).Enabled = False
+                AllSwitches(Microsoft.VisualBasic.Right(CType(sender, System.Windows.Forms.Control).Name, 1)).Value = False
             End If
         End If
 
@@ -26,13 +26,13 @@ Partial Public Class Dodatkowe_NakStary
 
     End Sub
 
-    Private Sub OnEndPageChanged(ByVal e As Object, ByVal i As System.EventArgs) Handles II_Do_strony_9.ValueChanged, II_Do_strony_8.ValueChanged, II_Do_strony_7.ValueChanged, II_Do_strony_6.ValueChanged, II_Do_strony_5.ValueChanged, II_Do_strony_4.ValueChanged, II_Do_strony_3.ValueChanged, II_Do_strony_2.ValueChanged, II_Do_strony_1.ValueChanged, II_Do_strony_0.ValueChanged
+    Private Sub OnEndPageChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles II_Do_strony_9.ValueChanged, II_Do_strony_8.ValueChanged, II_Do_strony_7.ValueChanged, II_Do_strony_6.ValueChanged, II_Do_strony_5.ValueChanged, II_Do_strony_4.ValueChanged, II_Do_strony_3.ValueChanged, II_Do_strony_2.ValueChanged, II_Do_strony_1.ValueChanged, II_Do_strony_0.ValueChanged
 
         If IsLoaded = True Then
-            If ToPageInputs(Microsoft.VisualBasic.Right(CType(e, System.Windows.Forms.Control).Name, 1)).Value = FromPageInputs(Microsoft.VisualBasic.Right(CType(e, System.Windows.Forms.Control).Name, 1)).Value Then
-                AllSwitches(Microsoft.VisualBasic.Right(CType(e, System.Windows.Forms.Control).Name, 1)).Enabled = True
+            If ToPageInputs(Microsoft.VisualBasic.Right(CType(sender, System.Windows.Forms.Control).Name, 1)).Value = FromPageInputs(Microsoft.VisualBasic.Right(CType(sender, System.Windows.Forms.Control).Name, 1)).Value Then
+                AllSwitches(Microsoft.VisualBasic.Right(CType(sender, System.Windows.Forms.Control).Name, 1)).Enabled = True
             Else
-                AllSwitches(Microsoft.VisualBasic.Right(CType(e, System.Windows.Forms.Control).Name, 1)).Enabled = False
+                AllSwitches(Microsoft.VisualBasic.Right(CType(sender, System.Windows.Forms.Control).Name, 1)).Enabled = False
             End If
         End If
 

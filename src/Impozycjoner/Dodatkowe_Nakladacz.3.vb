@@ -12,7 +12,7 @@ Partial Public Class Dodatkowe_Nakladacz
     '**************************************************************************************************************************************************
     '**************************************************************************************************************************************************
     'Zmiana pliku
-    Private Sub OnBrowseFileClick(ByVal e As System.Object, ByVal i As System.EventArgs) Handles Button_O0.Click
+    Private Sub OnBrowseFileClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_O0.Click
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
 
             ' Cleared before the controls are set from code below, and set again before the table
@@ -184,7 +184,7 @@ Partial Public Class Dodatkowe_Nakladacz
     End Sub
 
     'Usunięcie pliku
-    Private Sub ResetFileSettings(ByVal e As System.Object, ByVal i As System.EventArgs) Handles Button_K0.Click
+    Private Sub ResetFileSettings(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_K0.Click
         _isInitialized = False
         ' A cleared slot goes back to a one-page range, 1 to 1.
         RangeEnd(SelectedFileIndex) = 1
@@ -321,14 +321,14 @@ Partial Public Class Dodatkowe_Nakladacz
     End Sub
 
 
-    Private Sub OpenFileInViewer(ByVal e As System.Object, ByVal i As System.EventArgs) Handles Button_E0.Click
+    Private Sub OpenFileInViewer(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_E0.Click
         ' The slot index is the last character of the sender's text, so that text must end in a
         ' digit from 0 to 8.
-        Process.Start(_overlayFileNames(Microsoft.VisualBasic.Right(e.text, 1)))
+        Process.Start(_overlayFileNames(Microsoft.VisualBasic.Right(sender.text, 1)))
     End Sub
 
     'Zmiana wartość strony na ZACZĘCIE
-    Private Sub OnRangeStartChanged(ByVal e As System.Object, ByVal i As System.EventArgs) Handles II_Od_strony_0.ValueChanged
+    Private Sub OnRangeStartChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles II_Od_strony_0.ValueChanged
         If _isInitialized = True Then
             RangeStart(SelectedFileIndex) = II_Od_strony_0.Value
 
@@ -345,7 +345,7 @@ Partial Public Class Dodatkowe_Nakladacz
     End Sub
 
     'Zmiana wartość strony na KONIEC 
-    Private Sub OnRangeEndChanged(ByVal e As System.Object, ByVal i As System.EventArgs) Handles II_Do_strony_0.ValueChanged
+    Private Sub OnRangeEndChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles II_Do_strony_0.ValueChanged
         If _isInitialized = True Then
             RangeEnd(SelectedFileIndex) = II_Do_strony_0.Value
 

@@ -12,13 +12,13 @@ Partial Public Class Dodatkowe_Opcje
         InitializeComponent()
     End Sub
 
-    Private Sub HandleFormClosing(ByVal e As Object, ByVal i As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub HandleFormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         SettingsExport.SettingsFileWriter.LoadExtraOptions(SettingsExport.SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(53286))
 
     End Sub
 
-    Private Sub HandleFormLoad(ByVal e As Object, ByVal i As System.EventArgs) Handles Me.Load
+    Private Sub HandleFormLoad(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
         ' This runs on Load, after InitializeComponent has created the controls, so the theme
         ' reaches all of them.

@@ -10,7 +10,7 @@ Namespace Impozycjoner
 Partial Public Class Dodatkowe_Wypelniacz
     Inherits DevComponents.DotNetBar.Office2007Form
 
-    Private Sub CreateImposedPdf(ByVal e As System.Object, ByVal i As System.EventArgs) Handles ButtonX_Wykonaj.Click
+    Private Sub CreateImposedPdf(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX_Wykonaj.Click
         Dim Plik_PDF As ceTe.DynamicPDF.Document
         Dim Page As ceTe.DynamicPDF.Page
         Dim ImportedPage As ceTe.DynamicPDF.Merger.ImportedPageArea
@@ -132,17 +132,17 @@ Partial Public Class Dodatkowe_Wypelniacz
         End If
     End Sub
 
-    Private Sub UpdateRotationFromMenu(ByVal e As System.Object, ByVal i As System.EventArgs) Handles Item0Deg5.Click, Item90Deg5.Click, Item180Deg5.Click, Item270Deg5.Click, Item0Deg1.Click, Item90Deg1.Click, Item180Deg1.Click, Item270Deg1.Click, Item0Deg2.Click, Item90Deg2.Click, Item180Deg2.Click, Item270Deg2.Click, Item0Deg3.Click, Item90Deg3.Click, Item180Deg3.Click, Item270Deg3.Click, Item0Deg4.Click, Item90Deg4.Click, Item180Deg4.Click, Item270Deg4.Click
+    Private Sub UpdateRotationFromMenu(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Item0Deg5.Click, Item90Deg5.Click, Item180Deg5.Click, Item270Deg5.Click, Item0Deg1.Click, Item90Deg1.Click, Item180Deg1.Click, Item270Deg1.Click, Item0Deg2.Click, Item90Deg2.Click, Item180Deg2.Click, Item270Deg2.Click, Item0Deg3.Click, Item90Deg3.Click, Item180Deg3.Click, Item270Deg3.Click, Item0Deg4.Click, Item90Deg4.Click, Item180Deg4.Click, Item270Deg4.Click
         ' The slot number is the last character of the clicked item's name, so "K90_3" gives 3.
         ' This works only while slots stay 1 to 5.
-        Dim n As Integer = CInt(Val(Microsoft.VisualBasic.Right(e.Name, 1)))
+        Dim n As Integer = CInt(Val(Microsoft.VisualBasic.Right(sender.Name, 1)))
         ' The rotation before this click, used below to tell whether the area's orientation flips.
         Dim x As Integer = CInt(RotationMenus(n).Symbol)
         Dim zmiana As Boolean = False
-        If e.Name = "K0_1" Or e.Name = "K0_2" Or e.Name = "K0_3" Or e.Name = "K0_4" Or e.Name = "K0_5" Then RotationMenus(n).Symbol = 0
-        If e.Name = "K90_1" Or e.Name = "K90_2" Or e.Name = "K90_3" Or e.Name = "K90_4" Or e.Name = "K90_5" Then RotationMenus(n).Symbol = 90
-        If e.Name = "K180_1" Or e.Name = "K180_2" Or e.Name = "K180_3" Or e.Name = "K180_4" Or e.Name = "K180_5" Then RotationMenus(n).Symbol = 180
-        If e.Name = "K270_1" Or e.Name = "K270_2" Or e.Name = "K270_3" Or e.Name = "K270_4" Or e.Name = "K270_5" Then RotationMenus(n).Symbol = 270
+        If sender.Name = "K0_1" Or sender.Name = "K0_2" Or sender.Name = "K0_3" Or sender.Name = "K0_4" Or sender.Name = "K0_5" Then RotationMenus(n).Symbol = 0
+        If sender.Name = "K90_1" Or sender.Name = "K90_2" Or sender.Name = "K90_3" Or sender.Name = "K90_4" Or sender.Name = "K90_5" Then RotationMenus(n).Symbol = 90
+        If sender.Name = "K180_1" Or sender.Name = "K180_2" Or sender.Name = "K180_3" Or sender.Name = "K180_4" Or sender.Name = "K180_5" Then RotationMenus(n).Symbol = 180
+        If sender.Name = "K270_1" Or sender.Name = "K270_2" Or sender.Name = "K270_3" Or sender.Name = "K270_4" Or sender.Name = "K270_5" Then RotationMenus(n).Symbol = 270
         If PageRotations(n) <> CDbl(RotationMenus(n).Symbol) Then
             PageRotations(n) = CSng(RotationMenus(n).Symbol)
             ' A change between upright (0/180) and sideways (90/270) swaps width and height. 0 to

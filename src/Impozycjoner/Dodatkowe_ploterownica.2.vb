@@ -13,7 +13,7 @@ Partial Public Class Dodatkowe_Ploterownica
     ''' chosen in the dialog. All geometry is worked out in millimetres and converted with 2.83464
     ''' points per mm.
     ''' </summary>
-    Private Sub SaveButton_Click(ByVal e As Object, ByVal i As System.EventArgs) Handles ButtonX_Wykonaj.Click
+    Private Sub SaveButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonX_Wykonaj.Click
         Me.CancelButton = Nothing ' usuniecie escape button by umozliwi anulowanie zadania
 
         SaveFileDialog1.FileName = Path.GetFileName(_filePath)
