@@ -29,20 +29,20 @@ Partial Module SheetLayout
             Select Case SignatureSize
 
                 Case 16
-                    If Flags1(i) = 16 Then FillPremiumGrid(LeftPositions(i), EndPages(i), PageNumbers(i), sNazwaPliku, "s")
-                    If Flags1(i) = 8 Then SignatureLayout.SignatureGridBuilder.AppendYellowGreenSignatureRow(LeftPositions(i), EndPages(i), PageNumbers(i) & Messages.txtNadruk & Names1(i) & ")", sNazwaPliku, "s")
-                    If Flags1(i) = 4 Then SignatureLayout.SignatureGridBuilder.AppendSkyBlueSignatureRow(LeftPositions(i), EndPages(i), PageNumbers(i) & Messages.txtNadruk & Names1(i) & ")", sNazwaPliku, "s")
+                    If SheetPageCounts(i) = 16 Then FillPremiumGrid(LeftPositions(i), EndPages(i), PageNumbers(i), sNazwaPliku, "s")
+                    If SheetPageCounts(i) = 8 Then SignatureLayout.SignatureGridBuilder.AppendYellowGreenSignatureRow(LeftPositions(i), EndPages(i), PageNumbers(i) & Messages.txtNadruk & Names1(i) & ")", sNazwaPliku, "s")
+                    If SheetPageCounts(i) = 4 Then SignatureLayout.SignatureGridBuilder.AppendSkyBlueSignatureRow(LeftPositions(i), EndPages(i), PageNumbers(i) & Messages.txtNadruk & Names1(i) & ")", sNazwaPliku, "s")
 
                 Case 12
-                    If Flags1(i) = 12 Then FillPremiumGrid(LeftPositions(i), EndPages(i), PageNumbers(i), sNazwaPliku, "s")
-                    If Flags1(i) = 8 Then SignatureLayout.SignatureGridBuilder.AppendEightPageRow(LeftPositions(i), EndPages(i), PageNumbers(i) & Messages.txtNadruk & Names1(i) & ")", sNazwaPliku, "s")
-                    If Flags1(i) = 4 Then SignatureLayout.SignatureGridBuilder.AppendFourPageRow(LeftPositions(i), EndPages(i), PageNumbers(i) & Messages.txtNadruk & Names1(i) & ")", sNazwaPliku, "s")
+                    If SheetPageCounts(i) = 12 Then FillPremiumGrid(LeftPositions(i), EndPages(i), PageNumbers(i), sNazwaPliku, "s")
+                    If SheetPageCounts(i) = 8 Then SignatureLayout.SignatureGridBuilder.AppendEightPageRow(LeftPositions(i), EndPages(i), PageNumbers(i) & Messages.txtNadruk & Names1(i) & ")", sNazwaPliku, "s")
+                    If SheetPageCounts(i) = 4 Then SignatureLayout.SignatureGridBuilder.AppendFourPageRow(LeftPositions(i), EndPages(i), PageNumbers(i) & Messages.txtNadruk & Names1(i) & ")", sNazwaPliku, "s")
 
                 Case 8
-                    If Flags1(i) = 8 Then FillPremiumGrid(LeftPositions(i), EndPages(i), PageNumbers(i), sNazwaPliku, "s")
-                    If Flags1(i) = 4 Then PrintLayout2.SheetPainter.AddSignatureRow(LeftPositions(i), EndPages(i), PageNumbers(i) & Messages.txtNadruk & Names1(i) & ")", sNazwaPliku, "s")
+                    If SheetPageCounts(i) = 8 Then FillPremiumGrid(LeftPositions(i), EndPages(i), PageNumbers(i), sNazwaPliku, "s")
+                    If SheetPageCounts(i) = 4 Then PrintLayout2.SheetPainter.AddSignatureRow(LeftPositions(i), EndPages(i), PageNumbers(i) & Messages.txtNadruk & Names1(i) & ")", sNazwaPliku, "s")
                 Case 4
-                    If Flags1(i) = 4 Then FillPremiumGrid(LeftPositions(i), EndPages(i), PageNumbers(i), sNazwaPliku, "s")
+                    If SheetPageCounts(i) = 4 Then FillPremiumGrid(LeftPositions(i), EndPages(i), PageNumbers(i), sNazwaPliku, "s")
             End Select
         Next
 

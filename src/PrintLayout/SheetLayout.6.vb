@@ -153,7 +153,7 @@ Partial Module SheetLayout
         ReDim LeftPositions(SheetTotal)
         ReDim EndPages(SheetTotal)
         ReDim Names1(SheetTotal)
-        ReDim Flags1(SheetTotal)
+        ReDim SheetPageCounts(SheetTotal)
         Dim i As Integer = 0
         Dim split16Used(3) As Boolean
         ' Each settings string is split on colons into part entries. The Used arrays hold 4, 2, 3
@@ -330,7 +330,7 @@ Partial Module SheetLayout
 
         LeftPositions(0) = 0
         EndPages(0) = 0
-        Flags1(0) = 0
+        SheetPageCounts(0) = 0
         ' Index 0 is a sentinel with EndPages(0) = 0, so sheet 1 starts at page 1 and every later
         ' sheet starts one page after the previous sheet's end. For example, with 16-page
         ' signatures sheet 1 covers pages 1–16 and sheet 2 covers 17–32. Any index written above
@@ -343,7 +343,7 @@ Partial Module SheetLayout
                 LeftPositions(i) = EndPages(i - 1) + 1
                 EndPages(i) = LeftPositions(i) + SignatureSize - 1
                 Names1(i) = Impozycjoner.Messages.ResourceStringAP
-                Flags1(i) = SignatureSize
+                SheetPageCounts(i) = SignatureSize
             End If
             If i > FoldCount - 1 Then
                 Select Case SignatureSize
@@ -359,10 +359,10 @@ Partial Module SheetLayout
                                 ' CInt parses the entry as a page count, so every marked entry
                                 ' must be numeric text or InvalidCastException is thrown.
                                 EndPages(i) = LeftPositions(i) + CInt(split16(j)) - 1
-                                Flags1(i) = CInt(split16(j))
+                                SheetPageCounts(i) = CInt(split16(j))
                                 ' A part the same size as the signature is named as a full sheet.
                                 ' Any smaller part gets the other name.
-                                If Flags1(i) = SignatureSize Then
+                                If SheetPageCounts(i) = SignatureSize Then
                                     Names1(i) = Impozycjoner.Messages.ResourceStringAP
                                 Else
                                     Names1(i) = Impozycjoner.Messages.ResourceStringAN
@@ -377,8 +377,8 @@ Partial Module SheetLayout
                                 PageNumbers(i) = i
                                 LeftPositions(i) = EndPages(i - 1) + 1
                                 EndPages(i) = LeftPositions(i) + CInt(split12(j)) - 1
-                                Flags1(i) = CInt(split12(j))
-                                If Flags1(i) = SignatureSize Then
+                                SheetPageCounts(i) = CInt(split12(j))
+                                If SheetPageCounts(i) = SignatureSize Then
                                     Names1(i) = Impozycjoner.Messages.ResourceStringAP
                                 Else
                                     Names1(i) = Impozycjoner.Messages.ResourceStringAN
@@ -393,8 +393,8 @@ Partial Module SheetLayout
                                 PageNumbers(i) = i
                                 LeftPositions(i) = EndPages(i - 1) + 1
                                 EndPages(i) = LeftPositions(i) + CInt(split8(j)) - 1
-                                Flags1(i) = CInt(split8(j))
-                                If Flags1(i) = SignatureSize Then
+                                SheetPageCounts(i) = CInt(split8(j))
+                                If SheetPageCounts(i) = SignatureSize Then
                                     Names1(i) = Impozycjoner.Messages.ResourceStringAP
                                 Else
                                     Names1(i) = Impozycjoner.Messages.ResourceStringAN
@@ -409,8 +409,8 @@ Partial Module SheetLayout
                                 PageNumbers(i) = i
                                 LeftPositions(i) = EndPages(i - 1) + 1
                                 EndPages(i) = LeftPositions(i) + CInt(split4(j)) - 1
-                                Flags1(i) = CInt(split4(j))
-                                If Flags1(i) = SignatureSize Then
+                                SheetPageCounts(i) = CInt(split4(j))
+                                If SheetPageCounts(i) = SignatureSize Then
                                     Names1(i) = Impozycjoner.Messages.ResourceStringAP
                                 Else
                                     Names1(i) = Impozycjoner.Messages.ResourceStringAN
@@ -433,7 +433,7 @@ Partial Module SheetLayout
                                 LeftPositions(i) = EndPages(i - 1) + 1
                                 EndPages(i) = LeftPositions(i) + CInt(pages(j)) - 1
                                 Names1(i) = Impozycjoner.Messages.ResourceStringAN
-                                Flags1(i) = CInt(pages(j))
+                                SheetPageCounts(i) = CInt(pages(j))
                                 i += 1
                             End If
                         Next

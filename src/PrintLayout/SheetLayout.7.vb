@@ -13,7 +13,7 @@ Namespace PrintLayout
             ReDim LeftPositions(SheetTotal)
             ReDim EndPages(SheetTotal)
             ReDim Names1(SheetTotal)
-            ReDim Flags1(SheetTotal)
+            ReDim SheetPageCounts(SheetTotal)
             Dim lokalnytop As Integer = 0
             Dim bokiy() As String = Resources2.StringTable.LookupText(110424).Split(":")
             ' bokay2 holds four flags, so the list split from 110424 may have at most four
@@ -112,9 +112,9 @@ Namespace PrintLayout
             ' rows in DGW_ListaPlikowM.
             LeftPositions(0) = 1 'Po³ówki
             EndPages(0) = My.Forms.Form_Glowna.DGW_ListaPlikowM.Rows.Count
-            ' Flags1(0) is zero, so a sheet whose step comes from Flags1(k - 1) starts exactly at
+            ' SheetPageCounts(0) is zero, so a sheet whose step comes from SheetPageCounts(k - 1) starts exactly at
             ' slot 0's position.
-            Flags1(0) = 0
+            SheetPageCounts(0) = 0
 
             For k = 1 To SheetTotal
                 ' Only the first FoldCount - 1 slots get full signatures here, and only when
@@ -126,7 +126,7 @@ Namespace PrintLayout
                     LeftPositions(k) = (k - 1) * 2 + 1
                     EndPages(k) = My.Forms.Form_Glowna.DGW_ListaPlikowM.Rows.Count - (k - 1) * 2
                     Names1(k) = Impozycjoner.Messages.ResourceStringAP
-                    Flags1(k) = SignatureSize
+                    SheetPageCounts(k) = SignatureSize
                 End If
                 If k > FoldCount - 1 Then
                     Select Case SignatureSize
@@ -139,8 +139,8 @@ Namespace PrintLayout
                                     ' sheet's size.
                                     LeftPositions(k) = LeftPositions(k - 1) + 2
                                     EndPages(k) = EndPages(k - 1) - 2
-                                    Flags1(k) = bokiy(i)
-                                    If Flags1(k) = SignatureSize Then
+                                    SheetPageCounts(k) = bokiy(i)
+                                    If SheetPageCounts(k) = SignatureSize Then
                                         Names1(k) = Impozycjoner.Messages.ResourceStringAP
                                     Else
                                         Names1(k) = Impozycjoner.Messages.ResourceStringAN
@@ -156,17 +156,17 @@ Namespace PrintLayout
                             For i = 0 To itemy2.Length - 1
                                 If visible(i) Then
                                     PageNumbers(k) = k
-                                    ' Option Strict is off, so Flags1(k - 1) / 2 is a Double
+                                    ' Option Strict is off, so SheetPageCounts(k - 1) / 2 is a Double
                                     ' rounded back to Integer, and the previous sheet's size sets
                                     ' the step. Example: a previous size of 12 gives 6, so left 7
                                     ' becomes 13 and end 40 becomes 34.
-                                    LeftPositions(k) = LeftPositions(k - 1) + Flags1(k - 1) / 2
-                                    EndPages(k) = EndPages(k - 1) - Flags1(k - 1) / 2
+                                    LeftPositions(k) = LeftPositions(k - 1) + SheetPageCounts(k - 1) / 2
+                                    EndPages(k) = EndPages(k - 1) - SheetPageCounts(k - 1) / 2
                                     ' The list entry text is converted to Integer here, so every
                                     ' entry that can be chosen must parse as a number. Entries
                                     ' that were overwritten above already hold BackPageCount.
-                                    Flags1(k) = itemy2(i)
-                                    If Flags1(k) = SignatureSize Then
+                                    SheetPageCounts(k) = itemy2(i)
+                                    If SheetPageCounts(k) = SignatureSize Then
                                         Names1(k) = Impozycjoner.Messages.ResourceStringAP
                                     Else
                                         Names1(k) = Impozycjoner.Messages.ResourceStringAN
@@ -181,8 +181,8 @@ Namespace PrintLayout
                                     ' Case 8 also steps by a fixed two pages.
                                     LeftPositions(k) = LeftPositions(k - 1) + 2
                                     EndPages(k) = EndPages(k - 1) - 2
-                                    Flags1(k) = iteym3(i)
-                                    If Flags1(k) = SignatureSize Then
+                                    SheetPageCounts(k) = iteym3(i)
+                                    If SheetPageCounts(k) = SignatureSize Then
                                         Names1(k) = Impozycjoner.Messages.ResourceStringAP
                                     Else
                                         Names1(k) = Impozycjoner.Messages.ResourceStringAN
@@ -200,10 +200,10 @@ Namespace PrintLayout
                             For i = 0 To itemy3.Length - 1
                                 If visible4(i) Then
                                     PageNumbers(k) = k
-                                    LeftPositions(k) = LeftPositions(k - 1) + Flags1(k - 1) / 2
-                                    EndPages(k) = EndPages(k - 1) - Flags1(k - 1) / 2
-                                    Flags1(k) = itemy3(i)
-                                    If Flags1(k) = SignatureSize Then
+                                    LeftPositions(k) = LeftPositions(k - 1) + SheetPageCounts(k - 1) / 2
+                                    EndPages(k) = EndPages(k - 1) - SheetPageCounts(k - 1) / 2
+                                    SheetPageCounts(k) = itemy3(i)
+                                    If SheetPageCounts(k) = SignatureSize Then
                                         Names1(k) = Impozycjoner.Messages.ResourceStringAP
                                     Else
                                         Names1(k) = Impozycjoner.Messages.ResourceStringAN
@@ -228,7 +228,7 @@ Namespace PrintLayout
             For m = 1 To SheetTotal
                 ' Row 0 is left out. Each row lists page number, left, end, name and size,
                 ' separated by the 60246 text and ended by the 17058 text.
-                wynik = wynik & PageNumbers(m) & Resources2.StringTable.LookupText(60246) & LeftPositions(m) & Resources2.StringTable.LookupText(60246) & EndPages(m) & Resources2.StringTable.LookupText(60246) & Names1(m) & Resources2.StringTable.LookupText(60246) & Flags1(m) & Resources2.StringTable.LookupText(17058)
+                wynik = wynik & PageNumbers(m) & Resources2.StringTable.LookupText(60246) & LeftPositions(m) & Resources2.StringTable.LookupText(60246) & EndPages(m) & Resources2.StringTable.LookupText(60246) & Names1(m) & Resources2.StringTable.LookupText(60246) & SheetPageCounts(m) & Resources2.StringTable.LookupText(17058)
             Next 'm
             MsgBox(Resources2.StringTable.LookupText(110470) & wynik)
         End Sub
@@ -245,12 +245,12 @@ Namespace PrintLayout
             ReDim LeftPositions(SheetTotal)
             ReDim EndPages(SheetTotal)
             ReDim Names1(SheetTotal)
-            ReDim Flags1(SheetTotal)
+            ReDim SheetPageCounts(SheetTotal)
 
             Dim lokalnytop As Integer = 0
             LeftPositions(0) = PoczatekX
             EndPages(0) = PoczatekY
-            Flags1(0) = 0
+            SheetPageCounts(0) = 0
 
             If Rodzajskladania = Resources2.StringTable.LookupText(110490) Then ' Harmonijka
                 For k = 1 To FoldCount
@@ -260,17 +260,17 @@ Namespace PrintLayout
                     LeftPositions(k) = (k - 1) * (SignatureSize / 2) + PoczatekX
                     EndPages(k) = PoczatekY - (k - 1) * (SignatureSize / 2)
                     Names1(k) = Impozycjoner.Messages.ResourceStringAP
-                    Flags1(k) = SignatureSize
+                    SheetPageCounts(k) = SignatureSize
                 Next
                 ' The back sheet follows the full ones, and its step is taken from the last full
                 ' sheet's size.
                 lokalnytop = FoldCount + 1 ' Przechodzimy na zdarto¹æ
                 PageNumbers(lokalnytop) = PageNumbers(lokalnytop - 1) + 1
-                LeftPositions(lokalnytop) = LeftPositions(lokalnytop - 1) + Flags1(lokalnytop - 1) / 2
-                EndPages(lokalnytop) = EndPages(lokalnytop - 1) - Flags1(lokalnytop - 1) / 2
-                Flags1(lokalnytop) = BackPageCount
+                LeftPositions(lokalnytop) = LeftPositions(lokalnytop - 1) + SheetPageCounts(lokalnytop - 1) / 2
+                EndPages(lokalnytop) = EndPages(lokalnytop - 1) - SheetPageCounts(lokalnytop - 1) / 2
+                SheetPageCounts(lokalnytop) = BackPageCount
 
-                If Flags1(lokalnytop) = SignatureSize Then
+                If SheetPageCounts(lokalnytop) = SignatureSize Then
                     Names1(lokalnytop) = Impozycjoner.Messages.ResourceStringAP
                 Else
                     Names1(lokalnytop) = Impozycjoner.Messages.ResourceStringAN
@@ -279,13 +279,13 @@ Namespace PrintLayout
             End If
             If Rodzajskladania = Resources2.StringTable.LookupText(110500) Then ' Zdarta
                 ' In this branch the back sheet comes first, and it starts exactly at PoczatekX
-                ' and PoczatekY because Flags1(0) is 0. The full signatures follow it.
+                ' and PoczatekY because SheetPageCounts(0) is 0. The full signatures follow it.
                 lokalnytop = 1 'Pierwszy wydruk
                 PageNumbers(lokalnytop) = lokalnytop
-                LeftPositions(lokalnytop) = LeftPositions(lokalnytop - 1) + Flags1(lokalnytop - 1) / 2
-                EndPages(lokalnytop) = EndPages(lokalnytop - 1) - Flags1(lokalnytop - 1) / 2
-                Flags1(lokalnytop) = BackPageCount
-                If Flags1(lokalnytop) = SignatureSize Then
+                LeftPositions(lokalnytop) = LeftPositions(lokalnytop - 1) + SheetPageCounts(lokalnytop - 1) / 2
+                EndPages(lokalnytop) = EndPages(lokalnytop - 1) - SheetPageCounts(lokalnytop - 1) / 2
+                SheetPageCounts(lokalnytop) = BackPageCount
+                If SheetPageCounts(lokalnytop) = SignatureSize Then
                     Names1(lokalnytop) = Impozycjoner.Messages.ResourceStringAP
                 Else
                     Names1(lokalnytop) = Impozycjoner.Messages.ResourceStringAN
@@ -295,9 +295,9 @@ Namespace PrintLayout
                     ' The first full sheet steps by half of BackPageCount. Example: BackPageCount
                     ' 6 from PoczatekX 0 puts sheet 2 at left 3, and then each full 16-page sheet
                     ' adds 8.
-                    LeftPositions(k) = LeftPositions(k - 1) + Flags1(k - 1) / 2
-                    EndPages(k) = EndPages(k - 1) - Flags1(k - 1) / 2
-                    Flags1(k) = SignatureSize
+                    LeftPositions(k) = LeftPositions(k - 1) + SheetPageCounts(k - 1) / 2
+                    EndPages(k) = EndPages(k - 1) - SheetPageCounts(k - 1) / 2
+                    SheetPageCounts(k) = SignatureSize
                     Names1(k) = Impozycjoner.Messages.ResourceStringAP
                 Next
             End If
@@ -317,7 +317,7 @@ Namespace PrintLayout
             ReDim LeftPositions(SheetTotal)
             ReDim EndPages(SheetTotal)
             ReDim Names1(SheetTotal)
-            ReDim Flags1(SheetTotal)
+            ReDim SheetPageCounts(SheetTotal)
 
             Dim lokalnytop As Integer = 0
 
@@ -420,7 +420,7 @@ Namespace PrintLayout
             '0 = Po³ówki
             LeftPositions(0) = PoczatekX
             EndPages(0) = PoczatekY
-            Flags1(0) = 0
+            SheetPageCounts(0) = 0
 
             For k = 1 To SheetTotal
                 If FoldCount > 1 And k <= FoldCount - 1 Then ' Harmonijka
@@ -430,7 +430,7 @@ Namespace PrintLayout
                     LeftPositions(k) = (k - 1) * (SignatureSize / 2) + PoczatekX
                     EndPages(k) = PoczatekY - (k - 1) * (SignatureSize / 2)
                     Names1(k) = Impozycjoner.Messages.ResourceStringAP
-                    Flags1(k) = SignatureSize
+                    SheetPageCounts(k) = SignatureSize
                 End If
                 If k > FoldCount - 1 Then ' Zdarto¶æ
 
@@ -441,10 +441,10 @@ Namespace PrintLayout
                                     PageNumbers(k) = k
                                     ' Unlike BuildAndShowLayout, case 16 here steps by half the
                                     ' previous sheet's size rather than a fixed 2.
-                                    LeftPositions(k) = LeftPositions(k - 1) + Flags1(k - 1) / 2
-                                    EndPages(k) = EndPages(k - 1) - Flags1(k - 1) / 2
-                                    Flags1(k) = bokiy(i)
-                                    If Flags1(k) = SignatureSize Then
+                                    LeftPositions(k) = LeftPositions(k - 1) + SheetPageCounts(k - 1) / 2
+                                    EndPages(k) = EndPages(k - 1) - SheetPageCounts(k - 1) / 2
+                                    SheetPageCounts(k) = bokiy(i)
+                                    If SheetPageCounts(k) = SignatureSize Then
                                         Names1(k) = Impozycjoner.Messages.ResourceStringAP
                                     Else
                                         Names1(k) = Impozycjoner.Messages.ResourceStringAN
@@ -456,10 +456,10 @@ Namespace PrintLayout
                             For i = 0 To itemy2.Length - 1
                                 If visible(i) Then
                                     PageNumbers(k) = k
-                                    LeftPositions(k) = LeftPositions(k - 1) + Flags1(k - 1) / 2
-                                    EndPages(k) = EndPages(k - 1) - Flags1(k - 1) / 2
-                                    Flags1(k) = itemy2(i)
-                                    If Flags1(k) = SignatureSize Then
+                                    LeftPositions(k) = LeftPositions(k - 1) + SheetPageCounts(k - 1) / 2
+                                    EndPages(k) = EndPages(k - 1) - SheetPageCounts(k - 1) / 2
+                                    SheetPageCounts(k) = itemy2(i)
+                                    If SheetPageCounts(k) = SignatureSize Then
                                         Names1(k) = Impozycjoner.Messages.ResourceStringAP
                                     Else
                                         Names1(k) = Impozycjoner.Messages.ResourceStringAN
@@ -471,10 +471,10 @@ Namespace PrintLayout
                             For i = 0 To iteym3.Length - 1
                                 If visible3(i) Then
                                     PageNumbers(k) = k
-                                    LeftPositions(k) = LeftPositions(k - 1) + Flags1(k - 1) / 2
-                                    EndPages(k) = EndPages(k - 1) - Flags1(k - 1) / 2
-                                    Flags1(k) = iteym3(i)
-                                    If Flags1(k) = SignatureSize Then
+                                    LeftPositions(k) = LeftPositions(k - 1) + SheetPageCounts(k - 1) / 2
+                                    EndPages(k) = EndPages(k - 1) - SheetPageCounts(k - 1) / 2
+                                    SheetPageCounts(k) = iteym3(i)
+                                    If SheetPageCounts(k) = SignatureSize Then
                                         Names1(k) = Impozycjoner.Messages.ResourceStringAP
                                     Else
                                         Names1(k) = Impozycjoner.Messages.ResourceStringAN
@@ -490,10 +490,10 @@ Namespace PrintLayout
                             For i = 0 To itemy3.Length - 1
                                 If visible4(i) Then
                                     PageNumbers(k) = k
-                                    LeftPositions(k) = LeftPositions(k - 1) + Flags1(k - 1) / 2
-                                    EndPages(k) = EndPages(k - 1) - Flags1(k - 1) / 2
-                                    Flags1(k) = itemy3(i)
-                                    If Flags1(k) = SignatureSize Then
+                                    LeftPositions(k) = LeftPositions(k - 1) + SheetPageCounts(k - 1) / 2
+                                    EndPages(k) = EndPages(k - 1) - SheetPageCounts(k - 1) / 2
+                                    SheetPageCounts(k) = itemy3(i)
+                                    If SheetPageCounts(k) = SignatureSize Then
                                         Names1(k) = Impozycjoner.Messages.ResourceStringAP
                                     Else
                                         Names1(k) = Impozycjoner.Messages.ResourceStringAN

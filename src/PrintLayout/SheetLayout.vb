@@ -90,7 +90,7 @@ Partial Module SheetLayout
     Public EndPages(0) As Integer
     Public Names1(0) As String
 
-    Public Flags1(0) As Integer
+    Public SheetPageCounts(0) As Integer
     Public Counts1(0) As Integer
     Public Ranks1(0) As Integer
     Public SegmentEnds(0) As Integer
