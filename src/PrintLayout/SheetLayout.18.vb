@@ -217,38 +217,38 @@ Partial Module SheetLayout
                     Case 16
                         If SheetPageCounts(m) = 16 Then FillPremiumGrid(LeftPositions(m), EndPages(m), PageNumbers(m), PageNumbers(m), Resources2.StringTable.LookupText(56770))
 
-                        If SheetPageCounts(m) = 8 Then SignatureLayout.SignatureGridBuilder.AppendYellowGreenSignatureRow(LeftPositions(m), EndPages(m), CStr(PageNumbers(m)) + Resources2.StringTable.LookupText(55920) + Names1(m) + Resources2.StringTable.LookupText(26946), PageNumbers(m), Resources2.StringTable.LookupText(56770))
+                        If SheetPageCounts(m) = 8 Then SignatureLayout.SignatureGridBuilder.AppendYellowGreenSignatureRow(LeftPositions(m), EndPages(m), CStr(PageNumbers(m)) + Resources2.StringTable.LookupText(55920) + SheetKinds(m) + Resources2.StringTable.LookupText(26946), PageNumbers(m), Resources2.StringTable.LookupText(56770))
 
 
-                        If SheetPageCounts(m) = 4 Then SignatureLayout.SignatureGridBuilder.AppendSkyBlueSignatureRow(LeftPositions(m), EndPages(m), CStr(PageNumbers(m)) + Resources2.StringTable.LookupText(55920) + Names1(m) + Resources2.StringTable.LookupText(26946), PageNumbers(m), Resources2.StringTable.LookupText(56770))
+                        If SheetPageCounts(m) = 4 Then SignatureLayout.SignatureGridBuilder.AppendSkyBlueSignatureRow(LeftPositions(m), EndPages(m), CStr(PageNumbers(m)) + Resources2.StringTable.LookupText(55920) + SheetKinds(m) + Resources2.StringTable.LookupText(26946), PageNumbers(m), Resources2.StringTable.LookupText(56770))
 
 
-                        If SheetPageCounts(m) = 2 Then SignatureLayout.SignatureGridBuilder.AppendGoldSignatureRow(LeftPositions(m), EndPages(m), CStr(PageNumbers(m)) + Resources2.StringTable.LookupText(55920) + Names1(m) + Resources2.StringTable.LookupText(26946), PageNumbers(m), Resources2.StringTable.LookupText(56770))
+                        If SheetPageCounts(m) = 2 Then SignatureLayout.SignatureGridBuilder.AppendGoldSignatureRow(LeftPositions(m), EndPages(m), CStr(PageNumbers(m)) + Resources2.StringTable.LookupText(55920) + SheetKinds(m) + Resources2.StringTable.LookupText(26946), PageNumbers(m), Resources2.StringTable.LookupText(56770))
 
                     Case 12
                         If SheetPageCounts(m) = 12 Then FillPremiumGrid(LeftPositions(m), EndPages(m), PageNumbers(m), PageNumbers(m), Resources2.StringTable.LookupText(56770))
 
-                        If SheetPageCounts(m) = 10 Then SignatureLayout.SignatureGridBuilder.AppendTenPageRow(LeftPositions(m), EndPages(m), CStr(PageNumbers(m)) + Resources2.StringTable.LookupText(55920) + Names1(m) + Resources2.StringTable.LookupText(26946), PageNumbers(m), Resources2.StringTable.LookupText(56770))
+                        If SheetPageCounts(m) = 10 Then SignatureLayout.SignatureGridBuilder.AppendTenPageRow(LeftPositions(m), EndPages(m), CStr(PageNumbers(m)) + Resources2.StringTable.LookupText(55920) + SheetKinds(m) + Resources2.StringTable.LookupText(26946), PageNumbers(m), Resources2.StringTable.LookupText(56770))
 
-                        If SheetPageCounts(m) = 8 Then SignatureLayout.SignatureGridBuilder.AppendEightPageRow(LeftPositions(m), EndPages(m), CStr(PageNumbers(m)) + Resources2.StringTable.LookupText(55920) + Names1(m) + Resources2.StringTable.LookupText(26946), PageNumbers(m), Resources2.StringTable.LookupText(56770))
+                        If SheetPageCounts(m) = 8 Then SignatureLayout.SignatureGridBuilder.AppendEightPageRow(LeftPositions(m), EndPages(m), CStr(PageNumbers(m)) + Resources2.StringTable.LookupText(55920) + SheetKinds(m) + Resources2.StringTable.LookupText(26946), PageNumbers(m), Resources2.StringTable.LookupText(56770))
 
-                        If SheetPageCounts(m) = 6 Then SignatureLayout.SignatureGridBuilder.AppendSixPageRow(LeftPositions(m), EndPages(m), CStr(PageNumbers(m)) + Resources2.StringTable.LookupText(55920) + Names1(m) + Resources2.StringTable.LookupText(26946), PageNumbers(m), Resources2.StringTable.LookupText(56770))
+                        If SheetPageCounts(m) = 6 Then SignatureLayout.SignatureGridBuilder.AppendSixPageRow(LeftPositions(m), EndPages(m), CStr(PageNumbers(m)) + Resources2.StringTable.LookupText(55920) + SheetKinds(m) + Resources2.StringTable.LookupText(26946), PageNumbers(m), Resources2.StringTable.LookupText(56770))
 
-                        If SheetPageCounts(m) = 4 Then SignatureLayout.SignatureGridBuilder.AppendFourPageRow(LeftPositions(m), EndPages(m), CStr(PageNumbers(m)) + Resources2.StringTable.LookupText(55920) + Names1(m) + Resources2.StringTable.LookupText(26946), PageNumbers(m), Resources2.StringTable.LookupText(56770))
+                        If SheetPageCounts(m) = 4 Then SignatureLayout.SignatureGridBuilder.AppendFourPageRow(LeftPositions(m), EndPages(m), CStr(PageNumbers(m)) + Resources2.StringTable.LookupText(55920) + SheetKinds(m) + Resources2.StringTable.LookupText(26946), PageNumbers(m), Resources2.StringTable.LookupText(56770))
 
-                        If SheetPageCounts(m) = 2 Then SignatureLayout.SignatureGridBuilder.AppendTwoPageRow(LeftPositions(m), EndPages(m), CStr(PageNumbers(m)) + Resources2.StringTable.LookupText(55920) + Names1(m) + Resources2.StringTable.LookupText(26946), PageNumbers(m), Resources2.StringTable.LookupText(56770))
+                        If SheetPageCounts(m) = 2 Then SignatureLayout.SignatureGridBuilder.AppendTwoPageRow(LeftPositions(m), EndPages(m), CStr(PageNumbers(m)) + Resources2.StringTable.LookupText(55920) + SheetKinds(m) + Resources2.StringTable.LookupText(26946), PageNumbers(m), Resources2.StringTable.LookupText(56770))
 
                     Case 8
                         If SheetPageCounts(m) = 8 Then FillPremiumGrid(LeftPositions(m), EndPages(m), PageNumbers(m), PageNumbers(m), Resources2.StringTable.LookupText(56770))
 
-                        If SheetPageCounts(m) = 4 Then PrintLayout2.SheetPainter.AddSignatureRow(LeftPositions(m), EndPages(m), CStr(PageNumbers(m)) + Resources2.StringTable.LookupText(55920) + Names1(m) + Resources2.StringTable.LookupText(26946), PageNumbers(m), Resources2.StringTable.LookupText(56770))
+                        If SheetPageCounts(m) = 4 Then PrintLayout2.SheetPainter.AddSignatureRow(LeftPositions(m), EndPages(m), CStr(PageNumbers(m)) + Resources2.StringTable.LookupText(55920) + SheetKinds(m) + Resources2.StringTable.LookupText(26946), PageNumbers(m), Resources2.StringTable.LookupText(56770))
 
-                        If SheetPageCounts(m) = 2 Then PrintLayout2.SheetPainter.AddSimpleRow(LeftPositions(m), EndPages(m), CStr(PageNumbers(m)) + Resources2.StringTable.LookupText(55920) + Names1(m) + Resources2.StringTable.LookupText(26946), PageNumbers(m), Resources2.StringTable.LookupText(56770))
+                        If SheetPageCounts(m) = 2 Then PrintLayout2.SheetPainter.AddSimpleRow(LeftPositions(m), EndPages(m), CStr(PageNumbers(m)) + Resources2.StringTable.LookupText(55920) + SheetKinds(m) + Resources2.StringTable.LookupText(26946), PageNumbers(m), Resources2.StringTable.LookupText(56770))
 
                     Case 4
                         If SheetPageCounts(m) = 4 Then FillPremiumGrid(LeftPositions(m), EndPages(m), PageNumbers(m), PageNumbers(m), Resources2.StringTable.LookupText(56770))
 
-                        If SheetPageCounts(m) = 2 Then PrintLayoutGrid.GridRowFiller.FillSummaryRows(LeftPositions(m), EndPages(m), CStr(PageNumbers(m)) + Resources2.StringTable.LookupText(55920) + Names1(m) + Resources2.StringTable.LookupText(26946), PageNumbers(m), Resources2.StringTable.LookupText(56770))
+                        If SheetPageCounts(m) = 2 Then PrintLayoutGrid.GridRowFiller.FillSummaryRows(LeftPositions(m), EndPages(m), CStr(PageNumbers(m)) + Resources2.StringTable.LookupText(55920) + SheetKinds(m) + Resources2.StringTable.LookupText(26946), PageNumbers(m), Resources2.StringTable.LookupText(56770))
 
                     Case 2
                         If SheetPageCounts(m) = 2 Then FillPremiumGrid(LeftPositions(m), EndPages(m), PageNumbers(m), PageNumbers(m), Resources2.StringTable.LookupText(56770))

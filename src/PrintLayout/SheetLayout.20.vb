@@ -30,17 +30,17 @@ Partial Module SheetLayout
 
                 Case 16
                     If SheetPageCounts(i) = 16 Then FillPremiumGrid(LeftPositions(i), EndPages(i), PageNumbers(i), sNazwaPliku, "s")
-                    If SheetPageCounts(i) = 8 Then SignatureLayout.SignatureGridBuilder.AppendYellowGreenSignatureRow(LeftPositions(i), EndPages(i), PageNumbers(i) & Messages.txtNadruk & Names1(i) & ")", sNazwaPliku, "s")
-                    If SheetPageCounts(i) = 4 Then SignatureLayout.SignatureGridBuilder.AppendSkyBlueSignatureRow(LeftPositions(i), EndPages(i), PageNumbers(i) & Messages.txtNadruk & Names1(i) & ")", sNazwaPliku, "s")
+                    If SheetPageCounts(i) = 8 Then SignatureLayout.SignatureGridBuilder.AppendYellowGreenSignatureRow(LeftPositions(i), EndPages(i), PageNumbers(i) & Messages.txtNadruk & SheetKinds(i) & ")", sNazwaPliku, "s")
+                    If SheetPageCounts(i) = 4 Then SignatureLayout.SignatureGridBuilder.AppendSkyBlueSignatureRow(LeftPositions(i), EndPages(i), PageNumbers(i) & Messages.txtNadruk & SheetKinds(i) & ")", sNazwaPliku, "s")
 
                 Case 12
                     If SheetPageCounts(i) = 12 Then FillPremiumGrid(LeftPositions(i), EndPages(i), PageNumbers(i), sNazwaPliku, "s")
-                    If SheetPageCounts(i) = 8 Then SignatureLayout.SignatureGridBuilder.AppendEightPageRow(LeftPositions(i), EndPages(i), PageNumbers(i) & Messages.txtNadruk & Names1(i) & ")", sNazwaPliku, "s")
-                    If SheetPageCounts(i) = 4 Then SignatureLayout.SignatureGridBuilder.AppendFourPageRow(LeftPositions(i), EndPages(i), PageNumbers(i) & Messages.txtNadruk & Names1(i) & ")", sNazwaPliku, "s")
+                    If SheetPageCounts(i) = 8 Then SignatureLayout.SignatureGridBuilder.AppendEightPageRow(LeftPositions(i), EndPages(i), PageNumbers(i) & Messages.txtNadruk & SheetKinds(i) & ")", sNazwaPliku, "s")
+                    If SheetPageCounts(i) = 4 Then SignatureLayout.SignatureGridBuilder.AppendFourPageRow(LeftPositions(i), EndPages(i), PageNumbers(i) & Messages.txtNadruk & SheetKinds(i) & ")", sNazwaPliku, "s")
 
                 Case 8
                     If SheetPageCounts(i) = 8 Then FillPremiumGrid(LeftPositions(i), EndPages(i), PageNumbers(i), sNazwaPliku, "s")
-                    If SheetPageCounts(i) = 4 Then PrintLayout2.SheetPainter.AddSignatureRow(LeftPositions(i), EndPages(i), PageNumbers(i) & Messages.txtNadruk & Names1(i) & ")", sNazwaPliku, "s")
+                    If SheetPageCounts(i) = 4 Then PrintLayout2.SheetPainter.AddSignatureRow(LeftPositions(i), EndPages(i), PageNumbers(i) & Messages.txtNadruk & SheetKinds(i) & ")", sNazwaPliku, "s")
                 Case 4
                     If SheetPageCounts(i) = 4 Then FillPremiumGrid(LeftPositions(i), EndPages(i), PageNumbers(i), sNazwaPliku, "s")
             End Select

@@ -152,7 +152,7 @@ Partial Module SheetLayout
         ReDim PageNumbers(SheetTotal)
         ReDim LeftPositions(SheetTotal)
         ReDim EndPages(SheetTotal)
-        ReDim Names1(SheetTotal)
+        ReDim SheetKinds(SheetTotal)
         ReDim SheetPageCounts(SheetTotal)
         Dim i As Integer = 0
         Dim split16Used(3) As Boolean
@@ -342,7 +342,7 @@ Partial Module SheetLayout
                 PageNumbers(i) = i
                 LeftPositions(i) = EndPages(i - 1) + 1
                 EndPages(i) = LeftPositions(i) + SignatureSize - 1
-                Names1(i) = Impozycjoner.Messages.ResourceStringAP
+                SheetKinds(i) = Impozycjoner.Messages.ResourceStringAP
                 SheetPageCounts(i) = SignatureSize
             End If
             If i > FoldCount - 1 Then
@@ -363,9 +363,9 @@ Partial Module SheetLayout
                                 ' A part the same size as the signature is named as a full sheet.
                                 ' Any smaller part gets the other name.
                                 If SheetPageCounts(i) = SignatureSize Then
-                                    Names1(i) = Impozycjoner.Messages.ResourceStringAP
+                                    SheetKinds(i) = Impozycjoner.Messages.ResourceStringAP
                                 Else
-                                    Names1(i) = Impozycjoner.Messages.ResourceStringAN
+                                    SheetKinds(i) = Impozycjoner.Messages.ResourceStringAN
                                 End If
                                 i += 1
                             End If
@@ -379,9 +379,9 @@ Partial Module SheetLayout
                                 EndPages(i) = LeftPositions(i) + CInt(split12(j)) - 1
                                 SheetPageCounts(i) = CInt(split12(j))
                                 If SheetPageCounts(i) = SignatureSize Then
-                                    Names1(i) = Impozycjoner.Messages.ResourceStringAP
+                                    SheetKinds(i) = Impozycjoner.Messages.ResourceStringAP
                                 Else
-                                    Names1(i) = Impozycjoner.Messages.ResourceStringAN
+                                    SheetKinds(i) = Impozycjoner.Messages.ResourceStringAN
                                 End If
                                 i += 1
                             End If
@@ -395,9 +395,9 @@ Partial Module SheetLayout
                                 EndPages(i) = LeftPositions(i) + CInt(split8(j)) - 1
                                 SheetPageCounts(i) = CInt(split8(j))
                                 If SheetPageCounts(i) = SignatureSize Then
-                                    Names1(i) = Impozycjoner.Messages.ResourceStringAP
+                                    SheetKinds(i) = Impozycjoner.Messages.ResourceStringAP
                                 Else
-                                    Names1(i) = Impozycjoner.Messages.ResourceStringAN
+                                    SheetKinds(i) = Impozycjoner.Messages.ResourceStringAN
                                 End If
                                 i += 1
                             End If
@@ -411,9 +411,9 @@ Partial Module SheetLayout
                                 EndPages(i) = LeftPositions(i) + CInt(split4(j)) - 1
                                 SheetPageCounts(i) = CInt(split4(j))
                                 If SheetPageCounts(i) = SignatureSize Then
-                                    Names1(i) = Impozycjoner.Messages.ResourceStringAP
+                                    SheetKinds(i) = Impozycjoner.Messages.ResourceStringAP
                                 Else
-                                    Names1(i) = Impozycjoner.Messages.ResourceStringAN
+                                    SheetKinds(i) = Impozycjoner.Messages.ResourceStringAN
                                 End If
                                 i += 1
                             End If
@@ -432,7 +432,7 @@ Partial Module SheetLayout
                                 PageNumbers(i) = i
                                 LeftPositions(i) = EndPages(i - 1) + 1
                                 EndPages(i) = LeftPositions(i) + CInt(pages(j)) - 1
-                                Names1(i) = Impozycjoner.Messages.ResourceStringAN
+                                SheetKinds(i) = Impozycjoner.Messages.ResourceStringAN
                                 SheetPageCounts(i) = CInt(pages(j))
                                 i += 1
                             End If

@@ -12,7 +12,7 @@ Namespace PrintLayout
             ReDim PageNumbers(SheetTotal)
             ReDim LeftPositions(SheetTotal)
             ReDim EndPages(SheetTotal)
-            ReDim Names1(SheetTotal)
+            ReDim SheetKinds(SheetTotal)
             ReDim SheetPageCounts(SheetTotal)
             Dim lokalnytop As Integer = 0
             Dim bokiy() As String = Resources2.StringTable.LookupText(110424).Split(":")
@@ -125,7 +125,7 @@ Namespace PrintLayout
                     ' 3 gives left 5 and end 16.
                     LeftPositions(k) = (k - 1) * 2 + 1
                     EndPages(k) = My.Forms.Form_Glowna.DGW_ListaPlikowM.Rows.Count - (k - 1) * 2
-                    Names1(k) = Impozycjoner.Messages.ResourceStringAP
+                    SheetKinds(k) = Impozycjoner.Messages.ResourceStringAP
                     SheetPageCounts(k) = SignatureSize
                 End If
                 If k > FoldCount - 1 Then
@@ -141,9 +141,9 @@ Namespace PrintLayout
                                     EndPages(k) = EndPages(k - 1) - 2
                                     SheetPageCounts(k) = bokiy(i)
                                     If SheetPageCounts(k) = SignatureSize Then
-                                        Names1(k) = Impozycjoner.Messages.ResourceStringAP
+                                        SheetKinds(k) = Impozycjoner.Messages.ResourceStringAP
                                     Else
-                                        Names1(k) = Impozycjoner.Messages.ResourceStringAN
+                                        SheetKinds(k) = Impozycjoner.Messages.ResourceStringAN
                                     End If
                                     ' Advancing k puts the next chosen entry in the following
                                     ' slot. The outer For also steps k at its own Next. Every
@@ -167,9 +167,9 @@ Namespace PrintLayout
                                     ' that were overwritten above already hold BackPageCount.
                                     SheetPageCounts(k) = itemy2(i)
                                     If SheetPageCounts(k) = SignatureSize Then
-                                        Names1(k) = Impozycjoner.Messages.ResourceStringAP
+                                        SheetKinds(k) = Impozycjoner.Messages.ResourceStringAP
                                     Else
-                                        Names1(k) = Impozycjoner.Messages.ResourceStringAN
+                                        SheetKinds(k) = Impozycjoner.Messages.ResourceStringAN
                                     End If
                                     k = k + 1
                                 End If
@@ -183,9 +183,9 @@ Namespace PrintLayout
                                     EndPages(k) = EndPages(k - 1) - 2
                                     SheetPageCounts(k) = iteym3(i)
                                     If SheetPageCounts(k) = SignatureSize Then
-                                        Names1(k) = Impozycjoner.Messages.ResourceStringAP
+                                        SheetKinds(k) = Impozycjoner.Messages.ResourceStringAP
                                     Else
-                                        Names1(k) = Impozycjoner.Messages.ResourceStringAN
+                                        SheetKinds(k) = Impozycjoner.Messages.ResourceStringAN
                                     End If
                                     k = k + 1
                                 End If
@@ -204,9 +204,9 @@ Namespace PrintLayout
                                     EndPages(k) = EndPages(k - 1) - SheetPageCounts(k - 1) / 2
                                     SheetPageCounts(k) = itemy3(i)
                                     If SheetPageCounts(k) = SignatureSize Then
-                                        Names1(k) = Impozycjoner.Messages.ResourceStringAP
+                                        SheetKinds(k) = Impozycjoner.Messages.ResourceStringAP
                                     Else
-                                        Names1(k) = Impozycjoner.Messages.ResourceStringAN
+                                        SheetKinds(k) = Impozycjoner.Messages.ResourceStringAN
                                     End If
                                     k = k + 1
                                 End If
@@ -228,7 +228,7 @@ Namespace PrintLayout
             For m = 1 To SheetTotal
                 ' Row 0 is left out. Each row lists page number, left, end, name and size,
                 ' separated by the 60246 text and ended by the 17058 text.
-                wynik = wynik & PageNumbers(m) & Resources2.StringTable.LookupText(60246) & LeftPositions(m) & Resources2.StringTable.LookupText(60246) & EndPages(m) & Resources2.StringTable.LookupText(60246) & Names1(m) & Resources2.StringTable.LookupText(60246) & SheetPageCounts(m) & Resources2.StringTable.LookupText(17058)
+                wynik = wynik & PageNumbers(m) & Resources2.StringTable.LookupText(60246) & LeftPositions(m) & Resources2.StringTable.LookupText(60246) & EndPages(m) & Resources2.StringTable.LookupText(60246) & SheetKinds(m) & Resources2.StringTable.LookupText(60246) & SheetPageCounts(m) & Resources2.StringTable.LookupText(17058)
             Next 'm
             MsgBox(Resources2.StringTable.LookupText(110470) & wynik)
         End Sub
@@ -244,7 +244,7 @@ Namespace PrintLayout
             ReDim PageNumbers(SheetTotal)
             ReDim LeftPositions(SheetTotal)
             ReDim EndPages(SheetTotal)
-            ReDim Names1(SheetTotal)
+            ReDim SheetKinds(SheetTotal)
             ReDim SheetPageCounts(SheetTotal)
 
             Dim lokalnytop As Integer = 0
@@ -259,7 +259,7 @@ Namespace PrintLayout
                     ' for k = 1, 2 and 3, with the end falling by 8 each time.
                     LeftPositions(k) = (k - 1) * (SignatureSize / 2) + PoczatekX
                     EndPages(k) = PoczatekY - (k - 1) * (SignatureSize / 2)
-                    Names1(k) = Impozycjoner.Messages.ResourceStringAP
+                    SheetKinds(k) = Impozycjoner.Messages.ResourceStringAP
                     SheetPageCounts(k) = SignatureSize
                 Next
                 ' The back sheet follows the full ones, and its step is taken from the last full
@@ -271,9 +271,9 @@ Namespace PrintLayout
                 SheetPageCounts(lokalnytop) = BackPageCount
 
                 If SheetPageCounts(lokalnytop) = SignatureSize Then
-                    Names1(lokalnytop) = Impozycjoner.Messages.ResourceStringAP
+                    SheetKinds(lokalnytop) = Impozycjoner.Messages.ResourceStringAP
                 Else
-                    Names1(lokalnytop) = Impozycjoner.Messages.ResourceStringAN
+                    SheetKinds(lokalnytop) = Impozycjoner.Messages.ResourceStringAN
                 End If
                 lokalnytop = lokalnytop + 1
             End If
@@ -286,9 +286,9 @@ Namespace PrintLayout
                 EndPages(lokalnytop) = EndPages(lokalnytop - 1) - SheetPageCounts(lokalnytop - 1) / 2
                 SheetPageCounts(lokalnytop) = BackPageCount
                 If SheetPageCounts(lokalnytop) = SignatureSize Then
-                    Names1(lokalnytop) = Impozycjoner.Messages.ResourceStringAP
+                    SheetKinds(lokalnytop) = Impozycjoner.Messages.ResourceStringAP
                 Else
-                    Names1(lokalnytop) = Impozycjoner.Messages.ResourceStringAN
+                    SheetKinds(lokalnytop) = Impozycjoner.Messages.ResourceStringAN
                 End If
                 For k = 2 To FoldCount + 1
                     PageNumbers(k) = PageNumbers(k - 1) + 1
@@ -298,7 +298,7 @@ Namespace PrintLayout
                     LeftPositions(k) = LeftPositions(k - 1) + SheetPageCounts(k - 1) / 2
                     EndPages(k) = EndPages(k - 1) - SheetPageCounts(k - 1) / 2
                     SheetPageCounts(k) = SignatureSize
-                    Names1(k) = Impozycjoner.Messages.ResourceStringAP
+                    SheetKinds(k) = Impozycjoner.Messages.ResourceStringAP
                 Next
             End If
             PageNumbers(0) = SheetTotal
@@ -316,7 +316,7 @@ Namespace PrintLayout
             ReDim PageNumbers(SheetTotal)
             ReDim LeftPositions(SheetTotal)
             ReDim EndPages(SheetTotal)
-            ReDim Names1(SheetTotal)
+            ReDim SheetKinds(SheetTotal)
             ReDim SheetPageCounts(SheetTotal)
 
             Dim lokalnytop As Integer = 0
@@ -429,7 +429,7 @@ Namespace PrintLayout
                     ' example, 12 gives a step of 6.
                     LeftPositions(k) = (k - 1) * (SignatureSize / 2) + PoczatekX
                     EndPages(k) = PoczatekY - (k - 1) * (SignatureSize / 2)
-                    Names1(k) = Impozycjoner.Messages.ResourceStringAP
+                    SheetKinds(k) = Impozycjoner.Messages.ResourceStringAP
                     SheetPageCounts(k) = SignatureSize
                 End If
                 If k > FoldCount - 1 Then ' Zdarto¶æ
@@ -445,9 +445,9 @@ Namespace PrintLayout
                                     EndPages(k) = EndPages(k - 1) - SheetPageCounts(k - 1) / 2
                                     SheetPageCounts(k) = bokiy(i)
                                     If SheetPageCounts(k) = SignatureSize Then
-                                        Names1(k) = Impozycjoner.Messages.ResourceStringAP
+                                        SheetKinds(k) = Impozycjoner.Messages.ResourceStringAP
                                     Else
-                                        Names1(k) = Impozycjoner.Messages.ResourceStringAN
+                                        SheetKinds(k) = Impozycjoner.Messages.ResourceStringAN
                                     End If
                                     k = k + 1
                                 End If
@@ -460,9 +460,9 @@ Namespace PrintLayout
                                     EndPages(k) = EndPages(k - 1) - SheetPageCounts(k - 1) / 2
                                     SheetPageCounts(k) = itemy2(i)
                                     If SheetPageCounts(k) = SignatureSize Then
-                                        Names1(k) = Impozycjoner.Messages.ResourceStringAP
+                                        SheetKinds(k) = Impozycjoner.Messages.ResourceStringAP
                                     Else
-                                        Names1(k) = Impozycjoner.Messages.ResourceStringAN
+                                        SheetKinds(k) = Impozycjoner.Messages.ResourceStringAN
                                     End If
                                     k = k + 1
                                 End If
@@ -475,9 +475,9 @@ Namespace PrintLayout
                                     EndPages(k) = EndPages(k - 1) - SheetPageCounts(k - 1) / 2
                                     SheetPageCounts(k) = iteym3(i)
                                     If SheetPageCounts(k) = SignatureSize Then
-                                        Names1(k) = Impozycjoner.Messages.ResourceStringAP
+                                        SheetKinds(k) = Impozycjoner.Messages.ResourceStringAP
                                     Else
-                                        Names1(k) = Impozycjoner.Messages.ResourceStringAN
+                                        SheetKinds(k) = Impozycjoner.Messages.ResourceStringAN
                                     End If
                                     k = k + 1
                                 End If
@@ -494,9 +494,9 @@ Namespace PrintLayout
                                     EndPages(k) = EndPages(k - 1) - SheetPageCounts(k - 1) / 2
                                     SheetPageCounts(k) = itemy3(i)
                                     If SheetPageCounts(k) = SignatureSize Then
-                                        Names1(k) = Impozycjoner.Messages.ResourceStringAP
+                                        SheetKinds(k) = Impozycjoner.Messages.ResourceStringAP
                                     Else
-                                        Names1(k) = Impozycjoner.Messages.ResourceStringAN
+                                        SheetKinds(k) = Impozycjoner.Messages.ResourceStringAN
                                     End If
                                     k = k + 1
                                 End If

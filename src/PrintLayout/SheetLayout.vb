@@ -88,7 +88,7 @@ Partial Module SheetLayout
     Public PageNumbers(0) As Integer
     Public LeftPositions(0) As Integer
     Public EndPages(0) As Integer
-    Public Names1(0) As String
+    Public SheetKinds(0) As String
 
     Public SheetPageCounts(0) As Integer
     Public Counts1(0) As Integer
