@@ -23,43 +23,43 @@ Partial Module SettingsFileWriter
                 ' The StreamWriter path constructor creates the file or replaces its whole
                 ' content, and encodes it as UTF-8 without a BOM. The accented ROLL text is stored
                 ' in that encoding.
-                Dim ddd As StreamWriter = New StreamWriter(BasePath & "Default.conf") 'nadpisywanie lub tworzenie nowego pliku
-                ddd.WriteLine("#############################################################################################")
-                ddd.WriteLine("# Wersja " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor)
-                ddd.WriteLine("# Plik definicji nazw konfiguracji wydruku oraz mapa nazw czcionek dla programu Impozycjonera")
-                ddd.WriteLine("# Uwaga: plik może być edytowany w celu zmiany nazw ROLL, SHEET, CUSTOM SETUP oraz FileRead.")
-                ddd.WriteLine("# Polecenia:")
-                ddd.WriteLine("#")
+                Dim plik As StreamWriter = New StreamWriter(BasePath & "Default.conf") 'nadpisywanie lub tworzenie nowego pliku
+                plik.WriteLine("#############################################################################################")
+                plik.WriteLine("# Wersja " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor)
+                plik.WriteLine("# Plik definicji nazw konfiguracji wydruku oraz mapa nazw czcionek dla programu Impozycjonera")
+                plik.WriteLine("# Uwaga: plik może być edytowany w celu zmiany nazw ROLL, SHEET, CUSTOM SETUP oraz FileRead.")
+                plik.WriteLine("# Polecenia:")
+                plik.WriteLine("#")
 
                 ' A ROLL line is written only for "Czech", "English" or "Deutsch". Any other
                 ' AppLanguage value leaves the file without one. Czech and Deutsch write the same
                 ' line.
                 If My.Settings.AppLanguage = "Czech" Then
-                    ddd.WriteLine("ROLL=@XT!~Roll výek~1~@!~1~@IMPY01@1@")
+                    plik.WriteLine("ROLL=@XT!~Roll výek~1~@!~1~@IMPY01@1@")
                 End If
                 If My.Settings.AppLanguage = "English" Then
-                    ddd.WriteLine("ROLL=")
+                    plik.WriteLine("ROLL=")
                 End If
                 If My.Settings.AppLanguage = "Deutsch" Then
-                    ddd.WriteLine("ROLL=@XT!~Roll výek~1~@!~1~@IMPY01@1@")
+                    plik.WriteLine("ROLL=@XT!~Roll výek~1~@!~1~@IMPY01@1@")
                 End If
-                ddd.WriteLine("#")
-                ddd.WriteLine("FileRead=@XT!~FileRead~~")
-                ddd.WriteLine("")
-                ddd.WriteLine("# Mapa nazw czcionek do zamiany.")
-                ddd.WriteLine("# Uwaga: składnia kodów jest następująca znaki @ ! ~ ... wskazują zamianę czcionki")
-                ddd.WriteLine("#             @!~ -> ( nie do zmiany )")
-                ddd.WriteLine("#          @XT!~~ -> (czcionka nadrzędna została dopisana po tekście)")
-                ddd.WriteLine("#        @XT~Courier New~~ -> (czcionka nadrzędna to Courier New)")
-                ddd.WriteLine("#           @!~Arial -> zamiana czcionki Arial na czcionkę system trial")
-                ddd.WriteLine("# Czcionka systemowa do wyboru przez uzytkownika: w przypadku utraty czcionki przez aplikację")
-                ddd.WriteLine("# stosowana jest czcionka podstawowa wybrana przez uzytkownika.")
-                ddd.WriteLine("#############################################################################################")
-                ddd.WriteLine("#@!~Arial")
-                ddd.WriteLine("# FreeShape czcionki są na twardo umieszczone w programie")
-                ddd.WriteLine("#@!~FreeShape=@XT~Tex Gyre Adventor~~")
+                plik.WriteLine("#")
+                plik.WriteLine("FileRead=@XT!~FileRead~~")
+                plik.WriteLine("")
+                plik.WriteLine("# Mapa nazw czcionek do zamiany.")
+                plik.WriteLine("# Uwaga: składnia kodów jest następująca znaki @ ! ~ ... wskazują zamianę czcionki")
+                plik.WriteLine("#             @!~ -> ( nie do zmiany )")
+                plik.WriteLine("#          @XT!~~ -> (czcionka nadrzędna została dopisana po tekście)")
+                plik.WriteLine("#        @XT~Courier New~~ -> (czcionka nadrzędna to Courier New)")
+                plik.WriteLine("#           @!~Arial -> zamiana czcionki Arial na czcionkę system trial")
+                plik.WriteLine("# Czcionka systemowa do wyboru przez uzytkownika: w przypadku utraty czcionki przez aplikację")
+                plik.WriteLine("# stosowana jest czcionka podstawowa wybrana przez uzytkownika.")
+                plik.WriteLine("#############################################################################################")
+                plik.WriteLine("#@!~Arial")
+                plik.WriteLine("# FreeShape czcionki są na twardo umieszczone w programie")
+                plik.WriteLine("#@!~FreeShape=@XT~Tex Gyre Adventor~~")
 
-                ddd.Close() 'zamykamy plik
+                plik.Close() 'zamykamy plik
 
                 Cursor.Current = Cursors.Default
             Catch ex As Exception
@@ -80,40 +80,40 @@ Partial Module SettingsFileWriter
 
                 ' This writes the same lines as Default.conf, except that the "# Polecenia:" line
                 ' becomes "#".
-                Dim ddd As StreamWriter = New StreamWriter(BasePath & "majusz.conf") 'nadpisywanie lub tworzenie nowego pliku
-                ddd.WriteLine("#############################################################################################")
-                ddd.WriteLine("# Wersja " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor)
-                ddd.WriteLine("# Plik definicji nazw konfiguracji wydruku oraz mapa nazw czcionek dla programu Impozycjonera")
-                ddd.WriteLine("# Uwaga: plik może być edytowany w celu zmiany nazw ROLL, SHEET, CUSTOM SETUP oraz FileRead.")
-                ddd.WriteLine("#")
-                ddd.WriteLine("#")
+                Dim plik As StreamWriter = New StreamWriter(BasePath & "majusz.conf") 'nadpisywanie lub tworzenie nowego pliku
+                plik.WriteLine("#############################################################################################")
+                plik.WriteLine("# Wersja " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor)
+                plik.WriteLine("# Plik definicji nazw konfiguracji wydruku oraz mapa nazw czcionek dla programu Impozycjonera")
+                plik.WriteLine("# Uwaga: plik może być edytowany w celu zmiany nazw ROLL, SHEET, CUSTOM SETUP oraz FileRead.")
+                plik.WriteLine("#")
+                plik.WriteLine("#")
 
                 If My.Settings.AppLanguage = "Czech" Then
-                    ddd.WriteLine("ROLL=@XT!~Roll výek~1~@!~1~@IMPY01@1@")
+                    plik.WriteLine("ROLL=@XT!~Roll výek~1~@!~1~@IMPY01@1@")
                 End If
                 If My.Settings.AppLanguage = "English" Then
-                    ddd.WriteLine("ROLL=")
+                    plik.WriteLine("ROLL=")
                 End If
                 If My.Settings.AppLanguage = "Deutsch" Then
-                    ddd.WriteLine("ROLL=@XT!~Roll výek~1~@!~1~@IMPY01@1@")
+                    plik.WriteLine("ROLL=@XT!~Roll výek~1~@!~1~@IMPY01@1@")
                 End If
-                ddd.WriteLine("#")
-                ddd.WriteLine("FileRead=@XT!~FileRead~~")
-                ddd.WriteLine("")
-                ddd.WriteLine("# Mapa nazw czcionek do zamiany.")
-                ddd.WriteLine("# Uwaga: składnia kodów jest następująca znaki @ ! ~ ... wskazują zamianę czcionki")
-                ddd.WriteLine("#             @!~ -> ( nie do zmiany )")
-                ddd.WriteLine("#          @XT!~~ -> (czcionka nadrzędna została dopisana po tekście)")
-                ddd.WriteLine("#        @XT~Courier New~~ -> (czcionka nadrzędna to Courier New)")
-                ddd.WriteLine("#           @!~Arial -> zamiana czcionki Arial na czcionkę system trial")
-                ddd.WriteLine("# Czcionka systemowa do wyboru przez uzytkownika: w przypadku utraty czcionki przez aplikację")
-                ddd.WriteLine("# stosowana jest czcionka podstawowa wybrana przez uzytkownika.")
-                ddd.WriteLine("#############################################################################################")
-                ddd.WriteLine("#@!~Arial")
-                ddd.WriteLine("# FreeShape czcionki są na twardo umieszczone w programie")
-                ddd.WriteLine("#@!~FreeShape=@XT~Tex Gyre Adventor~~")
+                plik.WriteLine("#")
+                plik.WriteLine("FileRead=@XT!~FileRead~~")
+                plik.WriteLine("")
+                plik.WriteLine("# Mapa nazw czcionek do zamiany.")
+                plik.WriteLine("# Uwaga: składnia kodów jest następująca znaki @ ! ~ ... wskazują zamianę czcionki")
+                plik.WriteLine("#             @!~ -> ( nie do zmiany )")
+                plik.WriteLine("#          @XT!~~ -> (czcionka nadrzędna została dopisana po tekście)")
+                plik.WriteLine("#        @XT~Courier New~~ -> (czcionka nadrzędna to Courier New)")
+                plik.WriteLine("#           @!~Arial -> zamiana czcionki Arial na czcionkę system trial")
+                plik.WriteLine("# Czcionka systemowa do wyboru przez uzytkownika: w przypadku utraty czcionki przez aplikację")
+                plik.WriteLine("# stosowana jest czcionka podstawowa wybrana przez uzytkownika.")
+                plik.WriteLine("#############################################################################################")
+                plik.WriteLine("#@!~Arial")
+                plik.WriteLine("# FreeShape czcionki są na twardo umieszczone w programie")
+                plik.WriteLine("#@!~FreeShape=@XT~Tex Gyre Adventor~~")
 
-                ddd.Close() 'zamykamy plik
+                plik.Close() 'zamykamy plik
 
                 Cursor.Current = Cursors.Default
             Catch ex As Exception
@@ -154,24 +154,24 @@ Partial Module SettingsFileWriter
                 Cursor.Current = Cursors.WaitCursor
                 ' Printer.conf and Print.conf get the same lines, except the order of the last
                 ' entries. Neither depends on AppLanguage.
-                Dim ddd As StreamWriter = New StreamWriter(BasePath & "Printer.conf") 'nadpisywanie lub tworzenie nowego pliku
-                ddd.WriteLine("# Plik definicji nazw konfiguracji wydruku oraz mapa nazw czcionek dla programu Impozycjonera")
-                ddd.WriteLine("# Wersja " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor)
-                ddd.WriteLine("#############################################################################################")
-                ddd.WriteLine("# Mapa nazw czcionek do zamiany.")
-                ddd.WriteLine("cmROLL=@XT!~pdf Impozycjoner~1~@!~1~@")
-                ddd.WriteLine("cmSHEET=@XT!~pdf Impozycjoner~1~@!~1~@")
-                ddd.WriteLine("cmCUSTOM_SETUP=@XT~pdf Impozycjoner~1~@!~1~@")
-                ddd.WriteLine("cmLINIATURA=@XT~LINIATURA~1~2~5'~Tex Gyre Adventor~true~")
-                ddd.WriteLine("cmFileRead=@XT!~FileRead~~")
-                ddd.WriteLine("# Uwaga: składnia kodów jest następująca znaki @ ! ~ ... wskazują zamianę czcionki")
-                ddd.WriteLine("#             @!~ -> ( nie do zmiany )")
-                ddd.WriteLine("#          @XT!~~ -> (czcionka nadrzędna została dopisana po tekście)")
-                ddd.WriteLine("#        @XT~Courier New~~ -> (czcionka nadrzędna to Courier New)")
-                ddd.WriteLine("#           @!~Arial -> zamiana czcionki Arial na czcionkę system trial")
-                ddd.WriteLine("#@!~FreeShape=@XT~Tex Gyre Adventor~~")
-                ddd.WriteLine("#############################################################################################")
-                ddd.Close() 'zamykamy plik
+                Dim plik As StreamWriter = New StreamWriter(BasePath & "Printer.conf") 'nadpisywanie lub tworzenie nowego pliku
+                plik.WriteLine("# Plik definicji nazw konfiguracji wydruku oraz mapa nazw czcionek dla programu Impozycjonera")
+                plik.WriteLine("# Wersja " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor)
+                plik.WriteLine("#############################################################################################")
+                plik.WriteLine("# Mapa nazw czcionek do zamiany.")
+                plik.WriteLine("cmROLL=@XT!~pdf Impozycjoner~1~@!~1~@")
+                plik.WriteLine("cmSHEET=@XT!~pdf Impozycjoner~1~@!~1~@")
+                plik.WriteLine("cmCUSTOM_SETUP=@XT~pdf Impozycjoner~1~@!~1~@")
+                plik.WriteLine("cmLINIATURA=@XT~LINIATURA~1~2~5'~Tex Gyre Adventor~true~")
+                plik.WriteLine("cmFileRead=@XT!~FileRead~~")
+                plik.WriteLine("# Uwaga: składnia kodów jest następująca znaki @ ! ~ ... wskazują zamianę czcionki")
+                plik.WriteLine("#             @!~ -> ( nie do zmiany )")
+                plik.WriteLine("#          @XT!~~ -> (czcionka nadrzędna została dopisana po tekście)")
+                plik.WriteLine("#        @XT~Courier New~~ -> (czcionka nadrzędna to Courier New)")
+                plik.WriteLine("#           @!~Arial -> zamiana czcionki Arial na czcionkę system trial")
+                plik.WriteLine("#@!~FreeShape=@XT~Tex Gyre Adventor~~")
+                plik.WriteLine("#############################################################################################")
+                plik.Close() 'zamykamy plik
                 Cursor.Current = Cursors.Default
             Catch ex As Exception
                 ShowMessageDialog(Messages.txtNie_mozna_zapisac_ustawien_do_pliku & vbCrLf & "Zaloguj się do systemu jako Administrator.", Messages.txtKomunikat, "", "", "", "!"c)
@@ -186,24 +186,24 @@ Partial Module SettingsFileWriter
         If (((File.Exists(BasePath & "Print.conf") = False) Or ((File.Exists(BasePath & "Print.conf") = True) And (e = True))) Or (ff = True)) Then
             Try
                 Cursor.Current = Cursors.WaitCursor
-                Dim ddd As StreamWriter = New StreamWriter(BasePath & "Print.conf") 'nadpisywanie lub tworzenie nowego pliku
-                ddd.WriteLine("# Plik definicji nazw konfiguracji wydruku oraz mapa nazw czcionek dla programu Impozycjonera")
-                ddd.WriteLine("# Wersja " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor)
-                ddd.WriteLine("#############################################################################################")
-                ddd.WriteLine("# Mapa nazw czcionek do zamiany.")
-                ddd.WriteLine("cmROLL=@XT!~pdf Impozycjoner~1~@!~1~@")
-                ddd.WriteLine("cmSHEET=@XT!~pdf Impozycjoner~1~@!~1~@")
-                ddd.WriteLine("cmCUSTOM_SETUP=@XT~pdf Impozycjoner~1~@!~1~@")
-                ddd.WriteLine("cmLINIATURA=@XT~LINIATURA~1~2~5'~Tex Gyre Adventor~true~")
-                ddd.WriteLine("cmFileRead=@XT!~FileRead~~")
-                ddd.WriteLine("# Uwaga: składnia kodów jest następująca znaki @ ! ~ ... wskazują zamianę czcionki")
-                ddd.WriteLine("#             @!~ -> ( nie do zmiany )")
-                ddd.WriteLine("#          @XT!~~ -> (czcionka nadrzędna została dopisana po tekście)")
-                ddd.WriteLine("#        @XT~Courier New~~ -> (czcionka nadrzędna to Courier New)")
-                ddd.WriteLine("#           @!~Arial -> zamiana czcionki Arial na czcionkę system trial")
-                ddd.WriteLine("#@!~FreeShape=@XT~Tex Gyre Adventor~~")
-                ddd.WriteLine("#@!~Arial")
-                ddd.Close() 'zamykamy plik
+                Dim plik As StreamWriter = New StreamWriter(BasePath & "Print.conf") 'nadpisywanie lub tworzenie nowego pliku
+                plik.WriteLine("# Plik definicji nazw konfiguracji wydruku oraz mapa nazw czcionek dla programu Impozycjonera")
+                plik.WriteLine("# Wersja " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor)
+                plik.WriteLine("#############################################################################################")
+                plik.WriteLine("# Mapa nazw czcionek do zamiany.")
+                plik.WriteLine("cmROLL=@XT!~pdf Impozycjoner~1~@!~1~@")
+                plik.WriteLine("cmSHEET=@XT!~pdf Impozycjoner~1~@!~1~@")
+                plik.WriteLine("cmCUSTOM_SETUP=@XT~pdf Impozycjoner~1~@!~1~@")
+                plik.WriteLine("cmLINIATURA=@XT~LINIATURA~1~2~5'~Tex Gyre Adventor~true~")
+                plik.WriteLine("cmFileRead=@XT!~FileRead~~")
+                plik.WriteLine("# Uwaga: składnia kodów jest następująca znaki @ ! ~ ... wskazują zamianę czcionki")
+                plik.WriteLine("#             @!~ -> ( nie do zmiany )")
+                plik.WriteLine("#          @XT!~~ -> (czcionka nadrzędna została dopisana po tekście)")
+                plik.WriteLine("#        @XT~Courier New~~ -> (czcionka nadrzędna to Courier New)")
+                plik.WriteLine("#           @!~Arial -> zamiana czcionki Arial na czcionkę system trial")
+                plik.WriteLine("#@!~FreeShape=@XT~Tex Gyre Adventor~~")
+                plik.WriteLine("#@!~Arial")
+                plik.Close() 'zamykamy plik
                 Cursor.Current = Cursors.Default
             Catch ex As Exception
                 ShowMessageDialog(Messages.txtNie_mozna_zapisac_ustawien_do_pliku & vbCrLf & "Zaloguj się do systemu jako Administrator.", Messages.txtKomunikat, "", "", "", "!"c)
@@ -238,15 +238,15 @@ Partial Module SettingsFileWriter
         If (((File.Exists(BasePath & "Status.conf") = False) Or ((File.Exists(BasePath & "Status.conf") = True) And (e = True))) Or (ff = True)) Then
             Try
                 Cursor.Current = Cursors.WaitCursor
-                Dim ddd As StreamWriter = New StreamWriter(BasePath & "Status.conf") 'nadpisywanie lub tworzenie nowego pliku
-                ddd.WriteLine("# Plik stanu programu Impozycjoner")
-                ddd.WriteLine("# Plik tworzony automatycznie przez program.")
-                ddd.WriteLine("# Uwaga: nie należy edytować tego pliku.")
+                Dim plik As StreamWriter = New StreamWriter(BasePath & "Status.conf") 'nadpisywanie lub tworzenie nowego pliku
+                plik.WriteLine("# Plik stanu programu Impozycjoner")
+                plik.WriteLine("# Plik tworzony automatycznie przez program.")
+                plik.WriteLine("# Uwaga: nie należy edytować tego pliku.")
                 ' A newly written status file always starts at 0, so forcing with e = True resets
                 ' any stored status.
-                ddd.WriteLine("Status=0")
-                ddd.WriteLine("# Koniec pliku")
-                ddd.Close() 'zamykamy plik
+                plik.WriteLine("Status=0")
+                plik.WriteLine("# Koniec pliku")
+                plik.Close() 'zamykamy plik
                 Cursor.Current = Cursors.Default
             Catch ex As Exception
                 ShowMessageDialog(Messages.txtNie_mozna_zapisac_ustawien_do_pliku & vbCrLf & "Zaloguj się do systemu jako Administrator.", Messages.txtKomunikat, "", "", "", "!"c)
