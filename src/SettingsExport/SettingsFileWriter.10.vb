@@ -5,18 +5,18 @@ Namespace SettingsExport
 Partial Module SettingsFileWriter
 
     ''' <summary>
-    ''' Writes Default.conf and majusz.conf, then fills Print.pdf.conf from the chosen preset. e =
+    ''' Writes Default.conf and majusz.conf, then fills Print.pdf.conf from the chosen preset. nadpisz =
     ''' True rewrites only the two .conf files.
     ''' </summary>
-    Sub CreateDefaultConfigs(ByVal e As Boolean)
+    Sub CreateDefaultConfigs(ByVal nadpisz As Boolean)
         'ustawienia Default.conf
-        Dim ff As Boolean = False
+        Dim pustyPlik As Boolean = False
         If File.Exists(BasePath & "Default.conf") = True Then
-            If My.Computer.FileSystem.GetFileInfo(BasePath & "Default.conf").Length = 0 Then ff = True
+            If My.Computer.FileSystem.GetFileInfo(BasePath & "Default.conf").Length = 0 Then pustyPlik = True
         End If
-        ' The file is written when it is missing, when it exists and e forces a rewrite, or when
-        ' it is zero bytes long. An existing non-empty file is kept unless e is True.
-        If (((File.Exists(BasePath & "Default.conf") = False) Or ((File.Exists(BasePath & "Default.conf") = True) And (e = True))) Or (ff = True)) Then
+        ' The file is written when it is missing, when it exists and nadpisz forces a rewrite, or when
+        ' it is zero bytes long. An existing non-empty file is kept unless nadpisz is True.
+        If (((File.Exists(BasePath & "Default.conf") = False) Or ((File.Exists(BasePath & "Default.conf") = True) And (nadpisz = True))) Or (pustyPlik = True)) Then
             Try
                 Cursor.Current = Cursors.WaitCursor
 
@@ -70,11 +70,11 @@ Partial Module SettingsFileWriter
         End If
         'ustawienia dla majusz.conf
 
-        ff = False
+        pustyPlik = False
         If File.Exists(BasePath & "majusz.conf") = True Then
-            If My.Computer.FileSystem.GetFileInfo(BasePath & "majusz.conf").Length = 0 Then ff = True
+            If My.Computer.FileSystem.GetFileInfo(BasePath & "majusz.conf").Length = 0 Then pustyPlik = True
         End If
-        If (((File.Exists(BasePath & "majusz.conf") = False) Or ((File.Exists(BasePath & "majusz.conf") = True) And (e = True))) Or (ff = True)) Then
+        If (((File.Exists(BasePath & "majusz.conf") = False) Or ((File.Exists(BasePath & "majusz.conf") = True) And (nadpisz = True))) Or (pustyPlik = True)) Then
             Try
                 Cursor.Current = Cursors.WaitCursor
 
@@ -122,13 +122,13 @@ Partial Module SettingsFileWriter
         End If
 
         'ustawienia druku do pliku Print.pdf.conf
-        ff = False
+        pustyPlik = False
         If File.Exists(BasePath & "Print.pdf.conf") = True Then
-            If My.Computer.FileSystem.GetFileInfo(BasePath & "Print.pdf.conf").Length = 0 Then ff = True
+            If My.Computer.FileSystem.GetFileInfo(BasePath & "Print.pdf.conf").Length = 0 Then pustyPlik = True
         End If
-        ' This file is not forced by e. It is only filled when it is missing or zero bytes long,
+        ' This file is not forced by nadpisz. It is only filled when it is missing or zero bytes long,
         ' so a forced rewrite keeps an existing copied preset.
-        If ((File.Exists(BasePath & "Print.pdf.conf") = False) Or (ff = True)) Then
+        If ((File.Exists(BasePath & "Print.pdf.conf") = False) Or (pustyPlik = True)) Then
             ' The preset name is built by plain concatenation: Zestaw "A" gives
             ' "Preferred.confA.pdf". Overwrite is True because a zero-length Print.pdf.conf may
             ' already exist. If the preset is missing, nothing is copied and the target stays
@@ -141,15 +141,15 @@ Partial Module SettingsFileWriter
         End If
     End Sub
     'ustawienia dla Printer.conf przy i nie przy nazwach domyślnych
-    Sub CreateLegacyConfigs(ByVal e As Boolean)
-        ' Writes Printer.conf and Print.conf, then fills Print.Printer.conf from the preset. e =
+    Sub CreateLegacyConfigs(ByVal nadpisz As Boolean)
+        ' Writes Printer.conf and Print.conf, then fills Print.Printer.conf from the preset. nadpisz =
         ' True rewrites only the two .conf files. The flag tells a zero-length file apart from a
         ' missing one.
-        Dim ff As Boolean = False
+        Dim pustyPlik As Boolean = False
         If File.Exists(BasePath & "Printer.conf") = True Then
-            If My.Computer.FileSystem.GetFileInfo(BasePath & "Printer.conf").Length = 0 Then ff = True
+            If My.Computer.FileSystem.GetFileInfo(BasePath & "Printer.conf").Length = 0 Then pustyPlik = True
         End If
-        If (((File.Exists(BasePath & "Printer.conf") = False) Or ((File.Exists(BasePath & "Printer.conf") = True) And (e = True))) Or (ff = True)) Then
+        If (((File.Exists(BasePath & "Printer.conf") = False) Or ((File.Exists(BasePath & "Printer.conf") = True) And (nadpisz = True))) Or (pustyPlik = True)) Then
             Try
                 Cursor.Current = Cursors.WaitCursor
                 ' Printer.conf and Print.conf get the same lines, except the order of the last
@@ -179,11 +179,11 @@ Partial Module SettingsFileWriter
         End If
 
         'ustawienia dla Print.conf
-        ff = False
+        pustyPlik = False
         If File.Exists(BasePath & "Print.conf") = True Then
-            If My.Computer.FileSystem.GetFileInfo(BasePath & "Print.conf").Length = 0 Then ff = True
+            If My.Computer.FileSystem.GetFileInfo(BasePath & "Print.conf").Length = 0 Then pustyPlik = True
         End If
-        If (((File.Exists(BasePath & "Print.conf") = False) Or ((File.Exists(BasePath & "Print.conf") = True) And (e = True))) Or (ff = True)) Then
+        If (((File.Exists(BasePath & "Print.conf") = False) Or ((File.Exists(BasePath & "Print.conf") = True) And (nadpisz = True))) Or (pustyPlik = True)) Then
             Try
                 Cursor.Current = Cursors.WaitCursor
                 Dim plik As StreamWriter = New StreamWriter(BasePath & "Print.conf") 'nadpisywanie lub tworzenie nowego pliku
@@ -212,14 +212,14 @@ Partial Module SettingsFileWriter
 
         ' The flag is reset for each file. Otherwise an empty earlier file would force this one to
         ' be replaced.
-        ff = False
+        pustyPlik = False
         'ustawienia druku do pliku Print.Printer.conf
         If File.Exists(BasePath & "Print.Printer.conf") = True Then
-            If My.Computer.FileSystem.GetFileInfo(BasePath & "Print.Printer.conf").Length = 0 Then ff = True
+            If My.Computer.FileSystem.GetFileInfo(BasePath & "Print.Printer.conf").Length = 0 Then pustyPlik = True
         End If
-        If (((File.Exists(BasePath & "Print.Printer.conf") = False)) Or (ff = True)) Then
+        If (((File.Exists(BasePath & "Print.Printer.conf") = False)) Or (pustyPlik = True)) Then
             ' This copies from the same preset as Print.pdf.conf, so both targets get identical
-            ' content. It also is not forced by e.
+            ' content. It also is not forced by nadpisz.
             Try
                 If File.Exists(BasePath & "Preferred.conf" & My.Settings.Zestaw & ".pdf") = True Then File.Copy(BasePath & "Preferred.conf" & My.Settings.Zestaw & ".pdf", BasePath & "Print.Printer.conf", True)
             Catch ex As Exception
@@ -228,21 +228,21 @@ Partial Module SettingsFileWriter
         End If
     End Sub
     'ustawienia dla pliku stanu
-    Sub CreateStatusFile(ByVal e As Boolean)
+    Sub CreateStatusFile(ByVal nadpisz As Boolean)
         ' Writes Status.conf under the same missing, empty or forced rule as the other .conf
         ' files.
-        Dim ff As Boolean = False
+        Dim pustyPlik As Boolean = False
         If File.Exists(BasePath & "Status.conf") = True Then
-            If My.Computer.FileSystem.GetFileInfo(BasePath & "Status.conf").Length = 0 Then ff = True
+            If My.Computer.FileSystem.GetFileInfo(BasePath & "Status.conf").Length = 0 Then pustyPlik = True
         End If
-        If (((File.Exists(BasePath & "Status.conf") = False) Or ((File.Exists(BasePath & "Status.conf") = True) And (e = True))) Or (ff = True)) Then
+        If (((File.Exists(BasePath & "Status.conf") = False) Or ((File.Exists(BasePath & "Status.conf") = True) And (nadpisz = True))) Or (pustyPlik = True)) Then
             Try
                 Cursor.Current = Cursors.WaitCursor
                 Dim plik As StreamWriter = New StreamWriter(BasePath & "Status.conf") 'nadpisywanie lub tworzenie nowego pliku
                 plik.WriteLine("# Plik stanu programu Impozycjoner")
                 plik.WriteLine("# Plik tworzony automatycznie przez program.")
                 plik.WriteLine("# Uwaga: nie należy edytować tego pliku.")
-                ' A newly written status file always starts at 0, so forcing with e = True resets
+                ' A newly written status file always starts at 0, so forcing with nadpisz = True resets
                 ' any stored status.
                 plik.WriteLine("Status=0")
                 plik.WriteLine("# Koniec pliku")
