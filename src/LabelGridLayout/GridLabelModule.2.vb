@@ -3,93 +3,93 @@ Partial Module GridLabelModule
 
 
     ''' <summary>
-    ''' Rebuilds the preview for page e from scratch. Any previous root panel is disposed first,
+    ''' Rebuilds the preview for page from scratch. Any previous root panel is disposed first,
     ''' which also disposes the label inside it, so nothing from the last build stays on screen. It
     ''' then resets the state tables for all deeper levels.
     ''' </summary>
-    Sub BuildRootPanel(ByVal e As Integer)
+    Sub BuildRootPanel(ByVal page As Integer)
         'ktory kafelek?
-        If RootPanels(0, 0, e) IsNot Nothing Then RootPanels(0, 0, e).Dispose()
-        ' Page 0 goes into the first page panel and page 1 into the second. Any other value of e
+        If RootPanels(0, 0, page) IsNot Nothing Then RootPanels(0, 0, page).Dispose()
+        ' Page 0 goes into the first page panel and page 1 into the second. Any other value of page
         ' leaves the new panel outside both.
-        RootPanels(0, 0, e) = New TableLayoutPanel
-        If e = 0 Then _
-            My.Forms.Form_WyborKreatora.Panel_Strona1_Kreator.Controls.Add(RootPanels(0, 0, e))
-        If e = 1 Then _
-           My.Forms.Form_WyborKreatora.Panel_Strona2_Kreator.Controls.Add(RootPanels(0, 0, e))
+        RootPanels(0, 0, page) = New TableLayoutPanel
+        If page = 0 Then _
+            My.Forms.Form_WyborKreatora.Panel_Strona1_Kreator.Controls.Add(RootPanels(0, 0, page))
+        If page = 1 Then _
+           My.Forms.Form_WyborKreatora.Panel_Strona2_Kreator.Controls.Add(RootPanels(0, 0, page))
 
-        RootPanels(0, 0, e).Dock = DockStyle.Fill
-        RootPanels(0, 0, e).Visible = True
-        RootPanels(0, 0, e).AutoScroll = False
-        RootPanels(0, 0, e).Name = "TableLayoutPanel" & e
+        RootPanels(0, 0, page).Dock = DockStyle.Fill
+        RootPanels(0, 0, page).Visible = True
+        RootPanels(0, 0, page).AutoScroll = False
+        RootPanels(0, 0, page).Name = "TableLayoutPanel" & page
 
-        RootPanels(0, 0, e).BackColor = Color.Transparent
-        RootPanels(0, 0, e).CellBorderStyle = TableLayoutPanelCellBorderStyle.None
+        RootPanels(0, 0, page).BackColor = Color.Transparent
+        RootPanels(0, 0, page).CellBorderStyle = TableLayoutPanelCellBorderStyle.None
 
-        RootPanels(0, 0, e).ColumnCount = 1
-        RootPanels(0, 0, e).ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 50))
+        RootPanels(0, 0, page).ColumnCount = 1
+        RootPanels(0, 0, page).ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 50))
 
-        RootPanels(0, 0, e).RowCount = 1
-        RootPanels(0, 0, e).RowStyles.Add(New RowStyle(SizeType.Percent, 50))
+        RootPanels(0, 0, page).RowCount = 1
+        RootPanels(0, 0, page).RowStyles.Add(New RowStyle(SizeType.Percent, 50))
 
-        RootPanels(0, 0, e).Padding = New Windows.Forms.Padding(0, 0, 0, 0)
-        RootPanels(0, 0, e).Margin = New Windows.Forms.Padding(0, 0, 0, 0)
+        RootPanels(0, 0, page).Padding = New Windows.Forms.Padding(0, 0, 0, 0)
+        RootPanels(0, 0, page).Margin = New Windows.Forms.Padding(0, 0, 0, 0)
 
-        RootLabels(0, 0, e) = New DevComponents.DotNetBar.LabelX
-        RootPanels(0, 0, e).Controls.Add(RootLabels(0, 0, e), 0, 0)
-        RootLabels(0, 0, e).Name = "Etykieta" & e
+        RootLabels(0, 0, page) = New DevComponents.DotNetBar.LabelX
+        RootPanels(0, 0, page).Controls.Add(RootLabels(0, 0, page), 0, 0)
+        RootLabels(0, 0, page).Name = "Etykieta" & page
 
-        RootLabels(0, 0, e).BackgroundStyle.BackColor = Color.White
-        RootLabels(0, 0, e).BackColor = Color.Transparent
-        RootLabels(0, 0, e).ForeColor = Color.Black
-        RootLabels(0, 0, e).BackgroundStyle.Border = DevComponents.DotNetBar.eStyleBorderType.Solid
-        RootLabels(0, 0, e).BackgroundStyle.BorderWidth = 1
-        RootLabels(0, 0, e).BackgroundStyle.BorderColor = Color.DimGray
-        RootLabels(0, 0, e).Visible = True
-        RootLabels(0, 0, e).AntiAlias = True
-        RootLabels(0, 0, e).TextAlignment = StringAlignment.Center
-        RootLabels(0, 0, e).Text = LabelPrefix & " "
-        RootLabels(0, 0, e).Dock = DockStyle.Fill
+        RootLabels(0, 0, page).BackgroundStyle.BackColor = Color.White
+        RootLabels(0, 0, page).BackColor = Color.Transparent
+        RootLabels(0, 0, page).ForeColor = Color.Black
+        RootLabels(0, 0, page).BackgroundStyle.Border = DevComponents.DotNetBar.eStyleBorderType.Solid
+        RootLabels(0, 0, page).BackgroundStyle.BorderWidth = 1
+        RootLabels(0, 0, page).BackgroundStyle.BorderColor = Color.DimGray
+        RootLabels(0, 0, page).Visible = True
+        RootLabels(0, 0, page).AntiAlias = True
+        RootLabels(0, 0, page).TextAlignment = StringAlignment.Center
+        RootLabels(0, 0, page).Text = LabelPrefix & " "
+        RootLabels(0, 0, page).Dock = DockStyle.Fill
 
-        RootLabels(0, 0, e).Padding = New Windows.Forms.Padding(0, 0, 0, 0)
-        RootLabels(0, 0, e).Margin = New Windows.Forms.Padding(0, 0, 0, 0)
+        RootLabels(0, 0, page).Padding = New Windows.Forms.Padding(0, 0, 0, 0)
+        RootLabels(0, 0, page).Margin = New Windows.Forms.Padding(0, 0, 0, 0)
         ' The font size follows the shorter side of the label. For a 300 x 200 label the size is
         ' 200 / DefaultDpi points. The last argument is the GDI character set byte of the Font
         ' constructor.
-        If RootLabels(0, 0, e).Width > RootLabels(0, 0, e).Height Then RootLabels(0, 0, e).Font = New Font("Tahoma", RootLabels(0, 0, e).Height / Imposition.ImpositionHelper.DefaultDpi, FontStyle.Bold, GraphicsUnit.Point, CType(238, Byte)) Else RootLabels(0, 0, e).Font = New Font("Tahoma", RootLabels(0, 0, e).Width / Imposition.ImpositionHelper.DefaultDpi, FontStyle.Bold, GraphicsUnit.Point, CType(238, Byte))
+        If RootLabels(0, 0, page).Width > RootLabels(0, 0, page).Height Then RootLabels(0, 0, page).Font = New Font("Tahoma", RootLabels(0, 0, page).Height / Imposition.ImpositionHelper.DefaultDpi, FontStyle.Bold, GraphicsUnit.Point, CType(238, Byte)) Else RootLabels(0, 0, page).Font = New Font("Tahoma", RootLabels(0, 0, page).Width / Imposition.ImpositionHelper.DefaultDpi, FontStyle.Bold, GraphicsUnit.Point, CType(238, Byte))
 
         ' The dashed 2-pixel edge is drawn only on the sides where the two pages meet: the right
         ' edge of page 0 and the left edge of page 1.
         If ShowSideBorders = True Then
-            If e = 0 Then
-                RootLabels(0, 0, e).BackgroundStyle.BorderRightWidth = 2
-                RootLabels(0, 0, e).BackgroundStyle.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Dash
+            If page = 0 Then
+                RootLabels(0, 0, page).BackgroundStyle.BorderRightWidth = 2
+                RootLabels(0, 0, page).BackgroundStyle.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Dash
             End If
-            If e = 1 Then
-                RootLabels(0, 0, e).BackgroundStyle.BorderLeftWidth = 2
-                RootLabels(0, 0, e).BackgroundStyle.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Dash
+            If page = 1 Then
+                RootLabels(0, 0, page).BackgroundStyle.BorderLeftWidth = 2
+                RootLabels(0, 0, page).BackgroundStyle.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Dash
             End If
         End If
         ' This works like the side borders, but on the horizontal seam: the bottom edge of page 0
         ' and the top edge of page 1.
         If ExtraLayerEnabledB = True Then
-            If e = 0 Then
-                RootLabels(0, 0, e).BackgroundStyle.BorderBottomWidth = 2
-                RootLabels(0, 0, e).BackgroundStyle.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Dash
+            If page = 0 Then
+                RootLabels(0, 0, page).BackgroundStyle.BorderBottomWidth = 2
+                RootLabels(0, 0, page).BackgroundStyle.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Dash
             End If
-            If e = 1 Then
-                RootLabels(0, 0, e).BackgroundStyle.BorderTopWidth = 2
-                RootLabels(0, 0, e).BackgroundStyle.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Dash
+            If page = 1 Then
+                RootLabels(0, 0, page).BackgroundStyle.BorderTopWidth = 2
+                RootLabels(0, 0, page).BackgroundStyle.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Dash
             End If
         End If
 
         ' The handler is attached to the newly created label. The disposed one is not reused, so a
         ' rebuild does not add a second handler to the same label.
-        AddHandler RootLabels(0, 0, e).DoubleClick, AddressOf Label_MouseDoubleclick
-        RootLabels(0, 0, e).Cursor = Cursors.Hand
+        AddHandler RootLabels(0, 0, page).DoubleClick, AddressOf Label_MouseDoubleclick
+        RootLabels(0, 0, page).Cursor = Cursors.Hand
 
-        GridOneActive(0, 0, e) = True ' czy dzielony
-        Group7Counts(0, 0, e) = 0
+        GridOneActive(0, 0, page) = True ' czy dzielony
+        Group7Counts(0, 0, page) = 0
 
         ' ReDim without Preserve throws away all earlier contents. Counts become 0, flags False,
         ' and panel and label references Nothing. Because the last dimension covers both pages,
@@ -183,89 +183,89 @@ Partial Module GridLabelModule
     End Sub
 
     ''' <summary>
-    ''' Rebuilds page e starting at level 1. Level1Panels must already exist with index e, which
+    ''' Rebuilds the given page starting at level 1. Level1Panels must already exist with index page, which
     ''' BuildRootPanel provides; otherwise indexing it fails on a Nothing array. The level-1 tables
     ''' are not resized here, so their other entries survive. Every table from ColumnPanels down is
     ''' reset to a smaller grid than BuildRootPanel uses.
     ''' </summary>
-    Sub BuildLevel1Panel(ByVal e As Integer)
+    Sub BuildLevel1Panel(ByVal page As Integer)
 
 
-        If Level1Panels(0, 0, e) IsNot Nothing Then Level1Panels(0, 0, e).Dispose()
-        Level1Panels(0, 0, e) = New TableLayoutPanel
-        If e = 0 Then _
-            My.Forms.Form_WyborKreatora.Panel_Strona1_Kreator.Controls.Add(Level1Panels(0, 0, e))
-        If e = 1 Then _
-           My.Forms.Form_WyborKreatora.Panel_Strona2_Kreator.Controls.Add(Level1Panels(0, 0, e))
+        If Level1Panels(0, 0, page) IsNot Nothing Then Level1Panels(0, 0, page).Dispose()
+        Level1Panels(0, 0, page) = New TableLayoutPanel
+        If page = 0 Then _
+            My.Forms.Form_WyborKreatora.Panel_Strona1_Kreator.Controls.Add(Level1Panels(0, 0, page))
+        If page = 1 Then _
+           My.Forms.Form_WyborKreatora.Panel_Strona2_Kreator.Controls.Add(Level1Panels(0, 0, page))
 
-        Level1Panels(0, 0, e).Dock = DockStyle.Fill
-        Level1Panels(0, 0, e).Visible = True
-        Level1Panels(0, 0, e).AutoScroll = False
+        Level1Panels(0, 0, page).Dock = DockStyle.Fill
+        Level1Panels(0, 0, page).Visible = True
+        Level1Panels(0, 0, page).AutoScroll = False
         ' This name and the label name below differ by one letter from those used by
         ' BuildRootPanel, so the two can be told apart by name.
-        Level1Panels(0, 0, e).Name = "TableLayoutPaneI" & e
+        Level1Panels(0, 0, page).Name = "TableLayoutPaneI" & page
 
-        Level1Panels(0, 0, e).BackColor = Color.Transparent
-        Level1Panels(0, 0, e).CellBorderStyle = TableLayoutPanelCellBorderStyle.None
+        Level1Panels(0, 0, page).BackColor = Color.Transparent
+        Level1Panels(0, 0, page).CellBorderStyle = TableLayoutPanelCellBorderStyle.None
 
-        Level1Panels(0, 0, e).ColumnCount = 1
-        Level1Panels(0, 0, e).ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 100))
+        Level1Panels(0, 0, page).ColumnCount = 1
+        Level1Panels(0, 0, page).ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 100))
 
-        Level1Panels(0, 0, e).RowCount = 1
-        Level1Panels(0, 0, e).RowStyles.Add(New RowStyle(SizeType.Percent, 100))
+        Level1Panels(0, 0, page).RowCount = 1
+        Level1Panels(0, 0, page).RowStyles.Add(New RowStyle(SizeType.Percent, 100))
 
-        Level1Panels(0, 0, e).Padding = New Windows.Forms.Padding(0, 0, 0, 0)
-        Level1Panels(0, 0, e).Margin = New Windows.Forms.Padding(0, 0, 0, 0)
+        Level1Panels(0, 0, page).Padding = New Windows.Forms.Padding(0, 0, 0, 0)
+        Level1Panels(0, 0, page).Margin = New Windows.Forms.Padding(0, 0, 0, 0)
 
-        Level1Labels(0, 0, e) = New DevComponents.DotNetBar.LabelX
-        Level1Panels(0, 0, e).Controls.Add(Level1Labels(0, 0, e), 0, 0)
-        Level1Labels(0, 0, e).Name = "EtykIeta" & e
+        Level1Labels(0, 0, page) = New DevComponents.DotNetBar.LabelX
+        Level1Panels(0, 0, page).Controls.Add(Level1Labels(0, 0, page), 0, 0)
+        Level1Labels(0, 0, page).Name = "EtykIeta" & page
 
-        Level1Labels(0, 0, e).BackgroundStyle.BackColor = Color.White
-        Level1Labels(0, 0, e).BackColor = Color.Transparent
-        Level1Labels(0, 0, e).ForeColor = Color.Black
-        Level1Labels(0, 0, e).BackgroundStyle.Border = DevComponents.DotNetBar.eStyleBorderType.Solid
-        Level1Labels(0, 0, e).BackgroundStyle.BorderWidth = 1
-        Level1Labels(0, 0, e).BackgroundStyle.BorderColor = Color.DimGray
-        Level1Labels(0, 0, e).Visible = True
-        Level1Labels(0, 0, e).AntiAlias = True
-        Level1Labels(0, 0, e).TextAlignment = StringAlignment.Center
-        Level1Labels(0, 0, e).Text = LabelPrefix & "  "
-        Level1Labels(0, 0, e).Dock = DockStyle.Fill
+        Level1Labels(0, 0, page).BackgroundStyle.BackColor = Color.White
+        Level1Labels(0, 0, page).BackColor = Color.Transparent
+        Level1Labels(0, 0, page).ForeColor = Color.Black
+        Level1Labels(0, 0, page).BackgroundStyle.Border = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Level1Labels(0, 0, page).BackgroundStyle.BorderWidth = 1
+        Level1Labels(0, 0, page).BackgroundStyle.BorderColor = Color.DimGray
+        Level1Labels(0, 0, page).Visible = True
+        Level1Labels(0, 0, page).AntiAlias = True
+        Level1Labels(0, 0, page).TextAlignment = StringAlignment.Center
+        Level1Labels(0, 0, page).Text = LabelPrefix & "  "
+        Level1Labels(0, 0, page).Dock = DockStyle.Fill
 
-        Level1Labels(0, 0, e).Padding = New Windows.Forms.Padding(0, 0, 0, 0)
-        Level1Labels(0, 0, e).Margin = New Windows.Forms.Padding(0, 0, 0, 0)
+        Level1Labels(0, 0, page).Padding = New Windows.Forms.Padding(0, 0, 0, 0)
+        Level1Labels(0, 0, page).Margin = New Windows.Forms.Padding(0, 0, 0, 0)
         ' Same rule as for the root label: the font size comes from the shorter side of the label.
-        If Level1Labels(0, 0, e).Width > Level1Labels(0, 0, e).Height Then
-            Level1Labels(0, 0, e).Font = New Font("Tahoma", Level1Labels(0, 0, e).Height / Imposition.ImpositionHelper.DefaultDpi, FontStyle.Bold, GraphicsUnit.Point, CType(238, Byte))
+        If Level1Labels(0, 0, page).Width > Level1Labels(0, 0, page).Height Then
+            Level1Labels(0, 0, page).Font = New Font("Tahoma", Level1Labels(0, 0, page).Height / Imposition.ImpositionHelper.DefaultDpi, FontStyle.Bold, GraphicsUnit.Point, CType(238, Byte))
         Else
-            Level1Labels(0, 0, e).Font = New Font("Tahoma", Level1Labels(0, 0, e).Width / Imposition.ImpositionHelper.DefaultDpi, FontStyle.Bold, GraphicsUnit.Point, CType(238, Byte))
+            Level1Labels(0, 0, page).Font = New Font("Tahoma", Level1Labels(0, 0, page).Width / Imposition.ImpositionHelper.DefaultDpi, FontStyle.Bold, GraphicsUnit.Point, CType(238, Byte))
         End If
         If ShowSideBorders = True Then
-            If e = 0 Then
-                Level1Labels(0, 0, e).BackgroundStyle.BorderRightWidth = 2
-                Level1Labels(0, 0, e).BackgroundStyle.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Dash
+            If page = 0 Then
+                Level1Labels(0, 0, page).BackgroundStyle.BorderRightWidth = 2
+                Level1Labels(0, 0, page).BackgroundStyle.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Dash
             End If
-            If e = 1 Then
-                Level1Labels(0, 0, e).BackgroundStyle.BorderLeftWidth = 2
-                Level1Labels(0, 0, e).BackgroundStyle.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Dash
+            If page = 1 Then
+                Level1Labels(0, 0, page).BackgroundStyle.BorderLeftWidth = 2
+                Level1Labels(0, 0, page).BackgroundStyle.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Dash
             End If
         End If
         If ExtraLayerEnabledB = True Then
-            If e = 0 Then
-                Level1Labels(0, 0, e).BackgroundStyle.BorderBottomWidth = 2
-                Level1Labels(0, 0, e).BackgroundStyle.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Dash
+            If page = 0 Then
+                Level1Labels(0, 0, page).BackgroundStyle.BorderBottomWidth = 2
+                Level1Labels(0, 0, page).BackgroundStyle.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Dash
             End If
-            If e = 1 Then
-                Level1Labels(0, 0, e).BackgroundStyle.BorderTopWidth = 2
-                Level1Labels(0, 0, e).BackgroundStyle.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Dash
+            If page = 1 Then
+                Level1Labels(0, 0, page).BackgroundStyle.BorderTopWidth = 2
+                Level1Labels(0, 0, page).BackgroundStyle.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Dash
             End If
         End If
-        AddHandler Level1Labels(0, 0, e).DoubleClick, AddressOf Label_MouseDoubleclick
-        Level1Labels(0, 0, e).Cursor = Cursors.Hand
+        AddHandler Level1Labels(0, 0, page).DoubleClick, AddressOf Label_MouseDoubleclick
+        Level1Labels(0, 0, page).Cursor = Cursors.Hand
         ' These entries were cleared by BuildRootPanel, so they are set again here for this page.
-        CellPendingFlags(0, 0, e) = True ' czy dzielony
-        Group6Counts(0, 0, e) = 0
+        CellPendingFlags(0, 0, page) = True ' czy dzielony
+        Group6Counts(0, 0, page) = 0
 
         ' Again no Preserve, so both pages lose their contents at these levels. ColumnPanels
         ' shrinks to a single slot per page. FourthOwner and the tables after it go to 2 x 2,
