@@ -12,10 +12,10 @@ Namespace PrintLayout
     Partial Module SheetLayout
         ''' <summary>
         ''' Refreshes the preview for the current row of DataGridView_Skladka_M. The viewer stays
-        ''' hidden unless ReverseOrder is True and the method runs to the end; only then does e
+        ''' hidden unless ReverseOrder is True and the method runs to the end; only then does showViewer
         ''' decide its visibility.
         ''' </summary>
-        Public Sub RefreshImpositionControls(ByVal e As Boolean)
+        Public Sub RefreshImpositionControls(ByVal showViewer As Boolean)
             Form_Glowna.sc_VieweryM.Visible = False
 
             Dim rij As Integer = 0
@@ -264,7 +264,7 @@ Namespace PrintLayout
 
                 ' This is reached even when the imposition button is disabled or the open mode is
                 ' not "sOK". In that case the viewer shows its earlier contents.
-                Form_Glowna.sc_VieweryM.Visible = e
+                Form_Glowna.sc_VieweryM.Visible = showViewer
             End If
         End Sub
     End Module
