@@ -71,7 +71,7 @@ Module SignatureGridBuilder
         Next
         ' The mode is compared against the two texts ModeName is set to (LookupText 28476 and
         ' 17202), the scheme against the chosen scheme's first part. If no branch matches, the
-        ' page cells stay empty, and MatSkladki, ColorGrid4x9 and ValueGrid4x9 row 1 still hold
+        ' page cells stay empty, and SchemeGrid4x9, ColorGrid4x9 and ValueGrid4x9 row 1 still hold
         ' the previous row's values.
         If ImpositionHelper.ModeName = StringTable.LookupText(28476) Then
             If SheetLayout.FoldingSchemeParts(0) = StringTable.LookupText(111916) Or SheetLayout.FoldingSchemeParts(0) = StringTable.LookupText(111968) Or SheetLayout.FoldingSchemeParts(0) = StringTable.LookupText(111942) Or SheetLayout.FoldingSchemeParts(0) = StringTable.LookupText(111994) Then
@@ -522,9 +522,9 @@ Module SignatureGridBuilder
 
     ''' <summary>
     ''' Writes the eight page numbers into the newest row of DataGridView_Skladka_M and then reads
-    ''' them back from those cells into MatSkladki row 1. The row must already exist, because the
+    ''' them back from those cells into SchemeGrid4x9 row 1. The row must already exist, because the
     ''' target is always RowCount - 1. The nth argument goes to the nth named column and to
-    ''' MatSkladki(1, n).
+    ''' SchemeGrid4x9(1, n).
     ''' </summary>
     Sub SaveSignatureRowValues(ByVal page1 As Integer, ByVal page2 As Integer, ByVal page3 As Integer, ByVal page4 As Integer, ByVal page5 As Integer, ByVal page6 As Integer, ByVal page7 As Integer, ByVal page8 As Integer)
         Form_Glowna.DataGridView_Skladka_M.Item(StringTable.LookupText(15130), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Value = page1
