@@ -6,7 +6,7 @@ Partial Module SettingsFileWriter
     ''' settings file copied from the selected saved set. A failure on one file does not stop the
     ''' later ones.
     ''' </summary>
-    Public Sub EnsureSettingsFiles(ByVal e As Boolean)
+    Public Sub EnsureSettingsFiles(ByVal nadpisz As Boolean)
 
         Dim ew As Boolean = False
         ' An empty file counts the same as a missing one. AndAlso keeps GetFileInfo from being
@@ -16,10 +16,10 @@ Partial Module SettingsFileWriter
             ew = True
         End If
 
-        ' The file is rewritten when it is missing, when it is empty, or when e is True. With e
+        ' The file is rewritten when it is missing, when it is empty, or when nadpisz is True. With nadpisz
         ' True, any existing content is replaced by the bare header.
         If (Not System.IO.File.Exists(BasePath & "\$$$$$_Opcje_A3.tmp")) Or _
-                (System.IO.File.Exists(BasePath & "\$$$$$_Opcje_A3.tmp") And e) Or ew Then
+                (System.IO.File.Exists(BasePath & "\$$$$$_Opcje_A3.tmp") And nadpisz) Or ew Then
             Try
                 Windows.Forms.Cursor.Current = Cursors.WaitCursor
                 ' This StreamWriter constructor truncates an existing file and writes UTF-8
@@ -46,7 +46,7 @@ Partial Module SettingsFileWriter
         End If
 
         If (Not System.IO.File.Exists(BasePath & "\$$$$$_Opcje_Wklejacz.tmp")) Or _
-                (System.IO.File.Exists(BasePath & "\$$$$$_Opcje_Wklejacz.tmp") And e) Or ew Then
+                (System.IO.File.Exists(BasePath & "\$$$$$_Opcje_Wklejacz.tmp") And nadpisz) Or ew Then
             Try
                 Windows.Forms.Cursor.Current = Cursors.WaitCursor
                 Dim sw As New System.IO.StreamWriter(BasePath & "\$$$$$_Opcje_Wklejacz.tmp")
@@ -68,7 +68,7 @@ Partial Module SettingsFileWriter
             nowy = True
         End If
 
-        ' The working settings file ignores e. It is only filled when it is missing or empty,
+        ' The working settings file ignores nadpisz. It is only filled when it is missing or empty,
         ' never reset over existing content.
         If (Not System.IO.File.Exists(BasePath & "\$$$$$_Ustawienia_A3.tmp")) Then nowy = True
         If nowy Then
@@ -93,7 +93,7 @@ Partial Module SettingsFileWriter
     ''' Same steps as EnsureSettingsFiles, for the A4 and printer options files and the A4 working
     ''' settings.
     ''' </summary>
-    Public Sub EnsureSecondarySettingsFiles(ByVal e As Boolean)
+    Public Sub EnsureSecondarySettingsFiles(ByVal nadpisz As Boolean)
 
         Dim ew As Boolean = False
         If System.IO.File.Exists(BasePath & "\$$$$$_Opcje_A4.tmp") AndAlso _
@@ -102,7 +102,7 @@ Partial Module SettingsFileWriter
         End If
 
         If (Not System.IO.File.Exists(BasePath & "\$$$$$_Opcje_A4.tmp")) Or _
-                (System.IO.File.Exists(BasePath & "\$$$$$_Opcje_A4.tmp") And e) Or ew Then
+                (System.IO.File.Exists(BasePath & "\$$$$$_Opcje_A4.tmp") And nadpisz) Or ew Then
             Try
                 Windows.Forms.Cursor.Current = Cursors.WaitCursor
                 Dim sw As New System.IO.StreamWriter(BasePath & "\$$$$$_Opcje_A4.tmp")
@@ -125,7 +125,7 @@ Partial Module SettingsFileWriter
         End If
 
         If (Not System.IO.File.Exists(BasePath & "\$$$$$_Opcje_Drukarka.tmp")) Or _
-                (System.IO.File.Exists(BasePath & "\$$$$$_Opcje_Drukarka.tmp") And e) Or ew Then
+                (System.IO.File.Exists(BasePath & "\$$$$$_Opcje_Drukarka.tmp") And nadpisz) Or ew Then
             Try
                 Windows.Forms.Cursor.Current = Cursors.WaitCursor
                 Dim sw As New System.IO.StreamWriter(BasePath & "\$$$$$_Opcje_Drukarka.tmp")
@@ -168,7 +168,7 @@ Partial Module SettingsFileWriter
     ''' Same steps for the template and imposition options files and the imposition working
     ''' settings. The header starts with "Wersja 1" instead of a paper format.
     ''' </summary>
-    Public Sub EnsureTertiarySettingsFiles(ByVal e As Boolean)
+    Public Sub EnsureTertiarySettingsFiles(ByVal nadpisz As Boolean)
 
         Dim ew As Boolean = False
         If System.IO.File.Exists(BasePath & "\$$$$$_Opcje_Wzory.tmp") AndAlso _
@@ -177,7 +177,7 @@ Partial Module SettingsFileWriter
         End If
 
         If (Not System.IO.File.Exists(BasePath & "\$$$$$_Opcje_Wzory.tmp")) Or _
-                (System.IO.File.Exists(BasePath & "\$$$$$_Opcje_Wzory.tmp") And e) Or ew Then
+                (System.IO.File.Exists(BasePath & "\$$$$$_Opcje_Wzory.tmp") And nadpisz) Or ew Then
             Try
                 Windows.Forms.Cursor.Current = Cursors.WaitCursor
                 Dim sw As New System.IO.StreamWriter(BasePath & "\$$$$$_Opcje_Wzory.tmp")
@@ -199,7 +199,7 @@ Partial Module SettingsFileWriter
         End If
 
         If (Not System.IO.File.Exists(BasePath & "\$$$$$_Opcje_Impozycja.tmp")) Or _
-                (System.IO.File.Exists(BasePath & "\$$$$$_Opcje_Impozycja.tmp") And e) Or ew Then
+                (System.IO.File.Exists(BasePath & "\$$$$$_Opcje_Impozycja.tmp") And nadpisz) Or ew Then
             Try
                 Windows.Forms.Cursor.Current = Cursors.WaitCursor
                 Dim sw As New System.IO.StreamWriter(BasePath & "\$$$$$_Opcje_Impozycja.tmp")

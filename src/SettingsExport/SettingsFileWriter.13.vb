@@ -3,17 +3,17 @@ Partial Module SettingsFileWriter
     ''' <summary>
     ''' Sprawdza czy plik ustawien istnieje; jesli nie, to tworzy go z domyslnymi ustawieniami
     ''' </summary>
-    ''' <param name="e">Czy nadpisywac plik, gdy juz istnieje</param>
-    Public Sub WriteVersionFilesAndCopyDefaults(ByVal e As Boolean) '4 plik ustawien
+    ''' <param name="nadpisz">Czy nadpisywac plik, gdy juz istnieje</param>
+    Public Sub WriteVersionFilesAndCopyDefaults(ByVal nadpisz As Boolean) '4 plik ustawien
         Dim pusty As Boolean = False
         If IO.File.Exists(BasePath & "Impo3.ini") Then
             ' A zero-length file is treated the same as a missing one and gets the defaults.
             If My.Computer.FileSystem.GetFileInfo(BasePath & "Impo3.ini").Length = 0 Then pusty = True
         End If
 
-        ' This reduces to: missing, forced by e, or empty. A non-empty file is kept unless e is
+        ' This reduces to: missing, forced by nadpisz, or empty. A non-empty file is kept unless nadpisz is
         ' True.
-        If IO.File.Exists(BasePath & "Impo3.ini") = False Or (IO.File.Exists(BasePath & "Impo3.ini") = True And e = True) Or pusty = True Then
+        If IO.File.Exists(BasePath & "Impo3.ini") = False Or (IO.File.Exists(BasePath & "Impo3.ini") = True And nadpisz = True) Or pusty = True Then
             Try
                 Cursor.Current = Cursors.WaitCursor
                 ' This constructor replaces any existing content rather than appending.
@@ -36,7 +36,7 @@ Partial Module SettingsFileWriter
             If My.Computer.FileSystem.GetFileInfo(BasePath & "PrawaPodstrony.ini").Length = 0 Then pusty = True
         End If
 
-        If IO.File.Exists(BasePath & "PrawaPodstrony.ini") = False Or (IO.File.Exists(BasePath & "PrawaPodstrony.ini") = True And e = True) Or pusty = True Then
+        If IO.File.Exists(BasePath & "PrawaPodstrony.ini") = False Or (IO.File.Exists(BasePath & "PrawaPodstrony.ini") = True And nadpisz = True) Or pusty = True Then
             Try
                 Cursor.Current = Cursors.WaitCursor
                 Dim objWriter As New System.IO.StreamWriter(BasePath & "PrawaPodstrony.ini")
@@ -55,7 +55,7 @@ Partial Module SettingsFileWriter
             If My.Computer.FileSystem.GetFileInfo(BasePath & "Ustaw04.wls").Length = 0 Then nowy = True
         End If
 
-        ' Ustaw04.wls is never rewritten because of e. It is filled only when it is missing or
+        ' Ustaw04.wls is never rewritten because of nadpisz. It is filled only when it is missing or
         ' empty, and only if the selected preset file exists. Otherwise nothing is created.
         If IO.File.Exists(BasePath & "Ustaw04.wls") = False Then nowy = True
 
@@ -75,13 +75,13 @@ Partial Module SettingsFileWriter
     ''' <summary>
     ''' Writes the ISO layout defaults: book edition Y and every other option N.
     ''' </summary>
-    Public Sub WriteDefaultConfig(ByVal e As Boolean) '4 plik rozmieszczenia ISO
+    Public Sub WriteDefaultConfig(ByVal nadpisz As Boolean) '4 plik rozmieszczenia ISO
         Dim pusty As Boolean = False
         If IO.File.Exists(BasePath & "IsoWylozenia.wls") Then
             If My.Computer.FileSystem.GetFileInfo(BasePath & "IsoWylozenia.wls").Length = 0 Then pusty = True
         End If
 
-        If IO.File.Exists(BasePath & "IsoWylozenia.wls") = False Or (IO.File.Exists(BasePath & "IsoWylozenia.wls") = True And e = True) Or pusty = True Then
+        If IO.File.Exists(BasePath & "IsoWylozenia.wls") = False Or (IO.File.Exists(BasePath & "IsoWylozenia.wls") = True And nadpisz = True) Or pusty = True Then
             Try
                 Cursor.Current = Cursors.WaitCursor
                 Dim objWriter As New System.IO.StreamWriter(BasePath & "IsoWylozenia.wls")
@@ -110,15 +110,15 @@ Partial Module SettingsFileWriter
     End Sub
     ''' <summary>
     ''' The prefix depends on AppLanguage at write time. An existing file keeps its wording until it
-    ''' is empty or e forces a rewrite.
+    ''' is empty or nadpisz forces a rewrite.
     ''' </summary>
-    Public Sub WriteLanguageConfig(ByVal e As Boolean) '4 plik resetowania
+    Public Sub WriteLanguageConfig(ByVal nadpisz As Boolean) '4 plik resetowania
         Dim pusty As Boolean = False
         If IO.File.Exists(BasePath & "Reset.wls") Then
             If My.Computer.FileSystem.GetFileInfo(BasePath & "Reset.wls").Length = 0 Then pusty = True
         End If
 
-        If IO.File.Exists(BasePath & "Reset.wls") = False Or (IO.File.Exists(BasePath & "Reset.wls") = True And e = True) Or pusty = True Then
+        If IO.File.Exists(BasePath & "Reset.wls") = False Or (IO.File.Exists(BasePath & "Reset.wls") = True And nadpisz = True) Or pusty = True Then
             Try
                 Cursor.Current = Cursors.WaitCursor
                 Dim objWriter As New System.IO.StreamWriter(BasePath & "Reset.wls")

@@ -2,7 +2,7 @@ Imports System.IO
 
 Namespace SettingsExport
 Partial Module SettingsFileWriter
-    Public Sub WriteConfigFiles(ByVal e As Boolean)
+    Public Sub WriteConfigFiles(ByVal nadpisz As Boolean)
         Dim fi As Boolean = False
 
         If IO.File.Exists(BasePath & "\Format.txt") Then
@@ -12,8 +12,8 @@ Partial Module SettingsFileWriter
             End If
         End If
 
-        ' Rewrite when the file is missing, when e forces it, or when it exists but is empty.
-        If IO.File.Exists(BasePath & "\Format.txt") = False Or (IO.File.Exists(BasePath & "\Format.txt") And e) Or fi Then
+        ' Rewrite when the file is missing, when nadpisz forces it, or when it exists but is empty.
+        If IO.File.Exists(BasePath & "\Format.txt") = False Or (IO.File.Exists(BasePath & "\Format.txt") And nadpisz) Or fi Then
             Try
                 Cursor.Current = Cursors.WaitCursor
                 Using objWriter1 As New System.IO.StreamWriter(BasePath & "\Format.txt")
@@ -37,7 +37,7 @@ Partial Module SettingsFileWriter
         End If
 
 
-        If System.IO.File.Exists(BasePath & "\Formaty.txt") = False Or (System.IO.File.Exists(BasePath & "\Formaty.txt") And e) Or fi Then
+        If System.IO.File.Exists(BasePath & "\Formaty.txt") = False Or (System.IO.File.Exists(BasePath & "\Formaty.txt") And nadpisz) Or fi Then
             Try
                 Cursor.Current = Cursors.WaitCursor
                 Using objWriter1 As New System.IO.StreamWriter(BasePath & "\Formaty.txt")
@@ -63,7 +63,7 @@ Partial Module SettingsFileWriter
         If Not IO.File.Exists(BasePath & "\szablonFormat.txt") Then
             nowy = True
         End If
-        ' The template is restored only when missing or empty, never because of e. With Zestaw 2
+        ' The template is restored only when missing or empty, never because of nadpisz. With Zestaw 2
         ' the source is szablonFormat2.txt. If that file is missing, nothing is copied.
         If nowy Then
             If System.IO.File.Exists(BasePath & "\szablonFormat" & CStr(My.Settings.Zestaw) & ".txt") Then

@@ -3,7 +3,7 @@ Imports System.IO
 Namespace SettingsExport
 Partial Module SettingsFileWriter
 
-    Public Sub WriteSettingsFileIfMissing(ByVal e As Boolean)
+    Public Sub WriteSettingsFileIfMissing(ByVal nadpisz As Boolean)
 
         Dim i As Boolean = False
 
