@@ -11,15 +11,15 @@ Partial Module SettingsFileWriter
     Public Sub WriteSettingsFile(ByVal nadpisz As Boolean)
         ' A zero-length file is treated like a missing one, so an emptied file is rebuilt even
         ' when nadpisz is False.
-        Dim _new As Boolean = False
+        Dim pustyPlik As Boolean = False
         If File.Exists(BasePath & StringTable.LookupText(53286)) Then
             If My.Computer.FileSystem.GetFileInfo(BasePath & StringTable.LookupText(53286)).Length() = 0 Then
-                _new = True
+                pustyPlik = True
             End If
         End If
         ' And binds tighter than Or, so this reads as: missing, or (existing and nadpisz is True), or
         ' empty. With nadpisz False, a non-empty existing file is left untouched.
-        If (Not File.Exists(BasePath & StringTable.LookupText(53286))) Or ((File.Exists(BasePath & StringTable.LookupText(53286)) = True) And (nadpisz = True) Or (_new = True)) Then
+        If (Not File.Exists(BasePath & StringTable.LookupText(53286))) Or ((File.Exists(BasePath & StringTable.LookupText(53286)) = True) And (nadpisz = True) Or (pustyPlik = True)) Then
             Try
                 ' Cursor.Current holds only until the next message processing, so it is reset
                 ' explicitly once the file is closed.
@@ -111,13 +111,13 @@ Partial Module SettingsFileWriter
     ''' not depend on the interface language.
     ''' </summary>
     Public Sub WriteDefaultCodeFile(ByVal nadpisz As Boolean)
-        Dim _new As Boolean = False
+        Dim pustyPlik As Boolean = False
         If File.Exists(BasePath & StringTable.LookupText(104714)) Then
             If My.Computer.FileSystem.GetFileInfo(BasePath & StringTable.LookupText(104714)).Length() = 0 Then
-                _new = True
+                pustyPlik = True
             End If
         End If
-        If (Not File.Exists(BasePath & StringTable.LookupText(104714))) Or ((File.Exists(BasePath & StringTable.LookupText(104714)) = True) And (nadpisz = True) Or (_new = True)) Then
+        If (Not File.Exists(BasePath & StringTable.LookupText(104714))) Or ((File.Exists(BasePath & StringTable.LookupText(104714)) = True) And (nadpisz = True) Or (pustyPlik = True)) Then
             Try
                 Windows.Forms.Cursor.Current = Cursors.WaitCursor
                 Dim plik As StreamWriter = New StreamWriter(BasePath & StringTable.LookupText(104714))
@@ -149,13 +149,13 @@ Partial Module SettingsFileWriter
     ''' on the interface language.
     ''' </summary>
     Public Sub WriteInfoFile(ByVal nadpisz As Boolean)
-        Dim _new As Boolean = False
+        Dim pustyPlik As Boolean = False
         If File.Exists(BasePath & StringTable.LookupText(183744)) Then
             If My.Computer.FileSystem.GetFileInfo(BasePath & StringTable.LookupText(183744)).Length() = 0 Then
-                _new = True
+                pustyPlik = True
             End If
         End If
-        If (Not File.Exists(BasePath & StringTable.LookupText(183744))) Or ((File.Exists(BasePath & StringTable.LookupText(183744)) = True) And (nadpisz = True) Or (_new = True)) Then
+        If (Not File.Exists(BasePath & StringTable.LookupText(183744))) Or ((File.Exists(BasePath & StringTable.LookupText(183744)) = True) And (nadpisz = True) Or (pustyPlik = True)) Then
             Try
                 Windows.Forms.Cursor.Current = Cursors.WaitCursor
                 ' The lines below are written in this exact order. Inserting an entry moves

@@ -8,18 +8,18 @@ Partial Module SettingsFileWriter
     ''' </summary>
     Public Sub EnsureSettingsFiles(ByVal nadpisz As Boolean)
 
-        Dim ew As Boolean = False
+        Dim pustyPlik As Boolean = False
         ' An empty file counts the same as a missing one. AndAlso keeps GetFileInfo from being
         ' reached when the file is absent.
         If System.IO.File.Exists(BasePath & "\$$$$$_Opcje_A3.tmp") AndAlso _
            My.Computer.FileSystem.GetFileInfo(BasePath & "\$$$$$_Opcje_A3.tmp").Length = 0 Then
-            ew = True
+            pustyPlik = True
         End If
 
         ' The file is rewritten when it is missing, when it is empty, or when nadpisz is True. With nadpisz
         ' True, any existing content is replaced by the bare header.
         If (Not System.IO.File.Exists(BasePath & "\$$$$$_Opcje_A3.tmp")) Or _
-                (System.IO.File.Exists(BasePath & "\$$$$$_Opcje_A3.tmp") And nadpisz) Or ew Then
+                (System.IO.File.Exists(BasePath & "\$$$$$_Opcje_A3.tmp") And nadpisz) Or pustyPlik Then
             Try
                 Windows.Forms.Cursor.Current = Cursors.WaitCursor
                 ' This StreamWriter constructor truncates an existing file and writes UTF-8
@@ -39,14 +39,14 @@ Partial Module SettingsFileWriter
 
         ' Reset before checking the next file. Otherwise an empty first file would force the
         ' second one to be rewritten too.
-        ew = False
+        pustyPlik = False
         If System.IO.File.Exists(BasePath & "\$$$$$_Opcje_Wklejacz.tmp") AndAlso _
            My.Computer.FileSystem.GetFileInfo(BasePath & "\$$$$$_Opcje_Wklejacz.tmp").Length = 0 Then
-            ew = True
+            pustyPlik = True
         End If
 
         If (Not System.IO.File.Exists(BasePath & "\$$$$$_Opcje_Wklejacz.tmp")) Or _
-                (System.IO.File.Exists(BasePath & "\$$$$$_Opcje_Wklejacz.tmp") And nadpisz) Or ew Then
+                (System.IO.File.Exists(BasePath & "\$$$$$_Opcje_Wklejacz.tmp") And nadpisz) Or pustyPlik Then
             Try
                 Windows.Forms.Cursor.Current = Cursors.WaitCursor
                 Dim sw As New System.IO.StreamWriter(BasePath & "\$$$$$_Opcje_Wklejacz.tmp")
@@ -95,14 +95,14 @@ Partial Module SettingsFileWriter
     ''' </summary>
     Public Sub EnsureSecondarySettingsFiles(ByVal nadpisz As Boolean)
 
-        Dim ew As Boolean = False
+        Dim pustyPlik As Boolean = False
         If System.IO.File.Exists(BasePath & "\$$$$$_Opcje_A4.tmp") AndAlso _
            My.Computer.FileSystem.GetFileInfo(BasePath & "\$$$$$_Opcje_A4.tmp").Length = 0 Then
-            ew = True
+            pustyPlik = True
         End If
 
         If (Not System.IO.File.Exists(BasePath & "\$$$$$_Opcje_A4.tmp")) Or _
-                (System.IO.File.Exists(BasePath & "\$$$$$_Opcje_A4.tmp") And nadpisz) Or ew Then
+                (System.IO.File.Exists(BasePath & "\$$$$$_Opcje_A4.tmp") And nadpisz) Or pustyPlik Then
             Try
                 Windows.Forms.Cursor.Current = Cursors.WaitCursor
                 Dim sw As New System.IO.StreamWriter(BasePath & "\$$$$$_Opcje_A4.tmp")
@@ -118,14 +118,14 @@ Partial Module SettingsFileWriter
             End Try
         End If
 
-        ew = False
+        pustyPlik = False
         If System.IO.File.Exists(BasePath & "\$$$$$_Opcje_Drukarka.tmp") AndAlso _
            My.Computer.FileSystem.GetFileInfo(BasePath & "\$$$$$_Opcje_Drukarka.tmp").Length = 0 Then
-            ew = True
+            pustyPlik = True
         End If
 
         If (Not System.IO.File.Exists(BasePath & "\$$$$$_Opcje_Drukarka.tmp")) Or _
-                (System.IO.File.Exists(BasePath & "\$$$$$_Opcje_Drukarka.tmp") And nadpisz) Or ew Then
+                (System.IO.File.Exists(BasePath & "\$$$$$_Opcje_Drukarka.tmp") And nadpisz) Or pustyPlik Then
             Try
                 Windows.Forms.Cursor.Current = Cursors.WaitCursor
                 Dim sw As New System.IO.StreamWriter(BasePath & "\$$$$$_Opcje_Drukarka.tmp")
@@ -170,14 +170,14 @@ Partial Module SettingsFileWriter
     ''' </summary>
     Public Sub EnsureTertiarySettingsFiles(ByVal nadpisz As Boolean)
 
-        Dim ew As Boolean = False
+        Dim pustyPlik As Boolean = False
         If System.IO.File.Exists(BasePath & "\$$$$$_Opcje_Wzory.tmp") AndAlso _
            My.Computer.FileSystem.GetFileInfo(BasePath & "\$$$$$_Opcje_Wzory.tmp").Length = 0 Then
-            ew = True
+            pustyPlik = True
         End If
 
         If (Not System.IO.File.Exists(BasePath & "\$$$$$_Opcje_Wzory.tmp")) Or _
-                (System.IO.File.Exists(BasePath & "\$$$$$_Opcje_Wzory.tmp") And nadpisz) Or ew Then
+                (System.IO.File.Exists(BasePath & "\$$$$$_Opcje_Wzory.tmp") And nadpisz) Or pustyPlik Then
             Try
                 Windows.Forms.Cursor.Current = Cursors.WaitCursor
                 Dim sw As New System.IO.StreamWriter(BasePath & "\$$$$$_Opcje_Wzory.tmp")
@@ -192,14 +192,14 @@ Partial Module SettingsFileWriter
             End Try
         End If
 
-        ew = False
+        pustyPlik = False
         If System.IO.File.Exists(BasePath & "\$$$$$_Opcje_Impozycja.tmp") AndAlso _
            My.Computer.FileSystem.GetFileInfo(BasePath & "\$$$$$_Opcje_Impozycja.tmp").Length = 0 Then
-            ew = True
+            pustyPlik = True
         End If
 
         If (Not System.IO.File.Exists(BasePath & "\$$$$$_Opcje_Impozycja.tmp")) Or _
-                (System.IO.File.Exists(BasePath & "\$$$$$_Opcje_Impozycja.tmp") And nadpisz) Or ew Then
+                (System.IO.File.Exists(BasePath & "\$$$$$_Opcje_Impozycja.tmp") And nadpisz) Or pustyPlik Then
             Try
                 Windows.Forms.Cursor.Current = Cursors.WaitCursor
                 Dim sw As New System.IO.StreamWriter(BasePath & "\$$$$$_Opcje_Impozycja.tmp")

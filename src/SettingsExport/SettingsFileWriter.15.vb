@@ -3,17 +3,17 @@ Imports System.IO
 Namespace SettingsExport
 Partial Module SettingsFileWriter
     Public Sub WriteConfigFiles(ByVal nadpisz As Boolean)
-        Dim fi As Boolean = False
+        Dim pustyPlik As Boolean = False
 
         If IO.File.Exists(BasePath & "\Format.txt") Then
             ' An empty file is treated the same as a missing one.
             If My.Computer.FileSystem.GetFileInfo(BasePath & "\Format.txt").Length = 0 Then
-                fi = True
+                pustyPlik = True
             End If
         End If
 
         ' Rewrite when the file is missing, when nadpisz forces it, or when it exists but is empty.
-        If IO.File.Exists(BasePath & "\Format.txt") = False Or (IO.File.Exists(BasePath & "\Format.txt") And nadpisz) Or fi Then
+        If IO.File.Exists(BasePath & "\Format.txt") = False Or (IO.File.Exists(BasePath & "\Format.txt") And nadpisz) Or pustyPlik Then
             Try
                 Cursor.Current = Cursors.WaitCursor
                 Using objWriter1 As New System.IO.StreamWriter(BasePath & "\Format.txt")
@@ -29,15 +29,15 @@ Partial Module SettingsFileWriter
             End Try
         End If
 
-        fi = False
+        pustyPlik = False
         If System.IO.File.Exists(BasePath & "\Formaty.txt") Then
             If My.Computer.FileSystem.GetFileInfo(BasePath & "\Formaty.txt").Length = 0 Then
-                fi = True
+                pustyPlik = True
             End If
         End If
 
 
-        If System.IO.File.Exists(BasePath & "\Formaty.txt") = False Or (System.IO.File.Exists(BasePath & "\Formaty.txt") And nadpisz) Or fi Then
+        If System.IO.File.Exists(BasePath & "\Formaty.txt") = False Or (System.IO.File.Exists(BasePath & "\Formaty.txt") And nadpisz) Or pustyPlik Then
             Try
                 Cursor.Current = Cursors.WaitCursor
                 Using objWriter1 As New System.IO.StreamWriter(BasePath & "\Formaty.txt")

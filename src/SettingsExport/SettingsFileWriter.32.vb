@@ -5,15 +5,15 @@ Partial Module SettingsFileWriter
 
     Public Sub WriteSettingsFileIfMissing(ByVal nadpisz As Boolean)
 
-        Dim i As Boolean = False
+        Dim pustyPlik As Boolean = False
 
         If File.Exists(BasePath + Resources2.StringTable.LookupText(95048)) AndAlso My.Computer.FileSystem.GetFileInfo(BasePath + Resources2.StringTable.LookupText(95048)).Length = 0 Then
-            i = True
+            pustyPlik = True
         End If
 
         ' An existing zero-length file is handled like a missing one. A non-empty file is never
         ' touched.
-        If File.Exists(BasePath + Resources2.StringTable.LookupText(95048)) = False Or i = True Then
+        If File.Exists(BasePath + Resources2.StringTable.LookupText(95048)) = False Or pustyPlik = True Then
             Try
                 Cursor.Current = Cursors.WaitCursor
 
