@@ -4,11 +4,11 @@ Namespace PrintLayout
 Partial Module SheetLayout
 
     ''' <summary>
-    ''' Fills AngleGrid from column e of the rotation grid. When settings are loaded, it also fills
-    ''' AlternatePairTable from CellBuffer(·, e). Only sizes 16, 12, 8, 4 and 2 are handled; any
+    ''' Fills AngleGrid from row gridRow of the rotation grid. When settings are loaded, it also fills
+    ''' AlternatePairTable from CellBuffer(·, gridRow). Only sizes 16, 12, 8, 4 and 2 are handled; any
     ''' other SignatureSize leaves AngleGrid as it was, but the normalisation below still runs.
     ''' </summary>
-    Public Sub LoadAngles(ByVal e As Integer)
+    Public Sub LoadAngles(ByVal gridRow As Integer)
         If SettingsFileWriter.IsLoaded Then
             ' ReDim sizes the table to AngleGrid's upper bounds so the same indices are valid in
             ' both, and it clears any earlier values. Without IsLoaded the table is not touched in
@@ -18,65 +18,65 @@ Partial Module SheetLayout
         ' 16 pages fill a 4 x 2 grid with the row index running fastest; CellBuffer rows 5 to 12
         ' follow the same order. A cell value that CInt cannot convert raises an exception.
         If SignatureSize = 16 Then
-            AngleGrid(1, 1) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15130), e).Value)
-            AngleGrid(2, 1) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15146), e).Value)
-            AngleGrid(3, 1) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15162), e).Value)
-            AngleGrid(4, 1) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15178), e).Value)
-            AngleGrid(1, 2) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15194), e).Value)
-            AngleGrid(2, 2) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15210), e).Value)
-            AngleGrid(3, 2) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15226), e).Value)
-            AngleGrid(4, 2) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15242), e).Value)
+            AngleGrid(1, 1) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15130), gridRow).Value)
+            AngleGrid(2, 1) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15146), gridRow).Value)
+            AngleGrid(3, 1) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15162), gridRow).Value)
+            AngleGrid(4, 1) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15178), gridRow).Value)
+            AngleGrid(1, 2) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15194), gridRow).Value)
+            AngleGrid(2, 2) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15210), gridRow).Value)
+            AngleGrid(3, 2) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15226), gridRow).Value)
+            AngleGrid(4, 2) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15242), gridRow).Value)
             If SettingsFileWriter.IsLoaded Then
-                AlternatePairTable(1, 1) = CellBuffer(5, e)
-                AlternatePairTable(2, 1) = CellBuffer(6, e)
-                AlternatePairTable(3, 1) = CellBuffer(7, e)
-                AlternatePairTable(4, 1) = CellBuffer(8, e)
-                AlternatePairTable(1, 2) = CellBuffer(9, e)
-                AlternatePairTable(2, 2) = CellBuffer(10, e)
-                AlternatePairTable(3, 2) = CellBuffer(11, e)
-                AlternatePairTable(4, 2) = CellBuffer(12, e)
+                AlternatePairTable(1, 1) = CellBuffer(5, gridRow)
+                AlternatePairTable(2, 1) = CellBuffer(6, gridRow)
+                AlternatePairTable(3, 1) = CellBuffer(7, gridRow)
+                AlternatePairTable(4, 1) = CellBuffer(8, gridRow)
+                AlternatePairTable(1, 2) = CellBuffer(9, gridRow)
+                AlternatePairTable(2, 2) = CellBuffer(10, gridRow)
+                AlternatePairTable(3, 2) = CellBuffer(11, gridRow)
+                AlternatePairTable(4, 2) = CellBuffer(12, gridRow)
             End If
         End If
         If SignatureSize = 12 Then
-            AngleGrid(1, 1) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15130), e).Value)
-            AngleGrid(2, 1) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15146), e).Value)
-            AngleGrid(3, 1) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15162), e).Value)
-            AngleGrid(1, 2) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15178), e).Value)
-            AngleGrid(2, 2) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15194), e).Value)
-            AngleGrid(3, 2) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15210), e).Value)
+            AngleGrid(1, 1) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15130), gridRow).Value)
+            AngleGrid(2, 1) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15146), gridRow).Value)
+            AngleGrid(3, 1) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15162), gridRow).Value)
+            AngleGrid(1, 2) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15178), gridRow).Value)
+            AngleGrid(2, 2) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15194), gridRow).Value)
+            AngleGrid(3, 2) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15210), gridRow).Value)
             If SettingsFileWriter.IsLoaded Then
-                AlternatePairTable(1, 1) = CellBuffer(5, e)
-                AlternatePairTable(2, 1) = CellBuffer(6, e)
-                AlternatePairTable(3, 1) = CellBuffer(7, e)
-                AlternatePairTable(1, 2) = CellBuffer(8, e)
-                AlternatePairTable(2, 2) = CellBuffer(9, e)
-                AlternatePairTable(3, 2) = CellBuffer(10, e)
+                AlternatePairTable(1, 1) = CellBuffer(5, gridRow)
+                AlternatePairTable(2, 1) = CellBuffer(6, gridRow)
+                AlternatePairTable(3, 1) = CellBuffer(7, gridRow)
+                AlternatePairTable(1, 2) = CellBuffer(8, gridRow)
+                AlternatePairTable(2, 2) = CellBuffer(9, gridRow)
+                AlternatePairTable(3, 2) = CellBuffer(10, gridRow)
             End If
         End If
         If SignatureSize = 8 Then
-            AngleGrid(1, 1) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15130), e).Value)
-            AngleGrid(2, 1) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15146), e).Value)
-            AngleGrid(1, 2) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15162), e).Value)
-            AngleGrid(2, 2) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15178), e).Value)
+            AngleGrid(1, 1) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15130), gridRow).Value)
+            AngleGrid(2, 1) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15146), gridRow).Value)
+            AngleGrid(1, 2) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15162), gridRow).Value)
+            AngleGrid(2, 2) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15178), gridRow).Value)
             If SettingsFileWriter.IsLoaded Then
-                AlternatePairTable(1, 1) = CellBuffer(5, e)
-                AlternatePairTable(2, 1) = CellBuffer(6, e)
-                AlternatePairTable(1, 2) = CellBuffer(7, e)
-                AlternatePairTable(2, 2) = CellBuffer(8, e)
+                AlternatePairTable(1, 1) = CellBuffer(5, gridRow)
+                AlternatePairTable(2, 1) = CellBuffer(6, gridRow)
+                AlternatePairTable(1, 2) = CellBuffer(7, gridRow)
+                AlternatePairTable(2, 2) = CellBuffer(8, gridRow)
             End If
         End If
         If SignatureSize = 4 Then
-            AngleGrid(1, 1) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15130), e).Value)
-            AngleGrid(2, 1) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15146), e).Value)
+            AngleGrid(1, 1) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15130), gridRow).Value)
+            AngleGrid(2, 1) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15146), gridRow).Value)
             If SettingsFileWriter.IsLoaded Then
-                AlternatePairTable(1, 1) = CellBuffer(5, e)
-                AlternatePairTable(2, 1) = CellBuffer(6, e)
+                AlternatePairTable(1, 1) = CellBuffer(5, gridRow)
+                AlternatePairTable(2, 1) = CellBuffer(6, gridRow)
             End If
         End If
         If SignatureSize = 2 Then
-            AngleGrid(1, 1) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15130), e).Value)
+            AngleGrid(1, 1) = CInt(Form_Glowna.DataGridView_Obroty_M(Resources2.StringTable.LookupText(15130), gridRow).Value)
             If SettingsFileWriter.IsLoaded Then
-                AlternatePairTable(1, 1) = CellBuffer(5, e)
+                AlternatePairTable(1, 1) = CellBuffer(5, gridRow)
             End If
         End If
 
