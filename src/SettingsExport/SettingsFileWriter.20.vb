@@ -7,12 +7,12 @@ Partial Module SettingsFileWriter
 #End Region
 
     ''' <summary>
-    ''' When i is True, e's number goes into the file name, so each e saves its own variant file.
+    ''' When zapis_pod_numerem is True, presetNumber goes into the file name, so each set saves its own variant file.
     ''' </summary>
-    Public Sub SaveSettings(ByVal e As Integer, ByVal i As Boolean)
+    Public Sub SaveSettings(ByVal presetNumber As Integer, ByVal zapis_pod_numerem As Boolean)
         Dim filePath As String = BasePath & Resources2.StringTable.LookupText(91564)
-        If i = True Then
-            filePath = BasePath & Resources2.StringTable.LookupText(182840) & CStr(e) & Resources2.StringTable.LookupText(182590)
+        If zapis_pod_numerem = True Then
+            filePath = BasePath & Resources2.StringTable.LookupText(182840) & CStr(presetNumber) & Resources2.StringTable.LookupText(182590)
         End If
         ' The writer overwrites any existing file at this path.
         Dim writer As StreamWriter = Nothing
