@@ -14,12 +14,12 @@ Partial Module SettingsFileWriter
         ParsePageRanges = True
 
         'Usuniecie wszystkich spacji
-        Dim XXX As String = "" : Dim X1 As Integer : Dim X2 As Integer
+        Dim reszta As String = "" : Dim X1 As Integer : Dim X2 As Integer
         ' Spaces are dropped first, so "1 - 5, 8" parses the same as "1-5,8".
         For X1 = 1 To LIN.Length
-            If Mid(LIN, X1, 1) <> " " Then XXX += Mid(LIN, X1, 1)
+            If Mid(LIN, X1, 1) <> " " Then reszta += Mid(LIN, X1, 1)
         Next
-        LIN = XXX
+        LIN = reszta
 
         If LIN.Length = 0 Then
             ShowMessageDialog(Messages.txtPodaj_numery_stron_do_przetworzenia, Messages.txtKomunikat, Messages.txtOK, "", "", "?"c)
@@ -33,7 +33,7 @@ Partial Module SettingsFileWriter
             If Mid(LIN, X1, 1) = "," Then LicznikPrzecinkow += 1
         Next
 
-        XXX = ""
+        reszta = ""
 
         ' There is one pass per comma-separated segment, taken from the end. For "1-3,8", "8" is
         ' handled first, then "1-3", marking pages 1, 2, 3 and 8.
@@ -150,9 +150,9 @@ Partial Module SettingsFileWriter
                 ' Cuts the segment just handled and its comma off the end, so the next pass reads
                 ' the segment before it.
                 If X1 < LicznikPrzecinkow + 1 Then
-                    XXX = Left(LIN, LIN.Length - (GetLastSegment(LIN).Length + 1))
+                    reszta = Left(LIN, LIN.Length - (GetLastSegment(LIN).Length + 1))
                 End If
-                LIN = XXX
+                LIN = reszta
             End If
         Next
     End Function
@@ -252,7 +252,7 @@ Partial Module SettingsFileWriter
     ''' odd count always gives False.
     ''' </summary>
     Function IsStripeHeightWithinThreshold() As Boolean
-        Dim XXX As Boolean = False
+        Dim wynik As Boolean = False
         Dim LP As Integer = 0
         If CurrentOpenMode = "Y35kyZFBpqv" Then LP = ImpositionHelper.UsageColumns
         If CurrentOpenMode = "W7CkCRc7cQv" Then LP = SheetLayout.ColumnCount
@@ -262,22 +262,22 @@ Partial Module SettingsFileWriter
                 ' The selected template value is scaled by 0.35278 and rounded to 5 places. For
                 ' example, 10 gives 3.5278.
                 If Math.Round(CSng(CDbl(ImpositionHelper.TemplateLabelsC(Znaczniki_Paski.ListBox1.SelectedIndex + 1)) * 0.35278), 5) <= FadeSpeed Then
-                    XXX = True
+                    wynik = True
                 Else
-                    XXX = False
+                    wynik = False
                 End If
             End If
 
             ' With external strips off, the height comes from the numeric box instead.
             If Znaczniki_Paski.sb_PaskiZewnetrzne.Value = False Then
                 If Convert.ToSingle(Znaczniki_Paski.nud_Paski_WysokoscKostki.Value) <= FadeSpeed Then
-                    XXX = True
+                    wynik = True
                 Else
-                    XXX = False
+                    wynik = False
                 End If
             End If
         End If
-        IsStripeHeightWithinThreshold = XXX
+        IsStripeHeightWithinThreshold = wynik
     End Function
 
     ''' <summary>
