@@ -88,9 +88,9 @@ Partial Module SheetLayout
     Public PageNumbers(0) As Integer
     Public LeftPositions(0) As Integer
     Public EndPages(0) As Integer
-    Public Names1(0) As String
+    Public SheetKinds(0) As String
 
-    Public Flags1(0) As Integer
+    Public SheetPageCounts(0) As Integer
     Public GroupNumbers(0) As Integer
     Public GroupStartPages(0) As Integer
     Public SegmentEnds(0) As Integer

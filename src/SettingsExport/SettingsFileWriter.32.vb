@@ -3,17 +3,17 @@ Imports System.IO
 Namespace SettingsExport
 Partial Module SettingsFileWriter
 
-    Public Sub WriteSettingsFileIfMissing(ByVal e As Boolean)
+    Public Sub WriteSettingsFileIfMissing(ByVal nadpisz As Boolean)
 
-        Dim i As Boolean = False
+        Dim pustyPlik As Boolean = False
 
         If File.Exists(BasePath + Resources2.StringTable.LookupText(95048)) AndAlso My.Computer.FileSystem.GetFileInfo(BasePath + Resources2.StringTable.LookupText(95048)).Length = 0 Then
-            i = True
+            pustyPlik = True
         End If
 
         ' An existing zero-length file is handled like a missing one. A non-empty file is never
         ' touched.
-        If File.Exists(BasePath + Resources2.StringTable.LookupText(95048)) = False Or i = True Then
+        If File.Exists(BasePath + Resources2.StringTable.LookupText(95048)) = False Or pustyPlik = True Then
             Try
                 Cursor.Current = Cursors.WaitCursor
 
