@@ -13,25 +13,25 @@ Partial Public Class Form_PasekWykonaj
     ''' </summary>
     Sub RysujZnacznikSG_na_nieparzystych(ByVal arkusz As Integer)
 
-        ' z_s is passed unchanged to every drawing call in this method.
-        Dim z_s As ceTe.DynamicPDF.Color = Nothing
+        ' kolor_sygnatury is passed unchanged to every drawing call in this method.
+        Dim kolor_sygnatury As ceTe.DynamicPDF.Color = Nothing
         If My.Forms.Znaczniki_Sygnatura.zSG_Spot = False Then
             ' The form holds percentages from 0 to 100, and DynamicPDF colour components run from
             ' 0 to 1. For example, zSG_C = 40 gives 0.4 cyan.
-            z_s = New ceTe.DynamicPDF.CmykColor(My.Forms.Znaczniki_Sygnatura.zSG_C / 100, My.Forms.Znaczniki_Sygnatura.zSG_M / 100, My.Forms.Znaczniki_Sygnatura.zSG_Y / 100, My.Forms.Znaczniki_Sygnatura.zSG_K / 100)
+            kolor_sygnatury = New ceTe.DynamicPDF.CmykColor(My.Forms.Znaczniki_Sygnatura.zSG_C / 100, My.Forms.Znaczniki_Sygnatura.zSG_M / 100, My.Forms.Znaczniki_Sygnatura.zSG_Y / 100, My.Forms.Znaczniki_Sygnatura.zSG_K / 100)
         End If
         If My.Forms.Znaczniki_Sygnatura.zSG_Spot = True Then
             ' The same CMYK values become the alternate colour of the named spot ink.
             Dim s_c As New ceTe.DynamicPDF.CmykColor(My.Forms.Znaczniki_Sygnatura.zSG_C / 100, My.Forms.Znaczniki_Sygnatura.zSG_M / 100, My.Forms.Znaczniki_Sygnatura.zSG_Y / 100, My.Forms.Znaczniki_Sygnatura.zSG_K / 100)
             Dim s_si As New ceTe.DynamicPDF.SpotColorInk(My.Forms.Znaczniki_Sygnatura.zSG_SpotName, s_c)
             ' The tint is a percentage too; zSG_SpotTinta = 50 gives a half-tint of the ink.
-            z_s = New ceTe.DynamicPDF.SpotColor(My.Forms.Znaczniki_Sygnatura.zSG_SpotTinta / 100, s_si)
+            kolor_sygnatury = New ceTe.DynamicPDF.SpotColor(My.Forms.Znaczniki_Sygnatura.zSG_SpotTinta / 100, s_si)
 
             ' For this one name, the ink built above is replaced by the registration ink, and only
             ' the tint is kept. The CMYK values then play no part in the colour, and no
             ' ResourceMap entry is written.
             If My.Forms.Znaczniki_Sygnatura.zSG_SpotName = Resources2.StringTable.LookupText(16958) Then
-                z_s = New ceTe.DynamicPDF.SpotColor(My.Forms.Znaczniki_Sygnatura.zSG_SpotTinta / 100, Imposition.ImpositionHelper.RegistrationSpotInk)
+                kolor_sygnatury = New ceTe.DynamicPDF.SpotColor(My.Forms.Znaczniki_Sygnatura.zSG_SpotTinta / 100, Imposition.ImpositionHelper.RegistrationSpotInk)
             End If
 
             ' Every spot name except the one handled above is recorded in ResourceMap as C, M, Y
@@ -99,19 +99,19 @@ Partial Public Class Form_PasekWykonaj
                 Case 2
 
                     If Imposition.ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) And PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(106388) Then
-                        Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 1, 0, False, z_s)
+                        Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 1, 0, False, kolor_sygnatury)
                     End If
 
                     If Imposition.ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) And PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(106464) Then
-                        Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 1, 1, True, z_s)
+                        Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 1, 1, True, kolor_sygnatury)
                     End If
 
                     If Imposition.ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) And PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(106388) Then
-                        Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 0, 1, True, z_s)
+                        Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 0, 1, True, kolor_sygnatury)
                     End If
 
                     If Imposition.ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) And PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(106464) Then
-                        Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, False, z_s)
+                        Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, False, kolor_sygnatury)
                     End If
 
 
@@ -119,19 +119,19 @@ Partial Public Class Form_PasekWykonaj
                 Case 4
 
                     If Imposition.ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) And PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(115068) Then
-                        Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, True, z_s)
+                        Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, True, kolor_sygnatury)
                     End If
 
                     If Imposition.ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) And PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(115078) Then
-                        Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, False, z_s)
+                        Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, False, kolor_sygnatury)
                     End If
 
                     If Imposition.ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) And PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(115068) Then
-                        Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, True, z_s)
+                        Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, True, kolor_sygnatury)
                     End If
 
                     If Imposition.ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) And PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(115078) Then
-                        Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, False, z_s)
+                        Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, False, kolor_sygnatury)
                     End If
 
 
@@ -141,19 +141,19 @@ Partial Public Class Form_PasekWykonaj
 
 
                         If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(115322) Then
-                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 2, 1, True, z_s)
+                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 2, 1, True, kolor_sygnatury)
                         End If
 
                         If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(115340) Then
-                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 1, 1, False, z_s)
+                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 1, 1, False, kolor_sygnatury)
                         End If
 
                         If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(115358) Then
-                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 2, 1, False, z_s)
+                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 2, 1, False, kolor_sygnatury)
                         End If
 
                         If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(115376) Then
-                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 1, 1, True, z_s)
+                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 1, 1, True, kolor_sygnatury)
                         End If
 
                     End If
@@ -162,19 +162,19 @@ Partial Public Class Form_PasekWykonaj
 
 
                         If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(115994) Then
-                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, True, z_s)
+                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, True, kolor_sygnatury)
                         End If
 
                         If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(116012) Then
-                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 2, False, z_s)
+                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 2, False, kolor_sygnatury)
                         End If
 
                         If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(116030) Then
-                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 2, True, z_s)
+                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 2, True, kolor_sygnatury)
                         End If
 
                         If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(116048) Then
-                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, False, z_s)
+                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, False, kolor_sygnatury)
                         End If
 
                     End If
@@ -185,19 +185,19 @@ Partial Public Class Form_PasekWykonaj
                 Case 12
 
                     If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(110614) Then
-                        Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 3, 1, True, z_s)
+                        Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 3, 1, True, kolor_sygnatury)
                     End If
 
                     If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(110640) Then
-                        Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 1, 1, False, z_s)
+                        Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 1, 1, False, kolor_sygnatury)
                     End If
 
                     If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(110666) Then
-                        Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 3, 1, True, z_s)
+                        Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 3, 1, True, kolor_sygnatury)
                     End If
 
                     If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(110692) Then
-                        Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 1, 1, False, z_s)
+                        Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 1, 1, False, kolor_sygnatury)
                     End If
 
                     ' For this scheme each sheet carries three marks, and the first argument is a
@@ -221,10 +221,10 @@ Partial Public Class Form_PasekWykonaj
                             ' ResourceStringSB. The other two marks are always drawn. The grid is
                             ' read only while arkusz < SheetTotal.
                             If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56644), arkusz).Value) <> Resources2.StringTable.LookupText(56692) & Messages.ResourceStringSB Then
-                                Rysuj_ZnacznikSG_poziomy((arkusz - 1) * 3 + 3, x, 1, 1, True, z_s)
+                                Rysuj_ZnacznikSG_poziomy((arkusz - 1) * 3 + 3, x, 1, 1, True, kolor_sygnatury)
                             End If
-                            Rysuj_ZnacznikSG_poziomy((arkusz - 1) * 3 + 2, x, 2, 1, True, z_s)
-                            Rysuj_ZnacznikSG_poziomy((arkusz - 1) * 3 + 1, x, 3, 1, True, z_s)
+                            Rysuj_ZnacznikSG_poziomy((arkusz - 1) * 3 + 2, x, 2, 1, True, kolor_sygnatury)
+                            Rysuj_ZnacznikSG_poziomy((arkusz - 1) * 3 + 1, x, 3, 1, True, kolor_sygnatury)
                         End If
 
                         ' On the last sheet every index is moved back by strona_ze * 2, and
@@ -233,15 +233,15 @@ Partial Public Class Form_PasekWykonaj
                         ' otherwise.
                         If PrintLayout.SheetLayout.BackPageCount = 8 Then
                             If arkusz = PrintLayout.SheetLayout.SheetTotal Then
-                                Rysuj_ZnacznikSG_poziomy((arkusz - 1) * 3 + 2 - strona_ze * 2, x, 1, 1, True, z_s)
-                                Rysuj_ZnacznikSG_poziomy((arkusz - 1) * 3 + 1 - strona_ze * 2, x, 2, 1, True, z_s)
-                                Rysuj_ZnacznikSG_poziomy((arkusz - 1) * 3 + 0 - strona_ze * 2, x, 3, 1, True, z_s)
+                                Rysuj_ZnacznikSG_poziomy((arkusz - 1) * 3 + 2 - strona_ze * 2, x, 1, 1, True, kolor_sygnatury)
+                                Rysuj_ZnacznikSG_poziomy((arkusz - 1) * 3 + 1 - strona_ze * 2, x, 2, 1, True, kolor_sygnatury)
+                                Rysuj_ZnacznikSG_poziomy((arkusz - 1) * 3 + 0 - strona_ze * 2, x, 3, 1, True, kolor_sygnatury)
                             End If
                         Else
                             If arkusz = PrintLayout.SheetLayout.SheetTotal Then
-                                Rysuj_ZnacznikSG_poziomy((arkusz - 1) * 3 + 3 - strona_ze * 2, x, 1, 1, True, z_s)
-                                Rysuj_ZnacznikSG_poziomy((arkusz - 1) * 3 + 2 - strona_ze * 2, x, 2, 1, True, z_s)
-                                Rysuj_ZnacznikSG_poziomy((arkusz - 1) * 3 + 1 - strona_ze * 2, x, 3, 1, True, z_s)
+                                Rysuj_ZnacznikSG_poziomy((arkusz - 1) * 3 + 3 - strona_ze * 2, x, 1, 1, True, kolor_sygnatury)
+                                Rysuj_ZnacznikSG_poziomy((arkusz - 1) * 3 + 2 - strona_ze * 2, x, 2, 1, True, kolor_sygnatury)
+                                Rysuj_ZnacznikSG_poziomy((arkusz - 1) * 3 + 1 - strona_ze * 2, x, 3, 1, True, kolor_sygnatury)
                             End If
                         End If
 
@@ -259,25 +259,25 @@ Partial Public Class Form_PasekWykonaj
                         If PrintLayout.SheetLayout.BackPageCount = 6 Then x = strona_nir * 3 + strona_ze
                         If arkusz < PrintLayout.SheetLayout.SheetTotal Then
                             If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56644), arkusz).Value) <> Resources2.StringTable.LookupText(56692) & Messages.ResourceStringSB Then
-                                Rysuj_ZnacznikSG_poziomy((arkusz - 1) * 3 + 1, x, 1, 1, False, z_s)
+                                Rysuj_ZnacznikSG_poziomy((arkusz - 1) * 3 + 1, x, 1, 1, False, kolor_sygnatury)
                             End If
-                            Rysuj_ZnacznikSG_poziomy((arkusz - 1) * 3 + 2, x, 2, 1, False, z_s)
-                            Rysuj_ZnacznikSG_poziomy((arkusz - 1) * 3 + 3, x, 3, 1, False, z_s)
+                            Rysuj_ZnacznikSG_poziomy((arkusz - 1) * 3 + 2, x, 2, 1, False, kolor_sygnatury)
+                            Rysuj_ZnacznikSG_poziomy((arkusz - 1) * 3 + 3, x, 3, 1, False, kolor_sygnatury)
                         End If
 
                         ' This uses the same last-sheet shift as the mirrored scheme: back by
                         ' strona_ze * 2, and by one more when BackPageCount = 8.
                         If PrintLayout.SheetLayout.BackPageCount = 8 Then
                             If arkusz = PrintLayout.SheetLayout.SheetTotal Then
-                                Rysuj_ZnacznikSG_poziomy((arkusz - 1) * 3 + 0 - strona_ze * 2, x, 1, 1, False, z_s)
-                                Rysuj_ZnacznikSG_poziomy((arkusz - 1) * 3 + 1 - strona_ze * 2, x, 2, 1, False, z_s)
-                                Rysuj_ZnacznikSG_poziomy((arkusz - 1) * 3 + 2 - strona_ze * 2, x, 3, 1, False, z_s)
+                                Rysuj_ZnacznikSG_poziomy((arkusz - 1) * 3 + 0 - strona_ze * 2, x, 1, 1, False, kolor_sygnatury)
+                                Rysuj_ZnacznikSG_poziomy((arkusz - 1) * 3 + 1 - strona_ze * 2, x, 2, 1, False, kolor_sygnatury)
+                                Rysuj_ZnacznikSG_poziomy((arkusz - 1) * 3 + 2 - strona_ze * 2, x, 3, 1, False, kolor_sygnatury)
                             End If
                         Else
                             If arkusz = PrintLayout.SheetLayout.SheetTotal Then
-                                Rysuj_ZnacznikSG_poziomy((arkusz - 1) * 3 + 1 - strona_ze * 2, x, 1, 1, False, z_s)
-                                Rysuj_ZnacznikSG_poziomy((arkusz - 1) * 3 + 2 - strona_ze * 2, x, 2, 1, False, z_s)
-                                Rysuj_ZnacznikSG_poziomy((arkusz - 1) * 3 + 3 - strona_ze * 2, x, 3, 1, False, z_s)
+                                Rysuj_ZnacznikSG_poziomy((arkusz - 1) * 3 + 1 - strona_ze * 2, x, 1, 1, False, kolor_sygnatury)
+                                Rysuj_ZnacznikSG_poziomy((arkusz - 1) * 3 + 2 - strona_ze * 2, x, 2, 1, False, kolor_sygnatury)
+                                Rysuj_ZnacznikSG_poziomy((arkusz - 1) * 3 + 3 - strona_ze * 2, x, 3, 1, False, kolor_sygnatury)
                             End If
                         End If
 
@@ -288,35 +288,35 @@ Partial Public Class Form_PasekWykonaj
                     If Imposition.ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) Then
 
                         If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(111916) Then
-                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 3, 1, True, z_s)
+                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 3, 1, True, kolor_sygnatury)
                         End If
 
                         If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(111942) Then
-                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 2, False, z_s)
+                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 2, False, kolor_sygnatury)
                         End If
 
                         If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(111968) Then
-                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 3, 1, True, z_s)
+                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 3, 1, True, kolor_sygnatury)
                         End If
 
                         If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(111994) Then
-                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 2, False, z_s)
+                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 2, False, kolor_sygnatury)
                         End If
 
                         If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(112020) Then
-                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 3, 2, True, z_s)
+                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 3, 2, True, kolor_sygnatury)
                         End If
 
                         If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(112046) Then
-                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, False, z_s)
+                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, False, kolor_sygnatury)
                         End If
 
                         If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(112072) Then
-                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 3, 2, True, z_s)
+                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 3, 2, True, kolor_sygnatury)
                         End If
 
                         If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(112098) Then
-                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, False, z_s)
+                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, False, kolor_sygnatury)
                         End If
 
                         ' This scheme gives two indices per sheet, (arkusz - 1) * 2 + 1, with
@@ -326,11 +326,11 @@ Partial Public Class Form_PasekWykonaj
                         ' - 1 = 6.
                         If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(112124) Then
                             If arkusz < PrintLayout.SheetLayout.SheetTotal Then
-                                Rysuj_ZnacznikSG_pionowy((arkusz - 1) * 2 + 1, strona_nir * 2 + strona_ze, 3, 2, False, z_s)
+                                Rysuj_ZnacznikSG_pionowy((arkusz - 1) * 2 + 1, strona_nir * 2 + strona_ze, 3, 2, False, kolor_sygnatury)
                             End If
 
                             If arkusz = PrintLayout.SheetLayout.SheetTotal Then
-                                Rysuj_ZnacznikSG_pionowy((arkusz - 1) * 2 + 1 - PrintLayout.SheetLayout.ExtraPageCount, strona_nir * 2 + strona_ze, 3, 2, False, z_s)
+                                Rysuj_ZnacznikSG_pionowy((arkusz - 1) * 2 + 1 - PrintLayout.SheetLayout.ExtraPageCount, strona_nir * 2 + strona_ze, 3, 2, False, kolor_sygnatury)
                             End If
 
                         End If
@@ -341,23 +341,23 @@ Partial Public Class Form_PasekWykonaj
 
 
                         If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(113362) Then
-                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 2, 1, True, z_s)
+                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 2, 1, True, kolor_sygnatury)
                         End If
 
                         If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(113388) Then
-                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 3, 1, False, z_s)
+                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 3, 1, False, kolor_sygnatury)
                         End If
 
                         If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(113414) Then
-                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 4, 1, True, z_s)
+                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 4, 1, True, kolor_sygnatury)
                         End If
 
                         If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(113440) Then
-                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 1, 1, False, z_s)
+                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 1, 1, False, kolor_sygnatury)
                         End If
 
                         If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(113466) Then
-                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 4, 1, True, z_s)
+                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 4, 1, True, kolor_sygnatury)
                         End If
 
                     End If
@@ -378,11 +378,11 @@ Partial Public Class Form_PasekWykonaj
                     If Imposition.ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) Or Imposition.ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) Then
 
                         If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(115068) Then
-                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, True, z_s)
+                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, True, kolor_sygnatury)
                         End If
 
                         If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(115078) Then
-                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, False, z_s)
+                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, False, kolor_sygnatury)
                         End If
 
                     End If
@@ -394,18 +394,18 @@ Partial Public Class Form_PasekWykonaj
 
 
                         If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(106598) Then
-                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 2, 1, True, z_s)
-                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 1, 1, False, z_s)
+                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 2, 1, True, kolor_sygnatury)
+                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 1, 1, False, kolor_sygnatury)
                         End If
 
                         If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(106642) Then
-                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 1, 1, True, z_s)
-                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 2, 1, False, z_s)
+                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 1, 1, True, kolor_sygnatury)
+                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 2, 1, False, kolor_sygnatury)
                         End If
 
                         If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(106686) Then
-                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 1, 1, True, z_s)
-                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 2, 1, True, z_s)
+                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 1, 1, True, kolor_sygnatury)
+                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 2, 1, True, kolor_sygnatury)
                         End If
 
                     End If
@@ -414,18 +414,18 @@ Partial Public Class Form_PasekWykonaj
 
 
                         If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(106598) Then
-                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, False, z_s)
-                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 2, True, z_s)
+                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, False, kolor_sygnatury)
+                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 2, True, kolor_sygnatury)
                         End If
 
                         If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(106642) Then
-                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 2, False, z_s)
-                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, True, z_s)
+                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 2, False, kolor_sygnatury)
+                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, True, kolor_sygnatury)
                         End If
 
                         If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(106686) Then
-                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 2, True, z_s)
-                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, True, z_s)
+                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 2, True, kolor_sygnatury)
+                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, True, kolor_sygnatury)
                         End If
 
                     End If
@@ -434,9 +434,9 @@ Partial Public Class Form_PasekWykonaj
                 Case 12
 
                     If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(106598) Then
-                        Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 3, 1, True, z_s)
-                        Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 2, 1, True, z_s)
-                        Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 1, 1, True, z_s)
+                        Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 3, 1, True, kolor_sygnatury)
+                        Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 2, 1, True, kolor_sygnatury)
+                        Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 1, 1, True, kolor_sygnatury)
                     End If
 
                 Case 16
@@ -445,25 +445,25 @@ Partial Public Class Form_PasekWykonaj
 
 
                         If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(106598) Then
-                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 3, 1, False, z_s)
-                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, False, z_s)
-                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 3, 2, True, z_s)
-                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 2, True, z_s)
+                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 3, 1, False, kolor_sygnatury)
+                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, False, kolor_sygnatury)
+                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 3, 2, True, kolor_sygnatury)
+                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 2, True, kolor_sygnatury)
                         End If
 
                         If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(106642) Then
-                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 3, 1, True, z_s)
-                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, True, z_s)
-                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 3, 2, False, z_s)
-                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 2, False, z_s)
+                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 3, 1, True, kolor_sygnatury)
+                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, True, kolor_sygnatury)
+                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 3, 2, False, kolor_sygnatury)
+                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 2, False, kolor_sygnatury)
 
                         End If
 
                         If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(106686) Then
-                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 3, 1, True, z_s)
-                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, True, z_s)
-                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 3, 2, True, z_s)
-                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 2, True, z_s)
+                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 3, 1, True, kolor_sygnatury)
+                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 1, True, kolor_sygnatury)
+                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 3, 2, True, kolor_sygnatury)
+                            Rysuj_ZnacznikSG_pionowy(arkusz, przesuniecie, 1, 2, True, kolor_sygnatury)
                         End If
 
                     End If
@@ -472,24 +472,24 @@ Partial Public Class Form_PasekWykonaj
 
 
                         If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(106598) Then
-                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 1, 1, False, z_s)
-                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 2, 1, True, z_s)
-                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 3, 1, False, z_s)
-                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 4, 1, True, z_s)
+                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 1, 1, False, kolor_sygnatury)
+                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 2, 1, True, kolor_sygnatury)
+                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 3, 1, False, kolor_sygnatury)
+                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 4, 1, True, kolor_sygnatury)
                         End If
 
                         If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(106642) Then
-                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 1, 1, True, z_s)
-                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 2, 1, False, z_s)
-                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 3, 1, True, z_s)
-                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 4, 1, False, z_s)
+                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 1, 1, True, kolor_sygnatury)
+                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 2, 1, False, kolor_sygnatury)
+                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 3, 1, True, kolor_sygnatury)
+                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 4, 1, False, kolor_sygnatury)
                         End If
 
                         If PrintLayout.SheetLayout.FoldingSchemeParts(0) = Resources2.StringTable.LookupText(106686) Then
-                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 1, 1, True, z_s)
-                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 2, 1, True, z_s)
-                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 3, 1, True, z_s)
-                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 4, 1, True, z_s)
+                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 1, 1, True, kolor_sygnatury)
+                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 2, 1, True, kolor_sygnatury)
+                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 3, 1, True, kolor_sygnatury)
+                            Rysuj_ZnacznikSG_poziomy(arkusz, przesuniecie, 4, 1, True, kolor_sygnatury)
                         End If
 
                     End If
