@@ -16,7 +16,7 @@ Partial Public Class Form_PasekWykonaj
         Dim Zn_poziom_h_dl_ As Single
         Dim Zn_pion_h_dl_ As Single
 
-        Dim Color_Test As ceTe.DynamicPDF.Color = Nothing
+        Dim kolorWycinka As ceTe.DynamicPDF.Color = Nothing
 
         Dim var_k As Single
         Dim var_w As Single
@@ -39,20 +39,20 @@ Partial Public Class Form_PasekWykonaj
 
             If Znaczniki_Wycinka.zwSpot = False Then
                 ' Percent values 0 to 100 become the 0 to 1 fractions that CmykColor takes.
-                Color_Test = New ceTe.DynamicPDF.CmykColor(Znaczniki_Wycinka.zwC / 100, Znaczniki_Wycinka.zwM / 100, Znaczniki_Wycinka.zwY / 100, Znaczniki_Wycinka.zwK / 100)
+                kolorWycinka = New ceTe.DynamicPDF.CmykColor(Znaczniki_Wycinka.zwC / 100, Znaczniki_Wycinka.zwM / 100, Znaczniki_Wycinka.zwY / 100, Znaczniki_Wycinka.zwK / 100)
             End If
 
 
             If Znaczniki_Wycinka.zwSpot = True Then
 
-                Dim Color_Test_Temp As ceTe.DynamicPDF.CmykColor = New ceTe.DynamicPDF.CmykColor(Znaczniki_Wycinka.zwC / 100, Znaczniki_Wycinka.zwM / 100, Znaczniki_Wycinka.zwY / 100, Znaczniki_Wycinka.zwK / 100)
-                Dim SpotColorInk As New ceTe.DynamicPDF.SpotColorInk(Znaczniki_Wycinka.zwSpotName, Color_Test_Temp)
-                Color_Test = New ceTe.DynamicPDF.SpotColor(Znaczniki_Wycinka.zwSpotTinta / 100, SpotColorInk)
+                Dim kolorWycinkaCMYK As ceTe.DynamicPDF.CmykColor = New ceTe.DynamicPDF.CmykColor(Znaczniki_Wycinka.zwC / 100, Znaczniki_Wycinka.zwM / 100, Znaczniki_Wycinka.zwY / 100, Znaczniki_Wycinka.zwK / 100)
+                Dim SpotColorInk As New ceTe.DynamicPDF.SpotColorInk(Znaczniki_Wycinka.zwSpotName, kolorWycinkaCMYK)
+                kolorWycinka = New ceTe.DynamicPDF.SpotColor(Znaczniki_Wycinka.zwSpotTinta / 100, SpotColorInk)
 
                 ' The registration name replaces the custom ink so the line prints on every
                 ' separation.
                 If Znaczniki_Wycinka.zwSpotName = Resources2.StringTable.LookupText(16958) Then
-                    Color_Test = New ceTe.DynamicPDF.SpotColor(Znaczniki_Wycinka.zwSpotTinta / 100, ImpositionHelper.RegistrationSpotInk)
+                    kolorWycinka = New ceTe.DynamicPDF.SpotColor(Znaczniki_Wycinka.zwSpotTinta / 100, ImpositionHelper.RegistrationSpotInk)
                 End If
 
                 If Znaczniki_Wycinka.zwSpotName <> Resources2.StringTable.LookupText(16958) Then
@@ -79,14 +79,14 @@ Partial Public Class Form_PasekWykonaj
                     ' 2.83464 converts millimetres to PDF points (72 / 25.4), so 10 mm becomes
                     ' 28.3464 pt. The line is vertical: both ends share x and it runs down from
                     ' the top margin by TopGutterMm.
-                    ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(Zn_poziom_h_dl_ * 2.83464, Zn_pion_h_dl_ * 2.83464, Zn_poziom_h_dl_ * 2.83464, (Zn_pion_h_dl_ + ImpositionHelper.TopGutterMm) * 2.83464, Znaczniki_Wycinka.nud_WycinkaZnacznikiGrubosc.Value, Color_Test))
+                    ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(Zn_poziom_h_dl_ * 2.83464, Zn_pion_h_dl_ * 2.83464, Zn_poziom_h_dl_ * 2.83464, (Zn_pion_h_dl_ + ImpositionHelper.TopGutterMm) * 2.83464, Znaczniki_Wycinka.nud_WycinkaZnacznikiGrubosc.Value, kolorWycinka))
                 End If
 
                 If CStr(Form_Glowna.DataGridView_Skladka_M.Item("Gateway", Strona_p_n).Value) = "8/4 fin" Then
 
                     Zn_poziom_h_dl_ = (My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA) + (1 * var_k) + (Form_Opcje.NUD_Odstep12.Value / 2)
                     Zn_pion_h_dl_ = (My.Settings.MarginesGorny + ImpositionHelper.MarginRightA)
-                    ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(Zn_poziom_h_dl_ * 2.83464, Zn_pion_h_dl_ * 2.83464, Zn_poziom_h_dl_ * 2.83464, (Zn_pion_h_dl_ + ImpositionHelper.TopGutterMm) * 2.83464, Znaczniki_Wycinka.nud_WycinkaZnacznikiGrubosc.Value, Color_Test))
+                    ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(Zn_poziom_h_dl_ * 2.83464, Zn_pion_h_dl_ * 2.83464, Zn_poziom_h_dl_ * 2.83464, (Zn_pion_h_dl_ + ImpositionHelper.TopGutterMm) * 2.83464, Znaczniki_Wycinka.nud_WycinkaZnacznikiGrubosc.Value, kolorWycinka))
                 End If
 
             End If
@@ -98,14 +98,14 @@ Partial Public Class Form_PasekWykonaj
 
                     Zn_poziom_h_dl_ = (My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA) + (1 * var_k) + (Form_Opcje.NUD_Odstep12.Value / 2)
                     Zn_pion_h_dl_ = (My.Settings.MarginesGorny + ImpositionHelper.MarginRightA)
-                    ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(Zn_poziom_h_dl_ * 2.83464, Zn_pion_h_dl_ * 2.83464, Zn_poziom_h_dl_ * 2.83464, (Zn_pion_h_dl_ + ImpositionHelper.TopGutterMm) * 2.83464, Znaczniki_Wycinka.nud_WycinkaZnacznikiGrubosc.Value, Color_Test))
+                    ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(Zn_poziom_h_dl_ * 2.83464, Zn_pion_h_dl_ * 2.83464, Zn_poziom_h_dl_ * 2.83464, (Zn_pion_h_dl_ + ImpositionHelper.TopGutterMm) * 2.83464, Znaczniki_Wycinka.nud_WycinkaZnacznikiGrubosc.Value, kolorWycinka))
                 End If
 
                 If CStr(Form_Glowna.DataGridView_Skladka_M.Item("Gateway", Strona_p_n).Value) = "8/4 fin" Then
 
                     Zn_poziom_h_dl_ = (My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA) + (2 * var_k) + (Form_Opcje.NUD_Odstep12.Value / 2)
                     Zn_pion_h_dl_ = (My.Settings.MarginesGorny + ImpositionHelper.MarginRightA)
-                    ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(Zn_poziom_h_dl_ * 2.83464, Zn_pion_h_dl_ * 2.83464, Zn_poziom_h_dl_ * 2.83464, (Zn_pion_h_dl_ + ImpositionHelper.TopGutterMm) * 2.83464, Znaczniki_Wycinka.nud_WycinkaZnacznikiGrubosc.Value, Color_Test))
+                    ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(Zn_poziom_h_dl_ * 2.83464, Zn_pion_h_dl_ * 2.83464, Zn_poziom_h_dl_ * 2.83464, (Zn_pion_h_dl_ + ImpositionHelper.TopGutterMm) * 2.83464, Znaczniki_Wycinka.nud_WycinkaZnacznikiGrubosc.Value, kolorWycinka))
                 End If
 
             End If
