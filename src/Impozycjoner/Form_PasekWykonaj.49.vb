@@ -666,17 +666,17 @@ Partial Public Class Form_PasekWykonaj
         Dim RobMarginesPG As Int32 = 0
         Dim RobMarginesLD As Int32 = 0
         Dim RobMarginesPD As Int32 = 0
-        ' Cloud ends up True only if the extra spacing is above 0 and the outer-bleed switch is
+        ' Checked_S_zew ends up True only if the extra spacing is above 0 and the outer-bleed switch is
         ' both on and enabled. Each line ANDs with the result of the one before.
-        Dim Cloud As Boolean = True
+        Dim Checked_S_zew As Boolean = True
 
         'Sprawdzam czy zaznaczyłem obsługę marginesow
-        If Cloud And Znaczniki_Marginesy.nud_OdstepDodatkowy.Value > 0 Then Cloud = True Else Cloud = False
-        If Cloud And Znaczniki_Marginesy.sb_Spad_Zewnetrzne.Value = True Then Cloud = True Else Cloud = False
-        If Cloud And Znaczniki_Marginesy.sb_Spad_Zewnetrzne.Enabled = True Then Cloud = True Else Cloud = False
+        If Checked_S_zew And Znaczniki_Marginesy.nud_OdstepDodatkowy.Value > 0 Then Checked_S_zew = True Else Checked_S_zew = False
+        If Checked_S_zew And Znaczniki_Marginesy.sb_Spad_Zewnetrzne.Value = True Then Checked_S_zew = True Else Checked_S_zew = False
+        If Checked_S_zew And Znaczniki_Marginesy.sb_Spad_Zewnetrzne.Enabled = True Then Checked_S_zew = True Else Checked_S_zew = False
 
 
-        If Cloud = False Then
+        If Checked_S_zew = False Then
 
             RobMarginesLG = 0
             RobMarginesPG = 0
