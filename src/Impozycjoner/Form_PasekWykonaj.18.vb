@@ -93,59 +93,59 @@ Partial Public Class Form_PasekWykonaj
 
             ' In the top layout the size steps with _longestMarkLength, which is at least 2 here
             ' because of the check above. 2 gives 5.5 pt, 3 gives 8 pt, 4 gives 10 pt, and 5 or
-            ' more gives 12 pt. _valueFourth is the lift in millimetres subtracted from the top
+            ' more gives 12 pt. _descriptionOffset is the lift in millimetres subtracted from the top
             ' margin for that size.
             If My.Forms.Znaczniki_Opis.sb_OpisNaGorze.Value = True Then
                 If _longestMarkLength = 2 Then
                     CzcionkaOpisuSize = 5.5
-                    _valueFourth = 0.25
+                    _descriptionOffset = 0.25
 
                 End If
                 If _longestMarkLength = 3 Then
                     CzcionkaOpisuSize = 8
-                    _valueFourth = 0.35
+                    _descriptionOffset = 0.35
                 End If
                 If _longestMarkLength = 4 Then
                     CzcionkaOpisuSize = 10
-                    _valueFourth = 0.3
+                    _descriptionOffset = 0.3
                 End If
                 If _longestMarkLength >= 5 Then
                     CzcionkaOpisuSize = 12
-                    _valueFourth = 0.4
+                    _descriptionOffset = 0.4
                 End If
 
             End If
 
 
-            ' In the side layout the size comes from the radio buttons. _valueFourth moves the
-            ' description column toward smaller X, and _valueFifth does the same for the number
+            ' In the side layout the size comes from the radio buttons. _descriptionOffset moves the
+            ' description column toward smaller X, and _numberOffset does the same for the number
             ' column, both in millimetres. If no button is checked, both fields keep whatever an
             ' earlier call left in them.
             If My.Forms.Znaczniki_Opis.sb_OpisNaGorze.Value = False Then
                 If My.Forms.Znaczniki_Opis.RB_5pt.Checked = True Then
                     CzcionkaOpisuSize = 5
-                    _valueFourth = 1.8
-                    _valueFifth = 0.2
+                    _descriptionOffset = 1.8
+                    _numberOffset = 0.2
                 End If
                 If My.Forms.Znaczniki_Opis.RB_7pt.Checked = True Then
                     CzcionkaOpisuSize = 7
-                    _valueFourth = 2.2
-                    _valueFifth = 0.5
+                    _descriptionOffset = 2.2
+                    _numberOffset = 0.5
                 End If
                 If My.Forms.Znaczniki_Opis.RB_10pt.Checked = True Then
                     CzcionkaOpisuSize = 10
-                    _valueFifth = 0.8
-                    _valueFourth = 3.4
+                    _numberOffset = 0.8
+                    _descriptionOffset = 3.4
                 End If
                 If My.Forms.Znaczniki_Opis.RB_12pt.Checked = True Then
                     CzcionkaOpisuSize = 12
-                    _valueFifth = 0.8
-                    _valueFourth = 4.2
+                    _numberOffset = 0.8
+                    _descriptionOffset = 4.2
                 End If
                 If My.Forms.Znaczniki_Opis.RB_14pt.Checked = True Then
                     CzcionkaOpisuSize = 14
-                    _valueFifth = 0.8
-                    _valueFourth = 5.2
+                    _numberOffset = 0.8
+                    _descriptionOffset = 5.2
                 End If
             End If
 
@@ -180,8 +180,8 @@ Partial Public Class Form_PasekWykonaj
             If My.Forms.Znaczniki_Opis.sb_OpisNaGorze.Value = True Then
 
                 ' This is the baseline of the top strip: the top margin plus MarginRightA, raised
-                ' by _valueFourth. Example: 10 + 5 - 0.3 = 14.7 mm, which is 41.67 pt.
-                _tableY = ((My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarginRightA - _valueFourth) * 2.83464)
+                ' by _descriptionOffset. Example: 10 + 5 - 0.3 = 14.7 mm, which is 41.67 pt.
+                _tableY = ((My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarginRightA - _descriptionOffset) * 2.83464)
                 ' The strip's left start clears the marks, and 3 mm of gap is always added. With
                 ' sb_PaseryPRZYRogach on and sb_PaseryNarozneIKrawedziowe off, it adds
                 ' CutFourthIndex and _paseryOffset. With both off it adds only CutFourthIndex.
@@ -509,12 +509,12 @@ Partial Public Class Form_PasekWykonaj
 
 
             ' In the side layout, _tableX is the column of the rotated description and
-            ' _valueSecond is the column of the number label.
+            ' _numberX is the column of the number label.
             If My.Forms.Znaczniki_Opis.sb_OpisNaGorze.Value = False Then
-                ' Example: MarginTopB 12, _valueFourth 2.2, FoldTolerance 1 and MarginesLewy 10
+                ' Example: MarginTopB 12, _descriptionOffset 2.2, FoldTolerance 1 and MarginesLewy 10
                 ' give (12 - 2.2 - 1 + 10) × 2.83464 = 53.29 pt.
-                _tableX = ((Imposition.ImpositionHelper.MarginTopB - (_valueFourth) - (Imposition.ImpositionHelper.FoldTolerance) + My.Settings.MarginesLewy) * 2.83464)
-                _valueSecond = ((My.Settings.MarginesLewy + Imposition.ImpositionHelper.FoldTolerance - _valueFifth) * 2.83464)
+                _tableX = ((Imposition.ImpositionHelper.MarginTopB - (_descriptionOffset) - (Imposition.ImpositionHelper.FoldTolerance) + My.Settings.MarginesLewy) * 2.83464)
+                _numberX = ((My.Settings.MarginesLewy + Imposition.ImpositionHelper.FoldTolerance - _numberOffset) * 2.83464)
 
                 ' This sets the starting Y of the rotated strip: the top margin plus
                 ' MarginBottomA, less the mark offsets and 3 mm. The mark cases are the same as in
@@ -723,12 +723,12 @@ Partial Public Class Form_PasekWykonaj
                 opisPlik.Angle = 270
                 Imposition.ImpositionHelper.CurrentPage.Elements.Add(opisPlik)
                 Dim opP As Label = Nothing
-                ' Unlike the top layout, the number label sits in its own column at _valueSecond.
+                ' Unlike the top layout, the number label sits in its own column at _numberX.
                 ' It is left-aligned from the same start Y as opisP.
                 If My.Forms.Znaczniki_Opis.sb_OpisP_ArkuszStrona.Value = True Then
-                    opP = New Label(_labelTextFifteen, _valueSecond, _tableY, dlugoscOpisu, dlugoscOpisu, czcionkaArialNUMER, CzcionkaOpisuSize, TextAlign.Left, colorx)
+                    opP = New Label(_labelTextFifteen, _numberX, _tableY, dlugoscOpisu, dlugoscOpisu, czcionkaArialNUMER, CzcionkaOpisuSize, TextAlign.Left, colorx)
                 Else
-                    opP = New Label("", _valueSecond, _tableY, dlugoscOpisu, dlugoscOpisu, czcionkaArialNUMER, CzcionkaOpisuSize, TextAlign.Left, colorx)
+                    opP = New Label("", _numberX, _tableY, dlugoscOpisu, dlugoscOpisu, czcionkaArialNUMER, CzcionkaOpisuSize, TextAlign.Left, colorx)
                 End If
                 opP.Angle = 270
 

@@ -125,10 +125,10 @@ Partial Public Class Form_PasekWykonaj
     Private _labelTextSeventeen As String
     Private _labelTextEighteen As String
     Private _tableX As Single
-    Private _valueSecond As Single
+    Private _numberX As Single
     Private _tableY As Single
-    Private _valueFourth As Single
-    Private _valueFifth As Single
+    Private _descriptionOffset As Single
+    Private _numberOffset As Single
 
     Private _countFirst As Integer
     Private _countSecond As Integer
