@@ -24,8 +24,8 @@ Partial Public Class Form_PasekWykonaj
 
             If Znaczniki_Marginesy.kaSpot = True Then
                 Dim cmykPaletaSpot2 As CmykColor = New ceTe.DynamicPDF.CmykColor(Znaczniki_Marginesy.kaC / 100, Znaczniki_Marginesy.kaM / 100, Znaczniki_Marginesy.kaY / 100, Znaczniki_Marginesy.kaK / 100)
-                Dim sic1 As New SpotColorInk(Znaczniki_Marginesy.kaSpotName, cmykPaletaSpot2)
-                colorStrona = New ceTe.DynamicPDF.SpotColor(Znaczniki_Marginesy.kaSpotTinta / 100, sic1)
+                Dim spotInk As New SpotColorInk(Znaczniki_Marginesy.kaSpotName, cmykPaletaSpot2)
+                colorStrona = New ceTe.DynamicPDF.SpotColor(Znaczniki_Marginesy.kaSpotTinta / 100, spotInk)
 
                 ' "BIAŁY" is drawn with the registration spot ink instead of a newly named ink,
                 ' and it is never written to the resource map.
