@@ -229,12 +229,12 @@ Partial Public Class Form_PasekWykonaj
         ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Rectangle(XPom * 2.83464, Ypom_B * 2.83464, (ImpositionHelper.ScaleFactorA - xpomodstep_B) * 2.83464, (ImpositionHelper.ScaleFactorB - xpomodstep_B) * 2.83464, K1Color, Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, ceTe.DynamicPDF.LineStyle.Solid))
 
         If k Mod 2 = 1 Then
-            Dim moje_na As Single
-            moje_na = Form_Glowna.SpacingInput.Value
+            Dim odstep As Single
+            odstep = Form_Glowna.SpacingInput.Value
         End If
         If k Mod 2 = 0 Then
-            Dim moje_na As Single
-            moje_na = Form_Glowna.SpacingInput.Value
+            Dim odstep As Single
+            odstep = Form_Glowna.SpacingInput.Value
         End If
         Dim XPomWiersz As Single
 
@@ -249,12 +249,12 @@ Partial Public Class Form_PasekWykonaj
         End If
 
         If k Mod 2 = 1 Then
-            Dim moje_na As Single
-            moje_na = Form_Glowna.SpacingInput.Value
+            Dim odstep As Single
+            odstep = Form_Glowna.SpacingInput.Value
         End If
         If k Mod 2 = 0 Then
-            Dim moje_na As Single
-            moje_na = Form_Glowna.SpacingInput.Value
+            Dim odstep As Single
+            odstep = Form_Glowna.SpacingInput.Value
         End If
     End Sub
 
