@@ -499,7 +499,7 @@ Partial Public Class Form_PasekWykonaj
                 Try
                     document.Draw(ImpositionHelper.ProgressMessage)
 
-                Catch ggd As Exception
+                Catch ex As Exception
 
                     SettingsFileWriter.ShowMessageDialog(Messages.txtNie_mozna_poprawnie_zapisac_pliku & vbNewLine & "(" & ImpositionHelper.ProgressMessage & ")." & vbNewLine & Messages.txtNie_mozna_poprawnie_zapisac_pliku_d & Messages.txtOstrzezenieWakat, Messages.txtKomunikat, "", "", "", "!"c)
                     ' A failed save leaves the loop early, so later passes do not run; the
@@ -538,7 +538,7 @@ Partial Public Class Form_PasekWykonaj
                         End If
                     End If
 
-                Catch ggd As Exception
+                Catch ex As Exception
 
                     SettingsFileWriter.ShowMessageDialog(Messages.txtNie_mozna_poprawnie_zapisac_pliku & vbNewLine & "(" & ImpositionHelper.ProgressMessage & ")." & vbNewLine & Messages.txtNie_mozna_poprawnie_zapisac_pliku_d & Messages.txtOstrzezenieWakat, Messages.txtKomunikat, "", "", "", "!"c)
                     My.Settings.MarginesLewy = zapamietany_lewy
