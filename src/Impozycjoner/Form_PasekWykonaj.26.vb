@@ -14,11 +14,11 @@ Namespace Impozycjoner
 		''' call set and leaves y at 0.
 		''' </summary>
 		Public Sub RysujZnacznikiBruttoNettoKreator_LewaKrawedz_preview(szereg_t As Integer, w As Integer, k As Integer)
-			Dim e, i, o, r, s As Single
+			Dim Y1_Gora, Y1_Dol, margines_modyfikacja_poziom, Y2_Gora, Y2_Dol As Single
 			Dim x As Single = 0
 			Dim y As Single = 0
 
-			' These assignments must run before e and i are computed, because ScaleFactorB is used
+			' These assignments must run before Y1_Gora and Y1_Dol are computed, because ScaleFactorB is used
 			' as the row pitch there.
 			If szereg_t = 1 Then
 				ImpositionHelper.ScaleFactorA = BruttoH_A1
@@ -174,44 +174,44 @@ Namespace Impozycjoner
 				x = 0
 			End If
 
-			o = My.Settings.MarginesLewy + ImpositionHelper.FoldTolerance
+			margines_modyfikacja_poziom = My.Settings.MarginesLewy + ImpositionHelper.FoldTolerance
 
 			' Odd rows keep the upper mark at the cell top and lift the lower mark by y. Even rows
 			' lower the upper mark by y and keep the lower one. Neighbouring rows therefore close
 			' the gap of y between them.
 			If w Mod 2 = 1 Then
-				e = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + (w - 1) * ImpositionHelper.ScaleFactorB + x
+				Y1_Gora = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + (w - 1) * ImpositionHelper.ScaleFactorB + x
 			End If
 			If w Mod 2 = 0 Then
-				e = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + (w - 1) * ImpositionHelper.ScaleFactorB + x + y
+				Y1_Gora = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + (w - 1) * ImpositionHelper.ScaleFactorB + x + y
 			End If
 			If w Mod 2 = 1 Then
 				' The upper mark sits one spacing below the computed edge.
-				r = e + CSng(My.Forms.Form_Glowna.SpacingInput.Value)
+				Y2_Gora = Y1_Gora + CSng(My.Forms.Form_Glowna.SpacingInput.Value)
 			End If
 			If w Mod 2 = 0 Then
-				r = e + CSng(My.Forms.Form_Glowna.SpacingInput.Value)
+				Y2_Gora = Y1_Gora + CSng(My.Forms.Form_Glowna.SpacingInput.Value)
 			End If
 
 			' 2.83464 converts millimetres to PDF points (72 / 25.4), so 10 mm becomes 28.35 pt.
-			' The mark starts at o and runs right for half of MarginTopB.
-			ImpositionHelper.CurrentPage.Elements.Add(New PageElements.Line(CSng(o * 2.83464), CSng(r * 2.83464), CSng((o + ImpositionHelper.MarginTopB / 2) * 2.83464), CSng(r * 2.83464), CSng(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), _lineColor, LineStyle.Solid))
+			' The mark starts at margines_modyfikacja_poziom and runs right for half of MarginTopB.
+			ImpositionHelper.CurrentPage.Elements.Add(New PageElements.Line(CSng(margines_modyfikacja_poziom * 2.83464), CSng(Y2_Gora * 2.83464), CSng((margines_modyfikacja_poziom + ImpositionHelper.MarginTopB / 2) * 2.83464), CSng(Y2_Gora * 2.83464), CSng(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), _lineColor, LineStyle.Solid))
 
 			If w Mod 2 = 1 Then
-				i = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + w * ImpositionHelper.ScaleFactorB + x - y
+				Y1_Dol = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + w * ImpositionHelper.ScaleFactorB + x - y
 			End If
 			If w Mod 2 = 0 Then
-				i = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + w * ImpositionHelper.ScaleFactorB + x
+				Y1_Dol = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + w * ImpositionHelper.ScaleFactorB + x
 			End If
 			If w Mod 2 = 1 Then
-				' The lower mark sits one spacing above the computed edge, mirroring r.
-				s = i - CSng(My.Forms.Form_Glowna.SpacingInput.Value)
+				' The lower mark sits one spacing above the computed edge, mirroring Y2_Gora.
+				Y2_Dol = Y1_Dol - CSng(My.Forms.Form_Glowna.SpacingInput.Value)
 			End If
 			If w Mod 2 = 0 Then
-				s = i - CSng(My.Forms.Form_Glowna.SpacingInput.Value)
+				Y2_Dol = Y1_Dol - CSng(My.Forms.Form_Glowna.SpacingInput.Value)
 			End If
 
-			ImpositionHelper.CurrentPage.Elements.Add(New PageElements.Line(CSng(o * 2.83464), CSng(s * 2.83464), CSng((o + ImpositionHelper.MarginTopB / 2) * 2.83464), CSng(s * 2.83464), CSng(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), _lineColor, LineStyle.Solid))
+			ImpositionHelper.CurrentPage.Elements.Add(New PageElements.Line(CSng(margines_modyfikacja_poziom * 2.83464), CSng(Y2_Dol * 2.83464), CSng((margines_modyfikacja_poziom + ImpositionHelper.MarginTopB / 2) * 2.83464), CSng(Y2_Dol * 2.83464), CSng(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), _lineColor, LineStyle.Solid))
 		End Sub
 
 	End Class
