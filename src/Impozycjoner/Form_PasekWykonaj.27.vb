@@ -84,9 +84,9 @@ Partial Class Form_PasekWykonaj
                 znacznik_brutto = New CmykColor(Znaczniki_Brutto.zbC / 100.0, Znaczniki_Brutto.zbM / 100.0, Znaczniki_Brutto.zbY / 100.0, Znaczniki_Brutto.zbK / 100.0)
             End If
             If Znaczniki_Brutto.zbSpot = True Then
-                Dim z As New CmykColor(Znaczniki_Brutto.zbC / 100.0, Znaczniki_Brutto.zbM / 100.0, Znaczniki_Brutto.zbY / 100.0, Znaczniki_Brutto.zbK / 100.0)
-                Dim m As New SpotColorInk(Znaczniki_Brutto.zbSpotName, z)
-                znacznik_brutto = New SpotColor(Znaczniki_Brutto.zbSpotTinta / 100.0, m)
+                Dim kolorCMYK As New CmykColor(Znaczniki_Brutto.zbC / 100.0, Znaczniki_Brutto.zbM / 100.0, Znaczniki_Brutto.zbY / 100.0, Znaczniki_Brutto.zbK / 100.0)
+                Dim spotInk As New SpotColorInk(Znaczniki_Brutto.zbSpotName, kolorCMYK)
+                znacznik_brutto = New SpotColor(Znaczniki_Brutto.zbSpotTinta / 100.0, spotInk)
                 ' The name "Zaznacz" maps to the registration ink and is never written to
                 ' ResourceMap.
                 If Znaczniki_Brutto.zbSpotName = "Zaznacz" Then znacznik_brutto = New SpotColor(Znaczniki_Brutto.zbSpotTinta / 100.0, ImpositionHelper.RegistrationSpotInk)
@@ -103,9 +103,9 @@ Partial Class Form_PasekWykonaj
                 znacznik_netto = New CmykColor(Znaczniki_Netto.znC / 100.0, Znaczniki_Netto.znM / 100.0, Znaczniki_Netto.znY / 100.0, Znaczniki_Netto.znK / 100.0)
             End If
             If Znaczniki_Netto.znSpot = True Then
-                Dim z As New CmykColor(Znaczniki_Netto.znC / 100.0, Znaczniki_Netto.znM / 100.0, Znaczniki_Netto.znY / 100.0, Znaczniki_Netto.znK / 100.0)
-                Dim m As New SpotColorInk(Znaczniki_Netto.znSpotName, z)
-                znacznik_netto = New SpotColor(Znaczniki_Netto.znSpotTinta / 100.0, m)
+                Dim kolorCMYK As New CmykColor(Znaczniki_Netto.znC / 100.0, Znaczniki_Netto.znM / 100.0, Znaczniki_Netto.znY / 100.0, Znaczniki_Netto.znK / 100.0)
+                Dim spotInk As New SpotColorInk(Znaczniki_Netto.znSpotName, kolorCMYK)
+                znacznik_netto = New SpotColor(Znaczniki_Netto.znSpotTinta / 100.0, spotInk)
                 ' As with the gross marks, "Zaznacz" uses the registration ink and is not
                 ' recorded.
                 If Znaczniki_Netto.znSpotName = "Zaznacz" Then znacznik_netto = New SpotColor(Znaczniki_Netto.znSpotTinta / 100.0, ImpositionHelper.RegistrationSpotInk)
