@@ -49,28 +49,28 @@ Partial Public Class Form_PasekWykonaj
         Dim a As Single = 0
         Dim b As Single = 0
         If My.Forms.Form_Glowna.ButtonX_ZnacznikiNetto.Checked = True Then
-            Dim colorBlack As ceTe.DynamicPDF.Color = Nothing
+            Dim kolorNetto As ceTe.DynamicPDF.Color = Nothing
             ' Process colour: the dialog percentages 0 to 100 become CMYK components 0 to 1, so
             ' 100/0/0/0 gives pure cyan.
             If My.Forms.Znaczniki_Netto.znSpot = False Then
-                colorBlack = New CmykColor(My.Forms.Znaczniki_Netto.znC / 100, My.Forms.Znaczniki_Netto.znM / 100, My.Forms.Znaczniki_Netto.znY / 100, My.Forms.Znaczniki_Netto.znK / 100)
+                kolorNetto = New CmykColor(My.Forms.Znaczniki_Netto.znC / 100, My.Forms.Znaczniki_Netto.znM / 100, My.Forms.Znaczniki_Netto.znY / 100, My.Forms.Znaczniki_Netto.znK / 100)
             End If
 
             Dim cmyk As ceTe.DynamicPDF.CmykColor
-            Dim spotCyan As ceTe.DynamicPDF.SpotColorInk
+            Dim spotInk As ceTe.DynamicPDF.SpotColorInk
             ' Spot colour: the CMYK values become the alternate colour of a named ink, and
             ' znSpotTinta is its tint in percent, so 50 gives a 0.5 tint. Exactly one of the two
-            ' branches runs, so colorBlack is always set before any line is drawn.
+            ' branches runs, so kolorNetto is always set before any line is drawn.
             If My.Forms.Znaczniki_Netto.znSpot = True Then
 
                 cmyk = New CmykColor(My.Forms.Znaczniki_Netto.znC / 100, My.Forms.Znaczniki_Netto.znM / 100, My.Forms.Znaczniki_Netto.znY / 100, My.Forms.Znaczniki_Netto.znK / 100)
-                spotCyan = New SpotColorInk(My.Forms.Znaczniki_Netto.znSpotName, cmyk)
-                colorBlack = New SpotColor(My.Forms.Znaczniki_Netto.znSpotTinta / 100, spotCyan)
+                spotInk = New SpotColorInk(My.Forms.Znaczniki_Netto.znSpotName, cmyk)
+                kolorNetto = New SpotColor(My.Forms.Znaczniki_Netto.znSpotTinta / 100, spotInk)
 
                 ' When the spot name matches this string-table entry, the shared
                 ' RegistrationSpotInk replaces the ink built above, keeping the same tint.
                 If My.Forms.Znaczniki_Netto.znSpotName = Resources2.StringTable.LookupText(16958) Then
-                    colorBlack = New SpotColor(My.Forms.Znaczniki_Netto.znSpotTinta / 100, ImpositionHelper.RegistrationSpotInk)
+                    kolorNetto = New SpotColor(My.Forms.Znaczniki_Netto.znSpotTinta / 100, ImpositionHelper.RegistrationSpotInk)
                 End If
 
                 ' Any other spot name is recorded in ResourceMap with its four CMYK values joined
@@ -205,28 +205,28 @@ Partial Public Class Form_PasekWykonaj
                 X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(j, Strona_p_n - 1) + ImpositionHelper.ScaleStepsB(i) + a
                 ' Tick thickness is passed to DynamicPDF without conversion, so it is in points
                 ' while positions are in millimetres.
-                ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y1 * 2.83464, X * 2.83464, (Y1 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
+                ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y1 * 2.83464, X * 2.83464, (Y1 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
                 If My.Forms.Znaczniki_Netto.sb_ZaznaczSrodekNetto.Value = True Then
                     ' The centre tick sits halfway between the left and right trim edges: X +
                     ' (cell width - left inset - right inset) / 2. For a 216 mm cell with 3 mm
                     ' insets on both sides, it lands 105 mm right of the left trim edge.
-                    ImpositionHelper.CurrentPage.Elements.Add(New Line((X + ((SettingsFileWriter.ColorMatrixB(j, Strona_p_n - 1) - ImpositionHelper.ScaleStepsB(i + 1) - ImpositionHelper.ScaleStepsB(i)) / 2)) * 2.83464, Y1 * 2.83464, (X + ((SettingsFileWriter.ColorMatrixB(j, Strona_p_n - 1) - ImpositionHelper.ScaleStepsB(i + 1) - ImpositionHelper.ScaleStepsB(i)) / 2)) * 2.83464, (Y1 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
+                    ImpositionHelper.CurrentPage.Elements.Add(New Line((X + ((SettingsFileWriter.ColorMatrixB(j, Strona_p_n - 1) - ImpositionHelper.ScaleStepsB(i + 1) - ImpositionHelper.ScaleStepsB(i)) / 2)) * 2.83464, Y1 * 2.83464, (X + ((SettingsFileWriter.ColorMatrixB(j, Strona_p_n - 1) - ImpositionHelper.ScaleStepsB(i + 1) - ImpositionHelper.ScaleStepsB(i)) / 2)) * 2.83464, (Y1 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
                 End If
 
                 X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(j, Strona_p_n - 1) + ImpositionHelper.ScaleStepsC(i) + a
-                ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y2 * 2.83464, X * 2.83464, (Y2 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
+                ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y2 * 2.83464, X * 2.83464, (Y2 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
                 If My.Forms.Znaczniki_Netto.sb_ZaznaczSrodekNetto.Value = True Then
-                    ImpositionHelper.CurrentPage.Elements.Add(New Line((X + ((SettingsFileWriter.ColorMatrixB(j, Strona_p_n - 1) - ImpositionHelper.ScaleStepsB(i + 1) - ImpositionHelper.ScaleStepsB(i)) / 2)) * 2.83464, Y2 * 2.83464, (X + ((SettingsFileWriter.ColorMatrixB(j, Strona_p_n - 1) - ImpositionHelper.ScaleStepsB(i + 1) - ImpositionHelper.ScaleStepsB(i)) / 2)) * 2.83464, (Y2 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
+                    ImpositionHelper.CurrentPage.Elements.Add(New Line((X + ((SettingsFileWriter.ColorMatrixB(j, Strona_p_n - 1) - ImpositionHelper.ScaleStepsB(i + 1) - ImpositionHelper.ScaleStepsB(i)) / 2)) * 2.83464, Y2 * 2.83464, (X + ((SettingsFileWriter.ColorMatrixB(j, Strona_p_n - 1) - ImpositionHelper.ScaleStepsB(i + 1) - ImpositionHelper.ScaleStepsB(i)) / 2)) * 2.83464, (Y2 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
                 End If
 
                 i = i + 1
                 ' The right trim edge is measured back from the cell's right side (ColorMatrixA +
                 ' ColorMatrixB) by the right inset.
                 X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(j, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixB(j, Strona_p_n - 1) - ImpositionHelper.ScaleStepsB(i) + a
-                ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y1 * 2.83464, X * 2.83464, (Y1 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
+                ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y1 * 2.83464, X * 2.83464, (Y1 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
 
                 X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(j, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixB(j, Strona_p_n - 1) - ImpositionHelper.ScaleStepsC(i) + a
-                ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y2 * 2.83464, X * 2.83464, (Y2 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
+                ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y2 * 2.83464, X * 2.83464, (Y2 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
             Next
 
             ' Horizontal ticks along the left side (X_R) and right side (X_R2) of the sheet, one
@@ -258,26 +258,26 @@ Partial Public Class Form_PasekWykonaj
 
                 i = i + 1
                 Y_R = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(k, Strona_p_n - 1) + ImpositionHelper.ScaleStepsA(i) + b
-                ImpositionHelper.CurrentPage.Elements.Add(New Line(X_R * 2.83464, Y_R * 2.83464, (X_R + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, Y_R * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
+                ImpositionHelper.CurrentPage.Elements.Add(New Line(X_R * 2.83464, Y_R * 2.83464, (X_R + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, Y_R * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
 
                 If My.Forms.Znaczniki_Netto.sb_ZaznaczSrodekNetto.Value = True Then
                     ' The centre tick is halfway between the top and bottom trim edges. It is
                     ' computed like the vertical centre ticks, with ColorMatrixD as the cell
                     ' height.
-                    ImpositionHelper.CurrentPage.Elements.Add(New Line(X_R * 2.83464, (Y_R + ((SettingsFileWriter.ColorMatrixD(k, Strona_p_n - 1) - ImpositionHelper.ScaleStepsA(i + 1) - ImpositionHelper.ScaleStepsA(i)) / 2)) * 2.83464, (X_R + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, (Y_R + ((SettingsFileWriter.ColorMatrixD(k, Strona_p_n - 1) - ImpositionHelper.ScaleStepsA(i + 1) - ImpositionHelper.ScaleStepsA(i)) / 2)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
+                    ImpositionHelper.CurrentPage.Elements.Add(New Line(X_R * 2.83464, (Y_R + ((SettingsFileWriter.ColorMatrixD(k, Strona_p_n - 1) - ImpositionHelper.ScaleStepsA(i + 1) - ImpositionHelper.ScaleStepsA(i)) / 2)) * 2.83464, (X_R + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, (Y_R + ((SettingsFileWriter.ColorMatrixD(k, Strona_p_n - 1) - ImpositionHelper.ScaleStepsA(i + 1) - ImpositionHelper.ScaleStepsA(i)) / 2)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
                 End If
 
                 Y_R = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(k, Strona_p_n - 1) + ImpositionHelper.ScaleStepsD(i) + b
-                ImpositionHelper.CurrentPage.Elements.Add(New Line(X_R2 * 2.83464, Y_R * 2.83464, (X_R2 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, Y_R * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
+                ImpositionHelper.CurrentPage.Elements.Add(New Line(X_R2 * 2.83464, Y_R * 2.83464, (X_R2 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, Y_R * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
                 If My.Forms.Znaczniki_Netto.sb_ZaznaczSrodekNetto.Value = True Then
-                    ImpositionHelper.CurrentPage.Elements.Add(New Line(X_R2 * 2.83464, (Y_R + ((SettingsFileWriter.ColorMatrixD(k, Strona_p_n - 1) - ImpositionHelper.ScaleStepsA(i + 1) - ImpositionHelper.ScaleStepsA(i)) / 2)) * 2.83464, (X_R2 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, (Y_R + ((SettingsFileWriter.ColorMatrixD(k, Strona_p_n - 1) - ImpositionHelper.ScaleStepsA(i + 1) - ImpositionHelper.ScaleStepsA(i)) / 2)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
+                    ImpositionHelper.CurrentPage.Elements.Add(New Line(X_R2 * 2.83464, (Y_R + ((SettingsFileWriter.ColorMatrixD(k, Strona_p_n - 1) - ImpositionHelper.ScaleStepsA(i + 1) - ImpositionHelper.ScaleStepsA(i)) / 2)) * 2.83464, (X_R2 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, (Y_R + ((SettingsFileWriter.ColorMatrixD(k, Strona_p_n - 1) - ImpositionHelper.ScaleStepsA(i + 1) - ImpositionHelper.ScaleStepsA(i)) / 2)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
                 End If
 
                 i = i + 1
                 Y_R = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(k, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixD(k, Strona_p_n - 1) - ImpositionHelper.ScaleStepsA(i) + b
-                ImpositionHelper.CurrentPage.Elements.Add(New Line(X_R * 2.83464, Y_R * 2.83464, (X_R + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, Y_R * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
+                ImpositionHelper.CurrentPage.Elements.Add(New Line(X_R * 2.83464, Y_R * 2.83464, (X_R + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, Y_R * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
                 Y_R = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(k, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixD(k, Strona_p_n - 1) - ImpositionHelper.ScaleStepsD(i) + b
-                ImpositionHelper.CurrentPage.Elements.Add(New Line(X_R2 * 2.83464, Y_R * 2.83464, (X_R2 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, Y_R * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
+                ImpositionHelper.CurrentPage.Elements.Add(New Line(X_R2 * 2.83464, Y_R * 2.83464, (X_R2 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, Y_R * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
             Next
 
             'zaznaczam naroznki netto
@@ -327,15 +327,15 @@ Partial Public Class Form_PasekWykonaj
                         Y += ImpositionHelper.GridCellHeights(k * 2 - 1, j)
 
                         ' Each arm is drawn twice: first in FrameColor at double width, then in
-                        ' colorBlack at normal width. Later elements are painted over earlier
+                        ' kolorNetto at normal width. Later elements are painted over earlier
                         ' ones, so the FrameColor stroke shows as a border on both sides. With
                         ' 0.25 pt marks the border is 0.125 pt on each side. Swapping the order
                         ' would cover the mark.
                         ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y * 2.83464, (X + 2) * 2.83464, Y * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value * 2, Single), FrameColor))
                         ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y * 2.83464, X * 2.83464, (Y + 2) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value * 2, Single), FrameColor))
 
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y * 2.83464, (X + 2) * 2.83464, Y * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y * 2.83464, X * 2.83464, (Y + 2) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y * 2.83464, (X + 2) * 2.83464, Y * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y * 2.83464, X * 2.83464, (Y + 2) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
 
                         ' Top-right corner: measured back from the cell's right side by
                         ' GridCellWidths(2j, k). The horizontal arm points left.
@@ -348,8 +348,8 @@ Partial Public Class Form_PasekWykonaj
                         ImpositionHelper.CurrentPage.Elements.Add(New Line((X - 2) * 2.83464, Y * 2.83464, X * 2.83464, Y * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value * 2, Single), FrameColor))
                         ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y * 2.83464, X * 2.83464, (Y + 2) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value * 2, Single), FrameColor))
 
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line((X - 2) * 2.83464, Y * 2.83464, X * 2.83464, Y * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y * 2.83464, X * 2.83464, (Y + 2) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line((X - 2) * 2.83464, Y * 2.83464, X * 2.83464, Y * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y * 2.83464, X * 2.83464, (Y + 2) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
 
                         ' Bottom-left corner: measured up from the cell's bottom by
                         ' GridCellHeights(2k, j). The vertical arm points up.
@@ -362,8 +362,8 @@ Partial Public Class Form_PasekWykonaj
                         ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y * 2.83464, (X + 2) * 2.83464, Y * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value * 2, Single), FrameColor))
                         ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, (Y - 2) * 2.83464, X * 2.83464, Y * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value * 2, Single), FrameColor))
 
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y * 2.83464, (X + 2) * 2.83464, Y * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, (Y - 2) * 2.83464, X * 2.83464, Y * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y * 2.83464, (X + 2) * 2.83464, Y * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, (Y - 2) * 2.83464, X * 2.83464, Y * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
 
                         ' Bottom-right corner: both insets are measured back from the far sides,
                         ' and the arms point left and up.
@@ -376,8 +376,8 @@ Partial Public Class Form_PasekWykonaj
                         ImpositionHelper.CurrentPage.Elements.Add(New Line((X - 2) * 2.83464, Y * 2.83464, X * 2.83464, Y * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value * 2, Single), FrameColor))
                         ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, (Y - 2) * 2.83464, X * 2.83464, Y * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value * 2, Single), FrameColor))
 
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line((X - 2) * 2.83464, Y * 2.83464, X * 2.83464, Y * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
-                        ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, (Y - 2) * 2.83464, X * 2.83464, Y * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), colorBlack))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line((X - 2) * 2.83464, Y * 2.83464, X * 2.83464, Y * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
+                        ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, (Y - 2) * 2.83464, X * 2.83464, Y * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
                     Next
                 Next
             End If
