@@ -43,11 +43,11 @@ Partial Public Class Form_PasekWykonaj
             ImpositionHelper.SheetCountA = ImpositionHelper.UsageColumns
         End If
 
-        ' a is the horizontal shift of a column of marks and b the vertical shift of a row of
+        ' przesuniecieX is the horizontal shift of a column of marks and przesuniecieY the vertical shift of a row of
         ' marks. Both are in millimetres and are added to every coordinate of the marks they apply
         ' to.
-        Dim a As Single = 0
-        Dim b As Single = 0
+        Dim przesuniecieX As Single = 0
+        Dim przesuniecieY As Single = 0
         If My.Forms.Form_Glowna.ButtonX_ZnacznikiNetto.Checked = True Then
             Dim kolorNetto As ceTe.DynamicPDF.Color = Nothing
             ' Process colour: the dialog percentages 0 to 100 become CMYK components 0 to 1, so
@@ -91,7 +91,7 @@ Partial Public Class Form_PasekWykonaj
             ' One pass per horizontal position j. Each pass draws a tick at the top and bottom of
             ' the left trim edge and of the right trim edge. i advances by two per pass: odd
             ' indices of ScaleStepsB and ScaleStepsC hold left insets and even ones hold right
-            ' insets, so both need at least 2 * SheetCountB entries. a is not reset here; when no
+            ' insets, so both need at least 2 * SheetCountB entries. przesuniecieX is not reset here; when no
             ' branch below assigns it, the value from the previous pass is kept.
             For j As Integer = 1 To ImpositionHelper.SheetCountB
                 If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then
@@ -103,18 +103,18 @@ Partial Public Class Form_PasekWykonaj
                         If SheetLayout.BindingModes(0) = Resources2.StringTable.LookupText(110614) Then
                             If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(56664), Strona_p_n).Value) = Resources2.StringTable.LookupText(15130) Or CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(56664), Strona_p_n).Value) = Resources2.StringTable.LookupText(117104) Then
                                 If j > 2 Then
-                                    a = CType(My.Forms.Form_Opcje.NUD_Odstep12.Value, Single)
+                                    przesuniecieX = CType(My.Forms.Form_Opcje.NUD_Odstep12.Value, Single)
                                 End If
                                 If j <= 2 Then
-                                    a = 0
+                                    przesuniecieX = 0
                                 End If
                             End If
                             If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(56664), Strona_p_n).Value) = Resources2.StringTable.LookupText(15146) Then
                                 If j = 1 Then
-                                    a = 0
+                                    przesuniecieX = 0
                                 End If
                                 If j > 1 Then
-                                    a = CType(My.Forms.Form_Opcje.NUD_Odstep12.Value, Single)
+                                    przesuniecieX = CType(My.Forms.Form_Opcje.NUD_Odstep12.Value, Single)
                                 End If
                             End If
                         End If
@@ -122,18 +122,18 @@ Partial Public Class Form_PasekWykonaj
                         If SheetLayout.BindingModes(0) = Resources2.StringTable.LookupText(110640) Then
                             If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(56664), Strona_p_n).Value) = Resources2.StringTable.LookupText(15146) Then
                                 If j > 2 Then
-                                    a = CType(My.Forms.Form_Opcje.NUD_Odstep12.Value, Single)
+                                    przesuniecieX = CType(My.Forms.Form_Opcje.NUD_Odstep12.Value, Single)
                                 End If
                                 If j <= 2 Then
-                                    a = 0
+                                    przesuniecieX = 0
                                 End If
                             End If
                             If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(56664), Strona_p_n).Value) = Resources2.StringTable.LookupText(15130) Or CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(56664), Strona_p_n).Value) = Resources2.StringTable.LookupText(117104) Then
                                 If j = 1 Then
-                                    a = 0
+                                    przesuniecieX = 0
                                 End If
                                 If j > 1 Then
-                                    a = CType(My.Forms.Form_Opcje.NUD_Odstep12.Value, Single)
+                                    przesuniecieX = CType(My.Forms.Form_Opcje.NUD_Odstep12.Value, Single)
                                 End If
                             End If
                         End If
@@ -141,18 +141,18 @@ Partial Public Class Form_PasekWykonaj
                         If Not SheetLayout.BindingModes(0) = Resources2.StringTable.LookupText(110640) And Not SheetLayout.BindingModes(0) = Resources2.StringTable.LookupText(110614) Then
                             If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(56664), Strona_p_n).Value) = Resources2.StringTable.LookupText(15146) Then
                                 If j > 2 Then
-                                    a = 0
+                                    przesuniecieX = 0
                                 End If
                                 If j <= 2 Then
-                                    a = 0
+                                    przesuniecieX = 0
                                 End If
                             End If
                             If CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(56664), Strona_p_n).Value) = Resources2.StringTable.LookupText(15130) Or CStr(My.Forms.Form_Glowna.DataGridView_Skladka_M.Item(Resources2.StringTable.LookupText(56664), Strona_p_n).Value) = Resources2.StringTable.LookupText(117104) Then
                                 If j = 1 Then
-                                    a = 0
+                                    przesuniecieX = 0
                                 End If
                                 If j > 1 Then
-                                    a = 0
+                                    przesuniecieX = 0
                                 End If
                             End If
                         End If
@@ -160,7 +160,7 @@ Partial Public Class Form_PasekWykonaj
                         ' overriding the binding rules above.
                         If My.Forms.Form_Glowna.ButtonItem_KartyPowielone.Checked = True Or My.Forms.Form_Glowna.ButtonItem_KartyPowieloneK.Checked = True _
                             Or My.Forms.Form_Glowna.ButtonItem_StronyPowielone.Checked = True Or My.Forms.Form_Glowna.ButtonItem_KlejonaANA.Checked = True Or My.Forms.Form_Glowna.ButtonItem_ZeszytowaANA.Checked = True Then
-                            a = 0
+                            przesuniecieX = 0
                         End If
                     Else
                         ' Outside 12-page signatures, FadeLevel shifts only the second half of the
@@ -169,13 +169,13 @@ Partial Public Class Form_PasekWykonaj
                         ' middle position counts as shifted.
                         If SettingsFileWriter.FadeLevel > 0 Then
                             If j <= ImpositionHelper.SheetCountB / 2 Then
-                                a = 0
+                                przesuniecieX = 0
                             End If
                             If j > ImpositionHelper.SheetCountB / 2 Then
-                                a = SettingsFileWriter.FadeLevel
+                                przesuniecieX = SettingsFileWriter.FadeLevel
                             End If
                         Else
-                            a = 0
+                            przesuniecieX = 0
                         End If
                     End If
                 End If
@@ -184,13 +184,13 @@ Partial Public Class Form_PasekWykonaj
                 If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
                     If SettingsFileWriter.FadeLevel > 0 Then
                         If j <= ImpositionHelper.SheetCountB / 2 Then
-                            a = 0
+                            przesuniecieX = 0
                         End If
                         If j > ImpositionHelper.SheetCountB / 2 Then
-                            a = SettingsFileWriter.FadeLevel
+                            przesuniecieX = SettingsFileWriter.FadeLevel
                         End If
                     Else
-                        a = 0
+                        przesuniecieX = 0
                     End If
                 End If
 
@@ -202,7 +202,7 @@ Partial Public Class Form_PasekWykonaj
                 i = i + 1
                 ' Left trim edge of position j: sheet margin, grip offset, start of the cell, its
                 ' left inset, plus the gap.
-                X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(j, Strona_p_n - 1) + ImpositionHelper.ScaleStepsB(i) + a
+                X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(j, Strona_p_n - 1) + ImpositionHelper.ScaleStepsB(i) + przesuniecieX
                 ' Tick thickness is passed to DynamicPDF without conversion, so it is in points
                 ' while positions are in millimetres.
                 ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y1 * 2.83464, X * 2.83464, (Y1 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
@@ -213,7 +213,7 @@ Partial Public Class Form_PasekWykonaj
                     ImpositionHelper.CurrentPage.Elements.Add(New Line((X + ((SettingsFileWriter.ColorMatrixB(j, Strona_p_n - 1) - ImpositionHelper.ScaleStepsB(i + 1) - ImpositionHelper.ScaleStepsB(i)) / 2)) * 2.83464, Y1 * 2.83464, (X + ((SettingsFileWriter.ColorMatrixB(j, Strona_p_n - 1) - ImpositionHelper.ScaleStepsB(i + 1) - ImpositionHelper.ScaleStepsB(i)) / 2)) * 2.83464, (Y1 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
                 End If
 
-                X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(j, Strona_p_n - 1) + ImpositionHelper.ScaleStepsC(i) + a
+                X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(j, Strona_p_n - 1) + ImpositionHelper.ScaleStepsC(i) + przesuniecieX
                 ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y2 * 2.83464, X * 2.83464, (Y2 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
                 If My.Forms.Znaczniki_Netto.sb_ZaznaczSrodekNetto.Value = True Then
                     ImpositionHelper.CurrentPage.Elements.Add(New Line((X + ((SettingsFileWriter.ColorMatrixB(j, Strona_p_n - 1) - ImpositionHelper.ScaleStepsB(i + 1) - ImpositionHelper.ScaleStepsB(i)) / 2)) * 2.83464, Y2 * 2.83464, (X + ((SettingsFileWriter.ColorMatrixB(j, Strona_p_n - 1) - ImpositionHelper.ScaleStepsB(i + 1) - ImpositionHelper.ScaleStepsB(i)) / 2)) * 2.83464, (Y2 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
@@ -222,16 +222,16 @@ Partial Public Class Form_PasekWykonaj
                 i = i + 1
                 ' The right trim edge is measured back from the cell's right side (ColorMatrixA +
                 ' ColorMatrixB) by the right inset.
-                X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(j, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixB(j, Strona_p_n - 1) - ImpositionHelper.ScaleStepsB(i) + a
+                X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(j, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixB(j, Strona_p_n - 1) - ImpositionHelper.ScaleStepsB(i) + przesuniecieX
                 ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y1 * 2.83464, X * 2.83464, (Y1 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
 
-                X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(j, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixB(j, Strona_p_n - 1) - ImpositionHelper.ScaleStepsC(i) + a
+                X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(j, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixB(j, Strona_p_n - 1) - ImpositionHelper.ScaleStepsC(i) + przesuniecieX
                 ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y2 * 2.83464, X * 2.83464, (Y2 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
             Next
 
             ' Horizontal ticks along the left side (X_R) and right side (X_R2) of the sheet, one
             ' group per row k. X_R2 is pulled back by the tick length so those ticks end at the
-            ' right limit. b is set only in the open mode tested at the top; in any other mode it
+            ' right limit. przesuniecieY is set only in the open mode tested at the top; in any other mode it
             ' stays zero.
             Dim X_R, Y_R, X_R2 As Single
             X_R = My.Settings.MarginesLewy + ImpositionHelper.FoldTolerance
@@ -246,18 +246,18 @@ Partial Public Class Form_PasekWykonaj
                     ' the second half of the positions, with the same rule for an odd count.
                     If SettingsFileWriter.FadeSpeed > 0 Then
                         If k <= ImpositionHelper.SheetCountA / 2 Then
-                            b = 0
+                            przesuniecieY = 0
                         End If
                         If k > ImpositionHelper.SheetCountA / 2 Then
-                            b = SettingsFileWriter.FadeSpeed
+                            przesuniecieY = SettingsFileWriter.FadeSpeed
                         End If
                     Else
-                        b = 0
+                        przesuniecieY = 0
                     End If
                 End If
 
                 i = i + 1
-                Y_R = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(k, Strona_p_n - 1) + ImpositionHelper.ScaleStepsA(i) + b
+                Y_R = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(k, Strona_p_n - 1) + ImpositionHelper.ScaleStepsA(i) + przesuniecieY
                 ImpositionHelper.CurrentPage.Elements.Add(New Line(X_R * 2.83464, Y_R * 2.83464, (X_R + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, Y_R * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
 
                 If My.Forms.Znaczniki_Netto.sb_ZaznaczSrodekNetto.Value = True Then
@@ -267,24 +267,24 @@ Partial Public Class Form_PasekWykonaj
                     ImpositionHelper.CurrentPage.Elements.Add(New Line(X_R * 2.83464, (Y_R + ((SettingsFileWriter.ColorMatrixD(k, Strona_p_n - 1) - ImpositionHelper.ScaleStepsA(i + 1) - ImpositionHelper.ScaleStepsA(i)) / 2)) * 2.83464, (X_R + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, (Y_R + ((SettingsFileWriter.ColorMatrixD(k, Strona_p_n - 1) - ImpositionHelper.ScaleStepsA(i + 1) - ImpositionHelper.ScaleStepsA(i)) / 2)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
                 End If
 
-                Y_R = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(k, Strona_p_n - 1) + ImpositionHelper.ScaleStepsD(i) + b
+                Y_R = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(k, Strona_p_n - 1) + ImpositionHelper.ScaleStepsD(i) + przesuniecieY
                 ImpositionHelper.CurrentPage.Elements.Add(New Line(X_R2 * 2.83464, Y_R * 2.83464, (X_R2 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, Y_R * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
                 If My.Forms.Znaczniki_Netto.sb_ZaznaczSrodekNetto.Value = True Then
                     ImpositionHelper.CurrentPage.Elements.Add(New Line(X_R2 * 2.83464, (Y_R + ((SettingsFileWriter.ColorMatrixD(k, Strona_p_n - 1) - ImpositionHelper.ScaleStepsA(i + 1) - ImpositionHelper.ScaleStepsA(i)) / 2)) * 2.83464, (X_R2 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, (Y_R + ((SettingsFileWriter.ColorMatrixD(k, Strona_p_n - 1) - ImpositionHelper.ScaleStepsA(i + 1) - ImpositionHelper.ScaleStepsA(i)) / 2)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
                 End If
 
                 i = i + 1
-                Y_R = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(k, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixD(k, Strona_p_n - 1) - ImpositionHelper.ScaleStepsA(i) + b
+                Y_R = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(k, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixD(k, Strona_p_n - 1) - ImpositionHelper.ScaleStepsA(i) + przesuniecieY
                 ImpositionHelper.CurrentPage.Elements.Add(New Line(X_R * 2.83464, Y_R * 2.83464, (X_R + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, Y_R * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
-                Y_R = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(k, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixD(k, Strona_p_n - 1) - ImpositionHelper.ScaleStepsD(i) + b
+                Y_R = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(k, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixD(k, Strona_p_n - 1) - ImpositionHelper.ScaleStepsD(i) + przesuniecieY
                 ImpositionHelper.CurrentPage.Elements.Add(New Line(X_R2 * 2.83464, Y_R * 2.83464, (X_R2 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, Y_R * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
             Next
 
             'zaznaczam naroznki netto
-            a = 0
+            przesuniecieX = 0
             ' Both shifts are reset so that corner marks do not inherit a value left over from the
             ' edge loops. Outside the mode tested below they stay zero for every corner.
-            b = 0
+            przesuniecieY = 0
             ' Corner marks go at the four trim corners of every cell, for each position j and row
             ' k. Each mark is two 2 mm arms (about 5.67 pt) pointing into the cell.
             If My.Forms.Znaczniki_Netto.sb_ZaznaczNaroznikiN.Value = True Then
@@ -294,34 +294,34 @@ Partial Public Class Form_PasekWykonaj
                         If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
                             If SettingsFileWriter.FadeLevel > 0 Then
                                 If j <= ImpositionHelper.SheetCountB / 2 Then
-                                    a = 0
+                                    przesuniecieX = 0
                                 End If
                                 If j > ImpositionHelper.SheetCountB / 2 Then
-                                    a = SettingsFileWriter.FadeLevel
+                                    przesuniecieX = SettingsFileWriter.FadeLevel
                                 End If
                             Else
-                                a = 0
+                                przesuniecieX = 0
                             End If
                         End If
 
                         If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
                             If SettingsFileWriter.FadeSpeed > 0 Then
                                 If k <= ImpositionHelper.SheetCountA / 2 Then
-                                    b = 0
+                                    przesuniecieY = 0
                                 End If
                                 If k > ImpositionHelper.SheetCountA / 2 Then
-                                    b = SettingsFileWriter.FadeSpeed
+                                    przesuniecieY = SettingsFileWriter.FadeSpeed
                                 End If
                             Else
-                                b = 0
+                                przesuniecieY = 0
                             End If
                         End If
 
                         ' Top-left corner: the cell origin plus the left inset GridCellWidths(2j -
                         ' 1, k) and the top inset GridCellHeights(2k - 1, j). For j = 3 the left
                         ' and right insets are read at 5 and 6.
-                        X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(j, Strona_p_n - 1) + a
-                        Y = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(k, Strona_p_n - 1) + b
+                        X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(j, Strona_p_n - 1) + przesuniecieX
+                        Y = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(k, Strona_p_n - 1) + przesuniecieY
 
                         X += ImpositionHelper.GridCellWidths(j * 2 - 1, k)
                         Y += ImpositionHelper.GridCellHeights(k * 2 - 1, j)
@@ -339,8 +339,8 @@ Partial Public Class Form_PasekWykonaj
 
                         ' Top-right corner: measured back from the cell's right side by
                         ' GridCellWidths(2j, k). The horizontal arm points left.
-                        X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(j, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixB(j, Strona_p_n - 1) + a
-                        Y = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(k, Strona_p_n - 1) + b
+                        X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(j, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixB(j, Strona_p_n - 1) + przesuniecieX
+                        Y = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(k, Strona_p_n - 1) + przesuniecieY
 
                         X -= ImpositionHelper.GridCellWidths(j * 2, k)
                         Y += ImpositionHelper.GridCellHeights(k * 2 - 1, j)
@@ -353,8 +353,8 @@ Partial Public Class Form_PasekWykonaj
 
                         ' Bottom-left corner: measured up from the cell's bottom by
                         ' GridCellHeights(2k, j). The vertical arm points up.
-                        X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(j, Strona_p_n - 1) + a
-                        Y = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(k, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixD(k, Strona_p_n - 1) + b
+                        X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(j, Strona_p_n - 1) + przesuniecieX
+                        Y = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(k, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixD(k, Strona_p_n - 1) + przesuniecieY
 
                         X += ImpositionHelper.GridCellWidths(j * 2 - 1, k)
                         Y -= ImpositionHelper.GridCellHeights(k * 2, j)
@@ -367,8 +367,8 @@ Partial Public Class Form_PasekWykonaj
 
                         ' Bottom-right corner: both insets are measured back from the far sides,
                         ' and the arms point left and up.
-                        X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(j, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixB(j, Strona_p_n - 1) + a
-                        Y = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(k, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixD(k, Strona_p_n - 1) + b
+                        X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(j, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixB(j, Strona_p_n - 1) + przesuniecieX
+                        Y = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(k, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixD(k, Strona_p_n - 1) + przesuniecieY
 
                         X -= ImpositionHelper.GridCellWidths(j * 2, k)
                         Y -= ImpositionHelper.GridCellHeights(k * 2, j)
