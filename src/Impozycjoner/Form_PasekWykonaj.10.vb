@@ -287,11 +287,11 @@ Partial Public Class Form_PasekWykonaj
             Dim newColor As New CmykColor(0, 0, 0, 0)
             Dim RedColor As New CmykColor(0, 1, 1, 0)
 
-            Dim newBlueSky As Color = New CmykColor(0, 0, 0.3F, 0.0F)
+            Dim kolorLiniiSrodkowych As Color = New CmykColor(0, 0, 0.3F, 0.0F)
             ' The light centre cross is drawn only for loaded settings with custom digital paper.
             If SettingsExport.SettingsFileWriter.IsLoaded = True And Form_Glowna.SB_PZ_CyfraPapier.Value = True And Form_Glowna.RB_TrybOffsetowy.Value = False Then
-                Imposition.ImpositionHelper.CurrentPage.Elements.Add(New Line(width / 2, 0.0F, width / 2, height, 0.5F, newBlueSky))
-                Imposition.ImpositionHelper.CurrentPage.Elements.Add(New Line(0.0F, height / 2, width, height / 2, 0.5F, newBlueSky))
+                Imposition.ImpositionHelper.CurrentPage.Elements.Add(New Line(width / 2, 0.0F, width / 2, height, 0.5F, kolorLiniiSrodkowych))
+                Imposition.ImpositionHelper.CurrentPage.Elements.Add(New Line(0.0F, height / 2, width, height / 2, 0.5F, kolorLiniiSrodkowych))
             End If
 
             ' rysuje makiete

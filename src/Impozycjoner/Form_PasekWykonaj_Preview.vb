@@ -205,7 +205,7 @@ Partial Public Class Form_PasekWykonaj
             ' One page per side, sized in points with no page margin.
             ImpositionHelper.CurrentPage = New Page(szer_prev, wys_prev, 0)
             Dim CmykReflex As ceTe.DynamicPDF.Color = New ceTe.DynamicPDF.CmykColor(0, 1, 1, 0)
-            Dim CmykBlueLight As ceTe.DynamicPDF.Color = New ceTe.DynamicPDF.CmykColor(0, 0, 0.3, 0)
+            Dim kolorLiniiSrodkowych As ceTe.DynamicPDF.Color = New ceTe.DynamicPDF.CmykColor(0, 0, 0.3, 0)
             Dim CmykBlueDark As ceTe.DynamicPDF.Color = New ceTe.DynamicPDF.CmykColor(0.73, 0, 0.24, 0)
             Dim CmykBlueDarkFull As ceTe.DynamicPDF.Color = New ceTe.DynamicPDF.CmykColor(0.73, 0, 0.24, 0.1)
             Dim CmykGreyLight As ceTe.DynamicPDF.Color = New ceTe.DynamicPDF.CmykColor(0, 0, 0.05, 0)
@@ -216,8 +216,8 @@ Partial Public Class Form_PasekWykonaj
 
                 ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Rectangle(0, 0, szer_prev, wys_prev, 0, CmykGreyLight))
 
-                ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line((szer_prev / 2), 0, (szer_prev / 2), wys_prev, 0.5, CmykBlueLight))
-                ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(0, wys_prev / 2, szer_prev, (wys_prev / 2), 0.5, CmykBlueLight))
+                ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line((szer_prev / 2), 0, (szer_prev / 2), wys_prev, 0.5, kolorLiniiSrodkowych))
+                ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(0, wys_prev / 2, szer_prev, (wys_prev / 2), 0.5, kolorLiniiSrodkowych))
             End If
 
 
@@ -255,9 +255,9 @@ Partial Public Class Form_PasekWykonaj
                 End If
 
                 'linie skladania
-                ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(CSng((Form_Glowna.NUD_RPlyty_Szer_I.Value / 2) * 2.8346456692913384), CSng((Form_Glowna.NUD_RPlyty_Wys_I.Value - Form_Glowna.NUD_RPapieru_Wys_I.Value - Form_Glowna.NUD_MarginesDolny_I.Value + Form_Glowna.NUD_Lapki_I.Value) * 2.8346456692913384), CSng((Form_Glowna.NUD_RPlyty_Szer_I.Value / 2) * 2.8346456692913384), CSng((Form_Glowna.NUD_RPlyty_Wys_I.Value - Form_Glowna.NUD_MarginesDolny_I.Value + Form_Glowna.NUD_Lapki_I.Value) * 2.8346456692913384), 0.5, CmykBlueLight))
+                ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(CSng((Form_Glowna.NUD_RPlyty_Szer_I.Value / 2) * 2.8346456692913384), CSng((Form_Glowna.NUD_RPlyty_Wys_I.Value - Form_Glowna.NUD_RPapieru_Wys_I.Value - Form_Glowna.NUD_MarginesDolny_I.Value + Form_Glowna.NUD_Lapki_I.Value) * 2.8346456692913384), CSng((Form_Glowna.NUD_RPlyty_Szer_I.Value / 2) * 2.8346456692913384), CSng((Form_Glowna.NUD_RPlyty_Wys_I.Value - Form_Glowna.NUD_MarginesDolny_I.Value + Form_Glowna.NUD_Lapki_I.Value) * 2.8346456692913384), 0.5, kolorLiniiSrodkowych))
 
-                ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(CSng(((Form_Glowna.NUD_RPlyty_Szer_I.Value - Form_Glowna.NUD_RPapieru_Szer_I.Value) / 2) * 2.8346456692913384), CSng((Form_Glowna.NUD_RPlyty_Wys_I.Value - Form_Glowna.NUD_RPapieru_Wys_I.Value - Form_Glowna.NUD_MarginesDolny_I.Value + Form_Glowna.NUD_Lapki_I.Value + (Form_Glowna.NUD_RPapieru_Wys_I.Value / 2)) * 2.8346456692913384), CSng((((Form_Glowna.NUD_RPlyty_Szer_I.Value - Form_Glowna.NUD_RPapieru_Szer_I.Value) / 2) + Form_Glowna.NUD_RPapieru_Szer_I.Value) * 2.8346456692913384), CSng((Form_Glowna.NUD_RPlyty_Wys_I.Value - Form_Glowna.NUD_RPapieru_Wys_I.Value - Form_Glowna.NUD_MarginesDolny_I.Value + Form_Glowna.NUD_Lapki_I.Value + (Form_Glowna.NUD_RPapieru_Wys_I.Value / 2)) * 2.8346456692913384), 0.5, CmykBlueLight))
+                ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(CSng(((Form_Glowna.NUD_RPlyty_Szer_I.Value - Form_Glowna.NUD_RPapieru_Szer_I.Value) / 2) * 2.8346456692913384), CSng((Form_Glowna.NUD_RPlyty_Wys_I.Value - Form_Glowna.NUD_RPapieru_Wys_I.Value - Form_Glowna.NUD_MarginesDolny_I.Value + Form_Glowna.NUD_Lapki_I.Value + (Form_Glowna.NUD_RPapieru_Wys_I.Value / 2)) * 2.8346456692913384), CSng((((Form_Glowna.NUD_RPlyty_Szer_I.Value - Form_Glowna.NUD_RPapieru_Szer_I.Value) / 2) + Form_Glowna.NUD_RPapieru_Szer_I.Value) * 2.8346456692913384), CSng((Form_Glowna.NUD_RPlyty_Wys_I.Value - Form_Glowna.NUD_RPapieru_Wys_I.Value - Form_Glowna.NUD_MarginesDolny_I.Value + Form_Glowna.NUD_Lapki_I.Value + (Form_Glowna.NUD_RPapieru_Wys_I.Value / 2)) * 2.8346456692913384), 0.5, kolorLiniiSrodkowych))
 
                 'mikroperforacje
                 If Form_Glowna.NUD_MarginesDolny_I.Value > 0 Then
