@@ -52,7 +52,7 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
         Dim WymiaryRozszerzone As ExtendedPageDimensions
         Dim zaTekst As String
 
-        Dim DOC1 As New Document
+        Dim Dokument As New Document
 
         ReDim _inputFiles(CInt(ImpositionHelper.PageCountText))
         ' The index is the page number, so slot 0 stays unused.
@@ -61,7 +61,7 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
 
         For i = 1 To ImpositionHelper.PageCountText
             ' A fresh Document each pass makes every file drawn below hold exactly one page.
-            DOC1 = New Document()
+            Dokument = New Document()
             ' Without DoEvents the cancel request would never be processed, and the flag would
             ' stay False for the whole loop.
             System.Windows.Forms.Application.DoEvents()
@@ -123,7 +123,7 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
             Obszar.Angle = Kat
             Strona.Elements.Add(Obszar)
             Strona.Rotate = SettingsFileWriter.PageRotation
-            DOC1.Pages.Add(Strona)
+            Dokument.Pages.Add(Strona)
 
             zaTekst = ""
             ' Pads the page number to the digit count of the page total so the per-page file names
@@ -138,27 +138,27 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
             ' Text typed in Form_Opcje wins for each metadata field. An empty field falls back to
             ' the per-page file name.
             If Form_Opcje.TextBoxX_Autor.Text <> "" Then
-                DOC1.Author = Form_Opcje.TextBoxX_Autor.Text
+                Dokument.Author = Form_Opcje.TextBoxX_Autor.Text
             Else
-                DOC1.Author = Path.GetFileNameWithoutExtension(_sourcePath) & _pageSeparator & zaTekst & i & Resources2.StringTable.LookupText(10686)
+                Dokument.Author = Path.GetFileNameWithoutExtension(_sourcePath) & _pageSeparator & zaTekst & i & Resources2.StringTable.LookupText(10686)
             End If
 
             If Form_Opcje.TextBoxX_Tytul.Text <> "" Then
-                DOC1.Title = Form_Opcje.TextBoxX_Tytul.Text
+                Dokument.Title = Form_Opcje.TextBoxX_Tytul.Text
             Else
-                DOC1.Title = Path.GetFileNameWithoutExtension(_sourcePath) & _pageSeparator & zaTekst & i & Resources2.StringTable.LookupText(10686)
+                Dokument.Title = Path.GetFileNameWithoutExtension(_sourcePath) & _pageSeparator & zaTekst & i & Resources2.StringTable.LookupText(10686)
             End If
 
             If Form_Opcje.TextBoxX_Temat.Text <> "" Then
-                DOC1.Subject = Form_Opcje.TextBoxX_Temat.Text
+                Dokument.Subject = Form_Opcje.TextBoxX_Temat.Text
             Else
-                DOC1.Subject = Path.GetFileNameWithoutExtension(_sourcePath) & _pageSeparator & zaTekst & i & Resources2.StringTable.LookupText(10686)
+                Dokument.Subject = Path.GetFileNameWithoutExtension(_sourcePath) & _pageSeparator & zaTekst & i & Resources2.StringTable.LookupText(10686)
             End If
 
             If Form_Opcje.TextBoxX_Keywords.Text <> "" Then
-                DOC1.Keywords = Form_Opcje.TextBoxX_Keywords.Text
+                Dokument.Keywords = Form_Opcje.TextBoxX_Keywords.Text
             Else
-                DOC1.Keywords = Path.GetFileNameWithoutExtension(_sourcePath) & _pageSeparator & zaTekst & i & Resources2.StringTable.LookupText(10686)
+                Dokument.Keywords = Path.GetFileNameWithoutExtension(_sourcePath) & _pageSeparator & zaTekst & i & Resources2.StringTable.LookupText(10686)
             End If
 
             ' Keeps retrying until the output file can be created. Once FileLocked is set, the
@@ -169,7 +169,7 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
 
             If ImpositionHelper.FileLocked Then Exit Sub
 
-            DOC1.Draw(SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(42516) & Path.GetFileNameWithoutExtension(_sourcePath) & _pageSeparator & zaTekst & i & Resources2.StringTable.LookupText(10686))
+            Dokument.Draw(SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(42516) & Path.GetFileNameWithoutExtension(_sourcePath) & _pageSeparator & zaTekst & i & Resources2.StringTable.LookupText(10686))
 
             ' Cover pages are the first two and those from PageTotal - 2 on. With PageTotal = 100
             ' that is pages 1, 2, 98, 99 and 100.

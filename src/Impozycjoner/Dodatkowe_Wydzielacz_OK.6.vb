@@ -41,7 +41,7 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
         ' ****************************************************************************************************************
         ReDim _inputFiles((CInt(ImpositionHelper.PageCountText) + 1) \ 2)
         ReDim _outputFiles((CInt(ImpositionHelper.PageCountText) + 1) \ 2)
-        Dim xx As Integer = 1
+        Dim nrPary As Integer = 1
         ' ****************************************************************************************************************
         ' Wypalanie separacji
         ' ****************************************************************************************************************
@@ -167,16 +167,16 @@ Partial Public Class Dodatkowe_Wydzielacz_OK
             ' Zapianie numerów stron, które będą zapisywane póżniej
             ' ****************************************************************************************************************
             If i1 Mod 2 = 1 Then
-                _inputFiles(xx) = SettingsFileWriter.BasePath & "\" & IO.Path.GetFileNameWithoutExtension(_sourcePath) & PdfTmpData & VP_PStr & i1 & ".pdf"
+                _inputFiles(nrPary) = SettingsFileWriter.BasePath & "\" & IO.Path.GetFileNameWithoutExtension(_sourcePath) & PdfTmpData & VP_PStr & i1 & ".pdf"
             End If
             ' ****************************************************************************************************************
             ' Zapianie numerów stron, które będą zapisywane póżniej
             ' ****************************************************************************************************************
             If i1 Mod 2 = 0 Then
-                _outputFiles(xx) = SettingsFileWriter.BasePath & "\" & IO.Path.GetFileNameWithoutExtension(_sourcePath) & PdfTmpData & VP_PStr & i1 & ".pdf"
+                _outputFiles(nrPary) = SettingsFileWriter.BasePath & "\" & IO.Path.GetFileNameWithoutExtension(_sourcePath) & PdfTmpData & VP_PStr & i1 & ".pdf"
                 ' The slot index advances only after an even page, so pages 2k-1 and 2k share slot
                 ' k.
-                xx += 1
+                nrPary += 1
             End If
         Next
         ' ********************************************************************************************************************
