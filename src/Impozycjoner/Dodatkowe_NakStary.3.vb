@@ -45,7 +45,7 @@ Partial Public Class Dodatkowe_NakStary
         'metoda wypełniająca tablice stronami
 
         ReDim GridValues(9, CInt(lblIloscStron.Text) - 1)
-        Dim x, xx As Integer
+        Dim x, nrStrony As Integer
 
 
         'wyczyszczenie tabeli
@@ -72,7 +72,7 @@ Partial Public Class Dodatkowe_NakStary
                     Dim strona As Integer
                     strona = 0
 
-                    For xx = FromPageInputs(x).Value To ToPageInputs(x).Value
+                    For nrStrony = FromPageInputs(x).Value To ToPageInputs(x).Value
 
                         ' Stops before a column past the end. With 8 pages and a sheet value of 3,
                         ' the writes start at column 2, so the loop stops at column 7.
@@ -81,13 +81,13 @@ Partial Public Class Dodatkowe_NakStary
                         End If
 
                         If SheetInputs(x).Enabled Then
-                            GridValues(x, strona + SheetInputs(x).Value - 1) = xx
+                            GridValues(x, strona + SheetInputs(x).Value - 1) = nrStrony
                         Else
-                            GridValues(x, strona) = xx
+                            GridValues(x, strona) = nrStrony
                         End If
 
                         strona = strona + 1
-                    Next xx
+                    Next nrStrony
 
 
                 End If
@@ -99,20 +99,20 @@ Partial Public Class Dodatkowe_NakStary
                     strona = 0
 
                     ' A descending range, such as 5 to 2, is written in reverse order: 5, 4, 3, 2.
-                    For xx = FromPageInputs(x).Value To ToPageInputs(x).Value Step -1
+                    For nrStrony = FromPageInputs(x).Value To ToPageInputs(x).Value Step -1
 
                         If strona + SheetInputs(x).Value - 1 > CInt(lblIloscStron.Text) - 1 Then
                             Exit For
                         End If
 
                         If SheetInputs(x).Enabled Then
-                            GridValues(x, strona + SheetInputs(x).Value - 1) = xx
+                            GridValues(x, strona + SheetInputs(x).Value - 1) = nrStrony
                         Else
-                            GridValues(x, strona) = xx
+                            GridValues(x, strona) = nrStrony
                         End If
 
                         strona = strona + 1
-                    Next xx
+                    Next nrStrony
 
 
                 End If
@@ -121,11 +121,11 @@ Partial Public Class Dodatkowe_NakStary
                 ' without clearing it. A disabled switch left on must not fill the row.
                 If AllSwitches(x).Enabled And AllSwitches(x).Value Then
 
-                    For xx = 0 To CInt(lblIloscStron.Text) - 1
+                    For nrStrony = 0 To CInt(lblIloscStron.Text) - 1
                         ' This overwrites the whole row, including any range written above, with
                         ' one page number. The switch is enabled only when both inputs are equal.
-                        GridValues(x, xx) = FromPageInputs(x).Value
-                    Next xx
+                        GridValues(x, nrStrony) = FromPageInputs(x).Value
+                    Next nrStrony
 
                 End If
 

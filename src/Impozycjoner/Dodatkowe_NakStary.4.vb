@@ -100,18 +100,18 @@ Partial Public Class Dodatkowe_NakStary
                     SourcePage = New Page(NUD_szerokosc_strony_NK.Value * 2.8346456692913384, NUD_wysokosc_strony_NK.Value * 2.8346456692913384, 0)
                 End If
 
-                Dim licznik_obrotu, l2 As Integer
-                licznik_obrotu = 0 : l2 = 0
+                Dim licznik_obrotu, pierwszaPozycja As Integer
+                licznik_obrotu = 0 : pierwszaPozycja = 0
                 ' In automatic size mode the CurrentPage file already forms the base page, so
                 ' overlays start at the next slot. Slots before CurrentPage are never placed. With
                 ' a user-defined size, all ten slots are overlaid.
                 If SB_RozmiarStronyDefiniowany.Value = False Then
-                    l2 = CurrentPage + 1
+                    pierwszaPozycja = CurrentPage + 1
                 Else
-                    l2 = 0
+                    pierwszaPozycja = 0
                 End If
 
-                For licznik_obrotu = l2 To 10 - 1
+                For licznik_obrotu = pierwszaPozycja To 10 - 1
                     If FilePaths(licznik_obrotu) <> Nothing Then
                         ' Nothing converts to 0 for an Integer, so this block runs only for the
                         ' first sheet. It reads the placed size of every file that has a page on
