@@ -293,50 +293,50 @@ Public Class Dodatkowe_Rozcinacz_OK
                             ' overlap strip. Length 20 gives 56.69 points; stroke width is DI_GZZ,
                             ' from 0.1 to 10.
                             If II_DlugoscZnacznikaZakladki.Value > 0 And sb_DodajZakladki.Value Then
-                                Dim l1 As Single
-                                Dim l2 As Single
+                                Dim znacznikX As Single
+                                Dim znacznikY As Single
 
                                 ' Vertical marks for column cuts: at Width minus the overlap when
                                 ' the strip is on the right, at the overlap itself when it is on
                                 ' the left.
                                 If SB_ZzLewej.Value = False And czesci_w_kolumnach.Value > 1 Then
-                                    l1 = CSng(NowePageBokowki.Dimensions.Width) - (CSng(brzegimargines) * 2.83464)
-                                    l2 = 0
-                                    NowePageBokowki.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(l1, l2, l1, l2 + (II_DlugoscZnacznikaZakladki.Value * 2.83464), CSng(DI_GZZ.Value), NowePaleta))
-                                    l1 = CSng(NowePageBokowki.Dimensions.Width) - (CSng(brzegimargines) * 2.83464)
-                                    l2 = CSng(NowePageBokowki.Dimensions.Height) - (II_DlugoscZnacznikaZakladki.Value * 2.83464)
-                                    NowePageBokowki.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(l1, l2, l1, CSng(NowePageBokowki.Dimensions.Height), CSng(DI_GZZ.Value), NowePaleta))
+                                    znacznikX = CSng(NowePageBokowki.Dimensions.Width) - (CSng(brzegimargines) * 2.83464)
+                                    znacznikY = 0
+                                    NowePageBokowki.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(znacznikX, znacznikY, znacznikX, znacznikY + (II_DlugoscZnacznikaZakladki.Value * 2.83464), CSng(DI_GZZ.Value), NowePaleta))
+                                    znacznikX = CSng(NowePageBokowki.Dimensions.Width) - (CSng(brzegimargines) * 2.83464)
+                                    znacznikY = CSng(NowePageBokowki.Dimensions.Height) - (II_DlugoscZnacznikaZakladki.Value * 2.83464)
+                                    NowePageBokowki.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(znacznikX, znacznikY, znacznikX, CSng(NowePageBokowki.Dimensions.Height), CSng(DI_GZZ.Value), NowePaleta))
                                 End If
                                 If SB_ZzLewej.Value = True And czesci_w_kolumnach.Value > 1 Then
-                                    l1 = CSng(brzegimargines) * 2.83464
-                                    l2 = 0
-                                    NowePageBokowki.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(l1, l2, l1, l2 + (II_DlugoscZnacznikaZakladki.Value * 2.83464), CSng(DI_GZZ.Value), NowePaleta))
-                                    l1 = CSng(brzegimargines) * 2.83464
-                                    l2 = CSng(NowePageBokowki.Dimensions.Height) - (II_DlugoscZnacznikaZakladki.Value * 2.83464)
-                                    NowePageBokowki.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(l1, l2, l1, CSng(NowePageBokowki.Dimensions.Height), CSng(DI_GZZ.Value), NowePaleta))
+                                    znacznikX = CSng(brzegimargines) * 2.83464
+                                    znacznikY = 0
+                                    NowePageBokowki.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(znacznikX, znacznikY, znacznikX, znacznikY + (II_DlugoscZnacznikaZakladki.Value * 2.83464), CSng(DI_GZZ.Value), NowePaleta))
+                                    znacznikX = CSng(brzegimargines) * 2.83464
+                                    znacznikY = CSng(NowePageBokowki.Dimensions.Height) - (II_DlugoscZnacznikaZakladki.Value * 2.83464)
+                                    NowePageBokowki.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(znacznikX, znacznikY, znacznikX, CSng(NowePageBokowki.Dimensions.Height), CSng(DI_GZZ.Value), NowePaleta))
                                 End If
                                 ' Horizontal marks for row cuts, measured from the page top: at
                                 ' Height minus the overlap when the strip is at the bottom, at the
                                 ' overlap when it is at the top.
                                 If SB_ZzGornej.Value = False And czesci_w_wierszach.Value > 1 Then
-                                    l1 = 0
-                                    l2 = CSng(NowePageBokowki.Dimensions.Height) - (CSng(brzegimargines) * 2.83464)
-                                    NowePageBokowki.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(l1, l2, l1 + (II_DlugoscZnacznikaZakladki.Value * 2.83464), l2, CSng(DI_GZZ.Value), NowePaleta))
+                                    znacznikX = 0
+                                    znacznikY = CSng(NowePageBokowki.Dimensions.Height) - (CSng(brzegimargines) * 2.83464)
+                                    NowePageBokowki.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(znacznikX, znacznikY, znacznikX + (II_DlugoscZnacznikaZakladki.Value * 2.83464), znacznikY, CSng(DI_GZZ.Value), NowePaleta))
 
-                                    l1 = CSng(NowePageBokowki.Dimensions.Width) - (II_DlugoscZnacznikaZakladki.Value * 2.83464)
-                                    l2 = CSng(NowePageBokowki.Dimensions.Height) - (CSng(brzegimargines) * 2.83464)
-                                    NowePageBokowki.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(l1, l2, CSng(NowePageBokowki.Dimensions.Width), l2, CSng(DI_GZZ.Value), NowePaleta))
+                                    znacznikX = CSng(NowePageBokowki.Dimensions.Width) - (II_DlugoscZnacznikaZakladki.Value * 2.83464)
+                                    znacznikY = CSng(NowePageBokowki.Dimensions.Height) - (CSng(brzegimargines) * 2.83464)
+                                    NowePageBokowki.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(znacznikX, znacznikY, CSng(NowePageBokowki.Dimensions.Width), znacznikY, CSng(DI_GZZ.Value), NowePaleta))
 
 
                                 End If
                                 If SB_ZzGornej.Value = True And czesci_w_wierszach.Value > 1 Then
-                                    l1 = 0
-                                    l2 = CSng(brzegimargines) * 2.83464
-                                    NowePageBokowki.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(l1, l2, l1 + (II_DlugoscZnacznikaZakladki.Value * 2.83464), l2, CSng(DI_GZZ.Value), NowePaleta))
+                                    znacznikX = 0
+                                    znacznikY = CSng(brzegimargines) * 2.83464
+                                    NowePageBokowki.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(znacznikX, znacznikY, znacznikX + (II_DlugoscZnacznikaZakladki.Value * 2.83464), znacznikY, CSng(DI_GZZ.Value), NowePaleta))
 
-                                    l1 = CSng(NowePageBokowki.Dimensions.Width) - (II_DlugoscZnacznikaZakladki.Value * 2.83464)
-                                    l2 = CSng(brzegimargines) * 2.83464
-                                    NowePageBokowki.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(l1, l2, CSng(NowePageBokowki.Dimensions.Width), l2, CSng(DI_GZZ.Value), NowePaleta))
+                                    znacznikX = CSng(NowePageBokowki.Dimensions.Width) - (II_DlugoscZnacznikaZakladki.Value * 2.83464)
+                                    znacznikY = CSng(brzegimargines) * 2.83464
+                                    NowePageBokowki.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(znacznikX, znacznikY, CSng(NowePageBokowki.Dimensions.Width), znacznikY, CSng(DI_GZZ.Value), NowePaleta))
 
 
                                 End If
