@@ -233,8 +233,8 @@ Partial Public Class Dodatkowe_Falcownica_OK
 
             Dim objWriter1 As New System.IO.StreamWriter(SettingsExport.SettingsFileWriter.BasePath & "Ustawienia_Schematy_falc.txt")
             For d = 0 To ListaSchematow.Items.Count - 1
-                Dim aaa As String = ListaSchematow.Items(d).Key & vbTab & ListaSchematow.Items(d).Value.ToString.Replace("ProcessedFR: ", "").ToString.Replace("InterpretedFR: ", "").ToString.Replace(vbTab, "")
-                objWriter1.WriteLine(aaa)
+                Dim linia As String = ListaSchematow.Items(d).Key & vbTab & ListaSchematow.Items(d).Value.ToString.Replace("ProcessedFR: ", "").Replace("InterpretedFR: ", "").Replace(vbTab, "")
+                objWriter1.WriteLine(linia)
             Next
             objWriter1.Close()
             Cursor.Current = Cursors.Default
