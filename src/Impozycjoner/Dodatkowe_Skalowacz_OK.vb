@@ -24,7 +24,7 @@ Public Class Dodatkowe_Skalowacz_OK
     ''' Set by Escape in KeyDown and checked once per page in Skaluj.
     ''' </summary>
     Private Przerwij As Boolean = False
-    Private _numerStrony As String
+    Private _plikZrodlowy As String
     Private _ileStron As Integer
     Public szerokosc As Single
     Public wysokosc As Single
@@ -33,7 +33,7 @@ Public Class Dodatkowe_Skalowacz_OK
     ''' <summary>
     ''' One flag per page, index equal to the page number. True means the page is scaled.
     ''' </summary>
-    Private _litery(1) As Boolean
+    Private _skalowaneStrony(1) As Boolean
 
     Private OutputPageStandard As Page
     Private ImportPage As Merger.ImportedPageArea
@@ -86,7 +86,7 @@ Public Class Dodatkowe_Skalowacz_OK
 
         'Temat grupy
         GroupPanel1.Text = Messages.txtPDF_przetwarzany & ":"
-        _numerStrony = ""
+        _plikZrodlowy = ""
 
         Button_Otworz.Text = Messages.txtOtworz
 
@@ -117,7 +117,7 @@ Public Class Dodatkowe_Skalowacz_OK
     'ROZPOCZĘCIE DZIAŁANIA PROGRAMU
     Private Sub Button_Skaluj_Click(sender As Object, e As EventArgs) Handles Button_Skaluj.Click
         ' An empty value means no file was opened, or ProcessInputFile returned an empty string.
-        If _numerStrony = "" Then
+        If _plikZrodlowy = "" Then
             'Otwieranie okna dialogowego
             SettingsFileWriter.ShowMessageDialog(Messages.txtWybierz_plik_do_skalowania, Messages.txtKomunikat)
             Exit Sub
@@ -126,7 +126,7 @@ Public Class Dodatkowe_Skalowacz_OK
         ' The suffix is read once per run. All per-page, merged and metadata names use it.
         SettingsFileWriter.PendingText = Dodatkowe_Opcje.tb_Skalowacz.Text
         'Przed rozpoczęciem korekty plik musi być nie zablokowany przez użytkownika
-        While ImpositionHelper.CanCreateOutputFile(Path.GetDirectoryName(_numerStrony) & "\" & Path.GetFileNameWithoutExtension(_numerStrony) & SettingsFileWriter.PendingText & ".pdf") = False
+        While ImpositionHelper.CanCreateOutputFile(Path.GetDirectoryName(_plikZrodlowy) & "\" & Path.GetFileNameWithoutExtension(_plikZrodlowy) & SettingsFileWriter.PendingText & ".pdf") = False
             'Sprawdza czy jest plik już otwarty
             If ImpositionHelper.FileLocked = True Then
                 Exit Sub
@@ -170,19 +170,19 @@ Public Class Dodatkowe_Skalowacz_OK
 
             ' ReDim without Preserve resets every flag to False. Index 0 is never used; pages run
             ' from 1 to PageCountText.
-            ReDim _litery(0)
-            ReDim _litery(CInt(ImpositionHelper.PageCountText))
+            ReDim _skalowaneStrony(0)
+            ReDim _skalowaneStrony(CInt(ImpositionHelper.PageCountText))
 
             If Me.SB_ZakresStron.Value = False Then
                 Dim nr_strony As Integer
                 For nr_strony = 1 To CInt(ImpositionHelper.PageCountText)
-                    _litery(nr_strony) = True
+                    _skalowaneStrony(nr_strony) = True
                 Next
                 Call Skaluj()
             Else
                 ' ParsePageRanges sets the flags for the listed pages. When it returns False
                 ' nothing is scaled.
-                If SettingsFileWriter.ParsePageRanges(TextBox_Zakres.Text, _litery) = True Then
+                If SettingsFileWriter.ParsePageRanges(TextBox_Zakres.Text, _skalowaneStrony) = True Then
                     Call Skaluj()
                 End If
 
@@ -211,13 +211,13 @@ Public Class Dodatkowe_Skalowacz_OK
         Dim Nazwa_pliku(CInt(ImpositionHelper.PageCountText)) As String
 
         'Widoczność paska postępu
-        Dim il As Integer
-        ' il = 1 selects the single-file path below instead of merging.
-        il = CInt(ImpositionHelper.PageCountText)
+        Dim iloscStron As Integer
+        ' iloscStron = 1 selects the single-file path below instead of merging.
+        iloscStron = CInt(ImpositionHelper.PageCountText)
         Przerwij = False
         ProgressBar_Postep.Visible = True
         ProgressBar_Postep.Value = 0
-        ProgressBar_Postep.Maximum = il
+        ProgressBar_Postep.Maximum = iloscStron
 
 
         For p = 1 To CInt(ImpositionHelper.PageCountText)
@@ -242,9 +242,9 @@ Public Class Dodatkowe_Skalowacz_OK
 
 
             ' Called for page p before any ImpositionHelper size is read in this iteration.
-            SettingsFileWriter.TryReadPageGeometry(_numerStrony, p, True)
+            SettingsFileWriter.TryReadPageGeometry(_plikZrodlowy, p, True)
             ' Nazwa keeps the source path so it can be put back at the end of the iteration.
-            Nazwa = _numerStrony
+            Nazwa = _plikZrodlowy
             Numer_strony = p
 
 
@@ -265,7 +265,7 @@ Public Class Dodatkowe_Skalowacz_OK
 
             ' Pages whose flag is False are still written, at their original size, so the merged
             ' output keeps every page of the source.
-            If _litery(p) = True Then
+            If _skalowaneStrony(p) = True Then
 
                 If Me.sb_SkalujMediaBox.Value = False Then
 
@@ -415,7 +415,7 @@ Public Class Dodatkowe_Skalowacz_OK
                 End If
 
                 OutputPageStandard = New Page(strona_szerokosc, strona_wysokosc, 0)
-                ImportPage = New Merger.ImportedPageArea(_numerStrony, Numer_strony, margines_szerokosc, margines_wysokosc, 1.0F)
+                ImportPage = New Merger.ImportedPageArea(_plikZrodlowy, Numer_strony, margines_szerokosc, margines_wysokosc, 1.0F)
 
                 ' The imported page is sized through Width and Height rather than the scale
                 ' argument, so the two directions can get different factors when neither
@@ -459,7 +459,7 @@ Public Class Dodatkowe_Skalowacz_OK
 
                 ' Unselected page: same size and trim box as the source, nothing scaled.
                 OutputPageStandard = New Page(ImpositionHelper.ImageWidthMm, ImpositionHelper.ImageHeightMm, 0)
-                ImportPage = New Merger.ImportedPageArea(_numerStrony, Numer_strony, 0, 0, 1.0F)
+                ImportPage = New Merger.ImportedPageArea(_plikZrodlowy, Numer_strony, 0, 0, 1.0F)
                 ImportPage.Width = ImpositionHelper.ImageWidthMm
                 ImportPage.Height = ImpositionHelper.ImageHeightMm
 
@@ -502,49 +502,49 @@ Public Class Dodatkowe_Skalowacz_OK
             If Form_Opcje.TextBoxX_Autor.Text <> "" Then
                 Document.Author = Form_Opcje.TextBoxX_Autor.Text
             Else
-                Document.Author = Path.GetFileNameWithoutExtension(_numerStrony) & SettingsFileWriter.PendingText & ".pdf"
+                Document.Author = Path.GetFileNameWithoutExtension(_plikZrodlowy) & SettingsFileWriter.PendingText & ".pdf"
             End If
 
             If Form_Opcje.TextBoxX_Tytul.Text <> "" Then
                 Document.Title = Form_Opcje.TextBoxX_Tytul.Text
             Else
-                Document.Title = Path.GetFileNameWithoutExtension(_numerStrony) & SettingsFileWriter.PendingText & ".pdf"
+                Document.Title = Path.GetFileNameWithoutExtension(_plikZrodlowy) & SettingsFileWriter.PendingText & ".pdf"
             End If
 
             If Form_Opcje.TextBoxX_Temat.Text <> "" Then
                 Document.Subject = Form_Opcje.TextBoxX_Temat.Text
             Else
-                Document.Subject = Path.GetFileNameWithoutExtension(_numerStrony) & SettingsFileWriter.PendingText & ".pdf"
+                Document.Subject = Path.GetFileNameWithoutExtension(_plikZrodlowy) & SettingsFileWriter.PendingText & ".pdf"
             End If
 
             If Form_Opcje.TextBoxX_Keywords.Text <> "" Then
                 Document.Keywords = Form_Opcje.TextBoxX_Keywords.Text
             Else
-                Document.Keywords = Path.GetFileNameWithoutExtension(_numerStrony) & SettingsFileWriter.PendingText & ".pdf"
+                Document.Keywords = Path.GetFileNameWithoutExtension(_plikZrodlowy) & SettingsFileWriter.PendingText & ".pdf"
             End If
 
             ' Each page goes to its own file with the page number after PendingText. For source
             ' "plan.pdf", PendingText "_s" and page 3 the name is "plan_s3.pdf". These files are
             ' merged into the name without the number and deleted afterwards.
-            Document.Draw(Path.GetDirectoryName(_numerStrony) & "\" & Path.GetFileNameWithoutExtension(_numerStrony) & SettingsFileWriter.PendingText & p & ".pdf")
+            Document.Draw(Path.GetDirectoryName(_plikZrodlowy) & "\" & Path.GetFileNameWithoutExtension(_plikZrodlowy) & SettingsFileWriter.PendingText & p & ".pdf")
             ' Slots left Nothing are skipped by the merge loop.
-            Nazwa_pliku(p) = Path.GetDirectoryName(_numerStrony) & "\" & Path.GetFileNameWithoutExtension(_numerStrony) & SettingsFileWriter.PendingText & p & ".pdf"
+            Nazwa_pliku(p) = Path.GetDirectoryName(_plikZrodlowy) & "\" & Path.GetFileNameWithoutExtension(_plikZrodlowy) & SettingsFileWriter.PendingText & p & ".pdf"
 
             'Zwalniam dokument z obciążenia
             Document = Nothing
 
             p = Numer_strony
-            _numerStrony = Nazwa
+            _plikZrodlowy = Nazwa
         Next
         Dim Document_Zbiorczy As Merger.MergeDocument
 
         'Przekształcam na pdf tylko w przypadku jak będzie więcej niż 1 plik
-        If il = 1 Then
-            FileSystem.Rename(Path.GetDirectoryName(_numerStrony) & "\" & Path.GetFileNameWithoutExtension(_numerStrony) & SettingsFileWriter.PendingText & "1.pdf",
-                              Path.GetDirectoryName(_numerStrony) & "\" & Path.GetFileNameWithoutExtension(_numerStrony) & SettingsFileWriter.PendingText & ".pdf")
+        If iloscStron = 1 Then
+            FileSystem.Rename(Path.GetDirectoryName(_plikZrodlowy) & "\" & Path.GetFileNameWithoutExtension(_plikZrodlowy) & SettingsFileWriter.PendingText & "1.pdf",
+                              Path.GetDirectoryName(_plikZrodlowy) & "\" & Path.GetFileNameWithoutExtension(_plikZrodlowy) & SettingsFileWriter.PendingText & ".pdf")
 
-            Process.Start(Path.GetDirectoryName(Path.GetDirectoryName(_numerStrony) & "\" & Path.GetFileNameWithoutExtension(_numerStrony) & SettingsFileWriter.PendingText & ".pdf"), Me.TopMost)
-            Process.Start(Path.GetDirectoryName(_numerStrony) & "\" & Path.GetFileNameWithoutExtension(_numerStrony) & SettingsFileWriter.PendingText & ".pdf", Me.TopMost)
+            Process.Start(Path.GetDirectoryName(Path.GetDirectoryName(_plikZrodlowy) & "\" & Path.GetFileNameWithoutExtension(_plikZrodlowy) & SettingsFileWriter.PendingText & ".pdf"), Me.TopMost)
+            Process.Start(Path.GetDirectoryName(_plikZrodlowy) & "\" & Path.GetFileNameWithoutExtension(_plikZrodlowy) & SettingsFileWriter.PendingText & ".pdf", Me.TopMost)
         Else
             'TU CHODZI O TO ABY WSZYSTKIE POJEDYNCZE PLIKI POŁĄCZYĆ W JEDEN DOKUMENT
 
@@ -557,25 +557,25 @@ Public Class Dodatkowe_Skalowacz_OK
             If Form_Opcje.TextBoxX_Autor.Text <> "" Then
                 Document_Zbiorczy.Author = Form_Opcje.TextBoxX_Autor.Text
             Else
-                Document_Zbiorczy.Author = Path.GetFileNameWithoutExtension(_numerStrony) & SettingsFileWriter.PendingText & ".pdf"
+                Document_Zbiorczy.Author = Path.GetFileNameWithoutExtension(_plikZrodlowy) & SettingsFileWriter.PendingText & ".pdf"
             End If
 
             If Form_Opcje.TextBoxX_Tytul.Text <> "" Then
                 Document_Zbiorczy.Title = Form_Opcje.TextBoxX_Tytul.Text
             Else
-                Document_Zbiorczy.Title = Path.GetFileNameWithoutExtension(_numerStrony) & SettingsFileWriter.PendingText & ".pdf"
+                Document_Zbiorczy.Title = Path.GetFileNameWithoutExtension(_plikZrodlowy) & SettingsFileWriter.PendingText & ".pdf"
             End If
 
             If Form_Opcje.TextBoxX_Temat.Text <> "" Then
                 Document_Zbiorczy.Subject = Form_Opcje.TextBoxX_Temat.Text
             Else
-                Document_Zbiorczy.Subject = Path.GetFileNameWithoutExtension(_numerStrony) & SettingsFileWriter.PendingText & ".pdf"
+                Document_Zbiorczy.Subject = Path.GetFileNameWithoutExtension(_plikZrodlowy) & SettingsFileWriter.PendingText & ".pdf"
             End If
 
             If Form_Opcje.TextBoxX_Keywords.Text <> "" Then
                 Document_Zbiorczy.Keywords = Form_Opcje.TextBoxX_Keywords.Text
             Else
-                Document_Zbiorczy.Keywords = Path.GetFileNameWithoutExtension(_numerStrony) & SettingsFileWriter.PendingText & ".pdf"
+                Document_Zbiorczy.Keywords = Path.GetFileNameWithoutExtension(_plikZrodlowy) & SettingsFileWriter.PendingText & ".pdf"
             End If
 
             ' ImpositionHelper.RowSpacing serves as the loop counter, so its value is overwritten
@@ -610,10 +610,10 @@ Public Class Dodatkowe_Skalowacz_OK
             ' True. FileLocked is checked only afterwards.
             Do
 
-            Loop Until ImpositionHelper.CanCreateOutputFile(Path.GetDirectoryName(_numerStrony) & "\" & Path.GetFileNameWithoutExtension(_numerStrony) & SettingsFileWriter.PendingText & ".pdf") = True
+            Loop Until ImpositionHelper.CanCreateOutputFile(Path.GetDirectoryName(_plikZrodlowy) & "\" & Path.GetFileNameWithoutExtension(_plikZrodlowy) & SettingsFileWriter.PendingText & ".pdf") = True
 
             If ImpositionHelper.FileLocked = True Then
-                Process.Start(Path.GetDirectoryName(Path.GetDirectoryName(_numerStrony) & "\" & Path.GetFileNameWithoutExtension(_numerStrony) & SettingsFileWriter.PendingText & ".pdf"), Me.TopMost)
+                Process.Start(Path.GetDirectoryName(Path.GetDirectoryName(_plikZrodlowy) & "\" & Path.GetFileNameWithoutExtension(_plikZrodlowy) & SettingsFileWriter.PendingText & ".pdf"), Me.TopMost)
                 Me.Close()
                 Exit Sub
             End If
@@ -625,7 +625,7 @@ Public Class Dodatkowe_Skalowacz_OK
                 ProgressBar_Postep.Value = 0
 
                 Try
-                    Document_Zbiorczy.Draw(Path.GetDirectoryName(_numerStrony) & "\" & Path.GetFileNameWithoutExtension(_numerStrony) & SettingsFileWriter.PendingText & ".pdf")
+                    Document_Zbiorczy.Draw(Path.GetDirectoryName(_plikZrodlowy) & "\" & Path.GetFileNameWithoutExtension(_plikZrodlowy) & SettingsFileWriter.PendingText & ".pdf")
                 Catch ex As Exception
 
                     ProgressBar_Postep.Visible = False
@@ -655,8 +655,8 @@ Public Class Dodatkowe_Skalowacz_OK
 
             ' The first call opens the folder holding the result, the second the result itself
             ' with its associated program.
-            Process.Start(Path.GetDirectoryName(Path.GetDirectoryName(_numerStrony) & "\" & Path.GetFileNameWithoutExtension(_numerStrony) & SettingsFileWriter.PendingText & ".pdf"), Me.TopMost)
-            Process.Start(Path.GetDirectoryName(_numerStrony) & "\" & Path.GetFileNameWithoutExtension(_numerStrony) & SettingsFileWriter.PendingText & ".pdf", Me.TopMost)
+            Process.Start(Path.GetDirectoryName(Path.GetDirectoryName(_plikZrodlowy) & "\" & Path.GetFileNameWithoutExtension(_plikZrodlowy) & SettingsFileWriter.PendingText & ".pdf"), Me.TopMost)
+            Process.Start(Path.GetDirectoryName(_plikZrodlowy) & "\" & Path.GetFileNameWithoutExtension(_plikZrodlowy) & SettingsFileWriter.PendingText & ".pdf", Me.TopMost)
 
         End If
         'Czyszczenie katalogu z plików tymczasowych
@@ -684,12 +684,12 @@ Public Class Dodatkowe_Skalowacz_OK
 
             ' An empty result leaves the form without a file, and Button_Skaluj_Click then refuses
             ' to run.
-            _numerStrony = ImpositionHelper.ProcessInputFile(OpenFileDialog1.FileName, 0, False)
+            _plikZrodlowy = ImpositionHelper.ProcessInputFile(OpenFileDialog1.FileName, 0, False)
 
             _Plik_sprawdzono = False
 
-            If _numerStrony <> "" Then
-                If SettingsFileWriter.TryReadPageGeometry(_numerStrony, 1, True) = True Then
+            If _plikZrodlowy <> "" Then
+                If SettingsFileWriter.TryReadPageGeometry(_plikZrodlowy, 1, True) = True Then
                     NUD_Hproc.Value = 100
                     NUD_Vproc.Value = 100
                     ' These assignments throw ArgumentOutOfRangeException if the rounded value
@@ -714,7 +714,7 @@ Public Class Dodatkowe_Skalowacz_OK
                     If sb_SkalujMediaBox.Value = True Then
                         GroupPanel3.Text = Messages.txtRozmiar_pierwszej_strony & ": " & Math.Round(ImpositionHelper.ImageWidthMm * 0.35278, 1) & " X " & Math.Round(ImpositionHelper.ImageHeightMm * 0.35278, 1)
                     End If
-                    Button_Otworz.Text = SettingsFileWriter.ShortenMiddle(_numerStrony, 48)
+                    Button_Otworz.Text = SettingsFileWriter.ShortenMiddle(_plikZrodlowy, 48)
                     _Plik_sprawdzono = True
                 Else
                     _Plik_sprawdzono = False
