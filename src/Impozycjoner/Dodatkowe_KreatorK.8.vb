@@ -147,43 +147,43 @@ Partial Public Class Dodatkowe_KreatorK
                     ii += 1
                 Loop
 
-                Dim prob() As String = temp(48).Split()
+                Dim elem() As String = temp(48).Split()
 
-                nud_SzerArkusz.Value = System.Decimal.Parse(prob(0).Replace(Resources2.StringTable.LookupText(16998), Resources2.StringTable.LookupText(17332)), Globalization.CultureInfo.InvariantCulture)
-                nud_WysArkusz.Value = System.Decimal.Parse(prob(1).Replace(Resources2.StringTable.LookupText(16998), Resources2.StringTable.LookupText(17332)), Globalization.CultureInfo.InvariantCulture)
-                nud_Boczek.Value = System.Decimal.Parse(prob(2).Replace(Resources2.StringTable.LookupText(16998), Resources2.StringTable.LookupText(17332)), Globalization.CultureInfo.InvariantCulture)
-                nud_Glowka.Value = System.Decimal.Parse(prob(3).Replace(Resources2.StringTable.LookupText(16998), Resources2.StringTable.LookupText(17332)), Globalization.CultureInfo.InvariantCulture)
+                nud_SzerArkusz.Value = System.Decimal.Parse(elem(0).Replace(Resources2.StringTable.LookupText(16998), Resources2.StringTable.LookupText(17332)), Globalization.CultureInfo.InvariantCulture)
+                nud_WysArkusz.Value = System.Decimal.Parse(elem(1).Replace(Resources2.StringTable.LookupText(16998), Resources2.StringTable.LookupText(17332)), Globalization.CultureInfo.InvariantCulture)
+                nud_Boczek.Value = System.Decimal.Parse(elem(2).Replace(Resources2.StringTable.LookupText(16998), Resources2.StringTable.LookupText(17332)), Globalization.CultureInfo.InvariantCulture)
+                nud_Glowka.Value = System.Decimal.Parse(elem(3).Replace(Resources2.StringTable.LookupText(16998), Resources2.StringTable.LookupText(17332)), Globalization.CultureInfo.InvariantCulture)
                 Try
-                    nud_Top.Value = System.Decimal.Parse(prob(4).Replace(Resources2.StringTable.LookupText(16998), Resources2.StringTable.LookupText(17332)), Globalization.CultureInfo.InvariantCulture)
+                    nud_Top.Value = System.Decimal.Parse(elem(4).Replace(Resources2.StringTable.LookupText(16998), Resources2.StringTable.LookupText(17332)), Globalization.CultureInfo.InvariantCulture)
                 Catch ex As Exception
                     nud_Top.Value = 13
                 End Try
                 Try
-                    nud_Left.Value = System.Decimal.Parse(prob(5).Replace(Resources2.StringTable.LookupText(16998), Resources2.StringTable.LookupText(17332)), Globalization.CultureInfo.InvariantCulture)
+                    nud_Left.Value = System.Decimal.Parse(elem(5).Replace(Resources2.StringTable.LookupText(16998), Resources2.StringTable.LookupText(17332)), Globalization.CultureInfo.InvariantCulture)
                 Catch ex As Exception
                     nud_Left.Value = 10
                 End Try
                 Try
-                    nud_Bottom.Value = System.Decimal.Parse(prob(6).Replace(Resources2.StringTable.LookupText(16998), Resources2.StringTable.LookupText(17332)), Globalization.CultureInfo.InvariantCulture)
+                    nud_Bottom.Value = System.Decimal.Parse(elem(6).Replace(Resources2.StringTable.LookupText(16998), Resources2.StringTable.LookupText(17332)), Globalization.CultureInfo.InvariantCulture)
                 Catch ex As Exception
                     nud_Bottom.Value = 7
                 End Try
                 Try
-                    nud_Right.Value = System.Decimal.Parse(prob(7).Replace(Resources2.StringTable.LookupText(16998), Resources2.StringTable.LookupText(17332)), Globalization.CultureInfo.InvariantCulture)
+                    nud_Right.Value = System.Decimal.Parse(elem(7).Replace(Resources2.StringTable.LookupText(16998), Resources2.StringTable.LookupText(17332)), Globalization.CultureInfo.InvariantCulture)
                 Catch ex As Exception
                     nud_Right.Value = 10
                 End Try
 
-                prob = temp(49).Split()
-                sb_RysujTabele.Value = prob(0)
-                nud_GruboscKreski.Value = System.Decimal.Parse(prob(1).Replace(Resources2.StringTable.LookupText(16998), Resources2.StringTable.LookupText(17332)), Globalization.CultureInfo.InvariantCulture)
+                elem = temp(49).Split()
+                sb_RysujTabele.Value = elem(0)
+                nud_GruboscKreski.Value = System.Decimal.Parse(elem(1).Replace(Resources2.StringTable.LookupText(16998), Resources2.StringTable.LookupText(17332)), Globalization.CultureInfo.InvariantCulture)
 
-                prob = temp(50).Split()
+                elem = temp(50).Split()
 
-                sb_GlowkaPodKolumnami.Value = prob(0)
-                sb_DniTygodniaKolorKolumn.Value = prob(1)
-                sb_ImieninyKolorDnia.Value = prob(2)
-                nud_Spad.Value = prob(3)
+                sb_GlowkaPodKolumnami.Value = elem(0)
+                sb_DniTygodniaKolorKolumn.Value = elem(1)
+                sb_ImieninyKolorDnia.Value = elem(2)
+                nud_Spad.Value = elem(3)
 
                 czytaj.Close()
                 Me.Text = Messages.txtKreator_kalendarzy & Resources2.StringTable.LookupText(17226) & Path.GetFileName(nazwapliku)
