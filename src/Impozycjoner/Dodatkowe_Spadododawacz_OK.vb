@@ -103,11 +103,11 @@ Public Class Dodatkowe_Spadododawacz_OK
         flaga_Esc = False
         Dim Strona As Integer
         Dim Plik As String
-        Dim x, y As Single
+        Dim spad, szerokosc As Single
 
-        Dim xx As Single
+        Dim wysokosc As Single
         ' Bleed in mm. NUD_Spad allows 0 to 1000; with 0 the page keeps its size.
-        x = NUD_Spad.Value
+        spad = NUD_Spad.Value
         ' The upper bound equals the page count, giving one slot per page plus an unused slot 0,
         ' to match 1-based page numbers.
         Dim Pliki_do_polaczania(CInt(ImpositionHelper.PageCountText)) As String
@@ -149,14 +149,14 @@ Public Class Dodatkowe_Spadododawacz_OK
                     ' ImageWidthMm is added to point values here, so it is used in points. The
                     ' width gains the bleed on both sides: a 595.28 pt wide page with a 3 mm bleed
                     ' gives 595.28 + 2 × 8.504 = 612.29 pt.
-                    y = ImpositionHelper.ImageWidthMm + 2 * x * 2.8346456692913385
-                    ' Same for the height. y holds the new width and xx the new height, in the
+                    szerokosc = ImpositionHelper.ImageWidthMm + 2 * spad * 2.8346456692913385
+                    ' Same for the height. szerokosc holds the new width and wysokosc the new height, in the
                     ' order Page takes them.
-                    xx = ImpositionHelper.ImageHeightMm + 2 * x * 2.8346456692913385
+                    wysokosc = ImpositionHelper.ImageHeightMm + 2 * spad * 2.8346456692913385
 
                     ' This local hides the class field MyPage. LoadAreaStart below also hides its
                     ' field, while the else branch uses the field.
-                    Dim MyPage As New ceTe.DynamicPDF.Page(y, xx, 0.0F)
+                    Dim MyPage As New ceTe.DynamicPDF.Page(szerokosc, wysokosc, 0.0F)
                     Dim LoadAreaStartGorny As ceTe.DynamicPDF.Merger.ImportedPageArea
                     Dim LoadAreaStartLewy As ceTe.DynamicPDF.Merger.ImportedPageArea
                     Dim LoadAreaStartPrawy As ceTe.DynamicPDF.Merger.ImportedPageArea
@@ -168,7 +168,7 @@ Public Class Dodatkowe_Spadododawacz_OK
 
                     'środek- orginał - zawiera spad i szpalte zewnetrzna
                     Dim LoadAreaStart As New ceTe.DynamicPDF.Merger.ImportedPageArea(Plik, Strona, _
-                               x * 2.8346456692913385, x * 2.8346456692913385, 1.0F)
+                               spad * 2.8346456692913385, spad * 2.8346456692913385, 1.0F)
 
                     ' Elements draw in the order they are added, later ones over earlier ones.
                     ' With SB_SpadyNad on, the original goes in first and the edge strips cover
@@ -178,7 +178,7 @@ Public Class Dodatkowe_Spadododawacz_OK
 
                     'left  - zawiera spad i szpalte zewnetrzna  góra i dół
                     LoadAreaStartLewy = New ceTe.DynamicPDF.Merger.ImportedPageArea(Plik, _
-                               Strona, 0, x * 2.8346456692913385, 1.0F)
+                               Strona, 0, spad * 2.8346456692913385, 1.0F)
                     ' The two clips keep only a vertical band SpreadLeft mm wide, starting
                     ' OuterLeft mm in from the left edge; every term is in points. With OuterLeft
                     ' 0 and SpreadLeft 0.1 the band is 0.28 pt wide.
@@ -189,13 +189,13 @@ Public Class Dodatkowe_Spadododawacz_OK
                     LoadAreaStartLewy.Contents.ClipBottom = 0
                     ' The area spans margin, band and bleed together: with OuterLeft 0, SpreadLeft
                     ' 0.1 and a 3 mm bleed, (0 + 0.1 + 3) × 2.835 = 8.79 pt.
-                    LoadAreaStartLewy.Width = (OuterLeftInput.Value + SpreadLeftInput.Value + x) * 2.8346456692913385
+                    LoadAreaStartLewy.Width = (OuterLeftInput.Value + SpreadLeftInput.Value + spad) * 2.8346456692913385
                     LoadAreaStartLewy.Height = ImpositionHelper.ImageHeightMm
 
                     'Right zawiera spadi szpalte zewnetrzna góra i dół
                     LoadAreaStartPrawy = New ceTe.DynamicPDF.Merger.ImportedPageArea(Plik, Strona, _
-                              y - (OuterRightInput.Value + SpreadRightInput.Value + x) * 2.8346456692913385, _
-                              x * 2.8346456692913385, 1.0F)
+                              szerokosc - (OuterRightInput.Value + SpreadRightInput.Value + spad) * 2.8346456692913385, _
+                              spad * 2.8346456692913385, 1.0F)
                     ' The area's left edge is the new width minus margin, band and bleed, so its
                     ' right edge meets the page edge. The clips keep a band SpreadRight mm wide
                     ' that ends OuterRight mm from the right edge.
@@ -204,12 +204,12 @@ Public Class Dodatkowe_Spadododawacz_OK
                     LoadAreaStartPrawy.Contents.ClipRight = OuterRightInput.Value * 2.8346456692913385
                     LoadAreaStartPrawy.Contents.ClipTop = 0
                     LoadAreaStartPrawy.Contents.ClipBottom = 0
-                    LoadAreaStartPrawy.Width = (OuterRightInput.Value + SpreadRightInput.Value + x) * 2.8346456692913385
+                    LoadAreaStartPrawy.Width = (OuterRightInput.Value + SpreadRightInput.Value + spad) * 2.8346456692913385
                     LoadAreaStartPrawy.Height = ImpositionHelper.ImageHeightMm
 
                     'gorny
                     LoadAreaStartGorny = New ceTe.DynamicPDF.Merger.ImportedPageArea( _
-                               Plik, Strona, x * 2.8346456692913385, 0, 1.0F)
+                               Plik, Strona, spad * 2.8346456692913385, 0, 1.0F)
                     ' y = 0 is the top of the new page. The clips keep a horizontal band SpreadTop
                     ' mm high that starts OuterTop mm below the top edge.
                     LoadAreaStartGorny.Contents.ClipLeft = 0
@@ -218,14 +218,14 @@ Public Class Dodatkowe_Spadododawacz_OK
                     LoadAreaStartGorny.Contents.ClipBottom = ImpositionHelper.ImageHeightMm _
                                - (OuterTopInput.Value + SpreadTopInput.Value) * 2.8346456692913385
                     LoadAreaStartGorny.Width = ImpositionHelper.ImageWidthMm
-                    LoadAreaStartGorny.Height = (OuterTopInput.Value + SpreadTopInput.Value + x) * 2.8346456692913385
+                    LoadAreaStartGorny.Height = (OuterTopInput.Value + SpreadTopInput.Value + spad) * 2.8346456692913385
 
                     'dolny
                     LoadAreaStartDolny = New ceTe.DynamicPDF.Merger.ImportedPageArea( _
-                               Plik, Strona, x * 2.8346456692913385, _
-                               xx - (OuterBottomInput.Value + SpreadBottomInput.Value + x) * 2.8346456692913385, _
+                               Plik, Strona, spad * 2.8346456692913385, _
+                               wysokosc - (OuterBottomInput.Value + SpreadBottomInput.Value + spad) * 2.8346456692913385, _
                                1.0F)
-                    ' The area's top is xx minus margin, band and bleed, so this strip ends on the
+                    ' The area's top is wysokosc minus margin, band and bleed, so this strip ends on the
                     ' new page's bottom edge.
                     LoadAreaStartDolny.Contents.ClipLeft = 0
                     LoadAreaStartDolny.Contents.ClipRight = 0
@@ -233,7 +233,7 @@ Public Class Dodatkowe_Spadododawacz_OK
                                - (OuterBottomInput.Value + SpreadBottomInput.Value) * 2.8346456692913385
                     LoadAreaStartDolny.Contents.ClipBottom = OuterBottomInput.Value * 2.8346456692913385
                     LoadAreaStartDolny.Width = ImpositionHelper.ImageWidthMm
-                    LoadAreaStartDolny.Height = (OuterBottomInput.Value + SpreadBottomInput.Value + x) * 2.8346456692913385
+                    LoadAreaStartDolny.Height = (OuterBottomInput.Value + SpreadBottomInput.Value + spad) * 2.8346456692913385
 
                     'lewy gorny
                     LoadAreaStartRogLewyGorny = New ceTe.DynamicPDF.Merger.ImportedPageArea( _
@@ -247,12 +247,12 @@ Public Class Dodatkowe_Spadododawacz_OK
                     LoadAreaStartRogLewyGorny.Contents.ClipTop = OuterTopInput.Value * 2.8346456692913385
                     LoadAreaStartRogLewyGorny.Contents.ClipBottom = _
                                 ImpositionHelper.ImageHeightMm - (OuterTopInput.Value + SpreadTopInput.Value) * 2.8346456692913385
-                    LoadAreaStartRogLewyGorny.Width = (OuterLeftInput.Value + SpreadLeftInput.Value + x) * 2.8346456692913385
-                    LoadAreaStartRogLewyGorny.Height = (OuterTopInput.Value + SpreadTopInput.Value + x) * 2.8346456692913385
+                    LoadAreaStartRogLewyGorny.Width = (OuterLeftInput.Value + SpreadLeftInput.Value + spad) * 2.8346456692913385
+                    LoadAreaStartRogLewyGorny.Height = (OuterTopInput.Value + SpreadTopInput.Value + spad) * 2.8346456692913385
 
                     'Prawy gorny
                     LoadAreaStartRogPrawyGorny = New ceTe.DynamicPDF.Merger.ImportedPageArea( _
-                            Plik, Strona, y - (OuterRightInput.Value + SpreadRightInput.Value + x) * 2.8346456692913385, _
+                            Plik, Strona, szerokosc - (OuterRightInput.Value + SpreadRightInput.Value + spad) * 2.8346456692913385, _
                             0, 1.0F)
                     LoadAreaStartRogPrawyGorny.Contents.ClipLeft = _
                                 ImpositionHelper.ImageWidthMm - (OuterRightInput.Value + SpreadRightInput.Value) * 2.8346456692913385
@@ -260,12 +260,12 @@ Public Class Dodatkowe_Spadododawacz_OK
                     LoadAreaStartRogPrawyGorny.Contents.ClipTop = OuterTopInput.Value * 2.8346456692913385
                     LoadAreaStartRogPrawyGorny.Contents.ClipBottom = ImpositionHelper.ImageHeightMm _
                                 - (OuterTopInput.Value + SpreadTopInput.Value) * 2.8346456692913385
-                    LoadAreaStartRogPrawyGorny.Width = (OuterRightInput.Value + SpreadRightInput.Value + x) * 2.8346456692913385
-                    LoadAreaStartRogPrawyGorny.Height = (OuterTopInput.Value + SpreadTopInput.Value + x) * 2.8346456692913385
+                    LoadAreaStartRogPrawyGorny.Width = (OuterRightInput.Value + SpreadRightInput.Value + spad) * 2.8346456692913385
+                    LoadAreaStartRogPrawyGorny.Height = (OuterTopInput.Value + SpreadTopInput.Value + spad) * 2.8346456692913385
 
                     'dolny lewy
                     LoadAreaStartRogLewyDolny = New ceTe.DynamicPDF.Merger.ImportedPageArea( _
-                            Plik, Strona, 0, xx - (OuterBottomInput.Value + SpreadBottomInput.Value + x) * 2.8346456692913385, _
+                            Plik, Strona, 0, wysokosc - (OuterBottomInput.Value + SpreadBottomInput.Value + spad) * 2.8346456692913385, _
                             1.0F)
                     LoadAreaStartRogLewyDolny.Contents.ClipLeft = OuterLeftInput.Value * 2.8346456692913385
                     LoadAreaStartRogLewyDolny.Contents.ClipRight = _
@@ -273,13 +273,13 @@ Public Class Dodatkowe_Spadododawacz_OK
                     LoadAreaStartRogLewyDolny.Contents.ClipTop = _
                                 ImpositionHelper.ImageHeightMm - (OuterBottomInput.Value + SpreadBottomInput.Value) * 2.8346456692913385
                     LoadAreaStartRogLewyDolny.Contents.ClipBottom = OuterBottomInput.Value * 2.8346456692913385
-                    LoadAreaStartRogLewyDolny.Width = (OuterLeftInput.Value + SpreadLeftInput.Value + x) * 2.8346456692913385
-                    LoadAreaStartRogLewyDolny.Height = (OuterBottomInput.Value + SpreadBottomInput.Value + x) * 2.8346456692913385
+                    LoadAreaStartRogLewyDolny.Width = (OuterLeftInput.Value + SpreadLeftInput.Value + spad) * 2.8346456692913385
+                    LoadAreaStartRogLewyDolny.Height = (OuterBottomInput.Value + SpreadBottomInput.Value + spad) * 2.8346456692913385
 
                     'Prawy dolny
                     LoadAreaStartRogPrawyDolny = New ceTe.DynamicPDF.Merger.ImportedPageArea( _
-                              Plik, Strona, y - (OuterRightInput.Value + SpreadRightInput.Value + x) * 2.8346456692913385 _
-                              , xx - (OuterBottomInput.Value + SpreadBottomInput.Value + x) * 2.8346456692913385, _
+                              Plik, Strona, szerokosc - (OuterRightInput.Value + SpreadRightInput.Value + spad) * 2.8346456692913385 _
+                              , wysokosc - (OuterBottomInput.Value + SpreadBottomInput.Value + spad) * 2.8346456692913385, _
                              1.0F)
                     LoadAreaStartRogPrawyDolny.Contents.ClipLeft = _
                               ImpositionHelper.ImageWidthMm - (OuterRightInput.Value + SpreadRightInput.Value) * 2.8346456692913385
@@ -287,8 +287,8 @@ Public Class Dodatkowe_Spadododawacz_OK
                     LoadAreaStartRogPrawyDolny.Contents.ClipTop = _
                               ImpositionHelper.ImageHeightMm - (OuterBottomInput.Value + SpreadBottomInput.Value) * 2.8346456692913385
                     LoadAreaStartRogPrawyDolny.Contents.ClipBottom = OuterBottomInput.Value * 2.8346456692913385
-                    LoadAreaStartRogPrawyDolny.Width = (OuterRightInput.Value + SpreadRightInput.Value + x) * 2.8346456692913385
-                    LoadAreaStartRogPrawyDolny.Height = (OuterBottomInput.Value + SpreadBottomInput.Value + x) * 2.8346456692913385
+                    LoadAreaStartRogPrawyDolny.Width = (OuterRightInput.Value + SpreadRightInput.Value + spad) * 2.8346456692913385
+                    LoadAreaStartRogPrawyDolny.Height = (OuterBottomInput.Value + SpreadBottomInput.Value + spad) * 2.8346456692913385
                     ' Corners are added after the four sides, so where they overlap the corner
                     ' pieces lie on top.
                     MyPage.Elements.Add(LoadAreaStartLewy)
@@ -315,9 +315,9 @@ Public Class Dodatkowe_Spadododawacz_OK
                     ' Top and Left are shifted by the bleed so the trim box follows the inset
                     ' original. Its vertical extent comes from PrintMarginRight and its horizontal
                     ' extent from PrintMarginLeft.
-                    extMpDim.TrimBox.Top = ImpositionHelper.FoldOffsetMm + x * 2.8346456692913385
+                    extMpDim.TrimBox.Top = ImpositionHelper.FoldOffsetMm + spad * 2.8346456692913385
                     extMpDim.TrimBox.Bottom = extMpDim.TrimBox.Top + ImpositionHelper.PrintMarginRight
-                    extMpDim.TrimBox.Left = ImpositionHelper.RegistrationSizeMm + x * 2.8346456692913385
+                    extMpDim.TrimBox.Left = ImpositionHelper.RegistrationSizeMm + spad * 2.8346456692913385
                     extMpDim.TrimBox.Right = extMpDim.TrimBox.Left + ImpositionHelper.PrintMarginLeft
 
                     ' The bleed box is the media box grown by 1 pt on every side: a 612.29 pt
