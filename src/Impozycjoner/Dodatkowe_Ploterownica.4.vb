@@ -95,12 +95,12 @@ Partial Public Class Dodatkowe_Ploterownica
             _artworkWidth = Math.Ceiling(_cropWidth)
             _artworkHeight = Math.Ceiling(_cropHeight)
 
-            _offsetY = nud_MarginesCzolowy.Value + nud_MM_X.Value + _markerLength
+            _offsetX = nud_MarginesCzolowy.Value + nud_MM_X.Value + _markerLength
             _pageWidth = nud_MarginesCzolowy.Value + nud_MM_X.Value + _artworkWidth + nud_MM_X.Value
 
 
-            _pageHeight = nud_MarginesLP.Value + nud_MM_Y.Value
-            _marginLeft = nud_MarginesLP.Value + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value
+            _offsetY = nud_MarginesLP.Value + nud_MM_Y.Value
+            _pageHeight = nud_MarginesLP.Value + nud_MM_Y.Value + _artworkHeight + nud_MM_Y.Value
 
             ' _markerSpanX is the horizontal span the markers along an edge must cover, and
             ' _markerSpanY the vertical one. C, D and E add _markerLength because their spacing runs
@@ -129,11 +129,11 @@ Partial Public Class Dodatkowe_Ploterownica
             ' up to whole millimetres. Example: _markerSpanX 301 with 4 markers gives 301 / 3 =
             ' 100.33, so 101.
             _farEdgeSpacing = _markerSpanX / (nud_LMBottom.Value - 1)
-            ' _markerOffset is the whole vertical span rounded up, not divided by any count. It is
+            ' _roundedMarkerSpanY is the whole vertical span rounded up, not divided by any count. It is
             ' only shown in lbl_OdstepMarkeryY.
-            _markerOffset = _markerSpanY
+            _roundedMarkerSpanY = _markerSpanY
             _farEdgeSpacing = Math.Ceiling(_farEdgeSpacing)
-            _markerOffset = Math.Ceiling(_markerOffset)
+            _roundedMarkerSpanY = Math.Ceiling(_roundedMarkerSpanY)
 
 
             ' Across, the sheet width is rebuilt from the rounded spacing, and the artwork width
@@ -201,7 +201,7 @@ Partial Public Class Dodatkowe_Ploterownica
             lbl_OdstepMarkeryX.Text = _farEdgeSpacing
             ' The vertical label shows 0 when there are no near-edge markers.
             If nud_LMTop.Value > 0 Then
-                lbl_OdstepMarkeryY.Text = _markerOffset
+                lbl_OdstepMarkeryY.Text = _roundedMarkerSpanY
             Else
                 lbl_OdstepMarkeryY.Text = "0"
             End If

@@ -135,15 +135,15 @@ Partial Class Dodatkowe_Ploterownica
     Private _markerBandWidth As Single
     Private _artworkWidth As Integer
     Private _artworkHeight As Integer
-    Private _offsetY As Single
+    Private _offsetX As Single
     Private _pageWidth As Single
+    Private _offsetY As Single
     Private _pageHeight As Single
-    Private _marginLeft As Single
     Private _markerSpanX As Single = 0.0F
     Private _markerSpanY As Single = 0.0F
     Private _nearEdgeSpacing As Single = 0.0F
     Private _farEdgeSpacing As Single = 0.0F
-    Private _markerOffset As Single = 0.0F
+    Private _roundedMarkerSpanY As Single = 0.0F
     Private _artworkX As Single
     Private _artworkY As Single
     Private _halfMarkerThickness As Single
