@@ -29,10 +29,8 @@ Public Class Dodatkowe_Rozcinacz_OK
     ''' </summary>
     Public Function Prawy_przecinek(ByVal txt As String) As String
         Dim TabStr() As String
-        Dim Iii As Integer
         TabStr = txt.Split(",") 'define comma as delimiter
-        Iii = TabStr.GetUpperBound(0)
-        Return TabStr(Iii)
+        Return TabStr(TabStr.GetUpperBound(0))
 
     End Function
 
@@ -54,10 +52,10 @@ Public Class Dodatkowe_Rozcinacz_OK
 
             ' Only digits, ";", "," and "-" pass; spaces are rejected too. The first bad character
             ' is shown after the message.
-            For Iii As Integer = 1 To TextBox_Zakres.Text.Length
-                If Mid(TextBox_Zakres.Text, Iii, 1) = "1" Or Mid(TextBox_Zakres.Text, Iii, 1) = "2" Or Mid(TextBox_Zakres.Text, Iii, 1) = "3" Or Mid(TextBox_Zakres.Text, Iii, 1) = "4" Or Mid(TextBox_Zakres.Text, Iii, 1) = "5" Or Mid(TextBox_Zakres.Text, Iii, 1) = "6" Or Mid(TextBox_Zakres.Text, Iii, 1) = "7" Or Mid(TextBox_Zakres.Text, Iii, 1) = "8" Or Mid(TextBox_Zakres.Text, Iii, 1) = "9" Or Mid(TextBox_Zakres.Text, Iii, 1) = "0" Or Mid(TextBox_Zakres.Text, Iii, 1) = ";" Or Mid(TextBox_Zakres.Text, Iii, 1) = "," Or Mid(TextBox_Zakres.Text, Iii, 1) = "-" Then
+            For nrZnaku As Integer = 1 To TextBox_Zakres.Text.Length
+                If Mid(TextBox_Zakres.Text, nrZnaku, 1) = "1" Or Mid(TextBox_Zakres.Text, nrZnaku, 1) = "2" Or Mid(TextBox_Zakres.Text, nrZnaku, 1) = "3" Or Mid(TextBox_Zakres.Text, nrZnaku, 1) = "4" Or Mid(TextBox_Zakres.Text, nrZnaku, 1) = "5" Or Mid(TextBox_Zakres.Text, nrZnaku, 1) = "6" Or Mid(TextBox_Zakres.Text, nrZnaku, 1) = "7" Or Mid(TextBox_Zakres.Text, nrZnaku, 1) = "8" Or Mid(TextBox_Zakres.Text, nrZnaku, 1) = "9" Or Mid(TextBox_Zakres.Text, nrZnaku, 1) = "0" Or Mid(TextBox_Zakres.Text, nrZnaku, 1) = ";" Or Mid(TextBox_Zakres.Text, nrZnaku, 1) = "," Or Mid(TextBox_Zakres.Text, nrZnaku, 1) = "-" Then
                 Else
-                    SettingsFileWriter.ShowMessageDialog(Messages.txtNiedozwolony_znak_w_definicji_zakresu + ";" + Mid(TextBox_Zakres.Text, Iii, 1), Messages.txtKomunikat, "OK", "", "", "!"c)
+                    SettingsFileWriter.ShowMessageDialog(Messages.txtNiedozwolony_znak_w_definicji_zakresu + ";" + Mid(TextBox_Zakres.Text, nrZnaku, 1), Messages.txtKomunikat, "OK", "", "", "!"c)
                     Exit Sub
                 End If
 
@@ -71,8 +69,8 @@ Public Class Dodatkowe_Rozcinacz_OK
         ' Without a range every page is cut. With a range, nothing is cut when ParsePageRanges
         ' returns False.
         If Not SB_ZakresStron.Value Then
-            For Iii As Integer = 1 To CInt(ImpositionHelper.PageCountText)
-                TabRozetnij(Iii) = True
+            For nrStrony As Integer = 1 To CInt(ImpositionHelper.PageCountText)
+                TabRozetnij(nrStrony) = True
             Next
             Rozetnij()
         Else
@@ -88,8 +86,8 @@ Public Class Dodatkowe_Rozcinacz_OK
 
 
     Sub Rozetnij()
-        Dim komendax As String
-        Dim komenday As Integer
+        Dim plikZrodlowy As String
+        Dim stronaZrodlowa As Integer
         Dim w As Integer
         Dim k As Integer
 
@@ -111,7 +109,7 @@ Public Class Dodatkowe_Rozcinacz_OK
             ProgressBar_Postep.Maximum = CInt(ImpositionHelper.PageCountText)
             ' The pieces go into a folder named after the source, next to it (txtName1 below starts with a backslash).
             Directory.CreateDirectory(System.IO.Path.GetDirectoryName(OpenedFilename) + "\" + System.IO.Path.GetFileNameWithoutExtension(OpenedFilename))
-            For AA As Integer = 1 To CInt(ImpositionHelper.PageCountText)
+            For nrStrony As Integer = 1 To CInt(ImpositionHelper.PageCountText)
 
                 ' DoEvents lets the Escape key be processed. Cancellation is checked only at the
                 ' start of each source page, so all pieces of the current page are written before
@@ -130,18 +128,18 @@ Public Class Dodatkowe_Rozcinacz_OK
                     End If
                 End If
 
-                SettingsFileWriter.TryReadPageGeometry(OpenedFilename, AA, True)
-                komendax = OpenedFilename : komenday = AA
-                ProgressBar_Postep.Text = Messages.txtStrona + " " + CStr(AA) + " " + Messages.txtESC
-                ProgressBar_Postep.Value = AA
+                SettingsFileWriter.TryReadPageGeometry(OpenedFilename, nrStrony, True)
+                plikZrodlowy = OpenedFilename : stronaZrodlowa = nrStrony
+                ProgressBar_Postep.Text = Messages.txtStrona + " " + CStr(nrStrony) + " " + Messages.txtESC
+                ProgressBar_Postep.Value = nrStrony
                 Me.Refresh()
-                If TabRozetnij(AA) = True Then
+                If TabRozetnij(nrStrony) = True Then
                     If SettingsFileWriter.PageRotation <> 0 Then
-                        ' The rotated page is read as page 1 of the file returned here. komendax
-                        ' and komenday still hold the source path and page number, so output names
+                        ' The rotated page is read as page 1 of the file returned here. plikZrodlowy
+                        ' and stronaZrodlowa still hold the source path and page number, so output names
                         ' and metadata keep referring to the source.
-                        OpenedFilename = Form_PasekWykonaj.Wykonaj_plik_rotate(OpenedFilename, AA)
-                        AA = 1
+                        OpenedFilename = Form_PasekWykonaj.Wykonaj_plik_rotate(OpenedFilename, nrStrony)
+                        nrStrony = 1
                         SettingsFileWriter.TryReadPageGeometry(OpenedFilename, 1, False)
                     End If
                     Dim brzegiL As Single = 0
@@ -194,7 +192,7 @@ Public Class Dodatkowe_Rozcinacz_OK
                                 NowePageBokowki = New Page(CSng(ImpositionHelper.ImageWidthMm / czesci_w_kolumnach.Value) + (CSng(brzegimargines) * 2.83464), CSng(ImpositionHelper.ImageHeightMm / czesci_w_wierszach.Value) + (CSng(brzegimargines) * 2.83464), 0)
                             End If
 
-                            ImportedPage = New ceTe.DynamicPDF.Merger.ImportedPageArea(OpenedFilename, AA, 0, 0, 1.0)
+                            ImportedPage = New ceTe.DynamicPDF.Merger.ImportedPageArea(OpenedFilename, nrStrony, 0, 0, 1.0)
                             ' The clips trim the whole imported page down to one cell, then widen
                             ' it by the overlap on the chosen side. Example with width 600, 3
                             ' columns, k = 2 and overlap 10 on the right: ClipLeft = 200 and
@@ -348,7 +346,7 @@ Public Class Dodatkowe_Rozcinacz_OK
                             ' The output goes in the folder named after the source, and is named
                             ' first letter of txtStrona + source page + first letter of txtWiersz
                             ' + row + first letter of txtKolumna + column. The page number comes
-                            ' from komenday, so rotated pages keep their source number. With
+                            ' from stronaZrodlowa, so rotated pages keep their source number. With
                             ' letters X, Y, Z, page 3, row 2, column 1 of plan.pdf gives
                             ' plan\X3Y2Z1.pdf.
                             Dim txtName1 As String = "\" + Strings.Left(Messages.txtStrona, 1).ToUpper
@@ -357,18 +355,18 @@ Public Class Dodatkowe_Rozcinacz_OK
 
                             ' Waits until the target can be created, and stops waiting when
                             ' ImpositionHelper.FileLocked is set.
-                            Do Until ImpositionHelper.CanCreateOutputFile(System.IO.Path.GetDirectoryName(komendax) + "\" + System.IO.Path.GetFileNameWithoutExtension(komendax) + txtName1 + CStr(komenday) + txtName2 + CStr(w) + txtName3 + CStr(k) + ".pdf") = True
+                            Do Until ImpositionHelper.CanCreateOutputFile(System.IO.Path.GetDirectoryName(plikZrodlowy) + "\" + System.IO.Path.GetFileNameWithoutExtension(plikZrodlowy) + txtName1 + CStr(stronaZrodlowa) + txtName2 + CStr(w) + txtName3 + CStr(k) + ".pdf") = True
                                 If ImpositionHelper.FileLocked Then Exit Do
                             Loop
                             ' A locked target stops the whole run. Pieces already written stay on
                             ' disk, and the remaining pages are not processed.
                             If ImpositionHelper.FileLocked = True Then
-                                System.Diagnostics.Process.Start(System.IO.Path.GetFullPath(komendax), CStr(Me.TopMost))
+                                System.Diagnostics.Process.Start(System.IO.Path.GetFullPath(plikZrodlowy), CStr(Me.TopMost))
                                 ProgressBar_Postep.Value = 0
                                 ProgressBar_Postep.Text = ""
                                 ProgressBar_Postep.Visible = False
                                 Me.Refresh()
-                                OpenedFilename = komendax
+                                OpenedFilename = plikZrodlowy
                                 Exit Sub
                             End If
 
@@ -378,34 +376,34 @@ Public Class Dodatkowe_Rozcinacz_OK
                                 ' Because txtName1 starts with a backslash, the default metadata
                                 ' is only the suffix after it, e.g. X3Y2Z1, not the full output
                                 ' name. The same holds for title, subject and keywords.
-                                docY.Author = System.IO.Path.GetFileNameWithoutExtension(komendax + txtName1 + CStr(komenday) + txtName2 + CStr(w) + txtName3 + CStr(k) + ".pdf")
+                                docY.Author = System.IO.Path.GetFileNameWithoutExtension(plikZrodlowy + txtName1 + CStr(stronaZrodlowa) + txtName2 + CStr(w) + txtName3 + CStr(k) + ".pdf")
                             End If
                             If Form_Opcje.TextBoxX_Tytul.Text <> "" Then
                                 docY.Title = Form_Opcje.TextBoxX_Tytul.Text
                             Else
-                                docY.Title = System.IO.Path.GetFileNameWithoutExtension(komendax + txtName1 + CStr(komenday) + txtName2 + CStr(w) + txtName3 + CStr(k) + ".pdf")
+                                docY.Title = System.IO.Path.GetFileNameWithoutExtension(plikZrodlowy + txtName1 + CStr(stronaZrodlowa) + txtName2 + CStr(w) + txtName3 + CStr(k) + ".pdf")
                             End If
                             If Form_Opcje.TextBoxX_Temat.Text <> "" Then
                                 docY.Subject = Form_Opcje.TextBoxX_Temat.Text
                             Else
-                                docY.Subject = System.IO.Path.GetFileNameWithoutExtension(komendax + txtName1 + CStr(komenday) + txtName2 + CStr(w) + txtName3 + CStr(k) + ".pdf")
+                                docY.Subject = System.IO.Path.GetFileNameWithoutExtension(plikZrodlowy + txtName1 + CStr(stronaZrodlowa) + txtName2 + CStr(w) + txtName3 + CStr(k) + ".pdf")
                             End If
                             If Form_Opcje.TextBoxX_Keywords.Text <> "" Then
                                 docY.Keywords = Form_Opcje.TextBoxX_Keywords.Text
                             Else
-                                docY.Keywords = System.IO.Path.GetFileNameWithoutExtension(komendax + txtName1 + CStr(komenday) + txtName2 + CStr(w) + txtName3 + CStr(k) + ".pdf")
+                                docY.Keywords = System.IO.Path.GetFileNameWithoutExtension(plikZrodlowy + txtName1 + CStr(stronaZrodlowa) + txtName2 + CStr(w) + txtName3 + CStr(k) + ".pdf")
                             End If
 
-                            docY.Draw(System.IO.Path.GetDirectoryName(komendax) + "\" + System.IO.Path.GetFileNameWithoutExtension(komendax) + txtName1 + CStr(komenday) + txtName2 + CStr(w) + txtName3 + CStr(k) + ".pdf")
+                            docY.Draw(System.IO.Path.GetDirectoryName(plikZrodlowy) + "\" + System.IO.Path.GetFileNameWithoutExtension(plikZrodlowy) + txtName1 + CStr(stronaZrodlowa) + txtName2 + CStr(w) + txtName3 + CStr(k) + ".pdf")
 
                         Next
                     Next
                 End If
                 ' Both must be restored before Next. A rotated page swaps in a one-page file and
-                ' sets AA to 1; without this, the For counter would continue from 2, and later
+                ' sets nrStrony to 1; without this, the For counter would continue from 2, and later
                 ' pages would be read from the rotated file.
-                AA = komenday
-                OpenedFilename = komendax
+                nrStrony = stronaZrodlowa
+                OpenedFilename = plikZrodlowy
             Next
             Try
                 ' Every PDF in BasePath\Temp is deleted after the run, not only the files made
