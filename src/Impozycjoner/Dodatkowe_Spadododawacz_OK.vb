@@ -90,12 +90,12 @@ Public Class Dodatkowe_Spadododawacz_OK
 
     '.................... funkcje pomocnicze
     Function Prawy_przecinek(ByVal txt As String) As String
-        Dim aa() As String
+        Dim czesci() As String
 
         ' Returns the text after the last comma. With no comma it returns the whole string; with
         ' an empty string, an empty string.
-        aa = txt.Split(","c)
-        Prawy_przecinek = aa(aa.GetUpperBound(0))
+        czesci = txt.Split(","c)
+        Prawy_przecinek = czesci(czesci.GetUpperBound(0))
     End Function
 
     '....................  właściwy kod
