@@ -113,7 +113,7 @@ Public Class Dodatkowe_Tasowacz_OK
         ProgressBar_Postep.Maximum = ImpositionHelper.PageCountText
         Dim NrStrony As Integer
         Dim Plik As String
-        Dim Page As PageDimensions
+        Dim Wymiary As PageDimensions
         Dim ExtendedDimensions As ExtendedPageDimensions
         Dim d As New Document
         If SB_TasowanieKartek.Value = False Then
@@ -142,8 +142,8 @@ Public Class Dodatkowe_Tasowacz_OK
                 ProgressBar_Postep.Value = ImpositionHelper.PageCountText - NrStrony + 1
                 ProgressBar_Postep.Text = Messages.txtStrona & " " & NrStrony & "   " & Messages.txtESC
                 CurrentPage = New Page(ImpositionHelper.ImageWidthMm, ImpositionHelper.ImageHeightMm, 0)
-                Page = CurrentPage.Dimensions
-                ExtendedDimensions = New ExtendedPageDimensions(Page.Edge, Page.Body)
+                Wymiary = CurrentPage.Dimensions
+                ExtendedDimensions = New ExtendedPageDimensions(Wymiary.Edge, Wymiary.Body)
                 ExtendedDimensions.TrimBox.Width = ImpositionHelper.PrintMarginLeft
                 ExtendedDimensions.TrimBox.Height = ImpositionHelper.PrintMarginRight
                 ExtendedDimensions.TrimBox.Top = ImpositionHelper.FoldOffsetMm
@@ -206,8 +206,8 @@ Public Class Dodatkowe_Tasowacz_OK
                     SettingsFileWriter.TryReadPageGeometry(Plik, 1, False)
                 End If
                 CurrentPage = New Page(ImpositionHelper.ImageWidthMm, ImpositionHelper.ImageHeightMm, 0)
-                Page = CurrentPage.Dimensions
-                ExtendedDimensions = New ExtendedPageDimensions(Page.Edge, Page.Body)
+                Wymiary = CurrentPage.Dimensions
+                ExtendedDimensions = New ExtendedPageDimensions(Wymiary.Edge, Wymiary.Body)
                 ExtendedDimensions.TrimBox.Width = ImpositionHelper.PrintMarginLeft
                 ExtendedDimensions.TrimBox.Height = ImpositionHelper.PrintMarginRight
                 ExtendedDimensions.TrimBox.Top = ImpositionHelper.FoldOffsetMm
@@ -243,8 +243,8 @@ Public Class Dodatkowe_Tasowacz_OK
                 End If
 
                 CurrentPage = New Page(ImpositionHelper.ImageWidthMm, ImpositionHelper.ImageHeightMm, 0)
-                Page = CurrentPage.Dimensions
-                ExtendedDimensions = New ExtendedPageDimensions(Page.Edge, Page.Body)
+                Wymiary = CurrentPage.Dimensions
+                ExtendedDimensions = New ExtendedPageDimensions(Wymiary.Edge, Wymiary.Body)
                 ExtendedDimensions.TrimBox.Width = ImpositionHelper.PrintMarginLeft
                 ExtendedDimensions.TrimBox.Height = ImpositionHelper.PrintMarginRight
                 ExtendedDimensions.TrimBox.Top = ImpositionHelper.FoldOffsetMm
@@ -302,10 +302,10 @@ Public Class Dodatkowe_Tasowacz_OK
         Process.Start(System.IO.Path.GetDirectoryName(PlikNazwa) & "\" & System.IO.Path.GetFileNameWithoutExtension(PlikNazwa) & SettingsFileWriter.PendingText & ".pdf")
         Try
             ' Removes every PDF in the temporary folder. A missing folder is only logged.
-            Dim txt As String() = System.IO.Directory.GetFiles(Temp_ImpozycjonerCz, "*.pdf")
+            Dim plikiTymczasowe As String() = System.IO.Directory.GetFiles(Temp_ImpozycjonerCz, "*.pdf")
             Dim m As Integer
-            For m = 0 To txt.Length - 1
-                System.IO.File.Delete(txt(m))
+            For m = 0 To plikiTymczasowe.Length - 1
+                System.IO.File.Delete(plikiTymczasowe(m))
             Next
         Catch ioExc As System.IO.DirectoryNotFoundException
             Console.WriteLine(ioExc.Message)
