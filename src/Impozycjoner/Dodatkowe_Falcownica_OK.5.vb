@@ -84,14 +84,14 @@ Partial Public Class Dodatkowe_Falcownica_OK
         ListaSchematow.Text = ListaSchematow.Text.Replace("""", "''")
         ' Rebinding the DataSource below changes the combo text, so the typed name is kept and
         ' restored at the end.
-        Dim tmp As String = ListaSchematow.Text.ToString
+        Dim wpisanaNazwa As String = ListaSchematow.Text
 
         ' Removing first makes saving under an existing name overwrite it, because Add throws on a
         ' duplicate key. Remove on a missing key only returns False.
-        falce.Remove(ListaSchematow.Text.ToString)
+        falce.Remove(ListaSchematow.Text)
 
         ' The field order written here must match the indices read in LoadSelectedScheme.
-        falce.Add(ListaSchematow.Text.ToString.Replace("""", "''"), PZ1.Value.ToString(CultureInfo.InvariantCulture) & """" &
+        falce.Add(ListaSchematow.Text.Replace("""", "''"), PZ1.Value.ToString(CultureInfo.InvariantCulture) & """" &
                    PZ2.Value.ToString(CultureInfo.InvariantCulture) & """" &
                    PZ3.Value.ToString(CultureInfo.InvariantCulture) & """" &
                    PZ4.Value.ToString(CultureInfo.InvariantCulture) & """" &
@@ -120,7 +120,7 @@ Partial Public Class Dodatkowe_Falcownica_OK
         ListaSchematow.Refresh()
 
         ZapiszListeSchematowFalcowania()
-        ListaSchematow.Text = tmp
+        ListaSchematow.Text = wpisanaNazwa
     End Sub
 
     Private Sub InitializeSchemeList(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
