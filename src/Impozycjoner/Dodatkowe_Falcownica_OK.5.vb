@@ -11,49 +11,49 @@ Partial Public Class Dodatkowe_Falcownica_OK
             ' A record is one string split on double quotes: 0-5 PZ, 6-11 PI, 12-17 radio states,
             ' 18-19 marker distance and thickness, 20-26 shade data. This order must match
             ' SaveScheme, and a record with fewer than 27 fields throws here.
-            Dim l As String() = Split(falce(ListaSchematow.Text).ToString(), """")
+            Dim pola As String() = Split(falce(ListaSchematow.Text).ToString(), """")
             ' Values are parsed with InvariantCulture because SaveScheme writes them that way.
             ' "12.5" therefore reads the same under a comma-decimal locale.
-            PZ1.Value = Convert.ToDouble(Decimal.Parse(l(0).Replace("ł", """"), CultureInfo.InvariantCulture))
-            PZ2.Value = Convert.ToDouble(Decimal.Parse(l(1).Replace("ł", """"), CultureInfo.InvariantCulture))
-            PZ3.Value = Convert.ToDouble(Decimal.Parse(l(2).Replace("ł", """"), CultureInfo.InvariantCulture))
-            PZ4.Value = Convert.ToDouble(Decimal.Parse(l(3).Replace("ł", """"), CultureInfo.InvariantCulture))
-            PZ5.Value = Convert.ToDouble(Decimal.Parse(l(4).Replace("ł", """"), CultureInfo.InvariantCulture))
-            PZ6.Value = Convert.ToDouble(Decimal.Parse(l(5).Replace("ł", """"), CultureInfo.InvariantCulture))
-            PI1.Value = Convert.ToDouble(Decimal.Parse(l(6).Replace("ł", """"), CultureInfo.InvariantCulture))
-            PI2.Value = Convert.ToDouble(Decimal.Parse(l(7).Replace("ł", """"), CultureInfo.InvariantCulture))
-            PI3.Value = Convert.ToDouble(Decimal.Parse(l(8).Replace("ł", """"), CultureInfo.InvariantCulture))
-            PI4.Value = Convert.ToDouble(Decimal.Parse(l(9).Replace("ł", """"), CultureInfo.InvariantCulture))
-            PI5.Value = Convert.ToDouble(Decimal.Parse(l(10).Replace("ł", """"), CultureInfo.InvariantCulture))
-            PI6.Value = Convert.ToDouble(Decimal.Parse(l(11).Replace("ł", """"), CultureInfo.InvariantCulture))
+            PZ1.Value = Convert.ToDouble(Decimal.Parse(pola(0).Replace("ł", """"), CultureInfo.InvariantCulture))
+            PZ2.Value = Convert.ToDouble(Decimal.Parse(pola(1).Replace("ł", """"), CultureInfo.InvariantCulture))
+            PZ3.Value = Convert.ToDouble(Decimal.Parse(pola(2).Replace("ł", """"), CultureInfo.InvariantCulture))
+            PZ4.Value = Convert.ToDouble(Decimal.Parse(pola(3).Replace("ł", """"), CultureInfo.InvariantCulture))
+            PZ5.Value = Convert.ToDouble(Decimal.Parse(pola(4).Replace("ł", """"), CultureInfo.InvariantCulture))
+            PZ6.Value = Convert.ToDouble(Decimal.Parse(pola(5).Replace("ł", """"), CultureInfo.InvariantCulture))
+            PI1.Value = Convert.ToDouble(Decimal.Parse(pola(6).Replace("ł", """"), CultureInfo.InvariantCulture))
+            PI2.Value = Convert.ToDouble(Decimal.Parse(pola(7).Replace("ł", """"), CultureInfo.InvariantCulture))
+            PI3.Value = Convert.ToDouble(Decimal.Parse(pola(8).Replace("ł", """"), CultureInfo.InvariantCulture))
+            PI4.Value = Convert.ToDouble(Decimal.Parse(pola(9).Replace("ł", """"), CultureInfo.InvariantCulture))
+            PI5.Value = Convert.ToDouble(Decimal.Parse(pola(10).Replace("ł", """"), CultureInfo.InvariantCulture))
+            PI6.Value = Convert.ToDouble(Decimal.Parse(pola(11).Replace("ł", """"), CultureInfo.InvariantCulture))
 
             ' These fields hold the "True"/"False" text written by SaveScheme. VB converts that
             ' text to Boolean implicitly, and any other text throws.
-            RB_BezParzystych.Checked = l(12)
-            RB_JakNieparzyste.Checked = l(13)
-            RB_Symetrycznie.Checked = l(14)
-            RB_Sym_Pionowe.Checked = l(15)
-            RB_Sym_Poziome.Checked = l(16)
-            RB_Sym_PoziomePionowe.Checked = l(17)
+            RB_BezParzystych.Checked = pola(12)
+            RB_JakNieparzyste.Checked = pola(13)
+            RB_Symetrycznie.Checked = pola(14)
+            RB_Sym_Pionowe.Checked = pola(15)
+            RB_Sym_Poziome.Checked = pola(16)
+            RB_Sym_PoziomePionowe.Checked = pola(17)
 
-            ZnacznikiFalcOdleglosc.Value = Convert.ToDouble(Decimal.Parse(l(18).Replace("ł", """"), CultureInfo.InvariantCulture))
-            ZnacznikiFalcGrubosc.Value = Convert.ToDouble(Decimal.Parse(l(19).Replace("ł", """"), CultureInfo.InvariantCulture))
+            ZnacznikiFalcOdleglosc.Value = Convert.ToDouble(Decimal.Parse(pola(18).Replace("ł", """"), CultureInfo.InvariantCulture))
+            ZnacznikiFalcGrubosc.Value = Convert.ToDouble(Decimal.Parse(pola(19).Replace("ł", """"), CultureInfo.InvariantCulture))
 
-            UseShade = l(20)
-            FirstValue = l(21)
-            SecondValue = l(22)
-            ThirdValue = l(23)
-            FourthValue = l(24)
+            UseShade = pola(20)
+            FirstValue = pola(21)
+            SecondValue = pola(22)
+            ThirdValue = pola(23)
+            FourthValue = pola(24)
             ' Single quotes are turned back into double quotes, reversing SaveScheme, which swaps
             ' them so the name cannot split the record.
-            ShadeName = l(25).Replace("'", """")
+            ShadeName = pola(25).Replace("'", """")
             ' In VB an empty string equals Nothing, so an empty shade name also falls back to
             ' "Biały".
             If ShadeName = Nothing Then
                 ShadeName = "Biały"
             End If
             ' Byte conversion throws for values outside 0-255.
-            ShadeIntensity = l(26)
+            ShadeIntensity = pola(26)
 
             If UseShade = False Then
                 ShadeName = "Biały"
