@@ -137,7 +137,7 @@ Partial Public Class Dodatkowe_Wypelniacz
         ' This works only while slots stay 1 to 5.
         Dim n As Integer = CInt(Val(Microsoft.VisualBasic.Right(sender.Name, 1)))
         ' The rotation before this click, used below to tell whether the area's orientation flips.
-        Dim x As Integer = CInt(RotationMenus(n).Symbol)
+        Dim poprzedniObrot As Integer = CInt(RotationMenus(n).Symbol)
         Dim zmiana As Boolean = False
         If sender.Name = "K0_1" Or sender.Name = "K0_2" Or sender.Name = "K0_3" Or sender.Name = "K0_4" Or sender.Name = "K0_5" Then RotationMenus(n).Symbol = 0
         If sender.Name = "K90_1" Or sender.Name = "K90_2" Or sender.Name = "K90_3" Or sender.Name = "K90_4" Or sender.Name = "K90_5" Then RotationMenus(n).Symbol = 90
@@ -147,13 +147,13 @@ Partial Public Class Dodatkowe_Wypelniacz
             PageRotations(n) = CSng(RotationMenus(n).Symbol)
             ' A change between upright (0/180) and sideways (90/270) swaps width and height. 0 to
             ' 180, or 90 to 270, keeps the same footprint.
-            If (x = 0 Or x = 180) And (CDbl(RotationMenus(n).Symbol) = 90 Or CDbl(RotationMenus(n).Symbol) = 270) Then zmiana = True
-            If (x = 90 Or x = 270) And (CDbl(RotationMenus(n).Symbol) = 0 Or CDbl(RotationMenus(n).Symbol) = 180) Then zmiana = True
+            If (poprzedniObrot = 0 Or poprzedniObrot = 180) And (CDbl(RotationMenus(n).Symbol) = 90 Or CDbl(RotationMenus(n).Symbol) = 270) Then zmiana = True
+            If (poprzedniObrot = 90 Or poprzedniObrot = 270) And (CDbl(RotationMenus(n).Symbol) = 0 Or CDbl(RotationMenus(n).Symbol) = 180) Then zmiana = True
             If zmiana = True Then
                 ' A 100 x 200 area becomes 200 x 100.
-                Dim aa As Single = HighlightWidths(n)
+                Dim staraSzerokosc As Single = HighlightWidths(n)
                 HighlightWidths(n) = HighlightHeights(n)
-                HighlightHeights(n) = aa
+                HighlightHeights(n) = staraSzerokosc
                 Try
                     ' Any exception from the removal is swallowed, so the new annotation below is
                     ' still added.
