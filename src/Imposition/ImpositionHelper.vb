@@ -135,7 +135,7 @@ Module ImpositionHelper
     Public InkSpreadMm As Single
     Public SafeAreaMm As Single
     Public ContentScaleMm As Single
-    Public RowSpacing As Integer
+    Public LoopIndex As Integer
     Public ColumnSpacing As Integer
     Public UsageRows As Integer
     Public UsageColumns As Integer

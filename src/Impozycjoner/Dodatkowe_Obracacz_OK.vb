@@ -394,13 +394,13 @@ tutaj:
             Else
                 theMerge.Keywords = Path.GetFileNameWithoutExtension(sciezka_do_pliku) & SettingsFileWriter.PendingText & ".pdf"
             End If
-            ' The loop counter is ImpositionHelper.RowSpacing itself, so this merge overwrites its
+            ' The loop counter is ImpositionHelper.LoopIndex itself, so this merge overwrites its
             ' value. Empty slots are skipped.
-            For ImpositionHelper.RowSpacing = 1 To tablica_po_obrocie.Length - 1
-                If tablica_po_obrocie(ImpositionHelper.RowSpacing) <> Nothing Then
+            For ImpositionHelper.LoopIndex = 1 To tablica_po_obrocie.Length - 1
+                If tablica_po_obrocie(ImpositionHelper.LoopIndex) <> Nothing Then
                     Try
                         Dim PdfOriginal_theMerge As PdfMerge.PdfDocument
-                        PdfOriginal_theMerge = New PdfMerge.PdfDocument(tablica_po_obrocie(ImpositionHelper.RowSpacing))
+                        PdfOriginal_theMerge = New PdfMerge.PdfDocument(tablica_po_obrocie(ImpositionHelper.LoopIndex))
                         theMerge.Append(PdfOriginal_theMerge, PdfMerge.MergeOptions.None)
                     Catch ex1 As Exception
                         Me.ProgressBar_Postep.Visible = False
@@ -443,13 +443,13 @@ tutaj4:     While Not ImpositionHelper.CanCreateOutputFile(Path.GetDirectoryName
                 End Try
             End If
             ' A file that cannot be deleted gives a warning, and the loop goes on with the rest.
-            For ImpositionHelper.RowSpacing = 1 To tablica_po_obrocie.Length - 1
+            For ImpositionHelper.LoopIndex = 1 To tablica_po_obrocie.Length - 1
                 Try
-                    If File.Exists(tablica_po_obrocie(ImpositionHelper.RowSpacing)) Then
-                        System.IO.File.Delete(tablica_po_obrocie(ImpositionHelper.RowSpacing))
+                    If File.Exists(tablica_po_obrocie(ImpositionHelper.LoopIndex)) Then
+                        System.IO.File.Delete(tablica_po_obrocie(ImpositionHelper.LoopIndex))
                     End If
                 Catch ex2 As Exception
-                    SettingsFileWriter.ShowMessageDialog(Messages.txtNie_mozna_usunac_pliku & " " & tablica_po_obrocie(ImpositionHelper.RowSpacing) & "." & Messages.txtPlik_zajety_inna_aplikacja, Messages.txtOstrzezenie, vbInformation, "", "", "!"c)
+                    SettingsFileWriter.ShowMessageDialog(Messages.txtNie_mozna_usunac_pliku & " " & tablica_po_obrocie(ImpositionHelper.LoopIndex) & "." & Messages.txtPlik_zajety_inna_aplikacja, Messages.txtOstrzezenie, vbInformation, "", "", "!"c)
                 End Try
             Next
             Process.Start(System.IO.Path.GetDirectoryName(System.IO.Path.GetDirectoryName(sciezka_do_pliku) & "\" & Path.GetFileNameWithoutExtension(sciezka_do_pliku) & SettingsFileWriter.PendingText & ".pdf"), CStr(TopMost))

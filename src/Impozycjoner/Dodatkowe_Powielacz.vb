@@ -312,12 +312,12 @@ Public Class Dodatkowe_Powielacz
             Output_File.Keywords = Path.GetFileNameWithoutExtension(Plik_PDF) & SettingsFileWriter.PendingText & ".pdf"
         End If
 
-        ' The loop counter is ImpositionHelper.RowSpacing itself, so that member holds
+        ' The loop counter is ImpositionHelper.LoopIndex itself, so that member holds
         ' Page_Powielony.Length when the loop ends.
-        For ImpositionHelper.RowSpacing = 1 To Page_Powielony.Length - 1 Step 1
-            If Page_Powielony(ImpositionHelper.RowSpacing) <> Nothing Then
+        For ImpositionHelper.LoopIndex = 1 To Page_Powielony.Length - 1 Step 1
+            If Page_Powielony(ImpositionHelper.LoopIndex) <> Nothing Then
                 Try
-                    Dim i_doc As New Merger.PdfDocument(Page_Powielony(ImpositionHelper.RowSpacing))
+                    Dim i_doc As New Merger.PdfDocument(Page_Powielony(ImpositionHelper.LoopIndex))
                     Output_File.Append(i_doc, Merger.MergeOptions.None)
                 Catch ex As Exception
                     ProgressBar_Postep.Visible = False
@@ -362,17 +362,17 @@ Public Class Dodatkowe_Powielacz
         End If
 
         Dim ostatniIndeks As Integer = Page_Powielony.Length - 1
-        ImpositionHelper.RowSpacing = 1
+        ImpositionHelper.LoopIndex = 1
         ' A file that cannot be deleted shows a warning, and the loop goes on to the next file.
-        While ImpositionHelper.RowSpacing <= ostatniIndeks
+        While ImpositionHelper.LoopIndex <= ostatniIndeks
             Try
-                If File.Exists(Page_Powielony(ImpositionHelper.RowSpacing)) Then
-                    File.Delete(Page_Powielony(ImpositionHelper.RowSpacing))
+                If File.Exists(Page_Powielony(ImpositionHelper.LoopIndex)) Then
+                    File.Delete(Page_Powielony(ImpositionHelper.LoopIndex))
                 End If
             Catch ex As Exception
-                SettingsFileWriter.ShowMessageDialog(Messages.txtNie_mozna_usunac_pliku & ": " & Page_Powielony(ImpositionHelper.RowSpacing) & "." & Messages.txtPlik_zajety_inna_aplikacja, Messages.txtOstrzezenie, , "", "", "!"c)
+                SettingsFileWriter.ShowMessageDialog(Messages.txtNie_mozna_usunac_pliku & ": " & Page_Powielony(ImpositionHelper.LoopIndex) & "." & Messages.txtPlik_zajety_inna_aplikacja, Messages.txtOstrzezenie, , "", "", "!"c)
             End Try
-            ImpositionHelper.RowSpacing = ImpositionHelper.RowSpacing + 1
+            ImpositionHelper.LoopIndex = ImpositionHelper.LoopIndex + 1
         End While
 
         ' Opens the containing folder first, then the merged PDF with its default handler.

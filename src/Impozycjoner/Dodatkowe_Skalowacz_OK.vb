@@ -578,17 +578,17 @@ Public Class Dodatkowe_Skalowacz_OK
                 Document_Zbiorczy.Keywords = Path.GetFileNameWithoutExtension(_plikZrodlowy) & SettingsFileWriter.PendingText & ".pdf"
             End If
 
-            ' ImpositionHelper.RowSpacing serves as the loop counter, so its value is overwritten
+            ' ImpositionHelper.LoopIndex serves as the loop counter, so its value is overwritten
             ' here and in the delete loop below.
-            For ImpositionHelper.RowSpacing = 1 To Nazwa_pliku.Length - 1
+            For ImpositionHelper.LoopIndex = 1 To Nazwa_pliku.Length - 1
 
 
-                If (Nazwa_pliku(ImpositionHelper.RowSpacing) <> Nothing) Then
+                If (Nazwa_pliku(ImpositionHelper.LoopIndex) <> Nothing) Then
                     Dim File_zbiorczy As Merger.PdfDocument
                     Try
                         ' A file that fails to open or append ends the whole run. The per-page
                         ' files stay on disk, since deletion comes later.
-                        File_zbiorczy = New Merger.PdfDocument(Nazwa_pliku(ImpositionHelper.RowSpacing))
+                        File_zbiorczy = New Merger.PdfDocument(Nazwa_pliku(ImpositionHelper.LoopIndex))
                         'Robię nowy dokument zbiorczy z pdf plików
                         Document_Zbiorczy.Append(File_zbiorczy, Merger.MergeOptions.None)
                     Catch ex As Exception
@@ -641,15 +641,15 @@ Public Class Dodatkowe_Skalowacz_OK
             End If
 
             'Kasuje pliki indyw.
-            For ImpositionHelper.RowSpacing = 1 To (Nazwa_pliku.Length - 1)
+            For ImpositionHelper.LoopIndex = 1 To (Nazwa_pliku.Length - 1)
                 ' Runs only after the merged file is drawn. A file that cannot be deleted gives a
                 ' warning and the loop moves on.
                 Try
-                    If IO.File.Exists(Nazwa_pliku(ImpositionHelper.RowSpacing)) Then
-                        File.Delete(Nazwa_pliku(ImpositionHelper.RowSpacing))
+                    If IO.File.Exists(Nazwa_pliku(ImpositionHelper.LoopIndex)) Then
+                        File.Delete(Nazwa_pliku(ImpositionHelper.LoopIndex))
                     End If
                 Catch ex As Exception
-                    SettingsFileWriter.ShowMessageDialog(Messages.txtNie_mozna_usunac_pliku & " " & Nazwa_pliku(ImpositionHelper.RowSpacing) & ". " & Messages.txtPlik_zajety_inna_aplikacja, Messages.txtOstrzezenie, , , , "!")
+                    SettingsFileWriter.ShowMessageDialog(Messages.txtNie_mozna_usunac_pliku & " " & Nazwa_pliku(ImpositionHelper.LoopIndex) & ". " & Messages.txtPlik_zajety_inna_aplikacja, Messages.txtOstrzezenie, , , , "!")
                 End Try
             Next
 

@@ -538,13 +538,13 @@ Public Class Dodatkowe_Spadododawacz_OK
                     & SettingsFileWriter.PendingText & ".PDF"
             End If
 
-            ' The loop counter is the shared member ImpositionHelper.RowSpacing, so it keeps the
+            ' The loop counter is the shared member ImpositionHelper.LoopIndex, so it keeps the
             ' last index after the loop. In VB an empty string equals Nothing, so empty slots are
             ' skipped too.
-            For ImpositionHelper.RowSpacing = 1 To Pliki_do_polaczania.Length - 1
-                If Pliki_do_polaczania(ImpositionHelper.RowSpacing) <> Nothing Then
+            For ImpositionHelper.LoopIndex = 1 To Pliki_do_polaczania.Length - 1
+                If Pliki_do_polaczania(ImpositionHelper.LoopIndex) <> Nothing Then
                     Try
-                        Dim imp_Doc_Plik_Doc As New ceTe.DynamicPDF.Merger.PdfDocument(Pliki_do_polaczania(ImpositionHelper.RowSpacing))
+                        Dim imp_Doc_Plik_Doc As New ceTe.DynamicPDF.Merger.PdfDocument(Pliki_do_polaczania(ImpositionHelper.LoopIndex))
                         imp_Doc_Plik_wyjsciowy.Append(imp_Doc_Plik_Doc, ceTe.DynamicPDF.Merger.MergeOptions.None)
                     Catch ex As Exception
                         ProgressBar_Postep.Visible = False
@@ -597,13 +597,13 @@ Public Class Dodatkowe_Spadododawacz_OK
 
             ' Removes the per-page files. A file that cannot be removed only gets a warning, and
             ' the remaining files are still tried.
-            For ImpositionHelper.RowSpacing = 1 To Pliki_do_polaczania.Length - 1
+            For ImpositionHelper.LoopIndex = 1 To Pliki_do_polaczania.Length - 1
                 Try
-                    If IO.File.Exists(Pliki_do_polaczania(ImpositionHelper.RowSpacing)) = True Then
-                        IO.File.Delete(Pliki_do_polaczania(ImpositionHelper.RowSpacing))
+                    If IO.File.Exists(Pliki_do_polaczania(ImpositionHelper.LoopIndex)) = True Then
+                        IO.File.Delete(Pliki_do_polaczania(ImpositionHelper.LoopIndex))
                     End If
                 Catch ex As Exception
-                    SettingsFileWriter.ShowMessageDialog(Messages.txtNie_mozna_usunac_pliku & " " & Pliki_do_polaczania(ImpositionHelper.RowSpacing) & _
+                    SettingsFileWriter.ShowMessageDialog(Messages.txtNie_mozna_usunac_pliku & " " & Pliki_do_polaczania(ImpositionHelper.LoopIndex) & _
                                      "." & Messages.txtPlik_zajety_inna_aplikacja, _
                                      Messages.txtOstrzezenie, Messages.txtPrzycisk_OK_, "", "", "!"c)
                 End Try

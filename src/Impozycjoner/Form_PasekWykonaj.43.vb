@@ -654,29 +654,29 @@ Partial Public Class Form_PasekWykonaj
                 ' Summary files are appended in the same index order, so the summary document
                 ' lists files in the same order as the imposed one.
                 Dim p As Integer = ImpositionHelper.ButtonNameCache.Length - 1
-                ImpositionHelper.RowSpacing = 0
-                Do While ImpositionHelper.RowSpacing <= p
+                ImpositionHelper.LoopIndex = 0
+                Do While ImpositionHelper.LoopIndex <= p
 
-                    ProgressBarX1.Value = ImpositionHelper.RowSpacing + 1
+                    ProgressBarX1.Value = ImpositionHelper.LoopIndex + 1
                     Me.Refresh()
 
-                    If ImpositionHelper.ButtonNameCache(ImpositionHelper.RowSpacing) <> Nothing Then
-                        Dim pdf_doc As New Merger.PdfDocument(ImpositionHelper.ButtonNameCache(ImpositionHelper.RowSpacing))
+                    If ImpositionHelper.ButtonNameCache(ImpositionHelper.LoopIndex) <> Nothing Then
+                        Dim pdf_doc As New Merger.PdfDocument(ImpositionHelper.ButtonNameCache(ImpositionHelper.LoopIndex))
                         k.Append(pdf_doc)
                     End If
 
                     If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
 
                         If SettingsFileWriter.IsLoaded = False And Form_Glowna.RB_TrybOffsetowy.Value = False And Form_Glowna.sb_DodajSummary.Enabled = True And Form_Glowna.sb_DodajSummary.Value = True Then
-                            If ImpositionHelper.natemat(ImpositionHelper.RowSpacing) <> Nothing Then
-                                Dim pdf_doc2 As New Merger.PdfDocument(ImpositionHelper.natemat(ImpositionHelper.RowSpacing))
+                            If ImpositionHelper.natemat(ImpositionHelper.LoopIndex) <> Nothing Then
+                                Dim pdf_doc2 As New Merger.PdfDocument(ImpositionHelper.natemat(ImpositionHelper.LoopIndex))
                                 l.Append(pdf_doc2)
                             End If
                         End If
 
                     End If
 
-                    ImpositionHelper.RowSpacing = ImpositionHelper.RowSpacing + 1
+                    ImpositionHelper.LoopIndex = ImpositionHelper.LoopIndex + 1
 
                 Loop
 
@@ -762,30 +762,30 @@ Partial Public Class Form_PasekWykonaj
                 ProgressBarX1.Text = Messages.txtCzekaj_trwa_usuwanie
                 Me.Refresh()
                 Dim p As Integer = ImpositionHelper.ButtonNameCache.Length - 1
-                ImpositionHelper.RowSpacing = 1
+                ImpositionHelper.LoopIndex = 1
 
-                Do While ImpositionHelper.RowSpacing <= p
+                Do While ImpositionHelper.LoopIndex <= p
 
                     Try
 
                         Do
-                        Loop While Not ImpositionHelper.CanCreateOutputFile(ImpositionHelper.ButtonNameCache(ImpositionHelper.RowSpacing))
+                        Loop While Not ImpositionHelper.CanCreateOutputFile(ImpositionHelper.ButtonNameCache(ImpositionHelper.LoopIndex))
 
 
-                        If IO.File.Exists(ImpositionHelper.ButtonNameCache(ImpositionHelper.RowSpacing)) Then
-                            IO.File.Delete(ImpositionHelper.ButtonNameCache(ImpositionHelper.RowSpacing))
+                        If IO.File.Exists(ImpositionHelper.ButtonNameCache(ImpositionHelper.LoopIndex)) Then
+                            IO.File.Delete(ImpositionHelper.ButtonNameCache(ImpositionHelper.LoopIndex))
                         End If
 
                         Do
-                        Loop While Not ImpositionHelper.CanCreateOutputFile(IO.Path.Combine(IO.Path.GetDirectoryName(ImpositionHelper.PdfVersionText), IO.Path.GetFileName(ImpositionHelper.ButtonNameCache(ImpositionHelper.RowSpacing))))
+                        Loop While Not ImpositionHelper.CanCreateOutputFile(IO.Path.Combine(IO.Path.GetDirectoryName(ImpositionHelper.PdfVersionText), IO.Path.GetFileName(ImpositionHelper.ButtonNameCache(ImpositionHelper.LoopIndex))))
 
 
-                        If IO.File.Exists(Path.Combine(IO.Path.GetDirectoryName(ImpositionHelper.PdfVersionText), IO.Path.GetFileName(ImpositionHelper.ButtonNameCache(ImpositionHelper.RowSpacing)))) Then
-                            IO.File.Delete(Path.Combine(IO.Path.GetDirectoryName(ImpositionHelper.PdfVersionText), IO.Path.GetFileName(ImpositionHelper.ButtonNameCache(ImpositionHelper.RowSpacing))))
+                        If IO.File.Exists(Path.Combine(IO.Path.GetDirectoryName(ImpositionHelper.PdfVersionText), IO.Path.GetFileName(ImpositionHelper.ButtonNameCache(ImpositionHelper.LoopIndex)))) Then
+                            IO.File.Delete(Path.Combine(IO.Path.GetDirectoryName(ImpositionHelper.PdfVersionText), IO.Path.GetFileName(ImpositionHelper.ButtonNameCache(ImpositionHelper.LoopIndex))))
                         End If
                         If SettingsFileWriter.IsLoaded = False And Form_Glowna.RB_TrybOffsetowy.Value = False And Form_Glowna.sb_DodajSummary.Enabled = True And Form_Glowna.sb_DodajSummary.Value = True And SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
-                            If IO.File.Exists(ImpositionHelper.natemat(ImpositionHelper.RowSpacing)) Then
-                                IO.File.Delete(ImpositionHelper.natemat(ImpositionHelper.RowSpacing))
+                            If IO.File.Exists(ImpositionHelper.natemat(ImpositionHelper.LoopIndex)) Then
+                                IO.File.Delete(ImpositionHelper.natemat(ImpositionHelper.LoopIndex))
                             End If
                         End If
 
@@ -793,7 +793,7 @@ Partial Public Class Form_PasekWykonaj
                     End Try
 
 
-                    ImpositionHelper.RowSpacing = ImpositionHelper.RowSpacing + 1
+                    ImpositionHelper.LoopIndex = ImpositionHelper.LoopIndex + 1
                 Loop
 
             End If

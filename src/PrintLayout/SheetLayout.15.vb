@@ -168,33 +168,33 @@ Namespace PrintLayout
                         ' When the current row is 0 and its D6 is not 1, rij2 is -1 and the labels
                         ' keep their previous contents.
                         If rij2 >= 0 Then
-                            ' The loop counter is the shared field ImpositionHelper.RowSpacing, so
+                            ' The loop counter is the shared field ImpositionHelper.LoopIndex, so
                             ' after the second loop it holds SignatureSize + 1.
-                            For ImpositionHelper.RowSpacing = 1 To HalfFoldSize
+                            For ImpositionHelper.LoopIndex = 1 To HalfFoldSize
                                 Dim tmp As String = ""
                                 ' Rotation codes 0, 18, 91 and 27 select a suffix. Any other code
                                 ' leaves the page number without a suffix.
-                                If Form_Glowna.DataGridView_Obroty_M.Item(PageColumnName(ImpositionHelper.RowSpacing), rij2).Value = 0 Then
+                                If Form_Glowna.DataGridView_Obroty_M.Item(PageColumnName(ImpositionHelper.LoopIndex), rij2).Value = 0 Then
                                     tmp = FormPodglad.ObrotyP._0
                                 End If
-                                If Form_Glowna.DataGridView_Obroty_M.Item(PageColumnName(ImpositionHelper.RowSpacing), rij2).Value = 18 Then
+                                If Form_Glowna.DataGridView_Obroty_M.Item(PageColumnName(ImpositionHelper.LoopIndex), rij2).Value = 18 Then
                                     tmp = FormPodglad.ObrotyP._180
                                 End If
-                                If Form_Glowna.DataGridView_Obroty_M.Item(PageColumnName(ImpositionHelper.RowSpacing), rij2).Value = 91 Then
+                                If Form_Glowna.DataGridView_Obroty_M.Item(PageColumnName(ImpositionHelper.LoopIndex), rij2).Value = 91 Then
                                     tmp = FormPodglad.ObrotyP._90CL
                                 End If
-                                If Form_Glowna.DataGridView_Obroty_M.Item(PageColumnName(ImpositionHelper.RowSpacing), rij2).Value = 27 Then
+                                If Form_Glowna.DataGridView_Obroty_M.Item(PageColumnName(ImpositionHelper.LoopIndex), rij2).Value = 27 Then
                                     tmp = FormPodglad.ObrotyP._90CC
                                 End If
 
                                 ' Page values of 0 or less give an empty label, but the cell
                                 ' colour is still copied.
-                                If Form_Glowna.DataGridView_Skladka_M.Item(PageColumnName(ImpositionHelper.RowSpacing), rij2).Value > 0 Then
-                                    LabelTexts(ImpositionHelper.RowSpacing) = Form_Glowna.DataGridView_Skladka_M.Item(PageColumnName(ImpositionHelper.RowSpacing), rij2).Value & tmp
+                                If Form_Glowna.DataGridView_Skladka_M.Item(PageColumnName(ImpositionHelper.LoopIndex), rij2).Value > 0 Then
+                                    LabelTexts(ImpositionHelper.LoopIndex) = Form_Glowna.DataGridView_Skladka_M.Item(PageColumnName(ImpositionHelper.LoopIndex), rij2).Value & tmp
                                 Else
-                                    LabelTexts(ImpositionHelper.RowSpacing) = ""
+                                    LabelTexts(ImpositionHelper.LoopIndex) = ""
                                 End If
-                                RowColors(ImpositionHelper.RowSpacing) = Form_Glowna.DataGridView_Skladka_M.Item(PageColumnName(ImpositionHelper.RowSpacing), rij2).Style.BackColor
+                                RowColors(ImpositionHelper.LoopIndex) = Form_Glowna.DataGridView_Skladka_M.Item(PageColumnName(ImpositionHelper.LoopIndex), rij2).Style.BackColor
 
                             Next
 
@@ -202,26 +202,26 @@ Namespace PrintLayout
                             ' The second half of the labels comes from the next row, read from
                             ' columns 1 onward. Example: with SignatureSize 16 and HalfFoldSize 8,
                             ' label 9 comes from page column 1 of row rij2 + 1.
-                            For ImpositionHelper.RowSpacing = HalfFoldSize + 1 To SignatureSize
+                            For ImpositionHelper.LoopIndex = HalfFoldSize + 1 To SignatureSize
                                 Dim tmp As String = ""
-                                If Form_Glowna.DataGridView_Obroty_M.Item(PageColumnName(ImpositionHelper.RowSpacing - HalfFoldSize), rij2 + 1).Value = 0 Then
+                                If Form_Glowna.DataGridView_Obroty_M.Item(PageColumnName(ImpositionHelper.LoopIndex - HalfFoldSize), rij2 + 1).Value = 0 Then
                                     tmp = FormPodglad.ObrotyP._0
                                 End If
-                                If Form_Glowna.DataGridView_Obroty_M.Item(PageColumnName(ImpositionHelper.RowSpacing - HalfFoldSize), rij2 + 1).Value = 18 Then
+                                If Form_Glowna.DataGridView_Obroty_M.Item(PageColumnName(ImpositionHelper.LoopIndex - HalfFoldSize), rij2 + 1).Value = 18 Then
                                     tmp = FormPodglad.ObrotyP._180
                                 End If
-                                If Form_Glowna.DataGridView_Obroty_M.Item(PageColumnName(ImpositionHelper.RowSpacing - HalfFoldSize), rij2 + 1).Value = 91 Then
+                                If Form_Glowna.DataGridView_Obroty_M.Item(PageColumnName(ImpositionHelper.LoopIndex - HalfFoldSize), rij2 + 1).Value = 91 Then
                                     tmp = FormPodglad.ObrotyP._90CL
                                 End If
-                                If Form_Glowna.DataGridView_Obroty_M.Item(PageColumnName(ImpositionHelper.RowSpacing - HalfFoldSize), rij2 + 1).Value = 27 Then
+                                If Form_Glowna.DataGridView_Obroty_M.Item(PageColumnName(ImpositionHelper.LoopIndex - HalfFoldSize), rij2 + 1).Value = 27 Then
                                     tmp = FormPodglad.ObrotyP._90CC
                                 End If
-                                If Form_Glowna.DataGridView_Skladka_M.Item(PageColumnName(ImpositionHelper.RowSpacing - HalfFoldSize), rij2 + 1).Value > 0 Then
-                                    LabelTexts(ImpositionHelper.RowSpacing) = Form_Glowna.DataGridView_Skladka_M.Item(PageColumnName(ImpositionHelper.RowSpacing - HalfFoldSize), rij2 + 1).Value & tmp
+                                If Form_Glowna.DataGridView_Skladka_M.Item(PageColumnName(ImpositionHelper.LoopIndex - HalfFoldSize), rij2 + 1).Value > 0 Then
+                                    LabelTexts(ImpositionHelper.LoopIndex) = Form_Glowna.DataGridView_Skladka_M.Item(PageColumnName(ImpositionHelper.LoopIndex - HalfFoldSize), rij2 + 1).Value & tmp
                                 Else
-                                    LabelTexts(ImpositionHelper.RowSpacing) = ""
+                                    LabelTexts(ImpositionHelper.LoopIndex) = ""
                                 End If
-                                RowColors(ImpositionHelper.RowSpacing) = Form_Glowna.DataGridView_Skladka_M.Item(PageColumnName(ImpositionHelper.RowSpacing - HalfFoldSize), rij2 + 1).Style.BackColor
+                                RowColors(ImpositionHelper.LoopIndex) = Form_Glowna.DataGridView_Skladka_M.Item(PageColumnName(ImpositionHelper.LoopIndex - HalfFoldSize), rij2 + 1).Style.BackColor
                             Next
 
                             Form_Glowna.Label1.Text = Messages.txtArkusz & ": " & CStr(Form_Glowna.DataGridView_Skladka_M.Item("Arkusz", rij2).Value) & ", " & Messages.txtStrona & ": " & CStr(Form_Glowna.DataGridView_Skladka_M.Item("D6", rij2).Value) & " = " & CStr(Form_Glowna.DataGridView_Skladka_M.Item("D4", rij2).Value) & "Strona A"
@@ -235,26 +235,26 @@ Namespace PrintLayout
                         Form_Glowna.Viewer2M.ZoomMode = CType(3, O2S.Components.PDFView4NET.PDFZoomMode)
 
                         rij = Form_Glowna.DataGridView_Skladka_M.CurrentCellAddress.Y
-                        For ImpositionHelper.RowSpacing = 1 To HalfFoldSize
+                        For ImpositionHelper.LoopIndex = 1 To HalfFoldSize
                             Dim tmp As String = ""
-                            If Form_Glowna.DataGridView_Obroty_M.Item(PageColumnName(ImpositionHelper.RowSpacing), rij).Value = 0 Then
+                            If Form_Glowna.DataGridView_Obroty_M.Item(PageColumnName(ImpositionHelper.LoopIndex), rij).Value = 0 Then
                                 tmp = FormPodglad.ObrotyP._0
                             End If
-                            If Form_Glowna.DataGridView_Obroty_M.Item(PageColumnName(ImpositionHelper.RowSpacing), rij).Value = 18 Then
+                            If Form_Glowna.DataGridView_Obroty_M.Item(PageColumnName(ImpositionHelper.LoopIndex), rij).Value = 18 Then
                                 tmp = FormPodglad.ObrotyP._180
                             End If
-                            If Form_Glowna.DataGridView_Obroty_M.Item(PageColumnName(ImpositionHelper.RowSpacing), rij).Value = 91 Then
+                            If Form_Glowna.DataGridView_Obroty_M.Item(PageColumnName(ImpositionHelper.LoopIndex), rij).Value = 91 Then
                                 tmp = FormPodglad.ObrotyP._90CL
                             End If
-                            If Form_Glowna.DataGridView_Obroty_M.Item(PageColumnName(ImpositionHelper.RowSpacing), rij).Value = 27 Then
+                            If Form_Glowna.DataGridView_Obroty_M.Item(PageColumnName(ImpositionHelper.LoopIndex), rij).Value = 27 Then
                                 tmp = FormPodglad.ObrotyP._90CC
                             End If
-                            If Form_Glowna.DataGridView_Skladka_M.Item(PageColumnName(ImpositionHelper.RowSpacing), rij).Value > 0 Then
-                                LabelTexts(ImpositionHelper.RowSpacing) = Form_Glowna.DataGridView_Skladka_M.Item(PageColumnName(ImpositionHelper.RowSpacing), rij).Value & tmp
+                            If Form_Glowna.DataGridView_Skladka_M.Item(PageColumnName(ImpositionHelper.LoopIndex), rij).Value > 0 Then
+                                LabelTexts(ImpositionHelper.LoopIndex) = Form_Glowna.DataGridView_Skladka_M.Item(PageColumnName(ImpositionHelper.LoopIndex), rij).Value & tmp
                             Else
-                                LabelTexts(ImpositionHelper.RowSpacing) = ""
+                                LabelTexts(ImpositionHelper.LoopIndex) = ""
                             End If
-                            RowColors(ImpositionHelper.RowSpacing) = Form_Glowna.DataGridView_Skladka_M.Item(PageColumnName(ImpositionHelper.RowSpacing), rij).Style.BackColor
+                            RowColors(ImpositionHelper.LoopIndex) = Form_Glowna.DataGridView_Skladka_M.Item(PageColumnName(ImpositionHelper.LoopIndex), rij).Style.BackColor
                         Next
                         Form_Glowna.Label1.Text = Messages.txtArkusz & ": " & CStr(Form_Glowna.DataGridView_Skladka_M.Item("Arkusz", rij).Value) & " = " & CStr(Form_Glowna.DataGridView_Skladka_M.Item("D4", rij).Value) & "Strona A"
                     End If

@@ -18,14 +18,14 @@ Partial Module SheetLayout
             If mode = "s" Then FillLinearPositions(pageCount)
             If mode = Resources2.StringTable.LookupText(56770) Then FillStridedPositions(pageCount)
             Dim colorSlots As Integer() = New Integer(SignatureSize) {}
-            Dim slotLimit = SignatureSize : Imposition.ImpositionHelper.RowSpacing = 1
-            ' RowSpacing is reused as a loop counter. colorSlots(r) ends up holding the last
+            Dim slotLimit = SignatureSize : Imposition.ImpositionHelper.LoopIndex = 1
+            ' LoopIndex is the loop counter. colorSlots(r) ends up holding the last
             ' position whose ColorIndexes equals r, or 0 if none does.
-            Do While Imposition.ImpositionHelper.RowSpacing <= slotLimit : Dim positionLimit = SignatureSize : index = 1
+            Do While Imposition.ImpositionHelper.LoopIndex <= slotLimit : Dim positionLimit = SignatureSize : index = 1
                 Do While index <= positionLimit
-                    If ColorIndexes(index) = Imposition.ImpositionHelper.RowSpacing Then colorSlots(Imposition.ImpositionHelper.RowSpacing) = index
+                    If ColorIndexes(index) = Imposition.ImpositionHelper.LoopIndex Then colorSlots(Imposition.ImpositionHelper.LoopIndex) = index
                     index += 1 : Loop
-                Imposition.ImpositionHelper.RowSpacing += 1 : Loop
+                Imposition.ImpositionHelper.LoopIndex += 1 : Loop
             ' Column 1 of each table holds the first sheet. Any size not listed leaves all codes
             ' at 0.
             Select Case SignatureSize
@@ -66,16 +66,16 @@ Partial Module SheetLayout
                         ' For SignatureSize 1, CInt(0.5) rounds to 0, so no numbered cells are
                         ' written on either row.
                         Dim halfCount = CInt(SignatureSize / 2)
-                        Imposition.ImpositionHelper.RowSpacing = 1
-                        Do While Imposition.ImpositionHelper.RowSpacing <= halfCount
+                        Imposition.ImpositionHelper.LoopIndex = 1
+                        Do While Imposition.ImpositionHelper.LoopIndex <= halfCount
                             ' Adds firstPage - 1 to turn a position within the range into a real
                             ' page number. With firstPage 17, minimum 1 shows page 17.
-                            My.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Value = GroupMinimums(Imposition.ImpositionHelper.RowSpacing) + firstPage - 1
-                            My.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Style.BackColor = RowColors(Imposition.ImpositionHelper.RowSpacing)
-                            My.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Style.SelectionBackColor = RowColors(Imposition.ImpositionHelper.RowSpacing)
-                            My.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Style.SelectionForeColor = Color.Black
-                            My.Forms.Form_Glowna.DataGridView_Obroty_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Value = GroupTotals(Imposition.ImpositionHelper.RowSpacing)
-                            Imposition.ImpositionHelper.RowSpacing += 1
+                            My.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.LoopIndex), rowCount - 1).Value = GroupMinimums(Imposition.ImpositionHelper.LoopIndex) + firstPage - 1
+                            My.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.LoopIndex), rowCount - 1).Style.BackColor = RowColors(Imposition.ImpositionHelper.LoopIndex)
+                            My.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.LoopIndex), rowCount - 1).Style.SelectionBackColor = RowColors(Imposition.ImpositionHelper.LoopIndex)
+                            My.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.LoopIndex), rowCount - 1).Style.SelectionForeColor = Color.Black
+                            My.Forms.Form_Glowna.DataGridView_Obroty_M(PageColumnName(Imposition.ImpositionHelper.LoopIndex), rowCount - 1).Value = GroupTotals(Imposition.ImpositionHelper.LoopIndex)
+                            Imposition.ImpositionHelper.LoopIndex += 1
                         Loop
                     End If
                     If pass = 2 Then
@@ -89,16 +89,16 @@ Partial Module SheetLayout
                         My.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(60008), rowCount - 1).Value = value
                         My.Forms.Form_Glowna.DataGridView_Skladka_M(Resources2.StringTable.LookupText(56644), rowCount - 1).Value = Imposition.ImpositionHelper.PaperSizeName
                         Dim halfCount = CInt(SignatureSize / 2)
-                        Imposition.ImpositionHelper.RowSpacing = 1
-                        Do While Imposition.ImpositionHelper.RowSpacing <= halfCount
+                        Imposition.ImpositionHelper.LoopIndex = 1
+                        Do While Imposition.ImpositionHelper.LoopIndex <= halfCount
                             ' The second row shows the upper half of the slots. For SignatureSize
                             ' 8, page columns 1 to 4 show slots 5 to 8.
-                            My.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Value = GroupMinimums(Imposition.ImpositionHelper.RowSpacing + SignatureSize / 2) + firstPage - 1
-                            My.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Style.BackColor = RowColors(Imposition.ImpositionHelper.RowSpacing + SignatureSize / 2)
-                            My.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Style.SelectionBackColor = RowColors(Imposition.ImpositionHelper.RowSpacing + SignatureSize / 2)
-                            My.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Style.SelectionForeColor = Color.Black
-                            My.Forms.Form_Glowna.DataGridView_Obroty_M(PageColumnName(Imposition.ImpositionHelper.RowSpacing), rowCount - 1).Value = GroupTotals(Imposition.ImpositionHelper.RowSpacing + SignatureSize / 2)
-                            Imposition.ImpositionHelper.RowSpacing += 1
+                            My.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.LoopIndex), rowCount - 1).Value = GroupMinimums(Imposition.ImpositionHelper.LoopIndex + SignatureSize / 2) + firstPage - 1
+                            My.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.LoopIndex), rowCount - 1).Style.BackColor = RowColors(Imposition.ImpositionHelper.LoopIndex + SignatureSize / 2)
+                            My.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.LoopIndex), rowCount - 1).Style.SelectionBackColor = RowColors(Imposition.ImpositionHelper.LoopIndex + SignatureSize / 2)
+                            My.Forms.Form_Glowna.DataGridView_Skladka_M(PageColumnName(Imposition.ImpositionHelper.LoopIndex), rowCount - 1).Style.SelectionForeColor = Color.Black
+                            My.Forms.Form_Glowna.DataGridView_Obroty_M(PageColumnName(Imposition.ImpositionHelper.LoopIndex), rowCount - 1).Value = GroupTotals(Imposition.ImpositionHelper.LoopIndex + SignatureSize / 2)
+                            Imposition.ImpositionHelper.LoopIndex += 1
                         Loop
                     End If
                 Next

@@ -60,17 +60,17 @@ Partial Module SheetLayout
                 Dim lastIndex As Integer
 
                 lastIndex = SignatureSize
-                ImpositionHelper.RowSpacing = 1
+                ImpositionHelper.LoopIndex = 1
                 ' Builds the inverse of ColorIndexes, so order(k) is the position whose colour
                 ' index is k. With duplicate indexes the highest position wins, and an index no
                 ' position uses leaves order(k) at 0.
-                Do While ImpositionHelper.RowSpacing <= lastIndex
+                Do While ImpositionHelper.LoopIndex <= lastIndex
                     For idx = 1 To SignatureSize
-                        If ColorIndexes(idx) = ImpositionHelper.RowSpacing Then
-                            order(ImpositionHelper.RowSpacing) = idx
+                        If ColorIndexes(idx) = ImpositionHelper.LoopIndex Then
+                            order(ImpositionHelper.LoopIndex) = idx
                         End If
                     Next
-                    ImpositionHelper.RowSpacing = ImpositionHelper.RowSpacing + 1
+                    ImpositionHelper.LoopIndex = ImpositionHelper.LoopIndex + 1
                 Loop
 
 
@@ -164,17 +164,17 @@ Partial Module SheetLayout
                                 ' The front row shows positions 1..N/2 and the back row shows
                                 ' N/2+1..N, both in the same grid columns. For size 16 that is 1–8
                                 ' and 9–16.
-                                For ImpositionHelper.RowSpacing = 1 To ((SignatureSize / 2))
+                                For ImpositionHelper.LoopIndex = 1 To ((SignatureSize / 2))
                                     ' Table values count from 1 within the range, and adding
                                     ' firstPage - 1 turns them into real page numbers. For
                                     ' example, relative page 5 with firstPage 33 shows as 37.
-                                    Form_Glowna.DataGridView_Skladka_M(PageColumnName(ImpositionHelper.RowSpacing), rowCount - 1).Value = GroupMinimums(ImpositionHelper.RowSpacing) + firstPage - 1
-                                    Form_Glowna.DataGridView_Skladka_M(PageColumnName(ImpositionHelper.RowSpacing), rowCount - 1).Style.BackColor = RowColors(ImpositionHelper.RowSpacing)
-                                    Form_Glowna.DataGridView_Skladka_M(PageColumnName(ImpositionHelper.RowSpacing), rowCount - 1).Style.SelectionBackColor = RowColors(ImpositionHelper.RowSpacing)
-                                    Form_Glowna.DataGridView_Skladka_M(PageColumnName(ImpositionHelper.RowSpacing), rowCount - 1).Style.SelectionForeColor = Color.Black
+                                    Form_Glowna.DataGridView_Skladka_M(PageColumnName(ImpositionHelper.LoopIndex), rowCount - 1).Value = GroupMinimums(ImpositionHelper.LoopIndex) + firstPage - 1
+                                    Form_Glowna.DataGridView_Skladka_M(PageColumnName(ImpositionHelper.LoopIndex), rowCount - 1).Style.BackColor = RowColors(ImpositionHelper.LoopIndex)
+                                    Form_Glowna.DataGridView_Skladka_M(PageColumnName(ImpositionHelper.LoopIndex), rowCount - 1).Style.SelectionBackColor = RowColors(ImpositionHelper.LoopIndex)
+                                    Form_Glowna.DataGridView_Skladka_M(PageColumnName(ImpositionHelper.LoopIndex), rowCount - 1).Style.SelectionForeColor = Color.Black
                                     ' Totals are keyed by position, not by the sorted rank used
                                     ' for the page numbers.
-                                    Form_Glowna.DataGridView_Obroty_M(PageColumnName(ImpositionHelper.RowSpacing), rowCount - 1).Value = GroupTotals(ImpositionHelper.RowSpacing)
+                                    Form_Glowna.DataGridView_Obroty_M(PageColumnName(ImpositionHelper.LoopIndex), rowCount - 1).Value = GroupTotals(ImpositionHelper.LoopIndex)
                                 Next
                             End If
 
@@ -190,15 +190,15 @@ Partial Module SheetLayout
                                 Form_Glowna.DataGridView_Skladka_M(StringTable.LookupText(60008), rowCount - 1).Value = sheetLabel
                                 Form_Glowna.DataGridView_Skladka_M(StringTable.LookupText(56644), rowCount - 1).Value = ImpositionHelper.PaperSizeName
 
-                                For ImpositionHelper.RowSpacing = 1 To ((SignatureSize / 2))
+                                For ImpositionHelper.LoopIndex = 1 To ((SignatureSize / 2))
                                     ' The "/" yields a Double, so CInt turns the shifted position
                                     ' back into an index.
-                                    Form_Glowna.DataGridView_Skladka_M(PageColumnName(ImpositionHelper.RowSpacing), rowCount - 1).Value = GroupMinimums(CInt(ImpositionHelper.RowSpacing + SignatureSize / 2)) + firstPage - 1
+                                    Form_Glowna.DataGridView_Skladka_M(PageColumnName(ImpositionHelper.LoopIndex), rowCount - 1).Value = GroupMinimums(CInt(ImpositionHelper.LoopIndex + SignatureSize / 2)) + firstPage - 1
 
-                                    Form_Glowna.DataGridView_Skladka_M(PageColumnName(ImpositionHelper.RowSpacing), rowCount - 1).Style.BackColor = RowColors(CInt(ImpositionHelper.RowSpacing + SignatureSize / 2))
-                                    Form_Glowna.DataGridView_Skladka_M(PageColumnName(ImpositionHelper.RowSpacing), rowCount - 1).Style.SelectionBackColor = RowColors(CInt(ImpositionHelper.RowSpacing + SignatureSize / 2))
-                                    Form_Glowna.DataGridView_Skladka_M(PageColumnName(ImpositionHelper.RowSpacing), rowCount - 1).Style.SelectionForeColor = Color.Black
-                                    Form_Glowna.DataGridView_Obroty_M(PageColumnName(ImpositionHelper.RowSpacing), rowCount - 1).Value = GroupTotals(CInt(ImpositionHelper.RowSpacing + SignatureSize / 2))
+                                    Form_Glowna.DataGridView_Skladka_M(PageColumnName(ImpositionHelper.LoopIndex), rowCount - 1).Style.BackColor = RowColors(CInt(ImpositionHelper.LoopIndex + SignatureSize / 2))
+                                    Form_Glowna.DataGridView_Skladka_M(PageColumnName(ImpositionHelper.LoopIndex), rowCount - 1).Style.SelectionBackColor = RowColors(CInt(ImpositionHelper.LoopIndex + SignatureSize / 2))
+                                    Form_Glowna.DataGridView_Skladka_M(PageColumnName(ImpositionHelper.LoopIndex), rowCount - 1).Style.SelectionForeColor = Color.Black
+                                    Form_Glowna.DataGridView_Obroty_M(PageColumnName(ImpositionHelper.LoopIndex), rowCount - 1).Value = GroupTotals(CInt(ImpositionHelper.LoopIndex + SignatureSize / 2))
                                 Next
                             End If
                         Next

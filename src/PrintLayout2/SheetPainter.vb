@@ -157,13 +157,13 @@ Module SheetPainter
 
         End If
 
-        ' ImpositionHelper.RowSpacing is a shared field used as the loop counter, so its value is
+        ' ImpositionHelper.LoopIndex is a shared field used as the loop counter, so its value is
         ' overwritten for any code that reads it later. Selection colours copy the back colours so
         ' selected cells keep their look. Columns are addressed by name (PageColumnName), not by
         ' index.
-        For ImpositionHelper.RowSpacing = 1 To SheetLayout.SignatureSize / 2
-            Form_Glowna.DataGridView_Skladka_M(SheetLayout.PageColumnName(ImpositionHelper.RowSpacing), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionBackColor = Form_Glowna.DataGridView_Skladka_M(SheetLayout.PageColumnName(ImpositionHelper.RowSpacing), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor
-            Form_Glowna.DataGridView_Skladka_M(SheetLayout.PageColumnName(ImpositionHelper.RowSpacing), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionForeColor = System.Drawing.Color.Black
+        For ImpositionHelper.LoopIndex = 1 To SheetLayout.SignatureSize / 2
+            Form_Glowna.DataGridView_Skladka_M(SheetLayout.PageColumnName(ImpositionHelper.LoopIndex), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionBackColor = Form_Glowna.DataGridView_Skladka_M(SheetLayout.PageColumnName(ImpositionHelper.LoopIndex), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor
+            Form_Glowna.DataGridView_Skladka_M(SheetLayout.PageColumnName(ImpositionHelper.LoopIndex), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionForeColor = System.Drawing.Color.Black
         Next
 
 
@@ -214,10 +214,10 @@ Module SheetPainter
 
         Form_Glowna.DataGridView_Skladka_M(0, Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor = System.Drawing.Color.Gold
 
-        ' This loop also uses the shared field ImpositionHelper.RowSpacing as its counter and
+        ' This loop also uses the shared field ImpositionHelper.LoopIndex as its counter and
         ' leaves it changed.
-        For ImpositionHelper.RowSpacing = 1 To 4
-            Form_Glowna.DataGridView_Skladka_M(ImpositionHelper.RowSpacing, Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor = System.Drawing.Color.LightGray
+        For ImpositionHelper.LoopIndex = 1 To 4
+            Form_Glowna.DataGridView_Skladka_M(ImpositionHelper.LoopIndex, Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor = System.Drawing.Color.LightGray
         Next
 
         If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) Then
@@ -262,9 +262,9 @@ Module SheetPainter
         End If
 
 
-        For ImpositionHelper.RowSpacing = 1 To SheetLayout.SignatureSize / 2
-            Form_Glowna.DataGridView_Skladka_M(SheetLayout.PageColumnName(ImpositionHelper.RowSpacing), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionBackColor = Form_Glowna.DataGridView_Skladka_M(SheetLayout.PageColumnName(ImpositionHelper.RowSpacing), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor
-            Form_Glowna.DataGridView_Skladka_M(SheetLayout.PageColumnName(ImpositionHelper.RowSpacing), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionForeColor = System.Drawing.Color.Black
+        For ImpositionHelper.LoopIndex = 1 To SheetLayout.SignatureSize / 2
+            Form_Glowna.DataGridView_Skladka_M(SheetLayout.PageColumnName(ImpositionHelper.LoopIndex), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionBackColor = Form_Glowna.DataGridView_Skladka_M(SheetLayout.PageColumnName(ImpositionHelper.LoopIndex), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.BackColor
+            Form_Glowna.DataGridView_Skladka_M(SheetLayout.PageColumnName(ImpositionHelper.LoopIndex), Form_Glowna.DataGridView_Skladka_M.RowCount - 1).Style.SelectionForeColor = System.Drawing.Color.Black
         Next
 
         ' This must match the Gold set on column 0 above.

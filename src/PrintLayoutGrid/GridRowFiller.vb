@@ -128,12 +128,12 @@ Module GridRowFiller
 
         Form_Glowna.DataGridView_Skladka_M.Item(0, (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.Gold
 
-        ' ImpositionHelper.RowSpacing is a shared field, and it is used as the loop variable here
+        ' ImpositionHelper.LoopIndex is a shared field, and it is used as the loop variable here
         ' and again below. After this sub returns it holds one past the last loop bound that ran,
         ' not the value it had on entry. Any code that reads it afterwards sees that leftover
         ' value.
-        For ImpositionHelper.RowSpacing = 1 To 4
-            Form_Glowna.DataGridView_Skladka_M.Item((ImpositionHelper.RowSpacing), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.LightGray
+        For ImpositionHelper.LoopIndex = 1 To 4
+            Form_Glowna.DataGridView_Skladka_M.Item((ImpositionHelper.LoopIndex), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor = Color.LightGray
         Next
 
         ' Naswietlarkaa(0) is compared as a string. When neither the mode nor the code matches,
@@ -220,9 +220,9 @@ Module GridRowFiller
 
         End If
 
-        For ImpositionHelper.RowSpacing = 1 To (SheetLayout.SignatureSize / 2)
-            Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(ImpositionHelper.RowSpacing), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.SelectionBackColor = Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(ImpositionHelper.RowSpacing), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor
-            Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(ImpositionHelper.RowSpacing), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.SelectionForeColor = Color.Black
+        For ImpositionHelper.LoopIndex = 1 To (SheetLayout.SignatureSize / 2)
+            Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(ImpositionHelper.LoopIndex), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.SelectionBackColor = Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(ImpositionHelper.LoopIndex), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.BackColor
+            Form_Glowna.DataGridView_Skladka_M.Item(SheetLayout.PageColumnName(ImpositionHelper.LoopIndex), (Form_Glowna.DataGridView_Skladka_M.RowCount - 1)).Style.SelectionForeColor = Color.Black
 
         Next
         ' The loop above covers only page columns 1 onward. Column 0 is Gold from earlier, so it gets
