@@ -34,7 +34,7 @@ Partial Module GridLabelModule
 
     ''' <summary>
     ''' VB array bounds are upper limits, so (0, 0, 1) gives one cell for each of two pages. The
-    ''' last index is always the page tile, 0 or 1, matching the e passed to CreatePagePanel.
+    ''' last index is always the page tile, 0 or 1, matching the page passed to CreatePagePanel.
     ''' </summary>
     Public Step1Labels(,,) As DevComponents.DotNetBar.LabelX = New DevComponents.DotNetBar.LabelX(0, 0, 1) {}
     Public Step1Visible(,,) As Boolean = New Boolean(0, 0, 1) {}
@@ -156,105 +156,105 @@ Partial Module GridLabelModule
     Public GridSevenLabel(,,) As String = New String(0, 0, 1) {}
 
     ''' <summary>
-    ''' Builds the clickable tile for page e, then resets the state of every nested level below it.
-    ''' e must be 0 or 1. Any other value overruns the last bound of ColumnPanels and throws
+    ''' Builds the clickable tile for the given page, then resets the state of every nested level below it.
+    ''' page must be 0 or 1. Any other value overruns the last bound of ColumnPanels and throws
     ''' IndexOutOfRangeException.
     ''' </summary>
-    Public Sub CreatePagePanel(ByVal e As Int32)
+    Public Sub CreatePagePanel(ByVal page As Int32)
 
         ' Disposing a control also removes it from its parent's Controls collection. Without this,
         ' building a tile again would leave the old panel stacked in the host panel.
-        If ColumnPanels(0, 0, e) IsNot Nothing Then ColumnPanels(0, 0, e).Dispose()
-        ColumnPanels(0, 0, e) = New System.Windows.Forms.TableLayoutPanel
+        If ColumnPanels(0, 0, page) IsNot Nothing Then ColumnPanels(0, 0, page).Dispose()
+        ColumnPanels(0, 0, page) = New System.Windows.Forms.TableLayoutPanel
 
         ' The host panel is chosen only for 0 or 1, so a tile is never placed on the wrong page.
-        If e = 0 Then Form_WyborKreatora.Panel_Strona1_Kreator.Controls.Add(ColumnPanels(0, 0, e))
-        If e = 1 Then Form_WyborKreatora.Panel_Strona2_Kreator.Controls.Add(ColumnPanels(0, 0, e))
+        If page = 0 Then Form_WyborKreatora.Panel_Strona1_Kreator.Controls.Add(ColumnPanels(0, 0, page))
+        If page = 1 Then Form_WyborKreatora.Panel_Strona2_Kreator.Controls.Add(ColumnPanels(0, 0, page))
 
-        ColumnPanels(0, 0, e).Dock = System.Windows.Forms.DockStyle.Fill
-        ColumnPanels(0, 0, e).Visible = True
-        ColumnPanels(0, 0, e).AutoScroll = False
+        ColumnPanels(0, 0, page).Dock = System.Windows.Forms.DockStyle.Fill
+        ColumnPanels(0, 0, page).Visible = True
+        ColumnPanels(0, 0, page).AutoScroll = False
         ' The page number is appended so the two tiles get distinct control names.
-        ColumnPanels(0, 0, e).Name = "K_g8GgLKPtQeP6rjpT" & e
-        ColumnPanels(0, 0, e).BackColor = System.Drawing.Color.Transparent
-        ColumnPanels(0, 0, e).CellBorderStyle = System.Windows.Forms.TableLayoutPanelCellBorderStyle.None
-        ColumnPanels(0, 0, e).ColumnCount = 1
+        ColumnPanels(0, 0, page).Name = "K_g8GgLKPtQeP6rjpT" & page
+        ColumnPanels(0, 0, page).BackColor = System.Drawing.Color.Transparent
+        ColumnPanels(0, 0, page).CellBorderStyle = System.Windows.Forms.TableLayoutPanelCellBorderStyle.None
+        ColumnPanels(0, 0, page).ColumnCount = 1
         ' There is only one column and one row, so the 50 percent style still gives that single
         ' cell the whole panel.
-        ColumnPanels(0, 0, e).ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
-        ColumnPanels(0, 0, e).RowCount = 1
-        ColumnPanels(0, 0, e).RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
-        ColumnPanels(0, 0, e).Padding = New System.Windows.Forms.Padding(0, 0, 0, 0)
-        ColumnPanels(0, 0, e).Margin = New System.Windows.Forms.Padding(0, 0, 0, 0)
+        ColumnPanels(0, 0, page).ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        ColumnPanels(0, 0, page).RowCount = 1
+        ColumnPanels(0, 0, page).RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        ColumnPanels(0, 0, page).Padding = New System.Windows.Forms.Padding(0, 0, 0, 0)
+        ColumnPanels(0, 0, page).Margin = New System.Windows.Forms.Padding(0, 0, 0, 0)
 
         ' A new label is created on every call. The DoubleClick handler below is therefore
         ' attached once per label and never twice to the same one.
-        FifthOwner(0, 0, e) = New DevComponents.DotNetBar.LabelX
-        ColumnPanels(0, 0, e).Controls.Add(FifthOwner(0, 0, e), 0, 0)
-        FifthOwner(0, 0, e).Name = "aCOqRv41Mhuo3tFXho" & e
-        FifthOwner(0, 0, e).BackgroundStyle.BackColor = System.Drawing.Color.White
-        FifthOwner(0, 0, e).BackColor = System.Drawing.Color.Transparent
-        FifthOwner(0, 0, e).ForeColor = System.Drawing.Color.Black
-        FifthOwner(0, 0, e).BackgroundStyle.Border = DevComponents.DotNetBar.eStyleBorderType.Solid
-        FifthOwner(0, 0, e).BackgroundStyle.BorderWidth = 1
-        FifthOwner(0, 0, e).BackgroundStyle.BorderColor = System.Drawing.Color.DimGray
-        FifthOwner(0, 0, e).Visible = True
-        FifthOwner(0, 0, e).AntiAlias = True
-        FifthOwner(0, 0, e).TextAlignment = System.Drawing.StringAlignment.Center
+        FifthOwner(0, 0, page) = New DevComponents.DotNetBar.LabelX
+        ColumnPanels(0, 0, page).Controls.Add(FifthOwner(0, 0, page), 0, 0)
+        FifthOwner(0, 0, page).Name = "aCOqRv41Mhuo3tFXho" & page
+        FifthOwner(0, 0, page).BackgroundStyle.BackColor = System.Drawing.Color.White
+        FifthOwner(0, 0, page).BackColor = System.Drawing.Color.Transparent
+        FifthOwner(0, 0, page).ForeColor = System.Drawing.Color.Black
+        FifthOwner(0, 0, page).BackgroundStyle.Border = DevComponents.DotNetBar.eStyleBorderType.Solid
+        FifthOwner(0, 0, page).BackgroundStyle.BorderWidth = 1
+        FifthOwner(0, 0, page).BackgroundStyle.BorderColor = System.Drawing.Color.DimGray
+        FifthOwner(0, 0, page).Visible = True
+        FifthOwner(0, 0, page).AntiAlias = True
+        FifthOwner(0, 0, page).TextAlignment = System.Drawing.StringAlignment.Center
         ' The tile text is always LabelPrefix followed by "x". LabelSuffix is not used here.
-        FifthOwner(0, 0, e).Text = LabelPrefix & "x"
-        FifthOwner(0, 0, e).Dock = System.Windows.Forms.DockStyle.Fill
-        FifthOwner(0, 0, e).Padding = New System.Windows.Forms.Padding(0, 0, 0, 0)
-        FifthOwner(0, 0, e).Margin = New System.Windows.Forms.Padding(0, 0, 0, 0)
+        FifthOwner(0, 0, page).Text = LabelPrefix & "x"
+        FifthOwner(0, 0, page).Dock = System.Windows.Forms.DockStyle.Fill
+        FifthOwner(0, 0, page).Padding = New System.Windows.Forms.Padding(0, 0, 0, 0)
+        FifthOwner(0, 0, page).Margin = New System.Windows.Forms.Padding(0, 0, 0, 0)
         ' The font size comes from the label's shorter side divided by DefaultDpi, so the text
         ' scales with the tile. The size is read right after docking, so it is whatever the label
         ' measures at that moment. The Font constructor rejects a size of zero or less, so the
         ' shorter side must be positive here. The last argument is the GDI character set.
-        If FifthOwner(0, 0, e).Width > FifthOwner(0, 0, e).Height Then
-            FifthOwner(0, 0, e).Font = New System.Drawing.Font("Arial", CType(FifthOwner(0, 0, e).Height / Imposition.ImpositionHelper.DefaultDpi, Single), System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        If FifthOwner(0, 0, page).Width > FifthOwner(0, 0, page).Height Then
+            FifthOwner(0, 0, page).Font = New System.Drawing.Font("Arial", CType(FifthOwner(0, 0, page).Height / Imposition.ImpositionHelper.DefaultDpi, Single), System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
         Else
-            FifthOwner(0, 0, e).Font = New System.Drawing.Font("Arial", CType(FifthOwner(0, 0, e).Width / Imposition.ImpositionHelper.DefaultDpi, Single), System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+            FifthOwner(0, 0, page).Font = New System.Drawing.Font("Arial", CType(FifthOwner(0, 0, page).Width / Imposition.ImpositionHelper.DefaultDpi, Single), System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
         End If
 
         ' For a side-by-side spread, the dashed divider goes on the edge the two tiles share: the
         ' right edge of page 0 and the left edge of page 1.
         If ShowSideBorders Then
-            If e = 0 Then
-                FifthOwner(0, 0, e).BackgroundStyle.BorderRightWidth = 2
-                FifthOwner(0, 0, e).BackgroundStyle.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Dash
+            If page = 0 Then
+                FifthOwner(0, 0, page).BackgroundStyle.BorderRightWidth = 2
+                FifthOwner(0, 0, page).BackgroundStyle.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Dash
             End If
-            If e = 1 Then
-                FifthOwner(0, 0, e).BackgroundStyle.BorderLeftWidth = 2
-                FifthOwner(0, 0, e).BackgroundStyle.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Dash
+            If page = 1 Then
+                FifthOwner(0, 0, page).BackgroundStyle.BorderLeftWidth = 2
+                FifthOwner(0, 0, page).BackgroundStyle.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Dash
             End If
         End If
 
         ' For stacked pages, the divider goes on the bottom of page 0 and the top of page 1. Both
         ' flags can be set at once, and then each tile gets two dashed edges.
         If ExtraLayerEnabledB Then
-            If e = 0 Then
-                FifthOwner(0, 0, e).BackgroundStyle.BorderBottomWidth = 2
-                FifthOwner(0, 0, e).BackgroundStyle.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Dash
+            If page = 0 Then
+                FifthOwner(0, 0, page).BackgroundStyle.BorderBottomWidth = 2
+                FifthOwner(0, 0, page).BackgroundStyle.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Dash
             End If
-            If e = 1 Then
-                FifthOwner(0, 0, e).BackgroundStyle.BorderTopWidth = 2
-                FifthOwner(0, 0, e).BackgroundStyle.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Dash
+            If page = 1 Then
+                FifthOwner(0, 0, page).BackgroundStyle.BorderTopWidth = 2
+                FifthOwner(0, 0, page).BackgroundStyle.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Dash
             End If
         End If
 
         ' The lambda forwards to the form's handler, so sender is still the label that was
         ' clicked.
-        AddHandler FifthOwner(0, 0, e).DoubleClick, Sub(sender As Object, args As EventArgs) Form_WyborKreatora.LabelX_DoubleClick(sender, args)
-        FifthOwner(0, 0, e).Cursor = System.Windows.Forms.Cursors.Hand
-        ' These flags mark the top-level tile of page e as present and at level 0.
-        FifthAlive(0, 0, e) = True
-        FifthLevel(0, 0, e) = 0
+        AddHandler FifthOwner(0, 0, page).DoubleClick, Sub(sender As Object, args As EventArgs) Form_WyborKreatora.LabelX_DoubleClick(sender, args)
+        FifthOwner(0, 0, page).Cursor = System.Windows.Forms.Cursors.Hand
+        ' These flags mark the top-level tile of this page as present and at level 0.
+        FifthAlive(0, 0, page) = True
+        FifthLevel(0, 0, page) = 0
 
 
         '-----------------------------------
 
         CellPanels2 = New TableLayoutPanel(0, 0, 1) {}
-        ' Everything below replaces whole arrays, not just the slot for page e. Building either
+        ' Everything below replaces whole arrays, not just the slot for this page. Building either
         ' tile therefore wipes the nested state of both pages. To keep page 0's nested cells,
         ' create both tiles before filling any deeper level. The old contents are dropped, and the
         ' controls they referenced are not disposed here.
