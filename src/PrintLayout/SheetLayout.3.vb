@@ -3,18 +3,18 @@ Imports Resources2
 Namespace PrintLayout
 Partial Module SheetLayout
     ''' <summary>
-    ''' Returns e translated for the language in My.Settings.AppLanguage, or e unchanged when that
+    ''' Returns phrase translated for the language in My.Settings.AppLanguage, or phrase unchanged when that
     ''' language or the phrase has no entry. The settings value is read once per block, so a
     ''' language change takes effect on the next call.
     ''' </summary>
-    Public Function LocalizeString(ByVal e As String) As String
-        ' Starting from e makes e the result whenever no comparison below matches, so unknown
+    Public Function LocalizeString(ByVal phrase As String) As String
+        ' Starting from phrase makes phrase the result whenever no comparison below matches, so unknown
         ' phrases and unknown language values come back as given.
-        Dim dd = e
+        Dim dd = phrase
 
-        ' This block only reassigns e, so for this language every phrase passes through unchanged.
+        ' This block only reassigns phrase, so for this language every phrase passes through unchanged.
         If My.Settings.AppLanguage = StringTable.LookupText(17788) Then
-            dd = e
+            dd = phrase
 
         End If
 
@@ -23,118 +23,118 @@ Partial Module SheetLayout
         If My.Settings.AppLanguage = StringTable.LookupText(49990) Then
             ' Comparison with = is exact under the default Option Compare Binary, so a phrase
             ' differing only in case or spacing is not translated.
-            If e = StringTable.LookupText(106352) Then
+            If phrase = StringTable.LookupText(106352) Then
                 dd = StringTable.LookupText(106388)
             End If
-            If e = StringTable.LookupText(106428) Then
+            If phrase = StringTable.LookupText(106428) Then
                 dd = StringTable.LookupText(106464)
             End If
-            If e = StringTable.LookupText(106504) Then
+            If phrase = StringTable.LookupText(106504) Then
                 dd = StringTable.LookupText(106522)
             End If
-            If e = StringTable.LookupText(106540) Then
+            If phrase = StringTable.LookupText(106540) Then
                 dd = StringTable.LookupText(106558)
             End If
-            If e = StringTable.LookupText(106576) Then
+            If phrase = StringTable.LookupText(106576) Then
                 dd = StringTable.LookupText(106598)
             End If
-            If e = StringTable.LookupText(106620) Then
+            If phrase = StringTable.LookupText(106620) Then
                 dd = StringTable.LookupText(106642)
             End If
-            If e = StringTable.LookupText(106664) Then
+            If phrase = StringTable.LookupText(106664) Then
                 dd = StringTable.LookupText(106686)
             End If
-            If e = StringTable.LookupText(106708) Then
+            If phrase = StringTable.LookupText(106708) Then
                 dd = StringTable.LookupText(106730)
             End If
-            If e = StringTable.LookupText(106752) Then
+            If phrase = StringTable.LookupText(106752) Then
                 dd = StringTable.LookupText(106778)
             End If
-            If e = StringTable.LookupText(106804) Then
+            If phrase = StringTable.LookupText(106804) Then
                 dd = StringTable.LookupText(106830)
             End If
-            If e = StringTable.LookupText(106856) Then
+            If phrase = StringTable.LookupText(106856) Then
                 dd = StringTable.LookupText(106882)
             End If
-            If e = StringTable.LookupText(106908) Then
+            If phrase = StringTable.LookupText(106908) Then
                 dd = StringTable.LookupText(106934)
             End If
-            If e = StringTable.LookupText(106960) Then
+            If phrase = StringTable.LookupText(106960) Then
                 dd = StringTable.LookupText(107014)
             End If
-            If e = StringTable.LookupText(107066) Then
+            If phrase = StringTable.LookupText(107066) Then
                 dd = StringTable.LookupText(107120)
             End If
-            If e = StringTable.LookupText(107172) Then
+            If phrase = StringTable.LookupText(107172) Then
                 dd = StringTable.LookupText(107198)
             End If
-            If e = StringTable.LookupText(107224) Then
+            If phrase = StringTable.LookupText(107224) Then
                 dd = StringTable.LookupText(107250)
             End If
-            If e = StringTable.LookupText(107276) Then
+            If phrase = StringTable.LookupText(107276) Then
                 dd = StringTable.LookupText(107302)
             End If
-            If e = StringTable.LookupText(107328) Then
+            If phrase = StringTable.LookupText(107328) Then
                 dd = StringTable.LookupText(107354)
             End If
-            If e = StringTable.LookupText(107380) Then
+            If phrase = StringTable.LookupText(107380) Then
                 dd = StringTable.LookupText(107434)
             End If
-            If e = StringTable.LookupText(107486) Then
+            If phrase = StringTable.LookupText(107486) Then
                 dd = StringTable.LookupText(107540)
             End If
-            If e = StringTable.LookupText(107592) Then
+            If phrase = StringTable.LookupText(107592) Then
                 dd = StringTable.LookupText(107630)
             End If
-            If e = StringTable.LookupText(107668) Then
+            If phrase = StringTable.LookupText(107668) Then
                 dd = StringTable.LookupText(107706)
             End If
-            If e = StringTable.LookupText(107744) Then
+            If phrase = StringTable.LookupText(107744) Then
                 dd = StringTable.LookupText(107782)
             End If
-            If e = StringTable.LookupText(107820) Then
+            If phrase = StringTable.LookupText(107820) Then
                 dd = StringTable.LookupText(107858)
             End If
-            If e = StringTable.LookupText(107896) Then
+            If phrase = StringTable.LookupText(107896) Then
                 dd = StringTable.LookupText(107934)
             End If
-            If e = StringTable.LookupText(107972) Then
+            If phrase = StringTable.LookupText(107972) Then
                 dd = StringTable.LookupText(108010)
             End If
-            If e = StringTable.LookupText(108048) Then
+            If phrase = StringTable.LookupText(108048) Then
                 dd = StringTable.LookupText(108086)
             End If
-            If e = StringTable.LookupText(108124) Then
+            If phrase = StringTable.LookupText(108124) Then
                 dd = StringTable.LookupText(108162)
             End If
-            If e = StringTable.LookupText(108200) Then
+            If phrase = StringTable.LookupText(108200) Then
                 dd = StringTable.LookupText(108238)
             End If
-            If e = StringTable.LookupText(108276) Then
+            If phrase = StringTable.LookupText(108276) Then
                 dd = StringTable.LookupText(108314)
             End If
-            If e = StringTable.LookupText(108352) Then
+            If phrase = StringTable.LookupText(108352) Then
                 dd = StringTable.LookupText(108390)
             End If
-            If e = StringTable.LookupText(108428) Then
+            If phrase = StringTable.LookupText(108428) Then
                 dd = StringTable.LookupText(108466)
             End If
-            If e = StringTable.LookupText(108504) Then
+            If phrase = StringTable.LookupText(108504) Then
                 dd = StringTable.LookupText(108574)
             End If
-            If e = StringTable.LookupText(108644) Then
+            If phrase = StringTable.LookupText(108644) Then
                 dd = StringTable.LookupText(108682)
             End If
-            If e = StringTable.LookupText(108720) Then
+            If phrase = StringTable.LookupText(108720) Then
                 dd = StringTable.LookupText(108758)
             End If
-            If e = StringTable.LookupText(108796) Then
+            If phrase = StringTable.LookupText(108796) Then
                 dd = StringTable.LookupText(108834)
             End If
-            If e = StringTable.LookupText(108872) Then
+            If phrase = StringTable.LookupText(108872) Then
                 dd = StringTable.LookupText(108910)
             End If
-            If e = StringTable.LookupText(108948) Then
+            If phrase = StringTable.LookupText(108948) Then
                 dd = StringTable.LookupText(108994)
             End If
 
@@ -142,123 +142,123 @@ Partial Module SheetLayout
 
 
         ' This block uses the same result entries as the block above, row for row, but mostly with
-        ' different entries to compare e against. Adding a phrase means adding a row to each block
+        ' different entries to compare phrase against. Adding a phrase means adding a row to each block
         ' with matching result keys.
         If My.Settings.AppLanguage = StringTable.LookupText(17644) Then
-            If e = StringTable.LookupText(109040) Then
+            If phrase = StringTable.LookupText(109040) Then
                 dd = StringTable.LookupText(106388)
             End If
-            If e = StringTable.LookupText(109084) Then
+            If phrase = StringTable.LookupText(109084) Then
                 dd = StringTable.LookupText(106464)
             End If
             ' This row and the next compare against the same entries as the block above, unlike
             ' the rest of this block.
-            If e = StringTable.LookupText(106504) Then
+            If phrase = StringTable.LookupText(106504) Then
                 dd = StringTable.LookupText(106522)
             End If
-            If e = StringTable.LookupText(106540) Then
+            If phrase = StringTable.LookupText(106540) Then
                 dd = StringTable.LookupText(106558)
             End If
-            If e = StringTable.LookupText(109128) Then
+            If phrase = StringTable.LookupText(109128) Then
                 dd = StringTable.LookupText(106598)
             End If
-            If e = StringTable.LookupText(109152) Then
+            If phrase = StringTable.LookupText(109152) Then
                 dd = StringTable.LookupText(106642)
             End If
-            If e = StringTable.LookupText(109176) Then
+            If phrase = StringTable.LookupText(109176) Then
                 dd = StringTable.LookupText(106686)
             End If
-            If e = StringTable.LookupText(109200) Then
+            If phrase = StringTable.LookupText(109200) Then
                 dd = StringTable.LookupText(106730)
             End If
-            If e = StringTable.LookupText(109224) Then
+            If phrase = StringTable.LookupText(109224) Then
                 dd = StringTable.LookupText(106778)
             End If
-            If e = StringTable.LookupText(109250) Then
+            If phrase = StringTable.LookupText(109250) Then
                 dd = StringTable.LookupText(106830)
             End If
-            If e = StringTable.LookupText(109276) Then
+            If phrase = StringTable.LookupText(109276) Then
                 dd = StringTable.LookupText(106882)
             End If
-            If e = StringTable.LookupText(109302) Then
+            If phrase = StringTable.LookupText(109302) Then
                 dd = StringTable.LookupText(106934)
             End If
-            If e = StringTable.LookupText(109328) Then
+            If phrase = StringTable.LookupText(109328) Then
                 dd = StringTable.LookupText(107014)
             End If
-            If e = StringTable.LookupText(109388) Then
+            If phrase = StringTable.LookupText(109388) Then
                 dd = StringTable.LookupText(107120)
             End If
-            If e = StringTable.LookupText(109448) Then
+            If phrase = StringTable.LookupText(109448) Then
                 dd = StringTable.LookupText(107198)
             End If
-            If e = StringTable.LookupText(109474) Then
+            If phrase = StringTable.LookupText(109474) Then
                 dd = StringTable.LookupText(107250)
             End If
-            If e = StringTable.LookupText(109500) Then
+            If phrase = StringTable.LookupText(109500) Then
                 dd = StringTable.LookupText(107302)
             End If
-            If e = StringTable.LookupText(109526) Then
+            If phrase = StringTable.LookupText(109526) Then
                 dd = StringTable.LookupText(107354)
             End If
-            If e = StringTable.LookupText(109552) Then
+            If phrase = StringTable.LookupText(109552) Then
                 dd = StringTable.LookupText(107434)
             End If
-            If e = StringTable.LookupText(109612) Then
+            If phrase = StringTable.LookupText(109612) Then
                 dd = StringTable.LookupText(107540)
             End If
-            If e = StringTable.LookupText(109672) Then
+            If phrase = StringTable.LookupText(109672) Then
                 dd = StringTable.LookupText(107630)
             End If
-            If e = StringTable.LookupText(109710) Then
+            If phrase = StringTable.LookupText(109710) Then
                 dd = StringTable.LookupText(107706)
             End If
-            If e = StringTable.LookupText(109748) Then
+            If phrase = StringTable.LookupText(109748) Then
                 dd = StringTable.LookupText(107782)
             End If
-            If e = StringTable.LookupText(109786) Then
+            If phrase = StringTable.LookupText(109786) Then
                 dd = StringTable.LookupText(107858)
             End If
-            If e = StringTable.LookupText(109824) Then
+            If phrase = StringTable.LookupText(109824) Then
                 dd = StringTable.LookupText(107934)
             End If
-            If e = StringTable.LookupText(109862) Then
+            If phrase = StringTable.LookupText(109862) Then
                 dd = StringTable.LookupText(108010)
             End If
-            If e = StringTable.LookupText(109900) Then
+            If phrase = StringTable.LookupText(109900) Then
                 dd = StringTable.LookupText(108086)
             End If
-            If e = StringTable.LookupText(109938) Then
+            If phrase = StringTable.LookupText(109938) Then
                 dd = StringTable.LookupText(108162)
             End If
-            If e = StringTable.LookupText(109976) Then
+            If phrase = StringTable.LookupText(109976) Then
                 dd = StringTable.LookupText(108238)
             End If
-            If e = StringTable.LookupText(110014) Then
+            If phrase = StringTable.LookupText(110014) Then
                 dd = StringTable.LookupText(108314)
             End If
-            If e = StringTable.LookupText(110052) Then
+            If phrase = StringTable.LookupText(110052) Then
                 dd = StringTable.LookupText(108390)
             End If
-            If e = StringTable.LookupText(110090) Then
+            If phrase = StringTable.LookupText(110090) Then
                 dd = StringTable.LookupText(108466)
             End If
-            If e = StringTable.LookupText(110128) Then
+            If phrase = StringTable.LookupText(110128) Then
                 dd = StringTable.LookupText(108574)
             End If
-            If e = StringTable.LookupText(110216) Then
+            If phrase = StringTable.LookupText(110216) Then
                 dd = StringTable.LookupText(108682)
             End If
-            If e = StringTable.LookupText(110254) Then
+            If phrase = StringTable.LookupText(110254) Then
                 dd = StringTable.LookupText(108758)
             End If
-            If e = StringTable.LookupText(110292) Then
+            If phrase = StringTable.LookupText(110292) Then
                 dd = StringTable.LookupText(108834)
             End If
-            If e = StringTable.LookupText(110330) Then
+            If phrase = StringTable.LookupText(110330) Then
                 dd = StringTable.LookupText(108910)
             End If
-            If e = StringTable.LookupText(110368) Then
+            If phrase = StringTable.LookupText(110368) Then
                 dd = StringTable.LookupText(108994)
             End If
 
