@@ -10,11 +10,11 @@ Partial Module SheetLayout
     Public Function LocalizeString(ByVal phrase As String) As String
         ' Starting from phrase makes phrase the result whenever no comparison below matches, so unknown
         ' phrases and unknown language values come back as given.
-        Dim dd = phrase
+        Dim result = phrase
 
         ' This block only reassigns phrase, so for this language every phrase passes through unchanged.
         If My.Settings.AppLanguage = StringTable.LookupText(17788) Then
-            dd = phrase
+            result = phrase
 
         End If
 
@@ -24,118 +24,118 @@ Partial Module SheetLayout
             ' Comparison with = is exact under the default Option Compare Binary, so a phrase
             ' differing only in case or spacing is not translated.
             If phrase = StringTable.LookupText(106352) Then
-                dd = StringTable.LookupText(106388)
+                result = StringTable.LookupText(106388)
             End If
             If phrase = StringTable.LookupText(106428) Then
-                dd = StringTable.LookupText(106464)
+                result = StringTable.LookupText(106464)
             End If
             If phrase = StringTable.LookupText(106504) Then
-                dd = StringTable.LookupText(106522)
+                result = StringTable.LookupText(106522)
             End If
             If phrase = StringTable.LookupText(106540) Then
-                dd = StringTable.LookupText(106558)
+                result = StringTable.LookupText(106558)
             End If
             If phrase = StringTable.LookupText(106576) Then
-                dd = StringTable.LookupText(106598)
+                result = StringTable.LookupText(106598)
             End If
             If phrase = StringTable.LookupText(106620) Then
-                dd = StringTable.LookupText(106642)
+                result = StringTable.LookupText(106642)
             End If
             If phrase = StringTable.LookupText(106664) Then
-                dd = StringTable.LookupText(106686)
+                result = StringTable.LookupText(106686)
             End If
             If phrase = StringTable.LookupText(106708) Then
-                dd = StringTable.LookupText(106730)
+                result = StringTable.LookupText(106730)
             End If
             If phrase = StringTable.LookupText(106752) Then
-                dd = StringTable.LookupText(106778)
+                result = StringTable.LookupText(106778)
             End If
             If phrase = StringTable.LookupText(106804) Then
-                dd = StringTable.LookupText(106830)
+                result = StringTable.LookupText(106830)
             End If
             If phrase = StringTable.LookupText(106856) Then
-                dd = StringTable.LookupText(106882)
+                result = StringTable.LookupText(106882)
             End If
             If phrase = StringTable.LookupText(106908) Then
-                dd = StringTable.LookupText(106934)
+                result = StringTable.LookupText(106934)
             End If
             If phrase = StringTable.LookupText(106960) Then
-                dd = StringTable.LookupText(107014)
+                result = StringTable.LookupText(107014)
             End If
             If phrase = StringTable.LookupText(107066) Then
-                dd = StringTable.LookupText(107120)
+                result = StringTable.LookupText(107120)
             End If
             If phrase = StringTable.LookupText(107172) Then
-                dd = StringTable.LookupText(107198)
+                result = StringTable.LookupText(107198)
             End If
             If phrase = StringTable.LookupText(107224) Then
-                dd = StringTable.LookupText(107250)
+                result = StringTable.LookupText(107250)
             End If
             If phrase = StringTable.LookupText(107276) Then
-                dd = StringTable.LookupText(107302)
+                result = StringTable.LookupText(107302)
             End If
             If phrase = StringTable.LookupText(107328) Then
-                dd = StringTable.LookupText(107354)
+                result = StringTable.LookupText(107354)
             End If
             If phrase = StringTable.LookupText(107380) Then
-                dd = StringTable.LookupText(107434)
+                result = StringTable.LookupText(107434)
             End If
             If phrase = StringTable.LookupText(107486) Then
-                dd = StringTable.LookupText(107540)
+                result = StringTable.LookupText(107540)
             End If
             If phrase = StringTable.LookupText(107592) Then
-                dd = StringTable.LookupText(107630)
+                result = StringTable.LookupText(107630)
             End If
             If phrase = StringTable.LookupText(107668) Then
-                dd = StringTable.LookupText(107706)
+                result = StringTable.LookupText(107706)
             End If
             If phrase = StringTable.LookupText(107744) Then
-                dd = StringTable.LookupText(107782)
+                result = StringTable.LookupText(107782)
             End If
             If phrase = StringTable.LookupText(107820) Then
-                dd = StringTable.LookupText(107858)
+                result = StringTable.LookupText(107858)
             End If
             If phrase = StringTable.LookupText(107896) Then
-                dd = StringTable.LookupText(107934)
+                result = StringTable.LookupText(107934)
             End If
             If phrase = StringTable.LookupText(107972) Then
-                dd = StringTable.LookupText(108010)
+                result = StringTable.LookupText(108010)
             End If
             If phrase = StringTable.LookupText(108048) Then
-                dd = StringTable.LookupText(108086)
+                result = StringTable.LookupText(108086)
             End If
             If phrase = StringTable.LookupText(108124) Then
-                dd = StringTable.LookupText(108162)
+                result = StringTable.LookupText(108162)
             End If
             If phrase = StringTable.LookupText(108200) Then
-                dd = StringTable.LookupText(108238)
+                result = StringTable.LookupText(108238)
             End If
             If phrase = StringTable.LookupText(108276) Then
-                dd = StringTable.LookupText(108314)
+                result = StringTable.LookupText(108314)
             End If
             If phrase = StringTable.LookupText(108352) Then
-                dd = StringTable.LookupText(108390)
+                result = StringTable.LookupText(108390)
             End If
             If phrase = StringTable.LookupText(108428) Then
-                dd = StringTable.LookupText(108466)
+                result = StringTable.LookupText(108466)
             End If
             If phrase = StringTable.LookupText(108504) Then
-                dd = StringTable.LookupText(108574)
+                result = StringTable.LookupText(108574)
             End If
             If phrase = StringTable.LookupText(108644) Then
-                dd = StringTable.LookupText(108682)
+                result = StringTable.LookupText(108682)
             End If
             If phrase = StringTable.LookupText(108720) Then
-                dd = StringTable.LookupText(108758)
+                result = StringTable.LookupText(108758)
             End If
             If phrase = StringTable.LookupText(108796) Then
-                dd = StringTable.LookupText(108834)
+                result = StringTable.LookupText(108834)
             End If
             If phrase = StringTable.LookupText(108872) Then
-                dd = StringTable.LookupText(108910)
+                result = StringTable.LookupText(108910)
             End If
             If phrase = StringTable.LookupText(108948) Then
-                dd = StringTable.LookupText(108994)
+                result = StringTable.LookupText(108994)
             End If
 
         End If
@@ -146,127 +146,127 @@ Partial Module SheetLayout
         ' with matching result keys.
         If My.Settings.AppLanguage = StringTable.LookupText(17644) Then
             If phrase = StringTable.LookupText(109040) Then
-                dd = StringTable.LookupText(106388)
+                result = StringTable.LookupText(106388)
             End If
             If phrase = StringTable.LookupText(109084) Then
-                dd = StringTable.LookupText(106464)
+                result = StringTable.LookupText(106464)
             End If
             ' This row and the next compare against the same entries as the block above, unlike
             ' the rest of this block.
             If phrase = StringTable.LookupText(106504) Then
-                dd = StringTable.LookupText(106522)
+                result = StringTable.LookupText(106522)
             End If
             If phrase = StringTable.LookupText(106540) Then
-                dd = StringTable.LookupText(106558)
+                result = StringTable.LookupText(106558)
             End If
             If phrase = StringTable.LookupText(109128) Then
-                dd = StringTable.LookupText(106598)
+                result = StringTable.LookupText(106598)
             End If
             If phrase = StringTable.LookupText(109152) Then
-                dd = StringTable.LookupText(106642)
+                result = StringTable.LookupText(106642)
             End If
             If phrase = StringTable.LookupText(109176) Then
-                dd = StringTable.LookupText(106686)
+                result = StringTable.LookupText(106686)
             End If
             If phrase = StringTable.LookupText(109200) Then
-                dd = StringTable.LookupText(106730)
+                result = StringTable.LookupText(106730)
             End If
             If phrase = StringTable.LookupText(109224) Then
-                dd = StringTable.LookupText(106778)
+                result = StringTable.LookupText(106778)
             End If
             If phrase = StringTable.LookupText(109250) Then
-                dd = StringTable.LookupText(106830)
+                result = StringTable.LookupText(106830)
             End If
             If phrase = StringTable.LookupText(109276) Then
-                dd = StringTable.LookupText(106882)
+                result = StringTable.LookupText(106882)
             End If
             If phrase = StringTable.LookupText(109302) Then
-                dd = StringTable.LookupText(106934)
+                result = StringTable.LookupText(106934)
             End If
             If phrase = StringTable.LookupText(109328) Then
-                dd = StringTable.LookupText(107014)
+                result = StringTable.LookupText(107014)
             End If
             If phrase = StringTable.LookupText(109388) Then
-                dd = StringTable.LookupText(107120)
+                result = StringTable.LookupText(107120)
             End If
             If phrase = StringTable.LookupText(109448) Then
-                dd = StringTable.LookupText(107198)
+                result = StringTable.LookupText(107198)
             End If
             If phrase = StringTable.LookupText(109474) Then
-                dd = StringTable.LookupText(107250)
+                result = StringTable.LookupText(107250)
             End If
             If phrase = StringTable.LookupText(109500) Then
-                dd = StringTable.LookupText(107302)
+                result = StringTable.LookupText(107302)
             End If
             If phrase = StringTable.LookupText(109526) Then
-                dd = StringTable.LookupText(107354)
+                result = StringTable.LookupText(107354)
             End If
             If phrase = StringTable.LookupText(109552) Then
-                dd = StringTable.LookupText(107434)
+                result = StringTable.LookupText(107434)
             End If
             If phrase = StringTable.LookupText(109612) Then
-                dd = StringTable.LookupText(107540)
+                result = StringTable.LookupText(107540)
             End If
             If phrase = StringTable.LookupText(109672) Then
-                dd = StringTable.LookupText(107630)
+                result = StringTable.LookupText(107630)
             End If
             If phrase = StringTable.LookupText(109710) Then
-                dd = StringTable.LookupText(107706)
+                result = StringTable.LookupText(107706)
             End If
             If phrase = StringTable.LookupText(109748) Then
-                dd = StringTable.LookupText(107782)
+                result = StringTable.LookupText(107782)
             End If
             If phrase = StringTable.LookupText(109786) Then
-                dd = StringTable.LookupText(107858)
+                result = StringTable.LookupText(107858)
             End If
             If phrase = StringTable.LookupText(109824) Then
-                dd = StringTable.LookupText(107934)
+                result = StringTable.LookupText(107934)
             End If
             If phrase = StringTable.LookupText(109862) Then
-                dd = StringTable.LookupText(108010)
+                result = StringTable.LookupText(108010)
             End If
             If phrase = StringTable.LookupText(109900) Then
-                dd = StringTable.LookupText(108086)
+                result = StringTable.LookupText(108086)
             End If
             If phrase = StringTable.LookupText(109938) Then
-                dd = StringTable.LookupText(108162)
+                result = StringTable.LookupText(108162)
             End If
             If phrase = StringTable.LookupText(109976) Then
-                dd = StringTable.LookupText(108238)
+                result = StringTable.LookupText(108238)
             End If
             If phrase = StringTable.LookupText(110014) Then
-                dd = StringTable.LookupText(108314)
+                result = StringTable.LookupText(108314)
             End If
             If phrase = StringTable.LookupText(110052) Then
-                dd = StringTable.LookupText(108390)
+                result = StringTable.LookupText(108390)
             End If
             If phrase = StringTable.LookupText(110090) Then
-                dd = StringTable.LookupText(108466)
+                result = StringTable.LookupText(108466)
             End If
             If phrase = StringTable.LookupText(110128) Then
-                dd = StringTable.LookupText(108574)
+                result = StringTable.LookupText(108574)
             End If
             If phrase = StringTable.LookupText(110216) Then
-                dd = StringTable.LookupText(108682)
+                result = StringTable.LookupText(108682)
             End If
             If phrase = StringTable.LookupText(110254) Then
-                dd = StringTable.LookupText(108758)
+                result = StringTable.LookupText(108758)
             End If
             If phrase = StringTable.LookupText(110292) Then
-                dd = StringTable.LookupText(108834)
+                result = StringTable.LookupText(108834)
             End If
             If phrase = StringTable.LookupText(110330) Then
-                dd = StringTable.LookupText(108910)
+                result = StringTable.LookupText(108910)
             End If
             If phrase = StringTable.LookupText(110368) Then
-                dd = StringTable.LookupText(108994)
+                result = StringTable.LookupText(108994)
             End If
 
         End If
 
         ' Each call reads up to about eighty table entries, since the language check and every
         ' phrase comparison call LookupText again.
-        Return dd
+        Return result
     End Function
 
 End Module
