@@ -23,85 +23,85 @@ Namespace Impozycjoner
             ' Placement status in column 9 is rebuilt only in this open mode combined with
             ' single-cut mode. Otherwise column 9 keeps whatever it held before.
             If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) And ImpositionHelper.SingleCutMode = True Then
-                For s3 = 0 To DGW_ListaPlikowI.Rows.Count - 1
+                For wiersz = 0 To DGW_ListaPlikowI.Rows.Count - 1
                     ' Every row is reset to unplaced first, so a page dropped from all layouts
                     ' loses its earlier placed mark. The same literal is tested further down.
-                    DGW_ListaPlikowI.Item(9, s3).Value = Resources2.StringTable.LookupText(56794)
+                    DGW_ListaPlikowI.Item(9, wiersz).Value = Resources2.StringTable.LookupText(56794)
                 Next
-                For s3 = 0 To GridLabelModule.FirstLevel.GetLength(0) - 1
-                    For s1 = 0 To GridLabelModule.FirstLevel.GetLength(1) - 1
+                For wiersz = 0 To GridLabelModule.FirstLevel.GetLength(0) - 1
+                    For kolumna = 0 To GridLabelModule.FirstLevel.GetLength(1) - 1
                         ' Slot 0 of the third dimension holds a 1-based grid row number, and 0
                         ' means an empty slot. Subtracting 1 gives the row index. A number above
                         ' the row count throws.
-                        If GridLabelModule.FirstLevel(s3, s1, 0) > 0 Then DGW_ListaPlikowI.Item(9, GridLabelModule.FirstLevel(s3, s1, 0) - 1).Value = Resources2.StringTable.LookupText(17214)
+                        If GridLabelModule.FirstLevel(wiersz, kolumna, 0) > 0 Then DGW_ListaPlikowI.Item(9, GridLabelModule.FirstLevel(wiersz, kolumna, 0) - 1).Value = Resources2.StringTable.LookupText(17214)
                     Next
                 Next
-                For s3 = 0 To GridLabelModule.Group2Counts.GetLength(0) - 1
-                    For s1 = 0 To GridLabelModule.Group2Counts.GetLength(1) - 1
-                        If GridLabelModule.Group2Counts(s3, s1, 0) > 0 Then DGW_ListaPlikowI.Item(9, GridLabelModule.Group2Counts(s3, s1, 0) - 1).Value = Resources2.StringTable.LookupText(17214)
+                For wiersz = 0 To GridLabelModule.Group2Counts.GetLength(0) - 1
+                    For kolumna = 0 To GridLabelModule.Group2Counts.GetLength(1) - 1
+                        If GridLabelModule.Group2Counts(wiersz, kolumna, 0) > 0 Then DGW_ListaPlikowI.Item(9, GridLabelModule.Group2Counts(wiersz, kolumna, 0) - 1).Value = Resources2.StringTable.LookupText(17214)
                     Next
                 Next
-                For s3 = 0 To GridLabelModule.Group3Counts.GetLength(0) - 1
-                    For s1 = 0 To GridLabelModule.Group3Counts.GetLength(1) - 1
-                        If GridLabelModule.Group3Counts(s3, s1, 0) > 0 Then DGW_ListaPlikowI.Item(9, GridLabelModule.Group3Counts(s3, s1, 0) - 1).Value = Resources2.StringTable.LookupText(17214)
+                For wiersz = 0 To GridLabelModule.Group3Counts.GetLength(0) - 1
+                    For kolumna = 0 To GridLabelModule.Group3Counts.GetLength(1) - 1
+                        If GridLabelModule.Group3Counts(wiersz, kolumna, 0) > 0 Then DGW_ListaPlikowI.Item(9, GridLabelModule.Group3Counts(wiersz, kolumna, 0) - 1).Value = Resources2.StringTable.LookupText(17214)
                     Next
                 Next
-                For s3 = 0 To GridLabelModule.FourthLevel.GetLength(0) - 1
-                    For s1 = 0 To GridLabelModule.FourthLevel.GetLength(1) - 1
-                        If GridLabelModule.FourthLevel(s3, s1, 0) > 0 Then DGW_ListaPlikowI.Item(9, GridLabelModule.FourthLevel(s3, s1, 0) - 1).Value = Resources2.StringTable.LookupText(17214)
+                For wiersz = 0 To GridLabelModule.FourthLevel.GetLength(0) - 1
+                    For kolumna = 0 To GridLabelModule.FourthLevel.GetLength(1) - 1
+                        If GridLabelModule.FourthLevel(wiersz, kolumna, 0) > 0 Then DGW_ListaPlikowI.Item(9, GridLabelModule.FourthLevel(wiersz, kolumna, 0) - 1).Value = Resources2.StringTable.LookupText(17214)
                     Next
                 Next
-                For s3 = 0 To GridLabelModule.FifthLevel.GetLength(0) - 1
-                    For s1 = 0 To GridLabelModule.FifthLevel.GetLength(1) - 1
-                        If GridLabelModule.FifthLevel(s3, s1, 0) > 0 Then DGW_ListaPlikowI.Item(9, GridLabelModule.FifthLevel(s3, s1, 0) - 1).Value = Resources2.StringTable.LookupText(17214)
+                For wiersz = 0 To GridLabelModule.FifthLevel.GetLength(0) - 1
+                    For kolumna = 0 To GridLabelModule.FifthLevel.GetLength(1) - 1
+                        If GridLabelModule.FifthLevel(wiersz, kolumna, 0) > 0 Then DGW_ListaPlikowI.Item(9, GridLabelModule.FifthLevel(wiersz, kolumna, 0) - 1).Value = Resources2.StringTable.LookupText(17214)
                     Next
                 Next
-                For s3 = 0 To GridLabelModule.Group6Counts.GetLength(0) - 1
-                    For s1 = 0 To GridLabelModule.Group6Counts.GetLength(1) - 1
-                        If GridLabelModule.Group6Counts(s3, s1, 0) > 0 Then DGW_ListaPlikowI.Item(9, GridLabelModule.Group6Counts(s3, s1, 0) - 1).Value = Resources2.StringTable.LookupText(17214)
+                For wiersz = 0 To GridLabelModule.Group6Counts.GetLength(0) - 1
+                    For kolumna = 0 To GridLabelModule.Group6Counts.GetLength(1) - 1
+                        If GridLabelModule.Group6Counts(wiersz, kolumna, 0) > 0 Then DGW_ListaPlikowI.Item(9, GridLabelModule.Group6Counts(wiersz, kolumna, 0) - 1).Value = Resources2.StringTable.LookupText(17214)
                     Next
                 Next
-                For s3 = 0 To GridLabelModule.Group7Counts.GetLength(0) - 1
-                    For s1 = 0 To GridLabelModule.Group7Counts.GetLength(1) - 1
-                        If GridLabelModule.Group7Counts(s3, s1, 0) > 0 Then DGW_ListaPlikowI.Item(9, GridLabelModule.Group7Counts(s3, s1, 0) - 1).Value = Resources2.StringTable.LookupText(17214)
+                For wiersz = 0 To GridLabelModule.Group7Counts.GetLength(0) - 1
+                    For kolumna = 0 To GridLabelModule.Group7Counts.GetLength(1) - 1
+                        If GridLabelModule.Group7Counts(wiersz, kolumna, 0) > 0 Then DGW_ListaPlikowI.Item(9, GridLabelModule.Group7Counts(wiersz, kolumna, 0) - 1).Value = Resources2.StringTable.LookupText(17214)
                     Next
                 Next
                 ' Slot 1 holds a second page number per cell, and it is read only when side
                 ' borders or extra layer B are on.
                 If GridLabelModule.ShowSideBorders = True Or GridLabelModule.ExtraLayerEnabledB = True Then
-                    For s3 = 0 To GridLabelModule.FirstLevel.GetLength(0) - 1
-                        For s1 = 0 To GridLabelModule.FirstLevel.GetLength(1) - 1
-                            If GridLabelModule.FirstLevel(s3, s1, 1) > 0 Then DGW_ListaPlikowI.Item(9, GridLabelModule.FirstLevel(s3, s1, 1) - 1).Value = Resources2.StringTable.LookupText(17214)
+                    For wiersz = 0 To GridLabelModule.FirstLevel.GetLength(0) - 1
+                        For kolumna = 0 To GridLabelModule.FirstLevel.GetLength(1) - 1
+                            If GridLabelModule.FirstLevel(wiersz, kolumna, 1) > 0 Then DGW_ListaPlikowI.Item(9, GridLabelModule.FirstLevel(wiersz, kolumna, 1) - 1).Value = Resources2.StringTable.LookupText(17214)
                         Next
                     Next
-                    For s3 = 0 To GridLabelModule.Group2Counts.GetLength(0) - 1
-                        For s1 = 0 To GridLabelModule.Group2Counts.GetLength(1) - 1
-                            If GridLabelModule.Group2Counts(s3, s1, 1) > 0 Then DGW_ListaPlikowI.Item(9, GridLabelModule.Group2Counts(s3, s1, 1) - 1).Value = Resources2.StringTable.LookupText(17214)
+                    For wiersz = 0 To GridLabelModule.Group2Counts.GetLength(0) - 1
+                        For kolumna = 0 To GridLabelModule.Group2Counts.GetLength(1) - 1
+                            If GridLabelModule.Group2Counts(wiersz, kolumna, 1) > 0 Then DGW_ListaPlikowI.Item(9, GridLabelModule.Group2Counts(wiersz, kolumna, 1) - 1).Value = Resources2.StringTable.LookupText(17214)
                         Next
                     Next
-                    For s3 = 0 To GridLabelModule.Group3Counts.GetLength(0) - 1
-                        For s1 = 0 To GridLabelModule.Group3Counts.GetLength(1) - 1
-                            If GridLabelModule.Group3Counts(s3, s1, 1) > 0 Then DGW_ListaPlikowI.Item(9, GridLabelModule.Group3Counts(s3, s1, 1) - 1).Value = Resources2.StringTable.LookupText(17214)
+                    For wiersz = 0 To GridLabelModule.Group3Counts.GetLength(0) - 1
+                        For kolumna = 0 To GridLabelModule.Group3Counts.GetLength(1) - 1
+                            If GridLabelModule.Group3Counts(wiersz, kolumna, 1) > 0 Then DGW_ListaPlikowI.Item(9, GridLabelModule.Group3Counts(wiersz, kolumna, 1) - 1).Value = Resources2.StringTable.LookupText(17214)
                         Next
                     Next
-                    For s3 = 0 To GridLabelModule.FourthLevel.GetLength(0) - 1
-                        For s1 = 0 To GridLabelModule.FourthLevel.GetLength(1) - 1
-                            If GridLabelModule.FourthLevel(s3, s1, 1) > 0 Then DGW_ListaPlikowI.Item(9, GridLabelModule.FourthLevel(s3, s1, 1) - 1).Value = Resources2.StringTable.LookupText(17214)
+                    For wiersz = 0 To GridLabelModule.FourthLevel.GetLength(0) - 1
+                        For kolumna = 0 To GridLabelModule.FourthLevel.GetLength(1) - 1
+                            If GridLabelModule.FourthLevel(wiersz, kolumna, 1) > 0 Then DGW_ListaPlikowI.Item(9, GridLabelModule.FourthLevel(wiersz, kolumna, 1) - 1).Value = Resources2.StringTable.LookupText(17214)
                         Next
                     Next
-                    For s3 = 0 To GridLabelModule.FifthLevel.GetLength(0) - 1
-                        For s1 = 0 To GridLabelModule.FifthLevel.GetLength(1) - 1
-                            If GridLabelModule.FifthLevel(s3, s1, 1) > 0 Then DGW_ListaPlikowI.Item(9, GridLabelModule.FifthLevel(s3, s1, 1) - 1).Value = Resources2.StringTable.LookupText(17214)
+                    For wiersz = 0 To GridLabelModule.FifthLevel.GetLength(0) - 1
+                        For kolumna = 0 To GridLabelModule.FifthLevel.GetLength(1) - 1
+                            If GridLabelModule.FifthLevel(wiersz, kolumna, 1) > 0 Then DGW_ListaPlikowI.Item(9, GridLabelModule.FifthLevel(wiersz, kolumna, 1) - 1).Value = Resources2.StringTable.LookupText(17214)
                         Next
                     Next
-                    For s3 = 0 To GridLabelModule.Group6Counts.GetLength(0) - 1
-                        For s1 = 0 To GridLabelModule.Group6Counts.GetLength(1) - 1
-                            If GridLabelModule.Group6Counts(s3, s1, 1) > 0 Then DGW_ListaPlikowI.Item(9, GridLabelModule.Group6Counts(s3, s1, 1) - 1).Value = Resources2.StringTable.LookupText(17214)
+                    For wiersz = 0 To GridLabelModule.Group6Counts.GetLength(0) - 1
+                        For kolumna = 0 To GridLabelModule.Group6Counts.GetLength(1) - 1
+                            If GridLabelModule.Group6Counts(wiersz, kolumna, 1) > 0 Then DGW_ListaPlikowI.Item(9, GridLabelModule.Group6Counts(wiersz, kolumna, 1) - 1).Value = Resources2.StringTable.LookupText(17214)
                         Next
                     Next
-                    For s3 = 0 To GridLabelModule.Group7Counts.GetLength(0) - 1
-                        For s1 = 0 To GridLabelModule.Group7Counts.GetLength(1) - 1
-                            If GridLabelModule.Group7Counts(s3, s1, 1) > 0 Then DGW_ListaPlikowI.Item(9, GridLabelModule.Group7Counts(s3, s1, 1) - 1).Value = Resources2.StringTable.LookupText(17214)
+                    For wiersz = 0 To GridLabelModule.Group7Counts.GetLength(0) - 1
+                        For kolumna = 0 To GridLabelModule.Group7Counts.GetLength(1) - 1
+                            If GridLabelModule.Group7Counts(wiersz, kolumna, 1) > 0 Then DGW_ListaPlikowI.Item(9, GridLabelModule.Group7Counts(wiersz, kolumna, 1) - 1).Value = Resources2.StringTable.LookupText(17214)
                         Next
                     Next
                 End If
