@@ -373,8 +373,8 @@ Partial Public Class Form_Glowna
     Private Sub FillSelectedCells(ByVal s As System.Object, ByVal e As System.EventArgs) Handles item_ZablokujWszystkieUzytki.Click
         Dim lkol As Int32 = ImpositionHelper.ActiveSheetColumn
         Dim lwier As Int32 = ImpositionHelper.UsageRows
-        Dim lwh As Integer
-        Dim lmk As Integer
+        Dim wchody As Integer
+        Dim larkuszy As Integer
         ImpositionHelper.PageIndexA = 1
         ' PageIndexA and PageIndexB are shared state. When this handler finishes, they are left
         ' one past the last row and column.
@@ -383,11 +383,11 @@ Partial Public Class Form_Glowna
             ImpositionHelper.PageIndexB = 1
             Do While ImpositionHelper.PageIndexB <= lkolumny
                 ImpositionHelper.Pozycja_Zablokowana(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, wybrana_strona) = True
-                lwh = ImpositionHelper.CutPlacementB(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, lkol, wybrana_strona)
-                lmk = DGW_Arkusze.ColumnCount
+                wchody = ImpositionHelper.CutPlacementB(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, lkol, wybrana_strona)
+                larkuszy = DGW_Arkusze.ColumnCount
                 ImpositionHelper.ActiveSheetColumn = 1
-                Do While ImpositionHelper.ActiveSheetColumn <= lmk
-                    ImpositionHelper.CutPlacementB(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, wybrana_strona) = lwh
+                Do While ImpositionHelper.ActiveSheetColumn <= larkuszy
+                    ImpositionHelper.CutPlacementB(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, wybrana_strona) = wchody
                     ImpositionHelper.ActiveSheetColumn = ImpositionHelper.ActiveSheetColumn + 1
                 Loop
                 ImpositionHelper.PageIndexB = ImpositionHelper.PageIndexB + 1
