@@ -94,28 +94,28 @@ Namespace Impozycjoner
             ' from the old tables. The old tables must cover the current UsageRows, UsageColumns
             ' and every existing sheet; otherwise IndexOutOfRangeException is raised.
             For ImpositionHelper.ActiveSheetColumn = 1 To DGW_Arkusze.ColumnCount - 1
-                Dim r As Integer = ImpositionHelper.ActiveSheetColumn
+                Dim arkusz As Integer = ImpositionHelper.ActiveSheetColumn
                 For ImpositionHelper.PageIndexB = 1 To ImpositionHelper.UsageColumns
                     For ImpositionHelper.PageIndexA = 1 To ImpositionHelper.UsageRows
-                        ImpositionHelper.CutPlacementB(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = oldPlacementB(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, r, 0)
-                        ImpositionHelper.CutPlacementA(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = oldPlacementA(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, r, 0)
-                        ImpositionHelper.CutLabels(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = oldLabels(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, r, 0)
-                        ImpositionHelper.CutLabelsB(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = oldLabelsB(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, r, 0)
+                        ImpositionHelper.CutPlacementB(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = oldPlacementB(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, arkusz, 0)
+                        ImpositionHelper.CutPlacementA(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = oldPlacementA(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, arkusz, 0)
+                        ImpositionHelper.CutLabels(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = oldLabels(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, arkusz, 0)
+                        ImpositionHelper.CutLabelsB(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = oldLabelsB(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, arkusz, 0)
 
-                        ImpositionHelper.CutPlacementE(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = oldPlacementE(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, r, 0)
-                        ImpositionHelper.CutPlacementF(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = oldPlacementF(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, r, 0)
-                        ImpositionHelper.CutPlacementG(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = oldPlacementG(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, r, 0)
-                        ImpositionHelper.CutPlacementH(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = oldPlacementH(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, r, 0)
+                        ImpositionHelper.CutPlacementE(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = oldPlacementE(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, arkusz, 0)
+                        ImpositionHelper.CutPlacementF(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = oldPlacementF(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, arkusz, 0)
+                        ImpositionHelper.CutPlacementG(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = oldPlacementG(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, arkusz, 0)
+                        ImpositionHelper.CutPlacementH(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 0) = oldPlacementH(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, arkusz, 0)
 
-                        ImpositionHelper.CutPlacementB(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = oldPlacementB(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, r, 1)
-                        ImpositionHelper.CutPlacementA(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = oldPlacementA(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, r, 1)
-                        ImpositionHelper.CutLabels(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = oldLabels(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, r, 1)
-                        ImpositionHelper.CutLabelsB(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = oldLabelsB(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, r, 1)
+                        ImpositionHelper.CutPlacementB(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = oldPlacementB(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, arkusz, 1)
+                        ImpositionHelper.CutPlacementA(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = oldPlacementA(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, arkusz, 1)
+                        ImpositionHelper.CutLabels(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = oldLabels(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, arkusz, 1)
+                        ImpositionHelper.CutLabelsB(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = oldLabelsB(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, arkusz, 1)
 
-                        ImpositionHelper.CutPlacementE(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = oldPlacementE(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, r, 1)
-                        ImpositionHelper.CutPlacementF(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = oldPlacementF(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, r, 1)
-                        ImpositionHelper.CutPlacementG(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = oldPlacementG(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, r, 1)
-                        ImpositionHelper.CutPlacementH(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = oldPlacementH(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, r, 1)
+                        ImpositionHelper.CutPlacementE(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = oldPlacementE(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, arkusz, 1)
+                        ImpositionHelper.CutPlacementF(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = oldPlacementF(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, arkusz, 1)
+                        ImpositionHelper.CutPlacementG(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = oldPlacementG(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, arkusz, 1)
+                        ImpositionHelper.CutPlacementH(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, ImpositionHelper.ActiveSheetColumn, 1) = oldPlacementH(ImpositionHelper.PageIndexA, ImpositionHelper.PageIndexB, arkusz, 1)
 
                     Next
                 Next
@@ -131,19 +131,19 @@ Namespace Impozycjoner
             ' for both entries. B, G, H and CutLabelsB are not copied here, and this runs after
             ' the two calls above, so it overwrites what they left in the copied tables.
             If Form_Opcje.SB_DodakowyObrot.Value = False Then
-                For Arkusz As Integer = 1 To ImpositionHelper.UsageColumns
-                    For Rob As Integer = 1 To ImpositionHelper.UsageRows
-                        ImpositionHelper.CutLabels(Rob, Arkusz, DGW_Arkusze.ColumnCount, 0) = ImpositionHelper.CutLabels(Rob, Arkusz, 1, 0)
-                        ImpositionHelper.CutLabels(Rob, Arkusz, DGW_Arkusze.ColumnCount, 1) = ImpositionHelper.CutLabels(Rob, Arkusz, 1, 1)
+                For Kolumna As Integer = 1 To ImpositionHelper.UsageColumns
+                    For Wiersz As Integer = 1 To ImpositionHelper.UsageRows
+                        ImpositionHelper.CutLabels(Wiersz, Kolumna, DGW_Arkusze.ColumnCount, 0) = ImpositionHelper.CutLabels(Wiersz, Kolumna, 1, 0)
+                        ImpositionHelper.CutLabels(Wiersz, Kolumna, DGW_Arkusze.ColumnCount, 1) = ImpositionHelper.CutLabels(Wiersz, Kolumna, 1, 1)
 
-                        ImpositionHelper.CutPlacementA(Rob, Arkusz, DGW_Arkusze.ColumnCount, 0) = ImpositionHelper.CutPlacementA(Rob, Arkusz, 1, 0)
-                        ImpositionHelper.CutPlacementA(Rob, Arkusz, DGW_Arkusze.ColumnCount, 1) = ImpositionHelper.CutPlacementA(Rob, Arkusz, 1, 1)
+                        ImpositionHelper.CutPlacementA(Wiersz, Kolumna, DGW_Arkusze.ColumnCount, 0) = ImpositionHelper.CutPlacementA(Wiersz, Kolumna, 1, 0)
+                        ImpositionHelper.CutPlacementA(Wiersz, Kolumna, DGW_Arkusze.ColumnCount, 1) = ImpositionHelper.CutPlacementA(Wiersz, Kolumna, 1, 1)
 
-                        ImpositionHelper.CutPlacementE(Rob, Arkusz, DGW_Arkusze.ColumnCount, 0) = ImpositionHelper.CutPlacementE(Rob, Arkusz, 1, 0)
-                        ImpositionHelper.CutPlacementE(Rob, Arkusz, DGW_Arkusze.ColumnCount, 1) = ImpositionHelper.CutPlacementE(Rob, Arkusz, 1, 1)
+                        ImpositionHelper.CutPlacementE(Wiersz, Kolumna, DGW_Arkusze.ColumnCount, 0) = ImpositionHelper.CutPlacementE(Wiersz, Kolumna, 1, 0)
+                        ImpositionHelper.CutPlacementE(Wiersz, Kolumna, DGW_Arkusze.ColumnCount, 1) = ImpositionHelper.CutPlacementE(Wiersz, Kolumna, 1, 1)
 
-                        ImpositionHelper.CutPlacementF(Rob, Arkusz, DGW_Arkusze.ColumnCount, 0) = ImpositionHelper.CutPlacementF(Rob, Arkusz, 1, 0)
-                        ImpositionHelper.CutPlacementF(Rob, Arkusz, DGW_Arkusze.ColumnCount, 1) = ImpositionHelper.CutPlacementF(Rob, Arkusz, 1, 1)
+                        ImpositionHelper.CutPlacementF(Wiersz, Kolumna, DGW_Arkusze.ColumnCount, 0) = ImpositionHelper.CutPlacementF(Wiersz, Kolumna, 1, 0)
+                        ImpositionHelper.CutPlacementF(Wiersz, Kolumna, DGW_Arkusze.ColumnCount, 1) = ImpositionHelper.CutPlacementF(Wiersz, Kolumna, 1, 1)
                     Next
                 Next
             End If
