@@ -285,16 +285,16 @@ Partial Public Class Form_Glowna
                                     If ImpositionHelper.ARK_ZAPAMIETANY(i, j, wybrana_strona) = True Then
                                         ' The file is read before the loop below moves
                                         ' ActiveSheetColumn.
-                                        Dim k_x As Integer = ImpositionHelper.CutPlacementB(i, j, ImpositionHelper.ActiveSheetColumn, wybrana_strona)
-                                        Dim k_zap As Integer = ImpositionHelper.ActiveSheetColumn
+                                        Dim wchody As Integer = ImpositionHelper.CutPlacementB(i, j, ImpositionHelper.ActiveSheetColumn, wybrana_strona)
+                                        Dim aktualna As Integer = ImpositionHelper.ActiveSheetColumn
                                         ' ActiveSheetColumn itself is the loop counter, so a
                                         ' remembered cell gets the same file on every sheet
                                         ' column. It must be restored afterwards because the
                                         ' following lines and calls index with it.
                                         For ImpositionHelper.ActiveSheetColumn = 1 To DGW_Arkusze.ColumnCount
-                                            ImpositionHelper.CutPlacementB(i, j, ImpositionHelper.ActiveSheetColumn, wybrana_strona) = k_x
+                                            ImpositionHelper.CutPlacementB(i, j, ImpositionHelper.ActiveSheetColumn, wybrana_strona) = wchody
                                         Next
-                                        ImpositionHelper.ActiveSheetColumn = k_zap
+                                        ImpositionHelper.ActiveSheetColumn = aktualna
                                     End If
 
                                     ' The per-side assignment runs only with the grid enabled and
