@@ -22,8 +22,8 @@ Partial Public Class Form_Glowna
       ' With this option off, the size check is skipped entirely and the page is recorded
       ' unconditionally.
       If Form_Opcje.SB_KreatorRoznicaRozmiarow.Value = True Then
-        Dim x1 As Boolean = False
-        Dim x2 As Boolean = False
+        Dim rozny_krotszy As Boolean = False
+        Dim rozny_dluzszy As Boolean = False
         ' bok_krotszy is the nominal short side and bok_dluzszy the long side, in mm. For groups 1
         ' to 6, each group's long side equals the previous group's short side; group 7 breaks that pattern.
         ' With any other prefix, or a group outside 1 to 7, both stay 0, so each page side is
@@ -67,28 +67,28 @@ Partial Public Class Form_Glowna
           ' A difference equal to the limit also counts. With a limit of 5, a 215 x 297 page in
           ' ISO group 4 is flagged because |215 - 210| = 5.
           If Math.Abs(DGW_ListaPlikowI.Item(3, wiersz).Value - bok_krotszy) >= Form_Opcje.NUD_RoznicaRozmiarow.Value Then
-            x1 = True
+            rozny_krotszy = True
           Else
-            x1 = False
+            rozny_krotszy = False
           End If
           If Math.Abs(DGW_ListaPlikowI.Item(4, wiersz).Value - bok_dluzszy) >= Form_Opcje.NUD_RoznicaRozmiarow.Value Then
-            x2 = True
+            rozny_dluzszy = True
           Else
-            x2 = False
+            rozny_dluzszy = False
           End If
         Else
           If Math.Abs(DGW_ListaPlikowI.Item(3, wiersz).Value - bok_dluzszy) >= Form_Opcje.NUD_RoznicaRozmiarow.Value Then
-            x2 = True
+            rozny_dluzszy = True
           Else
-            x2 = False
+            rozny_dluzszy = False
           End If
           If Math.Abs(DGW_ListaPlikowI.Item(4, wiersz).Value - bok_krotszy) >= Form_Opcje.NUD_RoznicaRozmiarow.Value Then
-            x1 = True
+            rozny_krotszy = True
           Else
-            x1 = False
+            rozny_krotszy = False
           End If
         End If
-        If x1 = True Or x2 = True Then
+        If rozny_krotszy = True Or rozny_dluzszy = True Then
           Dim strPytanie As String = Messages.txt_Przynajmniej_jeden_rozmiar_rozny
           Dim strWym As String = ""
           ' The nominal size is printed in the same orientation as the page, so the two pairs read
