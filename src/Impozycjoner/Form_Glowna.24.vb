@@ -21,29 +21,29 @@ Partial Public Class Form_Glowna
         If wybrana_kolumna >= 1 And wybrany_wiersz >= 1 And wybrana_kolumna_DOWN >= 1 And wybrany_wiersz_DOWN >= 1 Then
             Dim i As Integer = 0
             Dim j As Integer = 0
-            Dim x1 As Integer = 0
-            Dim x As Integer = 0
-            Dim y1 As Integer = 0
-            Dim y As Integer = 0
+            Dim kolumna_od As Integer = 0
+            Dim kolumna_do As Integer = 0
+            Dim wiersz_od As Integer = 0
+            Dim wiersz_do As Integer = 0
             ' Orders the corners so the loops run from low to high whatever way the block was
-            ' dragged. A drag from column 5 to column 2 gives x1 = 2 and x = 5.
+            ' dragged. A drag from column 5 to column 2 gives kolumna_od = 2 and kolumna_do = 5.
             If (wybrana_kolumna >= wybrana_kolumna_DOWN) Then
-                x = wybrana_kolumna
-                x1 = wybrana_kolumna_DOWN
+                kolumna_do = wybrana_kolumna
+                kolumna_od = wybrana_kolumna_DOWN
             Else
-                x1 = wybrana_kolumna
-                x = wybrana_kolumna_DOWN
+                kolumna_od = wybrana_kolumna
+                kolumna_do = wybrana_kolumna_DOWN
             End If
 
             If (wybrany_wiersz >= wybrany_wiersz_DOWN) Then
-                y = wybrany_wiersz
-                y1 = wybrany_wiersz_DOWN
+                wiersz_do = wybrany_wiersz
+                wiersz_od = wybrany_wiersz_DOWN
             Else
-                y1 = wybrany_wiersz
-                y = wybrany_wiersz_DOWN
+                wiersz_od = wybrany_wiersz
+                wiersz_do = wybrany_wiersz_DOWN
             End If
-            For i = x1 To x
-                For j = y1 To y
+            For i = kolumna_od To kolumna_do
+                For j = wiersz_od To wiersz_do
                     Imposition.ImpositionHelper.CutPlacementB(i, j, Imposition.ImpositionHelper.ActiveSheetColumn, wybrana_strona) = 0
                     Imposition.ImpositionHelper.CutPlacementF(i, j, Imposition.ImpositionHelper.ActiveSheetColumn, wybrana_strona) = Imposition.ImpositionHelper.CutPlacementH(i, j, Imposition.ImpositionHelper.ActiveSheetColumn, wybrana_strona)
                     Imposition.ImpositionHelper.CutPlacementE(i, j, Imposition.ImpositionHelper.ActiveSheetColumn, wybrana_strona) = Imposition.ImpositionHelper.CutPlacementG(i, j, Imposition.ImpositionHelper.ActiveSheetColumn, wybrana_strona)
