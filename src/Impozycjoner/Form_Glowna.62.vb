@@ -344,8 +344,8 @@ Partial Public Class Form_Glowna
 
         ' After all grids are cleared, column 9 of every file row is reset, as in the single-cell
         ' clear.
-        For itmp = 0 To DGW_ListaPlikowI.Rows.Count - 1
-            DGW_ListaPlikowI(9, itmp).Value = Resources2.StringTable.LookupText(56794)
+        For wiersz = 0 To DGW_ListaPlikowI.Rows.Count - 1
+            DGW_ListaPlikowI(9, wiersz).Value = Resources2.StringTable.LookupText(56794)
         Next
 
 
