@@ -161,26 +161,26 @@ Partial Public Class Form_Glowna
     ''' column, not just the active one.
     ''' </summary>
     Private Sub CopyRowValues(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Item_Wyczysc_wiersz.Click
-        Dim ps As Integer = ImpositionHelper.UsageRows
+        Dim ilosc_wierszy As Integer = ImpositionHelper.UsageRows
         ImpositionHelper.PageIndexB = 1
-        While ImpositionHelper.PageIndexB <= ps
+        While ImpositionHelper.PageIndexB <= ilosc_wierszy
             ImpositionHelper.CutPlacementB(ImpositionHelper.PageIndexB, wybrany_wiersz, ImpositionHelper.ActiveSheetColumn, wybrana_strona) = 0
             ImpositionHelper.CutPlacementF(ImpositionHelper.PageIndexB, wybrany_wiersz, ImpositionHelper.ActiveSheetColumn, wybrana_strona) = ImpositionHelper.CutPlacementH(ImpositionHelper.PageIndexB, wybrany_wiersz, ImpositionHelper.ActiveSheetColumn, wybrana_strona)
             ImpositionHelper.CutPlacementE(ImpositionHelper.PageIndexB, wybrany_wiersz, ImpositionHelper.ActiveSheetColumn, wybrana_strona) = ImpositionHelper.CutPlacementG(ImpositionHelper.PageIndexB, wybrany_wiersz, ImpositionHelper.ActiveSheetColumn, wybrana_strona)
             If ImpositionHelper.r(ImpositionHelper.PageIndexB, wybrany_wiersz, wybrana_strona) Then
-                Dim k As Integer = ImpositionHelper.ActiveSheetColumn
+                Dim aktualna As Integer = ImpositionHelper.ActiveSheetColumn
                 ' The column count is read once, before the loop changes ActiveSheetColumn.
-                Dim pc As Integer = DGW_Arkusze.ColumnCount
+                Dim ilosc_arkuszy As Integer = DGW_Arkusze.ColumnCount
                 ' ActiveSheetColumn is a shared field used as the loop counter. It must be
                 ' restored below, or later code works on the wrong sheet column.
                 ImpositionHelper.ActiveSheetColumn = 1
-                While ImpositionHelper.ActiveSheetColumn <= pc
+                While ImpositionHelper.ActiveSheetColumn <= ilosc_arkuszy
                     ImpositionHelper.CutPlacementB(ImpositionHelper.PageIndexB, wybrany_wiersz, ImpositionHelper.ActiveSheetColumn, wybrana_strona) = 0
                     ImpositionHelper.CutPlacementF(ImpositionHelper.PageIndexB, wybrany_wiersz, ImpositionHelper.ActiveSheetColumn, wybrana_strona) = ImpositionHelper.CutPlacementH(ImpositionHelper.PageIndexB, wybrany_wiersz, ImpositionHelper.ActiveSheetColumn, wybrana_strona)
                     ImpositionHelper.CutPlacementE(ImpositionHelper.PageIndexB, wybrany_wiersz, ImpositionHelper.ActiveSheetColumn, wybrana_strona) = ImpositionHelper.CutPlacementG(ImpositionHelper.PageIndexB, wybrany_wiersz, ImpositionHelper.ActiveSheetColumn, wybrana_strona)
                     ImpositionHelper.ActiveSheetColumn = ImpositionHelper.ActiveSheetColumn + 1
                 End While
-                ImpositionHelper.ActiveSheetColumn = k
+                ImpositionHelper.ActiveSheetColumn = aktualna
             End If
             ImpositionHelper.PageIndexB = ImpositionHelper.PageIndexB + 1
         End While
@@ -201,16 +201,16 @@ Partial Public Class Form_Glowna
             ImpositionHelper.CutPlacementF(wybrana_kolumna, ImpositionHelper.PageIndexA, ImpositionHelper.ActiveSheetColumn, wybrana_strona) = ImpositionHelper.CutPlacementH(wybrana_kolumna, ImpositionHelper.PageIndexA, ImpositionHelper.ActiveSheetColumn, wybrana_strona)
             ImpositionHelper.CutPlacementE(wybrana_kolumna, ImpositionHelper.PageIndexA, ImpositionHelper.ActiveSheetColumn, wybrana_strona) = ImpositionHelper.CutPlacementG(wybrana_kolumna, ImpositionHelper.PageIndexA, ImpositionHelper.ActiveSheetColumn, wybrana_strona)
             If ImpositionHelper.r(wybrana_kolumna, ImpositionHelper.PageIndexA, wybrana_strona) Then
-                Dim x As Integer = ImpositionHelper.ActiveSheetColumn
-                Dim yc As Integer = DGW_Arkusze.ColumnCount
+                Dim aktualna As Integer = ImpositionHelper.ActiveSheetColumn
+                Dim ilosc_arkuszy As Integer = DGW_Arkusze.ColumnCount
                 ImpositionHelper.ActiveSheetColumn = 1
-                While ImpositionHelper.ActiveSheetColumn <= yc
+                While ImpositionHelper.ActiveSheetColumn <= ilosc_arkuszy
                     ImpositionHelper.CutPlacementB(wybrana_kolumna, ImpositionHelper.PageIndexA, ImpositionHelper.ActiveSheetColumn, wybrana_strona) = 0
                     ImpositionHelper.CutPlacementF(wybrana_kolumna, ImpositionHelper.PageIndexA, ImpositionHelper.ActiveSheetColumn, wybrana_strona) = ImpositionHelper.CutPlacementH(wybrana_kolumna, ImpositionHelper.PageIndexA, ImpositionHelper.ActiveSheetColumn, wybrana_strona)
                     ImpositionHelper.CutPlacementE(wybrana_kolumna, ImpositionHelper.PageIndexA, ImpositionHelper.ActiveSheetColumn, wybrana_strona) = ImpositionHelper.CutPlacementG(wybrana_kolumna, ImpositionHelper.PageIndexA, ImpositionHelper.ActiveSheetColumn, wybrana_strona)
                     ImpositionHelper.ActiveSheetColumn = ImpositionHelper.ActiveSheetColumn + 1
                 End While
-                ImpositionHelper.ActiveSheetColumn = x
+                ImpositionHelper.ActiveSheetColumn = aktualna
             End If
             ImpositionHelper.PageIndexA = ImpositionHelper.PageIndexA + 1
         End While
