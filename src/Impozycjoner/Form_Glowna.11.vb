@@ -79,16 +79,16 @@ Partial Public Class Form_Glowna
     ''' </summary>
     Sub Oblicz_Obroty()
         ' The active column is changed by the loop and is restored only after the alignment step.
-        Dim a As Integer = Imposition.ImpositionHelper.ActiveSheetColumn
-        Dim b As Integer = DGW_Arkusze.ColumnCount
+        Dim aktualna As Integer = Imposition.ImpositionHelper.ActiveSheetColumn
+        Dim ilosc_arkuszy As Integer = DGW_Arkusze.ColumnCount
         Imposition.ImpositionHelper.ActiveSheetColumn = 1
-        While Imposition.ImpositionHelper.ActiveSheetColumn <= b
+        While Imposition.ImpositionHelper.ActiveSheetColumn <= ilosc_arkuszy
             Oblicz_Obroty_Na_Komplecie(Imposition.ImpositionHelper.ActiveSheetColumn)
             Imposition.ImpositionHelper.ActiveSheetColumn = Imposition.ImpositionHelper.ActiveSheetColumn + 1
         End While
         ' Runs once, after every sheet column has been processed, even when there are no columns.
         Oblicz_wyrownania()
-        Imposition.ImpositionHelper.ActiveSheetColumn = a
+        Imposition.ImpositionHelper.ActiveSheetColumn = aktualna
     End Sub
 #End Region
 #End Region
