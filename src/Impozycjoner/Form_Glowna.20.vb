@@ -222,7 +222,6 @@ Partial Public Class Form_Glowna
         Cursor = Cursors.WaitCursor
         Dim nr_pliku, plik_ustaw As Integer
         If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
-            Dim it As Integer = 0
             ListaPlikow.Items.Clear()
             For Each nazwa_pliku As String In OpenFileDialog1.FileNames
                 ListaPlikow.Items.Add(nazwa_pliku)
@@ -231,8 +230,8 @@ Partial Public Class Form_Glowna
             ListaPlikow.Sorted = False
             ' Files are inserted only below selected rows, so with no selection nothing is added.
             ' Each selected row gets its own copy of every file.
-            For Each c As DataGridViewRow In tabela.SelectedRows
-                nr_pliku = c.Index
+            For Each wiersz As DataGridViewRow In tabela.SelectedRows
+                nr_pliku = wiersz.Index
                 ' Walking the list backwards while always inserting just below nr_pliku keeps the
                 ' dialog order. With files A and B, B fills rows from nr_pliku + 1, then A is
                 ' inserted at the same place and pushes B down.
@@ -252,7 +251,7 @@ Partial Public Class Form_Glowna
 
                 Next
 
-            Next c
+            Next wiersz
             Aktualizuj_po_zmianie_TSDI(False)
 
         End If
@@ -293,14 +292,14 @@ Partial Public Class Form_Glowna
         ' one and slot 0 stays unused. The selection is recorded first because toggling Selected
         ' while walking SelectedRows would change that collection.
         Dim zazn(tabela.Rows.Count) As Boolean
-        For Each c As DataGridViewRow In tabela.SelectedRows
-            zazn(c.Index + 1) = True
+        For Each wiersz As DataGridViewRow In tabela.SelectedRows
+            zazn(wiersz.Index + 1) = True
         Next
-        For Each cc As DataGridViewRow In tabela.Rows
-            If zazn(cc.Index + 1) = True Then
-                tabela.Rows(cc.Index).Selected = False
+        For Each wiersz As DataGridViewRow In tabela.Rows
+            If zazn(wiersz.Index + 1) = True Then
+                tabela.Rows(wiersz.Index).Selected = False
             Else
-                tabela.Rows(cc.Index).Selected = True
+                tabela.Rows(wiersz.Index).Selected = True
             End If
         Next
         ZmienMenu_DGW_ListaPlikow()
