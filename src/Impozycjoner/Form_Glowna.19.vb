@@ -258,8 +258,8 @@ Partial Class Form_Glowna
 
     ''' <summary>
     ''' Each selected row gets every chosen file inserted before it. Files are walked last to first,
-    ''' always at the same index g, so each later insert pushes the earlier ones down and the dialog
-    ''' order is kept. For example, with files A, B and g = 5, B goes in at 5, then A at 5, giving
+    ''' always at the same index nr_pliku, so each later insert pushes the earlier ones down and the dialog
+    ''' order is kept. For example, with files A, B and nr_pliku = 5, B goes in at 5, then A at 5, giving
     ''' A, B. An empty result from ProcessInputFile stops the remaining files for that row only.
     ''' </summary>
     Private Sub AddFilesFromDialog(sender As System.Object, e As System.EventArgs) Handles Item_WstawPlikPRZED.Click
@@ -271,22 +271,22 @@ Partial Class Form_Glowna
                 ListaPlikow.Items.Add(fName)
             Next
             ListaPlikow.Sorted = False
-            For Each a As DataGridViewRow In tabela.SelectedRows
-                Dim g As Integer = a.Index
+            For Each wiersz As DataGridViewRow In tabela.SelectedRows
+                Dim nr_pliku As Integer = wiersz.Index
                 For i = ListaPlikow.Items.Count - 1 To 0 Step -1
                     If i = ListaPlikow.Items.Count - 1 Then
                         If ImpositionHelper.ProcessInputFile(CStr(ListaPlikow.Items(i)), 0, True) = "" Then
                             Cursor.Current = Cursors.Default
                             Exit For
                         End If
-                        WstawPilkPRZED(CStr(ListaPlikow.Items(i)), g, False, False)
+                        WstawPilkPRZED(CStr(ListaPlikow.Items(i)), nr_pliku, False, False)
                     End If
                     If i >= 0 And i < ListaPlikow.Items.Count - 1 Then
                         If ImpositionHelper.ProcessInputFile(CStr(ListaPlikow.Items(i)), 0, True) = "" Then
                             Cursor.Current = Cursors.Default
                             Exit For
                         End If
-                        WstawPilkPRZED(CStr(ListaPlikow.Items(i)), g, True, False)
+                        WstawPilkPRZED(CStr(ListaPlikow.Items(i)), nr_pliku, True, False)
                     End If
                 Next i
             Next
