@@ -264,7 +264,7 @@ Partial Public Class Form_Glowna
 #End Region
 
 #Region "KorygujToolStripMenuItem"
-    Private Sub KorygujToolStripMenuItem_Click(e As System.Object, i As System.EventArgs) Handles KorygujToolStripMenuItem.Click
+    Private Sub KorygujToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles KorygujToolStripMenuItem.Click
         Dim rv As Windows.Forms.DialogResult = SettingsExport.SettingsFileWriter.ShowFormDialog(My.Forms.Form_Koryguj, Me)
         ' Corrections are applied only when the dialog returns OK. Cancel leaves the order and
         ' numbering unchanged.
@@ -283,19 +283,19 @@ Partial Public Class Form_Glowna
     ''' <summary>
     ''' This button and ButtonItem3 both open the same file browse.
     ''' </summary>
-    Private Sub RefreshPageData(e As System.Object, i As System.EventArgs) Handles Button_WczytajPDF.Click
+    Private Sub RefreshPageData(sender As System.Object, e As System.EventArgs) Handles Button_WczytajPDF.Click
         SettingsExport.SettingsFileWriter.BrowseFiles()
     End Sub
 #End Region
 
 #Region "ButtonItem13_Click"
-    Private Sub CloseForm(e As System.Object, i As System.EventArgs) Handles ButtonItem13.Click
+    Private Sub CloseForm(sender As System.Object, e As System.EventArgs) Handles ButtonItem13.Click
         Me.Close()
     End Sub
 #End Region
 
 #Region "ButtonItem3_Click"
-    Private Sub ReloadPageData(e As System.Object, i As System.EventArgs) Handles ButtonItem3.Click
+    Private Sub ReloadPageData(sender As System.Object, e As System.EventArgs) Handles ButtonItem3.Click
         SettingsExport.SettingsFileWriter.BrowseFiles()
     End Sub
 #End Region
