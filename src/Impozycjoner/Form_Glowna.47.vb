@@ -30,11 +30,11 @@ Partial Public Class Form_Glowna
 
         Dim ix As New Integer
         ix = 1
-        Dim ix_a As Integer
+        Dim nr_sekcji As Integer
         ' The Id column is read with Val, so an empty or non-numeric cell gives 0.
-        ix_a = Val(DataGridView_Skladka_M.Item(col_Id_Pozycji, ImpositionHelper.PageIndexA).Value)
+        nr_sekcji = Val(DataGridView_Skladka_M.Item(col_Id_Pozycji, ImpositionHelper.PageIndexA).Value)
         Dim liczba_przerzucanych_stron As Integer
-        liczba_przerzucanych_stron = SheetLayout.GroupPageCounts(ix_a)
+        liczba_przerzucanych_stron = SheetLayout.GroupPageCounts(nr_sekcji)
         Dim dodatek As Integer
 
         ' The section that takes over gains only these extra pages: 4 for "Arc" types at signature
@@ -51,15 +51,15 @@ Partial Public Class Form_Glowna
 
 
         ' These arrays take the old count, so they hold slots 0 to the new SegmentCount after
-        ' entry ix_a is dropped.
+        ' entry nr_sekcji is dropped.
         Dim Tablica_przej_IX(SheetLayout.SegmentCount - 1) As Integer
         Dim Tablica_przej_Liczba_Cyfrowych(SheetLayout.SegmentCount - 1) As String
 
         If sender Is btn_PrzerzucDoPoprzedniej_Wew Or sender Is btn_PrzerzucDoPoprzedniej_Zew Then
-            ' ix_a + 1 must not exceed the old SegmentCount.
-            SheetLayout.GroupPageCounts(ix_a + 1) = SheetLayout.GroupPageCounts(ix_a + 1) + dodatek
-            SheetLayout.GroupPageCounts(ix_a) = 0
-            SheetLayout.GroupNames(ix_a + 1) = Transpozycja
+            ' nr_sekcji + 1 must not exceed the old SegmentCount.
+            SheetLayout.GroupPageCounts(nr_sekcji + 1) = SheetLayout.GroupPageCounts(nr_sekcji + 1) + dodatek
+            SheetLayout.GroupPageCounts(nr_sekcji) = 0
+            SheetLayout.GroupNames(nr_sekcji + 1) = Transpozycja
 
             ' ReDim without Preserve clears these arrays; they are fully refilled below.
             ReDim SheetLayout.GroupStartPages(SheetLayout.SegmentCount - 1)
@@ -70,19 +70,19 @@ Partial Public Class Form_Glowna
             For ix = 0 To SheetLayout.SegmentCount - 1
 
                 'zmiana 15.07.2015
-                If ix < ix_a Then Tablica_przej_IX(ix) = SheetLayout.GroupPageCounts(ix)
-                ' From ix_a on, each entry moves down one slot, so the emptied section is removed.
-                If ix >= ix_a Then Tablica_przej_IX(ix) = SheetLayout.GroupPageCounts(ix + 1)
-                If ix < ix_a Then Tablica_przej_Liczba_Cyfrowych(ix) = SheetLayout.GroupNames(ix)
-                If ix >= ix_a Then Tablica_przej_Liczba_Cyfrowych(ix) = SheetLayout.GroupNames(ix + 1)
+                If ix < nr_sekcji Then Tablica_przej_IX(ix) = SheetLayout.GroupPageCounts(ix)
+                ' From nr_sekcji on, each entry moves down one slot, so the emptied section is removed.
+                If ix >= nr_sekcji Then Tablica_przej_IX(ix) = SheetLayout.GroupPageCounts(ix + 1)
+                If ix < nr_sekcji Then Tablica_przej_Liczba_Cyfrowych(ix) = SheetLayout.GroupNames(ix)
+                If ix >= nr_sekcji Then Tablica_przej_Liczba_Cyfrowych(ix) = SheetLayout.GroupNames(ix + 1)
             Next
         End If
 
         If sender Is btn_PrzerzucDoNastepnej_Wew Or sender Is btn_PrzerzucDoNastepnej_Zew Then
-            ' ix_a - 1 must be at least 0.
-            SheetLayout.GroupPageCounts(ix_a - 1) = SheetLayout.GroupPageCounts(ix_a - 1) + dodatek
-            SheetLayout.GroupPageCounts(ix_a) = 0
-            SheetLayout.GroupNames(ix_a - 1) = Transpozycja
+            ' nr_sekcji - 1 must be at least 0.
+            SheetLayout.GroupPageCounts(nr_sekcji - 1) = SheetLayout.GroupPageCounts(nr_sekcji - 1) + dodatek
+            SheetLayout.GroupPageCounts(nr_sekcji) = 0
+            SheetLayout.GroupNames(nr_sekcji - 1) = Transpozycja
 
             ReDim SheetLayout.GroupStartPages(SheetLayout.SegmentCount - 1)
             ReDim SheetLayout.SegmentEnds(SheetLayout.SegmentCount - 1)
@@ -91,10 +91,10 @@ Partial Public Class Form_Glowna
 
             For ix = 0 To SheetLayout.SegmentCount - 1
                 'zmiana 15.07.2015
-                If ix < ix_a Then Tablica_przej_IX(ix) = SheetLayout.GroupPageCounts(ix)
-                If ix >= ix_a Then Tablica_przej_IX(ix) = SheetLayout.GroupPageCounts(ix + 1)
-                If ix < ix_a Then Tablica_przej_Liczba_Cyfrowych(ix) = SheetLayout.GroupNames(ix)
-                If ix >= ix_a Then Tablica_przej_Liczba_Cyfrowych(ix) = SheetLayout.GroupNames(ix + 1)
+                If ix < nr_sekcji Then Tablica_przej_IX(ix) = SheetLayout.GroupPageCounts(ix)
+                If ix >= nr_sekcji Then Tablica_przej_IX(ix) = SheetLayout.GroupPageCounts(ix + 1)
+                If ix < nr_sekcji Then Tablica_przej_Liczba_Cyfrowych(ix) = SheetLayout.GroupNames(ix)
+                If ix >= nr_sekcji Then Tablica_przej_Liczba_Cyfrowych(ix) = SheetLayout.GroupNames(ix + 1)
             Next
         End If
 
