@@ -83,14 +83,14 @@ Partial Public Class Form_Glowna
 
             For Each row In tabela.SelectedRows
 
-                Dim ii As Integer
+                Dim wiersz_zrodlowy As Integer
 
                 Dim j As Integer
                 Dim powtorzenie As Integer
 
-                ' The source row stays above every insertion point, so ii keeps pointing at the
+                ' The source row stays above every insertion point, so wiersz_zrodlowy keeps pointing at the
                 ' original while copies are added.
-                ii = row.Index
+                wiersz_zrodlowy = row.Index
 
                 j = row.Index
 
@@ -104,7 +104,7 @@ Partial Public Class Form_Glowna
                     For i = 0 To tabela.ColumnCount - 1
 
                         ' Every column is copied cell by cell into the inserted row.
-                        tabela.Item(i, j + 1).Value = tabela.Item(i, ii).Value
+                        tabela.Item(i, j + 1).Value = tabela.Item(i, wiersz_zrodlowy).Value
                     Next
 
                 Next
