@@ -295,7 +295,7 @@ Module ImpositionHelper
     Public MirrorPagesInkjet, zmiana_arkusza_bylo, IsUpdating As Boolean
     Public SingleDocTitle, GluedDocTitle, ImpositionTitle, Rozmiar_strony_od_M, PLIK_DO_WCZYTANIA_TYMCZASOWEGO As String
     Public MirrorFlags(1, 1, 1), moznaDzielicRownosc(1, 1, 1) As Boolean
-    Public Pozycja_Zablokowana(1, 1, 1), SharedAcrossSheets(1, 1, 1), r(1, 1, 1), CekinyI(1, 1, 1), ARK_ZAPAMIETANY(1, 1, 1), Podkreslenie(1, 1, 1), kolor_n_xy(1, 1, 1) As Boolean
+    Public Pozycja_Zablokowana(1, 1, 1), SharedAcrossSheets(1, 1, 1), ClearOnAllSheets(1, 1, 1), CekinyI(1, 1, 1), ARK_ZAPAMIETANY(1, 1, 1), Podkreslenie(1, 1, 1), kolor_n_xy(1, 1, 1) As Boolean
     Public natemat(0), InfoArkusz(0) As String
     Public NumerZleceniaMaleArrayList As New ArrayList
     Public ListaWszystkichAdresowdopliku As New List(Of String), Nazwa_wyjs_tmpl As New List(Of String), kol_pliki As New List(Of String)

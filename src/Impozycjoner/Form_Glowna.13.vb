@@ -70,7 +70,7 @@ Partial Public Class Form_Glowna
             ReDim CutPlacementG(UsageRows, UsageColumns, DGW_Arkusze.ColumnCount + 1, 1)
             ReDim CutPlacementH(UsageRows, UsageColumns, DGW_Arkusze.ColumnCount + 1, 1)
             ReDim MirrorFlags(UsageRows, UsageColumns, 1)
-            ReDim Podkreslenie(UsageRows, UsageColumns, 1), kolor_n_xy(UsageRows, UsageColumns, 1), ARK_ZAPAMIETANY(UsageRows, UsageColumns, 1), SharedAcrossSheets(UsageRows, UsageColumns, 1), CekinyI(UsageRows, UsageColumns, 1), Pozycja_Zablokowana(UsageRows, UsageColumns, 1), r(UsageRows, UsageColumns, 1), moznaDzielicRownosc(UsageRows, UsageColumns, 1)
+            ReDim Podkreslenie(UsageRows, UsageColumns, 1), kolor_n_xy(UsageRows, UsageColumns, 1), ARK_ZAPAMIETANY(UsageRows, UsageColumns, 1), SharedAcrossSheets(UsageRows, UsageColumns, 1), CekinyI(UsageRows, UsageColumns, 1), Pozycja_Zablokowana(UsageRows, UsageColumns, 1), ClearOnAllSheets(UsageRows, UsageColumns, 1), moznaDzielicRownosc(UsageRows, UsageColumns, 1)
             ReDim CellHeights(UsageColumns, 1)
             ReDim CellOffsetsY(UsageColumns, 1)
             ReDim CellEnabledFlags(UsageColumns, 1)

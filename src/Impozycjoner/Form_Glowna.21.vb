@@ -157,17 +157,17 @@ Partial Public Class Form_Glowna
 
     ''' <summary>
     ''' Clears the selected row, using placement indices from 1 to UsageRows. B goes to 0, F is
-    ''' reset from H and E from G. When r holds for an entry, that entry is cleared in every sheet
+    ''' reset from H and E from G. When ClearOnAllSheets holds for an entry, that entry is cleared in every sheet
     ''' column, not just the active one.
     ''' </summary>
-    Private Sub CopyRowValues(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Item_Wyczysc_wiersz.Click
+    Private Sub ClearRowValues(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Item_Wyczysc_wiersz.Click
         Dim ilosc_wierszy As Integer = ImpositionHelper.UsageRows
         ImpositionHelper.PageIndexB = 1
         While ImpositionHelper.PageIndexB <= ilosc_wierszy
             ImpositionHelper.CutPlacementB(ImpositionHelper.PageIndexB, wybrany_wiersz, ImpositionHelper.ActiveSheetColumn, wybrana_strona) = 0
             ImpositionHelper.CutPlacementF(ImpositionHelper.PageIndexB, wybrany_wiersz, ImpositionHelper.ActiveSheetColumn, wybrana_strona) = ImpositionHelper.CutPlacementH(ImpositionHelper.PageIndexB, wybrany_wiersz, ImpositionHelper.ActiveSheetColumn, wybrana_strona)
             ImpositionHelper.CutPlacementE(ImpositionHelper.PageIndexB, wybrany_wiersz, ImpositionHelper.ActiveSheetColumn, wybrana_strona) = ImpositionHelper.CutPlacementG(ImpositionHelper.PageIndexB, wybrany_wiersz, ImpositionHelper.ActiveSheetColumn, wybrana_strona)
-            If ImpositionHelper.r(ImpositionHelper.PageIndexB, wybrany_wiersz, wybrana_strona) Then
+            If ImpositionHelper.ClearOnAllSheets(ImpositionHelper.PageIndexB, wybrany_wiersz, wybrana_strona) Then
                 Dim aktualna As Integer = ImpositionHelper.ActiveSheetColumn
                 ' The column count is read once, before the loop changes ActiveSheetColumn.
                 Dim ilosc_arkuszy As Integer = DGW_Arkusze.ColumnCount
@@ -193,14 +193,14 @@ Partial Public Class Form_Glowna
     ''' Same as clearing a row, except the first index is the selected column and the second runs
     ''' from 1 to UsageColumns.
     ''' </summary>
-    Private Sub CopyColumnValues(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Item_WyczyscKolumne.Click
+    Private Sub ClearColumnValues(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Item_WyczyscKolumne.Click
         Dim ilk As Integer = ImpositionHelper.UsageColumns
         ImpositionHelper.PageIndexA = 1
         While ImpositionHelper.PageIndexA <= ilk
             ImpositionHelper.CutPlacementB(wybrana_kolumna, ImpositionHelper.PageIndexA, ImpositionHelper.ActiveSheetColumn, wybrana_strona) = 0
             ImpositionHelper.CutPlacementF(wybrana_kolumna, ImpositionHelper.PageIndexA, ImpositionHelper.ActiveSheetColumn, wybrana_strona) = ImpositionHelper.CutPlacementH(wybrana_kolumna, ImpositionHelper.PageIndexA, ImpositionHelper.ActiveSheetColumn, wybrana_strona)
             ImpositionHelper.CutPlacementE(wybrana_kolumna, ImpositionHelper.PageIndexA, ImpositionHelper.ActiveSheetColumn, wybrana_strona) = ImpositionHelper.CutPlacementG(wybrana_kolumna, ImpositionHelper.PageIndexA, ImpositionHelper.ActiveSheetColumn, wybrana_strona)
-            If ImpositionHelper.r(wybrana_kolumna, ImpositionHelper.PageIndexA, wybrana_strona) Then
+            If ImpositionHelper.ClearOnAllSheets(wybrana_kolumna, ImpositionHelper.PageIndexA, wybrana_strona) Then
                 Dim aktualna As Integer = ImpositionHelper.ActiveSheetColumn
                 Dim ilosc_arkuszy As Integer = DGW_Arkusze.ColumnCount
                 ImpositionHelper.ActiveSheetColumn = 1
