@@ -166,7 +166,7 @@ Partial Public Class Dodatkowe_Oczkowator2
     End Sub
 
 
-    Private Sub SetZoomFitPage(sender As Object, e As EventArgs) Handles btn_Szer.Click
+    Private Sub SetZoomFitWidth(sender As Object, e As EventArgs) Handles btn_Szer.Click
 
         Viewer.ZoomMode = PDFZoomMode.FitWidth
         nud_Zoom.Value = Viewer.Zoom

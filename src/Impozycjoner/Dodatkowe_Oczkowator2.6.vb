@@ -115,11 +115,11 @@ Partial Public Class Dodatkowe_Oczkowator2
 #End Region
 
 #Region "ZMiana grubości / średnicy markerów"
-    Private Sub RedrawOnSizeChange(sender As Object, e As EventArgs) Handles nud_GruboscMarkera.ValueChanged
+    Private Sub RedrawOnThicknessChange(sender As Object, e As EventArgs) Handles nud_GruboscMarkera.ValueChanged
         Narysuj_podglad(False)
     End Sub
 
-    Private Sub RedrawOnPositionChange(sender As Object, e As EventArgs) Handles nud_SrednicaMarkera.ValueChanged
+    Private Sub RedrawOnDiameterChange(sender As Object, e As EventArgs) Handles nud_SrednicaMarkera.ValueChanged
         Narysuj_podglad(False)
     End Sub
 #End Region
@@ -303,11 +303,11 @@ Partial Public Class Dodatkowe_Oczkowator2
 
 #Region "Zmiana grubości ramki netto oraz brutto"
 
-    Private Sub RedrawOnNudChange(sender As System.Object, e As System.EventArgs) Handles sb_RamkaNetto.ValueChanged
+    Private Sub RedrawOnNetFrameChange(sender As System.Object, e As System.EventArgs) Handles sb_RamkaNetto.ValueChanged
         Narysuj_podglad(False)
     End Sub
 
-    Private Sub RedrawOnOffsetChange(sender As System.Object, e As System.EventArgs) Handles sb_RamkaBrutto.ValueChanged
+    Private Sub RedrawOnGrossFrameChange(sender As System.Object, e As System.EventArgs) Handles sb_RamkaBrutto.ValueChanged
         Narysuj_podglad(False)
     End Sub
 
@@ -337,7 +337,7 @@ Partial Public Class Dodatkowe_Oczkowator2
 
     End Sub
 
-    Private Sub RedrawOnMarginChange(sender As System.Object, e As System.EventArgs) Handles nud_Odsuniecie.ValueChanged
+    Private Sub RedrawOnOffsetChange(sender As System.Object, e As System.EventArgs) Handles nud_Odsuniecie.ValueChanged
         Narysuj_podglad(False)
     End Sub
 
@@ -455,7 +455,7 @@ Partial Public Class Dodatkowe_Oczkowator2
         Narysuj_podglad(False)
     End Sub
 
-    Private Sub RedrawOnTextChange(sender As Object, e As EventArgs) Handles nud_StopienPisma.ValueChanged
+    Private Sub RedrawOnFontSizeChange(sender As Object, e As EventArgs) Handles nud_StopienPisma.ValueChanged
         Narysuj_podglad(False)
     End Sub
 
@@ -476,7 +476,7 @@ Partial Public Class Dodatkowe_Oczkowator2
 #End Region
 
 #Region "Pokazywanie na środku oczka znacznika na ramce"
-    Private Sub RedrawOnColorChange(sender As Object, e As EventArgs) Handles sb_SrodekOczka.ValueChanged
+    Private Sub RedrawOnCentreMarkChange(sender As Object, e As EventArgs) Handles sb_SrodekOczka.ValueChanged
         Narysuj_podglad(False)
     End Sub
 #End Region
@@ -501,7 +501,7 @@ Partial Public Class Dodatkowe_Oczkowator2
     End Sub
 
 #Region "Odstęp pomiędzy oczkami"
-    Private Sub RedrawOnFinalChange(sender As System.Object, e As System.EventArgs) Handles nud_OdstepSrodkow.ValueChanged
+    Private Sub RedrawOnSpacingChange(sender As System.Object, e As System.EventArgs) Handles nud_OdstepSrodkow.ValueChanged
         Narysuj_podglad(False)
     End Sub
 

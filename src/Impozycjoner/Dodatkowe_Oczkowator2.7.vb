@@ -127,11 +127,11 @@ Partial Public Class Dodatkowe_Oczkowator2
         Narysuj_podglad(False)
     End Sub
 
-    Private Sub OnColorChanged(sender As Object, e As EventArgs) Handles TabNumeric.ValueChanged
+    Private Sub OnLeftRightTabChanged(sender As Object, e As EventArgs) Handles TabNumeric.ValueChanged
         Narysuj_podglad(False)
     End Sub
 
-    Private Overloads Sub OnSizeChanged(sender As Object, e As EventArgs) Handles nud_ZakladkaGD.ValueChanged
+    Private Sub OnTopBottomTabChanged(sender As Object, e As EventArgs) Handles nud_ZakladkaGD.ValueChanged
         Narysuj_podglad(False)
     End Sub
 
@@ -161,7 +161,7 @@ Partial Public Class Dodatkowe_Oczkowator2
         End If
     End Sub
 
-    Private Sub OnPiTopValueChanged(sender As Object, e As EventArgs) Handles nud_NrKorektyPI.ValueChanged
+    Private Sub OnPiCorrectionNumberChanged(sender As Object, e As EventArgs) Handles nud_NrKorektyPI.ValueChanged
         If _isFileLoaded = True Then
             Try
                 nud_KGora.Minimum = 0
