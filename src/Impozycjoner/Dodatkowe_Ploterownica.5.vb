@@ -219,7 +219,7 @@ Partial Public Class Dodatkowe_Ploterownica
             SliderItem3.Enabled = False
         End If
     End Sub
-    Private Sub UpdateBackMargin(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuPK_Margines_LP.PopupClose
+    Private Sub UpdateSideMargin(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuPK_Margines_LP.PopupClose
         ' The extra height is split evenly between the two sides. A base of 300 with the slider at
         ' 340 gives a 20 mm margin.
         nud_MarginesLP.Value = Math.Max(nud_MarginesLP.Minimum, CDec((SliderItem3.Value - _baseVerticalSize) / 2))

@@ -219,7 +219,7 @@ Partial Public Class Dodatkowe_Ploterownica
         Me.Refresh()
     End Sub
 
-    Private Sub ZoomPageModeClicked(sender As System.Object, e As System.EventArgs) Handles btn_Szer.Click
+    Private Sub ZoomFitWidthClicked(sender As System.Object, e As System.EventArgs) Handles btn_Szer.Click
 
         ' Writing nud_Zoom raises ValueChanged only when the value differs, and
         ' ApplyZoomFromSpinner then writes that value back into Viewer.Zoom. A fit zoom beyond
@@ -229,7 +229,7 @@ Partial Public Class Dodatkowe_Ploterownica
         Viewer.WorkMode = UserInteractiveWorkMode.HandTool
     End Sub
 
-    Private Sub ZoomFitModeClicked(sender As System.Object, e As System.EventArgs) Handles btn_Wys.Click
+    Private Sub ZoomFitHeightClicked(sender As System.Object, e As System.EventArgs) Handles btn_Wys.Click
 
         Viewer.ZoomMode = PDFZoomMode.FitHeight
         nud_Zoom.Value = Viewer.Zoom
@@ -255,7 +255,7 @@ Partial Public Class Dodatkowe_Ploterownica
 
     '=== Toolbox 1.
 
-    Private Sub ZoomModeThreeClicked(sender As System.Object, e As System.EventArgs) Handles btn_Fit.Click
+    Private Sub ZoomFitPageClicked(sender As System.Object, e As System.EventArgs) Handles btn_Fit.Click
 
         Viewer.ZoomMode = PDFZoomMode.FitPage
         nud_Zoom.Value = Viewer.Zoom
