@@ -139,7 +139,7 @@ Partial Public Class Dodatkowe_Nakladacz
 
     End Sub
 
-    Private Sub OnNoOpClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProgressBar_Postep.VisibleChanged
+    Private Sub OnProgressVisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProgressBar_Postep.VisibleChanged
 
     End Sub
 
@@ -216,7 +216,7 @@ Partial Public Class Dodatkowe_Nakladacz
 
     End Sub
 
-    Private Sub OnPageRangeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles II_MnoznikBazowy.ValueChanged
+    Private Sub OnMultiplierChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles II_MnoznikBazowy.ValueChanged
         Otworz_pliki_PDFNaklada()
 
     End Sub

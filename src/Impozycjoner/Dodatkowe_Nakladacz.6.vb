@@ -217,7 +217,7 @@ Partial Public Class Dodatkowe_Nakladacz
         Viewer1.Visible = ButtonX_Wykonaj.Enabled
     End Sub
 
-    Private Sub ZoomOutSmall(sender As System.Object, e As System.EventArgs) Handles btn_ViewerFit.Click
+    Private Sub FitPage(sender As System.Object, e As System.EventArgs) Handles btn_ViewerFit.Click
         btn_Lupka.Checked = False
         btn_WorkMode.Checked = False
         Viewer1.WorkMode = O2S.Components.PDFView4NET.UserInteractiveWorkMode.None
@@ -234,7 +234,7 @@ Partial Public Class Dodatkowe_Nakladacz
         Viewer1.Cursor = Cursors.Default
         Viewer1.ZoomMode = O2S.Components.PDFView4NET.PDFZoomMode.FitWidth
     End Sub
-    Private Sub FitPage(sender As System.Object, e As System.EventArgs) Handles btn_ViewerWysokosc.Click
+    Private Sub FitHeight(sender As System.Object, e As System.EventArgs) Handles btn_ViewerWysokosc.Click
         btn_Lupka.Checked = False
         btn_WorkMode.Checked = False
         Viewer1.WorkMode = O2S.Components.PDFView4NET.UserInteractiveWorkMode.None
@@ -321,7 +321,7 @@ Partial Public Class Dodatkowe_Nakladacz
         End If
     End Sub
 
-    Private Sub OnCheckChangedRefresh(sender As System.Object, e As System.EventArgs) Handles nud_Spad.ValueChanged
+    Private Sub OnBleedChangedRefresh(sender As System.Object, e As System.EventArgs) Handles nud_Spad.ValueChanged
         If _isInitialized = True Then
             RenderPreview()
         End If
