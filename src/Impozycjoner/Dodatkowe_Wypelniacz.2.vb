@@ -124,7 +124,7 @@ Partial Public Class Dodatkowe_Wypelniacz
         Viewer.WorkMode = O2S.Components.PDFView4NET.UserInteractiveWorkMode.ScrollAndSelect
     End Sub
 
-    Private Sub ZoomToFitPage(sender As Object, e As EventArgs) Handles btn_Wys.Click
+    Private Sub ZoomToFitHeight(sender As Object, e As EventArgs) Handles btn_Wys.Click
         Viewer.ZoomMode = O2S.Components.PDFView4NET.PDFZoomMode.FitToHeight
         nud_Zoom.Value = CDec(Viewer.Zoom)
         Viewer.WorkMode = O2S.Components.PDFView4NET.UserInteractiveWorkMode.ScrollAndSelect

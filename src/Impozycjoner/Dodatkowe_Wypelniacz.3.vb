@@ -52,7 +52,7 @@ Partial Public Class Dodatkowe_Wypelniacz
         Next
     End Sub
 
-    Private Sub ResetViewer(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Fit.Click
+    Private Sub ZoomToFitPage(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Fit.Click
         ' After fitting, the zoom the viewer chose is copied into nud_Zoom so the spinner matches
         ' the preview.
         Viewer.ZoomMode = 3
@@ -105,7 +105,7 @@ Partial Public Class Dodatkowe_Wypelniacz
                 GetPdfDocument().Pages(Viewer.PageNumber).Rotation = O2S.Components.PDFView4NET.PDFPageRotation.Rotate0
                 Viewer.Visible = True
 
-                ' This reuses ResetViewer to fit the newly loaded page.
+                ' This reuses ZoomToFitPage to fit the newly loaded page.
                 btn_Fit.PerformClick()
                 ButtonX_Wykonaj.Enabled = True
 
