@@ -179,7 +179,7 @@ Partial Public Class Dodatkowe_Falcownica_OK
         End If
     End Sub
 
-    Private Sub HandleFormClosing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ZnacznikiFalcOdleglosc.Validating
+    Private Sub OnDistanceValidating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ZnacznikiFalcOdleglosc.Validating
 
     End Sub
     Private Sub UpdateDistanceColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles ZnacznikiFalcOdleglosc.ValueChanged

@@ -6,7 +6,7 @@ Partial Public Class Dodatkowe_KreatorK
 
     'FONTY
 
-    Private Sub OnFormLoad2(sender As Object, e As EventArgs) Handles ButtonX_Nowy.Click
+    Private Sub OnNewClick(sender As Object, e As EventArgs) Handles ButtonX_Nowy.Click
         Me.Text = Messages.txtKreator_kalendarzy
         OdczytajBiezaceUstawienia_KreatorK(SettingsExport.SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(17090))
         ReDim _weekdayNames(0)

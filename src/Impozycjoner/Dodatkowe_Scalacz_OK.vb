@@ -140,7 +140,7 @@ Public Class Dodatkowe_Scalacz_OK
     ''' <summary>
     ''' Validates the slots, builds one page-flag array per slot and then runs the merge.
     ''' </summary>
-    Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Polacz.Click
+    Private Sub Button_Polacz_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Polacz.Click
         'Nastąpi faktyczne łączenie stron Pliki --> Plik jeden tam --> tam będzie tutaj plik wynikowy
 
         'Wstępna weryfikacja, czy na pewno włączone pliki:
@@ -508,7 +508,7 @@ Public Class Dodatkowe_Scalacz_OK
     ''' The progress bar's visibility drives the spinner overlay. The panel fills the form while the
     ''' merge runs.
     ''' </summary>
-    Private Sub VisibleTextBox_Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProgressBar_Postep.VisibleChanged
+    Private Sub ProgressBar_Postep_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProgressBar_Postep.VisibleChanged
         If ProgressBar_Postep.Visible = True Then
             TLP.Dock = DockStyle.Fill
             CP.Visible = True
