@@ -14,7 +14,7 @@ Public Class Form_KonwersjaBitmap
     ''' </summary>
     Public zamiana As Boolean
 
-    Private Sub Form_ImportObrazkow_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Form_KonwersjaBitmap_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SettingsExport.SettingsFileWriter.ApplyTheme(Me)
 
         sb_Trim.Value = False

@@ -15,7 +15,7 @@ Public Class Znaczniki_Netto
         ' This call is required by the designer.
         InitializeComponent()
     End Sub
-    Private Sub btn_KolorZnacznikaPelny_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_KolorZnacznikaNetto.Click
+    Private Sub btn_KolorZnacznikaNetto_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_KolorZnacznikaNetto.Click
         ' The colour dialog reads and writes these shared fields, so they must be filled before
         ' ShowDialog. Cyan maps to A, magenta to C, yellow to D and black to B, and the read-back
         ' below must keep the same mapping.
