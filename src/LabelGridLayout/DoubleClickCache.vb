@@ -14,22 +14,22 @@ Public NotInheritable Class DoubleClickCache
     End Function
 
     ' Labels of CreatePrimaryLabel.
-    Public Sub HandleMouseLeave(ByVal sender As Object, ByVal e As EventArgs)
+    Public Sub OnPrimaryLabelDoubleClick(ByVal sender As Object, ByVal e As EventArgs)
         GridLabelModule.BuildPrimaryPanel(TakeLabelKey(sender))
     End Sub
 
     ' Labels of CreateSecondaryLabel.
-    Public Sub HandleMouseHover(ByVal sender As Object, ByVal e As EventArgs)
+    Public Sub OnSecondaryLabelDoubleClick(ByVal sender As Object, ByVal e As EventArgs)
         GridLabelModule.BuildCellPanel2(TakeLabelKey(sender))
     End Sub
 
     ' Labels of CreateCellLabel.
-    Public Sub HandleMouseWheel(ByVal sender As Object, ByVal e As EventArgs)
+    Public Sub OnCellLabelDoubleClick(ByVal sender As Object, ByVal e As EventArgs)
         GridLabelModule.BuildGridPanel(TakeLabelKey(sender))
     End Sub
 
     ' Labels of CreateLabel are the last level, like those of CreateCellLabel2.
-    Public Sub HandleMouseClick(ByVal sender As Object, ByVal e As EventArgs)
+    Public Sub OnLastLevelLabelDoubleClick(ByVal sender As Object, ByVal e As EventArgs)
         My.Forms.Form_Glowna.Wolny_etykieta_Click(sender, e)
     End Sub
 End Class

@@ -262,7 +262,7 @@ Partial Module GridLabelModule
 
         ' Top-level labels and secondary labels wire DoubleClick to different handlers of the same
         ' shared instance.
-        AddHandler Level1Labels(column, row, side).DoubleClick, AddressOf DoubleClickCache.Instance.HandleMouseLeave
+        AddHandler Level1Labels(column, row, side).DoubleClick, AddressOf DoubleClickCache.Instance.OnPrimaryLabelDoubleClick
 
 
 
@@ -502,7 +502,7 @@ Partial Module GridLabelModule
 
         End If
 
-        AddHandler FifthOwner(column, row, side).DoubleClick, AddressOf DoubleClickCache.Instance.HandleMouseHover
+        AddHandler FifthOwner(column, row, side).DoubleClick, AddressOf DoubleClickCache.Instance.OnSecondaryLabelDoubleClick
         FifthOwner(column, row, side).Cursor = System.Windows.Forms.Cursors.Hand
 
         Form_Glowna.ContextMenuBar1.SetContextMenuEx(FifthOwner(column, row, side), Form_Glowna.MenuPK_Impozycjoner)

@@ -260,7 +260,7 @@ Partial Module GridLabelModule
         End If
 
         ' Each call makes a new label, so each label gets exactly one handler attached.
-        AddHandler FourthOwner(e, i, k).DoubleClick, AddressOf DoubleClickCache.Instance.HandleMouseWheel
+        AddHandler FourthOwner(e, i, k).DoubleClick, AddressOf DoubleClickCache.Instance.OnCellLabelDoubleClick
         FourthOwner(e, i, k).Cursor = Cursors.Hand
 
         My.Forms.Form_Glowna.ContextMenuBar1.SetContextMenuEx(FourthOwner(e, i, k), My.Forms.Form_Glowna.MenuPK_Impozycjoner)

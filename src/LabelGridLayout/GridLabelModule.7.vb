@@ -360,7 +360,7 @@ Partial Module GridLabelModule
             Labels(e, i, k).Font = New Font("Tahoma", Labels(e, i, k).Width / Imposition.ImpositionHelper.DefaultDpi, FontStyle.Bold, GraphicsUnit.Point, (CType(238, Byte)))
         End If
 
-        AddHandler Labels(e, i, k).DoubleClick, AddressOf DoubleClickCache.Instance.HandleMouseClick
+        AddHandler Labels(e, i, k).DoubleClick, AddressOf DoubleClickCache.Instance.OnLastLevelLabelDoubleClick
         Labels(e, i, k).Cursor = System.Windows.Forms.Cursors.Hand
         ' My.Forms creates the main window if no instance exists yet, so every label is tied to
         ' that default instance's menu.
