@@ -557,7 +557,7 @@ Partial Public Class Form_Glowna
                 Zmien_skladke_M()
             End If
 
-            SettingsFileWriter.ClearMarkedRows()
+            SettingsFileWriter.MarkPlacedFiles()
 
             Przenumeruj()
 

@@ -50,7 +50,7 @@ Partial Public Class Form_Glowna
         If SettingsExport.SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then Zmien_skladke_M()
 
         ' Marked rows are cleared before renumbering, since the indices change after removal.
-        SettingsExport.SettingsFileWriter.ClearMarkedRows()
+        SettingsExport.SettingsFileWriter.MarkPlacedFiles()
         'renumeracja
         Przenumeruj()
         'refresh menu

@@ -145,7 +145,7 @@ Partial Public Class Form_Glowna
                     Zmien_skladke_M()
                 End If
 
-                SettingsFileWriter.ClearMarkedRows()
+                SettingsFileWriter.MarkPlacedFiles()
 
                 Call Przenumeruj()
                 Call ZmienMenu_DGW_ListaPlikow()

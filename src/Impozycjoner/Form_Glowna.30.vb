@@ -124,7 +124,7 @@ Partial Public Class Form_Glowna
             If SettingsFileWriter.IsRegistered = False Then
                 If SheetLayout.ValidatePageCount() Then
                     Zmien_skladke_M()
-                    SettingsFileWriter.ClearMarkedRows()
+                    SettingsFileWriter.MarkPlacedFiles()
                     PrzenumerujM()
                     SheetLayout.RefreshImpositionControls(False)
                     SplitContainer_ArkuszeM.Panel2.Show()
@@ -132,7 +132,7 @@ Partial Public Class Form_Glowna
                     SplitContainer_ArkuszeM.SplitterDistance = SplitContainer_ArkuszeM.Height - 95
                     sc_VieweryM.Visible = True
                 Else
-                    SettingsFileWriter.ClearMarkedRows()
+                    SettingsFileWriter.MarkPlacedFiles()
                     PrzenumerujM()
                 End If
 

@@ -106,7 +106,7 @@ Partial Public Class Form_Glowna
 
             CBox_SchematFalcowania.Focus() '<--- ustawia focus na CBO
             If SheetLayout.ValidatePageCount() Then
-                SettingsFileWriter.ClearMarkedRows()
+                SettingsFileWriter.MarkPlacedFiles()
                 DGW_ListaPlikowM.Focus()
                 PrzenumerujM()
                 SheetLayout.RefreshImpositionControls(False)
@@ -116,7 +116,7 @@ Partial Public Class Form_Glowna
                 SplitContainer_ArkuszeM.SplitterDistance = SplitContainer_ArkuszeM.Height - 95
                 sc_VieweryM.Visible = True
             Else
-                SettingsFileWriter.ClearMarkedRows()
+                SettingsFileWriter.MarkPlacedFiles()
                 PrzenumerujM()
             End If
         End If
@@ -219,13 +219,13 @@ Partial Public Class Form_Glowna
             ' SingleCutMode selects exactly one of these two branches; both clear marked rows and
             ' renumber before drawing.
             If ImpositionHelper.SingleCutMode Then
-                SettingsFileWriter.ClearMarkedRows()
+                SettingsFileWriter.MarkPlacedFiles()
                 GridLabelModule.RecalculateSummaries(True)
                 Przenumeruj()
                 If SettingsFileWriter.IsRegistered = False Then rysuj_ctp()
             End If
             If ImpositionHelper.SingleCutMode = False Then
-                SettingsFileWriter.ClearMarkedRows()
+                SettingsFileWriter.MarkPlacedFiles()
                 Podsumuj_skladke_I_KreatorFalse()
                 Przenumeruj()
                 If SettingsFileWriter.IsRegistered = False Then rysuj_ctp()
@@ -244,7 +244,7 @@ Partial Public Class Form_Glowna
         If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then
             If SheetLayout.ValidatePageCount() Then
                 Zmien_skladke_M()
-                SettingsFileWriter.ClearMarkedRows()
+                SettingsFileWriter.MarkPlacedFiles()
                 PrzenumerujM()
                 SheetLayout.RefreshImpositionControls(False)
                 If SettingsFileWriter.IsRegistered = False Then
@@ -255,7 +255,7 @@ Partial Public Class Form_Glowna
             Else
                 SplitContainer_ArkuszeM.Panel2.Hide()
                 SplitContainer_ArkuszeM.SplitterDistance = 0
-                SettingsFileWriter.ClearMarkedRows()
+                SettingsFileWriter.MarkPlacedFiles()
                 PrzenumerujM()
             End If
             If tabela.RowCount > 0 Then

@@ -18,14 +18,14 @@ Partial Public Class Form_Glowna
         SettingsFileWriter.ShowFormDialog(Form_KolejnoscNiepelnych, Me)
         ' Marks are cleared after the dialog closes, and the sheets are renumbered to reflect the
         ' new order.
-        SettingsFileWriter.ClearMarkedRows()
+        SettingsFileWriter.MarkPlacedFiles()
 
         Przenumeruj()
     End Sub
 
     Private Sub OpenIncompleteContributionsForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_PolozenieSkladkiNiepelnej.Click
         SettingsFileWriter.ShowFormDialog(Form_NiepelneSkladki, Me)
-        SettingsFileWriter.ClearMarkedRows()
+        SettingsFileWriter.MarkPlacedFiles()
 
         Przenumeruj()
     End Sub

@@ -152,7 +152,7 @@ Partial Public Class Form_Glowna
         For ImpositionHelper.PageIndexA = 0 To ((DGW_ListaPlikowM.Rows.Count) - 1)
             DGW_ListaPlikowM.Item(9, ImpositionHelper.PageIndexA).Value = "Nie"
         Next
-        SettingsExport.SettingsFileWriter.ClearMarkedRows()
+        SettingsExport.SettingsFileWriter.MarkPlacedFiles()
         Przenumeruj()
         Cursor.Current = Cursors.Default
         DataGridView_Skladka_M.Refresh()

@@ -93,12 +93,12 @@ Partial Public Class Form_Glowna
         SettingsFileWriter.IsRegistered = False
         zmiana_kolorow = False
         If ImpositionHelper.SingleCutMode Then
-            SettingsFileWriter.ClearMarkedRows()
+            SettingsFileWriter.MarkPlacedFiles()
             GridLabelModule.RecalculateSummaries(True)
             Przenumeruj()
             rysuj_ctp()
         Else
-            SettingsFileWriter.ClearMarkedRows()
+            SettingsFileWriter.MarkPlacedFiles()
             Podsumuj_skladke_I()
             Przenumeruj()
             rysuj_ctp()

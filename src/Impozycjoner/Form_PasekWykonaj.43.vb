@@ -366,7 +366,7 @@ Partial Public Class Form_PasekWykonaj
                         ' the next pass starts from consistent numbering.
                         Form_Glowna.Podsumuj_skladke_I_KreatorFalse()
 
-                        SettingsFileWriter.ClearMarkedRows()
+                        SettingsFileWriter.MarkPlacedFiles()
                         Form_Glowna.Przenumeruj()
 
                         If ImpositionHelper.ShowPreview = True Then Me.Close() : Exit Sub
@@ -402,7 +402,7 @@ Partial Public Class Form_PasekWykonaj
                     Next
 
                     Form_Glowna.Podsumuj_skladke_I_KreatorFalse()
-                    SettingsFileWriter.ClearMarkedRows()
+                    SettingsFileWriter.MarkPlacedFiles()
                     Form_Glowna.Przenumeruj()
                     Form_Glowna.ContextMenuBar1.SetContextMenuEx(Form_Glowna.DGW_ListaPlikowI, Form_Glowna.MenuPK_TabelaStron)
 

@@ -337,7 +337,7 @@ Partial Module SheetLayout
 
         End If
         Imposition.ImpositionHelper.ReverseOrder = True
-        SettingsExport.SettingsFileWriter.ClearMarkedRows()
+        SettingsExport.SettingsFileWriter.MarkPlacedFiles()
         If My.Forms.Form_Glowna.RibbonTabItem_MULTI.Checked = True Then My.Forms.Form_Glowna.PrzenumerujM()
 
 

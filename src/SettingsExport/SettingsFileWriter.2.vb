@@ -284,7 +284,7 @@ Partial Module SettingsFileWriter
     ''' Column 9 of the file list is reset to "0", then set to "1" for every file placed on a sheet
     ''' or signature.
     ''' </summary>
-    Sub ClearMarkedRows()
+    Sub MarkPlacedFiles()
         Dim LP, X1, X2 As Integer
         LP = 0
         If CurrentOpenMode = "Y35kyZFBpqv" Then
