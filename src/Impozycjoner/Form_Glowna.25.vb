@@ -59,8 +59,8 @@ Partial Public Class Form_Glowna
             SettingsFileWriter.LoadBruttoLabels(nazwa_pliku)
             SettingsFileWriter.SaveBruttoSettings(My.Settings.Zestaw, False)
 
-            SettingsFileWriter.LoadParserLabels(nazwa_pliku)
-            SettingsFileWriter.SaveParserSettings(My.Settings.Zestaw, False)
+            SettingsFileWriter.LoadPaseryLabels(nazwa_pliku)
+            SettingsFileWriter.SavePaserySettings(My.Settings.Zestaw, False)
 
             SettingsFileWriter.ImportSettingsFile(nazwa_pliku)
             SettingsFileWriter.SaveSettings(My.Settings.Zestaw, False)

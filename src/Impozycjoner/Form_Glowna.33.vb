@@ -141,7 +141,7 @@ Partial Public Class Form_Glowna
         ' here.
         SettingsFileWriter.LoadNettoLabels(SettingsFileWriter.BasePath & StringTable.LookupText(182610))
         SettingsFileWriter.LoadBruttoLabels(SettingsFileWriter.BasePath & StringTable.LookupText(96526))
-        SettingsFileWriter.LoadParserLabels(SettingsFileWriter.BasePath & StringTable.LookupText(96158))
+        SettingsFileWriter.LoadPaseryLabels(SettingsFileWriter.BasePath & StringTable.LookupText(96158))
         SettingsFileWriter.ImportSettingsFile(SettingsFileWriter.BasePath & StringTable.LookupText(91564))
         SettingsFileWriter.LoadStripSettings(SettingsFileWriter.BasePath & StringTable.LookupText(182796))
         SettingsFileWriter.LoadMarginSettings(SettingsFileWriter.BasePath & StringTable.LookupText(183144))

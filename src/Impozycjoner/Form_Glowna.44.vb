@@ -270,7 +270,7 @@ Partial Public Class Form_Glowna
         My.Forms.Znaczniki_Opis.sb_OPIS.Value = False
         SettingsFileWriter.SaveSettings(My.Settings.Zestaw, False)
         My.Forms.Znaczniki_Pasery.sb_PASERY.Value = False
-        SettingsFileWriter.zmianaUstNacinanie(My.Settings.Zestaw, False)
+        SettingsFileWriter.SavePaserySettings(My.Settings.Zestaw, False)
         My.Forms.Znaczniki_Paski.sb_PASKI.Value = False
         SettingsFileWriter.SaveNumberedSettingsFile(My.Settings.Zestaw, False)
         My.Forms.Znaczniki_Redukcja.sb_REDUKCJA.Value = False

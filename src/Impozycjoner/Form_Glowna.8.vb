@@ -438,7 +438,7 @@ Partial Public Class Form_Glowna
         SplashScreen1.ProgressBar_Splash1.Value = SplashScreen1.ProgressBar_Splash1.Value + 1
         SettingsFileWriter.LoadBruttoLabels((SettingsFileWriter.BasePath + StringTable.LookupText(96526)))
         SplashScreen1.ProgressBar_Splash1.Value = SplashScreen1.ProgressBar_Splash1.Value + 1
-        SettingsFileWriter.LoadParserLabels((SettingsFileWriter.BasePath + StringTable.LookupText(96158)))
+        SettingsFileWriter.LoadPaseryLabels((SettingsFileWriter.BasePath + StringTable.LookupText(96158)))
         SplashScreen1.ProgressBar_Splash1.Value = SplashScreen1.ProgressBar_Splash1.Value + 1
         SettingsFileWriter.ImportSettingsFile((SettingsFileWriter.BasePath + StringTable.LookupText(91564)))
         SplashScreen1.ProgressBar_Splash1.Value = SplashScreen1.ProgressBar_Splash1.Value + 1

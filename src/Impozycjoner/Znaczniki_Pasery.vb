@@ -19,7 +19,7 @@ Public Class Znaczniki_Pasery
         EdytujKolor(zpC, zpM, zpY, zpK, zpSpot, zpSpotName, zpSpotTinta, btn_Kolor)
     End Sub
 
-    ' LoadParserLabels applies the same visibility rules when it reads the switches.
+    ' LoadPaseryLabels applies the same visibility rules when it reads the switches.
     Private Sub sb_PaseryPRZYRogach_ValueChanged(sender As Object, e As EventArgs) Handles sb_PaseryPRZYRogach.ValueChanged
         PanelExW.Visible = Not sb_PaseryPRZYRogach.Value
         PanelExPRZY.Visible = sb_PaseryPRZYRogach.Value
@@ -57,7 +57,7 @@ Public Class Znaczniki_Pasery
     End Sub
 
     Private Sub Znaczniki_Pasery_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
-        If Not bZapisano Then SettingsFileWriter.LoadParserLabels(SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(96158))
+        If Not bZapisano Then SettingsFileWriter.LoadPaseryLabels(SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(96158))
         SettingsFileWriter.RecalculateLayout()
         If SheetLayout.ValidatePageCount() Then Form_Glowna.rysuj_ctp()
     End Sub

@@ -131,15 +131,8 @@ Namespace SettingsExport
             plik.WriteLine(Znaczniki_Pasery.zpSpot & " " & Znaczniki_Pasery.zpC & " " & Znaczniki_Pasery.zpK & " " & Znaczniki_Pasery.zpM & " " & Znaczniki_Pasery.zpY & " " & Znaczniki_Pasery.zpSpotName.Replace(" ", "_") & " " & Znaczniki_Pasery.zpSpotTinta)
         End Sub
 
-        ' The job-file load, the save-all button and the mark reset save the registration marks
-        ' under these names.
-        Public Sub SaveParserSettings(ByVal presetNumber As Integer, ByVal zapis_pod_numerem As Boolean)
-            SavePaserySettings(presetNumber, zapis_pod_numerem)
-        End Sub
+        ' The save-all button saves the registration marks under this name.
         Public Sub SaveMarkSettings(ByVal presetNumber As Integer, ByVal zapis_pod_numerem As Boolean)
-            SavePaserySettings(presetNumber, zapis_pod_numerem)
-        End Sub
-        Public Sub zmianaUstNacinanie(ByVal presetNumber As Integer, ByVal zapis_pod_numerem As Boolean)
             SavePaserySettings(presetNumber, zapis_pod_numerem)
         End Sub
 

@@ -150,7 +150,7 @@ Partial Module SettingsFileWriter
         End Try
     End Sub
 
-    Public Sub LoadParserLabels(ByVal plik As String)
+    Public Sub LoadPaseryLabels(ByVal plik As String)
 
         Dim sr As New StreamReader(plik)
         Try
