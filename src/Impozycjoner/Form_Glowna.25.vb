@@ -102,9 +102,9 @@ Partial Public Class Form_Glowna
             Try
                 ' DisplayName and ProductName are joined as text before conversion, so "3" and "5"
                 ' give 35, not 8. Non-numeric text makes CInt throw, and the empty Catch then
-                ' skips the leaflet settings.
+                ' skips the marker settings.
                 If CInt(SettingsFileWriter.DisplayName & SettingsFileWriter.ProductName) >= 35 Then
-                    SettingsFileWriter.LoadLeafletSettings(nazwa_pliku)
+                    SettingsFileWriter.LoadMarkerSettings(nazwa_pliku)
                     SettingsFileWriter.SaveSettings2(My.Settings.Zestaw, False)
                 End If
             Catch ex As Exception

@@ -146,7 +146,7 @@ Partial Public Class Form_Glowna
         SettingsFileWriter.LoadStripSettings(SettingsFileWriter.BasePath & StringTable.LookupText(182796))
         SettingsFileWriter.LoadMarginSettings(SettingsFileWriter.BasePath & StringTable.LookupText(183144))
         SettingsFileWriter.LoadCropSettings(SettingsFileWriter.BasePath & StringTable.LookupText(183232))
-        SettingsFileWriter.LoadLabelOptions(SettingsFileWriter.BasePath & StringTable.LookupText(90570))
+        SettingsFileWriter.LoadFoldMarkers(SettingsFileWriter.BasePath & StringTable.LookupText(90570))
         SettingsFileWriter.LoadReductionMarkers(SettingsFileWriter.BasePath & StringTable.LookupText(93176))
         SettingsFileWriter.LoadSignatureOptions(SettingsFileWriter.BasePath & StringTable.LookupText(182974))
         SettingsFileWriter.LoadCropMarkers(SettingsFileWriter.BasePath & StringTable.LookupText(88440))

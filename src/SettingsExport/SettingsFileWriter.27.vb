@@ -158,12 +158,9 @@ Partial Module SettingsFileWriter
             sr.Close()
         End Try
     End Sub
-    ' The start-up load, the set switch and the job-file load read the folding-mark section
-    ' written by SaveFoldingSettingsFile under these names.
+    ' The start-up load and the job-file load read the folding-mark section written by
+    ' SaveFoldingSettingsFile under these names.
     Public Sub LoadFoldSettings(ByVal Pfile As String)
-        LoadFoldMarkers(Pfile)
-    End Sub
-    Public Sub LoadLabelOptions(ByVal Pfile As String)
         LoadFoldMarkers(Pfile)
     End Sub
     Public Sub LoadFoldingSettings(ByVal Pfile As String)

@@ -181,15 +181,12 @@ Partial Module SettingsFileWriter
 
 
     End Sub
-    ' The start-up load, the set switch and the job-file load read the section written by
-    ' SaveSettings2 (WriteHeader) under these names.
+    ' The start-up load and the set switch read the section written by SaveSettings2
+    ' (WriteHeader) under these names.
     Public Sub LoadMarkerOptions(ByVal plik_settings_kolekcja As String)
         LoadMarkerSettings(plik_settings_kolekcja)
     End Sub
     Public Sub LoadSetSettings(ByVal plik_settings_kolekcja As String)
-        LoadMarkerSettings(plik_settings_kolekcja)
-    End Sub
-    Public Sub LoadLeafletSettings(ByVal plik_settings_kolekcja As String)
         LoadMarkerSettings(plik_settings_kolekcja)
     End Sub
 #End Region
