@@ -209,7 +209,7 @@ Partial Public Class Form_Koryguj
 
     End Sub
 
-    Private Sub RefreshSizeDisplay(sender As System.Object, e As System.EventArgs) Handles ButtonX_NoweRozmiaryUzytka.Click
+    Private Sub ApplyNetSizeToMainForm(sender As System.Object, e As System.EventArgs) Handles ButtonX_NoweRozmiaryUzytka.Click
 
         ' PDFprev_Wczytany is False only while the horizontal values are set and True for the
         ' vertical ones. Reordering these lines changes which updates see it False.
