@@ -59,8 +59,8 @@ Partial Public Class Form_Glowna
             SettingsFileWriter.LoadBruttoLabels(nazwa_pliku)
             SettingsFileWriter.SaveBruttoSettings(My.Settings.Zestaw, False)
 
-            SettingsFileWriter.LoadParserLabels(nazwa_pliku)
-            SettingsFileWriter.SaveParserSettings(My.Settings.Zestaw, False)
+            SettingsFileWriter.LoadPaseryLabels(nazwa_pliku)
+            SettingsFileWriter.SavePaserySettings(My.Settings.Zestaw, False)
 
             SettingsFileWriter.ImportSettingsFile(nazwa_pliku)
             SettingsFileWriter.SaveSettings(My.Settings.Zestaw, False)
@@ -102,9 +102,9 @@ Partial Public Class Form_Glowna
             Try
                 ' DisplayName and ProductName are joined as text before conversion, so "3" and "5"
                 ' give 35, not 8. Non-numeric text makes CInt throw, and the empty Catch then
-                ' skips the leaflet settings.
+                ' skips the marker settings.
                 If CInt(SettingsFileWriter.DisplayName & SettingsFileWriter.ProductName) >= 35 Then
-                    SettingsFileWriter.LoadLeafletSettings(nazwa_pliku)
+                    SettingsFileWriter.LoadMarkerSettings(nazwa_pliku)
                     SettingsFileWriter.SaveSettings2(My.Settings.Zestaw, False)
                 End If
             Catch ex As Exception
