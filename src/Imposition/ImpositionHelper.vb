@@ -156,7 +156,7 @@ Module ImpositionHelper
     Public CellEnabledFlags(1, 1) As Boolean
     Public CellOffsetsX(1, 1) As Single
     Public CellOffsetsY(1, 1) As Single
-    Public SelectedCellIndex As Integer
+    Public StripZoneCount As Integer
     Public StepsA(4) As Single
     Public StepsB(8) As Single
     Public StepsC(8) As Single

@@ -261,14 +261,14 @@ Partial Public Class Form_PasekWykonaj
   Public Sub RysujPasekPelneSekwencje(ByVal poczatek_Y As Single)
     Dim PozycjaNowegoPrzecieciaMin As Single
     Dim PozycjaNowegoPrzecieciaMax As Single
-    If ImpositionHelper.SelectedCellIndex Mod 2 = 1 Then
+    If ImpositionHelper.StripZoneCount Mod 2 = 1 Then
       ' With an odd count, one copy sits half a pitch left of MarginTopB/2 plus the left margin,
       ' and the rest follow in pairs outward. For example, 3 copies with pitch 100 and start 200
       ' land at 150, 50 and 250.
       PozycjaNowegoPrzecieciaMin = ImpositionHelper.MarginTopB / 2 - ImpositionHelper.PaperMarginLeft / 2 + My.Settings.MarginesLewy
       PozycjaNowegoPrzecieciaMax = PozycjaNowegoPrzecieciaMin
       RysujSekwencje(PozycjaNowegoPrzecieciaMin, poczatek_Y)
-      For i As Integer = 1 To (ImpositionHelper.SelectedCellIndex - 1) / 2
+      For i As Integer = 1 To (ImpositionHelper.StripZoneCount - 1) / 2
         PozycjaNowegoPrzecieciaMin = PozycjaNowegoPrzecieciaMin - ImpositionHelper.PaperMarginLeft
         PozycjaNowegoPrzecieciaMax = PozycjaNowegoPrzecieciaMax + ImpositionHelper.PaperMarginLeft
         RysujSekwencje(PozycjaNowegoPrzecieciaMin, poczatek_Y)
@@ -277,9 +277,9 @@ Partial Public Class Form_PasekWykonaj
     Else
       PozycjaNowegoPrzecieciaMin = ImpositionHelper.MarginTopB / 2 + My.Settings.MarginesLewy
       PozycjaNowegoPrzecieciaMax = ImpositionHelper.MarginTopB / 2 - ImpositionHelper.PaperMarginLeft + My.Settings.MarginesLewy
-      ' With SelectedCellIndex 4, pitch 100 and start 200, copies land at 100, 200, 0 and 300:
+      ' With StripZoneCount 4, pitch 100 and start 200, copies land at 100, 200, 0 and 300:
       ' from start - n/2 pitches to start + (n/2 - 1) pitches. A count of 0 draws nothing.
-      For i As Integer = 1 To ImpositionHelper.SelectedCellIndex / 2
+      For i As Integer = 1 To ImpositionHelper.StripZoneCount / 2
         PozycjaNowegoPrzecieciaMax = PozycjaNowegoPrzecieciaMax + ImpositionHelper.PaperMarginLeft
         PozycjaNowegoPrzecieciaMin = PozycjaNowegoPrzecieciaMin - ImpositionHelper.PaperMarginLeft
         RysujSekwencje(PozycjaNowegoPrzecieciaMin, poczatek_Y)

@@ -59,7 +59,7 @@ Public Class Znaczniki_Paski
     ''' <summary>
     ''' The defined strip (no strip file): the checked patches give the colour sequence drawn by
     ''' RysujSekwencje (codes 1..12 into the colour rows of SettingsFileWriter), one sequence is
-    ''' PaperMarginLeft mm long, it is repeated once per zone (SelectedCellIndex copies) and the
+    ''' PaperMarginLeft mm long, it is repeated once per zone (StripZoneCount copies) and the
     ''' strip is PaperMarginRight mm long.
     ''' </summary>
     Public Sub ObliczDlugoscPaska_definiowanego()
@@ -70,8 +70,8 @@ Public Class Znaczniki_Paski
         Next
         Imposition.ImpositionHelper.RowLineCodes = kody.ToArray()
         Imposition.ImpositionHelper.PaperMarginLeft = kody.Count * CSng(nud_Paski_SzerokoscKostki.Value)
-        Imposition.ImpositionHelper.SelectedCellIndex = CInt(nud_IloscStref.Value)
-        Imposition.ImpositionHelper.PaperMarginRight = Imposition.ImpositionHelper.PaperMarginLeft * Imposition.ImpositionHelper.SelectedCellIndex
+        Imposition.ImpositionHelper.StripZoneCount = CInt(nud_IloscStref.Value)
+        Imposition.ImpositionHelper.PaperMarginRight = Imposition.ImpositionHelper.PaperMarginLeft * Imposition.ImpositionHelper.StripZoneCount
     End Sub
 
     ''' <summary>
