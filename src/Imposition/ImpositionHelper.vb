@@ -275,9 +275,9 @@ Module ImpositionHelper
     Public LastSheetGap As Integer
     Public FoldTolerance As Single
     Public FoldOffset As Single = 0
-    Public ScanStartIndex As Integer
-    Public ScanEndIndex As Integer
-    Public ScanStepIndex As Integer
+    Public PreviewRed As Integer
+    Public PreviewGreen As Integer
+    Public PreviewBlue As Integer
     Public ScanCountA As Integer
     Public ScanCountB As Integer
     Public ScanCountC As Integer

@@ -10,13 +10,13 @@ Public Class Form_Kolor
 
         ' Each screen channel is 255 minus the colored ink plus black, scaled by 2.55 and floored
         ' at 0. For example, C=40 and K=20 give 255-(102+51)=102 for red.
-        If C * (2.55) + K * (2.55) < 255 Then ImpositionHelper.ScanStartIndex = 255 - (C * (2.55) + K * (2.55)) Else ImpositionHelper.ScanStartIndex = 0
-        If M * (2.55) + K * (2.55) < 255 Then ImpositionHelper.ScanEndIndex = 255 - (M * (2.55) + K * (2.55)) Else ImpositionHelper.ScanEndIndex = 0
-        If Y * (2.55) + K * (2.55) < 255 Then ImpositionHelper.ScanStepIndex = 255 - (Y * (2.55) + K * (2.55)) Else ImpositionHelper.ScanStepIndex = 0
+        If C * (2.55) + K * (2.55) < 255 Then ImpositionHelper.PreviewRed = 255 - (C * (2.55) + K * (2.55)) Else ImpositionHelper.PreviewRed = 0
+        If M * (2.55) + K * (2.55) < 255 Then ImpositionHelper.PreviewGreen = 255 - (M * (2.55) + K * (2.55)) Else ImpositionHelper.PreviewGreen = 0
+        If Y * (2.55) + K * (2.55) < 255 Then ImpositionHelper.PreviewBlue = 255 - (Y * (2.55) + K * (2.55)) Else ImpositionHelper.PreviewBlue = 0
 
         ' Alpha comes from the tint, so tint 100 gives 250 and tint 0 makes the swatch fully
         ' transparent.
-        lbl_Kolor.BackColor = Color.FromArgb((Tinta * 2.5), ImpositionHelper.ScanStartIndex, ImpositionHelper.ScanEndIndex, ImpositionHelper.ScanStepIndex)
+        lbl_Kolor.BackColor = Color.FromArgb((Tinta * 2.5), ImpositionHelper.PreviewRed, ImpositionHelper.PreviewGreen, ImpositionHelper.PreviewBlue)
 
     End Sub
 
