@@ -288,7 +288,7 @@ Module ImpositionHelper
     Public ScanOutputPath As String
     Public ScanPageIndex As Integer
     Public ScanSheetIndex As Integer
-    Public ZoomFactor As Single = 2
+    Public CaptionSpaceMm As Single = 2
     Public TrimTop, RealPosY, gTrimBoxMargin, str_margin_top, BrakMarginesu, PDFS_MarginesGorny, gorny_margines_impozycji, TrimBoxTop As Single
     Public CropY, Y_L_Przycinania, OdstepMiedzy_spadowA_CropBox, rozmiar_Y_Page_cal_mm, PrintMarginTop, MarginVt, cMarginesGora, AktFormatMargines_Top, PDF_IN_PAGE_T As Single
     Public PaddingSpareWidth, PaddingSpareHeight, TrimWidthMm, TrimHeightMm, DlWidthMm, DlHeightMm, RightMarginTotal, MarginBottom As Single

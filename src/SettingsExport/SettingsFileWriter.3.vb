@@ -107,34 +107,34 @@ Partial Module SettingsFileWriter
 
             'obliczenie miejsca na opisy
             If My.Forms.Form_Glowna.ButtonX_ZnacznikiOpis.Checked = False Then
-                ImpositionHelper.ZoomFactor = 0
+                ImpositionHelper.CaptionSpaceMm = 0
             Else
                 ' Caption space reserved by font size is 2 for both 5 and 7pt, then 3, 4 and 5. A
                 ' caption at the top reserves nothing here.
                 If My.Forms.Znaczniki_Opis.sb_OpisNaGorze.Value = False Then
-                    If My.Forms.Znaczniki_Opis.RB_5pt.Checked = True Then ImpositionHelper.ZoomFactor = 2 ' alert size 5pt
-                    If My.Forms.Znaczniki_Opis.RB_7pt.Checked = True Then ImpositionHelper.ZoomFactor = 2 ' alert size 7pt
-                    If My.Forms.Znaczniki_Opis.RB_10pt.Checked = True Then ImpositionHelper.ZoomFactor = 3 ' alert size 10pt
-                    If My.Forms.Znaczniki_Opis.RB_12pt.Checked = True Then ImpositionHelper.ZoomFactor = 4 ' alert size 12pt
-                    If My.Forms.Znaczniki_Opis.RB_14pt.Checked = True Then ImpositionHelper.ZoomFactor = 5 ' alert size 14pt
+                    If My.Forms.Znaczniki_Opis.RB_5pt.Checked = True Then ImpositionHelper.CaptionSpaceMm = 2 ' alert size 5pt
+                    If My.Forms.Znaczniki_Opis.RB_7pt.Checked = True Then ImpositionHelper.CaptionSpaceMm = 2 ' alert size 7pt
+                    If My.Forms.Znaczniki_Opis.RB_10pt.Checked = True Then ImpositionHelper.CaptionSpaceMm = 3 ' alert size 10pt
+                    If My.Forms.Znaczniki_Opis.RB_12pt.Checked = True Then ImpositionHelper.CaptionSpaceMm = 4 ' alert size 12pt
+                    If My.Forms.Znaczniki_Opis.RB_14pt.Checked = True Then ImpositionHelper.CaptionSpaceMm = 5 ' alert size 14pt
                 Else
-                    ImpositionHelper.ZoomFactor = 0 ' alert size jezeli naglowek opisanny jest w gorze
+                    ImpositionHelper.CaptionSpaceMm = 0 ' alert size jezeli naglowek opisanny jest w gorze
                 End If
             End If
 
 
             ' czy opis wejdzie w srodek
-            If ImpositionHelper.LastSheetGap >= ImpositionHelper.ZoomFactor Then
-                ImpositionHelper.ZoomFactor = 0 ' nie bedzie opisu - wejdzie
+            If ImpositionHelper.LastSheetGap >= ImpositionHelper.CaptionSpaceMm Then
+                ImpositionHelper.CaptionSpaceMm = 0 ' nie bedzie opisu - wejdzie
             Else
                 If My.Forms.Form_Glowna.ButtonX_ZnacznikiOpis.Checked = True And My.Forms.Znaczniki_Opis.sb_OpisNaGorze.Value = False Then
-                    If My.Forms.Znaczniki_Opis.RB_5pt.Checked = True Then ImpositionHelper.ZoomFactor = 2 - ImpositionHelper.LastSheetGap ' alert size 5pt
-                    If My.Forms.Znaczniki_Opis.RB_7pt.Checked = True Then ImpositionHelper.ZoomFactor = 2 - ImpositionHelper.LastSheetGap ' alert size 7pt
-                    If My.Forms.Znaczniki_Opis.RB_10pt.Checked = True Then ImpositionHelper.ZoomFactor = 3 - ImpositionHelper.LastSheetGap ' alert size 10pt
-                    If My.Forms.Znaczniki_Opis.RB_12pt.Checked = True Then ImpositionHelper.ZoomFactor = 4 - ImpositionHelper.LastSheetGap ' alert size 12pt
-                    If My.Forms.Znaczniki_Opis.RB_14pt.Checked = True Then ImpositionHelper.ZoomFactor = 5 - ImpositionHelper.LastSheetGap ' alert size 14pt
+                    If My.Forms.Znaczniki_Opis.RB_5pt.Checked = True Then ImpositionHelper.CaptionSpaceMm = 2 - ImpositionHelper.LastSheetGap ' alert size 5pt
+                    If My.Forms.Znaczniki_Opis.RB_7pt.Checked = True Then ImpositionHelper.CaptionSpaceMm = 2 - ImpositionHelper.LastSheetGap ' alert size 7pt
+                    If My.Forms.Znaczniki_Opis.RB_10pt.Checked = True Then ImpositionHelper.CaptionSpaceMm = 3 - ImpositionHelper.LastSheetGap ' alert size 10pt
+                    If My.Forms.Znaczniki_Opis.RB_12pt.Checked = True Then ImpositionHelper.CaptionSpaceMm = 4 - ImpositionHelper.LastSheetGap ' alert size 12pt
+                    If My.Forms.Znaczniki_Opis.RB_14pt.Checked = True Then ImpositionHelper.CaptionSpaceMm = 5 - ImpositionHelper.LastSheetGap ' alert size 14pt
                 Else
-                    ImpositionHelper.ZoomFactor = 0 ' nie bedzie opisu - wejdzie
+                    ImpositionHelper.CaptionSpaceMm = 0 ' nie bedzie opisu - wejdzie
                 End If
             End If
 
@@ -151,7 +151,7 @@ Partial Module SettingsFileWriter
             End If
 
             'obliczenie odstepow gornego i dolnego pozostaje tylko obliczenie wartosci bocznych
-            ImpositionHelper.GripOffsetA = ImpositionHelper.LastSheetGap + ImpositionHelper.CutFirstIndex + ImpositionHelper.ZoomFactor ' pasek + znacznik brutto + miejsce na opis
+            ImpositionHelper.GripOffsetA = ImpositionHelper.LastSheetGap + ImpositionHelper.CutFirstIndex + ImpositionHelper.CaptionSpaceMm ' pasek + znacznik brutto + miejsce na opis
             ImpositionHelper.MarginTopA = ImpositionHelper.LastSheetOffset + ImpositionHelper.CutSecondIndex ' ustawanie gorne
             ImpositionHelper.GripOffsetB = ImpositionHelper.LastSheetOffset + ImpositionHelper.CutThirdIndex ' ustawanie dolne
 
@@ -451,7 +451,7 @@ Partial Module SettingsFileWriter
             ' BEZPIECZENSTWO PRZY BRAKU MARGINESÓW
 
             'obliczanie ustawunku osi x i y z piu/ dla czesci wlasciwej strony , margines + pasek + kafel + znacznik brutto + miejsce na opis)
-            ImpositionHelper.GripOffsetA = ImpositionHelper.LastSheetGap + ImpositionHelper.CutFirstIndex + ImpositionHelper.FoldTolerance + ImpositionHelper.ZoomFactor
+            ImpositionHelper.GripOffsetA = ImpositionHelper.LastSheetGap + ImpositionHelper.CutFirstIndex + ImpositionHelper.FoldTolerance + ImpositionHelper.CaptionSpaceMm
 
             'obliczanie x dla glownej strony (margines + pasek + kafel)
             ImpositionHelper.MarginTopA = ImpositionHelper.LastSheetOffset + ImpositionHelper.CutSecondIndex + ImpositionHelper.MarginRightA
