@@ -265,14 +265,14 @@ Module ImpositionHelper
     Public DefaultGutter As Single
     Public DefaultBleed As Single
     Public DefaultMargin As Single
-    Public CutFirstIndex As Integer = 0
-    Public CutSecondIndex As Integer = 0
-    Public CutThirdIndex As Integer = 0
-    Public CutFourthIndex As Integer = 0
-    Public CutFifthIndex As Integer = 0
-    Public CutSixthIndex As Integer = 0
-    Public LastSheetOffset As Integer
-    Public LastSheetGap As Integer
+    Public ExtraGapSide As Integer = 0
+    Public ExtraGapTop As Integer = 0
+    Public ExtraGapBottom As Integer = 0
+    Public RegistrationDiameter As Integer = 0
+    Public RegistrationLongSideBand As Integer = 0
+    Public RegistrationShortSideBand As Integer = 0
+    Public MarkBandTopBottom As Integer
+    Public MarkBandSide As Integer
     Public FoldTolerance As Single
     Public FoldOffset As Single = 0
     Public PreviewRed As Integer
@@ -938,9 +938,9 @@ Module ImpositionHelper
                         ' below always runs after a last-cut calculation.
                         Form_Glowna.sb_ParzystaNiezaleznie.Value = False
                         ' The odd-page offset is half the spare height, minus the last-cut
-                        ' distance, plus LastSheetOffset, the cut margin, the extra gap and the
+                        ' distance, plus MarkBandTopBottom, the cut margin, the extra gap and the
                         ' strip offset. For example, (487 − 450) / 2 − 5 + 0 + 3 = 16.5.
-                        Form_Glowna.DI_Y_Nieparzysta.Value = CDec(((CSng(Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value) - MarginBottomA) / 2) - CSng(Form_Glowna.nud_OstatniaScinka.Value) + LastSheetOffset + cutMargin + extraGap + stripOffset)
+                        Form_Glowna.DI_Y_Nieparzysta.Value = CDec(((CSng(Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value) - MarginBottomA) / 2) - CSng(Form_Glowna.nud_OstatniaScinka.Value) + MarkBandTopBottom + cutMargin + extraGap + stripOffset)
                         Form_Glowna.DI_X_Nieparzysta.Value = 0
                     End If
                     If Form_Glowna.KP.Symbol = Form_Glowna.itemBottom.Symbol Then
@@ -956,7 +956,7 @@ Module ImpositionHelper
                         End If
                         Form_Glowna.sb_ParzystaNiezaleznie.Value = False
                         ' Same sum as the top edge, negated, so the page shifts the other way.
-                        Form_Glowna.DI_Y_Nieparzysta.Value = CDec(-(((CSng(Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value) - MarginBottomA) / 2) - CSng(Form_Glowna.nud_OstatniaScinka.Value) + LastSheetOffset + cutMargin + stripOffset + extraGap))
+                        Form_Glowna.DI_Y_Nieparzysta.Value = CDec(-(((CSng(Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value) - MarginBottomA) / 2) - CSng(Form_Glowna.nud_OstatniaScinka.Value) + MarkBandTopBottom + cutMargin + stripOffset + extraGap))
                         Form_Glowna.DI_X_Nieparzysta.Value = 0
                     End If
                     ' The strip offset is not added on the left and right edges. Only the top and
@@ -968,7 +968,7 @@ Module ImpositionHelper
                             extraGap = 0
                         End If
                         Form_Glowna.sb_ParzystaNiezaleznie.Value = False
-                        Form_Glowna.DI_X_Nieparzysta.Value = CDec(((CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - LeftGutterMm) / 2) - CSng(Form_Glowna.nud_OstatniaScinka.Value) + LastSheetGap + cutMargin + extraGap)
+                        Form_Glowna.DI_X_Nieparzysta.Value = CDec(((CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - LeftGutterMm) / 2) - CSng(Form_Glowna.nud_OstatniaScinka.Value) + MarkBandSide + cutMargin + extraGap)
                         Form_Glowna.DI_Y_Nieparzysta.Value = 0
                     End If
                     If Form_Glowna.KP.Symbol = Form_Glowna.itemRight.Symbol Then
@@ -978,7 +978,7 @@ Module ImpositionHelper
                             extraGap = 0
                         End If
                         Form_Glowna.sb_ParzystaNiezaleznie.Value = False
-                        Form_Glowna.DI_X_Nieparzysta.Value = CDec(-(((CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - LeftGutterMm) / 2) - CSng(Form_Glowna.nud_OstatniaScinka.Value) + LastSheetGap + cutMargin + extraGap))
+                        Form_Glowna.DI_X_Nieparzysta.Value = CDec(-(((CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - LeftGutterMm) / 2) - CSng(Form_Glowna.nud_OstatniaScinka.Value) + MarkBandSide + cutMargin + extraGap))
                         Form_Glowna.DI_Y_Nieparzysta.Value = 0
                     End If
                     ' Even pages mirror odd pages across the binding edge. On the left and right

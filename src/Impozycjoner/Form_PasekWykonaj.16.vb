@@ -114,13 +114,13 @@ Partial Public Class Form_PasekWykonaj
                     RysujPaseryZnacznik(My.Settings.MarginesGorny + ImpositionHelper.MarginRightA + _paseryOffset, My.Settings.MarginesLewy + ImpositionHelper.FoldTolerance, Resources2.StringTable.LookupText(69520))
                     RysujPaseryZnacznik(My.Settings.MarginesGorny + ImpositionHelper.MarginRightA, My.Settings.MarginesLewy + ImpositionHelper.FoldTolerance + _paseryOffset, Resources2.StringTable.LookupText(17202))
 
-                    RysujPaseryZnacznik(My.Settings.MarginesGorny + ImpositionHelper.MarginRightA + _paseryOffset, My.Settings.MarginesLewy + ImpositionHelper.MarginTopB - ImpositionHelper.CutFourthIndex - ImpositionHelper.FoldTolerance, Resources2.StringTable.LookupText(69520))
-                    RysujPaseryZnacznik(My.Settings.MarginesGorny + ImpositionHelper.MarginRightA, My.Settings.MarginesLewy + ImpositionHelper.MarginTopB - ImpositionHelper.CutFourthIndex - ImpositionHelper.FoldTolerance - _paseryOffset, Resources2.StringTable.LookupText(17202))
+                    RysujPaseryZnacznik(My.Settings.MarginesGorny + ImpositionHelper.MarginRightA + _paseryOffset, My.Settings.MarginesLewy + ImpositionHelper.MarginTopB - ImpositionHelper.RegistrationDiameter - ImpositionHelper.FoldTolerance, Resources2.StringTable.LookupText(69520))
+                    RysujPaseryZnacznik(My.Settings.MarginesGorny + ImpositionHelper.MarginRightA, My.Settings.MarginesLewy + ImpositionHelper.MarginTopB - ImpositionHelper.RegistrationDiameter - ImpositionHelper.FoldTolerance - _paseryOffset, Resources2.StringTable.LookupText(17202))
 
-                    RysujPaseryZnacznik(My.Settings.MarginesGorny + ImpositionHelper.MarginBottomA - ImpositionHelper.MarginRightB - ImpositionHelper.CutFourthIndex, My.Settings.MarginesLewy + ImpositionHelper.FoldTolerance + _paseryOffset, Resources2.StringTable.LookupText(17202))
-                    RysujPaseryZnacznik(My.Settings.MarginesGorny + ImpositionHelper.MarginBottomA - ImpositionHelper.MarginRightB - ImpositionHelper.CutFourthIndex, My.Settings.MarginesLewy + ImpositionHelper.MarginTopB - ImpositionHelper.CutFourthIndex - ImpositionHelper.FoldTolerance - _paseryOffset, Resources2.StringTable.LookupText(17202))
-                    RysujPaseryZnacznik(My.Settings.MarginesGorny + ImpositionHelper.MarginBottomA - ImpositionHelper.MarginRightB - ImpositionHelper.CutFourthIndex - _paseryOffset, My.Settings.MarginesLewy + ImpositionHelper.MarginTopB - ImpositionHelper.CutFourthIndex - ImpositionHelper.FoldTolerance, Resources2.StringTable.LookupText(69520))
-                    RysujPaseryZnacznik(My.Settings.MarginesGorny + ImpositionHelper.MarginBottomA - ImpositionHelper.MarginRightB - ImpositionHelper.CutFourthIndex - _paseryOffset, My.Settings.MarginesLewy + ImpositionHelper.FoldTolerance, Resources2.StringTable.LookupText(69520))
+                    RysujPaseryZnacznik(My.Settings.MarginesGorny + ImpositionHelper.MarginBottomA - ImpositionHelper.MarginRightB - ImpositionHelper.RegistrationDiameter, My.Settings.MarginesLewy + ImpositionHelper.FoldTolerance + _paseryOffset, Resources2.StringTable.LookupText(17202))
+                    RysujPaseryZnacznik(My.Settings.MarginesGorny + ImpositionHelper.MarginBottomA - ImpositionHelper.MarginRightB - ImpositionHelper.RegistrationDiameter, My.Settings.MarginesLewy + ImpositionHelper.MarginTopB - ImpositionHelper.RegistrationDiameter - ImpositionHelper.FoldTolerance - _paseryOffset, Resources2.StringTable.LookupText(17202))
+                    RysujPaseryZnacznik(My.Settings.MarginesGorny + ImpositionHelper.MarginBottomA - ImpositionHelper.MarginRightB - ImpositionHelper.RegistrationDiameter - _paseryOffset, My.Settings.MarginesLewy + ImpositionHelper.MarginTopB - ImpositionHelper.RegistrationDiameter - ImpositionHelper.FoldTolerance, Resources2.StringTable.LookupText(69520))
+                    RysujPaseryZnacznik(My.Settings.MarginesGorny + ImpositionHelper.MarginBottomA - ImpositionHelper.MarginRightB - ImpositionHelper.RegistrationDiameter - _paseryOffset, My.Settings.MarginesLewy + ImpositionHelper.FoldTolerance, Resources2.StringTable.LookupText(69520))
 
                 End If
 
@@ -132,10 +132,10 @@ Partial Public Class Form_PasekWykonaj
 
 
                 RysujPaseryZnacznik(My.Settings.MarginesGorny + ImpositionHelper.MarginRightA, My.Settings.MarginesLewy + ImpositionHelper.FoldTolerance, Resources2.StringTable.LookupText(17208))
-                RysujPaseryZnacznik(My.Settings.MarginesGorny + ImpositionHelper.MarginRightA, My.Settings.MarginesLewy + ImpositionHelper.MarginTopB - ImpositionHelper.CutFourthIndex - ImpositionHelper.FoldTolerance, Resources2.StringTable.LookupText(17208))
+                RysujPaseryZnacznik(My.Settings.MarginesGorny + ImpositionHelper.MarginRightA, My.Settings.MarginesLewy + ImpositionHelper.MarginTopB - ImpositionHelper.RegistrationDiameter - ImpositionHelper.FoldTolerance, Resources2.StringTable.LookupText(17208))
 
-                RysujPaseryZnacznik(My.Settings.MarginesGorny + ImpositionHelper.MarginBottomA - ImpositionHelper.MarginRightB - ImpositionHelper.CutFourthIndex, My.Settings.MarginesLewy + ImpositionHelper.FoldTolerance, Resources2.StringTable.LookupText(17208))
-                RysujPaseryZnacznik(My.Settings.MarginesGorny + ImpositionHelper.MarginBottomA - ImpositionHelper.MarginRightB - ImpositionHelper.CutFourthIndex, My.Settings.MarginesLewy + ImpositionHelper.MarginTopB - ImpositionHelper.CutFourthIndex - ImpositionHelper.FoldTolerance, Resources2.StringTable.LookupText(17208))
+                RysujPaseryZnacznik(My.Settings.MarginesGorny + ImpositionHelper.MarginBottomA - ImpositionHelper.MarginRightB - ImpositionHelper.RegistrationDiameter, My.Settings.MarginesLewy + ImpositionHelper.FoldTolerance, Resources2.StringTable.LookupText(17208))
+                RysujPaseryZnacznik(My.Settings.MarginesGorny + ImpositionHelper.MarginBottomA - ImpositionHelper.MarginRightB - ImpositionHelper.RegistrationDiameter, My.Settings.MarginesLewy + ImpositionHelper.MarginTopB - ImpositionHelper.RegistrationDiameter - ImpositionHelper.FoldTolerance, Resources2.StringTable.LookupText(17208))
 
             End If
 
@@ -145,11 +145,11 @@ Partial Public Class Form_PasekWykonaj
                 ile = My.Forms.Znaczniki_Pasery.nud_PaseryLongBok.Value
                 ' Spacing is the gutter divided by count+1, so marks fall strictly between the
                 ' corners. For example, 3 marks on a 300 mm gutter are 75 mm apart, at 75, 150 and
-                ' 225. Subtracting half of CutFifthIndex centres each mark on its point.
+                ' 225. Subtracting half of RegistrationLongSideBand centres each mark on its point.
                 For ktore = 1 To My.Forms.Znaczniki_Pasery.nud_PaseryLongBok.Value
 
-                    RysujPaseryZnacznik(My.Settings.MarginesGorny + ImpositionHelper.MarginRightA, ((My.Settings.MarginesLewy + ImpositionHelper.FoldTolerance) + ktore * (ImpositionHelper.LeftGutterMm / (ile + 1))) - ImpositionHelper.CutFifthIndex / 2, Resources2.StringTable.LookupText(17202))
-                    RysujPaseryZnacznik(My.Settings.MarginesGorny + ImpositionHelper.MarginBottomA - ImpositionHelper.MarginRightB - ImpositionHelper.CutFifthIndex, ((My.Settings.MarginesLewy + ImpositionHelper.FoldTolerance) + ktore * (ImpositionHelper.LeftGutterMm / (ile + 1))) - ImpositionHelper.CutFifthIndex / 2, Resources2.StringTable.LookupText(17202))
+                    RysujPaseryZnacznik(My.Settings.MarginesGorny + ImpositionHelper.MarginRightA, ((My.Settings.MarginesLewy + ImpositionHelper.FoldTolerance) + ktore * (ImpositionHelper.LeftGutterMm / (ile + 1))) - ImpositionHelper.RegistrationLongSideBand / 2, Resources2.StringTable.LookupText(17202))
+                    RysujPaseryZnacznik(My.Settings.MarginesGorny + ImpositionHelper.MarginBottomA - ImpositionHelper.MarginRightB - ImpositionHelper.RegistrationLongSideBand, ((My.Settings.MarginesLewy + ImpositionHelper.FoldTolerance) + ktore * (ImpositionHelper.LeftGutterMm / (ile + 1))) - ImpositionHelper.RegistrationLongSideBand / 2, Resources2.StringTable.LookupText(17202))
 
 
                 Next
@@ -160,11 +160,11 @@ Partial Public Class Form_PasekWykonaj
 
                 ile = My.Forms.Znaczniki_Pasery.nud_PaseryShortBok.Value
                 ' Same even spacing as the long edge, run along the first coordinate using
-                ' TopGutterMm, and centred by half of CutSixthIndex.
+                ' TopGutterMm, and centred by half of RegistrationShortSideBand.
                 For ktore = 1 To My.Forms.Znaczniki_Pasery.nud_PaseryShortBok.Value
 
-                    RysujPaseryZnacznik(((My.Settings.MarginesGorny + ImpositionHelper.MarginRightA) + ktore * (ImpositionHelper.TopGutterMm / (ile + 1))) - ImpositionHelper.CutSixthIndex / 2, My.Settings.MarginesLewy + ImpositionHelper.FoldTolerance, Resources2.StringTable.LookupText(69520))
-                    RysujPaseryZnacznik(((My.Settings.MarginesGorny + ImpositionHelper.MarginRightA) + ktore * (ImpositionHelper.TopGutterMm / (ile + 1))) - ImpositionHelper.CutSixthIndex / 2, My.Settings.MarginesLewy + ImpositionHelper.MarginTopB - ImpositionHelper.CutSixthIndex - ImpositionHelper.FoldTolerance, Resources2.StringTable.LookupText(69520))
+                    RysujPaseryZnacznik(((My.Settings.MarginesGorny + ImpositionHelper.MarginRightA) + ktore * (ImpositionHelper.TopGutterMm / (ile + 1))) - ImpositionHelper.RegistrationShortSideBand / 2, My.Settings.MarginesLewy + ImpositionHelper.FoldTolerance, Resources2.StringTable.LookupText(69520))
+                    RysujPaseryZnacznik(((My.Settings.MarginesGorny + ImpositionHelper.MarginRightA) + ktore * (ImpositionHelper.TopGutterMm / (ile + 1))) - ImpositionHelper.RegistrationShortSideBand / 2, My.Settings.MarginesLewy + ImpositionHelper.MarginTopB - ImpositionHelper.RegistrationShortSideBand - ImpositionHelper.FoldTolerance, Resources2.StringTable.LookupText(69520))
 
                 Next
 

@@ -184,17 +184,17 @@ Partial Public Class Form_PasekWykonaj
                 _tableY = ((My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarginRightA - _descriptionOffset) * 2.83464)
                 ' The strip's left start clears the marks, and 3 mm of gap is always added. With
                 ' sb_PaseryPRZYRogach on and sb_PaseryNarozneIKrawedziowe off, it adds
-                ' CutFourthIndex and _paseryOffset. With both off it adds only CutFourthIndex.
+                ' RegistrationDiameter and _paseryOffset. With both off it adds only RegistrationDiameter.
                 ' With sb_PaseryNarozneIKrawedziowe on, or with no sb_PASERY marks, it adds
                 ' _longestMarkLength. In modes other than SRA1+ and SRA2+, _tableX keeps its
                 ' previous value.
                 If SettingsExport.SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
                     If My.Forms.Znaczniki_Pasery.sb_PASERY.Value = True Then
                         If My.Forms.Znaczniki_Pasery.sb_PaseryPRZYRogach.Value = True And My.Forms.Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value = False Then
-                            _tableX = ((My.Settings.MarginesLewy + _baseOffset + Imposition.ImpositionHelper.CutFourthIndex + _paseryOffset + Imposition.ImpositionHelper.FoldTolerance + 3) * 2.83464)
+                            _tableX = ((My.Settings.MarginesLewy + _baseOffset + Imposition.ImpositionHelper.RegistrationDiameter + _paseryOffset + Imposition.ImpositionHelper.FoldTolerance + 3) * 2.83464)
                         End If
                         If My.Forms.Znaczniki_Pasery.sb_PaseryPRZYRogach.Value = False And My.Forms.Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value = False Then
-                            _tableX = ((My.Settings.MarginesLewy + _baseOffset + Imposition.ImpositionHelper.CutFourthIndex + Imposition.ImpositionHelper.FoldTolerance + 3) * 2.83464)
+                            _tableX = ((My.Settings.MarginesLewy + _baseOffset + Imposition.ImpositionHelper.RegistrationDiameter + Imposition.ImpositionHelper.FoldTolerance + 3) * 2.83464)
                         End If
                         If My.Forms.Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value = True Then
                             _tableX = ((My.Settings.MarginesLewy + _baseOffset + _longestMarkLength + Imposition.ImpositionHelper.FoldTolerance + 3) * 2.83464)
@@ -208,10 +208,10 @@ Partial Public Class Form_PasekWykonaj
                 If SettingsExport.SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then
                     If My.Forms.Znaczniki_Pasery.sb_PASERY.Value = True Then
                         If My.Forms.Znaczniki_Pasery.sb_PaseryPRZYRogach.Value = True And My.Forms.Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value = False Then
-                            _tableX = ((My.Settings.MarginesLewy + _baseOffset + Imposition.ImpositionHelper.CutFourthIndex + _paseryOffset + Imposition.ImpositionHelper.FoldTolerance + 3) * 2.83464)
+                            _tableX = ((My.Settings.MarginesLewy + _baseOffset + Imposition.ImpositionHelper.RegistrationDiameter + _paseryOffset + Imposition.ImpositionHelper.FoldTolerance + 3) * 2.83464)
                         End If
                         If My.Forms.Znaczniki_Pasery.sb_PaseryPRZYRogach.Value = False And My.Forms.Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value = False Then
-                            _tableX = ((My.Settings.MarginesLewy + _baseOffset + Imposition.ImpositionHelper.CutFourthIndex + Imposition.ImpositionHelper.FoldTolerance + 3) * 2.83464)
+                            _tableX = ((My.Settings.MarginesLewy + _baseOffset + Imposition.ImpositionHelper.RegistrationDiameter + Imposition.ImpositionHelper.FoldTolerance + 3) * 2.83464)
                         End If
                         If My.Forms.Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value = True Then
                             _tableX = ((My.Settings.MarginesLewy + _baseOffset + _longestMarkLength + Imposition.ImpositionHelper.FoldTolerance + 3) * 2.83464)
@@ -524,7 +524,7 @@ Partial Public Class Form_PasekWykonaj
                 If SettingsExport.SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
                     If My.Forms.Znaczniki_Pasery.sb_PASERY.Value = True Then
                         If My.Forms.Znaczniki_Pasery.sb_PaseryPRZYRogach.Value = True And My.Forms.Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value = False Then
-                            _tableY = ((My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarginBottomA - Imposition.ImpositionHelper.MarginRightB - _baseOffset - Imposition.ImpositionHelper.CutFourthIndex - _paseryOffset - 3) * 2.83464)
+                            _tableY = ((My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarginBottomA - Imposition.ImpositionHelper.MarginRightB - _baseOffset - Imposition.ImpositionHelper.RegistrationDiameter - _paseryOffset - 3) * 2.83464)
                         End If
                         If My.Forms.Znaczniki_Pasery.sb_PaseryPRZYRogach.Value = False And My.Forms.Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value = False Then
                             _tableY = ((My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarginBottomA - _baseOffset - _longestMarkLength - 3) * 2.83464)
@@ -542,7 +542,7 @@ Partial Public Class Form_PasekWykonaj
                 If SettingsExport.SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then
                     If My.Forms.Znaczniki_Pasery.sb_PASERY.Value = True Then
                         If My.Forms.Znaczniki_Pasery.sb_PaseryPRZYRogach.Value = True And My.Forms.Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value = False Then
-                            _tableY = ((My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarginBottomA - Imposition.ImpositionHelper.MarginRightB - _baseOffset - Imposition.ImpositionHelper.CutFourthIndex - _paseryOffset - 3) * 2.83464)
+                            _tableY = ((My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarginBottomA - Imposition.ImpositionHelper.MarginRightB - _baseOffset - Imposition.ImpositionHelper.RegistrationDiameter - _paseryOffset - 3) * 2.83464)
                         End If
                         If My.Forms.Znaczniki_Pasery.sb_PaseryPRZYRogach.Value = False And My.Forms.Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value = False Then
                             _tableY = ((My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarginBottomA - _baseOffset - _longestMarkLength - 3) * 2.83464)

@@ -104,8 +104,8 @@ Partial Public Class Form_PasekWykonaj
             TopY = 0.0
         End If
 
-        ' Unlike CutMarginX below, this also subtracts LastSheetGap and the extra spacing.
-        PozycjaX = My.Settings.MarginesLewy + ImpositionHelper.MarginTopB - ImpositionHelper.FoldTolerance - ImpositionHelper.LastSheetGap - Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
+        ' Unlike CutMarginX below, this also subtracts MarkBandSide and the extra spacing.
+        PozycjaX = My.Settings.MarginesLewy + ImpositionHelper.MarginTopB - ImpositionHelper.FoldTolerance - ImpositionHelper.MarkBandSide - Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
 
         ImpositionHelper.CutMarginX = My.Settings.MarginesLewy + ImpositionHelper.MarginTopB - ImpositionHelper.FoldTolerance
 

@@ -204,9 +204,9 @@ Partial Public Class Form_PasekWykonaj
             xpomodstep = 0
         End If
         ' This is the same for every k, so all cells in the call share one top edge.
-        Ypom_B = My.Settings.MarginesGorny + ImpositionHelper.MarginRightA + ImpositionHelper.LastSheetOffset + Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
+        Ypom_B = My.Settings.MarginesGorny + ImpositionHelper.MarginRightA + ImpositionHelper.MarkBandTopBottom + Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
 
-        ' This is shared state. It leaves out LastSheetOffset and the extra spacing used for
+        ' This is shared state. It leaves out MarkBandTopBottom and the extra spacing used for
         ' Ypom_B.
         ImpositionHelper.CutMarginY = My.Settings.MarginesGorny + ImpositionHelper.MarginRightA
 

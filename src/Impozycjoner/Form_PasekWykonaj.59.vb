@@ -16,7 +16,7 @@ Partial Public Class Form_PasekWykonaj
             If Znaczniki_UCHIDA.UCHIDA_1el_SB_H_value(SettingsExport.SettingsFileWriter.ActiveSetNumber) = False Then
 
                 If Znaczniki_UCHIDA.UCHIDA_1el_DI_H1_ml(SettingsExport.SettingsFileWriter.ActiveSetNumber) = True Then
-                    CutOriginX = My.Settings.MarginesLewy + Imposition.ImpositionHelper.LastSheetGap + Spad
+                    CutOriginX = My.Settings.MarginesLewy + Imposition.ImpositionHelper.MarkBandSide + Spad
                     If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then CutOriginX = CutOriginX + Convert.ToSingle(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
                 End If
 
@@ -28,14 +28,14 @@ Partial Public Class Form_PasekWykonaj
                         ' The mark ends at the same inset from the right paper edge as the
                         ' content. Example: width 330, right margin 5, Spad 3, gap 2, origin 10
                         ' gives length 310.
-                        CutLengthX = Convert.ToSingle(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - My.Settings.MarginesPrawy - Spad - Imposition.ImpositionHelper.LastSheetGap - CutOriginX
+                        CutLengthX = Convert.ToSingle(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - My.Settings.MarginesPrawy - Spad - Imposition.ImpositionHelper.MarkBandSide - CutOriginX
                         If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then CutLengthX = CutLengthX - Convert.ToSingle(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
                     End If
 
                     If Znaczniki_UCHIDA.UCHIDA_1el_DI_H1_ml(SettingsExport.SettingsFileWriter.ActiveSetNumber) = True Then
                         ' Gap and Spad come off both sides of the gutter width. Example: gutter
                         ' 300, gap 2, Spad 3 gives 290.
-                        CutLengthX = Imposition.ImpositionHelper.LeftGutterMm - Imposition.ImpositionHelper.LastSheetGap - Spad - Imposition.ImpositionHelper.LastSheetGap - Spad
+                        CutLengthX = Imposition.ImpositionHelper.LeftGutterMm - Imposition.ImpositionHelper.MarkBandSide - Spad - Imposition.ImpositionHelper.MarkBandSide - Spad
                         If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then CutLengthX = CutLengthX - Convert.ToSingle(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value) - Convert.ToSingle(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
                     End If
 
@@ -54,7 +54,7 @@ Partial Public Class Form_PasekWykonaj
                     ' The fixed-length mark is right-aligned to the centred gutter's right edge.
                     ' Example: ThresholdY 330, width 330, gutter 300, gap 2, Spad 3, length 50,
                     ' offset 0 gives 330 - 20 - 50 = 260.
-                    CutOriginX = SettingsExport.SettingsFileWriter.ThresholdY - ((Convert.ToSingle(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - Imposition.ImpositionHelper.LeftGutterMm) / 2 + Imposition.ImpositionHelper.LastSheetGap + Spad) - CutLengthX + Convert.ToSingle(Form_Glowna.DI_X_Nieparzysta.Value)
+                    CutOriginX = SettingsExport.SettingsFileWriter.ThresholdY - ((Convert.ToSingle(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - Imposition.ImpositionHelper.LeftGutterMm) / 2 + Imposition.ImpositionHelper.MarkBandSide + Spad) - CutLengthX + Convert.ToSingle(Form_Glowna.DI_X_Nieparzysta.Value)
                     If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then CutOriginX = CutOriginX - Convert.ToSingle(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
                 End If
 
@@ -69,7 +69,7 @@ Partial Public Class Form_PasekWykonaj
                 If Znaczniki_UCHIDA.UCHIDA_1el_DI_H1_ml(SettingsExport.SettingsFileWriter.ActiveSetNumber) = True Then
                     ' Half of the width left over from the gutter puts the origin at the centred
                     ' gutter's left edge.
-                    CutOriginX = (Convert.ToSingle(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - Imposition.ImpositionHelper.LeftGutterMm) / 2 + Imposition.ImpositionHelper.LastSheetGap + Spad
+                    CutOriginX = (Convert.ToSingle(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - Imposition.ImpositionHelper.LeftGutterMm) / 2 + Imposition.ImpositionHelper.MarkBandSide + Spad
                     If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then CutOriginX = CutOriginX + Convert.ToSingle(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
                 End If
 
@@ -99,7 +99,7 @@ Partial Public Class Form_PasekWykonaj
 
             CutOriginY = Znaczniki_UCHIDA.UCHIDA_1el_DI_V1_value(SettingsExport.SettingsFileWriter.ActiveSetNumber)
             ' The mark ends DI_V2 above the content top (top margin + sheet offset + Spad).
-            CutLengthY = My.Settings.MarginesGorny + Imposition.ImpositionHelper.LastSheetOffset + Spad - CutOriginY - Znaczniki_UCHIDA.UCHIDA_1el_DI_V2_value(SettingsExport.SettingsFileWriter.ActiveSetNumber)
+            CutLengthY = My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarkBandTopBottom + Spad - CutOriginY - Znaczniki_UCHIDA.UCHIDA_1el_DI_V2_value(SettingsExport.SettingsFileWriter.ActiveSetNumber)
             If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then CutLengthY = CutLengthY + Convert.ToSingle(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
             ' A colour strip placed on top pushes content down, so the mark grows by the strip
             ' size and its offset.
@@ -112,7 +112,7 @@ Partial Public Class Form_PasekWykonaj
 
             ' The fixed-length DI_V mark is anchored so its bottom stays DI_V2 above the content
             ' top.
-            CutOriginY = My.Settings.MarginesGorny + Imposition.ImpositionHelper.LastSheetOffset + Spad - Znaczniki_UCHIDA.UCHIDA_1el_DI_V_value(SettingsExport.SettingsFileWriter.ActiveSetNumber) - Znaczniki_UCHIDA.UCHIDA_1el_DI_V2_value(SettingsExport.SettingsFileWriter.ActiveSetNumber)
+            CutOriginY = My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarkBandTopBottom + Spad - Znaczniki_UCHIDA.UCHIDA_1el_DI_V_value(SettingsExport.SettingsFileWriter.ActiveSetNumber) - Znaczniki_UCHIDA.UCHIDA_1el_DI_V2_value(SettingsExport.SettingsFileWriter.ActiveSetNumber)
             CutLengthY = Znaczniki_UCHIDA.UCHIDA_1el_DI_V_value(SettingsExport.SettingsFileWriter.ActiveSetNumber)
             If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then CutOriginY = CutOriginY + Convert.ToSingle(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
             If Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And Znaczniki_Paski.SB_PasekNaGorze.Value = True Then CutOriginY = CutOriginY + SettingsExport.SettingsFileWriter.DampingFactor + Convert.ToSingle(Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value)

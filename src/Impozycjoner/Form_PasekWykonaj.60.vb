@@ -45,7 +45,7 @@ Partial Public Class Form_PasekWykonaj
 
                         ' The start sits below the top margin, bleed and sheet offset. Extra
                         ' margin spacing and a top colour bar push it further down.
-                        CutOriginY = My.Settings.MarginesGorny + Spad + ImpositionHelper.LastSheetOffset
+                        CutOriginY = My.Settings.MarginesGorny + Spad + ImpositionHelper.MarkBandTopBottom
 
                         If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then
                             CutOriginY = CutOriginY + Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
@@ -59,7 +59,7 @@ Partial Public Class Form_PasekWykonaj
                         End If
 
 
-                        CutLengthY = ImpositionHelper.TopGutterMm - ImpositionHelper.LastSheetOffset - Spad - ImpositionHelper.LastSheetOffset - Spad
+                        CutLengthY = ImpositionHelper.TopGutterMm - ImpositionHelper.MarkBandTopBottom - Spad - ImpositionHelper.MarkBandTopBottom - Spad
 
                         If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then
                             CutLengthY = CutLengthY - Znaczniki_Marginesy.nud_OdstepDodatkowy.Value - Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
@@ -76,7 +76,7 @@ Partial Public Class Form_PasekWykonaj
                         ' NUD Value is Decimal, so the offset is converted with CDec before
                         ' mixing. The length runs from the set start to the sheet height less
                         ' offset, bleed and bottom margin.
-                        CutLengthY = (Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value - CDec(ImpositionHelper.LastSheetOffset)) - Spad - My.Settings.MarginesDolny - CutOriginY
+                        CutLengthY = (Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value - CDec(ImpositionHelper.MarkBandTopBottom)) - Spad - My.Settings.MarginesDolny - CutOriginY
                         If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then
                             CutLengthY = CutLengthY - Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
                         End If
@@ -91,7 +91,7 @@ Partial Public Class Form_PasekWykonaj
 
                     If Znaczniki_UCHIDA.UCHIDA_1el_DI_H2_mp(SettingsFileWriter.ActiveSetNumber) Then
 
-                        CutOriginY = My.Settings.MarginesGorny + Spad + ImpositionHelper.LastSheetOffset
+                        CutOriginY = My.Settings.MarginesGorny + Spad + ImpositionHelper.MarkBandTopBottom
                         If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then
                             CutOriginY = CutOriginY + Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
                         End If
@@ -129,7 +129,7 @@ Partial Public Class Form_PasekWykonaj
 
                 If Znaczniki_UCHIDA.UCHIDA_1el_DI_H2_mp(SettingsFileWriter.ActiveSetNumber) = True Then
 
-                    CutOriginY = My.Settings.MarginesGorny + ImpositionHelper.LastSheetOffset + Spad
+                    CutOriginY = My.Settings.MarginesGorny + ImpositionHelper.MarkBandTopBottom + Spad
 
                     If (Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And Znaczniki_Paski.SB_PasekNaGorze.Value = True) Then
                         CutOriginY = CutOriginY + SettingsFileWriter.DampingFactor + Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
@@ -158,7 +158,7 @@ Partial Public Class Form_PasekWykonaj
 
                     ' Insets from the far edge ThresholdX by the bottom margin, offset and bleed,
                     ' less the mark length, so the mark ends at that inset.
-                    CutOriginY = SettingsFileWriter.ThresholdX - (My.Settings.MarginesDolny + ImpositionHelper.LastSheetOffset + Spad) - Znaczniki_UCHIDA.UCHIDA_1el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
+                    CutOriginY = SettingsFileWriter.ThresholdX - (My.Settings.MarginesDolny + ImpositionHelper.MarkBandTopBottom + Spad) - Znaczniki_UCHIDA.UCHIDA_1el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
 
                     If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then
                         CutOriginY = CutOriginY - Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
@@ -226,7 +226,7 @@ Partial Public Class Form_PasekWykonaj
 
             ' The length runs from DI_V1 up to the left margin, gap and bleed, stopping DI_V2
             ' short of it.
-            CutLengthX = My.Settings.MarginesLewy + ImpositionHelper.LastSheetGap + Spad - CutOriginX - Znaczniki_UCHIDA.UCHIDA_1el_DI_V2_value(SettingsFileWriter.ActiveSetNumber)
+            CutLengthX = My.Settings.MarginesLewy + ImpositionHelper.MarkBandSide + Spad - CutOriginX - Znaczniki_UCHIDA.UCHIDA_1el_DI_V2_value(SettingsFileWriter.ActiveSetNumber)
 
             If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then
                 CutLengthX = CutLengthX + Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
@@ -250,7 +250,7 @@ Partial Public Class Form_PasekWykonaj
 
             ' The mark ends DI_V2 before the left margin, gap and bleed edge, with its fixed
             ' length DI_V.
-            CutOriginX = My.Settings.MarginesLewy + ImpositionHelper.LastSheetGap + Spad - Znaczniki_UCHIDA.UCHIDA_1el_DI_V_value(SettingsFileWriter.ActiveSetNumber) - Znaczniki_UCHIDA.UCHIDA_1el_DI_V2_value(SettingsFileWriter.ActiveSetNumber)
+            CutOriginX = My.Settings.MarginesLewy + ImpositionHelper.MarkBandSide + Spad - Znaczniki_UCHIDA.UCHIDA_1el_DI_V_value(SettingsFileWriter.ActiveSetNumber) - Znaczniki_UCHIDA.UCHIDA_1el_DI_V2_value(SettingsFileWriter.ActiveSetNumber)
 
             CutLengthX = Znaczniki_UCHIDA.UCHIDA_1el_DI_V_value(SettingsFileWriter.ActiveSetNumber)
 

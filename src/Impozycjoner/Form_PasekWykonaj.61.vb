@@ -24,14 +24,14 @@ Partial Public Class Form_PasekWykonaj
                     If Znaczniki_UCHIDA.UCHIDA_1el_DI_H2_mp(SettingsFileWriter.ActiveSetNumber) Then
                         'lewy na ml prawy na mp
 
-                        CutOriginX = My.Settings.MarginesLewy + Spad + ImpositionHelper.LastSheetGap
+                        CutOriginX = My.Settings.MarginesLewy + Spad + ImpositionHelper.MarkBandSide
                         ' Extra mark spacing moves the start inward here and is subtracted again
                         ' from the length, so both ends move in by it. With width 320, margins 10,
                         ' Spad 3, gap 2 and spacing 5, the origin is 20, the length 280 and the
                         ' end 300.
                         If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked Then CutOriginX = CutOriginX + CSng(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
 
-                        CutLengthX = CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - My.Settings.MarginesPrawy - Spad - ImpositionHelper.LastSheetGap - CutOriginX
+                        CutLengthX = CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - My.Settings.MarginesPrawy - Spad - ImpositionHelper.MarkBandSide - CutOriginX
                         If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked Then CutLengthX = CutLengthX - CSng(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
                     End If
 
@@ -39,7 +39,7 @@ Partial Public Class Form_PasekWykonaj
                         'mp - lewy
                         CutOriginX = Znaczniki_UCHIDA.UCHIDA_1el_DI_H2_value(SettingsFileWriter.ActiveSetNumber)
 
-                        CutLengthX = CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - My.Settings.MarginesPrawy - Spad - ImpositionHelper.LastSheetGap - CutOriginX
+                        CutLengthX = CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - My.Settings.MarginesPrawy - Spad - ImpositionHelper.MarkBandSide - CutOriginX
                         If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked Then CutLengthX = CutLengthX - CSng(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
                     End If
                 End If
@@ -47,10 +47,10 @@ Partial Public Class Form_PasekWykonaj
                 If Not Znaczniki_UCHIDA.UCHIDA_1el_DI_H1_ml(SettingsFileWriter.ActiveSetNumber) Then
                     If Znaczniki_UCHIDA.UCHIDA_1el_DI_H2_mp(SettingsFileWriter.ActiveSetNumber) Then
                         'ml - lewy
-                        CutOriginX = My.Settings.MarginesLewy + Spad + ImpositionHelper.LastSheetGap
+                        CutOriginX = My.Settings.MarginesLewy + Spad + ImpositionHelper.MarkBandSide
                         If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked Then CutOriginX = CutOriginX + CSng(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
 
-                        CutLengthX = CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - Znaczniki_UCHIDA.UCHIDA_1el_DI_H1_value(SettingsFileWriter.ActiveSetNumber) - My.Settings.MarginesLewy - Spad - ImpositionHelper.LastSheetGap
+                        CutLengthX = CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - Znaczniki_UCHIDA.UCHIDA_1el_DI_H1_value(SettingsFileWriter.ActiveSetNumber) - My.Settings.MarginesLewy - Spad - ImpositionHelper.MarkBandSide
                         If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked Then CutLengthX = CutLengthX - CSng(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
                     End If
 
@@ -70,7 +70,7 @@ Partial Public Class Form_PasekWykonaj
                 CutLengthX = Znaczniki_UCHIDA.UCHIDA_1el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
                 If Znaczniki_UCHIDA.UCHIDA_1el_DI_H2_mp(SettingsFileWriter.ActiveSetNumber) Then
                     'wersja dla centrowania gorna
-                    CutOriginX = ((CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - ImpositionHelper.LeftGutterMm) / 2) + ImpositionHelper.LastSheetGap + Spad + CSng(Form_Glowna.DI_X_Nieparzysta.Value)
+                    CutOriginX = ((CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - ImpositionHelper.LeftGutterMm) / 2) + ImpositionHelper.MarkBandSide + Spad + CSng(Form_Glowna.DI_X_Nieparzysta.Value)
                     If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked Then CutOriginX = CutOriginX + CSng(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
 
                 End If
@@ -85,7 +85,7 @@ Partial Public Class Form_PasekWykonaj
                 If Znaczniki_UCHIDA.UCHIDA_1el_DI_H1_ml(SettingsFileWriter.ActiveSetNumber) Then
                     ' The position is measured back from ThresholdY, and the mark length is
                     ' subtracted so the mark ends at that point.
-                    CutOriginX = SettingsFileWriter.ThresholdY - (CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - ImpositionHelper.LeftGutterMm) / 2 - ImpositionHelper.LastSheetGap - Spad - CutLengthX
+                    CutOriginX = SettingsFileWriter.ThresholdY - (CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - ImpositionHelper.LeftGutterMm) / 2 - ImpositionHelper.MarkBandSide - Spad - CutLengthX
 
                     If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked Then CutOriginX = CutOriginX - CSng(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
 
@@ -119,7 +119,7 @@ Partial Public Class Form_PasekWykonaj
             CutOriginY = CSng(Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value) - Znaczniki_UCHIDA.UCHIDA_1el_DI_V1_value(SettingsFileWriter.ActiveSetNumber)
             ' The length is measured from an origin taken from the top, with the bottom margin,
             ' sheet offset and spacing reducing it.
-            CutLengthY = -(My.Settings.MarginesDolny + ImpositionHelper.LastSheetOffset + Spad) + Znaczniki_UCHIDA.UCHIDA_1el_DI_V2_value(SettingsFileWriter.ActiveSetNumber) + Znaczniki_UCHIDA.UCHIDA_1el_DI_V1_value(SettingsFileWriter.ActiveSetNumber)
+            CutLengthY = -(My.Settings.MarginesDolny + ImpositionHelper.MarkBandTopBottom + Spad) + Znaczniki_UCHIDA.UCHIDA_1el_DI_V2_value(SettingsFileWriter.ActiveSetNumber) + Znaczniki_UCHIDA.UCHIDA_1el_DI_V1_value(SettingsFileWriter.ActiveSetNumber)
             If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked Then CutLengthY = CutLengthY - CSng(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
 
             ' When the bottom control strip is on, its width and its offset are also taken off so
@@ -135,7 +135,7 @@ Partial Public Class Form_PasekWykonaj
         ' before it.
         If Not Znaczniki_UCHIDA.UCHIDA_1el_SB_V1_value(SettingsFileWriter.ActiveSetNumber) Then
             'dol - gora 
-            CutOriginY = CSng(Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value) - (My.Settings.MarginesDolny + ImpositionHelper.LastSheetOffset + Spad - Znaczniki_UCHIDA.UCHIDA_1el_DI_V_value(SettingsFileWriter.ActiveSetNumber) - Znaczniki_UCHIDA.UCHIDA_1el_DI_V2_value(SettingsFileWriter.ActiveSetNumber) + Znaczniki_UCHIDA.UCHIDA_1el_DI_V_value(SettingsFileWriter.ActiveSetNumber))
+            CutOriginY = CSng(Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value) - (My.Settings.MarginesDolny + ImpositionHelper.MarkBandTopBottom + Spad - Znaczniki_UCHIDA.UCHIDA_1el_DI_V_value(SettingsFileWriter.ActiveSetNumber) - Znaczniki_UCHIDA.UCHIDA_1el_DI_V2_value(SettingsFileWriter.ActiveSetNumber) + Znaczniki_UCHIDA.UCHIDA_1el_DI_V_value(SettingsFileWriter.ActiveSetNumber))
             CutOriginY = CutOriginY + CSng(Form_Glowna.DI_Y_Nieparzysta.Value)
 
             CutLengthY = Znaczniki_UCHIDA.UCHIDA_1el_DI_V_value(SettingsFileWriter.ActiveSetNumber)

@@ -20,7 +20,7 @@ Partial Public Class Form_PasekWykonaj
         If (Not My.Forms.Znaczniki_UCHIDA.UCHIDA_1el_centrowany_value(SettingsFileWriter.ActiveSetNumber)) Then
             If (Not My.Forms.Znaczniki_UCHIDA.UCHIDA_1el_SB_H_value(SettingsFileWriter.ActiveSetNumber)) Then
                 If My.Forms.Znaczniki_UCHIDA.UCHIDA_1el_DI_H1_ml(SettingsFileWriter.ActiveSetNumber) Then '----------------GÓRA wirtualnego--------------------
-                    CutOriginY = My.Settings.MarginesGorny + ImpositionHelper.LastSheetOffset + Spad
+                    CutOriginY = My.Settings.MarginesGorny + ImpositionHelper.MarkBandTopBottom + Spad
                     If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked Then
                         CutOriginY = CutOriginY + My.Forms.Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
                     End If
@@ -36,7 +36,7 @@ Partial Public Class Form_PasekWykonaj
                 If (My.Forms.Znaczniki_UCHIDA.UCHIDA_1el_DI_H2_mp(SettingsFileWriter.ActiveSetNumber)) Then
                     ' This length runs from the origin to the bottom margin. Example: height 700,
                     ' margin 10, offset 5, Spad 3, origin 20 gives 700-10-5-3-20 = 662.
-                    CutLengthY = Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value - My.Settings.MarginesDolny - ImpositionHelper.LastSheetOffset - Spad - CutOriginY
+                    CutLengthY = Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value - My.Settings.MarginesDolny - ImpositionHelper.MarkBandTopBottom - Spad - CutOriginY
                     If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked Then
 
                         CutLengthY = CutLengthY - My.Forms.Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
@@ -53,7 +53,7 @@ Partial Public Class Form_PasekWykonaj
             If (Not My.Forms.Znaczniki_UCHIDA.UCHIDA_1el_SB_H1_value(SettingsFileWriter.ActiveSetNumber)) Then
                 CutLengthY = My.Forms.Znaczniki_UCHIDA.UCHIDA_1el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
                 If (My.Forms.Znaczniki_UCHIDA.UCHIDA_1el_DI_H2_mp(SettingsFileWriter.ActiveSetNumber)) Then
-                    CutOriginY = SettingsFileWriter.ThresholdX - ((Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value - ImpositionHelper.MarginBottomA) / 2 + ImpositionHelper.LastSheetOffset + Spad) - CutLengthY + Form_Glowna.DI_Y_Nieparzysta.Value
+                    CutOriginY = SettingsFileWriter.ThresholdX - ((Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value - ImpositionHelper.MarginBottomA) / 2 + ImpositionHelper.MarkBandTopBottom + Spad) - CutLengthY + Form_Glowna.DI_Y_Nieparzysta.Value
                     If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked Then
                         CutOriginY = CutOriginY - My.Forms.Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
                     End If
@@ -67,7 +67,7 @@ Partial Public Class Form_PasekWykonaj
             'DOL
             If (Not My.Forms.Znaczniki_UCHIDA.UCHIDA_1el_SB_H2_value(SettingsFileWriter.ActiveSetNumber)) Then
                 If (My.Forms.Znaczniki_UCHIDA.UCHIDA_1el_DI_H1_ml(SettingsFileWriter.ActiveSetNumber)) Then
-                    CutOriginY = My.Settings.MarginesGorny + ImpositionHelper.LastSheetOffset + Spad
+                    CutOriginY = My.Settings.MarginesGorny + ImpositionHelper.MarkBandTopBottom + Spad
                     If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked Then
 
                         CutOriginY = CutOriginY + My.Forms.Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
@@ -119,7 +119,7 @@ Partial Public Class Form_PasekWykonaj
         If Form_Glowna.ButtonX_Obrot_90.Checked Then Spad = Form_Glowna.NUD_Sg_i.Value
 
         If (Not My.Forms.Znaczniki_UCHIDA.UCHIDA_1el_SB_V_value(SettingsFileWriter.ActiveSetNumber)) Then
-            CutOriginX = Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value - My.Settings.MarginesPrawy - ImpositionHelper.LastSheetGap - Spad + My.Forms.Znaczniki_UCHIDA.UCHIDA_1el_DI_V2_value(SettingsFileWriter.ActiveSetNumber)
+            CutOriginX = Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value - My.Settings.MarginesPrawy - ImpositionHelper.MarkBandSide - Spad + My.Forms.Znaczniki_UCHIDA.UCHIDA_1el_DI_V2_value(SettingsFileWriter.ActiveSetNumber)
 
             ' The length is taken from the origin before any adjustment, so the right end lands at
             ' sheet width minus V1.
@@ -152,7 +152,7 @@ Partial Public Class Form_PasekWykonaj
 
             ' Here the length is fixed, so the margin and strip shifts move the whole mark rather
             ' than stretching it.
-            CutOriginX = Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value - (My.Settings.MarginesPrawy + ImpositionHelper.LastSheetGap + Spad) + My.Forms.Znaczniki_UCHIDA.UCHIDA_1el_DI_V2_value(SettingsFileWriter.ActiveSetNumber)
+            CutOriginX = Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value - (My.Settings.MarginesPrawy + ImpositionHelper.MarkBandSide + Spad) + My.Forms.Znaczniki_UCHIDA.UCHIDA_1el_DI_V2_value(SettingsFileWriter.ActiveSetNumber)
             CutLengthX = My.Forms.Znaczniki_UCHIDA.UCHIDA_1el_DI_V_value(SettingsFileWriter.ActiveSetNumber)
 
             If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked Then

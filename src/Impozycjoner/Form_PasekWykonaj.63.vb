@@ -33,7 +33,7 @@ Partial Public Class Form_PasekWykonaj
         If Znaczniki_UCHIDA.UCHIDA_2el_centrowany_value(SettingsExport.SettingsFileWriter.ActiveSetNumber) = False Then   '---Jeżeli znacznik nie jest wycentrowany
             If Znaczniki_UCHIDA.UCHIDA_2el_SB_H_value(SettingsExport.SettingsFileWriter.ActiveSetNumber) = False Then
                 If Znaczniki_UCHIDA.UCHIDA_2el_DI_H1_ml(SettingsExport.SettingsFileWriter.ActiveSetNumber) = True Then
-                    CutOriginX = My.Settings.MarginesLewy + Imposition.ImpositionHelper.LastSheetGap + Spad
+                    CutOriginX = My.Settings.MarginesLewy + Imposition.ImpositionHelper.MarkBandSide + Spad
                     If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then
                         CutOriginX = CutOriginX + Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
                     End If
@@ -43,7 +43,7 @@ Partial Public Class Form_PasekWykonaj
                 End If
                 If Znaczniki_UCHIDA.UCHIDA_2el_DI_H2_mp(SettingsExport.SettingsFileWriter.ActiveSetNumber) = True Then
                     If Znaczniki_UCHIDA.UCHIDA_2el_DI_H1_ml(SettingsExport.SettingsFileWriter.ActiveSetNumber) = False Then
-                        CutLengthX = Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value - My.Settings.MarginesPrawy - Spad - Imposition.ImpositionHelper.LastSheetGap - CutOriginX
+                        CutLengthX = Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value - My.Settings.MarginesPrawy - Spad - Imposition.ImpositionHelper.MarkBandSide - CutOriginX
                         If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then
                             CutLengthX = CutLengthX - Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
                         End If
@@ -52,7 +52,7 @@ Partial Public Class Form_PasekWykonaj
                         ' When both ends are margin-relative, gap and bleed are removed at each
                         ' end. For example, a 200 gutter with a 3 gap and a 2 bleed gives 190, and
                         ' an extra spacing of 1 brings it to 188.
-                        CutLengthX = Imposition.ImpositionHelper.LeftGutterMm - Imposition.ImpositionHelper.LastSheetGap - Spad - Imposition.ImpositionHelper.LastSheetGap - Spad
+                        CutLengthX = Imposition.ImpositionHelper.LeftGutterMm - Imposition.ImpositionHelper.MarkBandSide - Spad - Imposition.ImpositionHelper.MarkBandSide - Spad
                         If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then
                             CutLengthX = CutLengthX - Znaczniki_Marginesy.nud_OdstepDodatkowy.Value - Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
                         End If
@@ -70,7 +70,7 @@ Partial Public Class Form_PasekWykonaj
                     ' With a fixed length, the origin is worked back from the end. For example,
                     ' ThresholdY 500, width 700, gutter 300, gap 3, bleed 2 and length 100 give
                     ' 500 - 205 - 100 = 195, plus DI_X_Nieparzysta.
-                    CutOriginX = SettingsExport.SettingsFileWriter.ThresholdY - (((Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value - Imposition.ImpositionHelper.LeftGutterMm) / 2) + Imposition.ImpositionHelper.LastSheetGap + Spad) - CutLengthX + Form_Glowna.DI_X_Nieparzysta.Value
+                    CutOriginX = SettingsExport.SettingsFileWriter.ThresholdY - (((Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value - Imposition.ImpositionHelper.LeftGutterMm) / 2) + Imposition.ImpositionHelper.MarkBandSide + Spad) - CutLengthX + Form_Glowna.DI_X_Nieparzysta.Value
                     If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then
                         CutOriginX = CutOriginX - Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
                     End If
@@ -83,7 +83,7 @@ Partial Public Class Form_PasekWykonaj
                 If Znaczniki_UCHIDA.UCHIDA_2el_DI_H1_ml(SettingsExport.SettingsFileWriter.ActiveSetNumber) = True Then
                     ' The origin starts half the unused width in. For example, (700 - 300) / 2 =
                     ' 200, plus gap and bleed.
-                    CutOriginX = ((Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value - Imposition.ImpositionHelper.LeftGutterMm) / 2) + Imposition.ImpositionHelper.LastSheetGap + Spad
+                    CutOriginX = ((Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value - Imposition.ImpositionHelper.LeftGutterMm) / 2) + Imposition.ImpositionHelper.MarkBandSide + Spad
                     If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then
                         CutOriginX = CutOriginX + Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
                     End If
@@ -117,7 +117,7 @@ Partial Public Class Form_PasekWykonaj
             CutOriginY = Znaczniki_UCHIDA.UCHIDA_2el_DI_V1_value(SettingsExport.SettingsFileWriter.ActiveSetNumber)
             ' The mark runs from the fixed DI_V1 origin down to the top edge of the work, stopping
             ' DI_V2 short of it.
-            CutLengthY = My.Settings.MarginesGorny + Imposition.ImpositionHelper.LastSheetOffset + Spad - CutOriginY - Znaczniki_UCHIDA.UCHIDA_2el_DI_V2_value(SettingsExport.SettingsFileWriter.ActiveSetNumber)
+            CutLengthY = My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarkBandTopBottom + Spad - CutOriginY - Znaczniki_UCHIDA.UCHIDA_2el_DI_V2_value(SettingsExport.SettingsFileWriter.ActiveSetNumber)
             If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then
                 CutLengthY = CutLengthY + Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
             End If
@@ -130,7 +130,7 @@ Partial Public Class Form_PasekWykonaj
         If Znaczniki_UCHIDA.UCHIDA_2el_SB_V1_value(SettingsExport.SettingsFileWriter.ActiveSetNumber) = False Then
             ' A fixed-length mark ends DI_V2 above the top edge, and shifts with the same spacing
             ' and bar terms.
-            CutOriginY = My.Settings.MarginesGorny + Imposition.ImpositionHelper.LastSheetOffset + Spad - Znaczniki_UCHIDA.UCHIDA_2el_DI_V_value(SettingsExport.SettingsFileWriter.ActiveSetNumber) - Znaczniki_UCHIDA.UCHIDA_2el_DI_V2_value(SettingsExport.SettingsFileWriter.ActiveSetNumber)
+            CutOriginY = My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarkBandTopBottom + Spad - Znaczniki_UCHIDA.UCHIDA_2el_DI_V_value(SettingsExport.SettingsFileWriter.ActiveSetNumber) - Znaczniki_UCHIDA.UCHIDA_2el_DI_V2_value(SettingsExport.SettingsFileWriter.ActiveSetNumber)
             CutLengthY = Znaczniki_UCHIDA.UCHIDA_2el_DI_V_value(SettingsExport.SettingsFileWriter.ActiveSetNumber)
             If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then
                 CutOriginY = CutOriginY + Znaczniki_Marginesy.nud_OdstepDodatkowy.Value

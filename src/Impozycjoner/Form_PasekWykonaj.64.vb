@@ -27,12 +27,12 @@ Partial Class Form_PasekWykonaj
 
                     If Znaczniki_UCHIDA.UCHIDA_2el_DI_H2_mp(SettingsFileWriter.ActiveSetNumber) = True Then 'Mierzony od gory.
 
-                        CutOriginY = My.Settings.MarginesGorny + Spad + ImpositionHelper.LastSheetOffset
+                        CutOriginY = My.Settings.MarginesGorny + Spad + ImpositionHelper.MarkBandTopBottom
                         If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then CutOriginY += Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
                         If Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And Znaczniki_Paski.SB_PasekNaGorze.Value = True Then CutOriginY = CutOriginY + SettingsFileWriter.DampingFactor + Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
                         ' Offset and spacing are taken off at both ends of the top gutter, and the
                         ' extra margin gap likewise below.
-                        CutLengthY = ImpositionHelper.TopGutterMm - ImpositionHelper.LastSheetOffset - Spad - ImpositionHelper.LastSheetOffset - Spad
+                        CutLengthY = ImpositionHelper.TopGutterMm - ImpositionHelper.MarkBandTopBottom - Spad - ImpositionHelper.MarkBandTopBottom - Spad
                         If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then CutLengthY = CutLengthY - Znaczniki_Marginesy.nud_OdstepDodatkowy.Value - Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
 
                     End If
@@ -42,7 +42,7 @@ Partial Class Form_PasekWykonaj
                         CutOriginY = Znaczniki_UCHIDA.UCHIDA_2el_DI_H2_value(SettingsFileWriter.ActiveSetNumber)
                         ' Here the extra margin gap is subtracted only once. When margins are off,
                         ' Nothing becomes 0.
-                        CutLengthY = Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value - ImpositionHelper.LastSheetOffset - Spad - My.Settings.MarginesDolny - CutOriginY : CutLengthY -= If(Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True, Znaczniki_Marginesy.nud_OdstepDodatkowy.Value, Nothing)
+                        CutLengthY = Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value - ImpositionHelper.MarkBandTopBottom - Spad - My.Settings.MarginesDolny - CutOriginY : CutLengthY -= If(Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True, Znaczniki_Marginesy.nud_OdstepDodatkowy.Value, Nothing)
 
                     End If
 
@@ -52,7 +52,7 @@ Partial Class Form_PasekWykonaj
 
                     If Znaczniki_UCHIDA.UCHIDA_2el_DI_H2_mp(SettingsFileWriter.ActiveSetNumber) = True Then 'Mierzony od gory.
 
-                        CutOriginY = My.Settings.MarginesGorny + Spad + ImpositionHelper.LastSheetOffset
+                        CutOriginY = My.Settings.MarginesGorny + Spad + ImpositionHelper.MarkBandTopBottom
                         If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then CutOriginY += Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
                         If Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And Znaczniki_Paski.SB_PasekNaGorze.Value = True Then CutOriginY = CutOriginY + SettingsFileWriter.DampingFactor + Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
                         CutLengthY = Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value - Znaczniki_UCHIDA.UCHIDA_2el_DI_H1_value(SettingsFileWriter.ActiveSetNumber) - CutOriginY 'Dł i Wsp wg pierwszej linjki !!! NIE MA POTRZEBY liczenia druguiej linijki.
@@ -78,7 +78,7 @@ Partial Class Form_PasekWykonaj
 
                 If Znaczniki_UCHIDA.UCHIDA_2el_DI_H2_mp(SettingsFileWriter.ActiveSetNumber) = True Then 'Mierzony od gory.
 
-                    CutOriginY = My.Settings.MarginesGorny + ImpositionHelper.LastSheetOffset + Spad
+                    CutOriginY = My.Settings.MarginesGorny + ImpositionHelper.MarkBandTopBottom + Spad
                     If Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And Znaczniki_Paski.SB_PasekNaGorze.Value = True Then CutOriginY = CutOriginY + SettingsFileWriter.DampingFactor + Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
                     If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then CutOriginY += Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
 
@@ -99,7 +99,7 @@ Partial Class Form_PasekWykonaj
 
                     ' Row 2 is inset from the far edge. Example: ThresholdX 320, bottom offsets
                     ' summing to 15 and height 10 give origin 295, ending 15 from the bottom.
-                    CutOriginY = SettingsFileWriter.ThresholdX - (My.Settings.MarginesDolny + ImpositionHelper.LastSheetOffset + Spad) - Znaczniki_UCHIDA.UCHIDA_2el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
+                    CutOriginY = SettingsFileWriter.ThresholdX - (My.Settings.MarginesDolny + ImpositionHelper.MarkBandTopBottom + Spad) - Znaczniki_UCHIDA.UCHIDA_2el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
                     If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then CutOriginY -= Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
                     If Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And Znaczniki_Paski.SB_PasekNaDole.Value = True Then CutOriginY = CutOriginY - SettingsFileWriter.DampingFactor - Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
 
@@ -148,7 +148,7 @@ Partial Class Form_PasekWykonaj
             ' V1 to V2 short of the left margin line. Example: margin 10, gap 2, spad 3, V1 4 and
             ' V2 1 give length 10.
             CutOriginX = Znaczniki_UCHIDA.UCHIDA_2el_DI_V1_value(SettingsFileWriter.ActiveSetNumber)
-            CutLengthX = My.Settings.MarginesLewy + ImpositionHelper.LastSheetGap + Spad - CutOriginX - Znaczniki_UCHIDA.UCHIDA_2el_DI_V2_value(SettingsFileWriter.ActiveSetNumber)
+            CutLengthX = My.Settings.MarginesLewy + ImpositionHelper.MarkBandSide + Spad - CutOriginX - Znaczniki_UCHIDA.UCHIDA_2el_DI_V2_value(SettingsFileWriter.ActiveSetNumber)
             If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then CutLengthX += Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
             ' Any active strip widens the mark by FoldTolerance.
             If Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And (Znaczniki_Paski.SB_PasekNaDole.Value = True Or Znaczniki_Paski.SB_PasekNaGorze.Value = True Or Znaczniki_Paski.SB_PaseknaWycince.Value = True) Then CutLengthX += ImpositionHelper.FoldTolerance
@@ -160,7 +160,7 @@ Partial Class Form_PasekWykonaj
 
             ' The fixed-width DI_V mark is placed so it ends V2 short of the margin line. The
             ' margin gap and fold tolerance then move it outward instead of lengthening it.
-            CutOriginX = My.Settings.MarginesLewy + ImpositionHelper.LastSheetGap + Spad - Znaczniki_UCHIDA.UCHIDA_2el_DI_V_value(SettingsFileWriter.ActiveSetNumber) - Znaczniki_UCHIDA.UCHIDA_2el_DI_V2_value(SettingsFileWriter.ActiveSetNumber)
+            CutOriginX = My.Settings.MarginesLewy + ImpositionHelper.MarkBandSide + Spad - Znaczniki_UCHIDA.UCHIDA_2el_DI_V_value(SettingsFileWriter.ActiveSetNumber) - Znaczniki_UCHIDA.UCHIDA_2el_DI_V2_value(SettingsFileWriter.ActiveSetNumber)
             CutLengthX = Znaczniki_UCHIDA.UCHIDA_2el_DI_V_value(SettingsFileWriter.ActiveSetNumber)
             If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then CutOriginX += Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
             If Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And (Znaczniki_Paski.SB_PasekNaDole.Value = True Or Znaczniki_Paski.SB_PasekNaGorze.Value = True Or Znaczniki_Paski.SB_PaseknaWycince.Value = True) Then CutOriginX += ImpositionHelper.FoldTolerance

@@ -21,18 +21,18 @@ Partial Class Form_PasekWykonaj
                         ' The mark spans the inner area between both margins. For example, width
                         ' 700, margins 10, Spad 3, gap 5 and no extra offset give origin 18 and
                         ' length 664, so the mark ends at 682, which is 700 minus 18.
-                        CutOriginX = My.Settings.MarginesLewy + Spad + ImpositionHelper.LastSheetGap
+                        CutOriginX = My.Settings.MarginesLewy + Spad + ImpositionHelper.MarkBandSide
                         If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked Then
                             CutOriginX = CutOriginX + CSng(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
                         End If
-                        CutLengthX = CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - My.Settings.MarginesPrawy - Spad - ImpositionHelper.LastSheetGap - CutOriginX
+                        CutLengthX = CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - My.Settings.MarginesPrawy - Spad - ImpositionHelper.MarkBandSide - CutOriginX
                         If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked Then
                             CutLengthX = CutLengthX - CSng(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
                         End If
                     End If
                     If Not Znaczniki_UCHIDA.UCHIDA_2el_DI_H2_mp(SettingsFileWriter.ActiveSetNumber) Then
                         CutOriginX = Znaczniki_UCHIDA.UCHIDA_2el_DI_H2_value(SettingsFileWriter.ActiveSetNumber)
-                        CutLengthX = CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - My.Settings.MarginesPrawy - Spad - ImpositionHelper.LastSheetGap - CutOriginX
+                        CutLengthX = CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - My.Settings.MarginesPrawy - Spad - ImpositionHelper.MarkBandSide - CutOriginX
                         If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked Then
                             CutLengthX = CutLengthX - CSng(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
                         End If
@@ -41,11 +41,11 @@ Partial Class Form_PasekWykonaj
 
                 If Not Znaczniki_UCHIDA.UCHIDA_2el_DI_H1_ml(SettingsFileWriter.ActiveSetNumber) Then
                     If Znaczniki_UCHIDA.UCHIDA_2el_DI_H2_mp(SettingsFileWriter.ActiveSetNumber) Then
-                        CutOriginX = My.Settings.MarginesLewy + Spad + ImpositionHelper.LastSheetGap
+                        CutOriginX = My.Settings.MarginesLewy + Spad + ImpositionHelper.MarkBandSide
                         If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked Then
                             CutOriginX = CutOriginX + CSng(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
                         End If
-                        CutLengthX = CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - Znaczniki_UCHIDA.UCHIDA_2el_DI_H1_value(SettingsFileWriter.ActiveSetNumber) - My.Settings.MarginesLewy - Spad - ImpositionHelper.LastSheetGap
+                        CutLengthX = CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - Znaczniki_UCHIDA.UCHIDA_2el_DI_H1_value(SettingsFileWriter.ActiveSetNumber) - My.Settings.MarginesLewy - Spad - ImpositionHelper.MarkBandSide
                         If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked Then
                             CutLengthX = CutLengthX - CSng(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
                         End If
@@ -64,7 +64,7 @@ Partial Class Form_PasekWykonaj
                 If Znaczniki_UCHIDA.UCHIDA_2el_DI_H2_mp(SettingsFileWriter.ActiveSetNumber) Then
                     ' The start is just past the middle of the paper less the gutter, shifted by
                     ' the odd-page X offset.
-                    CutOriginX = (CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - ImpositionHelper.LeftGutterMm) / 2 + ImpositionHelper.LastSheetGap + Spad + CSng(Form_Glowna.DI_X_Nieparzysta.Value)
+                    CutOriginX = (CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - ImpositionHelper.LeftGutterMm) / 2 + ImpositionHelper.MarkBandSide + Spad + CSng(Form_Glowna.DI_X_Nieparzysta.Value)
                     If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked Then
                         CutOriginX = CutOriginX + CSng(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
                     End If
@@ -77,7 +77,7 @@ Partial Class Form_PasekWykonaj
             If Not Znaczniki_UCHIDA.UCHIDA_2el_SB_H2_value(SettingsFileWriter.ActiveSetNumber) Then
                 CutLengthX = Znaczniki_UCHIDA.UCHIDA_2el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
                 If Znaczniki_UCHIDA.UCHIDA_2el_DI_H1_ml(SettingsFileWriter.ActiveSetNumber) Then
-                    CutOriginX = SettingsFileWriter.ThresholdY - (CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - ImpositionHelper.LeftGutterMm) / 2 - ImpositionHelper.LastSheetGap - Spad - CutLengthX
+                    CutOriginX = SettingsFileWriter.ThresholdY - (CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - ImpositionHelper.LeftGutterMm) / 2 - ImpositionHelper.MarkBandSide - Spad - CutLengthX
                     If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked Then
                         CutOriginX = CutOriginX - CSng(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
                     End If
@@ -104,7 +104,7 @@ Partial Class Form_PasekWykonaj
         If Form_Glowna.ButtonX_Obrot_90.Checked Then Spad = CSng(Form_Glowna.SpacingInput.Value)
         If Not Znaczniki_UCHIDA.UCHIDA_2el_SB_V_value(SettingsFileWriter.ActiveSetNumber) Then
             CutOriginY = CSng(Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value) - Znaczniki_UCHIDA.UCHIDA_2el_DI_V1_value(SettingsFileWriter.ActiveSetNumber)
-            CutLengthY = -(My.Settings.MarginesDolny + ImpositionHelper.LastSheetOffset + Spad) + Znaczniki_UCHIDA.UCHIDA_2el_DI_V2_value(SettingsFileWriter.ActiveSetNumber) + Znaczniki_UCHIDA.UCHIDA_2el_DI_V1_value(SettingsFileWriter.ActiveSetNumber)
+            CutLengthY = -(My.Settings.MarginesDolny + ImpositionHelper.MarkBandTopBottom + Spad) + Znaczniki_UCHIDA.UCHIDA_2el_DI_V2_value(SettingsFileWriter.ActiveSetNumber) + Znaczniki_UCHIDA.UCHIDA_2el_DI_V1_value(SettingsFileWriter.ActiveSetNumber)
             If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked Then
                 CutLengthY = CutLengthY - CSng(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
             End If
@@ -115,7 +115,7 @@ Partial Class Form_PasekWykonaj
             End If
         End If
         If Not Znaczniki_UCHIDA.UCHIDA_2el_SB_V1_value(SettingsFileWriter.ActiveSetNumber) Then
-            CutOriginY = CSng(Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value) - (My.Settings.MarginesDolny + ImpositionHelper.LastSheetOffset + Spad - Znaczniki_UCHIDA.UCHIDA_2el_DI_V_value(SettingsFileWriter.ActiveSetNumber) - Znaczniki_UCHIDA.UCHIDA_2el_DI_V2_value(SettingsFileWriter.ActiveSetNumber) + Znaczniki_UCHIDA.UCHIDA_2el_DI_V_value(SettingsFileWriter.ActiveSetNumber))
+            CutOriginY = CSng(Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value) - (My.Settings.MarginesDolny + ImpositionHelper.MarkBandTopBottom + Spad - Znaczniki_UCHIDA.UCHIDA_2el_DI_V_value(SettingsFileWriter.ActiveSetNumber) - Znaczniki_UCHIDA.UCHIDA_2el_DI_V2_value(SettingsFileWriter.ActiveSetNumber) + Znaczniki_UCHIDA.UCHIDA_2el_DI_V_value(SettingsFileWriter.ActiveSetNumber))
             CutOriginY = CutOriginY + CSng(Form_Glowna.DI_Y_Nieparzysta.Value)
             CutLengthY = Znaczniki_UCHIDA.UCHIDA_2el_DI_V_value(SettingsFileWriter.ActiveSetNumber)
             If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked Then

@@ -28,7 +28,7 @@ Partial Public Class Form_PasekWykonaj
                 ' The origin is measured from the top margin. Extra spacing and a top colour strip
                 ' push it further down.
                 If Znaczniki_UCHIDA.UCHIDA_2el_DI_H1_ml(SettingsExport.SettingsFileWriter.ActiveSetNumber) = True Then
-                    CutOriginY = My.Settings.MarginesGorny + Imposition.ImpositionHelper.LastSheetOffset
+                    CutOriginY = My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarkBandTopBottom
                     CutOriginY = CutOriginY + Spad
                     If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then
                         CutOriginY = CutOriginY + CSng(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
@@ -44,7 +44,7 @@ Partial Public Class Form_PasekWykonaj
                 ' The length runs to the bottom margin less the same offset, Spad and extra
                 ' spacing, so both ends sit the same distance inside the paper height.
                 If Znaczniki_UCHIDA.UCHIDA_2el_DI_H2_mp(SettingsExport.SettingsFileWriter.ActiveSetNumber) = True Then
-                    CutLengthY = CSng(Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value) - My.Settings.MarginesDolny - Imposition.ImpositionHelper.LastSheetOffset - Spad - CutOriginY
+                    CutLengthY = CSng(Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value) - My.Settings.MarginesDolny - Imposition.ImpositionHelper.MarkBandTopBottom - Spad - CutOriginY
                     If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then
                         CutLengthY = CutLengthY - CSng(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
                     End If
@@ -61,7 +61,7 @@ Partial Public Class Form_PasekWykonaj
                 If Znaczniki_UCHIDA.UCHIDA_2el_DI_H2_mp(SettingsExport.SettingsFileWriter.ActiveSetNumber) = True Then
                     ' The far end lands at ThresholdX minus half of (height minus MarginBottomA),
                     ' offset and Spad, shifted by DI_Y_Nieparzysta.
-                    CutOriginY = SettingsExport.SettingsFileWriter.ThresholdX - ((CSng(Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value) - Imposition.ImpositionHelper.MarginBottomA) / 2 + Imposition.ImpositionHelper.LastSheetOffset + Spad) - CutLengthY + CSng(Form_Glowna.DI_Y_Nieparzysta.Value)
+                    CutOriginY = SettingsExport.SettingsFileWriter.ThresholdX - ((CSng(Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value) - Imposition.ImpositionHelper.MarginBottomA) / 2 + Imposition.ImpositionHelper.MarkBandTopBottom + Spad) - CutLengthY + CSng(Form_Glowna.DI_Y_Nieparzysta.Value)
                     If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then
                         CutOriginY = CutOriginY - CSng(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
                     End If
@@ -79,7 +79,7 @@ Partial Public Class Form_PasekWykonaj
 
             If Znaczniki_UCHIDA.UCHIDA_2el_SB_H2_value(SettingsExport.SettingsFileWriter.ActiveSetNumber) = False Then
                 If Znaczniki_UCHIDA.UCHIDA_2el_DI_H1_ml(SettingsExport.SettingsFileWriter.ActiveSetNumber) = True Then
-                    CutOriginY = My.Settings.MarginesGorny + Imposition.ImpositionHelper.LastSheetOffset
+                    CutOriginY = My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarkBandTopBottom
                     CutOriginY = CutOriginY + Spad
                     If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then
                         CutOriginY = CutOriginY + CSng(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
@@ -125,7 +125,7 @@ Partial Public Class Form_PasekWykonaj
         ' Example: with width 500, margin 10, gap 5, Spad 3 and V2 2, the origin is 484. With V1 4
         ' the length is 12, so the right end is at 496 = width - V1.
         If Znaczniki_UCHIDA.UCHIDA_2el_SB_V_value(SettingsExport.SettingsFileWriter.ActiveSetNumber) = False Then
-            CutOriginX = CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - My.Settings.MarginesPrawy - Imposition.ImpositionHelper.LastSheetGap - Spad + Znaczniki_UCHIDA.UCHIDA_2el_DI_V2_value(SettingsExport.SettingsFileWriter.ActiveSetNumber)
+            CutOriginX = CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - My.Settings.MarginesPrawy - Imposition.ImpositionHelper.MarkBandSide - Spad + Znaczniki_UCHIDA.UCHIDA_2el_DI_V2_value(SettingsExport.SettingsFileWriter.ActiveSetNumber)
             CutLengthX = CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - CutOriginX - Znaczniki_UCHIDA.UCHIDA_2el_DI_V1_value(SettingsExport.SettingsFileWriter.ActiveSetNumber)
             ' The length grows by exactly as much as the origin moves left, so the right end stays
             ' at width - V1. The fold tolerance below follows the same rule.
@@ -147,7 +147,7 @@ Partial Public Class Form_PasekWykonaj
         ' The length is fixed here, so moving the origin shifts the whole mark rather than
         ' stretching it.
         If Znaczniki_UCHIDA.UCHIDA_2el_SB_V1_value(SettingsExport.SettingsFileWriter.ActiveSetNumber) = False Then
-            CutOriginX = CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - (My.Settings.MarginesPrawy + Imposition.ImpositionHelper.LastSheetGap + Spad) + Znaczniki_UCHIDA.UCHIDA_2el_DI_V2_value(SettingsExport.SettingsFileWriter.ActiveSetNumber)
+            CutOriginX = CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - (My.Settings.MarginesPrawy + Imposition.ImpositionHelper.MarkBandSide + Spad) + Znaczniki_UCHIDA.UCHIDA_2el_DI_V2_value(SettingsExport.SettingsFileWriter.ActiveSetNumber)
             CutLengthX = Znaczniki_UCHIDA.UCHIDA_2el_DI_V_value(SettingsExport.SettingsFileWriter.ActiveSetNumber)
             If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then
                 CutOriginX = CutOriginX - CSng(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)

@@ -57,25 +57,25 @@ Partial Module SettingsFileWriter
                 ' Convert.ToInt32 on a Decimal rounds to the nearest whole number with ties going
                 ' to even, so 2.5 gives 2 and 3.5 gives 4. The mark lengths and margin spacing
                 ' below are rounded the same way.
-                ImpositionHelper.CutFourthIndex = 0
+                ImpositionHelper.RegistrationDiameter = 0
             Else
-                ImpositionHelper.CutFourthIndex = Convert.ToInt32(My.Forms.Znaczniki_Pasery.nud_PaserySrednica.Value)
+                ImpositionHelper.RegistrationDiameter = Convert.ToInt32(My.Forms.Znaczniki_Pasery.nud_PaserySrednica.Value)
             End If
             'ustawienie odstepow dodatkowych i ustawan po bokach - ponizej sa dla pasera niezalezne od przycisku paser przy przycisku sztorc 
-            If ImpositionHelper.CutFourthIndex > 0 Then
+            If ImpositionHelper.RegistrationDiameter > 0 Then
                 'jesli paser srednica > 0
-                If My.Forms.Znaczniki_Pasery.nud_PaseryLongBok.Value > 0 Then ImpositionHelper.CutFifthIndex = ImpositionHelper.CutFourthIndex Else ImpositionHelper.CutFifthIndex = 0
-                If My.Forms.Znaczniki_Pasery.nud_PaseryShortBok.Value > 0 Then ImpositionHelper.CutSixthIndex = ImpositionHelper.CutFourthIndex Else ImpositionHelper.CutSixthIndex = 0
+                If My.Forms.Znaczniki_Pasery.nud_PaseryLongBok.Value > 0 Then ImpositionHelper.RegistrationLongSideBand = ImpositionHelper.RegistrationDiameter Else ImpositionHelper.RegistrationLongSideBand = 0
+                If My.Forms.Znaczniki_Pasery.nud_PaseryShortBok.Value > 0 Then ImpositionHelper.RegistrationShortSideBand = ImpositionHelper.RegistrationDiameter Else ImpositionHelper.RegistrationShortSideBand = 0
                 ' This runs after the long and short side checks, so with the switch off both
-                ' indexes equal the diameter whatever those inputs hold.
+                ' bands equal the diameter whatever those inputs hold.
                 If My.Forms.Znaczniki_Pasery.sb_PaseryNarozneIKrawedziowe.Value = False Then
-                    ImpositionHelper.CutSixthIndex = ImpositionHelper.CutFourthIndex
-                    ImpositionHelper.CutFifthIndex = ImpositionHelper.CutFourthIndex
+                    ImpositionHelper.RegistrationShortSideBand = ImpositionHelper.RegistrationDiameter
+                    ImpositionHelper.RegistrationLongSideBand = ImpositionHelper.RegistrationDiameter
                 End If
             Else
                 'jesli srednica = 0 zostaw odstepy i ustawania na pasery rowne 0
-                ImpositionHelper.CutFifthIndex = 0
-                ImpositionHelper.CutSixthIndex = 0
+                ImpositionHelper.RegistrationLongSideBand = 0
+                ImpositionHelper.RegistrationShortSideBand = 0
             End If
             'sa tu juz ustawienia zapasow
 
@@ -91,19 +91,19 @@ Partial Module SettingsFileWriter
             Else
                 k = Convert.ToInt32(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)
             End If
-            ' LastSheetGap is the largest of the net mark length, CutSixthIndex and the gross mark
-            ' length, because the widest one sets the band. Example: j = 3, CutSixthIndex = 5 and
+            ' MarkBandSide is the largest of the net mark length, RegistrationShortSideBand and the gross mark
+            ' length, because the widest one sets the band. Example: j = 3, RegistrationShortSideBand = 5 and
             ' k = 4 give 5.
-            ImpositionHelper.LastSheetGap = j ' maksymalna OSZACOWANA dlugosc
-            If ImpositionHelper.LastSheetGap < ImpositionHelper.CutSixthIndex Then ImpositionHelper.LastSheetGap = ImpositionHelper.CutSixthIndex  ' czy jest wieksze od srodka nur5outside
-            If ImpositionHelper.LastSheetGap < k Then ImpositionHelper.LastSheetGap = k ' czy jest wieksze od srodka nur5outside
+            ImpositionHelper.MarkBandSide = j ' maksymalna OSZACOWANA dlugosc
+            If ImpositionHelper.MarkBandSide < ImpositionHelper.RegistrationShortSideBand Then ImpositionHelper.MarkBandSide = ImpositionHelper.RegistrationShortSideBand  ' czy jest wieksze od srodka nur5outside
+            If ImpositionHelper.MarkBandSide < k Then ImpositionHelper.MarkBandSide = k ' czy jest wieksze od srodka nur5outside
 
-            ' This is the same maximum but uses CutFifthIndex. It feeds MarginTopA and GripOffsetB
-            ' in TopGutterMm. LastSheetGap feeds GripOffsetA, which is counted twice in
+            ' This is the same maximum but uses RegistrationLongSideBand. It feeds MarginTopA and GripOffsetB
+            ' in TopGutterMm. MarkBandSide feeds GripOffsetA, which is counted twice in
             ' LeftGutterMm.
-            ImpositionHelper.LastSheetOffset = j
-            If ImpositionHelper.LastSheetOffset < ImpositionHelper.CutFifthIndex Then ImpositionHelper.LastSheetOffset = ImpositionHelper.CutFifthIndex
-            If ImpositionHelper.LastSheetOffset < k Then ImpositionHelper.LastSheetOffset = k
+            ImpositionHelper.MarkBandTopBottom = j
+            If ImpositionHelper.MarkBandTopBottom < ImpositionHelper.RegistrationLongSideBand Then ImpositionHelper.MarkBandTopBottom = ImpositionHelper.RegistrationLongSideBand
+            If ImpositionHelper.MarkBandTopBottom < k Then ImpositionHelper.MarkBandTopBottom = k
 
             'obliczenie miejsca na opisy
             If My.Forms.Form_Glowna.ButtonX_ZnacznikiOpis.Checked = False Then
@@ -124,15 +124,15 @@ Partial Module SettingsFileWriter
 
 
             ' czy opis wejdzie w srodek
-            If ImpositionHelper.LastSheetGap >= ImpositionHelper.CaptionSpaceMm Then
+            If ImpositionHelper.MarkBandSide >= ImpositionHelper.CaptionSpaceMm Then
                 ImpositionHelper.CaptionSpaceMm = 0 ' nie bedzie opisu - wejdzie
             Else
                 If My.Forms.Form_Glowna.ButtonX_ZnacznikiOpis.Checked = True And My.Forms.Znaczniki_Opis.sb_OpisNaGorze.Value = False Then
-                    If My.Forms.Znaczniki_Opis.RB_5pt.Checked = True Then ImpositionHelper.CaptionSpaceMm = 2 - ImpositionHelper.LastSheetGap ' alert size 5pt
-                    If My.Forms.Znaczniki_Opis.RB_7pt.Checked = True Then ImpositionHelper.CaptionSpaceMm = 2 - ImpositionHelper.LastSheetGap ' alert size 7pt
-                    If My.Forms.Znaczniki_Opis.RB_10pt.Checked = True Then ImpositionHelper.CaptionSpaceMm = 3 - ImpositionHelper.LastSheetGap ' alert size 10pt
-                    If My.Forms.Znaczniki_Opis.RB_12pt.Checked = True Then ImpositionHelper.CaptionSpaceMm = 4 - ImpositionHelper.LastSheetGap ' alert size 12pt
-                    If My.Forms.Znaczniki_Opis.RB_14pt.Checked = True Then ImpositionHelper.CaptionSpaceMm = 5 - ImpositionHelper.LastSheetGap ' alert size 14pt
+                    If My.Forms.Znaczniki_Opis.RB_5pt.Checked = True Then ImpositionHelper.CaptionSpaceMm = 2 - ImpositionHelper.MarkBandSide ' alert size 5pt
+                    If My.Forms.Znaczniki_Opis.RB_7pt.Checked = True Then ImpositionHelper.CaptionSpaceMm = 2 - ImpositionHelper.MarkBandSide ' alert size 7pt
+                    If My.Forms.Znaczniki_Opis.RB_10pt.Checked = True Then ImpositionHelper.CaptionSpaceMm = 3 - ImpositionHelper.MarkBandSide ' alert size 10pt
+                    If My.Forms.Znaczniki_Opis.RB_12pt.Checked = True Then ImpositionHelper.CaptionSpaceMm = 4 - ImpositionHelper.MarkBandSide ' alert size 12pt
+                    If My.Forms.Znaczniki_Opis.RB_14pt.Checked = True Then ImpositionHelper.CaptionSpaceMm = 5 - ImpositionHelper.MarkBandSide ' alert size 14pt
                 Else
                     ImpositionHelper.CaptionSpaceMm = 0 ' nie bedzie opisu - wejdzie
                 End If
@@ -141,19 +141,19 @@ Partial Module SettingsFileWriter
             'sprawdzenie czy jest wlaczone pole zadruku
             If My.Forms.Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then
                 ' All three extra margins take the same value.
-                ImpositionHelper.CutSecondIndex = Convert.ToInt32(My.Forms.Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
-                ImpositionHelper.CutThirdIndex = Convert.ToInt32(My.Forms.Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
-                ImpositionHelper.CutFirstIndex = Convert.ToInt32(My.Forms.Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
+                ImpositionHelper.ExtraGapTop = Convert.ToInt32(My.Forms.Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
+                ImpositionHelper.ExtraGapBottom = Convert.ToInt32(My.Forms.Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
+                ImpositionHelper.ExtraGapSide = Convert.ToInt32(My.Forms.Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
             Else
-                ImpositionHelper.CutSecondIndex = 0
-                ImpositionHelper.CutThirdIndex = 0
-                ImpositionHelper.CutFirstIndex = 0
+                ImpositionHelper.ExtraGapTop = 0
+                ImpositionHelper.ExtraGapBottom = 0
+                ImpositionHelper.ExtraGapSide = 0
             End If
 
             'obliczenie odstepow gornego i dolnego pozostaje tylko obliczenie wartosci bocznych
-            ImpositionHelper.GripOffsetA = ImpositionHelper.LastSheetGap + ImpositionHelper.CutFirstIndex + ImpositionHelper.CaptionSpaceMm ' pasek + znacznik brutto + miejsce na opis
-            ImpositionHelper.MarginTopA = ImpositionHelper.LastSheetOffset + ImpositionHelper.CutSecondIndex ' ustawanie gorne
-            ImpositionHelper.GripOffsetB = ImpositionHelper.LastSheetOffset + ImpositionHelper.CutThirdIndex ' ustawanie dolne
+            ImpositionHelper.GripOffsetA = ImpositionHelper.MarkBandSide + ImpositionHelper.ExtraGapSide + ImpositionHelper.CaptionSpaceMm ' pasek + znacznik brutto + miejsce na opis
+            ImpositionHelper.MarginTopA = ImpositionHelper.MarkBandTopBottom + ImpositionHelper.ExtraGapTop ' ustawanie gorne
+            ImpositionHelper.GripOffsetB = ImpositionHelper.MarkBandTopBottom + ImpositionHelper.ExtraGapBottom ' ustawanie dolne
 
 
             ' wyznaczenie wartosci dla wycinki jezeli występuja
@@ -275,7 +275,7 @@ Partial Module SettingsFileWriter
 
                         KafelSzatownicaWewnYObok = KafelSzatownicaWewnYObok + ImpositionHelper.SpacingH
                     Next
-                    ' Top and bottom are added separately because both come from LastSheetOffset,
+                    ' Top and bottom are added separately because both come from MarkBandTopBottom,
                     ' while the sides use GripOffsetA twice.
                     ImpositionHelper.TopGutterMm = KafelSzatownicaWewnYObok + (ImpositionHelper.MarginTopA + ImpositionHelper.GripOffsetB) + FadeSpeed
 
@@ -451,14 +451,14 @@ Partial Module SettingsFileWriter
             ' BEZPIECZENSTWO PRZY BRAKU MARGINESÓW
 
             'obliczanie ustawunku osi x i y z piu/ dla czesci wlasciwej strony , margines + pasek + kafel + znacznik brutto + miejsce na opis)
-            ImpositionHelper.GripOffsetA = ImpositionHelper.LastSheetGap + ImpositionHelper.CutFirstIndex + ImpositionHelper.FoldTolerance + ImpositionHelper.CaptionSpaceMm
+            ImpositionHelper.GripOffsetA = ImpositionHelper.MarkBandSide + ImpositionHelper.ExtraGapSide + ImpositionHelper.FoldTolerance + ImpositionHelper.CaptionSpaceMm
 
             'obliczanie x dla glownej strony (margines + pasek + kafel)
-            ImpositionHelper.MarginTopA = ImpositionHelper.LastSheetOffset + ImpositionHelper.CutSecondIndex + ImpositionHelper.MarginRightA
+            ImpositionHelper.MarginTopA = ImpositionHelper.MarkBandTopBottom + ImpositionHelper.ExtraGapTop + ImpositionHelper.MarginRightA
             ' Second pass of the three offsets, now with FoldTolerance and MarginRightA/B added.
             ' The gutters and MarginLeftA/B above were built from the first-pass values, so moving
             ' this earlier would count the strip space twice.
-            ImpositionHelper.GripOffsetB = ImpositionHelper.LastSheetOffset + ImpositionHelper.CutThirdIndex + ImpositionHelper.MarginRightB
+            ImpositionHelper.GripOffsetB = ImpositionHelper.MarkBandTopBottom + ImpositionHelper.ExtraGapBottom + ImpositionHelper.MarginRightB
 
             ' sa juz obliczone marginesy
             'i obliczenia dla znacznika brutto oraz sa zmienne i wartosci dla tego znacznika
