@@ -33,12 +33,12 @@ Partial Public Class Form_Glowna
                 ' Each iteration that misses resets wybrana_kolumna_DOWN to 0, so a click in a gap
                 ' or exactly on an edge (both tests are strict) ends with 0.
                 For XI = 1 To ImpositionHelper.UsageRows
-                    If SettingsFileWriter.FadeLevel > 0 Then
-                        ' Cells past half of SheetCountB are shifted by FadeLevel. The half is a
+                    If SettingsFileWriter.DieCutGapVertical > 0 Then
+                        ' Cells past half of SheetCountB are shifted by DieCutGapVertical. The half is a
                         ' fractional division, so with SheetCountB = 5 cells 1 and 2 get 0 and
-                        ' cells 3 to 5 get FadeLevel.
+                        ' cells 3 to 5 get DieCutGapVertical.
                         If XI <= ImpositionHelper.SheetCountB / 2 Then SumDrbX = 0
-                        If XI > ImpositionHelper.SheetCountB / 2 Then SumDrbX = SettingsFileWriter.FadeLevel
+                        If XI > ImpositionHelper.SheetCountB / 2 Then SumDrbX = SettingsFileWriter.DieCutGapVertical
                     Else
                         SumDrbX = 0
                     End If
@@ -78,10 +78,10 @@ Partial Public Class Form_Glowna
                 Next
 
                 For YI = 1 To ImpositionHelper.UsageColumns
-                    If SettingsFileWriter.FadeSpeed > 0 Then
-                        ' Same split as for X, using SheetCountA and FadeSpeed.
+                    If SettingsFileWriter.DieCutGapHorizontal > 0 Then
+                        ' Same split as for X, using SheetCountA and DieCutGapHorizontal.
                         If YI <= ImpositionHelper.SheetCountA / 2 Then SumDrbY = 0
-                        If YI > ImpositionHelper.SheetCountA / 2 Then SumDrbY = SettingsFileWriter.FadeSpeed
+                        If YI > ImpositionHelper.SheetCountA / 2 Then SumDrbY = SettingsFileWriter.DieCutGapHorizontal
                     Else
                         SumDrbY = 0
                     End If

@@ -145,14 +145,14 @@ nn:
         ' UsageRows entries in their first dimension. If UsageRows is 0 the loop does not run and
         ' wybrana_kolumna keeps its earlier value.
         For i = 1 To Imposition.ImpositionHelper.UsageRows
-            If (SettingsExport.SettingsFileWriter.FadeLevel > 0.0) Then
+            If (SettingsExport.SettingsFileWriter.DieCutGapVertical > 0.0) Then
                 ' / is floating-point division, so with SheetCountB 5 the half is 2.5. Rows 1 and
-                ' 2 get no gap, and 3 to 5 are shifted by FadeLevel.
+                ' 2 get no gap, and 3 to 5 are shifted by DieCutGapVertical.
                 If i <= Imposition.ImpositionHelper.SheetCountB / 2 Then
                     rozziew_x = 0.0
                 End If
                 If i > Imposition.ImpositionHelper.SheetCountB / 2 Then
-                    rozziew_x = SettingsExport.SettingsFileWriter.FadeLevel
+                    rozziew_x = SettingsExport.SettingsFileWriter.DieCutGapVertical
                 End If
             Else
                 rozziew_x = 0.0
@@ -205,14 +205,14 @@ nn:
             End If
         Next
         For k = 1 To Imposition.ImpositionHelper.UsageColumns
-            If (SettingsExport.SettingsFileWriter.FadeSpeed > 0.0) Then
-                ' Same half split as for columns, using SheetCountA and FadeSpeed. With
+            If (SettingsExport.SettingsFileWriter.DieCutGapHorizontal > 0.0) Then
+                ' Same half split as for columns, using SheetCountA and DieCutGapHorizontal. With
                 ' SheetCountA 4, k 3 and 4 get the gap.
                 If k <= Imposition.ImpositionHelper.SheetCountA / 2 Then
                     rozziew_y = 0.0
                 End If
                 If k > Imposition.ImpositionHelper.SheetCountA / 2 Then
-                    rozziew_y = SettingsExport.SettingsFileWriter.FadeSpeed
+                    rozziew_y = SettingsExport.SettingsFileWriter.DieCutGapHorizontal
                 End If
             Else
                 rozziew_y = 0.0

@@ -34,7 +34,7 @@ Partial Public Class Form_PasekWykonaj
                 ImpositionHelper.ScaleFactorB = ImpositionHelper.SpacingH
             End If
 
-            WysokoscPaska = SettingsFileWriter.FadeLevel
+            WysokoscPaska = SettingsFileWriter.DieCutGapVertical
 
             If ImpositionHelper.SingleCutMode Then
 
@@ -83,7 +83,7 @@ Partial Public Class Form_PasekWykonaj
                 ImpositionHelper.ScaleFactorB = ImpositionHelper.SpacingG
             End If
 
-            WysokoscPaska = SettingsFileWriter.FadeLevel
+            WysokoscPaska = SettingsFileWriter.DieCutGapVertical
 
             ' A 12-page signature gets a 6 mm strip only for 4/0 and 4/1 colour. Any other colour
             ' mode, or any of the duplicated or ANA bindings checked, removes it.
@@ -102,7 +102,7 @@ Partial Public Class Form_PasekWykonaj
                     WysokoscPaska = 0
                 End If
             Else
-                WysokoscPaska = SettingsFileWriter.FadeLevel
+                WysokoscPaska = SettingsFileWriter.DieCutGapVertical
             End If
 
         End If
@@ -128,7 +128,7 @@ Partial Public Class Form_PasekWykonaj
             End If
 
 
-            WysokoscPaska = SettingsFileWriter.FadeLevel
+            WysokoscPaska = SettingsFileWriter.DieCutGapVertical
 
             If ImpositionHelper.SingleCutMode Then
 
@@ -174,7 +174,7 @@ Partial Public Class Form_PasekWykonaj
                 ImpositionHelper.ScaleFactorB = ImpositionHelper.SpacingG
             End If
 
-            WysokoscPaska = SettingsFileWriter.FadeLevel
+            WysokoscPaska = SettingsFileWriter.DieCutGapVertical
 
             If SheetLayout.SignatureSize = 12 Then
 
@@ -192,7 +192,7 @@ Partial Public Class Form_PasekWykonaj
                     WysokoscPaska = 0
                 End If
             Else
-                WysokoscPaska = SettingsFileWriter.FadeLevel
+                WysokoscPaska = SettingsFileWriter.DieCutGapVertical
             End If
 
         End If
@@ -259,9 +259,9 @@ Partial Public Class Form_PasekWykonaj
 
             Next
 
-            ' Height gets FadeSpeed where width gets the strip height, the same as the count ×
+            ' Height gets DieCutGapHorizontal where width gets the strip height, the same as the count ×
             ' pitch branch below.
-            H1 = H1 + SettingsFileWriter.FadeSpeed + CType(2 * Znaczniki_Marginesy.nud_OdstepDodatkowy.Value, Single)
+            H1 = H1 + SettingsFileWriter.DieCutGapHorizontal + CType(2 * Znaczniki_Marginesy.nud_OdstepDodatkowy.Value, Single)
 
         Else
 
@@ -271,7 +271,7 @@ Partial Public Class Form_PasekWykonaj
             W1 = ImpositionHelper.SheetCountB * ImpositionHelper.ScaleFactorA + WysokoscPaska + CType(2 * Znaczniki_Marginesy.nud_OdstepDodatkowy.Value, Single)
 
 
-            H1 = ImpositionHelper.SheetCountA * ImpositionHelper.ScaleFactorB + SettingsFileWriter.FadeSpeed + CType(2 * Znaczniki_Marginesy.nud_OdstepDodatkowy.Value, Single)
+            H1 = ImpositionHelper.SheetCountA * ImpositionHelper.ScaleFactorB + SettingsFileWriter.DieCutGapHorizontal + CType(2 * Znaczniki_Marginesy.nud_OdstepDodatkowy.Value, Single)
 
         End If
         ' Sizes are in millimetres and 2.83464 (72/25.4) turns them into PDF points, e.g. 100 mm

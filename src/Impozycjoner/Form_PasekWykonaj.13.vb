@@ -50,7 +50,7 @@ Nieaktualizuj1:
                     ImpositionHelper.ScaleFactorA = ImpositionHelper.SpacingG
                     ImpositionHelper.ScaleFactorB = ImpositionHelper.SpacingH
                 End If
-                Antyhit = CInt(SettingsFileWriter.FadeLevel)
+                Antyhit = CInt(SettingsFileWriter.DieCutGapVertical)
 
 
                 ' Single-cut mode treats the sheet as one cell of the gross size for the current
@@ -99,7 +99,7 @@ Nieaktualizuj1:
                     ImpositionHelper.ScaleFactorB = ImpositionHelper.SpacingG
                 End If
 
-                Antyhit = CInt(SettingsFileWriter.FadeLevel)
+                Antyhit = CInt(SettingsFileWriter.DieCutGapVertical)
 
 
                 ' For signature size 12, the extra value is 6 only on the two named offset papers.
@@ -126,7 +126,7 @@ Nieaktualizuj1:
 
 
                 Else
-                    Antyhit = CInt(SettingsFileWriter.FadeLevel)
+                    Antyhit = CInt(SettingsFileWriter.DieCutGapVertical)
                 End If
 
 
@@ -161,7 +161,7 @@ Nieaktualizuj1:
                     PowierzchniaV = PowierzchniaV + ImpositionHelper.SpacingH
                 Next i
 
-                PowierzchniaV = PowierzchniaV + SettingsFileWriter.FadeSpeed + Convert.ToSingle(2 * Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
+                PowierzchniaV = PowierzchniaV + SettingsFileWriter.DieCutGapHorizontal + Convert.ToSingle(2 * Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
 
 
             Else
@@ -170,7 +170,7 @@ Nieaktualizuj1:
                 PowierzchniaH = ImpositionHelper.SheetCountB * ImpositionHelper.ScaleFactorA + Antyhit + Convert.ToSingle(2 * Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
 
 
-                PowierzchniaV = ImpositionHelper.SheetCountA * ImpositionHelper.ScaleFactorB + SettingsFileWriter.FadeSpeed + Convert.ToSingle(2 * Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
+                PowierzchniaV = ImpositionHelper.SheetCountA * ImpositionHelper.ScaleFactorB + SettingsFileWriter.DieCutGapHorizontal + Convert.ToSingle(2 * Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
 
             End If
 

@@ -66,12 +66,12 @@ Partial Public Class Form_PasekWykonaj
         End If
       End If
 
-      ' Target strip height in points: columns times cell height, plus FadeSpeed, plus the extra
+      ' Target strip height in points: columns times cell height, plus DieCutGapHorizontal, plus the extra
       ' gap on both sides. The factor 2.83464 converts millimetres to points (72 / 25.4).
-      Dim WZG As Single = (Pionowo * ImpositionHelper.ScaleFactorB + SettingsFileWriter.FadeSpeed + 2 * Znaczniki_Marginesy.nud_OdstepDodatkowy.Value) * 2.83464
+      Dim WZG As Single = (Pionowo * ImpositionHelper.ScaleFactorB + SettingsFileWriter.DieCutGapHorizontal + 2 * Znaczniki_Marginesy.nud_OdstepDodatkowy.Value) * 2.83464
       ' X centres the strip across the rows: left margin, grip offset, half the row width and half
-      ' of FadeLevel.
-      Dim WZX As Single = (My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + Poziomo / 2 * ImpositionHelper.ScaleFactorA + SettingsFileWriter.FadeLevel / 2) * 2.83464
+      ' of DieCutGapVertical.
+      Dim WZX As Single = (My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + Poziomo / 2 * ImpositionHelper.ScaleFactorA + SettingsFileWriter.DieCutGapVertical / 2) * 2.83464
       Dim PdfOrgPage As New ceTe.DynamicPDF.Merger.ImportedPageContents(SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(118634), 1)
 
       Dim Przesuniecie_Y As Single
@@ -160,19 +160,19 @@ Partial Public Class Form_PasekWykonaj
       ' zero-based.
       For ImpositionHelper.PageIndexA = 1 To Pionowo
         ' Height is the sum of the column heights, plus the Pionowo - 1 gaps between them, plus
-        ' FadeSpeed.
+        ' DieCutGapHorizontal.
         Razem_Y = Razem_Y + SettingsFileWriter.ColorMatrixD(ImpositionHelper.PageIndexA, Strona_p_n - 1)
       Next
       For ImpositionHelper.PageIndexA = 1 To Pionowo - 1
         Razem_Y = Razem_Y + ImpositionHelper.CellOffsetsY(ImpositionHelper.PageIndexA, Strona_p_n - 1)
       Next
-      Razem_Y = Razem_Y + SettingsFileWriter.FadeSpeed
+      Razem_Y = Razem_Y + SettingsFileWriter.DieCutGapHorizontal
 
       Razem_W = (Razem_Y) * 2.83464
       ' CInt rounds halves to even, so 3 rows give index 2 and 5 rows also give index 2; 0 rows
       ' give index 0.
       PrzesunieciePP_X = (My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + (SettingsFileWriter.ColorMatrixA(CInt(Poziomo / 2), Strona_p_n - 1) + SettingsFileWriter.ColorMatrixB(CInt(Poziomo / 2), Strona_p_n - 1))) * 2.83464
-      PrzesunieciePP_X += CSng((ImpositionHelper.CellOffsetsX(CInt(ImpositionHelper.SheetCountB / 2), Strona_p_n - 1) + SettingsFileWriter.FadeLevel / 2) * 2.83464)
+      PrzesunieciePP_X += CSng((ImpositionHelper.CellOffsetsX(CInt(ImpositionHelper.SheetCountB / 2), Strona_p_n - 1) + SettingsFileWriter.DieCutGapVertical / 2) * 2.83464)
 
       Dim PdfOrgPage As New ceTe.DynamicPDF.Merger.ImportedPageContents(SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(118634), 1)
 

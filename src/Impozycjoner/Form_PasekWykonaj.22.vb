@@ -348,29 +348,29 @@ Partial Public Class Form_PasekWykonaj
 
                     ' Only a positive sum shifts anything. A zero or negative sum leaves the whole
                     ' group unshifted.
-                    If SettingsFileWriter.FadeLevel + ImpositionHelper.DefaultBleed > 0 Then
+                    If SettingsFileWriter.DieCutGapVertical + ImpositionHelper.DefaultBleed > 0 Then
                         ' Uses floating division, so an odd count splits unevenly. With UsageRows
                         ' = 3, column 1 gets no shift and columns 2 and 3 are shifted. With
-                        ' FadeLevel 3, DefaultBleed 2 and UsageRows 4, columns 1 and 2 get 0 and
+                        ' DieCutGapVertical 3, DefaultBleed 2 and UsageRows 4, columns 1 and 2 get 0 and
                         ' columns 3 and 4 get 5.
                         If kolumna <= ImpositionHelper.UsageRows / 2 Then
                             _offsetX = 0
                         End If
                         If kolumna > ImpositionHelper.UsageRows / 2 Then
-                            _offsetX = SettingsFileWriter.FadeLevel + ImpositionHelper.DefaultBleed
+                            _offsetX = SettingsFileWriter.DieCutGapVertical + ImpositionHelper.DefaultBleed
                         End If
                     Else
                         _offsetX = 0
                     End If
 
-                    If SettingsFileWriter.FadeSpeed + ImpositionHelper.DefaultMargin > 0 Then
-                        ' The second half of the rows is shifted by FadeSpeed + DefaultMargin,
+                    If SettingsFileWriter.DieCutGapHorizontal + ImpositionHelper.DefaultMargin > 0 Then
+                        ' The second half of the rows is shifted by DieCutGapHorizontal + DefaultMargin,
                         ' split at UsageColumns / 2 in the same way as the columns.
                         If rzad <= ImpositionHelper.UsageColumns / 2 Then
                             _offsetY = 0
                         End If
                         If rzad > ImpositionHelper.UsageColumns / 2 Then
-                            _offsetY = SettingsFileWriter.FadeSpeed + ImpositionHelper.DefaultMargin
+                            _offsetY = SettingsFileWriter.DieCutGapHorizontal + ImpositionHelper.DefaultMargin
                         End If
                     Else
                         _offsetY = 0

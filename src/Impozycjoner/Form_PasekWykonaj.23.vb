@@ -75,25 +75,25 @@ Partial Public Class Form_PasekWykonaj
                 If ImpositionHelper.PageTotalA <> 0 Then
 
 
-                    If SettingsFileWriter.FadeLevel > 0 Then
+                    If SettingsFileWriter.DieCutGapVertical > 0 Then
                         ' Real division is used here, so an odd row count splits unevenly. With 5
-                        ' rows, rows 1 and 2 get no shift and rows 3 to 5 get FadeLevel.
+                        ' rows, rows 1 and 2 get no shift and rows 3 to 5 get DieCutGapVertical.
                         If PTI <= ImpositionHelper.UsageRows / 2.0# Then
                             _offsetX = 0
                         End If
                         If PTI > ImpositionHelper.UsageRows / 2.0# Then
-                            _offsetX = SettingsFileWriter.FadeLevel
+                            _offsetX = SettingsFileWriter.DieCutGapVertical
                         End If
                     Else
                         _offsetX = 0
                     End If
 
-                    If SettingsFileWriter.FadeSpeed > 0 Then
+                    If SettingsFileWriter.DieCutGapHorizontal > 0 Then
                         If PTJ <= ImpositionHelper.UsageColumns / 2.0# Then
                             _offsetY = 0
                         End If
                         If PTJ > ImpositionHelper.UsageColumns / 2.0# Then
-                            _offsetY = SettingsFileWriter.FadeSpeed
+                            _offsetY = SettingsFileWriter.DieCutGapHorizontal
                         End If
                     Else
                         _offsetY = 0

@@ -65,18 +65,18 @@ Partial Public Class Form_PasekWykonaj
                 End If
 
                 '--------------------------------------------------------
-                If SettingsFileWriter.FadeLevel > 0 Then
-                    ' Rows past half the row count are shifted by FadeLevel. With 5 rows the
+                If SettingsFileWriter.DieCutGapVertical > 0 Then
+                    ' Rows past half the row count are shifted by DieCutGapVertical. With 5 rows the
                     ' midpoint is 2.5, so rows 3 to 5 are shifted.
                     If bbb <= ImpositionHelper.UsageRows / 2 Then _offsetX = 0
-                    If bbb > ImpositionHelper.UsageRows / 2 Then _offsetX = SettingsFileWriter.FadeLevel
+                    If bbb > ImpositionHelper.UsageRows / 2 Then _offsetX = SettingsFileWriter.DieCutGapVertical
                 Else
                     _offsetX = 0
                 End If
                 '--------------------------------------------------------
-                If SettingsFileWriter.FadeSpeed > 0 Then
+                If SettingsFileWriter.DieCutGapHorizontal > 0 Then
                     If aaa <= ImpositionHelper.UsageColumns / 2 Then _offsetY = 0
-                    If aaa > ImpositionHelper.UsageColumns / 2 Then _offsetY = SettingsFileWriter.FadeSpeed
+                    If aaa > ImpositionHelper.UsageColumns / 2 Then _offsetY = SettingsFileWriter.DieCutGapHorizontal
                 Else
                     _offsetY = 0
                 End If

@@ -163,16 +163,16 @@ Partial Public Class Form_PasekWykonaj
                             przesuniecieX = 0
                         End If
                     Else
-                        ' Outside 12-page signatures, FadeLevel shifts only the second half of the
+                        ' Outside 12-page signatures, DieCutGapVertical shifts only the second half of the
                         ' positions. The comparison is against a real half, so with SheetCountB =
-                        ' 5 positions 1 and 2 get no shift and positions 3 to 5 get FadeLevel; the
+                        ' 5 positions 1 and 2 get no shift and positions 3 to 5 get DieCutGapVertical; the
                         ' middle position counts as shifted.
-                        If SettingsFileWriter.FadeLevel > 0 Then
+                        If SettingsFileWriter.DieCutGapVertical > 0 Then
                             If j <= ImpositionHelper.SheetCountB / 2 Then
                                 przesuniecieX = 0
                             End If
                             If j > ImpositionHelper.SheetCountB / 2 Then
-                                przesuniecieX = SettingsFileWriter.FadeLevel
+                                przesuniecieX = SettingsFileWriter.DieCutGapVertical
                             End If
                         Else
                             przesuniecieX = 0
@@ -182,12 +182,12 @@ Partial Public Class Form_PasekWykonaj
 
                 ' The same half split is applied in this open mode, whatever the signature size.
                 If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
-                    If SettingsFileWriter.FadeLevel > 0 Then
+                    If SettingsFileWriter.DieCutGapVertical > 0 Then
                         If j <= ImpositionHelper.SheetCountB / 2 Then
                             przesuniecieX = 0
                         End If
                         If j > ImpositionHelper.SheetCountB / 2 Then
-                            przesuniecieX = SettingsFileWriter.FadeLevel
+                            przesuniecieX = SettingsFileWriter.DieCutGapVertical
                         End If
                     Else
                         przesuniecieX = 0
@@ -242,14 +242,14 @@ Partial Public Class Form_PasekWykonaj
             For k As Integer = 1 To ImpositionHelper.SheetCountA
 
                 If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
-                    ' FadeSpeed shifts the second half of the rows the same way FadeLevel shifts
+                    ' DieCutGapHorizontal shifts the second half of the rows the same way DieCutGapVertical shifts
                     ' the second half of the positions, with the same rule for an odd count.
-                    If SettingsFileWriter.FadeSpeed > 0 Then
+                    If SettingsFileWriter.DieCutGapHorizontal > 0 Then
                         If k <= ImpositionHelper.SheetCountA / 2 Then
                             przesuniecieY = 0
                         End If
                         If k > ImpositionHelper.SheetCountA / 2 Then
-                            przesuniecieY = SettingsFileWriter.FadeSpeed
+                            przesuniecieY = SettingsFileWriter.DieCutGapHorizontal
                         End If
                     Else
                         przesuniecieY = 0
@@ -292,12 +292,12 @@ Partial Public Class Form_PasekWykonaj
                     For k As Integer = 1 To ImpositionHelper.SheetCountA
 
                         If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
-                            If SettingsFileWriter.FadeLevel > 0 Then
+                            If SettingsFileWriter.DieCutGapVertical > 0 Then
                                 If j <= ImpositionHelper.SheetCountB / 2 Then
                                     przesuniecieX = 0
                                 End If
                                 If j > ImpositionHelper.SheetCountB / 2 Then
-                                    przesuniecieX = SettingsFileWriter.FadeLevel
+                                    przesuniecieX = SettingsFileWriter.DieCutGapVertical
                                 End If
                             Else
                                 przesuniecieX = 0
@@ -305,12 +305,12 @@ Partial Public Class Form_PasekWykonaj
                         End If
 
                         If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
-                            If SettingsFileWriter.FadeSpeed > 0 Then
+                            If SettingsFileWriter.DieCutGapHorizontal > 0 Then
                                 If k <= ImpositionHelper.SheetCountA / 2 Then
                                     przesuniecieY = 0
                                 End If
                                 If k > ImpositionHelper.SheetCountA / 2 Then
-                                    przesuniecieY = SettingsFileWriter.FadeSpeed
+                                    przesuniecieY = SettingsFileWriter.DieCutGapHorizontal
                                 End If
                             Else
                                 przesuniecieY = 0

@@ -161,14 +161,14 @@ Namespace Impozycjoner
 			ImpositionHelper.SheetCountB = ImpositionHelper.UsageRows
 			ImpositionHelper.SheetCountA = ImpositionHelper.UsageColumns
 
-			If SettingsFileWriter.FadeSpeed + ImpositionHelper.DefaultMargin > 0 Then
+			If SettingsFileWriter.DieCutGapHorizontal + ImpositionHelper.DefaultMargin > 0 Then
 				' VB "/" is floating division, so 5 columns split at 2.5. Rows 1–2 get no offset,
-				' and rows 3–5 are shifted by FadeSpeed + DefaultMargin.
+				' and rows 3–5 are shifted by DieCutGapHorizontal + DefaultMargin.
 				If w <= ImpositionHelper.SheetCountA / 2 Then
 					x = 0
 				End If
 				If w > ImpositionHelper.SheetCountA / 2 Then
-					x = SettingsFileWriter.FadeSpeed + ImpositionHelper.DefaultMargin
+					x = SettingsFileWriter.DieCutGapHorizontal + ImpositionHelper.DefaultMargin
 				End If
 			Else
 				x = 0

@@ -114,12 +114,12 @@ Partial Class Form_PasekWykonaj
             End If
         End If
         '------ZNACZNIKI-netto----------------------------------------------------------------------
-        If SettingsFileWriter.FadeSpeed + ImpositionHelper.DefaultMargin > 0 Then
-            ' Rows past half of SheetCountA are shifted down by FadeSpeed + DefaultMargin.
+        If SettingsFileWriter.DieCutGapHorizontal + ImpositionHelper.DefaultMargin > 0 Then
+            ' Rows past half of SheetCountA are shifted down by DieCutGapHorizontal + DefaultMargin.
             ' Example: with SheetCountA = 5 the half is 2.5, so rows 3 and up are shifted. If that
             ' sum is 0 or less, nothing is shifted.
             If w <= ImpositionHelper.SheetCountA / 2.0 Then op2 = 0
-            If w > ImpositionHelper.SheetCountA / 2.0 Then op2 = SettingsFileWriter.FadeSpeed + ImpositionHelper.DefaultMargin
+            If w > ImpositionHelper.SheetCountA / 2.0 Then op2 = SettingsFileWriter.DieCutGapHorizontal + ImpositionHelper.DefaultMargin
         Else
             op2 = 0
         End If

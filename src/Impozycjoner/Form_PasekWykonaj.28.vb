@@ -97,9 +97,9 @@ Partial Public Class Form_PasekWykonaj
         ' The extra offset goes only to rows past half of SheetCountA. The division is floating
         ' point, so SheetCountA = 5 gives 2.5: rows 1 and 2 get 0, rows 3 to 5 get the offset. A
         ' sum of zero or less gives no offset at all.
-        If (SettingsFileWriter.FadeSpeed + ImpositionHelper.DefaultMargin) > 0 Then
+        If (SettingsFileWriter.DieCutGapHorizontal + ImpositionHelper.DefaultMargin) > 0 Then
             If w <= ImpositionHelper.SheetCountA / 2 Then TopY = 0.0
-            If w > ImpositionHelper.SheetCountA / 2 Then TopY = (SettingsFileWriter.FadeSpeed + ImpositionHelper.DefaultMargin)
+            If w > ImpositionHelper.SheetCountA / 2 Then TopY = (SettingsFileWriter.DieCutGapHorizontal + ImpositionHelper.DefaultMargin)
         Else
             TopY = 0.0
         End If

@@ -137,12 +137,12 @@ Partial Public Class Form_PasekWykonaj
                 End If
             End If
         End If
-        ' Rows past half of SheetCountA are pushed down by FadeSpeed + DefaultMargin. The division
+        ' Rows past half of SheetCountA are pushed down by DieCutGapHorizontal + DefaultMargin. The division
         ' is not integer division, so with 5 columns the half is 2.5 and the shift starts at w =
         ' 3.
-        If SettingsFileWriter.FadeSpeed + ImpositionHelper.DefaultMargin > 0 Then
+        If SettingsFileWriter.DieCutGapHorizontal + ImpositionHelper.DefaultMargin > 0 Then
             If w <= ImpositionHelper.SheetCountA / 2 Then x_polowa_b = 0
-            If w > ImpositionHelper.SheetCountA / 2 Then x_polowa_b = SettingsFileWriter.FadeSpeed + ImpositionHelper.DefaultMargin
+            If w > ImpositionHelper.SheetCountA / 2 Then x_polowa_b = SettingsFileWriter.DieCutGapHorizontal + ImpositionHelper.DefaultMargin
         Else
             x_polowa_b = 0
         End If

@@ -35,27 +35,27 @@ Partial Public Class Form_PasekWykonaj
                     ProgressBarX2.Value = ProgressBarX2.Value + 1
                     ' Percentage is rounded, e.g. Value 3 of Maximum 12 gives 25.
                     LabelX1.Text = CType((CType(ProgressBarX2.Value, Double) / CType(ProgressBarX2.Maximum, Double)) * 100, Integer) & ("%")
-                    If SettingsExport.SettingsFileWriter.FadeLevel > 0 Then
+                    If SettingsExport.SettingsFileWriter.DieCutGapVertical > 0 Then
                         ' Halving is done in floating point, so with UsageRows 5 cells 1-2 get no
-                        ' offset and cells 3-5 get FadeLevel.
+                        ' offset and cells 3-5 get DieCutGapVertical.
                         If licznik_x <= Imposition.ImpositionHelper.UsageRows / 2 Then
                             _offsetX = 0
                         End If
 
                         If licznik_x > Imposition.ImpositionHelper.UsageRows / 2 Then
-                            _offsetX = SettingsExport.SettingsFileWriter.FadeLevel
+                            _offsetX = SettingsExport.SettingsFileWriter.DieCutGapVertical
                         End If
                     Else
                         _offsetX = 0
                     End If
 
-                    If SettingsExport.SettingsFileWriter.FadeSpeed > 0 Then
+                    If SettingsExport.SettingsFileWriter.DieCutGapHorizontal > 0 Then
                         If licznik_y <= Imposition.ImpositionHelper.UsageColumns / 2 Then
                             _offsetY = 0
                         End If
 
                         If licznik_y > Imposition.ImpositionHelper.UsageColumns / 2 Then
-                            _offsetY = SettingsExport.SettingsFileWriter.FadeSpeed
+                            _offsetY = SettingsExport.SettingsFileWriter.DieCutGapHorizontal
                         End If
                     Else
                         _offsetY = 0

@@ -192,13 +192,13 @@ Partial Public Class Form_PasekWykonaj
         ImpositionHelper.SheetCountA = ImpositionHelper.UsageColumns
 
         ' "/" is floating division, so with 5 rows the half is 2.5, and cells from k = 3 on are
-        ' shifted right by fade plus bleed.
-        If SettingsFileWriter.FadeLevel + ImpositionHelper.DefaultBleed > 0 Then
+        ' shifted right by die-cut gap plus bleed.
+        If SettingsFileWriter.DieCutGapVertical + ImpositionHelper.DefaultBleed > 0 Then
             If k <= ImpositionHelper.SheetCountB / 2 Then
                 xpomodstep = 0
             End If
             If k > ImpositionHelper.SheetCountB / 2 Then
-                xpomodstep = SettingsFileWriter.FadeLevel + ImpositionHelper.DefaultBleed
+                xpomodstep = SettingsFileWriter.DieCutGapVertical + ImpositionHelper.DefaultBleed
             End If
         Else
             xpomodstep = 0

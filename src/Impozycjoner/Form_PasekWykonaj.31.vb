@@ -158,10 +158,10 @@ Partial Public Class Form_PasekWykonaj
                 If Znaczniki_Netto.znSpotName <> Resources2.StringTable.LookupText(16958) Then : SettingsFileWriter.ResourceMap.Remove(Znaczniki_Netto.znSpotName) : SettingsFileWriter.ResourceMap.Add(Znaczniki_Netto.znSpotName, CStr(Znaczniki_Netto.znC) & Resources2.StringTable.LookupText(16998) & CStr(Znaczniki_Netto.znM) & Resources2.StringTable.LookupText(16998) & CStr(Znaczniki_Netto.znY) & Resources2.StringTable.LookupText(16998) & CStr(Znaczniki_Netto.znK)) : End If
             End If
         End If
-        ' When fade plus bleed is positive, cells in the second half are shifted right by that
+        ' When die-cut gap plus bleed is positive, cells in the second half are shifted right by that
         ' sum. The division is not integer, so with SheetCountB = 5 the cells k = 1 and 2 stay put
         ' while cells 3 to 5 move.
-        If SettingsFileWriter.FadeLevel + ImpositionHelper.DefaultBleed > 0 Then
+        If SettingsFileWriter.DieCutGapVertical + ImpositionHelper.DefaultBleed > 0 Then
             If k <= ImpositionHelper.SheetCountB / 2 Then
 
                 mm = 0
@@ -169,7 +169,7 @@ Partial Public Class Form_PasekWykonaj
             End If
             If k > ImpositionHelper.SheetCountB / 2 Then
 
-                mm = SettingsFileWriter.FadeLevel + ImpositionHelper.DefaultBleed
+                mm = SettingsFileWriter.DieCutGapVertical + ImpositionHelper.DefaultBleed
 
             End If
         Else

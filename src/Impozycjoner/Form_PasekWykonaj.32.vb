@@ -223,14 +223,14 @@ Partial Public Class Form_PasekWykonaj
         ImpositionHelper.SheetCountB = ImpositionHelper.UsageRows
         ImpositionHelper.SheetCountA = ImpositionHelper.UsageColumns
 
-        If SettingsFileWriter.FadeLevel + ImpositionHelper.DefaultBleed > 0 Then
+        If SettingsFileWriter.DieCutGapVertical + ImpositionHelper.DefaultBleed > 0 Then
             ' The division is floating point, so with 5 rows the limit is 2.5 and k = 3 already
-            ' falls in the shifted half. With no fade and no bleed, no column is shifted.
+            ' falls in the shifted half. With no die-cut gap and no bleed, no column is shifted.
             If k <= ImpositionHelper.SheetCountB / 2 Then
                 przesuniecie_gora = 0
             End If
             If k > ImpositionHelper.SheetCountB / 2 Then
-                przesuniecie_gora = SettingsFileWriter.FadeLevel + ImpositionHelper.DefaultBleed
+                przesuniecie_gora = SettingsFileWriter.DieCutGapVertical + ImpositionHelper.DefaultBleed
             End If
         Else
             przesuniecie_gora = 0

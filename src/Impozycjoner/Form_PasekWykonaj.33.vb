@@ -182,13 +182,13 @@ Partial Public Class Form_PasekWykonaj
             End If
         End If
 
-        ' Columns past half of SheetCountB are shifted right by FadeLevel + DefaultBleed, and
-        ' earlier ones are not shifted. Example with SheetCountB 5, FadeLevel 2 and DefaultBleed
+        ' Columns past half of SheetCountB are shifted right by DieCutGapVertical + DefaultBleed, and
+        ' earlier ones are not shifted. Example with SheetCountB 5, DieCutGapVertical 2 and DefaultBleed
         ' 3: the limit is 2.5, so k 1 and 2 get 0 and k 3 to 5 get 5. A sum of zero or below
         ' leaves every column unshifted.
-        If Global.SettingsExport.SettingsFileWriter.FadeLevel + Global.Imposition.ImpositionHelper.DefaultBleed > 0 Then
+        If Global.SettingsExport.SettingsFileWriter.DieCutGapVertical + Global.Imposition.ImpositionHelper.DefaultBleed > 0 Then
             If k <= Global.Imposition.ImpositionHelper.SheetCountB / 2.0 Then DmiennaPomocniczaDoObsluzeniaSztywnejOprawionegoPionowego = 0
-            If k > Global.Imposition.ImpositionHelper.SheetCountB / 2.0 Then DmiennaPomocniczaDoObsluzeniaSztywnejOprawionegoPionowego = Global.SettingsExport.SettingsFileWriter.FadeLevel + Global.Imposition.ImpositionHelper.DefaultBleed
+            If k > Global.Imposition.ImpositionHelper.SheetCountB / 2.0 Then DmiennaPomocniczaDoObsluzeniaSztywnejOprawionegoPionowego = Global.SettingsExport.SettingsFileWriter.DieCutGapVertical + Global.Imposition.ImpositionHelper.DefaultBleed
         Else
             DmiennaPomocniczaDoObsluzeniaSztywnejOprawionegoPionowego = 0
         End If

@@ -151,16 +151,16 @@ Partial Public Class Form_PasekWykonaj
                             PRZESUN_S = 0
                         End If
                     Else
-                        ' For signatures other than 12 in "S" mode, FadeLevel shifts only the
+                        ' For signatures other than 12 in "S" mode, DieCutGapVertical shifts only the
                         ' second half of the columns. The division is floating-point: with
                         ' SheetCountB = 4, columns 3 and 4 move; with SheetCountB = 5, the half is
                         ' 2.5, so columns 3 to 5 move.
-                        If SettingsFileWriter.FadeLevel > 0 Then
+                        If SettingsFileWriter.DieCutGapVertical > 0 Then
                             If kolumna <= ImpositionHelper.SheetCountB / 2 Then
                                 PRZESUN_S = 0
                             End If
                             If kolumna > ImpositionHelper.SheetCountB / 2 Then
-                                PRZESUN_S = SettingsFileWriter.FadeLevel
+                                PRZESUN_S = SettingsFileWriter.DieCutGapVertical
                             End If
                         Else
                             PRZESUN_S = 0
@@ -169,12 +169,12 @@ Partial Public Class Form_PasekWykonaj
                     End If
                 End If
                 If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
-                    If SettingsFileWriter.FadeLevel > 0 Then
+                    If SettingsFileWriter.DieCutGapVertical > 0 Then
                         If kolumna <= ImpositionHelper.SheetCountB / 2 Then
                             PRZESUN_S = 0
                         End If
                         If kolumna > ImpositionHelper.SheetCountB / 2 Then
-                            PRZESUN_S = SettingsFileWriter.FadeLevel
+                            PRZESUN_S = SettingsFileWriter.DieCutGapVertical
                         End If
                     Else
                         PRZESUN_S = 0
@@ -183,7 +183,7 @@ Partial Public Class Form_PasekWykonaj
 
                 licznikKrawedzi = licznikKrawedzi + 1
                 ' The X position is the left margin plus GripOffsetA, the column start and the
-                ' signature or fade shift, all in millimetres.
+                ' signature or die-cut gap shift, all in millimetres.
                 XTmp5 = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(kolumna, Strona_p_n - 1) + PRZESUN_S
                 YTmp5 = My.Settings.MarginesGorny + ImpositionHelper.MarginRightA
 
@@ -209,18 +209,18 @@ Partial Public Class Form_PasekWykonaj
 
 
             licznikKrawedzi = 0
-            ' Horizontal ticks: the shift uses FadeSpeed and applies only in "Q" mode. In "S" mode
+            ' Horizontal ticks: the shift uses DieCutGapHorizontal and applies only in "Q" mode. In "S" mode
             ' PRZESUN_R stays 0 for every row.
             For wiersz = 1 To ImpositionHelper.SheetCountA
                 If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
-                    If SettingsFileWriter.FadeSpeed > 0 Then
+                    If SettingsFileWriter.DieCutGapHorizontal > 0 Then
                         ' Same half split as the columns: rows above SheetCountA / 2 move by
-                        ' FadeSpeed.
+                        ' DieCutGapHorizontal.
                         If wiersz <= ImpositionHelper.SheetCountA / 2 Then
                             PRZESUN_R = 0
                         End If
                         If wiersz > ImpositionHelper.SheetCountA / 2 Then
-                            PRZESUN_R = SettingsFileWriter.FadeSpeed
+                            PRZESUN_R = SettingsFileWriter.DieCutGapHorizontal
                         End If
                     Else
                         PRZESUN_R = 0
@@ -264,12 +264,12 @@ Partial Public Class Form_PasekWykonaj
                     For wiersz = 1 To ImpositionHelper.SheetCountA
                         If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
 
-                            If SettingsFileWriter.FadeLevel > 0 Then
+                            If SettingsFileWriter.DieCutGapVertical > 0 Then
                                 If kolumna <= ImpositionHelper.SheetCountB / 2 Then
                                     PRZESUN_S = 0
                                 End If
                                 If kolumna > ImpositionHelper.SheetCountB / 2 Then
-                                    PRZESUN_S = SettingsFileWriter.FadeLevel
+                                    PRZESUN_S = SettingsFileWriter.DieCutGapVertical
                                 End If
                             Else
                                 PRZESUN_S = 0
@@ -278,12 +278,12 @@ Partial Public Class Form_PasekWykonaj
                         End If
                         If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
 
-                            If SettingsFileWriter.FadeSpeed > 0 Then
+                            If SettingsFileWriter.DieCutGapHorizontal > 0 Then
                                 If wiersz <= ImpositionHelper.SheetCountA / 2 Then
                                     PRZESUN_R = 0
                                 End If
                                 If wiersz > ImpositionHelper.SheetCountA / 2 Then
-                                    PRZESUN_R = SettingsFileWriter.FadeSpeed
+                                    PRZESUN_R = SettingsFileWriter.DieCutGapHorizontal
                                 End If
                             Else
                                 PRZESUN_R = 0

@@ -132,27 +132,27 @@ Partial Public Class Form_PasekWykonaj
                         If Form_Glowna.ButtonItem_KartyPowielone.Checked Or Form_Glowna.ButtonItem_KartyPowieloneK.Checked Or Form_Glowna.ButtonItem_StronyPowielone.Checked Or Form_Glowna.ButtonItem_KlejonaANA.Checked Or Form_Glowna.ButtonItem_ZeszytowaANA.Checked Then
                             Dodaj = 0
                         End If
-                    ElseIf SettingsExport.SettingsFileWriter.FadeLevel > 0 Then
+                    ElseIf SettingsExport.SettingsFileWriter.DieCutGapVertical > 0 Then
                         ' VB "/" does not truncate, so with 5 columns the half is 2.5 and the gap
-                        ' starts at column 3. With SheetCountB 4 and FadeLevel 5, columns 1 and 2
+                        ' starts at column 3. With SheetCountB 4 and DieCutGapVertical 5, columns 1 and 2
                         ' get 0 and columns 3 and 4 are shifted 5 mm.
                         If i <= Imposition.ImpositionHelper.SheetCountB / 2 Then
                             Dodaj = 0
                         End If
                         If i > Imposition.ImpositionHelper.SheetCountB / 2 Then
-                            Dodaj = SettingsExport.SettingsFileWriter.FadeLevel
+                            Dodaj = SettingsExport.SettingsFileWriter.DieCutGapVertical
                         End If
                     Else
                         Dodaj = 0
                     End If
                 End If
                 If SettingsExport.SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
-                    If SettingsExport.SettingsFileWriter.FadeLevel > 0 Then
+                    If SettingsExport.SettingsFileWriter.DieCutGapVertical > 0 Then
                         If i <= Imposition.ImpositionHelper.SheetCountB / 2 Then
                             Dodaj = 0
                         End If
                         If i > Imposition.ImpositionHelper.SheetCountB / 2 Then
-                            Dodaj = SettingsExport.SettingsFileWriter.FadeLevel
+                            Dodaj = SettingsExport.SettingsFileWriter.DieCutGapVertical
                         End If
                     Else
                         Dodaj = 0
@@ -218,15 +218,15 @@ Partial Public Class Form_PasekWykonaj
                     Imposition.ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(Strona_rzecz_X * 2.83464, Strona_rzecz_Y * 2.83464, (Strona_rzecz_X + CType(Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value, Single)) * 2.83464, Strona_rzecz_Y * 2.83464, CType(Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value, Single), litera))
                 End If
                 If i > (Imposition.ImpositionHelper.SheetCountA / 2) And i > 1 Then
-                    ' Rows in the second half are shifted by FadeSpeed, the row counterpart of
+                    ' Rows in the second half are shifted by DieCutGapHorizontal, the row counterpart of
                     ' Dodaj. This shift applies in both open modes and no option turns it off.
-                    j = j + 1 : Strona_rzecz_Y = My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarginTopA + (i - 1) * Imposition.ImpositionHelper.ScaleFactorB + SettingsExport.SettingsFileWriter.FadeSpeed
+                    j = j + 1 : Strona_rzecz_Y = My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarginTopA + (i - 1) * Imposition.ImpositionHelper.ScaleFactorB + SettingsExport.SettingsFileWriter.DieCutGapHorizontal
                     Strona_rzecz_X = My.Settings.MarginesLewy + Imposition.ImpositionHelper.FoldTolerance
                     Imposition.ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(Strona_rzecz_X * 2.83464, Strona_rzecz_Y * 2.83464, (Strona_rzecz_X + CType(Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value, Single)) * 2.83464, Strona_rzecz_Y * 2.83464, CType(Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value, Single), litera))
                     Strona_rzecz_X = My.Settings.MarginesLewy + Imposition.ImpositionHelper.MarginTopB - Imposition.ImpositionHelper.FoldTolerance - CType(Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value, Single)
                     Imposition.ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(Strona_rzecz_X * 2.83464, Strona_rzecz_Y * 2.83464, (Strona_rzecz_X + CType(Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value, Single)) * 2.83464, Strona_rzecz_Y * 2.83464, CType(Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value, Single), litera))
 
-                    j = j + 1 : Strona_rzecz_Y = My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarginTopA + i * Imposition.ImpositionHelper.ScaleFactorB + SettingsExport.SettingsFileWriter.FadeSpeed
+                    j = j + 1 : Strona_rzecz_Y = My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarginTopA + i * Imposition.ImpositionHelper.ScaleFactorB + SettingsExport.SettingsFileWriter.DieCutGapHorizontal
                     Strona_rzecz_X = My.Settings.MarginesLewy + Imposition.ImpositionHelper.FoldTolerance
                     Imposition.ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(Strona_rzecz_X * 2.83464, Strona_rzecz_Y * 2.83464, (Strona_rzecz_X + CType(Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value, Single)) * 2.83464, Strona_rzecz_Y * 2.83464, CType(Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value, Single), litera))
                     Strona_rzecz_X = My.Settings.MarginesLewy + Imposition.ImpositionHelper.MarginTopB - Imposition.ImpositionHelper.FoldTolerance - CType(Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value, Single)
@@ -241,12 +241,12 @@ Partial Public Class Form_PasekWykonaj
                     For j = 1 To Imposition.ImpositionHelper.SheetCountA
                         'warunki
                         If SettingsExport.SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
-                            If SettingsExport.SettingsFileWriter.FadeLevel > 0 Then
+                            If SettingsExport.SettingsFileWriter.DieCutGapVertical > 0 Then
                                 If i <= Imposition.ImpositionHelper.SheetCountB / 2 Then
                                     Dodaj = 0
                                 End If
                                 If i > Imposition.ImpositionHelper.SheetCountB / 2 Then
-                                    Dodaj = SettingsExport.SettingsFileWriter.FadeLevel
+                                    Dodaj = SettingsExport.SettingsFileWriter.DieCutGapVertical
                                 End If
                             Else
                                 Dodaj = 0
@@ -255,7 +255,7 @@ Partial Public Class Form_PasekWykonaj
                         ' CutMarginX and CutMarginY are shared helper fields. This loop overwrites
                         ' them, and afterwards they hold the last cell's bottom-right corner.
                         Imposition.ImpositionHelper.CutMarginX = My.Settings.MarginesLewy + Imposition.ImpositionHelper.GripOffsetA + (i - 1) * Imposition.ImpositionHelper.ScaleFactorA + Dodaj
-                        Imposition.ImpositionHelper.CutMarginY = My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarginTopA + (j - 1) * Imposition.ImpositionHelper.ScaleFactorB + If(j > Imposition.ImpositionHelper.SheetCountA / 2 And j > 1, SettingsExport.SettingsFileWriter.FadeSpeed, 0)
+                        Imposition.ImpositionHelper.CutMarginY = My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarginTopA + (j - 1) * Imposition.ImpositionHelper.ScaleFactorB + If(j > Imposition.ImpositionHelper.SheetCountA / 2 And j > 1, SettingsExport.SettingsFileWriter.DieCutGapHorizontal, 0)
                         ' Each corner is an L of two 2 mm arms pointing into the cell. It is drawn
                         ' twice: first in FrameColor at double width, then in the mark colour at
                         ' normal width. The second pass is added afterwards so it paints over the
@@ -268,7 +268,7 @@ Partial Public Class Form_PasekWykonaj
 
                         ' Top-right corner: the horizontal arm runs back 2 mm toward -X.
                         Imposition.ImpositionHelper.CutMarginX = My.Settings.MarginesLewy + Imposition.ImpositionHelper.GripOffsetA + i * Imposition.ImpositionHelper.ScaleFactorA + Dodaj
-                        Imposition.ImpositionHelper.CutMarginY = My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarginTopA + (j - 1) * Imposition.ImpositionHelper.ScaleFactorB + If(j > Imposition.ImpositionHelper.SheetCountA / 2 And j > 1, SettingsExport.SettingsFileWriter.FadeSpeed, 0)
+                        Imposition.ImpositionHelper.CutMarginY = My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarginTopA + (j - 1) * Imposition.ImpositionHelper.ScaleFactorB + If(j > Imposition.ImpositionHelper.SheetCountA / 2 And j > 1, SettingsExport.SettingsFileWriter.DieCutGapHorizontal, 0)
                         Imposition.ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line((Imposition.ImpositionHelper.CutMarginX - 2) * 2.83464, Imposition.ImpositionHelper.CutMarginY * 2.83464, Imposition.ImpositionHelper.CutMarginX * 2.83464, Imposition.ImpositionHelper.CutMarginY * 2.83464, CType(Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2, Single), FrameColor))
                         Imposition.ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(Imposition.ImpositionHelper.CutMarginX * 2.83464, Imposition.ImpositionHelper.CutMarginY * 2.83464, Imposition.ImpositionHelper.CutMarginX * 2.83464, (Imposition.ImpositionHelper.CutMarginY + 2) * 2.83464, CType(Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2, Single), FrameColor))
                         Imposition.ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line((Imposition.ImpositionHelper.CutMarginX - 2) * 2.83464, Imposition.ImpositionHelper.CutMarginY * 2.83464, Imposition.ImpositionHelper.CutMarginX * 2.83464, Imposition.ImpositionHelper.CutMarginY * 2.83464, CType(Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value, Single), litera))
@@ -276,7 +276,7 @@ Partial Public Class Form_PasekWykonaj
 
                         ' Bottom-left corner: the vertical arm runs back 2 mm toward -Y.
                         Imposition.ImpositionHelper.CutMarginX = My.Settings.MarginesLewy + Imposition.ImpositionHelper.GripOffsetA + (i - 1) * Imposition.ImpositionHelper.ScaleFactorA + Dodaj
-                        Imposition.ImpositionHelper.CutMarginY = My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarginTopA + j * Imposition.ImpositionHelper.ScaleFactorB + If(j > Imposition.ImpositionHelper.SheetCountA / 2 And j > 1, SettingsExport.SettingsFileWriter.FadeSpeed, 0)
+                        Imposition.ImpositionHelper.CutMarginY = My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarginTopA + j * Imposition.ImpositionHelper.ScaleFactorB + If(j > Imposition.ImpositionHelper.SheetCountA / 2 And j > 1, SettingsExport.SettingsFileWriter.DieCutGapHorizontal, 0)
                         Imposition.ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(Imposition.ImpositionHelper.CutMarginX * 2.83464, Imposition.ImpositionHelper.CutMarginY * 2.83464, (Imposition.ImpositionHelper.CutMarginX + 2) * 2.83464, Imposition.ImpositionHelper.CutMarginY * 2.83464, CType(Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2, Single), FrameColor))
                         Imposition.ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(Imposition.ImpositionHelper.CutMarginX * 2.83464, (Imposition.ImpositionHelper.CutMarginY - 2) * 2.83464, Imposition.ImpositionHelper.CutMarginX * 2.83464, Imposition.ImpositionHelper.CutMarginY * 2.83464, CType(Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2, Single), FrameColor))
                         Imposition.ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(Imposition.ImpositionHelper.CutMarginX * 2.83464, Imposition.ImpositionHelper.CutMarginY * 2.83464, (Imposition.ImpositionHelper.CutMarginX + 2) * 2.83464, Imposition.ImpositionHelper.CutMarginY * 2.83464, CType(Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value, Single), litera))
@@ -284,7 +284,7 @@ Partial Public Class Form_PasekWykonaj
 
                         ' Bottom-right corner: both arms run back 2 mm.
                         Imposition.ImpositionHelper.CutMarginX = My.Settings.MarginesLewy + Imposition.ImpositionHelper.GripOffsetA + i * Imposition.ImpositionHelper.ScaleFactorA + Dodaj
-                        Imposition.ImpositionHelper.CutMarginY = My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarginTopA + j * Imposition.ImpositionHelper.ScaleFactorB + If(j > Imposition.ImpositionHelper.SheetCountA / 2 And j > 1, SettingsExport.SettingsFileWriter.FadeSpeed, 0)
+                        Imposition.ImpositionHelper.CutMarginY = My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarginTopA + j * Imposition.ImpositionHelper.ScaleFactorB + If(j > Imposition.ImpositionHelper.SheetCountA / 2 And j > 1, SettingsExport.SettingsFileWriter.DieCutGapHorizontal, 0)
                         Imposition.ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line((Imposition.ImpositionHelper.CutMarginX - 2) * 2.83464, Imposition.ImpositionHelper.CutMarginY * 2.83464, Imposition.ImpositionHelper.CutMarginX * 2.83464, Imposition.ImpositionHelper.CutMarginY * 2.83464, CType(Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2, Single), FrameColor))
                         Imposition.ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line(Imposition.ImpositionHelper.CutMarginX * 2.83464, (Imposition.ImpositionHelper.CutMarginY - 2) * 2.83464, Imposition.ImpositionHelper.CutMarginX * 2.83464, Imposition.ImpositionHelper.CutMarginY * 2.83464, CType(Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2, Single), FrameColor))
                         Imposition.ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Line((Imposition.ImpositionHelper.CutMarginX - 2) * 2.83464, Imposition.ImpositionHelper.CutMarginY * 2.83464, Imposition.ImpositionHelper.CutMarginX * 2.83464, Imposition.ImpositionHelper.CutMarginY * 2.83464, CType(Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value, Single), litera))

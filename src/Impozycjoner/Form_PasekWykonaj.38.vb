@@ -97,15 +97,15 @@ Partial Public Class Form_PasekWykonaj
             For sb = 1 To ImpositionHelper.SheetCountB
                 If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
 
-                    ' Columns past the middle are moved by FadeLevel in X. This happens only in
-                    ' broszurowana mode with a positive FadeLevel; otherwise the shift stays 0.
-                    If SettingsFileWriter.FadeLevel > 0 Then
+                    ' Columns past the middle are moved by DieCutGapVertical in X. This happens only in
+                    ' broszurowana mode with a positive DieCutGapVertical; otherwise the shift stays 0.
+                    If SettingsFileWriter.DieCutGapVertical > 0 Then
                         If sb <= ImpositionHelper.SheetCountB / 2 Then
                             wlasna_rotacja = 0
                         End If
 
                         If sb > ImpositionHelper.SheetCountB / 2 Then
-                            wlasna_rotacja = SettingsFileWriter.FadeLevel
+                            wlasna_rotacja = SettingsFileWriter.DieCutGapVertical
                         End If
                     Else
                         wlasna_rotacja = 0
@@ -245,12 +245,12 @@ Partial Public Class Form_PasekWykonaj
 
                 End If
 
-                ' Rows past the middle are moved by FadeSpeed in Y. Unlike the column shift, this
+                ' Rows past the middle are moved by DieCutGapHorizontal in Y. Unlike the column shift, this
                 ' does not depend on the mode or on the value being positive.
                 If sg > ImpositionHelper.SheetCountA / 2 And sg > 1 Then
                     nr_ZnRotacjiUp += 1
                     'TopNetto
-                    NettoY = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + (sg - 1) * ImpositionHelper.ScaleFactorB + ImpositionHelper.OffsetStepsA(nr_ZnRotacjiUp) + SettingsFileWriter.FadeSpeed
+                    NettoY = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + (sg - 1) * ImpositionHelper.ScaleFactorB + ImpositionHelper.OffsetStepsA(nr_ZnRotacjiUp) + SettingsFileWriter.DieCutGapHorizontal
                     NettoX = My.Settings.MarginesLewy + ImpositionHelper.FoldTolerance
                     ImpositionHelper.CurrentPage.Elements.Add(New Line(CSng(NettoX * 2.83464), CSng(NettoY * 2.83464), CSng((NettoX + Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value) * 2.83464), CSng(NettoY * 2.83464), CSng(Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), ZNcolor))
                     If Znaczniki_Netto.sb_ZaznaczSrodekNetto.Value = True Then
@@ -259,7 +259,7 @@ Partial Public Class Form_PasekWykonaj
                     End If
 
 
-                    NettoY = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + (sg - 1) * ImpositionHelper.ScaleFactorB + ImpositionHelper.OffsetStepsD(nr_ZnRotacjiUp) + SettingsFileWriter.FadeSpeed
+                    NettoY = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + (sg - 1) * ImpositionHelper.ScaleFactorB + ImpositionHelper.OffsetStepsD(nr_ZnRotacjiUp) + SettingsFileWriter.DieCutGapHorizontal
                     NettoX = My.Settings.MarginesLewy + ImpositionHelper.MarginTopB - ImpositionHelper.FoldTolerance - Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value
                     ImpositionHelper.CurrentPage.Elements.Add(New Line(CSng(NettoX * 2.83464), CSng(NettoY * 2.83464), CSng((NettoX + Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value) * 2.83464), CSng(NettoY * 2.83464), CSng(Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), ZNcolor))
                     If Znaczniki_Netto.sb_ZaznaczSrodekNetto.Value = True Then
@@ -272,12 +272,12 @@ Partial Public Class Form_PasekWykonaj
                     nr_ZnRotacjiUp += 1
 
                     'BottomNetto
-                    NettoY = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + sg * ImpositionHelper.ScaleFactorB - ImpositionHelper.OffsetStepsA(nr_ZnRotacjiUp) + SettingsFileWriter.FadeSpeed
+                    NettoY = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + sg * ImpositionHelper.ScaleFactorB - ImpositionHelper.OffsetStepsA(nr_ZnRotacjiUp) + SettingsFileWriter.DieCutGapHorizontal
                     NettoX = My.Settings.MarginesLewy + ImpositionHelper.FoldTolerance
                     ImpositionHelper.CurrentPage.Elements.Add(New Line(CSng(NettoX * 2.83464), CSng(NettoY * 2.83464), CSng((NettoX + Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value) * 2.83464), CSng(NettoY * 2.83464), CSng(Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), ZNcolor))
 
 
-                    NettoY = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + sg * ImpositionHelper.ScaleFactorB - ImpositionHelper.OffsetStepsD(nr_ZnRotacjiUp) + SettingsFileWriter.FadeSpeed
+                    NettoY = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + sg * ImpositionHelper.ScaleFactorB - ImpositionHelper.OffsetStepsD(nr_ZnRotacjiUp) + SettingsFileWriter.DieCutGapHorizontal
                     NettoX = My.Settings.MarginesLewy + ImpositionHelper.MarginTopB - ImpositionHelper.FoldTolerance - Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value
                     ImpositionHelper.CurrentPage.Elements.Add(New Line(CSng(NettoX * 2.83464), CSng(NettoY * 2.83464), CSng((NettoX + Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value) * 2.83464), CSng(NettoY * 2.83464), CSng(Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), ZNcolor))
 
@@ -293,26 +293,26 @@ Partial Public Class Form_PasekWykonaj
             If Znaczniki_Netto.sb_ZaznaczNaroznikiN.Value = True And SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
 
 
-                ' The shift rule matches the side marks: columns past the middle move by FadeLevel
+                ' The shift rule matches the side marks: columns past the middle move by DieCutGapVertical
                 ' only when it is positive.
                 For gd = 1 To ImpositionHelper.SheetCountB
                     For pd = 1 To ImpositionHelper.SheetCountA
                         If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
-                            If SettingsFileWriter.FadeLevel > 0 Then
+                            If SettingsFileWriter.DieCutGapVertical > 0 Then
                                 If gd <= ImpositionHelper.SheetCountB / 2 Then
                                     wlasna_rotacja = 0
                                 End If
                                 If gd > ImpositionHelper.SheetCountB / 2 Then
-                                    wlasna_rotacja = SettingsFileWriter.FadeLevel
+                                    wlasna_rotacja = SettingsFileWriter.DieCutGapVertical
                                 End If
                             Else
                                 wlasna_rotacja = 0
                             End If
                         End If
                         NettoX = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + (gd - 1) * ImpositionHelper.ScaleFactorA + wlasna_rotacja
-                        ' Every row gets FadeSpeed here, not only the lower half as with the side
+                        ' Every row gets DieCutGapHorizontal here, not only the lower half as with the side
                         ' marks.
-                        NettoY = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + (pd - 1) * ImpositionHelper.ScaleFactorB + SettingsFileWriter.FadeSpeed
+                        NettoY = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + (pd - 1) * ImpositionHelper.ScaleFactorB + SettingsFileWriter.DieCutGapHorizontal
 
                         ' GridOffsetsX is indexed by (column edge, row) and wys_netto by (row
                         ' edge, column). An odd edge index is the left or top side of a page; an
@@ -333,7 +333,7 @@ Partial Public Class Form_PasekWykonaj
 
 
                         NettoX = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + gd * ImpositionHelper.ScaleFactorA + wlasna_rotacja
-                        NettoY = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + (pd - 1) * ImpositionHelper.ScaleFactorB + SettingsFileWriter.FadeSpeed
+                        NettoY = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + (pd - 1) * ImpositionHelper.ScaleFactorB + SettingsFileWriter.DieCutGapHorizontal
 
                         NettoX -= ImpositionHelper.GridOffsetsX(gd * 2, pd)
                         NettoY += ImpositionHelper.GridOffsetsY(pd * 2 - 1, gd)
@@ -346,7 +346,7 @@ Partial Public Class Form_PasekWykonaj
 
 
                         NettoX = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + (gd - 1) * ImpositionHelper.ScaleFactorA + wlasna_rotacja
-                        NettoY = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + pd * ImpositionHelper.ScaleFactorB + SettingsFileWriter.FadeSpeed
+                        NettoY = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + pd * ImpositionHelper.ScaleFactorB + SettingsFileWriter.DieCutGapHorizontal
 
                         NettoX += ImpositionHelper.GridOffsetsX(gd * 2 - 1, pd)
                         NettoY -= ImpositionHelper.GridOffsetsY(pd * 2, gd)
@@ -359,7 +359,7 @@ Partial Public Class Form_PasekWykonaj
 
 
                         NettoX = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + gd * ImpositionHelper.ScaleFactorA + wlasna_rotacja
-                        NettoY = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + pd * ImpositionHelper.ScaleFactorB + SettingsFileWriter.FadeSpeed
+                        NettoY = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + pd * ImpositionHelper.ScaleFactorB + SettingsFileWriter.DieCutGapHorizontal
 
                         NettoX -= ImpositionHelper.GridOffsetsX(gd * 2, pd)
                         NettoY -= ImpositionHelper.GridOffsetsY(pd * 2, gd)

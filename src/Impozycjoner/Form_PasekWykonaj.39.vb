@@ -173,14 +173,14 @@ Partial Public Class Form_PasekWykonaj
                         End If
                     Else
                         ' Outside signature size 12, columns past the half move right by
-                        ' FadeLevel. With SheetCountB = 4 and FadeLevel = 6, columns 3 and 4 move
+                        ' DieCutGapVertical. With SheetCountB = 4 and DieCutGapVertical = 6, columns 3 and 4 move
                         ' 6 mm. With 5 columns, half is 2.5, so columns 3 to 5 move.
-                        If SettingsFileWriter.FadeLevel > 0 Then
+                        If SettingsFileWriter.DieCutGapVertical > 0 Then
                             If i <= ImpositionHelper.SheetCountB / 2 Then
                                 horizoffsetnetto = 0
                             End If
                             If i > ImpositionHelper.SheetCountB / 2 Then
-                                horizoffsetnetto = SettingsFileWriter.FadeLevel
+                                horizoffsetnetto = SettingsFileWriter.DieCutGapVertical
                             End If
                         Else
                             horizoffsetnetto = 0
@@ -188,12 +188,12 @@ Partial Public Class Form_PasekWykonaj
                     End If
                 End If
                 If SettingsFileWriter.CurrentOpenMode = StringTable.LookupText(104850) Then
-                    If SettingsFileWriter.FadeLevel > 0 Then
+                    If SettingsFileWriter.DieCutGapVertical > 0 Then
                         If i <= ImpositionHelper.SheetCountB / 2 Then
                             horizoffsetnetto = 0
                         End If
                         If i > ImpositionHelper.SheetCountB / 2 Then
-                            horizoffsetnetto = SettingsFileWriter.FadeLevel
+                            horizoffsetnetto = SettingsFileWriter.DieCutGapVertical
                         End If
                     Else
                         horizoffsetnetto = 0
@@ -283,8 +283,8 @@ Partial Public Class Form_PasekWykonaj
             ' ScaleFactorB.
             For j = 1 To ImpositionHelper.SheetCountA
                 ' Exactly one block runs per row, and "Or j = 1" covers a single row. The second
-                ' block differs only by adding FadeSpeed to t, which moves rows past the half
-                ' downward. With 6 rows and FadeSpeed = 4, rows 4 to 6 move down 4 mm.
+                ' block differs only by adding DieCutGapHorizontal to t, which moves rows past the half
+                ' downward. With 6 rows and DieCutGapHorizontal = 4, rows 4 to 6 move down 4 mm.
                 If j <= ImpositionHelper.SheetCountA / 2 Or j = 1 Then
                     kontrolaP = kontrolaP + 1
                     t = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + (j - 1) * ImpositionHelper.ScaleFactorB + ImpositionHelper.StepsA(kontrolaP)
@@ -324,7 +324,7 @@ Partial Public Class Form_PasekWykonaj
                 End If
                 If j > ImpositionHelper.SheetCountA / 2 And j > 1 Then
                     kontrolaP = kontrolaP + 1
-                    t = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + (j - 1) * ImpositionHelper.ScaleFactorB + ImpositionHelper.StepsA(kontrolaP) + SettingsFileWriter.FadeSpeed
+                    t = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + (j - 1) * ImpositionHelper.ScaleFactorB + ImpositionHelper.StepsA(kontrolaP) + SettingsFileWriter.DieCutGapHorizontal
                     l = My.Settings.MarginesLewy + ImpositionHelper.FoldTolerance
                     'Rysowanie linii- pomiar netto lewy- górny
 
@@ -332,7 +332,7 @@ Partial Public Class Form_PasekWykonaj
                     If Znaczniki_Netto.sb_ZaznaczSrodekNetto.Value = True Then
                         ImpositionHelper.CurrentPage.Elements.Add(New Line(l * 2.83464, (t + wysNetto / 2) * 2.83464, (l + CSng(Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value)) * 2.83464, (t + wysNetto / 2) * 2.83464, CSng(Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), NetKolor))
                     End If
-                    t = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + (j - 1) * ImpositionHelper.ScaleFactorB + ImpositionHelper.StepsD(kontrolaP) + SettingsFileWriter.FadeSpeed
+                    t = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + (j - 1) * ImpositionHelper.ScaleFactorB + ImpositionHelper.StepsD(kontrolaP) + SettingsFileWriter.DieCutGapHorizontal
                     l = My.Settings.MarginesLewy + ImpositionHelper.MarginTopB - ImpositionHelper.FoldTolerance - CSng(Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value)
                     'Rysowanie linii- pomiar netto lewy- dolny
 
@@ -341,12 +341,12 @@ Partial Public Class Form_PasekWykonaj
                         ImpositionHelper.CurrentPage.Elements.Add(New Line(l * 2.83464, (t + wysNetto / 2) * 2.83464, (l + CSng(Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value)) * 2.83464, (t + wysNetto / 2) * 2.83464, CSng(Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), NetKolor))
                     End If
                     kontrolaP = kontrolaP + 1
-                    t = CSng(My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + j * ImpositionHelper.ScaleFactorB - ImpositionHelper.StepsA(kontrolaP) + SettingsFileWriter.FadeSpeed)
+                    t = CSng(My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + j * ImpositionHelper.ScaleFactorB - ImpositionHelper.StepsA(kontrolaP) + SettingsFileWriter.DieCutGapHorizontal)
                     l = CSng(My.Settings.MarginesLewy + ImpositionHelper.FoldTolerance)
                     'Rysowanie linii- pomiar netto lewy- górny
 
                     ImpositionHelper.CurrentPage.Elements.Add(New Line(l * 2.83464, t * 2.83464, (l + CSng(Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value)) * 2.83464, t * 2.83464, CSng(Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value), NetKolor))
-                    t = CSng(My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + j * ImpositionHelper.ScaleFactorB - ImpositionHelper.StepsD(kontrolaP) + SettingsFileWriter.FadeSpeed)
+                    t = CSng(My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + j * ImpositionHelper.ScaleFactorB - ImpositionHelper.StepsD(kontrolaP) + SettingsFileWriter.DieCutGapHorizontal)
                     l = CSng(My.Settings.MarginesLewy + ImpositionHelper.MarginTopB - ImpositionHelper.FoldTolerance - CSng(Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value))
                     'Rysowanie linii- pomiar netto lewy- dolny
 

@@ -125,11 +125,11 @@ Partial Public Class Form_PasekWykonaj
 
                     ' "/" gives a floating-point result, so an odd count of 3 gives 1.5 cells and
                     ' places the mark mid-cell. For example, margin 10 + offset 5 + 2 × 50 gives
-                    ' 115 mm before the FadeLevel half.
+                    ' 115 mm before the DieCutGapVertical half.
                     X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA _
-                    + (ImpositionHelper.SheetCountB / 2) * BruttoH_Slupek + SettingsFileWriter.FadeLevel / 2
+                    + (ImpositionHelper.SheetCountB / 2) * BruttoH_Slupek + SettingsFileWriter.DieCutGapVertical / 2
 
-                    Y = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + ((ImpositionHelper.SheetCountA / 2) * BruttoV_Wiersz) + SettingsFileWriter.FadeSpeed / 2
+                    Y = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + ((ImpositionHelper.SheetCountA / 2) * BruttoV_Wiersz) + SettingsFileWriter.DieCutGapHorizontal / 2
 
                     ' 2.83464 converts mm to PDF points (72/25.4). The arm spans Y ± length/2, so
                     ' a length of 6 puts 3 mm on each side.
@@ -141,7 +141,7 @@ Partial Public Class Form_PasekWykonaj
                 If My.Forms.Znaczniki_Wycinka.sb_ZnacznikPoleZadruku.Value = True Then
 
                     X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA _
-                    + (ImpositionHelper.SheetCountB / 2) * BruttoH_Slupek + SettingsFileWriter.FadeLevel / 2
+                    + (ImpositionHelper.SheetCountB / 2) * BruttoH_Slupek + SettingsFileWriter.DieCutGapVertical / 2
 
                     Y = My.Settings.MarginesGorny + ImpositionHelper.MarginRightA
 
@@ -191,9 +191,9 @@ Partial Public Class Form_PasekWykonaj
                 If My.Forms.Znaczniki_Wycinka.sb_ZnacznikPoleZadruku.Value = False Then
 
                     X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA _
-                    + (ImpositionHelper.SheetCountB / 2) * BruttoH_Slupek + SettingsFileWriter.FadeLevel / 2
+                    + (ImpositionHelper.SheetCountB / 2) * BruttoH_Slupek + SettingsFileWriter.DieCutGapVertical / 2
 
-                    Y = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + ((ImpositionHelper.SheetCountA / 2) * BruttoV_Wiersz) + SettingsFileWriter.FadeSpeed / 2
+                    Y = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + ((ImpositionHelper.SheetCountA / 2) * BruttoV_Wiersz) + SettingsFileWriter.DieCutGapHorizontal / 2
 
                     ' Same centre as the vertical mark, but the length here is spread along X.
                     ImpositionHelper.CurrentPage.Elements.Add(New Line((X - My.Forms.Znaczniki_Wycinka.nud_WycinkaZnacznikiDlugosc.Value / 2) * 2.83464, Y * 2.83464, (X + My.Forms.Znaczniki_Wycinka.nud_WycinkaZnacznikiDlugosc.Value / 2) * 2.83464, Y * 2.83464, My.Forms.Znaczniki_Wycinka.nud_WycinkaZnacznikiGrubosc.Value, color2))
@@ -203,7 +203,7 @@ Partial Public Class Form_PasekWykonaj
                 If My.Forms.Znaczniki_Wycinka.sb_ZnacznikPoleZadruku.Value = True Then
 
                     X = My.Settings.MarginesLewy + ImpositionHelper.FoldTolerance
-                    Y = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + ((ImpositionHelper.SheetCountA / 2) * BruttoV_Wiersz) + SettingsFileWriter.FadeSpeed / 2
+                    Y = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + ((ImpositionHelper.SheetCountA / 2) * BruttoV_Wiersz) + SettingsFileWriter.DieCutGapHorizontal / 2
 
                     ' The strip runs right from the left offset for LeftGutterMm, at the same Y as
                     ' the short horizontal mark.

@@ -51,27 +51,27 @@ Partial Public Class Form_PasekWykonaj
                     LabelX1.Text = CStr(CInt(ProgressBarX2.Value / ProgressBarX2.Maximum * 100)) & "%"
 
                     'Odstep na plusa od strony lewej lub prawej
-                    If SettingsExport.SettingsFileWriter.FadeLevel > 0 Then
+                    If SettingsExport.SettingsFileWriter.DieCutGapVertical > 0 Then
                         ' The split uses floating division. With UsageRows 5 the midpoint is 2.5,
-                        ' so rows 1-2 get X offset 0 and rows 3-5 get FadeLevel.
+                        ' so rows 1-2 get X offset 0 and rows 3-5 get DieCutGapVertical.
                         If Numer_Aktualnej_Strony_PDF_I <= Imposition.ImpositionHelper.UsageRows / 2 Then
                             _offsetX = 0
                         End If 'lewy lub prawy
                         If Numer_Aktualnej_Strony_PDF_I > Imposition.ImpositionHelper.UsageRows / 2 Then
-                            _offsetX = SettingsExport.SettingsFileWriter.FadeLevel
+                            _offsetX = SettingsExport.SettingsFileWriter.DieCutGapVertical
                         End If 'lewy lub prawy
                     Else
                         _offsetX = 0
                     End If
 
-                    If SettingsExport.SettingsFileWriter.FadeSpeed > 0 Then
+                    If SettingsExport.SettingsFileWriter.DieCutGapHorizontal > 0 Then
                         ' Same split over columns for the Y offset. With UsageColumns 4, columns
-                        ' 3-4 get FadeSpeed.
+                        ' 3-4 get DieCutGapHorizontal.
                         If Numer_Aktualnej_Strony_PDF_N <= Imposition.ImpositionHelper.UsageColumns / 2 Then
                             _offsetY = 0
                         End If
                         If Numer_Aktualnej_Strony_PDF_N > Imposition.ImpositionHelper.UsageColumns / 2 Then
-                            _offsetY = SettingsExport.SettingsFileWriter.FadeSpeed
+                            _offsetY = SettingsExport.SettingsFileWriter.DieCutGapHorizontal
                         End If
                     Else
                         _offsetY = 0
@@ -218,28 +218,28 @@ Partial Public Class Form_PasekWykonaj
                             End If
                         End If
 
-                    ElseIf SettingsExport.SettingsFileWriter.IsTrial And SettingsExport.SettingsFileWriter.FadeLevel > 0 Then
-                        ' The half-row split applies here only when IsTrial is set and FadeLevel
-                        ' is above 0. With RowCount 4, rows 3-4 get FadeLevel.
+                    ElseIf SettingsExport.SettingsFileWriter.IsTrial And SettingsExport.SettingsFileWriter.DieCutGapVertical > 0 Then
+                        ' The half-row split applies here only when IsTrial is set and DieCutGapVertical
+                        ' is above 0. With RowCount 4, rows 3-4 get DieCutGapVertical.
                         If Numer_Aktualnej_Strony_in <= PrintLayout.SheetLayout.RowCount / 2 Then
                             _offsetX = 0
                         End If
                         If Numer_Aktualnej_Strony_in > PrintLayout.SheetLayout.RowCount / 2 Then
-                            _offsetX = SettingsExport.SettingsFileWriter.FadeLevel
+                            _offsetX = SettingsExport.SettingsFileWriter.DieCutGapVertical
                         End If
 
                     Else
                         _offsetX = 0
                     End If
 
-                    ' The Y offset needs IsExpired as well as FadeSpeed above 0, unlike the table
-                    ' mode, which checks FadeSpeed alone.
-                    If SettingsExport.SettingsFileWriter.IsExpired And SettingsExport.SettingsFileWriter.FadeSpeed > 0 Then
+                    ' The Y offset needs IsExpired as well as DieCutGapHorizontal above 0, unlike the table
+                    ' mode, which checks DieCutGapHorizontal alone.
+                    If SettingsExport.SettingsFileWriter.IsExpired And SettingsExport.SettingsFileWriter.DieCutGapHorizontal > 0 Then
                         If Numer_Aktualnej_Strony_ax <= PrintLayout.SheetLayout.ColumnCount / 2 Then
                             _offsetY = 0
                         End If
                         If Numer_Aktualnej_Strony_ax > PrintLayout.SheetLayout.ColumnCount / 2 Then
-                            _offsetY = SettingsExport.SettingsFileWriter.FadeSpeed
+                            _offsetY = SettingsExport.SettingsFileWriter.DieCutGapHorizontal
                         End If
                     Else
                         _offsetY = 0

@@ -69,18 +69,18 @@ Partial Public Class Form_PasekWykonaj
             ' The strip is one column wide (szerA4 = ScaleFactorA) and starts at the left edge of
             ' column na_kolumnie. It is centred vertically on the row boundary by subtracting half
             ' its thickness.
-            marg_pion = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + na_kolumnie * ImpositionHelper.ScaleFactorA - szerA4 + If(na_kolumnie > ImpositionHelper.SheetCountB / 2, SettingsFileWriter.FadeLevel, 0) + x_SG
-            ' SheetCountA / 2 is a floating division. With 4 rows, row 2 takes half of FadeSpeed
+            marg_pion = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + na_kolumnie * ImpositionHelper.ScaleFactorA - szerA4 + If(na_kolumnie > ImpositionHelper.SheetCountB / 2, SettingsFileWriter.DieCutGapVertical, 0) + x_SG
+            ' SheetCountA / 2 is a floating division. With 4 rows, row 2 takes half of DieCutGapHorizontal
             ' and rows 3 and 4 take all of it. With 3 rows the middle value is 1.5, which no row
             ' equals, so the equality branch never runs.
             If po_wierszu_od_gory > ImpositionHelper.SheetCountA / 2 Then
-                Y = ImpositionHelper.GripOffsetB + My.Settings.MarginesGorny + SettingsFileWriter.FadeSpeed + margines_SG + ImpositionHelper.ScaleFactorB * po_wierszu_od_gory - GruboscPaska / 2
+                Y = ImpositionHelper.GripOffsetB + My.Settings.MarginesGorny + SettingsFileWriter.DieCutGapHorizontal + margines_SG + ImpositionHelper.ScaleFactorB * po_wierszu_od_gory - GruboscPaska / 2
             End If
             If po_wierszu_od_gory < ImpositionHelper.SheetCountA / 2 Then
                 Y = ImpositionHelper.GripOffsetB + My.Settings.MarginesGorny + margines_SG + ImpositionHelper.ScaleFactorB * po_wierszu_od_gory - GruboscPaska / 2
             End If
             If po_wierszu_od_gory = ImpositionHelper.SheetCountA / 2 Then
-                Y = ImpositionHelper.GripOffsetB + My.Settings.MarginesGorny + SettingsFileWriter.FadeSpeed / 2 + margines_SG + ImpositionHelper.ScaleFactorB * po_wierszu_od_gory - GruboscPaska / 2
+                Y = ImpositionHelper.GripOffsetB + My.Settings.MarginesGorny + SettingsFileWriter.DieCutGapHorizontal / 2 + margines_SG + ImpositionHelper.ScaleFactorB * po_wierszu_od_gory - GruboscPaska / 2
             End If
             ' 2.83464 converts millimetres to PDF points (72 / 25.4), so 10 mm becomes about 28.35
             ' pt. Every coordinate and size below uses the same factor.
@@ -102,13 +102,13 @@ Partial Public Class Form_PasekWykonaj
             If My.Forms.Znaczniki_Sygnatura.SB_SygnaturaPolozenieStale.Value = False Then
 
                 If PierwszyZPrawej = False Then
-                    ' Columns past the middle add the full FadeLevel. The middle column itself
+                    ' Columns past the middle add the full DieCutGapVertical. The middle column itself
                     ' takes the branch without it.
                     If na_kolumnie > ImpositionHelper.SheetCountB / 2 Then
                         ' The mark steps right as KolejnyArkusz grows. With LIA = 5 and X = 30,
                         ' sheet 1 starts 6 × 30 = 180 mm left of the column's right edge, and
                         ' sheet 5 starts 60 mm left of it.
-                        marg_pion = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + na_kolumnie * ImpositionHelper.ScaleFactorA + SettingsFileWriter.FadeLevel _
+                        marg_pion = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + na_kolumnie * ImpositionHelper.ScaleFactorA + SettingsFileWriter.DieCutGapVertical _
                                     - (LIA + 2 - KolejnyArkusz) * X + x_SG
                     End If
                     If na_kolumnie <= ImpositionHelper.SheetCountB / 2 Then
@@ -120,7 +120,7 @@ Partial Public Class Form_PasekWykonaj
                     If na_kolumnie > ImpositionHelper.SheetCountB / 2 Then
                         ' Starting from the right, the mark steps left instead. Sheet 1 starts 2X
                         ' from the right edge and sheet 2 starts 3X from it.
-                        marg_pion = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + na_kolumnie * ImpositionHelper.ScaleFactorA + SettingsFileWriter.FadeLevel _
+                        marg_pion = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + na_kolumnie * ImpositionHelper.ScaleFactorA + SettingsFileWriter.DieCutGapVertical _
                                     - (KolejnyArkusz + 1) * X + x_SG
                     End If
                     If na_kolumnie <= ImpositionHelper.SheetCountB / 2 Then
@@ -137,7 +137,7 @@ Partial Public Class Form_PasekWykonaj
                 If PierwszyZPrawej = False Then
                     If na_kolumnie > ImpositionHelper.SheetCountB / 2 Then
                         marg_pion = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + (na_kolumnie - 1) * ImpositionHelper.ScaleFactorA + System.Convert.ToSingle(My.Forms.Znaczniki_Sygnatura.nud_PoczatekSygnatury.Value) _
-                                    + SettingsFileWriter.FadeLevel + x_SG
+                                    + SettingsFileWriter.DieCutGapVertical + x_SG
                     End If
                     If na_kolumnie <= ImpositionHelper.SheetCountB / 2 Then
                         marg_pion = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + (na_kolumnie - 1) * ImpositionHelper.ScaleFactorA + System.Convert.ToSingle(My.Forms.Znaczniki_Sygnatura.nud_PoczatekSygnatury.Value) _
@@ -147,7 +147,7 @@ Partial Public Class Form_PasekWykonaj
                 If PierwszyZPrawej = True Then
                     If na_kolumnie > ImpositionHelper.SheetCountB / 2 Then
                         marg_pion = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + na_kolumnie * ImpositionHelper.ScaleFactorA - System.Convert.ToSingle(My.Forms.Znaczniki_Sygnatura.nud_PoczatekSygnatury.Value) - X _
-                                    + SettingsFileWriter.FadeLevel + x_SG
+                                    + SettingsFileWriter.DieCutGapVertical + x_SG
                     End If
                     If na_kolumnie <= ImpositionHelper.SheetCountB / 2 Then
                         marg_pion = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + na_kolumnie * ImpositionHelper.ScaleFactorA - System.Convert.ToSingle(My.Forms.Znaczniki_Sygnatura.nud_PoczatekSygnatury.Value) - X _
@@ -159,13 +159,13 @@ Partial Public Class Form_PasekWykonaj
 
             ' Same row rule as the glue strip, centred on the boundary by half of SG.
             If po_wierszu_od_gory > ImpositionHelper.SheetCountA / 2 Then
-                Y = ImpositionHelper.GripOffsetB + My.Settings.MarginesGorny + SettingsFileWriter.FadeSpeed + margines_SG + ImpositionHelper.ScaleFactorB * po_wierszu_od_gory - SG / 2
+                Y = ImpositionHelper.GripOffsetB + My.Settings.MarginesGorny + SettingsFileWriter.DieCutGapHorizontal + margines_SG + ImpositionHelper.ScaleFactorB * po_wierszu_od_gory - SG / 2
             End If
             If po_wierszu_od_gory < ImpositionHelper.SheetCountA / 2 Then
                 Y = ImpositionHelper.GripOffsetB + My.Settings.MarginesGorny + margines_SG + ImpositionHelper.ScaleFactorB * po_wierszu_od_gory - SG / 2
             End If
             If po_wierszu_od_gory = ImpositionHelper.SheetCountA / 2 Then
-                Y = ImpositionHelper.GripOffsetB + My.Settings.MarginesGorny + SettingsFileWriter.FadeSpeed / 2 + margines_SG + ImpositionHelper.ScaleFactorB * po_wierszu_od_gory - SG / 2
+                Y = ImpositionHelper.GripOffsetB + My.Settings.MarginesGorny + SettingsFileWriter.DieCutGapHorizontal / 2 + margines_SG + ImpositionHelper.ScaleFactorB * po_wierszu_od_gory - SG / 2
             End If
 
             ImpositionHelper.CurrentPage.Elements.Add(New ceTe.DynamicPDF.PageElements.Rectangle(marg_pion * 2.83464, Y * 2.83464, X * 2.83464, SG * 2.83464, 0, kolor))
@@ -197,18 +197,18 @@ Partial Public Class Form_PasekWykonaj
 
 
         If po_kolumnie > ImpositionHelper.SheetCountB / 2 Then
-            X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + po_kolumnie * ImpositionHelper.ScaleFactorA + SettingsFileWriter.FadeLevel
+            X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + po_kolumnie * ImpositionHelper.ScaleFactorA + SettingsFileWriter.DieCutGapVertical
         End If
         If po_kolumnie < ImpositionHelper.SheetCountB / 2 Then
             X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + po_kolumnie * ImpositionHelper.ScaleFactorA
         End If
-        ' The middle column sits in the centre gutter, so it takes half of FadeLevel.
+        ' The middle column sits in the centre gutter, so it takes half of DieCutGapVertical.
         If po_kolumnie = ImpositionHelper.SheetCountB / 2 Then
-            X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + po_kolumnie * ImpositionHelper.ScaleFactorA + SettingsFileWriter.FadeLevel / 2
+            X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + po_kolumnie * ImpositionHelper.ScaleFactorA + SettingsFileWriter.DieCutGapVertical / 2
         End If
         ' The vertical stroke starts half its length above the horizontal stroke's Y, so the two
         ' strokes cross at their midpoints.
-        Y = ImpositionHelper.MarginBottomA - SettingsFileWriter.FadeSpeed / 2 - ImpositionHelper.ScaleFactorB + My.Settings.MarginesGorny _
+        Y = ImpositionHelper.MarginBottomA - SettingsFileWriter.DieCutGapHorizontal / 2 - ImpositionHelper.ScaleFactorB + My.Settings.MarginesGorny _
             - My.Forms.Znaczniki_Falcowanie.nud_ZnacznikFalcowanieDlugosc.Value / 2 - ImpositionHelper.MarginTopA + margines_SG
 
         'Pion Linia gruba
@@ -218,7 +218,7 @@ Partial Public Class Form_PasekWykonaj
 
         ' Shifting left by half the length centres the horizontal stroke on the vertical one.
         X -= My.Forms.Znaczniki_Falcowanie.nud_ZnacznikFalcowanieDlugosc.Value / 2
-        Y = ImpositionHelper.MarginBottomA - SettingsFileWriter.FadeSpeed / 2 - ImpositionHelper.ScaleFactorB + My.Settings.MarginesGorny _
+        Y = ImpositionHelper.MarginBottomA - SettingsFileWriter.DieCutGapHorizontal / 2 - ImpositionHelper.ScaleFactorB + My.Settings.MarginesGorny _
                 - ImpositionHelper.MarginTopA + margines_SG
 
         'Poziom Linia gruba

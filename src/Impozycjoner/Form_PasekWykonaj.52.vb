@@ -51,20 +51,20 @@ Partial Public Class Form_PasekWykonaj
         ' mark.
         If Z > 0 Then
             marginesy_Y = ImpositionHelper.ScaleFactorB
-            ' Columns past the middle add the full FadeLevel and columns before it add none. The
+            ' Columns past the middle add the full DieCutGapVertical and columns before it add none. The
             ' exact middle adds half, which happens only when SheetCountB is even, since
             ' po_kolumnie is an integer.
             If po_kolumnie > ImpositionHelper.SheetCountB / 2 Then
                 ' Subtracting Z / 2 centres the strip on the column boundary.
-                marginesy_X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + po_kolumnie * ImpositionHelper.ScaleFactorA + SettingsFileWriter.FadeLevel - Z / 2
+                marginesy_X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + po_kolumnie * ImpositionHelper.ScaleFactorA + SettingsFileWriter.DieCutGapVertical - Z / 2
             End If
             If po_kolumnie < ImpositionHelper.SheetCountB / 2 Then
                 marginesy_X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + po_kolumnie * ImpositionHelper.ScaleFactorA - Z / 2
             End If
             If po_kolumnie = ImpositionHelper.SheetCountB / 2 Then
-                marginesy_X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + po_kolumnie * ImpositionHelper.ScaleFactorA + SettingsFileWriter.FadeLevel / 2 - Z / 2
+                marginesy_X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + po_kolumnie * ImpositionHelper.ScaleFactorA + SettingsFileWriter.DieCutGapVertical / 2 - Z / 2
             End If
-            odleglosc_od_PD = ImpositionHelper.MarginBottomA - SettingsFileWriter.FadeSpeed + My.Settings.MarginesGorny - marginesy_Y - ImpositionHelper.MarginTopA + offset_w_pionie
+            odleglosc_od_PD = ImpositionHelper.MarginBottomA - SettingsFileWriter.DieCutGapHorizontal + My.Settings.MarginesGorny - marginesy_Y - ImpositionHelper.MarginTopA + offset_w_pionie
 
             ' Values are in millimetres, and 2.83464 converts them to PDF points (72 / 25.4). The
             ' glue strip spans one full row pitch, ScaleFactorB, and is drawn in FrameColor, not
@@ -84,22 +84,22 @@ Partial Public Class Form_PasekWykonaj
                 Y = Znaczniki_Sygnatura.nud_DlugoscSygnatury.Value
             End If
             If po_kolumnie > ImpositionHelper.SheetCountB / 2 Then
-                marginesy_X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + po_kolumnie * ImpositionHelper.ScaleFactorA + SettingsFileWriter.FadeLevel - X / 2
+                marginesy_X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + po_kolumnie * ImpositionHelper.ScaleFactorA + SettingsFileWriter.DieCutGapVertical - X / 2
             End If
             If po_kolumnie < ImpositionHelper.SheetCountB / 2 Then
                 marginesy_X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + po_kolumnie * ImpositionHelper.ScaleFactorA - X / 2
             End If
             If po_kolumnie = ImpositionHelper.SheetCountB / 2 Then
-                marginesy_X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + po_kolumnie * ImpositionHelper.ScaleFactorA + SettingsFileWriter.FadeLevel / 2 - X / 2
+                marginesy_X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + po_kolumnie * ImpositionHelper.ScaleFactorA + SettingsFileWriter.DieCutGapVertical / 2 - X / 2
             End If
 
             If Znaczniki_Sygnatura.SB_SygnaturaPolozenieStale.Value = False Then
 
                 If PierwszyNaDoleWiersza = True Then
-                    ' Rows in the upper half also subtract FadeSpeed. The lower-half branches
+                    ' Rows in the upper half also subtract DieCutGapHorizontal. The lower-half branches
                     ' below leave it out.
                     If wiersz_od_dolu > ImpositionHelper.SheetCountA / 2 Then
-                        odleglosc_od_PD = ImpositionHelper.MarginBottomA - SettingsFileWriter.FadeSpeed - ImpositionHelper.ScaleFactorB * (wiersz_od_dolu - 1) + My.Settings.MarginesGorny - Y - ImpositionHelper.MarginTopA + offset_w_pionie - KolejnyArkusz * Y
+                        odleglosc_od_PD = ImpositionHelper.MarginBottomA - SettingsFileWriter.DieCutGapHorizontal - ImpositionHelper.ScaleFactorB * (wiersz_od_dolu - 1) + My.Settings.MarginesGorny - Y - ImpositionHelper.MarginTopA + offset_w_pionie - KolejnyArkusz * Y
                     End If
                     If wiersz_od_dolu <= ImpositionHelper.SheetCountA / 2 Then
                         odleglosc_od_PD = ImpositionHelper.MarginBottomA - ImpositionHelper.ScaleFactorB * (wiersz_od_dolu - 1) + My.Settings.MarginesGorny - Y - ImpositionHelper.MarginTopA + offset_w_pionie - KolejnyArkusz * Y
@@ -109,7 +109,7 @@ Partial Public Class Form_PasekWykonaj
                     If wiersz_od_dolu > ImpositionHelper.SheetCountA / 2 Then
                         ' With PierwszyNaDoleWiersza off, the order is reversed: for LIA = 10,
                         ' sheet 1 gets 10 steps and sheet 10 gets 1.
-                        odleglosc_od_PD = ImpositionHelper.MarginBottomA - SettingsFileWriter.FadeSpeed - ImpositionHelper.ScaleFactorB * (wiersz_od_dolu - 1) + My.Settings.MarginesGorny - Y - ImpositionHelper.MarginTopA + offset_w_pionie - (LIA + 1 - KolejnyArkusz) * Y
+                        odleglosc_od_PD = ImpositionHelper.MarginBottomA - SettingsFileWriter.DieCutGapHorizontal - ImpositionHelper.ScaleFactorB * (wiersz_od_dolu - 1) + My.Settings.MarginesGorny - Y - ImpositionHelper.MarginTopA + offset_w_pionie - (LIA + 1 - KolejnyArkusz) * Y
                     End If
                     If wiersz_od_dolu <= ImpositionHelper.SheetCountA / 2 Then
                         odleglosc_od_PD = ImpositionHelper.MarginBottomA - ImpositionHelper.ScaleFactorB * (wiersz_od_dolu - 1) + My.Settings.MarginesGorny - Y - ImpositionHelper.MarginTopA + offset_w_pionie - (LIA + 1 - KolejnyArkusz) * Y
@@ -120,7 +120,7 @@ Partial Public Class Form_PasekWykonaj
             If Znaczniki_Sygnatura.SB_SygnaturaPolozenieStale.Value = True Then
                 If PierwszyNaDoleWiersza = True Then
                     If wiersz_od_dolu > ImpositionHelper.SheetCountA / 2 Then
-                        odleglosc_od_PD = ImpositionHelper.MarginBottomA - SettingsFileWriter.FadeSpeed - ImpositionHelper.ScaleFactorB * (wiersz_od_dolu - 1) - Convert.ToSingle(Znaczniki_Sygnatura.nud_PoczatekSygnatury.Value) + My.Settings.MarginesGorny - Y - ImpositionHelper.MarginTopA + offset_w_pionie
+                        odleglosc_od_PD = ImpositionHelper.MarginBottomA - SettingsFileWriter.DieCutGapHorizontal - ImpositionHelper.ScaleFactorB * (wiersz_od_dolu - 1) - Convert.ToSingle(Znaczniki_Sygnatura.nud_PoczatekSygnatury.Value) + My.Settings.MarginesGorny - Y - ImpositionHelper.MarginTopA + offset_w_pionie
                     End If
                     If wiersz_od_dolu <= ImpositionHelper.SheetCountA / 2 Then
                         odleglosc_od_PD = ImpositionHelper.MarginBottomA - Convert.ToSingle(Znaczniki_Sygnatura.nud_PoczatekSygnatury.Value) + My.Settings.MarginesGorny - Y - ImpositionHelper.MarginTopA + offset_w_pionie
@@ -128,7 +128,7 @@ Partial Public Class Form_PasekWykonaj
                 End If
                 If PierwszyNaDoleWiersza = False Then
                     If wiersz_od_dolu > ImpositionHelper.SheetCountA / 2 Then
-                        odleglosc_od_PD = ImpositionHelper.MarginBottomA - ImpositionHelper.ScaleFactorB * wiersz_od_dolu + Convert.ToSingle(Znaczniki_Sygnatura.nud_PoczatekSygnatury.Value) - SettingsFileWriter.FadeSpeed + My.Settings.MarginesGorny - ImpositionHelper.MarginTopA + offset_w_pionie
+                        odleglosc_od_PD = ImpositionHelper.MarginBottomA - ImpositionHelper.ScaleFactorB * wiersz_od_dolu + Convert.ToSingle(Znaczniki_Sygnatura.nud_PoczatekSygnatury.Value) - SettingsFileWriter.DieCutGapHorizontal + My.Settings.MarginesGorny - ImpositionHelper.MarginTopA + offset_w_pionie
                     End If
                     If wiersz_od_dolu <= ImpositionHelper.SheetCountA / 2 Then
                         odleglosc_od_PD = ImpositionHelper.MarginBottomA - (ImpositionHelper.ScaleFactorB + Y) + Convert.ToSingle(Znaczniki_Sygnatura.nud_PoczatekSygnatury.Value) + My.Settings.MarginesGorny + Y - ImpositionHelper.MarginTopA + offset_w_pionie

@@ -248,7 +248,7 @@ Partial Module SettingsFileWriter
     End Sub
 
     ''' <summary>
-    ''' Returns True only for an even column count and a strip height no greater than FadeSpeed. An
+    ''' Returns True only for an even column count and a strip height no greater than DieCutGapHorizontal. An
     ''' odd count always gives False.
     ''' </summary>
     Function IsStripeHeightWithinThreshold() As Boolean
@@ -261,7 +261,7 @@ Partial Module SettingsFileWriter
             If Znaczniki_Paski.sb_PaskiZewnetrzne.Value = True And Znaczniki_Paski.ListBox1.SelectedIndex >= 0 Then
                 ' The selected template value is scaled by 0.35278 and rounded to 5 places. For
                 ' example, 10 gives 3.5278.
-                If Math.Round(CSng(CDbl(ImpositionHelper.TemplateLabelsC(Znaczniki_Paski.ListBox1.SelectedIndex + 1)) * 0.35278), 5) <= FadeSpeed Then
+                If Math.Round(CSng(CDbl(ImpositionHelper.TemplateLabelsC(Znaczniki_Paski.ListBox1.SelectedIndex + 1)) * 0.35278), 5) <= DieCutGapHorizontal Then
                     wynik = True
                 Else
                     wynik = False
@@ -270,7 +270,7 @@ Partial Module SettingsFileWriter
 
             ' With external strips off, the height comes from the numeric box instead.
             If Znaczniki_Paski.sb_PaskiZewnetrzne.Value = False Then
-                If Convert.ToSingle(Znaczniki_Paski.nud_Paski_WysokoscKostki.Value) <= FadeSpeed Then
+                If Convert.ToSingle(Znaczniki_Paski.nud_Paski_WysokoscKostki.Value) <= DieCutGapHorizontal Then
                     wynik = True
                 Else
                     wynik = False

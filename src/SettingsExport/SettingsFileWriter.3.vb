@@ -203,16 +203,16 @@ Partial Module SettingsFileWriter
 
             End If
 
-            ' FadeLevel is added to LeftGutterMm and FadeSpeed to TopGutterMm.
+            ' DieCutGapVertical is added to LeftGutterMm and DieCutGapHorizontal to TopGutterMm.
             If IsTrial = True Then
-                FadeLevel = Convert.ToSingle(My.Forms.Znaczniki_Wycinka.NUD_WycinkaPionowa.Value) ' pioniowa
+                DieCutGapVertical = Convert.ToSingle(My.Forms.Znaczniki_Wycinka.NUD_WycinkaPionowa.Value) ' pioniowa
             Else
-                FadeLevel = 0 ' pioniowa
+                DieCutGapVertical = 0 ' pioniowa
             End If
             If IsExpired = True Then
-                FadeSpeed = Convert.ToSingle(My.Forms.Znaczniki_Wycinka.nud_WycinkaPozioma.Value) ' pozioma
+                DieCutGapHorizontal = Convert.ToSingle(My.Forms.Znaczniki_Wycinka.nud_WycinkaPozioma.Value) ' pozioma
             Else
-                FadeSpeed = 0
+                DieCutGapHorizontal = 0
             End If
 
             ' This comes after the flag logic so that the switch being off always zeroes both
@@ -221,8 +221,8 @@ Partial Module SettingsFileWriter
                 ' jesli samo ustawanie NIE jest zalaczone oddchic
                 IsTrial = False
                 IsExpired = False
-                FadeLevel = 0 ' pioniowa
-                FadeSpeed = 0 ' pozioma
+                DieCutGapVertical = 0 ' pioniowa
+                DieCutGapHorizontal = 0 ' pozioma
             End If
 
 
@@ -259,8 +259,8 @@ Partial Module SettingsFileWriter
                         KafelSzatownicaWewnXObok = KafelSzatownicaWewnXObok + ImpositionHelper.SpacingG
                     Next
                     ' Example: two rows of 50 with gaps 3 and 2 and no offset sum to 110. With
-                    ' GripOffsetA 5 this gives 120 plus FadeLevel.
-                    ImpositionHelper.LeftGutterMm = KafelSzatownicaWewnXObok + (2 * ImpositionHelper.GripOffsetA) + FadeLevel
+                    ' GripOffsetA 5 this gives 120 plus DieCutGapVertical.
+                    ImpositionHelper.LeftGutterMm = KafelSzatownicaWewnXObok + (2 * ImpositionHelper.GripOffsetA) + DieCutGapVertical
 
                     'obliczenie szerokosci w zaleznosci czy jest sztorc
                     Dim yy As Integer = ImpositionHelper.UsageColumns
@@ -277,7 +277,7 @@ Partial Module SettingsFileWriter
                     Next
                     ' Top and bottom are added separately because both come from MarkBandTopBottom,
                     ' while the sides use GripOffsetA twice.
-                    ImpositionHelper.TopGutterMm = KafelSzatownicaWewnYObok + (ImpositionHelper.MarginTopA + ImpositionHelper.GripOffsetB) + FadeSpeed
+                    ImpositionHelper.TopGutterMm = KafelSzatownicaWewnYObok + (ImpositionHelper.MarginTopA + ImpositionHelper.GripOffsetB) + DieCutGapHorizontal
 
                 End If
 
@@ -298,14 +298,14 @@ Partial Module SettingsFileWriter
                 'kafel obrócony o 0 lub 180 stopni
                 If ImpositionHelper.TotalSheetCount = 0 Or ImpositionHelper.TotalSheetCount = 180 Then
 
-                    ImpositionHelper.LeftGutterMm = SheetLayout.RowCount * ImpositionHelper.SpacingG + (2 * ImpositionHelper.GripOffsetA) + FadeLevel
-                    ImpositionHelper.TopGutterMm = SheetLayout.ColumnCount * ImpositionHelper.SpacingH + (ImpositionHelper.MarginTopA + ImpositionHelper.GripOffsetB) + FadeSpeed
+                    ImpositionHelper.LeftGutterMm = SheetLayout.RowCount * ImpositionHelper.SpacingG + (2 * ImpositionHelper.GripOffsetA) + DieCutGapVertical
+                    ImpositionHelper.TopGutterMm = SheetLayout.ColumnCount * ImpositionHelper.SpacingH + (ImpositionHelper.MarginTopA + ImpositionHelper.GripOffsetB) + DieCutGapHorizontal
                 End If
                 ' At 90 or 270 the pitches swap, so rows use SpacingH and columns use SpacingG.
                 If ImpositionHelper.TotalSheetCount = 90 Or ImpositionHelper.TotalSheetCount = 270 Then
 
-                    ImpositionHelper.LeftGutterMm = SheetLayout.RowCount * ImpositionHelper.SpacingH + (2 * ImpositionHelper.GripOffsetA) + FadeLevel
-                    ImpositionHelper.TopGutterMm = SheetLayout.ColumnCount * ImpositionHelper.SpacingG + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                    ImpositionHelper.LeftGutterMm = SheetLayout.RowCount * ImpositionHelper.SpacingH + (2 * ImpositionHelper.GripOffsetA) + DieCutGapVertical
+                    ImpositionHelper.TopGutterMm = SheetLayout.ColumnCount * ImpositionHelper.SpacingG + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                 End If
 
             End If

@@ -57,53 +57,53 @@ Partial Module SettingsFileWriter
                     If GridLabelModule.FifthAny Then
 
                         ' Every first field of a pair uses the width rule CSng(count × (base + 2 ×
-                        ' spacing)) + 2 × GripOffsetA + FadeLevel. The spacing goes on both sides
-                        ' of each tile. Example with spacing 3, GripOffsetA 5 and FadeLevel 2: 420
+                        ' spacing)) + 2 × GripOffsetA + DieCutGapVertical. The spacing goes on both sides
+                        ' of each tile. Example with spacing 3, GripOffsetA 5 and DieCutGapVertical 2: 420
                         ' + 6 = 426, then 426 + 10 + 2 = 438.
-                        ImpositionHelper.SheetOffsetC = CSng(420 + (Form_Glowna.SpacingInput.Value * 2)) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.SheetOffsetC = CSng(420 + (Form_Glowna.SpacingInput.Value * 2)) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.FifthAny Then
 
                         ' Every second field of a pair uses the height rule CSng(count × (base + 2
-                        ' × spacing)) + GripOffsetB + MarginTopA + FadeSpeed. Each of these extras
+                        ' × spacing)) + GripOffsetB + MarginTopA + DieCutGapHorizontal. Each of these extras
                         ' is added once, unlike the doubled GripOffsetA in the width. Example with
-                        ' spacing 3, GripOffsetB 4, MarginTopA 8 and FadeSpeed 1: 297 + 6 = 303,
+                        ' spacing 3, GripOffsetB 4, MarginTopA 8 and DieCutGapHorizontal 1: 297 + 6 = 303,
                         ' then 303 + 13 = 316.
-                        ImpositionHelper.SheetOffsetD = CSng(297 + (Form_Glowna.SpacingInput.Value * 2)) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.SheetOffsetD = CSng(297 + (Form_Glowna.SpacingInput.Value * 2)) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.FourthAny Then
 
-                        ImpositionHelper.ColumnGapMm = CSng(2 * (210 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.ColumnGapMm = CSng(2 * (210 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.FourthAny Then
 
-                        ImpositionHelper.RowGapMm = CSng(1 * (297 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.RowGapMm = CSng(1 * (297 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
                     If GridLabelModule.IsCompact Then
 
-                        ImpositionHelper.ColumnCountA = CSng(2 * (210 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.ColumnCountA = CSng(2 * (210 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.IsCompact Then
-                        ImpositionHelper.RowCountA = CSng(2 * (148 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.RowCountA = CSng(2 * (148 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.FirstAny Then
 
                         ' With a count above 1, the spacing is multiplied as well: 4 × (105 + 2 ×
                         ' 3) = 444, which is 24 more than 4 × 105, not 6 more.
-                        ImpositionHelper.InnerMarginMm = CSng(4 * (105 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.InnerMarginMm = CSng(4 * (105 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.FirstAny Then
-                        ImpositionHelper.OuterMarginMm = CSng(2 * (148 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.OuterMarginMm = CSng(2 * (148 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.IsHeaderVisible Then
-                        ImpositionHelper.SheetPaddingMm = CSng(2 * (210 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.SheetPaddingMm = CSng(2 * (210 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.IsHeaderVisible Then
 
-                        ImpositionHelper.ImageRotationMm = CSng(3 * (99 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.ImageRotationMm = CSng(3 * (99 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
                 End If
 
@@ -111,46 +111,46 @@ Partial Module SettingsFileWriter
                 If GridLabelModule.LabelPrefix = "Rysunek" Then
                     If GridLabelModule.FifthAny Then
 
-                        ImpositionHelper.SheetOffsetC = CSng(500 + (Form_Glowna.SpacingInput.Value * 2)) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.SheetOffsetC = CSng(500 + (Form_Glowna.SpacingInput.Value * 2)) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.FifthAny Then
-                        ImpositionHelper.SheetOffsetD = CSng(353 + (Form_Glowna.SpacingInput.Value * 2)) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.SheetOffsetD = CSng(353 + (Form_Glowna.SpacingInput.Value * 2)) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.FourthAny Then
 
-                        ImpositionHelper.ColumnGapMm = CSng(2 * (250 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.ColumnGapMm = CSng(2 * (250 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.FourthAny Then
 
-                        ImpositionHelper.RowGapMm = CSng(1 * (353 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.RowGapMm = CSng(1 * (353 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.IsCompact Then
 
-                        ImpositionHelper.ColumnCountA = CSng(2 * (250 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.ColumnCountA = CSng(2 * (250 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.IsCompact Then
 
-                        ImpositionHelper.RowCountA = CSng(2 * (176 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.RowCountA = CSng(2 * (176 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.FirstAny Then
 
-                        ImpositionHelper.InnerMarginMm = CSng(4 * (125 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.InnerMarginMm = CSng(4 * (125 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.FirstAny Then
 
-                        ImpositionHelper.OuterMarginMm = CSng(2 * (176 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.OuterMarginMm = CSng(2 * (176 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.IsHeaderVisible Then
 
-                        ImpositionHelper.SheetPaddingMm = CSng(2 * (250 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.SheetPaddingMm = CSng(2 * (250 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.IsHeaderVisible Then
 
-                        ImpositionHelper.ImageRotationMm = CSng(3 * (117 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.ImageRotationMm = CSng(3 * (117 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
                 End If
             Else
@@ -161,38 +161,38 @@ Partial Module SettingsFileWriter
                 If GridLabelModule.LabelPrefix = "Miech" Then
                     If GridLabelModule.FourthAny Then
 
-                        ImpositionHelper.ColumnGapMm = CSng(2 * (210 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.ColumnGapMm = CSng(2 * (210 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.FourthAny Then
 
-                        ImpositionHelper.RowGapMm = CSng(3 * (99 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.RowGapMm = CSng(3 * (99 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.IsCompact Then
 
-                        ImpositionHelper.ColumnCountA = CSng(2 * (210 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.ColumnCountA = CSng(2 * (210 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.IsCompact Then
 
-                        ImpositionHelper.RowCountA = CSng(3 * (99 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.RowCountA = CSng(3 * (99 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.FirstAny Then
 
-                        ImpositionHelper.InnerMarginMm = CSng(4 * (105 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.InnerMarginMm = CSng(4 * (105 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.FirstAny Then
 
-                        ImpositionHelper.OuterMarginMm = CSng(3 * (99 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.OuterMarginMm = CSng(3 * (99 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.IsHeaderVisible Then
 
-                        ImpositionHelper.SheetPaddingMm = CSng(2 * (210 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.SheetPaddingMm = CSng(2 * (210 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.IsHeaderVisible Then
 
-                        ImpositionHelper.ImageRotationMm = CSng(3 * (99 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.ImageRotationMm = CSng(3 * (99 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
                 End If
 
@@ -201,38 +201,38 @@ Partial Module SettingsFileWriter
 
                     If GridLabelModule.FourthAny Then
 
-                        ImpositionHelper.ColumnGapMm = CSng(2 * (250 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.ColumnGapMm = CSng(2 * (250 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.FourthAny Then
 
-                        ImpositionHelper.RowGapMm = CSng(3 * (117 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.RowGapMm = CSng(3 * (117 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.IsCompact Then
 
-                        ImpositionHelper.ColumnCountA = CSng(2 * (250 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.ColumnCountA = CSng(2 * (250 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.IsCompact Then
 
-                        ImpositionHelper.RowCountA = CSng(3 * (117 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.RowCountA = CSng(3 * (117 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.FirstAny Then
 
-                        ImpositionHelper.InnerMarginMm = CSng(4 * (125 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.InnerMarginMm = CSng(4 * (125 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.FirstAny Then
 
-                        ImpositionHelper.OuterMarginMm = CSng(3 * (117 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.OuterMarginMm = CSng(3 * (117 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.IsHeaderVisible Then
 
-                        ImpositionHelper.SheetPaddingMm = CSng(2 * (250 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.SheetPaddingMm = CSng(2 * (250 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.IsHeaderVisible Then
 
-                        ImpositionHelper.ImageRotationMm = CSng(3 * (117 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.ImageRotationMm = CSng(3 * (117 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
                 End If
             End If
@@ -250,55 +250,55 @@ Partial Module SettingsFileWriter
                 If GridLabelModule.LabelPrefix = "Miech" Then
                     If GridLabelModule.IsLocked Then
 
-                        ImpositionHelper.SheetOffsetA = CSng(594 + (Form_Glowna.SpacingInput.Value * 2)) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.SheetOffsetA = CSng(594 + (Form_Glowna.SpacingInput.Value * 2)) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.IsLocked Then
 
-                        ImpositionHelper.SheetOffsetB = CSng(420 + (Form_Glowna.SpacingInput.Value * 2)) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.SheetOffsetB = CSng(420 + (Form_Glowna.SpacingInput.Value * 2)) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
                     If GridLabelModule.FifthAny Then
 
-                        ImpositionHelper.SheetOffsetC = CSng(2 * (297 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.SheetOffsetC = CSng(2 * (297 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.FifthAny Then
 
-                        ImpositionHelper.SheetOffsetD = CSng(420 + (Form_Glowna.SpacingInput.Value * 2)) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.SheetOffsetD = CSng(420 + (Form_Glowna.SpacingInput.Value * 2)) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.FourthAny Then
 
-                        ImpositionHelper.ColumnGapMm = CSng(2 * (297 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.ColumnGapMm = CSng(2 * (297 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.FourthAny Then
 
-                        ImpositionHelper.RowGapMm = CSng(2 * (210 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.RowGapMm = CSng(2 * (210 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.IsCompact Then
 
-                        ImpositionHelper.ColumnCountA = CSng(4 * (148 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.ColumnCountA = CSng(4 * (148 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.IsCompact Then
 
-                        ImpositionHelper.RowCountA = CSng(2 * (210 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.RowCountA = CSng(2 * (210 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.FirstAny Then
 
-                        ImpositionHelper.InnerMarginMm = CSng(4 * (148 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.InnerMarginMm = CSng(4 * (148 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.FirstAny Then
 
-                        ImpositionHelper.OuterMarginMm = CSng(4 * (105 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.OuterMarginMm = CSng(4 * (105 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.IsHeaderVisible Then
 
-                        ImpositionHelper.SheetPaddingMm = CSng(6 * (99 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.SheetPaddingMm = CSng(6 * (99 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.IsHeaderVisible Then
 
-                        ImpositionHelper.ImageRotationMm = CSng(2 * (210 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.ImageRotationMm = CSng(2 * (210 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
                 End If
 
@@ -307,54 +307,54 @@ Partial Module SettingsFileWriter
 
                     If GridLabelModule.IsLocked Then
 
-                        ImpositionHelper.SheetOffsetA = CSng(707 + (Form_Glowna.SpacingInput.Value * 2)) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.SheetOffsetA = CSng(707 + (Form_Glowna.SpacingInput.Value * 2)) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.IsLocked Then
 
-                        ImpositionHelper.SheetOffsetB = CSng(500 + (Form_Glowna.SpacingInput.Value * 2)) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.SheetOffsetB = CSng(500 + (Form_Glowna.SpacingInput.Value * 2)) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
                     If GridLabelModule.FifthAny Then
-                        ImpositionHelper.SheetOffsetC = CSng(2 * (353 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.SheetOffsetC = CSng(2 * (353 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.FifthAny Then
-                        ImpositionHelper.SheetOffsetD = CSng(500 + (Form_Glowna.SpacingInput.Value * 2)) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.SheetOffsetD = CSng(500 + (Form_Glowna.SpacingInput.Value * 2)) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
 
                     If GridLabelModule.FourthAny Then
 
-                        ImpositionHelper.ColumnGapMm = CSng(2 * (353 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.ColumnGapMm = CSng(2 * (353 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.FourthAny Then
 
-                        ImpositionHelper.RowGapMm = CSng(2 * (250 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.RowGapMm = CSng(2 * (250 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.IsCompact Then
 
-                        ImpositionHelper.ColumnCountA = CSng(4 * (176 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.ColumnCountA = CSng(4 * (176 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.IsCompact Then
 
-                        ImpositionHelper.RowCountA = CSng(2 * (250 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.RowCountA = CSng(2 * (250 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.FirstAny Then
 
-                        ImpositionHelper.InnerMarginMm = CSng(4 * (176 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.InnerMarginMm = CSng(4 * (176 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.FirstAny Then
 
-                        ImpositionHelper.OuterMarginMm = CSng(4 * (125 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.OuterMarginMm = CSng(4 * (125 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.IsHeaderVisible Then
 
-                        ImpositionHelper.SheetPaddingMm = CSng(6 * (117 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.SheetPaddingMm = CSng(6 * (117 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.IsHeaderVisible Then
 
-                        ImpositionHelper.ImageRotationMm = CSng(2 * (250 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.ImageRotationMm = CSng(2 * (250 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
                 End If
             Else
@@ -367,47 +367,47 @@ Partial Module SettingsFileWriter
                 If GridLabelModule.LabelPrefix = "Miech" Then
                     If GridLabelModule.FifthAny Then
 
-                        ImpositionHelper.SheetOffsetC = CSng(6 * (99 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.SheetOffsetC = CSng(6 * (99 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.FifthAny Then
 
-                        ImpositionHelper.SheetOffsetD = CSng(2 * (210 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.SheetOffsetD = CSng(2 * (210 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.FourthAny Then
 
-                        ImpositionHelper.ColumnGapMm = CSng(6 * (99 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.ColumnGapMm = CSng(6 * (99 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.FourthAny Then
 
-                        ImpositionHelper.RowGapMm = CSng(2 * (210 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.RowGapMm = CSng(2 * (210 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.IsCompact Then
 
-                        ImpositionHelper.ColumnCountA = CSng(6 * (99 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.ColumnCountA = CSng(6 * (99 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.IsCompact Then
 
-                        ImpositionHelper.RowCountA = CSng(2 * (210 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.RowCountA = CSng(2 * (210 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.FirstAny Then
 
-                        ImpositionHelper.InnerMarginMm = CSng(6 * (99 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.InnerMarginMm = CSng(6 * (99 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.FirstAny Then
 
-                        ImpositionHelper.OuterMarginMm = CSng(4 * (105 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.OuterMarginMm = CSng(4 * (105 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.IsHeaderVisible Then
 
-                        ImpositionHelper.SheetPaddingMm = CSng(6 * (99 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.SheetPaddingMm = CSng(6 * (99 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.IsHeaderVisible Then
 
-                        ImpositionHelper.ImageRotationMm = CSng(2 * (210 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.ImageRotationMm = CSng(2 * (210 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
                 End If
 
@@ -415,47 +415,47 @@ Partial Module SettingsFileWriter
                 If GridLabelModule.LabelPrefix = "Rysunek" Then
                     If GridLabelModule.FifthAny Then
 
-                        ImpositionHelper.SheetOffsetC = CSng(6 * (117 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.SheetOffsetC = CSng(6 * (117 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.FifthAny Then
 
-                        ImpositionHelper.SheetOffsetD = CSng(2 * (250 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.SheetOffsetD = CSng(2 * (250 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.FourthAny Then
 
-                        ImpositionHelper.ColumnGapMm = CSng(6 * (117 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.ColumnGapMm = CSng(6 * (117 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.FourthAny Then
 
-                        ImpositionHelper.RowGapMm = CSng(2 * (250 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.RowGapMm = CSng(2 * (250 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.IsCompact Then
 
-                        ImpositionHelper.ColumnCountA = CSng(6 * (117 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.ColumnCountA = CSng(6 * (117 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.IsCompact Then
 
-                        ImpositionHelper.RowCountA = CSng(2 * (250 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.RowCountA = CSng(2 * (250 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.FirstAny Then
 
-                        ImpositionHelper.InnerMarginMm = CSng(6 * (117 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.InnerMarginMm = CSng(6 * (117 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.FirstAny Then
 
-                        ImpositionHelper.OuterMarginMm = CSng(4 * (125 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.OuterMarginMm = CSng(4 * (125 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.IsHeaderVisible Then
 
-                        ImpositionHelper.SheetPaddingMm = CSng(6 * (117 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.SheetPaddingMm = CSng(6 * (117 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.IsHeaderVisible Then
 
-                        ImpositionHelper.ImageRotationMm = CSng(2 * (250 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.ImageRotationMm = CSng(2 * (250 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
                 End If
             End If
@@ -476,64 +476,64 @@ Partial Module SettingsFileWriter
                     ' nothing is recorded.
                     If GridLabelModule.IsInitialized Then
 
-                        ImpositionHelper.BottomGutterMm = CSng(841 + (Form_Glowna.SpacingInput.Value * 2)) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.BottomGutterMm = CSng(841 + (Form_Glowna.SpacingInput.Value * 2)) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.IsInitialized Then
-                        ImpositionHelper.RightGutterMm = CSng(594 + (Form_Glowna.SpacingInput.Value * 2)) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.RightGutterMm = CSng(594 + (Form_Glowna.SpacingInput.Value * 2)) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
 
                     If GridLabelModule.IsLocked Then
 
-                        ImpositionHelper.SheetOffsetA = CSng(2 * (420 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.SheetOffsetA = CSng(2 * (420 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.IsLocked Then
-                        ImpositionHelper.SheetOffsetB = CSng(594 + (Form_Glowna.SpacingInput.Value * 2)) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.SheetOffsetB = CSng(594 + (Form_Glowna.SpacingInput.Value * 2)) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.FifthAny Then
 
-                        ImpositionHelper.SheetOffsetC = CSng(2 * (420 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.SheetOffsetC = CSng(2 * (420 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.FifthAny Then
 
-                        ImpositionHelper.SheetOffsetD = CSng(2 * (297 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.SheetOffsetD = CSng(2 * (297 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
 
                     If GridLabelModule.FourthAny Then
 
-                        ImpositionHelper.ColumnGapMm = CSng(4 * (210 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.ColumnGapMm = CSng(4 * (210 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.FourthAny Then
 
-                        ImpositionHelper.RowGapMm = CSng(2 * (297 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.RowGapMm = CSng(2 * (297 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.IsCompact Then
 
-                        ImpositionHelper.ColumnCountA = CSng(4 * (210 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.ColumnCountA = CSng(4 * (210 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.IsCompact Then
 
-                        ImpositionHelper.RowCountA = CSng(4 * (148 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.RowCountA = CSng(4 * (148 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.FirstAny Then
 
-                        ImpositionHelper.InnerMarginMm = CSng(8 * (105 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.InnerMarginMm = CSng(8 * (105 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.FirstAny Then
 
-                        ImpositionHelper.OuterMarginMm = CSng(4 * (148 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.OuterMarginMm = CSng(4 * (148 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.IsHeaderVisible Then
 
-                        ImpositionHelper.SheetPaddingMm = CSng(4 * (210 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.SheetPaddingMm = CSng(4 * (210 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.IsHeaderVisible Then
-                        ImpositionHelper.ImageRotationMm = CSng(6 * (99 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.ImageRotationMm = CSng(6 * (99 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
                 End If
 
@@ -542,61 +542,61 @@ Partial Module SettingsFileWriter
 
                     If GridLabelModule.IsInitialized Then
 
-                        ImpositionHelper.BottomGutterMm = CSng(1000 + (Form_Glowna.SpacingInput.Value * 2)) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.BottomGutterMm = CSng(1000 + (Form_Glowna.SpacingInput.Value * 2)) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.IsInitialized Then
-                        ImpositionHelper.RightGutterMm = CSng(707 + (Form_Glowna.SpacingInput.Value * 2)) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.RightGutterMm = CSng(707 + (Form_Glowna.SpacingInput.Value * 2)) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
 
                     If GridLabelModule.IsLocked Then
 
-                        ImpositionHelper.SheetOffsetA = CSng(2 * (500 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.SheetOffsetA = CSng(2 * (500 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.IsLocked Then
-                        ImpositionHelper.SheetOffsetB = CSng(707 + (Form_Glowna.SpacingInput.Value * 2)) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.SheetOffsetB = CSng(707 + (Form_Glowna.SpacingInput.Value * 2)) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.FifthAny Then
-                        ImpositionHelper.SheetOffsetC = CSng(2 * (500 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.SheetOffsetC = CSng(2 * (500 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.FifthAny Then
-                        ImpositionHelper.SheetOffsetD = CSng(2 * (353 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.SheetOffsetD = CSng(2 * (353 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
 
                     If GridLabelModule.FourthAny Then
 
-                        ImpositionHelper.ColumnGapMm = CSng(4 * (250 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.ColumnGapMm = CSng(4 * (250 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.FourthAny Then
-                        ImpositionHelper.RowGapMm = CSng(2 * (353 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.RowGapMm = CSng(2 * (353 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.IsCompact Then
 
-                        ImpositionHelper.ColumnCountA = CSng(4 * (250 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.ColumnCountA = CSng(4 * (250 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.IsCompact Then
 
-                        ImpositionHelper.RowCountA = CSng(4 * (176 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.RowCountA = CSng(4 * (176 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.FirstAny Then
 
-                        ImpositionHelper.InnerMarginMm = CSng(8 * (125 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.InnerMarginMm = CSng(8 * (125 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.FirstAny Then
 
-                        ImpositionHelper.OuterMarginMm = CSng(4 * (176 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.OuterMarginMm = CSng(4 * (176 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.IsHeaderVisible Then
 
-                        ImpositionHelper.SheetPaddingMm = CSng(4 * (250 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.SheetPaddingMm = CSng(4 * (250 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.IsHeaderVisible Then
-                        ImpositionHelper.ImageRotationMm = CSng(6 * (117 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.ImageRotationMm = CSng(6 * (117 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
                 End If
             Else
@@ -610,56 +610,56 @@ Partial Module SettingsFileWriter
 
                     If GridLabelModule.IsLocked Then
 
-                        ImpositionHelper.SheetOffsetA = CSng(4 * (210 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.SheetOffsetA = CSng(4 * (210 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.IsLocked Then
 
-                        ImpositionHelper.SheetOffsetB = CSng(6 * (99 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.SheetOffsetB = CSng(6 * (99 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.FifthAny Then
 
-                        ImpositionHelper.SheetOffsetC = CSng(4 * (210 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.SheetOffsetC = CSng(4 * (210 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.FifthAny Then
 
-                        ImpositionHelper.SheetOffsetD = CSng(6 * (99 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.SheetOffsetD = CSng(6 * (99 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.FourthAny Then
 
-                        ImpositionHelper.ColumnGapMm = CSng(4 * (210 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.ColumnGapMm = CSng(4 * (210 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.FourthAny Then
 
-                        ImpositionHelper.RowGapMm = CSng(6 * (99 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.RowGapMm = CSng(6 * (99 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.IsCompact Then
 
-                        ImpositionHelper.ColumnCountA = CSng(4 * (210 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.ColumnCountA = CSng(4 * (210 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.IsCompact Then
 
-                        ImpositionHelper.RowCountA = CSng(6 * (99 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.RowCountA = CSng(6 * (99 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.FirstAny Then
 
-                        ImpositionHelper.InnerMarginMm = CSng(8 * (105 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.InnerMarginMm = CSng(8 * (105 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.FirstAny Then
 
-                        ImpositionHelper.OuterMarginMm = CSng(6 * (99 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.OuterMarginMm = CSng(6 * (99 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.IsHeaderVisible Then
 
-                        ImpositionHelper.SheetPaddingMm = CSng(4 * (210 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.SheetPaddingMm = CSng(4 * (210 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.IsHeaderVisible Then
 
-                        ImpositionHelper.ImageRotationMm = CSng(6 * (99 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.ImageRotationMm = CSng(6 * (99 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
                 End If
 
@@ -668,56 +668,56 @@ Partial Module SettingsFileWriter
 
                     If GridLabelModule.IsLocked Then
 
-                        ImpositionHelper.SheetOffsetA = CSng(4 * (250 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.SheetOffsetA = CSng(4 * (250 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.IsLocked Then
 
-                        ImpositionHelper.SheetOffsetB = CSng(6 * (117 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.SheetOffsetB = CSng(6 * (117 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.FifthAny Then
 
-                        ImpositionHelper.SheetOffsetC = CSng(4 * (250 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.SheetOffsetC = CSng(4 * (250 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.FifthAny Then
 
-                        ImpositionHelper.SheetOffsetD = CSng(6 * (117 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.SheetOffsetD = CSng(6 * (117 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.FourthAny Then
 
-                        ImpositionHelper.ColumnGapMm = CSng(4 * (250 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.ColumnGapMm = CSng(4 * (250 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.FourthAny Then
 
-                        ImpositionHelper.RowGapMm = CSng(6 * (117 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.RowGapMm = CSng(6 * (117 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.IsCompact Then
 
-                        ImpositionHelper.ColumnCountA = CSng(4 * (250 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.ColumnCountA = CSng(4 * (250 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.IsCompact Then
 
-                        ImpositionHelper.RowCountA = CSng(6 * (117 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.RowCountA = CSng(6 * (117 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.FirstAny Then
 
-                        ImpositionHelper.InnerMarginMm = CSng(8 * (125 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.InnerMarginMm = CSng(8 * (125 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.FirstAny Then
 
-                        ImpositionHelper.OuterMarginMm = CSng(6 * (117 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.OuterMarginMm = CSng(6 * (117 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
 
                     If GridLabelModule.IsHeaderVisible Then
 
-                        ImpositionHelper.SheetPaddingMm = CSng(4 * (250 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + FadeLevel
+                        ImpositionHelper.SheetPaddingMm = CSng(4 * (250 + (Form_Glowna.SpacingInput.Value * 2))) + 2 * ImpositionHelper.GripOffsetA + DieCutGapVertical
                     End If
                     If GridLabelModule.IsHeaderVisible Then
 
-                        ImpositionHelper.ImageRotationMm = CSng(6 * (117 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
+                        ImpositionHelper.ImageRotationMm = CSng(6 * (117 + (Form_Glowna.SpacingInput.Value * 2))) + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + DieCutGapHorizontal
                     End If
                 End If
             End If

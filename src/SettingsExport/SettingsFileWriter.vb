@@ -108,8 +108,8 @@ Partial Module SettingsFileWriter
     Public IsRegistered As Boolean = False
     Public IsTrial As Boolean = False
     Public IsExpired As Boolean = False
-    Public FadeLevel As Single = 0
-    Public FadeSpeed As Single = 0
+    Public DieCutGapVertical As Single = 0
+    Public DieCutGapHorizontal As Single = 0
     Public GridColumns As Integer = 0
     Public GridRows As Integer = 0
     Public LayoutName As String = ""
