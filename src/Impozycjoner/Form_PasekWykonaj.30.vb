@@ -192,21 +192,21 @@ Partial Public Class Form_PasekWykonaj
         ImpositionHelper.SheetCountA = ImpositionHelper.UsageColumns
 
         ' "/" is floating division, so with 5 rows the half is 2.5, and cells from k = 3 on are
-        ' shifted right by fade plus bleed.
-        If SettingsFileWriter.FadeLevel + ImpositionHelper.DefaultBleed > 0 Then
+        ' shifted right by die-cut gap plus bleed.
+        If SettingsFileWriter.DieCutGapVertical + ImpositionHelper.DefaultBleed > 0 Then
             If k <= ImpositionHelper.SheetCountB / 2 Then
                 xpomodstep = 0
             End If
             If k > ImpositionHelper.SheetCountB / 2 Then
-                xpomodstep = SettingsFileWriter.FadeLevel + ImpositionHelper.DefaultBleed
+                xpomodstep = SettingsFileWriter.DieCutGapVertical + ImpositionHelper.DefaultBleed
             End If
         Else
             xpomodstep = 0
         End If
         ' This is the same for every k, so all cells in the call share one top edge.
-        Ypom_B = My.Settings.MarginesGorny + ImpositionHelper.MarginRightA + ImpositionHelper.LastSheetOffset + Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
+        Ypom_B = My.Settings.MarginesGorny + ImpositionHelper.MarginRightA + ImpositionHelper.MarkBandTopBottom + Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
 
-        ' This is shared state. It leaves out LastSheetOffset and the extra spacing used for
+        ' This is shared state. It leaves out MarkBandTopBottom and the extra spacing used for
         ' Ypom_B.
         ImpositionHelper.CutMarginY = My.Settings.MarginesGorny + ImpositionHelper.MarginRightA
 
