@@ -131,10 +131,10 @@ Module ImpositionHelper
     Public FoldLengthMm As Single
     Public FoldOffsetMm As Single
     Public PageCountText As String
-    Public BleedScaleMm As Single
-    Public InkSpreadMm As Single
-    Public SafeAreaMm As Single
-    Public ContentScaleMm As Single
+    Public ClipLeftMm As Single
+    Public ClipRightMm As Single
+    Public ClipTopMm As Single
+    Public ClipBottomMm As Single
     Public LoopIndex As Integer
     Public ColumnSpacing As Integer
     Public UsageRows As Integer

@@ -154,39 +154,39 @@ Partial Public Class Form_PasekWykonaj
             ' Odd and even Strona mirror the left and right bleeds. Roznica_Gora moves the two
             ' side clips in opposite directions, so facing pages shift away from each other.
             If Strona Mod 2 = 1 Then
-                ImpositionHelper.BleedScaleMm = SettingsFileWriter.MarginLeft - spad_Lewy + Roznica_Gora
-                ImpositionHelper.InkSpreadMm = SettingsFileWriter.MarginTop - Spad_Prawy - Roznica_Gora
-                ImpositionHelper.SafeAreaMm = SettingsFileWriter.MarginBottom - Spad_Gorny
-                ImpositionHelper.ContentScaleMm = SettingsFileWriter.MarginRight - Spad_Dolny
+                ImpositionHelper.ClipLeftMm = SettingsFileWriter.MarginLeft - spad_Lewy + Roznica_Gora
+                ImpositionHelper.ClipRightMm = SettingsFileWriter.MarginTop - Spad_Prawy - Roznica_Gora
+                ImpositionHelper.ClipTopMm = SettingsFileWriter.MarginBottom - Spad_Gorny
+                ImpositionHelper.ClipBottomMm = SettingsFileWriter.MarginRight - Spad_Dolny
 
                 ' If the page plus its bleed is larger than the cell, the excess is split evenly
                 ' and added to both clips on that axis. For example, LineSpacing 216 and SpacingG
                 ' 210 add 3 mm to each side before the bleed is subtracted.
                 If SettingsFileWriter.LineSpacing > ImpositionHelper.SpacingG Then
-                    ImpositionHelper.BleedScaleMm = SettingsFileWriter.MarginLeft + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingG) / 2 - spad_Lewy + Roznica_Gora
-                    ImpositionHelper.InkSpreadMm = SettingsFileWriter.MarginTop + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingG) / 2 - Spad_Prawy - Roznica_Gora
+                    ImpositionHelper.ClipLeftMm = SettingsFileWriter.MarginLeft + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingG) / 2 - spad_Lewy + Roznica_Gora
+                    ImpositionHelper.ClipRightMm = SettingsFileWriter.MarginTop + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingG) / 2 - Spad_Prawy - Roznica_Gora
                 End If
 
                 If SettingsFileWriter.CharSpacing > ImpositionHelper.SpacingH Then
-                    ImpositionHelper.SafeAreaMm = SettingsFileWriter.MarginBottom + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingH) / 2 - Spad_Gorny
-                    ImpositionHelper.ContentScaleMm = SettingsFileWriter.MarginRight + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingH) / 2 - Spad_Dolny
+                    ImpositionHelper.ClipTopMm = SettingsFileWriter.MarginBottom + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingH) / 2 - Spad_Gorny
+                    ImpositionHelper.ClipBottomMm = SettingsFileWriter.MarginRight + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingH) / 2 - Spad_Dolny
                 End If
             End If
 
             If Strona Mod 2 = 0 Then
-                ImpositionHelper.BleedScaleMm = SettingsFileWriter.MarginLeft - Spad_Prawy - Roznica_Gora
-                ImpositionHelper.InkSpreadMm = SettingsFileWriter.MarginTop - spad_Lewy + Roznica_Gora
-                ImpositionHelper.SafeAreaMm = SettingsFileWriter.MarginBottom - Spad_Gorny
-                ImpositionHelper.ContentScaleMm = SettingsFileWriter.MarginRight - Spad_Dolny
+                ImpositionHelper.ClipLeftMm = SettingsFileWriter.MarginLeft - Spad_Prawy - Roznica_Gora
+                ImpositionHelper.ClipRightMm = SettingsFileWriter.MarginTop - spad_Lewy + Roznica_Gora
+                ImpositionHelper.ClipTopMm = SettingsFileWriter.MarginBottom - Spad_Gorny
+                ImpositionHelper.ClipBottomMm = SettingsFileWriter.MarginRight - Spad_Dolny
 
                 If SettingsFileWriter.LineSpacing > ImpositionHelper.SpacingG Then
-                    ImpositionHelper.BleedScaleMm = SettingsFileWriter.MarginLeft + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingG) / 2 - Spad_Prawy - Roznica_Gora
-                    ImpositionHelper.InkSpreadMm = SettingsFileWriter.MarginTop + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingG) / 2 - spad_Lewy + Roznica_Gora
+                    ImpositionHelper.ClipLeftMm = SettingsFileWriter.MarginLeft + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingG) / 2 - Spad_Prawy - Roznica_Gora
+                    ImpositionHelper.ClipRightMm = SettingsFileWriter.MarginTop + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingG) / 2 - spad_Lewy + Roznica_Gora
                 End If
 
                 If SettingsFileWriter.CharSpacing > ImpositionHelper.SpacingH Then
-                    ImpositionHelper.SafeAreaMm = SettingsFileWriter.MarginBottom + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingH) / 2 - Spad_Gorny
-                    ImpositionHelper.ContentScaleMm = SettingsFileWriter.MarginRight + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingH) / 2 - Spad_Dolny
+                    ImpositionHelper.ClipTopMm = SettingsFileWriter.MarginBottom + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingH) / 2 - Spad_Gorny
+                    ImpositionHelper.ClipBottomMm = SettingsFileWriter.MarginRight + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingH) / 2 - Spad_Dolny
                 End If
 
             End If
@@ -211,19 +211,19 @@ Partial Public Class Form_PasekWykonaj
         ' the page's axes are swapped relative to the cell.
         If obrot_wew = 270 Then
 
-            ImpositionHelper.SafeAreaMm = SettingsFileWriter.MarginBottom - spad_Lewy + Roznica_Gora
-            ImpositionHelper.ContentScaleMm = SettingsFileWriter.MarginRight - Spad_Prawy - Roznica_Gora
-            ImpositionHelper.BleedScaleMm = SettingsFileWriter.MarginLeft - Spad_Dolny
-            ImpositionHelper.InkSpreadMm = SettingsFileWriter.MarginTop - Spad_Gorny
+            ImpositionHelper.ClipTopMm = SettingsFileWriter.MarginBottom - spad_Lewy + Roznica_Gora
+            ImpositionHelper.ClipBottomMm = SettingsFileWriter.MarginRight - Spad_Prawy - Roznica_Gora
+            ImpositionHelper.ClipLeftMm = SettingsFileWriter.MarginLeft - Spad_Dolny
+            ImpositionHelper.ClipRightMm = SettingsFileWriter.MarginTop - Spad_Gorny
 
             If SettingsFileWriter.CharSpacing > ImpositionHelper.SpacingG Then
-                ImpositionHelper.SafeAreaMm = SettingsFileWriter.MarginBottom + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingG) / 2 - spad_Lewy + Roznica_Gora
-                ImpositionHelper.ContentScaleMm = SettingsFileWriter.MarginRight + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingG) / 2 - Spad_Prawy - Roznica_Gora
+                ImpositionHelper.ClipTopMm = SettingsFileWriter.MarginBottom + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingG) / 2 - spad_Lewy + Roznica_Gora
+                ImpositionHelper.ClipBottomMm = SettingsFileWriter.MarginRight + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingG) / 2 - Spad_Prawy - Roznica_Gora
             End If
 
             If SettingsFileWriter.LineSpacing > ImpositionHelper.SpacingH Then
-                ImpositionHelper.BleedScaleMm = SettingsFileWriter.MarginLeft + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingH) / 2 - Spad_Dolny
-                ImpositionHelper.InkSpreadMm = SettingsFileWriter.MarginTop + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingH) / 2 - Spad_Gorny
+                ImpositionHelper.ClipLeftMm = SettingsFileWriter.MarginLeft + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingH) / 2 - Spad_Dolny
+                ImpositionHelper.ClipRightMm = SettingsFileWriter.MarginTop + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingH) / 2 - Spad_Gorny
             End If
 
             If SettingsFileWriter.CharSpacing > ImpositionHelper.SpacingG Then
@@ -242,19 +242,19 @@ Partial Public Class Form_PasekWykonaj
 
         If obrot_wew = 90 Then
 
-            ImpositionHelper.SafeAreaMm = SettingsFileWriter.MarginBottom - Spad_Prawy - Roznica_Gora
-            ImpositionHelper.ContentScaleMm = SettingsFileWriter.MarginRight - spad_Lewy + Roznica_Gora
-            ImpositionHelper.BleedScaleMm = SettingsFileWriter.MarginLeft - Spad_Gorny
-            ImpositionHelper.InkSpreadMm = SettingsFileWriter.MarginTop - Spad_Dolny
+            ImpositionHelper.ClipTopMm = SettingsFileWriter.MarginBottom - Spad_Prawy - Roznica_Gora
+            ImpositionHelper.ClipBottomMm = SettingsFileWriter.MarginRight - spad_Lewy + Roznica_Gora
+            ImpositionHelper.ClipLeftMm = SettingsFileWriter.MarginLeft - Spad_Gorny
+            ImpositionHelper.ClipRightMm = SettingsFileWriter.MarginTop - Spad_Dolny
 
             If SettingsFileWriter.CharSpacing > ImpositionHelper.SpacingG Then
-                ImpositionHelper.SafeAreaMm = SettingsFileWriter.MarginBottom + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingG) / 2 - Spad_Prawy - Roznica_Gora
-                ImpositionHelper.ContentScaleMm = SettingsFileWriter.MarginRight + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingG) / 2 - spad_Lewy + Roznica_Gora
+                ImpositionHelper.ClipTopMm = SettingsFileWriter.MarginBottom + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingG) / 2 - Spad_Prawy - Roznica_Gora
+                ImpositionHelper.ClipBottomMm = SettingsFileWriter.MarginRight + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingG) / 2 - spad_Lewy + Roznica_Gora
             End If
 
             If SettingsFileWriter.LineSpacing > ImpositionHelper.SpacingH Then
-                ImpositionHelper.BleedScaleMm = SettingsFileWriter.MarginLeft + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingH) / 2 - Spad_Gorny
-                ImpositionHelper.InkSpreadMm = SettingsFileWriter.MarginTop + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingH) / 2 - Spad_Dolny
+                ImpositionHelper.ClipLeftMm = SettingsFileWriter.MarginLeft + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingH) / 2 - Spad_Gorny
+                ImpositionHelper.ClipRightMm = SettingsFileWriter.MarginTop + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingH) / 2 - Spad_Dolny
             End If
 
             If SettingsFileWriter.CharSpacing > ImpositionHelper.SpacingG Then
@@ -548,10 +548,10 @@ Partial Public Class Form_PasekWykonaj
                     ' odd ones.
                     If AktualnaStrona Mod 2 = 0 Then
 
-                        aAdvancedCropPage.Contents.ClipLeft = ((ImpositionHelper.BleedScaleMm - dLewo) * 2.8346456692913384) - cropped_o
-                        aAdvancedCropPage.Contents.ClipTop = (ImpositionHelper.SafeAreaMm - dGora) * 2.8346456692913384
-                        aAdvancedCropPage.Contents.ClipRight = ((ImpositionHelper.InkSpreadMm - dPrawo) * 2.8346456692913384) + cropped_o
-                        aAdvancedCropPage.Contents.ClipBottom = (ImpositionHelper.ContentScaleMm - dDol) * 2.8346456692913384
+                        aAdvancedCropPage.Contents.ClipLeft = ((ImpositionHelper.ClipLeftMm - dLewo) * 2.8346456692913384) - cropped_o
+                        aAdvancedCropPage.Contents.ClipTop = (ImpositionHelper.ClipTopMm - dGora) * 2.8346456692913384
+                        aAdvancedCropPage.Contents.ClipRight = ((ImpositionHelper.ClipRightMm - dPrawo) * 2.8346456692913384) + cropped_o
+                        aAdvancedCropPage.Contents.ClipBottom = (ImpositionHelper.ClipBottomMm - dDol) * 2.8346456692913384
 
                         If (Form_Glowna.ButtonItem_ZeszytowaAWA.Checked = True Or Form_Glowna.ButtonItem_ZeszytowaANA.Checked = True Or Form_Glowna.ButtonItem_KartyPowielone.Checked = True) And SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then
                             If Form_Glowna.ButtonX_ZnacznikiRedukcja.Checked = True And Not (Znaczniki_Redukcja.sb_MetodaKadrowanie.Value = True) Then
@@ -563,10 +563,10 @@ Partial Public Class Form_PasekWykonaj
                         End If
 
                     Else
-                        aAdvancedCropPage.Contents.ClipLeft = ((ImpositionHelper.BleedScaleMm - dLewo) * 2.8346456692913384) + cropped_o
-                        aAdvancedCropPage.Contents.ClipTop = (ImpositionHelper.SafeAreaMm - dGora) * 2.8346456692913384
-                        aAdvancedCropPage.Contents.ClipRight = ((ImpositionHelper.InkSpreadMm - dPrawo) * 2.8346456692913384) - cropped_o
-                        aAdvancedCropPage.Contents.ClipBottom = (ImpositionHelper.ContentScaleMm - dDol) * 2.8346456692913384
+                        aAdvancedCropPage.Contents.ClipLeft = ((ImpositionHelper.ClipLeftMm - dLewo) * 2.8346456692913384) + cropped_o
+                        aAdvancedCropPage.Contents.ClipTop = (ImpositionHelper.ClipTopMm - dGora) * 2.8346456692913384
+                        aAdvancedCropPage.Contents.ClipRight = ((ImpositionHelper.ClipRightMm - dPrawo) * 2.8346456692913384) - cropped_o
+                        aAdvancedCropPage.Contents.ClipBottom = (ImpositionHelper.ClipBottomMm - dDol) * 2.8346456692913384
 
                         If (Form_Glowna.ButtonItem_ZeszytowaAWA.Checked = True Or Form_Glowna.ButtonItem_ZeszytowaANA.Checked = True Or Form_Glowna.ButtonItem_KartyPowielone.Checked = True) And SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then
                             If Form_Glowna.ButtonX_ZnacznikiRedukcja.Checked = True And Not (Znaczniki_Redukcja.sb_MetodaKadrowanie.Value = True) Then
@@ -612,10 +612,10 @@ Partial Public Class Form_PasekWykonaj
 
                 If AktualnaStrona Mod 2 = 0 Then
 
-                    aAdvancedCropPage.Contents.ClipLeft = ((ImpositionHelper.BleedScaleMm - dLewo) * 2.8346456692913384) - cropped_o
-                    aAdvancedCropPage.Contents.ClipTop = (ImpositionHelper.SafeAreaMm - dGora) * 2.8346456692913384
-                    aAdvancedCropPage.Contents.ClipRight = ((ImpositionHelper.InkSpreadMm - dPrawo) * 2.8346456692913384) + cropped_o
-                    aAdvancedCropPage.Contents.ClipBottom = (ImpositionHelper.ContentScaleMm - dDol) * 2.8346456692913384
+                    aAdvancedCropPage.Contents.ClipLeft = ((ImpositionHelper.ClipLeftMm - dLewo) * 2.8346456692913384) - cropped_o
+                    aAdvancedCropPage.Contents.ClipTop = (ImpositionHelper.ClipTopMm - dGora) * 2.8346456692913384
+                    aAdvancedCropPage.Contents.ClipRight = ((ImpositionHelper.ClipRightMm - dPrawo) * 2.8346456692913384) + cropped_o
+                    aAdvancedCropPage.Contents.ClipBottom = (ImpositionHelper.ClipBottomMm - dDol) * 2.8346456692913384
 
                     If (Form_Glowna.ButtonItem_ZeszytowaAWA.Checked = True Or Form_Glowna.ButtonItem_ZeszytowaANA.Checked = True Or Form_Glowna.ButtonItem_KartyPowielone.Checked) And SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then
                         If Form_Glowna.ButtonX_ZnacznikiRedukcja.Checked = True And Not (Znaczniki_Redukcja.sb_MetodaKadrowanie.Value = True) Then
@@ -624,10 +624,10 @@ Partial Public Class Form_PasekWykonaj
                     End If
 
                 Else
-                    aAdvancedCropPage.Contents.ClipLeft = ((ImpositionHelper.BleedScaleMm - dLewo) * 2.8346456692913384) + cropped_o
-                    aAdvancedCropPage.Contents.ClipTop = (ImpositionHelper.SafeAreaMm - dGora) * 2.8346456692913384
-                    aAdvancedCropPage.Contents.ClipRight = ((ImpositionHelper.InkSpreadMm - dPrawo) * 2.8346456692913384) - cropped_o
-                    aAdvancedCropPage.Contents.ClipBottom = (ImpositionHelper.ContentScaleMm - dDol) * 2.8346456692913384
+                    aAdvancedCropPage.Contents.ClipLeft = ((ImpositionHelper.ClipLeftMm - dLewo) * 2.8346456692913384) + cropped_o
+                    aAdvancedCropPage.Contents.ClipTop = (ImpositionHelper.ClipTopMm - dGora) * 2.8346456692913384
+                    aAdvancedCropPage.Contents.ClipRight = ((ImpositionHelper.ClipRightMm - dPrawo) * 2.8346456692913384) - cropped_o
+                    aAdvancedCropPage.Contents.ClipBottom = (ImpositionHelper.ClipBottomMm - dDol) * 2.8346456692913384
 
                     If (Form_Glowna.ButtonItem_ZeszytowaAWA.Checked = True Or Form_Glowna.ButtonItem_ZeszytowaANA.Checked = True Or Form_Glowna.ButtonItem_KartyPowielone.Checked) And SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then
                         If Form_Glowna.ButtonX_ZnacznikiRedukcja.Checked = True And Not (Znaczniki_Redukcja.sb_MetodaKadrowanie.Value = True) Then

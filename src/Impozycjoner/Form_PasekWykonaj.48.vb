@@ -214,21 +214,21 @@ Partial Public Class Form_PasekWykonaj
 
             ' Each clip starts as the page margin minus its extra offset. When LineSpacing exceeds
             ' SpacingG, half the excess is added to both horizontal clips. Example: MarginLeft 3,
-            ' LineSpacing 104, SpacingG 100 and no extra gives BleedScaleMm 5 and Dod_przes_cno_X
+            ' LineSpacing 104, SpacingG 100 and no extra gives ClipLeftMm 5 and Dod_przes_cno_X
             ' 2.
-            ImpositionHelper.BleedScaleMm = SettingsFileWriter.MarginLeft - param_dod_przesuniecie_poziome1
-            ImpositionHelper.InkSpreadMm = SettingsFileWriter.MarginTop - param_dod_przesuniecie_poziome2
-            ImpositionHelper.SafeAreaMm = SettingsFileWriter.MarginBottom - param_dod_przesuniecie_pionowe3
-            ImpositionHelper.ContentScaleMm = SettingsFileWriter.MarginRight - param_dod_przesuniecie_pionowe4
+            ImpositionHelper.ClipLeftMm = SettingsFileWriter.MarginLeft - param_dod_przesuniecie_poziome1
+            ImpositionHelper.ClipRightMm = SettingsFileWriter.MarginTop - param_dod_przesuniecie_poziome2
+            ImpositionHelper.ClipTopMm = SettingsFileWriter.MarginBottom - param_dod_przesuniecie_pionowe3
+            ImpositionHelper.ClipBottomMm = SettingsFileWriter.MarginRight - param_dod_przesuniecie_pionowe4
 
             If SettingsFileWriter.LineSpacing > ImpositionHelper.SpacingG Then
-                ImpositionHelper.BleedScaleMm = SettingsFileWriter.MarginLeft + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingG) / 2 - param_dod_przesuniecie_poziome1
-                ImpositionHelper.InkSpreadMm = SettingsFileWriter.MarginTop + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingG) / 2 - param_dod_przesuniecie_poziome2
+                ImpositionHelper.ClipLeftMm = SettingsFileWriter.MarginLeft + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingG) / 2 - param_dod_przesuniecie_poziome1
+                ImpositionHelper.ClipRightMm = SettingsFileWriter.MarginTop + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingG) / 2 - param_dod_przesuniecie_poziome2
             End If
 
             If SettingsFileWriter.CharSpacing > ImpositionHelper.SpacingH Then
-                ImpositionHelper.SafeAreaMm = SettingsFileWriter.MarginBottom + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingH) / 2 - param_dod_przesuniecie_pionowe3
-                ImpositionHelper.ContentScaleMm = SettingsFileWriter.MarginRight + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingH) / 2 - param_dod_przesuniecie_pionowe4
+                ImpositionHelper.ClipTopMm = SettingsFileWriter.MarginBottom + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingH) / 2 - param_dod_przesuniecie_pionowe3
+                ImpositionHelper.ClipBottomMm = SettingsFileWriter.MarginRight + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingH) / 2 - param_dod_przesuniecie_pionowe4
             End If
 
             If SettingsFileWriter.LineSpacing > ImpositionHelper.SpacingG Then
@@ -247,19 +247,19 @@ Partial Public Class Form_PasekWykonaj
 
         If obrot_od_kreatora = 180 Then
             ' For 180 the horizontal extras 1 and 2 swap ends, as do the vertical extras 3 and 4.
-            ImpositionHelper.BleedScaleMm = SettingsFileWriter.MarginLeft - param_dod_przesuniecie_poziome2
-            ImpositionHelper.InkSpreadMm = SettingsFileWriter.MarginTop - param_dod_przesuniecie_poziome1
-            ImpositionHelper.SafeAreaMm = SettingsFileWriter.MarginBottom - param_dod_przesuniecie_pionowe4
-            ImpositionHelper.ContentScaleMm = SettingsFileWriter.MarginRight - param_dod_przesuniecie_pionowe3
+            ImpositionHelper.ClipLeftMm = SettingsFileWriter.MarginLeft - param_dod_przesuniecie_poziome2
+            ImpositionHelper.ClipRightMm = SettingsFileWriter.MarginTop - param_dod_przesuniecie_poziome1
+            ImpositionHelper.ClipTopMm = SettingsFileWriter.MarginBottom - param_dod_przesuniecie_pionowe4
+            ImpositionHelper.ClipBottomMm = SettingsFileWriter.MarginRight - param_dod_przesuniecie_pionowe3
 
             If SettingsFileWriter.LineSpacing > ImpositionHelper.SpacingG Then
-                ImpositionHelper.BleedScaleMm = SettingsFileWriter.MarginLeft + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingG) / 2 - param_dod_przesuniecie_poziome2
-                ImpositionHelper.InkSpreadMm = SettingsFileWriter.MarginTop + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingG) / 2 - param_dod_przesuniecie_poziome1
+                ImpositionHelper.ClipLeftMm = SettingsFileWriter.MarginLeft + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingG) / 2 - param_dod_przesuniecie_poziome2
+                ImpositionHelper.ClipRightMm = SettingsFileWriter.MarginTop + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingG) / 2 - param_dod_przesuniecie_poziome1
             End If
 
             If SettingsFileWriter.CharSpacing > ImpositionHelper.SpacingH Then
-                ImpositionHelper.SafeAreaMm = SettingsFileWriter.MarginBottom + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingH) / 2 - param_dod_przesuniecie_pionowe4
-                ImpositionHelper.ContentScaleMm = SettingsFileWriter.MarginRight + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingH) / 2 - param_dod_przesuniecie_pionowe3
+                ImpositionHelper.ClipTopMm = SettingsFileWriter.MarginBottom + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingH) / 2 - param_dod_przesuniecie_pionowe4
+                ImpositionHelper.ClipBottomMm = SettingsFileWriter.MarginRight + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingH) / 2 - param_dod_przesuniecie_pionowe3
             End If
 
             If SettingsFileWriter.LineSpacing > ImpositionHelper.SpacingG Then
@@ -277,22 +277,22 @@ Partial Public Class Form_PasekWykonaj
 
         If obrot_od_kreatora = 270 Then
 
-            ImpositionHelper.BleedScaleMm = SettingsFileWriter.MarginLeft - param_dod_przesuniecie_poziome1
-            ImpositionHelper.InkSpreadMm = SettingsFileWriter.MarginTop - param_dod_przesuniecie_poziome2
+            ImpositionHelper.ClipLeftMm = SettingsFileWriter.MarginLeft - param_dod_przesuniecie_poziome1
+            ImpositionHelper.ClipRightMm = SettingsFileWriter.MarginTop - param_dod_przesuniecie_poziome2
             ' For 270 only the vertical extras swap; 90 keeps them in order.
-            ImpositionHelper.SafeAreaMm = SettingsFileWriter.MarginBottom - param_dod_przesuniecie_pionowe4
-            ImpositionHelper.ContentScaleMm = SettingsFileWriter.MarginRight - param_dod_przesuniecie_pionowe3
+            ImpositionHelper.ClipTopMm = SettingsFileWriter.MarginBottom - param_dod_przesuniecie_pionowe4
+            ImpositionHelper.ClipBottomMm = SettingsFileWriter.MarginRight - param_dod_przesuniecie_pionowe3
 
             ' For quarter turns CharSpacing is measured against SpacingG and LineSpacing against
             ' SpacingH, because the page's extents cross the pitches.
             If SettingsFileWriter.CharSpacing > ImpositionHelper.SpacingG Then
-                ImpositionHelper.SafeAreaMm = SettingsFileWriter.MarginBottom + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingG) / 2 - param_dod_przesuniecie_pionowe4
-                ImpositionHelper.ContentScaleMm = SettingsFileWriter.MarginRight + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingG) / 2 - param_dod_przesuniecie_pionowe3
+                ImpositionHelper.ClipTopMm = SettingsFileWriter.MarginBottom + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingG) / 2 - param_dod_przesuniecie_pionowe4
+                ImpositionHelper.ClipBottomMm = SettingsFileWriter.MarginRight + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingG) / 2 - param_dod_przesuniecie_pionowe3
             End If
 
             If SettingsFileWriter.LineSpacing > ImpositionHelper.SpacingH Then
-                ImpositionHelper.BleedScaleMm = SettingsFileWriter.MarginLeft + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingH) / 2 - param_dod_przesuniecie_poziome1
-                ImpositionHelper.InkSpreadMm = SettingsFileWriter.MarginTop + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingH) / 2 - param_dod_przesuniecie_poziome2
+                ImpositionHelper.ClipLeftMm = SettingsFileWriter.MarginLeft + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingH) / 2 - param_dod_przesuniecie_poziome1
+                ImpositionHelper.ClipRightMm = SettingsFileWriter.MarginTop + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingH) / 2 - param_dod_przesuniecie_poziome2
             End If
 
             If SettingsFileWriter.CharSpacing > ImpositionHelper.SpacingG Then
@@ -311,19 +311,19 @@ Partial Public Class Form_PasekWykonaj
 
         If obrot_od_kreatora = 90 Then
 
-            ImpositionHelper.BleedScaleMm = SettingsFileWriter.MarginLeft - param_dod_przesuniecie_poziome1
-            ImpositionHelper.InkSpreadMm = SettingsFileWriter.MarginTop - param_dod_przesuniecie_poziome2
-            ImpositionHelper.SafeAreaMm = SettingsFileWriter.MarginBottom - param_dod_przesuniecie_pionowe3
-            ImpositionHelper.ContentScaleMm = SettingsFileWriter.MarginRight - param_dod_przesuniecie_pionowe4
+            ImpositionHelper.ClipLeftMm = SettingsFileWriter.MarginLeft - param_dod_przesuniecie_poziome1
+            ImpositionHelper.ClipRightMm = SettingsFileWriter.MarginTop - param_dod_przesuniecie_poziome2
+            ImpositionHelper.ClipTopMm = SettingsFileWriter.MarginBottom - param_dod_przesuniecie_pionowe3
+            ImpositionHelper.ClipBottomMm = SettingsFileWriter.MarginRight - param_dod_przesuniecie_pionowe4
 
             If SettingsFileWriter.CharSpacing > ImpositionHelper.SpacingG Then
-                ImpositionHelper.SafeAreaMm = SettingsFileWriter.MarginBottom + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingG) / 2 - param_dod_przesuniecie_pionowe3
-                ImpositionHelper.ContentScaleMm = SettingsFileWriter.MarginRight + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingG) / 2 - param_dod_przesuniecie_pionowe4
+                ImpositionHelper.ClipTopMm = SettingsFileWriter.MarginBottom + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingG) / 2 - param_dod_przesuniecie_pionowe3
+                ImpositionHelper.ClipBottomMm = SettingsFileWriter.MarginRight + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingG) / 2 - param_dod_przesuniecie_pionowe4
             End If
 
             If SettingsFileWriter.LineSpacing > ImpositionHelper.SpacingH Then
-                ImpositionHelper.BleedScaleMm = SettingsFileWriter.MarginLeft + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingH) / 2 - param_dod_przesuniecie_poziome1
-                ImpositionHelper.InkSpreadMm = SettingsFileWriter.MarginTop + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingH) / 2 - param_dod_przesuniecie_poziome2
+                ImpositionHelper.ClipLeftMm = SettingsFileWriter.MarginLeft + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingH) / 2 - param_dod_przesuniecie_poziome1
+                ImpositionHelper.ClipRightMm = SettingsFileWriter.MarginTop + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingH) / 2 - param_dod_przesuniecie_poziome2
             End If
 
             If SettingsFileWriter.CharSpacing > ImpositionHelper.SpacingG Then
@@ -738,15 +738,15 @@ Partial Public Class Form_PasekWykonaj
 
                         End If
 
-                        ' The four helper values feed the clip edges crosswise: BleedScaleMm
-                        ' becomes ClipLeft, SafeAreaMm becomes ClipTop, InkSpreadMm becomes
-                        ' ClipRight and ContentScaleMm becomes ClipBottom. Each edge is reduced by
+                        ' The four helper values feed the clip edges: ClipLeftMm
+                        ' becomes ClipLeft, ClipTopMm becomes ClipTop, ClipRightMm becomes
+                        ' ClipRight and ClipBottomMm becomes ClipBottom. Each edge is reduced by
                         ' its outer margin, so the page shows that much more bleed. Example: 3 mm
                         ' with an outer margin of 2 clips 1 mm, about 2.83 pt.
-                        importedPage.Contents.ClipLeft = (ImpositionHelper.BleedScaleMm - Margines_do_zewnatrz_bok_L) * 2.8346456692913384
-                        importedPage.Contents.ClipTop = (ImpositionHelper.SafeAreaMm - Margines_do_zewnatrz_bok_G) * 2.8346456692913384
-                        importedPage.Contents.ClipRight = (ImpositionHelper.InkSpreadMm - Margines_do_zewnatrz_bok_P) * 2.8346456692913384
-                        importedPage.Contents.ClipBottom = (ImpositionHelper.ContentScaleMm - Margines_do_zewnatrz_bok_D) * 2.8346456692913384
+                        importedPage.Contents.ClipLeft = (ImpositionHelper.ClipLeftMm - Margines_do_zewnatrz_bok_L) * 2.8346456692913384
+                        importedPage.Contents.ClipTop = (ImpositionHelper.ClipTopMm - Margines_do_zewnatrz_bok_G) * 2.8346456692913384
+                        importedPage.Contents.ClipRight = (ImpositionHelper.ClipRightMm - Margines_do_zewnatrz_bok_P) * 2.8346456692913384
+                        importedPage.Contents.ClipBottom = (ImpositionHelper.ClipBottomMm - Margines_do_zewnatrz_bok_D) * 2.8346456692913384
 
                         ' The rotation repeats the target angle and is wrapped once.
                         If ImpositionHelper.SingleCutMode = False Then
@@ -781,10 +781,10 @@ Partial Public Class Form_PasekWykonaj
 
                     importedPage = New ImportedPageArea(plik_pdf, Nr_strony_z_pliku, _originX, _originY, 1)
 
-                    importedPage.Contents.ClipLeft = (ImpositionHelper.BleedScaleMm - Margines_do_zewnatrz_bok_L) * 2.8346456692913384
-                    importedPage.Contents.ClipTop = (ImpositionHelper.SafeAreaMm - Margines_do_zewnatrz_bok_G) * 2.8346456692913384
-                    importedPage.Contents.ClipRight = (ImpositionHelper.InkSpreadMm - Margines_do_zewnatrz_bok_P) * 2.8346456692913384
-                    importedPage.Contents.ClipBottom = (ImpositionHelper.ContentScaleMm - Margines_do_zewnatrz_bok_D) * 2.8346456692913384
+                    importedPage.Contents.ClipLeft = (ImpositionHelper.ClipLeftMm - Margines_do_zewnatrz_bok_L) * 2.8346456692913384
+                    importedPage.Contents.ClipTop = (ImpositionHelper.ClipTopMm - Margines_do_zewnatrz_bok_G) * 2.8346456692913384
+                    importedPage.Contents.ClipRight = (ImpositionHelper.ClipRightMm - Margines_do_zewnatrz_bok_P) * 2.8346456692913384
+                    importedPage.Contents.ClipBottom = (ImpositionHelper.ClipBottomMm - Margines_do_zewnatrz_bok_D) * 2.8346456692913384
 
                     If ImpositionHelper.SingleCutMode = False Then
                         importedPage.Angle = obrot + obrot_od_kreatora
@@ -828,10 +828,10 @@ Partial Public Class Form_PasekWykonaj
                         End If
 
 
-                        importedPage.Contents.ClipLeft = (ImpositionHelper.BleedScaleMm - Margines_do_zewnatrz_bok_L) * 2.8346456692913384
-                        importedPage.Contents.ClipTop = (ImpositionHelper.SafeAreaMm - Margines_do_zewnatrz_bok_G) * 2.8346456692913384
-                        importedPage.Contents.ClipRight = (ImpositionHelper.InkSpreadMm - Margines_do_zewnatrz_bok_P) * 2.8346456692913384
-                        importedPage.Contents.ClipBottom = (ImpositionHelper.ContentScaleMm - Margines_do_zewnatrz_bok_D) * 2.8346456692913384
+                        importedPage.Contents.ClipLeft = (ImpositionHelper.ClipLeftMm - Margines_do_zewnatrz_bok_L) * 2.8346456692913384
+                        importedPage.Contents.ClipTop = (ImpositionHelper.ClipTopMm - Margines_do_zewnatrz_bok_G) * 2.8346456692913384
+                        importedPage.Contents.ClipRight = (ImpositionHelper.ClipRightMm - Margines_do_zewnatrz_bok_P) * 2.8346456692913384
+                        importedPage.Contents.ClipBottom = (ImpositionHelper.ClipBottomMm - Margines_do_zewnatrz_bok_D) * 2.8346456692913384
 
                         If ImpositionHelper.SingleCutMode = False Then
                             importedPage.Angle = obrot + obrot_od_kreatora
@@ -860,10 +860,10 @@ Partial Public Class Form_PasekWykonaj
                 If plik_pdf <> "" And File.Exists(plik_pdf) Then
                     importedPage = New ImportedPageArea(plik_pdf, Nr_strony_z_pliku, _originX, _originY, 1)
 
-                    importedPage.Contents.ClipLeft = (ImpositionHelper.BleedScaleMm - Margines_do_zewnatrz_bok_L) * 2.8346456692913384
-                    importedPage.Contents.ClipTop = (ImpositionHelper.SafeAreaMm - Margines_do_zewnatrz_bok_G) * 2.8346456692913384
-                    importedPage.Contents.ClipRight = (ImpositionHelper.InkSpreadMm - Margines_do_zewnatrz_bok_P) * 2.8346456692913384
-                    importedPage.Contents.ClipBottom = (ImpositionHelper.ContentScaleMm - Margines_do_zewnatrz_bok_D) * 2.8346456692913384
+                    importedPage.Contents.ClipLeft = (ImpositionHelper.ClipLeftMm - Margines_do_zewnatrz_bok_L) * 2.8346456692913384
+                    importedPage.Contents.ClipTop = (ImpositionHelper.ClipTopMm - Margines_do_zewnatrz_bok_G) * 2.8346456692913384
+                    importedPage.Contents.ClipRight = (ImpositionHelper.ClipRightMm - Margines_do_zewnatrz_bok_P) * 2.8346456692913384
+                    importedPage.Contents.ClipBottom = (ImpositionHelper.ClipBottomMm - Margines_do_zewnatrz_bok_D) * 2.8346456692913384
 
                     If ImpositionHelper.SingleCutMode = False Then
                         importedPage.Angle = obrot + obrot_od_kreatora

@@ -528,23 +528,23 @@ Partial Public Class Form_PasekWykonaj
             ' Trim per side is the page's own margin minus the gap that must stay visible. With
             ' MarginLeft 5 and Sl1 3, 2 mm is clipped and 3 mm of bleed remains. A negative result
             ' means the gap is larger than the margin in the file.
-            ImpositionHelper.BleedScaleMm = SettingsFileWriter.MarginLeft - Sl1
-            ImpositionHelper.InkSpreadMm = SettingsFileWriter.MarginTop - Sp1
+            ImpositionHelper.ClipLeftMm = SettingsFileWriter.MarginLeft - Sl1
+            ImpositionHelper.ClipRightMm = SettingsFileWriter.MarginTop - Sp1
 
-            ImpositionHelper.SafeAreaMm = SettingsFileWriter.MarginBottom - Sg1
-            ImpositionHelper.ContentScaleMm = SettingsFileWriter.MarginRight - Sd1
+            ImpositionHelper.ClipTopMm = SettingsFileWriter.MarginBottom - Sg1
+            ImpositionHelper.ClipBottomMm = SettingsFileWriter.MarginRight - Sd1
 
             ' When the gross width is wider than the cell, half the overflow is cut from each side
             ' as well. With LineSpacing 220 and SpacingG 216, 2 mm more goes on the left and on
             ' the right.
             If SettingsFileWriter.LineSpacing > ImpositionHelper.SpacingG Then
-                ImpositionHelper.BleedScaleMm = SettingsFileWriter.MarginLeft + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingG) / 2 - Sl1
-                ImpositionHelper.InkSpreadMm = SettingsFileWriter.MarginTop + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingG) / 2 - Sp1
+                ImpositionHelper.ClipLeftMm = SettingsFileWriter.MarginLeft + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingG) / 2 - Sl1
+                ImpositionHelper.ClipRightMm = SettingsFileWriter.MarginTop + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingG) / 2 - Sp1
             End If
 
             If SettingsFileWriter.CharSpacing > ImpositionHelper.SpacingH Then
-                ImpositionHelper.SafeAreaMm = SettingsFileWriter.MarginBottom + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingH) / 2 - Sg1
-                ImpositionHelper.ContentScaleMm = SettingsFileWriter.MarginRight + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingH) / 2 - Sd1
+                ImpositionHelper.ClipTopMm = SettingsFileWriter.MarginBottom + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingH) / 2 - Sg1
+                ImpositionHelper.ClipBottomMm = SettingsFileWriter.MarginRight + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingH) / 2 - Sd1
             End If
 
             ' This half-overflow is kept apart because the corner-anchored placements below shift
@@ -567,20 +567,20 @@ Partial Public Class Form_PasekWykonaj
 
             ' At 180 the page is upside down, so the left clip pairs with Sp1 and the right with
             ' Sl1. Top and bottom are swapped the same way.
-            ImpositionHelper.BleedScaleMm = SettingsFileWriter.MarginLeft - Sp1
-            ImpositionHelper.InkSpreadMm = SettingsFileWriter.MarginTop - Sl1
+            ImpositionHelper.ClipLeftMm = SettingsFileWriter.MarginLeft - Sp1
+            ImpositionHelper.ClipRightMm = SettingsFileWriter.MarginTop - Sl1
 
-            ImpositionHelper.SafeAreaMm = SettingsFileWriter.MarginBottom - Sd1
-            ImpositionHelper.ContentScaleMm = SettingsFileWriter.MarginRight - Sg1
+            ImpositionHelper.ClipTopMm = SettingsFileWriter.MarginBottom - Sd1
+            ImpositionHelper.ClipBottomMm = SettingsFileWriter.MarginRight - Sg1
 
             If SettingsFileWriter.LineSpacing > ImpositionHelper.SpacingG Then
-                ImpositionHelper.BleedScaleMm = SettingsFileWriter.MarginLeft + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingG) / 2 - Sp1
-                ImpositionHelper.InkSpreadMm = SettingsFileWriter.MarginTop + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingG) / 2 - Sl1
+                ImpositionHelper.ClipLeftMm = SettingsFileWriter.MarginLeft + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingG) / 2 - Sp1
+                ImpositionHelper.ClipRightMm = SettingsFileWriter.MarginTop + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingG) / 2 - Sl1
             End If
 
             If SettingsFileWriter.CharSpacing > ImpositionHelper.SpacingH Then
-                ImpositionHelper.SafeAreaMm = SettingsFileWriter.MarginBottom + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingH) / 2 - Sd1
-                ImpositionHelper.ContentScaleMm = SettingsFileWriter.MarginRight + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingH) / 2 - Sg1
+                ImpositionHelper.ClipTopMm = SettingsFileWriter.MarginBottom + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingH) / 2 - Sd1
+                ImpositionHelper.ClipBottomMm = SettingsFileWriter.MarginRight + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingH) / 2 - Sg1
             End If
 
             If SettingsFileWriter.LineSpacing > ImpositionHelper.SpacingG Then
@@ -600,19 +600,19 @@ Partial Public Class Form_PasekWykonaj
         ' At 90 and 270 the page lies sideways. CharSpacing is compared with the cell width
         ' SpacingG and LineSpacing with the cell height SpacingH.
         If ObrotStrony = 270 Then
-            ImpositionHelper.BleedScaleMm = SettingsFileWriter.MarginLeft - Sl1
-            ImpositionHelper.InkSpreadMm = SettingsFileWriter.MarginTop - Sp1
-            ImpositionHelper.SafeAreaMm = SettingsFileWriter.MarginBottom - Sd1
-            ImpositionHelper.ContentScaleMm = SettingsFileWriter.MarginRight - Sg1
+            ImpositionHelper.ClipLeftMm = SettingsFileWriter.MarginLeft - Sl1
+            ImpositionHelper.ClipRightMm = SettingsFileWriter.MarginTop - Sp1
+            ImpositionHelper.ClipTopMm = SettingsFileWriter.MarginBottom - Sd1
+            ImpositionHelper.ClipBottomMm = SettingsFileWriter.MarginRight - Sg1
 
             If SettingsFileWriter.CharSpacing > ImpositionHelper.SpacingG Then
-                ImpositionHelper.SafeAreaMm = SettingsFileWriter.MarginBottom + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingG) / 2 - Sd1
-                ImpositionHelper.ContentScaleMm = SettingsFileWriter.MarginRight + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingG) / 2 - Sg1
+                ImpositionHelper.ClipTopMm = SettingsFileWriter.MarginBottom + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingG) / 2 - Sd1
+                ImpositionHelper.ClipBottomMm = SettingsFileWriter.MarginRight + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingG) / 2 - Sg1
             End If
 
             If SettingsFileWriter.LineSpacing > ImpositionHelper.SpacingH Then
-                ImpositionHelper.BleedScaleMm = SettingsFileWriter.MarginLeft + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingH) / 2 - Sl1
-                ImpositionHelper.InkSpreadMm = SettingsFileWriter.MarginTop + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingH) / 2 - Sp1
+                ImpositionHelper.ClipLeftMm = SettingsFileWriter.MarginLeft + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingH) / 2 - Sl1
+                ImpositionHelper.ClipRightMm = SettingsFileWriter.MarginTop + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingH) / 2 - Sp1
             End If
 
             If SettingsFileWriter.CharSpacing > ImpositionHelper.SpacingG Then
@@ -629,19 +629,19 @@ Partial Public Class Form_PasekWykonaj
         End If
 
         If ObrotStrony = 90 Then
-            ImpositionHelper.BleedScaleMm = SettingsFileWriter.MarginLeft - Sl1
-            ImpositionHelper.InkSpreadMm = SettingsFileWriter.MarginTop - Sp1
-            ImpositionHelper.SafeAreaMm = SettingsFileWriter.MarginBottom - Sg1
-            ImpositionHelper.ContentScaleMm = SettingsFileWriter.MarginRight - Sd1
+            ImpositionHelper.ClipLeftMm = SettingsFileWriter.MarginLeft - Sl1
+            ImpositionHelper.ClipRightMm = SettingsFileWriter.MarginTop - Sp1
+            ImpositionHelper.ClipTopMm = SettingsFileWriter.MarginBottom - Sg1
+            ImpositionHelper.ClipBottomMm = SettingsFileWriter.MarginRight - Sd1
 
             If SettingsFileWriter.CharSpacing > ImpositionHelper.SpacingG Then
-                ImpositionHelper.SafeAreaMm = SettingsFileWriter.MarginBottom + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingG) / 2 - Sg1
-                ImpositionHelper.ContentScaleMm = SettingsFileWriter.MarginRight + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingG) / 2 - Sd1
+                ImpositionHelper.ClipTopMm = SettingsFileWriter.MarginBottom + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingG) / 2 - Sg1
+                ImpositionHelper.ClipBottomMm = SettingsFileWriter.MarginRight + (SettingsFileWriter.CharSpacing - ImpositionHelper.SpacingG) / 2 - Sd1
             End If
 
             If SettingsFileWriter.LineSpacing > ImpositionHelper.SpacingH Then
-                ImpositionHelper.BleedScaleMm = SettingsFileWriter.MarginLeft + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingH) / 2 - Sl1
-                ImpositionHelper.InkSpreadMm = SettingsFileWriter.MarginTop + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingH) / 2 - Sp1
+                ImpositionHelper.ClipLeftMm = SettingsFileWriter.MarginLeft + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingH) / 2 - Sl1
+                ImpositionHelper.ClipRightMm = SettingsFileWriter.MarginTop + (SettingsFileWriter.LineSpacing - ImpositionHelper.SpacingH) / 2 - Sp1
             End If
 
             If SettingsFileWriter.CharSpacing > ImpositionHelper.SpacingG Then
@@ -867,10 +867,10 @@ Partial Public Class Form_PasekWykonaj
                             ' The extra outer margin is subtracted so that much less is cut, and
                             ' the placement above is shifted by the same amount so the content
                             ' stays aligned.
-                            myImportedPage.Contents.ClipLeft = (ImpositionHelper.BleedScaleMm - RobMarginesLD) * (1 / 25.4 * 72)
-                            myImportedPage.Contents.ClipTop = (ImpositionHelper.SafeAreaMm - RobMarginesLG) * (1 / 25.4 * 72)
-                            myImportedPage.Contents.ClipRight = (ImpositionHelper.InkSpreadMm - RobMarginesPD) * (1 / 25.4 * 72)
-                            myImportedPage.Contents.ClipBottom = (ImpositionHelper.ContentScaleMm - RobMarginesPG) * (1 / 25.4 * 72)
+                            myImportedPage.Contents.ClipLeft = (ImpositionHelper.ClipLeftMm - RobMarginesLD) * (1 / 25.4 * 72)
+                            myImportedPage.Contents.ClipTop = (ImpositionHelper.ClipTopMm - RobMarginesLG) * (1 / 25.4 * 72)
+                            myImportedPage.Contents.ClipRight = (ImpositionHelper.ClipRightMm - RobMarginesPD) * (1 / 25.4 * 72)
+                            myImportedPage.Contents.ClipBottom = (ImpositionHelper.ClipBottomMm - RobMarginesPG) * (1 / 25.4 * 72)
 
                             If ImpositionHelper.SingleCutMode = False Then myImportedPage.Angle = obrot + ObrotStrony
                             If ImpositionHelper.SingleCutMode = True Then myImportedPage.Angle = ObrotStrony
@@ -912,10 +912,10 @@ Partial Public Class Form_PasekWykonaj
                     If CInt(Form_Glowna.DGW_ListaPlikowI.Item(18, Strona - 1).Value) <> 0 Then myImportedPage = New ceTe.DynamicPDF.Merger.ImportedPageArea(plik_pdf, 1, _originX, _originY, 1)
 
 
-                    myImportedPage.Contents.ClipLeft = (ImpositionHelper.BleedScaleMm - RobMarginesLD) * (1 / 25.4 * 72)
-                    myImportedPage.Contents.ClipTop = (ImpositionHelper.SafeAreaMm - RobMarginesLG) * (1 / 25.4 * 72)
-                    myImportedPage.Contents.ClipRight = (ImpositionHelper.InkSpreadMm - RobMarginesPD) * (1 / 25.4 * 72)
-                    myImportedPage.Contents.ClipBottom = (ImpositionHelper.ContentScaleMm - RobMarginesPG) * (1 / 25.4 * 72)
+                    myImportedPage.Contents.ClipLeft = (ImpositionHelper.ClipLeftMm - RobMarginesLD) * (1 / 25.4 * 72)
+                    myImportedPage.Contents.ClipTop = (ImpositionHelper.ClipTopMm - RobMarginesLG) * (1 / 25.4 * 72)
+                    myImportedPage.Contents.ClipRight = (ImpositionHelper.ClipRightMm - RobMarginesPD) * (1 / 25.4 * 72)
+                    myImportedPage.Contents.ClipBottom = (ImpositionHelper.ClipBottomMm - RobMarginesPG) * (1 / 25.4 * 72)
 
                     If ImpositionHelper.SingleCutMode = False Then myImportedPage.Angle = obrot + ObrotStrony
                     If ImpositionHelper.SingleCutMode = True Then myImportedPage.Angle = ObrotStrony
@@ -945,10 +945,10 @@ Partial Public Class Form_PasekWykonaj
             Try
                 myImportedPage = New ceTe.DynamicPDF.Merger.ImportedPageArea(plik_pdf, NumerStronyPlikuPDF, _originX, _originY, 1)
 
-                myImportedPage.Contents.ClipLeft = (ImpositionHelper.BleedScaleMm - RobMarginesLD) * (1 / 25.4 * 72)
-                myImportedPage.Contents.ClipTop = (ImpositionHelper.SafeAreaMm - RobMarginesLG) * (1 / 25.4 * 72)
-                myImportedPage.Contents.ClipRight = (ImpositionHelper.InkSpreadMm - RobMarginesPD) * (1 / 25.4 * 72)
-                myImportedPage.Contents.ClipBottom = (ImpositionHelper.ContentScaleMm - RobMarginesPG) * (1 / 25.4 * 72)
+                myImportedPage.Contents.ClipLeft = (ImpositionHelper.ClipLeftMm - RobMarginesLD) * (1 / 25.4 * 72)
+                myImportedPage.Contents.ClipTop = (ImpositionHelper.ClipTopMm - RobMarginesLG) * (1 / 25.4 * 72)
+                myImportedPage.Contents.ClipRight = (ImpositionHelper.ClipRightMm - RobMarginesPD) * (1 / 25.4 * 72)
+                myImportedPage.Contents.ClipBottom = (ImpositionHelper.ClipBottomMm - RobMarginesPG) * (1 / 25.4 * 72)
 
                 If ImpositionHelper.SingleCutMode = False Then myImportedPage.Angle = obrot + ObrotStrony
                 If ImpositionHelper.SingleCutMode = True Then myImportedPage.Angle = ObrotStrony
