@@ -116,8 +116,8 @@ Module ImpositionHelper
     Public ImageOffsetY As Single
     Public ImageScaleX As Single
     Public ImageScaleY As Single
-    Public CutSpacingX As Single
-    Public CutSpacingY As Single
+    Public MediaBoxLeft As Single
+    Public MediaBoxTop As Single
     Public CutOffsetX As Single
     Public CutOffsetY As Single
     Public PrintMarginLeft As Single

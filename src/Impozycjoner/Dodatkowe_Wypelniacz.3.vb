@@ -109,8 +109,8 @@ Partial Public Class Dodatkowe_Wypelniacz
                 btn_Fit.PerformClick()
                 ButtonX_Wykonaj.Enabled = True
 
-                OffsetX = ImpositionHelper.CutSpacingX
-                OffsetY = ImpositionHelper.CutSpacingY
+                OffsetX = ImpositionHelper.MediaBoxLeft
+                OffsetY = ImpositionHelper.MediaBoxTop
 
                 Me.tlp_NakladanePDF.Enabled = True
                 ' Multiplying by 0.35278 (25.4 / 72) turns points into millimetres, e.g. 595 ×

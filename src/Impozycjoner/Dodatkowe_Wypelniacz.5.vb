@@ -26,8 +26,8 @@ Partial Class Dodatkowe_Wypelniacz
             Viewer.Visible = True
             btn_Fit.PerformClick()
             ButtonX_Wykonaj.Enabled = True
-            OffsetX = Imposition.ImpositionHelper.CutSpacingX
-            OffsetY = Imposition.ImpositionHelper.CutSpacingY
+            OffsetX = Imposition.ImpositionHelper.MediaBoxLeft
+            OffsetY = Imposition.ImpositionHelper.MediaBoxTop
             tlp_NakladanePDF.Enabled = True
             ' Multiplying by 0.35278 converts PDF points to millimetres (25.4 / 72), so 595
             ' becomes 209.9. Abs is taken because the reported size can be negative.

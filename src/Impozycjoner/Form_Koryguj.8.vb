@@ -125,34 +125,34 @@ Partial Public Class Form_Koryguj
                 ' Annotation coordinates are in PDF points and include the cut spacing. 0.35278 mm
                 ' is one point (25.4 / 72). Example: LLX 28.35 minus spacing 14.17 gives 14.18 pt,
                 ' about 5.0 mm. A result outside the control's range throws.
-                NUD_Crop_Hnl.Value = (CType(netto_prev, O2S.Components.PDFView4NET.Annotations.PDFTextMarkupAnnotation).PDFRectangle.LLX - Imposition.ImpositionHelper.CutSpacingX) * 0.35278
+                NUD_Crop_Hnl.Value = (CType(netto_prev, O2S.Components.PDFView4NET.Annotations.PDFTextMarkupAnnotation).PDFRectangle.LLX - Imposition.ImpositionHelper.MediaBoxLeft) * 0.35278
                 NUD_Crop_Hnp.Value = PDF_H_oryg - Convert.ToSingle(NUD_Crop_Hnl.Value + NUD_HNetto.Value)
-                NUD_Crop_Vnd.Value = (CType(netto_prev, O2S.Components.PDFView4NET.Annotations.PDFTextMarkupAnnotation).PDFRectangle.LLY - Imposition.ImpositionHelper.CutSpacingY) * 0.35278
+                NUD_Crop_Vnd.Value = (CType(netto_prev, O2S.Components.PDFView4NET.Annotations.PDFTextMarkupAnnotation).PDFRectangle.LLY - Imposition.ImpositionHelper.MediaBoxTop) * 0.35278
                 NUD_Crop_Vng.Value = PDF_V_oryg - Convert.ToSingle(NUD_Crop_Vnd.Value + NUD_VNetto.Value)
                 zamiana = True
             Case 90
                 zamiana = False
                 ' At 90 and 270 degrees the page axes are swapped, so LLY gives the horizontal
                 ' margin and LLX the vertical one.
-                NUD_Crop_Hnl.Value = (CType(netto_prev, O2S.Components.PDFView4NET.Annotations.PDFTextMarkupAnnotation).PDFRectangle.LLY - Imposition.ImpositionHelper.CutSpacingX) * 0.35278
+                NUD_Crop_Hnl.Value = (CType(netto_prev, O2S.Components.PDFView4NET.Annotations.PDFTextMarkupAnnotation).PDFRectangle.LLY - Imposition.ImpositionHelper.MediaBoxLeft) * 0.35278
                 NUD_Crop_Hnp.Value = PDF_H_oryg - Convert.ToSingle(NUD_Crop_Hnl.Value + NUD_HNetto.Value)
-                NUD_Crop_Vng.Value = (CType(netto_prev, O2S.Components.PDFView4NET.Annotations.PDFTextMarkupAnnotation).PDFRectangle.LLX - Imposition.ImpositionHelper.CutSpacingY) * 0.35278
+                NUD_Crop_Vng.Value = (CType(netto_prev, O2S.Components.PDFView4NET.Annotations.PDFTextMarkupAnnotation).PDFRectangle.LLX - Imposition.ImpositionHelper.MediaBoxTop) * 0.35278
                 NUD_Crop_Vnd.Value = PDF_V_oryg - Convert.ToSingle(NUD_Crop_Vng.Value + NUD_VNetto.Value)
                 zamiana = True
             Case 180
                 zamiana = False
                 ' At 180 and 270 degrees the offset from the lower-left corner is measured on the
                 ' opposite side, so it sets the right margin and the left one is derived.
-                NUD_Crop_Hnp.Value = (CType(netto_prev, O2S.Components.PDFView4NET.Annotations.PDFTextMarkupAnnotation).PDFRectangle.LLX - Imposition.ImpositionHelper.CutSpacingX) * 0.35278
+                NUD_Crop_Hnp.Value = (CType(netto_prev, O2S.Components.PDFView4NET.Annotations.PDFTextMarkupAnnotation).PDFRectangle.LLX - Imposition.ImpositionHelper.MediaBoxLeft) * 0.35278
                 NUD_Crop_Hnl.Value = PDF_H_oryg - Convert.ToSingle(NUD_Crop_Hnp.Value + NUD_HNetto.Value)
-                NUD_Crop_Vng.Value = (CType(netto_prev, O2S.Components.PDFView4NET.Annotations.PDFTextMarkupAnnotation).PDFRectangle.LLY - Imposition.ImpositionHelper.CutSpacingY) * 0.35278
+                NUD_Crop_Vng.Value = (CType(netto_prev, O2S.Components.PDFView4NET.Annotations.PDFTextMarkupAnnotation).PDFRectangle.LLY - Imposition.ImpositionHelper.MediaBoxTop) * 0.35278
                 NUD_Crop_Vnd.Value = PDF_V_oryg - Convert.ToSingle(NUD_Crop_Vng.Value + NUD_VNetto.Value)
                 zamiana = True
             Case 270
                 zamiana = False
-                NUD_Crop_Hnp.Value = (CType(netto_prev, O2S.Components.PDFView4NET.Annotations.PDFTextMarkupAnnotation).PDFRectangle.LLY - Imposition.ImpositionHelper.CutSpacingX) * 0.35278
+                NUD_Crop_Hnp.Value = (CType(netto_prev, O2S.Components.PDFView4NET.Annotations.PDFTextMarkupAnnotation).PDFRectangle.LLY - Imposition.ImpositionHelper.MediaBoxLeft) * 0.35278
                 NUD_Crop_Hnl.Value = PDF_H_oryg - Convert.ToSingle(NUD_Crop_Hnp.Value + NUD_HNetto.Value)
-                NUD_Crop_Vnd.Value = (CType(netto_prev, O2S.Components.PDFView4NET.Annotations.PDFTextMarkupAnnotation).PDFRectangle.LLX - Imposition.ImpositionHelper.CutSpacingY) * 0.35278
+                NUD_Crop_Vnd.Value = (CType(netto_prev, O2S.Components.PDFView4NET.Annotations.PDFTextMarkupAnnotation).PDFRectangle.LLX - Imposition.ImpositionHelper.MediaBoxTop) * 0.35278
                 NUD_Crop_Vng.Value = PDF_V_oryg - Convert.ToSingle(NUD_Crop_Vnd.Value + NUD_VNetto.Value)
                 zamiana = True
 
@@ -211,9 +211,9 @@ Partial Public Class Form_Koryguj
                 ' read NUD_HNetto and NUD_VNetto.
                 NUD_HNetto.Value = CType(Me.netto_prev, O2S.Components.PDFView4NET.Annotations.PDFTextMarkupAnnotation).PDFRectangle.Width * 0.35278
                 NUD_VNetto.Value = CType(Me.netto_prev, O2S.Components.PDFView4NET.Annotations.PDFTextMarkupAnnotation).PDFRectangle.Height * 0.35278
-                NUD_Crop_Hnl.Value = (CType(Me.netto_prev, O2S.Components.PDFView4NET.Annotations.PDFTextMarkupAnnotation).PDFRectangle.LLX - Imposition.ImpositionHelper.CutSpacingX) * 0.35278
+                NUD_Crop_Hnl.Value = (CType(Me.netto_prev, O2S.Components.PDFView4NET.Annotations.PDFTextMarkupAnnotation).PDFRectangle.LLX - Imposition.ImpositionHelper.MediaBoxLeft) * 0.35278
                 NUD_Crop_Hnp.Value = PDF_H_oryg - Convert.ToSingle(NUD_Crop_Hnl.Value + NUD_HNetto.Value)
-                NUD_Crop_Vnd.Value = (CType(Me.netto_prev, O2S.Components.PDFView4NET.Annotations.PDFTextMarkupAnnotation).PDFRectangle.LLY - Imposition.ImpositionHelper.CutSpacingY) * 0.35278
+                NUD_Crop_Vnd.Value = (CType(Me.netto_prev, O2S.Components.PDFView4NET.Annotations.PDFTextMarkupAnnotation).PDFRectangle.LLY - Imposition.ImpositionHelper.MediaBoxTop) * 0.35278
                 NUD_Crop_Vng.Value = PDF_V_oryg - Convert.ToSingle(NUD_Crop_Vnd.Value + NUD_VNetto.Value)
                 zamiana = True
             Case 90
@@ -221,27 +221,27 @@ Partial Public Class Form_Koryguj
                 ' Rotated by 90 degrees, the annotation's height is the page's net width.
                 NUD_HNetto.Value = CType(Me.netto_prev, O2S.Components.PDFView4NET.Annotations.PDFTextMarkupAnnotation).PDFRectangle.Height * 0.35278
                 NUD_VNetto.Value = CType(Me.netto_prev, O2S.Components.PDFView4NET.Annotations.PDFTextMarkupAnnotation).PDFRectangle.Width * 0.35278
-                NUD_Crop_Hnl.Value = (CType(Me.netto_prev, O2S.Components.PDFView4NET.Annotations.PDFTextMarkupAnnotation).PDFRectangle.LLY - Imposition.ImpositionHelper.CutSpacingX) * 0.35278
+                NUD_Crop_Hnl.Value = (CType(Me.netto_prev, O2S.Components.PDFView4NET.Annotations.PDFTextMarkupAnnotation).PDFRectangle.LLY - Imposition.ImpositionHelper.MediaBoxLeft) * 0.35278
                 NUD_Crop_Hnp.Value = PDF_H_oryg - Convert.ToSingle(NUD_Crop_Hnl.Value + NUD_HNetto.Value)
-                NUD_Crop_Vng.Value = (CType(Me.netto_prev, O2S.Components.PDFView4NET.Annotations.PDFTextMarkupAnnotation).PDFRectangle.LLX - Imposition.ImpositionHelper.CutSpacingY) * 0.35278
+                NUD_Crop_Vng.Value = (CType(Me.netto_prev, O2S.Components.PDFView4NET.Annotations.PDFTextMarkupAnnotation).PDFRectangle.LLX - Imposition.ImpositionHelper.MediaBoxTop) * 0.35278
                 NUD_Crop_Vnd.Value = PDF_V_oryg - Convert.ToSingle(NUD_Crop_Vng.Value + NUD_VNetto.Value)
                 zamiana = True
             Case 180
                 zamiana = False
                 NUD_HNetto.Value = CType(Me.netto_prev, O2S.Components.PDFView4NET.Annotations.PDFTextMarkupAnnotation).PDFRectangle.Width * 0.35278
                 NUD_VNetto.Value = CType(Me.netto_prev, O2S.Components.PDFView4NET.Annotations.PDFTextMarkupAnnotation).PDFRectangle.Height * 0.35278
-                NUD_Crop_Hnp.Value = (CType(Me.netto_prev, O2S.Components.PDFView4NET.Annotations.PDFTextMarkupAnnotation).PDFRectangle.LLX - Imposition.ImpositionHelper.CutSpacingX) * 0.35278
+                NUD_Crop_Hnp.Value = (CType(Me.netto_prev, O2S.Components.PDFView4NET.Annotations.PDFTextMarkupAnnotation).PDFRectangle.LLX - Imposition.ImpositionHelper.MediaBoxLeft) * 0.35278
                 NUD_Crop_Hnl.Value = PDF_H_oryg - Convert.ToSingle(NUD_Crop_Hnp.Value + NUD_HNetto.Value)
-                NUD_Crop_Vng.Value = (CType(Me.netto_prev, O2S.Components.PDFView4NET.Annotations.PDFTextMarkupAnnotation).PDFRectangle.LLY - Imposition.ImpositionHelper.CutSpacingY) * 0.35278
+                NUD_Crop_Vng.Value = (CType(Me.netto_prev, O2S.Components.PDFView4NET.Annotations.PDFTextMarkupAnnotation).PDFRectangle.LLY - Imposition.ImpositionHelper.MediaBoxTop) * 0.35278
                 NUD_Crop_Vnd.Value = PDF_V_oryg - Convert.ToSingle(NUD_Crop_Vng.Value + NUD_VNetto.Value)
                 zamiana = True
             Case 270
                 zamiana = False
                 NUD_HNetto.Value = CType(Me.netto_prev, O2S.Components.PDFView4NET.Annotations.PDFTextMarkupAnnotation).PDFRectangle.Height * 0.35278
                 NUD_VNetto.Value = CType(Me.netto_prev, O2S.Components.PDFView4NET.Annotations.PDFTextMarkupAnnotation).PDFRectangle.Width * 0.35278
-                NUD_Crop_Hnp.Value = (CType(Me.netto_prev, O2S.Components.PDFView4NET.Annotations.PDFTextMarkupAnnotation).PDFRectangle.LLY - Imposition.ImpositionHelper.CutSpacingX) * 0.35278
+                NUD_Crop_Hnp.Value = (CType(Me.netto_prev, O2S.Components.PDFView4NET.Annotations.PDFTextMarkupAnnotation).PDFRectangle.LLY - Imposition.ImpositionHelper.MediaBoxLeft) * 0.35278
                 NUD_Crop_Hnl.Value = PDF_H_oryg - Convert.ToSingle(NUD_Crop_Hnp.Value + NUD_HNetto.Value)
-                NUD_Crop_Vnd.Value = (CType(Me.netto_prev, O2S.Components.PDFView4NET.Annotations.PDFTextMarkupAnnotation).PDFRectangle.LLX - Imposition.ImpositionHelper.CutSpacingY) * 0.35278
+                NUD_Crop_Vnd.Value = (CType(Me.netto_prev, O2S.Components.PDFView4NET.Annotations.PDFTextMarkupAnnotation).PDFRectangle.LLX - Imposition.ImpositionHelper.MediaBoxTop) * 0.35278
                 NUD_Crop_Vng.Value = PDF_V_oryg - Convert.ToSingle(NUD_Crop_Vnd.Value + NUD_VNetto.Value)
                 zamiana = True
         End Select

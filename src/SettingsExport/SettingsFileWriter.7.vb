@@ -15,8 +15,8 @@ Namespace SettingsExport
 
                 ImpositionHelper.ImageWidthMm = ImpositionHelper.ExtendedPageSize.CropBox.Width
                 ImpositionHelper.ImageHeightMm = ImpositionHelper.ExtendedPageSize.CropBox.Height
-                ImpositionHelper.CutSpacingX = ImpositionHelper.ExtendedPageSize.MediaBox.Left
-                ImpositionHelper.CutSpacingY = ImpositionHelper.ExtendedPageSize.MediaBox.Top
+                ImpositionHelper.MediaBoxLeft = ImpositionHelper.ExtendedPageSize.MediaBox.Left
+                ImpositionHelper.MediaBoxTop = ImpositionHelper.ExtendedPageSize.MediaBox.Top
 
                 ' A trim box counts as present only when both its width and height are positive.
                 ' Otherwise the crop box stands in for the trim size and every bleed and mark
@@ -56,8 +56,8 @@ Namespace SettingsExport
                     ' PrintMarginLeft/Right.
                     ImpositionHelper.ExtendedPageSize.TrimBox.Width = ImpositionHelper.PrintMarginLeft
                     ImpositionHelper.ExtendedPageSize.TrimBox.Height = ImpositionHelper.PrintMarginRight
-                    ImpositionHelper.CutSpacingX = 0.0F
-                    ImpositionHelper.CutSpacingY = 0.0F
+                    ImpositionHelper.MediaBoxLeft = 0.0F
+                    ImpositionHelper.MediaBoxTop = 0.0F
                     ImpositionHelper.MarkLengthMm = 0.0F
                     ImpositionHelper.MarkOffsetMm = 0.0F
                     ImpositionHelper.MarkThicknessMm = 0.0F
@@ -82,8 +82,8 @@ Namespace SettingsExport
                     ImpositionHelper.TrimHeightMm = CSng(Math.Round(ImpositionHelper.ImageHeightMm * 0.35278, 5))
                     ImpositionHelper.PrintMarginLeft = ImpositionHelper.ImageWidthMm
                     ImpositionHelper.PrintMarginRight = ImpositionHelper.ImageHeightMm
-                    ImpositionHelper.CutSpacingX = 0.0F
-                    ImpositionHelper.CutSpacingY = 0.0F
+                    ImpositionHelper.MediaBoxLeft = 0.0F
+                    ImpositionHelper.MediaBoxTop = 0.0F
                     ImpositionHelper.MarkLengthMm = 0.0F
                     ImpositionHelper.MarkOffsetMm = 0.0F
                     ImpositionHelper.MarkThicknessMm = 0.0F
