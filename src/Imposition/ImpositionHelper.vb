@@ -108,14 +108,14 @@ Module ImpositionHelper
     Public DocSubject As String
     Public DocKeywords As String
     Public CurrentPage As ceTe.DynamicPDF.Page
-    Public CropLeftMm As Single
-    Public CropRightMm As Single
+    Public BlankPageWidth As Single
+    Public BlankPageHeight As Single
     Public ImageWidthMm As Single
     Public ImageHeightMm As Single
-    Public ImageOffsetX As Single
-    Public ImageOffsetY As Single
-    Public ImageScaleX As Single
-    Public ImageScaleY As Single
+    Public FirstPageWidth As Single
+    Public FirstPageHeight As Single
+    Public FirstPageWidthInkjet As Single
+    Public FirstPageHeightInkjet As Single
     Public MediaBoxLeft As Single
     Public MediaBoxTop As Single
     Public CutOffsetX As Single

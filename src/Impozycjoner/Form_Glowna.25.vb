@@ -149,19 +149,19 @@ Partial Public Class Form_Glowna
 
                 rysuj_ctp()
 
-                ' Columns 6, 7 and 8 of the first row supply the title and scale. An empty list
+                ' Columns 6, 7 and 8 of the first row supply the title and page size. An empty list
                 ' falls back to the netto boxes and turns mirroring off.
                 If tabela.RowCount > 0 Then
                     ImpositionHelper.SingleDocTitle = tabela.Item(6, 0).Value
-                    ImpositionHelper.ImageScaleX = tabela.Item(7, 0).Value
-                    ImpositionHelper.ImageScaleY = tabela.Item(8, 0).Value
+                    ImpositionHelper.FirstPageWidthInkjet = tabela.Item(7, 0).Value
+                    ImpositionHelper.FirstPageHeightInkjet = tabela.Item(8, 0).Value
                     ImpositionHelper.MirrorPagesInkjet = True
                     ContextMenuBar1.SetContextMenuEx(tabela, MenuPK_TabelaStron)
                     ZmienMenu_DGW_ListaPlikow()
                 Else
                     ImpositionHelper.SingleDocTitle = ""
-                    ImpositionHelper.ImageScaleX = NUD_HNetto_i.Value
-                    ImpositionHelper.ImageScaleY = NUD_VNetto_i.Value
+                    ImpositionHelper.FirstPageWidthInkjet = NUD_HNetto_i.Value
+                    ImpositionHelper.FirstPageHeightInkjet = NUD_VNetto_i.Value
                     ImpositionHelper.MirrorPagesInkjet = False
 
                 End If
@@ -215,8 +215,8 @@ Partial Public Class Form_Glowna
 
                 If tabela.RowCount > 0 Then
                     ImpositionHelper.DocTitle = tabela.Item(6, 0).Value
-                    ImpositionHelper.ImageOffsetX = tabela.Item(7, 0).Value
-                    ImpositionHelper.ImageOffsetY = tabela.Item(8, 0).Value
+                    ImpositionHelper.FirstPageWidth = tabela.Item(7, 0).Value
+                    ImpositionHelper.FirstPageHeight = tabela.Item(8, 0).Value
                     ImpositionHelper.MirrorPages = True
 
                     ContextMenuBar1.SetContextMenuEx(tabela, MenuPK_TabelaStron)
@@ -224,8 +224,8 @@ Partial Public Class Form_Glowna
 
                 Else
                     ImpositionHelper.DocTitle = ""
-                    ImpositionHelper.ImageOffsetX = NUD_HNetto_m.Value
-                    ImpositionHelper.ImageOffsetY = NUD_VNetto_m.Value
+                    ImpositionHelper.FirstPageWidth = NUD_HNetto_m.Value
+                    ImpositionHelper.FirstPageHeight = NUD_VNetto_m.Value
                     ImpositionHelper.MirrorPages = False
 
                 End If

@@ -171,11 +171,11 @@ Partial Public Class Form_Glowna
         ' Every later handler works through tabela, so switching mode also switches which grid is
         ' edited.
         tabela = DGW_ListaPlikowM
-        ' Each mode copies its own mirror and crop values into the shared fields. Mono uses
-        ' MirrorPages and ImageOffsetX/Y, while multi uses MirrorPagesInkjet and ImageScaleX/Y.
+        ' Each mode copies its own mirror flag and page size into the shared fields. Mono uses
+        ' MirrorPages and FirstPageWidth/Height, while multi uses MirrorPagesInkjet and FirstPageWidthInkjet/HeightInkjet.
         ImpositionHelper.ReverseOrder = ImpositionHelper.MirrorPages
-        ImpositionHelper.CropLeftMm = ImpositionHelper.ImageOffsetX
-        ImpositionHelper.CropRightMm = ImpositionHelper.ImageOffsetY
+        ImpositionHelper.BlankPageWidth = ImpositionHelper.FirstPageWidth
+        ImpositionHelper.BlankPageHeight = ImpositionHelper.FirstPageHeight
 
         ButtonX3_WykonajImpozycje.Enabled = ButtonX3_WykonajImpozycje_M.Enabled
         ButtonX_ZnacznikiRedukcja.Visible = True
@@ -225,8 +225,8 @@ Partial Public Class Form_Glowna
         SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850)
         tabela = DGW_ListaPlikowI
         ImpositionHelper.ReverseOrder = ImpositionHelper.MirrorPagesInkjet
-        ImpositionHelper.CropLeftMm = ImpositionHelper.ImageScaleX
-        ImpositionHelper.CropRightMm = ImpositionHelper.ImageScaleY
+        ImpositionHelper.BlankPageWidth = ImpositionHelper.FirstPageWidthInkjet
+        ImpositionHelper.BlankPageHeight = ImpositionHelper.FirstPageHeightInkjet
         ButtonX3_WykonajImpozycje.Enabled = ButtonX3_WykonajImpozycje_I.Enabled
 
         ButtonX_ZnacznikiRedukcja.Visible = False

@@ -233,8 +233,8 @@ Partial Public Class Form_Glowna
             ' Columns 6 to 8 of the first row are copied only when at least one row exists.
             If tabela.RowCount > 0 Then
                 ImpositionHelper.GluedDocTitle = tabela.Item(6, 0).Value
-                ImpositionHelper.ImageScaleX = tabela.Item(7, 0).Value
-                ImpositionHelper.ImageScaleY = tabela.Item(8, 0).Value
+                ImpositionHelper.FirstPageWidthInkjet = tabela.Item(7, 0).Value
+                ImpositionHelper.FirstPageHeightInkjet = tabela.Item(8, 0).Value
 
                 ImpositionHelper.MirrorPagesInkjet = True
                 ContextMenuBar1.SetContextMenuEx(tabela, MenuPK_TabelaStron)
@@ -260,8 +260,8 @@ Partial Public Class Form_Glowna
             End If
             If tabela.RowCount > 0 Then
                 ImpositionHelper.DocTitle = tabela.Item(6, 0).Value
-                ImpositionHelper.ImageOffsetX = tabela.Item(7, 0).Value
-                ImpositionHelper.ImageOffsetY = tabela.Item(8, 0).Value
+                ImpositionHelper.FirstPageWidth = tabela.Item(7, 0).Value
+                ImpositionHelper.FirstPageHeight = tabela.Item(8, 0).Value
 
                 ImpositionHelper.MirrorPages = True
                 ContextMenuBar1.SetContextMenuEx(tabela, MenuPK_TabelaStron)

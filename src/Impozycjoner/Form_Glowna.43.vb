@@ -100,7 +100,7 @@ Partial Public Class Form_Glowna
                         Else
                             ' A row without a source file still adds a blank page, so page
                             ' positions in the output follow the selection.
-                            ImpositionHelper.CurrentPage = New Page(ImpositionHelper.CropLeftMm, ImpositionHelper.CropRightMm, 0)
+                            ImpositionHelper.CurrentPage = New Page(ImpositionHelper.BlankPageWidth, ImpositionHelper.BlankPageHeight, 0)
                             merge.Pages.Add(ImpositionHelper.CurrentPage) 'pusta strona
                         End If
                     End If
@@ -200,7 +200,7 @@ Partial Public Class Form_Glowna
                             ImpositionHelper.CurrentPage.Rotate = SettingsFileWriter.PageRotation
                             merge.Pages.Add(ImpositionHelper.CurrentPage)
                         Else
-                            ImpositionHelper.CurrentPage = New Page(ImpositionHelper.CropLeftMm, ImpositionHelper.CropRightMm, 0)
+                            ImpositionHelper.CurrentPage = New Page(ImpositionHelper.BlankPageWidth, ImpositionHelper.BlankPageHeight, 0)
                             merge.Pages.Add(ImpositionHelper.CurrentPage) 'pusta strona
                         End If
                     End If
@@ -299,7 +299,7 @@ Partial Public Class Form_Glowna
                             ImpositionHelper.CurrentPage.Rotate = SettingsFileWriter.PageRotation
                             merge.Pages.Add(ImpositionHelper.CurrentPage)
                         Else
-                            ImpositionHelper.CurrentPage = New Page(ImpositionHelper.CropLeftMm, ImpositionHelper.CropRightMm, 0)
+                            ImpositionHelper.CurrentPage = New Page(ImpositionHelper.BlankPageWidth, ImpositionHelper.BlankPageHeight, 0)
                             merge.Pages.Add(ImpositionHelper.CurrentPage) 'pusta strona
                         End If
 

@@ -102,7 +102,7 @@ Partial Public Class Form_Glowna
                             ImpositionHelper.CurrentPage.Rotate = SettingsFileWriter.PageRotation
                             merge.Pages.Add(ImpositionHelper.CurrentPage)
                         Else
-                            ImpositionHelper.CurrentPage = New Page(ImpositionHelper.CropLeftMm, ImpositionHelper.CropRightMm, 0)
+                            ImpositionHelper.CurrentPage = New Page(ImpositionHelper.BlankPageWidth, ImpositionHelper.BlankPageHeight, 0)
                             merge.Pages.Add(ImpositionHelper.CurrentPage)
                         End If
                     End If
@@ -208,7 +208,7 @@ Partial Public Class Form_Glowna
                             ImpositionHelper.CurrentPage.Rotate = SettingsFileWriter.PageRotation
                             merge.Pages.Add(ImpositionHelper.CurrentPage)
                         Else
-                            ImpositionHelper.CurrentPage = New Page(ImpositionHelper.CropLeftMm, ImpositionHelper.CropRightMm, 0)
+                            ImpositionHelper.CurrentPage = New Page(ImpositionHelper.BlankPageWidth, ImpositionHelper.BlankPageHeight, 0)
                             merge.Pages.Add(ImpositionHelper.CurrentPage)
                         End If
                     End If

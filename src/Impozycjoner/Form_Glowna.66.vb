@@ -217,8 +217,8 @@ Partial Public Class Form_Glowna
             ' unchanged.
             If tabela.RowCount > 0 Then
                 ImpositionHelper.DocTitle = tabela.Item(6, 0).Value   ' ustawienie pierwszego pliku do wyswietlenia, a co za tym idzie od którego stronicowanie
-                ImpositionHelper.ImageOffsetX = tabela.Item(7, 0).Value
-                ImpositionHelper.ImageOffsetY = tabela.Item(8, 0).Value
+                ImpositionHelper.FirstPageWidth = tabela.Item(7, 0).Value
+                ImpositionHelper.FirstPageHeight = tabela.Item(8, 0).Value
                 ImpositionHelper.MirrorPages = True
                 ContextMenuBar1.SetContextMenuEx(tabela, MenuPK_TabelaStron)
             End If

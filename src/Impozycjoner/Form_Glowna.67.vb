@@ -77,11 +77,11 @@ Partial Public Class Form_Glowna
         ImpositionHelper.zmiana_arkusza_bylo = True
         RibbonTabItem_IMPOZYCJONER.RaiseClick()
 
-        ' Page size and scale come only from the first row of tabela, and only when it has rows.
+        ' The title and page size come only from the first row of tabela, and only when it has rows.
         If tabela.RowCount > 0 Then
             ImpositionHelper.Rozmiar_strony_od_M = tabela.Item(6, 0).Value
-            ImpositionHelper.ImageScaleX = tabela.Item(7, 0).Value
-            ImpositionHelper.ImageScaleY = tabela.Item(8, 0).Value
+            ImpositionHelper.FirstPageWidthInkjet = tabela.Item(7, 0).Value
+            ImpositionHelper.FirstPageHeightInkjet = tabela.Item(8, 0).Value
             ImpositionHelper.zmiana_arkusza_bylo = True
             ContextMenuBar1.SetContextMenuEx(tabela, MenuPK_TabelaStron)
         End If

@@ -115,8 +115,8 @@ Partial Public Class Form_Glowna
                 ' number in the current culture.
                 If tabela.RowCount > 0 Then
                     Imposition.ImpositionHelper.DocTitle = CStr(tabela.Item(6, 0).Value)
-                    Imposition.ImpositionHelper.ImageOffsetX = CSng(tabela.Item(7, 0).Value)
-                    Imposition.ImpositionHelper.ImageOffsetY = CSng(tabela.Item(8, 0).Value)
+                    Imposition.ImpositionHelper.FirstPageWidth = CSng(tabela.Item(7, 0).Value)
+                    Imposition.ImpositionHelper.FirstPageHeight = CSng(tabela.Item(8, 0).Value)
                     Imposition.ImpositionHelper.MirrorPages = True
                     ContextMenuBar1.SetContextMenuEx(tabela, MenuPK_TabelaStron)
                 End If

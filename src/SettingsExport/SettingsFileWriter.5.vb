@@ -203,12 +203,12 @@ Namespace SettingsExport
                         Form_Glowna.PrzenumerujM()
                         Form_Glowna.sc_VieweryM.SplitterDistance = (Form_Glowna.sc_VieweryM.Width / 2) - 6
 
-                        ' The title and image offsets are taken from the first page row, and only
+                        ' The title and page size are taken from the first page row, and only
                         ' when the table has rows.
                         If Form_Glowna.tabela.RowCount > 0 Then
                             ImpositionHelper.DocTitle = Form_Glowna.tabela(6, 0).Value
-                            ImpositionHelper.ImageOffsetX = Form_Glowna.tabela(7, 0).Value
-                            ImpositionHelper.ImageOffsetY = Form_Glowna.tabela(8, 0).Value
+                            ImpositionHelper.FirstPageWidth = Form_Glowna.tabela(7, 0).Value
+                            ImpositionHelper.FirstPageHeight = Form_Glowna.tabela(8, 0).Value
 
 
                             ImpositionHelper.MirrorPages = True
