@@ -141,7 +141,7 @@ Module ImpositionHelper
     Public UsageColumns As Integer
     Public PageRepeatCount As Integer
     Public TotalPlacedCount As Integer
-    Public TotalSheetCount As Integer
+    Public TileRotation As Integer
     Public ProcessName As String
     Public ModeName As String
     Public LayoutName As String

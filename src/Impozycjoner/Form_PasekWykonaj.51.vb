@@ -39,11 +39,11 @@ Partial Public Class Form_PasekWykonaj
 
         'Dla stron o innej orientacji niz krotsze strony - zamiana w pionie pozioma
         'powodem tego ma byc to, ze krotsze strony sa zawsze w poprzek, natomiast dluzsze strony nie musza
-        If ImpositionHelper.TotalSheetCount = 0 Or ImpositionHelper.TotalSheetCount = 180 Then
+        If ImpositionHelper.TileRotation = 0 Or ImpositionHelper.TileRotation = 180 Then
             ImpositionHelper.ScaleFactorA = ImpositionHelper.SpacingG
             ImpositionHelper.ScaleFactorB = ImpositionHelper.SpacingH
         End If
-        If ImpositionHelper.TotalSheetCount = 90 Or ImpositionHelper.TotalSheetCount = 270 Then
+        If ImpositionHelper.TileRotation = 90 Or ImpositionHelper.TileRotation = 270 Then
             ImpositionHelper.ScaleFactorA = ImpositionHelper.SpacingH
             ImpositionHelper.ScaleFactorB = ImpositionHelper.SpacingG
         End If
@@ -186,11 +186,11 @@ Partial Public Class Form_PasekWykonaj
 
         'Dla stron o innej orientacji niz krotsze strony - zamiana w pionie pozioma
         'powodem tego ma byc to, ze krotsze strony sa zawsze w poprzek, natomiast dluzsze strony nie musza
-        If ImpositionHelper.TotalSheetCount = 0 Or ImpositionHelper.TotalSheetCount = 180 Then
+        If ImpositionHelper.TileRotation = 0 Or ImpositionHelper.TileRotation = 180 Then
             ImpositionHelper.ScaleFactorA = ImpositionHelper.SpacingG
             ImpositionHelper.ScaleFactorB = ImpositionHelper.SpacingH
         End If
-        If ImpositionHelper.TotalSheetCount = 90 Or ImpositionHelper.TotalSheetCount = 270 Then
+        If ImpositionHelper.TileRotation = 90 Or ImpositionHelper.TileRotation = 270 Then
             ImpositionHelper.ScaleFactorA = ImpositionHelper.SpacingH
             ImpositionHelper.ScaleFactorB = ImpositionHelper.SpacingG
         End If

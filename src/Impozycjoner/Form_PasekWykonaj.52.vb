@@ -34,11 +34,11 @@ Partial Public Class Form_PasekWykonaj
 
         ' Only the angles 0, 90, 180 and 270 set ScaleFactorA (column pitch) and ScaleFactorB (row
         ' pitch). Any other value keeps the pair from the previous call.
-        If ImpositionHelper.TotalSheetCount = 0 Or ImpositionHelper.TotalSheetCount = 180 Then ' sprawdzenie, czy strona pionowo, czy poziomo
+        If ImpositionHelper.TileRotation = 0 Or ImpositionHelper.TileRotation = 180 Then ' sprawdzenie, czy strona pionowo, czy poziomo
             ImpositionHelper.ScaleFactorA = ImpositionHelper.SpacingG
             ImpositionHelper.ScaleFactorB = ImpositionHelper.SpacingH
         End If
-        If ImpositionHelper.TotalSheetCount = 90 Or ImpositionHelper.TotalSheetCount = 270 Then ' sprawdzenie, czy strona pionowo, czy poziomo
+        If ImpositionHelper.TileRotation = 90 Or ImpositionHelper.TileRotation = 270 Then ' sprawdzenie, czy strona pionowo, czy poziomo
             ImpositionHelper.ScaleFactorA = ImpositionHelper.SpacingH
             ImpositionHelper.ScaleFactorB = ImpositionHelper.SpacingG
         End If

@@ -216,7 +216,7 @@ Partial Module SheetLayout
         ' Set for every job kind and option: 3 rows by 2 columns gives 6 cells.
         ColumnCount = 2
 
-        ImpositionHelper.TotalSheetCount = 90
+        ImpositionHelper.TileRotation = 90
     End Sub
 
 

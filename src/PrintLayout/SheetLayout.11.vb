@@ -6,7 +6,7 @@ Partial Module SheetLayout
     Public ZoneColors() As Color
 
     ''' <summary>
-    ''' Sets the zone colours, the document subject and keywords, the grid size and TotalSheetCount
+    ''' Sets the zone colours, the document subject and keywords, the grid size and TileRotation
     ''' for the cover sheet. Later blocks overwrite values set by earlier ones, so the order of the
     ''' blocks decides the result. ZoneColors must hold index 16 and FoldingSchemeParts must hold index 0 on
     ''' every call.
@@ -122,11 +122,11 @@ Partial Module SheetLayout
                         ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(114186)
                         ' This value is overwritten by the mode-wide assignment at the end of the
                         ' method.
-                        ImpositionHelper.TotalSheetCount = 0
+                        ImpositionHelper.TileRotation = 0
                     Case Resources2.StringTable.LookupText(106642)
                         ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(114088)
                         ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(114284)
-                        ImpositionHelper.TotalSheetCount = 0
+                        ImpositionHelper.TileRotation = 0
                 End Select
             End If
             If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) Then
@@ -134,11 +134,11 @@ Partial Module SheetLayout
                     Case Resources2.StringTable.LookupText(106598)
                         ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(114088)
                         ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(114382)
-                        ImpositionHelper.TotalSheetCount = 90
+                        ImpositionHelper.TileRotation = 90
                     Case Resources2.StringTable.LookupText(106642)
                         ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(114088)
                         ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(114480)
-                        ImpositionHelper.TotalSheetCount = 90
+                        ImpositionHelper.TileRotation = 90
                 End Select
             End If
         End If
@@ -168,15 +168,15 @@ Partial Module SheetLayout
                     Case Resources2.StringTable.LookupText(106598)
                         ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(114578)
                         ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(112774)
-                        ImpositionHelper.TotalSheetCount = 0
+                        ImpositionHelper.TileRotation = 0
                     Case Resources2.StringTable.LookupText(106642)
                         ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(114676)
                         ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(112284)
-                        ImpositionHelper.TotalSheetCount = 0
+                        ImpositionHelper.TileRotation = 0
                     Case Resources2.StringTable.LookupText(106686)
                         ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(114774)
                         ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(114284)
-                        ImpositionHelper.TotalSheetCount = 0
+                        ImpositionHelper.TileRotation = 0
                 End Select
             End If
             If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) Then
@@ -184,16 +184,16 @@ Partial Module SheetLayout
                     Case Resources2.StringTable.LookupText(106598)
                         ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(114578)
                         ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(113598)
-                        ImpositionHelper.TotalSheetCount = 90
+                        ImpositionHelper.TileRotation = 90
                     Case Resources2.StringTable.LookupText(106642)
                         ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(114676)
                         ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(114872)
-                        ImpositionHelper.TotalSheetCount = 90
+                        ImpositionHelper.TileRotation = 90
                     Case Resources2.StringTable.LookupText(106686)
                         ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(114970)
                         ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(114480)
                         ' The line that sets 90 for this mode runs later and overwrites this 0.
-                        ImpositionHelper.TotalSheetCount = 0
+                        ImpositionHelper.TileRotation = 0
                 End Select
             End If
 
@@ -203,15 +203,15 @@ Partial Module SheetLayout
         ColumnCount = 2
 
 
-        ' These lines overwrite every TotalSheetCount set above. For the two modes the
+        ' These lines overwrite every TileRotation set above. For the two modes the
         ' result depends only on the mode and on the scheme tested below. In any other mode
-        ' this method leaves TotalSheetCount unchanged.
-        If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) Then ImpositionHelper.TotalSheetCount = 0
-        If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) Then ImpositionHelper.TotalSheetCount = 90
+        ' this method leaves TileRotation unchanged.
+        If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) Then ImpositionHelper.TileRotation = 0
+        If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) Then ImpositionHelper.TileRotation = 90
 
         ' This must follow the first mode's line so that this mode and scheme end at 90 instead of 0.
         ' Because And does not short-circuit, FoldingSchemeParts(0) is read even in the other mode.
-        If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) And FoldingSchemeParts(0) = Resources2.StringTable.LookupText(113466) Then ImpositionHelper.TotalSheetCount = 90
+        If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) And FoldingSchemeParts(0) = Resources2.StringTable.LookupText(113466) Then ImpositionHelper.TileRotation = 90
     End Sub
 
 End Module

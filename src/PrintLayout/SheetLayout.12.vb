@@ -13,16 +13,16 @@ Partial Module SheetLayout
         PaletteColors(2) = Color.Gold
         PaletteColors(3) = Color.Goldenrod
         PaletteColors(4) = Color.Goldenrod
-        ' If the format matches no case, TotalSheetCount, DocSubject and DocKeywords keep their
+        ' If the format matches no case, TileRotation, DocSubject and DocKeywords keep their
         ' previous values instead of being reset.
         If WykonawcaWydruku.ModeName = Resources2.StringTable.LookupText(28476) Then
             Select Case FoldingSchemeParts(0)
                 Case Resources2.StringTable.LookupText(106522)
-                    WykonawcaWydruku.TotalSheetCount = 0
+                    WykonawcaWydruku.TileRotation = 0
                     WykonawcaWydruku.DocSubject = "aP6kyaRlXYK"
                     WykonawcaWydruku.DocKeywords = "aP6kyaRlXYK"
                 Case Resources2.StringTable.LookupText(106558)
-                    WykonawcaWydruku.TotalSheetCount = 0
+                    WykonawcaWydruku.TileRotation = 0
                     WykonawcaWydruku.DocSubject = "aP6kya9U9VP"
                     WykonawcaWydruku.DocKeywords = "aP6kya9U9VP"
             End Select
@@ -30,19 +30,19 @@ Partial Module SheetLayout
         If WykonawcaWydruku.ModeName = Resources2.StringTable.LookupText(17202) Then
             Select Case FoldingSchemeParts(0)
                 Case Resources2.StringTable.LookupText(106522)
-                    WykonawcaWydruku.TotalSheetCount = 0
+                    WykonawcaWydruku.TileRotation = 0
                     WykonawcaWydruku.DocSubject = "aP6kyaRlXYK"
                     WykonawcaWydruku.DocKeywords = "aP6kyaRlXYK"
                 Case Resources2.StringTable.LookupText(106558)
-                    WykonawcaWydruku.TotalSheetCount = 0
+                    WykonawcaWydruku.TileRotation = 0
                     WykonawcaWydruku.DocSubject = "aP6kya9U9VP"
                     WykonawcaWydruku.DocKeywords = "aP6kya9U9VP"
                 Case Resources2.StringTable.LookupText(106388)
-                    WykonawcaWydruku.TotalSheetCount = 90
+                    WykonawcaWydruku.TileRotation = 90
                     WykonawcaWydruku.DocSubject = "aP6kyaRlXYK"
                     WykonawcaWydruku.DocKeywords = "aP6kyaUrpAB"
                 Case Resources2.StringTable.LookupText(106464)
-                    WykonawcaWydruku.TotalSheetCount = 90
+                    WykonawcaWydruku.TileRotation = 90
                     WykonawcaWydruku.DocSubject = "aP6kya9U9VP"
                     WykonawcaWydruku.DocKeywords = "aP6kyaZ9YPW"
             End Select
@@ -53,11 +53,11 @@ Partial Module SheetLayout
             If WykonawcaWydruku.ModeName = Resources2.StringTable.LookupText(28476) Then
                 Select Case FoldingSchemeParts(0)
                     Case Resources2.StringTable.LookupText(106598)
-                        WykonawcaWydruku.TotalSheetCount = 0
+                        WykonawcaWydruku.TileRotation = 0
                         WykonawcaWydruku.DocSubject = "aP6kya7RPU1"
                         WykonawcaWydruku.DocKeywords = "aP6kya9U9VP"
                     Case Resources2.StringTable.LookupText(106642)
-                        WykonawcaWydruku.TotalSheetCount = 0
+                        WykonawcaWydruku.TileRotation = 0
                         WykonawcaWydruku.DocSubject = "aP6kya7RPU1"
                         WykonawcaWydruku.DocKeywords = "aP6kyaRlXYK"
                 End Select
@@ -65,11 +65,11 @@ Partial Module SheetLayout
             If WykonawcaWydruku.ModeName = Resources2.StringTable.LookupText(17202) Then
                 Select Case FoldingSchemeParts(0)
                     Case Resources2.StringTable.LookupText(106598)
-                        WykonawcaWydruku.TotalSheetCount = 90
+                        WykonawcaWydruku.TileRotation = 90
                         WykonawcaWydruku.DocSubject = "aP6kya7RPU1"
                         WykonawcaWydruku.DocKeywords = "aP6kyaZ9YPW"
                     Case Resources2.StringTable.LookupText(106642)
-                        WykonawcaWydruku.TotalSheetCount = 90
+                        WykonawcaWydruku.TileRotation = 90
                         WykonawcaWydruku.DocSubject = "aP6kya7RPU1"
                         WykonawcaWydruku.DocKeywords = "aP6kya2d4qK"
                 End Select

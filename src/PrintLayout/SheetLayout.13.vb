@@ -4,7 +4,7 @@ Namespace PrintLayout
 Partial Friend Module SheetLayout
     ''' <summary>
     ''' This works only through shared fields. Types or modes that no case matches leave DocSubject,
-    ''' DocKeywords and TotalSheetCount unchanged, so their earlier values carry over into the next
+    ''' DocKeywords and TileRotation unchanged, so their earlier values carry over into the next
     ''' layout. Every path ends with the same 2 × 2 grid.
     ''' </summary>
     Public Sub ApplyBindingSettings()
@@ -27,22 +27,22 @@ Partial Friend Module SheetLayout
                 Case Resources2.StringTable.LookupText(106778)
                     ImpositionHelper.DocSubject = "WYZn_wzor"
                     ImpositionHelper.DocKeywords = "szyte"
-                    ImpositionHelper.TotalSheetCount = 90
+                    ImpositionHelper.TileRotation = 90
                 Case Resources2.StringTable.LookupText(106830)
                     ImpositionHelper.DocSubject = "Z_waloryzacja_lewa"
                     ImpositionHelper.DocKeywords = "szyte"
-                    ImpositionHelper.TotalSheetCount = 90
+                    ImpositionHelper.TileRotation = 90
                 Case Resources2.StringTable.LookupText(106882)
                     ImpositionHelper.DocSubject = "Z_waloryzacja_prawa"
                     ImpositionHelper.DocKeywords = "szyte"
-                    ImpositionHelper.TotalSheetCount = 90
+                    ImpositionHelper.TileRotation = 90
                 Case Resources2.StringTable.LookupText(106934)
                     ImpositionHelper.DocSubject = "BLaD_wzor"
                     ImpositionHelper.DocKeywords = "szyte"
-                    ImpositionHelper.TotalSheetCount = 90
+                    ImpositionHelper.TileRotation = 90
                 Case Resources2.StringTable.LookupText(107014)
                     ' When none of the four binding options is ticked, nothing in this case runs.
-                    ' The default colours stay, and DocSubject, DocKeywords and TotalSheetCount
+                    ' The default colours stay, and DocSubject, DocKeywords and TileRotation
                     ' keep whatever they held before this call.
                     If Form_Glowna.ButtonItem_KlejonaAOA.Checked = True Or Form_Glowna.ButtonItem_KlejonaANA.Checked = True Then
                         ' With glued binding the colour pairs run Gold, Goldenrod, SkyBlue,
@@ -55,7 +55,7 @@ Partial Friend Module SheetLayout
                         PaletteColors(6) = Color.SkyBlue
                         PaletteColors(7) = Color.SteelBlue
                         PaletteColors(8) = Color.SteelBlue
-                        ImpositionHelper.TotalSheetCount = 90
+                        ImpositionHelper.TileRotation = 90
                         ImpositionHelper.DocSubject = "KP_wzor_strona_A_a"
                         ImpositionHelper.DocKeywords = "szyte"
                     End If
@@ -71,7 +71,7 @@ Partial Friend Module SheetLayout
                         PaletteColors(6) = Color.SteelBlue
                         PaletteColors(7) = Color.Goldenrod
                         PaletteColors(8) = Color.Goldenrod
-                        ImpositionHelper.TotalSheetCount = 90
+                        ImpositionHelper.TileRotation = 90
                         ImpositionHelper.DocSubject = "KP_wzor_strona_A_a_zesz"
                         ImpositionHelper.DocKeywords = "szyte"
                     End If
@@ -85,7 +85,7 @@ Partial Friend Module SheetLayout
                         PaletteColors(6) = Color.SkyBlue
                         PaletteColors(7) = Color.SteelBlue
                         PaletteColors(8) = Color.SteelBlue
-                        ImpositionHelper.TotalSheetCount = 90
+                        ImpositionHelper.TileRotation = 90
                         ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(115844)
                         ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(115894)
                     End If
@@ -98,7 +98,7 @@ Partial Friend Module SheetLayout
                         PaletteColors(6) = Color.SteelBlue
                         PaletteColors(7) = Color.Goldenrod
                         PaletteColors(8) = Color.Goldenrod
-                        ImpositionHelper.TotalSheetCount = 90
+                        ImpositionHelper.TileRotation = 90
                         ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(115944)
                         ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(115894)
                     End If
@@ -111,19 +111,19 @@ Partial Friend Module SheetLayout
                 Case Resources2.StringTable.LookupText(107198)
                     ImpositionHelper.DocSubject = "WYZn_wp"
                     ImpositionHelper.DocKeywords = "szyte"
-                    ImpositionHelper.TotalSheetCount = 0
+                    ImpositionHelper.TileRotation = 0
                 Case Resources2.StringTable.LookupText(107250)
                     ImpositionHelper.DocSubject = "Z_walory_lewa"
                     ImpositionHelper.DocKeywords = "szyte"
-                    ImpositionHelper.TotalSheetCount = 0
+                    ImpositionHelper.TileRotation = 0
                 Case Resources2.StringTable.LookupText(107302)
                     ImpositionHelper.DocSubject = "Z_walory_prawa"
                     ImpositionHelper.DocKeywords = "szyte"
-                    ImpositionHelper.TotalSheetCount = 0
+                    ImpositionHelper.TileRotation = 0
                 Case Resources2.StringTable.LookupText(107354)
                     ImpositionHelper.DocSubject = "BLaD_wp"
                     ImpositionHelper.DocKeywords = "szyte"
-                    ImpositionHelper.TotalSheetCount = 0
+                    ImpositionHelper.TileRotation = 0
                 Case Resources2.StringTable.LookupText(107434)
                     If Form_Glowna.ButtonItem_KlejonaAOA.Checked = True Or Form_Glowna.ButtonItem_KlejonaANA.Checked = True Then
                         PaletteColors(1) = Color.Gold
@@ -134,7 +134,7 @@ Partial Friend Module SheetLayout
                         PaletteColors(6) = Color.SkyBlue
                         PaletteColors(7) = Color.SteelBlue
                         PaletteColors(8) = Color.SteelBlue
-                        ImpositionHelper.TotalSheetCount = 0
+                        ImpositionHelper.TileRotation = 0
                         ImpositionHelper.DocSubject = "KP_wp_A_a"
                         ImpositionHelper.DocKeywords = "szyte"
                     End If
@@ -147,7 +147,7 @@ Partial Friend Module SheetLayout
                         PaletteColors(6) = Color.SteelBlue
                         PaletteColors(7) = Color.Goldenrod
                         PaletteColors(8) = Color.Goldenrod
-                        ImpositionHelper.TotalSheetCount = 0
+                        ImpositionHelper.TileRotation = 0
                         ImpositionHelper.DocSubject = "KP_wp_A_a_zesz"
                         ImpositionHelper.DocKeywords = "szyte"
                     End If
@@ -161,7 +161,7 @@ Partial Friend Module SheetLayout
                         PaletteColors(6) = Color.SkyBlue
                         PaletteColors(7) = Color.SteelBlue
                         PaletteColors(8) = Color.SteelBlue
-                        ImpositionHelper.TotalSheetCount = 0
+                        ImpositionHelper.TileRotation = 0
                         ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(116604)
                         ' In this mode KwMapa uses the same fixed keyword for both bindings; only
                         ' the subject comes from the string table.
@@ -176,7 +176,7 @@ Partial Friend Module SheetLayout
                         PaletteColors(6) = Color.SteelBlue
                         PaletteColors(7) = Color.Goldenrod
                         PaletteColors(8) = Color.Goldenrod
-                        ImpositionHelper.TotalSheetCount = 0
+                        ImpositionHelper.TileRotation = 0
                         ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(116704)
                         ImpositionHelper.DocKeywords = "szyte_prawa"
                     End If
@@ -190,22 +190,22 @@ Partial Friend Module SheetLayout
                     Case Resources2.StringTable.LookupText(106598)
                         ImpositionHelper.DocSubject = "stron_l"
                         ImpositionHelper.DocKeywords = "szyte"
-                        ImpositionHelper.TotalSheetCount = 90
+                        ImpositionHelper.TileRotation = 90
                     Case Resources2.StringTable.LookupText(106642)
                         ImpositionHelper.DocSubject = "stron_l"
                         ImpositionHelper.DocKeywords = "Podziurkowana_strona"
-                        ImpositionHelper.TotalSheetCount = 90
+                        ImpositionHelper.TileRotation = 90
                     Case Resources2.StringTable.LookupText(106686)
                         ImpositionHelper.DocSubject = "stron_l"
                         ImpositionHelper.DocKeywords = "szyte_lewa"
-                        ImpositionHelper.TotalSheetCount = 90
+                        ImpositionHelper.TileRotation = 90
                     ' This case label is looked up at run time rather than being a constant. If
                     ' the text it returns equals one of the labels above, the earlier case wins
                     ' and this one never runs.
                     Case Resources2.StringTable.LookupText(106730)
                         ImpositionHelper.DocSubject = "stron_l"
                         ImpositionHelper.DocKeywords = "szyte"
-                        ImpositionHelper.TotalSheetCount = 90
+                        ImpositionHelper.TileRotation = 90
                 End Select
             End If
             ' Only ZWĘGLOWE and ZNIESIENIA are handled in this mode. BLaD keeps "BLaD_wp" from the
@@ -215,11 +215,11 @@ Partial Friend Module SheetLayout
                     Case Resources2.StringTable.LookupText(106598)
                         ImpositionHelper.DocSubject = "stron_l"
                         ImpositionHelper.DocKeywords = "Podziurkowana_strona"
-                        ImpositionHelper.TotalSheetCount = 0
+                        ImpositionHelper.TileRotation = 0
                     Case Resources2.StringTable.LookupText(106642)
                         ImpositionHelper.DocSubject = "stron_l"
                         ImpositionHelper.DocKeywords = "szyte_prawa"
-                        ImpositionHelper.TotalSheetCount = 0
+                        ImpositionHelper.TileRotation = 0
                 End Select
             End If
         End If
@@ -243,34 +243,34 @@ Partial Friend Module SheetLayout
                     If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) Then
                         ImpositionHelper.DocSubject = "K_Powielone"
                         ImpositionHelper.DocKeywords = "szyte"
-                        ImpositionHelper.TotalSheetCount = 90
+                        ImpositionHelper.TileRotation = 90
                     End If
                     If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) Then
                         ImpositionHelper.DocSubject = "K_Powielone"
                         ImpositionHelper.DocKeywords = "szyte_lewa"
-                        ImpositionHelper.TotalSheetCount = 0
+                        ImpositionHelper.TileRotation = 0
                     End If
                 Case Resources2.StringTable.LookupText(106642)
                     If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) Then
                         ImpositionHelper.DocSubject = "K_Powielone"
                         ImpositionHelper.DocKeywords = "szyte"
-                        ImpositionHelper.TotalSheetCount = 90
+                        ImpositionHelper.TileRotation = 90
                     End If
                     If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) Then
                         ImpositionHelper.DocSubject = "K_Powielone"
                         ImpositionHelper.DocKeywords = "szyte_prawa"
-                        ImpositionHelper.TotalSheetCount = 0
+                        ImpositionHelper.TileRotation = 0
                     End If
                 Case Resources2.StringTable.LookupText(106686)
                     If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) Then
                         ImpositionHelper.DocSubject = "K_Powielone"
                         ImpositionHelper.DocKeywords = "szyte"
-                        ImpositionHelper.TotalSheetCount = 90
+                        ImpositionHelper.TileRotation = 90
                     End If
                     If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) Then
                         ImpositionHelper.DocSubject = "K_Powielone"
                         ImpositionHelper.DocKeywords = "szyte"
-                        ImpositionHelper.TotalSheetCount = 0
+                        ImpositionHelper.TileRotation = 0
                     End If
             End Select
         End If

@@ -25,7 +25,7 @@ Partial Module SheetLayout
         ActionLabels(3) = DirectCast(My.Forms.Form_Glowna.ButtonX_8, Control).Name
         ActionLabels(4) = DirectCast(My.Forms.Form_Glowna.ButtonX_12, Control).Name
         ActionLabels(5) = DirectCast(My.Forms.Form_Glowna.ButtonX_16, Control).Name
-        Imposition.ImpositionHelper.TotalSheetCount = 90
+        Imposition.ImpositionHelper.TileRotation = 90
         RowCount = 1
         ColumnCount = 1
         ' This runs the 2-page button's click handler. SignatureSize is set to 2 afterwards, so

@@ -231,18 +231,18 @@ Partial Module SheetLayout
         PaletteColors(2) = Color.Gold
 
 
-        ' If ModeName or FoldingSchemeParts(0) matches none of these lookups, TotalSheetCount,
+        ' If ModeName or FoldingSchemeParts(0) matches none of these lookups, TileRotation,
         ' DocSubject and DocKeywords keep their earlier values.
         If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(28476) Then
             Select Case FoldingSchemeParts(0)
                 ' Both settings give the same sheet count and subject. They differ only in the
                 ' keywords.
                 Case Resources2.StringTable.LookupText(106388)
-                    ImpositionHelper.TotalSheetCount = 90
+                    ImpositionHelper.TileRotation = 90
                     ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(110544)
                     ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(110558)
                 Case Resources2.StringTable.LookupText(106464)
-                    ImpositionHelper.TotalSheetCount = 90
+                    ImpositionHelper.TileRotation = 90
                     ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(110544)
                     ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(110572)
             End Select
@@ -251,11 +251,11 @@ Partial Module SheetLayout
         If ImpositionHelper.ModeName = Resources2.StringTable.LookupText(17202) Then
             Select Case FoldingSchemeParts(0)
                 Case Resources2.StringTable.LookupText(106388)
-                    ImpositionHelper.TotalSheetCount = 0
+                    ImpositionHelper.TileRotation = 0
                     ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(110544)
                     ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(110586)
                 Case Resources2.StringTable.LookupText(106464)
-                    ImpositionHelper.TotalSheetCount = 0
+                    ImpositionHelper.TileRotation = 0
                     ImpositionHelper.DocSubject = Resources2.StringTable.LookupText(110544)
                     ImpositionHelper.DocKeywords = Resources2.StringTable.LookupText(110600)
             End Select

@@ -600,7 +600,7 @@ Module SheetPainter
                         Case "NLV"
                             If side = 1 Then SetTurnoverRowValues(18, 0, 18, 0)
                             If side = 2 Then SetTurnoverRowValues(0, 18, 0, 18)
-                            ImpositionHelper.TotalSheetCount = 0
+                            ImpositionHelper.TileRotation = 0
                         Case "NPV"
                             If side = 1 Then SetTurnoverRowValues(18, 18, 18, 18)
                             If side = 2 Then SetTurnoverRowValues(18, 18, 18, 18)

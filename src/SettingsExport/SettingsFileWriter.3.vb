@@ -296,13 +296,13 @@ Partial Module SettingsFileWriter
 
                 ' sztorc zachowany czy zwyczajny kafel
                 'kafel obrócony o 0 lub 180 stopni
-                If ImpositionHelper.TotalSheetCount = 0 Or ImpositionHelper.TotalSheetCount = 180 Then
+                If ImpositionHelper.TileRotation = 0 Or ImpositionHelper.TileRotation = 180 Then
 
                     ImpositionHelper.LeftGutterMm = SheetLayout.RowCount * ImpositionHelper.SpacingG + (2 * ImpositionHelper.GripOffsetA) + FadeLevel
                     ImpositionHelper.TopGutterMm = SheetLayout.ColumnCount * ImpositionHelper.SpacingH + (ImpositionHelper.MarginTopA + ImpositionHelper.GripOffsetB) + FadeSpeed
                 End If
                 ' At 90 or 270 the pitches swap, so rows use SpacingH and columns use SpacingG.
-                If ImpositionHelper.TotalSheetCount = 90 Or ImpositionHelper.TotalSheetCount = 270 Then
+                If ImpositionHelper.TileRotation = 90 Or ImpositionHelper.TileRotation = 270 Then
 
                     ImpositionHelper.LeftGutterMm = SheetLayout.RowCount * ImpositionHelper.SpacingH + (2 * ImpositionHelper.GripOffsetA) + FadeLevel
                     ImpositionHelper.TopGutterMm = SheetLayout.ColumnCount * ImpositionHelper.SpacingG + (ImpositionHelper.GripOffsetB + ImpositionHelper.MarginTopA) + FadeSpeed
