@@ -200,8 +200,8 @@ Module ImpositionHelper
     Public PageIndexA As Integer
     Public PageIndexB As Integer
     Public PageIndexC As Integer
-    Public PdfVersionText As String
-    Public PdfProducerText As String
+    Public OutputFileName As String
+    Public OutputDirectory As String
     Public SheetCountA As Integer
     Public SheetCountB As Integer
     Public PaletteColors(25) As Color

@@ -113,15 +113,15 @@ Partial Public Class Form_Glowna
                 ' jesli jakis plik jest zaladowany
                 For ImpositionHelper.PageIndexA = 0 To tabela.RowCount - 1
                     If tabela.Item(6, ImpositionHelper.PageIndexA).Value <> "" And tabela.Item(17, ImpositionHelper.PageIndexA).Value = 0 Then
-                        ImpositionHelper.PdfVersionText = System.IO.Path.GetFileName(tabela.Item(6, ImpositionHelper.PageIndexA).Value)
-                        ImpositionHelper.PdfProducerText = System.IO.Path.GetDirectoryName(tabela.Item(6, ImpositionHelper.PageIndexA).Value)
+                        ImpositionHelper.OutputFileName = System.IO.Path.GetFileName(tabela.Item(6, ImpositionHelper.PageIndexA).Value)
+                        ImpositionHelper.OutputDirectory = System.IO.Path.GetDirectoryName(tabela.Item(6, ImpositionHelper.PageIndexA).Value)
                         Exit For
                     End If
                 Next
             Else
-                ' Only the name is cleared for an empty table; PdfProducerText keeps its earlier
+                ' Only the name is cleared for an empty table; OutputDirectory keeps its earlier
                 ' value.
-                ImpositionHelper.PdfVersionText = ""
+                ImpositionHelper.OutputFileName = ""
             End If
 
             SettingsFileWriter.DetailLevel = Resources2.StringTable.LookupText(118998)
@@ -131,8 +131,8 @@ Partial Public Class Form_Glowna
 
                 If SettingsFileWriter.DetailLevel = Resources2.StringTable.LookupText(118998) Or SettingsFileWriter.DetailLevel = Resources2.StringTable.LookupText(118316) Or SettingsFileWriter.DetailLevel = Resources2.StringTable.LookupText(118980) Or SettingsFileWriter.DetailLevel = Resources2.StringTable.LookupText(118536) Then
 
-                    SaveFileDialog1.FileName = ImpositionHelper.PdfVersionText
-                    SaveFileDialog1.InitialDirectory = ImpositionHelper.PdfProducerText
+                    SaveFileDialog1.FileName = ImpositionHelper.OutputFileName
+                    SaveFileDialog1.InitialDirectory = ImpositionHelper.OutputDirectory
                     ' With OverwritePrompt False the dialog does not ask before an existing file
                     ' is chosen.
                     SaveFileDialog1.OverwritePrompt = False
@@ -149,8 +149,8 @@ Partial Public Class Form_Glowna
 
             If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then
 
-                SaveFileDialog1.FileName = ImpositionHelper.PdfVersionText
-                SaveFileDialog1.InitialDirectory = ImpositionHelper.PdfProducerText
+                SaveFileDialog1.FileName = ImpositionHelper.OutputFileName
+                SaveFileDialog1.InitialDirectory = ImpositionHelper.OutputDirectory
                 SaveFileDialog1.OverwritePrompt = False
 
             End If
@@ -216,13 +216,13 @@ Partial Public Class Form_Glowna
                     End If
                     SettingsFileWriter.IsLoaded = False
                     ' These defaults replace whatever the mode branch above put into the dialog.
-                    SaveFileDialog1.FileName = ImpositionHelper.PdfVersionText
-                    SaveFileDialog1.InitialDirectory = ImpositionHelper.PdfProducerText
+                    SaveFileDialog1.FileName = ImpositionHelper.OutputFileName
+                    SaveFileDialog1.InitialDirectory = ImpositionHelper.OutputDirectory
                     SaveFileDialog1.OverwritePrompt = False
                     If SaveFileDialog1.ShowDialog = DialogResult.OK Then
-                        ' From here PdfVersionText holds the full path chosen in the dialog, not
+                        ' From here OutputFileName holds the full path chosen in the dialog, not
                         ' the bare file name set earlier.
-                        ImpositionHelper.PdfVersionText = SaveFileDialog1.FileName
+                        ImpositionHelper.OutputFileName = SaveFileDialog1.FileName
 
                         Form_PasekWykonaj.ShowDialog()
                     End If
@@ -238,11 +238,11 @@ Partial Public Class Form_Glowna
                     ObliczIloscGenerowanychPlikow()
 
 
-                    SaveFileDialog1.FileName = ImpositionHelper.PdfVersionText
-                    SaveFileDialog1.InitialDirectory = ImpositionHelper.PdfProducerText
+                    SaveFileDialog1.FileName = ImpositionHelper.OutputFileName
+                    SaveFileDialog1.InitialDirectory = ImpositionHelper.OutputDirectory
                     SaveFileDialog1.OverwritePrompt = False
                     If SaveFileDialog1.ShowDialog = DialogResult.OK Then
-                        ImpositionHelper.PdfVersionText = SaveFileDialog1.FileName
+                        ImpositionHelper.OutputFileName = SaveFileDialog1.FileName
 
                         Form_PasekWykonaj.ShowDialog()
                     End If
@@ -314,7 +314,7 @@ Partial Public Class Form_Glowna
                 If bw1 And bw_frez_1 And bw_fizol_1 Then
 
                     If SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                        ImpositionHelper.PdfVersionText = SaveFileDialog1.FileName
+                        ImpositionHelper.OutputFileName = SaveFileDialog1.FileName
 
                         SettingsFileWriter.IsLoaded = False
                         ' The cursor is put back to Default only when ShowPreview is False after

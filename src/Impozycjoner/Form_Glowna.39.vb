@@ -372,8 +372,8 @@ Partial Public Class Form_Glowna
 
                 If DGW_ListaPlikowI(6, ImpositionHelper.PageIndexA).Value <> "" And DGW_ListaPlikowI(17, ImpositionHelper.PageIndexA).Value = 0 Then
 
-                    ImpositionHelper.PdfVersionText = Path.GetFileName(DGW_ListaPlikowI(6, ImpositionHelper.PageIndexA).Value)
-                    ImpositionHelper.PdfProducerText = Path.GetDirectoryName(DGW_ListaPlikowI(6, ImpositionHelper.PageIndexA).Value)
+                    ImpositionHelper.OutputFileName = Path.GetFileName(DGW_ListaPlikowI(6, ImpositionHelper.PageIndexA).Value)
+                    ImpositionHelper.OutputDirectory = Path.GetDirectoryName(DGW_ListaPlikowI(6, ImpositionHelper.PageIndexA).Value)
 
                     Exit While
 
@@ -384,7 +384,7 @@ Partial Public Class Form_Glowna
 
             End While
         Else
-            ImpositionHelper.PdfVersionText = ""
+            ImpositionHelper.OutputFileName = ""
         End If
 
         ' The default save name is set only in the "Pliki_kol" open mode.
@@ -393,8 +393,8 @@ Partial Public Class Form_Glowna
             If SettingsFileWriter.DetailLevel = Resources2.StringTable.LookupText(118316) Then
                 'Ustawia domyślną nazwę i sciezke dla zapisu plików
 
-                SaveFileDialog1.FileName = ImpositionHelper.PdfVersionText
-                SaveFileDialog1.InitialDirectory = ImpositionHelper.PdfProducerText 'ścieżka pliku źródłowego
+                SaveFileDialog1.FileName = ImpositionHelper.OutputFileName
+                SaveFileDialog1.InitialDirectory = ImpositionHelper.OutputDirectory 'ścieżka pliku źródłowego
                 SaveFileDialog1.OverwritePrompt = False
 
             End If
@@ -473,7 +473,7 @@ Partial Public Class Form_Glowna
         If SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
 
             'Nadaje parametry Old_Name - to jest nazwa z której generuje nazwy będące sekwencjami.
-            ImpositionHelper.PdfVersionText = SaveFileDialog1.FileName
+            ImpositionHelper.OutputFileName = SaveFileDialog1.FileName
 
             ' Generation runs only when a save name has been confirmed. Cancelling skips straight
             ' to the restore steps.

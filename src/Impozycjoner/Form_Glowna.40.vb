@@ -639,22 +639,22 @@ Partial Public Class Form_Glowna
                 ' holds a path and whose column 17 is 0. If no row matches, both values keep
                 ' whatever they held before.
                 If DGW_ListaPlikowI.Item(6, ImpositionHelper.PageIndexA).Value <> "" And DGW_ListaPlikowI.Item(17, ImpositionHelper.PageIndexA).Value = 0 Then
-                    ImpositionHelper.PdfVersionText = System.IO.Path.GetFileName(DGW_ListaPlikowI.Item(6, ImpositionHelper.PageIndexA).Value)
-                    ImpositionHelper.PdfProducerText = System.IO.Path.GetDirectoryName(DGW_ListaPlikowI.Item(6, ImpositionHelper.PageIndexA).Value)
+                    ImpositionHelper.OutputFileName = System.IO.Path.GetFileName(DGW_ListaPlikowI.Item(6, ImpositionHelper.PageIndexA).Value)
+                    ImpositionHelper.OutputDirectory = System.IO.Path.GetDirectoryName(DGW_ListaPlikowI.Item(6, ImpositionHelper.PageIndexA).Value)
                     Exit For
                 End If
             Next
         Else
             ' With an empty grid there is no default file name.
-            ImpositionHelper.PdfVersionText = ""
+            ImpositionHelper.OutputFileName = ""
         End If
         ' Save-dialog defaults are only prepared in EXOS104 mode; otherwise the dialog keeps its
         ' earlier values. Grid runs propose the first matching file's name and folder, and
         ' data-file runs propose the path returned by ProcessInputFile.
         If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
             If SettingsFileWriter.DetailLevel = Resources2.StringTable.LookupText(118316) Then
-                SaveFileDialog1.FileName = ImpositionHelper.PdfVersionText
-                SaveFileDialog1.InitialDirectory = ImpositionHelper.PdfProducerText
+                SaveFileDialog1.FileName = ImpositionHelper.OutputFileName
+                SaveFileDialog1.InitialDirectory = ImpositionHelper.OutputDirectory
                 ' The dialog will not ask before an existing file is chosen.
                 SaveFileDialog1.OverwritePrompt = False
             End If
@@ -738,9 +738,9 @@ Partial Public Class Form_Glowna
 
 
         ' Cancelling the save dialog skips generation but still runs the restore steps below. The
-        ' chosen path replaces PdfVersionText.
+        ' chosen path replaces OutputFileName.
         If SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
-            ImpositionHelper.PdfVersionText = SaveFileDialog1.FileName
+            ImpositionHelper.OutputFileName = SaveFileDialog1.FileName
             Form_PasekWykonaj.ShowDialog()
         End If
 

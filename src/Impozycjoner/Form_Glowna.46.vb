@@ -139,25 +139,25 @@ Partial Public Class Form_Glowna
                         ' Finds the first row with a path in column 6 and 0 in column 17. Its file
                         ' name and folder are offered in the save dialog.
                         If DGW_ListaPlikowI.Item(6, ImpositionHelper.PageIndexA).Value <> "" And DGW_ListaPlikowI.Item(17, ImpositionHelper.PageIndexA).Value = 0 Then
-                            ImpositionHelper.PdfVersionText = System.IO.Path.GetFileName(DGW_ListaPlikowI.Item(6, ImpositionHelper.PageIndexA).Value)
-                            ImpositionHelper.PdfProducerText = System.IO.Path.GetDirectoryName(DGW_ListaPlikowI.Item(6, ImpositionHelper.PageIndexA).Value)
+                            ImpositionHelper.OutputFileName = System.IO.Path.GetFileName(DGW_ListaPlikowI.Item(6, ImpositionHelper.PageIndexA).Value)
+                            ImpositionHelper.OutputDirectory = System.IO.Path.GetDirectoryName(DGW_ListaPlikowI.Item(6, ImpositionHelper.PageIndexA).Value)
                             Exit For
                         End If
                     Next
                 Else
-                    ' Only the file name is cleared here. PdfProducerText keeps whatever folder it
+                    ' Only the file name is cleared here. OutputDirectory keeps whatever folder it
                     ' had before.
-                    ImpositionHelper.PdfVersionText = ""
+                    ImpositionHelper.OutputFileName = ""
                 End If
 
-                SaveFileDialog1.FileName = ImpositionHelper.PdfVersionText
-                SaveFileDialog1.InitialDirectory = ImpositionHelper.PdfProducerText
+                SaveFileDialog1.FileName = ImpositionHelper.OutputFileName
+                SaveFileDialog1.InitialDirectory = ImpositionHelper.OutputDirectory
                 ' Choosing an existing file is accepted with no overwrite question.
                 SaveFileDialog1.OverwritePrompt = False
                 If SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
-                    ' From here PdfVersionText holds the full output path, not the name of the
+                    ' From here OutputFileName holds the full output path, not the name of the
                     ' source file.
-                    ImpositionHelper.PdfVersionText = SaveFileDialog1.FileName
+                    ImpositionHelper.OutputFileName = SaveFileDialog1.FileName
 
                     Form_PasekWykonaj.ShowDialog()
 

@@ -199,11 +199,11 @@ Partial Public Class Form_PasekWykonaj
 
 
             If Form_Glowna.ChB_UsunAll.Value = True And Form_Glowna.ChB_UsunAll.Enabled = False Then
-                nazwa_usun_all = IO.Path.GetDirectoryName(Imposition.ImpositionHelper.PdfVersionText)
+                nazwa_usun_all = IO.Path.GetDirectoryName(Imposition.ImpositionHelper.OutputFileName)
             End If
 
             If Form_Glowna.ChB_UsunAll.Value = False Then
-                nazwa_usun_all = IO.Path.GetDirectoryName(Imposition.ImpositionHelper.PdfVersionText)
+                nazwa_usun_all = IO.Path.GetDirectoryName(Imposition.ImpositionHelper.OutputFileName)
             End If
 
             ' The name is made of the source name, columns, rows, columns × rows, the mode tag,
@@ -211,26 +211,26 @@ Partial Public Class Form_PasekWykonaj
             ' rows gives 2, 3 and 6.
             If Form_Glowna.ButtonX_DwustronnyPelnyB.Checked = True Then
                 'nazwa pliku wyjscowego (zadrukowany podklad)
-                Imposition.ImpositionHelper.ProgressMessage = nazwa_usun_all & "\" & IO.Path.GetFileNameWithoutExtension(Imposition.ImpositionHelper.PdfVersionText) & "_" & Messages.txtW & Imposition.ImpositionHelper.UsageColumns & Messages.txtK & Imposition.ImpositionHelper.UsageRows & Messages.txtR & Imposition.ImpositionHelper.UsageColumns * Imposition.ImpositionHelper.UsageRows & Messages.txtDPB & "_" & Strings.Left(Messages.txtArkusz, 1).ToUpper & Komplet_do_nazwy & Messages.txtS.ToLower & ImpoLoop & il_fraza & ".PDF"
+                Imposition.ImpositionHelper.ProgressMessage = nazwa_usun_all & "\" & IO.Path.GetFileNameWithoutExtension(Imposition.ImpositionHelper.OutputFileName) & "_" & Messages.txtW & Imposition.ImpositionHelper.UsageColumns & Messages.txtK & Imposition.ImpositionHelper.UsageRows & Messages.txtR & Imposition.ImpositionHelper.UsageColumns * Imposition.ImpositionHelper.UsageRows & Messages.txtDPB & "_" & Strings.Left(Messages.txtArkusz, 1).ToUpper & Komplet_do_nazwy & Messages.txtS.ToLower & ImpoLoop & il_fraza & ".PDF"
             End If
             If Form_Glowna.ButtonX_DwustronnyPelnyC.Checked = True Then
                 'nazwa pliku wyjscowego (zadrukowany podklad)
-                Imposition.ImpositionHelper.ProgressMessage = nazwa_usun_all & "\" & IO.Path.GetFileNameWithoutExtension(Imposition.ImpositionHelper.PdfVersionText) & "_" & Messages.txtW & Imposition.ImpositionHelper.UsageColumns & Messages.txtK & Imposition.ImpositionHelper.UsageRows & Messages.txtR & Imposition.ImpositionHelper.UsageColumns * Imposition.ImpositionHelper.UsageRows & Messages.txtDPC & "_" & Strings.Left(Messages.txtArkusz, 1).ToUpper & Komplet_do_nazwy & Messages.txtS.ToLower & ImpoLoop & il_fraza & ".PDF"
+                Imposition.ImpositionHelper.ProgressMessage = nazwa_usun_all & "\" & IO.Path.GetFileNameWithoutExtension(Imposition.ImpositionHelper.OutputFileName) & "_" & Messages.txtW & Imposition.ImpositionHelper.UsageColumns & Messages.txtK & Imposition.ImpositionHelper.UsageRows & Messages.txtR & Imposition.ImpositionHelper.UsageColumns * Imposition.ImpositionHelper.UsageRows & Messages.txtDPC & "_" & Strings.Left(Messages.txtArkusz, 1).ToUpper & Komplet_do_nazwy & Messages.txtS.ToLower & ImpoLoop & il_fraza & ".PDF"
             End If
             ' One-sided names carry no side number.
             If Form_Glowna.ButtonX_Jednostronny.Checked = True Then
                 'nazwa pliku wyjscowego (zadrukowany podklad)
-                Imposition.ImpositionHelper.ProgressMessage = nazwa_usun_all & "\" & IO.Path.GetFileNameWithoutExtension(Imposition.ImpositionHelper.PdfVersionText) & "_" & Messages.txtW & Imposition.ImpositionHelper.UsageColumns & Messages.txtK & Imposition.ImpositionHelper.UsageRows & Messages.txtR & Imposition.ImpositionHelper.UsageColumns * Imposition.ImpositionHelper.UsageRows & Messages.txtJ & "_" & Strings.Left(Messages.txtArkusz, 1).ToUpper & Komplet_do_nazwy & il_fraza & ".PDF"
+                Imposition.ImpositionHelper.ProgressMessage = nazwa_usun_all & "\" & IO.Path.GetFileNameWithoutExtension(Imposition.ImpositionHelper.OutputFileName) & "_" & Messages.txtW & Imposition.ImpositionHelper.UsageColumns & Messages.txtK & Imposition.ImpositionHelper.UsageRows & Messages.txtR & Imposition.ImpositionHelper.UsageColumns * Imposition.ImpositionHelper.UsageRows & Messages.txtJ & "_" & Strings.Left(Messages.txtArkusz, 1).ToUpper & Komplet_do_nazwy & il_fraza & ".PDF"
             End If
 
 
             If Form_Glowna.ButtonX_DwustronnyNiepelnyB.Checked = True Then
                 'nazwa pliku wyjscowego (zadrukowany podklad)
                 If Form_Glowna.ChB_Cyfra_DodajParzysta.Enabled = True And Form_Glowna.ChB_Cyfra_DodajParzysta.Value = True Then
-                    Imposition.ImpositionHelper.ProgressMessage = nazwa_usun_all & "\" & IO.Path.GetFileNameWithoutExtension(Imposition.ImpositionHelper.PdfVersionText) & "_" & Messages.txtW & Imposition.ImpositionHelper.UsageColumns & Messages.txtK & Imposition.ImpositionHelper.UsageRows & Messages.txtR & Imposition.ImpositionHelper.UsageColumns * Imposition.ImpositionHelper.UsageRows & Messages.txtDNB & "_" & Strings.Left(Messages.txtArkusz, 1).ToUpper & Komplet_do_nazwy & Messages.txtNs & ImpoLoop & il_fraza & ".PDF"
+                    Imposition.ImpositionHelper.ProgressMessage = nazwa_usun_all & "\" & IO.Path.GetFileNameWithoutExtension(Imposition.ImpositionHelper.OutputFileName) & "_" & Messages.txtW & Imposition.ImpositionHelper.UsageColumns & Messages.txtK & Imposition.ImpositionHelper.UsageRows & Messages.txtR & Imposition.ImpositionHelper.UsageColumns * Imposition.ImpositionHelper.UsageRows & Messages.txtDNB & "_" & Strings.Left(Messages.txtArkusz, 1).ToUpper & Komplet_do_nazwy & Messages.txtNs & ImpoLoop & il_fraza & ".PDF"
                 Else
                     ' Without the added even side, the side number is always "1".
-                    Imposition.ImpositionHelper.ProgressMessage = nazwa_usun_all & "\" & IO.Path.GetFileNameWithoutExtension(Imposition.ImpositionHelper.PdfVersionText) & "_" & Messages.txtW & Imposition.ImpositionHelper.UsageColumns & Messages.txtK & Imposition.ImpositionHelper.UsageRows & Messages.txtR & Imposition.ImpositionHelper.UsageColumns * Imposition.ImpositionHelper.UsageRows & Messages.txtDNB & "_" & Strings.Left(Messages.txtArkusz, 1).ToUpper & Komplet_do_nazwy & Messages.txtNs & "1" & il_fraza & ".PDF"
+                    Imposition.ImpositionHelper.ProgressMessage = nazwa_usun_all & "\" & IO.Path.GetFileNameWithoutExtension(Imposition.ImpositionHelper.OutputFileName) & "_" & Messages.txtW & Imposition.ImpositionHelper.UsageColumns & Messages.txtK & Imposition.ImpositionHelper.UsageRows & Messages.txtR & Imposition.ImpositionHelper.UsageColumns * Imposition.ImpositionHelper.UsageRows & Messages.txtDNB & "_" & Strings.Left(Messages.txtArkusz, 1).ToUpper & Komplet_do_nazwy & Messages.txtNs & "1" & il_fraza & ".PDF"
                 End If
 
             End If
@@ -238,16 +238,16 @@ Partial Public Class Form_PasekWykonaj
             If Form_Glowna.ButtonX_DwustronnyNiepelnyC.Checked = True Then
                 'nazwa pliku wyjscowego (zadrukowany podklad)
                 If Form_Glowna.ChB_Cyfra_DodajParzysta.Enabled = True And Form_Glowna.ChB_Cyfra_DodajParzysta.Value = True Then
-                    Imposition.ImpositionHelper.ProgressMessage = nazwa_usun_all & "\" & IO.Path.GetFileNameWithoutExtension(Imposition.ImpositionHelper.PdfVersionText) & "_" & Messages.txtW & Imposition.ImpositionHelper.UsageColumns & Messages.txtK & Imposition.ImpositionHelper.UsageRows & Messages.txtR & Imposition.ImpositionHelper.UsageColumns * Imposition.ImpositionHelper.UsageRows & Messages.txtDNC & "_" & Strings.Left(Messages.txtArkusz, 1).ToUpper & Komplet_do_nazwy & Messages.txtNs & ImpoLoop & il_fraza & ".PDF"
+                    Imposition.ImpositionHelper.ProgressMessage = nazwa_usun_all & "\" & IO.Path.GetFileNameWithoutExtension(Imposition.ImpositionHelper.OutputFileName) & "_" & Messages.txtW & Imposition.ImpositionHelper.UsageColumns & Messages.txtK & Imposition.ImpositionHelper.UsageRows & Messages.txtR & Imposition.ImpositionHelper.UsageColumns * Imposition.ImpositionHelper.UsageRows & Messages.txtDNC & "_" & Strings.Left(Messages.txtArkusz, 1).ToUpper & Komplet_do_nazwy & Messages.txtNs & ImpoLoop & il_fraza & ".PDF"
                 Else
-                    Imposition.ImpositionHelper.ProgressMessage = nazwa_usun_all & "\" & IO.Path.GetFileNameWithoutExtension(Imposition.ImpositionHelper.PdfVersionText) & "_" & Messages.txtW & Imposition.ImpositionHelper.UsageColumns & Messages.txtK & Imposition.ImpositionHelper.UsageRows & Messages.txtR & Imposition.ImpositionHelper.UsageColumns * Imposition.ImpositionHelper.UsageRows & Messages.txtDNC & "_" & Strings.Left(Messages.txtArkusz, 1).ToUpper & Komplet_do_nazwy & Messages.txtNs & "1" & il_fraza & ".PDF"
+                    Imposition.ImpositionHelper.ProgressMessage = nazwa_usun_all & "\" & IO.Path.GetFileNameWithoutExtension(Imposition.ImpositionHelper.OutputFileName) & "_" & Messages.txtW & Imposition.ImpositionHelper.UsageColumns & Messages.txtK & Imposition.ImpositionHelper.UsageRows & Messages.txtR & Imposition.ImpositionHelper.UsageColumns * Imposition.ImpositionHelper.UsageRows & Messages.txtDNC & "_" & Strings.Left(Messages.txtArkusz, 1).ToUpper & Komplet_do_nazwy & Messages.txtNs & "1" & il_fraza & ".PDF"
                 End If
 
 
             End If
 
             ' The source folder is passed to the preview generator.
-            Dim tmps As String = IO.Path.GetDirectoryName(Imposition.ImpositionHelper.PdfVersionText)
+            Dim tmps As String = IO.Path.GetDirectoryName(Imposition.ImpositionHelper.OutputFileName)
 
             Me.Refresh()
 

@@ -61,11 +61,11 @@ Partial Public Class Form_PasekWykonaj
         End If
 
         If Form_Glowna.ChB_UsunAll.Value = True And Form_Glowna.ChB_UsunAll.Enabled = False Then
-            ZapisanoDo = System.IO.Path.GetDirectoryName(ImpositionHelper.PdfVersionText)
+            ZapisanoDo = System.IO.Path.GetDirectoryName(ImpositionHelper.OutputFileName)
         End If
 
         If Form_Glowna.ChB_UsunAll.Value = False Then
-            ZapisanoDo = System.IO.Path.GetDirectoryName(ImpositionHelper.PdfVersionText)
+            ZapisanoDo = System.IO.Path.GetDirectoryName(ImpositionHelper.OutputFileName)
         End If
 
         Dim opis_rotacja As String = ""
@@ -77,11 +77,11 @@ Partial Public Class Form_PasekWykonaj
 
         ' The output name is the target folder, the source name, the column and row counts with
         ' their product, the sheet letter plus file number, an optional phrase and ".pdf".
-        ImpositionHelper.ProgressMessage = ZapisanoDo & "\" & System.IO.Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & Messages.txtSpacja & Messages.txtW & CType(ImpositionHelper.UsageColumns, String) & _
+        ImpositionHelper.ProgressMessage = ZapisanoDo & "\" & System.IO.Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & Messages.txtSpacja & Messages.txtW & CType(ImpositionHelper.UsageColumns, String) & _
         Messages.txtK & CType(ImpositionHelper.UsageRows, String) & Messages.txtR & CType(ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows, String) & Messages.txtJ & Messages.txtSpacja & _
         Strings.Left(Messages.txtArkusz, 1).ToUpper() & aktualny_plik & opis_rotacja & Messages.txtRozszerzeniePDF
 
-        Dim nazwa_podfolderu As String = System.IO.Path.GetDirectoryName(ImpositionHelper.PdfVersionText)
+        Dim nazwa_podfolderu As String = System.IO.Path.GetDirectoryName(ImpositionHelper.OutputFileName)
 
         ' This repeats until the output file can be created. It stops early once FileLocked is
         ' set, and that case is handled just below.

@@ -36,19 +36,19 @@ Partial Public Class Form_PasekWykonaj
             ' several are checked, the last one wins.
             If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
                 If Form_Glowna.ButtonX_DwustronnyPelnyB.Checked Then
-                    p_txt2 = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & "_" & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtDPB & p_txt & ".pdf"
+                    p_txt2 = Path.GetDirectoryName(ImpositionHelper.OutputFileName) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & "_" & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtDPB & p_txt & ".pdf"
                 End If
                 If Form_Glowna.ButtonX_DwustronnyPelnyC.Checked Then
-                    p_txt2 = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & "_" & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtDPC & p_txt & ".pdf"
+                    p_txt2 = Path.GetDirectoryName(ImpositionHelper.OutputFileName) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & "_" & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtDPC & p_txt & ".pdf"
                 End If
                 If Form_Glowna.ButtonX_Jednostronny.Checked Then
-                    p_txt2 = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & "_" & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtJ & p_txt & ".pdf"
+                    p_txt2 = Path.GetDirectoryName(ImpositionHelper.OutputFileName) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & "_" & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtJ & p_txt & ".pdf"
                 End If
                 If Form_Glowna.ButtonX_DwustronnyNiepelnyB.Checked Then
-                    p_txt2 = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & "_" & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtDNB & p_txt & ".pdf"
+                    p_txt2 = Path.GetDirectoryName(ImpositionHelper.OutputFileName) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & "_" & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtDNB & p_txt & ".pdf"
                 End If
                 If Form_Glowna.ButtonX_DwustronnyNiepelnyC.Checked Then
-                    p_txt2 = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & "_" & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtDNC & p_txt & ".pdf"
+                    p_txt2 = Path.GetDirectoryName(ImpositionHelper.OutputFileName) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & "_" & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtDNC & p_txt & ".pdf"
                 End If
             End If
 
@@ -57,38 +57,38 @@ Partial Public Class Form_PasekWykonaj
             If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then
 
                 If Form_Glowna.ButtonItem_KlejonaAOA.Checked Then
-                    p_txt2 = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & "_" & SheetLayout.SignatureSize & Messages.txtK_AOA & p_txt & ".pdf"
+                    p_txt2 = Path.GetDirectoryName(ImpositionHelper.OutputFileName) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & "_" & SheetLayout.SignatureSize & Messages.txtK_AOA & p_txt & ".pdf"
                 End If
                 If Form_Glowna.ButtonItem_KlejonaANA.Checked Then
-                    p_txt2 = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & "_" & SheetLayout.SignatureSize & Messages.txtK_ANA & p_txt & ".pdf"
+                    p_txt2 = Path.GetDirectoryName(ImpositionHelper.OutputFileName) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & "_" & SheetLayout.SignatureSize & Messages.txtK_ANA & p_txt & ".pdf"
                 End If
                 If Form_Glowna.ButtonItem_ZeszytowaAWA.Checked Then
-                    p_txt2 = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & "_" & SheetLayout.SignatureSize & Messages.txtZ_AWA & p_txt & ".pdf"
+                    p_txt2 = Path.GetDirectoryName(ImpositionHelper.OutputFileName) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & "_" & SheetLayout.SignatureSize & Messages.txtZ_AWA & p_txt & ".pdf"
                 End If
                 If Form_Glowna.ButtonItem_ZeszytowaANA.Checked Then
-                    p_txt2 = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & "_" & SheetLayout.SignatureSize & Messages.txtZ_ANA & p_txt & ".pdf"
+                    p_txt2 = Path.GetDirectoryName(ImpositionHelper.OutputFileName) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & "_" & SheetLayout.SignatureSize & Messages.txtZ_ANA & p_txt & ".pdf"
                 End If
                 If Form_Glowna.ButtonItem_SzytoKlejona.Checked Then
                     ' This matches the digital variant below except for the number between the two
                     ' looked-up texts, which is RetryCount here and Counter there.
-                    p_txt2 = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & "_" & SheetLayout.SignatureSize & Messages.txtSymbol_SK & Resources2.StringTable.LookupText(55920) & SettingsFileWriter.RetryCount & Resources2.StringTable.LookupText(26946) & p_txt & ".pdf"
+                    p_txt2 = Path.GetDirectoryName(ImpositionHelper.OutputFileName) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & "_" & SheetLayout.SignatureSize & Messages.txtSymbol_SK & Resources2.StringTable.LookupText(55920) & SettingsFileWriter.RetryCount & Resources2.StringTable.LookupText(26946) & p_txt & ".pdf"
                 End If
 
 
                 If Form_Glowna.ButtonItem_StronyPowielone.Checked Then
-                    p_txt2 = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & "_" & SheetLayout.SignatureSize & Messages.txtK_SP & p_txt & ".pdf"
+                    p_txt2 = Path.GetDirectoryName(ImpositionHelper.OutputFileName) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & "_" & SheetLayout.SignatureSize & Messages.txtK_SP & p_txt & ".pdf"
                 End If
 
                 If Form_Glowna.ButtonItem_KartyPowieloneK.Checked Then
-                    p_txt2 = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & "_" & SheetLayout.SignatureSize & Messages.txtK_KP & p_txt & ".pdf"
+                    p_txt2 = Path.GetDirectoryName(ImpositionHelper.OutputFileName) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & "_" & SheetLayout.SignatureSize & Messages.txtK_KP & p_txt & ".pdf"
                 End If
 
                 If Form_Glowna.ButtonItem_KartyPowielone.Checked Then
-                    p_txt2 = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & "_" & SheetLayout.SignatureSize & Messages.txtZ_KP & p_txt & ".pdf"
+                    p_txt2 = Path.GetDirectoryName(ImpositionHelper.OutputFileName) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & "_" & SheetLayout.SignatureSize & Messages.txtZ_KP & p_txt & ".pdf"
                 End If
 
                 If Form_Glowna.ButtonItem_SzytoKlejonaCyfra.Checked Then
-                    p_txt2 = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & "_" & SheetLayout.SignatureSize & Messages.txtSymbol_SK & Resources2.StringTable.LookupText(55920) & SettingsFileWriter.Counter & Resources2.StringTable.LookupText(26946) & p_txt & ".pdf"
+                    p_txt2 = Path.GetDirectoryName(ImpositionHelper.OutputFileName) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & "_" & SheetLayout.SignatureSize & Messages.txtSymbol_SK & Resources2.StringTable.LookupText(55920) & SettingsFileWriter.Counter & Resources2.StringTable.LookupText(26946) & p_txt & ".pdf"
                 End If
 
             End If
@@ -579,55 +579,55 @@ Partial Public Class Form_PasekWykonaj
                     ' wins. No summary path is built in this mode, and l is not written.
                     If ImpositionHelper.SingleCutMode Then
                         If GridLabelModule.ShowSideBorders Then
-                            _outputPathFirst = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & "_" & Messages.txtKreator.ToUpper() & Resources2.StringTable.LookupText(26952) & Messages.txtDPB & p_txt20 & ".pdf"
+                            _outputPathFirst = Path.GetDirectoryName(ImpositionHelper.OutputFileName) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & "_" & Messages.txtKreator.ToUpper() & Resources2.StringTable.LookupText(26952) & Messages.txtDPB & p_txt20 & ".pdf"
                         End If
                         If GridLabelModule.ExtraLayerEnabledB Then
-                            _outputPathFirst = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & "_" & Messages.txtKreator.ToUpper() & Resources2.StringTable.LookupText(26952) & Messages.txtDPC & p_txt20 & ".pdf"
+                            _outputPathFirst = Path.GetDirectoryName(ImpositionHelper.OutputFileName) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & "_" & Messages.txtKreator.ToUpper() & Resources2.StringTable.LookupText(26952) & Messages.txtDPC & p_txt20 & ".pdf"
                         End If
                         If GridLabelModule.HasBottomBorder Then
-                            _outputPathFirst = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & "_" & Messages.txtKreator.ToUpper() & Resources2.StringTable.LookupText(26952) & Messages.txtJ & p_txt20 & ".pdf"
+                            _outputPathFirst = Path.GetDirectoryName(ImpositionHelper.OutputFileName) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & "_" & Messages.txtKreator.ToUpper() & Resources2.StringTable.LookupText(26952) & Messages.txtJ & p_txt20 & ".pdf"
                         End If
                         If GridLabelModule.IsEnabledByDefault Then
-                            _outputPathFirst = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & "_" & Messages.txtKreator.ToUpper() & Resources2.StringTable.LookupText(26952) & Messages.txtDNB & p_txt20 & ".pdf"
+                            _outputPathFirst = Path.GetDirectoryName(ImpositionHelper.OutputFileName) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & "_" & Messages.txtKreator.ToUpper() & Resources2.StringTable.LookupText(26952) & Messages.txtDNB & p_txt20 & ".pdf"
                         End If
                         If GridLabelModule.ShowRowBorders Then
-                            _outputPathFirst = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & "_" & Messages.txtKreator.ToUpper() & Resources2.StringTable.LookupText(26952) & Messages.txtDNC & p_txt20 & ".pdf"
+                            _outputPathFirst = Path.GetDirectoryName(ImpositionHelper.OutputFileName) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & "_" & Messages.txtKreator.ToUpper() & Resources2.StringTable.LookupText(26952) & Messages.txtDNC & p_txt20 & ".pdf"
                         End If
                     End If
 
                     If Not ImpositionHelper.SingleCutMode Then
                         If Form_Glowna.ButtonX_DwustronnyPelnyB.Checked Then
-                            _outputPathFirst = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & "_" & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtDPB & p_txt20 & ".pdf"
+                            _outputPathFirst = Path.GetDirectoryName(ImpositionHelper.OutputFileName) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & "_" & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtDPB & p_txt20 & ".pdf"
                         End If
                         If Form_Glowna.ButtonX_DwustronnyPelnyC.Checked Then
-                            _outputPathFirst = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & "_" & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtDPC & p_txt20 & ".pdf"
+                            _outputPathFirst = Path.GetDirectoryName(ImpositionHelper.OutputFileName) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & "_" & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtDPC & p_txt20 & ".pdf"
                         End If
                         If Form_Glowna.ButtonX_Jednostronny.Checked Then
-                            _outputPathFirst = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & "_" & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtJ & p_txt20 & ".pdf"
+                            _outputPathFirst = Path.GetDirectoryName(ImpositionHelper.OutputFileName) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & "_" & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtJ & p_txt20 & ".pdf"
                         End If
                         If Form_Glowna.ButtonX_DwustronnyNiepelnyB.Checked Then
-                            _outputPathFirst = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & "_" & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtDNB & p_txt20 & ".pdf"
+                            _outputPathFirst = Path.GetDirectoryName(ImpositionHelper.OutputFileName) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & "_" & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtDNB & p_txt20 & ".pdf"
                         End If
                         If Form_Glowna.ButtonX_DwustronnyNiepelnyC.Checked Then
-                            _outputPathFirst = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & "_" & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtDNC & p_txt20 & ".pdf"
+                            _outputPathFirst = Path.GetDirectoryName(ImpositionHelper.OutputFileName) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & "_" & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtDNC & p_txt20 & ".pdf"
                         End If
 
                         ' This is the same name as the imposed output but with the summary phrase,
                         ' so both files sit side by side in the source folder.
                         If Form_Glowna.ButtonX_DwustronnyPelnyB.Checked Then
-                            _outputPathSecond = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & "_" & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtDPB & p_txt21 & ".pdf"
+                            _outputPathSecond = Path.GetDirectoryName(ImpositionHelper.OutputFileName) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & "_" & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtDPB & p_txt21 & ".pdf"
                         End If
                         If Form_Glowna.ButtonX_DwustronnyPelnyC.Checked Then
-                            _outputPathSecond = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & "_" & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtDPC & p_txt21 & ".pdf"
+                            _outputPathSecond = Path.GetDirectoryName(ImpositionHelper.OutputFileName) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & "_" & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtDPC & p_txt21 & ".pdf"
                         End If
                         If Form_Glowna.ButtonX_Jednostronny.Checked Then
-                            _outputPathSecond = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & "_" & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtJ & p_txt21 & ".pdf"
+                            _outputPathSecond = Path.GetDirectoryName(ImpositionHelper.OutputFileName) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & "_" & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtJ & p_txt21 & ".pdf"
                         End If
                         If Form_Glowna.ButtonX_DwustronnyNiepelnyB.Checked Then
-                            _outputPathSecond = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & "_" & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtDNB & p_txt21 & ".pdf"
+                            _outputPathSecond = Path.GetDirectoryName(ImpositionHelper.OutputFileName) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & "_" & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtDNB & p_txt21 & ".pdf"
                         End If
                         If Form_Glowna.ButtonX_DwustronnyNiepelnyC.Checked Then
-                            _outputPathSecond = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & "_" & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtDNC & p_txt21 & ".pdf"
+                            _outputPathSecond = Path.GetDirectoryName(ImpositionHelper.OutputFileName) & "\" & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & "_" & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtDNC & p_txt21 & ".pdf"
                         End If
                     End If
 
@@ -777,11 +777,11 @@ Partial Public Class Form_PasekWykonaj
                         End If
 
                         Do
-                        Loop While Not ImpositionHelper.CanCreateOutputFile(IO.Path.Combine(IO.Path.GetDirectoryName(ImpositionHelper.PdfVersionText), IO.Path.GetFileName(ImpositionHelper.ButtonNameCache(ImpositionHelper.LoopIndex))))
+                        Loop While Not ImpositionHelper.CanCreateOutputFile(IO.Path.Combine(IO.Path.GetDirectoryName(ImpositionHelper.OutputFileName), IO.Path.GetFileName(ImpositionHelper.ButtonNameCache(ImpositionHelper.LoopIndex))))
 
 
-                        If IO.File.Exists(Path.Combine(IO.Path.GetDirectoryName(ImpositionHelper.PdfVersionText), IO.Path.GetFileName(ImpositionHelper.ButtonNameCache(ImpositionHelper.LoopIndex)))) Then
-                            IO.File.Delete(Path.Combine(IO.Path.GetDirectoryName(ImpositionHelper.PdfVersionText), IO.Path.GetFileName(ImpositionHelper.ButtonNameCache(ImpositionHelper.LoopIndex))))
+                        If IO.File.Exists(Path.Combine(IO.Path.GetDirectoryName(ImpositionHelper.OutputFileName), IO.Path.GetFileName(ImpositionHelper.ButtonNameCache(ImpositionHelper.LoopIndex)))) Then
+                            IO.File.Delete(Path.Combine(IO.Path.GetDirectoryName(ImpositionHelper.OutputFileName), IO.Path.GetFileName(ImpositionHelper.ButtonNameCache(ImpositionHelper.LoopIndex))))
                         End If
                         If SettingsFileWriter.IsLoaded = False And Form_Glowna.RB_TrybOffsetowy.Value = False And Form_Glowna.sb_DodajSummary.Enabled = True And Form_Glowna.sb_DodajSummary.Value = True And SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
                             If IO.File.Exists(ImpositionHelper.natemat(ImpositionHelper.LoopIndex)) Then
@@ -804,19 +804,19 @@ Partial Public Class Form_PasekWykonaj
                 ' folder, and any file there with the same name is deleted first. The move is
                 ' skipped when the file already sits there, and ProgressMessage is updated so the
                 ' moved file is the one opened.
-                If ImpositionHelper.ButtonNameCache(1) <> Path.Combine(Path.GetDirectoryName(ImpositionHelper.PdfVersionText), Path.GetFileName(ImpositionHelper.ButtonNameCache(1))) Then
+                If ImpositionHelper.ButtonNameCache(1) <> Path.Combine(Path.GetDirectoryName(ImpositionHelper.OutputFileName), Path.GetFileName(ImpositionHelper.ButtonNameCache(1))) Then
                     Try
                         Do
-                        Loop While Not ImpositionHelper.CanCreateOutputFile(Path.Combine(Path.GetDirectoryName(ImpositionHelper.PdfVersionText), Path.GetFileName(ImpositionHelper.ButtonNameCache(1))))
+                        Loop While Not ImpositionHelper.CanCreateOutputFile(Path.Combine(Path.GetDirectoryName(ImpositionHelper.OutputFileName), Path.GetFileName(ImpositionHelper.ButtonNameCache(1))))
 
 
-                        If IO.File.Exists(Path.Combine(Path.GetDirectoryName(ImpositionHelper.PdfVersionText), Path.GetFileName(ImpositionHelper.ButtonNameCache(1)))) Then
-                            IO.File.Delete(Path.Combine(Path.GetDirectoryName(ImpositionHelper.PdfVersionText), Path.GetFileName(ImpositionHelper.ButtonNameCache(1))))
+                        If IO.File.Exists(Path.Combine(Path.GetDirectoryName(ImpositionHelper.OutputFileName), Path.GetFileName(ImpositionHelper.ButtonNameCache(1)))) Then
+                            IO.File.Delete(Path.Combine(Path.GetDirectoryName(ImpositionHelper.OutputFileName), Path.GetFileName(ImpositionHelper.ButtonNameCache(1))))
                         End If
 
-                        IO.File.Move(ImpositionHelper.ButtonNameCache(1), Path.Combine(Path.GetDirectoryName(ImpositionHelper.PdfVersionText), Path.GetFileName(ImpositionHelper.ButtonNameCache(1))))
+                        IO.File.Move(ImpositionHelper.ButtonNameCache(1), Path.Combine(Path.GetDirectoryName(ImpositionHelper.OutputFileName), Path.GetFileName(ImpositionHelper.ButtonNameCache(1))))
 
-                        ImpositionHelper.ProgressMessage = Path.Combine(Path.GetDirectoryName(ImpositionHelper.PdfVersionText), Path.GetFileName(ImpositionHelper.ButtonNameCache(1)))
+                        ImpositionHelper.ProgressMessage = Path.Combine(Path.GetDirectoryName(ImpositionHelper.OutputFileName), Path.GetFileName(ImpositionHelper.ButtonNameCache(1)))
 
                     Catch ex As Exception
                     End Try
@@ -829,17 +829,17 @@ Partial Public Class Form_PasekWykonaj
             If SettingsFileWriter.IsLoaded = False And Form_Glowna.RB_TrybOffsetowy.Value = False And Form_Glowna.sb_DodajSummary.Enabled = True And Form_Glowna.sb_DodajSummary.Value = True And SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) And ImpositionHelper.ButtonNameCache.Length - 1 = 1 Then
                 ' A single summary file is moved into the source folder in the same way. This runs
                 ' whether or not ChB_UsunAll is set.
-                If ImpositionHelper.natemat(1) <> Path.Combine(Path.GetDirectoryName(ImpositionHelper.PdfVersionText), Path.GetFileName(ImpositionHelper.natemat(1))) Then
+                If ImpositionHelper.natemat(1) <> Path.Combine(Path.GetDirectoryName(ImpositionHelper.OutputFileName), Path.GetFileName(ImpositionHelper.natemat(1))) Then
                     Try
 
                         Do
-                        Loop While Not ImpositionHelper.CanCreateOutputFile(Path.Combine(Path.GetDirectoryName(ImpositionHelper.PdfVersionText), Path.GetFileName(ImpositionHelper.natemat(1))))
+                        Loop While Not ImpositionHelper.CanCreateOutputFile(Path.Combine(Path.GetDirectoryName(ImpositionHelper.OutputFileName), Path.GetFileName(ImpositionHelper.natemat(1))))
 
 
-                        If IO.File.Exists(Path.Combine(Path.GetDirectoryName(ImpositionHelper.PdfVersionText), Path.GetFileName(ImpositionHelper.natemat(1)))) Then
-                            IO.File.Delete(Path.Combine(Path.GetDirectoryName(ImpositionHelper.PdfVersionText), Path.GetFileName(ImpositionHelper.natemat(1))))
+                        If IO.File.Exists(Path.Combine(Path.GetDirectoryName(ImpositionHelper.OutputFileName), Path.GetFileName(ImpositionHelper.natemat(1)))) Then
+                            IO.File.Delete(Path.Combine(Path.GetDirectoryName(ImpositionHelper.OutputFileName), Path.GetFileName(ImpositionHelper.natemat(1))))
                         End If
-                        IO.File.Move(ImpositionHelper.natemat(1), Path.Combine(Path.GetDirectoryName(ImpositionHelper.PdfVersionText), Path.GetFileName(ImpositionHelper.natemat(1))))
+                        IO.File.Move(ImpositionHelper.natemat(1), Path.Combine(Path.GetDirectoryName(ImpositionHelper.OutputFileName), Path.GetFileName(ImpositionHelper.natemat(1))))
 
                     Catch ex As Exception
                     End Try

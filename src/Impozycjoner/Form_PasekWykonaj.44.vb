@@ -176,7 +176,7 @@ Namespace Impozycjoner
                     skladX = ""
                 End If
 
-                _outputPathFirst = System.IO.Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & "\" & System.IO.Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & " - " & txtSygn & fraza & ".pdf"
+                _outputPathFirst = System.IO.Path.GetDirectoryName(ImpositionHelper.OutputFileName) & "\" & System.IO.Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & " - " & txtSygn & fraza & ".pdf"
 
                 'proponowana nazwa pliku - auto
                 ImpositionHelper.ErrorMessage = nrs_
@@ -195,17 +195,17 @@ Namespace Impozycjoner
                 ' Otherwise it is the folder of the source PDF.
                 If Form_Glowna.ChB_UsunAll.Value = True And Form_Glowna.ChB_UsunAll.Enabled = True Then nazwaPliku = SettingsFileWriter.BasePath & "\"
 
-                If Form_Glowna.ChB_UsunAll.Value = True And Form_Glowna.ChB_UsunAll.Enabled = False Then nazwaPliku = System.IO.Path.GetDirectoryName(ImpositionHelper.PdfVersionText)
-                If Form_Glowna.ChB_UsunAll.Value = False Then nazwaPliku = System.IO.Path.GetDirectoryName(ImpositionHelper.PdfVersionText)
+                If Form_Glowna.ChB_UsunAll.Value = True And Form_Glowna.ChB_UsunAll.Enabled = False Then nazwaPliku = System.IO.Path.GetDirectoryName(ImpositionHelper.OutputFileName)
+                If Form_Glowna.ChB_UsunAll.Value = False Then nazwaPliku = System.IO.Path.GetDirectoryName(ImpositionHelper.OutputFileName)
 
                 ' Suffix of the name: the set type for non-brutto sets; for brutto sets, the pass
                 ' number when an even page is added, otherwise "n".
                 If ileS <> ComBox_Komplet.brutto Then
-                    ImpositionHelper.ProgressMessage = nazwaPliku & "\" & System.IO.Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & " - " & txtSygn & " - " & skladX & Resources2.StringTable.LookupText(47044) & ImpositionHelper.ErrorMessage & txtS.ToLower & ileS & fraza & ".pdf"
+                    ImpositionHelper.ProgressMessage = nazwaPliku & "\" & System.IO.Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & " - " & txtSygn & " - " & skladX & Resources2.StringTable.LookupText(47044) & ImpositionHelper.ErrorMessage & txtS.ToLower & ileS & fraza & ".pdf"
                 ElseIf Form_Glowna.ChB_Cyfra_DodajParzysta.Enabled = True And Form_Glowna.ChB_Cyfra_DodajParzysta.Value = True Then
-                    ImpositionHelper.ProgressMessage = nazwaPliku & "\" & System.IO.Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & " - " & txtSygn & " - " & skladX & Resources2.StringTable.LookupText(47044) & ImpositionHelper.ErrorMessage & txtS.ToLower & _currentIndex & fraza & ".pdf"
+                    ImpositionHelper.ProgressMessage = nazwaPliku & "\" & System.IO.Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & " - " & txtSygn & " - " & skladX & Resources2.StringTable.LookupText(47044) & ImpositionHelper.ErrorMessage & txtS.ToLower & _currentIndex & fraza & ".pdf"
                 Else
-                    ImpositionHelper.ProgressMessage = nazwaPliku & "\" & System.IO.Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & " - " & txtSygn & " - " & skladX & Resources2.StringTable.LookupText(47044) & ImpositionHelper.ErrorMessage & txtS.ToLower & "n" & fraza & ".pdf"
+                    ImpositionHelper.ProgressMessage = nazwaPliku & "\" & System.IO.Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & " - " & txtSygn & " - " & skladX & Resources2.StringTable.LookupText(47044) & ImpositionHelper.ErrorMessage & txtS.ToLower & "n" & fraza & ".pdf"
                 End If
 
                 Form_Glowna.aktualny_preview = SettingsFileWriter.BasePath & "\strona_tmp_" & _currentIndex & ".pdf"

@@ -216,31 +216,31 @@ Partial Public Class Form_PasekWykonaj
                     ' last matching If decides the path.
                     If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then
                         If Form_Glowna.ButtonItem_KlejonaAOA.Checked = True Then
-                            _outputPathFirst = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & gap_katalog & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & " " & SheetLayout.SignatureSize & Messages.txtK_AOA & fraza_pliku & ".pdf"
+                            _outputPathFirst = Path.GetDirectoryName(ImpositionHelper.OutputFileName) & gap_katalog & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & " " & SheetLayout.SignatureSize & Messages.txtK_AOA & fraza_pliku & ".pdf"
                         End If
                         If Form_Glowna.ButtonItem_KlejonaANA.Checked = True Then
-                            _outputPathFirst = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & gap_katalog & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & " " & SheetLayout.SignatureSize & Messages.txtK_ANA & fraza_pliku & ".pdf"
+                            _outputPathFirst = Path.GetDirectoryName(ImpositionHelper.OutputFileName) & gap_katalog & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & " " & SheetLayout.SignatureSize & Messages.txtK_ANA & fraza_pliku & ".pdf"
                         End If
                         If Form_Glowna.ButtonItem_ZeszytowaAWA.Checked = True Then
-                            _outputPathFirst = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & gap_katalog & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & " " & SheetLayout.SignatureSize & Messages.txtZ_AWA & fraza_pliku & ".pdf"
+                            _outputPathFirst = Path.GetDirectoryName(ImpositionHelper.OutputFileName) & gap_katalog & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & " " & SheetLayout.SignatureSize & Messages.txtZ_AWA & fraza_pliku & ".pdf"
                         End If
                         If Form_Glowna.ButtonItem_ZeszytowaANA.Checked = True Then
-                            _outputPathFirst = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & gap_katalog & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & " " & SheetLayout.SignatureSize & Messages.txtZ_ANA & fraza_pliku & ".pdf"
+                            _outputPathFirst = Path.GetDirectoryName(ImpositionHelper.OutputFileName) & gap_katalog & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & " " & SheetLayout.SignatureSize & Messages.txtZ_ANA & fraza_pliku & ".pdf"
                         End If
                         If Form_Glowna.ButtonItem_SzytoKlejona.Checked = True Then
-                            _outputPathFirst = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & gap_katalog & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & " " & SheetLayout.SignatureSize & Messages.txtSymbol_SK & SettingsFileWriter.RetryCount & fraza_pliku & ".pdf"
+                            _outputPathFirst = Path.GetDirectoryName(ImpositionHelper.OutputFileName) & gap_katalog & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & " " & SheetLayout.SignatureSize & Messages.txtSymbol_SK & SettingsFileWriter.RetryCount & fraza_pliku & ".pdf"
                         End If
                         If Form_Glowna.ButtonItem_StronyPowielone.Checked = True Then
-                            _outputPathFirst = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & gap_katalog & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & " " & SheetLayout.SignatureSize & Messages.txtK_SP & fraza_pliku & ".pdf"
+                            _outputPathFirst = Path.GetDirectoryName(ImpositionHelper.OutputFileName) & gap_katalog & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & " " & SheetLayout.SignatureSize & Messages.txtK_SP & fraza_pliku & ".pdf"
                         End If
                         If Form_Glowna.ButtonItem_KartyPowieloneK.Checked = True Then
-                            _outputPathFirst = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & gap_katalog & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & " " & SheetLayout.SignatureSize & Messages.txtK_KP & fraza_pliku & ".pdf"
+                            _outputPathFirst = Path.GetDirectoryName(ImpositionHelper.OutputFileName) & gap_katalog & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & " " & SheetLayout.SignatureSize & Messages.txtK_KP & fraza_pliku & ".pdf"
                         End If
                         If Form_Glowna.ButtonItem_KartyPowielone.Checked = True Then
-                            _outputPathFirst = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & gap_katalog & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & " " & SheetLayout.SignatureSize & Messages.txtZ_KP & fraza_pliku & ".pdf"
+                            _outputPathFirst = Path.GetDirectoryName(ImpositionHelper.OutputFileName) & gap_katalog & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & " " & SheetLayout.SignatureSize & Messages.txtZ_KP & fraza_pliku & ".pdf"
                         End If
                         If Form_Glowna.ButtonItem_SzytoKlejonaCyfra.Checked = True Then
-                            _outputPathFirst = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) & gap_katalog & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & " " & SheetLayout.SignatureSize & Messages.txtSymbol_SK & SettingsFileWriter.Counter & fraza_pliku & ".pdf"
+                            _outputPathFirst = Path.GetDirectoryName(ImpositionHelper.OutputFileName) & gap_katalog & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & " " & SheetLayout.SignatureSize & Messages.txtSymbol_SK & SettingsFileWriter.Counter & fraza_pliku & ".pdf"
                         End If
                     End If
                     ImpositionHelper.ErrorMessage = Colh
@@ -262,24 +262,24 @@ Partial Public Class Form_PasekWykonaj
                         TrimBOX = SettingsFileWriter.BasePath & gap_katalog
                     End If
                     If Form_Glowna.ChB_UsunAll.Value = True And Form_Glowna.ChB_UsunAll.Enabled = False Then
-                        TrimBOX = Path.GetDirectoryName(ImpositionHelper.PdfVersionText)
+                        TrimBOX = Path.GetDirectoryName(ImpositionHelper.OutputFileName)
                     End If
                     If Form_Glowna.ChB_UsunAll.Value = False Then
-                        TrimBOX = Path.GetDirectoryName(ImpositionHelper.PdfVersionText)
+                        TrimBOX = Path.GetDirectoryName(ImpositionHelper.OutputFileName)
                     End If
                     ' File name: source name, binding suffix, padded numbers, then the signature
                     ' name. A two-pass "WAT" row gets the pass number (1 or 2) instead of its
                     ' name, so the two passes do not overwrite each other.
                     If Nazwa_Colh <> "WAT" Then
-                        ImpositionHelper.ProgressMessage = TrimBOX & gap_katalog & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & " " & ColhORG & " " & ColhSaddla & ImpositionHelper.ErrorMessage & Messages.txtS.ToLower & Nazwa_Colh & fraza & ".pdf"
+                        ImpositionHelper.ProgressMessage = TrimBOX & gap_katalog & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & " " & ColhORG & " " & ColhSaddla & ImpositionHelper.ErrorMessage & Messages.txtS.ToLower & Nazwa_Colh & fraza & ".pdf"
                     Else
                         If Form_Glowna.ChB_Cyfra_DodajParzysta.Enabled = True And Form_Glowna.ChB_Cyfra_DodajParzysta.Value = True Then
-                            ImpositionHelper.ProgressMessage = TrimBOX & gap_katalog & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & " " & ColhORG & " " & ColhSaddla & ImpositionHelper.ErrorMessage & Messages.txtS.ToLower & _currentIndex & fraza & ".pdf"
+                            ImpositionHelper.ProgressMessage = TrimBOX & gap_katalog & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & " " & ColhORG & " " & ColhSaddla & ImpositionHelper.ErrorMessage & Messages.txtS.ToLower & _currentIndex & fraza & ".pdf"
                         Else
-                            ImpositionHelper.ProgressMessage = TrimBOX & gap_katalog & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & " " & ColhORG & " " & ColhSaddla & ImpositionHelper.ErrorMessage & Messages.txtS.ToLower & "" & fraza & ".pdf"
+                            ImpositionHelper.ProgressMessage = TrimBOX & gap_katalog & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & " " & ColhORG & " " & ColhSaddla & ImpositionHelper.ErrorMessage & Messages.txtS.ToLower & "" & fraza & ".pdf"
                         End If
                     End If
-                    Dim gc_katalog = Path.GetDirectoryName(ImpositionHelper.PdfVersionText)
+                    Dim gc_katalog = Path.GetDirectoryName(ImpositionHelper.OutputFileName)
                     ' Repeats the check until the helper reports that the output path can be
                     ' created. There is no delay or limit between tries, so the loop only ends
                     ' when CanCreateOutputFile returns True.

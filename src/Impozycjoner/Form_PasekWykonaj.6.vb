@@ -72,10 +72,10 @@ Partial Public Class Form_PasekWykonaj
             ścieżka_podzielone_pliki = SettingsFileWriter.BasePath & StringTable.LookupText(55724)
         End If
         If Form_Glowna.ChB_UsunAll.Value = True And Form_Glowna.ChB_UsunAll.Enabled = False Then
-            ścieżka_podzielone_pliki = System.IO.Path.GetDirectoryName(ImpositionHelper.PdfVersionText)
+            ścieżka_podzielone_pliki = System.IO.Path.GetDirectoryName(ImpositionHelper.OutputFileName)
         End If
         If Form_Glowna.ChB_UsunAll.Value = False Then
-            ścieżka_podzielone_pliki = System.IO.Path.GetDirectoryName(ImpositionHelper.PdfVersionText)
+            ścieżka_podzielone_pliki = System.IO.Path.GetDirectoryName(ImpositionHelper.OutputFileName)
         End If
 
 
@@ -92,13 +92,13 @@ Partial Public Class Form_PasekWykonaj
             Else
                 fraza = ""
             End If
-            ImpositionHelper.ProgressMessage = ścieżka_podzielone_pliki & "\" & System.IO.Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & "_" & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtJ & "_" & Strings.Left(Messages.txtArkusz, 1).ToUpper & aktualny_plik & fraza & ".txt"
+            ImpositionHelper.ProgressMessage = ścieżka_podzielone_pliki & "\" & System.IO.Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & "_" & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtJ & "_" & Strings.Left(Messages.txtArkusz, 1).ToUpper & aktualny_plik & fraza & ".txt"
 
 
         End If
 
         Dim ścieżka As String
-        ścieżka = System.IO.Path.GetDirectoryName(ImpositionHelper.PdfVersionText)
+        ścieżka = System.IO.Path.GetDirectoryName(ImpositionHelper.OutputFileName)
 
 
 

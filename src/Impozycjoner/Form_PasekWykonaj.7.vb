@@ -244,31 +244,31 @@ start_paczki_kreator:
             End If
 
             If GridLabelModule.ShowSideBorders = True Then
-                ImpositionHelper.ProgressMessage = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) + "\" + Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) + " - " + Messages.txtKreator.ToUpper + " - " + Messages.txtDPB + " - " + Messages.txtS.ToLower + CStr(iii) + dodaj_fraza + ".txt"
+                ImpositionHelper.ProgressMessage = Path.GetDirectoryName(ImpositionHelper.OutputFileName) + "\" + Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) + " - " + Messages.txtKreator.ToUpper + " - " + Messages.txtDPB + " - " + Messages.txtS.ToLower + CStr(iii) + dodaj_fraza + ".txt"
             End If
 
             If GridLabelModule.ExtraLayerEnabledB = True Then
-                ImpositionHelper.ProgressMessage = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) + "\" + Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) + " - " + Messages.txtKreator.ToUpper + " - " + Messages.txtDPC + " - " + Messages.txtS.ToLower + CStr(iii) + dodaj_fraza + ".txt"
+                ImpositionHelper.ProgressMessage = Path.GetDirectoryName(ImpositionHelper.OutputFileName) + "\" + Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) + " - " + Messages.txtKreator.ToUpper + " - " + Messages.txtDPC + " - " + Messages.txtS.ToLower + CStr(iii) + dodaj_fraza + ".txt"
             End If
 
             If GridLabelModule.HasBottomBorder = True Then
-                ImpositionHelper.ProgressMessage = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) + "\" + Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) + " - " + Messages.txtKreator.ToUpper + " - " + Messages.txtJ + dodaj_fraza + ".txt"
+                ImpositionHelper.ProgressMessage = Path.GetDirectoryName(ImpositionHelper.OutputFileName) + "\" + Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) + " - " + Messages.txtKreator.ToUpper + " - " + Messages.txtJ + dodaj_fraza + ".txt"
             End If
 
             If GridLabelModule.IsEnabledByDefault = True Then
                 'rob DP_OW tylko dla miejsca z cyfra jak DP_cyfra
                 If Form_Glowna.ChB_Cyfra_DodajParzysta.Enabled = True And Form_Glowna.ChB_Cyfra_DodajParzysta.Value = True Then
-                    ImpositionHelper.ProgressMessage = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) + "\" + Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) + " - " + Messages.txtKreator.ToUpper + " - " + Messages.txtDNB + " - " + Messages.txtNs + CStr(iii) + dodaj_fraza + ".txt"
+                    ImpositionHelper.ProgressMessage = Path.GetDirectoryName(ImpositionHelper.OutputFileName) + "\" + Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) + " - " + Messages.txtKreator.ToUpper + " - " + Messages.txtDNB + " - " + Messages.txtNs + CStr(iii) + dodaj_fraza + ".txt"
                 Else
-                    ImpositionHelper.ProgressMessage = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) + "\" + Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) + " - " + Messages.txtKreator.ToUpper + " - " + Messages.txtDNB + " - " + Messages.txtNs + StringTable.LookupText(118354) + dodaj_fraza + ".txt"
+                    ImpositionHelper.ProgressMessage = Path.GetDirectoryName(ImpositionHelper.OutputFileName) + "\" + Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) + " - " + Messages.txtKreator.ToUpper + " - " + Messages.txtDNB + " - " + Messages.txtNs + StringTable.LookupText(118354) + dodaj_fraza + ".txt"
                 End If
             End If
 
             If GridLabelModule.ShowRowBorders = True Then
                 If Form_Glowna.ChB_Cyfra_DodajParzysta.Enabled = True And Form_Glowna.ChB_Cyfra_DodajParzysta.Value = True Then
-                    ImpositionHelper.ProgressMessage = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) + "\" + Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) + " - " + Messages.txtKreator.ToUpper + " - " + Messages.txtDNC + " - " + Messages.txtNs + CStr(iii) + dodaj_fraza + ".txt"
+                    ImpositionHelper.ProgressMessage = Path.GetDirectoryName(ImpositionHelper.OutputFileName) + "\" + Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) + " - " + Messages.txtKreator.ToUpper + " - " + Messages.txtDNC + " - " + Messages.txtNs + CStr(iii) + dodaj_fraza + ".txt"
                 Else
-                    ImpositionHelper.ProgressMessage = Path.GetDirectoryName(ImpositionHelper.PdfVersionText) + "\" + Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) + " - " + Messages.txtKreator.ToUpper + " - " + Messages.txtDNC + " - " + Messages.txtNs + StringTable.LookupText(118354) + dodaj_fraza + ".txt"
+                    ImpositionHelper.ProgressMessage = Path.GetDirectoryName(ImpositionHelper.OutputFileName) + "\" + Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) + " - " + Messages.txtKreator.ToUpper + " - " + Messages.txtDNC + " - " + Messages.txtNs + StringTable.LookupText(118354) + dodaj_fraza + ".txt"
                 End If
             End If
 

@@ -130,19 +130,19 @@ Partial Public Class Form_PasekWykonaj
             ' matches, ProgressMessage keeps its earlier value.
             If GridLabelModule.ShowSideBorders Then
 
-                ImpositionHelper.ProgressMessage = IO.Path.GetDirectoryName(ImpositionHelper.PdfVersionText) + "\" + IO.Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) + "-" + Messages.txtKreator.ToUpper + "-" + Messages.txtDPB + "-" & Messages.txtS.ToLower & paczka_idx & ustawiona_fraza & ".pdf"
+                ImpositionHelper.ProgressMessage = IO.Path.GetDirectoryName(ImpositionHelper.OutputFileName) + "\" + IO.Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) + "-" + Messages.txtKreator.ToUpper + "-" + Messages.txtDPB + "-" & Messages.txtS.ToLower & paczka_idx & ustawiona_fraza & ".pdf"
 
             End If
 
             If GridLabelModule.ExtraLayerEnabledB Then
 
-                ImpositionHelper.ProgressMessage = IO.Path.GetDirectoryName(ImpositionHelper.PdfVersionText) + "\" + IO.Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) + "-" + Messages.txtKreator.ToUpper + "-" + Messages.txtDPC + "-" & Messages.txtS.ToLower & paczka_idx & ustawiona_fraza & ".pdf"
+                ImpositionHelper.ProgressMessage = IO.Path.GetDirectoryName(ImpositionHelper.OutputFileName) + "\" + IO.Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) + "-" + Messages.txtKreator.ToUpper + "-" + Messages.txtDPC + "-" & Messages.txtS.ToLower & paczka_idx & ustawiona_fraza & ".pdf"
 
             End If
 
             If GridLabelModule.HasBottomBorder Then
 
-                ImpositionHelper.ProgressMessage = IO.Path.GetDirectoryName(ImpositionHelper.PdfVersionText) + "\" + IO.Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) + "-" + Messages.txtKreator.ToUpper + "-" + Messages.txtJ + ustawiona_fraza & ".pdf"
+                ImpositionHelper.ProgressMessage = IO.Path.GetDirectoryName(ImpositionHelper.OutputFileName) + "\" + IO.Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) + "-" + Messages.txtKreator.ToUpper + "-" + Messages.txtJ + ustawiona_fraza & ".pdf"
 
             End If
 
@@ -150,12 +150,12 @@ Partial Public Class Form_PasekWykonaj
 
                 If Form_Glowna.ChB_Cyfra_DodajParzysta.Enabled = True And Form_Glowna.ChB_Cyfra_DodajParzysta.Value = True Then
 
-                    ImpositionHelper.ProgressMessage = IO.Path.GetDirectoryName(ImpositionHelper.PdfVersionText) + "\" + IO.Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) + "-" + Messages.txtKreator.ToUpper + "-" + Messages.txtDNB + "-" + Messages.txtNs & paczka_idx & ustawiona_fraza & ".pdf"
+                    ImpositionHelper.ProgressMessage = IO.Path.GetDirectoryName(ImpositionHelper.OutputFileName) + "\" + IO.Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) + "-" + Messages.txtKreator.ToUpper + "-" + Messages.txtDNB + "-" + Messages.txtNs & paczka_idx & ustawiona_fraza & ".pdf"
 
                 Else
 
                     ' A single-sided job gets "x" where two-sided jobs get the pass number.
-                    ImpositionHelper.ProgressMessage = IO.Path.GetDirectoryName(ImpositionHelper.PdfVersionText) + "\" + IO.Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) + "-" + Messages.txtKreator.ToUpper + "-" + Messages.txtDNB + "-" + Messages.txtNs & "x" & ustawiona_fraza & ".pdf"
+                    ImpositionHelper.ProgressMessage = IO.Path.GetDirectoryName(ImpositionHelper.OutputFileName) + "\" + IO.Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) + "-" + Messages.txtKreator.ToUpper + "-" + Messages.txtDNB + "-" + Messages.txtNs & "x" & ustawiona_fraza & ".pdf"
 
                 End If
 
@@ -165,11 +165,11 @@ Partial Public Class Form_PasekWykonaj
 
                 If Form_Glowna.ChB_Cyfra_DodajParzysta.Enabled = True And Form_Glowna.ChB_Cyfra_DodajParzysta.Value = True Then
 
-                    ImpositionHelper.ProgressMessage = IO.Path.GetDirectoryName(ImpositionHelper.PdfVersionText) + "\" + IO.Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) + "-" + Messages.txtKreator.ToUpper + "-" + Messages.txtDNC + "-" + Messages.txtNs & paczka_idx & ustawiona_fraza & ".pdf"
+                    ImpositionHelper.ProgressMessage = IO.Path.GetDirectoryName(ImpositionHelper.OutputFileName) + "\" + IO.Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) + "-" + Messages.txtKreator.ToUpper + "-" + Messages.txtDNC + "-" + Messages.txtNs & paczka_idx & ustawiona_fraza & ".pdf"
 
                 Else
 
-                    ImpositionHelper.ProgressMessage = IO.Path.GetDirectoryName(ImpositionHelper.PdfVersionText) + "\" + IO.Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) + "-" + Messages.txtKreator.ToUpper + "-" + Messages.txtDNC + "-" + Messages.txtNs & "x" & ustawiona_fraza & ".pdf"
+                    ImpositionHelper.ProgressMessage = IO.Path.GetDirectoryName(ImpositionHelper.OutputFileName) + "\" + IO.Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) + "-" + Messages.txtKreator.ToUpper + "-" + Messages.txtDNC + "-" + Messages.txtNs & "x" & ustawiona_fraza & ".pdf"
 
                 End If
 
@@ -177,7 +177,7 @@ Partial Public Class Form_PasekWykonaj
 
             ' Taken from the source PDF before the IsLoaded path replaces the output name, so
             ' previews go beside the source file.
-            Dim katalog_pdf As String = IO.Path.GetDirectoryName(ImpositionHelper.PdfVersionText)
+            Dim katalog_pdf As String = IO.Path.GetDirectoryName(ImpositionHelper.OutputFileName)
 
             If SettingsFileWriter.IsLoaded Then
 

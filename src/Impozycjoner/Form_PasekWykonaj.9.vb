@@ -102,27 +102,27 @@ Partial Public Class Form_PasekWykonaj
                 Sciezka_DPBC = SettingsFileWriter.BasePath & StringTable.LookupText(55724)
             End If
             If Form_Glowna.ChB_UsunAll.Value = True And Form_Glowna.ChB_UsunAll.Enabled = False Then
-                Sciezka_DPBC = Path.GetDirectoryName(ImpositionHelper.PdfVersionText)
+                Sciezka_DPBC = Path.GetDirectoryName(ImpositionHelper.OutputFileName)
             End If
 
             If Form_Glowna.ChB_UsunAll.Value = False Then
-                Sciezka_DPBC = Path.GetDirectoryName(ImpositionHelper.PdfVersionText)
+                Sciezka_DPBC = Path.GetDirectoryName(ImpositionHelper.OutputFileName)
             End If
 
             ' The file name holds the source name, columns, rows and their product (3 × 4 gives
             ' 12), the print mode, the set number and, for two-sided modes, the pass. If no mode
             ' button is checked, the previous CurrentTemplateName stays.
             If Form_Glowna.ButtonX_DwustronnyPelnyB.Checked = True Then
-                ImpositionHelper.CurrentTemplateName = Sciezka_DPBC & StringTable.LookupText(10526) & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & StringTable.LookupText(42408) & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtDPB & StringTable.LookupText(42408) _
+                ImpositionHelper.CurrentTemplateName = Sciezka_DPBC & StringTable.LookupText(10526) & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & StringTable.LookupText(42408) & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtDPB & StringTable.LookupText(42408) _
                     & Strings.Left(Messages.txtArkusz, 1).ToUpper & Komplet & Messages.txtS.ToLower & imp & Fraza_podsuma & StringTable.LookupText(10686)
             End If
             If Form_Glowna.ButtonX_DwustronnyPelnyC.Checked = True Then
-                ImpositionHelper.CurrentTemplateName = Sciezka_DPBC & StringTable.LookupText(10526) & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & StringTable.LookupText(42408) & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtDPC & StringTable.LookupText(42408) _
+                ImpositionHelper.CurrentTemplateName = Sciezka_DPBC & StringTable.LookupText(10526) & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & StringTable.LookupText(42408) & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtDPC & StringTable.LookupText(42408) _
                     & Strings.Left(Messages.txtArkusz, 1).ToUpper & Komplet & Messages.txtS.ToLower & imp & Fraza_podsuma & StringTable.LookupText(10686)
             End If
 
             If Form_Glowna.ButtonX_Jednostronny.Checked = True Then
-                ImpositionHelper.CurrentTemplateName = Sciezka_DPBC & StringTable.LookupText(10526) & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & StringTable.LookupText(42408) & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtJ & StringTable.LookupText(42408) _
+                ImpositionHelper.CurrentTemplateName = Sciezka_DPBC & StringTable.LookupText(10526) & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & StringTable.LookupText(42408) & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtJ & StringTable.LookupText(42408) _
                     & Strings.Left(Messages.txtArkusz, 1).ToUpper & Komplet & Fraza_podsuma & StringTable.LookupText(10686)
             End If
 
@@ -130,20 +130,20 @@ Partial Public Class Form_PasekWykonaj
                 ' The pass number goes into the name only when the even-page option is both
                 ' enabled and checked. Otherwise fixed lookup text takes its place.
                 If Form_Glowna.ChB_Cyfra_DodajParzysta.Enabled = True And Form_Glowna.ChB_Cyfra_DodajParzysta.Value = True Then
-                    ImpositionHelper.CurrentTemplateName = Sciezka_DPBC & StringTable.LookupText(10526) & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & StringTable.LookupText(42408) & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtDNB & StringTable.LookupText(42408) _
+                    ImpositionHelper.CurrentTemplateName = Sciezka_DPBC & StringTable.LookupText(10526) & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & StringTable.LookupText(42408) & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtDNB & StringTable.LookupText(42408) _
                         & Strings.Left(Messages.txtArkusz, 1).ToUpper & Komplet & Messages.txtNs & imp & Fraza_podsuma & StringTable.LookupText(10686)
                 Else
-                    ImpositionHelper.CurrentTemplateName = Sciezka_DPBC & StringTable.LookupText(10526) & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & StringTable.LookupText(42408) & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtDNB & StringTable.LookupText(42408) _
+                    ImpositionHelper.CurrentTemplateName = Sciezka_DPBC & StringTable.LookupText(10526) & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & StringTable.LookupText(42408) & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtDNB & StringTable.LookupText(42408) _
                         & Strings.Left(Messages.txtArkusz, 1).ToUpper & Komplet & Messages.txtNs & StringTable.LookupText(118354) & Fraza_podsuma & StringTable.LookupText(10686)
                 End If
             End If
 
             If Form_Glowna.ButtonX_DwustronnyNiepelnyC.Checked = True Then
                 If Form_Glowna.ChB_Cyfra_DodajParzysta.Enabled = True And Form_Glowna.ChB_Cyfra_DodajParzysta.Value = True Then
-                    ImpositionHelper.CurrentTemplateName = Sciezka_DPBC & StringTable.LookupText(10526) & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & StringTable.LookupText(42408) & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtDNC & StringTable.LookupText(42408) _
+                    ImpositionHelper.CurrentTemplateName = Sciezka_DPBC & StringTable.LookupText(10526) & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & StringTable.LookupText(42408) & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtDNC & StringTable.LookupText(42408) _
                         & Strings.Left(Messages.txtArkusz, 1).ToUpper & Komplet & Messages.txtNs & imp & Fraza_podsuma & StringTable.LookupText(10686)
                 Else
-                    ImpositionHelper.CurrentTemplateName = Sciezka_DPBC & StringTable.LookupText(10526) & Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & StringTable.LookupText(42408) & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtDNC & StringTable.LookupText(42408) _
+                    ImpositionHelper.CurrentTemplateName = Sciezka_DPBC & StringTable.LookupText(10526) & Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & StringTable.LookupText(42408) & Messages.txtW & ImpositionHelper.UsageColumns & Messages.txtK & ImpositionHelper.UsageRows & Messages.txtR & ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows & Messages.txtDNC & StringTable.LookupText(42408) _
                         & Strings.Left(Messages.txtArkusz, 1).ToUpper & Komplet & Messages.txtNs & StringTable.LookupText(118354) & Fraza_podsuma & StringTable.LookupText(10686)
                 End If
             End If

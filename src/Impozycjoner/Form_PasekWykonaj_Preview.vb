@@ -148,15 +148,15 @@ Partial Public Class Form_PasekWykonaj
 
             Dim dodakatalog As String = ""
             ' Output goes to the BasePath subfolder only when ChB_UsunAll is both checked and
-            ' enabled. Otherwise it goes to the folder of PdfVersionText.
+            ' enabled. Otherwise it goes to the folder of OutputFileName.
             If Form_Glowna.ChB_UsunAll.Value = True And Form_Glowna.ChB_UsunAll.Enabled = True Then
                 dodakatalog = SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(55724)
             End If
             If Form_Glowna.ChB_UsunAll.Value = True And Form_Glowna.ChB_UsunAll.Enabled = False Then
-                dodakatalog = IO.Path.GetDirectoryName(ImpositionHelper.PdfVersionText)
+                dodakatalog = IO.Path.GetDirectoryName(ImpositionHelper.OutputFileName)
             End If
             If Form_Glowna.ChB_UsunAll.Value = False Then
-                dodakatalog = IO.Path.GetDirectoryName(ImpositionHelper.PdfVersionText)
+                dodakatalog = IO.Path.GetDirectoryName(ImpositionHelper.OutputFileName)
             End If
 
 
@@ -164,34 +164,34 @@ Partial Public Class Form_PasekWykonaj
             ' ProgressMessage keeps its earlier value.
             If Form_Glowna.ButtonX_DwustronnyPelnyB.Checked = True Then
 
-                ImpositionHelper.ProgressMessage = dodakatalog & Resources2.StringTable.LookupText(10526) & IO.Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & Resources2.StringTable.LookupText(42408) & Messages.txtW & CStr(ImpositionHelper.UsageColumns) & Messages.txtK & CStr(ImpositionHelper.UsageRows) & Messages.txtR & CStr(ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows) & Messages.txtDPB & Resources2.StringTable.LookupText(42408) & Microsoft.VisualBasic.Strings.Left(Messages.txtArkusz, 1).ToUpper & CStr(TK) & Messages.txtS.ToLower & CStr(N) & tekst_dodatkowy_preview & Resources2.StringTable.LookupText(10686)
+                ImpositionHelper.ProgressMessage = dodakatalog & Resources2.StringTable.LookupText(10526) & IO.Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & Resources2.StringTable.LookupText(42408) & Messages.txtW & CStr(ImpositionHelper.UsageColumns) & Messages.txtK & CStr(ImpositionHelper.UsageRows) & Messages.txtR & CStr(ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows) & Messages.txtDPB & Resources2.StringTable.LookupText(42408) & Microsoft.VisualBasic.Strings.Left(Messages.txtArkusz, 1).ToUpper & CStr(TK) & Messages.txtS.ToLower & CStr(N) & tekst_dodatkowy_preview & Resources2.StringTable.LookupText(10686)
             End If
 
             If Form_Glowna.ButtonX_DwustronnyPelnyC.Checked = True Then
 
-                ImpositionHelper.ProgressMessage = dodakatalog & Resources2.StringTable.LookupText(10526) & IO.Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & Resources2.StringTable.LookupText(42408) & Messages.txtW & CStr(ImpositionHelper.UsageColumns) & Messages.txtK & CStr(ImpositionHelper.UsageRows) & Messages.txtR & CStr(ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows) & Messages.txtDPC & Resources2.StringTable.LookupText(42408) & Microsoft.VisualBasic.Strings.Left(Messages.txtArkusz, 1).ToUpper & CStr(TK) & Messages.txtS.ToLower & CStr(N) & tekst_dodatkowy_preview & Resources2.StringTable.LookupText(10686)
+                ImpositionHelper.ProgressMessage = dodakatalog & Resources2.StringTable.LookupText(10526) & IO.Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & Resources2.StringTable.LookupText(42408) & Messages.txtW & CStr(ImpositionHelper.UsageColumns) & Messages.txtK & CStr(ImpositionHelper.UsageRows) & Messages.txtR & CStr(ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows) & Messages.txtDPC & Resources2.StringTable.LookupText(42408) & Microsoft.VisualBasic.Strings.Left(Messages.txtArkusz, 1).ToUpper & CStr(TK) & Messages.txtS.ToLower & CStr(N) & tekst_dodatkowy_preview & Resources2.StringTable.LookupText(10686)
             End If
 
             If Form_Glowna.ButtonX_Jednostronny.Checked = True Then
 
-                ImpositionHelper.ProgressMessage = dodakatalog & Resources2.StringTable.LookupText(10526) & IO.Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & Resources2.StringTable.LookupText(42408) & Messages.txtW & CStr(ImpositionHelper.UsageColumns) & Messages.txtK & CStr(ImpositionHelper.UsageRows) & Messages.txtR & CStr(ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows) & Messages.txtJ & Resources2.StringTable.LookupText(42408) & Microsoft.VisualBasic.Strings.Left(Messages.txtArkusz, 1).ToUpper & CStr(TK) & tekst_dodatkowy_preview & Resources2.StringTable.LookupText(10686)
+                ImpositionHelper.ProgressMessage = dodakatalog & Resources2.StringTable.LookupText(10526) & IO.Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & Resources2.StringTable.LookupText(42408) & Messages.txtW & CStr(ImpositionHelper.UsageColumns) & Messages.txtK & CStr(ImpositionHelper.UsageRows) & Messages.txtR & CStr(ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows) & Messages.txtJ & Resources2.StringTable.LookupText(42408) & Microsoft.VisualBasic.Strings.Left(Messages.txtArkusz, 1).ToUpper & CStr(TK) & tekst_dodatkowy_preview & Resources2.StringTable.LookupText(10686)
             End If
 
             If Form_Glowna.ButtonX_DwustronnyNiepelnyB.Checked = True Then
                 If Form_Glowna.ChB_Cyfra_DodajParzysta.Enabled = True And Form_Glowna.ChB_Cyfra_DodajParzysta.Value = True Then
 
-                    ImpositionHelper.ProgressMessage = dodakatalog & Resources2.StringTable.LookupText(10526) & IO.Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & Resources2.StringTable.LookupText(42408) & Messages.txtW & CStr(ImpositionHelper.UsageColumns) & Messages.txtK & CStr(ImpositionHelper.UsageRows) & Messages.txtR & CStr(ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows) & Messages.txtDNB & Resources2.StringTable.LookupText(42408) & Microsoft.VisualBasic.Strings.Left(Messages.txtArkusz, 1).ToUpper & CStr(TK) & Messages.txtNs & CStr(N) & tekst_dodatkowy_preview & Resources2.StringTable.LookupText(10686)
+                    ImpositionHelper.ProgressMessage = dodakatalog & Resources2.StringTable.LookupText(10526) & IO.Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & Resources2.StringTable.LookupText(42408) & Messages.txtW & CStr(ImpositionHelper.UsageColumns) & Messages.txtK & CStr(ImpositionHelper.UsageRows) & Messages.txtR & CStr(ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows) & Messages.txtDNB & Resources2.StringTable.LookupText(42408) & Microsoft.VisualBasic.Strings.Left(Messages.txtArkusz, 1).ToUpper & CStr(TK) & Messages.txtNs & CStr(N) & tekst_dodatkowy_preview & Resources2.StringTable.LookupText(10686)
                 Else
-                    ImpositionHelper.ProgressMessage = dodakatalog & Resources2.StringTable.LookupText(10526) & IO.Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & Resources2.StringTable.LookupText(42408) & Messages.txtW & CStr(ImpositionHelper.UsageColumns) & Messages.txtK & CStr(ImpositionHelper.UsageRows) & Messages.txtR & CStr(ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows) & Messages.txtDNB & Resources2.StringTable.LookupText(42408) & Microsoft.VisualBasic.Strings.Left(Messages.txtArkusz, 1).ToUpper & CStr(TK) & Messages.txtNs & Resources2.StringTable.LookupText(118354) & tekst_dodatkowy_preview & Resources2.StringTable.LookupText(10686)
+                    ImpositionHelper.ProgressMessage = dodakatalog & Resources2.StringTable.LookupText(10526) & IO.Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & Resources2.StringTable.LookupText(42408) & Messages.txtW & CStr(ImpositionHelper.UsageColumns) & Messages.txtK & CStr(ImpositionHelper.UsageRows) & Messages.txtR & CStr(ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows) & Messages.txtDNB & Resources2.StringTable.LookupText(42408) & Microsoft.VisualBasic.Strings.Left(Messages.txtArkusz, 1).ToUpper & CStr(TK) & Messages.txtNs & Resources2.StringTable.LookupText(118354) & tekst_dodatkowy_preview & Resources2.StringTable.LookupText(10686)
                 End If
             End If
 
             If Form_Glowna.ButtonX_DwustronnyNiepelnyC.Checked = True Then
                 If Form_Glowna.ChB_Cyfra_DodajParzysta.Enabled = True And Form_Glowna.ChB_Cyfra_DodajParzysta.Value = True Then
 
-                    ImpositionHelper.ProgressMessage = dodakatalog & Resources2.StringTable.LookupText(10526) & IO.Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & Resources2.StringTable.LookupText(42408) & Messages.txtW & CStr(ImpositionHelper.UsageColumns) & Messages.txtK & CStr(ImpositionHelper.UsageRows) & Messages.txtR & CStr(ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows) & Messages.txtDNC & Resources2.StringTable.LookupText(42408) & Microsoft.VisualBasic.Strings.Left(Messages.txtArkusz, 1).ToUpper & CStr(TK) & Messages.txtNs & CStr(N) & tekst_dodatkowy_preview & Resources2.StringTable.LookupText(10686)
+                    ImpositionHelper.ProgressMessage = dodakatalog & Resources2.StringTable.LookupText(10526) & IO.Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & Resources2.StringTable.LookupText(42408) & Messages.txtW & CStr(ImpositionHelper.UsageColumns) & Messages.txtK & CStr(ImpositionHelper.UsageRows) & Messages.txtR & CStr(ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows) & Messages.txtDNC & Resources2.StringTable.LookupText(42408) & Microsoft.VisualBasic.Strings.Left(Messages.txtArkusz, 1).ToUpper & CStr(TK) & Messages.txtNs & CStr(N) & tekst_dodatkowy_preview & Resources2.StringTable.LookupText(10686)
                 Else
-                    ImpositionHelper.ProgressMessage = dodakatalog & Resources2.StringTable.LookupText(10526) & IO.Path.GetFileNameWithoutExtension(ImpositionHelper.PdfVersionText) & Resources2.StringTable.LookupText(42408) & Messages.txtW & CStr(ImpositionHelper.UsageColumns) & Messages.txtK & CStr(ImpositionHelper.UsageRows) & Messages.txtR & CStr(ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows) & Messages.txtDNC & Resources2.StringTable.LookupText(42408) & Microsoft.VisualBasic.Strings.Left(Messages.txtArkusz, 1).ToUpper & CStr(TK) & Messages.txtNs & Resources2.StringTable.LookupText(118354) & tekst_dodatkowy_preview & Resources2.StringTable.LookupText(10686)
+                    ImpositionHelper.ProgressMessage = dodakatalog & Resources2.StringTable.LookupText(10526) & IO.Path.GetFileNameWithoutExtension(ImpositionHelper.OutputFileName) & Resources2.StringTable.LookupText(42408) & Messages.txtW & CStr(ImpositionHelper.UsageColumns) & Messages.txtK & CStr(ImpositionHelper.UsageRows) & Messages.txtR & CStr(ImpositionHelper.UsageColumns * ImpositionHelper.UsageRows) & Messages.txtDNC & Resources2.StringTable.LookupText(42408) & Microsoft.VisualBasic.Strings.Left(Messages.txtArkusz, 1).ToUpper & CStr(TK) & Messages.txtNs & Resources2.StringTable.LookupText(118354) & tekst_dodatkowy_preview & Resources2.StringTable.LookupText(10686)
                 End If
             End If
 
