@@ -41,7 +41,7 @@ Module ImpositionHelper
     Public ErrorMessage As String
     Public ShowPreview As Boolean = False
     Public OffsetModeEnabled As Boolean = False
-    Public ExtraMarginText As String = ""
+    Public SavedPdfPath As String = ""
     Public OutputFolderText As String
     Public SourceFileText As String
     Public RowCount As Integer

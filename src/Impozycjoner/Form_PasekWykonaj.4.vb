@@ -335,8 +335,8 @@ Partial Public Class Form_PasekWykonaj
             Exit Sub
         End Try
 
-        ' ExtraMarginText records the path of the saved PDF.
-        ImpositionHelper.ExtraMarginText = ImpositionHelper.ProgressMessage
+        ' SavedPdfPath records the path of the saved PDF.
+        ImpositionHelper.SavedPdfPath = ImpositionHelper.ProgressMessage
 
         doc = Nothing
         ImpositionHelper.CurrentPage = Nothing

@@ -437,13 +437,13 @@ Partial Public Class Form_PasekWykonaj
 
                         GenerujSkladke_Plik(ImpositionHelper.SourceFileText)
 
-                        ' In offset mode only the first file is produced. ExtraMarginText may be
+                        ' In offset mode only the first file is produced. SavedPdfPath may be
                         ' opened, and then the form closes before the merge and cleanup. The
                         ' second argument is TopMost as the text "True" or "False".
                         If ImpositionHelper.OffsetModeEnabled = True Then
                             If Form_Glowna.ChB_OtworzOstatni.Value = True Then
-                                If ImpositionHelper.ExtraMarginText <> "" Then
-                                    Process.Start(ImpositionHelper.ExtraMarginText, CStr(TopMost))
+                                If ImpositionHelper.SavedPdfPath <> "" Then
+                                    Process.Start(ImpositionHelper.SavedPdfPath, CStr(TopMost))
                                 End If
                             End If
                             Me.Close()
@@ -493,8 +493,8 @@ Partial Public Class Form_PasekWykonaj
 
                         If ImpositionHelper.OffsetModeEnabled = True Then
                             If Form_Glowna.ChB_OtworzOstatni.Value = True Then
-                                If ImpositionHelper.ExtraMarginText <> "" Then
-                                    Process.Start(ImpositionHelper.ExtraMarginText, CStr(TopMost))
+                                If ImpositionHelper.SavedPdfPath <> "" Then
+                                    Process.Start(ImpositionHelper.SavedPdfPath, CStr(TopMost))
                                 End If
                             End If
                             Me.Close()
@@ -751,7 +751,7 @@ Partial Public Class Form_PasekWykonaj
 
                 ' Both fields now point at the merged file, so the open step and the folder step
                 ' below target it rather than the last intermediate.
-                ImpositionHelper.ExtraMarginText = _outputPathFirst
+                ImpositionHelper.SavedPdfPath = _outputPathFirst
                 ImpositionHelper.ProgressMessage = _outputPathFirst
 
             End If

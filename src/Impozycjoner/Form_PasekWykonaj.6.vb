@@ -371,7 +371,7 @@ Partial Public Class Form_PasekWykonaj
             My.Settings.MarginesDolny = marginesDół
             Exit Sub
         End Try
-        ImpositionHelper.ExtraMarginText = ImpositionHelper.ProgressMessage
+        ImpositionHelper.SavedPdfPath = ImpositionHelper.ProgressMessage
 
         Doc = Nothing
         ImpositionHelper.CurrentPage = Nothing
