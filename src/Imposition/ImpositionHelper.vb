@@ -78,8 +78,8 @@ Module ImpositionHelper
     Public CutCountY As Integer
     Public UseSpotColors As Boolean = False
     Public SelectedTemplateIndex As Integer = 0
-    Public MinRows As Integer = 1
-    Public MinColumns As Integer = 1
+    Public MonoFileCount As Integer = 1
+    Public MultiFileCount As Integer = 1
     Public FileNameList As New List(Of String)
     Public RotationButtons(2) As DevComponents.DotNetBar.ButtonX
     Public RotationButtonLabels(2) As String

@@ -224,9 +224,9 @@ Partial Public Class Form_Glowna
             End If
         Next
 
-        ImpositionHelper.MinColumns = ImpositionHelper.NumerZleceniaMaleArrayList.Count
+        ImpositionHelper.MultiFileCount = ImpositionHelper.NumerZleceniaMaleArrayList.Count
 
-        GP_ListaStronMulti.Text = Messages.txtStron & Resources2.StringTable.LookupText(10486) & Me.DGW_ListaPlikowM.RowCount & Resources2.StringTable.LookupText(60236) & Messages.txtPlikow & Resources2.StringTable.LookupText(10486) & ImpositionHelper.MinColumns
+        GP_ListaStronMulti.Text = Messages.txtStron & Resources2.StringTable.LookupText(10486) & Me.DGW_ListaPlikowM.RowCount & Resources2.StringTable.LookupText(60236) & Messages.txtPlikow & Resources2.StringTable.LookupText(10486) & ImpositionHelper.MultiFileCount
 
 
     End Sub

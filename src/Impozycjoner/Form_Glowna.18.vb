@@ -230,9 +230,9 @@ Namespace Impozycjoner
                     ImpositionHelper.ListaWszystkichAdresowdopliku.Add(Adres)
                 End If
             Next
-            ' MinRows is overwritten here with the number of distinct source files.
-            ImpositionHelper.MinRows = ImpositionHelper.ListaWszystkichAdresowdopliku.Count
-            GP_ListaStronMono.Text = Messages.txtStron & ": " & DGW_ListaPlikowI.RowCount & ", " & Messages.txtPlikow & ": " & ImpositionHelper.MinRows
+            ' MonoFileCount is overwritten here with the number of distinct source files.
+            ImpositionHelper.MonoFileCount = ImpositionHelper.ListaWszystkichAdresowdopliku.Count
+            GP_ListaStronMono.Text = Messages.txtStron & ": " & DGW_ListaPlikowI.RowCount & ", " & Messages.txtPlikow & ": " & ImpositionHelper.MonoFileCount
         End Sub
 
 
