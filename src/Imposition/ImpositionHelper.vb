@@ -41,7 +41,7 @@ Module ImpositionHelper
     Public ErrorMessage As String
     Public ShowPreview As Boolean = False
     Public OffsetModeEnabled As Boolean = False
-    Public ExtraMarginText As String = ""
+    Public SavedPdfPath As String = ""
     Public OutputFolderText As String
     Public SourceFileText As String
     Public RowCount As Integer
@@ -78,8 +78,8 @@ Module ImpositionHelper
     Public CutCountY As Integer
     Public UseSpotColors As Boolean = False
     Public SelectedTemplateIndex As Integer = 0
-    Public MinRows As Integer = 1
-    Public MinColumns As Integer = 1
+    Public MonoFileCount As Integer = 1
+    Public MultiFileCount As Integer = 1
     Public FileNameList As New List(Of String)
     Public RotationButtons(2) As DevComponents.DotNetBar.ButtonX
     Public RotationButtonLabels(2) As String
@@ -108,16 +108,16 @@ Module ImpositionHelper
     Public DocSubject As String
     Public DocKeywords As String
     Public CurrentPage As ceTe.DynamicPDF.Page
-    Public CropLeftMm As Single
-    Public CropRightMm As Single
+    Public BlankPageWidth As Single
+    Public BlankPageHeight As Single
     Public ImageWidthMm As Single
     Public ImageHeightMm As Single
-    Public ImageOffsetX As Single
-    Public ImageOffsetY As Single
-    Public ImageScaleX As Single
-    Public ImageScaleY As Single
-    Public CutSpacingX As Single
-    Public CutSpacingY As Single
+    Public FirstPageWidth As Single
+    Public FirstPageHeight As Single
+    Public FirstPageWidthInkjet As Single
+    Public FirstPageHeightInkjet As Single
+    Public MediaBoxLeft As Single
+    Public MediaBoxTop As Single
     Public CutOffsetX As Single
     Public CutOffsetY As Single
     Public PrintMarginLeft As Single
@@ -131,17 +131,17 @@ Module ImpositionHelper
     Public FoldLengthMm As Single
     Public FoldOffsetMm As Single
     Public PageCountText As String
-    Public BleedScaleMm As Single
-    Public InkSpreadMm As Single
-    Public SafeAreaMm As Single
-    Public ContentScaleMm As Single
+    Public ClipLeftMm As Single
+    Public ClipRightMm As Single
+    Public ClipTopMm As Single
+    Public ClipBottomMm As Single
     Public LoopIndex As Integer
     Public ColumnSpacing As Integer
     Public UsageRows As Integer
     Public UsageColumns As Integer
     Public PageRepeatCount As Integer
     Public TotalPlacedCount As Integer
-    Public TotalSheetCount As Integer
+    Public TileRotation As Integer
     Public ProcessName As String
     Public ModeName As String
     Public LayoutName As String
@@ -200,8 +200,8 @@ Module ImpositionHelper
     Public PageIndexA As Integer
     Public PageIndexB As Integer
     Public PageIndexC As Integer
-    Public PdfVersionText As String
-    Public PdfProducerText As String
+    Public OutputFileName As String
+    Public OutputDirectory As String
     Public SheetCountA As Integer
     Public SheetCountB As Integer
     Public PaletteColors(25) As Color
