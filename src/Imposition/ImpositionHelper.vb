@@ -869,14 +869,14 @@ Module ImpositionHelper
                 My.Settings.MarginesGorny = 0
                 My.Settings.MarginesPrawy = 0
                 My.Settings.MarginesLewy = 0
-                SettingsFileWriter.GlowRadius = 0
-                SettingsFileWriter.ShadowOffset = 0
+                SettingsFileWriter.OddPageLeftMargin = 0
+                SettingsFileWriter.OddPageRightMargin = 0
                 SettingsFileWriter.OddPageTopMargin = 0
-                SettingsFileWriter.CornerRadius = 0
-                SettingsFileWriter.DelaySeconds = 0
-                SettingsFileWriter.TimeoutSeconds = 0
+                SettingsFileWriter.OddPageBottomMargin = 0
+                SettingsFileWriter.EvenPageLeftMargin = 0
+                SettingsFileWriter.EvenPageRightMargin = 0
                 SettingsFileWriter.EvenPageTopMargin = 0
-                SettingsFileWriter.EasingFactor = 0
+                SettingsFileWriter.EvenPageBottomMargin = 0
             End If
             If Form_Glowna.SB_PZ_CyfraPapier.Value = True Then
                 If Form_Glowna.sb_OstatniaScinka.Value = True Then
@@ -1028,13 +1028,13 @@ Module ImpositionHelper
                 ' paper width minus MarginTopB. For example, with a half-space of 18.5 and a Y
                 ' offset of 16.5, the odd top is 35 and its partner is 2.
                 SettingsFileWriter.OddPageTopMargin = ((CSng(Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value) - MarginBottomA) / 2) + CSng(Form_Glowna.DI_Y_Nieparzysta.Value)
-                SettingsFileWriter.CornerRadius = ((CSng(Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value) - MarginBottomA) / 2) - CSng(Form_Glowna.DI_Y_Nieparzysta.Value)
+                SettingsFileWriter.OddPageBottomMargin = ((CSng(Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value) - MarginBottomA) / 2) - CSng(Form_Glowna.DI_Y_Nieparzysta.Value)
                 SettingsFileWriter.EvenPageTopMargin = ((CSng(Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value) - MarginBottomA) / 2) + CSng(Form_Glowna.DI_Y_Parzysta.Value)
-                SettingsFileWriter.EasingFactor = ((CSng(Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value) - MarginBottomA) / 2) - CSng(Form_Glowna.DI_Y_Parzysta.Value)
-                SettingsFileWriter.GlowRadius = ((CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - MarginTopB) / 2) + CSng(Form_Glowna.DI_X_Nieparzysta.Value)
-                SettingsFileWriter.ShadowOffset = ((CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - MarginTopB) / 2) - CSng(Form_Glowna.DI_X_Nieparzysta.Value)
-                SettingsFileWriter.DelaySeconds = ((CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - MarginTopB) / 2) + CSng(Form_Glowna.DI_X_Parzysta.Value)
-                SettingsFileWriter.TimeoutSeconds = ((CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - MarginTopB) / 2) - CSng(Form_Glowna.DI_X_Parzysta.Value)
+                SettingsFileWriter.EvenPageBottomMargin = ((CSng(Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value) - MarginBottomA) / 2) - CSng(Form_Glowna.DI_Y_Parzysta.Value)
+                SettingsFileWriter.OddPageLeftMargin = ((CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - MarginTopB) / 2) + CSng(Form_Glowna.DI_X_Nieparzysta.Value)
+                SettingsFileWriter.OddPageRightMargin = ((CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - MarginTopB) / 2) - CSng(Form_Glowna.DI_X_Nieparzysta.Value)
+                SettingsFileWriter.EvenPageLeftMargin = ((CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - MarginTopB) / 2) + CSng(Form_Glowna.DI_X_Parzysta.Value)
+                SettingsFileWriter.EvenPageRightMargin = ((CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - MarginTopB) / 2) - CSng(Form_Glowna.DI_X_Parzysta.Value)
             End If
         End If
     End Sub

@@ -148,10 +148,10 @@ Partial Public Class Form_PasekWykonaj
                 If Form_Glowna.RB_TrybOffsetowy.Value = False Then
                     If Form_Glowna.SB_PZ_CyfraPapier.Value = True Then
                         ' przepisuję orginalne wartości marginesów (dzięki temu nie ma niespodzianek...)
-                        My.Settings.MarginesLewy = SettingsExport.SettingsFileWriter.GlowRadius
-                        My.Settings.MarginesPrawy = SettingsExport.SettingsFileWriter.ShadowOffset
+                        My.Settings.MarginesLewy = SettingsExport.SettingsFileWriter.OddPageLeftMargin
+                        My.Settings.MarginesPrawy = SettingsExport.SettingsFileWriter.OddPageRightMargin
                         My.Settings.MarginesGorny = SettingsExport.SettingsFileWriter.OddPageTopMargin
-                        My.Settings.MarginesDolny = SettingsExport.SettingsFileWriter.CornerRadius
+                        My.Settings.MarginesDolny = SettingsExport.SettingsFileWriter.OddPageBottomMargin
 
                     End If
                 End If
@@ -164,10 +164,10 @@ Partial Public Class Form_PasekWykonaj
                     If Form_Glowna.SB_PZ_CyfraPapier.Value = True Then
                         ' The second side swaps in the even-side margins. These stay in
                         ' My.Settings until they are restored after the loop.
-                        My.Settings.MarginesPrawy = SettingsExport.SettingsFileWriter.TimeoutSeconds
-                        My.Settings.MarginesLewy = SettingsExport.SettingsFileWriter.DelaySeconds
+                        My.Settings.MarginesPrawy = SettingsExport.SettingsFileWriter.EvenPageRightMargin
+                        My.Settings.MarginesLewy = SettingsExport.SettingsFileWriter.EvenPageLeftMargin
                         My.Settings.MarginesGorny = SettingsExport.SettingsFileWriter.EvenPageTopMargin
-                        My.Settings.MarginesDolny = SettingsExport.SettingsFileWriter.EasingFactor
+                        My.Settings.MarginesDolny = SettingsExport.SettingsFileWriter.EvenPageBottomMargin
                     End If
                 End If
             End If

@@ -108,10 +108,10 @@ Partial Public Class Form_PasekWykonaj
                 ' With custom digital paper, the saved margins are swapped for SettingsFileWriter
                 ' values for the rest of this build. Every later My.Settings margin read,
                 ' including the trim box, sees these values.
-                My.Settings.MarginesPrawy = SettingsFileWriter.ShadowOffset
-                My.Settings.MarginesLewy = SettingsFileWriter.GlowRadius
+                My.Settings.MarginesPrawy = SettingsFileWriter.OddPageRightMargin
+                My.Settings.MarginesLewy = SettingsFileWriter.OddPageLeftMargin
                 My.Settings.MarginesGorny = SettingsFileWriter.OddPageTopMargin
-                My.Settings.MarginesDolny = SettingsFileWriter.CornerRadius
+                My.Settings.MarginesDolny = SettingsFileWriter.OddPageBottomMargin
             End If
         End If
 

@@ -115,19 +115,19 @@ Namespace Impozycjoner
                     If (CStr(Form_Glowna.DataGridView_Skladka_M.Item(ColSkladM_Komplet, Kompletm).Value) = ComBox_Komplet.zeszytowa Or CStr(Form_Glowna.DataGridView_Skladka_M.Item(ColSkladM_Komplet, Kompletm).Value) = ComBox_Komplet.brutto) AndAlso Form_Glowna.RB_TrybOffsetowy.Value = False AndAlso Form_Glowna.SB_PZ_CyfraPapier.Value = True Then
                         ' On digital paper, zeszytowa and brutto sets replace the margins with one
                         ' fixed set. Wydzielone_1_str sets use the other set below.
-                        My.Settings.MarginesPrawy = SettingsFileWriter.ShadowOffset
-                        My.Settings.MarginesLewy = SettingsFileWriter.GlowRadius
+                        My.Settings.MarginesPrawy = SettingsFileWriter.OddPageRightMargin
+                        My.Settings.MarginesLewy = SettingsFileWriter.OddPageLeftMargin
                         My.Settings.MarginesGorny = SettingsFileWriter.OddPageTopMargin
-                        My.Settings.MarginesDolny = SettingsFileWriter.CornerRadius
+                        My.Settings.MarginesDolny = SettingsFileWriter.OddPageBottomMargin
                     End If
 
                     If CStr(Form_Glowna.DataGridView_Skladka_M.Item(ColSkladM_Komplet, Kompletm).Value) = ComBox_Komplet.Wydzielone_1_str Then
                         If Form_Glowna.RB_TrybOffsetowy.Value = False Then
                             If Form_Glowna.SB_PZ_CyfraPapier.Value = True Then
-                                My.Settings.MarginesPrawy = SettingsFileWriter.TimeoutSeconds
-                                My.Settings.MarginesLewy = SettingsFileWriter.DelaySeconds
+                                My.Settings.MarginesPrawy = SettingsFileWriter.EvenPageRightMargin
+                                My.Settings.MarginesLewy = SettingsFileWriter.EvenPageLeftMargin
                                 My.Settings.MarginesGorny = SettingsFileWriter.EvenPageTopMargin
-                                My.Settings.MarginesDolny = SettingsFileWriter.EasingFactor
+                                My.Settings.MarginesDolny = SettingsFileWriter.EvenPageBottomMargin
                             End If
                         End If
                     End If

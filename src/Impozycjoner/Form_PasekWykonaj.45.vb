@@ -108,16 +108,16 @@ Partial Public Class Form_PasekWykonaj
                             End If
                         End If
                         If (CStr(Form_Glowna.DataGridView_Skladka_M.Item(Skladka_kolNazwa, _columnCountFirst).Value) = "W" Or CStr(Form_Glowna.DataGridView_Skladka_M.Item(Skladka_kolNazwa, _columnCountFirst).Value) = "WAT") AndAlso Form_Glowna.RB_TrybOffsetowy.Value = False AndAlso Form_Glowna.SB_PZ_CyfraPapier.Value = True Then
-                            My.MySettings.Default.MarginesPrawy = SettingsFileWriter.ShadowOffset
-                            My.MySettings.Default.MarginesLewy = SettingsFileWriter.GlowRadius
+                            My.MySettings.Default.MarginesPrawy = SettingsFileWriter.OddPageRightMargin
+                            My.MySettings.Default.MarginesLewy = SettingsFileWriter.OddPageLeftMargin
                             My.MySettings.Default.MarginesGorny = SettingsFileWriter.OddPageTopMargin
-                            My.MySettings.Default.MarginesDolny = SettingsFileWriter.CornerRadius
+                            My.MySettings.Default.MarginesDolny = SettingsFileWriter.OddPageBottomMargin
                         End If
                         If CStr(Form_Glowna.DataGridView_Skladka_M.Item(Skladka_kolNazwa, _columnCountFirst).Value) = "W\P" AndAlso Form_Glowna.RB_TrybOffsetowy.Value = False AndAlso Form_Glowna.SB_PZ_CyfraPapier.Value = True Then
-                            My.MySettings.Default.MarginesPrawy = SettingsFileWriter.TimeoutSeconds
-                            My.MySettings.Default.MarginesLewy = SettingsFileWriter.DelaySeconds
+                            My.MySettings.Default.MarginesPrawy = SettingsFileWriter.EvenPageRightMargin
+                            My.MySettings.Default.MarginesLewy = SettingsFileWriter.EvenPageLeftMargin
                             My.MySettings.Default.MarginesGorny = SettingsFileWriter.EvenPageTopMargin
-                            My.MySettings.Default.MarginesDolny = SettingsFileWriter.EasingFactor
+                            My.MySettings.Default.MarginesDolny = SettingsFileWriter.EvenPageBottomMargin
                         End If
                     End If
                     If _currentIndex = 2 Then
@@ -138,10 +138,10 @@ Partial Public Class Form_PasekWykonaj
                         ' On the second pass, "WAT" switches to the even-side margin values, the
                         ' same set a "W\P" row uses on its first pass.
                         If CStr(Form_Glowna.DataGridView_Skladka_M.Item(Skladka_kolNazwa, _columnCountFirst).Value) = "WAT" AndAlso Form_Glowna.RB_TrybOffsetowy.Value = False AndAlso Form_Glowna.SB_PZ_CyfraPapier.Value = True Then
-                            My.MySettings.Default.MarginesPrawy = SettingsFileWriter.TimeoutSeconds
-                            My.MySettings.Default.MarginesLewy = SettingsFileWriter.DelaySeconds
+                            My.MySettings.Default.MarginesPrawy = SettingsFileWriter.EvenPageRightMargin
+                            My.MySettings.Default.MarginesLewy = SettingsFileWriter.EvenPageLeftMargin
                             My.MySettings.Default.MarginesGorny = SettingsFileWriter.EvenPageTopMargin
-                            My.MySettings.Default.MarginesDolny = SettingsFileWriter.EasingFactor
+                            My.MySettings.Default.MarginesDolny = SettingsFileWriter.EvenPageBottomMargin
                         End If
                     End If
                     ' Converts the sheet size from millimetres to PDF points (72 / 25.4 = 2.8346…

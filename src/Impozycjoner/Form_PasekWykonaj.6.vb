@@ -136,10 +136,10 @@ Partial Public Class Form_PasekWykonaj
             If Form_Glowna.SB_PZ_CyfraPapier.Value = True Then
                 ' From here on, the margins read below and in the trim box come from the settings
                 ' file, not from the user's settings.
-                My.Settings.MarginesPrawy = SettingsFileWriter.ShadowOffset
-                My.Settings.MarginesLewy = SettingsFileWriter.GlowRadius
+                My.Settings.MarginesPrawy = SettingsFileWriter.OddPageRightMargin
+                My.Settings.MarginesLewy = SettingsFileWriter.OddPageLeftMargin
                 My.Settings.MarginesGorny = SettingsFileWriter.OddPageTopMargin
-                My.Settings.MarginesDolny = SettingsFileWriter.CornerRadius
+                My.Settings.MarginesDolny = SettingsFileWriter.OddPageBottomMargin
             End If
         End If
 

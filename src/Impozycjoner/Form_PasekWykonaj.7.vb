@@ -183,17 +183,17 @@ start_paczki_kreator:
                 If iii = 1 And Form_Glowna.SB_PZ_CyfraPapier.Value = True Then
                     ' Pass 1 and pass 2 each use their own stored set of margins, so the front and
                     ' back sheets can differ.
-                    My.Settings.MarginesLewy = SettingsFileWriter.GlowRadius
-                    My.Settings.MarginesPrawy = SettingsFileWriter.ShadowOffset
+                    My.Settings.MarginesLewy = SettingsFileWriter.OddPageLeftMargin
+                    My.Settings.MarginesPrawy = SettingsFileWriter.OddPageRightMargin
                     My.Settings.MarginesGorny = SettingsFileWriter.OddPageTopMargin
-                    My.Settings.MarginesDolny = SettingsFileWriter.CornerRadius
+                    My.Settings.MarginesDolny = SettingsFileWriter.OddPageBottomMargin
                 End If
 
                 If iii = 2 And Form_Glowna.SB_PZ_CyfraPapier.Value = True Then
-                    My.Settings.MarginesPrawy = SettingsFileWriter.TimeoutSeconds
-                    My.Settings.MarginesLewy = SettingsFileWriter.DelaySeconds
+                    My.Settings.MarginesPrawy = SettingsFileWriter.EvenPageRightMargin
+                    My.Settings.MarginesLewy = SettingsFileWriter.EvenPageLeftMargin
                     My.Settings.MarginesGorny = SettingsFileWriter.EvenPageTopMargin
-                    My.Settings.MarginesDolny = SettingsFileWriter.EasingFactor
+                    My.Settings.MarginesDolny = SettingsFileWriter.EvenPageBottomMargin
                 End If
             End If
 
@@ -212,17 +212,17 @@ start_paczki_kreator:
             '23.05.2016
             If iii = 1 And Form_Glowna.RB_TrybOffsetowy.Value = False And Form_Glowna.SB_PZ_CyfraPapier.Value = True Then
 
-                My.Settings.MarginesPrawy = SettingsFileWriter.ShadowOffset
-                My.Settings.MarginesLewy = SettingsFileWriter.GlowRadius
+                My.Settings.MarginesPrawy = SettingsFileWriter.OddPageRightMargin
+                My.Settings.MarginesLewy = SettingsFileWriter.OddPageLeftMargin
                 My.Settings.MarginesGorny = SettingsFileWriter.OddPageTopMargin
-                My.Settings.MarginesDolny = SettingsFileWriter.CornerRadius
+                My.Settings.MarginesDolny = SettingsFileWriter.OddPageBottomMargin
             End If
             If iii = 2 And Form_Glowna.RB_TrybOffsetowy.Value = False And Form_Glowna.SB_PZ_CyfraPapier.Value = True Then
 
-                My.Settings.MarginesPrawy = SettingsFileWriter.TimeoutSeconds
-                My.Settings.MarginesLewy = SettingsFileWriter.DelaySeconds
+                My.Settings.MarginesPrawy = SettingsFileWriter.EvenPageRightMargin
+                My.Settings.MarginesLewy = SettingsFileWriter.EvenPageLeftMargin
                 My.Settings.MarginesGorny = SettingsFileWriter.EvenPageTopMargin
-                My.Settings.MarginesDolny = SettingsFileWriter.EasingFactor
+                My.Settings.MarginesDolny = SettingsFileWriter.EvenPageBottomMargin
 
             End If
 

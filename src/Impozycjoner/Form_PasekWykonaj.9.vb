@@ -72,10 +72,10 @@ Partial Public Class Form_PasekWykonaj
             If imp = 1 Then
                 If Form_Glowna.RB_TrybOffsetowy.Value = False Then
                     If Form_Glowna.SB_PZ_CyfraPapier.Value = True Then
-                        My.Settings.MarginesPrawy = SettingsFileWriter.ShadowOffset
-                        My.Settings.MarginesLewy = SettingsFileWriter.GlowRadius
+                        My.Settings.MarginesPrawy = SettingsFileWriter.OddPageRightMargin
+                        My.Settings.MarginesLewy = SettingsFileWriter.OddPageLeftMargin
                         My.Settings.MarginesGorny = SettingsFileWriter.OddPageTopMargin
-                        My.Settings.MarginesDolny = SettingsFileWriter.CornerRadius
+                        My.Settings.MarginesDolny = SettingsFileWriter.OddPageBottomMargin
                     End If
                 End If
             End If
@@ -83,10 +83,10 @@ Partial Public Class Form_PasekWykonaj
             If imp = 2 Then
                 If Form_Glowna.RB_TrybOffsetowy.Value = False Then
                     If Form_Glowna.SB_PZ_CyfraPapier.Value = True Then
-                        My.Settings.MarginesPrawy = SettingsFileWriter.TimeoutSeconds
-                        My.Settings.MarginesLewy = SettingsFileWriter.DelaySeconds
+                        My.Settings.MarginesPrawy = SettingsFileWriter.EvenPageRightMargin
+                        My.Settings.MarginesLewy = SettingsFileWriter.EvenPageLeftMargin
                         My.Settings.MarginesGorny = SettingsFileWriter.EvenPageTopMargin
-                        My.Settings.MarginesDolny = SettingsFileWriter.EasingFactor
+                        My.Settings.MarginesDolny = SettingsFileWriter.EvenPageBottomMargin
                     End If
                 End If
             End If

@@ -112,16 +112,16 @@ Partial Public Class Form_PasekWykonaj
                 ' With a paper size set, the front and back each take their own four margins from
                 ' SettingsFileWriter.
                 If N = 1 AndAlso Form_Glowna.SB_PZ_CyfraPapier.Value = True Then
-                    My.Settings.MarginesLewy = SettingsFileWriter.GlowRadius
-                    My.Settings.MarginesPrawy = SettingsFileWriter.ShadowOffset
+                    My.Settings.MarginesLewy = SettingsFileWriter.OddPageLeftMargin
+                    My.Settings.MarginesPrawy = SettingsFileWriter.OddPageRightMargin
                     My.Settings.MarginesGorny = SettingsFileWriter.OddPageTopMargin
-                    My.Settings.MarginesDolny = SettingsFileWriter.CornerRadius
+                    My.Settings.MarginesDolny = SettingsFileWriter.OddPageBottomMargin
                 End If
                 If N = 2 AndAlso Form_Glowna.SB_PZ_CyfraPapier.Value = True Then
-                    My.Settings.MarginesPrawy = SettingsFileWriter.TimeoutSeconds
-                    My.Settings.MarginesLewy = SettingsFileWriter.DelaySeconds
+                    My.Settings.MarginesPrawy = SettingsFileWriter.EvenPageRightMargin
+                    My.Settings.MarginesLewy = SettingsFileWriter.EvenPageLeftMargin
                     My.Settings.MarginesGorny = SettingsFileWriter.EvenPageTopMargin
-                    My.Settings.MarginesDolny = SettingsFileWriter.EasingFactor
+                    My.Settings.MarginesDolny = SettingsFileWriter.EvenPageBottomMargin
                 End If
             End If
 

@@ -125,14 +125,14 @@ Partial Module SettingsFileWriter
     Public CharSpacing As Single = 0
     Public DetailLevel As String
 
-    Public GlowRadius As Single = 0
-    Public ShadowOffset As Single = 0
+    Public OddPageLeftMargin As Single = 0
+    Public OddPageRightMargin As Single = 0
     Public BlurRadius As Single = 0
-    Public CornerRadius As Single = 0
-    Public DelaySeconds As Single = 0
-    Public TimeoutSeconds As Single = 0
+    Public OddPageBottomMargin As Single = 0
+    Public EvenPageLeftMargin As Single = 0
+    Public EvenPageRightMargin As Single = 0
     Public DurationSeconds As Single = 0
-    Public EasingFactor As Single = 0
+    Public EvenPageBottomMargin As Single = 0
     Public DampingFactor As Single = 0
 
     Public ButtonLabels(0, 4) As String
