@@ -223,14 +223,14 @@ Partial Public Class Form_PasekWykonaj
       Kolor = ImpositionHelper.RowLineCodes(n - 1)
       If Kolor >= 1 And Kolor <= 12 Then
         ' The stored percentages are divided by 100 so CmykColor gets values from 0 to 1.
-        CyanValue = SettingsFileWriter.FirstIntRow(ImpositionHelper.RowLineCodes(n - 1)) / 100
-        MagentaValue = SettingsFileWriter.SecondIntRow(ImpositionHelper.RowLineCodes(n - 1)) / 100
-        YellowValue = SettingsFileWriter.GroupCIndices(ImpositionHelper.RowLineCodes(n - 1)) / 100
-        BlackValue = SettingsFileWriter.FourthIntRow(ImpositionHelper.RowLineCodes(n - 1)) / 100
-        IsSpotColor = SettingsFileWriter.CheckFlags(ImpositionHelper.RowLineCodes(n - 1))
+        CyanValue = SettingsFileWriter.StripCyan(ImpositionHelper.RowLineCodes(n - 1)) / 100
+        MagentaValue = SettingsFileWriter.StripMagenta(ImpositionHelper.RowLineCodes(n - 1)) / 100
+        YellowValue = SettingsFileWriter.StripYellow(ImpositionHelper.RowLineCodes(n - 1)) / 100
+        BlackValue = SettingsFileWriter.StripBlack(ImpositionHelper.RowLineCodes(n - 1)) / 100
+        IsSpotColor = SettingsFileWriter.StripIsSpot(ImpositionHelper.RowLineCodes(n - 1))
         SpotInkName = SettingsFileWriter.SpotNames(ImpositionHelper.RowLineCodes(n - 1))
         ' CByte throws if the stored tint is above 255 or is not a whole number.
-        SpotTintPercent = CByte(CStr(SettingsFileWriter.ByteValues(ImpositionHelper.RowLineCodes(n - 1))))
+        SpotTintPercent = CByte(CStr(SettingsFileWriter.StripTint(ImpositionHelper.RowLineCodes(n - 1))))
 
         Dim BoxColor As ceTe.DynamicPDF.Color = Nothing
         If IsSpotColor = False Then

@@ -80,10 +80,10 @@ Public Class Znaczniki_Paski
     Public Sub Odswiez_kostki()
         Dim k() As DevComponents.DotNetBar.Controls.CheckBoxX = Kostki()
         For i = 1 To 12
-            If SettingsFileWriter.CheckFlags(i) Then
-                k(i - 1).Text = SettingsFileWriter.TextValues(i) & " - " & Messages.txtOdcien & ": " & SettingsFileWriter.ByteValues(i) & " %"
+            If SettingsFileWriter.StripIsSpot(i) Then
+                k(i - 1).Text = SettingsFileWriter.StripSpotNames(i) & " - " & Messages.txtOdcien & ": " & SettingsFileWriter.StripTint(i) & " %"
             Else
-                k(i - 1).Text = "C" & SettingsFileWriter.FirstIntRow(i) & " M" & SettingsFileWriter.SecondIntRow(i) & " Y" & SettingsFileWriter.GroupCIndices(i) & " K" & SettingsFileWriter.FourthIntRow(i)
+                k(i - 1).Text = "C" & SettingsFileWriter.StripCyan(i) & " M" & SettingsFileWriter.StripMagenta(i) & " Y" & SettingsFileWriter.StripYellow(i) & " K" & SettingsFileWriter.StripBlack(i)
             End If
         Next
     End Sub

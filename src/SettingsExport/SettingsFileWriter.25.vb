@@ -90,139 +90,139 @@ Partial Module SettingsFileWriter
         ' These module arrays are filled at indexes 1 to 12 and index 0 is never touched. They
         ' must be allocated with an upper bound of at least 12 before this call. Each row needs at
         ' least 12 tokens.
-        FirstIntRow(1) = firstRowParts(0)
-        FirstIntRow(2) = firstRowParts(1)
-        FirstIntRow(3) = firstRowParts(2)
-        FirstIntRow(4) = firstRowParts(3)
-        FirstIntRow(5) = firstRowParts(4)
-        FirstIntRow(6) = firstRowParts(5)
-        FirstIntRow(7) = firstRowParts(6)
-        FirstIntRow(8) = firstRowParts(7)
-        FirstIntRow(9) = firstRowParts(8)
-        FirstIntRow(10) = firstRowParts(9)
-        FirstIntRow(11) = firstRowParts(10)
-        FirstIntRow(12) = firstRowParts(11)
+        StripCyan(1) = firstRowParts(0)
+        StripCyan(2) = firstRowParts(1)
+        StripCyan(3) = firstRowParts(2)
+        StripCyan(4) = firstRowParts(3)
+        StripCyan(5) = firstRowParts(4)
+        StripCyan(6) = firstRowParts(5)
+        StripCyan(7) = firstRowParts(6)
+        StripCyan(8) = firstRowParts(7)
+        StripCyan(9) = firstRowParts(8)
+        StripCyan(10) = firstRowParts(9)
+        StripCyan(11) = firstRowParts(10)
+        StripCyan(12) = firstRowParts(11)
         Dim secondRowParts() As String = Split(lines(8), Resources2.StringTable.LookupText(10574))
-        SecondIntRow(1) = secondRowParts(0)
-        SecondIntRow(2) = secondRowParts(1)
-        SecondIntRow(3) = secondRowParts(2)
-        SecondIntRow(4) = secondRowParts(3)
-        SecondIntRow(5) = secondRowParts(4)
-        SecondIntRow(6) = secondRowParts(5)
-        SecondIntRow(7) = secondRowParts(6)
-        SecondIntRow(8) = secondRowParts(7)
-        SecondIntRow(9) = secondRowParts(8)
-        SecondIntRow(10) = secondRowParts(9)
-        SecondIntRow(11) = secondRowParts(10)
-        SecondIntRow(12) = secondRowParts(11)
+        StripMagenta(1) = secondRowParts(0)
+        StripMagenta(2) = secondRowParts(1)
+        StripMagenta(3) = secondRowParts(2)
+        StripMagenta(4) = secondRowParts(3)
+        StripMagenta(5) = secondRowParts(4)
+        StripMagenta(6) = secondRowParts(5)
+        StripMagenta(7) = secondRowParts(6)
+        StripMagenta(8) = secondRowParts(7)
+        StripMagenta(9) = secondRowParts(8)
+        StripMagenta(10) = secondRowParts(9)
+        StripMagenta(11) = secondRowParts(10)
+        StripMagenta(12) = secondRowParts(11)
         Dim thirdRowParts() As String = Split(lines(9), Resources2.StringTable.LookupText(10574))
-        GroupCIndices(1) = thirdRowParts(0)
-        GroupCIndices(2) = thirdRowParts(1)
-        GroupCIndices(3) = thirdRowParts(2)
-        GroupCIndices(4) = thirdRowParts(3)
-        GroupCIndices(5) = thirdRowParts(4)
-        GroupCIndices(6) = thirdRowParts(5)
-        GroupCIndices(7) = thirdRowParts(6)
-        GroupCIndices(8) = thirdRowParts(7)
-        GroupCIndices(9) = thirdRowParts(8)
-        GroupCIndices(10) = thirdRowParts(9)
-        GroupCIndices(11) = thirdRowParts(10)
-        GroupCIndices(12) = thirdRowParts(11)
+        StripYellow(1) = thirdRowParts(0)
+        StripYellow(2) = thirdRowParts(1)
+        StripYellow(3) = thirdRowParts(2)
+        StripYellow(4) = thirdRowParts(3)
+        StripYellow(5) = thirdRowParts(4)
+        StripYellow(6) = thirdRowParts(5)
+        StripYellow(7) = thirdRowParts(6)
+        StripYellow(8) = thirdRowParts(7)
+        StripYellow(9) = thirdRowParts(8)
+        StripYellow(10) = thirdRowParts(9)
+        StripYellow(11) = thirdRowParts(10)
+        StripYellow(12) = thirdRowParts(11)
         Dim fourthRowParts() As String = Split(lines(10), Resources2.StringTable.LookupText(10574))
-        FourthIntRow(1) = fourthRowParts(0)
-        FourthIntRow(2) = fourthRowParts(1)
-        FourthIntRow(3) = fourthRowParts(2)
-        FourthIntRow(4) = fourthRowParts(3)
-        FourthIntRow(5) = fourthRowParts(4)
-        FourthIntRow(6) = fourthRowParts(5)
-        FourthIntRow(7) = fourthRowParts(6)
-        FourthIntRow(8) = fourthRowParts(7)
-        FourthIntRow(9) = fourthRowParts(8)
-        FourthIntRow(10) = fourthRowParts(9)
-        FourthIntRow(11) = fourthRowParts(10)
-        FourthIntRow(12) = fourthRowParts(11)
+        StripBlack(1) = fourthRowParts(0)
+        StripBlack(2) = fourthRowParts(1)
+        StripBlack(3) = fourthRowParts(2)
+        StripBlack(4) = fourthRowParts(3)
+        StripBlack(5) = fourthRowParts(4)
+        StripBlack(6) = fourthRowParts(5)
+        StripBlack(7) = fourthRowParts(6)
+        StripBlack(8) = fourthRowParts(7)
+        StripBlack(9) = fourthRowParts(8)
+        StripBlack(10) = fourthRowParts(9)
+        StripBlack(11) = fourthRowParts(10)
+        StripBlack(12) = fourthRowParts(11)
         Dim flagParts() As String = Split(lines(11), Resources2.StringTable.LookupText(10574))
-        CheckFlags(1) = flagParts(0)
-        CheckFlags(2) = flagParts(1)
-        CheckFlags(3) = flagParts(2)
-        CheckFlags(4) = flagParts(3)
-        CheckFlags(5) = flagParts(4)
-        CheckFlags(6) = flagParts(5)
-        CheckFlags(7) = flagParts(6)
-        CheckFlags(8) = flagParts(7)
-        CheckFlags(9) = flagParts(8)
-        CheckFlags(10) = flagParts(9)
-        CheckFlags(11) = flagParts(10)
-        CheckFlags(12) = flagParts(11)
+        StripIsSpot(1) = flagParts(0)
+        StripIsSpot(2) = flagParts(1)
+        StripIsSpot(3) = flagParts(2)
+        StripIsSpot(4) = flagParts(3)
+        StripIsSpot(5) = flagParts(4)
+        StripIsSpot(6) = flagParts(5)
+        StripIsSpot(7) = flagParts(6)
+        StripIsSpot(8) = flagParts(7)
+        StripIsSpot(9) = flagParts(8)
+        StripIsSpot(10) = flagParts(9)
+        StripIsSpot(11) = flagParts(10)
+        StripIsSpot(12) = flagParts(11)
         Dim textParts() As String = Split(lines(12), Resources2.StringTable.LookupText(10574))
         ' Each text has one looked-up sequence replaced by another. Without this, the token would
         ' not map back to the stored text.
-        TextValues(1) = textParts(0).Replace(Resources2.StringTable.LookupText(17196), Resources2.StringTable.LookupText(10574))
-        TextValues(2) = textParts(1).Replace(Resources2.StringTable.LookupText(17196), Resources2.StringTable.LookupText(10574))
-        TextValues(3) = textParts(2).Replace(Resources2.StringTable.LookupText(17196), Resources2.StringTable.LookupText(10574))
-        TextValues(4) = textParts(3).Replace(Resources2.StringTable.LookupText(17196), Resources2.StringTable.LookupText(10574))
-        TextValues(5) = textParts(4).Replace(Resources2.StringTable.LookupText(17196), Resources2.StringTable.LookupText(10574))
-        TextValues(6) = textParts(5).Replace(Resources2.StringTable.LookupText(17196), Resources2.StringTable.LookupText(10574))
-        TextValues(7) = textParts(6).Replace(Resources2.StringTable.LookupText(17196), Resources2.StringTable.LookupText(10574))
-        TextValues(8) = textParts(7).Replace(Resources2.StringTable.LookupText(17196), Resources2.StringTable.LookupText(10574))
-        TextValues(9) = textParts(8).Replace(Resources2.StringTable.LookupText(17196), Resources2.StringTable.LookupText(10574))
-        TextValues(10) = textParts(9).Replace(Resources2.StringTable.LookupText(17196), Resources2.StringTable.LookupText(10574))
-        TextValues(11) = textParts(10).Replace(Resources2.StringTable.LookupText(17196), Resources2.StringTable.LookupText(10574))
-        TextValues(12) = textParts(11).Replace(Resources2.StringTable.LookupText(17196), Resources2.StringTable.LookupText(10574))
+        StripSpotNames(1) = textParts(0).Replace(Resources2.StringTable.LookupText(17196), Resources2.StringTable.LookupText(10574))
+        StripSpotNames(2) = textParts(1).Replace(Resources2.StringTable.LookupText(17196), Resources2.StringTable.LookupText(10574))
+        StripSpotNames(3) = textParts(2).Replace(Resources2.StringTable.LookupText(17196), Resources2.StringTable.LookupText(10574))
+        StripSpotNames(4) = textParts(3).Replace(Resources2.StringTable.LookupText(17196), Resources2.StringTable.LookupText(10574))
+        StripSpotNames(5) = textParts(4).Replace(Resources2.StringTable.LookupText(17196), Resources2.StringTable.LookupText(10574))
+        StripSpotNames(6) = textParts(5).Replace(Resources2.StringTable.LookupText(17196), Resources2.StringTable.LookupText(10574))
+        StripSpotNames(7) = textParts(6).Replace(Resources2.StringTable.LookupText(17196), Resources2.StringTable.LookupText(10574))
+        StripSpotNames(8) = textParts(7).Replace(Resources2.StringTable.LookupText(17196), Resources2.StringTable.LookupText(10574))
+        StripSpotNames(9) = textParts(8).Replace(Resources2.StringTable.LookupText(17196), Resources2.StringTable.LookupText(10574))
+        StripSpotNames(10) = textParts(9).Replace(Resources2.StringTable.LookupText(17196), Resources2.StringTable.LookupText(10574))
+        StripSpotNames(11) = textParts(10).Replace(Resources2.StringTable.LookupText(17196), Resources2.StringTable.LookupText(10574))
+        StripSpotNames(12) = textParts(11).Replace(Resources2.StringTable.LookupText(17196), Resources2.StringTable.LookupText(10574))
 
         ' The comparison runs on the already-replaced text. A value matching the first looked-up
         ' text is swapped for the second one.
-        If TextValues(1) = Resources2.StringTable.LookupText(17250) Then
-            TextValues(1) = Resources2.StringTable.LookupText(16958)
+        If StripSpotNames(1) = Resources2.StringTable.LookupText(17250) Then
+            StripSpotNames(1) = Resources2.StringTable.LookupText(16958)
         End If
-        If TextValues(2) = Resources2.StringTable.LookupText(17250) Then
-            TextValues(2) = Resources2.StringTable.LookupText(16958)
+        If StripSpotNames(2) = Resources2.StringTable.LookupText(17250) Then
+            StripSpotNames(2) = Resources2.StringTable.LookupText(16958)
         End If
-        If TextValues(3) = Resources2.StringTable.LookupText(17250) Then
-            TextValues(3) = Resources2.StringTable.LookupText(16958)
+        If StripSpotNames(3) = Resources2.StringTable.LookupText(17250) Then
+            StripSpotNames(3) = Resources2.StringTable.LookupText(16958)
         End If
-        If TextValues(4) = Resources2.StringTable.LookupText(17250) Then
-            TextValues(4) = Resources2.StringTable.LookupText(16958)
+        If StripSpotNames(4) = Resources2.StringTable.LookupText(17250) Then
+            StripSpotNames(4) = Resources2.StringTable.LookupText(16958)
         End If
-        If TextValues(5) = Resources2.StringTable.LookupText(17250) Then
-            TextValues(5) = Resources2.StringTable.LookupText(16958)
+        If StripSpotNames(5) = Resources2.StringTable.LookupText(17250) Then
+            StripSpotNames(5) = Resources2.StringTable.LookupText(16958)
         End If
-        If TextValues(6) = Resources2.StringTable.LookupText(17250) Then
-            TextValues(6) = Resources2.StringTable.LookupText(16958)
+        If StripSpotNames(6) = Resources2.StringTable.LookupText(17250) Then
+            StripSpotNames(6) = Resources2.StringTable.LookupText(16958)
         End If
-        If TextValues(7) = Resources2.StringTable.LookupText(17250) Then
-            TextValues(7) = Resources2.StringTable.LookupText(16958)
+        If StripSpotNames(7) = Resources2.StringTable.LookupText(17250) Then
+            StripSpotNames(7) = Resources2.StringTable.LookupText(16958)
         End If
-        If TextValues(8) = Resources2.StringTable.LookupText(17250) Then
-            TextValues(8) = Resources2.StringTable.LookupText(16958)
+        If StripSpotNames(8) = Resources2.StringTable.LookupText(17250) Then
+            StripSpotNames(8) = Resources2.StringTable.LookupText(16958)
         End If
-        If TextValues(9) = Resources2.StringTable.LookupText(17250) Then
-            TextValues(9) = Resources2.StringTable.LookupText(16958)
+        If StripSpotNames(9) = Resources2.StringTable.LookupText(17250) Then
+            StripSpotNames(9) = Resources2.StringTable.LookupText(16958)
         End If
-        If TextValues(10) = Resources2.StringTable.LookupText(17250) Then
-            TextValues(10) = Resources2.StringTable.LookupText(16958)
+        If StripSpotNames(10) = Resources2.StringTable.LookupText(17250) Then
+            StripSpotNames(10) = Resources2.StringTable.LookupText(16958)
         End If
-        If TextValues(11) = Resources2.StringTable.LookupText(17250) Then
-            TextValues(11) = Resources2.StringTable.LookupText(16958)
+        If StripSpotNames(11) = Resources2.StringTable.LookupText(17250) Then
+            StripSpotNames(11) = Resources2.StringTable.LookupText(16958)
         End If
-        If TextValues(12) = Resources2.StringTable.LookupText(17250) Then
-            TextValues(12) = Resources2.StringTable.LookupText(16958)
+        If StripSpotNames(12) = Resources2.StringTable.LookupText(17250) Then
+            StripSpotNames(12) = Resources2.StringTable.LookupText(16958)
         End If
         Dim byteParts() As String = Split(lines(13), Resources2.StringTable.LookupText(10574))
         ' Each token is converted to Byte, so any value outside 0 to 255 throws an
         ' OverflowException.
-        ByteValues(1) = byteParts(0)
-        ByteValues(2) = byteParts(1)
-        ByteValues(3) = byteParts(2)
-        ByteValues(4) = byteParts(3)
-        ByteValues(5) = byteParts(4)
-        ByteValues(6) = byteParts(5)
-        ByteValues(7) = byteParts(6)
-        ByteValues(8) = byteParts(7)
-        ByteValues(9) = byteParts(8)
-        ByteValues(10) = byteParts(9)
-        ByteValues(11) = byteParts(10)
-        ByteValues(12) = byteParts(11)
+        StripTint(1) = byteParts(0)
+        StripTint(2) = byteParts(1)
+        StripTint(3) = byteParts(2)
+        StripTint(4) = byteParts(3)
+        StripTint(5) = byteParts(4)
+        StripTint(6) = byteParts(5)
+        StripTint(7) = byteParts(6)
+        StripTint(8) = byteParts(7)
+        StripTint(9) = byteParts(8)
+        StripTint(10) = byteParts(9)
+        StripTint(11) = byteParts(10)
+        StripTint(12) = byteParts(11)
 
         ' This line is split now but applied only after the refresh below, once the reader is
         ' closed.

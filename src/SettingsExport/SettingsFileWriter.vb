@@ -61,7 +61,7 @@ Partial Module SettingsFileWriter
     ' The spot ink names of the strip colours, as LoadStripSettings stores them.
     Public ReadOnly Property SpotNames() As String()
         Get
-            Return TextValues
+            Return StripSpotNames
         End Get
     End Property
     ' Top margins of the odd and even side, set by ImpositionHelper.
@@ -89,14 +89,14 @@ Partial Module SettingsFileWriter
     Public Acceleration As Single = 0
     Public Velocity As Single = 0
 
-    Public FirstIntRow(12) As Integer
+    Public StripCyan(12) As Integer
 
-    Public SecondIntRow(12) As Integer
-    Public GroupCIndices(12) As Integer
-    Public FourthIntRow(12) As Integer
-    Public CheckFlags(12) As Boolean
-    Public TextValues(12) As String
-    Public ByteValues(12) As Byte
+    Public StripMagenta(12) As Integer
+    Public StripYellow(12) As Integer
+    Public StripBlack(12) As Integer
+    Public StripIsSpot(12) As Boolean
+    Public StripSpotNames(12) As String
+    Public StripTint(12) As Byte
     Public PaperSizes As New SortedDictionary(Of String, String)
     Public ColorDefinitions As New SortedDictionary(Of String, String)
     Public ResourceMap As New SortedDictionary(Of String, String)
