@@ -925,7 +925,7 @@ Module ImpositionHelper
                     Dim extraGap As Single = 0
                     If Form_Glowna.KP.Symbol = Form_Glowna.itemTop.Symbol Then
                         If Form_Glowna.ButtonX_ZnacznikiPaski.Checked And Znaczniki_Paski.SB_PasekNaGorze.Value Then
-                            stripOffset = SettingsFileWriter.DampingFactor + CSng(Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value)
+                            stripOffset = SettingsFileWriter.StripWidth + CSng(Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value)
                         Else
                             stripOffset = 0
                         End If
@@ -945,7 +945,7 @@ Module ImpositionHelper
                     End If
                     If Form_Glowna.KP.Symbol = Form_Glowna.itemBottom.Symbol Then
                         If Form_Glowna.ButtonX_ZnacznikiPaski.Checked And Znaczniki_Paski.SB_PasekNaGorze.Value Then
-                            stripOffset = SettingsFileWriter.DampingFactor + CSng(Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value)
+                            stripOffset = SettingsFileWriter.StripWidth + CSng(Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value)
                         Else
                             stripOffset = 0
                         End If

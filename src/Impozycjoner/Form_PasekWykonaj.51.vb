@@ -31,8 +31,8 @@ Partial Public Class Form_PasekWykonaj
         If (My.Forms.Znaczniki_Paski.SB_PasekNaGorze.Value = False And My.Forms.Znaczniki_Paski.SB_PasekNaDole.Value = False) Then margines_SG = 0
         ' Only the top-only case gives a shift. The bottom-only case gives a negative value, which
         ' the clamp below turns into 0.
-        If (My.Forms.Znaczniki_Paski.SB_PasekNaGorze.Value = True And My.Forms.Znaczniki_Paski.SB_PasekNaDole.Value = False) Then margines_SG = SettingsFileWriter.DampingFactor + My.Forms.Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
-        If (My.Forms.Znaczniki_Paski.SB_PasekNaGorze.Value = False And My.Forms.Znaczniki_Paski.SB_PasekNaDole.Value = True) Then margines_SG = -(SettingsFileWriter.DampingFactor + My.Forms.Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value)
+        If (My.Forms.Znaczniki_Paski.SB_PasekNaGorze.Value = True And My.Forms.Znaczniki_Paski.SB_PasekNaDole.Value = False) Then margines_SG = SettingsFileWriter.StripWidth + My.Forms.Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
+        If (My.Forms.Znaczniki_Paski.SB_PasekNaGorze.Value = False And My.Forms.Znaczniki_Paski.SB_PasekNaDole.Value = True) Then margines_SG = -(SettingsFileWriter.StripWidth + My.Forms.Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value)
         If margines_SG < 0 Then margines_SG = 0
         ' This runs last so that switching the strips off overrides every case above.
         If My.Forms.Form_Glowna.ButtonX_ZnacznikiPaski.Checked = False Then margines_SG = 0
@@ -179,8 +179,8 @@ Partial Public Class Form_PasekWykonaj
         'Wyliczenie czy znacznik ma zostać przesunięty na górę obrazu, pod paski wykonawcze,
         'w przypadku braku pasków, żeby był widoczny na ogrodzeniu
         If (My.Forms.Znaczniki_Paski.SB_PasekNaGorze.Value = False And My.Forms.Znaczniki_Paski.SB_PasekNaDole.Value = False) Then margines_SG = 0
-        If (My.Forms.Znaczniki_Paski.SB_PasekNaGorze.Value = True And My.Forms.Znaczniki_Paski.SB_PasekNaDole.Value = False) Then margines_SG = SettingsFileWriter.DampingFactor + My.Forms.Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
-        If (My.Forms.Znaczniki_Paski.SB_PasekNaGorze.Value = False And My.Forms.Znaczniki_Paski.SB_PasekNaDole.Value = True) Then margines_SG = -(SettingsFileWriter.DampingFactor + My.Forms.Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value)
+        If (My.Forms.Znaczniki_Paski.SB_PasekNaGorze.Value = True And My.Forms.Znaczniki_Paski.SB_PasekNaDole.Value = False) Then margines_SG = SettingsFileWriter.StripWidth + My.Forms.Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
+        If (My.Forms.Znaczniki_Paski.SB_PasekNaGorze.Value = False And My.Forms.Znaczniki_Paski.SB_PasekNaDole.Value = True) Then margines_SG = -(SettingsFileWriter.StripWidth + My.Forms.Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value)
         If margines_SG < 0 Then margines_SG = 0
         If My.Forms.Form_Glowna.ButtonX_ZnacznikiPaski.Checked = False Then margines_SG = 0
 

@@ -20,11 +20,11 @@ Partial Public Class Form_PasekWykonaj
         End If
         ' ---MARGIES DOLNY NA PLUS JAK SĄ WŁĄCZONE BRODZIKI NA GÓRZE---
         If Znaczniki_Paski.SB_PasekNaGorze.Value = True And Znaczniki_Paski.SB_PasekNaDole.Value = False Then
-            offset_w_pionie = SettingsFileWriter.DampingFactor + Convert.ToSingle(Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value)
+            offset_w_pionie = SettingsFileWriter.StripWidth + Convert.ToSingle(Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value)
         End If
         ' ---MARGIES DOLNY NA MINUS JAK SĄ WŁĄCZONE BRODZIKI NA DOLE---
         If Znaczniki_Paski.SB_PasekNaGorze.Value = False And Znaczniki_Paski.SB_PasekNaDole.Value = True Then
-            offset_w_pionie = (SettingsFileWriter.DampingFactor + Convert.ToSingle(Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value)) * -1
+            offset_w_pionie = (SettingsFileWriter.StripWidth + Convert.ToSingle(Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value)) * -1
         End If
         ' This runs before the clamp below. The bottom-only case above is negative, so the clamp
         ' turns it into 0.

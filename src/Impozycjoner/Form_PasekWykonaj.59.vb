@@ -103,7 +103,7 @@ Partial Public Class Form_PasekWykonaj
             If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then CutLengthY = CutLengthY + Convert.ToSingle(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
             ' A colour strip placed on top pushes content down, so the mark grows by the strip
             ' size and its offset.
-            If Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And Znaczniki_Paski.SB_PasekNaGorze.Value = True Then CutLengthY = CutLengthY + SettingsExport.SettingsFileWriter.DampingFactor + Convert.ToSingle(Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value)
+            If Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And Znaczniki_Paski.SB_PasekNaGorze.Value = True Then CutLengthY = CutLengthY + SettingsExport.SettingsFileWriter.StripWidth + Convert.ToSingle(Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value)
 
 
         End If
@@ -115,7 +115,7 @@ Partial Public Class Form_PasekWykonaj
             CutOriginY = My.Settings.MarginesGorny + Imposition.ImpositionHelper.LastSheetOffset + Spad - Znaczniki_UCHIDA.UCHIDA_1el_DI_V_value(SettingsExport.SettingsFileWriter.ActiveSetNumber) - Znaczniki_UCHIDA.UCHIDA_1el_DI_V2_value(SettingsExport.SettingsFileWriter.ActiveSetNumber)
             CutLengthY = Znaczniki_UCHIDA.UCHIDA_1el_DI_V_value(SettingsExport.SettingsFileWriter.ActiveSetNumber)
             If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then CutOriginY = CutOriginY + Convert.ToSingle(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
-            If Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And Znaczniki_Paski.SB_PasekNaGorze.Value = True Then CutOriginY = CutOriginY + SettingsExport.SettingsFileWriter.DampingFactor + Convert.ToSingle(Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value)
+            If Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And Znaczniki_Paski.SB_PasekNaGorze.Value = True Then CutOriginY = CutOriginY + SettingsExport.SettingsFileWriter.StripWidth + Convert.ToSingle(Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value)
 
         End If
 

@@ -53,9 +53,9 @@ Partial Public Class Form_PasekWykonaj
 
                         If Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And
                             Znaczniki_Paski.SB_PasekNaGorze.Value = True Then
-                            ' A top colour bar takes DampingFactor plus its offset, so the mark
+                            ' A top colour bar takes StripWidth plus its offset, so the mark
                             ' starts past the bar.
-                            CutOriginY = CutOriginY + SettingsFileWriter.DampingFactor + Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
+                            CutOriginY = CutOriginY + SettingsFileWriter.StripWidth + Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
                         End If
 
 
@@ -98,7 +98,7 @@ Partial Public Class Form_PasekWykonaj
 
                         If (Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And
                             Znaczniki_Paski.SB_PasekNaGorze.Value = True) Then
-                            CutOriginY = CutOriginY + SettingsFileWriter.DampingFactor + Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
+                            CutOriginY = CutOriginY + SettingsFileWriter.StripWidth + Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
                         End If
 
 
@@ -132,7 +132,7 @@ Partial Public Class Form_PasekWykonaj
                     CutOriginY = My.Settings.MarginesGorny + ImpositionHelper.LastSheetOffset + Spad
 
                     If (Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And Znaczniki_Paski.SB_PasekNaGorze.Value = True) Then
-                        CutOriginY = CutOriginY + SettingsFileWriter.DampingFactor + Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
+                        CutOriginY = CutOriginY + SettingsFileWriter.StripWidth + Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
 
                     End If
 
@@ -166,7 +166,7 @@ Partial Public Class Form_PasekWykonaj
                     If Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And Znaczniki_Paski.SB_PasekNaDole.Value = True Then
                         ' A bottom colour bar moves the mark back by the bar and its offset so it
                         ' does not overlap the bar.
-                        CutOriginY = CutOriginY - SettingsFileWriter.DampingFactor - Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
+                        CutOriginY = CutOriginY - SettingsFileWriter.StripWidth - Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
 
                     End If
 
@@ -191,10 +191,10 @@ Partial Public Class Form_PasekWykonaj
             If Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And Znaczniki_Paski.SB_PasekNaDole.Value = True Then
                 ' Only half the bar width and offset is applied, which keeps the mark centred in
                 ' the space the bar leaves.
-                CutOriginY = CutOriginY - (SettingsFileWriter.DampingFactor + Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value) / 2
+                CutOriginY = CutOriginY - (SettingsFileWriter.StripWidth + Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value) / 2
             End If
             If Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And Znaczniki_Paski.SB_PasekNaGorze.Value = True Then
-                CutOriginY = CutOriginY + (SettingsFileWriter.DampingFactor + Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value) / 2
+                CutOriginY = CutOriginY + (SettingsFileWriter.StripWidth + Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value) / 2
             End If
 
         End If

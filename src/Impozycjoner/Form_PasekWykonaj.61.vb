@@ -125,7 +125,7 @@ Partial Public Class Form_PasekWykonaj
             ' When the bottom control strip is on, its width and its offset are also taken off so
             ' the mark stays clear of the strip.
             If Form_Glowna.ButtonX_ZnacznikiPaski.Checked And Znaczniki_Paski.SB_PasekNaDole.Value Then
-                CutLengthY = CutLengthY - SettingsFileWriter.DampingFactor - CSng(Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value)
+                CutLengthY = CutLengthY - SettingsFileWriter.StripWidth - CSng(Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value)
             End If
 
         End If
@@ -142,7 +142,7 @@ Partial Public Class Form_PasekWykonaj
             If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked Then CutOriginY = CutOriginY - CSng(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
 
             If Form_Glowna.ButtonX_ZnacznikiPaski.Checked And Znaczniki_Paski.SB_PasekNaDole.Value Then
-                CutOriginY = CutOriginY - SettingsFileWriter.DampingFactor - CSng(Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value)
+                CutOriginY = CutOriginY - SettingsFileWriter.StripWidth - CSng(Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value)
             End If
         End If
 

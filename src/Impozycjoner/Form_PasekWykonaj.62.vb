@@ -25,7 +25,7 @@ Partial Public Class Form_PasekWykonaj
                         CutOriginY = CutOriginY + My.Forms.Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
                     End If
                     If (Form_Glowna.ButtonX_ZnacznikiPaski.Checked And My.Forms.Znaczniki_Paski.SB_PasekNaGorze.Value) Then
-                        CutOriginY = CutOriginY + SettingsFileWriter.DampingFactor + My.Forms.Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
+                        CutOriginY = CutOriginY + SettingsFileWriter.StripWidth + My.Forms.Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
                     End If
                 End If
 
@@ -58,7 +58,7 @@ Partial Public Class Form_PasekWykonaj
                         CutOriginY = CutOriginY - My.Forms.Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
                     End If
                     If (Form_Glowna.ButtonX_ZnacznikiPaski.Checked And My.Forms.Znaczniki_Paski.SB_PasekNaDole.Value) Then
-                        CutOriginY = CutOriginY - SettingsFileWriter.DampingFactor - My.Forms.Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
+                        CutOriginY = CutOriginY - SettingsFileWriter.StripWidth - My.Forms.Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
                     End If
                 End If
                 If (My.Forms.Znaczniki_UCHIDA.UCHIDA_1el_DI_H2_mp(SettingsFileWriter.ActiveSetNumber) = False) Then CutOriginY = SettingsFileWriter.ThresholdX - My.Forms.Znaczniki_UCHIDA.UCHIDA_1el_DI_H2_value(SettingsFileWriter.ActiveSetNumber) - CutLengthY
@@ -73,7 +73,7 @@ Partial Public Class Form_PasekWykonaj
                         CutOriginY = CutOriginY + My.Forms.Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
                     End If
                     If (Form_Glowna.ButtonX_ZnacznikiPaski.Checked And My.Forms.Znaczniki_Paski.SB_PasekNaGorze.Value) Then
-                        CutOriginY = CutOriginY + SettingsFileWriter.DampingFactor + My.Forms.Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
+                        CutOriginY = CutOriginY + SettingsFileWriter.StripWidth + My.Forms.Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
 
                     End If
                 End If
@@ -97,11 +97,11 @@ Partial Public Class Form_PasekWykonaj
             If (Form_Glowna.ButtonX_ZnacznikiPaski.Checked And My.Forms.Znaczniki_Paski.SB_PasekNaDole.Value) Then
                 ' Only half the strip spacing is applied, so the centred mark moves by half the
                 ' space the strip takes.
-                CutOriginY = CutOriginY - (SettingsFileWriter.DampingFactor + My.Forms.Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value) / 2
+                CutOriginY = CutOriginY - (SettingsFileWriter.StripWidth + My.Forms.Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value) / 2
 
             End If
             If (Form_Glowna.ButtonX_ZnacznikiPaski.Checked And My.Forms.Znaczniki_Paski.SB_PasekNaGorze.Value) Then
-                CutOriginY = CutOriginY + (SettingsFileWriter.DampingFactor + My.Forms.Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value) / 2
+                CutOriginY = CutOriginY + (SettingsFileWriter.StripWidth + My.Forms.Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value) / 2
             End If
         End If
 

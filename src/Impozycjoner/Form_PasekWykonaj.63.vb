@@ -124,7 +124,7 @@ Partial Public Class Form_PasekWykonaj
             If Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And Znaczniki_Paski.SB_PasekNaGorze.Value = True Then
                 ' A top bar pushes the work down by its thickness plus its offset, so the mark
                 ' grows by the same amount.
-                CutLengthY = CutLengthY + SettingsExport.SettingsFileWriter.DampingFactor + Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
+                CutLengthY = CutLengthY + SettingsExport.SettingsFileWriter.StripWidth + Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
             End If
         End If
         If Znaczniki_UCHIDA.UCHIDA_2el_SB_V1_value(SettingsExport.SettingsFileWriter.ActiveSetNumber) = False Then
@@ -137,7 +137,7 @@ Partial Public Class Form_PasekWykonaj
             End If
 
             If Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And Znaczniki_Paski.SB_PasekNaGorze.Value = True Then
-                CutOriginY = CutOriginY + SettingsExport.SettingsFileWriter.DampingFactor + Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
+                CutOriginY = CutOriginY + SettingsExport.SettingsFileWriter.StripWidth + Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
             End If
 
         End If

@@ -29,7 +29,7 @@ Partial Class Form_PasekWykonaj
 
                         CutOriginY = My.Settings.MarginesGorny + Spad + ImpositionHelper.LastSheetOffset
                         If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then CutOriginY += Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
-                        If Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And Znaczniki_Paski.SB_PasekNaGorze.Value = True Then CutOriginY = CutOriginY + SettingsFileWriter.DampingFactor + Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
+                        If Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And Znaczniki_Paski.SB_PasekNaGorze.Value = True Then CutOriginY = CutOriginY + SettingsFileWriter.StripWidth + Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
                         ' Offset and spacing are taken off at both ends of the top gutter, and the
                         ' extra margin gap likewise below.
                         CutLengthY = ImpositionHelper.TopGutterMm - ImpositionHelper.LastSheetOffset - Spad - ImpositionHelper.LastSheetOffset - Spad
@@ -54,7 +54,7 @@ Partial Class Form_PasekWykonaj
 
                         CutOriginY = My.Settings.MarginesGorny + Spad + ImpositionHelper.LastSheetOffset
                         If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then CutOriginY += Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
-                        If Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And Znaczniki_Paski.SB_PasekNaGorze.Value = True Then CutOriginY = CutOriginY + SettingsFileWriter.DampingFactor + Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
+                        If Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And Znaczniki_Paski.SB_PasekNaGorze.Value = True Then CutOriginY = CutOriginY + SettingsFileWriter.StripWidth + Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
                         CutLengthY = Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value - Znaczniki_UCHIDA.UCHIDA_2el_DI_H1_value(SettingsFileWriter.ActiveSetNumber) - CutOriginY 'Dł i Wsp wg pierwszej linjki !!! NIE MA POTRZEBY liczenia druguiej linijki.
 
                     End If
@@ -79,7 +79,7 @@ Partial Class Form_PasekWykonaj
                 If Znaczniki_UCHIDA.UCHIDA_2el_DI_H2_mp(SettingsFileWriter.ActiveSetNumber) = True Then 'Mierzony od gory.
 
                     CutOriginY = My.Settings.MarginesGorny + ImpositionHelper.LastSheetOffset + Spad
-                    If Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And Znaczniki_Paski.SB_PasekNaGorze.Value = True Then CutOriginY = CutOriginY + SettingsFileWriter.DampingFactor + Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
+                    If Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And Znaczniki_Paski.SB_PasekNaGorze.Value = True Then CutOriginY = CutOriginY + SettingsFileWriter.StripWidth + Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
                     If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then CutOriginY += Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
 
                 End If
@@ -101,7 +101,7 @@ Partial Class Form_PasekWykonaj
                     ' summing to 15 and height 10 give origin 295, ending 15 from the bottom.
                     CutOriginY = SettingsFileWriter.ThresholdX - (My.Settings.MarginesDolny + ImpositionHelper.LastSheetOffset + Spad) - Znaczniki_UCHIDA.UCHIDA_2el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
                     If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then CutOriginY -= Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
-                    If Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And Znaczniki_Paski.SB_PasekNaDole.Value = True Then CutOriginY = CutOriginY - SettingsFileWriter.DampingFactor - Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
+                    If Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And Znaczniki_Paski.SB_PasekNaDole.Value = True Then CutOriginY = CutOriginY - SettingsFileWriter.StripWidth - Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
 
                 End If
 
@@ -124,8 +124,8 @@ Partial Class Form_PasekWykonaj
             ' The bottom strip moves the centre up by half its width, and the top strip moves it
             ' down by the same half, so both strips cancel. Nothing in a Single context gives 0,
             ' so there is no shift when the test is false.
-            CutOriginY -= If(Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And Znaczniki_Paski.SB_PasekNaDole.Value = True, (SettingsFileWriter.DampingFactor + Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value) / 2.0F, Nothing)
-            CutOriginY += If(Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And Znaczniki_Paski.SB_PasekNaGorze.Value = True, (SettingsFileWriter.DampingFactor + Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value) / 2.0F, Nothing)
+            CutOriginY -= If(Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And Znaczniki_Paski.SB_PasekNaDole.Value = True, (SettingsFileWriter.StripWidth + Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value) / 2.0F, Nothing)
+            CutOriginY += If(Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And Znaczniki_Paski.SB_PasekNaGorze.Value = True, (SettingsFileWriter.StripWidth + Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value) / 2.0F, Nothing)
 
         End If
 

@@ -108,10 +108,10 @@ Partial Class Form_PasekWykonaj
             If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked Then
                 CutLengthY = CutLengthY - CSng(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
             End If
-            ' With the colour bar at the bottom, the mark is shortened by the bar's DampingFactor
+            ' With the colour bar at the bottom, the mark is shortened by the bar's StripWidth
             ' plus its offset so it stops clear of the bar.
             If Form_Glowna.ButtonX_ZnacznikiPaski.Checked And Znaczniki_Paski.SB_PasekNaDole.Value Then
-                CutLengthY = CutLengthY - SettingsFileWriter.DampingFactor - CSng(Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value)
+                CutLengthY = CutLengthY - SettingsFileWriter.StripWidth - CSng(Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value)
             End If
         End If
         If Not Znaczniki_UCHIDA.UCHIDA_2el_SB_V1_value(SettingsFileWriter.ActiveSetNumber) Then
@@ -122,7 +122,7 @@ Partial Class Form_PasekWykonaj
                 CutOriginY = CutOriginY - CSng(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
             End If
             If Form_Glowna.ButtonX_ZnacznikiPaski.Checked And Znaczniki_Paski.SB_PasekNaDole.Value Then
-                CutOriginY = CutOriginY - SettingsFileWriter.DampingFactor - CSng(Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value)
+                CutOriginY = CutOriginY - SettingsFileWriter.StripWidth - CSng(Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value)
             End If
         End If
 

@@ -34,7 +34,7 @@ Partial Public Class Form_PasekWykonaj
                         CutOriginY = CutOriginY + CSng(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
                     End If
                     If Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And Znaczniki_Paski.SB_PasekNaGorze.Value = True Then
-                        CutOriginY = CutOriginY + SettingsExport.SettingsFileWriter.DampingFactor + CSng(Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value)
+                        CutOriginY = CutOriginY + SettingsExport.SettingsFileWriter.StripWidth + CSng(Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value)
                     End If
                 End If
                 If Znaczniki_UCHIDA.UCHIDA_2el_DI_H1_ml(SettingsExport.SettingsFileWriter.ActiveSetNumber) = False Then
@@ -66,7 +66,7 @@ Partial Public Class Form_PasekWykonaj
                         CutOriginY = CutOriginY - CSng(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
                     End If
                     If Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And Znaczniki_Paski.SB_PasekNaDole.Value = True Then
-                        CutOriginY = CutOriginY - SettingsExport.SettingsFileWriter.DampingFactor - CSng(Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value)
+                        CutOriginY = CutOriginY - SettingsExport.SettingsFileWriter.StripWidth - CSng(Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value)
                     End If
                 End If
 
@@ -85,7 +85,7 @@ Partial Public Class Form_PasekWykonaj
                         CutOriginY = CutOriginY + CSng(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
                     End If
                     If Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And Znaczniki_Paski.SB_PasekNaGorze.Value = True Then
-                        CutOriginY = CutOriginY + SettingsExport.SettingsFileWriter.DampingFactor + CSng(Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value)
+                        CutOriginY = CutOriginY + SettingsExport.SettingsFileWriter.StripWidth + CSng(Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value)
                     End If
                 End If
                 If Znaczniki_UCHIDA.UCHIDA_2el_DI_H1_ml(SettingsExport.SettingsFileWriter.ActiveSetNumber) = False Then
@@ -98,15 +98,15 @@ Partial Public Class Form_PasekWykonaj
         End If
 
         ' Example: with ThresholdX 700 and length 100, the origin is 350 - 50 = 300. A bottom
-        ' strip with DampingFactor 5 and offset 3 moves it by 4.
+        ' strip with StripWidth 5 and offset 3 moves it by 4.
         If Znaczniki_UCHIDA.UCHIDA_2el_centrowany_value(SettingsExport.SettingsFileWriter.ActiveSetNumber) = True Then
             CutLengthY = Znaczniki_UCHIDA.UCHIDA_2el_DI_H_value(SettingsExport.SettingsFileWriter.ActiveSetNumber)
             CutOriginY = (SettingsExport.SettingsFileWriter.ThresholdX / 2) - (CutLengthY / 2) + CSng(Form_Glowna.DI_Y_Nieparzysta.Value)
             If Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And Znaczniki_Paski.SB_PasekNaDole.Value = True Then
-                CutOriginY = CutOriginY - (SettingsExport.SettingsFileWriter.DampingFactor + CSng(Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value)) / 2
+                CutOriginY = CutOriginY - (SettingsExport.SettingsFileWriter.StripWidth + CSng(Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value)) / 2
             End If
             If Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And Znaczniki_Paski.SB_PasekNaGorze.Value = True Then
-                CutOriginY = CutOriginY + (SettingsExport.SettingsFileWriter.DampingFactor + CSng(Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value)) / 2
+                CutOriginY = CutOriginY + (SettingsExport.SettingsFileWriter.StripWidth + CSng(Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value)) / 2
             End If
         End If
 

@@ -323,7 +323,7 @@ Partial Module SettingsFileWriter
                     My.Forms.Znaczniki_Paski.ObliczDlugoscPaska_definiowanego()
 
 
-                    DampingFactor = Convert.ToSingle(My.Forms.Znaczniki_Paski.nud_Paski_WysokoscKostki.Value) ' szerokosc
+                    StripWidth = Convert.ToSingle(My.Forms.Znaczniki_Paski.nud_Paski_WysokoscKostki.Value) ' szerokosc
 
                 Else
 
@@ -340,7 +340,7 @@ Partial Module SettingsFileWriter
                             ' millimetres, rounded to 0.1. For example, 72 pt gives 25.4.
                             ' SelectedIndex + 1 maps the first entry to index 1. With no selection
                             ' SelectedIndex is -1, so entry 0 is read.
-                            DampingFactor = Math.Round(CSng(ImpositionHelper.TemplateLabelsC(DirectCast(My.Forms.Znaczniki_Paski.ListBox1, ComboBox).SelectedIndex + 1) * 0.35278), 1) ' szerokosc zdefiniowanego paska
+                            StripWidth = Math.Round(CSng(ImpositionHelper.TemplateLabelsC(DirectCast(My.Forms.Znaczniki_Paski.ListBox1, ComboBox).SelectedIndex + 1) * 0.35278), 1) ' szerokosc zdefiniowanego paska
                         Else
 
                             ' jest wlaczony pasek
@@ -350,7 +350,7 @@ Partial Module SettingsFileWriter
                                 'ustawienie dlunosci max... czyli z ograniczeniem
                                 ImpositionHelper.PaperMarginRight = ImpositionHelper.LeftGutterMm - CSng(My.Forms.Znaczniki_Paski.nud_OdcieciePaska.Value) - CSng(My.Forms.Znaczniki_Paski.nud_OdcieciePaska.Value) 'dl paska
                                 'ustawienie wysokosci kostki
-                                DampingFactor = Math.Round(CSng(ImpositionHelper.TemplateLabelsC(DirectCast(My.Forms.Znaczniki_Paski.ListBox1, ComboBox).SelectedIndex + 1) * 0.35278), 1) ' szerokosc zdefiniowanego paska
+                                StripWidth = Math.Round(CSng(ImpositionHelper.TemplateLabelsC(DirectCast(My.Forms.Znaczniki_Paski.ListBox1, ComboBox).SelectedIndex + 1) * 0.35278), 1) ' szerokosc zdefiniowanego paska
                             End If
 
                             ' A trim of zero or more keeps the strip exactly LeftGutterMm long, so
@@ -360,7 +360,7 @@ Partial Module SettingsFileWriter
                                 'jest to odsuniecie paska od granicy przecinania 
                                 ImpositionHelper.PaperMarginRight = ImpositionHelper.LeftGutterMm 'dl paska
                                 'ustawienie wysokosci kostki
-                                DampingFactor = Math.Round(CSng(ImpositionHelper.TemplateLabelsC(DirectCast(My.Forms.Znaczniki_Paski.ListBox1, ComboBox).SelectedIndex + 1) * 0.35278), 1) ' szerokosc zdefiniowanego paska
+                                StripWidth = Math.Round(CSng(ImpositionHelper.TemplateLabelsC(DirectCast(My.Forms.Znaczniki_Paski.ListBox1, ComboBox).SelectedIndex + 1) * 0.35278), 1) ' szerokosc zdefiniowanego paska
                             End If
 
                         End If
@@ -369,7 +369,7 @@ Partial Module SettingsFileWriter
                         ' A strip with patches placed neither on top, nor at the bottom, nor on
                         ' the cut line gets no length and no width.
                         ImpositionHelper.PaperMarginRight = 0
-                        DampingFactor = 0 ' szerokosc pozostawiona , jest to szerokosc zdefiniowanego przycisku kostek
+                        StripWidth = 0 ' szerokosc pozostawiona , jest to szerokosc zdefiniowanego przycisku kostek
                     End If
                 End If ' paski przyklejone do poczatku i konca
                 ' paski + kostki
@@ -377,7 +377,7 @@ Partial Module SettingsFileWriter
             Else
                 ImpositionHelper.PaperMarginRight = 0
                 ' wylaczony przycisk paski
-                DampingFactor = 0
+                StripWidth = 0
                 'jest wylaczony przycisk paski wiec paski nie wystepuja
             End If
 
@@ -406,18 +406,18 @@ Partial Module SettingsFileWriter
             End If
 
             ' With the strip on top, the top edge gets the strip offset and the patch width added
-            ' to MarginTopA. Example: MarginTopA 5, offset 2 and DampingFactor 6 give 13, so
+            ' to MarginTopA. Example: MarginTopA 5, offset 2 and StripWidth 6 give 13, so
             ' MarginRightA below is 8.
             If My.Forms.Znaczniki_Paski.SB_PasekNaGorze.Value = True Then
                 ' opis jako stopka
-                ImpositionHelper.MarginLeftA = Convert.ToSingle(My.Forms.Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value) + ImpositionHelper.MarginTopA + DampingFactor
+                ImpositionHelper.MarginLeftA = Convert.ToSingle(My.Forms.Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value) + ImpositionHelper.MarginTopA + StripWidth
             Else
                 ImpositionHelper.MarginLeftA = ImpositionHelper.MarginTopA
             End If
 
             If My.Forms.Znaczniki_Paski.SB_PasekNaDole.Value = True Then
                 'opis jako naglowek
-                ImpositionHelper.MarginLeftB = Convert.ToSingle(My.Forms.Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value) + ImpositionHelper.GripOffsetB + DampingFactor
+                ImpositionHelper.MarginLeftB = Convert.ToSingle(My.Forms.Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value) + ImpositionHelper.GripOffsetB + StripWidth
             Else
                 ImpositionHelper.MarginLeftB = ImpositionHelper.GripOffsetB
             End If

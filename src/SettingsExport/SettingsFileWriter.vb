@@ -133,7 +133,7 @@ Partial Module SettingsFileWriter
     Public EvenPageRightMargin As Single = 0
     Public DurationSeconds As Single = 0
     Public EvenPageBottomMargin As Single = 0
-    Public DampingFactor As Single = 0
+    Public StripWidth As Single = 0
 
     Public ButtonLabels(0, 4) As String
 
