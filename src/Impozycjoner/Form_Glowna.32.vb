@@ -23,27 +23,27 @@ Partial Class Form_Glowna
 
     ''' <summary>
     ''' The checks run in order, so if several binding buttons are checked the last one wins. If
-    ''' none is checked, RetryLimit keeps its previous value.
+    ''' none is checked, BindingKind keeps its previous value.
     ''' </summary>
     Private Sub SaveDefaultScheme(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX_ZapiszDomyslnySchematFalcowania.Click
 
 
-        If ButtonItem_KlejonaAOA.Checked Then SettingsExport.SettingsFileWriter.RetryLimit = 1
-        If ButtonItem_ZeszytowaAWA.Checked Then SettingsExport.SettingsFileWriter.RetryLimit = 2
-        If ButtonItem_SzytoKlejona.Checked Then SettingsExport.SettingsFileWriter.RetryLimit = 3
-        If ButtonItem_KlejonaANA.Checked Then SettingsExport.SettingsFileWriter.RetryLimit = 4
-        If ButtonItem_StronyPowielone.Checked Then SettingsExport.SettingsFileWriter.RetryLimit = 5
-        If ButtonItem_ZeszytowaANA.Checked Then SettingsExport.SettingsFileWriter.RetryLimit = 6
-        If ButtonItem_KartyPowielone.Checked Then SettingsExport.SettingsFileWriter.RetryLimit = 7
-        If ButtonItem_KartyPowieloneK.Checked Then SettingsExport.SettingsFileWriter.RetryLimit = 8
-        If ButtonItem_SzytoKlejonaCyfra.Checked Then SettingsExport.SettingsFileWriter.RetryLimit = 9
+        If ButtonItem_KlejonaAOA.Checked Then SettingsExport.SettingsFileWriter.BindingKind = 1
+        If ButtonItem_ZeszytowaAWA.Checked Then SettingsExport.SettingsFileWriter.BindingKind = 2
+        If ButtonItem_SzytoKlejona.Checked Then SettingsExport.SettingsFileWriter.BindingKind = 3
+        If ButtonItem_KlejonaANA.Checked Then SettingsExport.SettingsFileWriter.BindingKind = 4
+        If ButtonItem_StronyPowielone.Checked Then SettingsExport.SettingsFileWriter.BindingKind = 5
+        If ButtonItem_ZeszytowaANA.Checked Then SettingsExport.SettingsFileWriter.BindingKind = 6
+        If ButtonItem_KartyPowielone.Checked Then SettingsExport.SettingsFileWriter.BindingKind = 7
+        If ButtonItem_KartyPowieloneK.Checked Then SettingsExport.SettingsFileWriter.BindingKind = 8
+        If ButtonItem_SzytoKlejonaCyfra.Checked Then SettingsExport.SettingsFileWriter.BindingKind = 9
 
         ' The key joins mode name, signature size and binding code as SheetLayout looks it up. The
         ' old entry is removed first so the Add below does not meet an existing key.
-        SettingsExport.SettingsFileWriter.PaperSizes.Remove(Imposition.ImpositionHelper.ModeName & Resources2.StringTable.LookupText(17046) & CStr(PrintLayout.SheetLayout.SignatureSize) & Resources2.StringTable.LookupText(17046) & CStr(SettingsExport.SettingsFileWriter.RetryLimit))
+        SettingsExport.SettingsFileWriter.PaperSizes.Remove(Imposition.ImpositionHelper.ModeName & Resources2.StringTable.LookupText(17046) & CStr(PrintLayout.SheetLayout.SignatureSize) & Resources2.StringTable.LookupText(17046) & CStr(SettingsExport.SettingsFileWriter.BindingKind))
         ' Stores the chosen scheme's index as text. This is "-1" when nothing is selected in the
         ' combo box.
-        SettingsExport.SettingsFileWriter.PaperSizes.Add(Imposition.ImpositionHelper.ModeName & Resources2.StringTable.LookupText(17046) & CStr(PrintLayout.SheetLayout.SignatureSize) & Resources2.StringTable.LookupText(17046) & CStr(SettingsExport.SettingsFileWriter.RetryLimit), CStr(CBox_SchematFalcowania.SelectedIndex))
+        SettingsExport.SettingsFileWriter.PaperSizes.Add(Imposition.ImpositionHelper.ModeName & Resources2.StringTable.LookupText(17046) & CStr(PrintLayout.SheetLayout.SignatureSize) & Resources2.StringTable.LookupText(17046) & CStr(SettingsExport.SettingsFileWriter.BindingKind), CStr(CBox_SchematFalcowania.SelectedIndex))
         Try
             Cursor.Current = Cursors.WaitCursor
             ' Rewrites the whole profile from PaperSizes each time, so every binding's defaults

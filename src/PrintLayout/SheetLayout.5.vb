@@ -219,17 +219,17 @@ Partial Module SheetLayout
         If SettingsFileWriter.IsRegistered = False Then
 
             ' Each binding maps to a code from 1 to 9, which becomes part of the lookup key. If
-            ' several bindings are checked, the last one wins. If none is checked, RetryLimit
+            ' several bindings are checked, the last one wins. If none is checked, BindingKind
             ' keeps its earlier value.
-            If Form_Glowna.ButtonItem_KlejonaAOA.Checked = True Then SettingsFileWriter.RetryLimit = 1
-            If Form_Glowna.ButtonItem_ZeszytowaAWA.Checked = True Then SettingsFileWriter.RetryLimit = 2
-            If Form_Glowna.ButtonItem_SzytoKlejona.Checked = True Then SettingsFileWriter.RetryLimit = 3
-            If Form_Glowna.ButtonItem_KlejonaANA.Checked = True Then SettingsFileWriter.RetryLimit = 4
-            If Form_Glowna.ButtonItem_StronyPowielone.Checked = True Then SettingsFileWriter.RetryLimit = 5
-            If Form_Glowna.ButtonItem_ZeszytowaANA.Checked = True Then SettingsFileWriter.RetryLimit = 6
-            If Form_Glowna.ButtonItem_KartyPowielone.Checked = True Then SettingsFileWriter.RetryLimit = 7
-            If Form_Glowna.ButtonItem_KartyPowieloneK.Checked = True Then SettingsFileWriter.RetryLimit = 8
-            If Form_Glowna.ButtonItem_SzytoKlejonaCyfra.Checked = True Then SettingsFileWriter.RetryLimit = 9
+            If Form_Glowna.ButtonItem_KlejonaAOA.Checked = True Then SettingsFileWriter.BindingKind = 1
+            If Form_Glowna.ButtonItem_ZeszytowaAWA.Checked = True Then SettingsFileWriter.BindingKind = 2
+            If Form_Glowna.ButtonItem_SzytoKlejona.Checked = True Then SettingsFileWriter.BindingKind = 3
+            If Form_Glowna.ButtonItem_KlejonaANA.Checked = True Then SettingsFileWriter.BindingKind = 4
+            If Form_Glowna.ButtonItem_StronyPowielone.Checked = True Then SettingsFileWriter.BindingKind = 5
+            If Form_Glowna.ButtonItem_ZeszytowaANA.Checked = True Then SettingsFileWriter.BindingKind = 6
+            If Form_Glowna.ButtonItem_KartyPowielone.Checked = True Then SettingsFileWriter.BindingKind = 7
+            If Form_Glowna.ButtonItem_KartyPowieloneK.Checked = True Then SettingsFileWriter.BindingKind = 8
+            If Form_Glowna.ButtonItem_SzytoKlejonaCyfra.Checked = True Then SettingsFileWriter.BindingKind = 9
 
             ImpositionHelper.LayoutName = Resources2.StringTable.LookupText(28476)
             ImpositionHelper.OutputIsPdf = False
@@ -240,7 +240,7 @@ Partial Module SheetLayout
                 ' The key joins ModeName, SignatureSize and the binding code, with the same
                 ' separator between each part. The stored value is the position of the entry in
                 ' the list, not the scheme text.
-                Form_Glowna.CBox_SchematFalcowania.SelectedIndex = CInt(SettingsFileWriter.PaperSizes(ImpositionHelper.ModeName & Resources2.StringTable.LookupText(17046) & SignatureSize & Resources2.StringTable.LookupText(17046) & SettingsFileWriter.RetryLimit))
+                Form_Glowna.CBox_SchematFalcowania.SelectedIndex = CInt(SettingsFileWriter.PaperSizes(ImpositionHelper.ModeName & Resources2.StringTable.LookupText(17046) & SignatureSize & Resources2.StringTable.LookupText(17046) & SettingsFileWriter.BindingKind))
             Catch ex As Exception
                 ImpositionHelper.OutputIsPdf = False
                 Form_Glowna.CBox_SchematFalcowania.SelectedIndex = 0

@@ -102,7 +102,7 @@ Partial Module SettingsFileWriter
     Public ResourceMap As New SortedDictionary(Of String, String)
 
     Public ActivationKey As String = ""
-    Public RetryLimit As Integer
+    Public BindingKind As Integer
 
 
     Public IsRegistered As Boolean = False
