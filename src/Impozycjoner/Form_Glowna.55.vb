@@ -46,8 +46,8 @@ Partial Public Class Form_Glowna
                     If RB_TrybOffsetowy.Value = True Then
                         ' This writes the shared ImpositionHelper.CutMarginX. After the loop it
                         ' holds the left edge of the cell found, or of the last one tried.
-                        ImpositionHelper.CutMarginX = ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(XI, wybrana_strona) + SumDrbX + My.Settings.MarginesLewy
-                        If (X > ImpositionHelper.CutMarginX And X < ImpositionHelper.CutMarginX + SettingsFileWriter.ColorMatrixB(XI, wybrana_strona)) Then
+                        ImpositionHelper.CutMarginX = ImpositionHelper.GripOffsetA + SettingsFileWriter.ColumnStartX(XI, wybrana_strona) + SumDrbX + My.Settings.MarginesLewy
+                        If (X > ImpositionHelper.CutMarginX And X < ImpositionHelper.CutMarginX + SettingsFileWriter.ColumnStepX(XI, wybrana_strona)) Then
                             wybrana_kolumna_DOWN = XI
                             Exit For
                         Else
@@ -57,17 +57,17 @@ Partial Public Class Form_Glowna
                         If wybrana_strona = 0 Then
                             ' Only on side 0 of DwustronnyPelnyB is the right margin used in place
                             ' of the left one.
-                            If ButtonX_DwustronnyPelnyB.Checked = True Then ImpositionHelper.CutMarginX = ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(XI, wybrana_strona) + SumDrbX + My.Settings.MarginesPrawy
-                            If ButtonX_DwustronnyPelnyC.Checked = True Then ImpositionHelper.CutMarginX = ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(XI, wybrana_strona) + SumDrbX + My.Settings.MarginesLewy
+                            If ButtonX_DwustronnyPelnyB.Checked = True Then ImpositionHelper.CutMarginX = ImpositionHelper.GripOffsetA + SettingsFileWriter.ColumnStartX(XI, wybrana_strona) + SumDrbX + My.Settings.MarginesPrawy
+                            If ButtonX_DwustronnyPelnyC.Checked = True Then ImpositionHelper.CutMarginX = ImpositionHelper.GripOffsetA + SettingsFileWriter.ColumnStartX(XI, wybrana_strona) + SumDrbX + My.Settings.MarginesLewy
 
-                            If ButtonX_Jednostronny.Checked = True Then ImpositionHelper.CutMarginX = ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(XI, wybrana_strona) + SumDrbX + My.Settings.MarginesLewy
-                            If ButtonX_DwustronnyNiepelnyB.Checked = True Then ImpositionHelper.CutMarginX = ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(XI, wybrana_strona) + SumDrbX + My.Settings.MarginesLewy
-                            If ButtonX_DwustronnyNiepelnyC.Checked = True Then ImpositionHelper.CutMarginX = ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(XI, wybrana_strona) + SumDrbX + My.Settings.MarginesLewy
+                            If ButtonX_Jednostronny.Checked = True Then ImpositionHelper.CutMarginX = ImpositionHelper.GripOffsetA + SettingsFileWriter.ColumnStartX(XI, wybrana_strona) + SumDrbX + My.Settings.MarginesLewy
+                            If ButtonX_DwustronnyNiepelnyB.Checked = True Then ImpositionHelper.CutMarginX = ImpositionHelper.GripOffsetA + SettingsFileWriter.ColumnStartX(XI, wybrana_strona) + SumDrbX + My.Settings.MarginesLewy
+                            If ButtonX_DwustronnyNiepelnyC.Checked = True Then ImpositionHelper.CutMarginX = ImpositionHelper.GripOffsetA + SettingsFileWriter.ColumnStartX(XI, wybrana_strona) + SumDrbX + My.Settings.MarginesLewy
                         Else
-                            ImpositionHelper.CutMarginX = ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(XI, wybrana_strona) + SumDrbX + My.Settings.MarginesLewy
+                            ImpositionHelper.CutMarginX = ImpositionHelper.GripOffsetA + SettingsFileWriter.ColumnStartX(XI, wybrana_strona) + SumDrbX + My.Settings.MarginesLewy
                         End If
 
-                        If (X > ImpositionHelper.CutMarginX And X < ImpositionHelper.CutMarginX + SettingsFileWriter.ColorMatrixB(XI, wybrana_strona)) Then
+                        If (X > ImpositionHelper.CutMarginX And X < ImpositionHelper.CutMarginX + SettingsFileWriter.ColumnStepX(XI, wybrana_strona)) Then
                             wybrana_kolumna_DOWN = XI
                             Exit For
                         Else
@@ -87,23 +87,23 @@ Partial Public Class Form_Glowna
                     End If
 
                     If RB_TrybOffsetowy.Value = True Then
-                        ImpositionHelper.CutMarginY = ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(YI, wybrana_strona) + SumDrbY + My.Settings.MarginesGorny
+                        ImpositionHelper.CutMarginY = ImpositionHelper.MarginTopA + SettingsFileWriter.RowStartY(YI, wybrana_strona) + SumDrbY + My.Settings.MarginesGorny
                     Else
                         If wybrana_strona = 0 Then
-                            If ButtonX_DwustronnyPelnyB.Checked = True Then ImpositionHelper.CutMarginY = ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(YI, wybrana_strona) + SumDrbY + My.Settings.MarginesGorny
+                            If ButtonX_DwustronnyPelnyB.Checked = True Then ImpositionHelper.CutMarginY = ImpositionHelper.MarginTopA + SettingsFileWriter.RowStartY(YI, wybrana_strona) + SumDrbY + My.Settings.MarginesGorny
                             ' Only on side 0 of DwustronnyPelnyC is the bottom margin used in
                             ' place of the top one.
-                            If ButtonX_DwustronnyPelnyC.Checked = True Then ImpositionHelper.CutMarginY = ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(YI, wybrana_strona) + SumDrbY + My.Settings.MarginesDolny
+                            If ButtonX_DwustronnyPelnyC.Checked = True Then ImpositionHelper.CutMarginY = ImpositionHelper.MarginTopA + SettingsFileWriter.RowStartY(YI, wybrana_strona) + SumDrbY + My.Settings.MarginesDolny
 
-                            If ButtonX_Jednostronny.Checked = True Then ImpositionHelper.CutMarginY = ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(YI, wybrana_strona) + SumDrbY + My.Settings.MarginesGorny
-                            If ButtonX_DwustronnyNiepelnyB.Checked = True Then ImpositionHelper.CutMarginY = ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(YI, wybrana_strona) + SumDrbY + My.Settings.MarginesGorny
-                            If ButtonX_DwustronnyNiepelnyC.Checked = True Then ImpositionHelper.CutMarginY = ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(YI, wybrana_strona) + SumDrbY + My.Settings.MarginesGorny
+                            If ButtonX_Jednostronny.Checked = True Then ImpositionHelper.CutMarginY = ImpositionHelper.MarginTopA + SettingsFileWriter.RowStartY(YI, wybrana_strona) + SumDrbY + My.Settings.MarginesGorny
+                            If ButtonX_DwustronnyNiepelnyB.Checked = True Then ImpositionHelper.CutMarginY = ImpositionHelper.MarginTopA + SettingsFileWriter.RowStartY(YI, wybrana_strona) + SumDrbY + My.Settings.MarginesGorny
+                            If ButtonX_DwustronnyNiepelnyC.Checked = True Then ImpositionHelper.CutMarginY = ImpositionHelper.MarginTopA + SettingsFileWriter.RowStartY(YI, wybrana_strona) + SumDrbY + My.Settings.MarginesGorny
                         Else
-                            ImpositionHelper.CutMarginY = ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(YI, wybrana_strona) + SumDrbY + My.Settings.MarginesGorny
+                            ImpositionHelper.CutMarginY = ImpositionHelper.MarginTopA + SettingsFileWriter.RowStartY(YI, wybrana_strona) + SumDrbY + My.Settings.MarginesGorny
                         End If
                     End If
 
-                    If (Y > ImpositionHelper.CutMarginY And Y < ImpositionHelper.CutMarginY + SettingsFileWriter.ColorMatrixD(YI, wybrana_strona)) Then
+                    If (Y > ImpositionHelper.CutMarginY And Y < ImpositionHelper.CutMarginY + SettingsFileWriter.RowStepY(YI, wybrana_strona)) Then
                         wybrany_wiersz_DOWN = YI
                         Exit For
                     Else

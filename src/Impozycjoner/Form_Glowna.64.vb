@@ -159,10 +159,10 @@ nn:
             End If
             ' Offset mode always measures from the left margin, whichever side is shown.
             If RB_TrybOffsetowy.Value = True Then
-                Imposition.ImpositionHelper.CutMarginX = Imposition.ImpositionHelper.GripOffsetA + SettingsExport.SettingsFileWriter.ColorMatrixA(i, wybrana_strona) + rozziew_x + My.Settings.MarginesLewy
+                Imposition.ImpositionHelper.CutMarginX = Imposition.ImpositionHelper.GripOffsetA + SettingsExport.SettingsFileWriter.ColumnStartX(i, wybrana_strona) + rozziew_x + My.Settings.MarginesLewy
                 ' CutMarginX is shared state and keeps the value from the last row tested, hit or
                 ' not.
-                If x > Imposition.ImpositionHelper.CutMarginX And x < Imposition.ImpositionHelper.CutMarginX + SettingsExport.SettingsFileWriter.ColorMatrixB(i, wybrana_strona) Then
+                If x > Imposition.ImpositionHelper.CutMarginX And x < Imposition.ImpositionHelper.CutMarginX + SettingsExport.SettingsFileWriter.ColumnStepX(i, wybrana_strona) Then
                     wybrana_kolumna = i
                     Exit For
                 Else
@@ -176,27 +176,27 @@ nn:
                     ' uses the left.
                     If (ButtonX_DwustronnyPelnyB.Checked = True) Then
                         ' MARGINES PRAWO
-                        Imposition.ImpositionHelper.CutMarginX = Imposition.ImpositionHelper.GripOffsetA + SettingsExport.SettingsFileWriter.ColorMatrixA(i, wybrana_strona) + rozziew_x + My.Settings.MarginesPrawy
+                        Imposition.ImpositionHelper.CutMarginX = Imposition.ImpositionHelper.GripOffsetA + SettingsExport.SettingsFileWriter.ColumnStartX(i, wybrana_strona) + rozziew_x + My.Settings.MarginesPrawy
                     End If
                     If (ButtonX_DwustronnyPelnyC.Checked = True) Then
                         ' MARGINES LEWY
-                        Imposition.ImpositionHelper.CutMarginX = Imposition.ImpositionHelper.GripOffsetA + SettingsExport.SettingsFileWriter.ColorMatrixA(i, wybrana_strona) + rozziew_x + My.Settings.MarginesLewy
+                        Imposition.ImpositionHelper.CutMarginX = Imposition.ImpositionHelper.GripOffsetA + SettingsExport.SettingsFileWriter.ColumnStartX(i, wybrana_strona) + rozziew_x + My.Settings.MarginesLewy
                     End If
                     If (ButtonX_Jednostronny.Checked = True) Then
                         ' MARGINES LEWY
-                        Imposition.ImpositionHelper.CutMarginX = Imposition.ImpositionHelper.GripOffsetA + SettingsExport.SettingsFileWriter.ColorMatrixA(i, wybrana_strona) + rozziew_x + My.Settings.MarginesLewy
+                        Imposition.ImpositionHelper.CutMarginX = Imposition.ImpositionHelper.GripOffsetA + SettingsExport.SettingsFileWriter.ColumnStartX(i, wybrana_strona) + rozziew_x + My.Settings.MarginesLewy
                     End If
                     If (ButtonX_DwustronnyNiepelnyB.Checked = True) Then
-                        Imposition.ImpositionHelper.CutMarginX = Imposition.ImpositionHelper.GripOffsetA + SettingsExport.SettingsFileWriter.ColorMatrixA(i, wybrana_strona) + rozziew_x + My.Settings.MarginesLewy
+                        Imposition.ImpositionHelper.CutMarginX = Imposition.ImpositionHelper.GripOffsetA + SettingsExport.SettingsFileWriter.ColumnStartX(i, wybrana_strona) + rozziew_x + My.Settings.MarginesLewy
                     End If
                     If (ButtonX_DwustronnyNiepelnyC.Checked = True) Then
                         ' MARGINES LEWY
-                        Imposition.ImpositionHelper.CutMarginX = Imposition.ImpositionHelper.GripOffsetA + SettingsExport.SettingsFileWriter.ColorMatrixA(i, wybrana_strona) + rozziew_x + My.Settings.MarginesLewy
+                        Imposition.ImpositionHelper.CutMarginX = Imposition.ImpositionHelper.GripOffsetA + SettingsExport.SettingsFileWriter.ColumnStartX(i, wybrana_strona) + rozziew_x + My.Settings.MarginesLewy
                     End If
                 Else
-                    Imposition.ImpositionHelper.CutMarginX = Imposition.ImpositionHelper.GripOffsetA + SettingsExport.SettingsFileWriter.ColorMatrixA(i, wybrana_strona) + rozziew_x + My.Settings.MarginesLewy
+                    Imposition.ImpositionHelper.CutMarginX = Imposition.ImpositionHelper.GripOffsetA + SettingsExport.SettingsFileWriter.ColumnStartX(i, wybrana_strona) + rozziew_x + My.Settings.MarginesLewy
                 End If
-                If x > Imposition.ImpositionHelper.CutMarginX And x < Imposition.ImpositionHelper.CutMarginX + SettingsExport.SettingsFileWriter.ColorMatrixB(i, wybrana_strona) Then
+                If x > Imposition.ImpositionHelper.CutMarginX And x < Imposition.ImpositionHelper.CutMarginX + SettingsExport.SettingsFileWriter.ColumnStepX(i, wybrana_strona) Then
                     wybrana_kolumna = i
                     Exit For
                 Else
@@ -218,36 +218,36 @@ nn:
                 rozziew_y = 0.0
             End If
             If RB_TrybOffsetowy.Value = True Then
-                Imposition.ImpositionHelper.CutMarginY = Imposition.ImpositionHelper.MarginTopA + SettingsExport.SettingsFileWriter.ColorMatrixC(k, wybrana_strona) + rozziew_y + My.Settings.MarginesGorny
+                Imposition.ImpositionHelper.CutMarginY = Imposition.ImpositionHelper.MarginTopA + SettingsExport.SettingsFileWriter.RowStartY(k, wybrana_strona) + rozziew_y + My.Settings.MarginesGorny
             Else
                 If (wybrana_strona = 0) Then
                         If (ButtonX_DwustronnyPelnyB.Checked = True) Then
                             ' MARGINES GORA
-                            Imposition.ImpositionHelper.CutMarginY = Imposition.ImpositionHelper.MarginTopA + SettingsExport.SettingsFileWriter.ColorMatrixC(k, wybrana_strona) + rozziew_y + My.Settings.MarginesGorny
+                            Imposition.ImpositionHelper.CutMarginY = Imposition.ImpositionHelper.MarginTopA + SettingsExport.SettingsFileWriter.RowStartY(k, wybrana_strona) + rozziew_y + My.Settings.MarginesGorny
                         End If
                         ' Only full duplex C on the front uses the bottom margin; all other modes
                         ' use the top.
                         If (ButtonX_DwustronnyPelnyC.Checked = True) Then
                             ' MARGINES DOL - TYLNA STRONA JEST PRZESUNIETA W DOL
-                            Imposition.ImpositionHelper.CutMarginY = Imposition.ImpositionHelper.MarginTopA + SettingsExport.SettingsFileWriter.ColorMatrixC(k, wybrana_strona) + rozziew_y + My.Settings.MarginesDolny
+                            Imposition.ImpositionHelper.CutMarginY = Imposition.ImpositionHelper.MarginTopA + SettingsExport.SettingsFileWriter.RowStartY(k, wybrana_strona) + rozziew_y + My.Settings.MarginesDolny
                         End If
                         If (ButtonX_Jednostronny.Checked = True) Then
                             ' MARGINES GORA
-                            Imposition.ImpositionHelper.CutMarginY = Imposition.ImpositionHelper.MarginTopA + SettingsExport.SettingsFileWriter.ColorMatrixC(k, wybrana_strona) + rozziew_y + My.Settings.MarginesGorny
+                            Imposition.ImpositionHelper.CutMarginY = Imposition.ImpositionHelper.MarginTopA + SettingsExport.SettingsFileWriter.RowStartY(k, wybrana_strona) + rozziew_y + My.Settings.MarginesGorny
                         End If
                         If (ButtonX_DwustronnyNiepelnyB.Checked = True) Then
                             ' MARGINES GORA - RATOWNICZE
-                            Imposition.ImpositionHelper.CutMarginY = Imposition.ImpositionHelper.MarginTopA + SettingsExport.SettingsFileWriter.ColorMatrixC(k, wybrana_strona) + rozziew_y + My.Settings.MarginesGorny
+                            Imposition.ImpositionHelper.CutMarginY = Imposition.ImpositionHelper.MarginTopA + SettingsExport.SettingsFileWriter.RowStartY(k, wybrana_strona) + rozziew_y + My.Settings.MarginesGorny
                         End If
                         If (ButtonX_DwustronnyNiepelnyC.Checked = True) Then
                             ' MARGINES GORA - RATOWNICZE
-                            Imposition.ImpositionHelper.CutMarginY = Imposition.ImpositionHelper.MarginTopA + SettingsExport.SettingsFileWriter.ColorMatrixC(k, wybrana_strona) + rozziew_y + My.Settings.MarginesGorny
+                            Imposition.ImpositionHelper.CutMarginY = Imposition.ImpositionHelper.MarginTopA + SettingsExport.SettingsFileWriter.RowStartY(k, wybrana_strona) + rozziew_y + My.Settings.MarginesGorny
                         End If
                 Else
-                        Imposition.ImpositionHelper.CutMarginY = Imposition.ImpositionHelper.MarginTopA + SettingsExport.SettingsFileWriter.ColorMatrixC(k, wybrana_strona) + rozziew_y + My.Settings.MarginesGorny
+                        Imposition.ImpositionHelper.CutMarginY = Imposition.ImpositionHelper.MarginTopA + SettingsExport.SettingsFileWriter.RowStartY(k, wybrana_strona) + rozziew_y + My.Settings.MarginesGorny
                 End If
             End If
-            If (y > Imposition.ImpositionHelper.CutMarginY And y < Imposition.ImpositionHelper.CutMarginY + SettingsExport.SettingsFileWriter.ColorMatrixD(k, wybrana_strona)) Then
+            If (y > Imposition.ImpositionHelper.CutMarginY And y < Imposition.ImpositionHelper.CutMarginY + SettingsExport.SettingsFileWriter.RowStepY(k, wybrana_strona)) Then
                 wybrany_wiersz = k
                 Exit For
             Else

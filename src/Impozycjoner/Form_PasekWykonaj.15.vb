@@ -161,7 +161,7 @@ Partial Public Class Form_PasekWykonaj
       For ImpositionHelper.PageIndexA = 1 To Pionowo
         ' Height is the sum of the column heights, plus the Pionowo - 1 gaps between them, plus
         ' FadeSpeed.
-        Razem_Y = Razem_Y + SettingsFileWriter.ColorMatrixD(ImpositionHelper.PageIndexA, Strona_p_n - 1)
+        Razem_Y = Razem_Y + SettingsFileWriter.RowStepY(ImpositionHelper.PageIndexA, Strona_p_n - 1)
       Next
       For ImpositionHelper.PageIndexA = 1 To Pionowo - 1
         Razem_Y = Razem_Y + ImpositionHelper.CellOffsetsY(ImpositionHelper.PageIndexA, Strona_p_n - 1)
@@ -171,7 +171,7 @@ Partial Public Class Form_PasekWykonaj
       Razem_W = (Razem_Y) * 2.83464
       ' CInt rounds halves to even, so 3 rows give index 2 and 5 rows also give index 2; 0 rows
       ' give index 0.
-      PrzesunieciePP_X = (My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + (SettingsFileWriter.ColorMatrixA(CInt(Poziomo / 2), Strona_p_n - 1) + SettingsFileWriter.ColorMatrixB(CInt(Poziomo / 2), Strona_p_n - 1))) * 2.83464
+      PrzesunieciePP_X = (My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + (SettingsFileWriter.ColumnStartX(CInt(Poziomo / 2), Strona_p_n - 1) + SettingsFileWriter.ColumnStepX(CInt(Poziomo / 2), Strona_p_n - 1))) * 2.83464
       PrzesunieciePP_X += CSng((ImpositionHelper.CellOffsetsX(CInt(ImpositionHelper.SheetCountB / 2), Strona_p_n - 1) + SettingsFileWriter.FadeLevel / 2) * 2.83464)
 
       Dim PdfOrgPage As New ceTe.DynamicPDF.Merger.ImportedPageContents(SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(118634), 1)

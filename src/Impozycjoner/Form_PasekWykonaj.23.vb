@@ -113,7 +113,7 @@ Partial Public Class Form_PasekWykonaj
     End Sub
 
     ''' <summary>
-    ''' Fills the start position (ColorMatrixA, C) and step (ColorMatrixB, D) of each row and column
+    ''' Fills the start position (ColumnStartX, RowStartY) and step (ColumnStepX, RowStepY) of each row and column
     ''' for one side. Column aktualna_s - 1 of each array holds that side. Index 0 of the first
     ''' dimension is not used.
     ''' </summary>
@@ -131,11 +131,11 @@ Partial Public Class Form_PasekWykonaj
         ' column 1 of the same arrays, so side 1 must run first, and running side 1 again wipes
         ' the side 2 positions.
         If aktualna_s = 1 Then
-            ReDim SettingsFileWriter.ColorMatrixA(ImpositionHelper.UsageRows, 1)
-            ReDim SettingsFileWriter.ColorMatrixB(ImpositionHelper.UsageRows, 1)
+            ReDim SettingsFileWriter.ColumnStartX(ImpositionHelper.UsageRows, 1)
+            ReDim SettingsFileWriter.ColumnStepX(ImpositionHelper.UsageRows, 1)
 
-            ReDim SettingsFileWriter.ColorMatrixC(ImpositionHelper.UsageColumns, 1)
-            ReDim SettingsFileWriter.ColorMatrixD(ImpositionHelper.UsageColumns, 1)
+            ReDim SettingsFileWriter.RowStartY(ImpositionHelper.UsageColumns, 1)
+            ReDim SettingsFileWriter.RowStepY(ImpositionHelper.UsageColumns, 1)
         End If
         For UY = 1 To ImpositionHelper.UsageRows
             szerokoscUzytku = ImpositionHelper.CellWidths(UY, aktualna_s - 1)
@@ -157,19 +157,19 @@ Partial Public Class Form_PasekWykonaj
             ' The row step is the cell width plus the two gaps that lie along that axis. Rotating
             ' by 90 degrees swaps which gap inputs apply. With width 210 and gaps 3 and 2, the
             ' step is 215.
-            SettingsFileWriter.ColorMatrixB(UY, aktualna_s - 1) = szerokoscKomorki
+            SettingsFileWriter.ColumnStepX(UY, aktualna_s - 1) = szerokoscKomorki
 
 
             ' The first row and column always start at 0, and later ones are built from it.
             If UY = 1 Then
-                SettingsFileWriter.ColorMatrixA(1, aktualna_s - 1) = 0
+                SettingsFileWriter.ColumnStartX(1, aktualna_s - 1) = 0
             Else
                 If Form_Glowna.ButtonX_Jednostronny.Checked = True Then
 
                     ' Each start is the previous start plus the previous step plus the previous
                     ' offset. With row 1 at 0, a step of 215 and an offset of 5, row 2 starts at
                     ' 220.
-                    SettingsFileWriter.ColorMatrixA(UY, aktualna_s - 1) = SettingsFileWriter.ColorMatrixA(UY - 1, aktualna_s - 1) + SettingsFileWriter.ColorMatrixB(UY - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsX(UY - 1, aktualna_s - 1)
+                    SettingsFileWriter.ColumnStartX(UY, aktualna_s - 1) = SettingsFileWriter.ColumnStartX(UY - 1, aktualna_s - 1) + SettingsFileWriter.ColumnStepX(UY - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsX(UY - 1, aktualna_s - 1)
 
                 End If
 
@@ -177,11 +177,11 @@ Partial Public Class Form_PasekWykonaj
 
                     If aktualna_s = 1 Then
 
-                        SettingsFileWriter.ColorMatrixA(UY, aktualna_s - 1) = SettingsFileWriter.ColorMatrixA(UY - 1, aktualna_s - 1) + SettingsFileWriter.ColorMatrixB(UY - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsX(UY - 1, aktualna_s - 1)
+                        SettingsFileWriter.ColumnStartX(UY, aktualna_s - 1) = SettingsFileWriter.ColumnStartX(UY - 1, aktualna_s - 1) + SettingsFileWriter.ColumnStepX(UY - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsX(UY - 1, aktualna_s - 1)
                     End If
                     If aktualna_s = 2 Then
 
-                        SettingsFileWriter.ColorMatrixA(UY, aktualna_s - 1) = SettingsFileWriter.ColorMatrixA(UY - 1, aktualna_s - 1) + SettingsFileWriter.ColorMatrixB(UY - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsX(UY, aktualna_s - 1)
+                        SettingsFileWriter.ColumnStartX(UY, aktualna_s - 1) = SettingsFileWriter.ColumnStartX(UY - 1, aktualna_s - 1) + SettingsFileWriter.ColumnStepX(UY - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsX(UY, aktualna_s - 1)
                     End If
                 End If
 
@@ -189,11 +189,11 @@ Partial Public Class Form_PasekWykonaj
 
                     If aktualna_s = 1 Then
 
-                        SettingsFileWriter.ColorMatrixA(UY, aktualna_s - 1) = SettingsFileWriter.ColorMatrixA(UY - 1, aktualna_s - 1) + SettingsFileWriter.ColorMatrixB(UY - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsX(UY - 1, aktualna_s - 1)
+                        SettingsFileWriter.ColumnStartX(UY, aktualna_s - 1) = SettingsFileWriter.ColumnStartX(UY - 1, aktualna_s - 1) + SettingsFileWriter.ColumnStepX(UY - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsX(UY - 1, aktualna_s - 1)
                     End If
                     If aktualna_s = 2 Then
 
-                        SettingsFileWriter.ColorMatrixA(UY, aktualna_s - 1) = SettingsFileWriter.ColorMatrixA(UY - 1, aktualna_s - 1) + SettingsFileWriter.ColorMatrixB(UY - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsX(UY - 1, aktualna_s - 1)
+                        SettingsFileWriter.ColumnStartX(UY, aktualna_s - 1) = SettingsFileWriter.ColumnStartX(UY - 1, aktualna_s - 1) + SettingsFileWriter.ColumnStepX(UY - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsX(UY - 1, aktualna_s - 1)
                     End If
                 End If
 
@@ -201,18 +201,18 @@ Partial Public Class Form_PasekWykonaj
                 If Form_Glowna.ButtonX_DwustronnyNiepelnyB.Checked = True Then
 
                     If UY <= ImpositionHelper.UsageRows / 2.0# Then
-                        SettingsFileWriter.ColorMatrixA(UY, aktualna_s - 1) = SettingsFileWriter.ColorMatrixA(UY - 1, aktualna_s - 1) + SettingsFileWriter.ColorMatrixB(UY - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsX(UY - 1, aktualna_s - 1)
+                        SettingsFileWriter.ColumnStartX(UY, aktualna_s - 1) = SettingsFileWriter.ColumnStartX(UY - 1, aktualna_s - 1) + SettingsFileWriter.ColumnStepX(UY - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsX(UY - 1, aktualna_s - 1)
                     End If
 
                     ' This branch takes the first row past the sheet's middle. With 4 rows, row 3 follows
                     ' the sheet's middle and gets the gap offset twice, which widens the gap
                     ' between the two halves.
                     If UY > ImpositionHelper.UsageRows / 2.0# AndAlso UY <= ImpositionHelper.UsageRows / 2.0# + 1 Then
-                        SettingsFileWriter.ColorMatrixA(UY, aktualna_s - 1) = SettingsFileWriter.ColorMatrixA(UY - 1, aktualna_s - 1) + SettingsFileWriter.ColorMatrixB(UY - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsX(UY - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsX(UY - 1, aktualna_s - 1)
+                        SettingsFileWriter.ColumnStartX(UY, aktualna_s - 1) = SettingsFileWriter.ColumnStartX(UY - 1, aktualna_s - 1) + SettingsFileWriter.ColumnStepX(UY - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsX(UY - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsX(UY - 1, aktualna_s - 1)
                     End If
 
                     If UY > ImpositionHelper.UsageRows / 2.0# + 1 Then
-                        SettingsFileWriter.ColorMatrixA(UY, aktualna_s - 1) = SettingsFileWriter.ColorMatrixA(UY - 1, aktualna_s - 1) + SettingsFileWriter.ColorMatrixB(UY - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsX(UY, aktualna_s - 1)
+                        SettingsFileWriter.ColumnStartX(UY, aktualna_s - 1) = SettingsFileWriter.ColumnStartX(UY - 1, aktualna_s - 1) + SettingsFileWriter.ColumnStepX(UY - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsX(UY, aktualna_s - 1)
                     End If
                 End If
 
@@ -220,11 +220,11 @@ Partial Public Class Form_PasekWykonaj
                 If Form_Glowna.ButtonX_DwustronnyNiepelnyC.Checked = True Then
 
                     If UY <= ImpositionHelper.UsageRows / 2.0# Then
-                        SettingsFileWriter.ColorMatrixA(UY, aktualna_s - 1) = SettingsFileWriter.ColorMatrixA(UY - 1, aktualna_s - 1) + SettingsFileWriter.ColorMatrixB(UY - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsX(UY - 1, aktualna_s - 1)
+                        SettingsFileWriter.ColumnStartX(UY, aktualna_s - 1) = SettingsFileWriter.ColumnStartX(UY - 1, aktualna_s - 1) + SettingsFileWriter.ColumnStepX(UY - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsX(UY - 1, aktualna_s - 1)
                     End If
 
                     If UY > ImpositionHelper.UsageRows / 2.0# Then
-                        SettingsFileWriter.ColorMatrixA(UY, aktualna_s - 1) = SettingsFileWriter.ColorMatrixA(UY - 1, aktualna_s - 1) + SettingsFileWriter.ColorMatrixB(UY - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsX(UY - 1, aktualna_s - 1)
+                        SettingsFileWriter.ColumnStartX(UY, aktualna_s - 1) = SettingsFileWriter.ColumnStartX(UY - 1, aktualna_s - 1) + SettingsFileWriter.ColumnStepX(UY - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsX(UY - 1, aktualna_s - 1)
                     End If
 
                 End If
@@ -252,15 +252,15 @@ Partial Public Class Form_PasekWykonaj
 
             ' Column steps use the gap pair that rows do not, so the two axes stay consistent
             ' under rotation.
-            SettingsFileWriter.ColorMatrixD(UX, aktualna_s - 1) = wysokoscKomorki
+            SettingsFileWriter.RowStepY(UX, aktualna_s - 1) = wysokoscKomorki
 
 
             If UX = 1 Then
-                SettingsFileWriter.ColorMatrixC(1, aktualna_s - 1) = 0
+                SettingsFileWriter.RowStartY(1, aktualna_s - 1) = 0
             Else
                 If Form_Glowna.ButtonX_Jednostronny.Checked = True Then
 
-                    SettingsFileWriter.ColorMatrixC(UX, aktualna_s - 1) = SettingsFileWriter.ColorMatrixC(UX - 1, aktualna_s - 1) + SettingsFileWriter.ColorMatrixD(UX - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsY(UX - 1, aktualna_s - 1)
+                    SettingsFileWriter.RowStartY(UX, aktualna_s - 1) = SettingsFileWriter.RowStartY(UX - 1, aktualna_s - 1) + SettingsFileWriter.RowStepY(UX - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsY(UX - 1, aktualna_s - 1)
 
                 End If
 
@@ -268,11 +268,11 @@ Partial Public Class Form_PasekWykonaj
 
                     If aktualna_s = 1 Then
 
-                        SettingsFileWriter.ColorMatrixC(UX, aktualna_s - 1) = SettingsFileWriter.ColorMatrixC(UX - 1, aktualna_s - 1) + SettingsFileWriter.ColorMatrixD(UX - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsY(UX - 1, aktualna_s - 1)
+                        SettingsFileWriter.RowStartY(UX, aktualna_s - 1) = SettingsFileWriter.RowStartY(UX - 1, aktualna_s - 1) + SettingsFileWriter.RowStepY(UX - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsY(UX - 1, aktualna_s - 1)
                     End If
                     If aktualna_s = 2 Then
 
-                        SettingsFileWriter.ColorMatrixC(UX, aktualna_s - 1) = SettingsFileWriter.ColorMatrixC(UX - 1, aktualna_s - 1) + SettingsFileWriter.ColorMatrixD(UX - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsY(UX - 1, aktualna_s - 1)
+                        SettingsFileWriter.RowStartY(UX, aktualna_s - 1) = SettingsFileWriter.RowStartY(UX - 1, aktualna_s - 1) + SettingsFileWriter.RowStepY(UX - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsY(UX - 1, aktualna_s - 1)
                     End If
                 End If
 
@@ -280,11 +280,11 @@ Partial Public Class Form_PasekWykonaj
 
                     If aktualna_s = 1 Then
 
-                        SettingsFileWriter.ColorMatrixC(UX, aktualna_s - 1) = SettingsFileWriter.ColorMatrixC(UX - 1, aktualna_s - 1) + SettingsFileWriter.ColorMatrixD(UX - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsY(UX - 1, aktualna_s - 1)
+                        SettingsFileWriter.RowStartY(UX, aktualna_s - 1) = SettingsFileWriter.RowStartY(UX - 1, aktualna_s - 1) + SettingsFileWriter.RowStepY(UX - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsY(UX - 1, aktualna_s - 1)
                     End If
                     If aktualna_s = 2 Then
 
-                        SettingsFileWriter.ColorMatrixC(UX, aktualna_s - 1) = SettingsFileWriter.ColorMatrixC(UX - 1, aktualna_s - 1) + SettingsFileWriter.ColorMatrixD(UX - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsY(UX, aktualna_s - 1)
+                        SettingsFileWriter.RowStartY(UX, aktualna_s - 1) = SettingsFileWriter.RowStartY(UX - 1, aktualna_s - 1) + SettingsFileWriter.RowStepY(UX - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsY(UX, aktualna_s - 1)
                     End If
                 End If
 
@@ -292,11 +292,11 @@ Partial Public Class Form_PasekWykonaj
                 If Form_Glowna.ButtonX_DwustronnyNiepelnyB.Checked = True Then
 
                     If UX <= ImpositionHelper.UsageColumns / 2.0# Then
-                        SettingsFileWriter.ColorMatrixC(UX, aktualna_s - 1) = SettingsFileWriter.ColorMatrixC(UX - 1, aktualna_s - 1) + SettingsFileWriter.ColorMatrixD(UX - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsY(UX - 1, aktualna_s - 1)
+                        SettingsFileWriter.RowStartY(UX, aktualna_s - 1) = SettingsFileWriter.RowStartY(UX - 1, aktualna_s - 1) + SettingsFileWriter.RowStepY(UX - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsY(UX - 1, aktualna_s - 1)
                     End If
 
                     If UX > ImpositionHelper.UsageColumns / 2.0# Then
-                        SettingsFileWriter.ColorMatrixC(UX, aktualna_s - 1) = SettingsFileWriter.ColorMatrixC(UX - 1, aktualna_s - 1) + SettingsFileWriter.ColorMatrixD(UX - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsY(UX, aktualna_s - 1)
+                        SettingsFileWriter.RowStartY(UX, aktualna_s - 1) = SettingsFileWriter.RowStartY(UX - 1, aktualna_s - 1) + SettingsFileWriter.RowStepY(UX - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsY(UX, aktualna_s - 1)
                     End If
                 End If
 
@@ -304,17 +304,17 @@ Partial Public Class Form_PasekWykonaj
                 If Form_Glowna.ButtonX_DwustronnyNiepelnyC.Checked = True Then
 
                     If UX <= ImpositionHelper.UsageColumns / 2.0# Then
-                        SettingsFileWriter.ColorMatrixC(UX, aktualna_s - 1) = SettingsFileWriter.ColorMatrixC(UX - 1, aktualna_s - 1) + SettingsFileWriter.ColorMatrixD(UX - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsY(UX - 1, aktualna_s - 1)
+                        SettingsFileWriter.RowStartY(UX, aktualna_s - 1) = SettingsFileWriter.RowStartY(UX - 1, aktualna_s - 1) + SettingsFileWriter.RowStepY(UX - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsY(UX - 1, aktualna_s - 1)
                     End If
 
                     ' This is the column counterpart of the centre split for rows. With 4 columns,
                     ' column 3 starts after column 2 plus two copies of its own offset.
                     If UX > ImpositionHelper.UsageColumns / 2.0# AndAlso UX <= ImpositionHelper.UsageColumns / 2.0# + 1 Then
-                        SettingsFileWriter.ColorMatrixC(UX, aktualna_s - 1) = SettingsFileWriter.ColorMatrixC(UX - 1, aktualna_s - 1) + SettingsFileWriter.ColorMatrixD(UX - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsY(UX, aktualna_s - 1) + ImpositionHelper.CellOffsetsY(UX, aktualna_s - 1)
+                        SettingsFileWriter.RowStartY(UX, aktualna_s - 1) = SettingsFileWriter.RowStartY(UX - 1, aktualna_s - 1) + SettingsFileWriter.RowStepY(UX - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsY(UX, aktualna_s - 1) + ImpositionHelper.CellOffsetsY(UX, aktualna_s - 1)
                     End If
 
                     If UX > ImpositionHelper.UsageColumns / 2.0# + 1 Then
-                        SettingsFileWriter.ColorMatrixC(UX, aktualna_s - 1) = SettingsFileWriter.ColorMatrixC(UX - 1, aktualna_s - 1) + SettingsFileWriter.ColorMatrixD(UX - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsY(UX, aktualna_s - 1)
+                        SettingsFileWriter.RowStartY(UX, aktualna_s - 1) = SettingsFileWriter.RowStartY(UX - 1, aktualna_s - 1) + SettingsFileWriter.RowStepY(UX - 1, aktualna_s - 1) + ImpositionHelper.CellOffsetsY(UX, aktualna_s - 1)
                     End If
 
                 End If

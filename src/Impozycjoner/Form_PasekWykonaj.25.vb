@@ -202,7 +202,7 @@ Partial Public Class Form_PasekWykonaj
                 i = i + 1
                 ' Left trim edge of position j: sheet margin, grip offset, start of the cell, its
                 ' left inset, plus the gap.
-                X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(j, Strona_p_n - 1) + ImpositionHelper.ScaleStepsB(i) + przesuniecieX
+                X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColumnStartX(j, Strona_p_n - 1) + ImpositionHelper.ScaleStepsB(i) + przesuniecieX
                 ' Tick thickness is passed to DynamicPDF without conversion, so it is in points
                 ' while positions are in millimetres.
                 ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y1 * 2.83464, X * 2.83464, (Y1 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
@@ -210,22 +210,22 @@ Partial Public Class Form_PasekWykonaj
                     ' The centre tick sits halfway between the left and right trim edges: X +
                     ' (cell width - left inset - right inset) / 2. For a 216 mm cell with 3 mm
                     ' insets on both sides, it lands 105 mm right of the left trim edge.
-                    ImpositionHelper.CurrentPage.Elements.Add(New Line((X + ((SettingsFileWriter.ColorMatrixB(j, Strona_p_n - 1) - ImpositionHelper.ScaleStepsB(i + 1) - ImpositionHelper.ScaleStepsB(i)) / 2)) * 2.83464, Y1 * 2.83464, (X + ((SettingsFileWriter.ColorMatrixB(j, Strona_p_n - 1) - ImpositionHelper.ScaleStepsB(i + 1) - ImpositionHelper.ScaleStepsB(i)) / 2)) * 2.83464, (Y1 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
+                    ImpositionHelper.CurrentPage.Elements.Add(New Line((X + ((SettingsFileWriter.ColumnStepX(j, Strona_p_n - 1) - ImpositionHelper.ScaleStepsB(i + 1) - ImpositionHelper.ScaleStepsB(i)) / 2)) * 2.83464, Y1 * 2.83464, (X + ((SettingsFileWriter.ColumnStepX(j, Strona_p_n - 1) - ImpositionHelper.ScaleStepsB(i + 1) - ImpositionHelper.ScaleStepsB(i)) / 2)) * 2.83464, (Y1 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
                 End If
 
-                X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(j, Strona_p_n - 1) + ImpositionHelper.ScaleStepsC(i) + przesuniecieX
+                X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColumnStartX(j, Strona_p_n - 1) + ImpositionHelper.ScaleStepsC(i) + przesuniecieX
                 ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y2 * 2.83464, X * 2.83464, (Y2 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
                 If My.Forms.Znaczniki_Netto.sb_ZaznaczSrodekNetto.Value = True Then
-                    ImpositionHelper.CurrentPage.Elements.Add(New Line((X + ((SettingsFileWriter.ColorMatrixB(j, Strona_p_n - 1) - ImpositionHelper.ScaleStepsB(i + 1) - ImpositionHelper.ScaleStepsB(i)) / 2)) * 2.83464, Y2 * 2.83464, (X + ((SettingsFileWriter.ColorMatrixB(j, Strona_p_n - 1) - ImpositionHelper.ScaleStepsB(i + 1) - ImpositionHelper.ScaleStepsB(i)) / 2)) * 2.83464, (Y2 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
+                    ImpositionHelper.CurrentPage.Elements.Add(New Line((X + ((SettingsFileWriter.ColumnStepX(j, Strona_p_n - 1) - ImpositionHelper.ScaleStepsB(i + 1) - ImpositionHelper.ScaleStepsB(i)) / 2)) * 2.83464, Y2 * 2.83464, (X + ((SettingsFileWriter.ColumnStepX(j, Strona_p_n - 1) - ImpositionHelper.ScaleStepsB(i + 1) - ImpositionHelper.ScaleStepsB(i)) / 2)) * 2.83464, (Y2 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
                 End If
 
                 i = i + 1
-                ' The right trim edge is measured back from the cell's right side (ColorMatrixA +
-                ' ColorMatrixB) by the right inset.
-                X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(j, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixB(j, Strona_p_n - 1) - ImpositionHelper.ScaleStepsB(i) + przesuniecieX
+                ' The right trim edge is measured back from the cell's right side (ColumnStartX +
+                ' ColumnStepX) by the right inset.
+                X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColumnStartX(j, Strona_p_n - 1) + SettingsFileWriter.ColumnStepX(j, Strona_p_n - 1) - ImpositionHelper.ScaleStepsB(i) + przesuniecieX
                 ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y1 * 2.83464, X * 2.83464, (Y1 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
 
-                X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(j, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixB(j, Strona_p_n - 1) - ImpositionHelper.ScaleStepsC(i) + przesuniecieX
+                X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColumnStartX(j, Strona_p_n - 1) + SettingsFileWriter.ColumnStepX(j, Strona_p_n - 1) - ImpositionHelper.ScaleStepsC(i) + przesuniecieX
                 ImpositionHelper.CurrentPage.Elements.Add(New Line(X * 2.83464, Y2 * 2.83464, X * 2.83464, (Y2 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
             Next
 
@@ -257,26 +257,26 @@ Partial Public Class Form_PasekWykonaj
                 End If
 
                 i = i + 1
-                Y_R = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(k, Strona_p_n - 1) + ImpositionHelper.ScaleStepsA(i) + przesuniecieY
+                Y_R = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.RowStartY(k, Strona_p_n - 1) + ImpositionHelper.ScaleStepsA(i) + przesuniecieY
                 ImpositionHelper.CurrentPage.Elements.Add(New Line(X_R * 2.83464, Y_R * 2.83464, (X_R + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, Y_R * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
 
                 If My.Forms.Znaczniki_Netto.sb_ZaznaczSrodekNetto.Value = True Then
                     ' The centre tick is halfway between the top and bottom trim edges. It is
-                    ' computed like the vertical centre ticks, with ColorMatrixD as the cell
+                    ' computed like the vertical centre ticks, with RowStepY as the cell
                     ' height.
-                    ImpositionHelper.CurrentPage.Elements.Add(New Line(X_R * 2.83464, (Y_R + ((SettingsFileWriter.ColorMatrixD(k, Strona_p_n - 1) - ImpositionHelper.ScaleStepsA(i + 1) - ImpositionHelper.ScaleStepsA(i)) / 2)) * 2.83464, (X_R + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, (Y_R + ((SettingsFileWriter.ColorMatrixD(k, Strona_p_n - 1) - ImpositionHelper.ScaleStepsA(i + 1) - ImpositionHelper.ScaleStepsA(i)) / 2)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
+                    ImpositionHelper.CurrentPage.Elements.Add(New Line(X_R * 2.83464, (Y_R + ((SettingsFileWriter.RowStepY(k, Strona_p_n - 1) - ImpositionHelper.ScaleStepsA(i + 1) - ImpositionHelper.ScaleStepsA(i)) / 2)) * 2.83464, (X_R + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, (Y_R + ((SettingsFileWriter.RowStepY(k, Strona_p_n - 1) - ImpositionHelper.ScaleStepsA(i + 1) - ImpositionHelper.ScaleStepsA(i)) / 2)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
                 End If
 
-                Y_R = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(k, Strona_p_n - 1) + ImpositionHelper.ScaleStepsD(i) + przesuniecieY
+                Y_R = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.RowStartY(k, Strona_p_n - 1) + ImpositionHelper.ScaleStepsD(i) + przesuniecieY
                 ImpositionHelper.CurrentPage.Elements.Add(New Line(X_R2 * 2.83464, Y_R * 2.83464, (X_R2 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, Y_R * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
                 If My.Forms.Znaczniki_Netto.sb_ZaznaczSrodekNetto.Value = True Then
-                    ImpositionHelper.CurrentPage.Elements.Add(New Line(X_R2 * 2.83464, (Y_R + ((SettingsFileWriter.ColorMatrixD(k, Strona_p_n - 1) - ImpositionHelper.ScaleStepsA(i + 1) - ImpositionHelper.ScaleStepsA(i)) / 2)) * 2.83464, (X_R2 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, (Y_R + ((SettingsFileWriter.ColorMatrixD(k, Strona_p_n - 1) - ImpositionHelper.ScaleStepsA(i + 1) - ImpositionHelper.ScaleStepsA(i)) / 2)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
+                    ImpositionHelper.CurrentPage.Elements.Add(New Line(X_R2 * 2.83464, (Y_R + ((SettingsFileWriter.RowStepY(k, Strona_p_n - 1) - ImpositionHelper.ScaleStepsA(i + 1) - ImpositionHelper.ScaleStepsA(i)) / 2)) * 2.83464, (X_R2 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, (Y_R + ((SettingsFileWriter.RowStepY(k, Strona_p_n - 1) - ImpositionHelper.ScaleStepsA(i + 1) - ImpositionHelper.ScaleStepsA(i)) / 2)) * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
                 End If
 
                 i = i + 1
-                Y_R = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(k, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixD(k, Strona_p_n - 1) - ImpositionHelper.ScaleStepsA(i) + przesuniecieY
+                Y_R = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.RowStartY(k, Strona_p_n - 1) + SettingsFileWriter.RowStepY(k, Strona_p_n - 1) - ImpositionHelper.ScaleStepsA(i) + przesuniecieY
                 ImpositionHelper.CurrentPage.Elements.Add(New Line(X_R * 2.83464, Y_R * 2.83464, (X_R + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, Y_R * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
-                Y_R = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(k, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixD(k, Strona_p_n - 1) - ImpositionHelper.ScaleStepsD(i) + przesuniecieY
+                Y_R = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.RowStartY(k, Strona_p_n - 1) + SettingsFileWriter.RowStepY(k, Strona_p_n - 1) - ImpositionHelper.ScaleStepsD(i) + przesuniecieY
                 ImpositionHelper.CurrentPage.Elements.Add(New Line(X_R2 * 2.83464, Y_R * 2.83464, (X_R2 + CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoDlugosc.Value, Single)) * 2.83464, Y_R * 2.83464, CType(My.Forms.Znaczniki_Netto.nud_ZnacznikiNettoGrubosc.Value, Single), kolorNetto))
             Next
 
@@ -320,8 +320,8 @@ Partial Public Class Form_PasekWykonaj
                         ' Top-left corner: the cell origin plus the left inset GridCellWidths(2j -
                         ' 1, k) and the top inset GridCellHeights(2k - 1, j). For j = 3 the left
                         ' and right insets are read at 5 and 6.
-                        X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(j, Strona_p_n - 1) + przesuniecieX
-                        Y = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(k, Strona_p_n - 1) + przesuniecieY
+                        X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColumnStartX(j, Strona_p_n - 1) + przesuniecieX
+                        Y = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.RowStartY(k, Strona_p_n - 1) + przesuniecieY
 
                         X += ImpositionHelper.GridCellWidths(j * 2 - 1, k)
                         Y += ImpositionHelper.GridCellHeights(k * 2 - 1, j)
@@ -339,8 +339,8 @@ Partial Public Class Form_PasekWykonaj
 
                         ' Top-right corner: measured back from the cell's right side by
                         ' GridCellWidths(2j, k). The horizontal arm points left.
-                        X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(j, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixB(j, Strona_p_n - 1) + przesuniecieX
-                        Y = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(k, Strona_p_n - 1) + przesuniecieY
+                        X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColumnStartX(j, Strona_p_n - 1) + SettingsFileWriter.ColumnStepX(j, Strona_p_n - 1) + przesuniecieX
+                        Y = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.RowStartY(k, Strona_p_n - 1) + przesuniecieY
 
                         X -= ImpositionHelper.GridCellWidths(j * 2, k)
                         Y += ImpositionHelper.GridCellHeights(k * 2 - 1, j)
@@ -353,8 +353,8 @@ Partial Public Class Form_PasekWykonaj
 
                         ' Bottom-left corner: measured up from the cell's bottom by
                         ' GridCellHeights(2k, j). The vertical arm points up.
-                        X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(j, Strona_p_n - 1) + przesuniecieX
-                        Y = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(k, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixD(k, Strona_p_n - 1) + przesuniecieY
+                        X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColumnStartX(j, Strona_p_n - 1) + przesuniecieX
+                        Y = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.RowStartY(k, Strona_p_n - 1) + SettingsFileWriter.RowStepY(k, Strona_p_n - 1) + przesuniecieY
 
                         X += ImpositionHelper.GridCellWidths(j * 2 - 1, k)
                         Y -= ImpositionHelper.GridCellHeights(k * 2, j)
@@ -367,8 +367,8 @@ Partial Public Class Form_PasekWykonaj
 
                         ' Bottom-right corner: both insets are measured back from the far sides,
                         ' and the arms point left and up.
-                        X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(j, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixB(j, Strona_p_n - 1) + przesuniecieX
-                        Y = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(k, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixD(k, Strona_p_n - 1) + przesuniecieY
+                        X = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColumnStartX(j, Strona_p_n - 1) + SettingsFileWriter.ColumnStepX(j, Strona_p_n - 1) + przesuniecieX
+                        Y = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.RowStartY(k, Strona_p_n - 1) + SettingsFileWriter.RowStepY(k, Strona_p_n - 1) + przesuniecieY
 
                         X -= ImpositionHelper.GridCellWidths(j * 2, k)
                         Y -= ImpositionHelper.GridCellHeights(k * 2, j)

@@ -80,8 +80,8 @@ Partial Public Class Form_PasekWykonaj
                 End If
             End If
             licznikKrawedzi = 0
-            ' Vertical ticks: each kolumna has two edges, its start from ColorMatrixA and its start
-            ' plus the width in ColorMatrixB. Each edge gets a tick at the top and at the bottom
+            ' Vertical ticks: each kolumna has two edges, its start from ColumnStartX and its start
+            ' plus the width in ColumnStepX. Each edge gets a tick at the top and at the bottom
             ' of the sheet.
             For kolumna = 1 To ImpositionHelper.SheetCountB
                 If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(96570) Then
@@ -184,7 +184,7 @@ Partial Public Class Form_PasekWykonaj
                 licznikKrawedzi = licznikKrawedzi + 1
                 ' The X position is the left margin plus GripOffsetA, the column start and the
                 ' signature or fade shift, all in millimetres.
-                XTmp5 = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(kolumna, Strona_p_n - 1) + PRZESUN_S
+                XTmp5 = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColumnStartX(kolumna, Strona_p_n - 1) + PRZESUN_S
                 YTmp5 = My.Settings.MarginesGorny + ImpositionHelper.MarginRightA
 
                 ImpositionHelper.CurrentPage.Elements.Add(New Line(XTmp5 * 2.83464, YTmp5 * 2.83464, XTmp5 * 2.83464, (YTmp5 + CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)) * 2.83464, CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
@@ -197,8 +197,8 @@ Partial Public Class Form_PasekWykonaj
 
                 licznikKrawedzi = licznikKrawedzi + 1
 
-                ' Second edge of the same column: same shift, offset by the ColorMatrixB width.
-                XTmp5 = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(kolumna, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixB(kolumna, Strona_p_n - 1) + PRZESUN_S
+                ' Second edge of the same column: same shift, offset by the ColumnStepX width.
+                XTmp5 = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColumnStartX(kolumna, Strona_p_n - 1) + SettingsFileWriter.ColumnStepX(kolumna, Strona_p_n - 1) + PRZESUN_S
                 YTmp5 = My.Settings.MarginesGorny + ImpositionHelper.MarginRightA
 
                 ImpositionHelper.CurrentPage.Elements.Add(New Line(XTmp5 * 2.83464, YTmp5 * 2.83464, XTmp5 * 2.83464, (YTmp5 + CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)) * 2.83464, CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
@@ -231,7 +231,7 @@ Partial Public Class Form_PasekWykonaj
                 licznikKrawedzi = licznikKrawedzi + 1
                 ' The Y position is the top margin plus MarginTopA, the row start and the shift.
                 ' The left tick starts at FoldTolerance in from the left margin.
-                YTmp5 = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(wiersz, Strona_p_n - 1) + PRZESUN_R
+                YTmp5 = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.RowStartY(wiersz, Strona_p_n - 1) + PRZESUN_R
                 XTmp5 = My.Settings.MarginesLewy + ImpositionHelper.FoldTolerance
 
                 ImpositionHelper.CurrentPage.Elements.Add(New Line(XTmp5 * 2.83464, YTmp5 * 2.83464, (XTmp5 + CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)) * 2.83464, YTmp5 * 2.83464, CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
@@ -243,8 +243,8 @@ Partial Public Class Form_PasekWykonaj
 
                 licznikKrawedzi = licznikKrawedzi + 1
 
-                ' Second edge of the same row, offset by the ColorMatrixD height.
-                YTmp5 = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(wiersz, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixD(wiersz, Strona_p_n - 1) + PRZESUN_R
+                ' Second edge of the same row, offset by the RowStepY height.
+                YTmp5 = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.RowStartY(wiersz, Strona_p_n - 1) + SettingsFileWriter.RowStepY(wiersz, Strona_p_n - 1) + PRZESUN_R
                 XTmp5 = My.Settings.MarginesLewy + ImpositionHelper.FoldTolerance
 
                 ImpositionHelper.CurrentPage.Elements.Add(New Line(XTmp5 * 2.83464, YTmp5 * 2.83464, (XTmp5 + CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoDlugosc.Value)) * 2.83464, YTmp5 * 2.83464, CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
@@ -296,10 +296,10 @@ Partial Public Class Form_PasekWykonaj
                         ' in the mark colour at normal width. Later elements paint over earlier
                         ' ones, so this order leaves a FrameColor edge around the mark. Swapping
                         ' the order would hide the mark.
-                        ImpositionHelper.CutMarginX = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(kolumna, Strona_p_n - 1) + PRZESUN_S
+                        ImpositionHelper.CutMarginX = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColumnStartX(kolumna, Strona_p_n - 1) + PRZESUN_S
                         ' CutMarginX and CutMarginY are shared fields, not locals. After the loop
                         ' they hold the bottom-right corner of the last cell.
-                        ImpositionHelper.CutMarginY = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(wiersz, Strona_p_n - 1) + PRZESUN_R
+                        ImpositionHelper.CutMarginY = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.RowStartY(wiersz, Strona_p_n - 1) + PRZESUN_R
 
                         ImpositionHelper.CurrentPage.Elements.Add(New Line(ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, (ImpositionHelper.CutMarginX + 2) * 2.83464, ImpositionHelper.CutMarginY * 2.83464, (My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2), FrameColor))
                         ImpositionHelper.CurrentPage.Elements.Add(New Line(ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, ImpositionHelper.CutMarginX * 2.83464, (ImpositionHelper.CutMarginY + 2) * 2.83464, (My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2), FrameColor))
@@ -307,16 +307,16 @@ Partial Public Class Form_PasekWykonaj
                         ImpositionHelper.CurrentPage.Elements.Add(New Line(ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, ImpositionHelper.CutMarginX * 2.83464, (ImpositionHelper.CutMarginY + 2) * 2.83464, CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
 
                         ' Top-right corner: the horizontal arm points back to -X, into the cell.
-                        ImpositionHelper.CutMarginX = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(kolumna, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixB(kolumna, Strona_p_n - 1) + PRZESUN_S
-                        ImpositionHelper.CutMarginY = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(wiersz, Strona_p_n - 1) + PRZESUN_R
+                        ImpositionHelper.CutMarginX = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColumnStartX(kolumna, Strona_p_n - 1) + SettingsFileWriter.ColumnStepX(kolumna, Strona_p_n - 1) + PRZESUN_S
+                        ImpositionHelper.CutMarginY = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.RowStartY(wiersz, Strona_p_n - 1) + PRZESUN_R
                         ImpositionHelper.CurrentPage.Elements.Add(New Line((ImpositionHelper.CutMarginX - 2) * 2.83464, ImpositionHelper.CutMarginY * 2.83464, ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, (My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2), FrameColor))
                         ImpositionHelper.CurrentPage.Elements.Add(New Line(ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, ImpositionHelper.CutMarginX * 2.83464, (ImpositionHelper.CutMarginY + 2) * 2.83464, (My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2), FrameColor))
                         ImpositionHelper.CurrentPage.Elements.Add(New Line((ImpositionHelper.CutMarginX - 2) * 2.83464, ImpositionHelper.CutMarginY * 2.83464, ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
                         ImpositionHelper.CurrentPage.Elements.Add(New Line(ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, ImpositionHelper.CutMarginX * 2.83464, (ImpositionHelper.CutMarginY + 2) * 2.83464, CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
 
-                        ImpositionHelper.CutMarginX = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(kolumna, Strona_p_n - 1) + PRZESUN_S
+                        ImpositionHelper.CutMarginX = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColumnStartX(kolumna, Strona_p_n - 1) + PRZESUN_S
                         ' Bottom-left corner: the vertical arm points up to -Y, into the cell.
-                        ImpositionHelper.CutMarginY = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(wiersz, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixD(wiersz, Strona_p_n - 1) + PRZESUN_R
+                        ImpositionHelper.CutMarginY = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.RowStartY(wiersz, Strona_p_n - 1) + SettingsFileWriter.RowStepY(wiersz, Strona_p_n - 1) + PRZESUN_R
 
                         ImpositionHelper.CurrentPage.Elements.Add(New Line(ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, (ImpositionHelper.CutMarginX + 2) * 2.83464, ImpositionHelper.CutMarginY * 2.83464, (My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2), FrameColor))
                         ImpositionHelper.CurrentPage.Elements.Add(New Line(ImpositionHelper.CutMarginX * 2.83464, (ImpositionHelper.CutMarginY - 2) * 2.83464, ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, (My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2), FrameColor))
@@ -325,8 +325,8 @@ Partial Public Class Form_PasekWykonaj
                         ImpositionHelper.CurrentPage.Elements.Add(New Line(ImpositionHelper.CutMarginX * 2.83464, (ImpositionHelper.CutMarginY - 2) * 2.83464, ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, CSng(My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value), Cmyk_Brutto_Ramka))
 
                         ' Bottom-right corner: both arms point back into the cell.
-                        ImpositionHelper.CutMarginX = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(kolumna, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixB(kolumna, Strona_p_n - 1) + PRZESUN_S
-                        ImpositionHelper.CutMarginY = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(wiersz, Strona_p_n - 1) + SettingsFileWriter.ColorMatrixD(wiersz, Strona_p_n - 1) + PRZESUN_R
+                        ImpositionHelper.CutMarginX = My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + SettingsFileWriter.ColumnStartX(kolumna, Strona_p_n - 1) + SettingsFileWriter.ColumnStepX(kolumna, Strona_p_n - 1) + PRZESUN_S
+                        ImpositionHelper.CutMarginY = My.Settings.MarginesGorny + ImpositionHelper.MarginTopA + SettingsFileWriter.RowStartY(wiersz, Strona_p_n - 1) + SettingsFileWriter.RowStepY(wiersz, Strona_p_n - 1) + PRZESUN_R
 
                         ImpositionHelper.CurrentPage.Elements.Add(New Line((ImpositionHelper.CutMarginX - 2) * 2.83464, ImpositionHelper.CutMarginY * 2.83464, ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, (My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2), FrameColor))
                         ImpositionHelper.CurrentPage.Elements.Add(New Line(ImpositionHelper.CutMarginX * 2.83464, (ImpositionHelper.CutMarginY - 2) * 2.83464, ImpositionHelper.CutMarginX * 2.83464, ImpositionHelper.CutMarginY * 2.83464, (My.Forms.Znaczniki_Brutto.nud_ZnacznikiBruttoGrubosc.Value * 2), FrameColor))

@@ -52,10 +52,10 @@ Partial Public Class Form_PasekWykonaj
                 ' middle cells.
                 If Not My.Forms.Znaczniki_Wycinka.sb_ZnacznikPoleZadruku.Value And Imposition.ImpositionHelper.UsageColumns Mod 2 = 0 Then
                     'punkt posrodku pasa papieru pionowego
-                    swX = CSng((My.Settings.MarginesLewy + Imposition.ImpositionHelper.GripOffsetA + (SettingsExport.SettingsFileWriter.ColorMatrixA(CInt(Imposition.ImpositionHelper.SheetCountB / 2), Strona_p_n - 1) + SettingsExport.SettingsFileWriter.ColorMatrixB(CInt(Imposition.ImpositionHelper.SheetCountB / 2), Strona_p_n - 1))) * 2.83464)
+                    swX = CSng((My.Settings.MarginesLewy + Imposition.ImpositionHelper.GripOffsetA + (SettingsExport.SettingsFileWriter.ColumnStartX(CInt(Imposition.ImpositionHelper.SheetCountB / 2), Strona_p_n - 1) + SettingsExport.SettingsFileWriter.ColumnStepX(CInt(Imposition.ImpositionHelper.SheetCountB / 2), Strona_p_n - 1))) * 2.83464)
                     ' Adding half of FadeLevel puts the mark halfway across that width.
                     swX += CSng((Imposition.ImpositionHelper.CellOffsetsX(CInt(Imposition.ImpositionHelper.SheetCountB / 2), Strona_p_n - 1) + SettingsExport.SettingsFileWriter.FadeLevel / 2) * 2.83464)
-                    swY = CSng((My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarginTopA + (SettingsExport.SettingsFileWriter.ColorMatrixC(CInt(Imposition.ImpositionHelper.SheetCountA / 2), Strona_p_n - 1) + SettingsExport.SettingsFileWriter.ColorMatrixD(CInt(Imposition.ImpositionHelper.SheetCountA / 2), Strona_p_n - 1))) * 2.83464)
+                    swY = CSng((My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarginTopA + (SettingsExport.SettingsFileWriter.RowStartY(CInt(Imposition.ImpositionHelper.SheetCountA / 2), Strona_p_n - 1) + SettingsExport.SettingsFileWriter.RowStepY(CInt(Imposition.ImpositionHelper.SheetCountA / 2), Strona_p_n - 1))) * 2.83464)
                     swY += CSng((Imposition.ImpositionHelper.CellOffsetsY(CInt(Imposition.ImpositionHelper.SheetCountA / 2), Strona_p_n - 1) + SettingsExport.SettingsFileWriter.FadeSpeed / 2) * 2.83464)
                     ' Length is in millimetres and centred on swY. Thickness is passed
                     ' unconverted, so it is already in points.
@@ -64,7 +64,7 @@ Partial Public Class Form_PasekWykonaj
                 If (My.Forms.Znaczniki_Wycinka.sb_ZnacznikPoleZadruku.Value) Then
                     ' With an odd count, CInt rounds half to even: 3 / 2 = 1.5 becomes 2, but 5 /
                     ' 2 = 2.5 becomes 2.
-                    swX = CSng((My.Settings.MarginesLewy + Imposition.ImpositionHelper.GripOffsetA + (SettingsExport.SettingsFileWriter.ColorMatrixA(CInt(Imposition.ImpositionHelper.SheetCountB / 2), Strona_p_n - 1) + SettingsExport.SettingsFileWriter.ColorMatrixB(CInt(Imposition.ImpositionHelper.SheetCountB / 2), Strona_p_n - 1))) * 2.83464)
+                    swX = CSng((My.Settings.MarginesLewy + Imposition.ImpositionHelper.GripOffsetA + (SettingsExport.SettingsFileWriter.ColumnStartX(CInt(Imposition.ImpositionHelper.SheetCountB / 2), Strona_p_n - 1) + SettingsExport.SettingsFileWriter.ColumnStepX(CInt(Imposition.ImpositionHelper.SheetCountB / 2), Strona_p_n - 1))) * 2.83464)
                     swX += CSng((Imposition.ImpositionHelper.CellOffsetsX(CInt(Imposition.ImpositionHelper.SheetCountB / 2), Strona_p_n - 1) + SettingsExport.SettingsFileWriter.FadeLevel / 2) * 2.83464)
                     ' Unlike swY above, this value stays in millimetres. It is converted on the
                     ' next line, together with TopGutterMm.
@@ -96,9 +96,9 @@ Partial Public Class Form_PasekWykonaj
                 ' A short tick needs an even row count, so that a lane sits between the middle
                 ' rows.
                 If Not My.Forms.Znaczniki_Wycinka.sb_ZnacznikPoleZadruku.Value And Imposition.ImpositionHelper.UsageRows Mod 2 = 0 Then
-                    swX = CSng((My.Settings.MarginesLewy + Imposition.ImpositionHelper.GripOffsetA + (SettingsExport.SettingsFileWriter.ColorMatrixA(CInt(Imposition.ImpositionHelper.SheetCountB / 2), Strona_p_n - 1) + SettingsExport.SettingsFileWriter.ColorMatrixB(CInt(Imposition.ImpositionHelper.SheetCountB / 2), Strona_p_n - 1))) * 2.83464)
+                    swX = CSng((My.Settings.MarginesLewy + Imposition.ImpositionHelper.GripOffsetA + (SettingsExport.SettingsFileWriter.ColumnStartX(CInt(Imposition.ImpositionHelper.SheetCountB / 2), Strona_p_n - 1) + SettingsExport.SettingsFileWriter.ColumnStepX(CInt(Imposition.ImpositionHelper.SheetCountB / 2), Strona_p_n - 1))) * 2.83464)
                     swX += CSng((Imposition.ImpositionHelper.CellOffsetsX(CInt(Imposition.ImpositionHelper.SheetCountB / 2), Strona_p_n - 1) + SettingsExport.SettingsFileWriter.FadeLevel / 2) * 2.83464)
-                    swY = CSng((My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarginTopA + (SettingsExport.SettingsFileWriter.ColorMatrixC(CInt(Imposition.ImpositionHelper.SheetCountA / 2), Strona_p_n - 1) + SettingsExport.SettingsFileWriter.ColorMatrixD(CInt(Imposition.ImpositionHelper.SheetCountA / 2), Strona_p_n - 1))) * 2.83464)
+                    swY = CSng((My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarginTopA + (SettingsExport.SettingsFileWriter.RowStartY(CInt(Imposition.ImpositionHelper.SheetCountA / 2), Strona_p_n - 1) + SettingsExport.SettingsFileWriter.RowStepY(CInt(Imposition.ImpositionHelper.SheetCountA / 2), Strona_p_n - 1))) * 2.83464)
                     swY += CSng((Imposition.ImpositionHelper.CellOffsetsY(CInt(Imposition.ImpositionHelper.SheetCountA / 2), Strona_p_n - 1) + SettingsExport.SettingsFileWriter.FadeSpeed / 2) * 2.83464)
                     Imposition.ImpositionHelper.CurrentPage.Elements.Add(New Line(swX - (My.Forms.Znaczniki_Wycinka.nud_WycinkaZnacznikiDlugosc.Value / 2) * 2.83464, swY, swX + (My.Forms.Znaczniki_Wycinka.nud_WycinkaZnacznikiDlugosc.Value / 2) * 2.83464, swY, My.Forms.Znaczniki_Wycinka.nud_WycinkaZnacznikiGrubosc.Value, Kolor))
                 End If
@@ -106,7 +106,7 @@ Partial Public Class Form_PasekWykonaj
                     ' swX stays in millimetres until the next Add, while swY below is already in
                     ' points.
                     swX = CSng(My.Settings.MarginesLewy + Imposition.ImpositionHelper.FoldTolerance)
-                    swY = CSng((My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarginTopA + (SettingsExport.SettingsFileWriter.ColorMatrixC(CInt(Imposition.ImpositionHelper.SheetCountA / 2), Strona_p_n - 1) + SettingsExport.SettingsFileWriter.ColorMatrixD(CInt(Imposition.ImpositionHelper.SheetCountA / 2), Strona_p_n - 1))) * 2.83464)
+                    swY = CSng((My.Settings.MarginesGorny + Imposition.ImpositionHelper.MarginTopA + (SettingsExport.SettingsFileWriter.RowStartY(CInt(Imposition.ImpositionHelper.SheetCountA / 2), Strona_p_n - 1) + SettingsExport.SettingsFileWriter.RowStepY(CInt(Imposition.ImpositionHelper.SheetCountA / 2), Strona_p_n - 1))) * 2.83464)
                     swY += CSng((Imposition.ImpositionHelper.CellOffsetsY(CInt(Imposition.ImpositionHelper.SheetCountA / 2), Strona_p_n - 1) + SettingsExport.SettingsFileWriter.FadeSpeed / 2) * 2.83464)
                     Imposition.ImpositionHelper.CurrentPage.Elements.Add(New Line(swX * 2.83464, swY, (swX + Imposition.ImpositionHelper.LeftGutterMm) * 2.83464, swY, My.Forms.Znaczniki_Wycinka.nud_WycinkaZnacznikiGrubosc.Value, Kolor))
                 End If

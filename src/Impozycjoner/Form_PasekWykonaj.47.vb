@@ -19,10 +19,10 @@ Partial Public Class Form_PasekWykonaj
         Dim El_wys As Single = 0
 
         If obrot = 0 Or obrot = 180 Then
-            El_szer = SettingsExport.SettingsFileWriter.ColorMatrixB(kolumna, Strona_arkusza)
+            El_szer = SettingsExport.SettingsFileWriter.ColumnStepX(kolumna, Strona_arkusza)
             Imposition.ImpositionHelper.SpacingG = El_szer
 
-            El_wys = SettingsExport.SettingsFileWriter.ColorMatrixD(wiersz, Strona_arkusza)
+            El_wys = SettingsExport.SettingsFileWriter.RowStepY(wiersz, Strona_arkusza)
             Imposition.ImpositionHelper.SpacingH = El_wys
 
 
@@ -31,10 +31,10 @@ Partial Public Class Form_PasekWykonaj
         ' For an obrot other than 0, 90, 180 or 270, SpacingG and SpacingH keep the values from
         ' the previous call.
         If obrot = 90 Or obrot = 270 Then
-            El_szer = SettingsExport.SettingsFileWriter.ColorMatrixB(kolumna, Strona_arkusza)
+            El_szer = SettingsExport.SettingsFileWriter.ColumnStepX(kolumna, Strona_arkusza)
             Imposition.ImpositionHelper.SpacingG = El_szer
 
-            El_wys = SettingsExport.SettingsFileWriter.ColorMatrixD(wiersz, Strona_arkusza)
+            El_wys = SettingsExport.SettingsFileWriter.RowStepY(wiersz, Strona_arkusza)
             Imposition.ImpositionHelper.SpacingH = El_wys
 
 
@@ -51,8 +51,8 @@ Partial Public Class Form_PasekWykonaj
 
         ' Cell position from the matrices plus the grip offset, top margin and form offsets. All
         ' values are in millimetres.
-        _originX = SettingsExport.SettingsFileWriter.ColorMatrixA(kolumna, Strona_arkusza) + Pozycja_pozioma_na_arkuszu + _offsetX
-        _originY = SettingsExport.SettingsFileWriter.ColorMatrixC(wiersz, Strona_arkusza) + Pozycja_pionowa_na_arkuszu + _offsetY
+        _originX = SettingsExport.SettingsFileWriter.ColumnStartX(kolumna, Strona_arkusza) + Pozycja_pozioma_na_arkuszu + _offsetX
+        _originY = SettingsExport.SettingsFileWriter.RowStartY(wiersz, Strona_arkusza) + Pozycja_pionowa_na_arkuszu + _offsetY
 
         ' Adds the settings margins, then converts millimetres to PDF points (72 / 25.4). For
         ' example, 10 mm becomes 28.35 pt.

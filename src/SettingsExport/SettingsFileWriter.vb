@@ -10,10 +10,10 @@ Partial Module SettingsFileWriter
 
     Public Counter As Integer
 
-    Public ColorMatrixA(1, 1) As Single
-    Public ColorMatrixB(1, 1) As Single
-    Public ColorMatrixC(1, 1) As Single
-    Public ColorMatrixD(1, 1) As Single
+    Public ColumnStartX(1, 1) As Single
+    Public ColumnStepX(1, 1) As Single
+    Public RowStartY(1, 1) As Single
+    Public RowStepY(1, 1) As Single
 
     Public Function ShowFormDialog(ByVal promptForm As Form, ByVal callerForm As Form) As DialogResult
         SizeSourceForm = callerForm
