@@ -20,10 +20,10 @@ Partial Public Class Form_Glowna
 
                 ' PDF points become millimetres at 25.4/72 = 0.35278 mm per point.
                 Dim X As Single = sender.ToPDFPointF(e.Location).X * 0.35278
-                ' PDF y grows upward, so it is subtracted from ThresholdX (in millimetres) to
-                ' measure from the top edge. For example, 200 points on a 700 mm ThresholdX gives
+                ' PDF y grows upward, so it is subtracted from SheetHeight (in millimetres) to
+                ' measure from the top edge. For example, 200 points on a 700 mm SheetHeight gives
                 ' 700 - 70.56 = 629.44.
-                Dim Y As Single = SettingsFileWriter.ThresholdX - sender.ToPDFPointF(e.Location).Y * 0.35278
+                Dim Y As Single = SettingsFileWriter.SheetHeight - sender.ToPDFPointF(e.Location).Y * 0.35278
 
                 Dim XI As Int32 = 0
                 Dim YI As Int32 = 0
@@ -123,9 +123,9 @@ Partial Public Class Form_Glowna
             ' Reset first so that a click outside every cell leaves both at 0 and no dialog opens.
             wybrana_kolumna = 0
             wybrany_wiersz = 0
-            ' Here the hit test gets PDF points, with ThresholdX turned into points at 72/25.4 =
+            ' Here the hit test gets PDF points, with SheetHeight turned into points at 72/25.4 =
             ' 2.8346 per millimetre and y flipped to count from the top.
-            SprawdzKliknietyUzytekMulti(sender.ToPDFPointF(e.Location).X, (SettingsFileWriter.ThresholdX * 2.8346456692913384) - sender.ToPDFPointF(e.Location).Y)
+            SprawdzKliknietyUzytekMulti(sender.ToPDFPointF(e.Location).X, (SettingsFileWriter.SheetHeight * 2.8346456692913384) - sender.ToPDFPointF(e.Location).Y)
             If wybrana_kolumna > 0 And wybrany_wiersz > 0 Then
                 If e.Button = Windows.Forms.MouseButtons.Right Then
                     My.Forms.Form_PKlawiszMulti.ShowDialog()
@@ -143,7 +143,7 @@ Partial Public Class Form_Glowna
             wybrana_kolumna = 0
             wybrany_wiersz = 0
             If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) And ImpositionHelper.SingleCutMode = True Then
-                SprawdzKliknietyUzytekKreator(sender.ToPDFPointF(e.Location).X, (SettingsFileWriter.ThresholdX * 2.8346456692913384) - sender.ToPDFPointF(e.Location).Y)
+                SprawdzKliknietyUzytekKreator(sender.ToPDFPointF(e.Location).X, (SettingsFileWriter.SheetHeight * 2.8346456692913384) - sender.ToPDFPointF(e.Location).Y)
                 If e.Button = Windows.Forms.MouseButtons.Left Then
                     'Kreator jest włączony, sprawdzamy czy znacznik (jest użytek) jakis jest pobrany
 

@@ -134,9 +134,9 @@ nn:
     Public Sub SprawdzKliknietyUzytekNormal(ByVal xpoint As Integer, ByVal ypoint As Integer)
         ' Scales by 25.4/72, so 100 becomes 35.278.
         Dim x As Single = xpoint * 0.35278
-        ' Flips the vertical axis so y grows upward from ThresholdX. With ThresholdX 450 and
+        ' Flips the vertical axis so y grows upward from SheetHeight. With SheetHeight 450 and
         ' ypoint 200, y is about 379.44.
-        Dim y As Single = SettingsExport.SettingsFileWriter.ThresholdX - ypoint * 0.35278
+        Dim y As Single = SettingsExport.SettingsFileWriter.SheetHeight - ypoint * 0.35278
         Dim i As Integer = 0
         Dim k As Integer = 0
         Dim rozziew_x As Single = 0.0

@@ -117,31 +117,31 @@ Partial Public Class Form_PasekWykonaj
 
 
             If Form_Glowna.RB_TrybOffsetowy.Value = True Then
-                ' In offset mode the sheet size comes from the main form. ThresholdY becomes the
-                ' width and ThresholdX the height.
-                SettingsExport.SettingsFileWriter.ThresholdY = Form_Glowna.Final_HPZ
-                SettingsExport.SettingsFileWriter.ThresholdX = Form_Glowna.Final_VPZ
+                ' In offset mode the sheet size comes from the main form. SheetWidth becomes the
+                ' width and SheetHeight the height.
+                SettingsExport.SettingsFileWriter.SheetWidth = Form_Glowna.Final_HPZ
+                SettingsExport.SettingsFileWriter.SheetHeight = Form_Glowna.Final_VPZ
             End If
 
             If Form_Glowna.RB_TrybOffsetowy.Value = False Then
                 If Form_Glowna.SB_PZ_CyfraPapier.Value = False Then
                     ' Without custom digital paper, the sheet is the base size plus both margins
                     ' on that axis.
-                    SettingsExport.SettingsFileWriter.ThresholdY = Imposition.ImpositionHelper.MarginTopB + My.Settings.MarginesPrawy + My.Settings.MarginesLewy
-                    SettingsExport.SettingsFileWriter.ThresholdX = Imposition.ImpositionHelper.MarginBottomA + My.Settings.MarginesDolny + My.Settings.MarginesGorny
+                    SettingsExport.SettingsFileWriter.SheetWidth = Imposition.ImpositionHelper.MarginTopB + My.Settings.MarginesPrawy + My.Settings.MarginesLewy
+                    SettingsExport.SettingsFileWriter.SheetHeight = Imposition.ImpositionHelper.MarginBottomA + My.Settings.MarginesDolny + My.Settings.MarginesGorny
 
                 End If
                 If Form_Glowna.SB_PZ_CyfraPapier.Value = True Then
-                    SettingsExport.SettingsFileWriter.ThresholdY = Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value
-                    SettingsExport.SettingsFileWriter.ThresholdX = Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value
+                    SettingsExport.SettingsFileWriter.SheetWidth = Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value
+                    SettingsExport.SettingsFileWriter.SheetHeight = Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value
                 End If
 
             End If
 
 
             ' jeżeli zaznaczono tryb cyfrowy to od razo moge rysować ramkę PZ
-            Dim width As Single = SettingsExport.SettingsFileWriter.ThresholdY * 2.8346456692913384
-            Dim height As Single = SettingsExport.SettingsFileWriter.ThresholdX * 2.8346456692913384
+            Dim width As Single = SettingsExport.SettingsFileWriter.SheetWidth * 2.8346456692913384
+            Dim height As Single = SettingsExport.SettingsFileWriter.SheetHeight * 2.8346456692913384
 
             'rozpoczynam rysowanie ramki PZ dla indywidualnych ustawień ramki CYFRA
             If ImpoLoop = 1 Then

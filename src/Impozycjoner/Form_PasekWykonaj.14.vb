@@ -275,12 +275,12 @@ Partial Public Class Form_PasekWykonaj
 
             ImportedPage_1 = New ceTe.DynamicPDF.Merger.ImportedPageContents(
                    ImpositionHelper.TemplateNotesA(Form_Glowna.CB_template_cyfra.SelectedIndex + 1), 2)
-            ' The offset is half the leftover width. A ThresholdY of 330 mm is about 935.4 pt, so
+            ' The offset is half the leftover width. A SheetWidth of 330 mm is about 935.4 pt, so
             ' with a TemplateNotesB of 841.9 pt, x is about 46.8 pt. A template wider than the
             ' sheet gives a negative offset.
-            Dim x As Single = (CSng(SettingsFileWriter.ThresholdY * 2.83464) - CDbl(ImpositionHelper.TemplateNotesB(Form_Glowna.CB_template_cyfra.SelectedIndex + 1))) / 2
-            ' The vertical offset follows the same rule, using ThresholdX and TemplateHeights.
-            Dim y As Single = (CSng(SettingsFileWriter.ThresholdX * 2.83464) - CDbl(ImpositionHelper.TemplateNotesC(Form_Glowna.CB_template_cyfra.SelectedIndex + 1))) / 2
+            Dim x As Single = (CSng(SettingsFileWriter.SheetWidth * 2.83464) - CDbl(ImpositionHelper.TemplateNotesB(Form_Glowna.CB_template_cyfra.SelectedIndex + 1))) / 2
+            ' The vertical offset follows the same rule, using SheetHeight and TemplateHeights.
+            Dim y As Single = (CSng(SettingsFileWriter.SheetHeight * 2.83464) - CDbl(ImpositionHelper.TemplateNotesC(Form_Glowna.CB_template_cyfra.SelectedIndex + 1))) / 2
 
             ImportedPageArea_1 = New ceTe.DynamicPDF.Merger.ImportedPageArea(
                     ImportedPage_1,
@@ -300,8 +300,8 @@ Partial Public Class Form_PasekWykonaj
             ImportedPage_1 = New ceTe.DynamicPDF.Merger.ImportedPageContents(
                    ImpositionHelper.TemplateNotesA(Form_Glowna.CB_template_cyfra.SelectedIndex + 1), 1)
 
-            Dim x As Single = (CSng(SettingsFileWriter.ThresholdY * 2.83464) - CDbl(ImpositionHelper.TemplateNotesB(Form_Glowna.CB_template_cyfra.SelectedIndex + 1))) / 2
-            Dim y As Single = (CSng(SettingsFileWriter.ThresholdX * 2.83464) - CDbl(ImpositionHelper.TemplateNotesC(Form_Glowna.CB_template_cyfra.SelectedIndex + 1))) / 2
+            Dim x As Single = (CSng(SettingsFileWriter.SheetWidth * 2.83464) - CDbl(ImpositionHelper.TemplateNotesB(Form_Glowna.CB_template_cyfra.SelectedIndex + 1))) / 2
+            Dim y As Single = (CSng(SettingsFileWriter.SheetHeight * 2.83464) - CDbl(ImpositionHelper.TemplateNotesC(Form_Glowna.CB_template_cyfra.SelectedIndex + 1))) / 2
 
 
             ImportedPageArea_1 = New ceTe.DynamicPDF.Merger.ImportedPageArea(
@@ -321,8 +321,8 @@ Partial Public Class Form_PasekWykonaj
             ImportedPage_1 = New ceTe.DynamicPDF.Merger.ImportedPageContents(
                    ImpositionHelper.TemplateNotesA(Form_Glowna.CB_template_cyfra.SelectedIndex + 1), 1)
 
-            Dim x As Single = (CSng(SettingsFileWriter.ThresholdY * 2.83464) - CDbl(ImpositionHelper.TemplateNotesB(Form_Glowna.CB_template_cyfra.SelectedIndex + 1))) / 2
-            Dim y As Single = (CSng(SettingsFileWriter.ThresholdX * 2.83464) - CDbl(ImpositionHelper.TemplateNotesC(Form_Glowna.CB_template_cyfra.SelectedIndex + 1))) / 2
+            Dim x As Single = (CSng(SettingsFileWriter.SheetWidth * 2.83464) - CDbl(ImpositionHelper.TemplateNotesB(Form_Glowna.CB_template_cyfra.SelectedIndex + 1))) / 2
+            Dim y As Single = (CSng(SettingsFileWriter.SheetHeight * 2.83464) - CDbl(ImpositionHelper.TemplateNotesC(Form_Glowna.CB_template_cyfra.SelectedIndex + 1))) / 2
 
             ImportedPageArea_1 = New ceTe.DynamicPDF.Merger.ImportedPageArea(
                     ImportedPage_1,

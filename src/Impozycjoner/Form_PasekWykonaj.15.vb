@@ -207,7 +207,7 @@ Partial Public Class Form_PasekWykonaj
 
           Dim WZX As Single = (My.Settings.MarginesLewy + ImpositionHelper.MarginTopB / 2) * 2.83464
 
-          Dim PdfOrgPageArea As New ceTe.DynamicPDF.Merger.ImportedPageArea(SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(118664), 1, WZX - ImpositionHelper.SheetTopMm / 2, SettingsFileWriter.ThresholdX * 2.83464 - ImpositionHelper.SheetBottomMm, 1)
+          Dim PdfOrgPageArea As New ceTe.DynamicPDF.Merger.ImportedPageArea(SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(118664), 1, WZX - ImpositionHelper.SheetTopMm / 2, SettingsFileWriter.SheetHeight * 2.83464 - ImpositionHelper.SheetBottomMm, 1)
           ImpositionHelper.CurrentPage.Elements.Add(PdfOrgPageArea)
         End If
       End If

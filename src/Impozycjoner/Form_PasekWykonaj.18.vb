@@ -222,10 +222,10 @@ Partial Public Class Form_PasekWykonaj
                     End If
                 End If
 
-                ' The strip width is ThresholdY (in mm) minus the left start taken on both sides,
+                ' The strip width is SheetWidth (in mm) minus the left start taken on both sides,
                 ' which leaves equal margins. Example: 450 mm is 1275.59 pt, and with _tableX at
                 ' 56.69 pt the strip is 1162.21 pt wide.
-                Dim szerOPIS As Single = ((SettingsExport.SettingsFileWriter.ThresholdY * 2.83464 - (2 * _tableX)))
+                Dim szerOPIS As Single = ((SettingsExport.SettingsFileWriter.SheetWidth * 2.83464 - (2 * _tableX)))
 
                 ' The combo box also serves as the list of spot inks. Each item is selected in
                 ' turn and its first comma-separated field is read as the ink name. Selecting

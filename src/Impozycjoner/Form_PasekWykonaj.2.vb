@@ -124,13 +124,13 @@ Partial Public Class Form_PasekWykonaj
             ' wykonaj to klasycznie dla tylu plików ile jest stron Z...
             _copyCountFirst += 1 ' uznajê, ¿e ta jedna strona zosta³a przygotowana
 
-            SettingsFileWriter.ThresholdY = ImpositionHelper.MarginTopB
-            SettingsFileWriter.ThresholdX = ImpositionHelper.MarginBottomA
+            SettingsFileWriter.SheetWidth = ImpositionHelper.MarginTopB
+            SettingsFileWriter.SheetHeight = ImpositionHelper.MarginBottomA
 
             ' Converts millimetres to PDF points (72 / 25.4), so 210 mm gives about 595.3 pt.
-            ' Width comes from ThresholdY and height from ThresholdX.
-            Dim float_szerStrona As Single = SettingsFileWriter.ThresholdY * 2.8346456692913384
-            Dim float_wysStrona As Single = SettingsFileWriter.ThresholdX * 2.8346456692913384
+            ' Width comes from SheetWidth and height from SheetHeight.
+            Dim float_szerStrona As Single = SettingsFileWriter.SheetWidth * 2.8346456692913384
+            Dim float_wysStrona As Single = SettingsFileWriter.SheetHeight * 2.8346456692913384
 
 
             ' The output folder is that of the path in column 6 of the first list row. An empty

@@ -30,25 +30,25 @@ Partial Public Class Form_PasekWykonaj
         ' size plus the user margins. Custom digital paper takes its size directly from the width
         ' and height fields.
         If Form_Glowna.RB_TrybOffsetowy.Value = True Then
-            SettingsFileWriter.ThresholdY = ImpositionHelper.MarginTopB + My.Settings.MarginesPrawy + My.Settings.MarginesLewy
-            SettingsFileWriter.ThresholdX = ImpositionHelper.MarginBottomA + My.Settings.MarginesDolny + My.Settings.MarginesGorny
+            SettingsFileWriter.SheetWidth = ImpositionHelper.MarginTopB + My.Settings.MarginesPrawy + My.Settings.MarginesLewy
+            SettingsFileWriter.SheetHeight = ImpositionHelper.MarginBottomA + My.Settings.MarginesDolny + My.Settings.MarginesGorny
         End If
 
         If Form_Glowna.RB_TrybOffsetowy.Value = False Then
             If Form_Glowna.SB_PZ_CyfraPapier.Value = False Then
-                SettingsFileWriter.ThresholdY = ImpositionHelper.MarginTopB + My.Settings.MarginesPrawy + My.Settings.MarginesLewy
-                SettingsFileWriter.ThresholdX = ImpositionHelper.MarginBottomA + My.Settings.MarginesDolny + My.Settings.MarginesGorny
+                SettingsFileWriter.SheetWidth = ImpositionHelper.MarginTopB + My.Settings.MarginesPrawy + My.Settings.MarginesLewy
+                SettingsFileWriter.SheetHeight = ImpositionHelper.MarginBottomA + My.Settings.MarginesDolny + My.Settings.MarginesGorny
             End If
             If Form_Glowna.SB_PZ_CyfraPapier.Value = True Then
-                SettingsFileWriter.ThresholdY = Convert.ToSingle(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value)
-                SettingsFileWriter.ThresholdX = Convert.ToSingle(Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value)
+                SettingsFileWriter.SheetWidth = Convert.ToSingle(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value)
+                SettingsFileWriter.SheetHeight = Convert.ToSingle(Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value)
             End If
         End If
 
-        ' ThresholdY becomes the sheet width and ThresholdX the height, converted from millimetres
+        ' SheetWidth becomes the sheet width and SheetHeight the height, converted from millimetres
         ' to PDF points (72 / 25.4). For example, 320 mm gives about 907.1 pt.
-        Dim szerokosc As Single = SettingsFileWriter.ThresholdY * 2.8346456692913384
-        Dim wysokosc As Single = SettingsFileWriter.ThresholdX * 2.8346456692913384
+        Dim szerokosc As Single = SettingsFileWriter.SheetWidth * 2.8346456692913384
+        Dim wysokosc As Single = SettingsFileWriter.SheetHeight * 2.8346456692913384
         Me.Refresh()
         CurrentPage = 0
 

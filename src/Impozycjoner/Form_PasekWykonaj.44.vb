@@ -61,8 +61,8 @@ Namespace Impozycjoner
                         ' When the sheet is hidden, the page is only the content area, so all
                         ' margins and corrections are zeroed. The corrections persist outside this
                         ' method, so a stale value from a previous pass must not survive.
-                        SettingsFileWriter.ThresholdY = ImpositionHelper.MarginTopB
-                        SettingsFileWriter.ThresholdX = ImpositionHelper.MarginBottomA
+                        SettingsFileWriter.SheetWidth = ImpositionHelper.MarginTopB
+                        SettingsFileWriter.SheetHeight = ImpositionHelper.MarginBottomA
                         My.Settings.MarginesLewy = 0
                         My.Settings.MarginesPrawy = 0
                         My.Settings.MarginesDolny = 0
@@ -73,19 +73,19 @@ Namespace Impozycjoner
                         If Form_Glowna.sb_RozmiarMakiety.Checked = False Then
                             ' The page size is either the plate size or, when the mock-up size is
                             ' chosen, the final mock-up size.
-                            SettingsFileWriter.ThresholdY = Form_Glowna.NUD_RPlyty_Szer_I.Value
-                            SettingsFileWriter.ThresholdX = Form_Glowna.NUD_RPlyty_Wys_I.Value
+                            SettingsFileWriter.SheetWidth = Form_Glowna.NUD_RPlyty_Szer_I.Value
+                            SettingsFileWriter.SheetHeight = Form_Glowna.NUD_RPlyty_Wys_I.Value
                         End If
                         If Form_Glowna.sb_RozmiarMakiety.Checked = True Then
-                            SettingsFileWriter.ThresholdY = Form_Glowna.Final_HPZ
-                            SettingsFileWriter.ThresholdX = Form_Glowna.Final_VPZ
+                            SettingsFileWriter.SheetWidth = Form_Glowna.Final_HPZ
+                            SettingsFileWriter.SheetHeight = Form_Glowna.Final_VPZ
                         End If
                         ' The horizontal slack is split evenly on both sides. For example, width
                         ' 720, content 500 and margins 10 + 10 give (720 - 500 - 20) / 2 = 100.
-                        korektaH_prev_plyta = ((SettingsFileWriter.ThresholdY - ImpositionHelper.MarginTopB) - My.Settings.MarginesPrawy - My.Settings.MarginesLewy) / 2
+                        korektaH_prev_plyta = ((SettingsFileWriter.SheetWidth - ImpositionHelper.MarginTopB) - My.Settings.MarginesPrawy - My.Settings.MarginesLewy) / 2
                         ' The vertical slack is not halved: all of it goes into the top margin, so
                         ' the content sits against the bottom edge.
-                        korektaV_prev_plyta = ((SettingsFileWriter.ThresholdX - ImpositionHelper.MarginBottomA) - My.Settings.MarginesGorny - My.Settings.MarginesDolny)
+                        korektaV_prev_plyta = ((SettingsFileWriter.SheetHeight - ImpositionHelper.MarginBottomA) - My.Settings.MarginesGorny - My.Settings.MarginesDolny)
                         If Form_Glowna.sb_PoleZadruku.Checked = True Then
                             ' With the print area on, the press's bottom margin is kept free below
                             ' the content.
@@ -104,12 +104,12 @@ Namespace Impozycjoner
                     If Form_Glowna.SB_PZ_CyfraPapier.Value = False Then
                         ' Without a chosen digital paper size, the sheet is the content plus the
                         ' margins.
-                        SettingsFileWriter.ThresholdY = ImpositionHelper.MarginTopB + My.Settings.MarginesPrawy + My.Settings.MarginesLewy
-                        SettingsFileWriter.ThresholdX = ImpositionHelper.MarginBottomA + My.Settings.MarginesDolny + My.Settings.MarginesGorny
+                        SettingsFileWriter.SheetWidth = ImpositionHelper.MarginTopB + My.Settings.MarginesPrawy + My.Settings.MarginesLewy
+                        SettingsFileWriter.SheetHeight = ImpositionHelper.MarginBottomA + My.Settings.MarginesDolny + My.Settings.MarginesGorny
                     End If
                     If Form_Glowna.SB_PZ_CyfraPapier.Value = True Then
-                        SettingsFileWriter.ThresholdY = CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value)
-                        SettingsFileWriter.ThresholdX = CSng(Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value)
+                        SettingsFileWriter.SheetWidth = CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value)
+                        SettingsFileWriter.SheetHeight = CSng(Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value)
                     End If
 
                     If (CStr(Form_Glowna.DataGridView_Skladka_M.Item(ColSkladM_Komplet, Kompletm).Value) = ComBox_Komplet.zeszytowa Or CStr(Form_Glowna.DataGridView_Skladka_M.Item(ColSkladM_Komplet, Kompletm).Value) = ComBox_Komplet.brutto) AndAlso Form_Glowna.RB_TrybOffsetowy.Value = False AndAlso Form_Glowna.SB_PZ_CyfraPapier.Value = True Then
@@ -135,8 +135,8 @@ Namespace Impozycjoner
                 End If
 
                 'prozna strona na wirtualnym arkuszu offsetowym
-                Dim fsP As Single = CSng(SettingsFileWriter.ThresholdY * 2.8346456692913384)
-                Dim fwP As Single = CSng(SettingsFileWriter.ThresholdX * 2.8346456692913384)
+                Dim fsP As Single = CSng(SettingsFileWriter.SheetWidth * 2.8346456692913384)
+                Dim fwP As Single = CSng(SettingsFileWriter.SheetHeight * 2.8346456692913384)
 
                 ' Val keeps only the leading number of the start-page cell, so the text holds
                 ' digits only.
@@ -390,18 +390,18 @@ Namespace Impozycjoner
                     ' example, 297 × 420 mm gives 29.7 mm ≈ 84.2 pt, so each arm reaches about
                     ' ±126 pt and the stroke is 84.2 pt wide.
                     Dim rozmiar_krzyza As Single = 0
-                    If SettingsFileWriter.ThresholdY > SettingsFileWriter.ThresholdX Then
-                        rozmiar_krzyza = CSng(SettingsFileWriter.ThresholdX / 10 * 2.8346456692913384)
+                    If SettingsFileWriter.SheetWidth > SettingsFileWriter.SheetHeight Then
+                        rozmiar_krzyza = CSng(SettingsFileWriter.SheetHeight / 10 * 2.8346456692913384)
                     Else
-                        rozmiar_krzyza = CSng(SettingsFileWriter.ThresholdY / 10 * 2.8346456692913384)
+                        rozmiar_krzyza = CSng(SettingsFileWriter.SheetWidth / 10 * 2.8346456692913384)
                     End If
                     ' The first pair is offset by 3 pt and drawn before the second pair, so it
                     ' shows as a shadow beside the main cross.
-                    ImpositionHelper.CurrentPage.Elements.Add(New Line(CSng(SettingsFileWriter.ThresholdY / 2 * 2.8346456692913384 - 1.5 * rozmiar_krzyza + 3), CSng(SettingsFileWriter.ThresholdX / 2 * 2.8346456692913384 - 1.5 * rozmiar_krzyza + 3), CSng(SettingsFileWriter.ThresholdY / 2 * 2.8346456692913384 + 1.5 * rozmiar_krzyza + 3), CSng(SettingsFileWriter.ThresholdX / 2 * 2.8346456692913384 + 1.5 * rozmiar_krzyza + 3), rozmiar_krzyza, SegmentColorD))
-                    ImpositionHelper.CurrentPage.Elements.Add(New Line(CSng(SettingsFileWriter.ThresholdY / 2 * 2.8346456692913384 + 1.5 * rozmiar_krzyza + 3), CSng(SettingsFileWriter.ThresholdX / 2 * 2.8346456692913384 - 1.5 * rozmiar_krzyza + 3), CSng(SettingsFileWriter.ThresholdY / 2 * 2.8346456692913384 - 1.5 * rozmiar_krzyza + 3), CSng(SettingsFileWriter.ThresholdX / 2 * 2.8346456692913384 + 1.5 * rozmiar_krzyza + 3), rozmiar_krzyza, SegmentColorD))
+                    ImpositionHelper.CurrentPage.Elements.Add(New Line(CSng(SettingsFileWriter.SheetWidth / 2 * 2.8346456692913384 - 1.5 * rozmiar_krzyza + 3), CSng(SettingsFileWriter.SheetHeight / 2 * 2.8346456692913384 - 1.5 * rozmiar_krzyza + 3), CSng(SettingsFileWriter.SheetWidth / 2 * 2.8346456692913384 + 1.5 * rozmiar_krzyza + 3), CSng(SettingsFileWriter.SheetHeight / 2 * 2.8346456692913384 + 1.5 * rozmiar_krzyza + 3), rozmiar_krzyza, SegmentColorD))
+                    ImpositionHelper.CurrentPage.Elements.Add(New Line(CSng(SettingsFileWriter.SheetWidth / 2 * 2.8346456692913384 + 1.5 * rozmiar_krzyza + 3), CSng(SettingsFileWriter.SheetHeight / 2 * 2.8346456692913384 - 1.5 * rozmiar_krzyza + 3), CSng(SettingsFileWriter.SheetWidth / 2 * 2.8346456692913384 - 1.5 * rozmiar_krzyza + 3), CSng(SettingsFileWriter.SheetHeight / 2 * 2.8346456692913384 + 1.5 * rozmiar_krzyza + 3), rozmiar_krzyza, SegmentColorD))
 
-                    ImpositionHelper.CurrentPage.Elements.Add(New Line(CSng(SettingsFileWriter.ThresholdY / 2 * 2.8346456692913384 - 1.5 * rozmiar_krzyza), CSng(SettingsFileWriter.ThresholdX / 2 * 2.8346456692913384 - 1.5 * rozmiar_krzyza), CSng(SettingsFileWriter.ThresholdY / 2 * 2.8346456692913384 + 1.5 * rozmiar_krzyza), CSng(SettingsFileWriter.ThresholdX / 2 * 2.8346456692913384 + 1.5 * rozmiar_krzyza), rozmiar_krzyza, BorderColor))
-                    ImpositionHelper.CurrentPage.Elements.Add(New Line(CSng(SettingsFileWriter.ThresholdY / 2 * 2.8346456692913384 + 1.5 * rozmiar_krzyza), CSng(SettingsFileWriter.ThresholdX / 2 * 2.8346456692913384 - 1.5 * rozmiar_krzyza), CSng(SettingsFileWriter.ThresholdY / 2 * 2.8346456692913384 - 1.5 * rozmiar_krzyza), CSng(SettingsFileWriter.ThresholdX / 2 * 2.8346456692913384 + 1.5 * rozmiar_krzyza), rozmiar_krzyza, BorderColor))
+                    ImpositionHelper.CurrentPage.Elements.Add(New Line(CSng(SettingsFileWriter.SheetWidth / 2 * 2.8346456692913384 - 1.5 * rozmiar_krzyza), CSng(SettingsFileWriter.SheetHeight / 2 * 2.8346456692913384 - 1.5 * rozmiar_krzyza), CSng(SettingsFileWriter.SheetWidth / 2 * 2.8346456692913384 + 1.5 * rozmiar_krzyza), CSng(SettingsFileWriter.SheetHeight / 2 * 2.8346456692913384 + 1.5 * rozmiar_krzyza), rozmiar_krzyza, BorderColor))
+                    ImpositionHelper.CurrentPage.Elements.Add(New Line(CSng(SettingsFileWriter.SheetWidth / 2 * 2.8346456692913384 + 1.5 * rozmiar_krzyza), CSng(SettingsFileWriter.SheetHeight / 2 * 2.8346456692913384 - 1.5 * rozmiar_krzyza), CSng(SettingsFileWriter.SheetWidth / 2 * 2.8346456692913384 - 1.5 * rozmiar_krzyza), CSng(SettingsFileWriter.SheetHeight / 2 * 2.8346456692913384 + 1.5 * rozmiar_krzyza), rozmiar_krzyza, BorderColor))
                 End If
                 'dodanie strony do dokumentu
                 PreviewDocument.Pages.Add(ImpositionHelper.CurrentPage)

@@ -88,23 +88,23 @@ Partial Public Class Form_PasekWykonaj
                     Me.Refresh()
                     If _currentIndex = 1 Then
                         If Form_Glowna.RB_TrybOffsetowy.Value = True Then
-                            ' ThresholdY and ThresholdX are the sheet width and height in mm. In
+                            ' SheetWidth and SheetHeight are the sheet width and height in mm. In
                             ' offset mode, or on digital without custom paper, they are built from
                             ' the layout size plus both margins. Because of that they pick up any
                             ' margins written by an earlier pass or row.
-                            SettingsFileWriter.ThresholdY = ImpositionHelper.MarginTopB + My.MySettings.Default.MarginesPrawy + My.MySettings.Default.MarginesLewy
-                            SettingsFileWriter.ThresholdX = ImpositionHelper.MarginBottomA + My.MySettings.Default.MarginesDolny + My.MySettings.Default.MarginesGorny
+                            SettingsFileWriter.SheetWidth = ImpositionHelper.MarginTopB + My.MySettings.Default.MarginesPrawy + My.MySettings.Default.MarginesLewy
+                            SettingsFileWriter.SheetHeight = ImpositionHelper.MarginBottomA + My.MySettings.Default.MarginesDolny + My.MySettings.Default.MarginesGorny
                         End If
                         If Form_Glowna.RB_TrybOffsetowy.Value = False Then
                             If Form_Glowna.SB_PZ_CyfraPapier.Value = False Then
-                                SettingsFileWriter.ThresholdY = ImpositionHelper.MarginTopB + My.MySettings.Default.MarginesPrawy + My.MySettings.Default.MarginesLewy
-                                SettingsFileWriter.ThresholdX = ImpositionHelper.MarginBottomA + My.MySettings.Default.MarginesDolny + My.MySettings.Default.MarginesGorny
+                                SettingsFileWriter.SheetWidth = ImpositionHelper.MarginTopB + My.MySettings.Default.MarginesPrawy + My.MySettings.Default.MarginesLewy
+                                SettingsFileWriter.SheetHeight = ImpositionHelper.MarginBottomA + My.MySettings.Default.MarginesDolny + My.MySettings.Default.MarginesGorny
                             End If
                             If Form_Glowna.SB_PZ_CyfraPapier.Value = True Then
                                 ' On digital custom paper, the sheet size comes straight from the
                                 ' paper width and height fields, and the margins do not affect it.
-                                SettingsFileWriter.ThresholdY = CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value)
-                                SettingsFileWriter.ThresholdX = CSng(Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value)
+                                SettingsFileWriter.SheetWidth = CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value)
+                                SettingsFileWriter.SheetHeight = CSng(Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value)
                             End If
                         End If
                         If (CStr(Form_Glowna.DataGridView_Skladka_M.Item(Skladka_kolNazwa, _columnCountFirst).Value) = "W" Or CStr(Form_Glowna.DataGridView_Skladka_M.Item(Skladka_kolNazwa, _columnCountFirst).Value) = "WAT") AndAlso Form_Glowna.RB_TrybOffsetowy.Value = False AndAlso Form_Glowna.SB_PZ_CyfraPapier.Value = True Then
@@ -122,17 +122,17 @@ Partial Public Class Form_PasekWykonaj
                     End If
                     If _currentIndex = 2 Then
                         If Form_Glowna.RB_TrybOffsetowy.Value = True Then
-                            SettingsFileWriter.ThresholdY = ImpositionHelper.MarginTopB + My.MySettings.Default.MarginesPrawy + My.MySettings.Default.MarginesLewy
-                            SettingsFileWriter.ThresholdX = ImpositionHelper.MarginBottomA + My.MySettings.Default.MarginesDolny + My.MySettings.Default.MarginesGorny
+                            SettingsFileWriter.SheetWidth = ImpositionHelper.MarginTopB + My.MySettings.Default.MarginesPrawy + My.MySettings.Default.MarginesLewy
+                            SettingsFileWriter.SheetHeight = ImpositionHelper.MarginBottomA + My.MySettings.Default.MarginesDolny + My.MySettings.Default.MarginesGorny
                         End If
                         If Form_Glowna.RB_TrybOffsetowy.Value = False Then
                             If Form_Glowna.SB_PZ_CyfraPapier.Value = False Then
-                                SettingsFileWriter.ThresholdY = ImpositionHelper.MarginTopB + My.MySettings.Default.MarginesPrawy + My.MySettings.Default.MarginesLewy
-                                SettingsFileWriter.ThresholdX = ImpositionHelper.MarginBottomA + My.MySettings.Default.MarginesDolny + My.MySettings.Default.MarginesGorny
+                                SettingsFileWriter.SheetWidth = ImpositionHelper.MarginTopB + My.MySettings.Default.MarginesPrawy + My.MySettings.Default.MarginesLewy
+                                SettingsFileWriter.SheetHeight = ImpositionHelper.MarginBottomA + My.MySettings.Default.MarginesDolny + My.MySettings.Default.MarginesGorny
                             End If
                             If Form_Glowna.SB_PZ_CyfraPapier.Value = True Then
-                                SettingsFileWriter.ThresholdY = CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value)
-                                SettingsFileWriter.ThresholdX = CSng(Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value)
+                                SettingsFileWriter.SheetWidth = CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value)
+                                SettingsFileWriter.SheetHeight = CSng(Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value)
                             End If
                         End If
                         ' On the second pass, "WAT" switches to the even-side margin values, the
@@ -146,8 +146,8 @@ Partial Public Class Form_PasekWykonaj
                     End If
                     ' Converts the sheet size from millimetres to PDF points (72 / 25.4 = 2.8346…
                     ' pt per mm). For example, 320 × 450 mm gives about 907.09 × 1275.59 pt.
-                    Dim gw_strony As Single = CSng(SettingsFileWriter.ThresholdY * 2.8346456692913384)
-                    Dim gh_strony As Single = CSng(SettingsFileWriter.ThresholdX * 2.8346456692913384)
+                    Dim gw_strony As Single = CSng(SettingsFileWriter.SheetWidth * 2.8346456692913384)
+                    Dim gh_strony As Single = CSng(SettingsFileWriter.SheetHeight * 2.8346456692913384)
                     Dim szer_wytw As String = CStr(CInt(Val(Form_Glowna.DataGridView_Skladka_M.Item(Skladka_kolWysokaStrona, _columnCountFirst).Value)))
                     Dim Saddla As String = CStr(CInt(Val(Form_Glowna.DataGridView_Skladka_M.Item(Skladka_kolReal, _columnCountFirst).Value)))
                     Dim Nazwa_Colh As String = CStr(Form_Glowna.DataGridView_Skladka_M.Item(Skladka_kolNazwa, _columnCountFirst).Value)

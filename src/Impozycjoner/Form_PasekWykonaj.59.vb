@@ -41,8 +41,8 @@ Partial Public Class Form_PasekWykonaj
 
                 End If
 
-                ' The right end sits DI_H2 before ThresholdY.
-                If Znaczniki_UCHIDA.UCHIDA_1el_DI_H2_mp(SettingsExport.SettingsFileWriter.ActiveSetNumber) = False Then CutLengthX = SettingsExport.SettingsFileWriter.ThresholdY - Znaczniki_UCHIDA.UCHIDA_1el_DI_H2_value(SettingsExport.SettingsFileWriter.ActiveSetNumber) - CutOriginX
+                ' The right end sits DI_H2 before SheetWidth.
+                If Znaczniki_UCHIDA.UCHIDA_1el_DI_H2_mp(SettingsExport.SettingsFileWriter.ActiveSetNumber) = False Then CutLengthX = SettingsExport.SettingsFileWriter.SheetWidth - Znaczniki_UCHIDA.UCHIDA_1el_DI_H2_value(SettingsExport.SettingsFileWriter.ActiveSetNumber) - CutOriginX
             End If
 
 
@@ -52,14 +52,14 @@ Partial Public Class Form_PasekWykonaj
                 If Znaczniki_UCHIDA.UCHIDA_1el_DI_H2_mp(SettingsExport.SettingsFileWriter.ActiveSetNumber) = True Then
 
                     ' The fixed-length mark is right-aligned to the centred gutter's right edge.
-                    ' Example: ThresholdY 330, width 330, gutter 300, gap 2, Spad 3, length 50,
+                    ' Example: SheetWidth 330, width 330, gutter 300, gap 2, Spad 3, length 50,
                     ' offset 0 gives 330 - 20 - 50 = 260.
-                    CutOriginX = SettingsExport.SettingsFileWriter.ThresholdY - ((Convert.ToSingle(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - Imposition.ImpositionHelper.LeftGutterMm) / 2 + Imposition.ImpositionHelper.LastSheetGap + Spad) - CutLengthX + Convert.ToSingle(Form_Glowna.DI_X_Nieparzysta.Value)
+                    CutOriginX = SettingsExport.SettingsFileWriter.SheetWidth - ((Convert.ToSingle(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - Imposition.ImpositionHelper.LeftGutterMm) / 2 + Imposition.ImpositionHelper.LastSheetGap + Spad) - CutLengthX + Convert.ToSingle(Form_Glowna.DI_X_Nieparzysta.Value)
                     If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then CutOriginX = CutOriginX - Convert.ToSingle(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
                 End If
 
 
-                If Znaczniki_UCHIDA.UCHIDA_1el_DI_H2_mp(SettingsExport.SettingsFileWriter.ActiveSetNumber) = False Then CutOriginX = SettingsExport.SettingsFileWriter.ThresholdY - Znaczniki_UCHIDA.UCHIDA_1el_DI_H2_value(SettingsExport.SettingsFileWriter.ActiveSetNumber) - CutLengthX
+                If Znaczniki_UCHIDA.UCHIDA_1el_DI_H2_mp(SettingsExport.SettingsFileWriter.ActiveSetNumber) = False Then CutOriginX = SettingsExport.SettingsFileWriter.SheetWidth - Znaczniki_UCHIDA.UCHIDA_1el_DI_H2_value(SettingsExport.SettingsFileWriter.ActiveSetNumber) - CutLengthX
 
             End If
 
@@ -82,9 +82,9 @@ Partial Public Class Form_PasekWykonaj
 
         If Znaczniki_UCHIDA.UCHIDA_1el_centrowany_value(SettingsExport.SettingsFileWriter.ActiveSetNumber) = True Then
             CutLengthX = Znaczniki_UCHIDA.UCHIDA_1el_DI_H_value(SettingsExport.SettingsFileWriter.ActiveSetNumber)
-            ' Example: ThresholdY 330, length 50 gives origin 140, before the DI_X_Nieparzysta
+            ' Example: SheetWidth 330, length 50 gives origin 140, before the DI_X_Nieparzysta
             ' offset.
-            CutOriginX = (SettingsExport.SettingsFileWriter.ThresholdY / 2) - (CutLengthX / 2) + Form_Glowna.DI_X_Nieparzysta.Value
+            CutOriginX = (SettingsExport.SettingsFileWriter.SheetWidth / 2) - (CutLengthX / 2) + Form_Glowna.DI_X_Nieparzysta.Value
         End If
 
         ' The printed mark shares the cut's horizontal span.

@@ -40,30 +40,30 @@ Partial Public Class Form_PasekWykonaj
 
         If Form_Glowna.RB_TrybOffsetowy.Value = True Then
 
-            SettingsFileWriter.ThresholdY = ImpositionHelper.MarginTopB + My.Settings.MarginesPrawy + My.Settings.MarginesLewy
-            SettingsFileWriter.ThresholdX = ImpositionHelper.MarginBottomA + My.Settings.MarginesDolny + My.Settings.MarginesGorny
+            SettingsFileWriter.SheetWidth = ImpositionHelper.MarginTopB + My.Settings.MarginesPrawy + My.Settings.MarginesLewy
+            SettingsFileWriter.SheetHeight = ImpositionHelper.MarginBottomA + My.Settings.MarginesDolny + My.Settings.MarginesGorny
 
         End If
 
         If Form_Glowna.RB_TrybOffsetowy.Value = False Then
 
             If Form_Glowna.SB_PZ_CyfraPapier.Value = False Then
-                SettingsFileWriter.ThresholdY = ImpositionHelper.MarginTopB + My.Settings.MarginesPrawy + My.Settings.MarginesLewy
-                SettingsFileWriter.ThresholdX = ImpositionHelper.MarginBottomA + My.Settings.MarginesDolny + My.Settings.MarginesGorny
+                SettingsFileWriter.SheetWidth = ImpositionHelper.MarginTopB + My.Settings.MarginesPrawy + My.Settings.MarginesLewy
+                SettingsFileWriter.SheetHeight = ImpositionHelper.MarginBottomA + My.Settings.MarginesDolny + My.Settings.MarginesGorny
             End If
 
             If Form_Glowna.SB_PZ_CyfraPapier.Value = True Then
-                SettingsFileWriter.ThresholdY = Convert.ToSingle(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value)
-                SettingsFileWriter.ThresholdX = Convert.ToSingle(Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value)
+                SettingsFileWriter.SheetWidth = Convert.ToSingle(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value)
+                SettingsFileWriter.SheetHeight = Convert.ToSingle(Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value)
             End If
 
         End If
 
         ' 2.8346456692913384 is 72 / 25.4, the number of PDF points per millimetre. For example,
-        ' 210 mm becomes about 595.28 pt. ThresholdY gives the page width and ThresholdX gives the
+        ' 210 mm becomes about 595.28 pt. SheetWidth gives the page width and SheetHeight gives the
         ' height.
-        Dim rozmiar_x As Single = SettingsFileWriter.ThresholdY * 2.8346456692913384
-        Dim rozmiar_y As Single = SettingsFileWriter.ThresholdX * 2.8346456692913384
+        Dim rozmiar_x As Single = SettingsFileWriter.SheetWidth * 2.8346456692913384
+        Dim rozmiar_y As Single = SettingsFileWriter.SheetHeight * 2.8346456692913384
 
         Me.Refresh()
         CurrentPage = 0

@@ -156,9 +156,9 @@ Partial Public Class Form_PasekWykonaj
             If Znaczniki_UCHIDA.UCHIDA_1el_SB_H2_value(SettingsFileWriter.ActiveSetNumber) = False Then
                 If Znaczniki_UCHIDA.UCHIDA_1el_DI_H1_ml(SettingsFileWriter.ActiveSetNumber) = True Then
 
-                    ' Insets from the far edge ThresholdX by the bottom margin, offset and bleed,
+                    ' Insets from the far edge SheetHeight by the bottom margin, offset and bleed,
                     ' less the mark length, so the mark ends at that inset.
-                    CutOriginY = SettingsFileWriter.ThresholdX - (My.Settings.MarginesDolny + ImpositionHelper.LastSheetOffset + Spad) - Znaczniki_UCHIDA.UCHIDA_1el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
+                    CutOriginY = SettingsFileWriter.SheetHeight - (My.Settings.MarginesDolny + ImpositionHelper.LastSheetOffset + Spad) - Znaczniki_UCHIDA.UCHIDA_1el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
 
                     If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then
                         CutOriginY = CutOriginY - Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
@@ -172,8 +172,8 @@ Partial Public Class Form_PasekWykonaj
 
                 End If
                 If Znaczniki_UCHIDA.UCHIDA_1el_DI_H1_ml(SettingsFileWriter.ActiveSetNumber) = False Then
-                    ' Without the margin-linked option, the mark ends DI_H1 before ThresholdX.
-                    CutOriginY = SettingsFileWriter.ThresholdX - Znaczniki_UCHIDA.UCHIDA_1el_DI_H1_value(SettingsFileWriter.ActiveSetNumber) - Znaczniki_UCHIDA.UCHIDA_1el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
+                    ' Without the margin-linked option, the mark ends DI_H1 before SheetHeight.
+                    CutOriginY = SettingsFileWriter.SheetHeight - Znaczniki_UCHIDA.UCHIDA_1el_DI_H1_value(SettingsFileWriter.ActiveSetNumber) - Znaczniki_UCHIDA.UCHIDA_1el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
 
                 End If
                 CutLengthY = Znaczniki_UCHIDA.UCHIDA_1el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
@@ -184,9 +184,9 @@ Partial Public Class Form_PasekWykonaj
 
             'centered
             CutLengthY = Znaczniki_UCHIDA.UCHIDA_1el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
-            ' Centres the mark on ThresholdX plus the odd-page shift. Example: ThresholdX 700,
+            ' Centres the mark on SheetHeight plus the odd-page shift. Example: SheetHeight 700,
             ' length 20, shift 0 gives 340.
-            CutOriginY = SettingsFileWriter.ThresholdX / 2 - CutLengthY / 2 + Form_Glowna.DI_Y_Nieparzysta.Value
+            CutOriginY = SettingsFileWriter.SheetHeight / 2 - CutLengthY / 2 + Form_Glowna.DI_Y_Nieparzysta.Value
 
             If Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And Znaczniki_Paski.SB_PasekNaDole.Value = True Then
                 ' Only half the bar width and offset is applied, which keeps the mark centred in

@@ -83,16 +83,16 @@ Partial Public Class Form_PasekWykonaj
             If Not Znaczniki_UCHIDA.UCHIDA_1el_SB_H2_value(SettingsFileWriter.ActiveSetNumber) Then
                 CutLengthX = Znaczniki_UCHIDA.UCHIDA_1el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
                 If Znaczniki_UCHIDA.UCHIDA_1el_DI_H1_ml(SettingsFileWriter.ActiveSetNumber) Then
-                    ' The position is measured back from ThresholdY, and the mark length is
+                    ' The position is measured back from SheetWidth, and the mark length is
                     ' subtracted so the mark ends at that point.
-                    CutOriginX = SettingsFileWriter.ThresholdY - (CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - ImpositionHelper.LeftGutterMm) / 2 - ImpositionHelper.LastSheetGap - Spad - CutLengthX
+                    CutOriginX = SettingsFileWriter.SheetWidth - (CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - ImpositionHelper.LeftGutterMm) / 2 - ImpositionHelper.LastSheetGap - Spad - CutLengthX
 
                     If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked Then CutOriginX = CutOriginX - CSng(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
 
                 End If
 
                 If Not Znaczniki_UCHIDA.UCHIDA_1el_DI_H1_ml(SettingsFileWriter.ActiveSetNumber) Then
-                    CutOriginX = SettingsFileWriter.ThresholdY - Znaczniki_UCHIDA.UCHIDA_1el_DI_H1_value(SettingsFileWriter.ActiveSetNumber) - Znaczniki_UCHIDA.UCHIDA_1el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
+                    CutOriginX = SettingsFileWriter.SheetWidth - Znaczniki_UCHIDA.UCHIDA_1el_DI_H1_value(SettingsFileWriter.ActiveSetNumber) - Znaczniki_UCHIDA.UCHIDA_1el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
                 End If
                 CutLengthX = Znaczniki_UCHIDA.UCHIDA_1el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
             End If
@@ -100,9 +100,9 @@ Partial Public Class Form_PasekWykonaj
         Else
             '1el centrowany To calosc jeden znacznik A-B-C
             CutLengthX = Znaczniki_UCHIDA.UCHIDA_1el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
-            ' With ThresholdY 320 and a mark length of 100, the origin is 110 before the odd-page
+            ' With SheetWidth 320 and a mark length of 100, the origin is 110 before the odd-page
             ' offset.
-            CutOriginX = SettingsFileWriter.ThresholdY / 2 - CutLengthX / 2 + CSng(Form_Glowna.DI_X_Nieparzysta.Value)
+            CutOriginX = SettingsFileWriter.SheetWidth / 2 - CutLengthX / 2 + CSng(Form_Glowna.DI_X_Nieparzysta.Value)
         End If
         ' The horizontal mark values are taken here, before Spad is switched to the vertical
         ' spacing below.

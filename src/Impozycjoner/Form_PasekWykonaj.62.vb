@@ -42,7 +42,7 @@ Partial Public Class Form_PasekWykonaj
                         CutLengthY = CutLengthY - My.Forms.Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
                     End If
                 End If
-                If (My.Forms.Znaczniki_UCHIDA.UCHIDA_1el_DI_H2_mp(SettingsFileWriter.ActiveSetNumber) = False) Then CutLengthY = SettingsFileWriter.ThresholdX - My.Forms.Znaczniki_UCHIDA.UCHIDA_1el_DI_H2_value(SettingsFileWriter.ActiveSetNumber) - CutOriginY
+                If (My.Forms.Znaczniki_UCHIDA.UCHIDA_1el_DI_H2_mp(SettingsFileWriter.ActiveSetNumber) = False) Then CutLengthY = SettingsFileWriter.SheetHeight - My.Forms.Znaczniki_UCHIDA.UCHIDA_1el_DI_H2_value(SettingsFileWriter.ActiveSetNumber) - CutOriginY
 
                 '---------------------------
 
@@ -53,7 +53,7 @@ Partial Public Class Form_PasekWykonaj
             If (Not My.Forms.Znaczniki_UCHIDA.UCHIDA_1el_SB_H1_value(SettingsFileWriter.ActiveSetNumber)) Then
                 CutLengthY = My.Forms.Znaczniki_UCHIDA.UCHIDA_1el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
                 If (My.Forms.Znaczniki_UCHIDA.UCHIDA_1el_DI_H2_mp(SettingsFileWriter.ActiveSetNumber)) Then
-                    CutOriginY = SettingsFileWriter.ThresholdX - ((Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value - ImpositionHelper.MarginBottomA) / 2 + ImpositionHelper.LastSheetOffset + Spad) - CutLengthY + Form_Glowna.DI_Y_Nieparzysta.Value
+                    CutOriginY = SettingsFileWriter.SheetHeight - ((Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value - ImpositionHelper.MarginBottomA) / 2 + ImpositionHelper.LastSheetOffset + Spad) - CutLengthY + Form_Glowna.DI_Y_Nieparzysta.Value
                     If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked Then
                         CutOriginY = CutOriginY - My.Forms.Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
                     End If
@@ -61,7 +61,7 @@ Partial Public Class Form_PasekWykonaj
                         CutOriginY = CutOriginY - SettingsFileWriter.StripWidth - My.Forms.Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
                     End If
                 End If
-                If (My.Forms.Znaczniki_UCHIDA.UCHIDA_1el_DI_H2_mp(SettingsFileWriter.ActiveSetNumber) = False) Then CutOriginY = SettingsFileWriter.ThresholdX - My.Forms.Znaczniki_UCHIDA.UCHIDA_1el_DI_H2_value(SettingsFileWriter.ActiveSetNumber) - CutLengthY
+                If (My.Forms.Znaczniki_UCHIDA.UCHIDA_1el_DI_H2_mp(SettingsFileWriter.ActiveSetNumber) = False) Then CutOriginY = SettingsFileWriter.SheetHeight - My.Forms.Znaczniki_UCHIDA.UCHIDA_1el_DI_H2_value(SettingsFileWriter.ActiveSetNumber) - CutLengthY
             End If
 
             'DOL
@@ -91,9 +91,9 @@ Partial Public Class Form_PasekWykonaj
             End If
         Else
             CutLengthY = My.Forms.Znaczniki_UCHIDA.UCHIDA_1el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
-            ' Centres the mark on ThresholdX. Example: ThresholdX 500 and length 40 give an origin
+            ' Centres the mark on SheetHeight. Example: SheetHeight 500 and length 40 give an origin
             ' of 230 before the offset is added.
-            CutOriginY = SettingsFileWriter.ThresholdX / 2 - CutLengthY / 2 + Form_Glowna.DI_Y_Nieparzysta.Value
+            CutOriginY = SettingsFileWriter.SheetHeight / 2 - CutLengthY / 2 + Form_Glowna.DI_Y_Nieparzysta.Value
             If (Form_Glowna.ButtonX_ZnacznikiPaski.Checked And My.Forms.Znaczniki_Paski.SB_PasekNaDole.Value) Then
                 ' Only half the strip spacing is applied, so the centred mark moves by half the
                 ' space the strip takes.
@@ -167,8 +167,8 @@ Partial Public Class Form_PasekWykonaj
 
         If (Not (My.Forms.Znaczniki_UCHIDA.UCHIDA_1el_SB_V2_value(SettingsFileWriter.ActiveSetNumber))) Then
             CutLengthX = My.Forms.Znaczniki_UCHIDA.UCHIDA_1el_DI_V_value(SettingsFileWriter.ActiveSetNumber)
-            ' The mark's right end sits at ThresholdY minus V1.
-            CutOriginX = SettingsFileWriter.ThresholdY - My.Forms.Znaczniki_UCHIDA.UCHIDA_1el_DI_V1_value(SettingsFileWriter.ActiveSetNumber) - CutLengthX
+            ' The mark's right end sits at SheetWidth minus V1.
+            CutOriginX = SettingsFileWriter.SheetWidth - My.Forms.Znaczniki_UCHIDA.UCHIDA_1el_DI_V1_value(SettingsFileWriter.ActiveSetNumber) - CutLengthX
         End If
 
 

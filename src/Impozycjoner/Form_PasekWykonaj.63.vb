@@ -59,24 +59,24 @@ Partial Public Class Form_PasekWykonaj
                     End If
                 End If
                 If Znaczniki_UCHIDA.UCHIDA_2el_DI_H2_mp(SettingsExport.SettingsFileWriter.ActiveSetNumber) = False Then
-                    ' The end sits at ThresholdY minus the DI_H2 offset, so the length is that end
+                    ' The end sits at SheetWidth minus the DI_H2 offset, so the length is that end
                     ' minus the origin.
-                    CutLengthX = SettingsExport.SettingsFileWriter.ThresholdY - Znaczniki_UCHIDA.UCHIDA_2el_DI_H2_value(SettingsExport.SettingsFileWriter.ActiveSetNumber) - CutOriginX
+                    CutLengthX = SettingsExport.SettingsFileWriter.SheetWidth - Znaczniki_UCHIDA.UCHIDA_2el_DI_H2_value(SettingsExport.SettingsFileWriter.ActiveSetNumber) - CutOriginX
                 End If
             End If
             If Znaczniki_UCHIDA.UCHIDA_2el_SB_H1_value(SettingsExport.SettingsFileWriter.ActiveSetNumber) = False Then
                 CutLengthX = Znaczniki_UCHIDA.UCHIDA_2el_DI_H_value(SettingsExport.SettingsFileWriter.ActiveSetNumber)
                 If Znaczniki_UCHIDA.UCHIDA_2el_DI_H2_mp(SettingsExport.SettingsFileWriter.ActiveSetNumber) = True Then
                     ' With a fixed length, the origin is worked back from the end. For example,
-                    ' ThresholdY 500, width 700, gutter 300, gap 3, bleed 2 and length 100 give
+                    ' SheetWidth 500, width 700, gutter 300, gap 3, bleed 2 and length 100 give
                     ' 500 - 205 - 100 = 195, plus DI_X_Nieparzysta.
-                    CutOriginX = SettingsExport.SettingsFileWriter.ThresholdY - (((Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value - Imposition.ImpositionHelper.LeftGutterMm) / 2) + Imposition.ImpositionHelper.LastSheetGap + Spad) - CutLengthX + Form_Glowna.DI_X_Nieparzysta.Value
+                    CutOriginX = SettingsExport.SettingsFileWriter.SheetWidth - (((Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value - Imposition.ImpositionHelper.LeftGutterMm) / 2) + Imposition.ImpositionHelper.LastSheetGap + Spad) - CutLengthX + Form_Glowna.DI_X_Nieparzysta.Value
                     If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then
                         CutOriginX = CutOriginX - Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
                     End If
                 End If
                 If Znaczniki_UCHIDA.UCHIDA_2el_DI_H2_mp(SettingsExport.SettingsFileWriter.ActiveSetNumber) = False Then
-                    CutOriginX = SettingsExport.SettingsFileWriter.ThresholdY - Znaczniki_UCHIDA.UCHIDA_2el_DI_H2_value(SettingsExport.SettingsFileWriter.ActiveSetNumber) - CutLengthX
+                    CutOriginX = SettingsExport.SettingsFileWriter.SheetWidth - Znaczniki_UCHIDA.UCHIDA_2el_DI_H2_value(SettingsExport.SettingsFileWriter.ActiveSetNumber) - CutLengthX
                 End If
             End If
             If Znaczniki_UCHIDA.UCHIDA_2el_SB_H2_value(SettingsExport.SettingsFileWriter.ActiveSetNumber) = False Then
@@ -95,9 +95,9 @@ Partial Public Class Form_PasekWykonaj
             End If
         Else
             CutLengthX = Znaczniki_UCHIDA.UCHIDA_2el_DI_H_value(SettingsExport.SettingsFileWriter.ActiveSetNumber)
-            ' A centred mark sits around the middle of ThresholdY. For example, 500 / 2 - 100 / 2
+            ' A centred mark sits around the middle of SheetWidth. For example, 500 / 2 - 100 / 2
             ' = 200, plus the offset.
-            CutOriginX = SettingsExport.SettingsFileWriter.ThresholdY / 2 - CutLengthX / 2 + Form_Glowna.DI_X_Nieparzysta.Value
+            CutOriginX = SettingsExport.SettingsFileWriter.SheetWidth / 2 - CutLengthX / 2 + Form_Glowna.DI_X_Nieparzysta.Value
         End If
 
         MarkOriginX = CutOriginX

@@ -97,9 +97,9 @@ Partial Class Form_PasekWykonaj
 
                 If Znaczniki_UCHIDA.UCHIDA_2el_DI_H1_ml(SettingsFileWriter.ActiveSetNumber) = True Then
 
-                    ' Row 2 is inset from the far edge. Example: ThresholdX 320, bottom offsets
+                    ' Row 2 is inset from the far edge. Example: SheetHeight 320, bottom offsets
                     ' summing to 15 and height 10 give origin 295, ending 15 from the bottom.
-                    CutOriginY = SettingsFileWriter.ThresholdX - (My.Settings.MarginesDolny + ImpositionHelper.LastSheetOffset + Spad) - Znaczniki_UCHIDA.UCHIDA_2el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
+                    CutOriginY = SettingsFileWriter.SheetHeight - (My.Settings.MarginesDolny + ImpositionHelper.LastSheetOffset + Spad) - Znaczniki_UCHIDA.UCHIDA_2el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
                     If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then CutOriginY -= Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
                     If Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And Znaczniki_Paski.SB_PasekNaDole.Value = True Then CutOriginY = CutOriginY - SettingsFileWriter.StripWidth - Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
 
@@ -108,7 +108,7 @@ Partial Class Form_PasekWykonaj
                 ' Measured from the bottom, the mark sits DI_H1 above the sheet's far edge.
                 If Znaczniki_UCHIDA.UCHIDA_2el_DI_H1_ml(SettingsFileWriter.ActiveSetNumber) = False Then
 
-                    CutOriginY = SettingsFileWriter.ThresholdX - Znaczniki_UCHIDA.UCHIDA_2el_DI_H1_value(SettingsFileWriter.ActiveSetNumber) - Znaczniki_UCHIDA.UCHIDA_2el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
+                    CutOriginY = SettingsFileWriter.SheetHeight - Znaczniki_UCHIDA.UCHIDA_2el_DI_H1_value(SettingsFileWriter.ActiveSetNumber) - Znaczniki_UCHIDA.UCHIDA_2el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
 
                 End If
 
@@ -118,9 +118,9 @@ Partial Class Form_PasekWykonaj
 
         Else
 
-            ' Centred on the sheet height, then nudged by DI_Y_Nieparzysta. Example: ThresholdX
+            ' Centred on the sheet height, then nudged by DI_Y_Nieparzysta. Example: SheetHeight
             ' 300 and height 20 give origin 140 plus the nudge.
-            CutLengthY = Znaczniki_UCHIDA.UCHIDA_2el_DI_H_value(SettingsFileWriter.ActiveSetNumber) : CutOriginY = SettingsFileWriter.ThresholdX / 2.0F - CutLengthY / 2.0F + Form_Glowna.DI_Y_Nieparzysta.Value
+            CutLengthY = Znaczniki_UCHIDA.UCHIDA_2el_DI_H_value(SettingsFileWriter.ActiveSetNumber) : CutOriginY = SettingsFileWriter.SheetHeight / 2.0F - CutLengthY / 2.0F + Form_Glowna.DI_Y_Nieparzysta.Value
             ' The bottom strip moves the centre up by half its width, and the top strip moves it
             ' down by the same half, so both strips cancel. Nothing in a Single context gives 0,
             ' so there is no shift when the test is false.

@@ -77,21 +77,21 @@ Partial Class Form_PasekWykonaj
             If Not Znaczniki_UCHIDA.UCHIDA_2el_SB_H2_value(SettingsFileWriter.ActiveSetNumber) Then
                 CutLengthX = Znaczniki_UCHIDA.UCHIDA_2el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
                 If Znaczniki_UCHIDA.UCHIDA_2el_DI_H1_ml(SettingsFileWriter.ActiveSetNumber) Then
-                    CutOriginX = SettingsFileWriter.ThresholdY - (CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - ImpositionHelper.LeftGutterMm) / 2 - ImpositionHelper.LastSheetGap - Spad - CutLengthX
+                    CutOriginX = SettingsFileWriter.SheetWidth - (CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - ImpositionHelper.LeftGutterMm) / 2 - ImpositionHelper.LastSheetGap - Spad - CutLengthX
                     If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked Then
                         CutOriginX = CutOriginX - CSng(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
                     End If
                 End If
                 If Not Znaczniki_UCHIDA.UCHIDA_2el_DI_H1_ml(SettingsFileWriter.ActiveSetNumber) Then
-                    CutOriginX = SettingsFileWriter.ThresholdY - Znaczniki_UCHIDA.UCHIDA_2el_DI_H1_value(SettingsFileWriter.ActiveSetNumber) - Znaczniki_UCHIDA.UCHIDA_2el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
+                    CutOriginX = SettingsFileWriter.SheetWidth - Znaczniki_UCHIDA.UCHIDA_2el_DI_H1_value(SettingsFileWriter.ActiveSetNumber) - Znaczniki_UCHIDA.UCHIDA_2el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
                 End If
                 CutLengthX = Znaczniki_UCHIDA.UCHIDA_2el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
             End If
         Else
-            ' In centred mode the mark is centred on half of ThresholdY. For example, ThresholdY
+            ' In centred mode the mark is centred on half of SheetWidth. For example, SheetWidth
             ' 700, length 100 and offset 0 give a mark running from 300 to 400.
             CutLengthX = Znaczniki_UCHIDA.UCHIDA_2el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
-            CutOriginX = SettingsFileWriter.ThresholdY / 2 - CutLengthX / 2 + CSng(Form_Glowna.DI_X_Nieparzysta.Value)
+            CutOriginX = SettingsFileWriter.SheetWidth / 2 - CutLengthX / 2 + CSng(Form_Glowna.DI_X_Nieparzysta.Value)
         End If
         ' X results are copied before Spad is reassigned for the vertical axis.
         MarkOriginX = CutOriginX

@@ -50,18 +50,18 @@ Partial Public Class Form_PasekWykonaj
                     End If
                 End If
                 If Znaczniki_UCHIDA.UCHIDA_2el_DI_H2_mp(SettingsExport.SettingsFileWriter.ActiveSetNumber) = False Then
-                    ' The far end is fixed at ThresholdX minus H2, and the length is whatever is
+                    ' The far end is fixed at SheetHeight minus H2, and the length is whatever is
                     ' left after the origin.
-                    CutLengthY = SettingsExport.SettingsFileWriter.ThresholdX - Znaczniki_UCHIDA.UCHIDA_2el_DI_H2_value(SettingsExport.SettingsFileWriter.ActiveSetNumber) - CutOriginY
+                    CutLengthY = SettingsExport.SettingsFileWriter.SheetHeight - Znaczniki_UCHIDA.UCHIDA_2el_DI_H2_value(SettingsExport.SettingsFileWriter.ActiveSetNumber) - CutOriginY
                 End If
             End If
             ' The length is fixed, so the origin is found backwards from the far end.
             If Znaczniki_UCHIDA.UCHIDA_2el_SB_H1_value(SettingsExport.SettingsFileWriter.ActiveSetNumber) = False Then
                 CutLengthY = Znaczniki_UCHIDA.UCHIDA_2el_DI_H_value(SettingsExport.SettingsFileWriter.ActiveSetNumber)
                 If Znaczniki_UCHIDA.UCHIDA_2el_DI_H2_mp(SettingsExport.SettingsFileWriter.ActiveSetNumber) = True Then
-                    ' The far end lands at ThresholdX minus half of (height minus MarginBottomA),
+                    ' The far end lands at SheetHeight minus half of (height minus MarginBottomA),
                     ' offset and Spad, shifted by DI_Y_Nieparzysta.
-                    CutOriginY = SettingsExport.SettingsFileWriter.ThresholdX - ((CSng(Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value) - Imposition.ImpositionHelper.MarginBottomA) / 2 + Imposition.ImpositionHelper.LastSheetOffset + Spad) - CutLengthY + CSng(Form_Glowna.DI_Y_Nieparzysta.Value)
+                    CutOriginY = SettingsExport.SettingsFileWriter.SheetHeight - ((CSng(Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value) - Imposition.ImpositionHelper.MarginBottomA) / 2 + Imposition.ImpositionHelper.LastSheetOffset + Spad) - CutLengthY + CSng(Form_Glowna.DI_Y_Nieparzysta.Value)
                     If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then
                         CutOriginY = CutOriginY - CSng(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
                     End If
@@ -71,7 +71,7 @@ Partial Public Class Form_PasekWykonaj
                 End If
 
                 If Znaczniki_UCHIDA.UCHIDA_2el_DI_H2_mp(SettingsExport.SettingsFileWriter.ActiveSetNumber) = False Then
-                    CutOriginY = SettingsExport.SettingsFileWriter.ThresholdX - Znaczniki_UCHIDA.UCHIDA_2el_DI_H2_value(SettingsExport.SettingsFileWriter.ActiveSetNumber) - CutLengthY
+                    CutOriginY = SettingsExport.SettingsFileWriter.SheetHeight - Znaczniki_UCHIDA.UCHIDA_2el_DI_H2_value(SettingsExport.SettingsFileWriter.ActiveSetNumber) - CutLengthY
                 End If
 
 
@@ -97,11 +97,11 @@ Partial Public Class Form_PasekWykonaj
 
         End If
 
-        ' Example: with ThresholdX 700 and length 100, the origin is 350 - 50 = 300. A bottom
+        ' Example: with SheetHeight 700 and length 100, the origin is 350 - 50 = 300. A bottom
         ' strip with StripWidth 5 and offset 3 moves it by 4.
         If Znaczniki_UCHIDA.UCHIDA_2el_centrowany_value(SettingsExport.SettingsFileWriter.ActiveSetNumber) = True Then
             CutLengthY = Znaczniki_UCHIDA.UCHIDA_2el_DI_H_value(SettingsExport.SettingsFileWriter.ActiveSetNumber)
-            CutOriginY = (SettingsExport.SettingsFileWriter.ThresholdX / 2) - (CutLengthY / 2) + CSng(Form_Glowna.DI_Y_Nieparzysta.Value)
+            CutOriginY = (SettingsExport.SettingsFileWriter.SheetHeight / 2) - (CutLengthY / 2) + CSng(Form_Glowna.DI_Y_Nieparzysta.Value)
             If Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And Znaczniki_Paski.SB_PasekNaDole.Value = True Then
                 CutOriginY = CutOriginY - (SettingsExport.SettingsFileWriter.StripWidth + CSng(Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value)) / 2
             End If
@@ -159,10 +159,10 @@ Partial Public Class Form_PasekWykonaj
 
         End If
 
-        ' The right end is fixed at ThresholdY - V1, whatever the length is.
+        ' The right end is fixed at SheetWidth - V1, whatever the length is.
         If Znaczniki_UCHIDA.UCHIDA_2el_SB_V2_value(SettingsExport.SettingsFileWriter.ActiveSetNumber) = False Then
             CutLengthX = Znaczniki_UCHIDA.UCHIDA_2el_DI_V_value(SettingsExport.SettingsFileWriter.ActiveSetNumber)
-            CutOriginX = SettingsExport.SettingsFileWriter.ThresholdY - Znaczniki_UCHIDA.UCHIDA_2el_DI_V1_value(SettingsExport.SettingsFileWriter.ActiveSetNumber) - CutLengthX
+            CutOriginX = SettingsExport.SettingsFileWriter.SheetWidth - Znaczniki_UCHIDA.UCHIDA_2el_DI_V1_value(SettingsExport.SettingsFileWriter.ActiveSetNumber) - CutLengthX
         End If
 
         MarkOriginX = CutOriginX

@@ -73,7 +73,7 @@ Partial Public Class Form_PasekWykonaj
                         ' This must follow the Height assignment so the image keeps its
                         ' proportions. X depends on Width, so X must come after this line.
                         MyImportedPageArea1.ScaleX = MyImportedPageArea1.ScaleY
-                        MyImportedPageArea1.X = CSng(SettingsFileWriter.ThresholdY / 2.0! * (2.8346456692913384) - (MyImportedPageArea1.Width / 2))
+                        MyImportedPageArea1.X = CSng(SettingsFileWriter.SheetWidth / 2.0! * (2.8346456692913384) - (MyImportedPageArea1.Width / 2))
                         MyImportedPageArea1.Y = CSng((Form_Glowna.NUD_RPapieru_Wys_I.Value / 2) * (2.8346456692913384) - (MyImportedPageArea1.Height / 2))
                         If Form_Glowna.sb_RozmiarMakiety.Checked = True Then MyImportedPageArea1.Y = CSng(Form_Glowna.Final_VPZ / 2.0! * (2.8346456692913384) - (MyImportedPageArea1.Height / 2))
                         ' The plate offset applies only at paper size. The mockup-size position is
@@ -86,7 +86,7 @@ Partial Public Class Form_PasekWykonaj
                         MyImportedPageArea1.Height = CSng(Form_Glowna.NUD_RPapieru_Wys_I.Value * (2.8346456692913384) * (0.6))
                         If Form_Glowna.sb_RozmiarMakiety.Checked = True Then MyImportedPageArea1.Height = CSng(Form_Glowna.Final_VPZ * (2.8346456692913384) * (0.6))
                         MyImportedPageArea1.ScaleX = MyImportedPageArea1.ScaleY
-                        MyImportedPageArea1.X = CSng(SettingsFileWriter.ThresholdY / 2.0! * (2.8346456692913384) - (MyImportedPageArea1.Width / 2))
+                        MyImportedPageArea1.X = CSng(SettingsFileWriter.SheetWidth / 2.0! * (2.8346456692913384) - (MyImportedPageArea1.Width / 2))
                         MyImportedPageArea1.Y = CSng((Form_Glowna.NUD_RPapieru_Wys_I.Value / 2) * (2.8346456692913384) - (MyImportedPageArea1.Height / 2))
                         If Form_Glowna.sb_RozmiarMakiety.Checked = True Then MyImportedPageArea1.Y = CSng(Form_Glowna.Final_VPZ / 2.0! * (2.8346456692913384) - (MyImportedPageArea1.Height / 2))
                         If Form_Glowna.sb_RozmiarMakiety.Checked = False Then MyImportedPageArea1.Y = MyImportedPageArea1.Y + Comp_V_XY
@@ -97,21 +97,21 @@ Partial Public Class Form_PasekWykonaj
                     Comp_V_XY = 0
                     If SettingsFileWriter.IsLoaded = True And aktualna = 1 Then
                         Dim MyImportedPageArea1 As ImportedPageArea = New ImportedPageArea(SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(119218), 1, 0, 0)
-                        ' Without the offset sheet view, ThresholdX takes the place of the paper
+                        ' Without the offset sheet view, SheetHeight takes the place of the paper
                         ' height.
-                        MyImportedPageArea1.Height = CSng(SettingsFileWriter.ThresholdX * (2.8346456692913384) * 0.6)
+                        MyImportedPageArea1.Height = CSng(SettingsFileWriter.SheetHeight * (2.8346456692913384) * 0.6)
                         MyImportedPageArea1.ScaleX = MyImportedPageArea1.ScaleY
-                        MyImportedPageArea1.X = CSng(SettingsFileWriter.ThresholdY / 2.0! * (2.8346456692913384) - (MyImportedPageArea1.Width / 2))
-                        MyImportedPageArea1.Y = CSng((SettingsFileWriter.ThresholdX / 2.0!) * (2.8346456692913384) - (MyImportedPageArea1.Height / 2))
+                        MyImportedPageArea1.X = CSng(SettingsFileWriter.SheetWidth / 2.0! * (2.8346456692913384) - (MyImportedPageArea1.Width / 2))
+                        MyImportedPageArea1.Y = CSng((SettingsFileWriter.SheetHeight / 2.0!) * (2.8346456692913384) - (MyImportedPageArea1.Height / 2))
                         MyImportedPageArea1.Y = MyImportedPageArea1.Y + Comp_V_XY
                         ImpositionHelper.CurrentPage.Elements.Add(MyImportedPageArea1)
                     End If
                     If SettingsFileWriter.IsLoaded = True And aktualna = 2 Then
                         Dim MyImportedPageArea1 As ImportedPageArea = New ImportedPageArea(SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(119246), 1, 0, 0)
-                        MyImportedPageArea1.Height = CSng(SettingsFileWriter.ThresholdX * (2.8346456692913384) * 0.6)
+                        MyImportedPageArea1.Height = CSng(SettingsFileWriter.SheetHeight * (2.8346456692913384) * 0.6)
                         MyImportedPageArea1.ScaleX = MyImportedPageArea1.ScaleY
-                        MyImportedPageArea1.X = CSng(SettingsFileWriter.ThresholdY / 2.0! * (2.8346456692913384) - (MyImportedPageArea1.Width / 2))
-                        MyImportedPageArea1.Y = CSng((SettingsFileWriter.ThresholdX / 2.0!) * (2.8346456692913384) - (MyImportedPageArea1.Height / 2))
+                        MyImportedPageArea1.X = CSng(SettingsFileWriter.SheetWidth / 2.0! * (2.8346456692913384) - (MyImportedPageArea1.Width / 2))
+                        MyImportedPageArea1.Y = CSng((SettingsFileWriter.SheetHeight / 2.0!) * (2.8346456692913384) - (MyImportedPageArea1.Height / 2))
                         MyImportedPageArea1.Y = MyImportedPageArea1.Y + Comp_V_XY
                         ImpositionHelper.CurrentPage.Elements.Add(MyImportedPageArea1)
                     End If

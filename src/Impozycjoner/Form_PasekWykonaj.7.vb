@@ -94,8 +94,8 @@ start_paczki_kreator:
                 If Form_Glowna.sb_PokazujArkusz.Value = False Then
                     ' Offset mode without the sheet: the page is exactly the imposition area, so
                     ' all margins and corrections are zero and nothing is added around it.
-                    SettingsFileWriter.ThresholdY = ImpositionHelper.MarginTopB
-                    SettingsFileWriter.ThresholdX = ImpositionHelper.MarginBottomA
+                    SettingsFileWriter.SheetWidth = ImpositionHelper.MarginTopB
+                    SettingsFileWriter.SheetHeight = ImpositionHelper.MarginBottomA
 
                     My.Settings.MarginesLewy = 0 '21.05.2014
                     My.Settings.MarginesPrawy = 0 '21.05.2014
@@ -113,17 +113,17 @@ start_paczki_kreator:
                     'wiec rozmir plyty musi byc rozmrem makiety
                     'a nie całego tła
                     If Form_Glowna.sb_RozmiarMakiety.Checked = False Then
-                        ' ThresholdY is the page width and ThresholdX the height, as passed to the
+                        ' SheetWidth is the page width and SheetHeight the height, as passed to the
                         ' Page constructor below. Here the page takes the plate size.
-                        SettingsFileWriter.ThresholdY = CSng(Form_Glowna.NUD_RPlyty_Szer_I.Value)
-                        SettingsFileWriter.ThresholdX = CSng(Form_Glowna.NUD_RPlyty_Wys_I.Value)
+                        SettingsFileWriter.SheetWidth = CSng(Form_Glowna.NUD_RPlyty_Szer_I.Value)
+                        SettingsFileWriter.SheetHeight = CSng(Form_Glowna.NUD_RPlyty_Wys_I.Value)
                     End If
 
                     If Form_Glowna.sb_RozmiarMakiety.Checked = True Then
                         ' With the mock-up size option on, the page takes the final mock-up size
                         ' instead of the plate.
-                        SettingsFileWriter.ThresholdY = Form_Glowna.Final_HPZ
-                        SettingsFileWriter.ThresholdX = Form_Glowna.Final_VPZ
+                        SettingsFileWriter.SheetWidth = Form_Glowna.Final_HPZ
+                        SettingsFileWriter.SheetHeight = Form_Glowna.Final_VPZ
                     End If
 
 
@@ -132,8 +132,8 @@ start_paczki_kreator:
                     ' side margins of 5+5 give (1030-1000-10)/2 = 10 mm per side. The vertical
                     ' correction is the whole free height and goes to the top margin, which pushes
                     ' the imposition down.
-                    korektaH_prev_plyta = (SettingsFileWriter.ThresholdY - ImpositionHelper.MarginTopB - My.Settings.MarginesPrawy - My.Settings.MarginesLewy) / 2
-                    korektaV_prev_plyta = SettingsFileWriter.ThresholdX - ImpositionHelper.MarginBottomA - My.Settings.MarginesGorny - My.Settings.MarginesDolny
+                    korektaH_prev_plyta = (SettingsFileWriter.SheetWidth - ImpositionHelper.MarginTopB - My.Settings.MarginesPrawy - My.Settings.MarginesLewy) / 2
+                    korektaV_prev_plyta = SettingsFileWriter.SheetHeight - ImpositionHelper.MarginBottomA - My.Settings.MarginesGorny - My.Settings.MarginesDolny
 
                     '10.08.2016
                     'Jeżeli to my robimy pole zadruku dodajemy zapas na gorze
@@ -162,8 +162,8 @@ start_paczki_kreator:
 
                     ' Digital mode without a paper size: the page is the imposition area plus the
                     ' current margins.
-                    SettingsFileWriter.ThresholdY = ImpositionHelper.MarginTopB + My.Settings.MarginesPrawy + My.Settings.MarginesLewy
-                    SettingsFileWriter.ThresholdX = ImpositionHelper.MarginBottomA + My.Settings.MarginesDolny + My.Settings.MarginesGorny
+                    SettingsFileWriter.SheetWidth = ImpositionHelper.MarginTopB + My.Settings.MarginesPrawy + My.Settings.MarginesLewy
+                    SettingsFileWriter.SheetHeight = ImpositionHelper.MarginBottomA + My.Settings.MarginesDolny + My.Settings.MarginesGorny
 
                 End If
 
@@ -171,8 +171,8 @@ start_paczki_kreator:
 
                     ' Digital mode with a paper size: the page is the paper and the margins come
                     ' from the per-pass values below.
-                    SettingsFileWriter.ThresholdY = CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value)
-                    SettingsFileWriter.ThresholdX = CSng(Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value)
+                    SettingsFileWriter.SheetWidth = CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value)
+                    SettingsFileWriter.SheetHeight = CSng(Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value)
 
                 End If
 
@@ -203,10 +203,10 @@ start_paczki_kreator:
             '26.10.2016
             'inicjalizjacja poczatkoya zmiennych x y w pdf..
             'wykorzytstywane gdy dwa przebiegi podzial na dwie osobne kartki
-            Dim x As Single = CSng(SettingsFileWriter.ThresholdY * mm2pt)
+            Dim x As Single = CSng(SettingsFileWriter.SheetWidth * mm2pt)
             ' x and y are computed from the thresholds only, so margin changes below do not alter
             ' the page size.
-            Dim y As Single = CSng(SettingsFileWriter.ThresholdX * mm2pt)
+            Dim y As Single = CSng(SettingsFileWriter.SheetHeight * mm2pt)
 
 
             '23.05.2016

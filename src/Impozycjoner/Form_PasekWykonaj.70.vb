@@ -337,38 +337,38 @@ Partial Public Class Form_PasekWykonaj
             Dim strokeColor As New ceTe.DynamicPDF.CmykColor(0.0F, 0.0F, 0.0F, 0.3F)
 
             ' CInt rounds half to even: 700.5 gives 700 lines, 701.5 gives 702. The line length
-            ' still uses the unrounded ThresholdX.
-            Dim Sieta_X_LIM As Integer = CInt(SettingsExport.SettingsFileWriter.ThresholdY)
-            ' Vertical lines at every millimetre from 0 to ThresholdY, each ThresholdX mm long.
-            ' Example: ThresholdY 700 gives 701 lines of 0.05 pt.
+            ' still uses the unrounded SheetHeight.
+            Dim Sieta_X_LIM As Integer = CInt(SettingsExport.SettingsFileWriter.SheetWidth)
+            ' Vertical lines at every millimetre from 0 to SheetWidth, each SheetHeight mm long.
+            ' Example: SheetWidth 700 gives 701 lines of 0.05 pt.
             For Imposition.ImpositionHelper.PageIndexA = 0 To Sieta_X_LIM
                 Imposition.ImpositionHelper.CurrentPage.Elements.Add( _
                     New Line(CSng(Imposition.ImpositionHelper.PageIndexA * 2.8346456692913384), 0, CSng(Imposition.ImpositionHelper.PageIndexA * 2.8346456692913384), _
-                            CSng(SettingsExport.SettingsFileWriter.ThresholdX * 2.8346456692913384), 0.05F, strokeColor))
+                            CSng(SettingsExport.SettingsFileWriter.SheetHeight * 2.8346456692913384), 0.05F, strokeColor))
             Next
 
-            Dim Sieta_X_LIM_2 As Integer = CInt(SettingsExport.SettingsFileWriter.ThresholdY)
+            Dim Sieta_X_LIM_2 As Integer = CInt(SettingsExport.SettingsFileWriter.SheetWidth)
             ' The 0.3 pt centimetre lines are added after the thin ones at the same positions, so
             ' they draw on top. The last one falls at the largest multiple of 10 not above the
             ' limit. Example: 705 gives 71 lines, the last at 700 mm.
             For Imposition.ImpositionHelper.PageIndexA = 0 To Sieta_X_LIM_2 Step 10
                 Imposition.ImpositionHelper.CurrentPage.Elements.Add( _
                     New Line(CSng(Imposition.ImpositionHelper.PageIndexA * 2.8346456692913384), 0, CSng(Imposition.ImpositionHelper.PageIndexA * 2.8346456692913384), _
-                            CSng(SettingsExport.SettingsFileWriter.ThresholdX * 2.8346456692913384), 0.3F, strokeColor))
+                            CSng(SettingsExport.SettingsFileWriter.SheetHeight * 2.8346456692913384), 0.3F, strokeColor))
             Next
 
-            Dim Sieta_Y_LIM As Integer = CInt(SettingsExport.SettingsFileWriter.ThresholdX)
-            ' Horizontal lines mirror the vertical ones with ThresholdX and ThresholdY swapped.
+            Dim Sieta_Y_LIM As Integer = CInt(SettingsExport.SettingsFileWriter.SheetHeight)
+            ' Horizontal lines mirror the vertical ones with SheetHeight and SheetWidth swapped.
             For Imposition.ImpositionHelper.PageIndexA = 0 To Sieta_Y_LIM
                 Imposition.ImpositionHelper.CurrentPage.Elements.Add( _
-                    New Line(0, CSng(Imposition.ImpositionHelper.PageIndexA * 2.8346456692913384), CSng(SettingsExport.SettingsFileWriter.ThresholdY * 2.8346456692913384), _
+                    New Line(0, CSng(Imposition.ImpositionHelper.PageIndexA * 2.8346456692913384), CSng(SettingsExport.SettingsFileWriter.SheetWidth * 2.8346456692913384), _
                              CSng(Imposition.ImpositionHelper.PageIndexA * 2.8346456692913384), 0.05F, strokeColor))
             Next
 
-            Dim Sieta_Y_LIM_2 As Integer = CInt(SettingsExport.SettingsFileWriter.ThresholdX)
+            Dim Sieta_Y_LIM_2 As Integer = CInt(SettingsExport.SettingsFileWriter.SheetHeight)
             For Imposition.ImpositionHelper.PageIndexA = 0 To Sieta_Y_LIM_2 Step 10
                 Imposition.ImpositionHelper.CurrentPage.Elements.Add( _
-                    New Line(0, CSng(Imposition.ImpositionHelper.PageIndexA * 2.8346456692913384), CSng(SettingsExport.SettingsFileWriter.ThresholdY * 2.8346456692913384), _
+                    New Line(0, CSng(Imposition.ImpositionHelper.PageIndexA * 2.8346456692913384), CSng(SettingsExport.SettingsFileWriter.SheetWidth * 2.8346456692913384), _
                              CSng(Imposition.ImpositionHelper.PageIndexA * 2.8346456692913384), 0.3F, strokeColor))
             Next
 

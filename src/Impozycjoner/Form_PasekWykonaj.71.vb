@@ -16,7 +16,7 @@ Partial Public Class Form_PasekWykonaj
     ''' Draws the cut hatching and the optional last-trim line onto ImpositionHelper.CurrentPage.
     ''' aktualna 1 is the front and 2 is the back. Any other value, or a KP symbol that matches none
     ''' of the four edges, draws nothing. Millimetres are multiplied by 2.8346456692913384 (72/25.4)
-    ''' to give PDF points. Here ThresholdY spans x and ThresholdX spans y.
+    ''' to give PDF points. Here SheetWidth spans x and SheetHeight spans y.
     ''' </summary>
     Sub RysowanieOstatniejScinki(aktualna As Integer)
 
@@ -30,11 +30,11 @@ Partial Public Class Form_PasekWykonaj
             'dla górnej krawędzi
             If Form_Glowna.KP.Symbol = Form_Glowna.itemTop.Symbol Then
                 If aktualna = 1 Then
-                    Dim iloscLinii As Integer = CInt(SettingsExport.SettingsFileWriter.ThresholdY)
+                    Dim iloscLinii As Integer = CInt(SettingsExport.SettingsFileWriter.SheetWidth)
                     ' Hatching along the band from 0 to 5 mm (14.173228 pt is 5 mm). Each stroke
                     ' runs from (i+5, 0) to (i, 5) mm, one every 5 mm. Starting at -10 lets the
                     ' first strokes begin off the page, so the corner is covered too. With
-                    ' ThresholdY = 210 the counter takes 45 values, from -10 to 210. The counter
+                    ' SheetWidth = 210 the counter takes 45 values, from -10 to 210. The counter
                     ' is ImpositionHelper.PageIndexA itself, so after the loop that shared member
                     ' holds the first value past the limit (215 in that case).
                     For Imposition.ImpositionHelper.PageIndexA = -10 To iloscLinii Step 5
@@ -42,25 +42,25 @@ Partial Public Class Form_PasekWykonaj
                     Next
 
                     ' The dashed last-trim line is measured from the edge opposite the hatching,
-                    ' here y = ThresholdX - nud. With ThresholdX = 297 and nud = 10 it sits at 287
+                    ' here y = SheetHeight - nud. With SheetHeight = 297 and nud = 10 it sits at 287
                     ' mm, about 813.5 pt.
                     If Form_Glowna.sb_OstatniaScinka.Value = True Then
-                        Imposition.ImpositionHelper.CurrentPage.Elements.Add(New Line(CSng(0 * 2.8346456692913384), CSng((SettingsExport.SettingsFileWriter.ThresholdX - Convert.ToSingle(Form_Glowna.nud_OstatniaScinka.Value)) * 2.8346456692913384), CSng(SettingsExport.SettingsFileWriter.ThresholdY * 2.8346456692913384), CSng((SettingsExport.SettingsFileWriter.ThresholdX - Convert.ToSingle(Form_Glowna.nud_OstatniaScinka.Value)) * 2.8346456692913384), 1, pMagenta, LineStyle.DashLarge))
+                        Imposition.ImpositionHelper.CurrentPage.Elements.Add(New Line(CSng(0 * 2.8346456692913384), CSng((SettingsExport.SettingsFileWriter.SheetHeight - Convert.ToSingle(Form_Glowna.nud_OstatniaScinka.Value)) * 2.8346456692913384), CSng(SettingsExport.SettingsFileWriter.SheetWidth * 2.8346456692913384), CSng((SettingsExport.SettingsFileWriter.SheetHeight - Convert.ToSingle(Form_Glowna.nud_OstatniaScinka.Value)) * 2.8346456692913384), 1, pMagenta, LineStyle.DashLarge))
                     End If
 
                 End If
 
                 ' The back page mirrors the front. The hatching goes on the far band, from
-                ' ThresholdX-5 to ThresholdX, and the trim line moves to nud mm from y = 0.
+                ' SheetHeight-5 to SheetHeight, and the trim line moves to nud mm from y = 0.
                 If aktualna = 2 Then
 
-                    Dim iloscLinii As Integer = CInt(SettingsExport.SettingsFileWriter.ThresholdY)
+                    Dim iloscLinii As Integer = CInt(SettingsExport.SettingsFileWriter.SheetWidth)
                     For Imposition.ImpositionHelper.PageIndexA = -10 To iloscLinii Step 5
-                        Imposition.ImpositionHelper.CurrentPage.Elements.Add(New PageElements.Line(CSng((0 + Imposition.ImpositionHelper.PageIndexA) * 2.834645669291338), CSng(SettingsExport.SettingsFileWriter.ThresholdX * 2.8346456692913384), CSng((5 + Imposition.ImpositionHelper.PageIndexA) * 2.8346456692913384), CSng((SettingsExport.SettingsFileWriter.ThresholdX - 5) * 2.8346456692913384), 1, pMagenta))
+                        Imposition.ImpositionHelper.CurrentPage.Elements.Add(New PageElements.Line(CSng((0 + Imposition.ImpositionHelper.PageIndexA) * 2.834645669291338), CSng(SettingsExport.SettingsFileWriter.SheetHeight * 2.8346456692913384), CSng((5 + Imposition.ImpositionHelper.PageIndexA) * 2.8346456692913384), CSng((SettingsExport.SettingsFileWriter.SheetHeight - 5) * 2.8346456692913384), 1, pMagenta))
                     Next
 
                     If Form_Glowna.sb_OstatniaScinka.Value = True Then
-                        Imposition.ImpositionHelper.CurrentPage.Elements.Add(New Line(CSng(0 * 2.8346456692913384), CSng(Convert.ToDouble(Form_Glowna.nud_OstatniaScinka.Value) * 2.8346456692913384), CSng(SettingsExport.SettingsFileWriter.ThresholdY * 2.8346456692913384), CSng(Convert.ToDouble(Form_Glowna.nud_OstatniaScinka.Value) * 2.8346456692913384), 1, pMagenta, LineStyle.DashLarge))
+                        Imposition.ImpositionHelper.CurrentPage.Elements.Add(New Line(CSng(0 * 2.8346456692913384), CSng(Convert.ToDouble(Form_Glowna.nud_OstatniaScinka.Value) * 2.8346456692913384), CSng(SettingsExport.SettingsFileWriter.SheetWidth * 2.8346456692913384), CSng(Convert.ToDouble(Form_Glowna.nud_OstatniaScinka.Value) * 2.8346456692913384), 1, pMagenta, LineStyle.DashLarge))
                     End If
 
                 End If
@@ -72,26 +72,26 @@ Partial Public Class Form_PasekWykonaj
                 ' The bottom edge reuses the top-edge drawings with front and back swapped. The
                 ' front gets the far band and the back gets the near one.
                 If aktualna = 1 Then
-                    Dim iloscLinii As Integer = CInt(SettingsExport.SettingsFileWriter.ThresholdY)
+                    Dim iloscLinii As Integer = CInt(SettingsExport.SettingsFileWriter.SheetWidth)
                     For Imposition.ImpositionHelper.PageIndexA = -10 To iloscLinii Step 5
-                        Imposition.ImpositionHelper.CurrentPage.Elements.Add(New PageElements.Line(CSng((0 + Imposition.ImpositionHelper.PageIndexA) * 2.834645669291338), CSng(SettingsExport.SettingsFileWriter.ThresholdX * 2.8346456692913384), CSng((5 + Imposition.ImpositionHelper.PageIndexA) * 2.8346456692913384), CSng((SettingsExport.SettingsFileWriter.ThresholdX - 5) * 2.8346456692913384), 1, pMagenta))
+                        Imposition.ImpositionHelper.CurrentPage.Elements.Add(New PageElements.Line(CSng((0 + Imposition.ImpositionHelper.PageIndexA) * 2.834645669291338), CSng(SettingsExport.SettingsFileWriter.SheetHeight * 2.8346456692913384), CSng((5 + Imposition.ImpositionHelper.PageIndexA) * 2.8346456692913384), CSng((SettingsExport.SettingsFileWriter.SheetHeight - 5) * 2.8346456692913384), 1, pMagenta))
                     Next
 
 
                     If Form_Glowna.sb_OstatniaScinka.Value = True Then
-                        Imposition.ImpositionHelper.CurrentPage.Elements.Add(New Line(CSng(0 * 2.8346456692913384), CSng(Convert.ToDouble(Form_Glowna.nud_OstatniaScinka.Value) * 2.8346456692913384), CSng(SettingsExport.SettingsFileWriter.ThresholdY * 2.8346456692913384), CSng(Convert.ToDouble(Form_Glowna.nud_OstatniaScinka.Value) * 2.8346456692913384), 1, pMagenta, LineStyle.DashLarge))
+                        Imposition.ImpositionHelper.CurrentPage.Elements.Add(New Line(CSng(0 * 2.8346456692913384), CSng(Convert.ToDouble(Form_Glowna.nud_OstatniaScinka.Value) * 2.8346456692913384), CSng(SettingsExport.SettingsFileWriter.SheetWidth * 2.8346456692913384), CSng(Convert.ToDouble(Form_Glowna.nud_OstatniaScinka.Value) * 2.8346456692913384), 1, pMagenta, LineStyle.DashLarge))
                     End If
 
                 End If
 
                 If aktualna = 2 Then
-                    Dim iloscLinii As Integer = CInt(SettingsExport.SettingsFileWriter.ThresholdY)
+                    Dim iloscLinii As Integer = CInt(SettingsExport.SettingsFileWriter.SheetWidth)
                     For Imposition.ImpositionHelper.PageIndexA = -10 To iloscLinii Step 5
                         Imposition.ImpositionHelper.CurrentPage.Elements.Add(New PageElements.Line(CSng((5 + Imposition.ImpositionHelper.PageIndexA) * 2.834645669291338), CSng(0 * 2.8346456692913384), CSng((0 + Imposition.ImpositionHelper.PageIndexA) * 2.8346456692913384), CSng(14.173228), 1, pMagenta))
                     Next
 
                     If Form_Glowna.sb_OstatniaScinka.Value = True Then
-                        Imposition.ImpositionHelper.CurrentPage.Elements.Add(New Line(CSng(0 * 2.8346456692913384), CSng((SettingsExport.SettingsFileWriter.ThresholdX - Convert.ToSingle(Form_Glowna.nud_OstatniaScinka.Value)) * 2.8346456692913384), CSng(SettingsExport.SettingsFileWriter.ThresholdY * 2.8346456692913384), CSng((SettingsExport.SettingsFileWriter.ThresholdX - Convert.ToSingle(Form_Glowna.nud_OstatniaScinka.Value)) * 2.8346456692913384), 1, pMagenta, LineStyle.DashLarge))
+                        Imposition.ImpositionHelper.CurrentPage.Elements.Add(New Line(CSng(0 * 2.8346456692913384), CSng((SettingsExport.SettingsFileWriter.SheetHeight - Convert.ToSingle(Form_Glowna.nud_OstatniaScinka.Value)) * 2.8346456692913384), CSng(SettingsExport.SettingsFileWriter.SheetWidth * 2.8346456692913384), CSng((SettingsExport.SettingsFileWriter.SheetHeight - Convert.ToSingle(Form_Glowna.nud_OstatniaScinka.Value)) * 2.8346456692913384), 1, pMagenta, LineStyle.DashLarge))
                     End If
 
                 End If
@@ -100,35 +100,35 @@ Partial Public Class Form_PasekWykonaj
 
             'dla lewej krawędzi
             If Form_Glowna.KP.Symbol = Form_Glowna.itemLeft.Symbol Then
-                ' Left and right work the same way across x. The counter runs up to ThresholdX,
-                ' the band is 0 to 5 mm or ThresholdY-5 to ThresholdY, and the vertical trim line
-                ' spans the full height ThresholdX.
+                ' Left and right work the same way across x. The counter runs up to SheetHeight,
+                ' the band is 0 to 5 mm or SheetWidth-5 to SheetWidth, and the vertical trim line
+                ' spans the full height SheetHeight.
                 If aktualna = 1 Then
 
-                    Dim iloscLinii As Integer = CInt(SettingsExport.SettingsFileWriter.ThresholdX)
+                    Dim iloscLinii As Integer = CInt(SettingsExport.SettingsFileWriter.SheetHeight)
                     For Imposition.ImpositionHelper.PageIndexA = -10 To iloscLinii Step 5
                         Imposition.ImpositionHelper.CurrentPage.Elements.Add(New PageElements.Line(CSng(14.173228), CSng((5 + Imposition.ImpositionHelper.PageIndexA) * 2.8346456692913384), CSng(0 * 2.8346456692913384), CSng((0 + Imposition.ImpositionHelper.PageIndexA) * 2.8346456692913384), 1, pMagenta))
                     Next
 
-                    ' This line sits opposite the left band, so x = ThresholdY - nud.
+                    ' This line sits opposite the left band, so x = SheetWidth - nud.
                     If Form_Glowna.sb_OstatniaScinka.Value = True Then
                         'pionowa linia 
-                        Imposition.ImpositionHelper.CurrentPage.Elements.Add(New Line(CSng((SettingsExport.SettingsFileWriter.ThresholdY - Convert.ToSingle(Form_Glowna.nud_OstatniaScinka.Value)) * 2.834645669291338), CSng(0 * 2.8346456692913384), CSng((SettingsExport.SettingsFileWriter.ThresholdY - Convert.ToSingle(Form_Glowna.nud_OstatniaScinka.Value)) * 2.8346456692913384), CSng(SettingsExport.SettingsFileWriter.ThresholdX * 2.8346456692913384), 1, pMagenta, LineStyle.DashLarge))
+                        Imposition.ImpositionHelper.CurrentPage.Elements.Add(New Line(CSng((SettingsExport.SettingsFileWriter.SheetWidth - Convert.ToSingle(Form_Glowna.nud_OstatniaScinka.Value)) * 2.834645669291338), CSng(0 * 2.8346456692913384), CSng((SettingsExport.SettingsFileWriter.SheetWidth - Convert.ToSingle(Form_Glowna.nud_OstatniaScinka.Value)) * 2.8346456692913384), CSng(SettingsExport.SettingsFileWriter.SheetHeight * 2.8346456692913384), 1, pMagenta, LineStyle.DashLarge))
                     End If
 
                 End If
 
                 ' On the back the band moves to the far side and the trim line to x = nud.
                 If aktualna = 2 Then
-                    Dim iloscLinii As Integer = CInt(SettingsExport.SettingsFileWriter.ThresholdX)
+                    Dim iloscLinii As Integer = CInt(SettingsExport.SettingsFileWriter.SheetHeight)
                     For Imposition.ImpositionHelper.PageIndexA = -10 To iloscLinii Step 5
-                        Imposition.ImpositionHelper.CurrentPage.Elements.Add(New PageElements.Line(CSng((SettingsExport.SettingsFileWriter.ThresholdY - 5) * 2.834645669291338), CSng((0 + Imposition.ImpositionHelper.PageIndexA) * 2.8346456692913384), CSng(SettingsExport.SettingsFileWriter.ThresholdY * 2.8346456692913384), CSng((5 + Imposition.ImpositionHelper.PageIndexA) * 2.8346456692913384), 1, pMagenta))
+                        Imposition.ImpositionHelper.CurrentPage.Elements.Add(New PageElements.Line(CSng((SettingsExport.SettingsFileWriter.SheetWidth - 5) * 2.834645669291338), CSng((0 + Imposition.ImpositionHelper.PageIndexA) * 2.8346456692913384), CSng(SettingsExport.SettingsFileWriter.SheetWidth * 2.8346456692913384), CSng((5 + Imposition.ImpositionHelper.PageIndexA) * 2.8346456692913384), 1, pMagenta))
                     Next
 
 
                     If Form_Glowna.sb_OstatniaScinka.Value = True Then
                         'pionowa linia 
-                        Imposition.ImpositionHelper.CurrentPage.Elements.Add(New Line(CSng(Convert.ToDouble(Form_Glowna.nud_OstatniaScinka.Value) * 2.834645669291338), CSng(0 * 2.8346456692913384), CSng(Convert.ToDouble(Form_Glowna.nud_OstatniaScinka.Value) * 2.8346456692913384), CSng(SettingsExport.SettingsFileWriter.ThresholdX * 2.8346456692913384), 1, pMagenta, LineStyle.DashLarge))
+                        Imposition.ImpositionHelper.CurrentPage.Elements.Add(New Line(CSng(Convert.ToDouble(Form_Glowna.nud_OstatniaScinka.Value) * 2.834645669291338), CSng(0 * 2.8346456692913384), CSng(Convert.ToDouble(Form_Glowna.nud_OstatniaScinka.Value) * 2.8346456692913384), CSng(SettingsExport.SettingsFileWriter.SheetHeight * 2.8346456692913384), 1, pMagenta, LineStyle.DashLarge))
                     End If
 
                 End If
@@ -141,26 +141,26 @@ Partial Public Class Form_PasekWykonaj
                 ' the left-edge front.
                 If aktualna = 1 Then
 
-                    Dim iloscLinii As Integer = CInt(SettingsExport.SettingsFileWriter.ThresholdX)
+                    Dim iloscLinii As Integer = CInt(SettingsExport.SettingsFileWriter.SheetHeight)
                     For Imposition.ImpositionHelper.PageIndexA = -10 To iloscLinii Step 5
-                        Imposition.ImpositionHelper.CurrentPage.Elements.Add(New PageElements.Line(CSng((SettingsExport.SettingsFileWriter.ThresholdY - 5) * 2.834645669291338), CSng((0 + Imposition.ImpositionHelper.PageIndexA) * 2.8346456692913384), CSng(SettingsExport.SettingsFileWriter.ThresholdY * 2.8346456692913384), CSng((5 + Imposition.ImpositionHelper.PageIndexA) * 2.8346456692913384), 1, pMagenta))
+                        Imposition.ImpositionHelper.CurrentPage.Elements.Add(New PageElements.Line(CSng((SettingsExport.SettingsFileWriter.SheetWidth - 5) * 2.834645669291338), CSng((0 + Imposition.ImpositionHelper.PageIndexA) * 2.8346456692913384), CSng(SettingsExport.SettingsFileWriter.SheetWidth * 2.8346456692913384), CSng((5 + Imposition.ImpositionHelper.PageIndexA) * 2.8346456692913384), 1, pMagenta))
                     Next
 
                     If Form_Glowna.sb_OstatniaScinka.Value = True Then
                         'pionowa linia 
-                        Imposition.ImpositionHelper.CurrentPage.Elements.Add(New Line(CSng(Convert.ToDouble(Form_Glowna.nud_OstatniaScinka.Value) * 2.834645669291338), CSng(0 * 2.8346456692913384), CSng(Convert.ToDouble(Form_Glowna.nud_OstatniaScinka.Value) * 2.8346456692913384), CSng(SettingsExport.SettingsFileWriter.ThresholdX * 2.8346456692913384), 1, pMagenta, LineStyle.DashLarge))
+                        Imposition.ImpositionHelper.CurrentPage.Elements.Add(New Line(CSng(Convert.ToDouble(Form_Glowna.nud_OstatniaScinka.Value) * 2.834645669291338), CSng(0 * 2.8346456692913384), CSng(Convert.ToDouble(Form_Glowna.nud_OstatniaScinka.Value) * 2.8346456692913384), CSng(SettingsExport.SettingsFileWriter.SheetHeight * 2.8346456692913384), 1, pMagenta, LineStyle.DashLarge))
                     End If
                 End If
 
                 If aktualna = 2 Then
-                    Dim iloscLinii As Integer = CInt(SettingsExport.SettingsFileWriter.ThresholdX)
+                    Dim iloscLinii As Integer = CInt(SettingsExport.SettingsFileWriter.SheetHeight)
                     For Imposition.ImpositionHelper.PageIndexA = -10 To iloscLinii Step 5
                         Imposition.ImpositionHelper.CurrentPage.Elements.Add(New PageElements.Line(CSng(14.173228), CSng((5 + Imposition.ImpositionHelper.PageIndexA) * 2.8346456692913384), CSng(0 * 2.8346456692913384), CSng((0 + Imposition.ImpositionHelper.PageIndexA) * 2.8346456692913384), 1, pMagenta))
                     Next
 
                     If Form_Glowna.sb_OstatniaScinka.Value = True Then
                         'pionowa linia 
-                        Imposition.ImpositionHelper.CurrentPage.Elements.Add(New Line(CSng((SettingsExport.SettingsFileWriter.ThresholdY - Convert.ToSingle(Form_Glowna.nud_OstatniaScinka.Value)) * 2.834645669291338), CSng(0 * 2.8346456692913384), CSng((SettingsExport.SettingsFileWriter.ThresholdY - Convert.ToSingle(Form_Glowna.nud_OstatniaScinka.Value)) * 2.8346456692913384), CSng(SettingsExport.SettingsFileWriter.ThresholdX * 2.8346456692913384), 1, pMagenta, LineStyle.DashLarge))
+                        Imposition.ImpositionHelper.CurrentPage.Elements.Add(New Line(CSng((SettingsExport.SettingsFileWriter.SheetWidth - Convert.ToSingle(Form_Glowna.nud_OstatniaScinka.Value)) * 2.834645669291338), CSng(0 * 2.8346456692913384), CSng((SettingsExport.SettingsFileWriter.SheetWidth - Convert.ToSingle(Form_Glowna.nud_OstatniaScinka.Value)) * 2.8346456692913384), CSng(SettingsExport.SettingsFileWriter.SheetHeight * 2.8346456692913384), 1, pMagenta, LineStyle.DashLarge))
                     End If
                 End If
             End If

@@ -58,10 +58,10 @@ Partial Public Class Form_PasekWykonaj
 
             If Form_Glowna.RB_TrybOffsetowy.Value = True Then
 
-                ' ThresholdY becomes the sheet width and ThresholdX the height, in millimetres,
+                ' SheetWidth becomes the sheet width and SheetHeight the height, in millimetres,
                 ' built from the margins unless digital paper size is chosen.
-                SettingsFileWriter.ThresholdY = ImpositionHelper.MarginTopB + My.Settings.MarginesPrawy + My.Settings.MarginesLewy
-                SettingsFileWriter.ThresholdX = ImpositionHelper.MarginBottomA + My.Settings.MarginesDolny + My.Settings.MarginesGorny
+                SettingsFileWriter.SheetWidth = ImpositionHelper.MarginTopB + My.Settings.MarginesPrawy + My.Settings.MarginesLewy
+                SettingsFileWriter.SheetHeight = ImpositionHelper.MarginBottomA + My.Settings.MarginesDolny + My.Settings.MarginesGorny
 
             End If
 
@@ -69,15 +69,15 @@ Partial Public Class Form_PasekWykonaj
 
                 If Form_Glowna.SB_PZ_CyfraPapier.Value = False Then
 
-                    SettingsFileWriter.ThresholdY = ImpositionHelper.MarginTopB + My.Settings.MarginesPrawy + My.Settings.MarginesLewy
-                    SettingsFileWriter.ThresholdX = ImpositionHelper.MarginBottomA + My.Settings.MarginesDolny + My.Settings.MarginesGorny
+                    SettingsFileWriter.SheetWidth = ImpositionHelper.MarginTopB + My.Settings.MarginesPrawy + My.Settings.MarginesLewy
+                    SettingsFileWriter.SheetHeight = ImpositionHelper.MarginBottomA + My.Settings.MarginesDolny + My.Settings.MarginesGorny
 
                 End If
 
                 If Form_Glowna.SB_PZ_CyfraPapier.Value = True Then
 
-                    SettingsFileWriter.ThresholdY = Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value
-                    SettingsFileWriter.ThresholdX = Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value
+                    SettingsFileWriter.SheetWidth = Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value
+                    SettingsFileWriter.SheetHeight = Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value
 
                 End If
 
@@ -86,8 +86,8 @@ Partial Public Class Form_PasekWykonaj
 
             ' 2.8346456692913384 is 72/25.4 points per millimetre, e.g. 320 mm gives about 907.09
             ' pt.
-            Dim h_und As Single = SettingsFileWriter.ThresholdY * 2.8346456692913384
-            Dim v_und As Single = SettingsFileWriter.ThresholdX * 2.8346456692913384
+            Dim h_und As Single = SettingsFileWriter.SheetWidth * 2.8346456692913384
+            Dim v_und As Single = SettingsFileWriter.SheetHeight * 2.8346456692913384
 
 
             ' In digital-paper mode each pass swaps in its own side's margins. Later drawing and

@@ -45,27 +45,27 @@ Partial Public Class Form_PasekWykonaj
             If Form_Glowna.RB_TrybOffsetowy.Value = True Then
                 ' The sheet size is worked out from the margins before they are swapped below.
                 ' Width takes the left and right margins, height the top and bottom ones.
-                SettingsFileWriter.ThresholdY = ImpositionHelper.MarginTopB + My.Settings.MarginesPrawy + My.Settings.MarginesLewy
-                SettingsFileWriter.ThresholdX = ImpositionHelper.MarginBottomA + My.Settings.MarginesDolny + My.Settings.MarginesGorny
+                SettingsFileWriter.SheetWidth = ImpositionHelper.MarginTopB + My.Settings.MarginesPrawy + My.Settings.MarginesLewy
+                SettingsFileWriter.SheetHeight = ImpositionHelper.MarginBottomA + My.Settings.MarginesDolny + My.Settings.MarginesGorny
             End If
 
             If Form_Glowna.RB_TrybOffsetowy.Value = False Then
                 If Form_Glowna.SB_PZ_CyfraPapier.Value = False Then
-                    SettingsFileWriter.ThresholdY = ImpositionHelper.MarginTopB + My.Settings.MarginesPrawy + My.Settings.MarginesLewy
-                    SettingsFileWriter.ThresholdX = ImpositionHelper.MarginBottomA + My.Settings.MarginesDolny + My.Settings.MarginesGorny
+                    SettingsFileWriter.SheetWidth = ImpositionHelper.MarginTopB + My.Settings.MarginesPrawy + My.Settings.MarginesLewy
+                    SettingsFileWriter.SheetHeight = ImpositionHelper.MarginBottomA + My.Settings.MarginesDolny + My.Settings.MarginesGorny
                 End If
                 If Form_Glowna.SB_PZ_CyfraPapier.Value = True Then
                     ' For digital paper, the sheet size comes straight from the paper width and
                     ' height fields on the main form.
-                    SettingsFileWriter.ThresholdY = Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value
-                    SettingsFileWriter.ThresholdX = Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value
+                    SettingsFileWriter.SheetWidth = Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value
+                    SettingsFileWriter.SheetHeight = Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value
                 End If
             End If
 
             ' 2.8346456692913384 is 72/25.4, the number of PDF points in a millimetre. For
             ' example, 320 mm becomes about 907.1 pt.
-            Dim SzerokoscPapiera As Single = SettingsFileWriter.ThresholdY * 2.8346456692913384
-            Dim WysokoscPapiera As Single = SettingsFileWriter.ThresholdX * 2.8346456692913384
+            Dim SzerokoscPapiera As Single = SettingsFileWriter.SheetWidth * 2.8346456692913384
+            Dim WysokoscPapiera As Single = SettingsFileWriter.SheetHeight * 2.8346456692913384
 
             ' Margins are swapped only after the sheet size is fixed, so the new values affect the
             ' layout but not the page size.

@@ -50,8 +50,8 @@ Partial Public Class Form_PasekWykonaj
                 If Form_Glowna.sb_PokazujArkusz.Value = False Then
                     ' Offset mode without the sheet shown: the page is exactly the imposition
                     ' area, so margins and plate corrections are zero.
-                    SettingsFileWriter.ThresholdY = ImpositionHelper.MarginTopB
-                    SettingsFileWriter.ThresholdX = ImpositionHelper.MarginBottomA
+                    SettingsFileWriter.SheetWidth = ImpositionHelper.MarginTopB
+                    SettingsFileWriter.SheetHeight = ImpositionHelper.MarginBottomA
                     My.Settings.MarginesLewy = 0
                     My.Settings.MarginesPrawy = 0
                     My.Settings.MarginesDolny = 0
@@ -63,23 +63,23 @@ Partial Public Class Form_PasekWykonaj
                 Else
 
                     If Form_Glowna.sb_RozmiarMakiety.Checked = False Then
-                        SettingsFileWriter.ThresholdY = Form_Glowna.NUD_RPlyty_Szer_I.Value
-                        SettingsFileWriter.ThresholdX = Form_Glowna.NUD_RPlyty_Wys_I.Value
+                        SettingsFileWriter.SheetWidth = Form_Glowna.NUD_RPlyty_Szer_I.Value
+                        SettingsFileWriter.SheetHeight = Form_Glowna.NUD_RPlyty_Wys_I.Value
                     End If
                     If Form_Glowna.sb_RozmiarMakiety.Checked = True Then
-                        SettingsFileWriter.ThresholdY = Form_Glowna.Final_HPZ
-                        SettingsFileWriter.ThresholdX = Form_Glowna.Final_VPZ
+                        SettingsFileWriter.SheetWidth = Form_Glowna.Final_HPZ
+                        SettingsFileWriter.SheetHeight = Form_Glowna.Final_VPZ
                     End If
 
 
-                    ' ThresholdY is the page width and ThresholdX the height, as szer_prev and
+                    ' SheetWidth is the page width and SheetHeight the height, as szer_prev and
                     ' wys_prev use them. The horizontal correction splits the spare plate width
                     ' equally, e.g. (720 - 500 - 10 - 10) / 2 = 100 mm on each side.
-                    korektaH_prev_plyta = ((SettingsFileWriter.ThresholdY - ImpositionHelper.MarginTopB - My.Settings.MarginesPrawy - My.Settings.MarginesLewy) / 2)
+                    korektaH_prev_plyta = ((SettingsFileWriter.SheetWidth - ImpositionHelper.MarginTopB - My.Settings.MarginesPrawy - My.Settings.MarginesLewy) / 2)
                     ' The vertical correction is not halved: all spare height goes above the
                     ' content, e.g. 520 - 400 - 10 - 10 = 100 mm, less the bottom margin when
                     ' sb_PoleZadruku is on.
-                    korektaV_prev_plyta = (SettingsFileWriter.ThresholdX - ImpositionHelper.MarginBottomA) - My.Settings.MarginesGorny - My.Settings.MarginesDolny
+                    korektaV_prev_plyta = (SettingsFileWriter.SheetHeight - ImpositionHelper.MarginBottomA) - My.Settings.MarginesGorny - My.Settings.MarginesDolny
 
                     If Form_Glowna.sb_PoleZadruku.Checked = True Then
                         korektaV_prev_plyta -= CSng(Form_Glowna.NUD_MarginesDolny_I.Value)
@@ -100,13 +100,13 @@ Partial Public Class Form_PasekWykonaj
             ' SB_PZ_CyfraPapier, the paper size.
             If Form_Glowna.RB_TrybOffsetowy.Value = False Then
                 If Form_Glowna.SB_PZ_CyfraPapier.Value = False Then
-                    SettingsFileWriter.ThresholdY = ImpositionHelper.MarginTopB + My.Settings.MarginesPrawy + My.Settings.MarginesLewy
-                    SettingsFileWriter.ThresholdX = ImpositionHelper.MarginBottomA + My.Settings.MarginesDolny + My.Settings.MarginesGorny
+                    SettingsFileWriter.SheetWidth = ImpositionHelper.MarginTopB + My.Settings.MarginesPrawy + My.Settings.MarginesLewy
+                    SettingsFileWriter.SheetHeight = ImpositionHelper.MarginBottomA + My.Settings.MarginesDolny + My.Settings.MarginesGorny
                 End If
 
                 If Form_Glowna.SB_PZ_CyfraPapier.Value = True Then
-                    SettingsFileWriter.ThresholdY = Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value
-                    SettingsFileWriter.ThresholdX = Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value
+                    SettingsFileWriter.SheetWidth = Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value
+                    SettingsFileWriter.SheetHeight = Form_Glowna.NUD_RPapieru_Wys_Cyfra.Value
                 End If
 
                 ' With a paper size set, the front and back each take their own four margins from
@@ -128,8 +128,8 @@ Partial Public Class Form_PasekWykonaj
 
             ' 2.8346456692913384 is 72 / 25.4, points per millimetre, e.g. a 210 mm width becomes
             ' 595.28 pt.
-            Dim szer_prev As Single = SettingsFileWriter.ThresholdY * 2.8346456692913384
-            Dim wys_prev As Single = SettingsFileWriter.ThresholdX * 2.8346456692913384
+            Dim szer_prev As Single = SettingsFileWriter.SheetWidth * 2.8346456692913384
+            Dim wys_prev As Single = SettingsFileWriter.SheetHeight * 2.8346456692913384
 
             Dim tekst_dodatkowy_preview As String = ""
             If Form_Opcje.SB_fraza.Value = True Then

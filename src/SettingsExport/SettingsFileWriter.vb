@@ -70,8 +70,8 @@ Partial Module SettingsFileWriter
     Public ItemCount As Integer
     Public UiCulture As System.Globalization.CultureInfo
     Public IsLoaded As Boolean
-    Public ThresholdX As Single
-    Public ThresholdY As Single
+    Public SheetHeight As Single
+    Public SheetWidth As Single
     Public ExtraValue As Integer
     Public Padding As Integer
     Public MinValue As Integer = 0
