@@ -20,10 +20,10 @@ Partial Public Class Form_Glowna
 
                 ' PDF points become millimetres at 25.4/72 = 0.35278 mm per point.
                 Dim X As Single = sender.ToPDFPointF(e.Location).X * 0.35278
-                ' PDF y grows upward, so it is subtracted from ThresholdX (in millimetres) to
-                ' measure from the top edge. For example, 200 points on a 700 mm ThresholdX gives
+                ' PDF y grows upward, so it is subtracted from SheetHeight (in millimetres) to
+                ' measure from the top edge. For example, 200 points on a 700 mm SheetHeight gives
                 ' 700 - 70.56 = 629.44.
-                Dim Y As Single = SettingsFileWriter.ThresholdX - sender.ToPDFPointF(e.Location).Y * 0.35278
+                Dim Y As Single = SettingsFileWriter.SheetHeight - sender.ToPDFPointF(e.Location).Y * 0.35278
 
                 Dim XI As Int32 = 0
                 Dim YI As Int32 = 0
@@ -46,8 +46,8 @@ Partial Public Class Form_Glowna
                     If RB_TrybOffsetowy.Value = True Then
                         ' This writes the shared ImpositionHelper.CutMarginX. After the loop it
                         ' holds the left edge of the cell found, or of the last one tried.
-                        ImpositionHelper.CutMarginX = ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(XI, wybrana_strona) + SumDrbX + My.Settings.MarginesLewy
-                        If (X > ImpositionHelper.CutMarginX And X < ImpositionHelper.CutMarginX + SettingsFileWriter.ColorMatrixB(XI, wybrana_strona)) Then
+                        ImpositionHelper.CutMarginX = ImpositionHelper.GripOffsetA + SettingsFileWriter.ColumnStartX(XI, wybrana_strona) + SumDrbX + My.Settings.MarginesLewy
+                        If (X > ImpositionHelper.CutMarginX And X < ImpositionHelper.CutMarginX + SettingsFileWriter.ColumnStepX(XI, wybrana_strona)) Then
                             wybrana_kolumna_DOWN = XI
                             Exit For
                         Else
@@ -57,17 +57,17 @@ Partial Public Class Form_Glowna
                         If wybrana_strona = 0 Then
                             ' Only on side 0 of DwustronnyPelnyB is the right margin used in place
                             ' of the left one.
-                            If ButtonX_DwustronnyPelnyB.Checked = True Then ImpositionHelper.CutMarginX = ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(XI, wybrana_strona) + SumDrbX + My.Settings.MarginesPrawy
-                            If ButtonX_DwustronnyPelnyC.Checked = True Then ImpositionHelper.CutMarginX = ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(XI, wybrana_strona) + SumDrbX + My.Settings.MarginesLewy
+                            If ButtonX_DwustronnyPelnyB.Checked = True Then ImpositionHelper.CutMarginX = ImpositionHelper.GripOffsetA + SettingsFileWriter.ColumnStartX(XI, wybrana_strona) + SumDrbX + My.Settings.MarginesPrawy
+                            If ButtonX_DwustronnyPelnyC.Checked = True Then ImpositionHelper.CutMarginX = ImpositionHelper.GripOffsetA + SettingsFileWriter.ColumnStartX(XI, wybrana_strona) + SumDrbX + My.Settings.MarginesLewy
 
-                            If ButtonX_Jednostronny.Checked = True Then ImpositionHelper.CutMarginX = ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(XI, wybrana_strona) + SumDrbX + My.Settings.MarginesLewy
-                            If ButtonX_DwustronnyNiepelnyB.Checked = True Then ImpositionHelper.CutMarginX = ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(XI, wybrana_strona) + SumDrbX + My.Settings.MarginesLewy
-                            If ButtonX_DwustronnyNiepelnyC.Checked = True Then ImpositionHelper.CutMarginX = ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(XI, wybrana_strona) + SumDrbX + My.Settings.MarginesLewy
+                            If ButtonX_Jednostronny.Checked = True Then ImpositionHelper.CutMarginX = ImpositionHelper.GripOffsetA + SettingsFileWriter.ColumnStartX(XI, wybrana_strona) + SumDrbX + My.Settings.MarginesLewy
+                            If ButtonX_DwustronnyNiepelnyB.Checked = True Then ImpositionHelper.CutMarginX = ImpositionHelper.GripOffsetA + SettingsFileWriter.ColumnStartX(XI, wybrana_strona) + SumDrbX + My.Settings.MarginesLewy
+                            If ButtonX_DwustronnyNiepelnyC.Checked = True Then ImpositionHelper.CutMarginX = ImpositionHelper.GripOffsetA + SettingsFileWriter.ColumnStartX(XI, wybrana_strona) + SumDrbX + My.Settings.MarginesLewy
                         Else
-                            ImpositionHelper.CutMarginX = ImpositionHelper.GripOffsetA + SettingsFileWriter.ColorMatrixA(XI, wybrana_strona) + SumDrbX + My.Settings.MarginesLewy
+                            ImpositionHelper.CutMarginX = ImpositionHelper.GripOffsetA + SettingsFileWriter.ColumnStartX(XI, wybrana_strona) + SumDrbX + My.Settings.MarginesLewy
                         End If
 
-                        If (X > ImpositionHelper.CutMarginX And X < ImpositionHelper.CutMarginX + SettingsFileWriter.ColorMatrixB(XI, wybrana_strona)) Then
+                        If (X > ImpositionHelper.CutMarginX And X < ImpositionHelper.CutMarginX + SettingsFileWriter.ColumnStepX(XI, wybrana_strona)) Then
                             wybrana_kolumna_DOWN = XI
                             Exit For
                         Else
@@ -87,23 +87,23 @@ Partial Public Class Form_Glowna
                     End If
 
                     If RB_TrybOffsetowy.Value = True Then
-                        ImpositionHelper.CutMarginY = ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(YI, wybrana_strona) + SumDrbY + My.Settings.MarginesGorny
+                        ImpositionHelper.CutMarginY = ImpositionHelper.MarginTopA + SettingsFileWriter.RowStartY(YI, wybrana_strona) + SumDrbY + My.Settings.MarginesGorny
                     Else
                         If wybrana_strona = 0 Then
-                            If ButtonX_DwustronnyPelnyB.Checked = True Then ImpositionHelper.CutMarginY = ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(YI, wybrana_strona) + SumDrbY + My.Settings.MarginesGorny
+                            If ButtonX_DwustronnyPelnyB.Checked = True Then ImpositionHelper.CutMarginY = ImpositionHelper.MarginTopA + SettingsFileWriter.RowStartY(YI, wybrana_strona) + SumDrbY + My.Settings.MarginesGorny
                             ' Only on side 0 of DwustronnyPelnyC is the bottom margin used in
                             ' place of the top one.
-                            If ButtonX_DwustronnyPelnyC.Checked = True Then ImpositionHelper.CutMarginY = ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(YI, wybrana_strona) + SumDrbY + My.Settings.MarginesDolny
+                            If ButtonX_DwustronnyPelnyC.Checked = True Then ImpositionHelper.CutMarginY = ImpositionHelper.MarginTopA + SettingsFileWriter.RowStartY(YI, wybrana_strona) + SumDrbY + My.Settings.MarginesDolny
 
-                            If ButtonX_Jednostronny.Checked = True Then ImpositionHelper.CutMarginY = ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(YI, wybrana_strona) + SumDrbY + My.Settings.MarginesGorny
-                            If ButtonX_DwustronnyNiepelnyB.Checked = True Then ImpositionHelper.CutMarginY = ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(YI, wybrana_strona) + SumDrbY + My.Settings.MarginesGorny
-                            If ButtonX_DwustronnyNiepelnyC.Checked = True Then ImpositionHelper.CutMarginY = ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(YI, wybrana_strona) + SumDrbY + My.Settings.MarginesGorny
+                            If ButtonX_Jednostronny.Checked = True Then ImpositionHelper.CutMarginY = ImpositionHelper.MarginTopA + SettingsFileWriter.RowStartY(YI, wybrana_strona) + SumDrbY + My.Settings.MarginesGorny
+                            If ButtonX_DwustronnyNiepelnyB.Checked = True Then ImpositionHelper.CutMarginY = ImpositionHelper.MarginTopA + SettingsFileWriter.RowStartY(YI, wybrana_strona) + SumDrbY + My.Settings.MarginesGorny
+                            If ButtonX_DwustronnyNiepelnyC.Checked = True Then ImpositionHelper.CutMarginY = ImpositionHelper.MarginTopA + SettingsFileWriter.RowStartY(YI, wybrana_strona) + SumDrbY + My.Settings.MarginesGorny
                         Else
-                            ImpositionHelper.CutMarginY = ImpositionHelper.MarginTopA + SettingsFileWriter.ColorMatrixC(YI, wybrana_strona) + SumDrbY + My.Settings.MarginesGorny
+                            ImpositionHelper.CutMarginY = ImpositionHelper.MarginTopA + SettingsFileWriter.RowStartY(YI, wybrana_strona) + SumDrbY + My.Settings.MarginesGorny
                         End If
                     End If
 
-                    If (Y > ImpositionHelper.CutMarginY And Y < ImpositionHelper.CutMarginY + SettingsFileWriter.ColorMatrixD(YI, wybrana_strona)) Then
+                    If (Y > ImpositionHelper.CutMarginY And Y < ImpositionHelper.CutMarginY + SettingsFileWriter.RowStepY(YI, wybrana_strona)) Then
                         wybrany_wiersz_DOWN = YI
                         Exit For
                     Else
@@ -123,9 +123,9 @@ Partial Public Class Form_Glowna
             ' Reset first so that a click outside every cell leaves both at 0 and no dialog opens.
             wybrana_kolumna = 0
             wybrany_wiersz = 0
-            ' Here the hit test gets PDF points, with ThresholdX turned into points at 72/25.4 =
+            ' Here the hit test gets PDF points, with SheetHeight turned into points at 72/25.4 =
             ' 2.8346 per millimetre and y flipped to count from the top.
-            SprawdzKliknietyUzytekMulti(sender.ToPDFPointF(e.Location).X, (SettingsFileWriter.ThresholdX * 2.8346456692913384) - sender.ToPDFPointF(e.Location).Y)
+            SprawdzKliknietyUzytekMulti(sender.ToPDFPointF(e.Location).X, (SettingsFileWriter.SheetHeight * 2.8346456692913384) - sender.ToPDFPointF(e.Location).Y)
             If wybrana_kolumna > 0 And wybrany_wiersz > 0 Then
                 If e.Button = Windows.Forms.MouseButtons.Right Then
                     My.Forms.Form_PKlawiszMulti.ShowDialog()
@@ -143,7 +143,7 @@ Partial Public Class Form_Glowna
             wybrana_kolumna = 0
             wybrany_wiersz = 0
             If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) And ImpositionHelper.SingleCutMode = True Then
-                SprawdzKliknietyUzytekKreator(sender.ToPDFPointF(e.Location).X, (SettingsFileWriter.ThresholdX * 2.8346456692913384) - sender.ToPDFPointF(e.Location).Y)
+                SprawdzKliknietyUzytekKreator(sender.ToPDFPointF(e.Location).X, (SettingsFileWriter.SheetHeight * 2.8346456692913384) - sender.ToPDFPointF(e.Location).Y)
                 If e.Button = Windows.Forms.MouseButtons.Left Then
                     'Kreator jest włączony, sprawdzamy czy znacznik (jest użytek) jakis jest pobrany
 

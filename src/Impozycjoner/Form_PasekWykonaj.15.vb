@@ -161,7 +161,7 @@ Partial Public Class Form_PasekWykonaj
       For ImpositionHelper.PageIndexA = 1 To Pionowo
         ' Height is the sum of the column heights, plus the Pionowo - 1 gaps between them, plus
         ' DieCutGapHorizontal.
-        Razem_Y = Razem_Y + SettingsFileWriter.ColorMatrixD(ImpositionHelper.PageIndexA, Strona_p_n - 1)
+        Razem_Y = Razem_Y + SettingsFileWriter.RowStepY(ImpositionHelper.PageIndexA, Strona_p_n - 1)
       Next
       For ImpositionHelper.PageIndexA = 1 To Pionowo - 1
         Razem_Y = Razem_Y + ImpositionHelper.CellOffsetsY(ImpositionHelper.PageIndexA, Strona_p_n - 1)
@@ -171,7 +171,7 @@ Partial Public Class Form_PasekWykonaj
       Razem_W = (Razem_Y) * 2.83464
       ' CInt rounds halves to even, so 3 rows give index 2 and 5 rows also give index 2; 0 rows
       ' give index 0.
-      PrzesunieciePP_X = (My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + (SettingsFileWriter.ColorMatrixA(CInt(Poziomo / 2), Strona_p_n - 1) + SettingsFileWriter.ColorMatrixB(CInt(Poziomo / 2), Strona_p_n - 1))) * 2.83464
+      PrzesunieciePP_X = (My.Settings.MarginesLewy + ImpositionHelper.GripOffsetA + (SettingsFileWriter.ColumnStartX(CInt(Poziomo / 2), Strona_p_n - 1) + SettingsFileWriter.ColumnStepX(CInt(Poziomo / 2), Strona_p_n - 1))) * 2.83464
       PrzesunieciePP_X += CSng((ImpositionHelper.CellOffsetsX(CInt(ImpositionHelper.SheetCountB / 2), Strona_p_n - 1) + SettingsFileWriter.DieCutGapVertical / 2) * 2.83464)
 
       Dim PdfOrgPage As New ceTe.DynamicPDF.Merger.ImportedPageContents(SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(118634), 1)
@@ -207,7 +207,7 @@ Partial Public Class Form_PasekWykonaj
 
           Dim WZX As Single = (My.Settings.MarginesLewy + ImpositionHelper.MarginTopB / 2) * 2.83464
 
-          Dim PdfOrgPageArea As New ceTe.DynamicPDF.Merger.ImportedPageArea(SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(118664), 1, WZX - ImpositionHelper.SheetTopMm / 2, SettingsFileWriter.ThresholdX * 2.83464 - ImpositionHelper.SheetBottomMm, 1)
+          Dim PdfOrgPageArea As New ceTe.DynamicPDF.Merger.ImportedPageArea(SettingsFileWriter.BasePath & Resources2.StringTable.LookupText(118664), 1, WZX - ImpositionHelper.SheetTopMm / 2, SettingsFileWriter.SheetHeight * 2.83464 - ImpositionHelper.SheetBottomMm, 1)
           ImpositionHelper.CurrentPage.Elements.Add(PdfOrgPageArea)
         End If
       End If
@@ -223,14 +223,14 @@ Partial Public Class Form_PasekWykonaj
       Kolor = ImpositionHelper.RowLineCodes(n - 1)
       If Kolor >= 1 And Kolor <= 12 Then
         ' The stored percentages are divided by 100 so CmykColor gets values from 0 to 1.
-        CyanValue = SettingsFileWriter.FirstIntRow(ImpositionHelper.RowLineCodes(n - 1)) / 100
-        MagentaValue = SettingsFileWriter.SecondIntRow(ImpositionHelper.RowLineCodes(n - 1)) / 100
-        YellowValue = SettingsFileWriter.GroupCIndices(ImpositionHelper.RowLineCodes(n - 1)) / 100
-        BlackValue = SettingsFileWriter.FourthIntRow(ImpositionHelper.RowLineCodes(n - 1)) / 100
-        IsSpotColor = SettingsFileWriter.CheckFlags(ImpositionHelper.RowLineCodes(n - 1))
+        CyanValue = SettingsFileWriter.StripCyan(ImpositionHelper.RowLineCodes(n - 1)) / 100
+        MagentaValue = SettingsFileWriter.StripMagenta(ImpositionHelper.RowLineCodes(n - 1)) / 100
+        YellowValue = SettingsFileWriter.StripYellow(ImpositionHelper.RowLineCodes(n - 1)) / 100
+        BlackValue = SettingsFileWriter.StripBlack(ImpositionHelper.RowLineCodes(n - 1)) / 100
+        IsSpotColor = SettingsFileWriter.StripIsSpot(ImpositionHelper.RowLineCodes(n - 1))
         SpotInkName = SettingsFileWriter.SpotNames(ImpositionHelper.RowLineCodes(n - 1))
         ' CByte throws if the stored tint is above 255 or is not a whole number.
-        SpotTintPercent = CByte(CStr(SettingsFileWriter.ByteValues(ImpositionHelper.RowLineCodes(n - 1))))
+        SpotTintPercent = CByte(CStr(SettingsFileWriter.StripTint(ImpositionHelper.RowLineCodes(n - 1))))
 
         Dim BoxColor As ceTe.DynamicPDF.Color = Nothing
         If IsSpotColor = False Then

@@ -53,9 +53,9 @@ Partial Public Class Form_PasekWykonaj
 
                         If Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And
                             Znaczniki_Paski.SB_PasekNaGorze.Value = True Then
-                            ' A top colour bar takes DampingFactor plus its offset, so the mark
+                            ' A top colour bar takes StripWidth plus its offset, so the mark
                             ' starts past the bar.
-                            CutOriginY = CutOriginY + SettingsFileWriter.DampingFactor + Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
+                            CutOriginY = CutOriginY + SettingsFileWriter.StripWidth + Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
                         End If
 
 
@@ -98,7 +98,7 @@ Partial Public Class Form_PasekWykonaj
 
                         If (Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And
                             Znaczniki_Paski.SB_PasekNaGorze.Value = True) Then
-                            CutOriginY = CutOriginY + SettingsFileWriter.DampingFactor + Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
+                            CutOriginY = CutOriginY + SettingsFileWriter.StripWidth + Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
                         End If
 
 
@@ -132,7 +132,7 @@ Partial Public Class Form_PasekWykonaj
                     CutOriginY = My.Settings.MarginesGorny + ImpositionHelper.MarkBandTopBottom + Spad
 
                     If (Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And Znaczniki_Paski.SB_PasekNaGorze.Value = True) Then
-                        CutOriginY = CutOriginY + SettingsFileWriter.DampingFactor + Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
+                        CutOriginY = CutOriginY + SettingsFileWriter.StripWidth + Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
 
                     End If
 
@@ -156,9 +156,9 @@ Partial Public Class Form_PasekWykonaj
             If Znaczniki_UCHIDA.UCHIDA_1el_SB_H2_value(SettingsFileWriter.ActiveSetNumber) = False Then
                 If Znaczniki_UCHIDA.UCHIDA_1el_DI_H1_ml(SettingsFileWriter.ActiveSetNumber) = True Then
 
-                    ' Insets from the far edge ThresholdX by the bottom margin, offset and bleed,
+                    ' Insets from the far edge SheetHeight by the bottom margin, offset and bleed,
                     ' less the mark length, so the mark ends at that inset.
-                    CutOriginY = SettingsFileWriter.ThresholdX - (My.Settings.MarginesDolny + ImpositionHelper.MarkBandTopBottom + Spad) - Znaczniki_UCHIDA.UCHIDA_1el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
+                    CutOriginY = SettingsFileWriter.SheetHeight - (My.Settings.MarginesDolny + ImpositionHelper.MarkBandTopBottom + Spad) - Znaczniki_UCHIDA.UCHIDA_1el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
 
                     If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked = True Then
                         CutOriginY = CutOriginY - Znaczniki_Marginesy.nud_OdstepDodatkowy.Value
@@ -166,14 +166,14 @@ Partial Public Class Form_PasekWykonaj
                     If Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And Znaczniki_Paski.SB_PasekNaDole.Value = True Then
                         ' A bottom colour bar moves the mark back by the bar and its offset so it
                         ' does not overlap the bar.
-                        CutOriginY = CutOriginY - SettingsFileWriter.DampingFactor - Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
+                        CutOriginY = CutOriginY - SettingsFileWriter.StripWidth - Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value
 
                     End If
 
                 End If
                 If Znaczniki_UCHIDA.UCHIDA_1el_DI_H1_ml(SettingsFileWriter.ActiveSetNumber) = False Then
-                    ' Without the margin-linked option, the mark ends DI_H1 before ThresholdX.
-                    CutOriginY = SettingsFileWriter.ThresholdX - Znaczniki_UCHIDA.UCHIDA_1el_DI_H1_value(SettingsFileWriter.ActiveSetNumber) - Znaczniki_UCHIDA.UCHIDA_1el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
+                    ' Without the margin-linked option, the mark ends DI_H1 before SheetHeight.
+                    CutOriginY = SettingsFileWriter.SheetHeight - Znaczniki_UCHIDA.UCHIDA_1el_DI_H1_value(SettingsFileWriter.ActiveSetNumber) - Znaczniki_UCHIDA.UCHIDA_1el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
 
                 End If
                 CutLengthY = Znaczniki_UCHIDA.UCHIDA_1el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
@@ -184,17 +184,17 @@ Partial Public Class Form_PasekWykonaj
 
             'centered
             CutLengthY = Znaczniki_UCHIDA.UCHIDA_1el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
-            ' Centres the mark on ThresholdX plus the odd-page shift. Example: ThresholdX 700,
+            ' Centres the mark on SheetHeight plus the odd-page shift. Example: SheetHeight 700,
             ' length 20, shift 0 gives 340.
-            CutOriginY = SettingsFileWriter.ThresholdX / 2 - CutLengthY / 2 + Form_Glowna.DI_Y_Nieparzysta.Value
+            CutOriginY = SettingsFileWriter.SheetHeight / 2 - CutLengthY / 2 + Form_Glowna.DI_Y_Nieparzysta.Value
 
             If Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And Znaczniki_Paski.SB_PasekNaDole.Value = True Then
                 ' Only half the bar width and offset is applied, which keeps the mark centred in
                 ' the space the bar leaves.
-                CutOriginY = CutOriginY - (SettingsFileWriter.DampingFactor + Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value) / 2
+                CutOriginY = CutOriginY - (SettingsFileWriter.StripWidth + Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value) / 2
             End If
             If Form_Glowna.ButtonX_ZnacznikiPaski.Checked = True And Znaczniki_Paski.SB_PasekNaGorze.Value = True Then
-                CutOriginY = CutOriginY + (SettingsFileWriter.DampingFactor + Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value) / 2
+                CutOriginY = CutOriginY + (SettingsFileWriter.StripWidth + Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value) / 2
             End If
 
         End If

@@ -83,16 +83,16 @@ Partial Public Class Form_PasekWykonaj
             If Not Znaczniki_UCHIDA.UCHIDA_1el_SB_H2_value(SettingsFileWriter.ActiveSetNumber) Then
                 CutLengthX = Znaczniki_UCHIDA.UCHIDA_1el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
                 If Znaczniki_UCHIDA.UCHIDA_1el_DI_H1_ml(SettingsFileWriter.ActiveSetNumber) Then
-                    ' The position is measured back from ThresholdY, and the mark length is
+                    ' The position is measured back from SheetWidth, and the mark length is
                     ' subtracted so the mark ends at that point.
-                    CutOriginX = SettingsFileWriter.ThresholdY - (CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - ImpositionHelper.LeftGutterMm) / 2 - ImpositionHelper.MarkBandSide - Spad - CutLengthX
+                    CutOriginX = SettingsFileWriter.SheetWidth - (CSng(Form_Glowna.NUD_RPapieru_Szer_Cyfra.Value) - ImpositionHelper.LeftGutterMm) / 2 - ImpositionHelper.MarkBandSide - Spad - CutLengthX
 
                     If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked Then CutOriginX = CutOriginX - CSng(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
 
                 End If
 
                 If Not Znaczniki_UCHIDA.UCHIDA_1el_DI_H1_ml(SettingsFileWriter.ActiveSetNumber) Then
-                    CutOriginX = SettingsFileWriter.ThresholdY - Znaczniki_UCHIDA.UCHIDA_1el_DI_H1_value(SettingsFileWriter.ActiveSetNumber) - Znaczniki_UCHIDA.UCHIDA_1el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
+                    CutOriginX = SettingsFileWriter.SheetWidth - Znaczniki_UCHIDA.UCHIDA_1el_DI_H1_value(SettingsFileWriter.ActiveSetNumber) - Znaczniki_UCHIDA.UCHIDA_1el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
                 End If
                 CutLengthX = Znaczniki_UCHIDA.UCHIDA_1el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
             End If
@@ -100,9 +100,9 @@ Partial Public Class Form_PasekWykonaj
         Else
             '1el centrowany To calosc jeden znacznik A-B-C
             CutLengthX = Znaczniki_UCHIDA.UCHIDA_1el_DI_H_value(SettingsFileWriter.ActiveSetNumber)
-            ' With ThresholdY 320 and a mark length of 100, the origin is 110 before the odd-page
+            ' With SheetWidth 320 and a mark length of 100, the origin is 110 before the odd-page
             ' offset.
-            CutOriginX = SettingsFileWriter.ThresholdY / 2 - CutLengthX / 2 + CSng(Form_Glowna.DI_X_Nieparzysta.Value)
+            CutOriginX = SettingsFileWriter.SheetWidth / 2 - CutLengthX / 2 + CSng(Form_Glowna.DI_X_Nieparzysta.Value)
         End If
         ' The horizontal mark values are taken here, before Spad is switched to the vertical
         ' spacing below.
@@ -125,7 +125,7 @@ Partial Public Class Form_PasekWykonaj
             ' When the bottom control strip is on, its width and its offset are also taken off so
             ' the mark stays clear of the strip.
             If Form_Glowna.ButtonX_ZnacznikiPaski.Checked And Znaczniki_Paski.SB_PasekNaDole.Value Then
-                CutLengthY = CutLengthY - SettingsFileWriter.DampingFactor - CSng(Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value)
+                CutLengthY = CutLengthY - SettingsFileWriter.StripWidth - CSng(Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value)
             End If
 
         End If
@@ -142,7 +142,7 @@ Partial Public Class Form_PasekWykonaj
             If Form_Glowna.ButtonX_ZnacznikiMarginesy.Checked Then CutOriginY = CutOriginY - CSng(Znaczniki_Marginesy.nud_OdstepDodatkowy.Value)
 
             If Form_Glowna.ButtonX_ZnacznikiPaski.Checked And Znaczniki_Paski.SB_PasekNaDole.Value Then
-                CutOriginY = CutOriginY - SettingsFileWriter.DampingFactor - CSng(Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value)
+                CutOriginY = CutOriginY - SettingsFileWriter.StripWidth - CSng(Znaczniki_Paski.nud_OdsuniecieBrodzikow.Value)
             End If
         End If
 

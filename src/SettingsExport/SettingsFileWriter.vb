@@ -10,10 +10,10 @@ Partial Module SettingsFileWriter
 
     Public Counter As Integer
 
-    Public ColorMatrixA(1, 1) As Single
-    Public ColorMatrixB(1, 1) As Single
-    Public ColorMatrixC(1, 1) As Single
-    Public ColorMatrixD(1, 1) As Single
+    Public ColumnStartX(1, 1) As Single
+    Public ColumnStepX(1, 1) As Single
+    Public RowStartY(1, 1) As Single
+    Public RowStepY(1, 1) As Single
 
     Public Function ShowFormDialog(ByVal promptForm As Form, ByVal callerForm As Form) As DialogResult
         SizeSourceForm = callerForm
@@ -61,7 +61,7 @@ Partial Module SettingsFileWriter
     ' The spot ink names of the strip colours, as LoadStripSettings stores them.
     Public ReadOnly Property SpotNames() As String()
         Get
-            Return TextValues
+            Return StripSpotNames
         End Get
     End Property
     ' Top margins of the odd and even side, set by ImpositionHelper.
@@ -70,8 +70,8 @@ Partial Module SettingsFileWriter
     Public ItemCount As Integer
     Public UiCulture As System.Globalization.CultureInfo
     Public IsLoaded As Boolean
-    Public ThresholdX As Single
-    Public ThresholdY As Single
+    Public SheetHeight As Single
+    Public SheetWidth As Single
     Public ExtraValue As Integer
     Public Padding As Integer
     Public MinValue As Integer = 0
@@ -89,20 +89,20 @@ Partial Module SettingsFileWriter
     Public Acceleration As Single = 0
     Public Velocity As Single = 0
 
-    Public FirstIntRow(12) As Integer
+    Public StripCyan(12) As Integer
 
-    Public SecondIntRow(12) As Integer
-    Public GroupCIndices(12) As Integer
-    Public FourthIntRow(12) As Integer
-    Public CheckFlags(12) As Boolean
-    Public TextValues(12) As String
-    Public ByteValues(12) As Byte
+    Public StripMagenta(12) As Integer
+    Public StripYellow(12) As Integer
+    Public StripBlack(12) As Integer
+    Public StripIsSpot(12) As Boolean
+    Public StripSpotNames(12) As String
+    Public StripTint(12) As Byte
     Public PaperSizes As New SortedDictionary(Of String, String)
     Public ColorDefinitions As New SortedDictionary(Of String, String)
     Public ResourceMap As New SortedDictionary(Of String, String)
 
     Public ActivationKey As String = ""
-    Public RetryLimit As Integer
+    Public BindingKind As Integer
 
 
     Public IsRegistered As Boolean = False
@@ -125,15 +125,15 @@ Partial Module SettingsFileWriter
     Public CharSpacing As Single = 0
     Public DetailLevel As String
 
-    Public GlowRadius As Single = 0
-    Public ShadowOffset As Single = 0
+    Public OddPageLeftMargin As Single = 0
+    Public OddPageRightMargin As Single = 0
     Public BlurRadius As Single = 0
-    Public CornerRadius As Single = 0
-    Public DelaySeconds As Single = 0
-    Public TimeoutSeconds As Single = 0
+    Public OddPageBottomMargin As Single = 0
+    Public EvenPageLeftMargin As Single = 0
+    Public EvenPageRightMargin As Single = 0
     Public DurationSeconds As Single = 0
-    Public EasingFactor As Single = 0
-    Public DampingFactor As Single = 0
+    Public EvenPageBottomMargin As Single = 0
+    Public StripWidth As Single = 0
 
     Public ButtonLabels(0, 4) As String
 
