@@ -5,7 +5,7 @@ Namespace Impozycjoner
 Partial Public Class Form_Glowna
     Inherits Office2007RibbonForm
 
-    Private Sub OnFineZoomOutClick(sender As Object, e As EventArgs) Handles btn_ViewerFit_I.Click, btn_ViewerFit_M.Click
+    Private Sub OnFitPageClick(sender As Object, e As EventArgs) Handles btn_ViewerFit_I.Click, btn_ViewerFit_M.Click
         If sender.name = "btn_ViewerFit_I" Then
             ' Every zoom action first unchecks the magnifier and work-mode buttons and returns
             ' both viewers to no interactive mode with the default cursor. Only Viewer1 is then
@@ -37,7 +37,7 @@ Partial Public Class Form_Glowna
         End If
     End Sub
 
-    Private Sub OnFitPageClick(sender As Object, e As EventArgs) Handles btn_ViewerSzerokosc_I.Click, btn_ViewerSzerokosc_M.Click
+    Private Sub OnFitWidthClick(sender As Object, e As EventArgs) Handles btn_ViewerSzerokosc_I.Click, btn_ViewerSzerokosc_M.Click
         If sender.name = "btn_ViewerSzerokosc_I" Then
             btn_Lupka_I.Checked = False
             btn_WorkMode_I.Checked = False
@@ -58,7 +58,7 @@ Partial Public Class Form_Glowna
         End If
     End Sub
 
-    Private Sub OnFitWidthClick(sender As Object, e As EventArgs) Handles btn_ViewerWysokosc_I.Click, btn_ViewerWysokosc_M.Click
+    Private Sub OnFitHeightClick(sender As Object, e As EventArgs) Handles btn_ViewerWysokosc_I.Click, btn_ViewerWysokosc_M.Click
         If sender.name = "btn_ViewerWysokosc_I" Then
             btn_Lupka_I.Checked = False
             btn_WorkMode_I.Checked = False

@@ -205,7 +205,7 @@ Partial Public Class Form_Glowna
         End If
     End Sub
 
-    Private Sub RedrawAfterToggleA(ByVal sender As Object, ByVal e As System.EventArgs) Handles NUD_RPapieru_Szer_Cyfra.ValueChanged
+    Private Sub RedrawOnDigitalPaperWidthChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NUD_RPapieru_Szer_Cyfra.ValueChanged
         ' Redraws only while the flag is down, so changes made by other handlers under the flag
         ' are skipped here.
         If ImpositionHelper.OutputIsPdf And ImpositionHelper.UseSpotColors = False Then
@@ -217,7 +217,7 @@ Partial Public Class Form_Glowna
         End If
     End Sub
 
-    Private Sub RedrawAfterToggleB(ByVal sender As Object, ByVal e As System.EventArgs) Handles NUD_RPapieru_Wys_Cyfra.ValueChanged
+    Private Sub RedrawOnDigitalPaperHeightChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NUD_RPapieru_Wys_Cyfra.ValueChanged
         If ImpositionHelper.OutputIsPdf And ImpositionHelper.UseSpotColors = False Then
             ImpositionHelper.UseSpotColors = True
             ImpositionHelper.UseSpotColors = False
@@ -252,19 +252,19 @@ Partial Public Class Form_Glowna
 
     End Sub
 
-    Private Sub RedrawOnPlateOffsetChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChB_PasekKontrolnyPlyty_I.ValueChanged
+    Private Sub RedrawOnPlateControlStripChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChB_PasekKontrolnyPlyty_I.ValueChanged
         rysuj_ctp()
     End Sub
 
-    Private Sub RedrawOnPaperOffsetChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChB_CentrujOsPozioma_I.ValueChanged
+    Private Sub RedrawOnHorizontalCentringChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChB_CentrujOsPozioma_I.ValueChanged
         rysuj_ctp()
     End Sub
 
-    Private Sub RedrawOnMarginChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles sb_OsiePapieru.ValueChanged
+    Private Sub RedrawOnPaperAxesChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles sb_OsiePapieru.ValueChanged
         rysuj_ctp()
     End Sub
 
-    Private Sub RedrawAfterToggleC(ByVal sender As Object, ByVal e As System.EventArgs) Handles DI_X_Parzysta.ValueChanged
+    Private Sub RedrawOnEvenOffsetXChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DI_X_Parzysta.ValueChanged
         If ImpositionHelper.OutputIsPdf And ImpositionHelper.UseSpotColors = False Then
             ImpositionHelper.UseSpotColors = True
 
@@ -274,7 +274,7 @@ Partial Public Class Form_Glowna
         End If
     End Sub
 
-    Private Sub RedrawAfterToggleD(ByVal sender As Object, ByVal e As System.EventArgs) Handles DI_Y_Parzysta.ValueChanged
+    Private Sub RedrawOnEvenOffsetYChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DI_Y_Parzysta.ValueChanged
         If ImpositionHelper.OutputIsPdf And ImpositionHelper.UseSpotColors = False Then
             ImpositionHelper.UseSpotColors = True
             ImpositionHelper.UseSpotColors = False
@@ -343,7 +343,7 @@ Partial Public Class Form_Glowna
 
     End Sub
 
-    Private Sub OnIdleTick(ByVal sender As Object, ByVal e As System.EventArgs) Handles GP_PrzesuniecieParzystej_I.EnabledChanged
+    Private Sub OnEvenOffsetPanelEnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GP_PrzesuniecieParzystej_I.EnabledChanged
 
     End Sub
 
@@ -389,7 +389,7 @@ Partial Public Class Form_Glowna
         End If
     End Sub
 #End Region
-    Private Sub RedrawAfterToggleE(ByVal sender As Object, ByVal e As System.EventArgs) Handles DI_X_Nieparzysta.ValueChanged
+    Private Sub RedrawOnOddOffsetXChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DI_X_Nieparzysta.ValueChanged
         If ImpositionHelper.OutputIsPdf And ImpositionHelper.UseSpotColors = False Then
             ImpositionHelper.UseSpotColors = True
             ImpositionHelper.UseSpotColors = False
@@ -398,7 +398,7 @@ Partial Public Class Form_Glowna
         End If
     End Sub
 
-    Private Sub RedrawAfterToggleF(ByVal sender As Object, ByVal e As System.EventArgs) Handles DI_Y_Nieparzysta.ValueChanged
+    Private Sub RedrawOnOddOffsetYChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DI_Y_Nieparzysta.ValueChanged
         If ImpositionHelper.OutputIsPdf And ImpositionHelper.UseSpotColors = False Then
             ImpositionHelper.UseSpotColors = True
             ImpositionHelper.UseSpotColors = False
@@ -407,15 +407,15 @@ Partial Public Class Form_Glowna
         End If
     End Sub
 
-    Private Sub RedrawOnCentreChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RB_MakietaNajwyzej.ValueChanged
+    Private Sub RedrawOnMockupOnTopChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RB_MakietaNajwyzej.ValueChanged
         rysuj_ctp()
     End Sub
 
-    Private Sub RedrawOnGuideChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CB_template_cyfra.SelectedIndexChanged
+    Private Sub RedrawOnTemplateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CB_template_cyfra.SelectedIndexChanged
         rysuj_ctp()
     End Sub
 
-    Private Sub RedrawOnSpacingChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RB_MakietaCyfraNajwyzej.ValueChanged
+    Private Sub RedrawOnDigitalMockupOnTopChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RB_MakietaCyfraNajwyzej.ValueChanged
         rysuj_ctp()
     End Sub
 

@@ -370,7 +370,7 @@ Partial Public Class Form_Glowna
     ''' This locks every position on the usage grid for the chosen page and copies each one's cut
     ''' placement from the active sheet column to all sheet columns.
     ''' </summary>
-    Private Sub FillSelectedCells(ByVal s As System.Object, ByVal e As System.EventArgs) Handles item_ZablokujWszystkieUzytki.Click
+    Private Sub LockAllCells(ByVal s As System.Object, ByVal e As System.EventArgs) Handles item_ZablokujWszystkieUzytki.Click
         Dim lkol As Int32 = ImpositionHelper.ActiveSheetColumn
         Dim lwier As Int32 = ImpositionHelper.UsageRows
         Dim wchody As Integer
@@ -404,7 +404,7 @@ Partial Public Class Form_Glowna
     ''' <summary>
     ''' This only unlocks positions. Cut placements copied when the positions were locked are kept.
     ''' </summary>
-    Private Sub ClearCells(ByVal s As System.Object, ByVal e As System.EventArgs) Handles item_OdblokujWszystkieUzytki.Click
+    Private Sub UnlockAllCells(ByVal s As System.Object, ByVal e As System.EventArgs) Handles item_OdblokujWszystkieUzytki.Click
         Dim lwier As Int32 = ImpositionHelper.UsageRows
         ImpositionHelper.PageIndexA = 1
         Do While ImpositionHelper.PageIndexA <= lwier

@@ -130,7 +130,7 @@ Partial Public Class Form_Glowna
     ''' Each writer runs for both values of its flag, and every file is written for the same set,
     ''' My.Settings.Zestaw.
     ''' </summary>
-    Private Sub ToggleZestawOptions(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Zapisz.Click
+    Private Sub SaveAllMarkSettings(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Zapisz.Click
 
 
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
@@ -193,11 +193,11 @@ Partial Public Class Form_Glowna
         ProgressBar.Width = Bar2.Width
     End Sub
 
-    Private Sub RedrawCtpOnResize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CB_template_I.SelectedIndexChanged
+    Private Sub RedrawCtpOnTemplateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CB_template_I.SelectedIndexChanged
         rysuj_ctp()
     End Sub
 
-    Private Sub RedrawCtpOnLayout(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SB_ZMBNP_na13_I.ValueChanged
+    Private Sub RedrawCtpOnZMBNPChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SB_ZMBNP_na13_I.ValueChanged
         rysuj_ctp()
     End Sub
 
@@ -338,11 +338,11 @@ Partial Public Class Form_Glowna
 
     End Sub
 
-    Private Sub RunCtpStepOne(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZapiszWstegaImpo.Click
+    Private Sub SaveImpoLayout(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZapiszWstegaImpo.Click
         SettingsExport.SettingsFileWriter.SaveRotationSettings()
     End Sub
 
-    Private Sub RunCtpStepTwo(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZapiszWstegaMulti.Click
+    Private Sub SaveMultiLayout(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZapiszWstegaMulti.Click
         SettingsExport.SettingsFileWriter.SaveSettingsFile()
     End Sub
 
@@ -417,7 +417,7 @@ Partial Public Class Form_Glowna
 
     End Sub
 
-    Private Sub RedrawCtpOnPaint(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sb_PoleZadruku_ZMB.ValueChanged, sb_RozmiarPlyty_ZMB.ValueChanged, sb_RozmiarPapieru_ZMB.ValueChanged, sb_PoleZadrukuChwyt_ZMB.ValueChanged, sb_RozmiarMakiety_ZMB.ValueChanged, sb_RozmiarPapieruChwyt_ZMB.ValueChanged
+    Private Sub RedrawCtpOnZMBChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sb_PoleZadruku_ZMB.ValueChanged, sb_RozmiarPlyty_ZMB.ValueChanged, sb_RozmiarPapieru_ZMB.ValueChanged, sb_PoleZadrukuChwyt_ZMB.ValueChanged, sb_RozmiarMakiety_ZMB.ValueChanged, sb_RozmiarPapieruChwyt_ZMB.ValueChanged
         rysuj_ctp()
     End Sub
 
