@@ -117,7 +117,7 @@ Partial Public Class Form_Glowna
             If RibbonTabItem_IMPOZYCJONER.Visible Then
                 RibbonTabItem_IMPOZYCJONER.RaiseClick()
 
-                ' OnTableSelectionChanged compares CurrentOpenMode with this same lookup to choose
+                ' SetUsageSizeFromRow compares CurrentOpenMode with this same lookup to choose
                 ' which netto boxes to fill.
                 SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850)
 
@@ -289,7 +289,7 @@ Partial Public Class Form_Glowna
     ''' tabela needs a current cell. A value outside a box's Minimum or Maximum makes NumericUpDown
     ''' throw.
     ''' </summary>
-    Private Sub OnTableSelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Ustaw_parametry_uzytka.Click
+    Private Sub SetUsageSizeFromRow(ByVal sender As Object, ByVal e As EventArgs) Handles Ustaw_parametry_uzytka.Click
         If SettingsFileWriter.CurrentOpenMode = Resources2.StringTable.LookupText(104850) Then
             NUD_HNetto_i.Value = tabela.Item(3, tabela.CurrentCell.RowIndex).Value
             NUD_VNetto_i.Value = tabela.Item(4, tabela.CurrentCell.RowIndex).Value
@@ -305,7 +305,7 @@ Partial Public Class Form_Glowna
     ''' This builds the partial signature for template 0. UseSpotColors is True only during
     ''' generation and is cleared on both exits.
     ''' </summary>
-    Private Sub GeneratePartialFeeFirst(ByVal sender As Object, ByVal e As EventArgs) Handles ImpozycjaCzastkowa0.Click
+    Private Sub GeneratePartialSignatureFirst(ByVal sender As Object, ByVal e As EventArgs) Handles ImpozycjaCzastkowa0.Click
         ImpositionHelper.SelectedTemplateIndex = 0
         ImpositionHelper.UseSpotColors = True
         Cursor.Current = Cursors.WaitCursor
@@ -324,7 +324,7 @@ Partial Public Class Form_Glowna
     ''' <summary>
     ''' This is the same sequence as template 0, using template 1.
     ''' </summary>
-    Private Sub GeneratePartialFeeSecond(ByVal sender As Object, ByVal e As EventArgs) Handles ImpozycjaCzastkowa1.Click
+    Private Sub GeneratePartialSignatureSecond(ByVal sender As Object, ByVal e As EventArgs) Handles ImpozycjaCzastkowa1.Click
         ImpositionHelper.SelectedTemplateIndex = 1
         ImpositionHelper.UseSpotColors = True
         Cursor.Current = Cursors.WaitCursor
@@ -341,7 +341,7 @@ Partial Public Class Form_Glowna
     ''' <summary>
     ''' This is the same sequence as template 0, using template 2.
     ''' </summary>
-    Private Sub GeneratePartialFeeThird(ByVal sender As Object, ByVal e As EventArgs) Handles ImpozycjaCzastkowa2.Click
+    Private Sub GeneratePartialSignatureThird(ByVal sender As Object, ByVal e As EventArgs) Handles ImpozycjaCzastkowa2.Click
         ImpositionHelper.SelectedTemplateIndex = 2
         ImpositionHelper.UseSpotColors = True
         Cursor.Current = Cursors.WaitCursor

@@ -24,7 +24,7 @@ Partial Public Class Form_Glowna
     ''' Shared handler for the five pages-per-sheet buttons; here e is the sender and i the event
     ''' arguments.
     ''' </summary>
-    Private Sub ApplyInitialState(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonX_2.Click, ButtonX_4.Click, ButtonX_8.Click, ButtonX_12.Click, ButtonX_16.Click
+    Private Sub OnPagesPerSheetClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonX_2.Click, ButtonX_4.Click, ButtonX_8.Click, ButtonX_12.Click, ButtonX_16.Click
         Dim schowaj As Integer = SplitContainer_ArkuszeM.SplitterDistance
         ' The preview panel stays hidden unless the page count validates further down, where it is
         ' shown again.
@@ -214,7 +214,7 @@ Partial Public Class Form_Glowna
 
     End Sub
 
-    Private Sub OnEqualDropsCheckChanged(ByVal sender As Object, ByVal e As DevComponents.DotNetBar.CheckBoxChangeEventArgs) Handles ChB_SpadyRowne_m.CheckedChanged
+    Private Sub OnEqualBleedsCheckChanged(ByVal sender As Object, ByVal e As DevComponents.DotNetBar.CheckBoxChangeEventArgs) Handles ChB_SpadyRowne_m.CheckedChanged
         ' Top and bottom bleeds copy the Sz value only at the moment the box is checked, and they
         ' are locked so they cannot drift apart by hand.
         If ChB_SpadyRowne_m.Checked = True Then

@@ -66,7 +66,7 @@ Partial Class Form_Glowna
     ''' With equal bleeds, the left bleed is the single source, and the top, bottom and right inputs
     ''' are locked to it. Nothing here changes in single-cut mode.
     ''' </summary>
-    Private Sub HandleEqualFallsChanged(sender As Object, e As DevComponents.DotNetBar.CheckBoxChangeEventArgs) Handles ChB_SpadyRowne_i.CheckedChanged
+    Private Sub HandleEqualBleedsChanged(sender As Object, e As DevComponents.DotNetBar.CheckBoxChangeEventArgs) Handles ChB_SpadyRowne_i.CheckedChanged
         If Imposition.ImpositionHelper.SingleCutMode = False Then
 
             If ChB_SpadyRowne_i.Checked Then
@@ -101,7 +101,7 @@ Partial Class Form_Glowna
     ''' ValueChanged handlers skip the redraw, so the plate is redrawn once below instead of three
     ''' times.
     ''' </summary>
-    Private Sub SyncEqualFallsValues(sender As Object, e As System.EventArgs) Handles NUD_Sl_i.ValueChanged
+    Private Sub SyncEqualBleedsValues(sender As Object, e As System.EventArgs) Handles NUD_Sl_i.ValueChanged
         If ChB_SpadyRowne_i.Checked Then
             SettingsExport.SettingsFileWriter.IsRegistered = True
             NUD_Sg_i.Value = NUD_Sl_i.Value

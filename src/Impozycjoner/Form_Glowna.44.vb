@@ -286,7 +286,7 @@ Partial Public Class Form_Glowna
         zmiana_kolorow = False
         rysuj_ctp()
     End Sub
-    Private Sub OnSpacingCheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NUD_Sz_m.ValueChanged
+    Private Sub SyncEqualBleedsValuesM(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NUD_Sz_m.ValueChanged
         ' When equal bleeds are on, Sz is copied to Sg and Sd and those two are locked. Their own
         ' handlers skip work while the box is checked, so only this handler recalculates.
         If ChB_SpadyRowne_m.Checked Then

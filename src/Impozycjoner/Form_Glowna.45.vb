@@ -23,7 +23,7 @@ Partial Public Class Form_Glowna
         Przenumeruj()
     End Sub
 
-    Private Sub OpenIncompleteContributionsForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_PolozenieSkladkiNiepelnej.Click
+    Private Sub OpenIncompleteSignaturesForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_PolozenieSkladkiNiepelnej.Click
         SettingsFileWriter.ShowFormDialog(Form_NiepelneSkladki, Me)
         SettingsFileWriter.ClearMarkedRows()
 
