@@ -9,7 +9,7 @@ Namespace Impozycjoner
 Partial Public Class Form_Glowna
     Inherits Office2007RibbonForm
 
-    Private Sub OnMainFormLoad2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX_Jednostronny.Click, ButtonX_DwustronnyNiepelnyC.Click, ButtonX_DwustronnyNiepelnyB.Click, ButtonX_DwustronnyPelnyB.Click, ButtonX_DwustronnyPelnyC.Click
+    Private Sub OnLayoutModeClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX_Jednostronny.Click, ButtonX_DwustronnyNiepelnyC.Click, ButtonX_DwustronnyNiepelnyB.Click, ButtonX_DwustronnyPelnyB.Click, ButtonX_DwustronnyPelnyC.Click
         Dim j As Int32
         ' The viewers stay hidden while modes and layout are recalculated and are shown again at
         ' the end.
@@ -132,7 +132,7 @@ Partial Public Class Form_Glowna
         End If
         sc_VieweryI.Visible = True
     End Sub
-    Private Sub OnSendKeysClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NUD_Sd_m.GotFocus, NUD_Sg_m.GotFocus, NUD_Sw_m.GotFocus, NUD_Sz_m.GotFocus, NUD_Sl_i.GotFocus, NUD_Sp_i.GotFocus, NUD_Sg_i.GotFocus, NUD_Sd_i.GotFocus, NUD_RPlyty_Wys_I.GotFocus, NUD_RPlyty_Szer_I.GotFocus, NUD_RPapieru_Szer_I.GotFocus, NUD_RPapieru_Wys_I.GotFocus, NUD_Lapki_I.GotFocus, NUD_MarginesDolny_I.GotFocus, nud_OstatniaScinka.GotFocus, DI_X_Nieparzysta.GotFocus, DI_Y_Nieparzysta.GotFocus, DI_X_Parzysta.GotFocus, DI_Y_Parzysta.GotFocus, NUD_RPapieru_Wys_Cyfra.GotFocus, NUD_RPapieru_Szer_Cyfra.GotFocus
+    Private Sub OnSendKeysGotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NUD_Sd_m.GotFocus, NUD_Sg_m.GotFocus, NUD_Sw_m.GotFocus, NUD_Sz_m.GotFocus, NUD_Sl_i.GotFocus, NUD_Sp_i.GotFocus, NUD_Sg_i.GotFocus, NUD_Sd_i.GotFocus, NUD_RPlyty_Wys_I.GotFocus, NUD_RPlyty_Szer_I.GotFocus, NUD_RPapieru_Szer_I.GotFocus, NUD_RPapieru_Wys_I.GotFocus, NUD_Lapki_I.GotFocus, NUD_MarginesDolny_I.GotFocus, nud_OstatniaScinka.GotFocus, DI_X_Nieparzysta.GotFocus, DI_Y_Nieparzysta.GotFocus, DI_X_Parzysta.GotFocus, DI_Y_Parzysta.GotFocus, NUD_RPapieru_Wys_Cyfra.GotFocus, NUD_RPapieru_Szer_Cyfra.GotFocus
         ' Every GotFocus and MouseClick on these inputs sends an Enter keystroke to the active
         ' window.
         SendKeys.Send("{ENTER}")

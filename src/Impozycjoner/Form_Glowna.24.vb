@@ -16,7 +16,7 @@ Partial Public Class Form_Glowna
     ''' Clears the marks over the selected block of cells on page wybrana_strona. The summary,
     ''' renumbering and redraw at the end run even when nothing is selected.
     ''' </summary>
-    Private Sub ResetSelectionRange(sender As System.Object, e As System.EventArgs) Handles Item_Wyczysc_uzytek.Click
+    Private Sub ClearSelectionValues(sender As System.Object, e As System.EventArgs) Handles Item_Wyczysc_uzytek.Click
         ' A corner of 0 or less means no selection, so no cell is touched.
         If wybrana_kolumna >= 1 And wybrany_wiersz >= 1 And wybrana_kolumna_DOWN >= 1 And wybrany_wiersz_DOWN >= 1 Then
             Dim i As Integer = 0

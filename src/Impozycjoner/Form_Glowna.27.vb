@@ -283,7 +283,7 @@ Partial Public Class Form_Glowna
     ''' <summary>
     ''' This button and ButtonItem3 both open the same file browse.
     ''' </summary>
-    Private Sub RefreshPageData(sender As System.Object, e As System.EventArgs) Handles Button_WczytajPDF.Click
+    Private Sub LoadPdfFilesClick(sender As System.Object, e As System.EventArgs) Handles Button_WczytajPDF.Click
         SettingsExport.SettingsFileWriter.BrowseFiles()
     End Sub
 #End Region
@@ -295,7 +295,7 @@ Partial Public Class Form_Glowna
 #End Region
 
 #Region "ButtonItem3_Click"
-    Private Sub ReloadPageData(sender As System.Object, e As System.EventArgs) Handles ButtonItem3.Click
+    Private Sub LoadPdfFilesClick2(sender As System.Object, e As System.EventArgs) Handles ButtonItem3.Click
         SettingsExport.SettingsFileWriter.BrowseFiles()
     End Sub
 #End Region

@@ -172,7 +172,7 @@ Partial Public Class Form_Glowna
         SettingsFileWriter.ShowFormDialog(My.Forms.Form_OProgramie, Me)
     End Sub
 
-    Private Sub OpenStartupFolderOrHelp(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_OtworzMyImpozycjoner.Click
+    Private Sub OpenMyImpozycjonerFolders(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_OtworzMyImpozycjoner.Click
         ' When highlighted, the startup folder opens and then BasePath opens too, so two windows
         ' appear. Otherwise only BasePath opens.
         If GridLabelModule.IsHighlighted Then System.Diagnostics.Process.Start(Application.StartupPath)

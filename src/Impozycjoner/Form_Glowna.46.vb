@@ -5,7 +5,7 @@ Namespace Impozycjoner
 Partial Public Class Form_Glowna
     Inherits DevComponents.DotNetBar.Office2007RibbonForm
 
-    Private Sub SaveFileList(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWykonajSzablon.Click
+    Private Sub RunTemplateImposition(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWykonajSzablon.Click
 
         ' If RowCount equals LastIndex, StepValue is 0 and the handler ends before the integer
         ' division below.

@@ -12,7 +12,7 @@ Partial Public Class Form_Glowna
     Private ReadOnly col_Id_Pozycji As String = Resources2.StringTable.LookupText(110510)
     Private ReadOnly col_Rodzaj_wydruku As String = Resources2.StringTable.LookupText(60008)
 
-    Private Sub OnGridKeyDown(sender As Object, e As EventArgs) Handles btn_PrzerzucDoPoprzedniej_Wew.Click, btn_PrzerzucDoPoprzedniej_Zew.Click, btn_PrzerzucDoNastepnej_Wew.Click, btn_PrzerzucDoNastepnej_Zew.Click
+    Private Sub OnMovePagesToAdjacentSectionClick(sender As Object, e As EventArgs) Handles btn_PrzerzucDoPoprzedniej_Wew.Click, btn_PrzerzucDoPoprzedniej_Zew.Click, btn_PrzerzucDoNastepnej_Wew.Click, btn_PrzerzucDoNastepnej_Zew.Click
 
 
         ' ReverseOrder stays off while the sections are rebuilt and exported, and is set back to

@@ -180,7 +180,7 @@ Partial Public Class Form_Glowna
         Przenumeruj() : rysuj_ctp()
 
     End Sub
-    Private Sub SelectCurrentSheetAndRefresh(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_KompletRight.Click
+    Private Sub SelectNextSheetAndRefresh(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_KompletRight.Click
         DGW_Arkusze.CurrentCell = DGW_Arkusze.Item(ImpositionHelper.ActiveSheetColumn, 0)
         If Not ImpositionHelper.OutputIsPdf Then Exit Sub
 
@@ -191,7 +191,7 @@ Partial Public Class Form_Glowna
     Private Sub OpenDuplicatorTool(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem9.Click
         SettingsFileWriter.ShowFormDialog(My.Forms.Dodatkowe_Powielacz, Me)
     End Sub
-    Private Sub OnTableMouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ButtonX_ZnacznikiWycinarek.MouseUp
+    Private Sub WycinarekMarkClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ButtonX_ZnacznikiWycinarek.MouseUp
         If e.Button = MouseButtons.Left Then
             ' Left click opens the marks dialog and then mirrors the switch's value on the button.
             SettingsFileWriter.ShowFormDialog(My.Forms.Znaczniki_UCHIDA, Me)

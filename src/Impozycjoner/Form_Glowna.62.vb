@@ -104,7 +104,7 @@ Partial Public Class Form_Glowna
     ''' <summary>
     ''' Clears the usage at the selected cell. The helper takes the column before the row.
     ''' </summary>
-    Private Sub ClearFileListValues(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Item_Wyczysc_uzytekKreator.Click
+    Private Sub ClearSelectedWizardUsage(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Item_Wyczysc_uzytekKreator.Click
 
 
         Czyszczenie_uzytka_kreator(Imposition.ImpositionHelper.CountC, wybrana_kolumna, wybrany_wiersz, LabelGridLayout.GridLabelModule.SelectedIndex)
