@@ -21,8 +21,7 @@ Partial Public Class Form_Glowna
 
 
     ''' <summary>
-    ''' Shared handler for the five pages-per-sheet buttons; here e is the sender and i the event
-    ''' arguments.
+    ''' Shared handler for the five pages-per-sheet buttons.
     ''' </summary>
     Private Sub OnPagesPerSheetClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonX_2.Click, ButtonX_4.Click, ButtonX_8.Click, ButtonX_12.Click, ButtonX_16.Click
         Dim schowaj As Integer = SplitContainer_ArkuszeM.SplitterDistance

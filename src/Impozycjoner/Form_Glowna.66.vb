@@ -16,9 +16,8 @@ Partial Public Class Form_Glowna
 #Region "menu główne"
 
     ''' <summary>
-    ''' The handler's parameter names are swapped: e is the clicked button, read late-bound through
-    ''' e.Name, and i is the event data. Only one of the two branches below runs because the two
-    ''' button names differ.
+    ''' The clicked button is read late-bound through sender.Name. Only one of the two branches below
+    ''' runs because the two button names differ.
     ''' </summary>
     Private Sub ExportViewerImages(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Zapisz_I.Click, btn_Zapisz_M.Click
 
