@@ -271,6 +271,29 @@ Public Class ToolTests
     End Sub
 
     <Fact>
+    Public Sub NakStary_GivesTheWindowBackWhenAnOutputFileIsTaken()
+        WithTool("Dodatkowe_NakStary",
+            Sub(t)
+                Dim d = Folder("nakstary"), src = MakePdf(d, "a.pdf", 100, 100, 100, 100)
+                Dim list = LoadPdf(MainWindow(), src), name = "wynik" & C(DefaultForm("Dodatkowe_Opcje"), "tb_Nakladacz").Text
+                Pick(t, "Button_O0", src)
+                C(t, "SB_Polacz").Value = True
+                ' The main window's list holds a file by the first sheet's name, then by the merged file's name, so
+                ' that step reports the file taken and the run stops there.
+                For Each taken In {name & Resources2.StringTable.LookupText(26952) & "1", name}
+                    list.Item(6, 0).Value = d & Resources2.StringTable.LookupText(10526) & taken & Resources2.StringTable.LookupText(10686)
+                    Seen.Clear()
+                    Expect(AnswerFile(Path.Combine(d, "wynik")))
+                    Job(d, Sub() Press(t, "ButtonX_Wykonaj"))
+                    Assert.Contains("txtProgram_probuje_utworzyc_plik", Dialogs())
+                    Assert.False(CType(C(t, "ProgressBar_Postep"), Control).Visible)
+                    Assert.Equal(Cursors.Default, t.Cursor)
+                    Assert.Same(C(t, "ButtonX_Anuluj"), t.CancelButton)
+                Next
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Powielacz_RepeatsOnlyPagesInRange()
         WithTool("Dodatkowe_Powielacz",
             Sub(t)

@@ -191,9 +191,9 @@ Partial Public Class Dodatkowe_NakStary
                 ' This retries until the output file can be created. If ImpositionHelper reports
                 ' the file as locked, the method stops, and sheets already written stay on disk.
                 Do Until ImpositionHelper.CanCreateOutputFile(System.IO.Path.GetDirectoryName(SciezkaPliku) & Resources2.StringTable.LookupText(10526) & System.IO.Path.GetFileNameWithoutExtension(SciezkaPliku) & SettingsFileWriter.PendingText & Resources2.StringTable.LookupText(26952) & s1 & Resources2.StringTable.LookupText(10686)) = True
-                    If ImpositionHelper.FileLocked = True Then ProgressBar_Postep.Visible = False : ProgressBar_Postep.Text = "" : ProgressBar_Postep.Value = 0 : Me.Cursor = Cursors.Default : Exit Sub
+                    If ImpositionHelper.FileLocked = True Then ProgressBar_Postep.Visible = False : ProgressBar_Postep.Text = "" : ProgressBar_Postep.Value = 0 : Me.Cursor = Cursors.Default : Me.CancelButton = ButtonX_Anuluj : Exit Sub
                 Loop
-                If ImpositionHelper.FileLocked = True Then ProgressBar_Postep.Visible = False : ProgressBar_Postep.Text = "" : ProgressBar_Postep.Value = 0 : Me.Cursor = Cursors.Default : Exit Sub
+                If ImpositionHelper.FileLocked = True Then ProgressBar_Postep.Visible = False : ProgressBar_Postep.Text = "" : ProgressBar_Postep.Value = 0 : Me.Cursor = Cursors.Default : Me.CancelButton = ButtonX_Anuluj : Exit Sub
 
                 dokument.Draw(System.IO.Path.GetDirectoryName(SciezkaPliku) & Resources2.StringTable.LookupText(10526) & System.IO.Path.GetFileNameWithoutExtension(SciezkaPliku) & SettingsFileWriter.PendingText & Resources2.StringTable.LookupText(26952) & s1 & Resources2.StringTable.LookupText(10686))
                 ' This must be the same path passed to Draw, because the merge and delete steps
@@ -227,9 +227,9 @@ Partial Public Class Dodatkowe_NakStary
                     End If
                 Next
                 Do Until ImpositionHelper.CanCreateOutputFile(SourceFilePath) = True
-                    If ImpositionHelper.FileLocked = True Then Exit Sub
+                    If ImpositionHelper.FileLocked = True Then ProgressBar_Postep.Visible = False : ProgressBar_Postep.Text = "" : ProgressBar_Postep.Value = 0 : Me.Cursor = Cursors.Default : Me.CancelButton = ButtonX_Anuluj : Exit Sub
                 Loop
-                If ImpositionHelper.FileLocked = True Then Exit Sub
+                If ImpositionHelper.FileLocked = True Then ProgressBar_Postep.Visible = False : ProgressBar_Postep.Text = "" : ProgressBar_Postep.Value = 0 : Me.Cursor = Cursors.Default : Me.CancelButton = ButtonX_Anuluj : Exit Sub
 
                 pdfMerger.Producer = My.Settings.docProducer : pdfMerger.Creator = My.Settings.docCreator
                 If Form_Opcje.TextBoxX_Autor.Text <> "" Then pdfMerger.Author = Form_Opcje.TextBoxX_Autor.Text Else pdfMerger.Author = System.IO.Path.GetFileName(SourceFilePath)
