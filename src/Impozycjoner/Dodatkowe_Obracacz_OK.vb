@@ -413,10 +413,9 @@ tutaj:
                     End Try
                 End If
             Next
-' The GoTo restarts the same test, so a lock alone does not leave this loop. It only ends once
-' CanCreateOutputFile returns True.
+' Repeats until the output file can be created; a lock leaves the loop for the branch below.
 tutaj4:     While Not ImpositionHelper.CanCreateOutputFile(Path.GetDirectoryName(sciezka_do_pliku) & "\" & Path.GetFileNameWithoutExtension(sciezka_do_pliku) & SettingsFileWriter.PendingText & ".pdf")
-                If ImpositionHelper.FileLocked Then GoTo tutaj4
+                If ImpositionHelper.FileLocked Then Exit While
             End While
             ' When the lock flag is still set, the merged file is not written. The folder is
             ' opened and the form closes, and the page files stay on disk.
