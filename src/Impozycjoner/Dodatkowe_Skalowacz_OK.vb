@@ -607,10 +607,10 @@ Public Class Dodatkowe_Skalowacz_OK
             Next
 
             ' Calls CanCreateOutputFile again and again with nothing in between until it returns
-            ' True. FileLocked is checked only afterwards.
+            ' True or reports a lock, which the check below handles.
             Do
 
-            Loop Until ImpositionHelper.CanCreateOutputFile(Path.GetDirectoryName(_plikZrodlowy) & "\" & Path.GetFileNameWithoutExtension(_plikZrodlowy) & SettingsFileWriter.PendingText & ".pdf") = True
+            Loop Until ImpositionHelper.CanCreateOutputFile(Path.GetDirectoryName(_plikZrodlowy) & "\" & Path.GetFileNameWithoutExtension(_plikZrodlowy) & SettingsFileWriter.PendingText & ".pdf") = True OrElse ImpositionHelper.FileLocked = True
 
             If ImpositionHelper.FileLocked = True Then
                 Process.Start(Path.GetDirectoryName(Path.GetDirectoryName(_plikZrodlowy) & "\" & Path.GetFileNameWithoutExtension(_plikZrodlowy) & SettingsFileWriter.PendingText & ".pdf"), Me.TopMost)
