@@ -258,6 +258,23 @@ Public Class ToolTests
     End Sub
 
     <Fact>
+    Public Sub Oczkowator2_PreviewsTheGrossFrameAsItWritesIt()
+        WithTool("Dodatkowe_Oczkowator2",
+            Sub(t)
+                Dim d = Folder("oczkowator-ramka"), src = MakePdf(d, "a.pdf", 500, 300)
+                Pick(t, "ButtonX_Otworz", src)
+                C(t, "nud_GruboscMarkera").Value = 2
+                C(t, "sb_RamkaBrutto").Value = True
+                ' The gross frame (its 1 mm line) is inset 2 mm on every side, in the preview as on the written page.
+                Dim frame = Function(f As String) Text.RegularExpressions.Regex.Match(Drawn(f), "[-\d.]+ [-\d.]+ cm\s+2\.835 w[^h]*h S").Value
+                Dim preview = frame(Path.Combine(SettingsExport.SettingsFileWriter.BasePath, "tmpPDF.pdf"))
+                Dim written = frame(Only(Job(d, Sub() Press(t, "ButtonX_Wykonaj"))))
+                Assert.NotEqual("", written)
+                Assert.Equal(written, preview)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Nakladacz_LaysTheOverlayOnEveryBasePage()
         WithTool("Dodatkowe_Nakladacz",
             Sub(t)

@@ -688,7 +688,7 @@ Namespace Impozycjoner
                 '--------------------ramka brutto----------------------------------------'
                 If sb_RamkaBrutto.Value = True Then
                     ' Solid frame in KOLOR_RN whose offset comes from nud_GruboscMarkera, in mm.
-                    strona.Elements.Add(New ceTe.DynamicPDF.PageElements.Rectangle(((Me.nud_GruboscMarkera.Value / 1) * 2.8346456692913384), ((Me.nud_GruboscMarkera.Value / 1) * 2.8346456692913384), _pageWidth - ((Me.nud_GruboscMarkera.Value / 1) * 2.8346456692913384), _pageHeight - ((Me.nud_GruboscMarkera.Value / 1) * 2.8346456692913384), KOLOR_RN, 2.8346457, ceTe.DynamicPDF.LineStyle.Solid))
+                    strona.Elements.Add(New ceTe.DynamicPDF.PageElements.Rectangle(((Me.nud_GruboscMarkera.Value / 1) * 2.8346456692913384), ((Me.nud_GruboscMarkera.Value / 1) * 2.8346456692913384), _pageWidth - ((Me.nud_GruboscMarkera.Value / 1) * 2 * 2.8346456692913384), _pageHeight - ((Me.nud_GruboscMarkera.Value / 1) * 2 * 2.8346456692913384), KOLOR_RN, 2.8346457, ceTe.DynamicPDF.LineStyle.Solid))
 
                 End If
 
