@@ -96,6 +96,15 @@ Public Class OptionsTests
     End Sub
 
     <Fact>
+    Public Sub ToolOptions_SuffixesKeepTheirLettersAndLoseTheListedSigns()
+        Run(Sub()
+                ' A suffix the tools' options save keeps its letters, y among them; signs such as < > | are taken out.
+                Dim opcje As Object = DefaultForm("Dodatkowe_Opcje")
+                Assert.Equal("_gotowy_wynik", opcje.StripForbiddenChars("_go<towy>_wynik|"))
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub FoldMarks_ListsSchemesAndKeepsSavedOnesAndLibraryColours()
         WithTool("Dodatkowe_Falcownica_OK",
             Sub(t) Keeping(

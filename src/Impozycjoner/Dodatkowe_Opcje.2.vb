@@ -6,7 +6,7 @@ Partial Public Class Dodatkowe_Opcje
     ''' StripForbiddenChars removes every character found in this set. Each character is matched on
     ''' its own, so order and repeats here do not matter.
     ''' </summary>
-    Public Zabronione As String = Chr(131) + ChrW(273) + ChrW(323) + ChrW(346) + ChrW(263) + ChrW(386) + ChrW(363) + ChrW(378) + Chr(121) + Chr(37) + Chr(126) + Chr(35) + Chr(94) + Chr(38) + Chr(64) + Chr(42) + Chr(125) + Chr(123) + Chr(62) + Chr(60) + Chr(43) + Chr(61) + Chr(96) + Chr(92) + Chr(91) + Chr(93) + Chr(59) + Chr(124) + Chr(39) + Chr(34)
+    Public Zabronione As String = Chr(131) + ChrW(273) + ChrW(323) + ChrW(346) + ChrW(263) + ChrW(386) + ChrW(363) + ChrW(378) + Chr(37) + Chr(126) + Chr(35) + Chr(94) + Chr(38) + Chr(64) + Chr(42) + Chr(125) + Chr(123) + Chr(62) + Chr(60) + Chr(43) + Chr(61) + Chr(96) + Chr(92) + Chr(91) + Chr(93) + Chr(59) + Chr(124) + Chr(39) + Chr(34)
 
     Public Sub New()
         InitializeComponent()
