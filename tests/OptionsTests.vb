@@ -110,7 +110,8 @@ Public Class OptionsTests
             Sub(t) Keeping(
                 Sub()
                     Dim keys = Function() CType(C(t, "ListaSchematow").Items, IEnumerable).Cast(Of Object).Select(Function(i) CStr(i.Key)).ToList()
-                    Assert.Equal({"QuarterFold", "SixFolds"}, keys())
+                    ' Each of the default schemes is listed under its own name.
+                    Assert.Equal({"HalfFold", "QuarterFold", "SixFolds"}, keys())
                     ' The colour button opens the picker, where the user adds a colour to the library.
                     Expect(Function(f)
                                If f.Name <> "Form_Kolor" Then Return False

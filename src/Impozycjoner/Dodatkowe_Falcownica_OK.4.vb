@@ -84,17 +84,17 @@ Partial Public Class Dodatkowe_Falcownica_OK
                 ' created empty, and the rewrite after the count leaves it empty too.
                 If My.Settings.AppLanguage = "pl-PL" Then
                     objWriter.WriteLine("QuarterFold	1;2;	4	pl	Folia 4")
-                    objWriter.WriteLine("QuarterFold		2	pl	Dwuczęść wewn.")
+                    objWriter.WriteLine("HalfFold		2	pl	Dwuczęść wewn.")
                     objWriter.WriteLine("SixFolds	3-2-3	6		Folia 6")
                 End If
                 If My.Settings.AppLanguage = "en" Then
                     objWriter.WriteLine("QuarterFold	1;2;	4	en	Foil 4")
-                    objWriter.WriteLine("QuarterFold		2	en	Dwuczęść wewn.")
+                    objWriter.WriteLine("HalfFold		2	en	Dwuczęść wewn.")
                     objWriter.WriteLine("SixFolds	3-2-3	6		Folia 6")
                 End If
                 If My.Settings.AppLanguage = "ro" Then
                     objWriter.WriteLine("QuarterFold	1;2;	4	ro	Folia 4")
-                    objWriter.WriteLine("QuarterFold		2	ro	Dwuczęść wewn.")
+                    objWriter.WriteLine("HalfFold		2	ro	Dwuczęść wewn.")
                     objWriter.WriteLine("SixFolds	3-2-3	6		Folia 6")
                 End If
                 objWriter.Close()
@@ -130,17 +130,17 @@ Partial Public Class Dodatkowe_Falcownica_OK
                 Dim objWriter As New System.IO.StreamWriter(SettingsExport.SettingsFileWriter.BasePath & "Ustawienia_Schematy_falc.txt")
                 If My.Settings.AppLanguage = "pl-PL" Then
                     objWriter.WriteLine("QuarterFold	1;2;	4	pl	Folia 4")
-                    objWriter.WriteLine("QuarterFold		2	pl	Dwuczęść wewn.")
+                    objWriter.WriteLine("HalfFold		2	pl	Dwuczęść wewn.")
                     objWriter.WriteLine("SixFolds	3-2-3	6		Folia 6")
                 End If
                 If My.Settings.AppLanguage = "en" Then
                     objWriter.WriteLine("QuarterFold	1;2;	4	en	Foil 4")
-                    objWriter.WriteLine("QuarterFold		2	en	Dwuczęść wewn.")
+                    objWriter.WriteLine("HalfFold		2	en	Dwuczęść wewn.")
                     objWriter.WriteLine("SixFolds	3-2-3	6		Folia 6")
                 End If
                 If My.Settings.AppLanguage = "ro" Then
                     objWriter.WriteLine("QuarterFold	1;2;	4	ro	Folia 4")
-                    objWriter.WriteLine("QuarterFold		2	ro	Dwuczęść wewn.")
+                    objWriter.WriteLine("HalfFold		2	ro	Dwuczęść wewn.")
                     objWriter.WriteLine("SixFolds	3-2-3	6		Folia 6")
                 End If
                 objWriter.Close()
