@@ -96,12 +96,22 @@ Public Class OptionsTests
     End Sub
 
     <Fact>
+    Public Sub ToolOptions_SuffixesKeepTheirLettersAndLoseTheListedSigns()
+        Run(Sub()
+                ' A suffix the tools' options save keeps its letters, y among them; signs such as < > | are taken out.
+                Dim opcje As Object = DefaultForm("Dodatkowe_Opcje")
+                Assert.Equal("_gotowy_wynik", opcje.StripForbiddenChars("_go<towy>_wynik|"))
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub FoldMarks_ListsSchemesAndKeepsSavedOnesAndLibraryColours()
         WithTool("Dodatkowe_Falcownica_OK",
             Sub(t) Keeping(
                 Sub()
                     Dim keys = Function() CType(C(t, "ListaSchematow").Items, IEnumerable).Cast(Of Object).Select(Function(i) CStr(i.Key)).ToList()
-                    Assert.Equal({"QuarterFold", "SixFolds"}, keys())
+                    ' Each of the default schemes is listed under its own name.
+                    Assert.Equal({"HalfFold", "QuarterFold", "SixFolds"}, keys())
                     ' The colour button opens the picker, where the user adds a colour to the library.
                     Expect(Function(f)
                                If f.Name <> "Form_Kolor" Then Return False
