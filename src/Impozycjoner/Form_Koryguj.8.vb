@@ -24,7 +24,7 @@ Partial Public Class Form_Koryguj
                     ' With the lock on, the net size is held and a margin is recomputed from it
                     ' instead.
                     If sb_Blokada.Value = True Then
-                        NUD_Crop_Hnp.Value = PDF_H_oryg - Convert.ToSingle(NUD_Crop_Hnl.Value + NUD_HNetto.Value)
+                        NUD_Crop_Hnl.Value = PDF_H_oryg - Convert.ToSingle(NUD_Crop_Hnp.Value + NUD_HNetto.Value)
                     End If
                     zamiana = True
                     RysujCropPDF()
@@ -35,7 +35,7 @@ Partial Public Class Form_Koryguj
                         NUD_HNetto.Value = PDF_H_oryg - Convert.ToSingle(NUD_Crop_Hnl.Value) - Convert.ToSingle(NUD_Crop_Hnp.Value)
                     End If
                     If sb_Blokada.Value = True Then
-                        NUD_Crop_Hnl.Value = PDF_H_oryg - Convert.ToSingle(NUD_Crop_Hnp.Value + NUD_HNetto.Value)
+                        NUD_Crop_Hnp.Value = PDF_H_oryg - Convert.ToSingle(NUD_Crop_Hnl.Value + NUD_HNetto.Value)
                     End If
                     zamiana = True
                     RysujCropPDF()
