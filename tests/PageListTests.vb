@@ -62,6 +62,26 @@ Public Class PageListTests
     End Sub
 
     <Fact>
+    Public Sub CuttingAPlacedRowLeavesTheOtherPagesOnTheSheet()
+        Run(Sub()
+                Dim g = MainWindow()
+                Dim d = Folder("wytnij")
+                Dim t = LoadPdf(g, MakePdf(d, "a.pdf", 90, 50, 90, 50, 90, 50))
+                ' Three cells, each filled with its page; then the last row is cut from the list.
+                CType(C(g, "NUD_UzytkiKolumny"), NumericUpDown).Value = 3
+                Expect(Function(f) f.Name = "Form_Powielanie" AndAlso Press(f, "OK_Button"))
+                Item(g, "Item_AutoWypelnianiePelne").RaiseClick()
+                t.CurrentCell = t(2, 2)
+                Assert.Equal(1, t.SelectedRows.Count)
+                Item(g, "Item_Wytnij").RaiseClick()
+                Assert.Equal(2, t.RowCount)
+                Assert.Equal({"→", "→"}, {CStr(t(9, 0).Value), CStr(t(9, 1).Value)})
+                ' Back to one cell for the tests after.
+                CType(C(g, "NUD_UzytkiKolumny"), NumericUpDown).Value = 1
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub PagesLeftUnreadAfterEscAreCopiedFromTheirOwnFile()
         Run(Sub()
                 Dim g = MainWindow()

@@ -40,7 +40,9 @@ Namespace Impozycjoner
                         ' CutPlacementB holds a 1-based row number in the file list, and 0 means
                         ' an empty slot. That is why every lookup into DGW_ListaPlikowI subtracts
                         ' 1.
-                        If CutPlacementB(bok, p, ActiveSheetColumn, 0) > 0 Then
+                        ' A number past the list's end (rows just cut) counts as empty until the
+                        ' cleanup further down clears it.
+                        If CutPlacementB(bok, p, ActiveSheetColumn, 0) > 0 And CutPlacementB(bok, p, ActiveSheetColumn, 0) <= DGW_ListaPlikowI.RowCount Then
                             CellRgbColors(bok, p, 0) = New ceTe.DynamicPDF.RgbColor(0F, 0F, 0F)
                             ' Colours cycle through Kolory entries 1 to 25. For example, file 27
                             ' gives (26 Mod 25) + 1 = 2, so it shares a colour with file 2.
@@ -96,7 +98,7 @@ Namespace Impozycjoner
             If ButtonX_DwustronnyNiepelnyB.Checked = True Then
                 For p = 1 To UsageColumns
                     For bok = 1 To UsageRows
-                        If CutPlacementB(bok, p, ActiveSheetColumn, 0) > 0 Then
+                        If CutPlacementB(bok, p, ActiveSheetColumn, 0) > 0 And CutPlacementB(bok, p, ActiveSheetColumn, 0) <= DGW_ListaPlikowI.RowCount Then
                             ' UsageRows / 2 is floating-point division. With 5 rows the split is
                             ' 2.5, so rows 1 and 2 form the top half and rows 3 to 5 count as the
                             ' bottom half.
@@ -156,7 +158,7 @@ Namespace Impozycjoner
             If ButtonX_DwustronnyNiepelnyC.Checked = True Then
                 For p = 1 To UsageColumns
                     For bok = 1 To UsageRows
-                        If CutPlacementB(bok, p, ActiveSheetColumn, 0) > 0 Then
+                        If CutPlacementB(bok, p, ActiveSheetColumn, 0) > 0 And CutPlacementB(bok, p, ActiveSheetColumn, 0) <= DGW_ListaPlikowI.RowCount Then
                             ' Same pairing as the row mode, but across columns: column p mirrors
                             ' column UsageColumns - p + 1. The outer loop runs p upward, so the
                             ' left half is always handled before the right half.
@@ -207,7 +209,7 @@ Namespace Impozycjoner
             If ButtonX_DwustronnyPelnyB.Checked = True Then
                 For p = 1 To UsageColumns
                     For bok = 1 To UsageRows
-                        If CutPlacementB(bok, p, ActiveSheetColumn, 0) > 0 Then
+                        If CutPlacementB(bok, p, ActiveSheetColumn, 0) > 0 And CutPlacementB(bok, p, ActiveSheetColumn, 0) <= DGW_ListaPlikowI.RowCount Then
                             ' In full two-sided mode, index 0 is one side and index 1 the other.
                             ' Front cell (bok, p) backs onto cell (UsageRows - bok + 1, p) of side
                             ' 1, so that back cell is given the same colour.
@@ -250,7 +252,7 @@ Namespace Impozycjoner
                         ' The side-1 cell is handled in the same iteration as the front cell. It
                         ' is recoloured only while white, so a colour already set through its
                         ' front partner is kept.
-                        If CutPlacementB(bok, p, ActiveSheetColumn, 1) > 0 Then
+                        If CutPlacementB(bok, p, ActiveSheetColumn, 1) > 0 And CutPlacementB(bok, p, ActiveSheetColumn, 1) <= DGW_ListaPlikowI.RowCount Then
                             If CellDrawColors(bok, p, 1) = Color.White Or CellDrawColors(bok, p, 1) = Color.White Then
                                 CellDrawColors(bok, p, 1) = PaletteColors(((CutPlacementB(bok, p, ActiveSheetColumn, 1) - 1) Mod 25 + 1))
                                 CellDrawColors(-(bok - UsageRows) + 1, p, 0) = CellDrawColors(bok, p, 1)
@@ -301,7 +303,7 @@ Namespace Impozycjoner
             If ButtonX_DwustronnyPelnyC.Checked = True Then
                 For p = 1 To UsageColumns
                     For bok = 1 To UsageRows
-                        If CutPlacementB(bok, p, ActiveSheetColumn, 0) > 0 Then
+                        If CutPlacementB(bok, p, ActiveSheetColumn, 0) > 0 And CutPlacementB(bok, p, ActiveSheetColumn, 0) <= DGW_ListaPlikowI.RowCount Then
                             ' Same pairing as the previous block, but mirrored across columns:
                             ' front column p backs onto column UsageColumns - p + 1 of side 1.
                             CellDrawColors(bok, p, 0) = PaletteColors(((CutPlacementB(bok, p, ActiveSheetColumn, 0) - 1) Mod 25 + 1))
@@ -340,7 +342,7 @@ Namespace Impozycjoner
                                 CellLabels(bok, p, 0) = CutPlacementE(bok, p, ActiveSheetColumn, 0) & " | " & CutLabels(bok, p, ActiveSheetColumn, 0)
                             End If
                         End If
-                        If CutPlacementB(bok, p, ActiveSheetColumn, 1) > 0 Then
+                        If CutPlacementB(bok, p, ActiveSheetColumn, 1) > 0 And CutPlacementB(bok, p, ActiveSheetColumn, 1) <= DGW_ListaPlikowI.RowCount Then
                             ' The back cell is recoloured only while white, so a colour set via
                             ' its front partner survives.
                             If CellDrawColors(bok, p, 1) = Color.White Or CellDrawColors(bok, p, 1) = Color.White Then
