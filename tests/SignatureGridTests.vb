@@ -48,6 +48,23 @@ Public Class SignatureGridTests
     End Sub
 
     <Fact>
+    Public Sub PartialSignatureMovedToTheNextGoesIntoTheFollowingSection()
+        Run(Sub()
+                Dim g = BookTab("ButtonItem_SzytoKlejona")
+                Expect(AnswerFile(A5Pages("przerzuc", 20)))
+                Item(g, "Button_WczytajPDF").RaiseClick()
+                ' 20 pages: a partial first section of 4 pages, then a full one of 16.
+                Assert.Equal({4, 16}, {PrintLayout.SheetLayout.GroupPageCounts(1), PrintLayout.SheetLayout.GroupPageCounts(2)})
+                Dim grid = CType(C(g, "DataGridView_Skladka_M"), DataGridView)
+                grid.CurrentCell = grid(0, 0)
+                Item(g, "btn_PrzerzucDoNastepnej_Wew").RaiseClick()
+                ' One section is left, the following one that took the partial section over.
+                Assert.Equal(1, PrintLayout.SheetLayout.SegmentCount)
+                Assert.Equal("Transpozycja", PrintLayout.SheetLayout.GroupNames(1))
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub OddPageCountIsRefusedWithItsWarning()
         Run(Sub()
                 Dim g = BookTab("ButtonItem_KlejonaANA")

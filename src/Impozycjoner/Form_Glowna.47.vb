@@ -55,7 +55,7 @@ Partial Public Class Form_Glowna
         Dim Tablica_przej_IX(SheetLayout.SegmentCount - 1) As Integer
         Dim Tablica_przej_Liczba_Cyfrowych(SheetLayout.SegmentCount - 1) As String
 
-        If sender Is btn_PrzerzucDoPoprzedniej_Wew Or sender Is btn_PrzerzucDoPoprzedniej_Zew Then
+        If sender Is btn_PrzerzucDoNastepnej_Wew Or sender Is btn_PrzerzucDoNastepnej_Zew Then
             ' nr_sekcji + 1 must not exceed the old SegmentCount.
             SheetLayout.GroupPageCounts(nr_sekcji + 1) = SheetLayout.GroupPageCounts(nr_sekcji + 1) + dodatek
             SheetLayout.GroupPageCounts(nr_sekcji) = 0
@@ -78,7 +78,7 @@ Partial Public Class Form_Glowna
             Next
         End If
 
-        If sender Is btn_PrzerzucDoNastepnej_Wew Or sender Is btn_PrzerzucDoNastepnej_Zew Then
+        If sender Is btn_PrzerzucDoPoprzedniej_Wew Or sender Is btn_PrzerzucDoPoprzedniej_Zew Then
             ' nr_sekcji - 1 must be at least 0.
             SheetLayout.GroupPageCounts(nr_sekcji - 1) = SheetLayout.GroupPageCounts(nr_sekcji - 1) + dodatek
             SheetLayout.GroupPageCounts(nr_sekcji) = 0
