@@ -65,6 +65,29 @@ Public Class FlatLayoutTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub AfterOpeningAFileThatIsNoJobTheOneSheetLeftStays()
+        Run(Sub()
+                Dim g = MainWindow()
+                Dim d = Folder("nie-praca"), sheets = CType(C(g, "DGW_Arkusze"), DataGridView)
+                LoadPdf(g, MakePdf(d, "a.pdf", 90, 50))
+                While sheets.ColumnCount > 1 : Press(g, "ButtonX_UsunArkusz") : End While
+                Press(g, "ButtonX_DodajArkusz")
+                Assert.Equal(2, sheets.ColumnCount)
+                ' Open refuses a file that is no job, with its warning, and leaves one sheet.
+                Dim x = Path.Combine(d, "in", "x.imp")
+                File.WriteAllText(x, "x")
+                Expect(AnswerFile(x))
+                Expect(Function(f) f.Controls.Find("LabelX_komunikat", True).Any(Function(l) l.Text.Contains("txtPlik_nie_Impozycjoner_33")) AndAlso Press(f, "ButtonX1"))
+                Item(g, "ButtonItem_WczytajUstawienia").RaiseClick()
+                Assert.Equal(1, sheets.ColumnCount)
+                ' Delete then keeps that sheet.
+                Press(g, "ButtonX_UsunArkusz")
+                Assert.Equal(1, sheets.ColumnCount)
+                Assert.False(C(g, "ButtonX_UsunArkusz").Enabled)
+            End Sub)
+    End Sub
+
     ''' <summary>Which pages of the job table are marked as placed on a sheet.</summary>
     Private Shared Function Marks(tab As DataGridView) As Boolean()
         Return Enumerable.Range(0, tab.RowCount).Select(Function(r) CStr(tab(9, r).Value) = ChrW(8594)).ToArray()

@@ -142,7 +142,8 @@ Partial Public Class Form_Glowna
         ' Val reads the sheet number shown in the current cell, not the cell's column index.
         Dim Skasowany_arkusz As Integer = CInt(Val(DGW_Arkusze.CurrentCell.Value))
 
-        UsunArkusz(Skasowany_arkusz)
+        ' A single remaining sheet is kept; the button can still be enabled after a refused open.
+        If DGW_Arkusze.ColumnCount > 1 Then UsunArkusz(Skasowany_arkusz)
 
 
         ' True only when the deleted sheet was the last one. Its column no longer exists, so the
