@@ -89,6 +89,34 @@ Public Class FlatRunTests
                           End Sub)
     End Sub
 
+    <Fact>
+    Public Sub PartialRunThatStopsPutsTheUsersMarksBack()
+        Flat("czastkowa", 2, Sub(g, d, src)
+                                 ' The partial run turns the net marks off for its sheet; the user's switch is on.
+                                 Dim netto = C(DefaultForm("Znaczniki_Netto"), "sb_NETTO"), was As Boolean = netto.Value
+                                 netto.Value = True
+                                 Try
+                                     ' The sheet can't be written: a folder stands where its file goes.
+                                     Directory.CreateDirectory(Path.Combine(d, "in", "DoDruku1.pdf"))
+                                     Expect(Function(f) f.Controls.Find("LabelX_komunikat", True).Any(Function(l) l.Text.Contains("txtNie_mozna_poprawnie_zapisac_pliku")) AndAlso Press(f, "ButtonX1"))
+                                     Job(d, Sub() Item(g, "ImpozycjaCzastkowa0").RaiseClick())
+                                     Assert.True(netto.Value, "net marks left off after a failed write; " & Dialogs())
+                                     ' The list emptied, and the folder the run then asks for is not given.
+                                     Item(g, "Item_UsunStronyZPlikiem").RaiseClick()
+                                     Assert.Equal(0, CType(C(g, "DGW_ListaPlikowI"), DataGridView).RowCount)
+                                     Expect(Function(f)
+                                                If TypeOf f.GetType().GetField("owner", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)?.GetValue(f) IsNot FolderBrowserDialog Then Return False
+                                                f.DialogResult = DialogResult.Cancel
+                                                Return True
+                                            End Function)
+                                     Job(d, Sub() Item(g, "ImpozycjaCzastkowa0").RaiseClick())
+                                     Assert.True(netto.Value, "net marks left off after the folder was refused; " & Dialogs())
+                                 Finally
+                                     netto.Value = was
+                                 End Try
+                             End Sub)
+    End Sub
+
     Private Shared ReadOnly Switches As String() = {"ChB_PolaczAll", "ChB_UsunAll", "sb_DodajSummary", "ChB_GenerujPrevJpg"}
 
     ''' <summary>Runs a test on the main window with a fresh PDF of n A5 pages loaded and two cells on a 297 x 210 mm

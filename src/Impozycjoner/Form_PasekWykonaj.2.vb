@@ -141,7 +141,7 @@ Partial Public Class Form_PasekWykonaj
                     kat = FolderBrowserDialog1.SelectedPath
                 Else
                     Form_Glowna.sc_VieweryI.Visible = True
-                    Exit Sub
+                    Exit For
                 End If
             End If
             ' Picks the first unused DoDruku<n>.pdf name. plik_nr is kept across iterations, and
@@ -299,7 +299,7 @@ Partial Public Class Form_PasekWykonaj
 
             Catch ex As Exception
                 SettingsFileWriter.ShowMessageDialog(Messages.txtNie_mozna_poprawnie_zapisac_pliku & Chr(13) & ImpositionHelper.ProgressMessage & Chr(13) & Messages.txtNie_mozna_poprawnie_zapisac_pliku_d & Chr(13) & Messages.txtOstrzezenieWakat, Messages.txtKomunikat, "msgOK", "", "", "!"c)
-                Exit Sub
+                Exit For
             End Try
 
             ' The new file is inserted using the index of the last list row.
