@@ -149,7 +149,7 @@ Partial Public Class Form_PasekWykonaj
                     Dim gw_strony As Single = CSng(SettingsFileWriter.SheetWidth * 2.8346456692913384)
                     Dim gh_strony As Single = CSng(SettingsFileWriter.SheetHeight * 2.8346456692913384)
                     Dim szer_wytw As String = CStr(CInt(Val(Form_Glowna.DataGridView_Skladka_M.Item(Skladka_kolWysokaStrona, _columnCountFirst).Value)))
-                    Dim Saddla As String = CStr(CInt(Val(Form_Glowna.DataGridView_Skladka_M.Item(Skladka_kolReal, _columnCountFirst).Value)))
+                    Dim Saddla As String = CStr(Form_Glowna.DataGridView_Skladka_M.Item(Skladka_kolReal, _columnCountFirst).Value)
                     Dim Nazwa_Colh As String = CStr(Form_Glowna.DataGridView_Skladka_M.Item(Skladka_kolNazwa, _columnCountFirst).Value)
                     Dim Colh As String = CStr(Form_Glowna.DataGridView_Skladka_M.Item(Skladka_kolReal, _columnCountFirst).Value)
                     Dim ColhORG As String = CStr(Form_Glowna.DataGridView_Skladka_M.Item(Skladka_kolnetto, _columnCountFirst).Value)
