@@ -124,7 +124,7 @@ Partial Module SheetLayout
                             ImpositionHelper.ColumnLineCodes(idx) = Layout3x2(idx, sheet)
                         Next
                     ElseIf SignatureSize = 1 Then
-                        ImpositionHelper.ColumnLineCodes(idx) = BaseValues(sheet)
+                        ImpositionHelper.ColumnLineCodes(1) = BaseValues(sheet)
                     End If
                     ' Index 0 is included in the sort. It starts at 0 after the ReDim, so while
                     ' the table values are positive it stays first and positions 1..N hold the
