@@ -70,12 +70,12 @@ Partial Module SettingsFileWriter
 
             ' Z indeksu y=90
             If ImpositionHelper.CutPlacementA(ux, Form_Glowna.NUD_UzytkiWiersze.Value, ImpositionHelper.ActiveSheetColumn, PassagePion - 1) = 90 Then
-                If MinRightMargin > Form_PasekWykonaj.NUD_Sl_i_Value Then MinRightMargin = Form_PasekWykonaj.NUD_Sl_i_Value
+                If MinRightMargin > Form_PasekWykonaj.NUD_Sp_i_Value Then MinRightMargin = Form_PasekWykonaj.NUD_Sp_i_Value
             End If
 
             ' Z indeksu y=270
             If ImpositionHelper.CutPlacementA(ux, Form_Glowna.NUD_UzytkiWiersze.Value, ImpositionHelper.ActiveSheetColumn, PassagePion - 1) = 270 Then
-                If MinRightMargin > Form_PasekWykonaj.NUD_Sp_i_Value Then MinRightMargin = Form_PasekWykonaj.NUD_Sp_i_Value
+                If MinRightMargin > Form_PasekWykonaj.NUD_Sl_i_Value Then MinRightMargin = Form_PasekWykonaj.NUD_Sl_i_Value
             End If
 
         Next
