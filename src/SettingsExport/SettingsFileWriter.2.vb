@@ -57,7 +57,7 @@ Partial Module SettingsFileWriter
                 ' A segment without a dash is a single page, which must lie between 1 and the page
                 ' count.
                 If Zakres = False And CPS.Length > 0 Then
-                    If CInt(CPS) >= 1 And CInt(CPS) <= CDbl(ImpositionHelper.PageCountText) And CInt(CPS) <= CDbl(ImpositionHelper.PageCountText) Then
+                    If IsNumeric(CPS) AndAlso (CInt(CPS) >= 1 And CInt(CPS) <= CDbl(ImpositionHelper.PageCountText) And CInt(CPS) <= CDbl(ImpositionHelper.PageCountText)) Then
                     'Dodaje strone do listy plikow do konwersjii
                         colorList(CInt(CPS)) = True
                     Else
@@ -87,7 +87,7 @@ Partial Module SettingsFileWriter
                                     ' A leading dash means from page 1: "-25" marks 1 to 25.
                                     Case 1
                                         '- 25
-                                        If CInt(Mid(CPS, 2, CPS.Length - 1)) >= 1 And CInt(Mid(CPS, 2, CPS.Length - 1)) <= CDbl(ImpositionHelper.PageCountText) Then
+                                        If IsNumeric(Mid(CPS, 2, CPS.Length - 1)) AndAlso (CInt(Mid(CPS, 2, CPS.Length - 1)) >= 1 And CInt(Mid(CPS, 2, CPS.Length - 1)) <= CDbl(ImpositionHelper.PageCountText)) Then
                                             Dim Koniec As Integer = CInt(Mid(CPS, 2, CPS.Length - 1))
                                             For X3 As Integer = 1 To Koniec
                                                 'Dodaje strone do listy plikow do konwersjii
@@ -103,7 +103,7 @@ Partial Module SettingsFileWriter
                                     Case 2 To CPS.Length - 1
                                         ' 5-15
 
-                                        If CInt(Mid(CPS, 1, X2 - 1)) >= 1 And CInt(Mid(CPS, 1, X2 - 1)) <= CDbl(ImpositionHelper.PageCountText) And CInt(Mid(CPS, X2 + 1, CPS.Length)) >= 1 And CInt(Mid(CPS, X2 + 1, CPS.Length)) <= CDbl(ImpositionHelper.PageCountText) Then
+                                        If IsNumeric(Mid(CPS, 1, X2 - 1)) AndAlso IsNumeric(Mid(CPS, X2 + 1, CPS.Length)) AndAlso (CInt(Mid(CPS, 1, X2 - 1)) >= 1 And CInt(Mid(CPS, 1, X2 - 1)) <= CDbl(ImpositionHelper.PageCountText) And CInt(Mid(CPS, X2 + 1, CPS.Length)) >= 1 And CInt(Mid(CPS, X2 + 1, CPS.Length)) <= CDbl(ImpositionHelper.PageCountText)) Then
                                             ' The start must be strictly below the end, so "5-5"
                                             ' and "9-3" are both rejected.
                                             If CInt(Mid(CPS, 1, X2 - 1)) >= CInt(Mid(CPS, X2 + 1, CPS.Length)) Then
@@ -128,7 +128,7 @@ Partial Module SettingsFileWriter
                                     Case CPS.Length
 
                                         ' 5-
-                                        If CInt(Mid(CPS, 1, CPS.Length - 1)) >= 1 And CInt(Mid(CPS, 1, CPS.Length - 1)) <= CDbl(ImpositionHelper.PageCountText) Then
+                                        If IsNumeric(Mid(CPS, 1, CPS.Length - 1)) AndAlso (CInt(Mid(CPS, 1, CPS.Length - 1)) >= 1 And CInt(Mid(CPS, 1, CPS.Length - 1)) <= CDbl(ImpositionHelper.PageCountText)) Then
                                             Dim Poczatek As Integer = CInt(Mid(CPS, 1, CPS.Length - 1))
                                             Dim Koniec As Integer = CInt(ImpositionHelper.PageCountText)
 
