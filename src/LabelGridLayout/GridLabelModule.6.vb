@@ -251,7 +251,7 @@ Partial Module GridLabelModule
         FourthOwner(e, i, k).Margin = New System.Windows.Forms.Padding(0, 0, 0, 0)
 
         ' Font size in points is the label's shorter side in pixels divided by DefaultDpi. For
-        ' example, a 200 x 48 label with a DefaultDpi of 96 gets 48 / 96 = 0.5 pt. A zero-sized
+        ' example, a 200 x 48 label with a DefaultDpi of 8 gets 48 / 8 = 6 pt. A zero-sized
         ' label gives 0, which the Font constructor rejects with an ArgumentException.
         If FourthOwner(e, i, k).Width > FourthOwner(e, i, k).Height Then
             FourthOwner(e, i, k).Font = New Drawing.Font("Arial", CDbl(FourthOwner(e, i, k).Height) / CDbl(Imposition.ImpositionHelper.DefaultDpi), FontStyle.Bold, GraphicsUnit.Point, CType(238, Byte))
