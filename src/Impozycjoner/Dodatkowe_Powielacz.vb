@@ -331,9 +331,8 @@ Public Class Dodatkowe_Powielacz
             End If
         Next
 
-        ' Spins with no exit until CanCreateOutputFile returns True; FileLocked is checked only
-        ' after that.
-        Do Until ImpositionHelper.CanCreateOutputFile(Path.GetDirectoryName(Plik_PDF) & d2 & Path.GetFileNameWithoutExtension(Plik_PDF) & SettingsFileWriter.PendingText & ".pdf") = True
+        ' Spins until CanCreateOutputFile returns True or reports a lock, which the check below handles.
+        Do Until ImpositionHelper.CanCreateOutputFile(Path.GetDirectoryName(Plik_PDF) & d2 & Path.GetFileNameWithoutExtension(Plik_PDF) & SettingsFileWriter.PendingText & ".pdf") = True OrElse ImpositionHelper.FileLocked = True
         Loop
 
         If ImpositionHelper.FileLocked = True Then

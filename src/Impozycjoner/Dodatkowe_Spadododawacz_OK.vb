@@ -559,12 +559,12 @@ Public Class Dodatkowe_Spadododawacz_OK
                 End If
             Next
             ' Busy-waits on the UI thread with no DoEvents. The window neither repaints nor sees
-            ' Esc until CanCreateOutputFile returns True.
+            ' Esc until CanCreateOutputFile returns True or reports a lock, which the check below handles.
             Do
                 'czekaj, aż plik zostanie zapisany
             Loop Until ImpositionHelper.CanCreateOutputFile(System.IO.Path.GetDirectoryName(wskNazwaDokumentu_) & "\" & _
                                   System.IO.Path.GetFileNameWithoutExtension(wskNazwaDokumentu_) & SettingsFileWriter.PendingText & _
-                                  ".PDF")
+                                  ".PDF") OrElse ImpositionHelper.FileLocked
 
             ' When FileLocked is set the merged file is not written. The folder opens, the window
             ' closes, and the per-page files remain.
