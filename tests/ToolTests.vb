@@ -97,6 +97,20 @@ Public Class ToolTests
     End Sub
 
     <Fact>
+    Public Sub Spadododawacz_StopsWhenTheOutputFileIsTaken()
+        WithTool("Dodatkowe_Spadododawacz_OK",
+            Sub(t)
+                Dim d = Folder("spady-zajety"), src = MakePdf(d, "a.pdf", 210, 297, 100, 100)
+                Dim list = LoadPdf(MainWindow(), src)
+                Pick(t, "ButtonX_Otworz", src)
+                ' The main window's list holds a file by the output's name, so the run reports it taken and stops.
+                list.Item(6, 0).Value = Path.GetDirectoryName(src) & "\" & "a" & C(DefaultForm("Dodatkowe_Opcje"), "tb_Spadododawacz").Text & ".PDF"
+                Assert.Empty(Job(d, Sub() Press(t, "Button_DodajSpady")))
+                Assert.Contains("txtProgram_probuje_utworzyc_plik", Dialogs())
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Przekladacz_InterleavesInsertPages()
         WithTool("Dodatkowe_Przekladacz",
             Sub(t)

@@ -733,9 +733,9 @@ Public Class Dodatkowe_Spadododawacz_OK
             Exit Sub
         End If
 
-        ' Spins until CanCreateOutputFile returns True; the only other way out is
-        ' wsk_wskaz_na_plik.
-        While ImpositionHelper.CanCreateOutputFile(System.IO.Path.GetDirectoryName(wskNazwaDokumentu_) & "\" & System.IO.Path.GetFileNameWithoutExtension(wskNazwaDokumentu_) & SettingsFileWriter.PendingText & ".PDF") = False
+        ' Spins until CanCreateOutputFile returns True or reports a lock, which the check below
+        ' handles; the only other way out is wsk_wskaz_na_plik.
+        While ImpositionHelper.CanCreateOutputFile(System.IO.Path.GetDirectoryName(wskNazwaDokumentu_) & "\" & System.IO.Path.GetFileNameWithoutExtension(wskNazwaDokumentu_) & SettingsFileWriter.PendingText & ".PDF") = False AndAlso ImpositionHelper.FileLocked = False
             'czekaj na przygotowanie pliku
             If wsk_wskaz_na_plik Then Exit Sub
         End While
