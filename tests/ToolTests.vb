@@ -338,6 +338,23 @@ Public Class ToolTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub Powielacz_RefusesARangeSegmentThatIsNoNumber()
+        WithTool("Dodatkowe_Powielacz",
+            Sub(t)
+                Dim d = Folder("zakres-bledny"), src = MakePdf(d, "a.pdf", 100, 100, 200, 200, 150, 150)
+                Pick(t, "Button_Otworz", src)
+                C(t, "SB_ZakresStron").Value = True
+                ' A lone dash and a semicolon pass the box's character check; each is refused with the range message.
+                For Each typed In {"-", "2;3"}
+                    Seen.Clear()
+                    C(t, "TextBox_Zakres").Text = typed
+                    Assert.Empty(Job(d, Sub() Press(t, "Button_Obroc")))
+                    Assert.Contains("txtBledna_wartosc_w_definicji_zakresu_stron " & typed, Dialogs())
+                Next
+            End Sub)
+    End Sub
+
     ''' <summary>What the first page of a PDF draws: its content streams as text.</summary>
     Friend Shared Function Drawn(file As String) As String
         Using doc = PdfSharp.Pdf.IO.PdfReader.Open(file, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import)
